@@ -1,0 +1,144 @@
+using Syvafen.Browser.IdmService;
+using Syvafen.Browser.KzrService;
+using System;
+using System.ServiceModel;
+using System.ServiceModel.Configuration;
+using System.Web.Configuration;
+
+namespace Syvafen.Browser.Code
+{
+    public class WSConnector
+    {
+        private readonly string _urlIdm;
+        private readonly string _urlKzr;
+
+        public WsConnectionState ConnectionState { get; set; }
+
+        public AuthServiceClient AuthService;
+
+        public FactoryClient FactoryService;
+
+        public IdmService.PrihlasovaciToken LoginToken { get; set; }
+
+        public WSConnector()
+        {
+            try
+            {
+                ServicesSection sectionCol = (ServicesSection)
+                    WebConfigurationManager.GetSection("system.serviceModel/services");
+                _urlIdm = sectionCol.Services["WsIDM"].Endpoints[0].Address.AbsoluteUri;
+                _urlKzr = sectionCol.Services["WsKZR"].Endpoints[0].Address.AbsoluteUri;
+            }
+            catch (Exception ex)
+            {
+                throw new Exception("Nepodařilo se načíst konfiguraci webových služeb!!!", ex.InnerException);
+            }
+        }
+
+        public WsConnectionState ConnectToWebServices()
+        {
+            WsConnectionState connectionStatus = WsConnectionState.NotConnected;
+
+            if (!string.IsNullOrEmpty(_urlIdm))
+            {
+                try
+                {
+                    AuthService =
+                        new AuthServiceClient(
+                            _DejBasicHttpBinding(),
+                            new EndpointAddress(_urlIdm));
+                    
+                    if (AuthService.ServiceInfo() != null) connectionStatus = WsConnectionState.ConnectedOnlyIdm;
+                }
+                catch (Exception)
+                {
+                    connectionStatus = WsConnectionState.ErrorConnectingIdm;
+                    return connectionStatus;
+                }
+            }
+
+            if (_urlKzr != string.Empty && connectionStatus == WsConnectionState.ConnectedOnlyIdm)
+            {
+                try
+                {
+                    FactoryService = new FactoryClient(_DejBasicHttpBinding(), new EndpointAddress(_urlKzr));
+                    if (FactoryService.ServiceInfo() != null) connectionStatus = WsConnectionState.Connected;
+                }
+                catch(Exception)
+                {
+                    connectionStatus = WsConnectionState.ErrorConnectingKzr;
+                    return connectionStatus;
+                }
+            }
+
+            ConnectionState = connectionStatus;
+            return connectionStatus;
+        }
+
+        public void DomainAuthorizationToWebservices(string domain, string username, int aisCode)
+        {
+            GetToken(true, domain, username, aisCode);
+        }
+
+        public void UserAuthorizationToWebservices(string login, string password, int aisCode)
+        {
+            GetToken(false, login, password, aisCode);
+        }
+
+        private void GetToken(bool activeDirectory, string auth1, string auth2, int aisCode)
+        {
+            if (AuthService == null || FactoryService == null)
+            {
+                ConnectToWebServices();
+            }
+            if (ConnectionState == WsConnectionState.Connected)
+            {
+                if (AuthService == null)
+                {
+                    throw new ArgumentNullException("AuthService", "Komunikační objekt s webovou službou IDM AuthService není k dispozici.");
+                }
+
+                LoginToken = activeDirectory
+                    ? AuthService.AutentizacePodleActiveDir(auth1, auth2, aisCode)
+                    : AuthService.AutentizacePodleJmenaHesla(auth1, auth2, aisCode);
+            }
+        }
+
+        /// <summary>
+        /// vrati instanci basicHttpBinding
+        /// </summary>
+        private BasicHttpBinding _DejBasicHttpBinding()
+        {
+            string max = WebConfigurationManager.AppSettings["MaxMessageSizeKB"];
+
+            int maxMessage = max == null ? 524288 : Convert.ToInt32(max) * 1024;
+
+            var maxReceivedMessageSize = maxMessage;
+            var maxBufferSize = maxMessage;
+            var maxBufferPoolSize = maxMessage;
+
+            var binding = new BasicHttpBinding(BasicHttpSecurityMode.None)
+            {
+                SendTimeout = TimeSpan.MaxValue,
+                MaxReceivedMessageSize = maxReceivedMessageSize,
+                MaxBufferSize = maxBufferSize,
+                MaxBufferPoolSize = maxBufferPoolSize,
+                ReaderQuotas =
+                {
+                    MaxDepth = 32,
+                    MaxStringContentLength = 8192,
+                    MaxArrayLength = 16384,
+                    MaxBytesPerRead = 4096,
+                    MaxNameTableCharCount = 16384
+                },
+                MessageEncoding = WSMessageEncoding.Text,
+                Security =
+                    {
+                        Transport = { ClientCredentialType = HttpClientCredentialType.None },
+                    }
+            };            
+
+            return binding;
+        }
+    }
+}

@@ -1,0 +1,218 @@
+#define TRACE
+
+using System;
+using System.Windows.Forms;
+using Syvafen.Core.Exceptions;
+
+namespace Syvafen.Core
+{
+	/// <summary>
+	/// Severity levels for trace output.
+	/// </summary>
+	public enum enTraceLineType
+	{
+		Information,
+		Warning,
+		Error
+	}
+}
+
+namespace Syvafen.Core.Data
+{
+	#region Třídy použité pro konfiguraci aplikace
+
+	public enum enConfigurationType
+	{
+		ApplicationConfig,
+		WebConfig,
+		WebService
+	}
+
+	internal interface IConfigSectionReader
+	{
+		object GetSection(string name);
+	}
+
+	#endregion
+
+	#region Data Enums
+
+	/// <summary>
+	/// Stored as short; the numbers are persisted, so existing values must not change.
+	/// </summary>
+	public enum enDatabaze : short
+	{
+		MSSQL = 1,
+		MySQL = 2,
+		Oracle = 3
+	}
+
+	public enum enStavPrihlaseni : short
+	{
+		Neprihlasen = 0,
+		Prihlasen = 1
+	}
+
+	#endregion
+
+	#region DataTypes
+
+
+	/// <summary>
+	/// Ordered by increasing rights, from no access (0) to read and write (2).
+	/// </summary>
+	public enum enOpravneniKlienta : short
+	{
+		/// <summary>
+		/// Žádné práva - klient nemůže s danými daty vůbec pracovat
+		/// </summary>
+		Zamitnuto = 0,
+		/// <summary>
+		/// Pouze čtení - klientovi není umožněn zápis
+		/// </summary>
+		PouzeCteni = 1,
+		/// <summary>
+		/// Klient může zapisovat
+		/// </summary>
+		CteniZapis = 2,
+	}
+
+
+	/// <summary>
+	/// Typ tabulky pro ukládání číselníkových položek. Slouží pro jejich správu v jednotlivých klientech.
+	/// </summary>
+	public enum enTrida : short
+	{
+		#region IDM 5
+		/// <summary>
+		/// Values identify the table type of stored list items and are stored, so they must stay
+		/// fixed; 1 to 20 form one block.
+		/// </summary>
+		OVM = 1,
+		AIS = 2,
+		Aplikace = 3,
+		Opravneni = 4,
+		Zamestnanec = 5,
+		Uzivatel = 6,
+		InterniRole = 7,
+		Areal = 8,
+		Budova = 9,
+		CastBudovy = 10,
+		Mistnost = 11,
+		Stanoviste = 12,
+		OrganizacniJednotka = 13,
+		Funkce = 14,
+		Uvazek = 15,
+		OkruhPusobnosti = 16,
+		PovereniPusobnosti = 17,
+		Adresa = 18,
+		FyzickaStruktura = 19,
+		LogickaStruktura = 20,
+		#endregion
+		Certifikat = 21,
+		#region Fenixy
+		/// <summary>
+		/// This block starts at 201, leaving a gap after Certifikat (21) for further values.
+		/// </summary>
+		Fenix2Skupina = 201,
+		Fenix2Uzivatel = 202,
+		Fenix2Fenixy = 203,
+		Fenix2Aplikace = 204,
+		Fenix2AplikaceInterni = 205
+		#endregion
+	}
+
+	/// <summary>
+	/// Vyjadřuje aplikační akci, která byla provedena nad daty
+	/// </summary>
+	public enum enFenix2AkceOpravneni
+	{
+		/// <summary>
+		/// Požadavek na úpravu opravnění na straně IDM Serveru
+		/// </summary>
+		Umoznit = 1,
+		/// <summary>
+		/// Požadavek na smazání celého záznamu opravnění 
+		/// </summary>
+		Vymazat = 2,
+		/// <summary>
+		/// Odebrat oprávnění
+		/// </summary>
+		Odeprit = 0
+	}
+	#endregion
+
+	#region User control interfaces
+
+	public interface IUserControl
+	{
+		void OverrideTextsInFormByResources();
+	}
+	#endregion
+
+	#region Data Access interfaces
+
+	public interface IIszrService
+	{
+		string LastErrResponseString { get; }
+	}
+
+	public interface IZamestnanec
+	{
+		int IdZamestnanec { get; }
+		IActiveDirectoryUser ADUzivatel { get; set; }
+		DateTime? DatumNarozeni { get; set; }
+		string Login { get; set; }
+		string Heslo { get; set; }
+		string Jmeno { get; set; }
+		string Prijmeni { get; set; }
+		bool JeAktualnePlatny { get; }
+		bool Existuje();
+	}
+	public interface IActiveDirectoryUser
+	{
+		string Domena { get; }
+		string Login { get; }
+		string CelyLogin { get; }
+		bool Inicializovan { get; set; }
+		bool JeOveren { get; set; }
+	}
+
+	public interface ISQLConfig
+	{
+		string Database
+		{ get; set; }
+		string Login
+		{ get; set; }
+		string Password
+		{ get; set; }
+		string Server
+		{ get; set; }
+		enDatabaze TypDatabaze
+		{ get; set; }
+	}
+
+	#endregion
+}
+
+namespace Syvafen.Core.License
+{
+	/// <summary>
+	/// Dostupné funkcionality aplikace.
+	/// </summary>
+	public enum LicensedFeature
+	{
+		/// <summary>
+		/// Základní verze aplikace.
+		/// </summary>
+		Basic = 0,
+		/// <summary>
+		/// Nadstavba modulu KZR - KZR process manager.
+		/// </summary>
+		KZR = 1,
+		/// <summary>
+		/// Nadstavba modulu IDM - IDM process manager.
+		/// </summary>
+		IDM = 2
+	}
+}

@@ -1,0 +1,65 @@
+Option Strict On
+Option Explicit On
+
+Imports Syvafen.Fenix.Data
+Imports System.Data
+Imports Syvafen.Fenix.Com
+
+Namespace Data
+
+    Friend Class CTypOcplatUctoDataSez
+        Inherits List(Of CTypOcplatUctoData)
+
+        ''' <summary>
+        ''' Loads every row of the table with no filter, using the server from CPohServer.
+        ''' </summary>
+        Public Sub NaplnitVsemi()
+
+            'Vyprazdnit seznam
+            Clear()
+
+            Dim aDbServer As CDbServer = CPohServer.DbServer
+            Dim aPP As CPolePopisuDbHodnot = CTypOcplatUctoData.PopisDbHodnot
+
+            Dim lS As String = "SELECT " & aPP.DatSeznamSloupcuTabulky(False) & " FROM " & aDbServer.DatJmenoDbSchematuSTeckou() & aPP.DatNazevTabulky
+
+            Dim dr As IDataReader = aDbServer.ProvestSqlDotaz(lS)
+            While dr.Read
+                Dim lTOU As New CTypOcplatUctoData(dr, aDbServer.DatTypDatabaze)
+                Add(lTOU)
+            End While
+
+        End Sub
+
+        ''' <summary>
+        ''' Loads the settings of one entry type on CPohServer.DbServer. When nothing matches, the
+        ''' list stays empty.
+        ''' </summary>
+        Public Sub NaplnitDleTypOcplatId(ByVal aTypOcplatId As Integer)
+
+            'Vyprazdnit seznam
+            Clear()
+
+            Dim aDbServer As CDbServer = CPohServer.DbServer
+            Dim aPP As CPolePopisuDbHodnot = CTypOcplatUctoData.PopisDbHodnot
+
+            Dim lS As String = "SELECT " & aPP.DatSeznamSloupcuTabulky(False) & " FROM " & aDbServer.DatJmenoDbSchematuSTeckou() & aPP.DatNazevTabulky & " WHERE "
+
+            ' hq qualifies the typ_ocplat_id column with the table name in the condition.
+            Dim hq As New CPopisDbHodnotySTabulkou(aPP, CTypOcplatUctoData.enUdaj.typ_ocplat_id)
+            With CType(hq.PopisHodnoty.DatDbHodnotu, CDbHodnotaInt32)
+                .Hodnota = aTypOcplatId
+                lS = lS & .DatSqlPodminku_Rovno(aDbServer, hq)
+            End With
+
+            Dim dr As IDataReader = aDbServer.ProvestSqlDotaz(lS)
+            While dr.Read
+                Dim lTOU As New CTypOcplatUctoData(dr, aDbServer.DatTypDatabaze)
+                Add(lTOU)
+            End While
+
+        End Sub
+
+    End Class
+
+End Namespace

@@ -1,0 +1,1199 @@
+#pragma warning disable 1591
+
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox36 {
+    
+    
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Risre:v1")]
+    public partial class DokladRozpoctovyType {
+        
+        private KapitolaType kapitolaField;
+        
+        private RokType1 rokField;
+        
+        private RozpoctoveOpatreniCisloType rozpoctoveOpatreniCisloField;
+        
+        private DokladPuvodniCislo1Type dokladPuvodniCisloField;
+        
+        private DokladDatumType dokladPuvodniDatumField;
+        
+        private DokladDatumType dokladDatumField;
+        
+        private DokladStatusType dokladStatusField;
+        
+        private DokladDruhType dokladDruhField;
+        
+        private OperaceTypType operaceTypField;
+        
+        private CisloJednaciType cisloJednaciOrganizacniSlozkaStatuField;
+        
+        private CisloJednaciType cisloJednaciKapitolaField;
+        
+        private PracovnikOrganizacniSlozkaStatuType pracovnikOrganizacniSlozkaStatuField;
+        
+        private PracovnikKapitolaType pracovnikKapitolaField;
+        
+        private DokladTextType dokladTextField;
+        
+        private TextDoprovodnyType textDoprovodnyField;
+        
+        private AplikaceHlavickaCisloType aplikaceHlavickaCisloField;
+        
+        private AplikaceHlavickaRokType aplikaceHlavickaRokField;
+        
+        private DokladOpravnyCisloType dokladOpravnyCisloField;
+        
+        private RozpoctoveOpatreniPolozkaType[] polozkaField;
+        
+        public KapitolaType Kapitola {
+            get {
+                return this.kapitolaField;
+            }
+            set {
+                this.kapitolaField = value;
+            }
+        }
+        
+        public RokType1 Rok {
+            get {
+                return this.rokField;
+            }
+            set {
+                this.rokField = value;
+            }
+        }
+        
+        public RozpoctoveOpatreniCisloType RozpoctoveOpatreniCislo
+        {
+            get
+            {
+                return this.rozpoctoveOpatreniCisloField;
+            }
+            set
+            {
+                this.rozpoctoveOpatreniCisloField = value;
+            }
+        }
+        
+        public DokladPuvodniCislo1Type DokladPuvodniCislo
+        {
+            get
+            {
+                return this.dokladPuvodniCisloField;
+            }
+            set
+            {
+                this.dokladPuvodniCisloField = value;
+            }
+        }
+        
+        public DokladDatumType DokladPuvodniDatum
+        {
+            get
+            {
+                return this.dokladPuvodniDatumField;
+            }
+            set
+            {
+                this.dokladPuvodniDatumField = value;
+            }
+        }
+        
+        public DokladDatumType DokladDatum {
+            get {
+                return this.dokladDatumField;
+            }
+            set {
+                this.dokladDatumField = value;
+            }
+        }
+        
+        public DokladStatusType DokladStatus {
+            get {
+                return this.dokladStatusField;
+            }
+            set {
+                this.dokladStatusField = value;
+            }
+        }
+        
+        public DokladDruhType DokladDruh {
+            get {
+                return this.dokladDruhField;
+            }
+            set {
+                this.dokladDruhField = value;
+            }
+        }
+        
+        public OperaceTypType OperaceTyp {
+            get {
+                return this.operaceTypField;
+            }
+            set {
+                this.operaceTypField = value;
+            }
+        }
+        
+        public CisloJednaciType CisloJednaciOrganizacniSlozkaStatu
+        {
+            get
+            {
+                return this.cisloJednaciOrganizacniSlozkaStatuField;
+            }
+            set
+            {
+                this.cisloJednaciOrganizacniSlozkaStatuField = value;
+            }
+        }
+        
+        public CisloJednaciType CisloJednaciKapitola {
+            get {
+                return this.cisloJednaciKapitolaField;
+            }
+            set {
+                this.cisloJednaciKapitolaField = value;
+            }
+        }
+        
+        public PracovnikOrganizacniSlozkaStatuType PracovnikOrganizacniSlozkaStatu
+        {
+            get
+            {
+                return this.pracovnikOrganizacniSlozkaStatuField;
+            }
+            set
+            {
+                this.pracovnikOrganizacniSlozkaStatuField = value;
+            }
+        }
+        
+        public PracovnikKapitolaType PracovnikKapitola {
+            get {
+                return this.pracovnikKapitolaField;
+            }
+            set {
+                this.pracovnikKapitolaField = value;
+            }
+        }
+        
+        public DokladTextType DokladText {
+            get {
+                return this.dokladTextField;
+            }
+            set {
+                this.dokladTextField = value;
+            }
+        }
+        
+        public TextDoprovodnyType TextDoprovodny {
+            get {
+                return this.textDoprovodnyField;
+            }
+            set {
+                this.textDoprovodnyField = value;
+            }
+        }
+        
+        public AplikaceHlavickaCisloType AplikaceHlavickaCislo
+        {
+            get
+            {
+                return this.aplikaceHlavickaCisloField;
+            }
+            set
+            {
+                this.aplikaceHlavickaCisloField = value;
+            }
+        }
+        
+        public AplikaceHlavickaRokType AplikaceHlavickaRok
+        {
+            get
+            {
+                return this.aplikaceHlavickaRokField;
+            }
+            set
+            {
+                this.aplikaceHlavickaRokField = value;
+            }
+        }
+        
+        public DokladOpravnyCisloType DokladOpravnyCislo
+        {
+            get
+            {
+                return this.dokladOpravnyCisloField;
+            }
+            set
+            {
+                this.dokladOpravnyCisloField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlElementAttribute("Polozka")]
+        public RozpoctoveOpatreniPolozkaType[] Polozka {
+            get {
+                return this.polozkaField;
+            }
+            set {
+                this.polozkaField = value;
+            }
+        }
+    }
+    
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Risre:v1")]
+    public partial class RozpoctoveOpatreniPolozkaType {
+        
+        private RozpoctoveOpatreniPolozkaCisloType cisloField;
+        
+        private CastkaType castkaField;
+        
+        private PolozkaRozpoctovaType polozkaRozpoctovaField;
+        
+        private MistoFinancniType mistoFinancniField;
+        
+        private ZdrojType1 zdrojField;
+        
+        private Ucel1Type ucelField;
+        
+        private EdsSmvsAkce1Type edsSmvsAkceField;
+        
+        private ParagrafType paragrafField;
+        
+        private RozpocetDruhType rozpocetDruhField;
+        
+        private StrukturaPrijmovaVydajovaType strukturaPrijmovaVydajovaField;
+        
+        private EdsSmvsDokladCislo1Type edsSmvsDokladCisloField;
+        
+        private RozpoctoveOpatreniPolozkaTextType textField;
+        
+        private NarokDruhType narokDruhField;
+        
+        public RozpoctoveOpatreniPolozkaCisloType Cislo {
+            get {
+                return this.cisloField;
+            }
+            set {
+                this.cisloField = value;
+            }
+        }
+        
+        public CastkaType Castka {
+            get {
+                return this.castkaField;
+            }
+            set {
+                this.castkaField = value;
+            }
+        }
+        
+        public PolozkaRozpoctovaType PolozkaRozpoctova {
+            get {
+                return this.polozkaRozpoctovaField;
+            }
+            set {
+                this.polozkaRozpoctovaField = value;
+            }
+        }
+        
+        public MistoFinancniType MistoFinancni {
+            get {
+                return this.mistoFinancniField;
+            }
+            set {
+                this.mistoFinancniField = value;
+            }
+        }
+        
+        public ZdrojType1 Zdroj {
+            get {
+                return this.zdrojField;
+            }
+            set {
+                this.zdrojField = value;
+            }
+        }
+        
+        public Ucel1Type Ucel {
+            get {
+                return this.ucelField;
+            }
+            set {
+                this.ucelField = value;
+            }
+        }
+        
+        public EdsSmvsAkce1Type EdsSmvsAkce {
+            get {
+                return this.edsSmvsAkceField;
+            }
+            set {
+                this.edsSmvsAkceField = value;
+            }
+        }
+        
+        public ParagrafType Paragraf {
+            get {
+                return this.paragrafField;
+            }
+            set {
+                this.paragrafField = value;
+            }
+        }
+        
+        public RozpocetDruhType RozpocetDruh {
+            get {
+                return this.rozpocetDruhField;
+            }
+            set {
+                this.rozpocetDruhField = value;
+            }
+        }
+        
+        public StrukturaPrijmovaVydajovaType StrukturaPrijmovaVydajova
+        {
+            get
+            {
+                return this.strukturaPrijmovaVydajovaField;
+            }
+            set
+            {
+                this.strukturaPrijmovaVydajovaField = value;
+            }
+        }
+        
+        public EdsSmvsDokladCislo1Type EdsSmvsDokladCislo
+        {
+            get
+            {
+                return this.edsSmvsDokladCisloField;
+            }
+            set
+            {
+                this.edsSmvsDokladCisloField = value;
+            }
+        }
+        
+        public RozpoctoveOpatreniPolozkaTextType Text {
+            get {
+                return this.textField;
+            }
+            set {
+                this.textField = value;
+            }
+        }
+        
+        public NarokDruhType NarokDruh {
+            get {
+                return this.narokDruhField;
+            }
+            set {
+                this.narokDruhField = value;
+            }
+        }
+    }
+    
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Risre:v1")]
+    public partial class RozpoctoveOpatreniVypisType {
+        
+        private DokladRozpoctovyType dokladRozpoctovyField;
+        
+        private ZpracovaniHlaseniType zpracovaniVysledekField;
+        
+        public DokladRozpoctovyType DokladRozpoctovy
+        {
+            get
+            {
+                return this.dokladRozpoctovyField;
+            }
+            set
+            {
+                this.dokladRozpoctovyField = value;
+            }
+        }
+        
+        public ZpracovaniHlaseniType ZpracovaniVysledek
+        {
+            get
+            {
+                return this.zpracovaniVysledekField;
+            }
+            set
+            {
+                this.zpracovaniVysledekField = value;
+            }
+        }
+    }
+    
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Risre:v1")]
+    public partial class RozpoctoveOpatreniIdentifikaceType {
+        
+        private KapitolaType kapitolaField;
+        
+        private RokType1 rokField;
+        
+        private RozpoctoveOpatreniCisloType rozpoctoveOpatreniCisloField;
+        
+        public KapitolaType Kapitola {
+            get {
+                return this.kapitolaField;
+            }
+            set {
+                this.kapitolaField = value;
+            }
+        }
+        
+        public RokType1 Rok {
+            get {
+                return this.rokField;
+            }
+            set {
+                this.rokField = value;
+            }
+        }
+        
+        public RozpoctoveOpatreniCisloType RozpoctoveOpatreniCislo
+        {
+            get
+            {
+                return this.rozpoctoveOpatreniCisloField;
+            }
+            set
+            {
+                this.rozpoctoveOpatreniCisloField = value;
+            }
+        }
+    }
+    
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Risre:v1")]
+    public partial class DokladRozpoctovyStavType {
+        
+        private KapitolaType kapitolaField;
+        
+        private RokType1 rokField;
+        
+        private RozpoctoveOpatreniCisloType rozpoctoveOpatreniCisloField;
+        
+        private DokladDatumType dokladDatumField;
+        
+        private DokladStatusType dokladStatusField;
+        
+        private DokladDruhType dokladDruhField;
+        
+        public KapitolaType Kapitola {
+            get {
+                return this.kapitolaField;
+            }
+            set {
+                this.kapitolaField = value;
+            }
+        }
+        
+        public RokType1 Rok {
+            get {
+                return this.rokField;
+            }
+            set {
+                this.rokField = value;
+            }
+        }
+        
+        public RozpoctoveOpatreniCisloType RozpoctoveOpatreniCislo
+        {
+            get
+            {
+                return this.rozpoctoveOpatreniCisloField;
+            }
+            set
+            {
+                this.rozpoctoveOpatreniCisloField = value;
+            }
+        }
+        
+        public DokladDatumType DokladDatum {
+            get {
+                return this.dokladDatumField;
+            }
+            set {
+                this.dokladDatumField = value;
+            }
+        }
+        
+        public DokladStatusType DokladStatus {
+            get {
+                return this.dokladStatusField;
+            }
+            set {
+                this.dokladStatusField = value;
+            }
+        }
+        
+        public DokladDruhType DokladDruh {
+            get {
+                return this.dokladDruhField;
+            }
+            set {
+                this.dokladDruhField = value;
+            }
+        }
+    }
+    
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Risre:v1")]
+    public partial class RozpoctoveOpatreniOdpovedType {
+        
+        private DokladRozpoctovyStavType dokladRozpoctovyStavField;
+        
+        private ZpracovaniHlaseniType zpracovaniVysledekField;
+        
+        public DokladRozpoctovyStavType DokladRozpoctovyStav
+        {
+            get
+            {
+                return this.dokladRozpoctovyStavField;
+            }
+            set
+            {
+                this.dokladRozpoctovyStavField = value;
+            }
+        }
+        
+        public ZpracovaniHlaseniType ZpracovaniVysledek
+        {
+            get
+            {
+                return this.zpracovaniVysledekField;
+            }
+            set
+            {
+                this.zpracovaniVysledekField = value;
+            }
+        }
+    }
+    
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Risre:v1")]
+    public partial class RozpoctoveOpatreniType {
+        
+        private KapitolaType kapitolaField;
+        
+        private RokType1 rokField;
+        
+        private DokladPuvodniCislo1Type dokladPuvodniCisloField;
+        
+        private DokladDatumType dokladPuvodniDatumField;
+        
+        private DokladDatumType dokladDatumZaneseniEvidenceChronologickaField;
+        
+        private OperaceTypType operaceTypField;
+        
+        private CisloJednaciType cisloJednaciOrganizacniSlozkaStatuField;
+        
+        private CisloJednaciType cisloJednaciKapitolaField;
+        
+        private PracovnikOrganizacniSlozkaStatuType pracovnikOrganizacniSlozkaStatuField;
+        
+        private PracovnikKapitolaType pracovnikKapitolaField;
+        
+        private DokladTextType dokladTextField;
+        
+        private TextDoprovodnyType textDoprovodnyField;
+        
+        private AplikaceHlavickaCisloType aplikaceHlavickaCisloField;
+        
+        private AplikaceHlavickaRokType aplikaceHlavickaRokField;
+        
+        private DokladOpravnyCisloType dokladOpravnyCisloField;
+        
+        private RozpoctoveOpatreniPolozkaType[] polozkaField;
+        
+        public KapitolaType Kapitola {
+            get {
+                return this.kapitolaField;
+            }
+            set {
+                this.kapitolaField = value;
+            }
+        }
+        
+        public RokType1 Rok {
+            get {
+                return this.rokField;
+            }
+            set {
+                this.rokField = value;
+            }
+        }
+        
+        public DokladPuvodniCislo1Type DokladPuvodniCislo
+        {
+            get
+            {
+                return this.dokladPuvodniCisloField;
+            }
+            set
+            {
+                this.dokladPuvodniCisloField = value;
+            }
+        }
+        
+        public DokladDatumType DokladPuvodniDatum
+        {
+            get
+            {
+                return this.dokladPuvodniDatumField;
+            }
+            set
+            {
+                this.dokladPuvodniDatumField = value;
+            }
+        }
+        
+        public DokladDatumType DokladDatumZaneseniEvidenceChronologicka
+        {
+            get
+            {
+                return this.dokladDatumZaneseniEvidenceChronologickaField;
+            }
+            set
+            {
+                this.dokladDatumZaneseniEvidenceChronologickaField = value;
+            }
+        }
+        
+        public OperaceTypType OperaceTyp {
+            get {
+                return this.operaceTypField;
+            }
+            set {
+                this.operaceTypField = value;
+            }
+        }
+        
+        public CisloJednaciType CisloJednaciOrganizacniSlozkaStatu
+        {
+            get
+            {
+                return this.cisloJednaciOrganizacniSlozkaStatuField;
+            }
+            set
+            {
+                this.cisloJednaciOrganizacniSlozkaStatuField = value;
+            }
+        }
+        
+        public CisloJednaciType CisloJednaciKapitola {
+            get {
+                return this.cisloJednaciKapitolaField;
+            }
+            set {
+                this.cisloJednaciKapitolaField = value;
+            }
+        }
+        
+        public PracovnikOrganizacniSlozkaStatuType PracovnikOrganizacniSlozkaStatu
+        {
+            get
+            {
+                return this.pracovnikOrganizacniSlozkaStatuField;
+            }
+            set
+            {
+                this.pracovnikOrganizacniSlozkaStatuField = value;
+            }
+        }
+        
+        public PracovnikKapitolaType PracovnikKapitola {
+            get {
+                return this.pracovnikKapitolaField;
+            }
+            set {
+                this.pracovnikKapitolaField = value;
+            }
+        }
+        
+        public DokladTextType DokladText {
+            get {
+                return this.dokladTextField;
+            }
+            set {
+                this.dokladTextField = value;
+            }
+        }
+        
+        public TextDoprovodnyType TextDoprovodny {
+            get {
+                return this.textDoprovodnyField;
+            }
+            set {
+                this.textDoprovodnyField = value;
+            }
+        }
+        
+        public AplikaceHlavickaCisloType AplikaceHlavickaCislo
+        {
+            get
+            {
+                return this.aplikaceHlavickaCisloField;
+            }
+            set
+            {
+                this.aplikaceHlavickaCisloField = value;
+            }
+        }
+        
+        public AplikaceHlavickaRokType AplikaceHlavickaRok
+        {
+            get
+            {
+                return this.aplikaceHlavickaRokField;
+            }
+            set
+            {
+                this.aplikaceHlavickaRokField = value;
+            }
+        }
+        
+        public DokladOpravnyCisloType DokladOpravnyCislo
+        {
+            get
+            {
+                return this.dokladOpravnyCisloField;
+            }
+            set
+            {
+                this.dokladOpravnyCisloField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlElementAttribute("Polozka")]
+        public RozpoctoveOpatreniPolozkaType[] Polozka {
+            get {
+                return this.polozkaField;
+            }
+            set {
+                this.polozkaField = value;
+            }
+        }
+    }
+    
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Risre:v1")]
+    public partial class RisreZpravaType {
+        
+        private object itemField;
+        
+        [System.Xml.Serialization.XmlElementAttribute("Rezervace", typeof(RezervaceType))]
+        [System.Xml.Serialization.XmlElementAttribute("RezervaceOdpoved", typeof(RezervaceOdpovedType))]
+        [System.Xml.Serialization.XmlElementAttribute("RezervaceZmena", typeof(RezervaceZmenaType))]
+        [System.Xml.Serialization.XmlElementAttribute("RezervaceZmenaOdpoved", typeof(RezervaceZmenaOdpovedType))]
+        [System.Xml.Serialization.XmlElementAttribute("RozpoctoveOpatreni", typeof(RozpoctoveOpatreniType))]
+        [System.Xml.Serialization.XmlElementAttribute("RozpoctoveOpatreniDotaz", typeof(RozpoctoveOpatreniIdentifikaceType))]
+        [System.Xml.Serialization.XmlElementAttribute("RozpoctoveOpatreniOdpoved", typeof(RozpoctoveOpatreniOdpovedType))]
+        [System.Xml.Serialization.XmlElementAttribute("RozpoctoveOpatreniVypis", typeof(RozpoctoveOpatreniVypisType))]
+        [System.Xml.Serialization.XmlElementAttribute("ZpracovaniChyba", typeof(ZpracovaniHlaseniType))]
+        public object Item {
+            get {
+                return this.itemField;
+            }
+            set {
+                this.itemField = value;
+            }
+        }
+    }
+    
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Cus:v1")]
+    public partial class PrilohaType : BinarniDataType {
+        
+        private string popisField;
+        
+        [System.Xml.Serialization.XmlAttributeAttribute(Form=System.Xml.Schema.XmlSchemaForm.Qualified)]
+        public string popis {
+            get {
+                return this.popisField;
+            }
+            set {
+                this.popisField = value;
+            }
+        }
+    }
+    
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:micr:schemas:CoreComponentTypes:v1")]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(GrafikaType))]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(ZvukType))]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(VideoType))]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(ObrazType))]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(PrilohaType))]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(EncryptedMessageType))]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(BinarniDataType1))]
+    public partial class BinarniDataType {
+        
+        private string dataFormatField;
+        
+        private string souborJmenoField;
+        
+        private string encodingField;
+        
+        private string characterSetField;
+        
+        private string kodMIMEField;
+        
+        private string objektIDField;
+        
+        private System.Xml.XmlAttribute[] anyAttrField;
+        
+        private byte[] valueField;
+        
+        [System.Xml.Serialization.XmlAttributeAttribute(DataType="token")]
+        public string dataFormat {
+            get {
+                return this.dataFormatField;
+            }
+            set {
+                this.dataFormatField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public string souborJmeno {
+            get {
+                return this.souborJmenoField;
+            }
+            set {
+                this.souborJmenoField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public string encoding {
+            get {
+                return this.encodingField;
+            }
+            set {
+                this.encodingField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public string characterSet {
+            get {
+                return this.characterSetField;
+            }
+            set {
+                this.characterSetField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public string kodMIME {
+            get {
+                return this.kodMIMEField;
+            }
+            set {
+                this.kodMIMEField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlAttributeAttribute(DataType="token")]
+        public string objektID {
+            get {
+                return this.objektIDField;
+            }
+            set {
+                this.objektIDField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlAnyAttributeAttribute()]
+        public System.Xml.XmlAttribute[] AnyAttr {
+            get {
+                return this.anyAttrField;
+            }
+            set {
+                this.anyAttrField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlTextAttribute(DataType="base64Binary")]
+        public byte[] Value {
+            get {
+                return this.valueField;
+            }
+            set {
+                this.valueField = value;
+            }
+        }
+    }
+    
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Messaging:v1")]
+    public partial class EncryptedMessageType : BinarniDataType {
+        
+        private string keyIdField;
+        
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public string keyId {
+            get {
+                return this.keyIdField;
+            }
+            set {
+                this.keyIdField = value;
+            }
+        }
+    }
+    
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(TypeName="BinarniDataType", Namespace="urn:cz:mfcr:iissp:schemas:Messaging:v1")]
+    public partial class BinarniDataType1 : BinarniDataType {
+    }
+    
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:micr:schemas:PenezniPrijmyVydaje:v1")]
+    public partial class PenezniPrijmyVydajeRadekType {
+        
+        private PolozkaVykazUcetniType polozkaCisloField;
+        
+        private FinancniCastkaType skutecnostField;
+        
+        public PolozkaVykazUcetniType PolozkaCislo
+        {
+            get
+            {
+                return this.polozkaCisloField;
+            }
+            set
+            {
+                this.polozkaCisloField = value;
+            }
+        }
+        
+        public FinancniCastkaType Skutecnost {
+            get {
+                return this.skutecnostField;
+            }
+            set {
+                this.skutecnostField = value;
+            }
+        }
+    }
+    
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:micr:schemas:PKZ:v1")]
+    public partial class ZadankaRadekType {
+        
+        private RadekIdentifikaceType radekIdentifikaceField;
+        
+        private SubjektICOType partnerICField;
+        
+        private IdentifikatorType typKRKField;
+        
+        private IdentifikatorType idKRKField;
+        
+        private VykazKodType vykazKodField;
+        
+        private IdentifikatorType vykazCastField;
+        
+        private DatumCasType vykazDatumPrijetiField;
+        
+        private IdentifikatorType vykazIdentifikatorField;
+        
+        private IdentifikatorType polozkaCisloField;
+        
+        private IdentifikatorType sloupecField;
+        
+        private FinancniCastkaType castkaVysvetlovanaField;
+        
+        private FinancniCastkaType castkaJednotkaUcetniField;
+        
+        private FinancniCastkaType castkaPartnerField;
+        
+        private TextType zadostTextField;
+        
+        public RadekIdentifikaceType RadekIdentifikace
+        {
+            get
+            {
+                return this.radekIdentifikaceField;
+            }
+            set
+            {
+                this.radekIdentifikaceField = value;
+            }
+        }
+        
+        public SubjektICOType PartnerIC {
+            get {
+                return this.partnerICField;
+            }
+            set {
+                this.partnerICField = value;
+            }
+        }
+        
+        public IdentifikatorType TypKRK {
+            get {
+                return this.typKRKField;
+            }
+            set {
+                this.typKRKField = value;
+            }
+        }
+        
+        public IdentifikatorType IdKRK {
+            get {
+                return this.idKRKField;
+            }
+            set {
+                this.idKRKField = value;
+            }
+        }
+        
+        public VykazKodType VykazKod {
+            get {
+                return this.vykazKodField;
+            }
+            set {
+                this.vykazKodField = value;
+            }
+        }
+        
+        public IdentifikatorType VykazCast {
+            get {
+                return this.vykazCastField;
+            }
+            set {
+                this.vykazCastField = value;
+            }
+        }
+        
+        public DatumCasType VykazDatumPrijeti {
+            get {
+                return this.vykazDatumPrijetiField;
+            }
+            set {
+                this.vykazDatumPrijetiField = value;
+            }
+        }
+        
+        public IdentifikatorType VykazIdentifikator {
+            get {
+                return this.vykazIdentifikatorField;
+            }
+            set {
+                this.vykazIdentifikatorField = value;
+            }
+        }
+        
+        public IdentifikatorType PolozkaCislo {
+            get {
+                return this.polozkaCisloField;
+            }
+            set {
+                this.polozkaCisloField = value;
+            }
+        }
+        
+        public IdentifikatorType Sloupec {
+            get {
+                return this.sloupecField;
+            }
+            set {
+                this.sloupecField = value;
+            }
+        }
+        
+        public FinancniCastkaType CastkaVysvetlovana
+        {
+            get
+            {
+                return this.castkaVysvetlovanaField;
+            }
+            set
+            {
+                this.castkaVysvetlovanaField = value;
+            }
+        }
+        
+        public FinancniCastkaType CastkaJednotkaUcetni
+        {
+            get
+            {
+                return this.castkaJednotkaUcetniField;
+            }
+            set
+            {
+                this.castkaJednotkaUcetniField = value;
+            }
+        }
+        
+        public FinancniCastkaType CastkaPartner {
+            get {
+                return this.castkaPartnerField;
+            }
+            set {
+                this.castkaPartnerField = value;
+            }
+        }
+        
+        public TextType ZadostText {
+            get {
+                return this.zadostTextField;
+            }
+            set {
+                this.zadostTextField = value;
+            }
+        }
+    }
+}
+
+#pragma warning restore 1591

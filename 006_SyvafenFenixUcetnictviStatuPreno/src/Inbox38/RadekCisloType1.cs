@@ -1,0 +1,11 @@
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox38 {
+    using System.Xml.Serialization;
+
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(TypeName="RadekCisloType", Namespace="urn:cz:isvs:micr:schemas:StatementTypes:v1")]
+    public class RadekCisloType1 : IdentifikatorType {
+    }
+}

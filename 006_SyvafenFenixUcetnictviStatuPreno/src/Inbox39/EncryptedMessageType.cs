@@ -1,0 +1,23 @@
+using System.Xml.Serialization;
+
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox39 {
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Messaging:v1")]
+    public class EncryptedMessageType : BinarniDataType {
+        
+        private string keyIdField;
+        
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public string keyId {
+            get {
+                return this.keyIdField;
+            }
+            set {
+                this.keyIdField = value;
+            }
+        }
+    }
+}

@@ -1,0 +1,26 @@
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox40 {
+    using System;
+    
+    
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.4084.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    public partial class InboxCompletedEventArgs : System.ComponentModel.AsyncCompletedEventArgs {
+        
+        private object[] results;
+        
+        internal InboxCompletedEventArgs(object[] results, System.Exception exception, bool cancelled, object userState) : 
+                base(exception, cancelled, userState) {
+            this.results = results;
+        }
+        
+        /// <remarks/>
+        public EnvelopeType Envelope {
+            get {
+                this.RaiseExceptionIfNecessary();
+                return ((EnvelopeType)(this.results[0]));
+            }
+        }
+    }
+}

@@ -1,0 +1,28 @@
+#pragma warning disable 1591
+
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox40 {
+    using System.Xml.Serialization;
+    
+    
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:micr:schemas:UcetniZaverkaPriloha:v1")]
+    public class PolozkaDHodnotaType {
+        private HodnotaType hodnotaField;
+        
+        /// <remarks/>
+        public HodnotaType Hodnota {
+            get {
+                return this.hodnotaField;
+            }
+            set {
+                this.hodnotaField = value;
+            }
+        }
+    }
+}
+
+#pragma warning restore 1591

@@ -1,0 +1,351 @@
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox40 {
+    using System.Xml.Serialization;
+    
+    
+    [System.Xml.Serialization.XmlTypeAttribute(TypeName="ProjektRadekType", Namespace="urn:cz:isvs:micr:schemas:ProjektyPartnerstvi:v1")]
+    [System.SerializableAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    public partial class ProjektRadekType1 {
+        
+        private TextType projektNazevField;
+        
+        private ProjektDruhType1 projektDruhField;
+        
+        private VerejnaZakazkaCisloEvidencniVestnikType verejnaZakazkaCisloEvidencniVestnikField;
+        
+        private DatumType smlouvaDatumField;
+        
+        private TextType dodavatelNazevField;
+        
+        private SubjektICOType dodavatelICField;
+        
+        private RokType rokZahajeniField;
+        
+        private RokType rokUkonceniField;
+        
+        private FinancniCastkaType majetekPorizovanyOceneniSmlouvaField;
+        
+        private FinancniCastkaType vydajePorizeniRokMinus4Field;
+        
+        private FinancniCastkaType vydajePorizeniRokMinus3Field;
+        
+        private FinancniCastkaType vydajePorizeniRokMinus2Field;
+        
+        private FinancniCastkaType vydajePorizeniRokMinus1Field;
+        
+        private FinancniCastkaType vydajePorizeniCelkemField;
+        
+        private RokType platbaDostupnostPocatekField;
+        
+        private RokType platbaDostupnostKonecField;
+        
+        private FinancniCastkaType platbaDostupnostRokMinus4Field;
+        
+        private FinancniCastkaType platbaDostupnostPorizeniMajetkuRokMinus4Field;
+        
+        private FinancniCastkaType platbaDostupnostRokMinus3Field;
+        
+        private FinancniCastkaType platbaDostupnostPorizeniMajetkuRokMinus3Field;
+        
+        private FinancniCastkaType platbaDostupnostRokMinus2Field;
+        
+        private FinancniCastkaType platbaDostupnostPorizeniMajetkuRokMinus2Field;
+        
+        private FinancniCastkaType platbaDostupnostRokMinus1Field;
+        
+        private FinancniCastkaType platbaDostupnostPorizeniMajetkuRokMinus1Field;
+        
+        private FinancniCastkaType platbaDostupnostPorizeniMajetkuCelkemField;
+        
+        private FinancniCastkaType platbyDalsiRokMinus4Field;
+        
+        private FinancniCastkaType platbyDalsiRokMinus3Field;
+        
+        private FinancniCastkaType platbyDalsiRokMinus2Field;
+        
+        private FinancniCastkaType platbyDalsiRokMinus1Field;
+        
+        private FinancniCastkaType platbyDalsiCelkemField;
+        
+        public TextType ProjektNazev {
+            get {
+                return this.projektNazevField;
+            }
+            set {
+                this.projektNazevField = value;
+            }
+        }
+        
+        public ProjektDruhType1 ProjektDruh {
+            get {
+                return this.projektDruhField;
+            }
+            set {
+                this.projektDruhField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlElementAttribute(Namespace="urn:cz:isvs:micr:schemas:StatementTypes:v1")]
+        public VerejnaZakazkaCisloEvidencniVestnikType VerejnaZakazkaCisloEvidencniVestnik {
+            get {
+                return this.verejnaZakazkaCisloEvidencniVestnikField;
+            }
+            set {
+                this.verejnaZakazkaCisloEvidencniVestnikField = value;
+            }
+        }
+        
+        public DatumType SmlouvaDatum {
+            get {
+                return this.smlouvaDatumField;
+            }
+            set {
+                this.smlouvaDatumField = value;
+            }
+        }
+        
+        public TextType DodavatelNazev {
+            get {
+                return this.dodavatelNazevField;
+            }
+            set {
+                this.dodavatelNazevField = value;
+            }
+        }
+        
+        public SubjektICOType DodavatelIC {
+            get {
+                return this.dodavatelICField;
+            }
+            set {
+                this.dodavatelICField = value;
+            }
+        }
+        
+        public RokType RokZahajeni {
+            get {
+                return this.rokZahajeniField;
+            }
+            set {
+                this.rokZahajeniField = value;
+            }
+        }
+        
+        public RokType RokUkonceni {
+            get {
+                return this.rokUkonceniField;
+            }
+            set {
+                this.rokUkonceniField = value;
+            }
+        }
+        
+        public FinancniCastkaType MajetekPorizovanyOceneniSmlouva {
+            get {
+                return this.majetekPorizovanyOceneniSmlouvaField;
+            }
+            set {
+                this.majetekPorizovanyOceneniSmlouvaField = value;
+            }
+        }
+        
+        public FinancniCastkaType VydajePorizeniRokMinus4 {
+            get {
+                return this.vydajePorizeniRokMinus4Field;
+            }
+            set {
+                this.vydajePorizeniRokMinus4Field = value;
+            }
+        }
+        
+        public FinancniCastkaType VydajePorizeniRokMinus3 {
+            get {
+                return this.vydajePorizeniRokMinus3Field;
+            }
+            set {
+                this.vydajePorizeniRokMinus3Field = value;
+            }
+        }
+        
+        public FinancniCastkaType VydajePorizeniRokMinus2 {
+            get {
+                return this.vydajePorizeniRokMinus2Field;
+            }
+            set {
+                this.vydajePorizeniRokMinus2Field = value;
+            }
+        }
+        
+        public FinancniCastkaType VydajePorizeniRokMinus1 {
+            get {
+                return this.vydajePorizeniRokMinus1Field;
+            }
+            set {
+                this.vydajePorizeniRokMinus1Field = value;
+            }
+        }
+        
+        public FinancniCastkaType VydajePorizeniCelkem {
+            get {
+                return this.vydajePorizeniCelkemField;
+            }
+            set {
+                this.vydajePorizeniCelkemField = value;
+            }
+        }
+        
+        public RokType PlatbaDostupnostPocatek {
+            get {
+                return this.platbaDostupnostPocatekField;
+            }
+            set {
+                this.platbaDostupnostPocatekField = value;
+            }
+        }
+        
+        public RokType PlatbaDostupnostKonec {
+            get {
+                return this.platbaDostupnostKonecField;
+            }
+            set {
+                this.platbaDostupnostKonecField = value;
+            }
+        }
+        
+        public FinancniCastkaType PlatbaDostupnostRokMinus4 {
+            get {
+                return this.platbaDostupnostRokMinus4Field;
+            }
+            set {
+                this.platbaDostupnostRokMinus4Field = value;
+            }
+        }
+        
+        public FinancniCastkaType PlatbaDostupnostPorizeniMajetkuRokMinus4 {
+            get {
+                return this.platbaDostupnostPorizeniMajetkuRokMinus4Field;
+            }
+            set {
+                this.platbaDostupnostPorizeniMajetkuRokMinus4Field = value;
+            }
+        }
+        
+        public FinancniCastkaType PlatbaDostupnostRokMinus3 {
+            get {
+                return this.platbaDostupnostRokMinus3Field;
+            }
+            set {
+                this.platbaDostupnostRokMinus3Field = value;
+            }
+        }
+        
+        public FinancniCastkaType PlatbaDostupnostPorizeniMajetkuRokMinus3 {
+            get {
+                return this.platbaDostupnostPorizeniMajetkuRokMinus3Field;
+            }
+            set {
+                this.platbaDostupnostPorizeniMajetkuRokMinus3Field = value;
+            }
+        }
+        
+        public FinancniCastkaType PlatbaDostupnostRokMinus2 {
+            get {
+                return this.platbaDostupnostRokMinus2Field;
+            }
+            set {
+                this.platbaDostupnostRokMinus2Field = value;
+            }
+        }
+        
+        public FinancniCastkaType PlatbaDostupnostPorizeniMajetkuRokMinus2 {
+            get {
+                return this.platbaDostupnostPorizeniMajetkuRokMinus2Field;
+            }
+            set {
+                this.platbaDostupnostPorizeniMajetkuRokMinus2Field = value;
+            }
+        }
+        
+        public FinancniCastkaType PlatbaDostupnostRokMinus1 {
+            get {
+                return this.platbaDostupnostRokMinus1Field;
+            }
+            set {
+                this.platbaDostupnostRokMinus1Field = value;
+            }
+        }
+        
+        public FinancniCastkaType PlatbaDostupnostPorizeniMajetkuRokMinus1 {
+            get {
+                return this.platbaDostupnostPorizeniMajetkuRokMinus1Field;
+            }
+            set {
+                this.platbaDostupnostPorizeniMajetkuRokMinus1Field = value;
+            }
+        }
+        
+        public FinancniCastkaType PlatbaDostupnostPorizeniMajetkuCelkem {
+            get {
+                return this.platbaDostupnostPorizeniMajetkuCelkemField;
+            }
+            set {
+                this.platbaDostupnostPorizeniMajetkuCelkemField = value;
+            }
+        }
+        
+        public FinancniCastkaType PlatbyDalsiRokMinus4 {
+            get {
+                return this.platbyDalsiRokMinus4Field;
+            }
+            set {
+                this.platbyDalsiRokMinus4Field = value;
+            }
+        }
+        
+        public FinancniCastkaType PlatbyDalsiRokMinus3 {
+            get {
+                return this.platbyDalsiRokMinus3Field;
+            }
+            set {
+                this.platbyDalsiRokMinus3Field = value;
+            }
+        }
+        
+        public FinancniCastkaType PlatbyDalsiRokMinus2 {
+            get {
+                return this.platbyDalsiRokMinus2Field;
+            }
+            set {
+                this.platbyDalsiRokMinus2Field = value;
+            }
+        }
+        
+        public FinancniCastkaType PlatbyDalsiRokMinus1 {
+            get {
+                return this.platbyDalsiRokMinus1Field;
+            }
+            set {
+                this.platbyDalsiRokMinus1Field = value;
+            }
+        }
+        
+        public FinancniCastkaType PlatbyDalsiCelkem {
+            get {
+                return this.platbyDalsiCelkemField;
+            }
+            set {
+                this.platbyDalsiCelkemField = value;
+            }
+        }
+    }
+
+    [System.Xml.Serialization.XmlTypeAttribute(TypeName="ProjektDruhType", Namespace="urn:cz:isvs:micr:schemas:ProjektyPartnerstvi:v1")]
+    [System.SerializableAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    public partial class ProjektDruhType1 : IdentifikatorType {
+    }
+}

@@ -1,0 +1,76 @@
+#pragma warning disable 1591
+
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox40 {
+    using System.Xml.Serialization;
+    
+    
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(TypeName="RadekType", Namespace="urn:cz:isvs:micr:schemas:VykazZiskuAztratVyhlaska503:v1")]
+    public class RadekType1 {
+        private PolozkaCisloType1 polozkaCisloField;
+        
+        private FinancniCastkaType obdobiMinuleField;
+        
+        private FinancniCastkaType zakladnaField;
+        
+        private FinancniCastkaType mezisoucetField;
+        
+        private FinancniCastkaType vysledekField;
+        
+        /// <remarks/>
+        public PolozkaCisloType1 PolozkaCislo {
+            get {
+                return this.polozkaCisloField;
+            }
+            set {
+                this.polozkaCisloField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType ObdobiMinule {
+            get {
+                return this.obdobiMinuleField;
+            }
+            set {
+                this.obdobiMinuleField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType Zakladna {
+            get {
+                return this.zakladnaField;
+            }
+            set {
+                this.zakladnaField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType Mezisoucet {
+            get {
+                return this.mezisoucetField;
+            }
+            set {
+                this.mezisoucetField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType Vysledek {
+            get {
+                return this.vysledekField;
+            }
+            set {
+                this.vysledekField = value;
+            }
+        }
+    }
+}
+
+#pragma warning restore 1591

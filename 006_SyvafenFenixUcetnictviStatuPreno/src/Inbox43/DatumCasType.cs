@@ -1,0 +1,48 @@
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox43 {
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(DatumCasUdrzbaPosledniType))]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(DatumCasRozsahOdType))]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(DatumCasRozsahDoType))]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:micr:schemas:CoreComponentTypes:v1")]
+    public class DatumCasType {
+        
+        private string objektIDField;
+        
+        private System.Xml.XmlAttribute[] anyAttrField;
+        
+        private System.DateTime valueField;
+        
+        [System.Xml.Serialization.XmlAttributeAttribute(DataType="token")]
+        public string objektID {
+            get {
+                return this.objektIDField;
+            }
+            set {
+                this.objektIDField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlAnyAttributeAttribute()]
+        public System.Xml.XmlAttribute[] AnyAttr {
+            get {
+                return this.anyAttrField;
+            }
+            set {
+                this.anyAttrField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public System.DateTime Value {
+            get {
+                return this.valueField;
+            }
+            set {
+                this.valueField = value;
+            }
+        }
+    }
+}

@@ -1,0 +1,66 @@
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox46 {
+    using System.Xml.Serialization;
+
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="urn:cz:isvs:micr:schemas:Fin_2_12_m:v1")]
+    public class VykazFin212MVykazRadek1 {
+        
+        private ParagrafRozpoctovaSkladbaType paragrafField;
+        
+        private PolozkaRozpoctovaSkladbaType polozkaField;
+        
+        private FinancniCastkaType rozpocetSchvalenyField;
+        
+        private FinancniCastkaType rozpocetPoZmenachField;
+        
+        private FinancniCastkaType vysledekField;
+        
+        public ParagrafRozpoctovaSkladbaType Paragraf {
+            get {
+                return this.paragrafField;
+            }
+            set {
+                this.paragrafField = value;
+            }
+        }
+        
+        public PolozkaRozpoctovaSkladbaType Polozka {
+            get {
+                return this.polozkaField;
+            }
+            set {
+                this.polozkaField = value;
+            }
+        }
+        
+        public FinancniCastkaType RozpocetSchvaleny {
+            get {
+                return this.rozpocetSchvalenyField;
+            }
+            set {
+                this.rozpocetSchvalenyField = value;
+            }
+        }
+        
+        public FinancniCastkaType RozpocetPoZmenach {
+            get {
+                return this.rozpocetPoZmenachField;
+            }
+            set {
+                this.rozpocetPoZmenachField = value;
+            }
+        }
+        
+        public FinancniCastkaType Vysledek {
+            get {
+                return this.vysledekField;
+            }
+            set {
+                this.vysledekField = value;
+            }
+        }
+    }
+}

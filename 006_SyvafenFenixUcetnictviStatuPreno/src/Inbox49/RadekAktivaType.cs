@@ -1,0 +1,71 @@
+#pragma warning disable 1591
+
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox49 {
+    using System.Xml.Serialization;
+    
+    
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:micr:schemas:Rozvaha:v1")]
+    public class RadekAktivaType {
+        
+        private PolozkaVykazUcetniType polozkaCisloField;
+        
+        private FinancniCastkaType obdobiBezneBruttoField;
+        
+        private FinancniCastkaType obdobiBezneNettoField;
+        
+        private FinancniCastkaType obdobiBezneKorekceField;
+        
+        private FinancniCastkaType obdobiMinuleField;
+        
+        public PolozkaVykazUcetniType PolozkaCislo {
+            get {
+                return this.polozkaCisloField;
+            }
+            set {
+                this.polozkaCisloField = value;
+            }
+        }
+        
+        public FinancniCastkaType ObdobiBezneBrutto {
+            get {
+                return this.obdobiBezneBruttoField;
+            }
+            set {
+                this.obdobiBezneBruttoField = value;
+            }
+        }
+        
+        public FinancniCastkaType ObdobiBezneNetto {
+            get {
+                return this.obdobiBezneNettoField;
+            }
+            set {
+                this.obdobiBezneNettoField = value;
+            }
+        }
+        
+        public FinancniCastkaType ObdobiBezneKorekce {
+            get {
+                return this.obdobiBezneKorekceField;
+            }
+            set {
+                this.obdobiBezneKorekceField = value;
+            }
+        }
+        
+        public FinancniCastkaType ObdobiMinule {
+            get {
+                return this.obdobiMinuleField;
+            }
+            set {
+                this.obdobiMinuleField = value;
+            }
+        }
+    }
+}
+
+#pragma warning restore 1591

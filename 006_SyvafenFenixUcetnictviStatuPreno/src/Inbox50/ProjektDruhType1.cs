@@ -1,0 +1,13 @@
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox50 {
+    using System.Xml.Serialization;
+    
+    
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(TypeName="ProjektDruhType", Namespace="urn:cz:isvs:micr:schemas:UcetniZaverkaPriloha:v1")]
+    public class ProjektDruhType1 : IdentifikatorType {
+    }
+}

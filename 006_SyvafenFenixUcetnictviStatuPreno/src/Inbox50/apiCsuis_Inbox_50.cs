@@ -1,0 +1,1151 @@
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox50 {
+    using System.Xml.Serialization;
+
+
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Risre:v1")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    public partial class DokladRozpoctovyStavType {
+        private KapitolaType kapitolaField;
+
+        private RokType1 rokField;
+
+        private RozpoctoveOpatreniCisloType rozpoctoveOpatreniCisloField;
+
+        private DokladDatumType dokladDatumField;
+
+        private DokladStatusType dokladStatusField;
+
+        private DokladDruhType dokladDruhField;
+
+        /// <remarks/>
+        public KapitolaType Kapitola {
+            get {
+                return this.kapitolaField;
+            }
+            set {
+                this.kapitolaField = value;
+            }
+        }
+
+        /// <remarks/>
+        public RokType1 Rok {
+            get {
+                return this.rokField;
+            }
+            set {
+                this.rokField = value;
+            }
+        }
+
+        /// <remarks/>
+        public RozpoctoveOpatreniCisloType RozpoctoveOpatreniCislo {
+            get {
+                return this.rozpoctoveOpatreniCisloField;
+            }
+            set {
+                this.rozpoctoveOpatreniCisloField = value;
+            }
+        }
+
+        /// <remarks/>
+        public DokladDatumType DokladDatum {
+            get {
+                return this.dokladDatumField;
+            }
+            set {
+                this.dokladDatumField = value;
+            }
+        }
+
+        /// <remarks/>
+        public DokladStatusType DokladStatus {
+            get {
+                return this.dokladStatusField;
+            }
+            set {
+                this.dokladStatusField = value;
+            }
+        }
+
+        /// <remarks/>
+        public DokladDruhType DokladDruh {
+            get {
+                return this.dokladDruhField;
+            }
+            set {
+                this.dokladDruhField = value;
+            }
+        }
+    }
+
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Risre:v1")]
+    public partial class RozpoctoveOpatreniOdpovedType {
+        
+        private DokladRozpoctovyStavType dokladRozpoctovyStavField;
+        
+        private ZpracovaniHlaseniType zpracovaniVysledekField;
+        
+        /// <remarks/>
+        public DokladRozpoctovyStavType DokladRozpoctovyStav {
+            get {
+                return this.dokladRozpoctovyStavField;
+            }
+            set {
+                this.dokladRozpoctovyStavField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public ZpracovaniHlaseniType ZpracovaniVysledek {
+            get {
+                return this.zpracovaniVysledekField;
+            }
+            set {
+                this.zpracovaniVysledekField = value;
+            }
+        }
+    }
+
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Risre:v1")]
+    public partial class RozpoctoveOpatreniType {
+        
+        private KapitolaType kapitolaField;
+        
+        private RokType1 rokField;
+        
+        private DokladPuvodniCislo1Type dokladPuvodniCisloField;
+        
+        private DokladDatumType dokladPuvodniDatumField;
+        
+        private DokladDatumType dokladDatumZaneseniEvidenceChronologickaField;
+        
+        private OperaceTypType operaceTypField;
+        
+        private CisloJednaciType cisloJednaciOrganizacniSlozkaStatuField;
+        
+        private CisloJednaciType cisloJednaciKapitolaField;
+        
+        private PracovnikOrganizacniSlozkaStatuType pracovnikOrganizacniSlozkaStatuField;
+        
+        private PracovnikKapitolaType pracovnikKapitolaField;
+        
+        private DokladTextType dokladTextField;
+        
+        private TextDoprovodnyType textDoprovodnyField;
+        
+        private AplikaceHlavickaCisloType aplikaceHlavickaCisloField;
+        
+        private AplikaceHlavickaRokType aplikaceHlavickaRokField;
+        
+        private DokladOpravnyCisloType dokladOpravnyCisloField;
+        
+        private RozpoctoveOpatreniPolozkaType[] polozkaField;
+        
+        /// <remarks/>
+        public KapitolaType Kapitola {
+            get {
+                return this.kapitolaField;
+            }
+            set {
+                this.kapitolaField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public RokType1 Rok {
+            get {
+                return this.rokField;
+            }
+            set {
+                this.rokField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public DokladPuvodniCislo1Type DokladPuvodniCislo {
+            get {
+                return this.dokladPuvodniCisloField;
+            }
+            set {
+                this.dokladPuvodniCisloField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public DokladDatumType DokladPuvodniDatum {
+            get {
+                return this.dokladPuvodniDatumField;
+            }
+            set {
+                this.dokladPuvodniDatumField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public DokladDatumType DokladDatumZaneseniEvidenceChronologicka {
+            get {
+                return this.dokladDatumZaneseniEvidenceChronologickaField;
+            }
+            set {
+                this.dokladDatumZaneseniEvidenceChronologickaField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public OperaceTypType OperaceTyp {
+            get {
+                return this.operaceTypField;
+            }
+            set {
+                this.operaceTypField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public CisloJednaciType CisloJednaciOrganizacniSlozkaStatu {
+            get {
+                return this.cisloJednaciOrganizacniSlozkaStatuField;
+            }
+            set {
+                this.cisloJednaciOrganizacniSlozkaStatuField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public CisloJednaciType CisloJednaciKapitola {
+            get {
+                return this.cisloJednaciKapitolaField;
+            }
+            set {
+                this.cisloJednaciKapitolaField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public PracovnikOrganizacniSlozkaStatuType PracovnikOrganizacniSlozkaStatu {
+            get {
+                return this.pracovnikOrganizacniSlozkaStatuField;
+            }
+            set {
+                this.pracovnikOrganizacniSlozkaStatuField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public PracovnikKapitolaType PracovnikKapitola {
+            get {
+                return this.pracovnikKapitolaField;
+            }
+            set {
+                this.pracovnikKapitolaField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public DokladTextType DokladText {
+            get {
+                return this.dokladTextField;
+            }
+            set {
+                this.dokladTextField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public TextDoprovodnyType TextDoprovodny {
+            get {
+                return this.textDoprovodnyField;
+            }
+            set {
+                this.textDoprovodnyField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public AplikaceHlavickaCisloType AplikaceHlavickaCislo {
+            get {
+                return this.aplikaceHlavickaCisloField;
+            }
+            set {
+                this.aplikaceHlavickaCisloField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public AplikaceHlavickaRokType AplikaceHlavickaRok {
+            get {
+                return this.aplikaceHlavickaRokField;
+            }
+            set {
+                this.aplikaceHlavickaRokField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public DokladOpravnyCisloType DokladOpravnyCislo {
+            get {
+                return this.dokladOpravnyCisloField;
+            }
+            set {
+                this.dokladOpravnyCisloField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute("Polozka")]
+        public RozpoctoveOpatreniPolozkaType[] Polozka {
+            get {
+                return this.polozkaField;
+            }
+            set {
+                this.polozkaField = value;
+            }
+        }
+    }
+
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Risre:v1")]
+    public partial class RisreZpravaType {
+        private object itemField;
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute("Rezervace", typeof(RezervaceType))]
+        [System.Xml.Serialization.XmlElementAttribute("RezervaceOdpoved", typeof(RezervaceOdpovedType))]
+        [System.Xml.Serialization.XmlElementAttribute("RezervaceZmena", typeof(RezervaceZmenaType))]
+        [System.Xml.Serialization.XmlElementAttribute("RezervaceZmenaOdpoved", typeof(RezervaceZmenaOdpovedType))]
+        [System.Xml.Serialization.XmlElementAttribute("RozpoctoveOpatreni", typeof(RozpoctoveOpatreniType))]
+        [System.Xml.Serialization.XmlElementAttribute("RozpoctoveOpatreniDotaz", typeof(RozpoctoveOpatreniIdentifikaceType))]
+        [System.Xml.Serialization.XmlElementAttribute("RozpoctoveOpatreniOdpoved", typeof(RozpoctoveOpatreniOdpovedType))]
+        [System.Xml.Serialization.XmlElementAttribute("RozpoctoveOpatreniVypis", typeof(RozpoctoveOpatreniVypisType))]
+        [System.Xml.Serialization.XmlElementAttribute("ZpracovaniChyba", typeof(ZpracovaniHlaseniType))]
+        public object Item {
+            get {
+                return this.itemField;
+            }
+            set {
+                this.itemField = value;
+            }
+        }
+    }
+
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Cus:v1")]
+    public partial class PrilohaType : BinarniDataType {
+        
+        private string popisField;
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute(Form=System.Xml.Schema.XmlSchemaForm.Qualified)]
+        public string popis {
+            get {
+                return this.popisField;
+            }
+            set {
+                this.popisField = value;
+            }
+        }
+    }
+
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(PrilohaType))]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(GrafikaType))]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(ZvukType))]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(VideoType))]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(ObrazType))]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(EncryptedMessageType))]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(BinarniDataType1))]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:micr:schemas:CoreComponentTypes:v1")]
+    public partial class BinarniDataType {
+        private string dataFormatField;
+        
+        private string souborJmenoField;
+        
+        private string encodingField;
+        
+        private string characterSetField;
+        
+        private string kodMIMEField;
+        
+        private string objektIDField;
+        
+        private System.Xml.XmlAttribute[] anyAttrField;
+        
+        private byte[] valueField;
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute(DataType="token")]
+        public string dataFormat {
+            get {
+                return this.dataFormatField;
+            }
+            set {
+                this.dataFormatField = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public string souborJmeno {
+            get {
+                return this.souborJmenoField;
+            }
+            set {
+                this.souborJmenoField = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public string encoding {
+            get {
+                return this.encodingField;
+            }
+            set {
+                this.encodingField = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public string characterSet {
+            get {
+                return this.characterSetField;
+            }
+            set {
+                this.characterSetField = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public string kodMIME {
+            get {
+                return this.kodMIMEField;
+            }
+            set {
+                this.kodMIMEField = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute(DataType="token")]
+        public string objektID {
+            get {
+                return this.objektIDField;
+            }
+            set {
+                this.objektIDField = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAnyAttributeAttribute()]
+        public System.Xml.XmlAttribute[] AnyAttr {
+            get {
+                return this.anyAttrField;
+            }
+            set {
+                this.anyAttrField = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlTextAttribute(DataType="base64Binary")]
+        public byte[] Value {
+            get {
+                return this.valueField;
+            }
+            set {
+                this.valueField = value;
+            }
+        }
+    }
+
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Messaging:v1")]
+    public partial class EncryptedMessageType : BinarniDataType {
+        
+        private string keyIdField;
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public string keyId {
+            get {
+                return this.keyIdField;
+            }
+            set {
+                this.keyIdField = value;
+            }
+        }
+    }
+
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(TypeName="BinarniDataType", Namespace="urn:cz:mfcr:iissp:schemas:Messaging:v1")]
+    public partial class BinarniDataType1 : BinarniDataType {
+    }
+
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:micr:schemas:VysvetleniSkutecnosti:v1")]
+    public partial class CastIIIType {
+        
+        private PopisTextType1 komentarField;
+        
+        /// <remarks/>
+        public PopisTextType1 Komentar {
+            get {
+                return this.komentarField;
+            }
+            set {
+                this.komentarField = value;
+            }
+        }
+    }
+
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(TypeName="RadekType", Namespace="urn:cz:isvs:micr:schemas:VysvetleniSkutecnosti:v1")]
+    public partial class RadekType3 {
+        
+        private SkladbaRozpoctovaPodseskupeniType polozkaPodseskupeniField;
+        
+        private FinancniCastkaType castkaVysvetlovanaField;
+
+        private PopisTextType1 vysvetleniField;
+
+        /// <remarks/>
+        public SkladbaRozpoctovaPodseskupeniType PolozkaPodseskupeni {
+            get {
+                return this.polozkaPodseskupeniField;
+            }
+            set {
+                this.polozkaPodseskupeniField = value;
+            }
+        }
+
+        /// <remarks/>
+        public FinancniCastkaType CastkaVysvetlovana {
+            get {
+                return this.castkaVysvetlovanaField;
+            }
+            set {
+                this.castkaVysvetlovanaField = value;
+            }
+        }
+
+        /// <remarks/>
+        public PopisTextType1 Vysvetleni {
+            get {
+                return this.vysvetleniField;
+            }
+            set {
+                this.vysvetleniField = value;
+            }
+        }
+    }
+
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(TypeName="RadekType", Namespace="urn:cz:isvs:micr:schemas:PoskytnuteTransfery:v1")]
+    public partial class RadekType2 {
+        private PopisTextType titulDotacniField;
+
+        private FinancniCastkaType transferySchvaleneHodnotaField;
+
+        private FinancniCastkaType transferySkutecnostHodnotaField;
+
+        /// <remarks/>
+        public PopisTextType TitulDotacni {
+            get {
+                return this.titulDotacniField;
+            }
+            set {
+                this.titulDotacniField = value;
+            }
+        }
+
+        /// <remarks/>
+        public FinancniCastkaType TransferySchvaleneHodnota {
+            get {
+                return this.transferySchvaleneHodnotaField;
+            }
+            set {
+                this.transferySchvaleneHodnotaField = value;
+            }
+        }
+
+        /// <remarks/>
+        public FinancniCastkaType TransferySkutecnostHodnota {
+            get {
+                return this.transferySkutecnostHodnotaField;
+            }
+            set {
+                this.transferySkutecnostHodnotaField = value;
+            }
+        }
+    }
+
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(TypeName="Cast1RadekType", Namespace="urn:cz:isvs:micr:schemas:PrehledUveru:v1")]
+    public partial class Cast1RadekType2 {
+        
+        private PartnerSubjektOsobaIdentifikaceType partnerField;
+        
+        private UverZapujckaNFVVycetType uverZapujckaNFVField;
+        
+        private PopisTextType2 ucelPopisField;
+        
+        private MenaKodVycetType menaKodField;
+        
+        private FinancniCastkaType uverZapujckaHodnotaField;
+        
+        private FinancniCastkaType uverZapujckaCerpaniHodnotaField;
+        
+        private FinancniCastkaType uverZapujckaJistinaSplacenaField;
+        
+        private FinancniCastkaType uverZapujckaUrokyZaplaceneField;
+        
+        private UrokSazbaType urokSazbaField;
+        
+        private DatumType smlouvaDatumField;
+        
+        private DatumType splatnostDatumField;
+        
+        private PopisTextType2 ruceniZpusobField;
+        
+        /// <remarks/>
+        public PartnerSubjektOsobaIdentifikaceType Partner {
+            get {
+                return this.partnerField;
+            }
+            set {
+                this.partnerField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public UverZapujckaNFVVycetType UverZapujckaNFV {
+            get {
+                return this.uverZapujckaNFVField;
+            }
+            set {
+                this.uverZapujckaNFVField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public PopisTextType2 UcelPopis {
+            get {
+                return this.ucelPopisField;
+            }
+            set {
+                this.ucelPopisField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public MenaKodVycetType MenaKod {
+            get {
+                return this.menaKodField;
+            }
+            set {
+                this.menaKodField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType UverZapujckaHodnota {
+            get {
+                return this.uverZapujckaHodnotaField;
+            }
+            set {
+                this.uverZapujckaHodnotaField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType UverZapujckaCerpaniHodnota {
+            get {
+                return this.uverZapujckaCerpaniHodnotaField;
+            }
+            set {
+                this.uverZapujckaCerpaniHodnotaField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType UverZapujckaJistinaSplacena {
+            get {
+                return this.uverZapujckaJistinaSplacenaField;
+            }
+            set {
+                this.uverZapujckaJistinaSplacenaField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType UverZapujckaUrokyZaplacene {
+            get {
+                return this.uverZapujckaUrokyZaplaceneField;
+            }
+            set {
+                this.uverZapujckaUrokyZaplaceneField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public UrokSazbaType UrokSazba {
+            get {
+                return this.urokSazbaField;
+            }
+            set {
+                this.urokSazbaField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public DatumType SmlouvaDatum {
+            get {
+                return this.smlouvaDatumField;
+            }
+            set {
+                this.smlouvaDatumField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public DatumType SplatnostDatum {
+            get {
+                return this.splatnostDatumField;
+            }
+            set {
+                this.splatnostDatumField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public PopisTextType2 RuceniZpusob {
+            get {
+                return this.ruceniZpusobField;
+            }
+            set {
+                this.ruceniZpusobField = value;
+            }
+        }
+    }
+
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(TypeName="ProjektRadekType", Namespace="urn:cz:isvs:micr:schemas:ProjektyPartnerstvi:v1")]
+    public partial class ProjektRadekType1 {
+        private TextType projektNazevField;
+        
+        private ProjektDruhType projektDruhField;
+        
+        private VerejnaZakazkaCisloEvidencniVestnikType1 verejnaZakazkaCisloEvidencniVestnikField;
+        
+        private DatumType smlouvaDatumField;
+        
+        private TextType dodavatelNazevField;
+        
+        private SubjektICOType dodavatelICField;
+        
+        private RokType rokZahajeniField;
+        
+        private RokType rokUkonceniField;
+        
+        private FinancniCastkaType majetekPorizovanyOceneniSmlouvaField;
+        
+        private FinancniCastkaType vydajePorizeniRokMinus4Field;
+        
+        private FinancniCastkaType vydajePorizeniRokMinus3Field;
+        
+        private FinancniCastkaType vydajePorizeniRokMinus2Field;
+        
+        private FinancniCastkaType vydajePorizeniRokMinus1Field;
+        
+        private FinancniCastkaType vydajePorizeniCelkemField;
+        
+        private RokType platbaDostupnostPocatekField;
+        
+        private RokType platbaDostupnostKonecField;
+        
+        private FinancniCastkaType platbaDostupnostRokMinus4Field;
+        
+        private FinancniCastkaType platbaDostupnostPorizeniMajetkuRokMinus4Field;
+        
+        private FinancniCastkaType platbaDostupnostRokMinus3Field;
+        
+        private FinancniCastkaType platbaDostupnostPorizeniMajetkuRokMinus3Field;
+        
+        private FinancniCastkaType platbaDostupnostRokMinus2Field;
+        
+        private FinancniCastkaType platbaDostupnostPorizeniMajetkuRokMinus2Field;
+        
+        private FinancniCastkaType platbaDostupnostRokMinus1Field;
+        
+        private FinancniCastkaType platbaDostupnostPorizeniMajetkuRokMinus1Field;
+        
+        private FinancniCastkaType platbaDostupnostPorizeniMajetkuCelkemField;
+        
+        private FinancniCastkaType platbyDalsiRokMinus4Field;
+        
+        private FinancniCastkaType platbyDalsiRokMinus3Field;
+        
+        private FinancniCastkaType platbyDalsiRokMinus2Field;
+        
+        private FinancniCastkaType platbyDalsiRokMinus1Field;
+        
+        private FinancniCastkaType platbyDalsiCelkemField;
+        
+        /// <remarks/>
+        public TextType ProjektNazev {
+            get {
+                return this.projektNazevField;
+            }
+            set {
+                this.projektNazevField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public ProjektDruhType ProjektDruh {
+            get {
+                return this.projektDruhField;
+            }
+            set {
+                this.projektDruhField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute(Namespace="urn:cz:isvs:micr:schemas:StatementTypes:v1")]
+        public VerejnaZakazkaCisloEvidencniVestnikType1 VerejnaZakazkaCisloEvidencniVestnik {
+            get {
+                return this.verejnaZakazkaCisloEvidencniVestnikField;
+            }
+            set {
+                this.verejnaZakazkaCisloEvidencniVestnikField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public DatumType SmlouvaDatum {
+            get {
+                return this.smlouvaDatumField;
+            }
+            set {
+                this.smlouvaDatumField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public TextType DodavatelNazev {
+            get {
+                return this.dodavatelNazevField;
+            }
+            set {
+                this.dodavatelNazevField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public SubjektICOType DodavatelIC {
+            get {
+                return this.dodavatelICField;
+            }
+            set {
+                this.dodavatelICField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public RokType RokZahajeni {
+            get {
+                return this.rokZahajeniField;
+            }
+            set {
+                this.rokZahajeniField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public RokType RokUkonceni {
+            get {
+                return this.rokUkonceniField;
+            }
+            set {
+                this.rokUkonceniField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType MajetekPorizovanyOceneniSmlouva {
+            get {
+                return this.majetekPorizovanyOceneniSmlouvaField;
+            }
+            set {
+                this.majetekPorizovanyOceneniSmlouvaField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType VydajePorizeniRokMinus4 {
+            get {
+                return this.vydajePorizeniRokMinus4Field;
+            }
+            set {
+                this.vydajePorizeniRokMinus4Field = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType VydajePorizeniRokMinus3 {
+            get {
+                return this.vydajePorizeniRokMinus3Field;
+            }
+            set {
+                this.vydajePorizeniRokMinus3Field = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType VydajePorizeniRokMinus2 {
+            get {
+                return this.vydajePorizeniRokMinus2Field;
+            }
+            set {
+                this.vydajePorizeniRokMinus2Field = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType VydajePorizeniRokMinus1 {
+            get {
+                return this.vydajePorizeniRokMinus1Field;
+            }
+            set {
+                this.vydajePorizeniRokMinus1Field = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType VydajePorizeniCelkem {
+            get {
+                return this.vydajePorizeniCelkemField;
+            }
+            set {
+                this.vydajePorizeniCelkemField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public RokType PlatbaDostupnostPocatek {
+            get {
+                return this.platbaDostupnostPocatekField;
+            }
+            set {
+                this.platbaDostupnostPocatekField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public RokType PlatbaDostupnostKonec {
+            get {
+                return this.platbaDostupnostKonecField;
+            }
+            set {
+                this.platbaDostupnostKonecField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType PlatbaDostupnostRokMinus4 {
+            get {
+                return this.platbaDostupnostRokMinus4Field;
+            }
+            set {
+                this.platbaDostupnostRokMinus4Field = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType PlatbaDostupnostPorizeniMajetkuRokMinus4 {
+            get {
+                return this.platbaDostupnostPorizeniMajetkuRokMinus4Field;
+            }
+            set {
+                this.platbaDostupnostPorizeniMajetkuRokMinus4Field = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType PlatbaDostupnostRokMinus3 {
+            get {
+                return this.platbaDostupnostRokMinus3Field;
+            }
+            set {
+                this.platbaDostupnostRokMinus3Field = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType PlatbaDostupnostPorizeniMajetkuRokMinus3 {
+            get {
+                return this.platbaDostupnostPorizeniMajetkuRokMinus3Field;
+            }
+            set {
+                this.platbaDostupnostPorizeniMajetkuRokMinus3Field = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType PlatbaDostupnostRokMinus2 {
+            get {
+                return this.platbaDostupnostRokMinus2Field;
+            }
+            set {
+                this.platbaDostupnostRokMinus2Field = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType PlatbaDostupnostPorizeniMajetkuRokMinus2 {
+            get {
+                return this.platbaDostupnostPorizeniMajetkuRokMinus2Field;
+            }
+            set {
+                this.platbaDostupnostPorizeniMajetkuRokMinus2Field = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType PlatbaDostupnostRokMinus1 {
+            get {
+                return this.platbaDostupnostRokMinus1Field;
+            }
+            set {
+                this.platbaDostupnostRokMinus1Field = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType PlatbaDostupnostPorizeniMajetkuRokMinus1 {
+            get {
+                return this.platbaDostupnostPorizeniMajetkuRokMinus1Field;
+            }
+            set {
+                this.platbaDostupnostPorizeniMajetkuRokMinus1Field = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType PlatbaDostupnostPorizeniMajetkuCelkem {
+            get {
+                return this.platbaDostupnostPorizeniMajetkuCelkemField;
+            }
+            set {
+                this.platbaDostupnostPorizeniMajetkuCelkemField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType PlatbyDalsiRokMinus4 {
+            get {
+                return this.platbyDalsiRokMinus4Field;
+            }
+            set {
+                this.platbyDalsiRokMinus4Field = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType PlatbyDalsiRokMinus3 {
+            get {
+                return this.platbyDalsiRokMinus3Field;
+            }
+            set {
+                this.platbyDalsiRokMinus3Field = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType PlatbyDalsiRokMinus2 {
+            get {
+                return this.platbyDalsiRokMinus2Field;
+            }
+            set {
+                this.platbyDalsiRokMinus2Field = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType PlatbyDalsiRokMinus1 {
+            get {
+                return this.platbyDalsiRokMinus1Field;
+            }
+            set {
+                this.platbyDalsiRokMinus1Field = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType PlatbyDalsiCelkem {
+            get {
+                return this.platbyDalsiCelkemField;
+            }
+            set {
+                this.platbyDalsiCelkemField = value;
+            }
+        }
+    }
+}

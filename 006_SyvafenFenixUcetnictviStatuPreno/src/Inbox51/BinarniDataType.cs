@@ -1,0 +1,121 @@
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox51 {
+    /// <remarks/>
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:micr:schemas:CoreComponentTypes:v1")]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(PrilohaType))]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(GrafikaType))]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(ZvukType))]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(VideoType))]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(ObrazType))]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(EncryptedMessageType))]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(BinarniDataType1))]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    public partial class BinarniDataType {
+        
+        private string dataFormatField;
+        
+        private string souborJmenoField;
+        
+        private string encodingField;
+        
+        private string characterSetField;
+        
+        private string kodMIMEField;
+        
+        private string objektIDField;
+        
+        private System.Xml.XmlAttribute[] anyAttrField;
+        
+        private byte[] valueField;
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute(DataType="token")]
+        public string dataFormat {
+            get {
+                return this.dataFormatField;
+            }
+            set {
+                this.dataFormatField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public string souborJmeno {
+            get {
+                return this.souborJmenoField;
+            }
+            set {
+                this.souborJmenoField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public string encoding {
+            get {
+                return this.encodingField;
+            }
+            set {
+                this.encodingField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public string characterSet {
+            get {
+                return this.characterSetField;
+            }
+            set {
+                this.characterSetField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public string kodMIME {
+            get {
+                return this.kodMIMEField;
+            }
+            set {
+                this.kodMIMEField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute(DataType="token")]
+        public string objektID {
+            get {
+                return this.objektIDField;
+            }
+            set {
+                this.objektIDField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAnyAttributeAttribute()]
+        public System.Xml.XmlAttribute[] AnyAttr {
+            get {
+                return this.anyAttrField;
+            }
+            set {
+                this.anyAttrField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlTextAttribute(DataType="base64Binary")]
+        public byte[] Value {
+            get {
+                return this.valueField;
+            }
+            set {
+                this.valueField = value;
+            }
+        }
+    }
+}

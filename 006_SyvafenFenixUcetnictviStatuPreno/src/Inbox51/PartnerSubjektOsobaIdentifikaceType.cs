@@ -1,0 +1,30 @@
+using System;
+using Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Base;
+
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox51
+{
+using System.Xml.Serialization;
+
+[System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+[System.SerializableAttribute()]
+[System.Diagnostics.DebuggerStepThroughAttribute()]
+[System.ComponentModel.DesignerCategoryAttribute("code")]
+[System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:micr:schemas:StatementTypes:v1")]
+public class PartnerSubjektOsobaIdentifikaceType : IPartnerSubjektOsobaIdentifikaceType
+{
+    private object[] itemsField;
+
+    [System.Xml.Serialization.XmlElementAttribute("PartnerIC", typeof(SubjektICOType))]
+    [System.Xml.Serialization.XmlElementAttribute("PartnerNazev", typeof(TextType))]
+    [System.Xml.Serialization.XmlElementAttribute("PartnerOsobaJmeno", typeof(OsobaFyzickaJmenoType))]
+    [System.Xml.Serialization.XmlElementAttribute("PartnerZeme", typeof(PartnerNerezidentVycetType))]
+    public object[] Items {
+        get {
+            return this.itemsField;
+        }
+        set {
+            this.itemsField = value;
+        }
+    }
+}
+}

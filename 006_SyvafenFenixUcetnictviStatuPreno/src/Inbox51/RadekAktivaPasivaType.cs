@@ -1,0 +1,81 @@
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox51
+{
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace = "urn:cz:isvs:micr:schemas:RozvahaVyhlaska503:v1")]
+    public partial class RadekAktivaPasivaType
+    {
+
+        private PolozkaCisloType polozkaCisloField;
+
+        private FinancniCastkaType obdobiMinuleField;
+
+        private FinancniCastkaType vyseHrubaField;
+
+        private FinancniCastkaType upravaField;
+
+        private FinancniCastkaType vyseCistaField;
+
+        public PolozkaCisloType PolozkaCislo
+        {
+            get
+            {
+                return this.polozkaCisloField;
+            }
+            set
+            {
+                this.polozkaCisloField = value;
+            }
+        }
+
+        public FinancniCastkaType ObdobiMinule
+        {
+            get
+            {
+                return this.obdobiMinuleField;
+            }
+            set
+            {
+                this.obdobiMinuleField = value;
+            }
+        }
+
+        public FinancniCastkaType VyseHruba
+        {
+            get
+            {
+                return this.vyseHrubaField;
+            }
+            set
+            {
+                this.vyseHrubaField = value;
+            }
+        }
+
+        public FinancniCastkaType Uprava
+        {
+            get
+            {
+                return this.upravaField;
+            }
+            set
+            {
+                this.upravaField = value;
+            }
+        }
+
+        public FinancniCastkaType VyseCista
+        {
+            get
+            {
+                return this.vyseCistaField;
+            }
+            set
+            {
+                this.vyseCistaField = value;
+            }
+        }
+    }
+}

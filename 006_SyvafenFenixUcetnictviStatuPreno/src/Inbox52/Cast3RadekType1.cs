@@ -1,0 +1,85 @@
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox52 {
+    using System.Xml.Serialization;
+
+    
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(TypeName="Cast3RadekType", Namespace="urn:cz:isvs:micr:schemas:PKP:Cast3:v1")]
+    public partial class Cast3RadekType1 {
+        
+        private KodVykazuPKPType kodVykazuField;
+        
+        private PolozkaPKPType polozkaCisloField;
+        
+        private PartnerIdentifikaceType partnerField;
+        
+        private FinancniCastkaType castkaBruttoField;
+        
+        private FinancniCastkaType polozkyOpravneObdobiBezneField;
+        
+        private FinancniCastkaType polozkyOpravneObdobiPredchazejiciField;
+        
+        /// <remarks/>
+        public KodVykazuPKPType KodVykazu {
+            get {
+                return this.kodVykazuField;
+            }
+            set {
+                this.kodVykazuField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public PolozkaPKPType PolozkaCislo {
+            get {
+                return this.polozkaCisloField;
+            }
+            set {
+                this.polozkaCisloField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public PartnerIdentifikaceType Partner {
+            get {
+                return this.partnerField;
+            }
+            set {
+                this.partnerField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType CastkaBrutto {
+            get {
+                return this.castkaBruttoField;
+            }
+            set {
+                this.castkaBruttoField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType PolozkyOpravneObdobiBezne {
+            get {
+                return this.polozkyOpravneObdobiBezneField;
+            }
+            set {
+                this.polozkyOpravneObdobiBezneField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType PolozkyOpravneObdobiPredchazejici {
+            get {
+                return this.polozkyOpravneObdobiPredchazejiciField;
+            }
+            set {
+                this.polozkyOpravneObdobiPredchazejiciField = value;
+            }
+        }
+    }
+}

@@ -1,0 +1,806 @@
+#pragma warning disable 1591
+
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox52 {
+    
+    
+    [System.SerializableAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:micr:schemas:PenezniToky:v1")]
+    public class KapitalVlastniRadekType {
+        
+        private PolozkaVykazUcetniType polozkaCisloField;
+        
+        private FinancniCastkaType obdobiMinuleField;
+        
+        private FinancniCastkaType stavZvyseniField;
+        
+        private FinancniCastkaType stavSnizeniField;
+        
+        private FinancniCastkaType obdobiBezneField;
+        
+        public PolozkaVykazUcetniType PolozkaCislo {
+            get {
+                return this.polozkaCisloField;
+            }
+            set {
+                this.polozkaCisloField = value;
+            }
+        }
+        
+        public FinancniCastkaType ObdobiMinule {
+            get {
+                return this.obdobiMinuleField;
+            }
+            set {
+                this.obdobiMinuleField = value;
+            }
+        }
+        
+        public FinancniCastkaType StavZvyseni {
+            get {
+                return this.stavZvyseniField;
+            }
+            set {
+                this.stavZvyseniField = value;
+            }
+        }
+        
+        public FinancniCastkaType StavSnizeni {
+            get {
+                return this.stavSnizeniField;
+            }
+            set {
+                this.stavSnizeniField = value;
+            }
+        }
+        
+        public FinancniCastkaType ObdobiBezne {
+            get {
+                return this.obdobiBezneField;
+            }
+            set {
+                this.obdobiBezneField = value;
+            }
+        }
+    }
+
+    [System.SerializableAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:micr:schemas:PenezniToky:v1")]
+    public class PenezniTokyRadekType {
+        
+        private PolozkaVykazUcetniType polozkaCisloField;
+        
+        private FinancniCastkaType obdobiBezneField;
+        
+        public PolozkaVykazUcetniType PolozkaCislo {
+            get {
+                return this.polozkaCisloField;
+            }
+            set {
+                this.polozkaCisloField = value;
+            }
+        }
+        
+        public FinancniCastkaType ObdobiBezne {
+            get {
+                return this.obdobiBezneField;
+            }
+            set {
+                this.obdobiBezneField = value;
+            }
+        }
+    }
+
+    [System.SerializableAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:micr:schemas:VykazZiskuAztrat:v1")]
+    public class RadekType {
+        
+        private PolozkaVykazUcetniType polozkaCisloField;
+        
+        private FinancniCastkaType obdobiBezneCinnostHlavniField;
+        
+        private FinancniCastkaType obdobiBezneCinnostHospodarskaField;
+        
+        private FinancniCastkaType obdobiMinuleCinnostHlavniField;
+        
+        private FinancniCastkaType obdobiMinuleCinnostHospodarskaField;
+        
+        public PolozkaVykazUcetniType PolozkaCislo {
+            get {
+                return this.polozkaCisloField;
+            }
+            set {
+                this.polozkaCisloField = value;
+            }
+        }
+        
+        public FinancniCastkaType ObdobiBezneCinnostHlavni {
+            get {
+                return this.obdobiBezneCinnostHlavniField;
+            }
+            set {
+                this.obdobiBezneCinnostHlavniField = value;
+            }
+        }
+        
+        public FinancniCastkaType ObdobiBezneCinnostHospodarska {
+            get {
+                return this.obdobiBezneCinnostHospodarskaField;
+            }
+            set {
+                this.obdobiBezneCinnostHospodarskaField = value;
+            }
+        }
+        
+        public FinancniCastkaType ObdobiMinuleCinnostHlavni {
+            get {
+                return this.obdobiMinuleCinnostHlavniField;
+            }
+            set {
+                this.obdobiMinuleCinnostHlavniField = value;
+            }
+        }
+        
+        public FinancniCastkaType ObdobiMinuleCinnostHospodarska {
+            get {
+                return this.obdobiMinuleCinnostHospodarskaField;
+            }
+            set {
+                this.obdobiMinuleCinnostHospodarskaField = value;
+            }
+        }
+    }
+
+    [System.SerializableAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:micr:schemas:Rozvaha:v1")]
+    public class RadekPasivaType {
+        
+        private PolozkaVykazUcetniType polozkaCisloField;
+        
+        private FinancniCastkaType obdobiBezneField;
+        
+        private FinancniCastkaType obdobiMinuleField;
+        
+        public PolozkaVykazUcetniType PolozkaCislo {
+            get {
+                return this.polozkaCisloField;
+            }
+            set {
+                this.polozkaCisloField = value;
+            }
+        }
+        
+        public FinancniCastkaType ObdobiBezne {
+            get {
+                return this.obdobiBezneField;
+            }
+            set {
+                this.obdobiBezneField = value;
+            }
+        }
+        
+        public FinancniCastkaType ObdobiMinule {
+            get {
+                return this.obdobiMinuleField;
+            }
+            set {
+                this.obdobiMinuleField = value;
+            }
+        }
+    }
+
+    [System.SerializableAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:micr:schemas:Rozvaha:v1")]
+    public class RadekAktivaType {
+        
+        private PolozkaVykazUcetniType polozkaCisloField;
+        
+        private FinancniCastkaType obdobiBezneBruttoField;
+        
+        private FinancniCastkaType obdobiBezneNettoField;
+        
+        private FinancniCastkaType obdobiBezneKorekceField;
+        
+        private FinancniCastkaType obdobiMinuleField;
+        
+        public PolozkaVykazUcetniType PolozkaCislo {
+            get {
+                return this.polozkaCisloField;
+            }
+            set {
+                this.polozkaCisloField = value;
+            }
+        }
+        
+        public FinancniCastkaType ObdobiBezneBrutto {
+            get {
+                return this.obdobiBezneBruttoField;
+            }
+            set {
+                this.obdobiBezneBruttoField = value;
+            }
+        }
+        
+        public FinancniCastkaType ObdobiBezneNetto {
+            get {
+                return this.obdobiBezneNettoField;
+            }
+            set {
+                this.obdobiBezneNettoField = value;
+            }
+        }
+        
+        public FinancniCastkaType ObdobiBezneKorekce {
+            get {
+                return this.obdobiBezneKorekceField;
+            }
+            set {
+                this.obdobiBezneKorekceField = value;
+            }
+        }
+        
+        public FinancniCastkaType ObdobiMinule {
+            get {
+                return this.obdobiMinuleField;
+            }
+            set {
+                this.obdobiMinuleField = value;
+            }
+        }
+    }
+
+    [System.SerializableAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:micr:schemas:CommonTypes:v1")]
+    public class EmailType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:micr:schemas:CommonTypes:v1")]
+    public class FaxTelefonCisloType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Cus:v1")]
+    public class MessageBodyType {
+        
+        private object itemField;
+        
+        [System.Xml.Serialization.XmlElementAttribute("VykazFin112SF", typeof(VykazFin112SF), Namespace="urn:cz:isvs:micr:schemas:Fin_1_12_SF:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazFin212M", typeof(VykazFin212M), Namespace="urn:cz:isvs:micr:schemas:Fin_2_12_m:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazFin104OSS", typeof(VykazFin104OSS), Namespace="urn:cz:isvs:micr:schemas:Fin_REF:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazFinSPO", typeof(VykazFinSPO), Namespace="urn:cz:isvs:micr:schemas:Fin_SPO:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazFinSPORIS", typeof(VykazFinSPORIS), Namespace="urn:cz:isvs:micr:schemas:Fin_SPO_RIS:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("GarancePoskytnute", typeof(GarancePoskytnute), Namespace="urn:cz:isvs:micr:schemas:GarancePoskytnute:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazPAPDetailP10", typeof(VykazPAPDetailP10), Namespace="urn:cz:isvs:micr:schemas:PAP:Cast10:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazPAPDetailP11", typeof(VykazPAPDetailP11), Namespace="urn:cz:isvs:micr:schemas:PAP:Cast11:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazPAPDetailP12", typeof(VykazPAPDetailP12), Namespace="urn:cz:isvs:micr:schemas:PAP:Cast12:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazPAPDetailP13", typeof(VykazPAPDetailP13), Namespace="urn:cz:isvs:micr:schemas:PAP:Cast13:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazPAPDetailP14", typeof(VykazPAPDetailP14), Namespace="urn:cz:isvs:micr:schemas:PAP:Cast14:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazPAPDetailP15", typeof(VykazPAPDetailP15), Namespace="urn:cz:isvs:micr:schemas:PAP:Cast15:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazPAPDetailP16", typeof(VykazPAPDetailP16), Namespace="urn:cz:isvs:micr:schemas:PAP:Cast16:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazPAPSouhrn", typeof(VykazPAPSouhrn), Namespace="urn:cz:isvs:micr:schemas:PAP:Prehled:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazPKPCast1", typeof(VykazPKPCast1), Namespace="urn:cz:isvs:micr:schemas:PKP:Cast1:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazPKPCast2", typeof(VykazPKPCast2), Namespace="urn:cz:isvs:micr:schemas:PKP:Cast2:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazPKPCast3", typeof(VykazPKPCast3), Namespace="urn:cz:isvs:micr:schemas:PKP:Cast3:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazPKPCast4", typeof(VykazPKPCast4), Namespace="urn:cz:isvs:micr:schemas:PKP:Cast4:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazPKPCast5", typeof(VykazPKPCast5), Namespace="urn:cz:isvs:micr:schemas:PKP:Cast5:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazPKPCast6", typeof(VykazPKPCast6), Namespace="urn:cz:isvs:micr:schemas:PKP:Cast6:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazPKZ", typeof(VykazPKZ), Namespace="urn:cz:isvs:micr:schemas:PKZ:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("ZadankaPKZ", typeof(ZadankaPKZ), Namespace="urn:cz:isvs:micr:schemas:PKZ:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("PenezniPrijmyVydaje", typeof(PenezniPrijmyVydaje), Namespace="urn:cz:isvs:micr:schemas:PenezniPrijmyVydaje:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("PenezniTokyVlastniKapital", typeof(PenezniTokyVlastniKapital), Namespace="urn:cz:isvs:micr:schemas:PenezniToky:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("PenezniTokyVyhlaska503", typeof(PenezniTokyVyhlaska503), Namespace="urn:cz:isvs:micr:schemas:PenezniTokyVyhlaska503:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazTransferyPoskytnute", typeof(VykazTransferyPoskytnute), Namespace="urn:cz:isvs:micr:schemas:PoskytnuteTransfery:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazPrehledUveru", typeof(VykazPrehledUveru), Namespace="urn:cz:isvs:micr:schemas:PrehledUveru:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("ProjektyPartnerstvi", typeof(ProjektyPartnerstvi), Namespace="urn:cz:isvs:micr:schemas:ProjektyPartnerstvi:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("Rozvaha", typeof(Rozvaha), Namespace="urn:cz:isvs:micr:schemas:Rozvaha:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("RozvahaVyhlaska503", typeof(RozvahaVyhlaska503), Namespace="urn:cz:isvs:micr:schemas:RozvahaVyhlaska503:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("SchvalovaniUZ", typeof(SchvalovaniUZ), Namespace="urn:cz:isvs:micr:schemas:SchvalovaniUZ:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("MajetekDisponibilniSoupis", typeof(MajetekDisponibilniSoupis), Namespace="urn:cz:isvs:micr:schemas:SoupisDisponibilnihoMajetku:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("ProstredkyPenezniSoupis", typeof(ProstredkyPenezniSoupis), Namespace="urn:cz:isvs:micr:schemas:SoupisPeneznichProstredku:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("UcetniZaverkaPriloha", typeof(UcetniZaverkaPriloha), Namespace="urn:cz:isvs:micr:schemas:UcetniZaverkaPriloha:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("UcetniZaverkaPrilohaVyhlaska503", typeof(UcetniZaverkaPrilohaVyhlaska503), Namespace="urn:cz:isvs:micr:schemas:UcetniZaverkaPrilohaVyhlaska503:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("UpominkaZaznamUcetni", typeof(UpominkaZaznamUcetni), Namespace="urn:cz:isvs:micr:schemas:UpominkaZaznamUcetni:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazZiskuAztrat", typeof(VykazZiskuAztrat), Namespace="urn:cz:isvs:micr:schemas:VykazZiskuAztrat:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazZiskuAztratVyhlaska503", typeof(VykazZiskuAztratVyhlaska503), Namespace="urn:cz:isvs:micr:schemas:VykazZiskuAztratVyhlaska503:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazVysvetleniSkutecnosti", typeof(VykazVysvetleniSkutecnosti), Namespace="urn:cz:isvs:micr:schemas:VysvetleniSkutecnosti:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("VykazZAM104", typeof(VykazZAM104), Namespace="urn:cz:isvs:micr:schemas:ZAM_1_04:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("Informace", typeof(InformaceType))]
+        [System.Xml.Serialization.XmlElementAttribute("Pozadavek", typeof(PozadavekType))]
+        [System.Xml.Serialization.XmlElementAttribute("SeznamUJDKCS", typeof(SeznamUJDKCS), Namespace="urn:cz:mfcr:iissp:schemas:SeznamUJDKCS:v1")]
+        public object Item {
+            get {
+                return this.itemField;
+            }
+            set {
+                this.itemField = value;
+            }
+        }
+    }
+
+    [System.SerializableAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="urn:cz:isvs:micr:schemas:Fin_1_12_SF:v1")]
+    public class VykazFin112SF {
+        
+        private VykazHlavickaType vykazHlavickaField;
+        
+        private VykazFin112SFVykazRadek[] prijmyRozpoctoveField;
+        
+        private VykazFin112SFVykazRadek1[] vydajeRozpoctoveField;
+        
+        private VykazFin112SFVykazRadek2[] rekapitulacePrijmyVydajeField;
+        
+        private VykazFin112SFUctyBankovniStavyAObraty uctyBankovniStavyAObratyField;
+        
+        private TransferyPujckyPoskytnuteTypeVykazRadek[] transferyPujckyPoskytnuteField;
+        
+        public VykazHlavickaType VykazHlavicka {
+            get {
+                return this.vykazHlavickaField;
+            }
+            set {
+                this.vykazHlavickaField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlArrayItemAttribute("VykazRadek", IsNullable=false)]
+        public VykazFin112SFVykazRadek[] PrijmyRozpoctove {
+            get {
+                return this.prijmyRozpoctoveField;
+            }
+            set {
+                this.prijmyRozpoctoveField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlArrayItemAttribute("VykazRadek", IsNullable=false)]
+        public VykazFin112SFVykazRadek1[] VydajeRozpoctove {
+            get {
+                return this.vydajeRozpoctoveField;
+            }
+            set {
+                this.vydajeRozpoctoveField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlArrayItemAttribute("VykazRadek", IsNullable=false)]
+        public VykazFin112SFVykazRadek2[] RekapitulacePrijmyVydaje {
+            get {
+                return this.rekapitulacePrijmyVydajeField;
+            }
+            set {
+                this.rekapitulacePrijmyVydajeField = value;
+            }
+        }
+        
+        public VykazFin112SFUctyBankovniStavyAObraty UctyBankovniStavyAObraty {
+            get {
+                return this.uctyBankovniStavyAObratyField;
+            }
+            set {
+                this.uctyBankovniStavyAObratyField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlArrayItemAttribute("VykazRadek", IsNullable=false)]
+        public TransferyPujckyPoskytnuteTypeVykazRadek[] TransferyPujckyPoskytnute {
+            get {
+                return this.transferyPujckyPoskytnuteField;
+            }
+            set {
+                this.transferyPujckyPoskytnuteField = value;
+            }
+        }
+    }
+
+    [System.SerializableAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="urn:cz:isvs:micr:schemas:Fin_1_12_SF:v1")]
+    public class VykazFin112SFVykazRadek {
+        
+        private ParagrafRozpoctovaSkladbaType paragrafField;
+        
+        private PolozkaRozpoctovaSkladbaType polozkaField;
+        
+        private FinancovaniNastrojType nastrojField;
+        
+        private FinancovaniZdrojType jednotkaProstorovaField;
+        
+        private FinancniCastkaType rozpocetSchvalenyField;
+        
+        private FinancniCastkaType rozpocetPoZmenachField;
+        
+        private FinancniCastkaType vysledekField;
+        
+        public ParagrafRozpoctovaSkladbaType Paragraf {
+            get {
+                return this.paragrafField;
+            }
+            set {
+                this.paragrafField = value;
+            }
+        }
+        
+        public PolozkaRozpoctovaSkladbaType Polozka {
+            get {
+                return this.polozkaField;
+            }
+            set {
+                this.polozkaField = value;
+            }
+        }
+        
+        public FinancovaniNastrojType Nastroj {
+            get {
+                return this.nastrojField;
+            }
+            set {
+                this.nastrojField = value;
+            }
+        }
+        
+        public FinancovaniZdrojType JednotkaProstorova {
+            get {
+                return this.jednotkaProstorovaField;
+            }
+            set {
+                this.jednotkaProstorovaField = value;
+            }
+        }
+        
+        public FinancniCastkaType RozpocetSchvaleny {
+            get {
+                return this.rozpocetSchvalenyField;
+            }
+            set {
+                this.rozpocetSchvalenyField = value;
+            }
+        }
+        
+        public FinancniCastkaType RozpocetPoZmenach {
+            get {
+                return this.rozpocetPoZmenachField;
+            }
+            set {
+                this.rozpocetPoZmenachField = value;
+            }
+        }
+        
+        public FinancniCastkaType Vysledek {
+            get {
+                return this.vysledekField;
+            }
+            set {
+                this.vysledekField = value;
+            }
+        }
+    }
+
+    [System.SerializableAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="urn:cz:isvs:micr:schemas:Fin_1_12_SF:v1")]
+    public class VykazFin112SFVykazRadek1 {
+        
+        private ParagrafRozpoctovaSkladbaType paragrafField;
+        
+        private PolozkaRozpoctovaSkladbaType polozkaField;
+        
+        private FinancovaniNastrojType nastrojField;
+        
+        private FinancovaniZdrojType jednotkaProstorovaField;
+        
+        private FinancniCastkaType rozpocetSchvalenyField;
+        
+        private FinancniCastkaType rozpocetPoZmenachField;
+        
+        private FinancniCastkaType vysledekField;
+        
+        public ParagrafRozpoctovaSkladbaType Paragraf {
+            get {
+                return this.paragrafField;
+            }
+            set {
+                this.paragrafField = value;
+            }
+        }
+        
+        public PolozkaRozpoctovaSkladbaType Polozka {
+            get {
+                return this.polozkaField;
+            }
+            set {
+                this.polozkaField = value;
+            }
+        }
+        
+        public FinancovaniNastrojType Nastroj {
+            get {
+                return this.nastrojField;
+            }
+            set {
+                this.nastrojField = value;
+            }
+        }
+        
+        public FinancovaniZdrojType JednotkaProstorova {
+            get {
+                return this.jednotkaProstorovaField;
+            }
+            set {
+                this.jednotkaProstorovaField = value;
+            }
+        }
+        
+        public FinancniCastkaType RozpocetSchvaleny {
+            get {
+                return this.rozpocetSchvalenyField;
+            }
+            set {
+                this.rozpocetSchvalenyField = value;
+            }
+        }
+        
+        public FinancniCastkaType RozpocetPoZmenach {
+            get {
+                return this.rozpocetPoZmenachField;
+            }
+            set {
+                this.rozpocetPoZmenachField = value;
+            }
+        }
+        
+        public FinancniCastkaType Vysledek {
+            get {
+                return this.vysledekField;
+            }
+            set {
+                this.vysledekField = value;
+            }
+        }
+    }
+
+    [System.SerializableAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="urn:cz:isvs:micr:schemas:Fin_1_12_SF:v1")]
+    public class VykazFin112SFVykazRadek2 {
+        
+        private nazevType2 nazevField;
+        
+        private radekCisloCastIIIType1 radekCisloField;
+        
+        private FinancniCastkaType rozpocetSchvalenyField;
+        
+        private FinancniCastkaType rozpocetPoZmenachField;
+        
+        private FinancniCastkaType vysledekField;
+        
+        public nazevType2 Nazev {
+            get {
+                return this.nazevField;
+            }
+            set {
+                this.nazevField = value;
+            }
+        }
+        
+        public radekCisloCastIIIType1 RadekCislo {
+            get {
+                return this.radekCisloField;
+            }
+            set {
+                this.radekCisloField = value;
+            }
+        }
+        
+        public FinancniCastkaType RozpocetSchvaleny {
+            get {
+                return this.rozpocetSchvalenyField;
+            }
+            set {
+                this.rozpocetSchvalenyField = value;
+            }
+        }
+        
+        public FinancniCastkaType RozpocetPoZmenach {
+            get {
+                return this.rozpocetPoZmenachField;
+            }
+            set {
+                this.rozpocetPoZmenachField = value;
+            }
+        }
+        
+        public FinancniCastkaType Vysledek {
+            get {
+                return this.vysledekField;
+            }
+            set {
+                this.vysledekField = value;
+            }
+        }
+    }
+
+    [System.SerializableAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="urn:cz:isvs:micr:schemas:Fin_1_12_SF:v1")]
+    public class VykazFin112SFUctyBankovniStavyAObraty {
+        
+        private VykazFin112SFUctyBankovniStavyAObratyVykazRadek vykazRadekField;
+        
+        public VykazFin112SFUctyBankovniStavyAObratyVykazRadek VykazRadek {
+            get {
+                return this.vykazRadekField;
+            }
+            set {
+                this.vykazRadekField = value;
+            }
+        }
+    }
+
+    [System.SerializableAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="urn:cz:isvs:micr:schemas:Fin_1_12_SF:v1")]
+    public class VykazFin112SFUctyBankovniStavyAObratyVykazRadek {
+        
+        private nazevType2 ucetNazevField;
+        
+        private radekCisloCastIVType radekCisloField;
+        
+        private FinancniCastkaType stavPocatecniField;
+        
+        private FinancniCastkaType stavKonecObdobiField;
+        
+        private FinancniCastkaType zmenaStavuField;
+        
+        public nazevType2 UcetNazev {
+            get {
+                return this.ucetNazevField;
+            }
+            set {
+                this.ucetNazevField = value;
+            }
+        }
+        
+        public radekCisloCastIVType RadekCislo {
+            get {
+                return this.radekCisloField;
+            }
+            set {
+                this.radekCisloField = value;
+            }
+        }
+        
+        public FinancniCastkaType StavPocatecni {
+            get {
+                return this.stavPocatecniField;
+            }
+            set {
+                this.stavPocatecniField = value;
+            }
+        }
+        
+        public FinancniCastkaType StavKonecObdobi {
+            get {
+                return this.stavKonecObdobiField;
+            }
+            set {
+                this.stavKonecObdobiField = value;
+            }
+        }
+        
+        public FinancniCastkaType ZmenaStavu {
+            get {
+                return this.zmenaStavuField;
+            }
+            set {
+                this.zmenaStavuField = value;
+            }
+        }
+    }
+
+    [System.SerializableAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:micr:schemas:Fin_1_12_SF:v1")]
+    public class radekCisloCastIVType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="urn:cz:isvs:micr:schemas:Fin_1_12_SF:v1")]
+    public class TransferyPujckyPoskytnuteTypeVykazRadek {
+        
+        private znakUcelovyType znakUcelovyField;
+        
+        private NutsKodVycetType jednotkaUzemniKodField;
+        
+        private PolozkaRozpoctovaSkladbaType polozkaField;
+        
+        private FinancniCastkaType vysledekField;
+        
+        public znakUcelovyType ZnakUcelovy {
+            get {
+                return this.znakUcelovyField;
+            }
+            set {
+                this.znakUcelovyField = value;
+            }
+        }
+        
+        public NutsKodVycetType JednotkaUzemniKod {
+            get {
+                return this.jednotkaUzemniKodField;
+            }
+            set {
+                this.jednotkaUzemniKodField = value;
+            }
+        }
+        
+        public PolozkaRozpoctovaSkladbaType Polozka {
+            get {
+                return this.polozkaField;
+            }
+            set {
+                this.polozkaField = value;
+            }
+        }
+        
+        public FinancniCastkaType Vysledek {
+            get {
+                return this.vysledekField;
+            }
+            set {
+                this.vysledekField = value;
+            }
+        }
+    }
+
+    [System.SerializableAttribute()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:micr:schemas:Fin_1_12_SF:v1")]
+    public class znakUcelovyType : IdentifikatorType {
+    }
+}
+
+#pragma warning restore 1591

@@ -1,0 +1,19 @@
+using System;
+using System.CodeDom.Compiler;
+using System.ComponentModel;
+using System.Diagnostics;
+using System.Xml.Serialization;
+
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox52 {
+    /// <summary>
+    /// Jednotka záznamová - organizační jednotka zodpovědná za evidenci záznamu.
+    /// </summary>
+    [Serializable()]
+    [XmlInclude(typeof(JednotkaZaznamova1Type))]
+    [GeneratedCode("System.Xml", "4.8.9037.0")]
+    [DebuggerStepThrough()]
+    [DesignerCategory("code")]
+    [XmlType(Namespace = "urn:cz:mfcr:iissp:schemas:Risre:Types:v1")]
+    public class JednotkaZaznamovaType : TextType {
+    }
+}

@@ -1,0 +1,20 @@
+using System;
+using System.CodeDom.Compiler;
+using System.ComponentModel;
+using System.Diagnostics;
+using System.Xml.Serialization;
+
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox52 {
+    /// <summary>
+    /// Řetězec.
+    /// Pod tímto tagem se rozumí textový údaj, jenž nemá další strukturu a obsahuje IC textového řetězce.
+    /// </summary>
+    [Serializable()]
+    [XmlInclude(typeof(Poznamka1Type))]
+    [GeneratedCode("System.Xml", "4.8.9037.0")]
+    [DebuggerStepThrough()]
+    [DesignerCategory("code")]
+    [XmlType(Namespace = "urn:cz:mfcr:iissp:schemas:Risre:Types:v1")]
+    public class PoznamkaType : TextType {
+    }
+}

@@ -1,0 +1,76 @@
+#pragma warning disable 1591
+
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox52 {
+    using System.Xml.Serialization;
+
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Messaging:v1")]
+    public partial class RecipientSubjectType {
+        
+        private IdentifikatorType itemField;
+        
+        private SubjectUnitIdType subjectUnitIdField;
+        
+        private TextType subjectNameField;
+        
+        private ModuleType moduleField;
+        
+        private PersonType responsiblePersonField;
+        
+        [System.Xml.Serialization.XmlElementAttribute("IC", typeof(SubjektICOType), Namespace="urn:cz:mfcr:iissp:schemas:Common:v1")]
+        [System.Xml.Serialization.XmlElementAttribute("SubjectId", typeof(SubjectIdType), Namespace="urn:cz:mfcr:iissp:schemas:Common:v1")]
+        public IdentifikatorType Item {
+            get {
+                return this.itemField;
+            }
+            set {
+                this.itemField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlElementAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Common:v1")]
+        public SubjectUnitIdType SubjectUnitId {
+            get {
+                return this.subjectUnitIdField;
+            }
+            set {
+                this.subjectUnitIdField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlElementAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Common:v1")]
+        public TextType SubjectName {
+            get {
+                return this.subjectNameField;
+            }
+            set {
+                this.subjectNameField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlElementAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Common:v1")]
+        public ModuleType Module {
+            get {
+                return this.moduleField;
+            }
+            set {
+                this.moduleField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlElementAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Common:v1")]
+        public PersonType ResponsiblePerson {
+            get {
+                return this.responsiblePersonField;
+            }
+            set {
+                this.responsiblePersonField = value;
+            }
+        }
+    }
+}
+
+#pragma warning restore

@@ -1,0 +1,14 @@
+using System;
+using System.Xml.Serialization;
+
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox54
+{
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(TypeName = "NastrojDluhovyType", Namespace = "urn:cz:isvs:micr:schemas:UcetniZaverkaPriloha:v1")]
+    public partial class NastrojDluhovyType1 : IdentifikatorType
+    {
+    }
+}

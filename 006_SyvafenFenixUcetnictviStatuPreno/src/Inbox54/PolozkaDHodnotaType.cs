@@ -1,0 +1,27 @@
+using System;
+using System.Xml.Serialization;
+
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox54
+{
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace = "urn:cz:isvs:micr:schemas:UcetniZaverkaPriloha:v1")]
+    public partial class PolozkaDHodnotaType
+    {
+        private HodnotaType hodnotaField;
+
+        public HodnotaType Hodnota
+        {
+            get
+            {
+                return this.hodnotaField;
+            }
+            set
+            {
+                this.hodnotaField = value;
+            }
+        }
+    }
+}

@@ -1,0 +1,83 @@
+using System;
+using System.Xml.Serialization;
+
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox54
+{
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace = "urn:cz:isvs:micr:schemas:RozvahaVyhlaska503:v1")]
+    public partial class RadekAktivaPasivaType
+    {
+        private PolozkaCisloType1 polozkaCisloField;
+
+        private FinancniCastkaType obdobiMinuleField;
+
+        private FinancniCastkaType vyseHrubaField;
+
+        private FinancniCastkaType upravaField;
+
+        private FinancniCastkaType vyseCistaField;
+
+        public PolozkaCisloType1 PolozkaCislo
+        {
+            get
+            {
+                return this.polozkaCisloField;
+            }
+            set
+            {
+                this.polozkaCisloField = value;
+            }
+        }
+
+        public FinancniCastkaType ObdobiMinule
+        {
+            get
+            {
+                return this.obdobiMinuleField;
+            }
+            set
+            {
+                this.obdobiMinuleField = value;
+            }
+        }
+
+        public FinancniCastkaType VyseHruba
+        {
+            get
+            {
+                return this.vyseHrubaField;
+            }
+            set
+            {
+                this.vyseHrubaField = value;
+            }
+        }
+
+        public FinancniCastkaType Uprava
+        {
+            get
+            {
+                return this.upravaField;
+            }
+            set
+            {
+                this.upravaField = value;
+            }
+        }
+
+        public FinancniCastkaType VyseCista
+        {
+            get
+            {
+                return this.vyseCistaField;
+            }
+            set
+            {
+                this.vyseCistaField = value;
+            }
+        }
+    }
+}

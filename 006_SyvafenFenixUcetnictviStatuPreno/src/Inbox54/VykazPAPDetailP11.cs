@@ -1,0 +1,34 @@
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox54 {
+    using System.Xml.Serialization;
+
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="urn:cz:isvs:micr:schemas:PAP:Cast11:v1")]
+    public partial class VykazPAPDetailP11 {
+        
+        private VykazKonsolidacniHlavickaType vykazHlavickaField;
+        
+        private VykazPAPDetailP11Radek[] radekField;
+        
+        public VykazKonsolidacniHlavickaType VykazHlavicka {
+            get {
+                return this.vykazHlavickaField;
+            }
+            set {
+                this.vykazHlavickaField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlElementAttribute("Radek")]
+        public VykazPAPDetailP11Radek[] Radek {
+            get {
+                return this.radekField;
+            }
+            set {
+                this.radekField = value;
+            }
+        }
+    }
+}

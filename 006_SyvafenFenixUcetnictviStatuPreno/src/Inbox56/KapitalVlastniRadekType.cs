@@ -1,0 +1,70 @@
+using System;
+using System.CodeDom.Compiler;
+using System.ComponentModel;
+using System.Diagnostics;
+using System.Xml;
+using System.Xml.Serialization;
+
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox56 {
+    [Serializable]
+    [GeneratedCode("System.Xml", "4.8.9032.0")]
+    [DebuggerStepThrough]
+    [DesignerCategory("code")]
+    [XmlType(Namespace = "urn:cz:isvs:micr:schemas:PenezniToky:v1")]
+    public class KapitalVlastniRadekType {
+        private PolozkaVykazUcetniType polozkaCisloField;
+
+        private FinancniCastkaType obdobiMinuleField;
+
+        private FinancniCastkaType stavZvyseniField;
+
+        private FinancniCastkaType stavSnizeniField;
+
+        private FinancniCastkaType obdobiBezneField;
+
+        public PolozkaVykazUcetniType PolozkaCislo {
+            get {
+                return this.polozkaCisloField;
+            }
+            set {
+                this.polozkaCisloField = value;
+            }
+        }
+
+        public FinancniCastkaType ObdobiMinule {
+            get {
+                return this.obdobiMinuleField;
+            }
+            set {
+                this.obdobiMinuleField = value;
+            }
+        }
+
+        public FinancniCastkaType StavZvyseni {
+            get {
+                return this.stavZvyseniField;
+            }
+            set {
+                this.stavZvyseniField = value;
+            }
+        }
+
+        public FinancniCastkaType StavSnizeni {
+            get {
+                return this.stavSnizeniField;
+            }
+            set {
+                this.stavSnizeniField = value;
+            }
+        }
+
+        public FinancniCastkaType ObdobiBezne {
+            get {
+                return this.obdobiBezneField;
+            }
+            set {
+                this.obdobiBezneField = value;
+            }
+        }
+    }
+}

@@ -1,0 +1,108 @@
+#pragma warning disable 1591
+
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox56 {
+    using System.Xml.Serialization;
+    
+    
+    /// <remarks/>
+    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="urn:cz:isvs:micr:schemas:PAP:Cast12:v1")]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    public partial class VykazPAPDetailP12 {
+        
+        private VykazKonsolidacniHlavickaType vykazHlavickaField;
+        
+        private VykazPAPDetailP12Radek[] radekField;
+        
+        /// <remarks/>
+        public VykazKonsolidacniHlavickaType VykazHlavicka {
+            get {
+                return this.vykazHlavickaField;
+            }
+            set {
+                this.vykazHlavickaField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute("Radek")]
+        public VykazPAPDetailP12Radek[] Radek {
+            get {
+                return this.radekField;
+            }
+            set {
+                this.radekField = value;
+            }
+        }
+    }
+    
+    /// <remarks/>
+    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="urn:cz:isvs:micr:schemas:PAP:Cast12:v1")]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    public partial class VykazPAPDetailP12Radek {
+        
+        private PolozkaPAPType polozkaCisloField;
+        
+        private ZmenaTypType zmenaTypField;
+        
+        private PartnerIdentifikaceType partnerField;
+        
+        private FinancniCastkaType sloupec07Field;
+        
+        /// <remarks/>
+        public PolozkaPAPType PolozkaCislo {
+            get {
+                return this.polozkaCisloField;
+            }
+            set {
+                this.polozkaCisloField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public ZmenaTypType ZmenaTyp {
+            get {
+                return this.zmenaTypField;
+            }
+            set {
+                this.zmenaTypField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public PartnerIdentifikaceType Partner {
+            get {
+                return this.partnerField;
+            }
+            set {
+                this.partnerField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public FinancniCastkaType Sloupec07 {
+            get {
+                return this.sloupec07Field;
+            }
+            set {
+                this.sloupec07Field = value;
+            }
+        }
+    }
+    
+    /// <remarks/>
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:micr:schemas:PAP:Cast12:v1")]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    public partial class ZmenaTypType : IdentifikatorType {
+    }
+}
+
+#pragma warning restore 1591

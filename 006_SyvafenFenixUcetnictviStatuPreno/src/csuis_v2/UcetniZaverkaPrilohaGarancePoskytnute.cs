@@ -1,0 +1,22 @@
+using System;
+using System.CodeDom.Compiler;
+using System.ComponentModel;
+using System.Diagnostics;
+using System.Xml.Serialization;
+
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.csuis_v2
+{
+    [Serializable]
+    [DebuggerStepThrough]
+    [DesignerCategory("code")]
+    [XmlType(AnonymousType = true, Namespace = "urn:cz:isvs:micr:schemas:UcetniZaverkaPriloha:v1")]
+    [GeneratedCode("System.Xml", "4.8.9032.0")]
+    public partial class UcetniZaverkaPrilohaGarancePoskytnute
+    {
+        [XmlArrayItem("Radek", IsNullable = false)]
+        public GaranceRadekType[] GaranceJednorazove { get; set; }
+
+        [XmlArrayItem("Radek", IsNullable = false)]
+        public GaranceRadekType[] GaranceOstatni { get; set; }
+    }
+}

@@ -1,0 +1,24 @@
+using System;
+using System.CodeDom.Compiler;
+using System.ComponentModel;
+using System.Diagnostics;
+using System.Xml.Serialization;
+
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.csuis_v2
+{
+    [Serializable]
+    [DebuggerStepThrough]
+    [DesignerCategory("code")]
+    [XmlType(AnonymousType = true, Namespace = "urn:cz:isvs:micr:schemas:VykazZiskuAztratVyhlaska503:v1")]
+    [GeneratedCode("System.Xml", "4.8.9032.0")]
+    public partial class VykazZiskuAztratVyhlaska503
+    {
+        public VykazUcetniHlavickaType VykazHlavicka { get; set; }
+
+        [XmlArrayItem("Radek", IsNullable = false)]
+        public RadekType1[] UcetTechnicky { get; set; }
+
+        [XmlArrayItem("Radek", IsNullable = false)]
+        public RadekType1[] UcetNetechnicky { get; set; }
+    }
+}

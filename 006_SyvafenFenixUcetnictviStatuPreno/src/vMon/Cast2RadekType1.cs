@@ -1,0 +1,166 @@
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.vMon
+{
+    using System.Xml.Serialization;
+
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0")]
+    [System.Xml.Serialization.XmlTypeAttribute(TypeName="Cast2RadekType", Namespace="urn:cz:isvs:micr:schemas:PKP:Cast2:v1")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    public class Cast2RadekType1 {
+        
+        private PartnerIdentifikaceType partnerField;
+        
+        private PodilProcentoType kapitalZakladniPodilField;
+        
+        private PodilProcentoType kapitalZakladniPodilPoZmeneField;
+        
+        private FinancniCastkaType kapitalVlastniField;
+        
+        private FinancniCastkaType kapitalZakladniField;
+        
+        private FinancniCastkaType fondyKapitaloveField;
+        
+        private FinancniCastkaType fondyOstatniField;
+        
+        private FinancniCastkaType vysledekHospodareniLetaMinulaField;
+        
+        private FinancniCastkaType vysledekHospodareniObdobiBezneField;
+        
+        private FinancniCastkaType podilCenaPorizovaciField;
+        
+        private FinancniCastkaType podilCenaProdejniField;
+        
+        private DatumXMLType ucastMajetkovaZmenaDatumField;
+        
+        private PodilProcentoType vlivProcentniField;
+        
+        private VlivKodType1 vlivKodField;
+        
+        public PartnerIdentifikaceType Partner {
+            get {
+                return this.partnerField;
+            }
+            set {
+                this.partnerField = value;
+            }
+        }
+        
+        public PodilProcentoType KapitalZakladniPodil {
+            get {
+                return this.kapitalZakladniPodilField;
+            }
+            set {
+                this.kapitalZakladniPodilField = value;
+            }
+        }
+        
+        public PodilProcentoType KapitalZakladniPodilPoZmene {
+            get {
+                return this.kapitalZakladniPodilPoZmeneField;
+            }
+            set {
+                this.kapitalZakladniPodilPoZmeneField = value;
+            }
+        }
+        
+        public FinancniCastkaType KapitalVlastni {
+            get {
+                return this.kapitalVlastniField;
+            }
+            set {
+                this.kapitalVlastniField = value;
+            }
+        }
+        
+        public FinancniCastkaType KapitalZakladni {
+            get {
+                return this.kapitalZakladniField;
+            }
+            set {
+                this.kapitalZakladniField = value;
+            }
+        }
+        
+        public FinancniCastkaType FondyKapitalove {
+            get {
+                return this.fondyKapitaloveField;
+            }
+            set {
+                this.fondyKapitaloveField = value;
+            }
+        }
+        
+        public FinancniCastkaType FondyOstatni {
+            get {
+                return this.fondyOstatniField;
+            }
+            set {
+                this.fondyOstatniField = value;
+            }
+        }
+        
+        public FinancniCastkaType VysledekHospodareniLetaMinula {
+            get {
+                return this.vysledekHospodareniLetaMinulaField;
+            }
+            set {
+                this.vysledekHospodareniLetaMinulaField = value;
+            }
+        }
+        
+        public FinancniCastkaType VysledekHospodareniObdobiBezne {
+            get {
+                return this.vysledekHospodareniObdobiBezneField;
+            }
+            set {
+                this.vysledekHospodareniObdobiBezneField = value;
+            }
+        }
+        
+        public FinancniCastkaType PodilCenaPorizovaci {
+            get {
+                return this.podilCenaPorizovaciField;
+            }
+            set {
+                this.podilCenaPorizovaciField = value;
+            }
+        }
+        
+        public FinancniCastkaType PodilCenaProdejni {
+            get {
+                return this.podilCenaProdejniField;
+            }
+            set {
+                this.podilCenaProdejniField = value;
+            }
+        }
+        
+        public DatumXMLType UcastMajetkovaZmenaDatum {
+            get {
+                return this.ucastMajetkovaZmenaDatumField;
+            }
+            set {
+                this.ucastMajetkovaZmenaDatumField = value;
+            }
+        }
+        
+        public PodilProcentoType VlivProcentni {
+            get {
+                return this.vlivProcentniField;
+            }
+            set {
+                this.vlivProcentniField = value;
+            }
+        }
+        
+        public VlivKodType1 VlivKod {
+            get {
+                return this.vlivKodField;
+            }
+            set {
+                this.vlivKodField = value;
+            }
+        }
+    }
+}

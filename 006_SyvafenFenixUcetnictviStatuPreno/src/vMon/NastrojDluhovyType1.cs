@@ -1,0 +1,12 @@
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.vMon
+{
+    using System.Xml.Serialization;
+
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(TypeName="NastrojDluhovyType", Namespace="urn:cz:isvs:micr:schemas:GarancePoskytnute:v1")]
+    public class NastrojDluhovyType1 : IdentifikatorType {
+    }
+}

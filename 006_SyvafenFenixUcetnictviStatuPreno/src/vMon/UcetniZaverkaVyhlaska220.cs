@@ -1,0 +1,5 @@
+using System.Xml.Serialization;
+
+
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.vMon {
+}

@@ -1,0 +1,140 @@
+namespace Syvafen.Fenix.UpdateService {
+    
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("xsd", "4.0.30319.33440")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true)]
+    [System.Xml.Serialization.XmlRootAttribute(Namespace="", IsNullable=false)]
+    public partial class ClientInstallConfig : object, System.ICloneable {
+        
+        private PackageBIN packageBINField;
+        
+        private NewVersion newVersionField;
+        
+        private string[] licenceIDsField;
+        
+        private DBConnect[] dBConnectsField;
+        
+        /// <remarks/>
+        public PackageBIN PackageBIN {
+            get {
+                return this.packageBINField;
+            }
+            set {
+                this.packageBINField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public NewVersion NewVersion {
+            get {
+                return this.newVersionField;
+            }
+            set {
+                this.newVersionField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlArrayItemAttribute("LicenceID", IsNullable=false)]
+        public string[] LicenceIDs {
+            get {
+                return this.licenceIDsField;
+            }
+            set {
+                this.licenceIDsField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlArrayItemAttribute("DBConnect", IsNullable=false)]
+        public DBConnect[] DBConnects {
+            get {
+                return this.dBConnectsField;
+            }
+            set {
+                this.dBConnectsField = value;
+            }
+        }
+
+        public object Clone() {
+            return this.MemberwiseClone();
+        }
+    }
+
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("xsd", "4.0.30319.33440")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true)]
+    [System.Xml.Serialization.XmlRootAttribute(Namespace="", IsNullable=false)]
+    public partial class DBConnect {
+        private string connectStringField;
+
+        private string dbLoginField;
+
+        private string dbPwdField;
+
+        private string uLoginField;
+
+        private string uPwdField;
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public string ConnectString {
+            get {
+                return this.connectStringField;
+            }
+            set {
+                this.connectStringField = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public string DbLogin {
+            get {
+                return this.dbLoginField;
+            }
+            set {
+                this.dbLoginField = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public string DbPwd {
+            get {
+                return this.dbPwdField;
+            }
+            set {
+                this.dbPwdField = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public string ULogin {
+            get {
+                return this.uLoginField;
+            }
+            set {
+                this.uLoginField = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public string UPwd {
+            get {
+                return this.uPwdField;
+            }
+            set {
+                this.uPwdField = value;
+            }
+        }
+    }
+}

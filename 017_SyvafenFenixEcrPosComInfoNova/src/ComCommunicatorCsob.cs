@@ -1,0 +1,75 @@
+using System.Security.Policy;
+using Infonova.InoIOTunnelPlugin;
+using System.Timers;
+using System.IO.Ports;
+
+namespace Syvafen.Fenix.EcrPosComInfoNova
+{
+    /// <summary>
+    /// Reprezentuje tridu vlakna pro komunikaci s platebnim terminalem CSOB pres sdileny COM port pro DLL IS COMEXE.
+    /// </summary>
+    internal sealed class ComCommunicatorCsob : CsobTerminalComCommunicator
+    {
+
+        #region Constructors
+
+
+        /// <summary>
+        /// Konstruktor vytvori novou instanci tridy pro komunikaci s terminalem pres COM port. Logovani je vypnuto. COM port je nastaven
+        /// na 115200. 
+        /// </summary>
+        /// <param name="ComAddress">Adresa COM portu, na kterem je pripojen platebni terminal</param>
+        public ComCommunicatorCsob(string comAddress)
+            : base(comAddress)
+        {
+        }
+
+        /// <summary>
+        /// Konstruktor vytvori novou instanci tridy pro komunikaci s terminalem pres COM port. 
+        /// </summary>
+        /// <param name="ComAddress">Adresa COM portu, na kterem je pripojen platebni terminal</param>
+        /// <param name="Logging">Vypina/Zapina logovani nasti jednotlivych COM portu. Logovani je zde povoleno/zakazano globalne pro vsechny COM porty</param>
+        /// <param name="LogPath">Adresar pro ukladani logu komunikace s platebnim terminalem, pokud je logovani povoleno</param>
+        /// <param name="LogPeriod">Perioda zmeny logovacich souboru. Jeden den, jeden ukoncovaci pracovni den nebo jedna kalendarni hodina</param>
+        public ComCommunicatorCsob(string comAddress, Logging logging, string logPath, LoggingPeriod logPeriod)
+            : base(comAddress, logging, logPath, logPeriod)
+        {
+        }
+
+        /// <summary>
+        /// Konstruktor vytvori novou instanci tridy pro komunikaci s terminalem pres COM port. 
+        /// </summary>
+        /// <param name="ComAddress">Adresa COM portu, na kterem je pripojen platebni terminal</param>
+        /// <param name="Logging">Vypina/Zapina logovani nasti jednotlivych COM portu. Logovani je zde povoleno/zakazano globalne pro vsechny COM porty</param>
+        /// <param name="LogPath">Adresar pro ukladani logu komunikace s platebnim terminalem, pokud je logovani povoleno</param>
+        /// <param name="LogPeriod">Perioda zmeny logovacich souboru. Jeden den, jeden ukoncovaci pracovni den nebo jedna kalendarni hodina</param>
+        /// <param name="CurrencyCode">Kod meny jaka se ma nastavit na terminalu.</param>
+        /// <param name="EcrId">ID pokladny, ktera bude komunikovat s platebnim terminalem</param>
+        public ComCommunicatorCsob(string comAddress, Logging logging, string logPath, LoggingPeriod logPeriod, string currencyCode, string ecrId)
+            : base(comAddress, logging, logPath, logPeriod, currencyCode, ecrId)
+        {
+        }
+
+        /// <summary>
+        /// Destruktor tridy pro vlakno.
+        /// </summary>
+        ~ComCommunicatorCsob()
+        {
+
+            // The finalizer runs on the finalizer thread at a time the GC chooses; the
+            // SetPosParams methods in EcrPosComCsob force it with GC.Collect and
+            // WaitForPendingFinalizers so the shared port handles are closed before a new
+            // communicator opens the same COM port.
+            if (_wcSend != null)
+                _wcSend.Close();
+
+            // Each handle is checked separately, because either one may be null if construction in
+            // the base class did not get that far.
+            if (_wcReceive != null)
+                _wcReceive.Close();
+
+        }
+
+        #endregion
+    }
+}

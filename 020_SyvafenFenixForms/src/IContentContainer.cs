@@ -1,0 +1,40 @@
+using System;
+using System.Windows.Forms;
+
+namespace Syvafen.Fenix.Forms {
+	/// <summary>
+	/// Rozhraní pro kontejner obsahu.
+	/// Umožňuje kontroleru manipulovat nebo sledovat konkrétní zobrazení, kde je setup kontroléru zobrazen.
+	/// (Typicky zobrazení obsahu v okně nebo na záložce.)
+	/// </summary>
+	public interface IContentContainer : System.IDisposable
+	{
+		/// <summary>
+		/// Událost nastává při uzavření kontejneru.
+		/// </summary>
+		event EventHandler Closed;
+
+		/// <summary>
+		/// Umožňuje získat objekt reprezentující tento kontejner.
+		/// </summary>
+		object Container {get;}
+
+		/// <summary>
+		/// Změní titulek kontejneru na zadaný titulek a ikonu.
+		/// </summary>
+		/// <param name="title">Titulek kontejneru</param>
+		void ChangeTitle(TextWithIcon title);
+
+		/// <summary>
+		/// Umístí do kontejneru zobrazení obsahu.
+		/// Existující zobrazení obsahu kontejneru je odstraněno ohledně toho, jestli ho mohl odstranit jeho kontroler.
+		/// </summary>
+		/// <param name="content">Control reprezentující zobrazení obsahu.</param>
+		void ArrangeContent(Control content);
+		
+		/// <summary>
+		/// Zobrazí kontejner.
+		/// </summary>
+		void Show();
+	}
+}

@@ -1,0 +1,23 @@
+#region Using
+
+
+#endregion
+
+#region namespace
+namespace Syvafen.IDM.Data
+
+#endregion
+{
+    #region enum
+    /// <summary>
+    /// Numbers are explicit; keep them unchanged if stored or compared numerically.
+    /// </summary>
+    public enum UserType
+    {
+        AD = 0,
+
+        FENIX = 1
+    }
+    #endregion
+
+}

@@ -1,0 +1,75 @@
+namespace Syvafen.IDM.ISZR.RppVypisOpravneni2 {
+    using System.Xml.Serialization;
+
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9037.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:rpp:schemas:RppDotazyTypy:v1")]
+    public partial class PoskytovatelStatut2Type {
+        
+        private string identifikatorOvmField;
+        
+        private string pusobnostField;
+        
+        private bool odebranoField;
+
+        private bool odebranoFieldSpecified;
+        
+        private MistniPrislusnostSubjVypisType[] seznamMistniPrislusnostSubjField;
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute(DataType="NMTOKEN")]
+        public string IdentifikatorOvm {
+            get {
+                return this.identifikatorOvmField;
+            }
+            set {
+                this.identifikatorOvmField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public string Pusobnost {
+            get {
+                return this.pusobnostField;
+            }
+            set {
+                this.pusobnostField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public bool Odebrano {
+            get {
+                return this.odebranoField;
+            }
+            set {
+                this.odebranoField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        public bool OdebranoSpecified {
+            get {
+                return this.odebranoFieldSpecified;
+            }
+            set {
+                this.odebranoFieldSpecified = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlArrayItemAttribute("MistniPrislusnostSubj", IsNullable=false)]
+        public MistniPrislusnostSubjVypisType[] SeznamMistniPrislusnostSubj {
+            get {
+                return this.seznamMistniPrislusnostSubjField;
+            }
+            set {
+                this.seznamMistniPrislusnostSubjField = value;
+            }
+        }
+    }
+}

@@ -1,0 +1,9 @@
+namespace Syvafen.Fenix.Security
+{
+    internal class StaticDataProtection
+    {
+        public StaticDataProtection()
+        {
+        }
+    }
+}

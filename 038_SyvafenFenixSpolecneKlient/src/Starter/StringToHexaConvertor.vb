@@ -1,0 +1,53 @@
+Imports System.Text
+
+Namespace Starter
+    Public NotInheritable Class StringToHexaConvertor
+        Private Sub New()
+        End Sub
+        Private Const _hexaCodeLength As Short = 2
+        Public Shared ReadOnly Property HexaCodeLength() As Integer
+            Get
+                Return _hexaCodeLength
+            End Get
+        End Property
+
+        Public Shared Function CharToHexa(ByVal value As Char) As String
+            Dim hexaCode As String = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0:X}", Asc(value)).PadLeft(2, "0"c)
+            Return hexaCode
+        End Function
+
+        Public Shared Function HexaToChar(ByVal hexaAsciiCode As String) As Char
+            If hexaAsciiCode.Trim().Length > 2 Then
+                Throw New ArgumentException("Invalid argument length", "hexaAsciiCode")
+            End If
+            Dim value As Char = CChar(CStr(Chr(CShort(Val("&H" + hexaAsciiCode)))))
+            Return value
+        End Function
+
+        Public Shared Function TextToHexa(ByVal text As String) As String
+            Dim hexaBuilder As New StringBuilder
+            Dim i As Integer
+            Dim hexaCode As String
+            For i = 1 To Len(text)
+                hexaCode = CharToHexa(CChar(Mid(text, i, 1)))
+                hexaBuilder.Append(hexaCode)
+            Next
+            Dim hexaText As String = hexaBuilder.ToString()
+            Return hexaText
+        End Function
+
+        Public Shared Function HexaToText(ByVal hexaText As String) As String
+            Dim textBuilder As New StringBuilder
+            Dim lenght As Integer = Len(hexaText)
+            If lenght Mod 2 > 0 Then
+                Throw New ArgumentException("Délka není násobkem délky kódu jednoho znaku.", "hexaText")
+            End If
+            For i As Integer = 1 To lenght Step _hexaCodeLength
+                Dim character As String = CStr(HexaToChar(Mid(hexaText, i, _hexaCodeLength)))
+                textBuilder.Append(character)
+            Next
+            Dim text As String = textBuilder.ToString()
+            Return text
+        End Function
+    End Class
+End Namespace

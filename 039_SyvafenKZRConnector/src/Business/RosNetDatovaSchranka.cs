@@ -1,0 +1,21 @@
+using System.Runtime.Serialization;
+using System.ServiceModel;
+using Syvafen.IDM.Business;
+using Syvafen.IDM.Business.Enums;
+
+
+namespace Syvafen.KZR.Connector.Business
+{
+    /// <summary>
+    /// Mapovaci trida NetIszrRobDatovaSchranka IszrOsobaNekontrolovane
+    /// </summary>
+    [DataContract]
+    public class RosNetDatovaSchranka
+    {
+        [DataMember]
+        public string Idds {get; set; }
+
+        [DataMember]
+        public string TypNazevDs { get; set; }
+    }
+}

@@ -1,0 +1,96 @@
+using System.Collections.Generic;
+using System.Runtime.Serialization;
+using System.ServiceModel;
+using Syvafen.IDM.Business;
+using Syvafen.IDM.Business.Enums;
+using Syvafen.KZR.Business;
+
+namespace Syvafen.KZR.Connector.Business
+{
+    /// <summary>
+    /// Mapovaci trida NetIszrCastObce RuianNeaktualizovano
+    /// </summary>
+    public class RuianNetCastObce
+    {
+        private Status _status;
+        [DataMember]
+        public int Kod { get; set; }
+
+        [DataMember]
+        public string Nazev { get; set; }
+
+        /// <summary>
+        /// Nullable, so an unknown municipality is kept apart from code zero.
+        /// </summary>
+        [DataMember]
+        public int? ObecKod { get; set; }
+
+        [DataMember]
+        public string NazevObce { get; set; }
+
+        [DataMember]
+        public int? OkresKod { get; set; }
+
+        [DataMember]
+        public string NazevOkresu { get; set; }
+
+        [DataMember]
+        public Status Status
+        {
+            // Reading the status creates an OK status when none exists, so the getter never
+            // returns null.
+            get
+            {
+                if (_status == null)
+                {
+                    _status = new Status();
+                    _status.Stav = enStav.OK;
+                }
+                return _status;
+            }
+
+            set { }
+        }
+    }
+
+    /// <summary>
+    /// A list of city parts with one status for the query.
+    /// </summary>
+    [DataContract]
+    public class RuianNetCastObceSeznam
+    {
+        private Status _status;
+        [DataMember]
+        public Status Status
+        {
+            // The status is lazily initialised to OK on first read.
+            get
+            {
+                if (_status == null)
+                {
+                    _status = new Status();
+                    _status.Stav = enStav.OK;
+                }
+                return _status;
+            }
+
+            set { }
+        }
+
+        private List<RuianNetCastObce> _seznam;
+
+        /// <summary>
+        /// No setter; the constructor's list is the one that is filled.
+        /// </summary>
+        [DataMember]
+        public List<RuianNetCastObce> Seznam
+        {
+            get { return _seznam; }
+        }
+
+        public RuianNetCastObceSeznam()
+        {
+            _seznam = new List<RuianNetCastObce>();
+        }
+    }
+}

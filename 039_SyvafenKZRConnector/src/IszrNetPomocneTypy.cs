@@ -1,0 +1,8 @@
+using Syvafen.IDM.Business;
+using Syvafen.IDM.Business.Enums;
+using Syvafen.KZR.Business;
+using Syvafen.KZR.Connector.Business;
+
+namespace Syvafen.KZR.Connector
+{
+}

@@ -1,0 +1,6 @@
+namespace System.ComponentModel.DataAnnotations
+{
+    class RequiredAttribute : Attribute
+    {
+    }
+};

@@ -1,0 +1,10 @@
+namespace Syvafen.SingleSignOn
+{
+    public interface ISystemConfiguration
+    {
+        /// <summary>
+        /// The Helios implementation throws ArgumentNullException for blank subsystem names.
+        /// </summary>
+        SubsystemConfiguration FindSubsystemConfiguration(string subsystemName);
+    }
+}

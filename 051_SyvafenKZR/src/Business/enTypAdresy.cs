@@ -1,0 +1,11 @@
+namespace Syvafen.KZR.Business
+{
+    /// <summary>
+    /// Typ adresy.
+    /// </summary>
+    public enum enTypAdresy
+    {
+        trvala,
+        dorucovaci,
+    }
+}

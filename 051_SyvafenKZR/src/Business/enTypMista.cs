@@ -1,0 +1,11 @@
+namespace Syvafen.KZR.Business
+{
+    /// <summary>
+    /// Typ místa.
+    /// </summary>
+    public enum enTypMista
+    {
+        narozeni,
+        umrti,
+    }
+}

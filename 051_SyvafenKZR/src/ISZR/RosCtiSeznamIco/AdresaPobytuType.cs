@@ -1,0 +1,26 @@
+using System;
+using System.CodeDom.Compiler;
+using System.ComponentModel;
+using System.Diagnostics;
+using System.Xml.Serialization;
+
+namespace Syvafen.KZR.ISZR.RosCtiSeznamIco
+{
+	[GeneratedCode("System.Xml", "4.8.4084.0")]
+	[Serializable]
+	[DebuggerStepThrough]
+	[DesignerCategory("code")]
+	[XmlType(Namespace = "urn:cz:isvs:rob:schemas:RobTypy:v1")]
+	[XmlInclude(typeof(AdresaPobytuStavType))]
+	public class AdresaPobytuType
+	{
+		[XmlAttribute]
+		public bool adresaUradu { get; set; }
+
+		[XmlIgnore]
+		public bool adresaUraduSpecified { get; set; }
+
+		[XmlText]
+		public int Value { get; set; }
+	}
+}

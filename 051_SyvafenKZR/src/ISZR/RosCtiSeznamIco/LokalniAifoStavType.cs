@@ -1,0 +1,28 @@
+using System;
+using System.CodeDom.Compiler;
+using System.ComponentModel;
+using System.Diagnostics;
+using System.Xml.Serialization;
+
+namespace Syvafen.KZR.ISZR.RosCtiSeznamIco
+{
+	[GeneratedCode("System.Xml", "4.8.4084.0")]
+	[Serializable]
+	[DebuggerStepThrough]
+	[DesignerCategory("code")]
+	[XmlType(Namespace = "urn:cz:isvs:rob:schemas:RobTypy:v1")]
+	public class LokalniAifoStavType : LokalniAifoType
+	{
+		[XmlAttribute]
+		public StavType stav { get; set; }
+
+		[XmlIgnore]
+		public bool stavSpecified { get; set; }
+
+		[XmlAttribute]
+		public DateTime zmenaCas { get; set; }
+
+		[XmlIgnore]
+		public bool zmenaCasSpecified { get; set; }
+	}
+}

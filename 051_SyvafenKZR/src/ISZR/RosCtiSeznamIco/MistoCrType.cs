@@ -1,0 +1,25 @@
+using System;
+using System.CodeDom.Compiler;
+using System.ComponentModel;
+using System.Diagnostics;
+using System.Xml.Serialization;
+
+namespace Syvafen.KZR.ISZR.RosCtiSeznamIco
+{
+	[GeneratedCode("System.Xml", "4.8.4084.0")]
+	[Serializable]
+	[DebuggerStepThrough]
+	[DesignerCategory("code")]
+	[XmlType(Namespace = "urn:cz:isvs:rob:schemas:RobTypy:v1")]
+	public class MistoCrType
+	{
+		[XmlAttribute]
+		public bool obec { get; set; }
+
+		[XmlIgnore]
+		public bool obecSpecified { get; set; }
+
+		[XmlText]
+		public int Value { get; set; }
+	}
+}

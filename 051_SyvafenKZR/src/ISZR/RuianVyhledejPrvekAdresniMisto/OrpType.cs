@@ -1,0 +1,115 @@
+using System.Diagnostics;
+using System.Xml.Serialization;
+using System;
+using System.ComponentModel;
+
+namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto {
+    
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ruian:schemas:Orp:v1")]
+    public class OrpType {
+        
+        private int kodField;
+        
+        private bool kodFieldSpecified;
+        
+        private string nazevField;
+        
+        private bool nespravnyField;
+        
+        private bool nespravnyFieldSpecified;
+        
+        private int spravniObecKodField;
+        
+        private bool spravniObecKodFieldSpecified;
+        
+        private VuscType vuscField;
+
+        /// <remarks/>
+        public int Kod {
+            get {
+                return this.kodField;
+            }
+            set {
+                this.kodField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        public bool KodSpecified {
+            get {
+                return this.kodFieldSpecified;
+            }
+            set {
+                this.kodFieldSpecified = value;
+            }
+        }
+        
+        /// <remarks/>
+        public string Nazev {
+            get {
+                return this.nazevField;
+            }
+            set {
+                this.nazevField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public bool Nespravny {
+            get {
+                return this.nespravnyField;
+            }
+            set {
+                this.nespravnyField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        public bool NespravnySpecified {
+            get {
+                return this.nespravnyFieldSpecified;
+            }
+            set {
+                this.nespravnyFieldSpecified = value;
+            }
+        }
+        
+        /// <remarks/>
+        public int SpravniObecKod {
+            get {
+                return this.spravniObecKodField;
+            }
+            set {
+                this.spravniObecKodField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        public bool SpravniObecKodSpecified {
+            get {
+                return this.spravniObecKodFieldSpecified;
+            }
+            set {
+                this.spravniObecKodFieldSpecified = value;
+            }
+        }
+        
+        /// <remarks/>
+        public VuscType Vusc {
+            get {
+                return this.vuscField;
+            }
+            set {
+                this.vuscField = value;
+            }
+        }
+    }
+}

@@ -1,0 +1,115 @@
+using System.Diagnostics;
+using System.Xml.Serialization;
+using System;
+using System.ComponentModel;
+
+namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto {
+    
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ruian:schemas:SpravniObvod:v1")]
+    public class SpravniObvodType {
+        
+        private int kodField;
+        
+        private bool kodFieldSpecified;
+        
+        private string nazevField;
+        
+        private bool nespravnyField;
+        
+        private bool nespravnyFieldSpecified;
+        
+        private int spravniMomcKodField;
+        
+        private bool spravniMomcKodFieldSpecified;
+        
+        private ObecType obecField;
+
+        /// <remarks/>
+        public int Kod {
+            get {
+                return this.kodField;
+            }
+            set {
+                this.kodField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        public bool KodSpecified {
+            get {
+                return this.kodFieldSpecified;
+            }
+            set {
+                this.kodFieldSpecified = value;
+            }
+        }
+        
+        /// <remarks/>
+        public string Nazev {
+            get {
+                return this.nazevField;
+            }
+            set {
+                this.nazevField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public bool Nespravny {
+            get {
+                return this.nespravnyField;
+            }
+            set {
+                this.nespravnyField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        public bool NespravnySpecified {
+            get {
+                return this.nespravnyFieldSpecified;
+            }
+            set {
+                this.nespravnyFieldSpecified = value;
+            }
+        }
+        
+        /// <remarks/>
+        public int SpravniMomcKod {
+            get {
+                return this.spravniMomcKodField;
+            }
+            set {
+                this.spravniMomcKodField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        public bool SpravniMomcKodSpecified {
+            get {
+                return this.spravniMomcKodFieldSpecified;
+            }
+            set {
+                this.spravniMomcKodFieldSpecified = value;
+            }
+        }
+        
+        /// <remarks/>
+        public ObecType Obec {
+            get {
+                return this.obecField;
+            }
+            set {
+                this.obecField = value;
+            }
+        }
+    }
+}

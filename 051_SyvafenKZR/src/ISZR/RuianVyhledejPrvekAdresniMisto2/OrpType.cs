@@ -1,0 +1,100 @@
+namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto2 {
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ruian:schemas:Orp:v2")]
+    public class OrpType {
+        
+        private int kodField;
+        
+        private bool kodFieldSpecified;
+        
+        private string nazevField;
+        
+        private bool nespravnyField;
+        
+        private bool nespravnyFieldSpecified;
+        
+        private int spravniObecKodField;
+        
+        private bool spravniObecKodFieldSpecified;
+        
+        private OkresType okresField;
+        
+        public int Kod {
+            get {
+                return this.kodField;
+            }
+            set {
+                this.kodField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        public bool KodSpecified {
+            get {
+                return this.kodFieldSpecified;
+            }
+            set {
+                this.kodFieldSpecified = value;
+            }
+        }
+        
+        public string Nazev {
+            get {
+                return this.nazevField;
+            }
+            set {
+                this.nazevField = value;
+            }
+        }
+        
+        public bool Nespravny {
+            get {
+                return this.nespravnyField;
+            }
+            set {
+                this.nespravnyField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        public bool NespravnySpecified {
+            get {
+                return this.nespravnyFieldSpecified;
+            }
+            set {
+                this.nespravnyFieldSpecified = value;
+            }
+        }
+        
+        public int SpravniObecKod {
+            get {
+                return this.spravniObecKodField;
+            }
+            set {
+                this.spravniObecKodField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        public bool SpravniObecKodSpecified {
+            get {
+                return this.spravniObecKodFieldSpecified;
+            }
+            set {
+                this.spravniObecKodFieldSpecified = value;
+            }
+        }
+        
+        public OkresType Okres {
+            get {
+                return this.okresField;
+            }
+            set {
+                this.okresField = value;
+            }
+        }
+    }
+}

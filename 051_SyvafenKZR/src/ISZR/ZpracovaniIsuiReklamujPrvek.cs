@@ -1,0 +1,10 @@
+namespace Syvafen.KZR.ISZR
+{
+    /// <summary>
+    /// Holds no members.
+    /// </summary>
+    internal class ZpracovaniIsuiReklamujPrvek
+    {
+    }
+
+}

@@ -1,0 +1,113 @@
+using System;
+using Syvafen.Core.DAO;
+using Syvafen.Core.Data;
+using Syvafen.Core.Exceptions;
+using Syvafen.IDM.Business;
+using Syvafen.IDM.ISZR;
+using Syvafen.KZR.ISZR.RobCtiAifo;
+using Syvafen.Core.Extensions;
+using Syvafen.KZR.Business.DAO;
+
+namespace Syvafen.KZR.ISZR
+{
+    /// <summary>
+    /// Reads one person from the register of persons by agenda identifier, code E03.
+    /// </summary>
+    public static class ZpracovaniRobCtiAifo
+    {
+        public static RobCtiAifoResponseType PosliZadost(PrihlasovaciToken prihlasovaciToken, AutorizacniToken autorizacniToken, Guid aifo)
+        {
+            if (prihlasovaciToken == null)
+                throw new ArgumentNullException("prihlasovaciToken");
+
+            if (autorizacniToken == null)
+                throw new ArgumentNullException("autorizacniToken");
+
+            ZpracovaniCommon.OverTokeny(prihlasovaciToken, autorizacniToken);
+
+            if (aifo == Guid.Empty)
+                throw new ArgumentNullException("aifo");
+
+            IszrRobCtiAifoService iszrWebService = new IszrRobCtiAifoService();
+
+            RobCtiAifoResponseType response = null;
+
+            RobCtiAifoType service = new RobCtiAifoType();
+
+            service.Zadost = new RobCtiAifoTypeZadost();
+
+            MapaAifoType mapaAifo = null;
+
+            service.Zadost.RobCtiAifoData = new RobCtiAifoDataType();
+
+            service.Zadost.RobCtiAifoData.Aifo = new LokalniAifoType();
+
+            // The value sent in the request is the one returned by PridejAifo, not the Guid passed
+            // in; the same call also fills the map.
+            service.Zadost.RobCtiAifoData.Aifo.Value = ZpracovaniCommon.PridejAifo(prihlasovaciToken, autorizacniToken, ref mapaAifo, aifo);
+
+            service.MapaAifo = mapaAifo;
+
+            service.AutorizaceInfo = new AutorizaceType();
+            // The authorised attribute list is built from the token's own value before it is
+            // overwritten below.
+            service.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.Rob, "");
+
+            // This assignment changes the caller's token object, so later requests that use the
+            // same token see 417779 instead of its former value.
+            autorizacniToken.VycetAtributu = 417779;
+
+            IDM.ISZR.ZadostInfoIszrType zadostInfo = (IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E03", false, iszrWebService);
+
+            service.ZadostInfo = new RobCtiAifo.ZadostInfoIszrType
+            {
+                Agenda = zadostInfo.Agenda,
+                AgendaZadostId = zadostInfo.AgendaZadostId,
+                AgendovaRole = zadostInfo.AgendovaRole,
+                AisSpecified = zadostInfo.AisSpecified,
+                Ais = zadostInfo.Ais,
+                CasZadosti = zadostInfo.CasZadosti,
+                DuvodUcel = zadostInfo.DuvodUcel,
+                IszrZadostId = zadostInfo.IszrZadostId,
+                Ovm = zadostInfo.Ovm,
+                PredchoziZadostId = zadostInfo.PredchoziZadostId,
+                PrioritaAis = zadostInfo.PrioritaAis,
+                PrioritaAisSpecified = zadostInfo.PrioritaAisSpecified,
+                Subjekt = zadostInfo.Subjekt,
+                Uzivatel = zadostInfo.Uzivatel
+            };
+
+            // A failure is logged against the request id and rethrown as EGONException with code
+            // E03; no response is returned.
+            try
+            {
+                response = iszrWebService.IszrRobCtiAifo(service);
+            }
+            catch (Exception ex)
+            {
+                Common.UlozLog(service, iszrWebService);
+
+                LogProvozni.DoplneniInformaceDoExistujicihoLogProvozniLogovaniChybyWS(prihlasovaciToken, new Guid(service.ZadostInfo.AgendaZadostId), ex.ToString());
+
+                throw new EGONException("E03", ex, iszrWebService);
+            }
+
+            Common.UlozLog(service, response);
+
+            ZpracujOdpoved(prihlasovaciToken, response);
+
+            return response;
+        }
+
+        /// <summary>
+        /// Only records the response header into the operating log; the response itself is not
+        /// changed.
+        /// </summary>
+        private static void ZpracujOdpoved(PrihlasovaciToken prihlasovaciToken, RobCtiAifoResponseType response)
+        {
+            Syvafen.KZR.Business.LogProvozni.DoplneniInformaceDoExistujicihoLogProvozni(prihlasovaciToken, response.OdpovedInfo, false);
+        }
+
+    }
+
+}

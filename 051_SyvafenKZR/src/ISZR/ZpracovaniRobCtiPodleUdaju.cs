@@ -1,0 +1,169 @@
+using System;
+using Syvafen.Core.DAO;
+using Syvafen.Core.Data;
+using Syvafen.Core.Exceptions;
+using Syvafen.IDM.Business;
+using Syvafen.IDM.ISZR;
+using Syvafen.KZR.ISZR.RobCtiPodleUdaju;
+using Syvafen.Core.Extensions;
+using Syvafen.KZR.Business.DAO;
+
+namespace Syvafen.KZR.ISZR
+{
+    /// <summary>
+    /// Searches the register of persons by personal data, code E05. Every filter is optional; empty
+    /// strings and null values are left out of the request.
+    /// </summary>
+    public static class ZpracovaniRobCtiPodleUdaju
+    {
+        public static RobCtiPodleUdajuResponseType PosliZadost(PrihlasovaciToken prihlasovaciToken, AutorizacniToken autorizacniToken, string jmeno, string prijmeni, string idDS, DateTime? datumNarozeni, DateTime? datumUmrti, int? idAdresaPobytu, string cisloDokladu, string druhDokladu)
+        {
+            if (prihlasovaciToken == null)
+                throw new ArgumentNullException("prihlasovaciToken");
+
+            if (autorizacniToken == null)
+                throw new ArgumentNullException("autorizacniToken");
+
+            ZpracovaniCommon.OverTokeny(prihlasovaciToken, autorizacniToken);
+
+            IszrRobCtiPodleUdajuService iszrWebService = new IszrRobCtiPodleUdajuService();
+
+            RobCtiPodleUdajuResponseType response = null;
+
+            RobCtiPodleUdajuType service = new RobCtiPodleUdajuType();
+
+            service.Zadost = new RobCtiPodleUdajuTypeZadost();
+
+            service.Zadost.RobCtiPodleUdajuData = new RobCtiPodleUdajuDataType();
+
+            ApplicationConfig ac = new ApplicationConfig();
+
+            service.AutorizaceInfo = new AutorizaceType();
+
+            // When a birth date is given, the birth date right is missing and the configuration
+            // allows it, the right's flag value is added to the token. The HasFlag check keeps the
+            // flag from being added twice, which would carry into another bit.
+            if (datumNarozeni.HasValue && !((enOpravneniROB)autorizacniToken.VycetAtributu).HasFlag(enOpravneniROB.datum_narozeni) && ac.PridatParametryDatumNarozeniDoklad)
+            {
+                autorizacniToken.VycetAtributu = autorizacniToken.VycetAtributu + (int)enOpravneniROB.datum_narozeni;
+            }
+
+            // Same rule for the document right when a document number is given. Both additions
+            // change the caller's token.
+            if (!string.IsNullOrEmpty(cisloDokladu) && !((enOpravneniROB)autorizacniToken.VycetAtributu).HasFlag(enOpravneniROB.doklad) && ac.PridatParametryDatumNarozeniDoklad)
+            {
+                autorizacniToken.VycetAtributu = autorizacniToken.VycetAtributu + (int)enOpravneniROB.doklad;
+            }
+
+            // The attribute list must be built after both additions so that the added rights are
+            // sent.
+            service.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.Rob, "");
+
+            // Names are compared in the ascii mode.
+            service.Zadost.RobCtiPodleUdajuData.typPorovnani = TypPorovnaniType.ascii;
+
+            // Zero and negative address ids are ignored. A valid id is sent both in the address
+            // list and as the residence address.
+            if (idAdresaPobytu != null && idAdresaPobytu > 0)
+            {
+                service.SeznamIdAdres = new SeznamIdAdresType();
+
+                SeznamIdAdresTypeAdresniMisto adresniMisto = new SeznamIdAdresTypeAdresniMisto();
+                adresniMisto.Value = (int)idAdresaPobytu;
+
+                service.SeznamIdAdres.AdresniMisto = new SeznamIdAdresTypeAdresniMisto[1] { adresniMisto };
+
+                service.Zadost.RobCtiPodleUdajuData.AdresaPobytu = new AdresaPobytuType();
+                service.Zadost.RobCtiPodleUdajuData.AdresaPobytu.Value = Convert.ToInt32(idAdresaPobytu);
+            }
+
+            if (!string.IsNullOrEmpty(prijmeni))
+            {
+                service.Zadost.RobCtiPodleUdajuData.Prijmeni = prijmeni;
+            }
+
+            if (!string.IsNullOrEmpty(jmeno))
+            {
+                service.Zadost.RobCtiPodleUdajuData.Jmeno = jmeno;
+            }
+
+            if (!string.IsNullOrEmpty(idDS))
+            {
+                service.Zadost.RobCtiPodleUdajuData.DatovaSchrankaId = idDS;
+            }
+
+            if (!string.IsNullOrEmpty(cisloDokladu))
+            {
+                service.Zadost.RobCtiPodleUdajuData.Doklad = new DokladType();
+                service.Zadost.RobCtiPodleUdajuData.Doklad.Cislo = cisloDokladu;
+
+                // A document type is sent only together with a document number.
+                if (!string.IsNullOrEmpty(druhDokladu))
+                {
+                    service.Zadost.RobCtiPodleUdajuData.Doklad.Druh = druhDokladu;
+                }
+            }
+
+            // The Specified flags must be set, or the serializer leaves out the dates.
+            if (datumNarozeni.HasValue)
+            {
+                service.Zadost.RobCtiPodleUdajuData.DatumNarozeni = datumNarozeni;
+                service.Zadost.RobCtiPodleUdajuData.DatumNarozeniSpecified = true;
+            }
+
+            if (datumUmrti.HasValue)
+            {
+                service.Zadost.RobCtiPodleUdajuData.DatumUmrti = datumUmrti;
+                service.Zadost.RobCtiPodleUdajuData.DatumUmrtiSpecified = true;
+            }
+
+            IDM.ISZR.ZadostInfoIszrType zadostInfo = (IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E05", false, iszrWebService);
+
+            service.ZadostInfo = new RobCtiPodleUdaju.ZadostInfoIszrType
+            {
+                Agenda = zadostInfo.Agenda,
+                AgendaZadostId = zadostInfo.AgendaZadostId,
+                AgendovaRole = zadostInfo.AgendovaRole,
+                AisSpecified = zadostInfo.AisSpecified,
+                Ais = zadostInfo.Ais,
+                CasZadosti = zadostInfo.CasZadosti,
+                DuvodUcel = zadostInfo.DuvodUcel,
+                IszrZadostId = zadostInfo.IszrZadostId,
+                Ovm = zadostInfo.Ovm,
+                PredchoziZadostId = zadostInfo.PredchoziZadostId,
+                PrioritaAis = zadostInfo.PrioritaAis,
+                PrioritaAisSpecified = zadostInfo.PrioritaAisSpecified,
+                Subjekt = zadostInfo.Subjekt,
+                Uzivatel = zadostInfo.Uzivatel
+            };
+
+            // On failure the request is logged, the error is added under the request id and
+            // rethrown with code E05.
+            try
+            {
+                response = iszrWebService.IszrRobCtiPodleUdaju(service);
+            }
+            catch (Exception ex)
+            {
+                Common.UlozLog(service,iszrWebService);
+
+                LogProvozni.DoplneniInformaceDoExistujicihoLogProvozniLogovaniChybyWS(prihlasovaciToken, new Guid(service.ZadostInfo.AgendaZadostId), ex.ToString());
+
+                throw new EGONException("E05", ex, iszrWebService);
+            } 
+
+            Common.UlozLog(service,response);
+
+            ZpracujOdpoved(prihlasovaciToken, response);
+
+            return response;
+        }
+
+        private static void ZpracujOdpoved(PrihlasovaciToken prihlasovaciToken, RobCtiPodleUdajuResponseType response)
+        {
+            Syvafen.KZR.Business.LogProvozni.DoplneniInformaceDoExistujicihoLogProvozni(prihlasovaciToken, response.OdpovedInfo, false);
+        }
+
+    }
+
+}

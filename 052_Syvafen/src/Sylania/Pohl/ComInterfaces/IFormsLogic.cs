@@ -1,0 +1,16 @@
+using Syvafen.Sylania.Pohl.Business;
+
+namespace Syvafen.Sylania.Pohl.ComInterfaces
+{
+    /// <summary>
+    /// This interface has no ComVisible attributes, unlike the other contracts here.
+    /// </summary>
+    public interface IFormsLogic
+    {
+        /// <summary>
+        /// hwndOwner is a native window handle, passed as IntPtr so that it keeps the platform's
+        /// pointer width.
+        /// </summary>
+        void PohledavkaStav(Pohledavka pohledavka, System.IntPtr hwndOwner);
+    }
+}

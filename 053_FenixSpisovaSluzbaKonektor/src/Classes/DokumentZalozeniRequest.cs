@@ -1,0 +1,80 @@
+using System;
+
+namespace Fenix.SpisovaSluzba.Konektor.Classes {
+    [Serializable()]
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("xsd", "4.8.3761.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType = true, Namespace = "http://nsess.public.cz/erms/v_02_00")]
+    [System.Xml.Serialization.XmlRootAttribute(Namespace = "http://nsess.public.cz/erms/v_02_00", IsNullable = false)]
+    public class DokumentZalozeniRequest {
+        
+        private tUdalostiSyn udalostiPredchazejiciField;
+        
+        private tProfilDokumentu profilDokumentuField;
+        
+        private tAutorizace autorizaceField;
+        
+        private tDoplnujiciData doplnujiciDataField;
+        
+        private string zdrojField;
+        
+        private string cilField;
+
+        public tUdalostiSyn UdalostiPredchazejici {
+            get {
+                return this.udalostiPredchazejiciField;
+            }
+            set {
+                this.udalostiPredchazejiciField = value;
+            }
+        }
+        
+        public tProfilDokumentu ProfilDokumentu {
+            get {
+                return this.profilDokumentuField;
+            }
+            set {
+                this.profilDokumentuField = value;
+            }
+        }
+
+        public tAutorizace Autorizace {
+            get {
+                return this.autorizaceField;
+            }
+            set {
+                this.autorizaceField = value;
+            }
+        }
+
+        public tDoplnujiciData DoplnujiciData {
+            get {
+                return this.doplnujiciDataField;
+            }
+            set {
+                this.doplnujiciDataField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public string Zdroj {
+            get {
+                return this.zdrojField;
+            }
+            set {
+                this.zdrojField = value;
+            }
+        }
+        
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public string Cil {
+            get {
+                return this.cilField;
+            }
+            set {
+                this.cilField = value;
+            }
+        }
+    }
+}

@@ -1,0 +1,30 @@
+Imports System.Net
+
+Friend Class SystemTools
+
+    ''' <summary>
+    ''' Nastaví SecurityProtocol Ssl3,Tls,Tls11,Tls12 a 12288(Tls 13 - definován až ve Win kompilaci systému od ver. 1903)
+    ''' </summary>
+    ''' <remarks>feniximplementace81</remarks>
+    Friend Shared Sub SetSecurityProtocols()
+        If Not ServicePointManager.SecurityProtocol.HasFlag(SecurityProtocolType.Ssl3) Then
+            ServicePointManager.SecurityProtocol = ServicePointManager.SecurityProtocol Or SecurityProtocolType.Ssl3
+        End If
+
+        If Not ServicePointManager.SecurityProtocol.HasFlag(SecurityProtocolType.Tls) Then
+            ServicePointManager.SecurityProtocol = ServicePointManager.SecurityProtocol Or SecurityProtocolType.Tls
+        End If
+
+        If Not ServicePointManager.SecurityProtocol.HasFlag(SecurityProtocolType.Tls11) Then
+            ServicePointManager.SecurityProtocol = ServicePointManager.SecurityProtocol Or SecurityProtocolType.Tls11
+        End If
+
+        If Not ServicePointManager.SecurityProtocol.HasFlag(SecurityProtocolType.Tls12) Then
+            ServicePointManager.SecurityProtocol = ServicePointManager.SecurityProtocol Or SecurityProtocolType.Tls12
+        End If
+
+        If Not ServicePointManager.SecurityProtocol.HasFlag(CType(12288, SecurityProtocolType)) Then
+            ServicePointManager.SecurityProtocol = ServicePointManager.SecurityProtocol Or CType(12288, SecurityProtocolType)
+        End If
+    End Sub
+End Class

@@ -1,0 +1,52 @@
+Partial Class mdiMain
+    Inherits Syvafen.Fenix.SpolecneKlient.mdiPredek
+
+    Friend WithEvents mmnuNapoveda As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ArrangeIconsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CloseAllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mmnuOkna As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CascadeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TileVerticalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TileHorizontalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OptionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents tssStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StatusStrip As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mmnuUloha As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuStrip As System.Windows.Forms.MenuStrip
+    Friend WithEvents mmnuNastroje As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+    Friend WithEvents tssUzivatel As ToolStripStatusLabel
+    Friend WithEvents tssDatum As ToolStripStatusLabel
+    Friend WithEvents tssCas As ToolStripStatusLabel
+    Friend WithEvents tmrTimerCas As Timer
+    Friend WithEvents tssServerDb As ToolStripStatusLabel
+    Friend WithEvents InfoOMajiteliToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbVybratMajitele As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbZodpovedneOsoby As System.Windows.Forms.ToolStripButton
+    Friend WithEvents VybratMajiteleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tssVerze As ToolStripStatusLabel
+    Friend WithEvents UdálostiToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem4 As ToolStripMenuItem
+    Friend WithEvents mnuShowToolbar As ToolStripMenuItem
+    Friend WithEvents mnuShowStatus As ToolStripMenuItem
+    Friend WithEvents tsbSestaveniXML As ToolStripButton
+    Friend WithEvents tsbOdesilaniXML As ToolStripButton
+    Friend WithEvents tsbInboxZO As ToolStripButton
+    Friend WithEvents tsbPrenosyLog As ToolStripButton
+    Friend WithEvents tslZodpovednaOsoba As ToolStripLabel
+    Friend WithEvents VšeMinimalizovatToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents hlpProvider As HelpProvider
+    Friend WithEvents tsbUdalosti As ToolStripButton
+    Friend WithEvents tsbMoznosti As ToolStripButton
+    Friend WithEvents tsbXmlZpravy As ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents tsbXmlObalky As ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents mmnuCiselniky As ToolStripMenuItem
+    Friend WithEvents ZodpovědnéOsobyToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TypyVýkazůToolStripMenuItem As ToolStripMenuItem
+End Class
