@@ -10,7 +10,7 @@ namespace Syvafen.ZipTools
         public static FileInfo ZIPDecompress(FileInfo soubor)
         {
             FileInfo vystup;
-            string adresar = Environment.GetEnvironmentVariable("temp") + "\\KZR";
+            string adresar = (Environment.GetEnvironmentVariable("temp") ?? Path.GetTempPath()) + "\\KZR";
 
             // Strips the extension: "data.zip" becomes "data".
             string nazev = soubor.Name.Remove(soubor.Name.Length - soubor.Extension.Length);

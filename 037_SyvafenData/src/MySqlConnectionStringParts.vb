@@ -22,6 +22,6 @@ Public Class MySqlConnectionStringParts
 	End Function
 
 	Public Sub New()
-		MyBase.New(SupportedDatabases.Oracle)
+		MyBase.New(SupportedDatabases.MySql)
 	End Sub
 End Class
