@@ -674,7 +674,8 @@ namespace Syvafen.Fenix.eMatKM
             // NACTENI SETTINGU
             var settings = new System.Xml.XmlReaderSettings();
             settings.ValidationType = System.Xml.ValidationType.Schema;
-            settings.Schemas.Add("http://www.w3.org/2001/XMLSchema", pathAndNameXSD);
+            // null takes the schema's own target namespace; the book is written in no namespace.
+            settings.Schemas.Add(null, pathAndNameXSD);
             settings.ValidationFlags |= System.Xml.Schema.XmlSchemaValidationFlags.ProcessInlineSchema;
             settings.ValidationEventHandler += ValidationCallBack;
 

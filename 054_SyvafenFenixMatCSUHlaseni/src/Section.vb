@@ -11,7 +11,6 @@ Imports System.Xml.Serialization
 <System.Diagnostics.DebuggerStepThroughAttribute()> _
 <System.ComponentModel.DesignerCategoryAttribute("code")> _
 <Microsoft.VisualBasic.ComClass("8C069A0A-5CAB-4d1b-8B10-C09B57706C8F", "B27B63B9-6BC2-45fd-8064-7B1A55F0ED26", "8B96DCAE-24D9-4e2f-B6F5-C9F9D87FCC12")> _
-<System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None)> _
 Public Class Section
 
     ''' <summary>

@@ -5,7 +5,6 @@ Option Explicit On
 System.Diagnostics.DebuggerStepThrough(),  _
 System.ComponentModel.DesignerCategory("code"),  _
 Microsoft.VisualBasic.ComClass(Sender.ClassId, Sender.InterfaceId, Sender.EventsId),  _
-System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None), _
 System.CodeDom.Compiler.GeneratedCodeAttribute("xsd", "2.0.50727.42")>  _
 Public Class Sender
 
