@@ -6,6 +6,8 @@ using System.Runtime.InteropServices;
 using System.Text;
 using System.Xml;
 using System.Data;
+using UniClass;
+using UniConstProp;
 
 namespace Syvafen.Fenix.UirTool
 {
