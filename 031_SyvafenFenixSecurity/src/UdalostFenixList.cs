@@ -10,6 +10,11 @@ namespace Syvafen.Fenix.Security
     class UdalostFenixList
     {
         /// <summary>
+        /// Login written when no user is known; ZapisUdalostFenix stores it as "-".
+        /// </summary>
+        internal const string c_emptyString = "";
+
+        /// <summary>
         /// Per-thread flag so a logging attempt on one thread does not suppress logging on another.
         /// </summary>
         [ThreadStatic]

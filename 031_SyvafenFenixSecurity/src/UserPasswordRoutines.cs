@@ -306,6 +306,7 @@ namespace Syvafen.Fenix.Security
 
             // Save user
             Connection.IdUziv = _user.IdUziv;
+            Connection.TypUzivatele = (Connection.ETypUzivatele)_user.TypUziv;
 
             // Read Uzivatel-Osoba-Organizace Id and Name
             (string uidOO, string nazevOO) uzivOsobaOo= data.GetUser_UzivOsobaOrs(_user.IdUziv);
