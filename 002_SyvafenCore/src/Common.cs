@@ -13,7 +13,13 @@ namespace Syvafen.Core
 	{
 		Information,
 		Warning,
-		Error
+		Error,
+		// Names used by callers written against older versions.
+		ERROR = Error,
+		ExceptionError = Error,
+		Data = Information,
+		Default = Information,
+		DEBUG = Information
 	}
 }
 
@@ -44,13 +50,19 @@ namespace Syvafen.Core.Data
 	{
 		MSSQL = 1,
 		MySQL = 2,
-		Oracle = 3
+		Oracle = 3,
+		ORACLE = Oracle,
+		// Names the configuration editor (008) uses.
+		MSSQLServer = MSSQL,
+		OLEDB = MSSQL,
+		OleDbOracle = Oracle
 	}
 
 	public enum enStavPrihlaseni : short
 	{
 		Neprihlasen = 0,
-		Prihlasen = 1
+		Prihlasen = 1,
+		Odhlasen = Neprihlasen
 	}
 
 	#endregion
@@ -110,6 +122,19 @@ namespace Syvafen.Core.Data
 		LogickaStruktura = 20,
 		#endregion
 		Certifikat = 21,
+		// Names used by callers written against older versions.
+		ADRESY = Adresa,
+		ARFUND = Areal,
+		ORSOrganizacniJednotka = OrganizacniJednotka,
+		ORSPovereniPusobnosti = PovereniPusobnosti,
+		MISTNOSTI = Mistnost,
+		OKRUHY_PUSOBNOSTI = OkruhPusobnosti,
+		Ais = AIS,
+		tOVM = OVM,
+		enAplikace = Aplikace,
+		tIdm_OPRAVNENI = Opravneni,
+		IDM_Uzivatel = Uzivatel,
+		IDM_INTERNI_ROLE = InterniRole,
 		#region Fenixy
 		/// <summary>
 		/// This block starts at 201, leaving a gap after Certifikat (21) for further values.
@@ -118,7 +143,16 @@ namespace Syvafen.Core.Data
 		Fenix2Uzivatel = 202,
 		Fenix2Fenixy = 203,
 		Fenix2Aplikace = 204,
-		Fenix2AplikaceInterni = 205
+		Fenix2AplikaceInterni = 205,
+		// Names used by callers written against older versions.
+		FenixSkupina = Fenix2Skupina,
+		IDM_SKUPINY = Fenix2Skupina,
+		TR_USR_UZIV = Fenix2Uzivatel,
+		Fenix = Fenix2Fenixy,
+		UsrAplikace = Fenix2Aplikace,
+		IdmAdminAplikaceUzivatelPridanOk = Fenix2Aplikace,
+		IdmAdminAplikaceSkupinaPridanaOk = Fenix2Aplikace,
+		IDM_INTERNI_APLIKACE = Fenix2AplikaceInterni
 		#endregion
 	}
 

@@ -3,13 +3,9 @@ using System.Text;
 using System.Xml.Linq;
 using Syvafen.Core.Data;
 
-namespace Syvafen.Core
+namespace Syvafen.Core.Exceptions
 {
-    /// <summary>
-    ///     Všechny typy výjimek používané v rámci Egon komponenty.
-    /// </summary>
-    public class Exceptions
-    {
+    // Všechny typy výjimek používané v rámci Egon komponenty.
         /// <summary>
         ///     Výjimka v rámci jádra KZR.
         /// </summary>
@@ -246,5 +242,4 @@ namespace Syvafen.Core
             {
             }
         }
-    }
 }

@@ -184,7 +184,7 @@ namespace Syvafen.Core
         /// <summary>
         /// Logování informací o SQL volání.
         /// </summary>
-        public void TraceSqlQuery(OleDbCommand dbCommand, string source, int rowCount, enTraceLineType type)
+        public void TraceSqlQuery(OleDbCommand dbCommand, string source, int rowCount, enTraceLineType type = enTraceLineType.Information)
         {
             string param = BuildSqlParamString(dbCommand.Parameters);
 
@@ -222,9 +222,17 @@ namespace Syvafen.Core
         }
 
         /// <summary>
+        /// Logování informací o SQL volání bez známého počtu řádků.
+        /// </summary>
+        public void TraceSqlQuery(OleDbCommand dbCommand, string source)
+        {
+            TraceSqlQuery(dbCommand, source, Defaults.DefaultInt);
+        }
+
+        /// <summary>
         /// Logování akce do trace logu.
         /// </summary>
-        public void TraceAction(string action, string source, enTraceLineType type)
+        public void TraceAction(string action, string source, enTraceLineType type = enTraceLineType.Information)
         {
             // Does nothing when logging is disabled in the configuration.
             WriteTraceToFile(BuildTraceLine(type, action, source));

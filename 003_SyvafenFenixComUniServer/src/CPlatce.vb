@@ -4,12 +4,10 @@ Imports System.Runtime.InteropServices
 Imports Syvafen.Fenix.Data
 
 ''' <summary>
-''' The class GUID repeats the first ComClass ID. Keep the two identical, because COM clients
-''' bind to these IDs and changing either one breaks existing registrations.
+''' The ComClass IDs are the class's COM identity; COM clients bind to them, so changing one
+''' breaks existing registrations.
 ''' </summary>
-<Guid("cf679339-6acd-4d4b-8ddd-45a49533eafa"), _
-ClassInterface(ClassInterfaceType.None), _
-ComClass("cf679339-6acd-4d4b-8ddd-45a49533eafa", "2da30e87-cf1b-4b6d-b45d-fa373010bc3e", "c521bc00-268f-4a88-a74f-ab9fb68c8fa1")> _
+<ComClass("cf679339-6acd-4d4b-8ddd-45a49533eafa", "2da30e87-cf1b-4b6d-b45d-fa373010bc3e", "c521bc00-268f-4a88-a74f-ab9fb68c8fa1")> _
 Public Class CPlatce
     Implements IPlatce
 
@@ -21,7 +19,7 @@ Public Class CPlatce
     Private mIcoRc As String
     Private mDatNar As Date
 
-    Public ReadOnly Property TypPlatce() As IPlatce.enTypPlatce Implements IPlatce.TypPlatce
+    Public ReadOnly Property TypPlatce() As IPlatce.enTypPlatce Implements IPlatce.PlatceTyp
         Get
             ' There are two modes. With a source payer, every value is read live from it.
             ' Without one, the fields set by the second constructor are used.
@@ -187,7 +185,7 @@ Public Class CPlatce
     End Property
 
     ' Jméno dlužníka
-    Public ReadOnly Property JmenoDluznika() As String
+    Public ReadOnly Property JmenoDluznika() As String Implements IPlatce.JmenoDluznika
         Get
             Dim jm As String
             jm = Me.PlatceJmenoNeboNazev
@@ -223,6 +221,11 @@ Public Class CPlatce
             Throw New Exception("(aPohPlatce Is Nothing).")
         End If
         mPohPlatce = aPohPlatce
+    End Sub
+
+    ''' <summary>A payer known by name and type only (no IC/birth number, no date of birth).</summary>
+    Public Sub New(ByVal aPrijmeniJmeno As String, ByVal aTypPlatce As IPlatce.enTypPlatce)
+        Me.New(aPrijmeniJmeno, aTypPlatce, "", Nothing)
     End Sub
 
     ''' <summary>

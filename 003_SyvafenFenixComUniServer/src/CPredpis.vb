@@ -19,8 +19,8 @@ Public Class CPredpis
   Private mPredpisUhrazeno As Nullable(Of Decimal)
   Private mHlavickaPohledavkyAktualnihoRoku As CPohledavka
   Private mPredpisGeo As Syvafen.Fenix.Com.GeoServer.CGeoPredpis
-  Private mSezPodrizenych As CPredpisSez
-  Private mDbServer As Data.CDbServer
+  Private mSezPodrizenych As Com.CPredpisSez
+  Private mDbServer As Fenix.Data.CDbServer
   Private mVarSymHEG As Decimal
   Private mSpecSymHEG As Decimal
   Private mVymahaniHEG As Integer
@@ -278,12 +278,12 @@ Public Class CPredpis
     End Get
   End Property
 
-  Public ReadOnly Property SezPodrizenychPredpisu() As CPredpisSez Implements IPredpis.SezPodrizenychPredpisu
+  Public ReadOnly Property SezPodrizenychPredpisu() As Com.CPredpisSez Implements IPredpis.SezPodrizenychPredpisu
     Get
       ' The list is built on first access and then reused. For a charge or a geo charge it stays
       ' empty.
       If mSezPodrizenych Is Nothing Then
-        mSezPodrizenych = New CPredpisSez
+        mSezPodrizenych = New Com.CPredpisSez
         Dim lPodrizeny As Poh.CPredpis
         If Me.mPohledavka IsNot Nothing Then
           ' Charges are taken from the current-year header across all years, and only those
@@ -544,7 +544,7 @@ Public Class CPredpis
     Me.mPuvodniPoplatnik = -1
   End Sub
 
-  Public Sub New(ByVal aPohledavka As CPohledavka, ByVal aHlavickaPohledavkyAktualnihoRoku As CPohledavka, ByVal aDbServer As Data.CDbServer)
+  Public Sub New(ByVal aPohledavka As CPohledavka, ByVal aHlavickaPohledavkyAktualnihoRoku As CPohledavka, ByVal aDbServer As Fenix.Data.CDbServer)
 
     Inicializace()
     Me.mPohledavka = aPohledavka
@@ -556,7 +556,7 @@ Public Class CPredpis
     Me.mDbServer = aDbServer
   End Sub
 
-  Public Sub New(ByVal aPohledavka As CPohledavka, ByVal aDbServer As Data.CDbServer)
+  Public Sub New(ByVal aPohledavka As CPohledavka, ByVal aDbServer As Fenix.Data.CDbServer)
 
     Inicializace()
     Me.mPohledavka = aPohledavka
@@ -574,7 +574,7 @@ Public Class CPredpis
     Me.mHlavickaPohledavkyAktualnihoRoku = aHlavickaPohledavkyAktualnihoRoku
   End Sub
 
-  Public Sub New(ByVal aPredpis As Poh.CPredpis, ByVal aHlavickaPohledavkyAktualnihoRoku As CPohledavka, ByVal aDbServer As Data.CDbServer)
+  Public Sub New(ByVal aPredpis As Poh.CPredpis, ByVal aHlavickaPohledavkyAktualnihoRoku As CPohledavka, ByVal aDbServer As Fenix.Data.CDbServer)
 
     Inicializace()
     Me.mPredpis = aPredpis

@@ -4,9 +4,9 @@
 ''' </summary>
 <ComClass("d5c123d6-3da0-487c-ae82-4316988faa9a", "9f59d68f-1e1f-46cd-baf4-c154b6a8f787", "d8be238d-5d13-424c-8081-ccb6cee92655")> _
 Public Class CPredpisBezVazby
-    Implements Syvafen.Fenix.Com.UniServer.IPredpis
+    Implements Syvafen.Fenix.Com.IPredpis
 
-    Public ReadOnly Property Ident() As Syvafen.Fenix.Com.UniServer.IPredpis_JednoznacnyIdentifikator Implements Syvafen.Fenix.Com.UniServer.IPredpis.Ident
+    Public ReadOnly Property Ident() As Syvafen.Fenix.Com.IPredpis_JednoznacnyIdentifikator Implements Syvafen.Fenix.Com.IPredpis.Ident
         Get
             ' A new identifier is built on every read. Its id is always 0 with the PredpisBezVazby
             ' object type, so these records differ only by application type.
@@ -14,7 +14,7 @@ Public Class CPredpisBezVazby
         End Get
     End Property
 
-    Public Property TypAplikaceZeKtereJePredpis() As Syvafen.Fenix.Spol.enTypAplikace Implements Syvafen.Fenix.Com.UniServer.IPredpis.TypAplikaceZeKtereJePredpis
+    Public Property TypAplikaceZeKtereJePredpis() As Syvafen.Fenix.Spol.enTypAplikace
         Get
             Return mTypAplikaceZeKtereJePredpis
         End Get
@@ -33,7 +33,7 @@ Public Class CPredpisBezVazby
 
     End Property
 
-    Public Property Vybrano() As Boolean Implements Syvafen.Fenix.Com.UniServer.IPredpis.Vybrano
+    Public Property Vybrano() As Boolean Implements Syvafen.Fenix.Com.IPredpis.Vybrano
         Get
             Return VybranoPlusData.Vybrano
         End Get
@@ -42,7 +42,7 @@ Public Class CPredpisBezVazby
         End Set
     End Property
 
-    Public Property Data() As Object Implements Com.UniServer.IPredpis.Data
+    Public Property Data() As Object Implements Com.IPredpis.Data
         Get
             Return VybranoPlusData.Data
         End Get
@@ -83,7 +83,7 @@ Public Class CPredpisBezVazby
     End Property
 
 
-    Public ReadOnly Property SpecSym() As CPlatebniSymbol Implements Com.UniServer.IPredpis.SpecSym
+    Public ReadOnly Property SpecSym() As CPlatebniSymbol Implements Com.IPredpis.SpecSym
         Get
             If mSpecSym Is Nothing Then
                 mSpecSym = New CPlatebniSymbol()
@@ -93,7 +93,7 @@ Public Class CPredpisBezVazby
         End Get
     End Property
 
-    Public ReadOnly Property SpecSymHEG() As CPlatebniSymbol Implements Com.UniServer.IPredpis.SpecSymHEG
+    Public ReadOnly Property SpecSymHEG() As CPlatebniSymbol Implements Com.IPredpis.SpecSymHEG
         Get
             If mSpecSymHEG Is Nothing Then
                 mSpecSymHEG = New CPlatebniSymbol()
@@ -127,7 +127,7 @@ Public Class CPredpisBezVazby
         End Get
     End Property
 
-    Public Property TypPohledavky() As Syvafen.Fenix.Poh.CTypPohledavky Implements Com.UniServer.IPredpis.TypPohledavky
+    Public Property TypPohledavky() As Syvafen.Fenix.Poh.CTypPohledavky
         Get
             Return mTypPohledavky
         End Get
@@ -157,7 +157,7 @@ Public Class CPredpisBezVazby
     End Property
 
 
-    Public ReadOnly Property Platce() As IPlatce Implements Com.UniServer.IPredpis.Platce
+    Public ReadOnly Property Platce() As IPlatce Implements Com.IPredpis.Platce
         Get
             ' A new payer is built on each read with type chybi. It carries the name set through
             ' PlatceJmenoNeboNazev, which is empty by default.

@@ -18,7 +18,7 @@ Public Class CPredpisJednoznacnyIdentifikator
     ''' </summary>
     ''' <value>Id z Db</value>
     ''' <returns>Id z Db</returns>
-    Public ReadOnly Property IdZaznamu() As Integer Implements IPredpis_JednoznacnyIdentifikator_RO.IdZaznamu
+    Public ReadOnly Property IdZaznamu() As Integer Implements IPredpis_JednoznacnyIdentifikator.IdZaznamu
         Get
             Return mIdZaznamu
         End Get
@@ -29,13 +29,13 @@ Public Class CPredpisJednoznacnyIdentifikator
     ''' </summary>
     ''' <value>Typ aplikace</value>
     ''' <returns>Typ aplikace</returns>
-    Public ReadOnly Property TypAplikace() As Syvafen.Fenix.Spol.enTypAplikace Implements IPredpis_JednoznacnyIdentifikator_RO.TypAplikace
+    Public ReadOnly Property TypAplikace() As Syvafen.Fenix.Spol.enTypAplikace Implements IPredpis_JednoznacnyIdentifikator.TypAplikace
         Get
             Return mTypAplikace
         End Get
     End Property
 
-    Public ReadOnly Property TypObjektuVAplikaci() As Syvafen.Fenix.Spol.enTypObj Implements IPredpis_JednoznacnyIdentifikator_RO.TypObjektuVAplikaci
+    Public ReadOnly Property TypObjektuVAplikaci() As Syvafen.Fenix.Spol.enTypObj Implements IPredpis_JednoznacnyIdentifikator.TypObjektuVAplikaci
         Get
             Return mTypObjektuVAplikaci
         End Get

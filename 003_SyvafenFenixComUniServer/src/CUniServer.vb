@@ -12,8 +12,7 @@ Imports Syvafen.Fenix.Com.UniServer.Data
 ''' These GUIDs must match the constants below and stay fixed, because registered COM clients bind
 ''' to them.
 ''' </summary>
-<Global.System.Runtime.InteropServices.Guid("6392c01e-0cda-48e0-ba26-044829147a44"),
- Global.Microsoft.VisualBasic.ComClass("6392c01e-0cda-48e0-ba26-044829147a44", "f298719e-b6da-4f4d-92a7-7302e6401702", "a717cac3-3c12-4570-8a2a-0998ce142aa2")>
+<Global.Microsoft.VisualBasic.ComClass("6392c01e-0cda-48e0-ba26-044829147a44", "f298719e-b6da-4f4d-92a7-7302e6401702", "a717cac3-3c12-4570-8a2a-0998ce142aa2")>
 Public Class CUniServer
 
     Public Const ClassId As String = "6392c01e-0cda-48e0-ba26-044829147a44"

@@ -39,6 +39,13 @@ Public Class CKdfAdresa
         End Set
     End Property
 
+    ''' <summary>The address id (the adresa column), filled when a new address is saved.</summary>
+    Public ReadOnly Property Id As Integer
+        Get
+            Return adresa
+        End Get
+    End Property
+
     Public Property psc As Integer
         Get
             Return CType(DataObj.PoleDbHodnot.DatHodnotu(1), CDbHodnotaInt32).Hodnota

@@ -24,6 +24,10 @@ Public Class CPohledavka
         PuvVarSym = 2
         SpecSym = 3
         PlatceJmenoNeboNazev = 4
+        ' names used by other versions of the callers; ICO and Prijemce are no sort column here
+        ZUJmeno = PlatceJmenoNeboNazev
+        ICO = 5
+        Prijemce = 6
     End Enum
 #End Region
 

@@ -264,7 +264,7 @@ Public Class CPredpisSez
 
       With ParametryProVyberPredpisu
         .VyhledavaniDleUdajuOPlatci = aParametryProVyberPredpisu
-        .IcoMajitele = New Com.CIco() With {.Hodnota = aIcoMajitele.ToString}
+        .IcoMajitele = New Spol.CIco() With {.Hodnota = aIcoMajitele.ToString}
         ' The variable symbol, specific symbol and receivable type filter only when positive. A
         ' value of 0 or below means no restriction on that field.
         If aVarSym > 0 Then
@@ -274,7 +274,7 @@ Public Class CPredpisSez
           .SpecSym = New Com.CPlatebniSymbol() With {.Hodnota = aSpecSym.ToString}
         End If
         If aTypPohledavkyId > 0 Then
-          .TypPohledavkyId = New Com.CFenInt() With {.Hodnota = aTypPohledavkyId}
+          .TypPohledavkyId = New Spol.CFenInt() With {.Hodnota = aTypPohledavkyId}
         End If
         .ZpusobHledaniDleVariabilnihoSymbolu = aZpusobHledaniDleVS
         ' The search is always limited to current-year charges, whatever the caller passes.

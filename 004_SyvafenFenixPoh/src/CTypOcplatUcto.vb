@@ -35,6 +35,13 @@ Public Class CTypOcplatUcto
     Friend Sub New(aTypOcplatUctoData As CTypOcplatUctoData)
         mDataObj = aTypOcplatUctoData
     End Sub
+
+    ''' <summary>A new accounting row of the given expected-payment type, not yet saved.</summary>
+    Friend Sub New(aTypOcplatId As Int32, aZpusobUctovani As enTypUctovani)
+        CType(Me.DataObj.PoleDbHodnot.DatHodnotu(1), CDbHodnotaInt32).Hodnota = aTypOcplatId
+        CType(Me.DataObj.PoleDbHodnot.DatHodnotu(2), CDbHodnotaInt16).Hodnota = CShort(aZpusobUctovani)
+        mDbStav = enStavDbObjektu.Novy
+    End Sub
 #End Region
 
 #Region "Vlastnosti"

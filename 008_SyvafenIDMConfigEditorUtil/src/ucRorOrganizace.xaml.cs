@@ -1,5 +1,4 @@
 using Syvafen.Core.Data;
-using Syvafen.IDM.Controls;
 using Syvafen.IDM.ConfigEditorUtil.WebSluzbaRor;
 using System;
 using System.Drawing.Imaging;

@@ -1,6 +1,5 @@
 using System;
 using Syvafen.IDM.Business;
-using Syvafen.IDM.Business.ConfigurationData;
 using Syvafen.Core.Exceptions;
 
 namespace Syvafen.IDM.Connector
@@ -15,7 +14,7 @@ namespace Syvafen.IDM.Connector
             _prihlasovaciToken = _authService.AutentizacePodleJmenaHesla(scheduler.Zamestnanec.Login,
                 scheduler.Zamestnanec.Heslo, scheduler.Ais.KodAis);
 
-            if(_prihlasovaciToken.StavAutentizace != enStavAutentizace.Autentizovan)
+            if(_prihlasovaciToken.StavAutentizace != enStavAutentizace.UspesnePrihlaseni)
                 throw new ConfigException(String.Format("Autentizace uživatele pro zpracování asynchronní fronty pro idAis = {0} skončila s výsledkem {1}", kodAis, _prihlasovaciToken.StavAutentizace));
         }
     }

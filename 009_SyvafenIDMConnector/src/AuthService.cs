@@ -289,7 +289,7 @@ namespace Syvafen.IDM.Connector
 
                 var ret = runner.UzivatelAplikaceRole(idUzivatel);
 
-                Trace.TraceInformation("IDM.Connector.UzivatelAplikaceRole: pocet: {ret.Count}");
+                Trace.TraceInformation($"IDM.Connector.UzivatelAplikaceRole: pocet: {ret.Count}");
 
                 return ret;
             }
@@ -313,7 +313,7 @@ namespace Syvafen.IDM.Connector
 
                 var ret = runner.SeznamUzivatelu();
 
-                Trace.TraceInformation("IDM.Connector.SeznamUzivatelu: pocet: {ret.Count}");
+                Trace.TraceInformation($"IDM.Connector.SeznamUzivatelu: pocet: {ret.Count}");
 
                 return ret;
             }
@@ -337,7 +337,7 @@ namespace Syvafen.IDM.Connector
 
                 var ret = runner.SeznamAplikaci();
 
-                Trace.TraceInformation("IDM.Connector.SeznamAplikaci: pocet: {ret.Count}");
+                Trace.TraceInformation($"IDM.Connector.SeznamAplikaci: pocet: {ret.Count}");
 
                 return ret;
             }
@@ -361,7 +361,7 @@ namespace Syvafen.IDM.Connector
 
                 var ret = runner.SeznamRoliAplikace(idAplikace);
 
-                Trace.TraceInformation("IDM.Connector.SeznamRoliAplikace: pocet: {ret.Count}");
+                Trace.TraceInformation($"IDM.Connector.SeznamRoliAplikace: pocet: {ret.Count}");
 
                 return ret;
             }

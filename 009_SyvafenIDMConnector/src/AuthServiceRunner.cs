@@ -5,7 +5,6 @@ using Syvafen.Core.Data;
 using Syvafen.Core.Exceptions;
 using Syvafen.IDM.AD;
 using Syvafen.IDM.Business;
-using Syvafen.IDM.Business.ConfigurationData;
 using Syvafen.IDM.Data;
 
 namespace Syvafen.IDM.Connector
@@ -93,7 +92,7 @@ namespace Syvafen.IDM.Connector
 
             if(!aplikaceJePristupna)
             {
-                autorizacniToken.StavAutorizace = enStavAutorizace.AplikaceNeniPristupna;
+                autorizacniToken.StavAutorizace = enStavAutorizace.NepristupnaAplikaceProAIS;
                 autorizacniToken.PopisStavu = String.Format("Aplikace {0} není pro AIS {1} přístupná.", nazevAplikace, ais.Nazev);
                 return autorizacniToken;
             }
@@ -116,7 +115,7 @@ namespace Syvafen.IDM.Connector
 
             if(countOpr == 0)
             {
-                autorizacniToken.StavAutorizace = enStavAutorizace.AgendaNeniPristupna;
+                autorizacniToken.StavAutorizace = enStavAutorizace.NeniOpravneniProAgendu;
                 autorizacniToken.PopisStavu = "V IDM není povoleno žádné platné oprávnění";
                 autorizacniToken.PopisStavu =
                     "V IDM není povoleno žádné platné oprávnění pro: OVM '" + aplikace.Ais.Ovm.NazevOVM + "' AIS '" +
@@ -125,7 +124,7 @@ namespace Syvafen.IDM.Connector
             }
             else if(countOpr > 1)
             {
-                autorizacniToken.StavAutorizace = enStavAutorizace.AgendaNeniPristupna;
+                autorizacniToken.StavAutorizace = enStavAutorizace.NeniOpravneniProAgendu;
                 autorizacniToken.PopisStavu =
                     "V IDM je povoleno více platných oprávnění pro: OVM '" + aplikace.Ais.Ovm.NazevOVM + "' AIS '" + aplikace.Ais.Nazev +
                     "' aplikaci '" + aplikace.NazevAplikace + "' agendu '" + (agenda.Kod + " " + agenda.Nazev) + "'.";
@@ -143,7 +142,7 @@ namespace Syvafen.IDM.Connector
 
                 if(agendoveRole.Count == 0)
                 {
-                    autorizacniToken.StavAutorizace = enStavAutorizace.AgendaNeniPristupna;
+                    autorizacniToken.StavAutorizace = enStavAutorizace.NeniOpravneniProAgendu;
                     autorizacniToken.PopisStavu =
                         "V RPP nebyla nalezena agendová role pro: OVM '" + aplikace.Ais.Ovm.NazevOVM + "' AIS '" + aplikace.Ais.Nazev +
                         "' aplikaci '" + aplikace.NazevAplikace + "' agendu '" + (agenda.Kod + " " + agenda.Nazev) + "' činnost '" +
@@ -151,7 +150,7 @@ namespace Syvafen.IDM.Connector
                 }
                 else if(agendoveRole.Count > 1)
                 {
-                    autorizacniToken.StavAutorizace = enStavAutorizace.AgendaNeniPristupna;
+                    autorizacniToken.StavAutorizace = enStavAutorizace.NeniOpravneniProAgendu;
                     autorizacniToken.PopisStavu =
                         "V RPP bylo nalezeno více agendových rolí pro: OVM '" + aplikace.Ais.Ovm.NazevOVM + "' AIS '" + aplikace.Ais.Nazev +
                         "' aplikaci '" + aplikace.NazevAplikace + "' agendu '" +
@@ -162,7 +161,7 @@ namespace Syvafen.IDM.Connector
                 if(agendoveRole.Count == 1)
                 {
                     autorizacniToken.NazevAgendovaRole = cinnost.Nazev;
-                    autorizacniToken.StavAutorizace = enStavAutorizace.Autorizovan;
+                    autorizacniToken.StavAutorizace = enStavAutorizace.OK;
                     if(typPristupu == enTypPristupu.Cteni)
                         autorizacniToken.VycetAtributu = agendoveRole[0].VycetAtributu_R;
                     else if(typPristupu == enTypPristupu.Zapis)
@@ -174,7 +173,7 @@ namespace Syvafen.IDM.Connector
                     if(!Zamestnanec.HasEmployeeAccessToAgenda(KodAgenda, KodCinnosti, prihlasovaciToken.KodAis,
                         Convert.ToInt32(prihlasovaciToken.IdZamestnanec)))
                     {
-                        autorizacniToken.StavAutorizace = enStavAutorizace.AgendovaRoleNeexistuje;
+                        autorizacniToken.StavAutorizace = enStavAutorizace.OpravneniNenalezeno;
                         autorizacniToken.PopisStavu =
                             String.Format(
                                 "Uživatel nemá oprávnění přístupu k činnosti {0} agendy {1} nformačního systému {2}.",
@@ -216,14 +215,14 @@ namespace Syvafen.IDM.Connector
 
                 if((uzivatelibo == 0) || (uzivatelibo > 1))
                 {
-                    LogProvozni lpv = new LogProvozni(enTypUdalosti.NeniOpravneniPro, String.Format("Není oprávnění pro KodAis {0}, IdZamestnanec = {1}", KodAis, prihlasenyZamestnanec.IdZamestnanec), prihlasovaciToken.KodAis,prihlasenyZamestnanec.IdZamestnanec);
-                    prihlasovaciToken.StavAutentizace = enStavAutentizace.NotAuthorized;
+                    LogProvozni lpv = new LogProvozni(enTypUdalosti.IDMNeniOpravneniAIS, String.Format("Není oprávnění pro KodAis {0}, IdZamestnanec = {1}", KodAis, prihlasenyZamestnanec.IdZamestnanec), prihlasovaciToken.KodAis,prihlasenyZamestnanec.IdZamestnanec);
+                    prihlasovaciToken.StavAutentizace = enStavAutentizace.NeniOpravneniAis;
                 }
                 else if(uzivatelibo == 1)
                 {
                     Crypto crypto = new Crypto();
 
-                    prihlasovaciToken.StavAutentizace = enStavAutentizace.Autentizovan;
+                    prihlasovaciToken.StavAutentizace = enStavAutentizace.UspesnePrihlaseni;
                     prihlasovaciToken.JeAdmin = u.JeAdmin;
 
                     Certifikat cert = new Certifikat();
@@ -245,7 +244,7 @@ namespace Syvafen.IDM.Connector
                         prihlasovaciToken.CertifikatHesloCrypted = crypto.Crypt(cert.Heslo);
                     }
 
-                    LogProvozni lp = new LogProvozni(enTypUdalosti.UspesneNavazaniSpojeni,
+                    LogProvozni lp = new LogProvozni(enTypUdalosti.IDMUspesnePrihlaseni,
                         String.Format("KodAis {0}, IdZamestnanec = {1}", KodAis, prihlasenyZamestnanec.IdZamestnanec), 
                         prihlasovaciToken.KodAis, prihlasenyZamestnanec.IdZamestnanec);
                     log.TraceAction(
@@ -269,9 +268,9 @@ namespace Syvafen.IDM.Connector
             }
             else
             {
-                LogProvozni lpv1 = new LogProvozni(enTypUdalosti.ChybaVPristupovemJmenuAHeslu,
+                LogProvozni lpv1 = new LogProvozni(enTypUdalosti.IDMNeuspesnePrihlaseni,
                     String.Format("Neúspěšné přihlášení uživatele {0}", Login), prihlasovaciToken.KodAis, null);
-                prihlasovaciToken.StavAutentizace = enStavAutentizace.AuthenticationError;
+                prihlasovaciToken.StavAutentizace = enStavAutentizace.NeuspesnePrihlaseni;
             }
 
             return prihlasovaciToken;
@@ -443,9 +442,9 @@ namespace Syvafen.IDM.Connector
         /// </summary>
         public int UzivatelZalozit(string login, string heslo, string popis, out EnFenix1Chyba kodChyby)
         {
-            kodChyby = EnFenix1Chyba.Ok;
-            AplikaceFenix1.enChyba ch = AplikaceFenix1.enChyba.Ok;
-            int vratitIdUziv = aplikaceF1.UzivatelZalozit(login, heslo, popis, out ch);
+            kodChyby = EnFenix1Chyba.BezChyby;
+            AplikaceFenix1.enChyba ch = AplikaceFenix1.enChyba.BezChyby;
+            int vratitIdUziv = aplikaceF1.UzivatelZalozit(login, heslo, popis, ref ch);
             kodChyby = (EnFenix1Chyba)(int)ch;
             return vratitIdUziv;
         }
@@ -456,9 +455,9 @@ namespace Syvafen.IDM.Connector
         /// </summary>
         public bool UzivatelSmazat(int idUzivatel, out EnFenix1Chyba kodChyby)
         {
-            kodChyby = EnFenix1Chyba.Ok;
-            AplikaceFenix1.enChyba ch = AplikaceFenix1.enChyba.Ok;
-            bool vratitOk = aplikaceF1.UzivatelSmazat(idUzivatel, out ch);
+            kodChyby = EnFenix1Chyba.BezChyby;
+            AplikaceFenix1.enChyba ch = AplikaceFenix1.enChyba.BezChyby;
+            bool vratitOk = aplikaceF1.UzivatelSmazat(idUzivatel, ref ch);
             kodChyby = (EnFenix1Chyba)(int)ch;
             return vratitOk;
         }
@@ -468,9 +467,9 @@ namespace Syvafen.IDM.Connector
         /// </summary>
         public bool UzivatelPriraditAplikaci(int idUzivatel, int idAplikace, out EnFenix1Chyba kodChyby)
         {
-            kodChyby = EnFenix1Chyba.Ok;
-            AplikaceFenix1.enChyba ch = AplikaceFenix1.enChyba.Ok;
-            bool vratitOk = aplikaceF1.UzivatelPriraditAplikaci(idUzivatel, idAplikace, out ch);
+            kodChyby = EnFenix1Chyba.BezChyby;
+            AplikaceFenix1.enChyba ch = AplikaceFenix1.enChyba.BezChyby;
+            bool vratitOk = aplikaceF1.UzivatelPriraditAplikaci(idUzivatel, idAplikace, ref ch);
             kodChyby = (EnFenix1Chyba)(int)ch;
             return vratitOk;
         }
@@ -480,9 +479,9 @@ namespace Syvafen.IDM.Connector
         /// </summary>
         public bool UzivatelOdebratAplikaci(int idUzivatel, int idAplikace, out EnFenix1Chyba kodChyby)
         {
-            kodChyby = EnFenix1Chyba.Ok;
-            AplikaceFenix1.enChyba ch = AplikaceFenix1.enChyba.Ok;
-            bool vratitOk = aplikaceF1.UzivatelOdebratAplikaci(idUzivatel, idAplikace, out ch);
+            kodChyby = EnFenix1Chyba.BezChyby;
+            AplikaceFenix1.enChyba ch = AplikaceFenix1.enChyba.BezChyby;
+            bool vratitOk = aplikaceF1.UzivatelOdebratAplikaci(idUzivatel, idAplikace, ref ch);
             kodChyby = (EnFenix1Chyba)(int)ch;
             return vratitOk;
         }
@@ -492,9 +491,9 @@ namespace Syvafen.IDM.Connector
         /// </summary>
         public bool UzivatelPriraditAplikacniRoli(int idUzivatel, int idAplikace, int idRole, out EnFenix1Chyba kodChyby)
         {
-            kodChyby = EnFenix1Chyba.Ok;
-            AplikaceFenix1.enChyba ch = AplikaceFenix1.enChyba.Ok;
-            bool vratitOk = aplikaceF1.UzivatelPriraditAplikacniRoli(idUzivatel, idAplikace, idRole, out ch);
+            kodChyby = EnFenix1Chyba.BezChyby;
+            AplikaceFenix1.enChyba ch = AplikaceFenix1.enChyba.BezChyby;
+            bool vratitOk = aplikaceF1.UzivatelPriraditAplikacniRoli(idUzivatel, idAplikace, idRole, ref ch);
             kodChyby = (EnFenix1Chyba)(int)ch;
             return vratitOk;
         }
@@ -504,9 +503,9 @@ namespace Syvafen.IDM.Connector
         /// </summary>
         public bool UzivatelOdebratAplikacniRoli(int idUzivatel, int idAplikace, int idRole, out EnFenix1Chyba kodChyby)
         {
-            kodChyby = EnFenix1Chyba.Ok;
-            AplikaceFenix1.enChyba ch = AplikaceFenix1.enChyba.Ok;
-            bool vratitOk = aplikaceF1.UzivatelOdebratAplikacniRoli(idUzivatel, idAplikace, idRole, out ch);
+            kodChyby = EnFenix1Chyba.BezChyby;
+            AplikaceFenix1.enChyba ch = AplikaceFenix1.enChyba.BezChyby;
+            bool vratitOk = aplikaceF1.UzivatelOdebratAplikacniRoli(idUzivatel, idAplikace, idRole, ref ch);
             kodChyby = (EnFenix1Chyba)(int)ch;
             return vratitOk;
         }

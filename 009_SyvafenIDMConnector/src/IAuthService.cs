@@ -4,7 +4,7 @@ using System.ServiceModel;
 
 namespace Syvafen.IDM.Connector
 {
-    [ServiceContract(Namespace = "http://jalrarex.eu/IDM")]
+    [ServiceContract(Namespace = "http://assecosolutions.eu/IDM")]
     public interface IAuthService
     {
 

@@ -264,7 +264,7 @@ namespace Syvafen.Scheduler
       if (!string.IsNullOrWhiteSpace(conf.AdresarLogovaniISZR))
         logPath = conf.AdresarLogovaniISZR;
       else
-        logPath = Environment.GetEnvironmentVariable("temp");
+        logPath = Environment.GetEnvironmentVariable("temp") ?? Path.GetTempPath();
 
       //kontrola
       DirectoryInfo di = new DirectoryInfo(logPath);

@@ -2,8 +2,7 @@ using Syvafen.Fenix.SpolecnySpoustec.DbContexts;
 using Syvafen.Fenix.SpolecnySpoustec.Models.Installation;
 using Syvafen.Fenix.SpolecnySpoustec.Models.Modules.SQLFunctions;
 using Syvafen.Fenix.SpolecneKlient.Routines;
-using Syvafen.Fenix.SpolecneKlient.SpojeniDb;
-using Syvafen.Fenix.SpolecneKlient.Starter.Spojeni;
+using static Syvafen.Fenix.SpolecneKlient.SpojeniDb;
 using LauncherDbContext = Syvafen.Fenix.SpolecnySpoustec.DbContexts.LauncherDbContext;
 using System;
 using System.Collections.Generic;
@@ -17,9 +16,8 @@ using Microsoft.Data.SqlClient;
 using Microsoft.EntityFrameworkCore;
 using Microsoft.Extensions.DependencyInjection;
 using Syvafen.Fenix.SpolecneKlient;
-using Syvafen.Fenix.SpisovaSluzba.GoldenTicket.Helper;
 using Syvafen.Fenix.SpolecneKlient.Starter;
-using Syvafen.Fenix.SpolecneKlient.SpojeniDb.Licensing;
+using Syvafen.Fenix.SpolecneKlient.Licensing;
 using Syvafen.Fenix.SpolecneKlient.LicensingII;
 using Syvafen.Fenix.PackageService;
 using Syvafen.Fenix.SpolecnySpoustec.Models.Shared;
@@ -39,7 +37,7 @@ namespace Syvafen.Fenix.SpolecnySpoustec
             try
             {
                 ConnectionInfo conInfo = new SpojeniDb().PripojitQuietlyOrWithDialog();
-                if ((conInfo != null) && (conInfo.JeSpojeniOK) && (conInfo.UzivatelOveren == EUzivatelOveren.Ok))
+                if ((conInfo != null) && (conInfo.JeSpojeniOK) && (conInfo.UzivatelOveren == EUzivatelOveren.OK))
                 {
                     Process procAbout = startProcAbout(6000);
 
@@ -55,7 +53,7 @@ namespace Syvafen.Fenix.SpolecnySpoustec
                     Globals.IsUpdateServiceLicensed = licChecker.IsSubFeatureLicensed("HFAI");
                     Globals.CustomerID = licChecker.CustomerID;
                     ConnectionInfo oldConInfo = conInfo.Clone();
-                    Globals.Instance.IsSqlServer = oldConInfo.Provider == ESupportedProviders.SQLSERVER;
+                    Globals.Instance.IsSqlServer = oldConInfo.Provider == ESupportedProviders.MSSQL_OLEDB;
                     string dbConnectionString = modifyAndTestConnStringEFC(ref procAbout, oldConInfo.ConnString);
                     Globals.Instance.DbConnectionString = dbConnectionString;
 

@@ -1,7 +1,5 @@
-using Syvafen.Fenix.SpolecneKlient.SpojeniDb.Licensing;
-using Syvafen.Fenix.SpolecneKlient.SpojeniDb;
-using Syvafen.Fenix.SpolecneKlient.Starter.Spojeni;
-using Syvafen.Fenix.SpolecneKlient.TemplateReports;
+using Syvafen.Fenix.SpolecneKlient.Licensing;
+using static Syvafen.Fenix.SpolecneKlient.SpojeniDb;
 using Syvafen.Fenix.SpolecnySpoustec.DbContexts;
 using Syvafen.Fenix.SpolecnySpoustec.Models.Modules;
 using Syvafen.Fenix.SpolecnySpoustec.Models.Modules.SQLFunctions;
@@ -17,7 +15,6 @@ using System.Windows.Media;
 using System.Windows.Threading;
 using Syvafen.Fenix.SpolecnySpoustec.Models.Installation;
 using Syvafen.Fenix.SpolecneKlient.Routines;
-using Syvafen.Fenix.SpolecnySpoustec.Models.Shared.UAC;
 
 namespace Syvafen.Fenix.SpolecnySpoustec
 {

@@ -101,10 +101,10 @@ namespace Syvafen.Fenix.Forms
 
         private bool showErrorRequiresQuit(Exception unhandledException)
         {
-            // Only Abort counts as a request to quit; any other result keeps the application
+            // Only Ukoncit (quit) counts as a request to quit; any other result keeps the application
             // running.
-            return CreateErrorDialog(unhandledException).ShowDialog(SpolecneKlient.MessageBoxWithDetailButtons.AbortIgnore) ==
-                SpolecneKlient.MessageBoxWithDetailResult.Abort;
+            return CreateErrorDialog(unhandledException).ShowDialog(SpolecneKlient.MessageBoxWithDetailButtons.PokracovatUkoncit) ==
+                SpolecneKlient.MessageBoxWithDetailResult.Ukoncit;
         }
 
     }

@@ -93,7 +93,7 @@ Public Class CFileSystemTools
   ''' Nastavení vlastnosti "callingApplication" před voláním této metody je povinné.
   ''' </remarks>
   Public Function BuildMyDocumentsApplicationSubfolder(Optional ByVal categorySubFolder As String = "") As String
-    Return buildSpecialFolderApplicationSubfolder(Environment.SpecialFolder.Personal, addCompanySubFolder:=False, categorySubFolder:=categorySubFolder)
+    Return buildSpecialFolderApplicationSubfolder(System.Environment.SpecialFolder.Personal, addCompanySubFolder:=False, categorySubFolder:=categorySubFolder)
   End Function
 
   Private Function buildSpecialFolderApplicationSubfolder(ByVal folder As System.Environment.SpecialFolder, ByVal addCompanySubFolder As Boolean, Optional ByVal categorySubFolder As String = "") As String
@@ -105,7 +105,7 @@ Public Class CFileSystemTools
     categorySubFolder = RemoveBadCharactersFromFileName(categorySubFolder)
 
     Dim specialFolderpath As String = ""
-    specialFolderpath = Environment.GetFolderPath(folder)
+    specialFolderpath = System.Environment.GetFolderPath(folder)
     If addCompanySubFolder Then
       specialFolderpath = CreateSubfolderPath(specialFolderpath, fDefaultCompanySubfolder)
     End If
@@ -239,7 +239,7 @@ Public Class CFileSystemTools
 
   ''' <remarks>Složka osobních dokumentů "Moje dokumenty".</remarks>
   Public Function GetProfileMyDocumentsFolder() As String
-    Return Environment.GetFolderPath(Environment.SpecialFolder.Personal)
+    Return System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal)
   End Function
 
   ''' <summary>Podadresář "Fenix\[Aplikace]\[Kategorie]" ve složce "Moje dokumenty/Dokumenty".</summary>
@@ -260,7 +260,7 @@ Public Class CFileSystemTools
   ''' <param name="categorySubFolder">Název případného kategoriálního podřízeného adresáře, ve kterém budou data aplikace ukládána.</param>
   ''' <remarks>Nastavení vlastnosti "callingApplication" před voláním této metody je povinné.</remarks>
   Public Function GetProfileMyApplicationDataFolder(Optional ByVal categorySubFolder As String = "") As String
-    Return buildSpecialFolderApplicationSubfolder(Environment.SpecialFolder.ApplicationData, True, categorySubFolder)
+    Return buildSpecialFolderApplicationSubfolder(System.Environment.SpecialFolder.ApplicationData, True, categorySubFolder)
   End Function
 
   ''' <summary>Vrací cestu k obecné aplikační složce "%LocalApplicationData%\Syvafen\Fenix\[Aplikace]".
@@ -270,7 +270,7 @@ Public Class CFileSystemTools
   ''' Nastavení vlastnosti "callingApplication" před voláním této metody je povinné.
   ''' </remarks>
   Public Function GetProfileMyLocalApplicationDataFolder(Optional ByVal categorySubfolder As String = "") As String
-    Return buildSpecialFolderApplicationSubfolder(Environment.SpecialFolder.LocalApplicationData, True, categorySubfolder)
+    Return buildSpecialFolderApplicationSubfolder(System.Environment.SpecialFolder.LocalApplicationData, True, categorySubfolder)
   End Function
 
   ''' <summary>Sestaví cestu připojením podsložek k výchozí složce; složky nevytváří.

@@ -15,7 +15,7 @@ Public Class CurrentTimeProvider
     ''' absolute values.
     ''' </summary>
     Public Function GetTicks() As Int32 Implements ICurrentTimeProvider.GetTicks
-        Return Environment.TickCount
+        Return System.Environment.TickCount
     End Function
     ''' <summary>
     ''' The default is created lazily, so passing Nothing to SetCurrentTimeProvider restores it on

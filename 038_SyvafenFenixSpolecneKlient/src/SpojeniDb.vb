@@ -766,7 +766,7 @@ Public Class SpojeniDb
                               GetParsedValue(FxConnect, "UID") & ";Password=" & GetParsedValue(FxConnect, "PWD") & ";"
             End If
         Else
-            If dsnParamsFromRegistry.Provider = Starter.OdbcSettingsReader.OdbcProvider.MSSQL Then
+            If dsnParamsFromRegistry.Provider = ESupportedProviders.MSSQL_OLEDB Then
                 resStr = "Provider=SQLOLEDB;Data Source=" & dsnParamsFromRegistry.Server & ";Initial Catalog=" &
                               GetParsedValue(FxConnect, "DATABASE") & ";User Id=" & GetParsedValue(FxConnect, "UID") &
                               ";Password=" & GetParsedValue(FxConnect, "PWD") & ";"

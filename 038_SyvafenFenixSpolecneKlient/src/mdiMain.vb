@@ -265,9 +265,10 @@ Public Class mdiMain
         checkIfFrameworkServicePackInstalled()
 
         'obnovit
+        ' Without a connection handed in, the user signs in here (quiet start or login dialog).
+        If ConnInfo Is Nothing Then ConnInfo = pripojit(My.Application.CommandLineArgs)
         If ConnInfo Is Nothing Then
-            ' ConnInfo must be set before the form loads. Without it the window closes before any
-            ' status, licence or registry work.
+            ' Without a connection the window closes before any status, licence or registry work.
             Me.Close()
             Exit Sub
         End If
@@ -422,7 +423,7 @@ Public Class mdiMain
         fn = _zkratkaApp & "_up.pdf"
         ' CurDir is the process working directory, not the executable's directory. The relative
         ' fallbacks below also resolve against it.
-        fc = FileSystem.CurDir & "\" & fn
+        fc = Microsoft.VisualBasic.FileSystem.CurDir & "\" & fn
         pi = New System.Diagnostics.ProcessStartInfo
         pi.WindowStyle = ProcessWindowStyle.Maximized
 

@@ -16,7 +16,7 @@ namespace Syvafen.KZR.Connector
     /// changing a Name breaks existing clients. Every operation except ServiceInfo takes the login
     /// token, so ServiceInfo is the only call made without it.
     /// </summary>
-    [ServiceContract(Namespace = "http://vendor.example/KZR")]
+    [ServiceContract(Namespace = "http://registry-vendor.example/KZR")]
     public interface IFactory
     {
 

@@ -21,6 +21,33 @@ Public Class CGeoPredpis
     ''' Data objektu. Neni vyuzito, pokud objekt neobsahuje vlastni data.
     ''' </summary>
     Private mDataObj As CGeoPredpisData
+    ''' <summary>
+    ''' Indexes of the values in CGeoPredpisData under the names this class reads them by.
+    ''' </summary>
+    Private Enum enPoleDbHodnot As Short
+        Id = CGeoPredpisData.enUdaj.predpis_id
+        IcoMajitele = CGeoPredpisData.enUdaj.ico_majitele
+        Prijemce = CGeoPredpisData.enUdaj.prijemce
+        KodPoplatku = CGeoPredpisData.enUdaj.kod_poplatku
+        Rok = CGeoPredpisData.enUdaj.rok
+        IcoRc = CGeoPredpisData.enUdaj.ico_rc
+        VarSym = CGeoPredpisData.enUdaj.vs
+        PuvVarSym = CGeoPredpisData.enUdaj.dopln_vs
+        CastkaPredepsana = CGeoPredpisData.enUdaj.kc
+        Vystaveno = CGeoPredpisData.enUdaj.vystaveno
+        DatumSplatnosti = CGeoPredpisData.enUdaj.splatno
+        Penale = CGeoPredpisData.enUdaj.penale
+        UcetMesic = CGeoPredpisData.enUdaj.ucetmesic
+        UcetRok = CGeoPredpisData.enUdaj.ucetrok
+        CisloDokladu = CGeoPredpisData.enUdaj.cislo_dokladu
+        Popis = CGeoPredpisData.enUdaj.popis
+        Zpracovano = CGeoPredpisData.enUdaj.zpracovano
+        LastUpdate = CGeoPredpisData.enUdaj.lastupdate
+        SpecSym = CGeoPredpisData.enUdaj.ss
+        typ_oc_plat = CGeoPredpisData.enUdaj.typ_ocplat
+        dat_narozeni = CGeoPredpisData.enUdaj.dat_narozeni
+        typ_dluz = CGeoPredpisData.enUdaj.typ_dluz
+    End Enum
     Private mDataTypPohledavky As CTypPohledavkyData
     Private mVybrano As Boolean
     Private mData As Object
@@ -264,6 +291,10 @@ Public Class CGeoPredpis
         PuvVarSym = 2
         SpecSym = 3
         PlatceJmenoNeboNazev = 4
+        ' names used by other versions of the callers; ICO and Prijemce are no sort column here
+        ZUJmeno = PlatceJmenoNeboNazev
+        ICO = 5
+        Prijemce = 6
     End Enum
 
     ''' <summary>

@@ -21,6 +21,11 @@ Public Class CPoleDbHodnot
         Return Me.mPoleHodnot(i)
     End Function
 
+    ''' <summary>The value at index i as its typed class; the cast throws on another kind.</summary>
+    Public Function DatHodnotu(Of T As CDbHodnota)(ByVal i As Short) As T
+        Return DirectCast(Me.mPoleHodnot(i), T)
+    End Function
+
     Public Sub New(ByVal PocetHodnot As Short)
         ' PocetHodnot 3 gives indices 0 to 2. PocetHodnot 0 gives an empty array, so the first Add
         ' throws.

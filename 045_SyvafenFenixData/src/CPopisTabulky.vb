@@ -108,6 +108,14 @@ Public Class CPopisTabulky
         End Get
     End Property
     ''' <summary>
+    ''' The FROM list: the same as the default property DatNazvyVsechTabulekOddeleneCarkou.
+    ''' </summary>
+    Public ReadOnly Property Item(ByVal aDbServer As CDbServer) As String
+        Get
+            Return DatNazvyVsechTabulekOddeleneCarkou(aDbServer)
+        End Get
+    End Property
+    ''' <summary>
     ''' Emits one condition per direct join only, joined with " AND ". Returns "" when there are no
     ''' joins.
     ''' </summary>

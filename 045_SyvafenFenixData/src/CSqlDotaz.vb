@@ -68,6 +68,9 @@ Public Class CSqlDotaz
     ''' </summary>
     enMnozinovyOperatorSql_neurcen = 0
     enMnozinovyOperatorSql_union = 1
+    ' names used by other versions of the callers
+    Zadny = enMnozinovyOperatorSql_neurcen
+    OperatorUNION = enMnozinovyOperatorSql_union
   End Enum
 #End Region 'Typy
 End Class

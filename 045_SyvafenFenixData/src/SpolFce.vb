@@ -6,6 +6,14 @@ Public Module SpolFce
     Public Enum enOperatorSqlDotazu
         enOperatorSqlDotazu_AND = 1
         enOperatorSqlDotazu_OR = 2
+        ' names of the same operators used by other versions of the callers
+        AND_ = enOperatorSqlDotazu_AND
+        AND_OPERATOR = enOperatorSqlDotazu_AND
+        OperatorAND = enOperatorSqlDotazu_AND
+        opAND = enOperatorSqlDotazu_AND
+        AuObd = enOperatorSqlDotazu_AND
+        OR_ = enOperatorSqlDotazu_OR
+        OperatorOR = enOperatorSqlDotazu_OR
     End Enum
     ''' <summary>
     ''' Jsou provedeny orezy mezer 
@@ -37,5 +45,10 @@ Public Module SpolFce
         End If
 
         Return navratovaHodnota
+    End Function
+
+    ''' <summary>The two conditions joined with AND.</summary>
+    Public Function SpojitSqlPodminky(ByVal aPodminka1 As String, ByVal aPodminka2 As String) As String
+        Return SpojitSqlPodminky(aPodminka1, aPodminka2, enOperatorSqlDotazu.enOperatorSqlDotazu_AND)
     End Function
 End Module

@@ -200,6 +200,16 @@ Public Class CParametryProVyberPredpisu
 		enVyberPodlePlatce_neurceno
 		enVyberPodlePlatce_VybiratFyzickeOsoby
 		enVyberPodlePlatce_VybiratPravnickeOsoby
+		' names used by other versions of the callers
+		NIC = enVyberPodlePlatce_neurceno
+		bezNazvuIrelevantni = enVyberPodlePlatce_neurceno
+		VP_Nespecifikovano = enVyberPodlePlatce_neurceno
+		Fyzicka_Osoba = enVyberPodlePlatce_VybiratFyzickeOsoby
+		fyzickaOsoba = enVyberPodlePlatce_VybiratFyzickeOsoby
+		VP_Plat_FyzOs = enVyberPodlePlatce_VybiratFyzickeOsoby
+		Pravnicka_Osoba = enVyberPodlePlatce_VybiratPravnickeOsoby
+		pravnickaOsoba = enVyberPodlePlatce_VybiratPravnickeOsoby
+		VP_Plat_PravOs = enVyberPodlePlatce_VybiratPravnickeOsoby
 	End Enum
 
 	' -- = -- = -- = -- = -- = -- = -- = -- = -- = -- = -- = -- = -- = -- = -- = -- = 
@@ -212,6 +222,13 @@ Public Class CParametryProVyberPredpisu
 		enVyberDleVarSym_hledat_jen_v_PuvVS
 		' řetězec, který je hodnotou, bude parován do identifikátorů VAR-SYM i PŮVODNÍ VAR-SYM
 		enVyberDleVarSym_hledat_ve_VS_i_v_PuvVS
+		' names used by other versions of the callers
+		AktualniVariabilniSymbol = enVyberDleVarSym_hledat_jen_ve_VS
+		Dle_VS = enVyberDleVarSym_hledat_jen_ve_VS
+		PuvodniVariabilniSymbol = enVyberDleVarSym_hledat_jen_v_PuvVS
+		Dle_DoplnVS = enVyberDleVarSym_hledat_jen_v_PuvVS
+		AktualniNeboPuvodniVariabilniSymbol = enVyberDleVarSym_hledat_ve_VS_i_v_PuvVS
+		Dle_VS_a_DoplnVS = enVyberDleVarSym_hledat_ve_VS_i_v_PuvVS
 	End Enum
 
 	Private mZpusobVyhledavaniDlePlatce As enVyberPodlePlatce
@@ -252,6 +269,9 @@ Public Class CParametryProVyberPredpisu
 		''' bez omezení
 		''' </summary>
 		enOmezeniDleRokuPredpisu_BezOmezeni
+		' names used by other versions of the callers
+		Aktualni_Rok = enOmezeniDleRokuPredpisu_AktualniRok
+		VsechnyRoky = enOmezeniDleRokuPredpisu_BezOmezeni
 	End Enum
 	''' <summary>
 	''' Vycistit does not set this, so a new instance starts with the zero member,
@@ -273,6 +293,8 @@ Public Class CParametryProVyberPredpisu
 		''' ale samotný stav pohledávky nesmí být ukončen
 		''' </summary>
 		enOmezeniDleStavuPohledavky_JenNeuhrazene
+		' names used by other versions of the callers
+		PouzeNenulove = enOmezeniDleStavuPohledavky_JenNeuhrazene
 	End Enum
 	' nově vloženo
 	Private mOmezeniDleStavuPohledavky As enOmezeniDleStavuPohledavky

@@ -23,6 +23,18 @@ Public Interface IPlatce
         ''' právnická osoba
         ''' </summary>
         enTypPlatce_PravnickaOsoba
+        ' names used by other versions of the callers
+        tpNull = enTypPlatce_neurcen
+        chybi = enTypPlatce_neurcen
+        platceFo = enTypPlatce_FyzickaOsoba
+        Fyzicka = enTypPlatce_FyzickaOsoba
+        enFyzickaOsoba = enTypPlatce_FyzickaOsoba
+        platcePo = enTypPlatce_PravnickaOsoba
+        Pravnicka = enTypPlatce_PravnickaOsoba
+        enPravnickaOsoba = enTypPlatce_PravnickaOsoba
+        ' the receivables module keeps a legal person as typ_dluz 0, a natural person as 1
+        PravPredpisAplikovan = enTypPlatce_PravnickaOsoba
+        PravPredpisNeaplikovan = enTypPlatce_FyzickaOsoba
     End Enum
 
     ''' <summary>

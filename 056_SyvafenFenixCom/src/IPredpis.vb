@@ -51,6 +51,11 @@ Public Interface IPredpis
         enUdaj_PuvVS = 2
         enUdaj_SS = 3
         enUdaj_PlatceJmenoNazev = 4
+        ' names used by other versions of the callers; ICO and Prijemce have no column here
+        VarSym = enUdaj_VS
+        ZUJmeno = enUdaj_PlatceJmenoNazev
+        ICO = 5
+        Prijemce = 6
     End Enum
 
 End Interface

@@ -5,6 +5,7 @@ namespace Syvafen.Core.Business
   using System.Data.OleDb;
   using Data;
   using Exceptions;
+  using DataException = Exceptions.DataException;
 
   /// <summary>
   /// One audit row in idm_audit_log recording an attribute change; _idAuditLog equal to

@@ -161,7 +161,7 @@ namespace Syvafen.Core.Business
 						// Added last because Where id_mail = ? is the tenth placeholder, after the
 						// nine set by cmdMail.
 						cmd.Parameters.Add("@idMail", OleDbType.Integer).Value = idMail;
-						idMail = dc.GetIdentity(cmd);
+						dc.ExecuteNonQuery(cmd);
 					}
 					catch (Exception ex)
 					{

@@ -250,8 +250,6 @@ namespace Syvafen.Core.Data
         /// </summary>
         private void WriteConfigValues()
         {
-            // PovolitAiseo and PridatParametryDatumNarozeniDoklad are not written, so changes to
-            // them are lost when saving.
             Config cfg = string.IsNullOrEmpty(_configFilePath) ? new Config() : new Config(_configFilePath);
 
             cfg.SetParametrValue(ConfigSectionName, EGonUrlElementName, false, EGonURL);
@@ -264,6 +262,8 @@ namespace Syvafen.Core.Data
             cfg.SetParametrValue(ConfigSectionName, DbUdajuRorElement, false, DbUdajuRor);
             cfg.SetParametrValue(ConfigSectionName, AISVElementName, false, AISV.ToString());
             cfg.SetParametrValue(ConfigSectionName, AISVMaxElementName, false, Convert.ToString(AISVMax));
+            cfg.SetParametrValue(ConfigSectionName, PovolitAiseoElementName, false, PovolitAiseo.ToString());
+            cfg.SetParametrValue(ConfigSectionName, PridatDatumNarozeniDoklad, false, PridatParametryDatumNarozeniDoklad.ToString());
         }
 
         /// <summary>

@@ -217,6 +217,8 @@ namespace Syvafen.Core.Data
             // not see a change.
             section.SectionInformation.ForceSave = true;
             _config.Save(ConfigurationSaveMode.Modified);
+            // Mono saves one Configuration object only once; the file is opened again for the next value.
+            SetSectionReader();
         }
 
         public string GetNotEncryptedParameterValue(string sectionName, string parametrName)

@@ -75,7 +75,8 @@ namespace Syvafen.Core.Data {
                     exeConfig.ExeConfigFilename = userProfileDir;
 
                     System.Configuration.Configuration cfg = ConfigurationManager.OpenMappedExeConfiguration(exeConfig, ConfigurationUserLevel.None);
-                    return cfg.HasFile ? new ConfigurationPath(userProfileDir, enConfigurationType.WebService) : null;
+                    // Mono reports HasFile for a mapped file that is not there, so the file itself is checked too.
+                    return cfg.HasFile && File.Exists(userProfileDir) ? new ConfigurationPath(userProfileDir, enConfigurationType.WebService) : null;
                 }
                 catch {
                     return null;

@@ -108,7 +108,7 @@ namespace Syvafen.Core.Data {
 
 
         public int GetIdentity(OleDbCommand cmd) {
-            return database.ExecuteNonQueryThenSelectIdentity(cmd);
+            return Database.ExecuteNonQueryThenSelectIdentity(cmd);
         }
         #endregion
         #region READ_ONLY_QUERY
@@ -285,6 +285,13 @@ namespace Syvafen.Core.Data {
                     break;
             }
             return instance;
+        }
+
+        /// <summary>
+        /// Vrací singleton instanci úložiště IDM (tvar volání starších klientů).
+        /// </summary>
+        public static DataConnector GetInstance() {
+            return GetInstance(SQLConfig.enUloziste.IDM);
         }
 
         private static Database buildDatabaseFromConfig(ISQLConfig config) {

@@ -28,6 +28,11 @@ namespace Syvafen.Core.Data
 
         #region 'Constructors
 
+        public ClassDatabaseIO()
+            : this(SQLConfig.enUloziste.IDM)
+        {
+        }
+
         public ClassDatabaseIO(SQLConfig.enUloziste uloziste)
         {
             _uloziste = uloziste;
@@ -678,6 +683,10 @@ namespace Syvafen.Core.Data
         public bool primaryKey;
         public bool identity;
         public System.Type ReferenceOf;
+        public DbColumnAttribute(string name)
+            : this(name, false, false)
+        {
+        }
         public DbColumnAttribute(string name, bool primaryKey, bool identity)
         {
             this.name = name;

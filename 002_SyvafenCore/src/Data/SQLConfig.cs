@@ -23,7 +23,44 @@ namespace Syvafen.Core.Data
       RUIAN,
       FENIX,
       FENIX_II,
-      PANTHEON
+      PANTHEON,
+      // Names used by callers written against older versions: the ORS tables, the audit log and the
+      // plain "SQL" store all lie in the IDM database.
+      ORS = IDM,
+      SQL = IDM,
+      uloAudit = IDM,
+      Idm = IDM,
+      Default = IDM,
+      IdmDataSQL = IDM,
+      ulIDM = IDM,
+      InterniDB = IDM,
+      VnitrniRegistry = IDM,
+      Rpp = IDM,
+      Portal = IDM,
+      Aplikacni = IDM,
+      Server = IDM,
+      ADO = IDM,
+      Swprauk = IDM,
+      tUlozisteKORADM = IDM,
+      // The legacy user database (tables uzivatel, aplikace, aplskup, majitel, sau_*).
+      Fenix1 = FENIX,
+      ulFenix1 = FENIX,
+      SAUFenix1 = FENIX,
+      zdrojDatFenix1 = FENIX,
+      Wpka = FENIX,
+      OKHDB = FENIX,
+      // The newer user database (usr_* tables).
+      Fenix = FENIX_II,
+      Fenix2 = FENIX_II,
+      Fenix4 = FENIX_II,
+      ulFenixII = FENIX_II,
+      Okenni_zabezpeceni = FENIX_II,
+      // Names the configuration editor (008) uses for its stores.
+      Sdruzeny = FENIX,
+      FenixKorist = FENIX,
+      FenixPantheon = PANTHEON,
+      FenixIdm = IDM,
+      FenixIdmUser = IDM
     }
 
     /// <summary>
@@ -55,7 +92,7 @@ namespace Syvafen.Core.Data
     }
     #endregion
 
-    private Syvafen.IDM.Config _config = new Syvafen.IDM.Config();
+    private Config _config = new Config();
     #region Metody
 
     /// <summary>
@@ -79,7 +116,7 @@ namespace Syvafen.Core.Data
     {
     }
 
-    public SQLConfig(enUloziste Uloziste, Syvafen.IDM.Config config)
+    public SQLConfig(enUloziste Uloziste, Config config)
     {
       _config = config;
       // Must run before initialize, because initialize throws when the section is absent and only
@@ -111,7 +148,7 @@ namespace Syvafen.Core.Data
           }
           catch (Exception ex)
           {
-            throw new Syvafen.Core.Data.Exceptions.ConfigException(
+            throw new Syvafen.Core.Exceptions.ConfigException(
               "Chyba při založení sekce " + cnstSectionNamePANTHEON + " v konfiguračním souboru." + Environment.NewLine +
               Environment.NewLine + "Spusťte aplikace jako správce." + Environment.NewLine +
               Environment.NewLine + ex.Message);
@@ -119,12 +156,12 @@ namespace Syvafen.Core.Data
           // The section was just written to the file, so the cached copy is refreshed and a new
           // Config is built from the same file, so the lookup below sees the new section.
           ConfigurationManager.RefreshSection(cnstSectionNamePANTHEON);
-          var newConfig = new Syvafen.IDM.Config(_config.ConfigFileName);
+          var newConfig = new Config(_config.ConfigFileName);
           _config = newConfig;
           // A second check, because adding the section can succeed and still leave it unreadable;
           // the message then differs from the one for a failed add.
           if (_config.GetSection(cnstSectionNamePANTHEON) == null)
-            throw new Syvafen.Core.Data.Exceptions.ConfigException(
+            throw new Syvafen.Core.Exceptions.ConfigException(
               "Nepodařilo se založit v konfiguračním souboru sekci " + cnstSectionNamePANTHEON + ".");
         }
       }
@@ -159,7 +196,7 @@ namespace Syvafen.Core.Data
       // A missing section fails here with its name in the message, before any parameter read is
       // attempted.
       if (_config.GetSection(_ConfiguredSectionName) == null)
-        throw new Syvafen.Core.Data.Exceptions.ConfigException(
+        throw new Syvafen.Core.Exceptions.ConfigException(
           "V konfiguračním souboru nebyla nalezena sekce: " + _ConfiguredSectionName);
       try
       {
@@ -181,7 +218,7 @@ namespace Syvafen.Core.Data
       {
         // Any read or parse failure, such as an unknown TypDB name, is wrapped with the section
         // name and keeps the cause as the inner exception.
-        throw new Syvafen.Core.Data.Exceptions.ConfigException(
+        throw new Syvafen.Core.Exceptions.ConfigException(
           "Nepodařilo se najít požadované datové uložiště v konfiguračním souboru " + "(sekce " +
           _ConfiguredSectionName + ").", ex);
       }

@@ -5,7 +5,7 @@ using Syvafen.Core.Data;
 using Syvafen.Fenix.SpolecneKlient;
 using Syvafen.Fenix.SpolecneKlient.Licensing;
 using Syvafen.Fenix.SpolecneKlient.LicensingII;
-using Syvafen.Fenix.SpolecneKlient.SpojeniDb;
+using static Syvafen.Fenix.SpolecneKlient.SpojeniDb;
 using Syvafen.IDM.Business;
 using Syvafen.IDM.Data;
 
@@ -53,11 +53,11 @@ namespace Syvafen.Core.License
                 // unset and the check below logs it.
                 if (sqlCfg.TypDatabaze == enDatabaze.MSSQL)
                 {
-                    ConnectionKeeper.SetConnStringIfEmpty(connectString, ESupportedProviders.OleDbMSSQL);
+                    ConnectionKeeper.SetConnStringIfEmpty(connectString, ESupportedProviders.MSSQL_OLEDB);
                 }
                 if (sqlCfg.TypDatabaze == enDatabaze.Oracle)
                 {
-                    ConnectionKeeper.SetConnStringIfEmpty(connectString, ESupportedProviders.OleDbMSMSQLOracle);
+                    ConnectionKeeper.SetConnStringIfEmpty(connectString, ESupportedProviders.Oracle_MS_OLEDB);
                 }
             }
             else
@@ -100,7 +100,7 @@ namespace Syvafen.Core.License
             // Any load failure is handled below by the same Basic-only fallback.
             licenceChecker.LoadFromDBFull("");
 
-            if (licenceChecker.State != LicenceChecker.eLicenceRecordState.Ok)
+            if (licenceChecker.State != LicenceChecker.eLicenceRecordState.CorrectlyLoaded)
             {
                 TraceLog trLog = new TraceLog();
                 trLog.TraceAction("Problém při načítání souboru licenčního záznamu (m. IsFeatureLicensed):", licenceChecker.GetStateErrorMessage(), enTraceLineType.Error);

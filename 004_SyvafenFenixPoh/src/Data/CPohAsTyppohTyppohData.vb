@@ -75,6 +75,18 @@ Namespace Data
             <FenDataAtr_SlozkaUnikatnihoKlice, FenDataAtr_Int32(CPohDbSloupce.id_poh_as_typpoh_typpoh, False)> id_poh_as_typpoh_typpoh = 0
             <FenDataAtr_Int16(CPohDbSloupce.typ_pohl_master, False)> typ_pohl_master = 1
             <FenDataAtr_Int16(CPohDbSloupce.typ_pohl_slave, False)> typ_pohl_slave = 2
+            ' names of the same columns used by other versions of the callers
+            id_typpoh_master = typ_pohl_master
+            id_typpoh_slave = typ_pohl_slave
+        End Enum
+
+        ''' <summary>
+        ''' Indexes of the values under the names CPohAsTyppohTyppoh uses.
+        ''' </summary>
+        Public Enum enDbSloupce As Short
+            id_poh_as_typpoh_typpoh = enUdaj.id_poh_as_typpoh_typpoh
+            typ_pohl_master = enUdaj.typ_pohl_master
+            typ_pohl_slave = enUdaj.typ_pohl_slave
         End Enum
 
     End Class

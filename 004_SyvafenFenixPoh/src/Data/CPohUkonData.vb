@@ -31,6 +31,22 @@ Namespace Data
             <FenDataAtr_Int32("stav_ukonu_rucne", True)> stav_ukonu_rucne = 13
         End Enum
 
+        ' Indexes of the values under the names CPohUkon uses.
+        Friend Const enPouzeId As Short = enUdaj.id_ukon
+        Friend Const enTyp_ukonu_kod As Short = enUdaj.typ_ukonu_kod
+        Friend Const enuredni As Short = enUdaj.urednik
+        Friend Const enDatum_ukonu As Short = enUdaj.datum_ukonu
+        Friend Const enpozn As Short = enUdaj.poznamka
+        Friend Const enzruseni_ukonu_datum As Short = enUdaj.zruseni_ukonu_datum
+        Friend Const enzruseni_ukonu_duvod As Short = enUdaj.zruseni_ukonu_duvod
+        Friend Const enadresa_id As Short = enUdaj.adresa_id
+        Friend Const enkontakt_id As Short = enUdaj.kontakt_id
+        Friend Const enadresa_text As Short = enUdaj.adresa_text
+        Friend Const encastka As Short = enUdaj.castka
+        Friend Const enico As Short = enUdaj.ico
+        Friend Const enpozn_syst As Short = enUdaj.pozn_syst
+        Friend Const enstav_ukonu_rucne As Short = enUdaj.stav_ukonu_rucne
+
         Private mPoleDbHodnot As CPoleDbHodnot
 
         Private Shared mPolePopisuDbHodnot As CPolePopisuDbHodnot = Nothing

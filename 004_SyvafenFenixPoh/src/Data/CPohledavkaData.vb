@@ -60,6 +60,28 @@ Public Class CPohledavkaData
 		spec_sym = 21
 		<FenDataAtr_Int16("org_clanek", False)>
 		org_clanek = 22
+	    ' names of the same columns used by other versions of the callers
+	    tid = typ_pohl
+	    uc_typ = typ_pohl
+	End Enum
+
+	''' <summary>
+	''' Indexes of the values under the names CPohledavka uses.
+	''' </summary>
+	Public Enum enPohledavkaSloupec As Short
+	    Uuid = enUdaj.pohl
+	    typ_pohl_id = enUdaj.typ_pohl
+	    dluznik_id = enUdaj.dluznik
+	    var_sym = enUdaj.var_sym
+	    spec_sym = enUdaj.spec_sym
+	    puv_vs = enUdaj.puv_vs
+	    stav_pohl = enUdaj.stav_pohl
+	    rok = enUdaj.rok
+	    poznamka = enUdaj.poznamka
+	    ico = enUdaj.ico
+	    dat_pohl = enUdaj.dat_pohl
+	    cis_pohl = enUdaj.cis_pohl
+	    celkem_pohl = enUdaj.celkem_pohl
 	End Enum
 
 	''' <summary>

@@ -101,6 +101,37 @@ Namespace Data
 
         End Enum
 
+        ''' <summary>
+        ''' Indexes of the values under the names CPredpis uses.
+        ''' </summary>
+        Public Enum enIndexHodnoty As Short
+            Id = enUdaj.ocplat
+            PohledavkaId = enUdaj.pohl
+            PredepsanaCastka = enUdaj.platba_oc
+            fBlokace = enUdaj.je_blokace_uhrad
+            cid = enUdaj.cid
+            dat_npm = enUdaj.dat_npm
+            dat_spl = enUdaj.dat_spl
+            dat_vyd = enUdaj.dat_vyd
+            dat_vytvor = enUdaj.dat_vytvor
+            dat_zauc = enUdaj.dat_zauc
+            j_scast = enUdaj.j_scast
+            jvystup = enUdaj.jvystup
+            k_scast = enUdaj.k_scast
+            kvystup = enUdaj.kvystup
+            login_uziv = enUdaj.login_uziv
+            obd_uc = enUdaj.obd_uc
+            penale = enUdaj.penale
+            poc_penal = enUdaj.poc_penal
+            posuv_spl = enUdaj.posuv_spl
+            rok_uc = enUdaj.rok_uc
+            stav = enUdaj.stav
+            text = enUdaj.text
+            typ_ocplat = enUdaj.typ_ocplat
+            vydano = enUdaj.vydano
+            vymahat = enUdaj.vymahat
+        End Enum
+
         Private Shared mPolePopisuDbHodnot As CPolePopisuDbHodnot = Nothing
         ''' <summary>
         ''' The column descriptors are built on the first access to PopisDbHodnot. After that they

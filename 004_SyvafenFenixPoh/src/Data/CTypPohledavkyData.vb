@@ -47,6 +47,9 @@ Public Class CTypPohledavkyData
         <FenDataAtr_Int16("sabl_zvyseni")> sabl_zvyseni
         <FenDataAtr_Int16("stav")> stav
 
+        ' names of the same columns used by other versions of the callers
+        tid = typ_pohl
+        typ_dluz_id = zkr_pohl
     End Enum
 
     Private Shared mPolePopisuDbHodnot As CPolePopisuDbHodnot = Nothing

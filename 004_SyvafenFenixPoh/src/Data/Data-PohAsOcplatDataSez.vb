@@ -162,6 +162,15 @@ Namespace Data
             <FenDataAtr_Int32(CPohDbSloupce.oc_plat_master, False)> oc_plat_master = 1
             <FenDataAtr_Int32(CPohDbSloupce.oc_plat_podrozvaha, False)> oc_plat_podrozvaha = 2
         End Enum
+
+        ''' <summary>
+        ''' Indexes of the values under the names CPohAsOcplatPodrozvaha uses.
+        ''' </summary>
+        Public Enum enDbSloupce As Short
+            id_poh_as_ocplat_podrozvaha = enUdaj.id_poh_as_ocplat_podrozvaha
+            oc_plat_master = enUdaj.oc_plat_master
+            oc_plat_podrozvaha = enUdaj.oc_plat_podrozvaha
+        End Enum
     End Class
 
     Friend Class CPohAsOcplatPodrozvahaDataSez
@@ -280,6 +289,18 @@ Namespace Data
             <FenDataAtr_SlozkaUnikatnihoKlice, FenDataAtr_Int32(CPohDbSloupce.id_poh_as_pohl_podrozvaha, False)> id_poh_as_pohl_podrozvaha = 0
             <FenDataAtr_Int32(CPohDbSloupce.pohl_master, False)> pohl_master = 1
             <FenDataAtr_Int32(CPohDbSloupce.pohl_podrozvaha, False)> pohl_podrozvaha = 2
+            ' names of the same columns used by other versions of the callers
+            puvpohl = pohl_master
+            vyppohl = pohl_podrozvaha
+        End Enum
+
+        ''' <summary>
+        ''' Indexes of the values under the names CPohAsPohlPodrozvaha uses.
+        ''' </summary>
+        Public Enum enDbSloupce As Short
+            id_poh_as_pohl_podrozvaha = enUdaj.id_poh_as_pohl_podrozvaha
+            pohl_master = enUdaj.pohl_master
+            pohl_podrozvaha = enUdaj.pohl_podrozvaha
         End Enum
     End Class
 

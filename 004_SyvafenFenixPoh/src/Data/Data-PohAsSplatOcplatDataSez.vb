@@ -42,6 +42,24 @@ Namespace Data
             <FenDataAtr_Decimal(CPohDbSloupce.castka, False)> castka = 3
             <FenDataAtr_Int16(CPohDbSloupce.flagy, False)> flagy = 4
         End Enum
+
+        ''' <summary>
+        ''' Indexes of the values under the names CPohAsSplatOcplat uses.
+        ''' </summary>
+        Public Enum enDbSloupce As Short
+            id = enUdaj.id_as_splat_ocplat
+            splatka_id = enUdaj.splatka_id
+            ocplat_id = enUdaj.ocplat_id
+            castka = enUdaj.castka
+            flagy = enUdaj.flagy
+        End Enum
+
+        ''' <summary>
+        ''' Bits of the flagy column.
+        ''' </summary>
+        Public Enum enFlagy As Short
+            Aktivni = 1
+        End Enum
     End Class
 
     ''' <summary>

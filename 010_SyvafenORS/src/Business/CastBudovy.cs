@@ -1,5 +1,6 @@
 using System;
 using System.Collections.Generic;
+using Syvafen.Core;
 using Syvafen.Core.Data;
 using System.Data.OleDb;
 using Syvafen.Core.Exceptions;

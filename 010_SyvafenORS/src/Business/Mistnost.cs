@@ -204,7 +204,7 @@ namespace Syvafen.ORS.Business
                 {
                     if (_prvotniNaplneni == true)
                     {
-                        _auditChanges.Add(new AuditLog(_IdMistnost, Data.enTrida.MISTNOSTI, Resources.DetailNazev, _nazev, value));
+                        _auditChanges.Add(new AuditLog(_IdMistnost, Syvafen.Core.Data.enTrida.MISTNOSTI, Resources.DetailNazev, _nazev, value));
                     }
                     _nazev = value;
                 }
@@ -227,7 +227,7 @@ namespace Syvafen.ORS.Business
                 {
                     if (_prvotniNaplneni == true)
                     {
-                        _auditChanges.Add(new AuditLog(_IdMistnost, Data.enTrida.MISTNOSTI, Resources.DetailOznaceni, _oznaceni, value));
+                        _auditChanges.Add(new AuditLog(_IdMistnost, Syvafen.Core.Data.enTrida.MISTNOSTI, Resources.DetailOznaceni, _oznaceni, value));
                     }
                     _oznaceni = value;
                 }
@@ -250,7 +250,7 @@ namespace Syvafen.ORS.Business
                 {
                     if (_prvotniNaplneni == true)
                     {
-                        _auditChanges.Add(new AuditLog(_IdMistnost, Data.enTrida.MISTNOSTI, Resources.DetailPopis, _popis, value));
+                        _auditChanges.Add(new AuditLog(_IdMistnost, Syvafen.Core.Data.enTrida.MISTNOSTI, Resources.DetailPopis, _popis, value));
                     }
                     _popis = value;
                 }
@@ -276,7 +276,7 @@ namespace Syvafen.ORS.Business
                 {
                     if (_prvotniNaplneni == true)
                     {
-                        _auditChanges.Add(new AuditLog(_IdMistnost, Data.enTrida.MISTNOSTI, Resources.DetailPlocha, Convert.ToString(_plocha), Convert.ToString(value)));
+                        _auditChanges.Add(new AuditLog(_IdMistnost, Syvafen.Core.Data.enTrida.MISTNOSTI, Resources.DetailPlocha, Convert.ToString(_plocha), Convert.ToString(value)));
                     }
                     _plocha = value;
                 }
@@ -299,7 +299,7 @@ namespace Syvafen.ORS.Business
                 {
                     if (_prvotniNaplneni == true)
                     {
-                        _auditChanges.Add(new AuditLog(_IdMistnost, Data.enTrida.MISTNOSTI, Resources.DetailObjem, Convert.ToString(_objem), Convert.ToString(value)));
+                        _auditChanges.Add(new AuditLog(_IdMistnost, Syvafen.Core.Data.enTrida.MISTNOSTI, Resources.DetailObjem, Convert.ToString(_objem), Convert.ToString(value)));
                     }
                     _objem = value;
                 }
@@ -322,7 +322,7 @@ namespace Syvafen.ORS.Business
                 {
                     if (_prvotniNaplneni == true)
                     {
-                        _auditChanges.Add(new AuditLog(_IdMistnost, Data.enTrida.MISTNOSTI, Resources.DetailMistnostKapacitaOsob, Convert.ToString(_kapacitaOsob), Convert.ToString(value)));
+                        _auditChanges.Add(new AuditLog(_IdMistnost, Syvafen.Core.Data.enTrida.MISTNOSTI, Resources.DetailMistnostKapacitaOsob, Convert.ToString(_kapacitaOsob), Convert.ToString(value)));
                     }
                     _kapacitaOsob = value;
                 }
@@ -345,7 +345,7 @@ namespace Syvafen.ORS.Business
                 {
                     if (_prvotniNaplneni == true)
                     {
-                        _auditChanges.Add(new AuditLog(_IdMistnost, Data.enTrida.MISTNOSTI, Resources.DetailMistnostPoschodi, Convert.ToString(_poschodi), Convert.ToString(value)));
+                        _auditChanges.Add(new AuditLog(_IdMistnost, Syvafen.Core.Data.enTrida.MISTNOSTI, Resources.DetailMistnostPoschodi, Convert.ToString(_poschodi), Convert.ToString(value)));
                     }
                     _poschodi = value;
                 }
@@ -375,7 +375,7 @@ namespace Syvafen.ORS.Business
                     {
                         // The old value is read with .Value; this runs only after loading, when
                         // the constructor has already given the field a date.
-                        _auditChanges.Add(new AuditLog(_IdMistnost, Data.enTrida.MISTNOSTI, Resources.DetailPlatnostOd, _platnostOd.Value.ToShortDateString(), datum.ToShortDateString()));
+                        _auditChanges.Add(new AuditLog(_IdMistnost, Syvafen.Core.Data.enTrida.MISTNOSTI, Resources.DetailPlatnostOd, _platnostOd.Value.ToShortDateString(), datum.ToShortDateString()));
                     }
                     _platnostOd = datum;
                 }
@@ -398,7 +398,7 @@ namespace Syvafen.ORS.Business
                 {
                     if (_prvotniNaplneni == true)
                     {
-                        _auditChanges.Add(new AuditLog(_IdMistnost, Data.enTrida.MISTNOSTI, Resources.DetailDuvodOd, _duvodOd, value));
+                        _auditChanges.Add(new AuditLog(_IdMistnost, Syvafen.Core.Data.enTrida.MISTNOSTI, Resources.DetailDuvodOd, _duvodOd, value));
                     }
                     _duvodOd = value;
                 }
@@ -424,7 +424,7 @@ namespace Syvafen.ORS.Business
                 {
                     if (_prvotniNaplneni == true)
                     {
-                        _auditChanges.Add(new AuditLog(_IdMistnost, Data.enTrida.MISTNOSTI, Resources.DetailPlatnostDo, _platnostDo.Value.ToShortDateString(), datum.ToShortDateString()));
+                        _auditChanges.Add(new AuditLog(_IdMistnost, Syvafen.Core.Data.enTrida.MISTNOSTI, Resources.DetailPlatnostDo, _platnostDo.Value.ToShortDateString(), datum.ToShortDateString()));
                     }
                     _platnostDo = datum;
                 }
@@ -447,7 +447,7 @@ namespace Syvafen.ORS.Business
                 {
                     if (_prvotniNaplneni == true)
                     {
-                        _auditChanges.Add(new AuditLog(_IdMistnost, Data.enTrida.MISTNOSTI, Resources.DetailDuvodDo, _duvodDo, value));
+                        _auditChanges.Add(new AuditLog(_IdMistnost, Syvafen.Core.Data.enTrida.MISTNOSTI, Resources.DetailDuvodDo, _duvodDo, value));
                     }
                     _duvodDo = value;
                 }
@@ -497,7 +497,7 @@ namespace Syvafen.ORS.Business
             try
             {
                 // kontrola oprávnění
-                if (!Data.Instance.ActiveSession.JeOpravnenProFunkci(402))
+                if (!Syvafen.Core.Data.Instance.ActiveSession.JeOpravnenProFunkci(402))
                 {
                     throw new DataException("Nemáte dostatečná oprávnění k provedení této operace.");
                 }

@@ -150,7 +150,7 @@ namespace Syvafen.ORS.Business
                 {
                     if (_prvotniNaplneni == true)
                     {
-                        _auditChanges.Add(new AuditLog(_IdOkruhPusobnosti, Data.enTrida.OKRUHY_PUSOBNOSTI, Resources.DetailPopis, _popis, value));
+                        _auditChanges.Add(new AuditLog(_IdOkruhPusobnosti, Syvafen.Core.Data.enTrida.OKRUHY_PUSOBNOSTI, Resources.DetailPopis, _popis, value));
                     }
                     _popis = value;
                 }
@@ -177,7 +177,7 @@ namespace Syvafen.ORS.Business
                     {
                         // The old date is read with .Value, which is safe here because after
                         // loading the field always holds a date.
-                        _auditChanges.Add(new AuditLog(_IdOkruhPusobnosti, Data.enTrida.OKRUHY_PUSOBNOSTI, Resources.DetailPlatnostOd, _platnostOd.Value.ToShortDateString(), datum.ToShortDateString()));
+                        _auditChanges.Add(new AuditLog(_IdOkruhPusobnosti, Syvafen.Core.Data.enTrida.OKRUHY_PUSOBNOSTI, Resources.DetailPlatnostOd, _platnostOd.Value.ToShortDateString(), datum.ToShortDateString()));
                     }
                     _platnostOd = datum;
                 }
@@ -198,7 +198,7 @@ namespace Syvafen.ORS.Business
                 {
                     if (_prvotniNaplneni == true)
                     {
-                        _auditChanges.Add(new AuditLog(_IdOkruhPusobnosti, Data.enTrida.OKRUHY_PUSOBNOSTI, Resources.DetailDuvodOd, _duvodOd, value));
+                        _auditChanges.Add(new AuditLog(_IdOkruhPusobnosti, Syvafen.Core.Data.enTrida.OKRUHY_PUSOBNOSTI, Resources.DetailDuvodOd, _duvodOd, value));
                     }
                     _duvodOd = value;
                 }
@@ -222,7 +222,7 @@ namespace Syvafen.ORS.Business
                 {
                     if (_prvotniNaplneni == true)
                     {
-                        _auditChanges.Add(new AuditLog(_IdOkruhPusobnosti, Data.enTrida.OKRUHY_PUSOBNOSTI, Resources.DetailPlatnostDo, _platnostDo.Value.ToShortDateString(), datum.ToShortDateString()));
+                        _auditChanges.Add(new AuditLog(_IdOkruhPusobnosti, Syvafen.Core.Data.enTrida.OKRUHY_PUSOBNOSTI, Resources.DetailPlatnostDo, _platnostDo.Value.ToShortDateString(), datum.ToShortDateString()));
                     }
                     _platnostDo = datum;
                 }
@@ -243,7 +243,7 @@ namespace Syvafen.ORS.Business
                 {
                     if (_prvotniNaplneni == true)
                     {
-                        _auditChanges.Add(new AuditLog(_IdOkruhPusobnosti, Data.enTrida.OKRUHY_PUSOBNOSTI, Resources.DetailDuvodDo, _duvodDo, value));
+                        _auditChanges.Add(new AuditLog(_IdOkruhPusobnosti, Syvafen.Core.Data.enTrida.OKRUHY_PUSOBNOSTI, Resources.DetailDuvodDo, _duvodDo, value));
                     }
                     _duvodDo = value;
                 }
@@ -317,7 +317,7 @@ namespace Syvafen.ORS.Business
             try
             {
                 // kontrola oprávnění
-                if (!Data.Instance.ActiveSession.JeOpravnenProFunkci(302))
+                if (!Syvafen.Core.Data.Instance.ActiveSession.JeOpravnenProFunkci(302))
                 {
                     throw new DataException("Nemáte dostatečná oprávnění k provedení této operace.");
                 }
@@ -342,7 +342,7 @@ namespace Syvafen.ORS.Business
                     _IdOkruhPusobnosti = da.GetIdentity(oCmd);
                     // Unlike room records, an insert here also writes a creation audit entry under
                     // the new key.
-                    AuditLog alNovy = new AuditLog(_IdOkruhPusobnosti, Data.enTrida.OKRUHY_PUSOBNOSTI, "Založení záznamu", "-", "-");
+                    AuditLog alNovy = new AuditLog(_IdOkruhPusobnosti, Syvafen.Core.Data.enTrida.OKRUHY_PUSOBNOSTI, "Založení záznamu", "-", "-");
                     alNovy.Ulozit();
                 }
                 // modifikace stávajích okruhů působností

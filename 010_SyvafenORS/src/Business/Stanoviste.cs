@@ -2,7 +2,7 @@ using System;
 using System.Collections.Generic;
 using Syvafen.Core.Business;
 using Syvafen.Core.Data;
-using Syvafen.Core.Data.SQLConfig;
+using static Syvafen.Core.Data.SQLConfig;
 using Syvafen.Core.Exceptions;
 using Syvafen.ORS.Properties;
 using Syvafen.Core;
@@ -321,7 +321,7 @@ namespace Syvafen.ORS.Business
             {
                 // Saving needs the Orsupravastanovist role; this applies to inserts, updates and
                 // Zneplatnit.
-                if (!Data.Instance.ActiveSession.JeOpravnenProFunkci(enRole.Orsupravastanovist))
+                if (!Syvafen.Core.Data.Instance.ActiveSession.JeOpravnenProFunkci(enRole.Orsupravastanovist))
                 {
                     throw new DataException("Nemáte dostatečná oprávnění k provedení této operace.");
                 }

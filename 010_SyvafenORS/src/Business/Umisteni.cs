@@ -1,6 +1,6 @@
 using System;
 using Syvafen.Core.Data;
-using Syvafen.Core.Data.SQLConfig;
+using static Syvafen.Core.Data.SQLConfig;
 using Syvafen.Core.Exceptions;
 using Syvafen.Core;
 
@@ -125,7 +125,7 @@ namespace Syvafen.ORS.Business
         /// <summary>
         /// Uloží aktuální data do databáze
         /// </summary>
-        private void Ulozit()
+        public void Ulozit()
         {
             try
             {
@@ -168,7 +168,7 @@ namespace Syvafen.ORS.Business
         /// <summary>
         /// Smaže záznam z databáze
         /// </summary>
-        private void Smazat()
+        public void Smazat()
         {
             // Nothing is deleted for a record that has no database id yet.
             if (_idUmisteni != Defaults.DefaultInt)

@@ -1,7 +1,6 @@
 using System.Xml;
 using System.Xml.Serialization;
 using System;
-using Syvafen.Fenix.SpisovaSluzba.GoldenTicket.Helper;
 using System.Text.Json.Nodes;
 using System.Security.Policy;
 using Syvafen.Fenix.SpolecnySpoustec.Models.Shared;

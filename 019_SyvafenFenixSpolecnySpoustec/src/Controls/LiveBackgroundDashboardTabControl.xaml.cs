@@ -1,8 +1,7 @@
 using System.Windows;
 using System.Windows.Controls;
-using Syvafen.Fenix.SpolecneKlient.SpojeniDb;
+using static Syvafen.Fenix.SpolecneKlient.SpojeniDb;
 using Syvafen.Fenix.SpolecnySpoustec.Models.Shared;
-using Syvafen.Fenix.SpolecnySpoustec.Utilities;
 using Microsoft.EntityFrameworkCore;
 using Microsoft.Win32;
 using Microsoft.Web.WebView2.Wpf;
@@ -38,7 +37,7 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Controls
 
         private void VwbAvaReg_MouseUp(object sender, MouseButtonEventArgs e)
         {
-            if (Globals.Instance.ConnectionInfo.TypUzivatele == ETypUzivatele.Uzivatel)
+            if (Globals.Instance.ConnectionInfo.TypUzivatele == ETypUzivatele.Standard)
             {
                 avaRegAdminInfoTtp = (ToolTip)((FrameworkElement)sender).ToolTip;
                 avaRegAdminInfoTtp.Content = "Dostupné pouze pro uživatele s právy administrátora\u00a0!";

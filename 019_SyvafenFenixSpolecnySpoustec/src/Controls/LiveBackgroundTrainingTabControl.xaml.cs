@@ -5,12 +5,7 @@ using Path = System.IO.Path;
 using System.IO;
 using System.Net.Http;
 using Newtonsoft.Json;
-using Syvafen.Fenix.SpisovaSluzba.GoldenTicket.Helper;
 using Microsoft.EntityFrameworkCore;
-using Syvafen.Fenix.SpolecnySpoustec.Assistants;
-using Syvafen.Fenix.SpolecnySpoustec.Windows;
-using Syvafen.Fenix.SpolecnySpoustec.Utilities;
-using static Microsoft.WindowsAPICodePack.Shell.PropertySystem.SystemProperties.System;
 using System.ServiceModel.Syndication;
 
 namespace Syvafen.Fenix.SpolecnySpoustec.Controls

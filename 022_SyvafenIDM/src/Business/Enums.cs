@@ -169,6 +169,11 @@ namespace Syvafen.IDM.Business
         Vsechny = 0,
 
         /// <summary>
+        /// Bez omezení stavu (filtr seznamů).
+        /// </summary>
+        Null = Vsechny,
+
+        /// <summary>
         /// Bez odpovìdi.
         /// </summary>
         BezOdpovedi = -1,
@@ -638,7 +643,18 @@ namespace Syvafen.IDM.Business
         /// <summary>
         /// Agendový informaèní systém externí.
         /// </summary>
-        AISEO = 5
+        AISEO = 5,
+
+        // Hodnoty, které volající předávají mimo plné registry.
+        Zadny = 0,
+        REN = 6,
+        SouborovyExportBezOpravneni = 7,
+        rozdilyAgenda = 8,
+        rozdilyCinnost = 9,
+        IszrInfo = 10,
+        ROF = 11,
+        ROH = 12,
+        ROB_ZK = 13
     }
 
     /// <summary>
@@ -750,6 +766,11 @@ namespace Syvafen.IDM.Business
         /// Všechny události
         /// </summary>
         VsechnyTypyUdalosti = 0,
+
+        /// <summary>
+        /// Bez omezení typu (filtr seznamů).
+        /// </summary>
+        Null = VsechnyTypyUdalosti,
 
         /// <summary>
         /// Registr obyvatel

@@ -1,7 +1,7 @@
 using Syvafen.Core;
 using Syvafen.Core.Business;
 using Syvafen.Core.Data;
-using Syvafen.Core.Data.SQLConfig;
+using static Syvafen.Core.Data.SQLConfig;
 using Syvafen.Core.Exceptions;
 using Syvafen.IDM.ISZR;
 using System;

@@ -7,7 +7,7 @@ using Syvafen.Core;
 using Syvafen.Core.Business;
 using Syvafen.Core.Data;
 using Syvafen.Core.Exceptions;
-using Syvafen.Core.Data.SQLConfig;
+using static Syvafen.Core.Data.SQLConfig;
 using Syvafen.IDM.Data;
 using Syvafen.IDM.Properties;
 using DataException = Syvafen.Core.Exceptions.DataException;

@@ -1,5 +1,5 @@
 using Syvafen.Core.Data;
-using Syvafen.Core.Data.SQLConfig;
+using static Syvafen.Core.Data.SQLConfig;
 using Syvafen.Core.Exceptions;
 using Syvafen.IDM.Data;
 using System.Data.OleDb;

@@ -5,7 +5,7 @@ using Syvafen.Core;
 using Syvafen.Core.Business;
 using Syvafen.Core.Data;
 using Syvafen.Core.Exceptions;
-using Syvafen.Core.Data.SQLConfig;
+using static Syvafen.Core.Data.SQLConfig;
 using System.Collections.Generic;
 using Syvafen.IDM.Properties;
 using DataException = Syvafen.Core.Exceptions.DataException;

@@ -4,7 +4,7 @@ using System.Data;
 using System.Data.OleDb;
 using Syvafen.Core;
 using Syvafen.Core.Data;
-using Syvafen.Core.Data.SQLConfig;
+using static Syvafen.Core.Data.SQLConfig;
 using Syvafen.Core.Exceptions;
 using Syvafen.Core.Business;
 using Syvafen.IDM.Data;

@@ -6,6 +6,7 @@ using System.Linq;
 using Syvafen.Core;
 using Syvafen.Core.Data;
 using Syvafen.Core.Exceptions;
+using DataException = Syvafen.Core.Exceptions.DataException;
 using Syvafen.IDM.Business;
 
 namespace Syvafen.IDM.Data

@@ -7,6 +7,7 @@ using Syvafen.Core;
 using Syvafen.Core.Business;
 using Syvafen.Core.Data;
 using Syvafen.Core.Exceptions;
+using DataException = Syvafen.Core.Exceptions.DataException;
 using Syvafen.IDM.Business;
 
 

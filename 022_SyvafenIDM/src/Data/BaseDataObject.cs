@@ -39,7 +39,7 @@ namespace Syvafen.IDM.Data
         /// </summary>
         /// <param name="oleDbCommand">Cíleový OleDbComand, který se má doplnit o parametry</param>
         /// <param name="repeatValidityParams">Kolikrát je generován configurační paramter pro platnost Od a platnost Do.</param>
-        protected void CreateDbValidityParameters(ref OleDbCommand oleDbCommand, Int32 repeatValidityParams)
+        protected void CreateDbValidityParameters(ref OleDbCommand oleDbCommand, Int32 repeatValidityParams = 1)
         {
             //Platnost od se porovnává s aktuálním serverovým časem, platnost do se začátkem aktuálního dne
             var serverDateTime = DataConnection.getServerDateTime();
@@ -54,11 +54,9 @@ namespace Syvafen.IDM.Data
 
                 //Pro platnost do nastavuji čas aktuálního serverového dne na 00:00:00
                 DateTime datePatosti = serverDateTime.AddHours(-serverDateTime.Hour);
-                // Hours, minutes and seconds are subtracted, while milliseconds stay. For example,
-                // 14:35:20.250 becomes 00:00:00.250, so a platnost_do stored at midnight of today
-                // fails the ">=" comparison.
                 datePatosti = datePatosti.AddMinutes(-serverDateTime.Minute);
                 datePatosti = datePatosti.AddSeconds(-serverDateTime.Second);
+                datePatosti = datePatosti.AddMilliseconds(-serverDateTime.Millisecond);
                 oleDbCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datePatosti;
             }
         }

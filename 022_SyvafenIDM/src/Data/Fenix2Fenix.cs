@@ -4,7 +4,7 @@ using Syvafen.Core.Data;
 using Syvafen.Core.Exceptions;
 using System.Data;
 using System.Data.OleDb;
-using Syvafen.Core.Defaults;
+using static Syvafen.Core.Defaults;
 using Syvafen.Core.Business;
 using Syvafen.Core.Helpers;
 using DataException = Syvafen.Core.Exceptions.DataException;
@@ -580,7 +580,7 @@ namespace Syvafen.IDM.Data
         public void Ulozit()
         {
             //SWITCH ROLI POUZE PRO SPRAVU APLI //////
-            if (!Session.Instance.ActiveSession.JeOpravnenProFunkci(enFunkce.SprApli))
+            if (!Instance.ActiveSession.JeOpravnenProFunkci(enFunkce.SprApli))
             {
                 throw new DataException("Nemáte dostatečná oprávnění k provedení této operace.");
             }
@@ -686,7 +686,7 @@ namespace Syvafen.IDM.Data
         public void UlozitNovyZaznam()
         {
             //SWITCH ROLI POUZE PRO SPRAVU APLI //////
-            if (!Session.Instance.ActiveSession.JeOpravnenProFunkci(enFunkce.SprApli))
+            if (!Instance.ActiveSession.JeOpravnenProFunkci(enFunkce.SprApli))
             {
                 throw new DataException("Nemáte dostatečná oprávnění k provedení této operace.");
             }
@@ -790,7 +790,7 @@ namespace Syvafen.IDM.Data
         {
             _akceOk = false;
             //SWITCH ROLI POUZE PRO SPRAVU APLI //////
-            if (!Session.Instance.ActiveSession.JeOpravnenProFunkci(enFunkce.SprApli))
+            if (!Instance.ActiveSession.JeOpravnenProFunkci(enFunkce.SprApli))
             {
                 throw new DataException("Nemáte dostatečná oprávnění k provedení této operace.");
             }

@@ -5,6 +5,7 @@ using Syvafen.Core.Business;
 using Syvafen.Core.DAHelper;
 using Syvafen.Core.Data;
 using Syvafen.Core.Exceptions;
+using DataException = Syvafen.Core.Exceptions.DataException;
 using Syvafen.Core.InstanceService;
 using Syvafen.Core.InstanceService.Paging;
 using Syvafen.Core.Misc;

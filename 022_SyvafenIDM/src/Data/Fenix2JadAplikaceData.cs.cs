@@ -3,6 +3,7 @@
 using Syvafen.Core;
 using Syvafen.Core.Data;
 using Syvafen.Core.Exceptions;
+using DataException = Syvafen.Core.Exceptions.DataException;
 using Syvafen.Core.InstanceService;
 using Syvafen.Core.InstanceService.Paging;
 using Syvafen.Core.Patterns.Ioc;

@@ -2,8 +2,10 @@
 
 using Syvafen.Core;
 using Syvafen.Core.AbstractEntities;
+using Syvafen.Core.Business;
 using Syvafen.Core.Data;
 using Syvafen.Core.Exceptions;
+using DataException = Syvafen.Core.Exceptions.DataException;
 using Syvafen.Core.InstanceService;
 using Syvafen.IDM.InstanceService;
 using System;

@@ -3,7 +3,7 @@ using System.Collections.Generic;
 using Syvafen.Core;
 using Syvafen.Core.Business;
 using Syvafen.Core.Data;
-using Syvafen.Core.Data.SQLConfig;
+using static Syvafen.Core.Data.SQLConfig;
 using Syvafen.Core.Exceptions;
 using Syvafen.IDM.Data.Libraries.Fenix;
 

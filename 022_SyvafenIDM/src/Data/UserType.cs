@@ -16,7 +16,11 @@ namespace Syvafen.IDM.Data
     {
         AD = 0,
 
-        FENIX = 1
+        FENIX = 1,
+
+        Heslo = FENIX,
+
+        Default = 2
     }
     #endregion
 

@@ -42,7 +42,7 @@ namespace Syvafen.IDM.ISZR
         /// is written as it is, a service writes its LastErrResponseString, and anything else is
         /// XML-serialized. Nothing is written unless LogovatZpravyISZR is set.
         /// </summary>
-        public static void UlozLog(object[] seznamObjektu)
+        public static void UlozLog(params object[] seznamObjektu)
         {
             ApplicationConfig ac = new Core.Data.ApplicationConfig();
             if (ac.LogovatZpravyISZR)

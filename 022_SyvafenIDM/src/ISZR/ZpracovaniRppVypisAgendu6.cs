@@ -113,7 +113,7 @@ namespace Syvafen.IDM.ISZR
             #region ZADOST INFO
 
             ZadostInfoIszrType zadostInfo;
-            zadostInfo = Spol.VytvorZadostInfoWS(_prihlasovaciToken, kodAgendy, kodCinnosti, enRegistr.RPP, "Aktualizace seznamu agend a činností", "E293", false, this._sluzbaISZR);
+            zadostInfo = (ZadostInfoIszrType)Spol.VytvorZadostInfoWS(_prihlasovaciToken, kodAgendy, kodCinnosti, enRegistr.RPP, "Aktualizace seznamu agend a činností", "E293", false, this._sluzbaISZR);
 
             _request.ZadostInfo = new RppVypisAgendu6.ZadostInfoIszrType() { Agenda = zadostInfo.Agenda, AgendaZadostId = zadostInfo.AgendaZadostId, AgendovaRole = zadostInfo.AgendovaRole, AisSpecified = zadostInfo.AisSpecified, Ais = zadostInfo.Ais, CasZadosti = zadostInfo.CasZadosti, DuvodUcel = zadostInfo.DuvodUcel, IszrZadostId = zadostInfo.IszrZadostId, Ovm = zadostInfo.Ovm, PredchoziZadostId = zadostInfo.PredchoziZadostId, PrioritaAis = zadostInfo.PrioritaAis, PrioritaAisSpecified = zadostInfo.PrioritaAisSpecified, Subjekt = zadostInfo.Subjekt, Uzivatel = zadostInfo.Uzivatel };
             #endregion

@@ -25,7 +25,7 @@ namespace Syvafen.IDM.ISZR
             #region request
             RppVypisOpravneni2Type request = new RppVypisOpravneni2Type();
             ZadostInfoIszrType zadostInfo;
-            zadostInfo = Spol.VytvorZadostInfoWS(prihlasovaciToken, kodAgendy, kodCinnosti, enRegistr.RPP, "Načtení oprávnění OVM", "E295", false, ws);
+            zadostInfo = (ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, kodAgendy, kodCinnosti, enRegistr.RPP, "Načtení oprávnění OVM", "E295", false, ws);
             request.ZadostInfo = new RppVypisOpravneni2.ZadostInfoIszrType() { Agenda = zadostInfo.Agenda, AgendaZadostId = zadostInfo.AgendaZadostId, AgendovaRole = zadostInfo.AgendovaRole, AisSpecified = zadostInfo.AisSpecified, Ais = zadostInfo.Ais, CasZadosti = zadostInfo.CasZadosti, DuvodUcel = zadostInfo.DuvodUcel, IszrZadostId = zadostInfo.IszrZadostId, Ovm = zadostInfo.Ovm, PredchoziZadostId = zadostInfo.PredchoziZadostId, PrioritaAis = zadostInfo.PrioritaAis, PrioritaAisSpecified = zadostInfo.PrioritaAisSpecified, Subjekt = zadostInfo.Subjekt, Uzivatel = zadostInfo.Uzivatel };
 
             request.Zadost = new RppVypisOpravneni2TypeZadost();
@@ -72,7 +72,7 @@ namespace Syvafen.IDM.ISZR
 
             #region request
             ZadostInfoIszrType zadostInfo;
-            zadostInfo = Spol.VytvorZadostInfoWS(prihlasovaciToken, kodAgendy, kodCinnosti, enRegistr.RPP, "Načtení oprávnění OVM", "E295", false, ws);
+            zadostInfo = (ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, kodAgendy, kodCinnosti, enRegistr.RPP, "Načtení oprávnění OVM", "E295", false, ws);
             request.ZadostInfo = new RppVypisOpravneni2.ZadostInfoIszrType() { Agenda = zadostInfo.Agenda, AgendaZadostId = zadostInfo.AgendaZadostId, AgendovaRole = zadostInfo.AgendovaRole, AisSpecified = zadostInfo.AisSpecified, Ais = zadostInfo.Ais, CasZadosti = zadostInfo.CasZadosti, DuvodUcel = zadostInfo.DuvodUcel, IszrZadostId = zadostInfo.IszrZadostId, Ovm = zadostInfo.Ovm, PredchoziZadostId = zadostInfo.PredchoziZadostId, PrioritaAis = zadostInfo.PrioritaAis, PrioritaAisSpecified = zadostInfo.PrioritaAisSpecified, Subjekt = zadostInfo.Subjekt, Uzivatel = zadostInfo.Uzivatel };
 
             request.Zadost = new RppVypisOpravneni2TypeZadost();

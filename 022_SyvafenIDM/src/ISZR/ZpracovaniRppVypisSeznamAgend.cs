@@ -44,7 +44,7 @@ namespace Syvafen.IDM.ISZR
             // Spol.DejAutorizaceInfo.
             request.AutorizaceInfo.SeznamUdaju = "KodAgendy Cinnosti";
             ZadostInfoIszrType zadostInfo;
-            zadostInfo = Spol.VytvorZadostInfoWS(prihlasovaciToken, kodAgendy, kodCinnosti, enRegistr.RPP, "Aktualizace seznamu agend a činností", "E106", false, ws);
+            zadostInfo = (ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, kodAgendy, kodCinnosti, enRegistr.RPP, "Aktualizace seznamu agend a činností", "E106", false, ws);
             request.ZadostInfo = new RppVypisSeznamAgend.ZadostInfoIszrType() { Agenda = zadostInfo.Agenda, AgendaZadostId = zadostInfo.AgendaZadostId, AgendovaRole = zadostInfo.AgendovaRole, AisSpecified = zadostInfo.AisSpecified, Ais = zadostInfo.Ais, CasZadosti = zadostInfo.CasZadosti, DuvodUcel = zadostInfo.DuvodUcel, IszrZadostId = zadostInfo.IszrZadostId, Ovm = zadostInfo.Ovm, PredchoziZadostId = zadostInfo.PredchoziZadostId, PrioritaAis = zadostInfo.PrioritaAis, PrioritaAisSpecified = zadostInfo.PrioritaAisSpecified, Subjekt = zadostInfo.Subjekt, Uzivatel = zadostInfo.Uzivatel };
             #endregion
 

@@ -17,7 +17,7 @@ using Syvafen.IDM.ISZR.RppVypisSeznamPusobnostiOvm;
 using Syvafen.IDM.ISZR.RppVypisSeznamPusobnostiOvm3;
 using Syvafen.IDM.ISZR.IszrVypisOpravneniPolozky;
 using Syvafen.Core.Data;
-using Syvafen.Core.Data.SQLConfig;
+using static Syvafen.Core.Data.SQLConfig;
 using Syvafen.Core.Exceptions;
 using Syvafen.Core;
 

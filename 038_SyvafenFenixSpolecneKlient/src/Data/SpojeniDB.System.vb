@@ -48,8 +48,11 @@ Namespace Data
 
 			Dim Spojeni As New SpojeniDb
 			With givenTargetAndCredentials
-				' If the given credentials fail, the quiet-or-dialog connect is tried.
-				If Not Spojeni.TryPripojit(givenTargetAndCredentials) Then Connect()
+				' If the given credentials fail, the quiet-or-dialog connect is tried and its result kept.
+				If Not Spojeni.TryPripojit(givenTargetAndCredentials) Then
+					Connect()
+					Return
+				End If
 
 				validateAndUseConnection(givenTargetAndCredentials)
 			End With

@@ -49,7 +49,7 @@ Class InstallationTools
             ' Drive type is read only for an installed state. For the listed states it stays
             ' Unknown.
             If (mainProductInstallState <> MsiInstallState.Absent AndAlso _
-                mainProductInstallState <> MsiInstallState.Bad AndAlso _
+                mainProductInstallState <> MsiInstallState.BadConfig AndAlso _
                 mainProductInstallState <> MsiInstallState.Incomplete AndAlso _
                 mainProductInstallState <> MsiInstallState.Advertised AndAlso _
                 mainProductInstallState <> MsiInstallState.Unknown) Then

@@ -273,6 +273,7 @@ Public Class LicenceFeatureList
     Public Enum TypeOfContent
         Features
         SubFeatures
+        NONE
     End Enum
 
 End Class

@@ -5,13 +5,6 @@ using System;
 using System.Collections.Generic;
 using System.Web.Services.Protocols;
 using System.Xml.Serialization;
-using AccessOsobaType = Syvafen.KZR.ISZR.AccessOsobaType;
-using ActTimeRangeType = Syvafen.KZR.ISZR.ActTimeRangeType;
-using AdresaStavType = Syvafen.KZR.ISZR.AdresaStavType;
-using CzInterval = Syvafen.KZR.ISZR.CzInterval;
-using DenRozsahType = Syvafen.KZR.ISZR.DenRozsahType;
-using DenStrengthType = Syvafen.KZR.ISZR.DenStrengthType;
-using ZcuObjektType = Syvafen.KZR.ISZR.ZcuObjektType;
 using RobCtiAifo2 = Syvafen.KZR.ISZR.RobCtiAifo2;
 
 namespace Syvafen.KZR.Business

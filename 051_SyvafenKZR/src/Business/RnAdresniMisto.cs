@@ -6,8 +6,6 @@ using System.Runtime.Serialization;
 using Syvafen.Core;
 using Syvafen.Core.Data;
 using Syvafen.Core.Exceptions;
-using Syvafen.KZR.Data;
-using Syvafen.Core.Utils;
 using DataException = Syvafen.Core.Exceptions.DataException;
 namespace Syvafen.KZR.Business
 {

@@ -4,7 +4,6 @@ using System.Data;
 using Syvafen.Core;
 using Syvafen.Core.Data;
 using Syvafen.Core.Exceptions;
-using Syvafen.Core.Utils;
 using DataException = Syvafen.Core.Exceptions.DataException;
 
 namespace Syvafen.KZR.Business

@@ -1,5 +1,4 @@
 using System;
-using Syvafen.Core.Utils;
 using System.Data.OleDb;
 using System.Data;
 using Syvafen.Core.Exceptions;

@@ -1,6 +1,5 @@
 using Syvafen.Core.Data;
 using Syvafen.Core.Exceptions;
-using Syvafen.Core.Extensions;
 using Syvafen.IDM.Connector;
 using Syvafen.KZR.Business;
 using System;

@@ -1,6 +1,5 @@
 using Syvafen.Core.Data;
 using Syvafen.Core.Exceptions;
-using Syvafen.Core.Extensions;
 using System;
 using System.Collections.Generic;
 using System.Data;

@@ -6,7 +6,6 @@ using System.Linq;
 using System.Xml.Serialization;
 using Syvafen.Core.Data;
 using Syvafen.Core.Exceptions;
-using Syvafen.Core.Log;
 
 namespace Syvafen.KZR.Business
 {

@@ -4,7 +4,6 @@ using System.Data.OleDb;
 using System.Linq;
 using Syvafen.Core.Data;
 using Syvafen.Core.Exceptions;
-using Syvafen.Core.Log;
 
 namespace Syvafen.KZR.Business
 {

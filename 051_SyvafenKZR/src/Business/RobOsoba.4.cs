@@ -2,22 +2,15 @@ using System;
 using System.Collections.Generic;
 
 using Syvafen.Core;
-using Syvafen.Data.Access;
-using Syvafen.Data.Access.QueryParts.WhereParts;
 using Syvafen.IDM.Business;
-using Syvafen.IDM.Business.Connector;
-using Syvafen.KZR.Business.Connector.SeznamAgend;
 using Syvafen.KZR.ISZR;
 using Syvafen.KZR.ISZR.RobCtiAifo;
 using Syvafen.KZR.ISZR.Services;
 using Syvafen.KZR.ISZR.Services.Interfaces;
-using Syvafen.Core.Constants;
 
 namespace Syvafen.KZR.Business
 {
     using RobCtiAifoDataResponseType = KZR.ISZR.RobCtiAifo.RobCtiAifoDataResponseType;
-    using OsobaUdajeType = KZR.ISZR.SeznamAgend.OsobaUdajeType;
-    using IFormatovaniVystupServiceRobOsoba = Syvafen.KZR.ISZR.Services.Interfaces.IFormatovaniVystupServiceRobOsoba;
 
     /// <summary>
     /// Objekt popisuje konkrétní osobu. Obsahuje informace o konkrétní osobě (např. jméno a příjmení jiné atributy) a dále 

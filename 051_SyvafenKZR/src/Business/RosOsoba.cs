@@ -9,6 +9,7 @@ using Syvafen.IDM.Data;
 
 using Syvafen.KZR.ISZR;
 using Syvafen.KZR.ISZR.RosCtiSeznamIco;
+using MapaAifoType = Syvafen.KZR.ISZR.RosCtiSeznamIco.MapaAifoType;
 
 using DataException = Syvafen.Core.Exceptions.DataException;
 

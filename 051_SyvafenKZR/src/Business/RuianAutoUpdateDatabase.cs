@@ -69,7 +69,7 @@ namespace Syvafen.KZR.Business
 
                 RaiseNotifyProgress(1, 5, "Stahování scriptu z internetu");
 
-                String pathSaveTo = Path.Combine(Environment.GetEnvironmentVariable("temp"), ScriptName + ".gz");
+                String pathSaveTo = Path.Combine(Environment.GetEnvironmentVariable("temp") ?? Path.GetTempPath(), ScriptName + ".gz");
                 tempFile = InternetDownloader.GetFile(URLScript, pathSaveTo);
 
                 RaiseNotifyProgress(2, 5, "Kontrola staženého souboru");

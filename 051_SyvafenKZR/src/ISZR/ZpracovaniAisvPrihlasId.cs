@@ -1,7 +1,5 @@
 using Syvafen.Core.Data;
-using Syvafen.Core.DataByNameSpace;
 using Syvafen.Core.Exceptions;
-using Syvafen.IDM.Base;
 using Syvafen.IDM.Business;
 using Syvafen.IDM.ISZR;
 using Syvafen.KZR.ISZR.AisvPrihlasId;

@@ -1,12 +1,9 @@
 using System;
-using Syvafen.Core.DAO;
 using Syvafen.Core.Data;
 using Syvafen.Core.Exceptions;
 using Syvafen.IDM.Business;
 using Syvafen.IDM.ISZR;
 using Syvafen.KZR.ISZR.OrgOdhlasAifo;
-using Syvafen.Core.Extensions;
-using Syvafen.KZR.Business.DAO;
 
 namespace Syvafen.KZR.ISZR
 {

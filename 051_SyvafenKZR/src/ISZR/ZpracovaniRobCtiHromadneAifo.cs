@@ -1,13 +1,10 @@
 using System;
 using System.Collections.Generic;
-using Syvafen.Core.DAO;
 using Syvafen.Core.Data;
 using Syvafen.Core.Exceptions;
 using Syvafen.IDM.Business;
 using Syvafen.IDM.ISZR;
 using Syvafen.KZR.ISZR.RobCtiHromadneAifo;
-using Syvafen.Core.Extensions;
-using Syvafen.KZR.Business.DAO;
 
 namespace Syvafen.KZR.ISZR
 {

@@ -3,18 +3,12 @@ using System;
 using Syvafen.IDM;
 using Syvafen.IDM.Business;
 using Syvafen.IDM.Data;
-using Syvafen.IDM.ISZR.Data;
 using Syvafen.KZR.Business;
-using Syvafen.KZR.ISZR.Data;
 using Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto2;
 
 using Syvafen.Core;
-using Syvafen.Core.Common;
 using Syvafen.Core.Data;
 using Syvafen.Core.Exceptions;
-using Syvafen.Core.Storno;
-using Syvafen.Core.Validator;
-using Syvafen.Core.Validator.AssemblyInfo;
 using Syvafen.Data;
 
 using IszrIdm = Syvafen.IDM.ISZR;

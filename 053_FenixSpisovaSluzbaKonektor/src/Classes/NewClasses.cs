@@ -1,4 +1,3 @@
-using ASOLEU.IntegratorESSL.Contracts.Interfaces;
 using System.Collections.ObjectModel;
 using System.Runtime.InteropServices;
 using System;

@@ -5,7 +5,7 @@ using ASOL.FenixAvaConnector.Contracts.FenixModels;
 using Fenix.SpisovaSluzba.Konektor.Classes;
 using Fenix.SpisovaSluzba.Konektor.Classes.Models;
 using Fenix.SpisovaSluzba.Konektor.Shared;
-using Fenix.SpisovaSluzba.Konektor.Shared.Extensions;
+using static Fenix.SpisovaSluzba.Konektor.Shared.Extensions;
 using Microsoft.EntityFrameworkCore;
 using Newtonsoft.Json.Linq;
 using System;

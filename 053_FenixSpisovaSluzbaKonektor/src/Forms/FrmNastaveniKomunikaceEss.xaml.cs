@@ -5,7 +5,6 @@ using Fenix.SpisovaSluzba.Konektor;
 using Fenix.SpisovaSluzba.Konektor.Classes;
 using Fenix.SpisovaSluzba.Konektor.Shared;
 using Fenix.SpisovaSluzba.Konektor.ViewModels;
-using ASOL.Core.Multitenancy.Abstractions;
 using ASOL.FenixAvaConnector.Contracts.FenixEnums;
 
 namespace Fenix.SpisovaSluzba.Konektor.Forms

@@ -1,4 +1,3 @@
-using ASOL.Core.Multitenancy.Abstractions;
 using System.Windows;
 using System.Windows.Controls;
 using Fenix.SpisovaSluzba.Konektor;

@@ -12,7 +12,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
         /// <summary>
         /// Codes are case-sensitive: "kdd" or "KDD " with a space throws.
         /// </summary>
-        public static EnUloha GetUloha(string aplname)
+        public static EnUloha GetUloha(this string aplname)
         {
             switch (aplname)
             {

@@ -1,7 +1,5 @@
-using ASOL.Core.ApiConnector.Options;
 using ASOL.Core.ApiConnector.TokenProviders;
 using ASOL.Core.ApiConnector;
-using ASOL.Core.Domain.Contracts.Common;
 using ASOL.Core.Identity.Options;
 using ASOL.Core.Multitenancy;
 using ASOL.FenixAvaConnector.Client;
@@ -73,7 +71,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
     /// A logger that discards everything. IsEnabled is always false, Log does nothing, and
     /// BeginScope returns this object, whose Dispose is empty.
     /// </summary>
-    public class loggerIloger : ILogger<FenixAvaConnectorClient>
+    public class loggerIloger : ILogger<FenixAvaConnectorClient>, IDisposable
     {
         public IDisposable BeginScope<TState>(TState state)
         {

@@ -9,7 +9,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
         /// Matches the description exactly and case-sensitively, and returns the first field found.
         /// Throws if nothing matches.
         /// </summary>
-        public static int GetEnumIntValueFromDescription<T>(string description) where T : Enum
+        public static int GetEnumIntValueFromDescription<T>(this string description) where T : Enum
         {
             Type type = typeof(T);
 

@@ -231,7 +231,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                             // PraceSeSpisemNazev is filled from the enum description on the
                             // tracked entity, so a later SaveChanges on this context also sees the
                             // new value.
-                            nast.PraceSeSpisemNazev = EnumConvertor.GetDescription(nast.PraceSeSpisem);
+                            nast.PraceSeSpisemNazev = EnumConvertor.GetDescription((EnPraceSeSpisem)nast.PraceSeSpisem);
                             return nast;
                         }
                     }
@@ -792,7 +792,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                             }
                         }
                     }
-                    catch (ApiException ex) when (ex.Status == System.Net.HttpStatusCode.UnprocessableEntity)
+                    catch (ApiException ex) when (ex.Status == (System.Net.HttpStatusCode)422)
                     {
                         MessageBox.Show(ex.Message);
                     }

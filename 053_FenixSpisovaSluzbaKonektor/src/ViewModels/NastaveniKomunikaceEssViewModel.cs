@@ -892,6 +892,30 @@ namespace Fenix.SpisovaSluzba.Konektor.ViewModels
             JeTlacitkoPovolenoDruhDokumentu = true;
         }
 
+        /// <summary>
+        /// The dialog for one Fenix document: the application settings, the holder, the document's case file and
+        /// its addressees; Ok fills the given result in place.
+        /// </summary>
+        public NastaveniKomunikaceEssViewModel(KonektorDbContext _dbContext, FrmNastaveniKomunikaceEss frm, NastaveniAplikace nastaveniAplikace, decimal icoMajitele, string fenixDokumentZdroj, long fenixDokumentId, EssSpis? essSpisFromDokument, int uzivatel, tSubjekt subjekt, string nazev, string nazevSpisu, VysledekStatusEssForm vysledekStatusEssForm) : this()
+        {
+            dbContext = _dbContext;
+            frmNastaveniKomunikace = frm;
+            NastaveniAplikace = nastaveniAplikace;
+            IcoMajitele = icoMajitele;
+            FenixDokumentZdroj = fenixDokumentZdroj;
+            FenixDokumentId = fenixDokumentId;
+            EssSpisFromDokument = essSpisFromDokument;
+            Uzivatel = uzivatel;
+            TSubjekt = subjekt;
+            NazevDokumentu = nazev;
+            NazevSpisu = nazevSpisu;
+            vysledek = vysledekStatusEssForm;
+            if (subjekt != null)
+                Subjekty = subjekt.AdresatSubjektuSeznam;
+            NactiSubjekt();
+            NastaveniForm();
+        }
+
         #endregion
 
         #region Public methody
@@ -1386,7 +1410,7 @@ namespace Fenix.SpisovaSluzba.Konektor.ViewModels
                     // resolved, the file taken from the document is used instead. For a new file,
                     // or with nothing picked, the document's file is used if there is one, and
                     // otherwise an empty EssSpis.
-                    essSpis = dbContext.GetEssSpisFromFolderDetail(VybranySpis);
+                    essSpis = FenixRepository.GetEssSpisFromFolderDetail(dbContext, VybranySpis);
                     if (essSpis == null)
                     {
                         if (EssSpisFromDokument != null)

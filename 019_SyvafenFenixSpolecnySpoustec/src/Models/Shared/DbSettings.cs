@@ -1,7 +1,7 @@
 using System;
 using System.Collections.Generic;
 using System.Linq;
-using ALTEVO.FenixAvaConnector.Contracts.FenixModels;
+using ASOL.FenixAvaConnector.Contracts.FenixModels;
 using Syvafen.Fenix.SpolecnySpoustec.DbContexts;
 using Syvafen.Fenix.SpolecnySpoustec.Models.Modules.SQLFunctions;
 using Microsoft.EntityFrameworkCore;

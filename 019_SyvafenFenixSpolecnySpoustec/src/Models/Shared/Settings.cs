@@ -407,9 +407,9 @@ public static class Settings
             iTestMsiProductVersion = 2;
         }
         LocalMachineInstallSettings.TestMsiProductVersion = iTestMsiProductVersion;
-        // These two values come from the UpdateService subkey.
-        LocalMachineInstallSettings.UpdateServiceSettings.LastClientBINPackage = getLocalMachineInstallSettingValue("LastClientBINPackage", "UpdateService", "");
-        LocalMachineInstallSettings.UpdateServiceSettings.TestMode = convertStringBoolRegistryValue(getLocalMachineInstallSettingValue("TestMode", "UpdateService", "0"));
+        // These two values come from the key the update service writes them to.
+        LocalMachineInstallSettings.UpdateServiceSettings.LastClientBINPackage = AutoUpdatesTools.getLocalMachineUpdateServiceSettingValue("LastClientBINPackage", "");
+        LocalMachineInstallSettings.UpdateServiceSettings.TestMode = convertStringBoolRegistryValue(AutoUpdatesTools.getLocalMachineUpdateServiceSettingValue("TestMode", "0"));
     }
 
     public static void ReadLocalMachineWebLinkPolicySettings()

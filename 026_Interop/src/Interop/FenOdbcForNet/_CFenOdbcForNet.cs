@@ -10,7 +10,6 @@ namespace Interop.FenOdbcForNet
 	/// </summary>
 	[ComImport]
 	[Guid("1162E7F4-03D2-4800-AFC9-5FC890FD74A4")]
-	[TypeIdentifier]
 	public interface _CFenOdbcForNet
 	{
 		[MethodImpl(MethodImplOptions.InternalCall)]

@@ -1,5 +1,4 @@
 using Syvafen.IDM.ISZR;
-using Syvafen.Data.Services;
 using Syvafen.KZR.ISZR.Services.Interfaces;
 
 namespace Syvafen.KZR.ISZR.RosCtiSeznamIco2

@@ -2,10 +2,10 @@ Option Strict On
 Option Explicit On
 
 Imports Syvafen.Fenix.Poh
-Imports Syvafen.Sylania.Data
-Imports Syvafen.Sylania.Com
+Imports Syvafen.Fenix.Data
+Imports Syvafen.Fenix.Com
 
-Namespace Global.Syvafen.Sylania.Poh.Data
+Namespace Global.Syvafen.Fenix.Poh.Data
     Friend Class CDluznikData
         Private mPoleDbHodnot As CPoleDbHodnot = Nothing
         '---------------
@@ -57,6 +57,15 @@ Namespace Global.Syvafen.Sylania.Poh.Data
             <FenDataAtr_Int16("active_zr_nabyti", True)> active_zr_nabyti = 27
             <FenDataAtr_Int32("active_zr_hodnoty", True)> active_zr_hodnoty = 28
             <FenDataAtr_Int16("active_zr_notifik", True)> active_zr_notifik = 29
+            ' names of the same columns used by other versions of the callers
+            did = dluznik
+        End Enum
+
+        ''' <summary>
+        ''' Indexes of the values under the names CPohledavka uses.
+        ''' </summary>
+        Public Enum enDluznikSloupec As Short
+            jm_naz = enUdaj.jm_dluz
         End Enum
         '---------------
         Private Shared mPolePopisuDbHodnot As CPolePopisuDbHodnot = Nothing
@@ -89,8 +98,8 @@ Namespace Global.Syvafen.Sylania.Poh.Data
         ''' <summary>
         ''' Vraci cast SQL dotazu s podminkami pro vyber predpisu dluhu na zaklade kriterii zadaneho uzivatelem.
         ''' </summary>
-        Public Shared Function DatSqlPodminkuPodleParametruProVyberPredpisu(ByVal aPar As Syvafen.Sylania.Com.CParametryProVyberPredpisu, _
-                                                                            ByVal aDbServer As Syvafen.Sylania.Data.CDbServer) _
+        Public Shared Function DatSqlPodminkuPodleParametruProVyberPredpisu(ByVal aPar As Syvafen.Fenix.Com.CParametryProVyberPredpisu, _
+                                                                            ByVal aDbServer As Syvafen.Fenix.Data.CDbServer) _
                                                                         As String
             Dim lVypoctena As String = ""
 
@@ -118,9 +127,9 @@ Namespace Global.Syvafen.Sylania.Poh.Data
 
                 ' The typ_dluz condition is always the first part when filtering by debtor, so the
                 ' result is never empty for fyzickaOsoba or pravnickaOsoba.
-                lVypoctena = Syvafen.Sylania.Data.SpolFce.SpojitSqlPodminky(lVypoctena, _
+                lVypoctena = Syvafen.Fenix.Data.SpolFce.SpojitSqlPodminky(lVypoctena, _
                                                                          lDbHodnota.DatSqlPodminku_Rovno(aDbServer, lPopisDbHodnot), _
-                                                                         Syvafen.Sylania.Data.SpolFce.enOperatorSqlDotazu.AND_)
+                                                                         Syvafen.Fenix.Data.SpolFce.enOperatorSqlDotazu.AND_)
 
                 If aPar.VyhledavaniDleUdajuOPlatci = CParametryProVyberPredpisu.enVyberPodlePlatce.fyzickaOsoba Then
                     ' Each criterion left as Nothing adds no condition. All set criteria are
@@ -130,9 +139,9 @@ Namespace Global.Syvafen.Sylania.Poh.Data
                         Dim lDbHodnota3 As CDbHodnotaStringFix = DirectCast(lPopisDbHodnot.PopisHodnoty.DatDbHodnotu, CDbHodnotaStringFix)
                         lDbHodnota3.Hodnota = aPar.Platce_FyzOs_Prijmeni.Hodnota
 
-                        lVypoctena = Syvafen.Sylania.Data.SpolFce.SpojitSqlPodminky(lVypoctena, _
+                        lVypoctena = Syvafen.Fenix.Data.SpolFce.SpojitSqlPodminky(lVypoctena, _
                                                                                  lDbHodnota3.DatSqlPodminku_Rovno(aDbServer, lPopisDbHodnot), _
-                                                                                 Syvafen.Sylania.Data.SpolFce.enOperatorSqlDotazu.AND_)
+                                                                                 Syvafen.Fenix.Data.SpolFce.enOperatorSqlDotazu.AND_)
                     End If
 
                     If Not aPar.Platce_FyzOs_Jmeno Is Nothing Then
@@ -140,9 +149,9 @@ Namespace Global.Syvafen.Sylania.Poh.Data
                         Dim lDbHodnota3 As CDbHodnotaStringFix = DirectCast(lPopisDbHodnot.PopisHodnoty.DatDbHodnotu, CDbHodnotaStringFix)
                         lDbHodnota3.Hodnota = aPar.Platce_FyzOs_Jmeno.Hodnota
 
-                        lVypoctena = Syvafen.Sylania.Data.SpolFce.SpojitSqlPodminky(lVypoctena, _
+                        lVypoctena = Syvafen.Fenix.Data.SpolFce.SpojitSqlPodminky(lVypoctena, _
                                                                                  lDbHodnota3.DatSqlPodminku_Rovno(aDbServer, lPopisDbHodnot), _
-                                                                                 Syvafen.Sylania.Data.SpolFce.enOperatorSqlDotazu.AND_)
+                                                                                 Syvafen.Fenix.Data.SpolFce.enOperatorSqlDotazu.AND_)
                     End If
 
                     If Not aPar.Platce_FyzOs_DatumNar Is Nothing Then
@@ -151,9 +160,9 @@ Namespace Global.Syvafen.Sylania.Poh.Data
                         Dim lDbHodnota3 As CDbHodnotaDatumCas = DirectCast(lPopisDbHodnot.PopisHodnoty.DatDbHodnotu, CDbHodnotaDatumCas)
                         lDbHodnota3.Hodnota = aPar.Platce_FyzOs_DatumNar.Hodnota
 
-                        lVypoctena = Syvafen.Sylania.Data.SpolFce.SpojitSqlPodminky(lVypoctena, _
+                        lVypoctena = Syvafen.Fenix.Data.SpolFce.SpojitSqlPodminky(lVypoctena, _
                                                                                  lDbHodnota3.DatSqlPodminku_Rovno(aDbServer, lPopisDbHodnot), _
-                                                                                 Syvafen.Sylania.Data.SpolFce.enOperatorSqlDotazu.AND_)
+                                                                                 Syvafen.Fenix.Data.SpolFce.enOperatorSqlDotazu.AND_)
                     End If
 
                     If Not aPar.Platce_FyzOs_RodneCislo Is Nothing Then
@@ -163,9 +172,9 @@ Namespace Global.Syvafen.Sylania.Poh.Data
                         Dim lDbHodnota3 As CDbHodnotaStringFix = DirectCast(lPopisDbHodnot.PopisHodnoty.DatDbHodnotu, CDbHodnotaStringFix)
                         lDbHodnota3.Hodnota = aPar.Platce_FyzOs_RodneCislo.Hodnota
 
-                        lVypoctena = Syvafen.Sylania.Data.SpolFce.SpojitSqlPodminky(lVypoctena, _
+                        lVypoctena = Syvafen.Fenix.Data.SpolFce.SpojitSqlPodminky(lVypoctena, _
                                                                                  lDbHodnota3.DatSqlPodminku_Rovno(aDbServer, lPopisDbHodnot), _
-                                                                                 Syvafen.Sylania.Data.SpolFce.enOperatorSqlDotazu.AND_)
+                                                                                 Syvafen.Fenix.Data.SpolFce.enOperatorSqlDotazu.AND_)
                     End If
 
                 ElseIf aPar.VyhledavaniDleUdajuOPlatci = CParametryProVyberPredpisu.enVyberPodlePlatce.pravnickaOsoba Then
@@ -174,9 +183,9 @@ Namespace Global.Syvafen.Sylania.Poh.Data
                         Dim lDbHodnota3 As CDbHodnotaStringFix = DirectCast(lPopisDbHodnot.PopisHodnoty.DatDbHodnotu, CDbHodnotaStringFix)
                         lDbHodnota3.Hodnota = aPar.Platce_PravOs_Nazev.Hodnota
 
-                        lVypoctena = Syvafen.Sylania.Data.SpolFce.SpojitSqlPodminky(lVypoctena, _
+                        lVypoctena = Syvafen.Fenix.Data.SpolFce.SpojitSqlPodminky(lVypoctena, _
                                                                                  lDbHodnota3.DatSqlPodminku_Rovno(aDbServer, lPopisDbHodnot), _
-                                                                                 Syvafen.Sylania.Data.SpolFce.enOperatorSqlDotazu.AND_)
+                                                                                 Syvafen.Fenix.Data.SpolFce.enOperatorSqlDotazu.AND_)
                     End If
 
                     If Not aPar.Platce_PravOs_Ico Is Nothing Then
@@ -187,9 +196,9 @@ Namespace Global.Syvafen.Sylania.Poh.Data
                         Dim lDbHodnota3 As CDbHodnotaStringFix = DirectCast(lPopisDbHodnot.PopisHodnoty.DatDbHodnotu, CDbHodnotaStringFix)
                         lDbHodnota3.Hodnota = aPar.Platce_PravOs_Ico.Hodnota
 
-                        lVypoctena = Syvafen.Sylania.Data.SpolFce.SpojitSqlPodminky(lVypoctena, _
+                        lVypoctena = Syvafen.Fenix.Data.SpolFce.SpojitSqlPodminky(lVypoctena, _
                                                                                  lDbHodnota3.DatSqlPodminku_Rovno(aDbServer, lPopisDbHodnot), _
-                                                                                 Syvafen.Sylania.Data.SpolFce.enOperatorSqlDotazu.AND_)
+                                                                                 Syvafen.Fenix.Data.SpolFce.enOperatorSqlDotazu.AND_)
                     End If
                 End If
             End If
@@ -197,7 +206,7 @@ Namespace Global.Syvafen.Sylania.Poh.Data
         End Function
         '----------
 
-        Public Shared Function DatSqlPodminkuProFyzickouOsobu(ByVal aDbServer As Syvafen.Sylania.Data.CDbServer, _
+        Public Shared Function DatSqlPodminkuProFyzickouOsobu(ByVal aDbServer As Syvafen.Fenix.Data.CDbServer, _
                                                               ByVal aIcoMajitele As Decimal, _
                                                               ByVal aRcBezLomitka As String, _
                                                               ByVal aDatNar As Date, _
@@ -211,11 +220,11 @@ Namespace Global.Syvafen.Sylania.Poh.Data
                 Throw New ArgumentNullException("aDbServer")
             End If
 
-            Dim Criteria As New Syvafen.Sylania.Com.CParametryProVyberPredpisu()
+            Dim Criteria As New Syvafen.Fenix.Com.CParametryProVyberPredpisu()
             Criteria.VyhledavaniDleUdajuOPlatci = Com.CParametryProVyberPredpisu.enVyberPodlePlatce.fyzickaOsoba
 
             If aIcoMajitele > 0 Then
-                Dim Ico As Com.CIco = New Com.CIco()
+                Dim Ico As Spol.CIco = New Spol.CIco()
                 Ico.Hodnota = aIcoMajitele.ToString()
                 Criteria.IcoMajitele = Ico
             End If
@@ -235,7 +244,7 @@ Namespace Global.Syvafen.Sylania.Poh.Data
             ' Both bounds are excluded. For example, 1/1/1800 and an unset Date (1/1/0001) add no
             ' birth date condition, while 1/2/1800 does.
             If aDatNar > #1/1/1800# And aDatNar < #12/31/2100# Then     ' datum narozeni pouzijeme pouze tehdy, pokud bude zadane bez chyb
-                Dim DatNar As Com.CFenDatum = New Com.CFenDatum()
+                Dim DatNar As Spol.CFenDatum = New Spol.CFenDatum()
                 DatNar.Hodnota = aDatNar
                 Criteria.Platce_FyzOs_DatumNar = DatNar
             End If
@@ -245,7 +254,7 @@ Namespace Global.Syvafen.Sylania.Poh.Data
             aPrijmeni = RTrim(aPrijmeni)
 
             If Microsoft.VisualBasic.Len(aPrijmeni) > 0 Then
-                Dim Prijimeni As New Com.CFenString
+                Dim Prijimeni As New Spol.CFenString
                 Prijimeni.Hodnota = aPrijmeni
                 Criteria.Platce_FyzOs_Prijmeni = Prijimeni
             End If
@@ -253,7 +262,7 @@ Namespace Global.Syvafen.Sylania.Poh.Data
             aJmeno = RTrim(aJmeno)
 
             If Microsoft.VisualBasic.Len(aJmeno) > 0 Then
-                Dim Jmeno As New Com.CFenString
+                Dim Jmeno As New Spol.CFenString
                 Jmeno.Hodnota = aJmeno
                 Criteria.Platce_FyzOs_Jmeno = Jmeno
             End If
@@ -272,7 +281,7 @@ Namespace Global.Syvafen.Sylania.Poh.Data
 
                 DotazNaSoupisDluhu = SpolFce.SpojitSqlPodminky(DotazNaSoupisDluhu, _
                                                                lHodnota.DatSqlPodminku_Rovno(aDbServer, lPopisSloupce), _
-                                                               Syvafen.Sylania.Data.SpolFce.enOperatorSqlDotazu.AND_)
+                                                               Syvafen.Fenix.Data.SpolFce.enOperatorSqlDotazu.AND_)
             End If
             aTitulZa = RTrim(aTitulZa)
             If Microsoft.VisualBasic.Len(aTitulZa) > 0 Then
@@ -281,13 +290,13 @@ Namespace Global.Syvafen.Sylania.Poh.Data
 
                 DotazNaSoupisDluhu = SpolFce.SpojitSqlPodminky(DotazNaSoupisDluhu, _
                                                                lHodnota.DatSqlPodminku_Rovno(aDbServer, lPopisSloupce), _
-                                                               Syvafen.Sylania.Data.SpolFce.enOperatorSqlDotazu.AND_)
+                                                               Syvafen.Fenix.Data.SpolFce.enOperatorSqlDotazu.AND_)
             End If
 
             Return DotazNaSoupisDluhu
         End Function
         '----------
-        Public Shared Function DatSqlPodminkuProPravnickouOsobu(ByVal aDbServer As Syvafen.Sylania.Data.CDbServer, _
+        Public Shared Function DatSqlPodminkuProPravnickouOsobu(ByVal aDbServer As Syvafen.Fenix.Data.CDbServer, _
                                                                 ByVal aIcoMajitele As Decimal, _
                                                                 ByVal aIcoFirmy As String, _
                                                                 ByVal aNazevFirmy As String
@@ -297,11 +306,11 @@ Namespace Global.Syvafen.Sylania.Poh.Data
                 Throw New ArgumentNullException("aDbServer")
             End If
 
-            Dim Criteria As New Syvafen.Sylania.Com.CParametryProVyberPredpisu()
+            Dim Criteria As New Syvafen.Fenix.Com.CParametryProVyberPredpisu()
             Criteria.VyhledavaniDleUdajuOPlatci = Com.CParametryProVyberPredpisu.enVyberPodlePlatce.pravnickaOsoba
 
             If aIcoMajitele > 0 Then
-                Dim Ico As Com.CIco = New Com.CIco()
+                Dim Ico As Spol.CIco = New Spol.CIco()
                 Ico.Hodnota = aIcoMajitele.ToString()
                 Criteria.IcoMajitele = Ico
             End If
@@ -311,7 +320,7 @@ Namespace Global.Syvafen.Sylania.Poh.Data
             aNazevFirmy = Microsoft.VisualBasic.RTrim(aNazevFirmy)
 
             If Microsoft.VisualBasic.Len(aNazevFirmy) > 0 Then
-                Dim Nazev As New Com.CFenString
+                Dim Nazev As New Spol.CFenString
                 Nazev.Hodnota = aNazevFirmy
                 Criteria.Platce_PravOs_Nazev = Nazev
             End If
@@ -319,7 +328,7 @@ Namespace Global.Syvafen.Sylania.Poh.Data
             ' Unlike the name, this uses String.Trim, so aIcoFirmy must not be Nothing. The
             ' trimmed form is only used for the emptiness test; the value is passed on as given.
             If aIcoFirmy.Trim <> "" Then
-                Dim Ico As Com.CIco = New Com.CIco()
+                Dim Ico As Spol.CIco = New Spol.CIco()
                 Ico.Hodnota = aIcoFirmy
                 Criteria.Platce_PravOs_Ico = Ico
             End If
@@ -331,16 +340,16 @@ Namespace Global.Syvafen.Sylania.Poh.Data
         Public Sub New()
         End Sub
         Public Sub New(ByVal dr As System.Data.IDataReader, _
-                       ByVal DbServer As Syvafen.Sylania.Data.CDbServer)
+                       ByVal DbServer As Syvafen.Fenix.Data.CDbServer)
             ' The reader must already be positioned on a row. This constructor reads that row and
             ' does not advance it.
             mPoleDbHodnot = PopisDbHodnot.DatNovePoleHodnot_NaplnitDleDataReaderu(dr, DbServer.DatTypDatabaze())
         End Sub
-        Public Sub New(ByVal aPoleDbHodnot As Syvafen.Sylania.Data.CPoleDbHodnot)
+        Public Sub New(ByVal aPoleDbHodnot As Syvafen.Fenix.Data.CPoleDbHodnot)
             mPoleDbHodnot = aPoleDbHodnot
         End Sub
         Public Sub New(ByVal aId As Integer, _
-                       ByVal aDbServer As Syvafen.Sylania.Data.CDbServer _
+                       ByVal aDbServer As Syvafen.Fenix.Data.CDbServer _
                       )
             ' The condition is appended straight after " WHERE ", so DatSqlPodminku_Rovno must
             ' return a bare comparison.
@@ -372,7 +381,7 @@ Namespace Global.Syvafen.Sylania.Poh.Data
         End Sub
 
         '------------------------------------------
-        Friend Sub NaplnitVsemi(ByVal aDbServer As Syvafen.Sylania.Data.CDbServer)
+        Friend Sub NaplnitVsemi(ByVal aDbServer As Syvafen.Fenix.Data.CDbServer)
             Dim sql As String = "SELECT " & CDluznikData.PopisDbHodnot.DatSeznamSloupcuTabulky(True) & " FROM " & aDbServer.DatJmenoDbSchematuSTeckou & CDluznikData.PopisDbHodnot.DatNazevTabulky
 
             Dim dr As System.Data.IDataReader = aDbServer.ProvestSqlDotaz(sql)
@@ -384,7 +393,7 @@ Namespace Global.Syvafen.Sylania.Poh.Data
         ''' The list is cleared first and ends up with zero or one item.
         ''' </summary>
         Friend Sub NaplnitSeDleId(ByVal aIdPlatce As Integer, _
-                                  ByVal aDbServer As Syvafen.Sylania.Data.CDbServer _
+                                  ByVal aDbServer As Syvafen.Fenix.Data.CDbServer _
                                  )
             Dim lPopisDbHodnot As CPolePopisuDbHodnot = CDluznikData.PopisDbHodnot
             Dim sql As String
@@ -408,7 +417,7 @@ Namespace Global.Syvafen.Sylania.Poh.Data
         End Sub
 
         '------------------------------------------
-        Public Sub NaplnitSeFyzickymiOsobami(ByVal aDbServer As Syvafen.Sylania.Data.CDbServer, _
+        Public Sub NaplnitSeFyzickymiOsobami(ByVal aDbServer As Syvafen.Fenix.Data.CDbServer, _
                                               ByVal aIcoMajitele As Decimal, _
                                               ByVal aRcBezLomitka As String, _
                                               ByVal aDatNar As Date, _
@@ -471,22 +480,22 @@ Namespace Global.Syvafen.Sylania.Poh.Data
 
             ' The link condition must be joined before the debtor and address filters, or the
             ' parenthesis opened above would enclose them too.
-            sql = Syvafen.Sylania.Data.SpolFce.SpojitSqlPodminky(sql, _
+            sql = Syvafen.Fenix.Data.SpolFce.SpojitSqlPodminky(sql, _
                                                                     lSqlVazba, _
-                                                                    Syvafen.Sylania.Data.SpolFce.enOperatorSqlDotazu.AND_)
+                                                                    Syvafen.Fenix.Data.SpolFce.enOperatorSqlDotazu.AND_)
 
             ' lSqlVyber1 always holds at least the typ_dluz = 1 condition, so this search never
             ' returns companies.
-            sql = Syvafen.Sylania.Data.SpolFce.SpojitSqlPodminky(sql, _
+            sql = Syvafen.Fenix.Data.SpolFce.SpojitSqlPodminky(sql, _
                                                                   lSqlVyber1, _
-                                                                  Syvafen.Sylania.Data.SpolFce.enOperatorSqlDotazu.AND_)
+                                                                  Syvafen.Fenix.Data.SpolFce.enOperatorSqlDotazu.AND_)
 
 
             ' The address filter is built by CKdfAdresaData and refers to its table, which is in
             ' FROM above. Only debtors with at least one matching linked address are returned.
-            sql = Syvafen.Sylania.Data.SpolFce.SpojitSqlPodminky(sql, _
+            sql = Syvafen.Fenix.Data.SpolFce.SpojitSqlPodminky(sql, _
                                                               lSqlVyber2, _
-                                                              Syvafen.Sylania.Data.SpolFce.enOperatorSqlDotazu.AND_)
+                                                              Syvafen.Fenix.Data.SpolFce.enOperatorSqlDotazu.AND_)
 
             Dim dr As System.Data.IDataReader = aDbServer.ProvestSqlDotaz(sql)
 
@@ -499,7 +508,7 @@ Namespace Global.Syvafen.Sylania.Poh.Data
         End Sub
 
         '------------------------------------------
-        Public Sub NaplnitSePravnickymiOsobami(ByVal aDbServer As Syvafen.Sylania.Data.CDbServer, _
+        Public Sub NaplnitSePravnickymiOsobami(ByVal aDbServer As Syvafen.Fenix.Data.CDbServer, _
                                                ByVal aIcoMajitele As Decimal, _
                                                ByVal aIcoFirmy As String, _
                                                ByVal aNazevFrimy As String, _
@@ -551,18 +560,18 @@ Namespace Global.Syvafen.Sylania.Poh.Data
 
             ' The link condition must come first so that the parenthesis opened in sql is closed
             ' before the filters are added.
-            sql = Syvafen.Sylania.Data.SpolFce.SpojitSqlPodminky(sql, _
+            sql = Syvafen.Fenix.Data.SpolFce.SpojitSqlPodminky(sql, _
                                                               lSqlVazba, _
-                                                              Syvafen.Sylania.Data.SpolFce.enOperatorSqlDotazu.AND_)
+                                                              Syvafen.Fenix.Data.SpolFce.enOperatorSqlDotazu.AND_)
 
-            sql = Syvafen.Sylania.Data.SpolFce.SpojitSqlPodminky(sql, _
+            sql = Syvafen.Fenix.Data.SpolFce.SpojitSqlPodminky(sql, _
                                                               lSqlVyber1, _
-                                                              Syvafen.Sylania.Data.SpolFce.enOperatorSqlDotazu.AND_)
+                                                              Syvafen.Fenix.Data.SpolFce.enOperatorSqlDotazu.AND_)
 
 
-            sql = Syvafen.Sylania.Data.SpolFce.SpojitSqlPodminky(sql, _
+            sql = Syvafen.Fenix.Data.SpolFce.SpojitSqlPodminky(sql, _
                                                               lSqlVyber2, _
-                                                              Syvafen.Sylania.Data.SpolFce.enOperatorSqlDotazu.AND_)
+                                                              Syvafen.Fenix.Data.SpolFce.enOperatorSqlDotazu.AND_)
 
             Dim dr As System.Data.IDataReader = aDbServer.ProvestSqlDotaz(sql)
 
@@ -574,7 +583,7 @@ Namespace Global.Syvafen.Sylania.Poh.Data
         End Sub
 
         '------------------------------------------
-        Private Sub NaplnitSePodleVysledkuDotazu(ByVal dr As System.Data.IDataReader, ByVal aDbServer As Syvafen.Sylania.Data.CDbServer)
+        Private Sub NaplnitSePodleVysledkuDotazu(ByVal dr As System.Data.IDataReader, ByVal aDbServer As Syvafen.Fenix.Data.CDbServer)
             ' Clear makes each fill replace the list rather than add to it.
             Me.Clear()
             While dr.Read
@@ -643,7 +652,7 @@ Namespace Global.Syvafen.Sylania.Poh.Data
         ''' This takes the database type rather than the server, since only the type is needed to
         ''' convert the reader values.
         ''' </summary>
-        Friend Sub New(ByVal aDR As System.Data.IDataReader, ByVal aTypDatabaze As Syvafen.Sylania.Data.CDbServer.enTypDatabaze)
+        Friend Sub New(ByVal aDR As System.Data.IDataReader, ByVal aTypDatabaze As Syvafen.Fenix.Data.CDbServer.enTypDatabaze)
             mPoleDbHodnot = PopisDbHodnot.DatNovePoleHodnot_NaplnitDleDataReaderu(aDR, aTypDatabaze)
         End Sub
     End Class
@@ -658,7 +667,7 @@ Namespace Global.Syvafen.Sylania.Poh.Data
 
         '-----------
         Friend Sub NaplnitSeDleIdDluznika(ByVal aIdDluznika As Integer, _
-                                          ByVal aDbServer As Syvafen.Sylania.Data.CDbServer _
+                                          ByVal aDbServer As Syvafen.Fenix.Data.CDbServer _
                                          )
             With CPohAdrDluznikData.PopisDbHodnot
                 Dim sql As String
@@ -679,7 +688,7 @@ Namespace Global.Syvafen.Sylania.Poh.Data
 
         '-----------
         Private Sub NaplnitSePodleSqlDotazu(ByVal aSql As String, _
-                                            ByVal aDbServer As Syvafen.Sylania.Data.CDbServer _
+                                            ByVal aDbServer As Syvafen.Fenix.Data.CDbServer _
                                            )
             ' Clearing first makes each fill replace the list. If the query throws, the list is
             ' left empty.

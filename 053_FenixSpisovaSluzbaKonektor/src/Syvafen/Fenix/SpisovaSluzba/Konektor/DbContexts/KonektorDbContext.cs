@@ -87,8 +87,7 @@ namespace Syvafen.Fenix.SpisovaSluzba.Konektor.DbContexts
         public KonektorDbContext(string _connectionString)
         {
             connectionString = _connectionString;
-            // This flag is only stored here; the connection string passed to UseSqlServer is used
-            // as given, so the flag must be applied to that string to take effect.
+            // Applied to the connection string in OnConfiguring.
             TrustServerCertificate = true;
         }
 
@@ -124,7 +123,7 @@ namespace Syvafen.Fenix.SpisovaSluzba.Konektor.DbContexts
             // Keeps any provider already set by the caller instead of replacing it.
             if (!optionsBuilder.IsConfigured)
             {
-                optionsBuilder.UseSqlServer(connectionString);
+                optionsBuilder.UseSqlServer(new Microsoft.Data.SqlClient.SqlConnectionStringBuilder(connectionString) { TrustServerCertificate = TrustServerCertificate }.ConnectionString);
             }
         }
     }

@@ -53,6 +53,28 @@ internal class CisDruhDokumentuViewModel : INotifyPropertyChanged
     {
     }
 
+    /// <summary>
+    /// Lists the holder's valid items for the picker that writes back into the given screen.
+    /// </summary>
+    public CisDruhDokumentuViewModel(KonektorDbContext _dbContext, NastaveniAppViewModel owner, FrmCisDruhDokumentu frm, decimal? icoMajitele)
+    {
+        dbContext = _dbContext;
+        nastaveniAppViewModel = owner;
+        frmCisTypDokumentu = frm;
+        DruhDokumentu = new ObservableCollection<EssCisDruhDokumentu>(dbContext.CisTypyDokumentu.Where(w => w.IcoMajitele == icoMajitele).OrderBy(o => o.Nazev));
+    }
+
+    /// <summary>
+    /// Lists the holder's valid items for the picker that writes back into the given screen.
+    /// </summary>
+    public CisDruhDokumentuViewModel(KonektorDbContext _dbContext, NastaveniKomunikaceEssViewModel owner, FrmCisDruhDokumentu frm, decimal? icoMajitele)
+    {
+        dbContext = _dbContext;
+        nastaveniKomunikaceEssViewModel = owner;
+        frmCisTypDokumentu = frm;
+        DruhDokumentu = new ObservableCollection<EssCisDruhDokumentu>(dbContext.CisTypyDokumentu.Where(w => w.IcoMajitele == icoMajitele).OrderBy(o => o.Nazev));
+    }
+
     void KlikNaTlacitko()
     {
         // With nothing selected the command does nothing and the window stays open.

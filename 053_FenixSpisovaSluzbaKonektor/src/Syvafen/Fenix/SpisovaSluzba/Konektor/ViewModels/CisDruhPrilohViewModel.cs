@@ -52,6 +52,28 @@ public class CisDruhPrilohViewModel : INotifyPropertyChanged
     public CisDruhPrilohViewModel()
     {
     }
+
+    /// <summary>
+    /// Lists the holder's valid items for the picker that writes back into the given screen.
+    /// </summary>
+    public CisDruhPrilohViewModel(KonektorDbContext _dbContext, NastaveniAppViewModel owner, FrmCisDruhPriloh frm, decimal? icoMajitele)
+    {
+        dbContext = _dbContext;
+        nastaveniAppViewModel = owner;
+        frmCisDruhPriloh = frm;
+        DruhPriloh = new ObservableCollection<CisDruhPriloh>(dbContext.CisDruhyPriloh.Where(w => w.IcoMajitele == icoMajitele).OrderBy(o => o.Nazev));
+    }
+
+    /// <summary>
+    /// Lists the holder's valid items for the picker that writes back into the given screen.
+    /// </summary>
+    public CisDruhPrilohViewModel(KonektorDbContext _dbContext, NastaveniKomunikaceEssViewModel owner, FrmCisDruhPriloh frm, decimal? icoMajitele)
+    {
+        dbContext = _dbContext;
+        nastaveniKomunikaceEssViewModel = owner;
+        frmCisDruhPriloh = frm;
+        DruhPriloh = new ObservableCollection<CisDruhPriloh>(dbContext.CisDruhyPriloh.Where(w => w.IcoMajitele == icoMajitele).OrderBy(o => o.Nazev));
+    }
         
     void KlikNaTlacitko()
     {

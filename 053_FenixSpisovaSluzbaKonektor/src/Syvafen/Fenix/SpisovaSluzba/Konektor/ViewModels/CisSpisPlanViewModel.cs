@@ -55,6 +55,39 @@ public class CisSpisPlanViewModel : INotifyPropertyChanged
     {
     }
 
+    /// <summary>
+    /// Lists the holder's valid items for the picker that writes back into the given screen.
+    /// </summary>
+    public CisSpisPlanViewModel(KonektorDbContext _dbContext, NastaveniAppViewModel owner, FrmCisSpisPlan frm, decimal? icoMajitele)
+    {
+        dbContext = _dbContext;
+        nastaveniAppViewModel = owner;
+        frmCisSpisPlan = frm;
+        SpisovyPlan = new ObservableCollection<EssCisSpisovyPlan>(dbContext.CisSpisovePlany.Where(w => w.IcoMajitele == icoMajitele).OrderBy(o => o.Nazev));
+    }
+
+    /// <summary>
+    /// Lists the holder's valid items for the picker that writes back into the given screen.
+    /// </summary>
+    public CisSpisPlanViewModel(KonektorDbContext _dbContext, NastaveniKomunikaceEssViewModel owner, FrmCisSpisPlan frm, decimal? icoMajitele)
+    {
+        dbContext = _dbContext;
+        nastaveniKomunikaceEssViewModel = owner;
+        frmCisSpisPlan = frm;
+        SpisovyPlan = new ObservableCollection<EssCisSpisovyPlan>(dbContext.CisSpisovePlany.Where(w => w.IcoMajitele == icoMajitele).OrderBy(o => o.Nazev));
+    }
+
+    /// <summary>
+    /// Lists the holder's valid items for the picker that writes back into the given screen.
+    /// </summary>
+    public CisSpisPlanViewModel(KonektorDbContext _dbContext, EssDoslyDokumentViewModel owner, FrmCisSpisPlan frm, decimal? icoMajitele)
+    {
+        dbContext = _dbContext;
+        essDoslyDokumentViewModel = owner;
+        frmCisSpisPlan = frm;
+        SpisovyPlan = new ObservableCollection<EssCisSpisovyPlan>(dbContext.CisSpisovePlany.Where(w => w.IcoMajitele == icoMajitele).OrderBy(o => o.Nazev));
+    }
+
     void KlikNaTlacitko()
     {
         // With nothing selected the command does nothing and the window stays open.

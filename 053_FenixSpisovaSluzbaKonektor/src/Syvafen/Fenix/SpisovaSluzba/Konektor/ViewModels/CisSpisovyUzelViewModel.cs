@@ -50,6 +50,28 @@ internal class CisSpisovyUzelViewModel : INotifyPropertyChanged
     {
     }
 
+    /// <summary>
+    /// Lists the holder's valid items for the picker that writes back into the given screen.
+    /// </summary>
+    public CisSpisovyUzelViewModel(KonektorDbContext _dbContext, NastaveniAppViewModel owner, FrmCisSpisovyUzel frm, decimal? icoMajitele)
+    {
+        dbContext = _dbContext;
+        nastaveniAppViewModel = owner;
+        frmCisSpisUzel = frm;
+        SpisovyUzel = new ObservableCollection<EssCisSpisovyUzel>(dbContext.CisSpisovyUzel.Where(w => w.IcoMajitele == icoMajitele).OrderBy(o => o.Nazev));
+    }
+
+    /// <summary>
+    /// Lists the holder's valid items for the picker that writes back into the given screen.
+    /// </summary>
+    public CisSpisovyUzelViewModel(KonektorDbContext _dbContext, NastaveniKomunikaceEssViewModel owner, FrmCisSpisovyUzel frm, decimal? icoMajitele)
+    {
+        dbContext = _dbContext;
+        nastaveniKomunikaceEssViewModel = owner;
+        frmCisSpisUzel = frm;
+        SpisovyUzel = new ObservableCollection<EssCisSpisovyUzel>(dbContext.CisSpisovyUzel.Where(w => w.IcoMajitele == icoMajitele).OrderBy(o => o.Nazev));
+    }
+
     void KlikNaTlacitko()
     {
         // With nothing selected the command does nothing and the window stays open.

@@ -58,6 +58,30 @@ public class CisZpusVypraveniViewModel : INotifyPropertyChanged
     public CisZpusVypraveniViewModel()
     {
     }
+
+    /// <summary>
+    /// Lists the holder's valid items for the picker that writes back into the given screen.
+    /// </summary>
+    public CisZpusVypraveniViewModel(KonektorDbContext _dbContext, NastaveniAppViewModel owner, FrmCisZpusVypraveni frm, string zpusobVypraveni, decimal? icoMajitele)
+    {
+        dbContext = _dbContext;
+        nastaveniAppViewModel = owner;
+        frmCisZpusVypraveni = frm;
+        zpusobbVypraveni = zpusobVypraveni;
+        ZpusobVypraveni = new ObservableCollection<EssCisZpusobVypraveni>(dbContext.CisZpusobyVypraveni.Where(w => w.IcoMajitele == icoMajitele).OrderBy(o => o.Nazev));
+    }
+
+    /// <summary>
+    /// Lists the holder's valid items for the picker that writes back into the given screen.
+    /// </summary>
+    public CisZpusVypraveniViewModel(KonektorDbContext _dbContext, NastaveniKomunikaceEssViewModel owner, FrmCisZpusVypraveni frm, string zpusobVypraveni, decimal? icoMajitele)
+    {
+        dbContext = _dbContext;
+        nastaveniKomunikaceEssViewModel = owner;
+        frmCisZpusVypraveni = frm;
+        zpusobbVypraveni = zpusobVypraveni;
+        ZpusobVypraveni = new ObservableCollection<EssCisZpusobVypraveni>(dbContext.CisZpusobyVypraveni.Where(w => w.IcoMajitele == icoMajitele).OrderBy(o => o.Nazev));
+    }
     
     void KlikNaTlacitko()
     {

@@ -544,7 +544,7 @@ namespace Syvafen.Fenix.SpisovaSluzba.Konektor.ViewModels
             kdfEkosubIco = 0;
             zobrazitDokument = false;
             EnableReadOnlySpis = false;
-            vysledek = _vysledek;
+            this.vysledek = _vysledek;
 
             #region načtení filtrů Dokumenty doslé
             IcoText = string.Empty;
@@ -617,7 +617,7 @@ namespace Syvafen.Fenix.SpisovaSluzba.Konektor.ViewModels
             dbContext.EssDokument.Load();
             // Loads every incoming document that is new both remotely and locally and held by the
             // administrator. All other filters then run in memory on this list.
-            var resultList = dbContext.EssDokument.AsNoTracking().Include(dz => dz.Zasilky).ThenInclude(z => z.Subjekt).Where(d => d.EssSmer == (int)EnEssDokumentSmer.Prichozi && d.EssStav == (int)sStavDokumentu.Nový && d.FenixStav == (int)EnFenixDokumentStav.Novy && d.EssDrzeni == (int)EnESSDrzeni.Spravce).Include(d => d.Spis).Include(d => d.VecnaSkupina).ToList();
+            var resultList = dbContext.EssDokument.AsNoTracking().Include(dz => dz.Zasilky).ThenInclude(z => z.Subjekt).Where(d => d.EssSmer == EnEssDokumentSmer.Prichozi && d.EssStav == sStavDokumentu.Nový && d.FenixStav == EnFenixDokumentStav.Novy && d.EssDrzeni == EnESSDrzeni.Spravce).Include(d => d.Spis).Include(d => d.VecnaSkupina).ToList();
             
 
             if (IcoText != string.Empty)
@@ -838,7 +838,7 @@ namespace Syvafen.Fenix.SpisovaSluzba.Konektor.ViewModels
                                     {
                                         // Re-read with shipments and senders, which FindSubjekt
                                         // needs.
-                                        var rslt = dbContext.EssDokument.AsNoTracking().Include(dz => dz.Zasilky).ThenInclude(z => z.Subjekt).Where(where => where.EssSmer == (int)EnEssDokumentSmer.Prichozi && where.EssStav == (int)sStavDokumentu.Nový && where.FenixStav == (int)EnFenixDokumentStav.Novy && where.Id == essDokumentId).FirstOrDefault();
+                                        var rslt = dbContext.EssDokument.AsNoTracking().Include(dz => dz.Zasilky).ThenInclude(z => z.Subjekt).Where(where => where.EssSmer == EnEssDokumentSmer.Prichozi && where.EssStav == sStavDokumentu.Nový && where.FenixStav == EnFenixDokumentStav.Novy && where.Id == essDokumentId).FirstOrDefault();
 
                                         await FindSubjekt(rslt);
                                     }
@@ -1040,7 +1040,7 @@ namespace Syvafen.Fenix.SpisovaSluzba.Konektor.ViewModels
                                     if (essDokumentViewModel != null)
                                     {
                                         essDokumentViewModel.Dokument.Clear();
-                                        var result = dbContext.EssDokument.AsNoTracking().Where(where => where.FenixUloha == (int)essDokumentViewModel.uloha && where.IcoMajitele == (decimal)essDokumentViewModel.IcoMajitele && where.FenixDokumentZdroj == essDokumentViewModel.fenixDokumentZdroj && where.FenixDokumentId == essDokumentViewModel.fenixDokumentId).Include(d => d.Spis).ToList();
+                                        var result = dbContext.EssDokument.AsNoTracking().Where(where => where.FenixUloha == essDokumentViewModel.uloha && where.IcoMajitele == (decimal)essDokumentViewModel.IcoMajitele && where.FenixDokumentZdroj == essDokumentViewModel.fenixDokumentZdroj && where.FenixDokumentId == essDokumentViewModel.fenixDokumentId).Include(d => d.Spis).ToList();
                                         if (result != null)
                                         {
                                             foreach (EssDokument essDokument in result)
@@ -1114,7 +1114,7 @@ namespace Syvafen.Fenix.SpisovaSluzba.Konektor.ViewModels
                     var desiredZasilka = essDokument.Zasilky.FirstOrDefault(z => !string.IsNullOrEmpty(z.Subjekt.Nazev) && z.Subjekt.Nazev.Contains(OdesilatelText));
                     if (desiredZasilka != null)
                     {
-                        vysledek.KdfEkosubIco = desiredZasilka.Subjekt.Ico;
+                        vysledek.KdfEkosubIco = desiredZasilka.Subjekt.Ico ?? 0;
 
                         if (IcoMajitele != null)
                             if (createFenixAvaConnectorClientOptions != null)
@@ -1436,7 +1436,7 @@ namespace Syvafen.Fenix.SpisovaSluzba.Konektor.ViewModels
             // A name that resolves outside the folder is refused here. An empty name resolves to
             // the folder itself, which has no trailing separator, so it is refused as well. The
             // comparison ignores case, as Windows paths do.
-            if (!filePath.StartsWith(Path.TrimEndingDirectorySeparator(isdocTempDirFull) + Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase))
+            if (!filePath.StartsWith(isdocTempDirFull.TrimEnd(Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar) + Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase))
             {
                 return;
             }

@@ -73,6 +73,14 @@ namespace Syvafen.Fenix.SpisovaSluzba.Konektor.ViewModels
             File = isdoc;
         }
 
+        /// <summary>
+        /// Lists the given files to pick one; the choice is read back from FileModel.
+        /// </summary>
+        public FileViewModels(KonektorDbContext _dbContext, FrmFileModel frm, ObservableCollection<AvaFileModel> files, string zdroj, string tabulka, bool jenCteni, bool zobrazBtnDropFiles)
+            : this(_dbContext, null, frm, files)
+        {
+        }
+
 
 
         #endregion

@@ -1,5 +1,5 @@
-using ALTEVO.FenixAvaConnector.Contracts.FenixEnums;
-using ALTEVO.FenixAvaConnector.Contracts.FenixModels;
+using ASOL.FenixAvaConnector.Contracts.FenixEnums;
+using ASOL.FenixAvaConnector.Contracts.FenixModels;
 using Syvafen.Fenix.SpisovaSluzba.Konektor.DbContexts;
 using Fenix.SpisovaSluzba.Konektor.Classes;
 using Fenix.SpisovaSluzba.Konektor.Classes.Models;

@@ -90,6 +90,16 @@ namespace Syvafen.Fenix.SpisovaSluzba.Konektor.ViewModels
         {
         }
 
+        /// <summary>
+        /// Edits the holder with the given id, or a new one when there is none.
+        /// </summary>
+        public NastaveniMajitelViewModel(KonektorDbContext _dbContext, int? id)
+        {
+            dbContext = _dbContext;
+            NastaveniMajitel = (id.HasValue ? dbContext.NastaveniMajitelu.Find(id.Value) : null) ?? new global::Fenix.SpisovaSluzba.Konektor.Classes.Models.NastaveniMajitel();
+            EnableIcoChange = NastaveniMajitel.Id == 0;
+        }
+
         private void Uloz()
         {
             // The register is queried only when the name is null and the company ID is positive; a

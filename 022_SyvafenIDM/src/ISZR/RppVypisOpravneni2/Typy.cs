@@ -1,0 +1,182 @@
+using System;
+using System.ComponentModel;
+using System.Web.Services.Protocols;
+using System.Xml.Serialization;
+
+// Schema types of the ISZR service proxy RppVypisOpravneni2 that its generated files refer to; members are those the callers use.
+namespace Syvafen.IDM.ISZR.RppVypisOpravneni2
+{
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class AgendaAbstractType
+    {
+    }
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class CinnostAgendyAbstractType
+    {
+    }
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class DatovaSchrankaType
+    {
+    }
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class InformacniSystemAbstractType
+    {
+    }
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class IsEditType
+    {
+    }
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class IszrOdpovedAbstractType
+    {
+        public OdpovedInfoType OdpovedInfo { get; set; }
+    }
+
+    public partial class IszrRppVypisOpravneni2CompletedEventArgs : AsyncCompletedEventArgs
+    {
+        private object[] results;
+
+        internal IszrRppVypisOpravneni2CompletedEventArgs(object[] results, Exception exception, bool cancelled, object userState)
+            : base(exception, cancelled, userState)
+        {
+            this.results = results;
+        }
+    }
+
+    public delegate void IszrRppVypisOpravneni2CompletedEventHandler(object sender, IszrRppVypisOpravneni2CompletedEventArgs e);
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class IszrZadostAbstractType
+    {
+        public ZadostInfoIszrType ZadostInfo { get; set; }
+        public Syvafen.IDM.ISZR.AutorizaceType AutorizaceInfo { get; set; }
+    }
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class IszrZadostAsyncAbstractType
+    {
+    }
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class MetrikaSlaEditType
+    {
+    }
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class OpravneniAisAbstractType
+    {
+    }
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class OpravneniUdajTypType
+    {
+    }
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class PravoPovinnostType
+    {
+    }
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class ProcesniModelAbstractType
+    {
+    }
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class PusobnostOvmAbstractType
+    {
+    }
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class RegistrujiciOvmType
+    {
+    }
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class RozhodnutiEditAbstractType
+    {
+    }
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class RppDotazyDataResponseAbstractType
+    {
+    }
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class RppVypisOpravneni2ResponseType : IszrOdpovedAbstractType
+    {
+    }
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class RppVypisOpravneniDataResponseTypeAgendaCinnostAgendyPusobnostiOvmAis
+    {
+    }
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class RppVypisOpravneniDataResponseTypeAgendaCinnostAgendyPusobnostiOvmSluzba
+    {
+    }
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class SluzbaAbstractType
+    {
+    }
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class StavRppType
+    {
+    }
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class TypOpravneniUdajeAisType
+    {
+    }
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class UdajAisSluzbyEditType
+    {
+    }
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class UdajAisType
+    {
+        public string Nazev { get; set; }
+    }
+
+    [Serializable()]
+    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni2:v1")]
+    public partial class ZmenaAbstractType
+    {
+    }
+
+}
