@@ -1,3 +1,4 @@
+using Fenix.DotnetHelper;
 using System.Net;
 using System;
 using System.ComponentModel;

@@ -3,6 +3,7 @@ using System.ComponentModel;
 using System.Drawing;
 using System.Windows.Forms;
 using Syvafen.Fenix.SpolecneKlient;
+using Syvafen.Fenix.UpdateService;
 
 namespace Syvafen.Fenix.PackageService
 {
