@@ -6,7 +6,7 @@ namespace Fenix.DotnetHelper
 
     class InstalationTools
     {
-        static Fenix.DotnetHelper.Downloader dwnTargetPackage;
+        static Syvafen.Fenix.PackageService.Downloader dwnTargetPackage;
 
         private const string DownloadLabelTextNet8x86 = "Stahování .NET 8.0 Desktop Runtime (x86)";
         private const string DownloadLabelTextNet8x64 = "Stahování .NET 8.0 Desktop Runtime (x64)";
@@ -216,7 +216,7 @@ namespace Fenix.DotnetHelper
 
         private static void DownloadInstallPackage(string link, string downloadLabelText)
         {
-            dwnTargetPackage = new Fenix.DotnetHelper.Downloader(link);
+            dwnTargetPackage = new Syvafen.Fenix.PackageService.Downloader(link);
             downloadPackageProgressForm = new frmDownloadPackage();
             downloadPackageProgressForm.SetLabelText(downloadLabelText);
             downloadPackageProgressForm.SetWaitCursor();
