@@ -8,7 +8,6 @@ using System.Net.NetworkInformation;
 using System.Management;
 using System.Security;
 using System.Xml.Serialization;
-using UpdateService;
 
 namespace Syvafen.Fenix.UpdateService
 {
@@ -59,7 +58,7 @@ namespace Syvafen.Fenix.UpdateService
 
         public static bool IsSetBackupForDB(int DbIndex)
         {
-            if (Configuration.databases[DbIndex].MakeBackup == databaseMakeBackup.Item1)
+            if (Configuration.databases[DbIndex].MakeBackup == databaseMakeBackup.yes)
                 return true;
             else
                 return false;
@@ -217,7 +216,7 @@ namespace Syvafen.Fenix.UpdateService
             switch (ParamKind)
             {
                 case ClientInstallConfigParamEnum.PackageBIN:
-                    InstalPackageParams bINPackageParams = (InstalPackageParams)ParamValue;
+                    UpdateService.InstalPackageParams bINPackageParams = (UpdateService.InstalPackageParams)ParamValue;
                     ClientInstallConfiguration.PackageBIN = new PackageBIN() 
                                 { 
                                   link = bINPackageParams.PackageFilePath,
@@ -226,7 +225,7 @@ namespace Syvafen.Fenix.UpdateService
                                 };
                     break;
                 case ClientInstallConfigParamEnum.NewVersion:
-                    InstalPackageParams newVersionParams = (InstalPackageParams)ParamValue;
+                    UpdateService.InstalPackageParams newVersionParams = (UpdateService.InstalPackageParams)ParamValue;
                     ClientInstallConfiguration.NewVersion = new NewVersion()
                                 {
                                   path = newVersionParams.PackageFilePath,

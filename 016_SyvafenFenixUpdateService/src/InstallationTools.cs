@@ -393,7 +393,7 @@ namespace Syvafen.Fenix.UpdateService
             string targetRelativePath = productRootpath.MakeRelativeUri(new Uri(newTargetSourceInstallPath)).OriginalString;
             targetRelativePath = targetRelativePath.Replace('/', '\\');
 
-            ConfigurationManager.WriteClientInstallParam(new InstalPackageParams()
+            ConfigurationManager.WriteClientInstallParam(new UpdateService.InstalPackageParams()
             {
                 PackageFilePath = targetRelativePath,
                 ProductVersion = this.selectedProductVersion,

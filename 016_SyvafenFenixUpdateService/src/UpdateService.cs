@@ -257,7 +257,7 @@ namespace Syvafen.Fenix.UpdateService
                     WatchedProcess processPatch = new WatchedProcess(processFileName, processArguments, processDescription);
                     // The returned value controls both the client configuration update and whether
                     // the application is restarted at the end.
-                    patchStateOpen = processPatch.WaitForAsyncProcess(bondWaitingTimeMilisec: 2500);
+                    patchStateOpen = processPatch.WaitForAsyncProcess(PauseAfter: 2500);
                 }
                 ProcessWatch.SetWaitCursor();
                 // Log files are locked before being saved to the repository, and the short sleep
@@ -349,7 +349,7 @@ namespace Syvafen.Fenix.UpdateService
                 if (registryInstallation)
                 {
                     WatchedProcess processPatch = new WatchedProcess(processFileName, processArguments, processDescription);
-                    patchStateOpen = processPatch.WaitForAsyncProcess(bondWaitingTimeMilisec: 2500);
+                    patchStateOpen = processPatch.WaitForAsyncProcess(PauseAfter: 2500);
                 }
 
                 ProcessWatch.SetWaitCursor();
@@ -428,7 +428,7 @@ namespace Syvafen.Fenix.UpdateService
             string fileName;
             ProcessWatch.ShowWindow();
             ProcessWatch.SetWaitCursor();
-            ProcessWatch.AddProcessMessage("Příprava instalace ...");
+            ProcessWatch.AddProcessMessage("Příprava instalace ...", false);
             InstallationTools.DetectMainProductInstallState();
             InstallationTools.ReadOriginalVersion();
 
@@ -516,7 +516,7 @@ namespace Syvafen.Fenix.UpdateService
                     File.Move(fileName + "!.exe", fileName + ".exe");
                 }
             }
-            ProcessWatch.AddProcessMessage("Odstraňování dočasných souborů ...");
+            ProcessWatch.AddProcessMessage("Odstraňování dočasných souborů ...", false);
             // The extracted folder is deleted whether or not the install succeeded.
             Directory.Delete(installPackageExtractFolder, true);
             ProcessWatch.AddProcessMessage("Odstraňování dočasných souborů.", true, true);
@@ -580,7 +580,7 @@ namespace Syvafen.Fenix.UpdateService
         {
             ProcessWatch.ShowWindow();
             ProcessWatch.SetWaitCursor();
-            ProcessWatch.AddProcessMessage("Příprava instalace ...");
+            ProcessWatch.AddProcessMessage("Příprava instalace ...", false);
             InstallationTools.DetectMainProductInstallState();
             InstallationTools.ReadOriginalVersion();
             string installFilePathName = installPackageFileName;

@@ -18,7 +18,9 @@ namespace Syvafen.Fenix.UpdateService
             {
                 // If there is no SID, the fixed "NOSID" suffix is used, so every such process
                 // shares one pipe name.
-                string sid = (wi != null && wi.User != null) ? wi.User.Value : "NOSID";
+                string sid;
+                try { sid = (wi != null && wi.User != null) ? wi.User.Value : "NOSID"; }
+                catch (NotImplementedException) { sid = "NOSID"; } // Mono has no SIDs
                 return "Syvafen.Fenix.SessionVault." + sid;
             }
         }

@@ -15,7 +15,7 @@ Friend Class ConnectionTester
 
             Return True
         Catch ex As Exception
-            mainForm.TopMost = False
+            Program.mainForm.TopMost = False
             Dim logger As New ErrorLogWriter
             logger.WriteIgnoredError("ConnectionTester.IsConnectionValid", ex)
             Return False
@@ -36,7 +36,7 @@ Friend Class ConnectionTester
 
             Return True
         Catch ex As Exception
-            mainForm.TopMost = False
+            Program.mainForm.TopMost = False
             ShowRecoveredExceptionDialog(ex, "Připojení k """ & settings.ServerName & """ účtem """ & settings.ResolvedLogin & """", AutoRun, HideWithinProcess, LogID)
             Return False
         End Try
@@ -86,7 +86,7 @@ Friend Class ConnectionTester
         Try
             connect.Connect()
         Catch ex As ConnectionException
-            mainForm.TopMost = False
+            Program.mainForm.TopMost = False
             Dim logger As New ErrorLogWriter
             logger.WriteError("ConnectionTester.tryConnectRetryWithDialogOrThrow", ex)
             ' Auto-run errors also go to the per-process log for LogID.

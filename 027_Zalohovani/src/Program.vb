@@ -73,18 +73,18 @@ Public Class Program
 
   Public Shared Sub NapovedaRadkoveSpusteni()
 
-    Dim msg As String = "Chybně zadané vstupní parametry." & ControlChars.Lf & ControlChars.Return & ControlChars.Return
+    Dim msg As String = "Chybně zadané vstupní parametry." & ControlChars.Lf & ControlChars.Cr & ControlChars.Cr
 
     Dim args As String
-    args = "Parametry:" & ControlChars.Lf & ControlChars.Return
+    args = "Parametry:" & ControlChars.Lf & ControlChars.Cr
 
-    args = args & "-a:akce (backup x restore)" & ControlChars.Lf & ControlChars.Return
-    args = args & "-s:jmeno_serveru" & ControlChars.Lf & ControlChars.Return
-    args = args & "-d:jmeno_databaze" & ControlChars.Lf & ControlChars.Return
-    args = args & "-z:cela_cesta_souboru_zalohy_databaze (nesmí obsahovat název souboru zálohy)" & ControlChars.Lf & ControlChars.Return
-    args = args & "-t:pomocny_adresar" & ControlChars.Lf & ControlChars.Return
-    args = args & "-u:login" & ControlChars.Lf & ControlChars.Return
-    args = args & "-p:heslo" & ControlChars.Lf & ControlChars.Return
+    args = args & "-a:akce (backup x restore)" & ControlChars.Lf & ControlChars.Cr
+    args = args & "-s:jmeno_serveru" & ControlChars.Lf & ControlChars.Cr
+    args = args & "-d:jmeno_databaze" & ControlChars.Lf & ControlChars.Cr
+    args = args & "-z:cela_cesta_souboru_zalohy_databaze (nesmí obsahovat název souboru zálohy)" & ControlChars.Lf & ControlChars.Cr
+    args = args & "-t:pomocny_adresar" & ControlChars.Lf & ControlChars.Cr
+    args = args & "-u:login" & ControlChars.Lf & ControlChars.Cr
+    args = args & "-p:heslo" & ControlChars.Lf & ControlChars.Cr
 
     MsgBox(msg & args, MsgBoxStyle.Exclamation, "Vstupní parametry")
 

@@ -7,7 +7,7 @@ Public Class SystemSupport
         ' Any failure while building the path, such as missing rights, returns an empty string
         ' instead of raising, so callers must check for "".
         Try
-            Dim sFolder As String = "C:\ProgramData"
+            Dim sFolder As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
             Dim sBase As String = "VELTETRA\Fenix"
             Dim sep() As Char = {"\"c}
             Dim arr() As String = sBase.Split(sep)

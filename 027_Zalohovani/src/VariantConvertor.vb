@@ -68,7 +68,7 @@ Err_:
                     ToString_Renamed = "Array"
                 Case vbObject
                     ToString_Renamed = "Array of Variants"
-                Case vbError
+                Case VariantType.Error
                     ToString_Renamed = "Error"
                 Case vbNull
                     ToString_Renamed = "Null"

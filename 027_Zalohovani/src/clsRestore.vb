@@ -220,7 +220,7 @@ retryRestore:
                 Application.Exit()
             Else
                 ' Lets the confirmation dialog appear above the main form.
-                mainForm.TopMost = False
+                Program.mainForm.TopMost = False
                 Dim MsgTxt As String = "Při pokusu o obnovu databáze došlo k chybě:" & vbCrLf & ex.ToString() & vbCrLf & vbCrLf & "Přejete si pokus o obnovu zopakovat?" & vbCrLf & vbCrLf & "Pokud odpovíte ""Ano"", bude pokus opakován." & vbCrLf & "Pokud odpovíte ""Ne"", bude program ukončen."
 
                 Dim uMsgResult As MsgBoxResult
@@ -296,7 +296,7 @@ retryRestore:
             End If
 
         Catch ex As Exception
-            mainForm.TopMost = False
+            Program.mainForm.TopMost = False
             ShowRecoveredExceptionDialog(ex, "clsRestore.addMissingLogin", _autoRun, _hideWithinProcess, _logID)
         End Try
     End Sub

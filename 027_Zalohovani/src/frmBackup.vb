@@ -236,7 +236,7 @@ Friend Class frmBackup
 
             ' Any other action, including none at all, shows the command-line help and exits.
             If Not (akce = "backup" Or akce = "restore") Then
-                NapovedaRadkoveSpusteni()
+                Program.NapovedaRadkoveSpusteni()
                 Application.Exit()
             End If
 

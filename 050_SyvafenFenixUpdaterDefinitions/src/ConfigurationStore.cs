@@ -5,6 +5,8 @@ using System.IO;
 using System.Text;
 using System.Xml;
 
+using Environment = System.Environment;
+
 namespace Syvafen.Fenix.Updater.Definitions {
 
   /// <summary>

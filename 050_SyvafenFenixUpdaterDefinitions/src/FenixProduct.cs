@@ -2,6 +2,8 @@ using Syvafen.Fenix.Internals;
 using Syvafen.Fenix.Updater.Definitions.Fenix;
 using System;
 
+using Environment = System.Environment;
+
 namespace Syvafen.Fenix.Updater.Definitions {
   /// <summary>
   /// Popisuje produkt Fénix
@@ -34,7 +36,7 @@ namespace Syvafen.Fenix.Updater.Definitions {
     }
 
     public override string BuildUpdatesUrl() {
-      return String.Format("http://updates.example/fenix/software/verze{0}{1:D2}/updates",
+      return String.Format((System.Configuration.ConfigurationManager.AppSettings["FenixUpdatesUrl"] ?? "http://updates.example/fenix/software/") + "verze{0}{1:D2}/updates",
         this.Detector.DetectCurrentVersion().Major,
         this.Detector.DetectCurrentVersion().Minor);
     }

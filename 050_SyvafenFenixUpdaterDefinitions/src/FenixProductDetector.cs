@@ -21,6 +21,7 @@ namespace Syvafen.Fenix.Updater.Definitions {
       get {
         if (configuration == null) {
           configuration = new FenixConfiguration();
+          configuration.Read();
         }
         return configuration;
       }
@@ -71,7 +72,7 @@ namespace Syvafen.Fenix.Updater.Definitions {
         if (instaledProdukt != null) {
 
           string fileName = "fenix.xml";
-          string target = System.IO.Path.Combine(@"C:\", fileName);
+          string target = System.IO.Path.Combine(System.IO.Path.GetTempPath(), fileName);
 
           FileDownload download = new FileDownload();
           download.Download(instaledProdukt.BuildUpdatesUrl(), fileName, target);

@@ -23,7 +23,7 @@ namespace Syvafen.Fenix.Updater.Definitions
             // Major and minor are joined with the minor padded to two digits, so version 4.2 gives
             // verze402 and 4.12 gives verze412.
             return
-                string.Format("http://ftp.updates.example/fenix/software/updater/verze{0}{1:D2}/updates",
+                string.Format((System.Configuration.ConfigurationManager.AppSettings["UpdaterUpdatesUrl"] ?? "http://ftp.updates.example/fenix/software/updater/") + "verze{0}{1:D2}/updates",
                               Detector.DetectCurrentVersion().Major, Detector.DetectCurrentVersion().Minor);
         }
 

@@ -22,6 +22,7 @@ namespace Syvafen.Fenix.Updater.Definitions
                 if (this.configuration == null)
                 {
                     this.configuration = new UpdaterConfiguration();
+                    this.configuration.Read();
                 }
 
                 return this.configuration;
