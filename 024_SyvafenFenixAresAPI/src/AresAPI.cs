@@ -126,7 +126,7 @@ namespace Syvafen.Fenix.AresAPI
         public async Task<string> GetByIco(string ico)
         {
         
-            using (var httpClient = new HttpClient { BaseAddress = new Uri("https://ares.gov.cz/ekonomicke-subjekty-v-be/rest/ekonomicke-subjekty-res/") })
+            using (var httpClient = new HttpClient { BaseAddress = new Uri(Properties.Settings.Default.AresApiUrl + "ekonomicke-subjekty-res/") })
             {
                 try
                 {

@@ -30,7 +30,7 @@ namespace Syvafen.Fenix.AresAPI
             {
                 // The ID goes straight into the path; an empty ID targets the collection URL
                 // itself.
-                string adresaURL = $"https://ares.gov.cz/ekonomicke-subjekty-v-be/rest/ekonomicke-subjekty/{ico}";
+                string adresaURL = $"{Properties.Settings.Default.AresApiUrl}ekonomicke-subjekty/{ico}";
 
                 HttpWebRequest request = (HttpWebRequest)WebRequest.Create(adresaURL);
                 // The response object is not disposed; only the reader is closed.
@@ -106,7 +106,7 @@ namespace Syvafen.Fenix.AresAPI
 
             try
             {
-                string adresaURL = $"https://ares.gov.cz/ekonomicke-subjekty-v-be/rest/ekonomicke-subjekty-rzp/{ico}";                
+                string adresaURL = $"{Properties.Settings.Default.AresApiUrl}ekonomicke-subjekty-rzp/{ico}";                
 
                 HttpWebRequest request = (HttpWebRequest)WebRequest.Create(adresaURL);
                
@@ -153,7 +153,7 @@ namespace Syvafen.Fenix.AresAPI
             msgErr = string.Empty;
             try
             {                
-                string adresaURL = "https://ares.gov.cz/ekonomicke-subjekty-v-be/rest/ekonomicke-subjekty/vyhledat";
+                string adresaURL = Properties.Settings.Default.AresApiUrl + "ekonomicke-subjekty/vyhledat";
                 using (var client = new HttpClient())
                 {
                     string json = JsonConvert.SerializeObject(filtr);

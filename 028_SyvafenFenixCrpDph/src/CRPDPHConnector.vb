@@ -226,9 +226,8 @@ Public Class CRPDPHConnector
         End If
 
         Try
-            ' Replaces the default URL from the settings, which uses plain http on port 80, with
-            ' the https endpoint.
-            oWsCrpDph.Url = "https://adisrws.mfcr.cz/adistc/axis2/services/rozhraniCRPDPH.rozhraniCRPDPHSOAP"
+            ' The endpoint comes from the setting CRPDPH_wsCrpDph_rozhraniCRPDPH (the https service by default).
+            oWsCrpDph.Url = My.MySettings.Default.CRPDPH_wsCrpDph_rozhraniCRPDPH
             ' Timeout is in milliseconds: 60000 means 60 seconds.
             oWsCrpDph.Timeout = 60000
             sStavOvereni = oWsCrpDph.getStatusNespolehlivyPlatce(arrDic, aPlatceDPH)

@@ -97,9 +97,9 @@ Public Class Convertor : Implements IConvertor
                 doc.Open()
 
                 ' An embedded Identity-H font is used so text outside Latin-1, such as Czech
-                ' diacritics, renders. If the fixed Windows font path is missing, the font call
-                ' throws into the catch below.
-                Dim pdfBaseFont = iTextSharp.text.pdf.BaseFont.CreateFont("C:\Windows\Fonts\arial.ttf", iTextSharp.text.pdf.BaseFont.IDENTITY_H, iTextSharp.text.pdf.BaseFont.EMBEDDED)
+                ' diacritics, renders. If arial.ttf is missing from the system's fonts folder, the
+                ' font call throws into the catch below.
+                Dim pdfBaseFont = iTextSharp.text.pdf.BaseFont.CreateFont(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Fonts), "arial.ttf"), iTextSharp.text.pdf.BaseFont.IDENTITY_H, iTextSharp.text.pdf.BaseFont.EMBEDDED)
                 Dim pdfFont As New iTextSharp.text.Font(pdfBaseFont, 10)
 
                 ' A file with a BOM is read by its BOM; otherwise it is read in the system ANSI
@@ -138,7 +138,7 @@ Public Class Convertor : Implements IConvertor
                 Using rtb As New System.Windows.Forms.RichTextBox
                     rtb.LoadFile(inputRtf, System.Windows.Forms.RichTextBoxStreamType.RichText)
 
-                    Dim pdfBaseFont = iTextSharp.text.pdf.BaseFont.CreateFont("C:\Windows\Fonts\arial.ttf", iTextSharp.text.pdf.BaseFont.IDENTITY_H, iTextSharp.text.pdf.BaseFont.EMBEDDED)
+                    Dim pdfBaseFont = iTextSharp.text.pdf.BaseFont.CreateFont(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Fonts), "arial.ttf"), iTextSharp.text.pdf.BaseFont.IDENTITY_H, iTextSharp.text.pdf.BaseFont.EMBEDDED)
                     Dim pdfFont As New iTextSharp.text.Font(pdfBaseFont, 10)
                     doc.Add(New iTextSharp.text.Paragraph(rtb.Text, pdfFont))
                 End Using

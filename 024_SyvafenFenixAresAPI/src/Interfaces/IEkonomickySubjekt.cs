@@ -1,4 +1,3 @@
-using Syvafen.Fenix.AresAPI.Types;
 using System.Runtime.InteropServices;
 
 namespace Syvafen.Fenix.AresAPI.Interfaces

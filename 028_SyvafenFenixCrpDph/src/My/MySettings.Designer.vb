@@ -47,8 +47,7 @@ Namespace My
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("http://adisrws.mfcr.cz:80/adistc/axis2/services/rozhraniCRPDPH.rozhraniCRPDP"& _ 
-            "HSOAP/")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://adisrws.mfcr.cz/adistc/axis2/services/rozhraniCRPDPH.rozhraniCRPDPHSOAP")>  _
         Public ReadOnly Property CRPDPH_wsCrpDph_rozhraniCRPDPH() As String
             Get
                 Return CType(Me("CRPDPH_wsCrpDph_rozhraniCRPDPH"),String)
