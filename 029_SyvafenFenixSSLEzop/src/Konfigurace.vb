@@ -76,6 +76,13 @@ Public Class Konfigurace
     End Property
 
     ''' <summary>Základní útvar spisové služby</summary>
+    ''' <summary>The stored password, for the logon of this library only (Friend keeps it out of COM).</summary>
+    Friend ReadOnly Property HesloWs() As String
+        Get
+            Return fPwdWs
+        End Get
+    End Property
+
     Public ReadOnly Property Utvar() As String
         Get
             Return fUtvar

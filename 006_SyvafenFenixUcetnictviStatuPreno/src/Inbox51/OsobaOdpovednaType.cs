@@ -4,8 +4,6 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox51 {
     using System.Xml.Serialization;
     using Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Base;
     using OsobaKontaktniJmenoType = Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Base.OsobaKontaktniJmenoType;
-    using EmailType = Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Base.EmailType;
-    using FaxTelefonCisloType = Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Base.FaxTelefonCisloType;
 
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
     [System.SerializableAttribute()]

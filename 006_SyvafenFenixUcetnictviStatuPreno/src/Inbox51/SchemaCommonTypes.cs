@@ -1,0 +1,1283 @@
+// Types of the CSUIS schemas that the classes of this namespace use and that no file of the
+// repository held (the xsd files are not in it). Written from their callers: classes with the
+// members that the code calls, and the enumerations of the attributes with their "Specified" flags.
+#pragma warning disable 1591
+
+namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox51 {
+
+    [System.SerializableAttribute()]
+    public partial class AktivaPodminenaDlouhodobaOstatniType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class AktivaPodminenaKratkodobaOstatniType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class AplikaceHlavickaCisloType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class AplikaceHlavickaRokType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class AuthenticationType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class BankaKodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class BankaSWIFTkodType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class Cast15RadekType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class Cast16RadekType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class Cast1RadekType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class Cast2RadekType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class Cast3RadekType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class Cast4RadekType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class Cast5RadekType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class Cast6RadekType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class Cast7RadekType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class Cast8RadekType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class CastObceKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class CastObcePredavaciKodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class CenaType {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public decimal Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class CisloDomovniHodnotaType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class CisloJednaciType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class CizinecRodneCisloType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ComponentNameType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class DICType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class DatumCasType {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public System.DateTime Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class DatumSestaveniType {
+        [System.Xml.Serialization.XmlTextAttribute(DataType="date")]
+        public System.DateTime Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class DatumType {
+        [System.Xml.Serialization.XmlTextAttribute(DataType="date")]
+        public System.DateTime Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class DatumVykazType {
+        [System.Xml.Serialization.XmlTextAttribute(DataType="date")]
+        public System.DateTime Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class DatumXMLOmezenyRozsahType : DatumXMLType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class DatumXMLType : DatumType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class DobrovolnySvazekObciClenType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class DokladDatumType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class DokladDruhType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class DokladOpravnyCisloType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class DokladPuvodniCislo1Type {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class DokladStatusType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class DokladTextType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class DokumentObsahType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class DokumentObsahType1 : TextType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class DruhReportuType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class EkonomickaCinnostKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class EkonomickaCinnostNACEKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class EnvelopeBodyType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class EnvelopeFooterType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class FinancniCastkaKladnaType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class FinancniCastkaRadType : PocetType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class FinancniCastkaType {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public decimal Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class FinancniUradKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class FinancovaniNastrojType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class FinancovaniZdrojType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class GrafikaType : BinarniDataType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class HodnotaType {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public decimal Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class IdentifikacniCisloType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class IdentifikatorGuidType {
+    }
+
+    public partial class InboxCompletedEventArgs : System.ComponentModel.AsyncCompletedEventArgs {
+        private object[] results;
+
+        internal InboxCompletedEventArgs(object[] results, System.Exception exception, bool cancelled, object userState) :
+                base(exception, cancelled, userState) {
+            this.results = results;
+        }
+
+        public EnvelopeType Envelope {
+            get {
+                this.RaiseExceptionIfNecessary();
+                return ((EnvelopeType)(this.results[0]));
+            }
+        }
+    }
+
+    public delegate void InboxCompletedEventHandler(object sender, InboxCompletedEventArgs e);
+
+    [System.SerializableAttribute()]
+    public partial class IndikatorXmlType {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public bool Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class InformaceType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class InstitucionalniSektorKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class JazykKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class JedinecnyIdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class JednotkyUcetniPrehledType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class KapitolaType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class KapitolaType1 : PocetType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class KatastrKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class KodVykazuPKPType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class KrajNutsKodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class KrajPredavaciKodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class MajetekDisponibilniSoupis {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class MajetekHmotnyDlouhodobyDrobnyJinyType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class MajetekJednotkaUcetniSoucetType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class MajetekNehmotnyDlouhodobyDrobnyJinyType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class MajetekOstatniType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class MenaKodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class MenaKodVycetType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class MernaJednotkaKodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class MestskaCastKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class MestskaCastPredavaciKodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ModulType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ModuleType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class NastrojDluhovyType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class NeziskovaInstituceSluzbaKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class NutsAgregaceType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class NutsKodVycetType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ObecKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ObecPoverenyUradKodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ObecPoverenyUradNazevZkracenyType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ObecPoverenyUradStatistickyKodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ObecPredavaciKodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ObecRozsirenaPusobnostKodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ObecRozsirenaPusobnostNazevZkracenyType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ObecRozsirenaPusobnostStatistickyKodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ObjektAdresaPredavaciKodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ObjektCisloEvidencniType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ObjektCisloOrientacniType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ObjektCisloPopisneType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ObjektPredavaciKodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class OblastNutsKodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class OblastPredavaciKodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ObrazType : BinarniDataType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ObvodPrahaPredavaciKodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ObvodPrahaStatistickyNutsKodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class OkresKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class OkresNutsKodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class OperaceTypType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class OrganizacePlatceDPHIndikatorType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class OsobaDiagnozaKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class OsobaDokladIDType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class OsobaRodneCisloType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class OsobaSpotrebaKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class OsobaZamestnaniKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class OsobaZamestnaniPostaveniKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PSCType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ParagrafRozpoctovaSkladbaType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ParcelaIDType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PartnerNerezidentVycetType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PasivaPodminenaDlouhodobaOstatniType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PasivaPodminenaKratkodobaOstatniType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PenezniPrijmyVydaje {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PenezniTokyVlastniKapital {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PenezniTokyVyhlaska503 {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PersonIdType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PlatbaKonstantniSymbolType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PlatbaSpecifickySymbolType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PlatbaVariabilniSymbolType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PocetType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute(DataType="integer")]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PodilProcentoType : ProcentoType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PohledavkyDlouhodobeVztahProstredkyEUType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PohledavkyKratkodobeVztahProstredkyEUType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PohledavkyPodmineneDalsiSoucetType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PohledavkyPodmineneDlouhodobeRizeniType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PohledavkyPodmineneDlouhodobeSmlouvyJineType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PohledavkyPodmineneDlouhodobeSmlouvyProdejMajetekDlouhodobyType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PohledavkyPodmineneDlouhodobeUzivaniMajetkuJineType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PohledavkyPodmineneDlouhodobeUzivaniMajetkuUplatneType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PohledavkyPodmineneDlouhodobeUzivaniMajetkuVypujckaType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PohledavkyPodmineneDlouhodobeZdrojeJineType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PohledavkyPodmineneKratkodobeRizeniType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PohledavkyPodmineneKratkodobeSmlouvyJineType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PohledavkyPodmineneKratkodobeSmlouvyProdejMajetekDlouhodobyType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PohledavkyPodmineneKratkodobeUzivaniMajetkuJineType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PohledavkyPodmineneKratkodobeUzivaniMajetkuUplatneType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PohledavkyPodmineneKratkodobeUzivaniMajetkuVypujckaType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PohledavkyPodmineneKratkodobeZdrojeJineType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PohledavkyPodmineneUzivaniMajetkuJineSoucetType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PohledavkyVyrazeneType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PohledavkyZavazkyOdepsaneSoucetType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PolozkaCisloType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PolozkaFinType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PolozkaHodnotaTextType1 {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PolozkaPAPType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PolozkaPKPCast6Type : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PolozkaPKPType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PolozkaRozpoctovaSkladbaType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PolozkaVykazUcetniType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PopisTextType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PopisTextType1 : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PopisTextType2 : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PozemekBonitaKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PracovniPomerDruhKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PracovnikKapitolaType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class PracovnikOrganizacniSlozkaStatuType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ProdukceCPAKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ProdukceKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ProjektDruhType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ProjektyPartnerstvi {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class RadekCisloType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class RadekCisloType1 : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class RadekIdentifikaceType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class RecipientSubjectType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class RezervaceOdpovedType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class RezervaceType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class RezervaceZmenaOdpovedType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class RezervaceZmenaType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class RokType : PocetType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class RokType1 : PocetType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class RozhodnutiType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class RozpoctoveOpatreniCisloType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class RozpoctoveOpatreniIdentifikaceType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class RozpoctoveOpatreniPolozkaType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class RozpoctoveOpatreniVypisType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class Rozvaha {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class RozvahaVyhlaska503 {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class SchvalovaniUZ {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class SchvalovatelOrganType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class SenderSubjectType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class SequenceType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class SeverityType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class SkladbaRozpoctovaPodseskupeniType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class SpisCisloJednaciType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class SpoluvlastnikType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class SpravniObvodPrahaPredavaciKodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class StatKodOmezenyType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class StatKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class StavIdType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class StavJednoduchyType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class StavKRKType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class StavNazevType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class SubjectIdType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class SubjektICOType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class SubjektKategorieKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class SubjektPlatceDaneEUiDType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class SubjektPlatceDaneIDType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class SubjektPravniFormaKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class SubjektUradRegistraceKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class SynchronizaceDruhType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class TextDoprovodnyType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class TextType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class TextType1 : TextType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class TransactionIdType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class TypDatoveZpravyType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class URLType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class UcetAnalytickyCisloType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class UcetCisloType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class UcetIBANcisloType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class UcetPodrozvahovyType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class UcetPodrozvahovyType1 {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class UcetVyrovnavaciSoucetType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class UcetVyrovnavaciUctyPodrozvahoveType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class UdalostMimoradnaType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class UhradyPohledavekPodmineneDlouhodobeType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class UhradyPohledavekPodmineneKratkodobeType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class UlicePredavaciKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class UpominkaTypType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class UrokSazbaType {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public decimal Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class UverZapujckaNFVVycetType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class VerejnaZakazkaCisloEvidencniEtrzisteType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class VerejnaZakazkaCisloEvidencniVestnikType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class VideoType : BinarniDataType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class VladniInstituceFunkceKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class VlivKodType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class VykazKodType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class VykazPKPCast3 {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class VykazPKPCast4 {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class VykazPKPCast5 {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class VykazPKPCast6 {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class VykazPKZ {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class VykazPrehledUveru {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class VykazRadekType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class VykazTransferyPoskytnute {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class VzdelaniJednoduchyKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class VzdelaniKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZadankaIdentifikaceType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZadankaPKZ {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZakladniSidelniJednotkaKodType : KodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZavazkyPodmineneDalsiSoucetType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZavazkyPodmineneDlouhodobeLeasingType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZavazkyPodmineneDlouhodobeMajetekCiziJineType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZavazkyPodmineneDlouhodobeMajetekCiziPredpisyPravniType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZavazkyPodmineneDlouhodobeMajetekCiziVypujckaType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZavazkyPodmineneDlouhodobePredpisyPravniType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZavazkyPodmineneDlouhodobeRizeniType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZavazkyPodmineneDlouhodobeSmlouvyJineType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZavazkyPodmineneDlouhodobeSmlouvyPorizeniMajetekDlouhodobyType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZavazkyPodmineneDlouhodobeZahraniciType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZavazkyPodmineneDlouhodobeZajisteniPoskytnutaType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZavazkyPodmineneKratkodobeLeasingType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZavazkyPodmineneKratkodobeMajetekCiziJineType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZavazkyPodmineneKratkodobeMajetekCiziPredpisyPravniType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZavazkyPodmineneKratkodobeMajetekCiziSoucetType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZavazkyPodmineneKratkodobeMajetekCiziVypujckaType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZavazkyPodmineneKratkodobePredpisyPravniType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZavazkyPodmineneKratkodobeRizeniType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZavazkyPodmineneKratkodobeSmlouvyJineType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZavazkyPodmineneKratkodobeSmlouvyPorizeniMajetekDlouhodobyType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZavazkyPodmineneKratkodobeZahraniciType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZavazkyPodmineneKratkodobeZajisteniPoskytnutaType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZavazkyVyrazeneType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZaznamFinancniText60Type : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZaznamTypType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZdrojType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZmenaTypType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZobrazitHromadneZpravyType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZpracovaniHlaseniType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZpravaNazevType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZpravaStatusType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ZvukType : BinarniDataType {
+    }
+
+    [System.SerializableAttribute()]
+    public enum jazykType {
+        cs,
+    }
+
+    [System.SerializableAttribute()]
+    public partial class nazevType1 : TextType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class nazevType3 : TextType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class nazevType5 : TextType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class partnerObchodniCisloType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class pohledavkyOdepsaneOstatniType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class pohledavkyOdepsanePojistneDluzneType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class pohledavkyOdepsaneSankcePojisteniZdravotniVerejneType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class radekCisloCastIIIType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class radekCisloCastIIIType1 : TextType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class radekCisloCastIVType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class radekCisloCastVIIType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class radekCisloCastVIType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class skpKodType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ucetCisloType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class ucetType : Base.IValueString {
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public string Value { get; set; }
+    }
+
+    [System.SerializableAttribute()]
+    public partial class vykazCisloType : IdentifikatorType {
+    }
+
+    [System.SerializableAttribute()]
+    public partial class znakUcelovyType0 : IdentifikatorType {
+    }
+
+}
