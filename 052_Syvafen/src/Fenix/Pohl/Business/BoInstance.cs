@@ -12,8 +12,8 @@ namespace Syvafen.Fenix.Pohl.Business
     /// Oracle and the MSSQLOa type are treated alike. Kalendar uses the same split to choose
     /// between NVL and IsNull.
     /// </summary>
-    protected bool IsOracle => DbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.Oracle ||
-                               DbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.MSSQLOa;
+    protected bool IsOracle => DbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.enTypDatabaze_Oracle ||
+                               DbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.enTypDatabaze_OdbcOra;
 
     internal Configuration Configuration(decimal ico)
     {

@@ -203,7 +203,7 @@ namespace Syvafen.Fenix.Pohl.Business
         {
             if (!_generalParameters.ContainsKey(paramName))
             {
-                var oldNewValue = new OldNewValue<object>(paramValue, paramName);
+                var oldNewValue = new OldNewValue<object>(string.Empty, paramName);
                 _loadParam(oldNewValue);
                 _generalParameters.Add(paramName, oldNewValue);
             }

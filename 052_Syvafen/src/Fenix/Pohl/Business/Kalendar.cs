@@ -82,7 +82,7 @@ namespace Syvafen.Fenix.Pohl.Business
 	  {
 		  // Oracle-style databases use NVL and the others use IsNull. A missing follower therefore
 		  // comes back as 0.
-		  var funkceIsNull = (_dbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.MSSQLOa || _dbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.Oracle) ? "NVL" : "IsNull";
+		  var funkceIsNull = (_dbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.enTypDatabaze_OdbcOra || _dbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.enTypDatabaze_Oracle) ? "NVL" : "IsNull";
 		  // The self-join finds the calendar whose original id points to this one, and that
 		  // calendar becomes the next one.
 		  var sql = $"Select poh_kalend.id_kalend, poh_kalend.poc_splatek, {funkceIsNull}(nasl.id_kalend,0) nasled " +

@@ -6,6 +6,7 @@ using Syvafen.Fenix.Pohl.Core;
 using System.Runtime.InteropServices;
 using Microsoft.VisualBasic;
 
+using Constants = Syvafen.Fenix.Pohl.Core.Constants;
 namespace Syvafen.Fenix.Pohl.Business
 {
     /// <summary>
@@ -255,8 +256,8 @@ namespace Syvafen.Fenix.Pohl.Business
                 {
                     // The null-replacement function depends on the database type. The Sum is
                     // wrapped in it so that an empty match gives 0 instead of NULL.
-                    string nvlFnc = DbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.DatOracle ||
-                                    DbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.DatSqlServer ? "NVL" : "IsNull";
+                    string nvlFnc = DbServer.DatTypDatabaze() == Syvafen.Fenix.Data.CDbServer.enTypDatabaze.enTypDatabaze_Oracle ||
+                                    DbServer.DatTypDatabaze() == Syvafen.Fenix.Data.CDbServer.enTypDatabaze.enTypDatabaze_OdbcOra ? "NVL" : "IsNull";
                     string sql =
                         String.Format(
                             "Select {1}(Sum(uhrazena_castka),0) From poh_as_ocplat_ocplat_uhrady " +
@@ -292,8 +293,8 @@ namespace Syvafen.Fenix.Pohl.Business
             {
                 if (_snizeniZapornymiPredpisy == null)
                 {
-                    string nvlFnc = DbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.DatOracle ||
-                                    DbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.DatSqlServer ? "NVL" : "IsNull";
+                    string nvlFnc = DbServer.DatTypDatabaze() == Syvafen.Fenix.Data.CDbServer.enTypDatabaze.enTypDatabaze_Oracle ||
+                                    DbServer.DatTypDatabaze() == Syvafen.Fenix.Data.CDbServer.enTypDatabaze.enTypDatabaze_OdbcOra ? "NVL" : "IsNull";
                     string sql =
                         String.Format(
                             "Select {1}(Sum(uhrazena_castka),0) From poh_as_ocplat_ocplat_uhrady " +
@@ -332,8 +333,8 @@ namespace Syvafen.Fenix.Pohl.Business
                 // records do not update it on this instance.
                 if (_zustatek == null)
                 {
-                    string nvlFnc = DbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.DatOracle ||
-                                    DbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.DatSqlServer ? "NVL" : "IsNull";
+                    string nvlFnc = DbServer.DatTypDatabaze() == Syvafen.Fenix.Data.CDbServer.enTypDatabaze.enTypDatabaze_Oracle ||
+                                    DbServer.DatTypDatabaze() == Syvafen.Fenix.Data.CDbServer.enTypDatabaze.enTypDatabaze_OdbcOra ? "NVL" : "IsNull";
                     //Compute zustatek of predpis and his deductions
                     _zustatek = 0m;
                     // Offsets linked through poh_as_ocplat_ocplat_uhrady add to the balance of a

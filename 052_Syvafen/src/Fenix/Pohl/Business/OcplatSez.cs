@@ -10,6 +10,7 @@ using Syvafen.Fenix.Pohl.ComInterfaces;
 using Syvafen.Fenix.Pohl.Core;
 using Microsoft.VisualBasic;
 
+using Constants = Syvafen.Fenix.Pohl.Core.Constants;
 namespace Syvafen.Fenix.Pohl.Business
 {
     /// <summary>
@@ -130,7 +131,7 @@ namespace Syvafen.Fenix.Pohl.Business
 
             // Oracle keeps table names in upper case, so the prefix is upper-cased for its
             // catalog; other servers are queried through information_schema.
-            if (_dbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.Oracle11 || _dbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.Oracle10)
+            if (_dbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.enTypDatabaze_Oracle || _dbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.enTypDatabaze_OdbcOra)
             {
                 sql = String.Format("Select table_name FROM user_tables Where table_name Like '{0}%'", "poh_tmp_904_".ToUpper());
             }
@@ -340,7 +341,7 @@ namespace Syvafen.Fenix.Pohl.Business
             // The property is checked up front so the sort below cannot fail on a missing name.
             if (typeof (Ocplat).GetProperty(fieldName) == null) throw new PohlException("Pro typ Ocplat nebyl nalezen atribut {0}", fieldName);
 
-            List<Ocplat> newData = ToList();
+            List<Ocplat> newData = this.ToList();
 
             // Each comparison reads the value through reflection; the values must be mutually
             // comparable, or OrderBy throws.

@@ -10,6 +10,7 @@ using Syvafen.Fenix.Data;
 using Syvafen.Fenix.Pohl.ComInterfaces;
 using Syvafen.Fenix.Pohl.Core;
 
+using Constants = Syvafen.Fenix.Pohl.Core.Constants;
 namespace Syvafen.Fenix.Pohl.Business
 {
     /// <summary>
@@ -396,7 +397,7 @@ namespace Syvafen.Fenix.Pohl.Business
                     // Combines current charges, charges of all archive claims and of every
                     // later-year claim reached through the year-to-year link chain.
                     _ocplatSezAll.AddRange(OcplatSez);
-                    foreach (var asPohledavkaArchivni in AsPohledavkaArchivniSez)
+                    foreach (AsPohledavkaArchivni asPohledavkaArchivni in AsPohledavkaArchivniSez)
                     {
                         _ocplatSezAll.AddRange(new OcplatSez(asPohledavkaArchivni.PohledavkaIdArchivni, PlatnostKDatu));
                     }
@@ -488,12 +489,12 @@ namespace Syvafen.Fenix.Pohl.Business
                     if (!_isCreatedFromVarSym)
                     {
                         //Zdroj
-                        foreach (var asPohledavkaArchivni in AsPohledavkaArchivniSez)
+                        foreach (AsPohledavkaArchivni asPohledavkaArchivni in AsPohledavkaArchivniSez)
                         {
                             _splatkaSezAll.AddRange(new SplatkaSez(asPohledavkaArchivni.PohledavkaIdArchivni, PlatnostKDatu));
                         }
                         //Budoucnost
-                        foreach (var asPohledavkaArchivni in AsPohledavkaBudouciSez)
+                        foreach (AsPohledavkaArchivni asPohledavkaArchivni in AsPohledavkaBudouciSez)
                         {
                             _splatkaSezAll.AddRange(new SplatkaSez(asPohledavkaArchivni.PohledavkaIdNovyRok, PlatnostKDatu));
                         }
@@ -985,7 +986,7 @@ namespace Syvafen.Fenix.Pohl.Business
                 IsReadyForStatements = true;
                 // Computed balances restart from the stored balances on every run, so the matching
                 // below can be repeated without carrying over results of an earlier call.
-                foreach (var ocplat in OcplatSezAll)
+                foreach (Ocplat ocplat in OcplatSezAll)
                 {
                     ocplat.ZustatekVypocitany = ocplat.Zustatek;
                 }

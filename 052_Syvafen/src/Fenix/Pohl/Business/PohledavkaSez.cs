@@ -100,7 +100,7 @@ namespace Syvafen.Fenix.Pohl.Business
         {
             get
             {
-                return _dbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.Oracle11 || _dbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.Oracle10;
+                return _dbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.enTypDatabaze_Oracle || _dbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.enTypDatabaze_OdbcOra;
             }
         }
 

@@ -66,8 +66,8 @@ namespace Syvafen.Fenix.Pohl.Business
             {
                 if (!_zustatek.HasValue)
                 {
-                    string nvl = DbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.enMsSqlServer ||
-                                 DbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.enOracle
+                    string nvl = DbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.enTypDatabaze_Oracle ||
+                                 DbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.enTypDatabaze_OdbcOra
                                      ? "NVL"
                                      : "IsNull";
                     // Only matches whose expected payment falls on or before PlatnostKDatu count.
@@ -80,7 +80,7 @@ namespace Syvafen.Fenix.Pohl.Business
                             decimal val;
                             // A null or unreadable sum is treated as nothing matched, so the
                             // remaining amount is the full ZaplCast.
-                            if (DbConvert.DBValueToDecimal(reader[0], out val))
+                            if (DbConvert.DBValueToDecimal(reader[0], out val, 0))
                                 _zustatek = ZaplCast - val;
                             else
                                 _zustatek = ZaplCast;

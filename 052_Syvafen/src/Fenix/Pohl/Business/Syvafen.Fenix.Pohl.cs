@@ -54,9 +54,9 @@ namespace Syvafen.Fenix.Pohl.Business
         public Splatka[] GetSplatkyNaparovaneNaZustatky(decimal ico)
         {
             Clear();
-            ColumnValueList structure = Splatka.GetStructure(withTableName: true);
+            ColumnValueList structure = Splatka.GetStructure(returnWithPk: true);
             // Every column after the first gets the "splat." prefix through the Replace; "a, b"
-            // becomes "a, splat.b". The first column depends on GetStructure(withTableName: true)
+            // becomes "a, splat.b". The first column depends on GetStructure(returnWithPk: true)
             // for its table name, because the joined tables could share column names.
             string sqlPrikaz = string.Format("select {1} From poh_splat splat left outer join poh_as_splat_ocplat asocplat on splat.splatka = asocplat.splatka_id left outer join poh_ocplat ocplat on asocplat.ocplat_id = ocplat.ocplat" +
                     " where ocplat.vydano = 2 and vymahat <> '!' and splat.ico = {0}", ico, structure.GetSqlColumns().Replace(", ", String.Format("{0}splat.", ", ")));
@@ -98,7 +98,7 @@ namespace Syvafen.Fenix.Pohl.Business
         public Splatka[] GetSplatkyNaparovaneNaChybneCastky(decimal ico)
         {
             Clear();
-            ColumnValueList structure = Splatka.GetStructure(withTableName: true);
+            ColumnValueList structure = Splatka.GetStructure(returnWithPk: true);
             // The subquery adds up castka per splatka_id. For example, links of 100 and 50 against
             // zapl_cast 200 give 150, which is not 200, so the row is returned.
             string sqlPrikaz = string.Format("select {1} from (select splatka_id, sum(castka) sum_castka from poh_as_splat_ocplat group by splatka_id) as zaplac" +
@@ -141,7 +141,7 @@ namespace Syvafen.Fenix.Pohl.Business
             // passed to each Splatka.
             PlatnostKDatu = kDatu.Date;
             Clear();
-            ColumnValueList structure = Splatka.GetStructure(withTableName: true);
+            ColumnValueList structure = Splatka.GetStructure(returnWithPk: true);
             string sqlPrikaz = string.Format("Select {0} From poh_splat Where pohl = {1} and dat_spl <= {2}", structure.GetSqlColumns(), pohledavkaId, DbConvert.DateTimeToSql(PlatnostKDatu));
             IDataReader dataReader = _dbServer.ProvestSqlDotaz(sqlPrikaz);
             try
@@ -178,7 +178,7 @@ namespace Syvafen.Fenix.Pohl.Business
             // PohledavkaIdArchivni values are added here as well.
             vychoziPohledavka.AsPohledavkaArchivniSez.ForEach((Action<AsPohledavkaArchivni>)(x => seznamId.Add(x.PohledavkaIdArchivni)));
             vychoziPohledavka.AsPohledavkaBudouciSez.ForEach((Action<AsPohledavkaArchivni>)(x => seznamId.Add(x.PohledavkaIdNovyRok)));
-            ColumnValueList structure = Splatka.GetStructure(withTableName: true);
+            ColumnValueList structure = Splatka.GetStructure(returnWithPk: true);
             string sqlPrikaz = string.Format("Select {0} From poh_splat Where pohl IN ({1}) And dat_spl <= {2}", structure.GetSqlColumns(), string.Join(",", seznamId), DbConvert.DateTimeToSql(PlatnostKDatu));
             IDataReader dataReader = _dbServer.ProvestSqlDotaz(sqlPrikaz);
             try

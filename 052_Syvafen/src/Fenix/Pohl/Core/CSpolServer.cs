@@ -36,8 +36,8 @@ namespace Syvafen.Fenix.Pohl.Core
         {
             string returnValue;
             var queryItems = sqlCreateQuery.Split(' ').ToList();
-            if (_dbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.Oracle ||
-                _dbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.OracleManaged)
+            if (_dbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.enTypDatabaze_Oracle ||
+                _dbServer.DatTypDatabaze() == CDbServer.enTypDatabaze.enTypDatabaze_OdbcOra)
             {
                 // True when any token equals CREATE, ignoring case.
                 var isCreateTable = !string.IsNullOrWhiteSpace(queryItems.FirstOrDefault(item => item.ToUpper().Equals("CREATE")));

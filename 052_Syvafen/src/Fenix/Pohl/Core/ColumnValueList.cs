@@ -38,8 +38,8 @@ namespace Syvafen.Fenix.Pohl.Core
             {
                 var server = CPohServer.DbServer();
                 var technology = server.DatTypDatabaze();
-                if (technology == CDbServer.enTypDatabaze.Oracle ||
-                    technology == CDbServer.enTypDatabaze.OracleManaged)
+                if (technology == CDbServer.enTypDatabaze.enTypDatabaze_Oracle ||
+                    technology == CDbServer.enTypDatabaze.enTypDatabaze_OdbcOra)
                 {
                     // Oracle treats an empty string as NULL, so a single space is written in its
                     // place.

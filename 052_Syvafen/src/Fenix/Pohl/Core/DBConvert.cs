@@ -19,8 +19,8 @@ namespace Syvafen.Fenix.Pohl.Core
 
             var technology = CUniServer.DbServer().DatTypDatabaze();
             // oracle
-            if (technology == CDbServer.enTypDatabaze.Oracle ||
-                technology == CDbServer.enTypDatabaze.OracleManaged)
+            if (technology == CDbServer.enTypDatabaze.enTypDatabaze_Oracle ||
+                technology == CDbServer.enTypDatabaze.enTypDatabaze_OdbcOra)
             {
                 // Explicit D4/D2 padding keeps the literal independent of the current culture and
                 // matches the TO_DATE mask below.

@@ -114,6 +114,18 @@ namespace Syvafen.Fenix.Pohl.Data
             [FenDataAtr_StringFix("serial_num", true, 10)]
             serial_num = 10
         }
+        // the names the data classes read the values under
+        public const enUdaj kdId_apl = enUdaj.id_apl;
+        public const enUdaj kdPrefix_apl = enUdaj.prefix_apl;
+        public const enUdaj kdNazev_apl = enUdaj.nazev_apl;
+        public const enUdaj kdVerze_apl = enUdaj.verze_apl;
+        public const enUdaj kdVer_dat_poc = enUdaj.ver_dat_poc;
+        public const enUdaj kdVer_dat_kon = enUdaj.ver_dat_kon;
+        public const enUdaj kdTyp_apl = enUdaj.typ_apl;
+        public const enUdaj kdDatum_inst = enUdaj.datum_inst;
+        public const enUdaj kdInfo_apl = enUdaj.info_apl;
+        public const enUdaj kdSpousteci_prik = enUdaj.spousteci_prik;
+        public const enUdaj kdSerial_num = enUdaj.serial_num;
 
         //----------------------------------------------------------------------------
     }

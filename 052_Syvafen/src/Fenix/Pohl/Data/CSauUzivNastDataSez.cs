@@ -26,16 +26,16 @@ namespace Syvafen.Fenix.Pohl.Data
                 var podminkaId_login = hodnota.DatSqlPodminku_Rovno(aDbServer, popis);
                 // Podminka starts empty, so after this first join the clause holds only the login
                 // condition.
-                podminka = Syvafen.Fenix.Data.SpolFce.SpojitSqlPodminky(podminka, podminkaId_login, Syvafen.Fenix.Data.SpolFce.enOperatorSqlDotazu.Operator_AND);
+                podminka = Syvafen.Fenix.Data.SpolFce.SpojitSqlPodminky(podminka, podminkaId_login, Syvafen.Fenix.Data.SpolFce.enOperatorSqlDotazu.enOperatorSqlDotazu_AND);
 
                 popis = CSauUzivNastData.PopisDbHodnot.DatPopisSTabulkou(2);
                 var hodnotaApl = (Syvafen.Fenix.Data.CDbHodnotaInt16)popis.PopisHodnoty.DatDbHodnotu();
                 hodnotaApl.Hodnota = aIdAplikace;
                 var podminkaId_apl = hodnotaApl.DatSqlPodminku_Rovno(aDbServer, popis);
-                podminka = Syvafen.Fenix.Data.SpolFce.SpojitSqlPodminky(podminka, podminkaId_apl, Syvafen.Fenix.Data.SpolFce.enOperatorSqlDotazu.Operator_AND);
+                podminka = Syvafen.Fenix.Data.SpolFce.SpojitSqlPodminky(podminka, podminkaId_apl, Syvafen.Fenix.Data.SpolFce.enOperatorSqlDotazu.enOperatorSqlDotazu_AND);
 
                 popis = CSauUzivNastData.PopisDbHodnot.DatPopisSTabulkou(3);
-                sql = "SELECT " + popis.PopisHodnoty.NazSloupceVDatabazi();
+                sql = "SELECT " + popis.PopisHodnoty.NazSloupceVDatabazi;
                 sql += " FROM " + popis.NazevTabulky;
                 sql += " WHERE " + podminka;
             }

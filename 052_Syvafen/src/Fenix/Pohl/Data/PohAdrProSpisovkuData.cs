@@ -167,6 +167,35 @@ namespace Syvafen.Fenix.Pohl.Data
             centralni_reg_overeni = 27
 
         }
+        // the names the data classes read the values under
+        public const enUdaj kdId_adr_pro_spisovku = enUdaj.id_adr_pro_spisovku;
+        public const enUdaj kdIco_majitele = enUdaj.ico_majitele;
+        public const enUdaj kdTyp_spisovky = enUdaj.typ_spisovky;
+        public const enUdaj kdId_dokum_dodejky_fenix = enUdaj.id_dokum_dodejky_fenix;
+        public const enUdaj kdId_hlavni_dokum_ve_spisovce = enUdaj.id_hlavni_dokum_ve_spisovce;
+        public const enUdaj kdTyp_adresata = enUdaj.typ_adresata;
+        public const enUdaj kdPrijmeni = enUdaj.prijmeni;
+        public const enUdaj kdJmeno = enUdaj.jmeno;
+        public const enUdaj kdRodne_cislo = enUdaj.rodne_cislo;
+        public const enUdaj kdDatum_nar = enUdaj.datum_nar;
+        public const enUdaj kdNazev_firmy = enUdaj.nazev_firmy;
+        public const enUdaj kdIco_firmy = enUdaj.ico_firmy;
+        public const enUdaj kdUlice_a_vp = enUdaj.ulice_a_vp;
+        public const enUdaj kdCis_domovni = enUdaj.cis_domovni;
+        public const enUdaj kdCis_orient = enUdaj.cis_orient;
+        public const enUdaj kdCast_obce = enUdaj.cast_obce;
+        public const enUdaj kdObec = enUdaj.obec;
+        public const enUdaj kdPsc = enUdaj.psc;
+        public const enUdaj kdDodaci_posta = enUdaj.dodaci_posta;
+        public const enUdaj kdStat = enUdaj.stat;
+        public const enUdaj kdPostovni_sluzby = enUdaj.postovni_sluzby;
+        public const enUdaj kdZpusob_doruceni = enUdaj.zpusob_doruceni;
+        public const enUdaj kdCarovy_kod = enUdaj.carovy_kod;
+        public const enUdaj kdId_centralni_reg = enUdaj.id_centralni_reg;
+        public const enUdaj kdId_lokalni_reg = enUdaj.id_lokalni_reg;
+        public const enUdaj kdCentralni_reg_aktualizace = enUdaj.centralni_reg_aktualizace;
+        public const enUdaj kdLokalni_reg_aktualizace = enUdaj.lokalni_reg_aktualizace;
+        public const enUdaj kdCentralni_reg_overeni = enUdaj.centralni_reg_overeni;
 
         //----------------------------------------------------------------------------
     }

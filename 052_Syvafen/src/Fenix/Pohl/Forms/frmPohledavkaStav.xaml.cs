@@ -65,7 +65,7 @@ namespace Syvafen.Fenix.Pohl.Forms
                 TxtVS.Text = _pohledavka.VarSym.ToString(); ;
                 TxtVsPuvodni.Text = _pohledavka.PuvodniVarSym.ToString();
                 var strPlatba = string.Empty;
-                switch (_pohledavka.ZpusobPlatby)
+                switch ((EnPohledavkaZpusobUhrady)_pohledavka.ZpusobPlatby)
                 {
                     case EnPohledavkaZpusobUhrady.Neuvedeno:
                         strPlatba = "Neurčeno";

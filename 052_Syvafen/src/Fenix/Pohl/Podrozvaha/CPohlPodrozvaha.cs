@@ -9,6 +9,7 @@ using Microsoft.VisualBasic;
 using System.Runtime.InteropServices;
 using Syvafen.Fenix.Spol;
 
+using Constants = Syvafen.Fenix.Pohl.Core.Constants;
 namespace Syvafen.Fenix.Pohl.Podrozvaha
 {
     /// <summary>

@@ -29,9 +29,9 @@ namespace Syvafen.Fenix.Pohl.Pohledavky
         public CPohRezervaceDokum()
         {
             this.mDataObj = null;
-            // A freshly created or freshly loaded object starts as unchanged, so saving it with no
-            // property set writes nothing new.
-            this.mDbStav = enStavDbObjektu.Puvodni;
+            // A new reservation is not in the database yet: the first value set makes it new, and
+            // saving it inserts the row.
+            this.mDbStav = enStavDbObjektu.NULL;
         }
 
         /// <summary>

@@ -1092,8 +1092,8 @@ namespace Syvafen.Fenix.Pohl.Reports
             bool result = false;
 
             // The balance is computed as in the subtotal line. A zero balance is included only
-            // when ZahrnoutNuloveZustatky is set, because Vse covers only non-zero balances of
-            // either sign. For example, a balance of -50 passes under JenZaporne and Vse, but not
+            // when ZahrnoutNuloveZustatky is set, because KladneIZaporne covers only non-zero balances of
+            // either sign. For example, a balance of -50 passes under JenZaporne and KladneIZaporne, but not
             // under JenKladne.
             decimal zustatek = celkemzustatky + celkemOcplat - celkemSplatka;
             if (filtr.ZahrnoutNuloveZustatky && zustatek.Equals(0))
@@ -1102,7 +1102,7 @@ namespace Syvafen.Fenix.Pohl.Reports
                 result = true;
             if (filtr.ZahrnoutZustatky == EnZahrnoutZustatky.JenZaporne && zustatek.CompareTo(0) < 0)
                 result = true;
-            if (filtr.ZahrnoutZustatky == EnZahrnoutZustatky.Vse && !zustatek.Equals(0))
+            if (filtr.ZahrnoutZustatky == EnZahrnoutZustatky.KladneIZaporne && !zustatek.Equals(0))
                 result = true;
 
             return result;

@@ -1,7 +1,7 @@
 using System.Collections;
 using System.Runtime.InteropServices;
 
-namespace Syvafen.Sylania.Pohl.ComInterfaces
+namespace Syvafen.Fenix.Pohl.ComInterfaces
 {
 	/// <summary>
 	/// Each member is marked ComVisible individually, so members added later stay hidden from COM

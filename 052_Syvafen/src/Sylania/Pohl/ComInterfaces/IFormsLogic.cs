@@ -1,6 +1,6 @@
-using Syvafen.Sylania.Pohl.Business;
+using Syvafen.Fenix.Pohl.Business;
 
-namespace Syvafen.Sylania.Pohl.ComInterfaces
+namespace Syvafen.Fenix.Pohl.ComInterfaces
 {
     /// <summary>
     /// This interface has no ComVisible attributes, unlike the other contracts here.

@@ -1,7 +1,7 @@
 using System.Collections;
 using System.Runtime.InteropServices;
 
-namespace Syvafen.Sylania.Pohl.ComInterfaces
+namespace Syvafen.Fenix.Pohl.ComInterfaces
 {
 	/// <summary>
 	/// GetEnumerator lets COM clients iterate with For Each; GetArray is read as a property,

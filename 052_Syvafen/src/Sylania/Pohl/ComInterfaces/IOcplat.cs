@@ -1,8 +1,8 @@
 using System;
 using System.Runtime.InteropServices;
-using Syvafen.Sylania.Pohl.Business;
+using Syvafen.Fenix.Pohl.Business;
 
-namespace Syvafen.Sylania.Pohl.ComInterfaces
+namespace Syvafen.Fenix.Pohl.ComInterfaces
 {
 	/// <summary>
 	/// COM rozhraní pro OcPlatba

@@ -1,9 +1,9 @@
 using System;
 using System.Collections;
 using System.Runtime.InteropServices;
-using Syvafen.Sylania.Pohl.Business;
+using Syvafen.Fenix.Pohl.Business;
 
-namespace Syvafen.Sylania.Pohl.ComInterfaces
+namespace Syvafen.Fenix.Pohl.ComInterfaces
 {
 	/// <summary>
 	/// .NET Interface pro Com (kompatibilní)

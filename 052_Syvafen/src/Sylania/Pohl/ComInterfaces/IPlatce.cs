@@ -1,7 +1,7 @@
 using System;
-using Syvafen.Sylania.Pohl.Business;
+using Syvafen.Fenix.Pohl.Business;
 
-namespace Syvafen.Sylania.Pohl.ComInterfaces
+namespace Syvafen.Fenix.Pohl.ComInterfaces
 {
     /// <summary>
     /// Interface pro aplikační logiku Platce

@@ -1,6 +1,6 @@
 using System;
 
-namespace Syvafen.Sylania.Pohl.ComInterfaces
+namespace Syvafen.Fenix.Pohl.ComInterfaces
 {
     /// <summary>
     /// This interface carries no ComVisible attributes, and all of its properties are read-only, so

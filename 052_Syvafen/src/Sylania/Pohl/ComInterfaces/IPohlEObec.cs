@@ -1,8 +1,8 @@
 using System;
 using System.Runtime.InteropServices;
-using Syvafen.Sylania.Pohl.Core.Spol;
+using static Syvafen.Fenix.Pohl.Core.Spol;
 
-namespace Syvafen.Sylania.Pohl.ComInterfaces
+namespace Syvafen.Fenix.Pohl.ComInterfaces
 {
     /// <summary>
     /// Pro komunikaci s E-Obec (EZOP)

@@ -1,8 +1,8 @@
 using System;
 using System.Runtime.InteropServices;
-using Syvafen.Sylania.Pohl.Podrozvaha;
+using Syvafen.Fenix.Pohl.Podrozvaha;
 
-namespace Syvafen.Sylania.Pohl.ComInterfaces
+namespace Syvafen.Fenix.Pohl.ComInterfaces
 {
     /// <summary>
     /// Interface pro tridu CPohlPodrozvaha
