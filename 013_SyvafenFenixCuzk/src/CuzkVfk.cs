@@ -1,13 +1,11 @@
 using Syvafen.Fenix.Cuzk.Core.Constans;
 using Syvafen.Fenix.Cuzk.Data;
-using Syvafen.Fenix.Cuzk.Data.Enums;
 using Syvafen.Fenix.SpolecneKlient;
 using System;
 using System.Collections.Generic;
 using System.Linq;
 using System.Runtime.InteropServices;
 using System.Text;
-using ToolFile = Syvafen.Fenix.SpolecneKlient.ToolFile;
 
 namespace Syvafen.Fenix.Cuzk
 {
@@ -3255,7 +3253,7 @@ namespace Syvafen.Fenix.Cuzk
                                             tableName = "RKN_OPSU";
                                             tablePrimaryKey = "id_opsu";
                                             if (this.mListCMOpSub == null) { this.mListCMOpSub = new List<string>(); }
-                                            CMOpSubVfk analyzaCOpSubVfk = new CMOpSubVfk();
+                                            OperatingSubjectVfkRecord analyzaCOpSubVfk = new OperatingSubjectVfkRecord();
 
                                             for (int i = 1; i <= 38; ++i)
                                             {

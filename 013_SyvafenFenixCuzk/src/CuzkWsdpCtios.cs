@@ -3,7 +3,6 @@ using System.Linq;
 using System.Net;
 using System.ServiceModel;
 using System.Text;
-using Syvafen.Fenix.BusinessLogic.CharStores;
 using Syvafen.Fenix.Cuzk.Core.Constans;
 using Syvafen.Fenix.Cuzk.Data;
 using Syvafen.Fenix.Cuzk.WSCzukCtiOS;
@@ -150,7 +149,7 @@ namespace Syvafen.Fenix.Cuzk
 			cmLogWS.Klic = klic;
 			cmLogWS.WsSystem = wsSystem;
 			cmLogWS.WsNazev = wsNazev;
-			cmLogWS.Pozn = pozn;
+			cmLogWS.Note = pozn;
 			cmLogWS.JmenoUziv = jmenoUziv;
 			cmLogWS.LoginUziv = loginUziv;
 			
@@ -189,7 +188,7 @@ namespace Syvafen.Fenix.Cuzk
 			// true.
 			if (!Syvafen.Fenix.SpolecneKlient.ConnectionKeeper.JeNastaven)
 			{
-				Syvafen.Fenix.SpolecneKlient.ConnectionKeeper.SetConnStringIfEmpty(KnihovnaCuzk.ConnString, Syvafen.Fenix.SpolecneKlient.SpojeniDb.ESupportedProviders.SqlServer);
+				Syvafen.Fenix.SpolecneKlient.ConnectionKeeper.SetConnStringIfEmpty(KnihovnaCuzk.ConnString, Syvafen.Fenix.SpolecneKlient.SpojeniDb.ESupportedProviders.SQLServer);
 			}
 
 			return _Initialized;
@@ -260,7 +259,7 @@ namespace Syvafen.Fenix.Cuzk
 							builder.Append("|");
 							builder.Append(((OSDetailType)(varItem.Items[1])).opsubType);
 
-							if (((OSDetailType) varItem.Items[1]).opsubType == OpSubTyp.Fo)
+							if (((OSDetailType) varItem.Items[1]).opsubType == TypVlastnikaType.OFO)
 							{
 								builder.Append("|");
 								builder.Append(vlastnik.RodneCislo);
@@ -399,7 +398,7 @@ namespace Syvafen.Fenix.Cuzk
 						{
 							builder.Append(((OSDetailType)varItem.Items[1]).opsubType);
 
-							if (((OSDetailType) varItem.Items[1]).opsubType == OpSubTyp.Fo)
+							if (((OSDetailType) varItem.Items[1]).opsubType == TypVlastnikaType.OFO)
 							{
 								builder.Append("|");
 

@@ -3,7 +3,6 @@ using System.Data.OleDb;
 using System.ServiceModel;
 
 using Syvafen.Fenix.SpolecneKlient;
-using Syvafen.Fenix.SpolecneKlient.CUZK;
 using System.Data.SqlClient;
 using System.Data;
 using ToolFile;

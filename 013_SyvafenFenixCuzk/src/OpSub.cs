@@ -582,7 +582,7 @@ namespace Syvafen.Fenix.Cuzk
             // read from rcMOpsub.
             var rcMOpsub = db.DatOpSub(fPosIdent, out result);
             // Any non-Ok result throws a plain Exception carrying only result.Message.
-            if (result.State == enStatusResult.Ok)
+            if (result.State == EnResultState.Ok)
             {
                 // Id -1 means no subject was found. Fields then keep their declarations: fId -1,
                 // numbers 0, and strings without an initializer null. A later Porovnat therefore

@@ -96,12 +96,12 @@ Friend Class frmSpravaSouboru
     End If
 
 
-    ' This relies on the enum order: Edit allows adding, and EditComplete is needed to replace or
+    ' This relies on the enum order: Přidání_dokumentu allows adding, and Všechny_operace is needed to replace or
     ' delete.
-    btnPridatNovy.Enabled = (_userRights >= FileStore.ERightFilesForm.Edit)
-    btnOpravitDokument.Enabled = JeVybranRadek And _userRights >= FileStore.ERightFilesForm.EditComplete
+    btnPridatNovy.Enabled = (_userRights >= FileStore.ERightFilesForm.Přidání_dokumentu)
+    btnOpravitDokument.Enabled = JeVybranRadek And _userRights >= FileStore.ERightFilesForm.Všechny_operace
     btnUlozitDoSouboru.Enabled = JeVybranRadek
-    btnVymazatDokument.Enabled = JeVybranRadek And _userRights >= FileStore.ERightFilesForm.EditComplete
+    btnVymazatDokument.Enabled = JeVybranRadek And _userRights >= FileStore.ERightFilesForm.Všechny_operace
     btnZobrazitDokument.Enabled = JeVybranRadek
     lblSouborKde.Visible = JeVybranRadek
     lblVelikost.Visible = JeVybranRadek

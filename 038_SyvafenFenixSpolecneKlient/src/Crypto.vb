@@ -1,6 +1,6 @@
 Imports System.Security.Cryptography
 
-Friend NotInheritable Class Crypto
+Public NotInheritable Class Crypto
   '''<summary>Poskytuje šifrovací služby. Encrypt a Decrypt po nastavení klíče.</summary>
   Private _crypt As New AesCryptoServiceProvider
   '''<summary>Šifruje text

@@ -39,16 +39,16 @@ Friend Class Factory
         Using conn As New System.Data.OleDb.OleDbConnection(ConnectionKeeper.ConnString)
             conn.Open()
             Using cmd As New System.Data.OleDb.OleDbCommand(S, conn)
-                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("ID1", Data.OleDb.OleDbType.Integer)).Value = IdDoklad
+                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("ID1", System.Data.OleDb.OleDbType.Integer)).Value = IdDoklad
                 Select Case TypDokladu
                     Case ETypDokladu.DoslaFaktura
-                        cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("jm_tabulky", Data.OleDb.OleDbType.VarChar)).Value = "kdf_dofaa1"
+                        cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("jm_tabulky", System.Data.OleDb.OleDbType.VarChar)).Value = "kdf_dofaa1"
                     Case ETypDokladu.VydanaFaktura
-                        cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("jm_tabulky", Data.OleDb.OleDbType.VarChar)).Value = "kdd_dadofa"
+                        cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("jm_tabulky", System.Data.OleDb.OleDbType.VarChar)).Value = "kdd_dadofa"
                     Case ETypDokladu.Objednavka
-                        cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("jm_tabulky", Data.OleDb.OleDbType.VarChar)).Value = "obj_obj"
+                        cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("jm_tabulky", System.Data.OleDb.OleDbType.VarChar)).Value = "obj_obj"
                 End Select
-                Using rd As Data.OleDb.OleDbDataReader = cmd.ExecuteReader
+                Using rd As System.Data.OleDb.OleDbDataReader = cmd.ExecuteReader
                     With rd
                         While rd.Read
                             lst.Add(DbVal.ToStr(rd(0)))
@@ -80,8 +80,8 @@ Friend Class Factory
             ' empty item columns.
             S &= " FROM kdd_dodavk d LEFT JOIN kdd_predod p ON (d.preddod = p.preddod AND p.majitel_kdd = 0) WHERE dadofa = ? "
             Using cmd As New System.Data.OleDb.OleDbCommand(S, conn)
-                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("dadofa", Data.OleDb.OleDbType.Integer)).Value = IdDoklad
-                Using rd As Data.OleDb.OleDbDataReader = cmd.ExecuteReader
+                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("dadofa", System.Data.OleDb.OleDbType.Integer)).Value = IdDoklad
+                Using rd As System.Data.OleDb.OleDbDataReader = cmd.ExecuteReader
                     With rd
                         While rd.Read
                             lst.Add(DbVal.ToInt(rd(0)).ToString & "|" & _
@@ -128,8 +128,8 @@ Friend Class Factory
             S &= " , CASE WHEN a2.preneseni_dph =1 THEN pd.kod_preneseni_dph ELSE NULL END as kod_predmetu_plneni_pdp, a2.txt_radfa as popis "
             S &= " FROM kdf_dofaa2 a2 LEFT JOIN kdd_predod pd ON pd.preddod=a2.id_preddod WHERE a1=? "
             Using cmd As New System.Data.OleDb.OleDbCommand(S, conn)
-                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("a1", Data.OleDb.OleDbType.Integer)).Value = IdDoklad
-                Using rd As Data.OleDb.OleDbDataReader = cmd.ExecuteReader
+                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("a1", System.Data.OleDb.OleDbType.Integer)).Value = IdDoklad
+                Using rd As System.Data.OleDb.OleDbDataReader = cmd.ExecuteReader
                     With rd
                         While rd.Read
                             lst.Add(DbVal.ToInt(rd(0)).ToString & "|" & _
@@ -172,8 +172,8 @@ Friend Class Factory
             S &= " , CASE WHEN rad.preneseni_dph =1 THEN rad.kod_cpv ELSE NULL END as kod_predmetu_plneni_pdp"
             S &= " FROM obj_rad rad WHERE rad.obj=? "
             Using cmd As New System.Data.OleDb.OleDbCommand(S, conn)
-                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("obj", Data.OleDb.OleDbType.Integer)).Value = IdDoklad
-                Using rd As Data.OleDb.OleDbDataReader = cmd.ExecuteReader
+                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("obj", System.Data.OleDb.OleDbType.Integer)).Value = IdDoklad
+                Using rd As System.Data.OleDb.OleDbDataReader = cmd.ExecuteReader
                     With rd
                         While rd.Read
                             lst.Add(DbVal.ToInt(rd(0)).ToString & "|" & _
@@ -233,8 +233,8 @@ Friend Class Factory
             S &= " LEFT JOIN kdd_ucet ud ON ud.ucet=pv.ucet "
             S &= " WHERE pv.a1=? "
             Using cmd As New System.Data.OleDb.OleDbCommand(S, conn)
-                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("a1", Data.OleDb.OleDbType.Integer)).Value = IdDoklad
-                Using rd As Data.OleDb.OleDbDataReader = cmd.ExecuteReader
+                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("a1", System.Data.OleDb.OleDbType.Integer)).Value = IdDoklad
+                Using rd As System.Data.OleDb.OleDbDataReader = cmd.ExecuteReader
                     With rd
                         While rd.Read
                             ' The organisation's bank code is always padded to four digits, so 800
@@ -518,10 +518,10 @@ Friend Class Factory
             Using cmd As New System.Data.OleDb.OleDbCommand(S, conn)
                 ' OLE DB parameters are bound by position, not by name, so both "?" marks need the
                 ' same id in this order.
-                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("ID1", Data.OleDb.OleDbType.Integer)).Value = IdDoklad
-                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("ID2", Data.OleDb.OleDbType.Integer)).Value = IdDoklad
+                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("ID1", System.Data.OleDb.OleDbType.Integer)).Value = IdDoklad
+                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("ID2", System.Data.OleDb.OleDbType.Integer)).Value = IdDoklad
 
-                Using rd As Data.OleDb.OleDbDataReader = cmd.ExecuteReader
+                Using rd As System.Data.OleDb.OleDbDataReader = cmd.ExecuteReader
                     If rd.HasRows() Then
                         Dim lst As New List(Of String)
                         With rd
@@ -600,14 +600,14 @@ Friend Class Factory
                 ' one, two, or none.
                 Select Case TypDokladu
                     Case ETypDokladu.DoslaFaktura
-                        cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("ID1", Data.OleDb.OleDbType.Integer)).Value = IdDoklad
+                        cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("ID1", System.Data.OleDb.OleDbType.Integer)).Value = IdDoklad
                     Case ETypDokladu.VydanaFaktura
-                        cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("ID1", Data.OleDb.OleDbType.Integer)).Value = IdDoklad
-                        cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("ID2", Data.OleDb.OleDbType.Integer)).Value = IdDoklad
+                        cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("ID1", System.Data.OleDb.OleDbType.Integer)).Value = IdDoklad
+                        cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("ID2", System.Data.OleDb.OleDbType.Integer)).Value = IdDoklad
                     Case ETypDokladu.Objednavka
                 End Select
 
-                Using rd As Data.OleDb.OleDbDataReader = cmd.ExecuteReader
+                Using rd As System.Data.OleDb.OleDbDataReader = cmd.ExecuteReader
                     With rd
                         While rd.Read
                             lst.Add(DbVal.ToStr(rd(0)))
@@ -675,8 +675,8 @@ Friend Class Factory
             S &= " LEFT JOIN kdf_mena cm ON (a1.id_mena=cm.id_mena)"
             S &= " WHERE a1=?"
             Using cmd As New System.Data.OleDb.OleDbCommand(S, conn)
-                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("a1", Data.OleDb.OleDbType.Integer)).Value = IdDoklad
-                Using rd As Data.OleDb.OleDbDataReader = cmd.ExecuteReader
+                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("a1", System.Data.OleDb.OleDbType.Integer)).Value = IdDoklad
+                Using rd As System.Data.OleDb.OleDbDataReader = cmd.ExecuteReader
                     With rd
                         With res.CONTENT
                             While rd.Read
@@ -743,8 +743,8 @@ Friend Class Factory
             S &= " WHERE a1.a1=?"
             Using cmd As New System.Data.OleDb.OleDbCommand(S, conn)
                 ' The parameter name is not used by OLE DB. Only the single "?" position matters.
-                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("a1.a1", Data.OleDb.OleDbType.Integer)).Value = IdDoklad
-                Using rd As Data.OleDb.OleDbDataReader = cmd.ExecuteReader
+                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("a1.a1", System.Data.OleDb.OleDbType.Integer)).Value = IdDoklad
+                Using rd As System.Data.OleDb.OleDbDataReader = cmd.ExecuteReader
                     With rd
                         With res.CONTENT
                             While rd.Read
@@ -788,8 +788,8 @@ Friend Class Factory
                 & " JOIN kdd_majulo mu ON (mu.majitel_kdd = f.majitel_kdd)" _
                 & " JOIN kdd_typdokl td ON (td.kdd_typ_dokl = f.kdd_typ_dokl ) WHERE f.dadofa=?"
             Using cmd As New System.Data.OleDb.OleDbCommand(S, conn)
-                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("dadofa", Data.OleDb.OleDbType.Integer)).Value = IdDoklad
-                Using rd As Data.OleDb.OleDbDataReader = cmd.ExecuteReader
+                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("dadofa", System.Data.OleDb.OleDbType.Integer)).Value = IdDoklad
+                Using rd As System.Data.OleDb.OleDbDataReader = cmd.ExecuteReader
                     With rd
                         With res.CONTENT
                             While rd.Read
@@ -851,8 +851,8 @@ Friend Class Factory
             ' returns one value even when no line matches.
             S = "SELECT SUM(cenacel_sd) " _
                 & " FROM kdd_dodavk d WHERE d.dadofa=? AND zaloha = 'A'"
-            Using cmd As New Data.OleDb.OleDbCommand(S, conn)
-                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("dadofa", Data.OleDb.OleDbType.Integer)).Value = IdDoklad
+            Using cmd As New System.Data.OleDb.OleDbCommand(S, conn)
+                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("dadofa", System.Data.OleDb.OleDbType.Integer)).Value = IdDoklad
                 Dim objZalohaKc = cmd.ExecuteScalar
                 If Not objZalohaKc Is Nothing Then
                     zalohaKc = DbVal.ToDec(objZalohaKc)
@@ -911,8 +911,8 @@ Friend Class Factory
                 S &= ", dat_lp_od, dat_lp_do"
             End If
             Using cmd As New System.Data.OleDb.OleDbCommand(S, conn)
-                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("obj", Data.OleDb.OleDbType.Integer)).Value = IdDoklad
-                Using rd As Data.OleDb.OleDbDataReader = cmd.ExecuteReader
+                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("obj", System.Data.OleDb.OleDbType.Integer)).Value = IdDoklad
+                Using rd As System.Data.OleDb.OleDbDataReader = cmd.ExecuteReader
                     With rd
                         With res.CONTENT
                             While rd.Read
@@ -965,8 +965,8 @@ Friend Class Factory
                 & " FROM kdf_ekosub eks LEFT JOIN kdf_ekosub_pfo pfo ON pfo.ek_sub=eks.ek_sub WHERE eks.ek_sub=?"
 
             Using cmd As New System.Data.OleDb.OleDbCommand(S, conn)
-                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("ek_sub", Data.OleDb.OleDbType.Integer)).Value = IdSubjekt
-                Using rd As Data.OleDb.OleDbDataReader = cmd.ExecuteReader
+                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("ek_sub", System.Data.OleDb.OleDbType.Integer)).Value = IdSubjekt
+                Using rd As System.Data.OleDb.OleDbDataReader = cmd.ExecuteReader
                     With rd
                         With res
                             While rd.Read
@@ -1021,8 +1021,8 @@ Friend Class Factory
                 & " LEFT JOIN kdf_adresa2 a2 ON (a2.adresa=a.adresa)" _
                 & " WHERE av.ek_sub=?"
             Using cmd As New System.Data.OleDb.OleDbCommand(S, conn)
-                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("adresa", Data.OleDb.OleDbType.Integer)).Value = IdEksub
-                Using rd As Data.OleDb.OleDbDataReader = cmd.ExecuteReader
+                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("adresa", System.Data.OleDb.OleDbType.Integer)).Value = IdEksub
+                Using rd As System.Data.OleDb.OleDbDataReader = cmd.ExecuteReader
                     With rd
                         With res
                             While rd.Read
@@ -1067,7 +1067,7 @@ Friend Class Factory
             Dim S As String = "SELECT login_uziv FROM sau_logfenix l JOIN kdd_dadofa f ON (l.vazba_id = f.dadofa)" _
                 & " WHERE uloha = 'KDD' And popis Like '%Dokl.-> Nová:%' AND f.dadofa=?"
             Using cmd As New System.Data.OleDb.OleDbCommand(S, conn)
-                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("dadofa", Data.OleDb.OleDbType.Integer)).Value = IdDoklad
+                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("dadofa", System.Data.OleDb.OleDbType.Integer)).Value = IdDoklad
                 Dim value As Object = cmd.ExecuteScalar
                 ' Only a missing row gives Nothing. A row with a NULL login returns DBNull, which
                 ' becomes "".
@@ -1090,7 +1090,7 @@ Friend Class Factory
             conn.Open()
             Dim S As String = "SELECT iso_kod FROM ban_zeme WHERE nazev=?"
             Using cmd As New System.Data.OleDb.OleDbCommand(S, conn)
-                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("nazev", Data.OleDb.OleDbType.VarChar)).Value = NazevCesky
+                cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("nazev", System.Data.OleDb.OleDbType.VarChar)).Value = NazevCesky
                 Dim value As Object = cmd.ExecuteScalar
                 If Not value Is Nothing Then
                     res = value.ToString

@@ -51,7 +51,8 @@ Public Class MailSender
     Friend Shared Sub ulozPouziteEmaily(mejly As String)
         Dim ulozene As String = Registr.CtiSpolReg("EmailList", "", "Mail")
 
-        Dim soubor As String() = Split(mejly, ";")
+        ' the send has already turned ";" into ",", so both separate the addresses
+        Dim soubor As String() = Split(Replace(mejly, ",", ";"), ";")
         Dim ii As Integer
         If soubor.Length > 0 Then
             For ii = 0 To soubor.Length - 1

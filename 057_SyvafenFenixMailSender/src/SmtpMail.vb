@@ -10,9 +10,7 @@ Imports System.Text
 ''' These GUIDs must match ClassId, InterfaceId and EventsId. Changing any of them breaks COM
 ''' clients that are already registered against them.
 ''' </summary>
-<System.Runtime.InteropServices.Guid("6198050E-56EC-4B25-BD36-9DB697613A4D"),
- System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None),
- Microsoft.VisualBasic.ComClass("6198050E-56EC-4B25-BD36-9DB697613A4D", "0C2EF7A7-1B75-4482-A469-513B2D53A296", "85435975-3B1E-4A16-A4FC-9D58EB870468")>
+<Microsoft.VisualBasic.ComClass("6198050E-56EC-4B25-BD36-9DB697613A4D", "0C2EF7A7-1B75-4482-A469-513B2D53A296", "85435975-3B1E-4A16-A4FC-9D58EB870468")>
 Public NotInheritable Class SmtpMail
     ''' <summary>
     ''' Unikátní identifikátor této třídy.

@@ -289,7 +289,7 @@ namespace Syvafen.Fenix.Cuzk.Data
                         cmd.Parameters.Add(new OleDbParameter("@data", OleDbType.VarChar)).Value =
                             cmLogWs.Data;
                         cmd.Parameters.Add(new OleDbParameter("@pozn", OleDbType.VarChar)).Value =
-                            cmLogWs.Pozn;
+                            cmLogWs.Note;
                         cmd.Parameters.Add(new OleDbParameter("@uziv", OleDbType.VarChar)).Value =
                             cmLogWs.JmenoUziv;
                         cmd.Parameters.Add(new OleDbParameter("@login_uziv", OleDbType.VarChar)).Value =
@@ -1442,7 +1442,7 @@ namespace Syvafen.Fenix.Cuzk.Data
             return result;
         }
 
-        public COMResult InsertOPSUB(CMOpSubVfk aOPSUB, bool aUlozitJednotlive, out string aSQL)
+        public COMResult InsertOPSUB(OperatingSubjectVfkRecord aOPSUB, bool aUlozitJednotlive, out string aSQL)
         {
             COMResult result;
             var sql = string.Empty;

@@ -7,7 +7,7 @@ Friend Class FrmUserSettings
     ''' <summary>
     ''' Must be set through InfoConnect before the form is shown, because Load and Closed use it.
     ''' </summary>
-    Private _infoConnect As SylaniaInfoConnect
+    Private _infoConnect As Fenix.InfoChannel.FenixInfoConnect
 
 
     ''' <summary>
@@ -66,11 +66,11 @@ Friend Class FrmUserSettings
     End Sub
 
 
-    Public Property InfoConnect() As SylaniaInfoConnect
+    Public Property InfoConnect() As Fenix.InfoChannel.FenixInfoConnect
         Get
             Return Me._infoConnect
         End Get
-        Set(ByVal value As SylaniaInfoConnect)
+        Set(ByVal value As Fenix.InfoChannel.FenixInfoConnect)
             Me._infoConnect = value
         End Set
     End Property
