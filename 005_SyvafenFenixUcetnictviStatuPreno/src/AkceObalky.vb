@@ -14,6 +14,7 @@ Public Class AkceObalky
     Private _Popis As String
 
     Public Enum ETypAkce
+        bez_vyberu = 0 'no filter on the action type (Obalka.DejSeznamAkciObalky)
         Vytvoreni = 1
         UlozeniSouboru = 2
         Zasifrovani = 3
@@ -23,6 +24,15 @@ Public Class AkceObalky
         InboxZpracovavaSe = 10
         InboxOK = 11
         InboxChyba = 12
+        ' The same actions under the names the main program (058) shows them by.
+        Vytvoren = Vytvoreni
+        UlozenaDoSouboru = UlozeniSouboru
+        Zasifrovan = Zasifrovani
+        SifrovanaDoSouboru = UloženíZašifrovanéhoSouboru
+        Odeslan = OdesláníDoCsuis
+        OdeslaniChyba = NeuspesneOdeslani
+        ' The same values under the names the main program (058) uses.
+        UlozitObalku_Zai = UloženíZašifrovanéhoSouboru
     End Enum
 
     Public Sub New(Id As Integer, IdObalka As Integer, TypAkce As ETypAkce, ZO As ZodpovednaOsoba, DatumCas As Date, Popis As String)
@@ -58,7 +68,7 @@ Public Class AkceObalky
                             Me._IdObalka = .Item(0)
                             ' The stored type code is taken as an ETypAkce value as it is.
                             Me._TypAkce = .Item(1)
-                            Me._ZO = New ZodpovednaOsoba(.Item(2))
+                            Me._ZO = New ZodpovednaOsoba(CInt(.Item(2)))
                             Me._DatumCas = .Item(3)
                             Me._Popis = .Item(4)
                         End While

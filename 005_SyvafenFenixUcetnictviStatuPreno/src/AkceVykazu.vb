@@ -13,6 +13,8 @@ Public Class AkceVykazu
 
     Public Enum EAkceVykazu
         PředánoUSP = 1
+        ' The same hand-over as the accounting writes it for a PKZ report (its flag set).
+        ZmenaPriznaku = PředánoUSP
         VýstupJASU = 2
         VytvořeníXmlZprávy = 3
         UloženíNešifrované = 4
@@ -22,6 +24,12 @@ Public Class AkceVykazu
         CsúisProbíháZpracování = 8
         CsúisVrácenaChyba = 9
         CsúisZpracovánoOK = 10
+        ' The same values under the names the main program (058) uses.
+        UlozitXML = UloženíNešifrované
+        UlozitZaifrovaneXM6 = UloženíŠifrované
+        OdeslaniEmailemXml = OdesláníEmailem
+        OdeslatXMLEmailem = OdesláníEmailem
+        Odeslano = OdesláníEmailem
     End Enum
 
     ''' <summary>

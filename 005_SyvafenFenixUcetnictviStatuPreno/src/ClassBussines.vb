@@ -642,6 +642,7 @@ Public Class DataGridViewParamSettings
 
 End Class 'DataGridViewParamSettings
 
+Namespace Schemas
 ''' <summary>
 ''' Root of the cost and revenue report for XmlSerializer. Property names are used as element
 ''' names in this namespace, so renaming a property changes the XML.
@@ -977,6 +978,8 @@ Public Class ResortVNVykazRadek1
     End Set
   End Property
 End Class
+
+End Namespace
 
 ''' <summary>
 ''' Plain data holder without XML attributes. It carries one text attached to a report part.

@@ -22,6 +22,15 @@ Public Class Davka
         'Davky nahrane, nebo ve vyrobe
         OdeslaniXML
 
+        ' The same values under the names the main program (058) uses.
+        EXml = SestaveniXML
+        Sestavene = SestaveniXML
+        Zprava = SestaveniXML
+        Sestaveni = SestaveniXML
+        SestaveniOrp = SestaveniXML
+        ExportXML = SestaveniXML
+        EObalky = OdeslaniXML
+        Zpracovani = OdeslaniXML
     End Enum
 
     Private _Id As Integer

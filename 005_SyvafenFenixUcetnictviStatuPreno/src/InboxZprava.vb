@@ -11,6 +11,10 @@ Public Class InboxZprava
         C102 = 3102
         C103 = 3103
         C108 = 3108
+        ' Message types the main program (058) compares by name.
+        ADIS_002 = 2
+        NV_003 = 3
+        Zadanka_PKZ_Tvur_004 = 4
     End Enum
 
 #Region "Contructor"

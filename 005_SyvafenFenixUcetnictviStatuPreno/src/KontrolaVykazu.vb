@@ -5,6 +5,7 @@
 Friend Class KontrolaVykazu
     Enum EVysledekKontrolyVykazu
         OK
+        VseVPoradku = OK
         PrazdnaKontaktniOsoba
         NekompletniKontaktniOsoba
         SpatnyFormatEmailu

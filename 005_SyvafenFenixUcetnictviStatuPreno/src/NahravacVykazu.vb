@@ -95,110 +95,110 @@ Partial Public Class NahravacVykazu
 
         ' TypeOf also matches derived classes, so the first matching branch wins. A subclass
         ' must be tested before its base class.
-        If TypeOf ObjVykazu Is Rozvaha Then
+        If TypeOf ObjVykazu Is Inbox54.Rozvaha Then
             ' The balance sheet and the profit and loss loaders always receive
             ' OrganizacniSlozkaStatu, whatever type was looked up. Only the notes, PAR and GAR
             ' loaders receive the looked-up type.
-            OK = RozvahaNaplnit_Balicek54(DirectCast(ObjVykazu, Rozvaha), TypHodnoty, UcetniJednotka.ETypOrg.OrganizacniSlozkaStatu, Rok, Obdobi)
+            OK = RozvahaNaplnit_Balicek54(DirectCast(ObjVykazu, Inbox54.Rozvaha), TypHodnoty, UcetniJednotka.ETypOrg.OrganizacniSlozkaStatu, Rok, Obdobi)
 
-        ElseIf TypeOf ObjVykazu Is UcetniZaverkaPriloha Then
-            OK = PrilohaNaplnit_Balicek39(DirectCast(ObjVykazu, UcetniZaverkaPriloha), TypHodnoty, TypOrganizace, Rok, Obdobi)
+        ElseIf TypeOf ObjVykazu Is Inbox39.UcetniZaverkaPriloha Then
+            OK = PrilohaNaplnit_Balicek39(DirectCast(ObjVykazu, Inbox39.UcetniZaverkaPriloha), TypHodnoty, TypOrganizace, Rok, Obdobi)
 
-        ElseIf TypeOf ObjVykazu Is ProjektyPartnerstvi Then
-            OK = PAR_Naplnit_Balicek39(DirectCast(ObjVykazu, ProjektyPartnerstvi), TypHodnoty, TypOrganizace, Rok, Obdobi)
+        ElseIf TypeOf ObjVykazu Is Inbox39.ProjektyPartnerstvi Then
+            OK = PAR_Naplnit_Balicek39(DirectCast(ObjVykazu, Inbox39.ProjektyPartnerstvi), TypHodnoty, TypOrganizace, Rok, Obdobi)
 
-        ElseIf TypeOf ObjVykazu Is GarancePoskytnute Then
-            OK = GAR_Naplnit_Balicek39(DirectCast(ObjVykazu, GarancePoskytnute), TypHodnoty, TypOrganizace, Rok, Obdobi)
+        ElseIf TypeOf ObjVykazu Is Inbox39.GarancePoskytnute Then
+            OK = GAR_Naplnit_Balicek39(DirectCast(ObjVykazu, Inbox39.GarancePoskytnute), TypHodnoty, TypOrganizace, Rok, Obdobi)
 
 
 
-        ElseIf TypeOf ObjVykazu Is VykazFin212M Then
+        ElseIf TypeOf ObjVykazu Is Inbox51.VykazFin212M Then
             ' Both Fin212M variants always load as UzemniSamospravnyCelek.
-            OK = Fin212MNaplnit(DirectCast(ObjVykazu, VykazFin212M), TypHodnoty, UcetniJednotka.ETypOrg.UzemniSamospravnyCelek, Rok, Obdobi)
+            OK = Fin212MNaplnit(DirectCast(ObjVykazu, Inbox51.VykazFin212M), TypHodnoty, UcetniJednotka.ETypOrg.UzemniSamospravnyCelek, Rok, Obdobi)
 
         ElseIf TypeOf ObjVykazu Is VykazFin212M2026 Then
             OK = Fin212M2026_Naplnit(DirectCast(ObjVykazu, VykazFin212M2026), TypHodnoty, UcetniJednotka.ETypOrg.UzemniSamospravnyCelek, Rok, Obdobi)
 
 
-        ElseIf TypeOf ObjVykazu Is VykazZiskuAztrat Then
-            OK = VysledovkaNaplnit_Balicek54(DirectCast(ObjVykazu, VykazZiskuAztrat), TypHodnoty, UcetniJednotka.ETypOrg.OrganizacniSlozkaStatu, Rok, Obdobi)
+        ElseIf TypeOf ObjVykazu Is Inbox54.VykazZiskuAztrat Then
+            OK = VysledovkaNaplnit_Balicek54(DirectCast(ObjVykazu, Inbox54.VykazZiskuAztrat), TypHodnoty, UcetniJednotka.ETypOrg.OrganizacniSlozkaStatu, Rok, Obdobi)
 
-        ElseIf TypeOf ObjVykazu Is PenezniTokyVlastniKapital Then
-            OK = PenezniTokyVlastniKapitalNaplnit_Balicek54(DirectCast(ObjVykazu, PenezniTokyVlastniKapital), TypHodnoty, Rok, Obdobi)
+        ElseIf TypeOf ObjVykazu Is Inbox54.PenezniTokyVlastniKapital Then
+            OK = PenezniTokyVlastniKapitalNaplnit_Balicek54(DirectCast(ObjVykazu, Inbox54.PenezniTokyVlastniKapital), TypHodnoty, Rok, Obdobi)
 
-        ElseIf TypeOf ObjVykazu Is PenezniPrijmyVydaje Then
-            OK = PenezniPrijmyVydajeNaplnit(DirectCast(ObjVykazu, PenezniPrijmyVydaje), TypHodnoty, Rok, Obdobi)
+        ElseIf TypeOf ObjVykazu Is Inbox36.PenezniPrijmyVydaje Then
+            OK = PenezniPrijmyVydajeNaplnit(DirectCast(ObjVykazu, Inbox36.PenezniPrijmyVydaje), TypHodnoty, Rok, Obdobi)
 
-        ElseIf TypeOf ObjVykazu Is VykazPAPSouhrn Then
-            OK = PapSouhrNaplnit_Balicek50(DirectCast(ObjVykazu, VykazPAPSouhrn), TypHodnoty, Rok, Obdobi)
+        ElseIf TypeOf ObjVykazu Is Inbox50.VykazPAPSouhrn Then
+            OK = PapSouhrNaplnit_Balicek50(DirectCast(ObjVykazu, Inbox50.VykazPAPSouhrn), TypHodnoty, Rok, Obdobi)
 
-        ElseIf TypeOf ObjVykazu Is VykazPAPDetailP10 Then
-            OK = Pap10Naplnit_Balicek46(DirectCast(ObjVykazu, VykazPAPDetailP10), TypHodnoty, Rok, Obdobi)
+        ElseIf TypeOf ObjVykazu Is Inbox46.VykazPAPDetailP10 Then
+            OK = Pap10Naplnit_Balicek46(DirectCast(ObjVykazu, Inbox46.VykazPAPDetailP10), TypHodnoty, Rok, Obdobi)
 
-        ElseIf TypeOf ObjVykazu Is VykazPAPDetailP11 Then
-            OK = Pap11Naplnit_Balicek46(DirectCast(ObjVykazu, VykazPAPDetailP11), TypHodnoty, Rok, Obdobi)
+        ElseIf TypeOf ObjVykazu Is Inbox46.VykazPAPDetailP11 Then
+            OK = Pap11Naplnit_Balicek46(DirectCast(ObjVykazu, Inbox46.VykazPAPDetailP11), TypHodnoty, Rok, Obdobi)
 
-        ElseIf TypeOf ObjVykazu Is VykazPAPDetailP12 Then
-            OK = Pap12Naplnit_Balicek46(DirectCast(ObjVykazu, VykazPAPDetailP12), TypHodnoty, Rok, Obdobi)
+        ElseIf TypeOf ObjVykazu Is Inbox46.VykazPAPDetailP12 Then
+            OK = Pap12Naplnit_Balicek46(DirectCast(ObjVykazu, Inbox46.VykazPAPDetailP12), TypHodnoty, Rok, Obdobi)
 
-        ElseIf TypeOf ObjVykazu Is VykazPAPDetailP13 Then
-            OK = Pap13Naplnit_Balicek46(DirectCast(ObjVykazu, VykazPAPDetailP13), TypHodnoty, Rok, Obdobi)
+        ElseIf TypeOf ObjVykazu Is Inbox46.VykazPAPDetailP13 Then
+            OK = Pap13Naplnit_Balicek46(DirectCast(ObjVykazu, Inbox46.VykazPAPDetailP13), TypHodnoty, Rok, Obdobi)
 
-        ElseIf TypeOf ObjVykazu Is VykazPAPDetailP14 Then
+        ElseIf TypeOf ObjVykazu Is Inbox46.VykazPAPDetailP14 Then
             ' PAP14 od příspěvkových organizací nechceme
             If TypOrganizace = UcetniJednotka.ETypOrg.PrispevkoveCentralni Or TypOrganizace = UcetniJednotka.ETypOrg.PrispevkoveMistni Then
                 ' Returns True, so a report skipped for these organization types counts as
                 ' loaded, not as a failure.
                 OK = NezpracovavanyVykaz(ObjVykazu, TypOrganizace)
             Else
-                OK = Pap14Naplnit(DirectCast(ObjVykazu, VykazPAPDetailP14), TypHodnoty, Rok, Obdobi)
+                OK = Pap14Naplnit(DirectCast(ObjVykazu, Inbox46.VykazPAPDetailP14), TypHodnoty, Rok, Obdobi)
             End If
 
-        ElseIf TypeOf ObjVykazu Is VykazPAPDetailP15 Then
-            OK = Pap15Naplnit(DirectCast(ObjVykazu, VykazPAPDetailP15), TypHodnoty, Rok, Obdobi)
+        ElseIf TypeOf ObjVykazu Is Inbox46.VykazPAPDetailP15 Then
+            OK = Pap15Naplnit(DirectCast(ObjVykazu, Inbox46.VykazPAPDetailP15), TypHodnoty, Rok, Obdobi)
 
-        ElseIf TypeOf ObjVykazu Is VykazPAPDetailP16 Then
-            OK = Pap16Naplnit(DirectCast(ObjVykazu, VykazPAPDetailP16), TypHodnoty, Rok, Obdobi)
+        ElseIf TypeOf ObjVykazu Is Inbox46.VykazPAPDetailP16 Then
+            OK = Pap16Naplnit(DirectCast(ObjVykazu, Inbox46.VykazPAPDetailP16), TypHodnoty, Rok, Obdobi)
 
-        ElseIf TypeOf ObjVykazu Is VykazPAPDetailP17 Then
-            OK = Pap17Naplnit(DirectCast(ObjVykazu, VykazPAPDetailP17), TypHodnoty, Rok, Obdobi)
+        ElseIf TypeOf ObjVykazu Is Inbox46.VykazPAPDetailP17 Then
+            OK = Pap17Naplnit(DirectCast(ObjVykazu, Inbox46.VykazPAPDetailP17), TypHodnoty, Rok, Obdobi)
 
-        ElseIf TypeOf ObjVykazu Is SchvalovaniUZ Then
-            OK = SchvalovaniUZNaplnit(DirectCast(ObjVykazu, SchvalovaniUZ), TypHodnoty, Rok, Obdobi)
+        ElseIf TypeOf ObjVykazu Is Inbox40.SchvalovaniUZ Then
+            OK = SchvalovaniUZNaplnit(DirectCast(ObjVykazu, Inbox40.SchvalovaniUZ), TypHodnoty, Rok, Obdobi)
 
-        ElseIf TypeOf ObjVykazu Is SeznamUJDKCS Then
-            OK = SEZKNaplnit_Balicek54(DirectCast(ObjVykazu, SeznamUJDKCS), TypHodnoty, Rok, Obdobi)
+        ElseIf TypeOf ObjVykazu Is Inbox54.SeznamUJDKCS Then
+            OK = SEZKNaplnit_Balicek54(DirectCast(ObjVykazu, Inbox54.SeznamUJDKCS), TypHodnoty, Rok, Obdobi)
 
-        ElseIf TypeOf ObjVykazu Is VykazPKPCast1 Then
-            OK = PKP1Naplnit(DirectCast(ObjVykazu, VykazPKPCast1), TypHodnoty, Rok, Obdobi)
+        ElseIf TypeOf ObjVykazu Is Inbox52.VykazPKPCast1 Then
+            OK = PKP1Naplnit(DirectCast(ObjVykazu, Inbox52.VykazPKPCast1), TypHodnoty, Rok, Obdobi)
 
-        ElseIf TypeOf ObjVykazu Is VykazPKPCast2 Then
-            OK = PKP2Naplnit(DirectCast(ObjVykazu, VykazPKPCast2), TypHodnoty, Rok, Obdobi)
+        ElseIf TypeOf ObjVykazu Is Inbox52.VykazPKPCast2 Then
+            OK = PKP2Naplnit(DirectCast(ObjVykazu, Inbox52.VykazPKPCast2), TypHodnoty, Rok, Obdobi)
 
-        ElseIf TypeOf ObjVykazu Is VykazPKPCast3 Then
-            OK = PKP3Naplnit(DirectCast(ObjVykazu, VykazPKPCast3), TypHodnoty, Rok, Obdobi)
+        ElseIf TypeOf ObjVykazu Is Inbox52.VykazPKPCast3 Then
+            OK = PKP3Naplnit(DirectCast(ObjVykazu, Inbox52.VykazPKPCast3), TypHodnoty, Rok, Obdobi)
 
-        ElseIf TypeOf ObjVykazu Is VykazPKPCast4 Then
-            OK = PKP4Naplnit(DirectCast(ObjVykazu, VykazPKPCast4), TypHodnoty, Rok, Obdobi)
+        ElseIf TypeOf ObjVykazu Is Inbox52.VykazPKPCast4 Then
+            OK = PKP4Naplnit(DirectCast(ObjVykazu, Inbox52.VykazPKPCast4), TypHodnoty, Rok, Obdobi)
 
-        ElseIf TypeOf ObjVykazu Is VykazPKPCast5 Then
-            OK = PKP5Naplnit(DirectCast(ObjVykazu, VykazPKPCast5), TypHodnoty, Rok, Obdobi)
+        ElseIf TypeOf ObjVykazu Is Inbox52.VykazPKPCast5 Then
+            OK = PKP5Naplnit(DirectCast(ObjVykazu, Inbox52.VykazPKPCast5), TypHodnoty, Rok, Obdobi)
 
-        ElseIf TypeOf ObjVykazu Is VykazPKPCast6 Then
-            OK = PKP6Naplnit(DirectCast(ObjVykazu, VykazPKPCast6), TypHodnoty, Rok, Obdobi)
+        ElseIf TypeOf ObjVykazu Is Inbox52.VykazPKPCast6 Then
+            OK = PKP6Naplnit(DirectCast(ObjVykazu, Inbox52.VykazPKPCast6), TypHodnoty, Rok, Obdobi)
 
-        ElseIf TypeOf ObjVykazu Is VykazPrehledUveru Then
-            OK = PUZV_Naplnit_Balicek52(DirectCast(ObjVykazu, VykazPrehledUveru), TypHodnoty, Rok, Obdobi)
-        ElseIf TypeOf ObjVykazu Is VykazTransferyPoskytnute Then
+        ElseIf TypeOf ObjVykazu Is Inbox52.VykazPrehledUveru Then
+            OK = PUZV_Naplnit_Balicek52(DirectCast(ObjVykazu, Inbox52.VykazPrehledUveru), TypHodnoty, Rok, Obdobi)
+        ElseIf TypeOf ObjVykazu Is Inbox50.VykazTransferyPoskytnute Then
             'Výkaz poskytnutých transferů (Balíček 50)
-            OK = PTR_Naplnit_Balicek50(DirectCast(ObjVykazu, VykazTransferyPoskytnute), TypHodnoty, Rok, Obdobi)
-        ElseIf TypeOf ObjVykazu Is VykazVysvetleniSkutecnosti Then
-            OK = VVS_Naplnit_Balicek50(DirectCast(ObjVykazu, VykazVysvetleniSkutecnosti), TypHodnoty, Rok, Obdobi)
+            OK = PTR_Naplnit_Balicek50(DirectCast(ObjVykazu, Inbox50.VykazTransferyPoskytnute), TypHodnoty, Rok, Obdobi)
+        ElseIf TypeOf ObjVykazu Is Inbox50.VykazVysvetleniSkutecnosti Then
+            OK = VVS_Naplnit_Balicek50(DirectCast(ObjVykazu, Inbox50.VykazVysvetleniSkutecnosti), TypHodnoty, Rok, Obdobi)
             'Výkaz pohledávek a závazků (Balíček 52)
-        ElseIf TypeOf ObjVykazu Is VykazPKZ Then
+        ElseIf TypeOf ObjVykazu Is Inbox52.VykazPKZ Then
             ' The PKZ loader takes only the report; TypHodnoty, Rok and Obdobi are not passed
             ' on.
-            OK = PKZ_Vykaz_Naplnit(DirectCast(ObjVykazu, VykazPKZ))
+            OK = PKZ_Vykaz_Naplnit(DirectCast(ObjVykazu, Inbox52.VykazPKZ))
         Else
             ' Any report type not listed above is logged and fails the load.
             OK = NeimplemetovanyVykaz(ObjVykazu)

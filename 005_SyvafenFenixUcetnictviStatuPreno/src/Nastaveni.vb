@@ -49,10 +49,10 @@ Public Class Nastaveni
     Friend Shared Function DejParamGlobal(ByVal Klic As String, Optional ByVal DefValue As String = "") As String
       Dim Hodnota As String
       Dim SqlText As String = "SELECT hodnota_par FROM uc_param_ico WHERE nazev_par = ?"
-      Using Conn As New Data.OleDb.OleDbConnection(ConnectionKeeper.ConnString)
+      Using Conn As New OleDb.OleDbConnection(ConnectionKeeper.ConnString)
         Conn.Open()
-        Using Cmd As New Data.OleDb.OleDbCommand(SqlText, Conn)
-          Cmd.Parameters.Add(New Data.OleDb.OleDbParameter("nazev_par", Data.OleDb.OleDbType.VarChar)).Value = "USP_" & Klic
+        Using Cmd As New OleDb.OleDbCommand(SqlText, Conn)
+          Cmd.Parameters.Add(New OleDb.OleDbParameter("nazev_par", OleDb.OleDbType.VarChar)).Value = "USP_" & Klic
           Hodnota = Trim(Cmd.ExecuteScalar)
         End Using
         Conn.Close()
@@ -69,10 +69,10 @@ Public Class Nastaveni
     ''' </summary>
     Private Shared Sub DeleteParamGlobal(ByVal Klic As String)
       Dim SqlText As String = "DELETE FROM uc_param_ico WHERE nazev_par = ?"
-      Using Conn As New Data.OleDb.OleDbConnection(ConnectionKeeper.ConnString)
+      Using Conn As New OleDb.OleDbConnection(ConnectionKeeper.ConnString)
         Conn.Open()
-        Using Cmd As New Data.OleDb.OleDbCommand(SqlText, Conn)
-          Cmd.Parameters.Add(New Data.OleDb.OleDbParameter("nazev_par", Data.OleDb.OleDbType.VarChar)).Value = "USP_" & Klic
+        Using Cmd As New OleDb.OleDbCommand(SqlText, Conn)
+          Cmd.Parameters.Add(New OleDb.OleDbParameter("nazev_par", OleDb.OleDbType.VarChar)).Value = "USP_" & Klic
           Cmd.ExecuteNonQuery()
         End Using
         Conn.Close()
@@ -117,10 +117,10 @@ Public Class Nastaveni
       Klic = "USP_" & Klic
       Dim Update As Boolean
       Dim SqlText As String = "SELECT count(*) FROM uc_param_ico WHERE nazev_par=?"
-      Using Conn As New Data.OleDb.OleDbConnection(ConnectionKeeper.ConnString)
+      Using Conn As New OleDb.OleDbConnection(ConnectionKeeper.ConnString)
         Conn.Open()
-        Using Cmd As New Data.OleDb.OleDbCommand(SqlText, Conn)
-          Cmd.Parameters.Add(New Data.OleDb.OleDbParameter("nazev_par", Data.OleDb.OleDbType.VarChar)).Value = Klic
+        Using Cmd As New OleDb.OleDbCommand(SqlText, Conn)
+          Cmd.Parameters.Add(New OleDb.OleDbParameter("nazev_par", OleDb.OleDbType.VarChar)).Value = Klic
           ' OleDb binds "?" placeholders by position, not by name. The Add order below must match
           ' the placeholder order in each statement.
           Update = Cmd.ExecuteScalar > 0
@@ -131,19 +131,19 @@ Public Class Nastaveni
             Cmd.CommandText = "UPDATE uc_param_ico SET hodnota_par=? WHERE nazev_par=?"
             ' A space is appended to every stored value, and DejParamGlobal trims it off again.
             ' Leading and trailing spaces of a value are therefore not preserved.
-            Cmd.Parameters.Add(New Data.OleDb.OleDbParameter("hodnota_par", Data.OleDb.OleDbType.VarChar)).Value = Hodnota & " "
-            Cmd.Parameters.Add(New Data.OleDb.OleDbParameter("nazev_par", Data.OleDb.OleDbType.VarChar)).Value = Klic
+            Cmd.Parameters.Add(New OleDb.OleDbParameter("hodnota_par", OleDb.OleDbType.VarChar)).Value = Hodnota & " "
+            Cmd.Parameters.Add(New OleDb.OleDbParameter("nazev_par", OleDb.OleDbType.VarChar)).Value = Klic
           Else
             Dim RadekID As Integer = SpojeniDb.GetNextID("uc_param_ico", "id_par", Conn, Nothing)
             Cmd.CommandText = "INSERT INTO uc_param_ico (id_par,ico,rok_od,rok_do,nazev_par,hodnota_par)"
             Cmd.CommandText &= " VALUES(?, ?, ? , ?, ?, ?)"
-            Cmd.Parameters.Add(New Data.OleDb.OleDbParameter("id_par", Data.OleDb.OleDbType.Integer)).Value = RadekID
+            Cmd.Parameters.Add(New OleDb.OleDbParameter("id_par", OleDb.OleDbType.Integer)).Value = RadekID
             ' A new row is stored with ico 0 and a year range from the current year to 9999.
-            Cmd.Parameters.Add(New Data.OleDb.OleDbParameter("ico", Data.OleDb.OleDbType.Decimal)).Value = 0
-            Cmd.Parameters.Add(New Data.OleDb.OleDbParameter("rok_od", Data.OleDb.OleDbType.SmallInt)).Value = Now.Year.ToString
-            Cmd.Parameters.Add(New Data.OleDb.OleDbParameter("rok_do", Data.OleDb.OleDbType.SmallInt)).Value = "9999"
-            Cmd.Parameters.Add(New Data.OleDb.OleDbParameter("nazev_par", Data.OleDb.OleDbType.VarChar)).Value = Klic
-            Cmd.Parameters.Add(New Data.OleDb.OleDbParameter("hodnota_par", Data.OleDb.OleDbType.VarChar)).Value = Hodnota & " "
+            Cmd.Parameters.Add(New OleDb.OleDbParameter("ico", OleDb.OleDbType.Decimal)).Value = 0
+            Cmd.Parameters.Add(New OleDb.OleDbParameter("rok_od", OleDb.OleDbType.SmallInt)).Value = Now.Year.ToString
+            Cmd.Parameters.Add(New OleDb.OleDbParameter("rok_do", OleDb.OleDbType.SmallInt)).Value = "9999"
+            Cmd.Parameters.Add(New OleDb.OleDbParameter("nazev_par", OleDb.OleDbType.VarChar)).Value = Klic
+            Cmd.Parameters.Add(New OleDb.OleDbParameter("hodnota_par", OleDb.OleDbType.VarChar)).Value = Hodnota & " "
           End If
           Cmd.ExecuteNonQuery()
         End Using
@@ -410,6 +410,8 @@ Public Class Nastaveni
       Vykaz
       PRI
       JASU
+        ' The same values under the names the main program (058) uses.
+        Xml = Vykaz
     End Enum
     Public Shared Sub UlozLokalni(ByVal Klic As String, ByVal Hodnota As String)
       Registr.PisReg(My.Application.Info.AssemblyName, Klic, Hodnota, Microsoft.Win32.RegistryValueKind.String, "")
@@ -705,11 +707,11 @@ Public Class Nastaveni
               & " AND aplfun.kod_fun = ?"
 
       Dim JeAktivovano As Boolean = False
-      Using Conn As New Data.OleDb.OleDbConnection(ConnectionKeeper.ConnString)
+      Using Conn As New OleDb.OleDbConnection(ConnectionKeeper.ConnString)
         Conn.Open()
-        Using Cmd As New Data.OleDb.OleDbCommand(SqlText, Conn)
-          Cmd.Parameters.Add(New Data.OleDb.OleDbParameter("login_uziv", Data.OleDb.OleDbType.VarChar)).Value = FxUzivatel
-          Cmd.Parameters.Add(New Data.OleDb.OleDbParameter("kod_fun", Data.OleDb.OleDbType.SmallInt)).Value = KodFunkce
+        Using Cmd As New OleDb.OleDbCommand(SqlText, Conn)
+          Cmd.Parameters.Add(New OleDb.OleDbParameter("login_uziv", OleDb.OleDbType.VarChar)).Value = FxUzivatel
+          Cmd.Parameters.Add(New OleDb.OleDbParameter("kod_fun", OleDb.OleDbType.SmallInt)).Value = KodFunkce
           JeAktivovano = Cmd.ExecuteScalar > 0
         End Using
         Conn.Close()

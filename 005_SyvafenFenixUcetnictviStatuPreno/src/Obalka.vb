@@ -452,6 +452,14 @@ Public Class Obalka
         ChybaZpracovaniCsuis = 2
         ZPRACOVANAvCsuis = 1
         Nezjisteno = -1
+        ' The same values under the names the main program (058) uses. DataVygenerovana: the inbox reports the data generated.
+        NeplatnaXML = Nezjisteno
+        Ulozena = UlozenaDoSouboru
+        XmlVlozeno = Vytvorena
+        XM6Ulozeno = UlozenaVZasifrovanemSouboru
+        DataAkceptovana = ZPRACOVANAvCsuis
+        ZpracovanoSUchybami = ChybaZpracovaniCsuis
+        DataVygenerovana = 0
     End Enum
 
     ''' <summary>Pridani akce obalky</summary>

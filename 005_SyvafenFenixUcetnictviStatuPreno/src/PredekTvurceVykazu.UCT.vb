@@ -253,7 +253,7 @@ Partial Public Class TvurceVykazu
             TmpOznaceni = RadkySPoolozkami(i).Oznaceni
             ' Find returns Nothing when no indicator has this label. When several do, only the
             ' first is used.
-            UkazatelProm = Ukazatele.Find(Function(x) x.Oznaceni = TmpOznaceni)
+            UkazatelProm = Ukazatele.Find(Function(x) x.RadekText = TmpOznaceni)
 
             Xml.Radek(i) = New Csuis.Inbox36.PenezniPrijmyVydajeRadekType()
             Xml.Radek(i).PolozkaCislo = New Csuis.Inbox36.PolozkaVykazUcetniType()

@@ -52,6 +52,10 @@ Public Class PredekTvurceVykazu
         '''     Celá tvorba hromadné dávky je ukončena.
         ''' </summary>
         Zastavit = 3
+        ' The same values under the names the main program (058) uses.
+        JePripraven = Pokracovat
+        TvorbaPrerusena = Zastavit
+        Prerusen = Zastavit
     End Enum
 
 
@@ -478,26 +482,26 @@ Public Class PredekTvurceVykazu
         With CType(hlavicka, IVykazHlavicka)
             ' Round-tripping through "yyyy-MM-dd" drops the time of day, so a build time of 14:35
             ' is stored as midnight of the same day.
-            .DatumSestaveni = CDate((vykaz.CasSestaveni.ToString(PredekTvurceVykazu.DATUM_FORMAT_ISO)))
-            .DatumVykaz = CDate(vykaz.DejDatumVykazu.ToString(PredekTvurceVykazu.DATUM_FORMAT_ISO))
+            .DatumSestaveniValue = CDate((vykaz.CasSestaveni.ToString(PredekTvurceVykazu.DATUM_FORMAT_ISO)))
+            .DatumVykazValue = CDate(vykaz.DejDatumVykazu.ToString(PredekTvurceVykazu.DATUM_FORMAT_ISO))
             ' CDec accepts IDs beyond the Int32 range, and the format restores leading zeros. For
             ' example, 12345 becomes "00012345"; longer values are not cut.
-            .SubjektICO = Format(CDec(vykaz.Ico), PredekTvurceVykazu.ICO_FORMAT)
+            .SubjektICOValue = Format(CDec(vykaz.Ico), PredekTvurceVykazu.ICO_FORMAT)
 
             ' Only these two organisation types get a budget chapter; for every other type it is
             ' set to Nothing.
             If typOrganizace = UcetniJednotka.ETypOrg.PrispevkoveCentralni Or typOrganizace = UcetniJednotka.ETypOrg.OrganizacniSlozkaStatu Then
-                .Kapitola = UcetniJednotka.DejKapitoluStRozpoctu(CDec(vykaz.Ico), vykaz.Rok)
+                .KapitolaValue = UcetniJednotka.DejKapitoluStRozpoctu(CDec(vykaz.Ico), vykaz.Rok)
             Else
-                .Kapitola = Nothing
+                .KapitolaValue = Nothing
             End If
 
             ' The currency is always CZK here; EUR is never chosen.
-            .FinancniCastkaMena = PredekTvurceVykazu.EMenaKodVycet.CZK.ToString
+            .FinancniCastkaMenaValue = PredekTvurceVykazu.EMenaKodVycet.CZK.ToString
 
             ' Amounts are in units when the global setting says prices go into reports in crowns
             ' for that year, otherwise in thousands. Miliony is never chosen here.
-            .FinancniCastkaRad = IIf(Nastaveni.Globalni.CenyDoVykazuvKc(vykaz.Rok), PredekTvurceVykazu.EFinancniCastkaRad.Jednotky, PredekTvurceVykazu.EFinancniCastkaRad.Tisice)
+            .FinancniCastkaRadValue = IIf(Nastaveni.Globalni.CenyDoVykazuvKc(vykaz.Rok), PredekTvurceVykazu.EFinancniCastkaRad.Jednotky, PredekTvurceVykazu.EFinancniCastkaRad.Tisice)
 
         End With
 

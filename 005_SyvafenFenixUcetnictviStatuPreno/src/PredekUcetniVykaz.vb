@@ -49,25 +49,25 @@ Public MustInherit Class PredekUcetniVykaz
 
 #Region "Vlastnosti"
 
-    ReadOnly Property ID As Integer
+    ReadOnly Property ID As Integer Implements IUcetniVykazGridView.ID, IUcetniVykazPkzGridView.ID
         Get
             Return _ID
         End Get
     End Property
 
-    ReadOnly Property Rok As Short
+    ReadOnly Property Rok As Short Implements IUcetniVykazGridView.Rok
         Get
             Return _Rok
         End Get
     End Property
 
-    ReadOnly Property Obdobi As Short
+    ReadOnly Property Obdobi As Short Implements IUcetniVykazGridView.Obdobi
         Get
             Return _Obdobi
         End Get
     End Property
 
-    ReadOnly Property Ico As String
+    ReadOnly Property Ico As String Implements IUcetniVykazGridView.Ico, IUcetniVykazPkzGridView.Ico
         Get
             ' Val reads the leading digits as a number, which is then zero-padded to 8 digits.
             ' "12345" gives "00012345", and non-numeric or missing input gives "00000000".
@@ -81,7 +81,7 @@ Public MustInherit Class PredekUcetniVykaz
         End Get
     End Property
 
-    ReadOnly Property OznaceniTypu As String
+    ReadOnly Property OznaceniTypu As String Implements IUcetniVykazGridView.OznaceniTypu, IUcetniVykazPkzGridView.OznaceniTypu
         Get
             ' These two types have display labels that differ from their enum names. All other
             ' types show the enum name.
@@ -91,31 +91,31 @@ Public MustInherit Class PredekUcetniVykaz
         End Get
     End Property
 
-    ReadOnly Property LoginSestaveni As String
+    ReadOnly Property LoginSestaveni As String Implements IUcetniVykazGridView.LoginSestaveni
         Get
             Return _LoginSestaveni
         End Get
     End Property
 
-    ReadOnly Property CasSestaveni As DateTime
+    ReadOnly Property CasSestaveni As DateTime Implements IUcetniVykazGridView.CasSestaveni
         Get
             Return _CasSestaveni
         End Get
     End Property
 
-    ReadOnly Property LoginVytvoreni As String
+    ReadOnly Property LoginVytvoreni As String Implements IUcetniVykazPkzGridView.LoginVytvoreni
         Get
             Return _LoginVytvoreni
         End Get
     End Property
 
-    ReadOnly Property TerminZaslani As DateTime?
+    ReadOnly Property TerminZaslani As DateTime? Implements IUcetniVykazPkzGridView.TerminZaslani
         Get
             Return _TerminZaslani
         End Get
     End Property
 
-    ReadOnly Property OkamzikVytvoreni As DateTime?
+    ReadOnly Property OkamzikVytvoreni As DateTime? Implements IUcetniVykazPkzGridView.OkamzikVytvoreni
         Get
             Return _OkamzikVytvoreni
         End Get
@@ -138,13 +138,13 @@ Public MustInherit Class PredekUcetniVykaz
         End Get
     End Property
 
-    ReadOnly Property DatumVykazu As DateTime?
+    ReadOnly Property DatumVykazu As DateTime? Implements IUcetniVykazPkzGridView.DatumVykazu
         Get
             Return _DatumVykazu
         End Get
     End Property
 
-    ReadOnly Property PosledniAkce As AkceVykazu
+    ReadOnly Property PosledniAkce As AkceVykazu Implements IUcetniVykazGridView.PosledniAkce, IUcetniVykazPkzGridView.PosledniAkce
         Get
             ' The last action is loaded lazily like the action list and is not refreshed once
             ' set.
@@ -155,7 +155,7 @@ Public MustInherit Class PredekUcetniVykaz
         End Get
     End Property
 
-    ReadOnly Property OsobaKontaktni As Csuis.Vykazy.OsobaKontaktni
+    ReadOnly Property OsobaKontaktni As Csuis.Vykazy.OsobaKontaktni Implements IUcetniVykazGridView.OsobaKontaktni, IUcetniVykazPkzGridView.OsobaKontaktni
         Get
             Return _OsobaKontaktni
         End Get

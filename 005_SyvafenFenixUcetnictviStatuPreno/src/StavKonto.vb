@@ -1,3 +1,4 @@
+Namespace Kontace
 ''' <summary>
 ''' One row of an account balance summary, read-only after construction. Values that the chosen
 ''' query step does not select are passed in as 0.
@@ -114,3 +115,4 @@ Public Class StavKonto
     End Property
 
 End Class
+End Namespace

@@ -2,6 +2,7 @@ Imports System.ComponentModel
 Imports System.Data.OleDb
 Imports Syvafen.Fenix.SpolecneKlient
 
+Namespace Kontace
 ''' <summary>
 ''' A BindingList with sorting, so grid columns bound to it can be clicked to sort.
 ''' </summary>
@@ -164,3 +165,4 @@ Public Class StavKontoList
     End Function
 
 End Class
+End Namespace

@@ -210,10 +210,10 @@ Public Class TvurceOperativnihoZaznamu
 
 					With .VykazRadek(i)
 						If .ObratDAL Is Nothing Then .ObratDAL = New Inbox54.FinancniCastkaType
-						DirectCast(.ObratDAL, Inbox54.CenaType).Value = UkBan.ObratDal
+						.ObratDAL.Value = UkBan.ObratDal
 
 						If .ObratMD Is Nothing Then .ObratMD = New Inbox54.FinancniCastkaType
-						DirectCast(.ObratMD, Inbox54.CenaType).Value = UkBan.ObratMD
+						.ObratMD.Value = UkBan.ObratMD
 
 						Dim BankUcet As New Inbox54.BankaUcetStructure
 						Dim UCis As New Inbox54.UcetCisloType
@@ -237,16 +237,16 @@ Public Class TvurceOperativnihoZaznamu
 						If .UcetSynteticky Is Nothing Then .UcetSynteticky = New Inbox54.UcetSyntetickyCisloType
 						DirectCast(.UcetSynteticky, Inbox54.IdentifikatorType).Value = UkBan.SU
 						If .ZustatekKonecny Is Nothing Then .ZustatekKonecny = New Inbox54.FinancniCastkaType
-						DirectCast(.ZustatekKonecny, Inbox54.CenaType).Value = UkBan.KonecnyStav
+						.ZustatekKonecny.Value = UkBan.KonecnyStav
 						If .ZustatekPocatecni Is Nothing Then .ZustatekPocatecni = New Inbox54.FinancniCastkaType
-						DirectCast(.ZustatekPocatecni, Inbox54.CenaType).Value = UkBan.PocatecniStav
+						.ZustatekPocatecni.Value = UkBan.PocatecniStav
 						' Foreign-currency fields are filled only for a nonzero balance, negative
 						' included. Otherwise both are cleared so the elements are left out.
 						If Math.Abs(UkBan.KonecnyStavCiziMena) > 0 Then
 							If .ZustatekKonecnyCiziMena Is Nothing Then .ZustatekKonecnyCiziMena = New Inbox54.FinancniCastkaType
-							DirectCast(.ZustatekKonecnyCiziMena, Inbox54.CenaType).Value = UkBan.KonecnyStavCiziMena
+							.ZustatekKonecnyCiziMena.Value = UkBan.KonecnyStavCiziMena
 							If .Mena Is Nothing Then .Mena = New Inbox54.MenaKodVycetType
-							DirectCast(.Mena, Inbox54.TextType).Value = UkBan.MenaKod
+							.Mena.Value = UkBan.MenaKod
 						Else
 							.ZustatekKonecnyCiziMena = Nothing
 							.Mena = Nothing
@@ -286,20 +286,20 @@ Public Class TvurceOperativnihoZaznamu
 						DirectCast(.UcetSynteticky, Inbox54.IdentifikatorType).Value = UkazMaj.SU
 
 						If .OceneniHodnotaRealna Is Nothing Then .OceneniHodnotaRealna = New Inbox54.FinancniCastkaKladnaType
-						DirectCast(.OceneniHodnotaRealna, Inbox54.CenaType).Value = UkazMaj.CastkaKc
+						.OceneniHodnotaRealna.Value = UkazMaj.CastkaKc
 
 						If Math.Abs(UkazMaj.CastkaMena) > 0 Then
 							If .Mena Is Nothing Then .Mena = New Inbox54.MenaKodVycetType
-							DirectCast(.Mena, Inbox54.TextType).Value = UkazMaj.MenaKod
+							.Mena.Value = UkazMaj.MenaKod
 							If .OceneniMenaCizi Is Nothing Then .OceneniMenaCizi = New Inbox54.FinancniCastkaKladnaType
-							DirectCast(.OceneniMenaCizi, Inbox54.CenaType).Value = UkazMaj.CastkaMena
+							.OceneniMenaCizi.Value = UkazMaj.CastkaMena
 						Else
 							.Mena = Nothing
 							.OceneniMenaCizi = Nothing
 						End If
 
 						If .Poznamka Is Nothing Then .Poznamka = New Inbox54.ZaznamFinancniText60Type
-						DirectCast(.Poznamka, Inbox54.TextType).Value = UkazMaj.PopisText
+						.Poznamka.Value = UkazMaj.PopisText
 
 						' Each row needs its own instance. Reusing one would give every row the
 						' last row's date.

@@ -32,18 +32,18 @@ Partial Public Class TvurceVykazu
                     .PolozkaCislo = New nsV38Prv.PolozkaVykazUcetniType()
                     ' The property is typed as the derived type but Value is set through its
                     ' base type, so the new object must be created as the derived type first.
-                    DirectCast(.PolozkaCislo, nsV38Prv.IdentifikatorType).Value = GetNoEmptyString(radek.Oznaceni)
+                    .PolozkaCislo.Value = GetNoEmptyString(radek.Oznaceni)
                     .ObdobiBezneBrutto = New nsV38Prv.FinancniCastkaType()
                     ' Column numbers give the meaning of each amount: 1 current gross, 2
                     ' correction, 3 current net, 4 previous period. The same row and part are
                     ' read four times.
-                    DirectCast(.ObdobiBezneBrutto, nsV38Prv.CenaType).Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 1, 0, "", "", "")
+                    .ObdobiBezneBrutto.Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 1, 0, "", "", "")
                     .ObdobiBezneKorekce = New nsV38Prv.FinancniCastkaType()
-                    DirectCast(.ObdobiBezneKorekce, nsV38Prv.CenaType).Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 2, 0, "", "", "")
+                    .ObdobiBezneKorekce.Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 2, 0, "", "", "")
                     .ObdobiBezneNetto = New nsV38Prv.FinancniCastkaType()
-                    DirectCast(.ObdobiBezneNetto, nsV38Prv.CenaType).Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 3, 0, "", "", "")
+                    .ObdobiBezneNetto.Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 3, 0, "", "", "")
                     .ObdobiMinule = New nsV38Prv.FinancniCastkaType()
-                    DirectCast(.ObdobiMinule, nsV38Prv.CenaType).Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 4, 0, "", "", "")
+                    .ObdobiMinule.Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 4, 0, "", "", "")
                 End With
                 index += 1
             Next
@@ -93,9 +93,9 @@ Partial Public Class TvurceVykazu
                     .ObdobiBezne = New nsV39Prv.FinancniCastkaType()
                     ' In this layout column 1 is the current period and column 2 the previous
                     ' one. These numbers are not the same as in the four-column layouts.
-                    DirectCast(.ObdobiBezne, nsV39Prv.CenaType).Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 1, 0, "", "", "")
+                    .ObdobiBezne.Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 1, 0, "", "", "")
                     .ObdobiMinule = New nsV39Prv.FinancniCastkaType()
-                    DirectCast(.ObdobiMinule, nsV39Prv.CenaType).Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 2, 0, "", "", "")
+                    .ObdobiMinule.Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 2, 0, "", "", "")
                 End With
                 index += 1
             Next
@@ -118,7 +118,7 @@ Partial Public Class TvurceVykazu
             polozka.Hodnota = New nsV39Prv.HodnotaType()
             ' The statement year is passed in, because the amount from HodnotaVTisNeboKc
             ' depends on it.
-            DirectCast(polozka.Hodnota, nsV39Prv.CenaType).Value = seznamPriloh(0).HodnotaVTisNeboKc(Vykaz.Rok)
+            polozka.Hodnota.Value = seznamPriloh(0).HodnotaVTisNeboKc(Vykaz.Rok)
             vysledek = polozka
         Else
             vysledek = Nothing
@@ -134,7 +134,7 @@ Partial Public Class TvurceVykazu
             Dim polozka As New nsV39Prv.PolozkaDHodnotaType With {.Hodnota = New nsV39Prv.HodnotaType()}
             ' Only the amount of the first attachment is sent; any text it has is not used
             ' here.
-            DirectCast(polozka.Hodnota, nsV39Prv.CenaType).Value = seznamPriloh(0).HodnotaVTisNeboKc(Vykaz.Rok)
+            polozka.Hodnota.Value = seznamPriloh(0).HodnotaVTisNeboKc(Vykaz.Rok)
             vysledek = polozka
         Else
             vysledek = Nothing
@@ -166,7 +166,7 @@ Partial Public Class TvurceVykazu
                 ' The amount is read by index while the other fields use the loop variable.
                 ' Both point to the same attachment because the index moves in step with the
                 ' For Each over the same list.
-                DirectCast(pole(index).Castka, nsV39Prv.CenaType).Value = seznamPriloh(index).HodnotaVTisNeboKc(Vykaz.Rok)
+                pole(index).Castka.Value = seznamPriloh(index).HodnotaVTisNeboKc(Vykaz.Rok)
                 index += 1S
             Next
             vysledek = pole
@@ -206,7 +206,7 @@ Partial Public Class TvurceVykazu
                         .ObdobiBezne = New nsV39Prv.FinancniCastkaType()
                         ' Each item in this layout carries only the current period, read from
                         ' column 1 of its own part, not from KodCastiVykazuOd.
-                        DirectCast(.ObdobiBezne, nsV39Prv.CenaType).Value = Vykaz.DejHodnotuVykazu(kodCasti, radek.Radek, 1, 0, "", "", "")
+                        .ObdobiBezne.Value = Vykaz.DejHodnotuVykazu(kodCasti, radek.Radek, 1, 0, "", "", "")
                     End With
                     index += 1
                 Next
@@ -237,13 +237,13 @@ Partial Public Class TvurceVykazu
                     .ObdobiBezneBrutto = New nsV39Prv.FinancniCastkaType()
                     ' Same column layout as the Inbox38 version: 1 gross, 2 correction, 3 net,
                     ' 4 previous period.
-                    DirectCast(.ObdobiBezneBrutto, nsV39Prv.CenaType).Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 1, 0, "", "", "")
+                    .ObdobiBezneBrutto.Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 1, 0, "", "", "")
                     .ObdobiBezneKorekce = New nsV39Prv.FinancniCastkaType()
-                    DirectCast(.ObdobiBezneKorekce, nsV39Prv.CenaType).Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 2, 0, "", "", "")
+                    .ObdobiBezneKorekce.Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 2, 0, "", "", "")
                     .ObdobiBezneNetto = New nsV39Prv.FinancniCastkaType()
-                    DirectCast(.ObdobiBezneNetto, nsV39Prv.CenaType).Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 3, 0, "", "", "")
+                    .ObdobiBezneNetto.Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 3, 0, "", "", "")
                     .ObdobiMinule = New nsV39Prv.FinancniCastkaType()
-                    DirectCast(.ObdobiMinule, nsV39Prv.CenaType).Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 4, 0, "", "", "")
+                    .ObdobiMinule.Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 4, 0, "", "", "")
                 End With
                 index += 1
             Next
@@ -271,13 +271,13 @@ Partial Public Class TvurceVykazu
                     .ObdobiBezneBrutto = New nsV39Prv.FinancniCastkaType()
                     ' This builds the same row structure as UcetniZaverkaPrilohaRadek, but as
                     ' the separate Radek1 type of this format.
-                    DirectCast(.ObdobiBezneBrutto, nsV39Prv.CenaType).Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 1, 0, "", "", "")
+                    .ObdobiBezneBrutto.Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 1, 0, "", "", "")
                     .ObdobiBezneKorekce = New nsV39Prv.FinancniCastkaType()
-                    DirectCast(.ObdobiBezneKorekce, nsV39Prv.CenaType).Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 2, 0, "", "", "")
+                    .ObdobiBezneKorekce.Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 2, 0, "", "", "")
                     .ObdobiBezneNetto = New nsV39Prv.FinancniCastkaType()
-                    DirectCast(.ObdobiBezneNetto, nsV39Prv.CenaType).Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 3, 0, "", "", "")
+                    .ObdobiBezneNetto.Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 3, 0, "", "", "")
                     .ObdobiMinule = New nsV39Prv.FinancniCastkaType()
-                    DirectCast(.ObdobiMinule, nsV39Prv.CenaType).Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 4, 0, "", "", "")
+                    .ObdobiMinule.Value = Vykaz.DejHodnotuVykazu(KodCastiVykazu, radek.Radek, 4, 0, "", "", "")
                 End With
                 index += 1
             Next

@@ -300,7 +300,7 @@ Partial Public Class TvurceVykazu
             PolozkaTextTyp.Hodnota = New Inbox38.HodnotaType
             ' The value is converted according to the statement year, so the same amount can
             ' come out in thousands or in crowns depending on Vykaz.Rok.
-            DirectCast(PolozkaTextTyp.Hodnota, Inbox38.CenaType).Value = seznam(0).HodnotaVTisNeboKc(Vykaz.Rok)
+            PolozkaTextTyp.Hodnota.Value = seznam(0).HodnotaVTisNeboKc(Vykaz.Rok)
             Return PolozkaTextTyp
 
         Else
@@ -316,7 +316,7 @@ Partial Public Class TvurceVykazu
 
             Dim PolozkaDHodnotyTyp = New Inbox38.PolozkaDHodnotaType
             PolozkaDHodnotyTyp.Hodnota = New Inbox38.HodnotaType
-            DirectCast(PolozkaDHodnotyTyp.Hodnota, Inbox38.CenaType).Value = seznam(0).HodnotaVTisNeboKc(Vykaz.Rok)
+            PolozkaDHodnotyTyp.Hodnota.Value = seznam(0).HodnotaVTisNeboKc(Vykaz.Rok)
             Return PolozkaDHodnotyTyp
 
         Else
@@ -342,11 +342,11 @@ Partial Public Class TvurceVykazu
                 PolozkaTyp(Pos).Komentar = New Inbox38.DokumentObsahType
                 DirectCast(PolozkaTyp(Pos).Komentar, Inbox38.TextType).Value = GetNoEmptyString(item.TextPrilohy)
                 PolozkaTyp(Pos).PolozkaSouvisejici = New Inbox38.PolozkaVykazUcetniType
-                DirectCast(PolozkaTyp(Pos).PolozkaSouvisejici, Inbox38.IdentifikatorType).Value = GetNoEmptyString(item.OznaceniUkazatele)
+                PolozkaTyp(Pos).PolozkaSouvisejici.Value = GetNoEmptyString(item.OznaceniUkazatele)
                 PolozkaTyp(Pos).Castka = New Inbox38.FinancniCastkaType
                 ' Pos advances together with the For Each loop, so seznamEd(Pos) is the
                 ' current item.
-                DirectCast(PolozkaTyp(Pos).Castka, Inbox38.CenaType).Value = seznamEd(Pos).HodnotaVTisNeboKc(Vykaz.Rok)
+                PolozkaTyp(Pos).Castka.Value = seznamEd(Pos).HodnotaVTisNeboKc(Vykaz.Rok)
 
                 Pos = Pos + 1
             Next

@@ -289,6 +289,13 @@ Partial Public Class TvurceVykazu
         Cast4 = 4
         Cast5 = 5
         Cast6 = 6
+        ' The same values under the names the main program (058) uses.
+        A = Cast1
+        B = Cast2
+        C = Cast3
+        D = Cast4
+        E = Cast5
+        F = Cast6
     End Enum
 
     Public Enum EVykazPap As Integer
@@ -305,6 +312,15 @@ Partial Public Class TvurceVykazu
         CastXV = 15
         CastXVI = 16
         CastXVII = 17
+        ' The same values under the names the main program (058) uses.
+        Pap = Souhrn
+        A1 = CastX
+        A2 = CastXI
+        A3 = CastXII
+        A4 = CastXIII
+        A5 = CastXIV
+        A6 = CastXV
+        A7 = CastXVI
     End Enum
 #End Region
 

@@ -79,6 +79,22 @@ Public Class TvurceXML
 		GxmlObalka
 		Risre
 		RisreSigned
+		' Names under which the RISRE part (049) asks for the same forms: its envelopes, the envelope
+		' to sign with only the messaging namespaces, and plain documents.
+		XmlNajetiso = Risre
+		Standard = Risre
+		BezEmptyNamespace = Risre
+		BezXmlns = RisreSigned
+		XmlJenDocument = Jiny
+		AsObject = Jiny
+		jako_dokument = Jiny
+	    ' The same values under the names the main program (058) uses.
+	    Plugin = Envelope
+	    XML = Jiny
+	    DoStringuInclXmlDeclarationEncoding1250 = GxmlObalka
+	    TestZakladni = GxmlObalka
+	    Novy = GxmlObalka
+	    Iluze = GxmlObalka
 	End Enum
 
 #End Region

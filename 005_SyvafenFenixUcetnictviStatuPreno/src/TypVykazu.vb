@@ -17,6 +17,12 @@ Public Class TypVykazu
         Vše = 0
         Výkaz = 1
         OperativníZáznam = 2
+        ' The same kinds under the names the main program (058) asks by.
+        Vse = Vše
+        Vsechny = Vše
+        Ucetni = Výkaz
+        vzUcetni = Výkaz
+        OperativniZaznam = OperativníZáznam
     End Enum
 
     ''' <summary>
@@ -139,6 +145,44 @@ Public Class TypVykazu
         PKZ_Z = 810
         ''' <summary>81-Výkaz pro souhrnné kontroly vazeb při schodku(<item>PKZ_V</item>)</summary>
         PKZ_V = 811
+        ' The same types under the numbered names that the main program uses.
+        V091 = UCT
+        V092 = FAP
+        V093 = FAV
+        V097 = R67
+        Vyk81 = PKZ
+        ' Types of other versions that the code tests for; uc_typ_vykazu holds none of them here.
+        LIKPAP = -1
+        NEF_PKR7 = -2
+        NEF_PKR8 = -3
+        PAPRMF9 = -4
+        PAPRMF9_PU = -5
+        PAPRMF9_TU = -6
+        PAPRMF9_JU = -7
+        PAPRMF17 = -8
+        FIN2_M_2026 = -9
+        NKUM = -10
+        CAP_PO = -11
+        BV_PO = -12
+        CAPaBV_PO = -13
+        CFIN080 = -14
+        CFIN101 = -15
+        CFIN102 = -16
+        CFIN103 = -17
+        CFIN104 = -18
+        CFIN105 = -19
+        CFIN106 = -20
+        IFIN401 = -21
+        IFIN402 = -22
+        KonsSkup1_17_18 = -23
+        KonsSkup1_23 = -24
+        KonsSkup1_24 = -25
+        KonsSkup1_25 = -26
+        KonsSkup1_30St = -27
+        KonsSkup1_30SoS = -28
+        KonsSkup1_30SoM = -29
+        KonsSkup2_18 = -30
+        Vyk24 = -31
     End Enum
 
     ''' <summary>

@@ -6,6 +6,7 @@ Imports Syvafen.Fenix.SpolecneKlient
 ''' connection to majitel, uc_majitel or uc_c_partneri_kon.
 ''' </summary>
 Public Class UcetniJednotka
+    Implements IUcetniJednotka
 
     Public Enum ETypOrg
         UzemniSamospravnyCelek
@@ -14,6 +15,13 @@ Public Class UcetniJednotka
         PrispevkoveCentralni
         HospodarskaOrganizace
         NeziskovaOrganizace
+        ' Filter values and organisation kinds the main program (058) selects by; Vse means any kind.
+        Vse = -1
+        RIS = 6
+        CastObce = 7
+        WSP = 8
+        Obec = 9
+        SOUPCE = 10
     End Enum
 
     Private _ICO As String
@@ -51,7 +59,7 @@ Public Class UcetniJednotka
         End Get
     End Property
 
-    Public ReadOnly Property Nazev() As String
+    Public ReadOnly Property Nazev() As String Implements IUcetniJednotka.Nazev
         Get
             Return Trim(_Nazev)
         End Get

@@ -17,6 +17,9 @@ Public Class UcetniVykaz
   Public Enum EHodnotaUkazatele
     vTisicich = 0
     vKorunach = 1
+    ' Names the loaders of the attachment (NahravacVykazu) test for the value kept in thousands.
+    HodnotaVUJ = vTisicich
+    ObdobiPredchozi_B = vTisicich
   End Enum
 
   ''' <summary>
@@ -412,7 +415,7 @@ Public Class UcetniVykaz
   ''' <remarks>Výkaz musí být již vložen (načten)</remarks>
   Public Sub ZapisJinouHodnotuVykazu(ByVal HodnotaJina As String, _
                                 ByVal CastVykazu As Int16, ByVal Radek As Integer, ByVal Sloupec As Int16, _
-                                ByVal TypHodnoty As EHodnotaUkazatele, ByVal TypHodnotyJine As ETypJineHodnoty, _
+                                ByVal TypHodnoty As EHodnotaUkazatele, Optional ByVal TypHodnotyJine As ETypJineHodnoty = ETypJineHodnoty.JinyText, _
                                 Optional ByVal Doplnek2 As String = "", _
                                 Optional ByVal Partner1 As String = " ", Optional ByVal Partner2 As String = " ", _
                                 Optional ByVal RadekDoplnek As Integer = 0
@@ -871,7 +874,7 @@ Public Class UcetniVykaz
             If Doplnek Then
               seznamRadkuPartner.Add(New RadekPartner(dr.Item("radek"), dr.Item("partner1").ToString, dr.Item("partner2").ToString, CType(dr.Item("radek_doplnek"), Integer), dr.Item("radek_doplnek2").ToString))
             Else
-              seznamRadkuPartner.Add(New RadekPartner(dr.Item("radek"), dr.Item("partner1").ToString, dr.Item("partner2").ToString, CType(dr.Item("radek_doplnek"), Short), dr.Item("radek_doplnek2").ToString))
+              seznamRadkuPartner.Add(New RadekPartner(CInt(dr.Item("radek")), dr.Item("partner1").ToString, dr.Item("partner2").ToString, CType(dr.Item("radek_doplnek"), Short), dr.Item("radek_doplnek2").ToString))
             End If
 
           Loop

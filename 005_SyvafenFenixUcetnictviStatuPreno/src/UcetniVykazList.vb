@@ -203,7 +203,7 @@ Public Class UcetniVykazList
                                                     , .Item(5), .Item(6).ToString, .Item(7), IIf(.Item(8) Is DBNull.Value, "", .Item(8)).ToString _
                                                     , IIf(.Item(9) Is DBNull.Value, "", .Item(9)).ToString, IIf(.Item(10) Is DBNull.Value, "", .Item(10)).ToString)
 
-                            Dim pakce As TypAkce = vykaz.PosledniAkce
+                            Dim pakce As AkceVykazu = vykaz.PosledniAkce
                             result.Add(vykaz)
                         Loop
                     End With

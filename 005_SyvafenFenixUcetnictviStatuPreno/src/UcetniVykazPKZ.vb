@@ -49,7 +49,7 @@ Public Class UcetniVykazPKZ
                     & "k.jmeno, k.email, k.telefon" _
                     & " FROM uc_vykaz_pkz h LEFT JOIN uc_vykaz_pkz_kontakt k ON h.id_vykaz = k.id_vykaz WHERE h.id_vykaz=?"
 
-        Using con As New Data.OleDb.OleDbConnection(ConnectionKeeper.ConnString)
+        Using con As New OleDb.OleDbConnection(ConnectionKeeper.ConnString)
             con.Open()
             Using cmdGetXml As New OleDbCommand() 'vytvoření nového příkazu
                 cmdGetXml.Connection = con
@@ -174,7 +174,7 @@ Public Class UcetniVykazPKZ
         ' There is no ORDER BY, so actions come in whatever order the database returns them.
         Query += " FROM  uc_vykaz_pkz_akce  WHERE id_vykaz=?"
 
-        Using con As New Data.OleDb.OleDbConnection(ConnectionKeeper.ConnString)
+        Using con As New OleDb.OleDbConnection(ConnectionKeeper.ConnString)
             con.Open()
             Using cmdAkce As OleDbCommand = New OleDbCommand()
                 cmdAkce.Connection = con
@@ -204,7 +204,7 @@ Public Class UcetniVykazPKZ
         ' OleDb placeholders are positional, so the report id is bound twice, once for each ?.
         Query += " WHERE id_vykaz=? AND okamzik_akce=(SELECT MAX(okamzik_akce) FROM uc_vykaz_pkz_akce WHERE id_vykaz=?)"
 
-        Using con As New Data.OleDb.OleDbConnection(ConnectionKeeper.ConnString)
+        Using con As New OleDb.OleDbConnection(ConnectionKeeper.ConnString)
             con.Open()
             Using cmdAkce As OleDbCommand = New OleDbCommand()
                 cmdAkce.Connection = con
@@ -351,7 +351,7 @@ Public Class UcetniVykazPKZ
         Dim Query As String = "DELETE uc_vykaz_pkz_akce WHERE id_vykaz=? AND typ_akce=?"
         'Protože v historii akcí nemá smysl vést mnoho stejných záznamů (o konkrétní akci nás zajímá jen čas a jednou akci jsme udělali, anebo ne), tak se tady před zápisem akce nejprve udělá delete.
         If CasAkce = Nothing Then CasAkce = Now
-        Using con As New Data.OleDb.OleDbConnection(ConnectionKeeper.ConnString)
+        Using con As New OleDb.OleDbConnection(ConnectionKeeper.ConnString)
             con.Open()
             Using cmdAkce As OleDbCommand = New OleDbCommand(Query, con)
                 With cmdAkce.Parameters
@@ -388,7 +388,7 @@ Public Class UcetniVykazPKZ
         ' radek_identifikace is sorted as text, so "10" comes before "2".
         Query += " ORDER BY radek_identifikace"
 
-        Using con As New Data.OleDb.OleDbConnection(ConnectionKeeper.ConnString)
+        Using con As New OleDb.OleDbConnection(ConnectionKeeper.ConnString)
             con.Open()
             Using cmdRadky As OleDbCommand = New OleDbCommand(Query, con)
                 cmdRadky.Parameters.Add(New OleDbParameter("id_vykaz", OleDbType.Integer)).Value = ID

@@ -78,7 +78,7 @@ Public Class UcetniVykazPkzList
 
         ' The action code is concatenated from an enum, so the only positional parameters are
         ' those from DejZastupceIn.
-        sSQL &= " WHERE typ_akce = " & TypVykazu.EAkceVykazu.ZmenaPriznaku
+        sSQL &= " WHERE typ_akce = " & AkceVykazu.EAkceVykazu.ZmenaPriznaku
         If Len(SeznamTypuVykazu) > 0 Then
             ' typ_pkz stores 0 for PKZ_Z and 1 for PKZ_V, matching the Select Case below. The list
             ' is translated to those codes before parsing.

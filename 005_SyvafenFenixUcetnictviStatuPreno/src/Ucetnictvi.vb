@@ -119,7 +119,7 @@ Public Class UkazatelVykazu
     Public Function HodnotaUkazateleVTisNeboKc2(ByVal Rok As Short) As Decimal
         ' The choice between crowns and thousands depends only on Globalni.CenyDoVykazuvKc for
         ' the given year.
-        Return CDec(IIf(Globalni.CenyDoVykazuvKc(Rok), _HodnotaKc, _HodnotaTis))
+        Return CDec(IIf(Nastaveni.Globalni.CenyDoVykazuvKc(Rok), _HodnotaKc, _HodnotaTis))
     End Function
 
     Public Function GetPolozkaCislo() As String

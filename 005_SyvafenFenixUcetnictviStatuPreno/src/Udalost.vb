@@ -32,6 +32,19 @@ Public Class Udalost
         NacteniInboxu = 7
         VystupJasu = 8
         Risre = 9
+        ' Names under which the RISRE part (049) writes its events.
+        éRISRE = Risre
+        Změna_stavu_objektu = Risre
+        Ostatní = Risre
+        ' The same values under the names the main program (058) uses. Informace and Varovani: general notices and warnings.
+        UloženXML = UlozeniXML
+        Podrobna = UlozeniXML
+        VytvoreniXml = SestaveniXML
+        SestavitPkz = SestaveniXML
+        Importovaná_obalka_Inbox = NacteniInboxu
+        UkladaniDavekXmlRezervace = Risre
+        Informace = 10
+        Varovani = 11
     End Enum
 #End Region 'Definice enumu, record
 

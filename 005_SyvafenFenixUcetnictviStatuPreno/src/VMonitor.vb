@@ -32,6 +32,14 @@ Public Class VMonitor
         Seznam_přiřazených_ÚJ = 5
         Přehled_křížových_kontrol_PAP = 6
         Detail_křížové_kontroly_PAP = 7
+        ' The same values under the names the main program (058) uses.
+        StavZpracovaniVykazu = Přehled_zpracování_vykazů
+        SeznamVykazu = Seznam_doručených_výkazů
+        DetailStavuZpracZpravy = Aktuální_stav_vybraného_výkazu
+        SeznamZO = Seznam_registrovaných_ZO
+        SeznamPrirazenychUJ = Seznam_přiřazených_ÚJ
+        PrehledKontroly = Přehled_křížových_kontrol_PAP
+        DetailKontroly = Detail_křížové_kontroly_PAP
     End Enum
 
 

@@ -10,6 +10,13 @@ Public Class ZodpovednaOsoba
         Neaktivni
         AktivniLokalni
         AktivniUlozenyVDatabazi
+        ' The same values under the names the main program (058) uses. HeslaAIdentifikatoryDb: sign-in by the name and password stored in the database.
+        CertifikatLokalni = AktivniLokalni
+        JineZarizeni = AktivniLokalni
+        CertifikatDb = AktivniUlozenyVDatabazi
+        JeUlozen = AktivniUlozenyVDatabazi
+        StejnyJakoUDivize = Neaktivni
+        HeslaAIdentifikatoryDb = 3
     End Enum
 
     Private _Id As Int32 '(interni cislo)
@@ -327,7 +334,7 @@ Public Class ZodpovednaOsoba
                             ZO._Telefon = .Item(4)
                             ZO._Mobil = .Item(5)
                             ZO._Funkce = .Item(6)
-                            ZO._UzivatelFx = New UzivatelFenix(.Item(7), "")
+                            ZO._UzivatelFx = New UzivatelFenix(DbVal.ToInt(.Item(7)), "")
                             ZO._Nahradni = .Item(8)
                             ZO._Neaktivni = .Item(9)
                             ' Only login_risre goes through DbNaString; the other columns are
@@ -565,14 +572,14 @@ Public Class ZodpovednaOsoba
                 End If
 
                 'musim doplnit filtr na ICO ze soupistky uzivatele
-                If SeznamLicencovanychIcoZaUCV IsNot Nothing Then
+                If UcetniJednotkaList.SeznamLicencovanychIcoZaUCV IsNot Nothing Then
                     Sql = Sql & " AND m.ico IN("
                     ' For n licensed IČO this adds n placeholders. The final ", " is then cut,
                     ' e.g. 2 items give "IN(?, ?)".
-                    For i As Int32 = 0 To SeznamLicencovanychIcoZaUCV.Length - 1
+                    For i As Int32 = 0 To UcetniJednotkaList.SeznamLicencovanychIcoZaUCV.Length - 1
                         Sql = Sql & "?, "
                         'Pozor nutná ještě konverze Val, protože Int32 nestačí
-                        Prikaz.Parameters.Add(New OleDbParameter("majitel_ico_" & i.ToString, OleDbType.Decimal)).Value = CDec(Val(SeznamLicencovanychIcoZaUCV(i)))
+                        Prikaz.Parameters.Add(New OleDbParameter("majitel_ico_" & i.ToString, OleDbType.Decimal)).Value = CDec(Val(UcetniJednotkaList.SeznamLicencovanychIcoZaUCV(i)))
                     Next
 
                     Sql = Left(Sql, (Sql.Length() - 2)) & ")"
@@ -612,12 +619,12 @@ Public Class ZodpovednaOsoba
                 Prikaz.Parameters.Add(New OleDbParameter("id_zodpovedna_osoba", OleDbType.Integer)).Value = Id
 
                 'musim doplnit filtr na ICO ze soupistky uzivatele
-                If SeznamLicencovanychIcoZaUCV IsNot Nothing Then
+                If UcetniJednotkaList.SeznamLicencovanychIcoZaUCV IsNot Nothing Then
                     Sql = Sql & " AND m.ico IN("
-                    For i As Int32 = 0 To SeznamLicencovanychIcoZaUCV.Length - 1
+                    For i As Int32 = 0 To UcetniJednotkaList.SeznamLicencovanychIcoZaUCV.Length - 1
                         Sql = Sql & "?, "
                         'Pozor nutná ještě konverze Val, protože Int32 nestačí
-                        Prikaz.Parameters.Add(New OleDbParameter("majitel_ico_" & i.ToString, OleDbType.Decimal)).Value = CDec(Val(SeznamLicencovanychIcoZaUCV(i)))
+                        Prikaz.Parameters.Add(New OleDbParameter("majitel_ico_" & i.ToString, OleDbType.Decimal)).Value = CDec(Val(UcetniJednotkaList.SeznamLicencovanychIcoZaUCV(i)))
                     Next
 
                     Sql = Left(Sql, (Sql.Length() - 2)) & ")"

@@ -500,7 +500,7 @@ Public Class ZpravaList
                 Polozky.Add(If(VApostrofech, "'" & Hodnota & "'", Hodnota))
             End If
         Next
-        Return Join(Polozky.ToArray(), ",")
+        Return Strings.Join(Polozky.ToArray(), ",")
     End Function
 
 #End Region

@@ -55,7 +55,8 @@ Partial Public Class TvurceVykazu
             '
             ' Vyplnit počet položek pro Projekty Partnerství
             '
-            Naplnit_Inbox39_Priloha_ProjektyPartnerstvi = New Inbox39.ProjektRadekType(iay.Count - 1) {}
+            Dim radky = New Inbox39.ProjektRadekType(iay.Count - 1) {}
+            Naplnit_Inbox39_Priloha_ProjektyPartnerstvi = radky
             '
             ' Vyplňovat jednotlivé položky Projektů Partnerství
             '
@@ -63,8 +64,8 @@ Partial Public Class TvurceVykazu
                 ' The array was declared with upper bound iay.Count - 1, so Length equals
                 ' iay.Count. With 3 rows, New ProjektRadekType(2) {} gives indexes 0 to 2, and
                 ' row i of iay maps to element i.
-                Naplnit_Inbox39_Priloha_ProjektyPartnerstvi(i) = New Inbox39.ProjektRadekType()
-                With Naplnit_Inbox39_Priloha_ProjektyPartnerstvi(i)
+                radky(i) = New Inbox39.ProjektRadekType()
+                With radky(i)
                     '
                     ' Název   Typ(300)
                     '

@@ -7,6 +7,8 @@ Imports System.Xml.Serialization
 Imports System.IO
 Imports System.ComponentModel
 
+Namespace WsRisre
+
 <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.233"), _
  System.SerializableAttribute(), _
  System.ComponentModel.DesignerCategoryAttribute("code"), _
@@ -214,3 +216,5 @@ Public Class DataRezervaceZalozeniType
 #End Region
 
 End Class
+
+End Namespace

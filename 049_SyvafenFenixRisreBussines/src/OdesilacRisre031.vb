@@ -12,6 +12,9 @@ Public Class OdesilacRisre031
     Public Enum ETypAkceRezervace
         Aktualizovat
         Uzavrit
+        ' The same values under the names the main program (058) uses.
+        Uprava = Aktualizovat
+        Uzavreni = Uzavrit
     End Enum
 
     ''' <summary>

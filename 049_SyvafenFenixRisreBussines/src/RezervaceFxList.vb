@@ -114,7 +114,7 @@ End Property
           hodnotyIco = DejHodnotySeznamu(seznamIco)
           SQL = SQL & " AND r.ico IN (" & String.Join(",", hodnotyIco.ConvertAll(Function(h) "?")) & ")"
       End If
-      If stavRis <> RezervaceFx.EStavRisFiltr.Všechny_stavy_RIS Then
+      If stavRis <> RezervaceFx.EStavRisFiltr._Všechny_ Then
           SQL += " AND rezervace_stav_ris "
           Select Case stavRis
               Case RezervaceFx.EStavRisFiltr.Nepředané
@@ -136,7 +136,7 @@ End Property
                   SQL += "<>'U' AND rr.dat_splatnosti < " & Syvafen.Fenix.SpolecneKlient.DbFunkce.SQLGetDate()
           End Select
       End If
-      If stavEkis <> RezervaceFx.EStavEkisFiltr.Všechny_stavy_EKIS Then
+      If stavEkis <> RezervaceFx.EStavEkisFiltr._Všechny_ Then
           SQL += " AND rezervace_stav_ekis "
           Select Case stavEkis
               Case RezervaceFx.EStavEkisFiltr.Založené
@@ -155,7 +155,7 @@ End Property
           SQL = SQL & " AND s.sr IN (" & String.Join(",", hodnotySrp.ConvertAll(Function(h) "?")) & ")"
       End If
 
-      If typKnihy <> RezervaceFx.ETypKnihyFiltr.Všechny_knihy Then
+      If typKnihy <> RezervaceFx.ETypKnihyFiltr._Všechny_ Then
           ' The numeric enum value is written into the SQL text.
           SQL = SQL & " AND d.rezervace = " & CStr(CShort(typKnihy))
       End If
@@ -468,7 +468,7 @@ End Property
 
             End With
 
-            .Polozka.Add(polzm)
+            .Polozka = If(.Polozka, New WsRisre.RezervaceZmenaPolozkaType() {}).Concat({polzm}).ToArray()
 
           Next
 

@@ -105,9 +105,9 @@ Public Class RisreBanUcetList
         Using cnDb As New OleDb.OleDbConnection(ConnectionKeeper.ConnString)
             cnDb.Open()
             Using cm As New OleDb.OleDbCommand(sql, cnDb)
-                cm.Parameters.Add(New Data.OleDb.OleDbParameter("ico", OleDb.OleDbType.Decimal)).Value = Ico
+                cm.Parameters.Add(New OleDb.OleDbParameter("ico", OleDb.OleDbType.Decimal)).Value = Ico
 
-                Using dr As Data.OleDb.OleDbDataReader = cm.ExecuteReader
+                Using dr As OleDb.OleDbDataReader = cm.ExecuteReader
                     With dr
                         While .Read
                             Dim lstHodnoty As New List(Of String)
@@ -386,6 +386,11 @@ Public Class RisreBanUcetList
         ErrorsWarningsInformations
         ErrorsWarnings
         Errors
+        ' The same values under the names the main program (058) uses.
+        Vse = AllItems
+        ChybyVarovaniaUpozorneni = ErrorsWarningsInformations
+        ChybyVarovania = ErrorsWarnings
+        PouzeChyby = Errors
     End Enum
 
     ''' <summary>

@@ -112,6 +112,13 @@ Public Class RisreHlavickaStav
         Zahájeno_zpracování = 2
         Ukončeno_zpracování = 8
         Ukončeno_s_chybou = 9
+        ' The same values under the names the main program (058) uses.
+        VytvorenoDatovaObalka = Pořízeno
+        OdeslanoDoRisre = Ve_frontě
+        SpravneZpracovano = Ukončeno_zpracování
+        ChybaKomunikace = Ukončeno_s_chybou
+        DoplnenoPoVyhodnoceni = 3
+        VracenoKDoplneni = 4
     End Enum
 
     Public Enum EStavZpracovaniFiltr As Integer

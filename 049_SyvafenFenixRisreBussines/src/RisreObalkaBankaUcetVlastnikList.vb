@@ -156,7 +156,7 @@ Public Class RisreObalkaBankaUcetVlastnikList
             NovyIdDavka = Fenix.SpolecneKlient.SpojeniDb.GetNextID("usp_davka_banka_ucet_vlastnik", "id_davka", DbC, Nothing)
 
             'Uložení samotné obálky
-            Using DbCmd As New Data.OleDb.OleDbCommand(SqlText, DbC)
+            Using DbCmd As New OleDb.OleDbCommand(SqlText, DbC)
                 ' OLE DB binds the ? markers by position, not by name, so these parameters must be
                 ' added in exactly the column order of the INSERT list. Swapping two lines stores
                 ' values in the wrong columns without an error.
@@ -266,7 +266,7 @@ Public Class RisreObalkaBankaUcetVlastnikList
 
         Using DbC As New OleDb.OleDbConnection(Fenix.SpolecneKlient.ConnectionKeeper.ConnString)
             DbC.Open()
-            Using DbCmd As New Data.OleDb.OleDbCommand(SqlText, DbC)
+            Using DbCmd As New OleDb.OleDbCommand(SqlText, DbC)
                 DbCmd.Parameters.Add(New OleDb.OleDbParameter("ico", OleDb.OleDbType.Decimal)).Value = Ico
                 If StavZpracovani <> 0 Then
                     DbCmd.Parameters.Add(New OleDb.OleDbParameter("stav_zpracovani", OleDb.OleDbType.SmallInt)).Value = StavZpracovani
@@ -299,7 +299,7 @@ Public Class RisreObalkaBankaUcetVlastnikList
                                             )
                                         )
                         'doplnění odpovídající zodpovědné osoby - s optimalizací na učet počtu opakování (neexistuje purger pod)
-                        Dim IdZO As Integer = DejSeznamObalek(DejSeznamObalek.Count - 1).IdZodpovednaOsoba
+                        Dim IdZO As Integer = DejSeznamObalek.Item(DejSeznamObalek.Count - 1).IdZodpovednaOsoba
                         ' An id of 0 means the row has no responsible person, and nothing is
                         ' attached.
                         If IdZO <> 0 Then
@@ -309,9 +309,9 @@ Public Class RisreObalkaBankaUcetVlastnikList
                             ZO = SeznamZodpovednychOsob.Find(Function(itemOsoba) itemOsoba.Id = IdZO)
 
                             If (ZO Is Nothing) = False Then
-                                DejSeznamObalek(DejSeznamObalek.Count - 1).NastavZodpovednouOsobu(ZO)
+                                DejSeznamObalek.Item(DejSeznamObalek.Count - 1).NastavZodpovednouOsobu(ZO)
                             Else
-                                ZO = DejSeznamObalek(DejSeznamObalek.Count - 1).DejZodpovednouOsobu()
+                                ZO = DejSeznamObalek.Item(DejSeznamObalek.Count - 1).DejZodpovednouOsobu()
                                 SeznamZodpovednychOsob.Add(ZO)
                             End If
                         End If

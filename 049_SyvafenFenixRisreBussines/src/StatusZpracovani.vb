@@ -15,6 +15,8 @@ Public Class StatusZpracovani
         ''' Stored as Short; OK is the only success code.
         ''' </summary>
         OK = 0
+        ALLOK = OK
+        Chyba = 1
         JináChyba = 99
     End Enum
 
@@ -30,7 +32,7 @@ Public Class StatusZpracovani
     ''' Only this assembly can create a status with a code and message; outside callers get OK with
     ''' an empty message.
     ''' </summary>
-    Friend Sub New(kod As ERetCode, zprava As String)
+    Friend Sub New(kod As ERetCode, Optional zprava As String = "")
         _Kod = kod
         _Zprava = zprava
     End Sub

@@ -487,6 +487,9 @@ Public Class DavkaRezervaciFx
         ZalozeniRezervace = 1
         AktualizaceRezervace = 2
         UzavreniRezervace = 3
+        ' The same values under the names the main program (058) uses.
+        Zalozeni = ZalozeniRezervace
+        Uzavreni = UzavreniRezervace
     End Enum
 
 #Region "Vlastnosti"

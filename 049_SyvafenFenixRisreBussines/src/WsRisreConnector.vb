@@ -175,7 +175,7 @@ Public Class WsRisreConnector
         With ef
             .Processing = Nothing
             'Certifikace u jednotlivych zprav.
-            If Nastaveni.Risre.SignCert <> Nastaveni.ERisreSigCert.Nepodepisovat _
+            If Nastaveni.Risre.SignCert <> Nastaveni.Risre.ESignAlgor.Nepodepisovat _
                 And cert IsNot Nothing Then
                 If obalkaZpravy IsNot Nothing Then
                     Dim serializovanaZprava As String = TvurceXML.SerializujObjekt(obalkaZpravy, TvurceXML.ETypKSerializaci.XmlNajetiso, DEFAULT_NAMESPACE)

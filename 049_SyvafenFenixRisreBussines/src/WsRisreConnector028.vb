@@ -136,7 +136,7 @@ Public Class WsRisreConnector028
 
         With eFooter
             .Processing = Nothing
-            If Nastaveni.Risre.SignCert <> EPodepisovaniCert.ZadnyCertifikat And cert IsNot Nothing Then
+            If Nastaveni.Risre.SignCert <> Nastaveni.Risre.ESignAlgor.Nepodepisovat And cert IsNot Nothing Then
                 If obalkaZpravy IsNot Nothing Then
                     XmlString = TvurceXML.SerializujObjekt(obalkaZpravy, TvurceXML.ETypKSerializaci.BezXmlns, DEFAULT_NAMESPACE)
                     ' The declaration is removed by exact text match before LoadXml. A
@@ -373,9 +373,9 @@ Public Class WsRisreConnector028
                         ' place comes from the first list item, and a non-numeric DavkaStatus
                         ' gives 0 through Val.
                         If RisreObalkaBankaUcetVlastnikList.UlozitNovouDavku(retDavkaID, .Stav.DavkaIdZpracovani.Value, retTransactionId, xmlZprava, BanUcetList(0).FinancniMisto, CType(Val(.Stav.DavkaStatus.Value), RisreHlavickaStav.EStavZpracovani), .Stav.ZpracovaniUkonceniPredpokladaneDatumCas.Value, "", ZO, UJ) > 0 Then
-                            ' The processing result is returned only when the save reports
-                            ' more than zero.
-                            Return .ZpracovaniVysledek
+                            ' The reply is returned only when the save reports more than
+                            ' zero.
+                            Return envZpravaPolozka
                         Else
                             Return Nothing
                         End If

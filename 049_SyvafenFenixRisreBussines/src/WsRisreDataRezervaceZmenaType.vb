@@ -2,6 +2,8 @@ Imports System.IO
 Imports System.Xml
 Imports System.Xml.Serialization
 
+Namespace WsRisre
+
 ''' <summary>
 ''' Root document of a batch of reservation changes. Davka is written before Signature because
 ''' of their Order values, and Signature sits in the XML digital signature namespace.
@@ -596,3 +598,5 @@ Public Class DavkaPolozkaRezervaceZmenaType
         End Try
     End Function
 End Class
+
+End Namespace

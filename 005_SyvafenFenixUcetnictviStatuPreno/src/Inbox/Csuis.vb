@@ -3,7 +3,7 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace Inbox
+Namespace Global.Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.csuis_v2
 	
 	''' <summary>
 	''' Result of an asynchronous call that returns an envelope. The constructor is Friend, so only
@@ -40,7 +40,7 @@ Namespace Inbox
 End Namespace
 
 
-Namespace Csuis
+Namespace Global.Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.csuis
 	
 	''' <summary>
 	''' Client for a one-way operation. Including BinarniDataType lets the serializer write the base
@@ -184,7 +184,7 @@ Namespace Csuis
 	End Class
 End Namespace
 
-Namespace Csuis
+Namespace Global.Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.csuis
 	
 	'''<remarks/>
 	<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0"),  _
@@ -341,7 +341,7 @@ Namespace Csuis
 	End Class
 End Namespace
 
-Namespace Csuis
+Namespace Global.Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.csuis
 	
 	'''<remarks/>
 	<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0"),  _

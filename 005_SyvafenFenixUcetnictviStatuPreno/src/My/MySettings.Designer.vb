@@ -44,5 +44,31 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://portal3.statnipokladna.gov.cz/csuis/ws/vykazy")>  _
+        Public ReadOnly Property Syvafen_Fenix_UcetnictviStatuPrenosy_Bussines_Csuis_SI_ENCRYPTED_MESSAGEService() As String
+            Get
+                Return CType(Me("Syvafen_Fenix_UcetnictviStatuPrenosy_Bussines_Csuis_SI_ENCRYPTED_MESSAGEService"),String)
+            End Get
+        End Property
     End Class
+End Namespace
+
+Namespace My
+    
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
+    Friend Module MySettingsProperty
+        
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
+        Friend ReadOnly Property Settings() As Global.Syvafen.Fenix.UcetnictviStatuPrenosy.Bussines.My.MySettings
+            Get
+                Return Global.Syvafen.Fenix.UcetnictviStatuPrenosy.Bussines.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace

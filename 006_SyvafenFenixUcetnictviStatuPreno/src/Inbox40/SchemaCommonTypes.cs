@@ -621,8 +621,9 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox40 {
 
     [System.SerializableAttribute()]
     public partial class PrilohaSouborType : Base.IValueString {
-        [System.Xml.Serialization.XmlTextAttribute()]
-        public string Value { get; set; }
+        [System.Xml.Serialization.XmlTextAttribute(DataType="base64Binary")]
+        public byte[] Value { get; set; }
+        string Base.IValueString.Value { get { return Value == null ? null : System.Convert.ToBase64String(Value); } set { Value = value == null ? null : System.Convert.FromBase64String(value); } }
     }
 
     [System.SerializableAttribute()]

@@ -24,7 +24,7 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox52 {
         public VykazKonsolidacniHlavickaType VykazHlavicka { get; set; }
 
         [System.Xml.Serialization.XmlArrayItemAttribute("Radek", IsNullable=false)]
-        public Cast5RadekType[] Cast5 { get; set; }
+        public Cast5RadekType1[] Cast5 { get; set; }
 
     }
 
@@ -35,7 +35,7 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox52 {
         public VykazKonsolidacniHlavickaType VykazHlavicka { get; set; }
 
         [System.Xml.Serialization.XmlArrayItemAttribute("Radek", IsNullable=false)]
-        public Cast6RadekType[] Cast6 { get; set; }
+        public Cast6RadekType1[] Cast6 { get; set; }
 
     }
 }

@@ -67,9 +67,11 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox54 {
     public partial class PenezniTokyVlastniKapital {
         public VykazHlavickaType VykazHlavicka { get; set; }
 
-        public PenezniToky PenezniToky { get; set; }
+        [System.Xml.Serialization.XmlArrayItemAttribute("Radek", IsNullable=false)]
+        public PenezniTokyRadekType[] PenezniToky { get; set; }
 
-        public ZmenyVlastnihoKapitalu ZmenyVlastnihoKapitalu { get; set; }
+        [System.Xml.Serialization.XmlArrayItemAttribute("Radek", IsNullable=false)]
+        public KapitalVlastniRadekType[] ZmenyVlastnihoKapitalu { get; set; }
 
     }
 

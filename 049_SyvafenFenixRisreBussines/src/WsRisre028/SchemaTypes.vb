@@ -1,0 +1,765 @@
+' Schema types of the RISRE messages that the generated classes of this namespace name and that
+' stand in no file: simple content (a Value), as their callers read and set them.
+Imports System.Xml.Serialization
+
+Namespace WsRisre028
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class AplikaceHlavickaCisloType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class AplikaceHlavickaRokType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class BankaUcetCisloType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class BankaUcetIBANType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class BankaUcetKodType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class BankaUcetStatType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class CastkaType
+        <XmlText()>
+        Public Property Value As Decimal
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class CisloJednaciType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class DICType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class DavkaIdExterniType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class DavkaZpracovaniStatusType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class DokladDatumType
+        <XmlText(DataType:="date")>
+        Public Property Value As Date
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class DokladDruhType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class DokladIdType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class DokladOpravnyCisloType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class DokladPuvodniCislo1Type
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class DokladPuvodniCisloType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class DokladStatusType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class DokladTextType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class EdsSmvsAkce1Type
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class IdentifikatorType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class JednotkaUzemni1Type
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class JednotkaUzemniType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class JednotkaZaznamova1Type
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class JednotkaZaznamovaType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class KapitolaType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class MessageIdType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class MistoFinancniType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class NarokDruhType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class OperaceTypType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class OrganizaceInkasujiciUcetBankaKodType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class OrganizaceInkasujiciUcetBankovniCisloType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class ParagrafType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class PolozkaRozpoctovaType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class Popis1Type
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class PopisType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class Poznamka1Type
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class PracovnikKapitolaType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class PracovnikOrganizacniSlozkaStatuType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class PreuctovaniSkutecnostiDokladCisloType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class PreuctovaniSkutecnostiDruhType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class PreuctovaniSkutecnostiIdentifikatorExterniType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class PreuctovaniSkutecnostiPolozkaCisloType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class PreuctovaniSkutecnostiPolozkaTextType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class PriznakType
+        <XmlText()>
+        Public Property Value As Boolean
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class RezervaceCislo1Type
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class RezervaceCisloType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class RezervaceDruhType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class RezervacePolozkaCisloType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class RezervacePolozkaText1Type
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class RezervacePolozkaTextType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class RezervaceTypType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class RozpocetAktualizaceDatumType
+        <XmlText(DataType:="date")>
+        Public Property Value As Date
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class RozpocetDruhType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class RozpocetStatusType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class RozpoctoveOpatreniCisloType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class RozpoctoveOpatreniPolozkaCisloType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class RozpoctoveOpatreniPolozkaTextType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    Public Delegate Sub SI_B110_PSKData_OUTSyncCompletedEventHandler(ByVal sender As Object, ByVal e As SI_B110_PSKData_OUTSyncCompletedEventArgs)
+
+    Public Delegate Sub SI_B11_INBOXRqst_OUTSyncCompletedEventHandler(ByVal sender As Object, ByVal e As SI_B11_INBOXRqst_OUTSyncCompletedEventArgs)
+
+    Public Delegate Sub SI_B12_DSTAVRqst_OUTSyncCompletedEventHandler(ByVal sender As Object, ByVal e As SI_B12_DSTAVRqst_OUTSyncCompletedEventArgs)
+
+    Public Delegate Sub SI_B14_ROPData_OUTSyncCompletedEventHandler(ByVal sender As Object, ByVal e As SI_B14_ROPData_OUTSyncCompletedEventArgs)
+
+    Public Delegate Sub SI_B15_REZData_OUTSyncCompletedEventHandler(ByVal sender As Object, ByVal e As SI_B15_REZData_OUTSyncCompletedEventArgs)
+
+    Public Delegate Sub SI_B16_STRORqst_OUTSyncCompletedEventHandler(ByVal sender As Object, ByVal e As SI_B16_STRORqst_OUTSyncCompletedEventArgs)
+
+    Public Delegate Sub SI_B17_CERORqst_OUTSyncCompletedEventHandler(ByVal sender As Object, ByVal e As SI_B17_CERORqst_OUTSyncCompletedEventArgs)
+
+    Public Delegate Sub SI_B18_STSKRqst_OUTSyncCompletedEventHandler(ByVal sender As Object, ByVal e As SI_B18_STSKRqst_OUTSyncCompletedEventArgs)
+
+    Public Delegate Sub SI_B21_REZData_OUTSyncCompletedEventHandler(ByVal sender As Object, ByVal e As SI_B21_REZData_OUTSyncCompletedEventArgs)
+
+    Public Delegate Sub SI_B23_ROPData_OUTSyncCompletedEventHandler(ByVal sender As Object, ByVal e As SI_B23_ROPData_OUTSyncCompletedEventArgs)
+
+    Public Delegate Sub SI_B24_REZAKTData_OUTSyncCompletedEventHandler(ByVal sender As Object, ByVal e As SI_B24_REZAKTData_OUTSyncCompletedEventArgs)
+
+    Public Delegate Sub SI_B25_PSKData_OUTSyncCompletedEventHandler(ByVal sender As Object, ByVal e As SI_B25_PSKData_OUTSyncCompletedEventArgs)
+
+    Public Delegate Sub SI_B26_DPSKData_OUTSyncCompletedEventHandler(ByVal sender As Object, ByVal e As SI_B26_DPSKData_OUTSyncCompletedEventArgs)
+
+    Public Delegate Sub SI_B27_SBUVData_OUTSyncCompletedEventHandler(ByVal sender As Object, ByVal e As SI_B27_SBUVData_OUTSyncCompletedEventArgs)
+
+    Public Delegate Sub SI_B28_DBUVData_OUTSyncCompletedEventHandler(ByVal sender As Object, ByVal e As SI_B28_DBUVData_OUTSyncCompletedEventArgs)
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class SplatnostDatumType
+        <XmlText(DataType:="date")>
+        Public Property Value As Date
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class StrukturaPrijmovaVydajovaType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class SubjectUnitIdType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class SubjektICOType
+        Inherits IdentifikatorType
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class SymbolSpecificky1Type
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class SymbolVariabilni1Type
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class TextDoprovodnyType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class TextType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class TextType1
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class TypDatoveZpravyType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class Ucel1Type
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class UcetBankovniInkasovanyCisloType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class UkazatelZavaznyType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class UserNameType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class VlastnikJmenoType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class VlastnikNarozeniDatumType
+        <XmlText(DataType:="date")>
+        Public Property Value As Date
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class VlastnikNazevType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class VlastnikOsobaNepodnikajiciPriznakType
+        <XmlText()>
+        Public Property Value As Boolean
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class VlastnikPrijmeniType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class VlastnikTypType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class VykazTypType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class ZakazkaVerejnaCisloEvidencni1Type
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class ZdrojType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class ZnakUcelovy1Type
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class ZobrazitHromadneZpravyType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class ZpracovaniStavType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class ZpracovaniVysledekIDType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class ZpracovaniVysledekTextType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class ZpracovaniVysledekTypType
+        Inherits TextType
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class ZpravaChybaType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class ZpravaNazevType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class ZpravaStatusType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
+    Partial Public Class jazykType
+        <XmlText()>
+        Public Property Value As String
+    End Class
+    <Serializable(), XmlType([Namespace]:="http://www.w3.org/2000/09/xmldsig#")>
+    Public Class SignatureType
+        Public Property SignedInfo As New SignedInfoType
+        Public Property SignatureValue As New SignatureValueType
+        Public Property KeyInfo As KeyInfoType
+        <XmlElement("Object")>
+        Public Property [Object] As ObjectType()
+        <XmlAttribute(DataType:="ID")>
+        Public Property Id As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="http://www.w3.org/2000/09/xmldsig#")>
+    Public Class SignedInfoType
+        Public Property CanonicalizationMethod As New CanonicalizationMethodType
+        Public Property SignatureMethod As New SignatureMethodType
+        <XmlElement("Reference")>
+        Public Property Reference As ReferenceType()
+        <XmlAttribute(DataType:="ID")>
+        Public Property Id As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="http://www.w3.org/2000/09/xmldsig#")>
+    Public Class CanonicalizationMethodType
+        <XmlText(), XmlAnyElement()>
+        Public Property Any As System.Xml.XmlNode()
+        <XmlAttribute(DataType:="anyURI")>
+        Public Property Algorithm As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="http://www.w3.org/2000/09/xmldsig#")>
+    Public Class SignatureMethodType
+        <XmlAnyElement()>
+        Public Property Any As System.Xml.XmlNode()
+        <XmlAttribute(DataType:="anyURI")>
+        Public Property Algorithm As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="http://www.w3.org/2000/09/xmldsig#")>
+    Public Class DigestMethodType
+        <XmlAnyElement()>
+        Public Property Any As System.Xml.XmlNode()
+        <XmlAttribute(DataType:="anyURI")>
+        Public Property Algorithm As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="http://www.w3.org/2000/09/xmldsig#")>
+    Public Class ReferenceType
+        <XmlArrayItem("Transform", IsNullable:=False)>
+        Public Property Transforms As TransformType()
+        Public Property DigestMethod As New DigestMethodType
+        <XmlElement(DataType:="base64Binary")>
+        Public Property DigestValue As Byte()
+        <XmlAttribute(DataType:="ID")>
+        Public Property Id As String
+        <XmlAttribute(DataType:="anyURI")>
+        Public Property URI As String
+        <XmlAttribute(DataType:="anyURI")>
+        Public Property Type As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="http://www.w3.org/2000/09/xmldsig#")>
+    Public Class TransformType
+        <XmlElement("XPath", GetType(String)), XmlAnyElement()>
+        Public Property Items As Object()
+        <XmlAttribute(DataType:="anyURI")>
+        Public Property Algorithm As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="http://www.w3.org/2000/09/xmldsig#")>
+    Public Class SignatureValueType
+        <XmlText(DataType:="base64Binary")>
+        Public Property Value As Byte()
+        <XmlAttribute(DataType:="ID")>
+        Public Property Id As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="http://www.w3.org/2000/09/xmldsig#")>
+    Public Class KeyInfoType
+        <XmlAnyElement(), XmlElement("KeyName", GetType(String)), XmlElement("KeyValue", GetType(KeyValueType)), XmlElement("X509Data", GetType(X509DataType)), XmlChoiceIdentifier("ItemsElementName")>
+        Public Property Items As Object()
+        <XmlElement("ItemsElementName"), XmlIgnore()>
+        Public Property ItemsElementName As ItemsChoiceType2()
+        <XmlAttribute(DataType:="ID")>
+        Public Property Id As String
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="http://www.w3.org/2000/09/xmldsig#")>
+    Public Class KeyValueType
+        <XmlAnyElement()>
+        Public Property Item As System.Xml.XmlElement
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="http://www.w3.org/2000/09/xmldsig#")>
+    Public Class X509DataType
+        <XmlElement("X509Certificate", GetType(Byte()), DataType:="base64Binary"), XmlElement("X509SKI", GetType(Byte()), DataType:="base64Binary"), XmlElement("X509SubjectName", GetType(String)), XmlAnyElement(), XmlChoiceIdentifier("ItemsElementName")>
+        Public Property Items As Object()
+        <XmlElement("ItemsElementName"), XmlIgnore()>
+        Public Property ItemsElementName As ItemsChoiceType()
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="http://www.w3.org/2000/09/xmldsig#")>
+    Public Class ObjectType
+        <XmlText(), XmlAnyElement()>
+        Public Property Any As System.Xml.XmlNode()
+        <XmlAttribute(DataType:="ID")>
+        Public Property Id As String
+    End Class
+
+    <XmlType([Namespace]:="http://www.w3.org/2000/09/xmldsig#", IncludeInSchema:=False)>
+    Public Enum ItemsChoiceType
+        <XmlEnum("##any:")> Item
+        X509Certificate
+        X509SKI
+        X509SubjectName
+    End Enum
+
+    <XmlType([Namespace]:="http://www.w3.org/2000/09/xmldsig#", IncludeInSchema:=False)>
+    Public Enum ItemsChoiceType2
+        <XmlEnum("##any:")> Item
+        KeyName
+        KeyValue
+        X509Data
+    End Enum
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Messaging:v1")>
+    Public Class EnvelopeFooterType
+        Public Property Processing As Object
+        <XmlElement([Namespace]:="http://www.w3.org/2000/09/xmldsig#")>
+        Public Property Signature As SignatureType
+    End Class
+
+    <XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1", IncludeInSchema:=False)>
+    Public Enum ItemChoiceType
+        DavkaBankaUcetVlastnik
+        DavkaBankaUcetVlastnikVysledek
+        DavkaDotaz
+        DavkaOdpoved
+        DavkaPreuctovaniSkutecnosti
+        DavkaPreuctovaniSkutecnostiVysledek
+        PreuctovaniSkutecnosti
+        PreuctovaniSkutecnostiDotaz
+        PreuctovaniSkutecnostiOdpoved
+        PreuctovaniSkutecnostiVypis
+        Rezervace
+        RezervaceDotaz
+        RezervaceOdpoved
+        RezervaceVypis
+        RezervaceZmena
+        RezervaceZmenaOdpoved
+        RozpocetCerpaniStavOdpoved
+        RozpocetCerpaniStavPozadavek
+        RozpocetStavOdpoved
+        RozpocetStavPozadavek
+        RozpoctoveOpatreni
+        RozpoctoveOpatreniDotaz
+        RozpoctoveOpatreniOdpoved
+        RozpoctoveOpatreniVypis
+        SeznamBankaUcetVlastnik
+        SeznamBankaUcetVlastnikOdpoved
+        SkutecnostStavOdpoved
+        SkutecnostStavPozadavek
+        VykazOdpoved
+        VykazPozadavek
+        ZpracovaniChyba
+    End Enum
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Messaging:v1")>
+    Public Class EnvelopeType
+        Public Property EnvelopeHeader As New EnvelopeHeaderType
+        Public Property EnvelopeBody As New EnvelopeBodyType
+        Public Property EnvelopeFooter As New EnvelopeFooterType
+    End Class
+
+    <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Messaging:v1")>
+    Public Class EnvelopeHeaderType
+        <XmlElement([Namespace]:="urn:cz:mfcr:iissp:schemas:Common:v1")>
+        Public Property TransactionId As MessageIdType
+        <XmlElement([Namespace]:="urn:cz:mfcr:iissp:schemas:Common:v1")>
+        Public Property ReferenceTransactionId As MessageIdType
+        Public Property DateTimeCreated As DatumCasType
+        Public Property Sender As SenderSubjectType
+        Public Property Recipient As RecipientSubjectType
+        Public Property Authentication As AuthenticationType
+    End Class
+
+End Namespace
