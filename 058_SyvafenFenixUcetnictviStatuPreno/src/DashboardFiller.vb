@@ -37,7 +37,7 @@ Public Class DashboardFiller
         If Not vfDash Is Nothing Then
             ' Only the application dashboard content type is filled. Any other type is returned
             ' unchanged.
-            If fDash.TypObsahu = frmDashboard.ETypObsahu.AplikacniDashboard Then
+            If fDash.TypObsahu = frmDashboard.ETypObsahu.Infopanel Then
                 With fDash.LiveBackground
 
                     ' Nejprve vložím aktuální počet úkolů
@@ -56,7 +56,7 @@ Public Class DashboardFiller
     ''' the grid style at build time.
     ''' </summary>
     Private Shared Sub ZmenitBarvy() Handles fDash.BarevneSchemaZmeneno
-        If fDash.TypObsahu = frmDashboard.ETypObsahu.AplikacniDashboard Then
+        If fDash.TypObsahu = frmDashboard.ETypObsahu.Infopanel Then
             NaplnObsahDashboardu(fDash)
         End If
     End Sub

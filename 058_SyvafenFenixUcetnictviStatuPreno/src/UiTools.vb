@@ -13,7 +13,7 @@ Friend Module UiTools
     ''' <param name="Zarovnani"></param>
     ''' <param name="Viditelny"></param>
     ''' <remarks></remarks>
-    Friend Sub PridejSloupec(ByRef dgv As DataGridView, Nazev As String, Properta As String, Sirka As Integer, Zarovnani As DataGridViewContentAlignment, Optional Viditelny As Boolean = True)
+    Friend Sub PridejSloupec(ByRef dgv As DataGridView, Nazev As String, Properta As String, Sirka As Integer, Optional Zarovnani As DataGridViewContentAlignment = DataGridViewContentAlignment.NotSet, Optional Viditelny As Boolean = True)
         Dim sl1 As New DataGridViewTextBoxColumn
         sl1.Name = Nazev
         sl1.DataPropertyName = Properta

@@ -43,12 +43,12 @@ Friend Class UnhandledExceptionHandler
     End Sub
 
     ''' <summary>
-    ''' Returns True only for Abort. Retry and Ignore leave the application running after the dialog
+    ''' Returns True only for Ukončit. Pokračovat leaves the application running after the dialog
     ''' closes.
     ''' </summary>
     Private Function showErrorRequiresQuit(ByVal unhandledException As System.Exception) As Boolean
         Dim w = CreateErrorDialog(unhandledException)
-        Return w.ShowDialog(SpolecneKlient.MessageBoxWithDetailButtons.AbortRetryIgnore) = SpolecneKlient.MessageBoxWithDetailResult.Abort
+        Return w.ShowDialog(SpolecneKlient.MessageBoxWithDetailButtons.PokracovatUkoncit) = SpolecneKlient.MessageBoxWithDetailResult.Ukoncit
     End Function
 
     'vraci messageBoxWithDetail pripraveny na zobrazeni

@@ -248,7 +248,7 @@ Public Class frmJasuPrehled
         End If
 
 
-        EmailUtility.VytvoritEmailovouZpravu(Nastaveni.Lokalni.EmailJASU, "", "", "Soubory JASU", "", VybraneSoubory, EAkceEmailoveZpravy.ZobrazitZpravuPredOdeslanim, Nastaveni.Lokalni.IgnorovatOutlook, Nastaveni.Lokalni.PreferovatThunderbird, Nastaveni.Lokalni.TypVystupuSouboru.Jasu)
+        EmailUtility.VytvoritEmailovouZpravu(Nastaveni.Lokalni.EmailJASU, "", "", "Soubory JASU", "", VybraneSoubory, EAkceEmailoveZpravy.VytvoritAOtevrit, Nastaveni.Lokalni.IgnorovatOutlook, Nastaveni.Lokalni.PreferovatThunderbird, Nastaveni.Lokalni.TypVystupuSouboru.Jasu)
 
     End Sub
 

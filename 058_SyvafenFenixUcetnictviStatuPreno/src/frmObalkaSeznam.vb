@@ -227,7 +227,7 @@ Public Class frmObalkaSeznam
 
             Dim drxProZobrazeni As DataGridViewRow = Me.dgvObalky.CurrentRow
 
-            Dim obr As New Obalka(drxProZobrazeni.Cells(0).Value)
+            Dim obr As New Obalka(CInt(drxProZobrazeni.Cells(0).Value))
 
             Me.dgvAkce.DataSource = obr.DejSeznamAkciObalky()
             obr = Nothing
@@ -269,7 +269,7 @@ Public Class frmObalkaSeznam
                     pocetDniZobrazeni = 30
             End Select
 
-            obr = New Obalka(drxProZobrazeni.Cells(0).Value)
+            obr = New Obalka(CInt(drxProZobrazeni.Cells(0).Value))
             Me.SeznamZprav = obr.DejSeznamZpravStavKObalce(pocetDniZobrazeni)
             Me.dgvZpravy.DataSource = Me.SeznamZprav
 
@@ -325,7 +325,7 @@ Public Class frmObalkaSeznam
                         Me.lblStavZpracovani.Text = ""
                         Me.lblStavZpracovani.ForeColor = System.Drawing.Color.DarkBlue
 
-                        Dim akce As AkceObalky = New Obalka(drxProZobrazeni.Cells(0).Value).DejPosledniAkciObalky()
+                        Dim akce As AkceObalky = New Obalka(CInt(drxProZobrazeni.Cells(0).Value)).DejPosledniAkciObalky()
 
                         'Pokud je poslední zpráva o zpracování novější než poslední akce
                         If Me.SeznamZprav(Me.SeznamZprav.Count - 1).DatumZpravy >= akce.DatumCas Then
@@ -1044,7 +1044,7 @@ Public Class frmObalkaSeznam
 
     End Sub
 
-    Private Sub dgvAkce_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub dgvAkce_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgvAkce.DoubleClick
 
         If Not Me.dgvAkce.CurrentRow Is Nothing Then
 

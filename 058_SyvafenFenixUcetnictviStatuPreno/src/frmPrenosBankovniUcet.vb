@@ -677,7 +677,7 @@ Public Class frmPrenosBankovniUcet
     ''' Reloads the accounts of the selected IČO as an unsent batch and refreshes the state panel.
     ''' </summary>
     Private Sub NactiAktualniStavUctu()
-        _RisreBanUcetList = RisreBanUcetList.DejSeznamBanUctu(Val(cboIco.SelectedItem))
+        _RisreBanUcetList = RisreBanUcetList.DejSeznamBanUctu(CDec(Val(cboIco.SelectedItem)))
         NaplnSeznam()
         ShowFormState(ShowFormStateAction.UpdateStateInfo)
     End Sub

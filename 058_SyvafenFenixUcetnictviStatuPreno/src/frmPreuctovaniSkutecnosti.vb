@@ -155,7 +155,7 @@ Public Class frmPreuctovaniSkutecnosti
     Dim certifikat As Security.Cryptography.X509Certificates.X509Certificate2 = Nothing
     ' A certificate is requested only when signing is configured. If the user picks none, the
     ' message goes unsigned only after an explicit Yes, because No is the default button.
-    If Nastaveni.Risre.SignCert <> Nastaveni.Risre.ESignAlgor.Bez Then
+    If Nastaveni.Risre.SignCert <> Nastaveni.Risre.ESignAlgor.Nepodepisovat Then
       certifikat = Podepisovac.VyberCertifikatProPodepsani("Vyberte certifikát pro podpis rezervace odesílané do RISRE:")
       If certifikat Is Nothing Then
         If MsgBox("Není zadán certifikát pro podpis rezervace odesílané do RISRE" + vbCrLf +

@@ -69,7 +69,7 @@ Public Class frmRozpocetStavCerpaniRisre
     ' With no current row the item grid is unbound and keeps its old columns.
     If davka Is Nothing Then
       Me.dgvPolozky.DataSource = Nothing
-    ElseIf davka.TypDavky = RisreHlavickaStav.ETypDavky.DavkaRozpoctuOJ Then
+    ElseIf davka.TypDavky = RisreHlavickaStav.ETypDavky.Stav_rozpočtu Then
       'rozpocet
       dgvPolozky.Columns.Clear()
       dgvPolozky.AutoGenerateColumns = False

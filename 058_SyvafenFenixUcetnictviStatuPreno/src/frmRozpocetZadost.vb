@@ -59,7 +59,7 @@ Public Class frmRozpocetZadost
         End If
 
         Select Case CType(cboTypZadosti.SelectedItem, RisreHlavickaStav.ETypDavky)
-            Case RisreHlavickaStav.ETypDavky.Rozpocet
+            Case RisreHlavickaStav.ETypDavky.Stav_rozpočtu
                 Dim req As New RozpocetStavPozadavekType
 
                 ' Mf(0) declares a one-element array, so the request selects exactly one financial
@@ -79,7 +79,7 @@ Public Class frmRozpocetZadost
                 Dim odesilac As New OdesilacRisre
                 Dim StatusZpr As New Risre.Bussines.StatusZpracovani
                 NewIdDavky = odesilac.NacistHlavickuRozpocetStav(req, CShort(Me.dtpOdData.Value.Year), Val(Me.cboIco.Text).ToString(), Me.dtpDoData.Value, PrihlasenaOsobaUSP.UzivatelFx.Login, Me.txtNazevdavky.Text, Mf(0).Kod.Value, StatusZpr)
-            Case RisreHlavickaStav.ETypDavky.Cerpani
+            Case RisreHlavickaStav.ETypDavky.Stav_čerpání
                 Dim req As New RozpocetCerpaniStavPozadavekType
 
                 Dim Mf(0) As WsRisre.MistoFinancniVyberType

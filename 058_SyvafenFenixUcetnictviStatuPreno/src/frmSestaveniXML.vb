@@ -570,7 +570,7 @@ Inherits frmPredekZpracVykazu
                     ' replaced as well.
                     NazevEmailu = Replace(NazevEmailu, "_", " ")
                     If Nastaveni.Lokalni.EmailVykazuOtevritPredOdeslanim Then
-                        EmailUtility.VytvoritEmailovouZpravu(Nastaveni.Lokalni.EmailProOdesilaniVykazu, "", "", NazevEmailu, "", CestyKPrilohamEmailu, Mailer.EAkceEmailoveZpravy.Otevrit, Nastaveni.Lokalni.IgnorovatOutlook, Nastaveni.Lokalni.PreferovatThunderbird, Nastaveni.Lokalni.TypVystupuSouboru.Xml)
+                        EmailUtility.VytvoritEmailovouZpravu(Nastaveni.Lokalni.EmailProOdesilaniVykazu, "", "", NazevEmailu, "", CestyKPrilohamEmailu, Mailer.EAkceEmailoveZpravy.VytvoritAOtevrit, Nastaveni.Lokalni.IgnorovatOutlook, Nastaveni.Lokalni.PreferovatThunderbird, Nastaveni.Lokalni.TypVystupuSouboru.Xml)
                     Else
                         EmailUtility.VytvoritEmailovouZpravu(Nastaveni.Lokalni.EmailProOdesilaniVykazu, "", "", NazevEmailu, "", CestyKPrilohamEmailu, Mailer.EAkceEmailoveZpravy.Odeslat, Nastaveni.Lokalni.IgnorovatOutlook, Nastaveni.Lokalni.PreferovatThunderbird, Nastaveni.Lokalni.TypVystupuSouboru.Xml)
                     End If

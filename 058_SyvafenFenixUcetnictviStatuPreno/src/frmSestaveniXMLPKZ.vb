@@ -324,7 +324,7 @@ Public Class frmSestaveniXMLPKZ
             ' names in the buffer keep theirs.
             NazevSouboruPrilohyEmailu = Replace(NazevSouboruPrilohyEmailu, "_", " ")
             If Nastaveni.Lokalni.EmailVykazuOtevritPredOdeslanim Then
-                EmailUtility.VytvoritEmailovouZpravu(Nastaveni.Lokalni.EmailProOdesilaniVykazu, "", "", NazevSouboruPrilohyEmailu, "", SeznamSouboruBuffer, EAkceEmailoveZpravy.Editovat, Nastaveni.Lokalni.IgnorovatOutlook, Nastaveni.Lokalni.PreferovatThunderbird, Nastaveni.Lokalni.TypVystupuSouboru.Xml)
+                EmailUtility.VytvoritEmailovouZpravu(Nastaveni.Lokalni.EmailProOdesilaniVykazu, "", "", NazevSouboruPrilohyEmailu, "", SeznamSouboruBuffer, EAkceEmailoveZpravy.VytvoritAOtevrit, Nastaveni.Lokalni.IgnorovatOutlook, Nastaveni.Lokalni.PreferovatThunderbird, Nastaveni.Lokalni.TypVystupuSouboru.Xml)
             Else
                 EmailUtility.VytvoritEmailovouZpravu(Nastaveni.Lokalni.EmailProOdesilaniVykazu, "", "", NazevSouboruPrilohyEmailu, "", SeznamSouboruBuffer, EAkceEmailoveZpravy.Odeslat, Nastaveni.Lokalni.IgnorovatOutlook, Nastaveni.Lokalni.PreferovatThunderbird, Nastaveni.Lokalni.TypVystupuSouboru.Xml)
             End If
@@ -447,11 +447,11 @@ Public Class frmSestaveniXMLPKZ
         IndikujZpusobSestaveni(cboRok.Text)
     End Sub
 
-    Private Sub btnUjAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnUjAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUjAll.Click
         ZobrazSeznamPripravenychVykazu()
     End Sub
 
-    Private Sub btnUjNone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnUjNone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUjNone.Click
         ZobrazSeznamPripravenychVykazu()
     End Sub
 
@@ -501,7 +501,7 @@ Public Class frmSestaveniXMLPKZ
     Private Sub lblZpusobSestaveni_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblZpusobSestaveni.MouseEnter
         IndikujZpusobSestaveni(cboRok.Text)
     End Sub
-    Private Sub cboRok_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboRok_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboRok.SelectedIndexChanged
         MyBase.cboRok_SelectedIndexChanged(sender, e)
         IndikujZpusobSestaveni(cboRok.Text)
     End Sub

@@ -256,17 +256,17 @@ Public Class frmTextyPrilohy
 
         If ZpusobSestaveni = EZpusobZpracovani.OdeslatEmailem Then
             If Nastaveni.Lokalni.EmailVykazuOtevritPredOdeslanim Then
-                EmailUtility.VytvoritEmailovouZpravu(Nastaveni.Lokalni.EmailProOdesilaniVykazu, "", "", PredmetEmailu, "", SeznamSouboruProAtach, Mailer.EAkceEmailoveZpravy.OtevritOknoEmailu,
-                                                 Nastaveni.Lokalni.IgnorovatOutlook, Nastaveni.Lokalni.PreferovatThunderbird, Nastaveni.Lokalni.TypVystupuSouboru)
+                EmailUtility.VytvoritEmailovouZpravu(Nastaveni.Lokalni.EmailProOdesilaniVykazu, "", "", PredmetEmailu, "", SeznamSouboruProAtach, Mailer.EAkceEmailoveZpravy.VytvoritAOtevrit,
+                                                 Nastaveni.Lokalni.IgnorovatOutlook, Nastaveni.Lokalni.PreferovatThunderbird, Nastaveni.Lokalni.TypVystupuSouboru.PRI)
             Else
-                EmailUtility.VytvoritEmailovouZpravu(Nastaveni.Lokalni.EmailProOdesilaniVykazu, "", "", PredmetEmailu, "", SeznamSouboruProAtach, Mailer.EAkceEmailoveZpravy.OdeslatEmail,
-                                                 Nastaveni.Lokalni.IgnorovatOutlook, Nastaveni.Lokalni.PreferovatThunderbird, Nastaveni.Lokalni.TypVystupuSouboru)
+                EmailUtility.VytvoritEmailovouZpravu(Nastaveni.Lokalni.EmailProOdesilaniVykazu, "", "", PredmetEmailu, "", SeznamSouboruProAtach, Mailer.EAkceEmailoveZpravy.Odeslat,
+                                                 Nastaveni.Lokalni.IgnorovatOutlook, Nastaveni.Lokalni.PreferovatThunderbird, Nastaveni.Lokalni.TypVystupuSouboru.PRI)
             End If
             ' This runs right after the mail call, so the attachment file exists only while that
             ' call runs.
             IO.Directory.Delete(SloznaCilovaLokalita, True)
         ElseIf ZpusobSestaveni = EZpusobZpracovani.UlozitSoubor Then
-            CompressUtility.CompressFilesIfChosen(SeznamSouboruProAtach, False, Nastaveni.Lokalni.TypVystupuSouboru)
+            CompressUtility.CompressFilesIfChosen(SeznamSouboruProAtach, False, Nastaveni.Lokalni.TypVystupuSouboru.PRI)
 
         End If
 

@@ -357,15 +357,15 @@ Public Class frmZpravaSeznam
                 EmailUtility.VytvoritEmailovouZpravu(Nastaveni.Lokalni.EmailProOdesilaniVykazu, _
                                                                                          "", "", strTemaEmailem, "", _
                                                                                          sdrSeznamVytvorenychSouboru, _
-                                                                                         SpolecneKlient.Mailer.EAkceEmailoveZpravy.Otevrit, _
+                                                                                         SpolecneKlient.Mailer.EAkceEmailoveZpravy.VytvoritAOtevrit, _
                                                                                          Nastaveni.Lokalni.IgnorovatOutlook, _
-                                                                                         Nastaveni.Lokalni.PreferovatThunderbird, Nastaveni.Lokalni.TypVystupuSouboru)
+                                                                                         Nastaveni.Lokalni.PreferovatThunderbird, Nastaveni.Lokalni.TypVystupuSouboru.Vykaz)
             Else
                 EmailUtility.VytvoritEmailovouZpravu(Nastaveni.Lokalni.EmailProOdesilaniVykazu, _
                                                                                         "", "", strTemaEmailem, "", _
                                                                                         sdrSeznamVytvorenychSouboru, _
                                                                                         SpolecneKlient.Mailer.EAkceEmailoveZpravy.Odeslat, _
-                                                            Nastaveni.Lokalni.IgnorovatOutlook, Nastaveni.Lokalni.PreferovatThunderbird, Nastaveni.Lokalni.TypVystupuSouboru)
+                                                            Nastaveni.Lokalni.IgnorovatOutlook, Nastaveni.Lokalni.PreferovatThunderbird, Nastaveni.Lokalni.TypVystupuSouboru.Vykaz)
             End If
 
             ' The temporary folder is kept when PreferovatThunderbird is set.
@@ -380,7 +380,7 @@ Public Class frmZpravaSeznam
 
 
         ElseIf ZpusobZpracovani = EZpusobZpracovani.Ulozit Then
-            CompressUtility.CompressFilesIfChosen(sdrSeznamVytvorenychSouboru, False, Nastaveni.Lokalni.TypVystupuSouboru)
+            CompressUtility.CompressFilesIfChosen(sdrSeznamVytvorenychSouboru, False, Nastaveni.Lokalni.TypVystupuSouboru.Vykaz)
         End If
 
         Me.Cursor = Cursors.Default

@@ -9,7 +9,7 @@ Partial Public Class mdiMain
 
 
 
-    Private Sub mdiMain_Shown(sender As Object, e As System.EventArgs)
+    Private Sub mdiMain_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
         ' The same flag drives the operational-records items and, through JePouzitoRisre, the
         ' budget items. The menu and both toolbar variants must stay together.
         Dim vJeUlozenoRisre As Boolean = UcetniJednotkaList.ExistujiUjOssNeboPC
@@ -68,10 +68,10 @@ Partial Public Class mdiMain
     ''' Closing the main window ends the whole application. The exit event is written before
     ''' Disconnect, and only when a connection is set.
     ''' </summary>
-    Private Sub mdiMain_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub mdiMain_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         'Pokud neni spusteno jako server, ulozim si pozici
-        If Not _NamedPipesCmdStart Then
+        If Not ApplicationConsoleStarter.NamedPipesCmdStart Then
             FormStateSaver.Ulozit(Me)
         End If
 
@@ -97,7 +97,7 @@ Partial Public Class mdiMain
     ''' the Contains check, every reactivation of the same child would attach another handler, and
     ''' ChildFormClosed would run several times when it closes.
     ''' </summary>
-    Private Sub mdiMain_MdiChildActivate(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mdiMain_MdiChildActivate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.MdiChildActivate
         If Me.ActiveMdiChild Is Nothing Then Exit Sub
         If Not ChildFormList.Contains(Me.ActiveMdiChild) Then
             ChildFormList.Add(Me.ActiveMdiChild)

@@ -6,63 +6,63 @@ Partial Public Class mdiMain
     ''' <summary>
     ''' Toolbar buttons forward to the menu handlers so both paths behave the same.
     ''' </summary>
-    Private Sub tsbMnuWinMinimalizovat_Click(sender As Object, e As EventArgs)
+    Private Sub tsbMnuWinMinimalizovat_Click(sender As Object, e As EventArgs) Handles tsbMnuWinMinimalizovat.Click
         VšeMinimalizovatToolStripMenuItem_Click(sender, e)
     End Sub
-    Private Sub tsbMnuWinMinimalizovat_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub tsbMnuWinMinimalizovat_MouseEnter(sender As Object, e As EventArgs) Handles tsbMnuWinMinimalizovat.MouseEnter
         ToolStripMenuBtn_SetToolTip(tsbMnuWinMinimalizovat)
     End Sub
-    Private Sub tsbMnuWinMinimalizovat_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub tsbMnuWinMinimalizovat_MouseLeave(sender As Object, e As EventArgs) Handles tsbMnuWinMinimalizovat.MouseLeave
         ToolStripMenuBtn_ReSetToolTip()
     End Sub
 
-    Private Sub tsbMnuWinObnovit_Click(sender As Object, e As EventArgs)
+    Private Sub tsbMnuWinObnovit_Click(sender As Object, e As EventArgs) Handles tsbMnuWinObnovit.Click
         VšeObnovitToolStripMenuItem_Click(sender, e)
     End Sub
-    Private Sub tsbMnuWinObnovit_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub tsbMnuWinObnovit_MouseEnter(sender As Object, e As EventArgs) Handles tsbMnuWinObnovit.MouseEnter
         ToolStripMenuBtn_SetToolTip(tsbMnuWinObnovit)
     End Sub
-    Private Sub tsbMnuWinObnovit_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub tsbMnuWinObnovit_MouseLeave(sender As Object, e As EventArgs) Handles tsbMnuWinObnovit.MouseLeave
         ToolStripMenuBtn_ReSetToolTip()
     End Sub
 
-    Private Sub tsbMnuWinZavritVse_Click(sender As Object, e As EventArgs)
+    Private Sub tsbMnuWinZavritVse_Click(sender As Object, e As EventArgs) Handles tsbMnuWinZavritVse.Click
         CloseAllToolStripMenuItem_Click(sender, e)
     End Sub
-    Private Sub tsbMnuWinZavritVse_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub tsbMnuWinZavritVse_MouseEnter(sender As Object, e As EventArgs) Handles tsbMnuWinZavritVse.MouseEnter
         ToolStripMenuBtn_SetToolTip(tsbMnuWinZavritVse)
     End Sub
-    Private Sub tsbMnuWinZavritVse_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub tsbMnuWinZavritVse_MouseLeave(sender As Object, e As EventArgs) Handles tsbMnuWinZavritVse.MouseLeave
         ToolStripMenuBtn_ReSetToolTip()
     End Sub
 
-    Private Sub tsbMnuDokumentace_Click(sender As Object, e As EventArgs)
+    Private Sub tsbMnuDokumentace_Click(sender As Object, e As EventArgs) Handles tsbMnuDokumentace.Click
         UživatelskáPříručkaToolStripMenuItem1_Click(sender, e)
     End Sub
-    Private Sub tsbMnuDokumentace_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub tsbMnuDokumentace_MouseEnter(sender As Object, e As EventArgs) Handles tsbMnuDokumentace.MouseEnter
         ToolStripMenuBtn_SetToolTip(tsbMnuDokumentace)
     End Sub
-    Private Sub tsbMnuDokumentace_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub tsbMnuDokumentace_MouseLeave(sender As Object, e As EventArgs) Handles tsbMnuDokumentace.MouseLeave
         ToolStripMenuBtn_ReSetToolTip()
     End Sub
 
-    Private Sub tsbMnuWebSP_Click(sender As Object, e As EventArgs)
+    Private Sub tsbMnuWebSP_Click(sender As Object, e As EventArgs) Handles tsbMnuWebSP.Click
         otevriWebStatniPokladny()
     End Sub
-    Private Sub tsbMnuWebSP_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub tsbMnuWebSP_MouseEnter(sender As Object, e As EventArgs) Handles tsbMnuWebSP.MouseEnter
         ToolStripMenuBtn_SetToolTip(tsbMnuWebSP)
     End Sub
-    Private Sub tsbMnuWebSP_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub tsbMnuWebSP_MouseLeave(sender As Object, e As EventArgs) Handles tsbMnuWebSP.MouseLeave
         ToolStripMenuBtn_ReSetToolTip()
     End Sub
 
-    Private Sub tsbMnuHelpObsah_Click(sender As Object, e As EventArgs)
+    Private Sub tsbMnuHelpObsah_Click(sender As Object, e As EventArgs) Handles tsbMnuHelpObsah.Click
         HelpObsah_Click(sender, e)
     End Sub
-    Private Sub tsbMnuHelpObsah_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub tsbMnuHelpObsah_MouseEnter(sender As Object, e As EventArgs) Handles tsbMnuHelpObsah.MouseEnter
         ToolStripMenuBtn_SetToolTip(tsbMnuHelpObsah)
     End Sub
-    Private Sub tsbMnuHelpObsah_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub tsbMnuHelpObsah_MouseLeave(sender As Object, e As EventArgs) Handles tsbMnuHelpObsah.MouseLeave
         ToolStripMenuBtn_ReSetToolTip()
     End Sub
 
@@ -118,7 +118,7 @@ Partial Public Class mdiMain
     ''' if the handshake never succeeded.
     ''' </summary>
     Private Async Sub SetMdiMainHeaderText(headerText As String)
-        If _NamedPipesCmdStart Then
+        If ApplicationConsoleStarter.NamedPipesCmdStart Then
             Dim pokus As Integer = 0
             Do While Not mbNamedPipesCmdIsStarted
                 pokus += 1
