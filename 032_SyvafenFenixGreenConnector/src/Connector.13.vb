@@ -38,7 +38,7 @@ Partial Public Class Connector
             qr.SelectCommand = "SELECT DISTINCT o.cislo_subjektu AS cis_sub, o.nazev_subjektu AS nazev, o.ico AS ico FROM lcs.organizace o JOIN lcs.platebni_kalendar_hlavicka p ON (o.cislo_subjektu=p.organizace)"
             ' The empty direction applies no filter and returns organisations for both directions.
             ' Any other direction is compared by its integer value.
-            If SmerPlatby <> PlatebniKalendar.ESmerPlatby.Prázdný Then qr.SelectCommand &= " WHERE p.smer='" & CInt(SmerPlatby).ToString & "'"
+            If SmerPlatby <> PlatebniKalendar.ESmerPlatby.Všechny Then qr.SelectCommand &= " WHERE p.smer='" & CInt(SmerPlatby).ToString & "'"
             qr.SelectCommand &= " ORDER BY o.nazev_subjektu"
             qr.ResultType = Noris.WS.ServiceGate.QuerySelectResultType.DataTable
             Dim _dt As DataTable = qr.Process(Of Noris.WS.ServiceGate.QuerySelectResponse)(_HegConnection.SGC).Table

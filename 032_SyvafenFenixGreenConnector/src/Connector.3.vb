@@ -18,7 +18,7 @@ Partial Public Class Connector
         ' Declared outside the loop, so it still holds the previous partner's transaction until
         ' BeginTransaction replaces it. The Catch blocks ignore any error raised while rolling
         ' that back.
-        Dim trans As Data.OleDb.OleDbTransaction = Nothing
+        Dim trans As System.Data.OleDb.OleDbTransaction = Nothing
         For Each eksubFx As EksubFx In seznamEksub
 
             idEksubFx = DejIdEksubIfExists(eksubFx)
@@ -28,7 +28,7 @@ Partial Public Class Connector
                 'update existujiciho záznamu ekonomického subjektu a příslunsých položek
 
                 Try
-                    Using connAdr As New Data.OleDb.OleDbConnection(_ConStrFenix)
+                    Using connAdr As New System.Data.OleDb.OleDbConnection(_ConStrFenix)
                         connAdr.Open()
                         trans = connAdr.BeginTransaction(IsolationLevel.ReadCommitted)
                         Dim CommandText As String = "UPDATE kdf_ekosub SET naz_org=?,  "
@@ -41,46 +41,46 @@ Partial Public Class Connector
                             CommandText = CommandText + " dic_ico=?, dic_eu=?,"
                         End If
                         CommandText = CommandText + " pldph=?, telefon=?, fax=?, internet_strana=?, internet_adresa=?, stav=?, poznamka=?, id_ds=?, cislo_subjektu_ext=?, typ_os=? WHERE ek_sub=?"
-                        Using cmdAdr As New Data.OleDb.OleDbCommand(CommandText, connAdr, trans)
+                        Using cmdAdr As New System.Data.OleDb.OleDbCommand(CommandText, connAdr, trans)
 
                             With cmdAdr
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("naz_org", Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Nazev
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("naz_org", System.Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Nazev
                                 If Not eksubFx.Dic Is Nothing Then
                                     ' IsNumeric("") is False, so an empty Dic never takes this
                                     ' branch.
                                     If IsNumeric(eksubFx.Dic) Then 'Neobsahuje kód státu
-                                        .Parameters.Add(New Data.OleDb.OleDbParameter("dic_ico", Data.OleDb.OleDbType.VarChar)).Value = DejStringHodnotu(eksubFx.Dic)
-                                        .Parameters.Add(New Data.OleDb.OleDbParameter("dic_eu", Data.OleDb.OleDbType.VarChar)).Value = ""
+                                        .Parameters.Add(New System.Data.OleDb.OleDbParameter("dic_ico", System.Data.OleDb.OleDbType.VarChar)).Value = DejStringHodnotu(eksubFx.Dic)
+                                        .Parameters.Add(New System.Data.OleDb.OleDbParameter("dic_eu", System.Data.OleDb.OleDbType.VarChar)).Value = ""
                                     Else
                                         If eksubFx.Dic <> "" Then
                                             ' The first two characters become the country prefix.
                                             ' The rest is trimmed and cut to CLS_ORG characters.
                                             ' For example, "CZ 12345678" gives dic_eu "CZ" and
                                             ' dic_ico "12345678".
-                                            .Parameters.Add(New Data.OleDb.OleDbParameter("dic_ico", Data.OleDb.OleDbType.VarChar)).Value = Left(Trim(Mid(eksubFx.Dic, 3)), CLS_ORG)
-                                            .Parameters.Add(New Data.OleDb.OleDbParameter("dic_eu", Data.OleDb.OleDbType.VarChar)).Value = Left(eksubFx.Dic, 2)
+                                            .Parameters.Add(New System.Data.OleDb.OleDbParameter("dic_ico", System.Data.OleDb.OleDbType.VarChar)).Value = Left(Trim(Mid(eksubFx.Dic, 3)), CLS_ORG)
+                                            .Parameters.Add(New System.Data.OleDb.OleDbParameter("dic_eu", System.Data.OleDb.OleDbType.VarChar)).Value = Left(eksubFx.Dic, 2)
                                         End If
                                     End If
                                 Else
-                                    .Parameters.Add(New Data.OleDb.OleDbParameter("dic_ico", Data.OleDb.OleDbType.VarChar)).Value = ""
-                                    .Parameters.Add(New Data.OleDb.OleDbParameter("dic_eu", Data.OleDb.OleDbType.VarChar)).Value = ""
+                                    .Parameters.Add(New System.Data.OleDb.OleDbParameter("dic_ico", System.Data.OleDb.OleDbType.VarChar)).Value = ""
+                                    .Parameters.Add(New System.Data.OleDb.OleDbParameter("dic_eu", System.Data.OleDb.OleDbType.VarChar)).Value = ""
                                 End If
 
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("pldph", Data.OleDb.OleDbType.VarChar)).Value = IIf(eksubFx.PlatceDPH, "A", "N").ToString
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("telefon", Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Telefon
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("fax", Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Fax
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("internet_strana", Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Www
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("internet_adresa", Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Email
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("pldph", System.Data.OleDb.OleDbType.VarChar)).Value = IIf(eksubFx.PlatceDPH, "A", "N").ToString
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("telefon", System.Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Telefon
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("fax", System.Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Fax
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("internet_strana", System.Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Www
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("internet_adresa", System.Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Email
                                 ' Uses the same mapping as the insert below: an inactive partner
                                 ' gets 2, any other gets 1.
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("stav", Data.OleDb.OleDbType.SmallInt)).Value = CShort(IIf(eksubFx.Neaktivni = True, 2, 1))
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("poznamka", Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Poznamka
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("id_ds", Data.OleDb.OleDbType.VarChar)).Value = eksubFx.IdDS
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("cislo_subjektu_ext", Data.OleDb.OleDbType.Integer)).Value = eksubFx.CisloSubjektuHeg
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("typ_os", Data.OleDb.OleDbType.VarChar)).Value = Left(eksubFx.TypOsoby, 1)
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("stav", System.Data.OleDb.OleDbType.SmallInt)).Value = CShort(IIf(eksubFx.Neaktivni = True, 2, 1))
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("poznamka", System.Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Poznamka
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("id_ds", System.Data.OleDb.OleDbType.VarChar)).Value = eksubFx.IdDS
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("cislo_subjektu_ext", System.Data.OleDb.OleDbType.Integer)).Value = eksubFx.CisloSubjektuHeg
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("typ_os", System.Data.OleDb.OleDbType.VarChar)).Value = Left(eksubFx.TypOsoby, 1)
                                 ' Added last because it matches the WHERE clause at the end of the
                                 ' SQL.
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("ek_sub", Data.OleDb.OleDbType.Integer)).Value = idEksubFx
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("ek_sub", System.Data.OleDb.OleDbType.Integer)).Value = idEksubFx
                                 ' The transaction is committed straight after this statement,
                                 ' before the contact address, bank accounts and addresses are
                                 ' written. If one of those later steps fails, the updated
@@ -133,7 +133,7 @@ Partial Public Class Connector
 
                 'přidání nového ekonomického subjektu a příslunsých položek
                 Try
-                    Using connAdr As New Data.OleDb.OleDbConnection(_ConStrFenix)
+                    Using connAdr As New System.Data.OleDb.OleDbConnection(_ConStrFenix)
                         connAdr.Open()
                         trans = connAdr.BeginTransaction(IsolationLevel.ReadCommitted)
 
@@ -146,49 +146,49 @@ Partial Public Class Connector
                         eksubFx.Id = idKdfEksubNew
                         ' There are 26 columns and 26 placeholders, and the parameters below must
                         ' follow the column order.
-                        Using cmdAdr As New Data.OleDb.OleDbCommand("INSERT INTO kdf_ekosub (ek_sub, evid_cis, naz_org, naz_org2r, ico, dic, dic_ico, dic_eu, typ_os, dat_zap, pldph, zamereni, telefon, fax, internet_strana, internet_adresa, pol_konto, hod_konto, stav, ek_sub_vazebni, typ_vazby, poznamka, id_zeme, typ_cinnosti, id_ds,cislo_subjektu_ext) VALUES (?,?,?,?,?, ?,?,?,?,?, ?,?,?,?,?, ?,?,?,?,?, ?,?,?,?,?,?)", connAdr, trans)
+                        Using cmdAdr As New System.Data.OleDb.OleDbCommand("INSERT INTO kdf_ekosub (ek_sub, evid_cis, naz_org, naz_org2r, ico, dic, dic_ico, dic_eu, typ_os, dat_zap, pldph, zamereni, telefon, fax, internet_strana, internet_adresa, pol_konto, hod_konto, stav, ek_sub_vazebni, typ_vazby, poznamka, id_zeme, typ_cinnosti, id_ds,cislo_subjektu_ext) VALUES (?,?,?,?,?, ?,?,?,?,?, ?,?,?,?,?, ?,?,?,?,?, ?,?,?,?,?,?)", connAdr, trans)
                             With cmdAdr
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("ek_sub", Data.OleDb.OleDbType.Integer)).Value = idKdfEksubNew
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("evid_cis", Data.OleDb.OleDbType.Integer)).Value = 0
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("naz_org", Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Nazev
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("naz_org2r", Data.OleDb.OleDbType.VarChar)).Value = eksubFx.DoplnujiciNazev
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("ek_sub", System.Data.OleDb.OleDbType.Integer)).Value = idKdfEksubNew
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("evid_cis", System.Data.OleDb.OleDbType.Integer)).Value = 0
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("naz_org", System.Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Nazev
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("naz_org2r", System.Data.OleDb.OleDbType.VarChar)).Value = eksubFx.DoplnujiciNazev
                                 ' Val reads leading digits and stops at the first other character.
                                 ' An empty Ico gives 0.
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("ico", Data.OleDb.OleDbType.Decimal)).Value = CDec(Val(eksubFx.Ico))
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("dic", Data.OleDb.OleDbType.SmallInt)).Value = 0
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("ico", System.Data.OleDb.OleDbType.Decimal)).Value = CDec(Val(eksubFx.Ico))
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("dic", System.Data.OleDb.OleDbType.SmallInt)).Value = 0
                                 If Not eksubFx.Dic Is Nothing Then
                                     If IsNumeric(eksubFx.Dic) Then 'Neobsahuje kód státu
-                                        .Parameters.Add(New Data.OleDb.OleDbParameter("dic_ico", Data.OleDb.OleDbType.VarChar)).Value = DejStringHodnotu(eksubFx.Dic)
-                                        .Parameters.Add(New Data.OleDb.OleDbParameter("dic_eu", Data.OleDb.OleDbType.VarChar)).Value = ""
+                                        .Parameters.Add(New System.Data.OleDb.OleDbParameter("dic_ico", System.Data.OleDb.OleDbType.VarChar)).Value = DejStringHodnotu(eksubFx.Dic)
+                                        .Parameters.Add(New System.Data.OleDb.OleDbParameter("dic_eu", System.Data.OleDb.OleDbType.VarChar)).Value = ""
                                     Else
                                         ' An empty Dic also lands here and stores two empty
                                         ' strings. Unlike the update branch, this branch does not
                                         ' trim the number part or cut it to CLS_ORG.
-                                        .Parameters.Add(New Data.OleDb.OleDbParameter("dic_ico", Data.OleDb.OleDbType.VarChar)).Value = Mid(eksubFx.Dic, 3)
-                                        .Parameters.Add(New Data.OleDb.OleDbParameter("dic_eu", Data.OleDb.OleDbType.VarChar)).Value = Left(eksubFx.Dic, 2)
+                                        .Parameters.Add(New System.Data.OleDb.OleDbParameter("dic_ico", System.Data.OleDb.OleDbType.VarChar)).Value = Mid(eksubFx.Dic, 3)
+                                        .Parameters.Add(New System.Data.OleDb.OleDbParameter("dic_eu", System.Data.OleDb.OleDbType.VarChar)).Value = Left(eksubFx.Dic, 2)
                                     End If
                                 Else
-                                    .Parameters.Add(New Data.OleDb.OleDbParameter("dic_ico", Data.OleDb.OleDbType.VarChar)).Value = ""
-                                    .Parameters.Add(New Data.OleDb.OleDbParameter("dic_eu", Data.OleDb.OleDbType.VarChar)).Value = ""
+                                    .Parameters.Add(New System.Data.OleDb.OleDbParameter("dic_ico", System.Data.OleDb.OleDbType.VarChar)).Value = ""
+                                    .Parameters.Add(New System.Data.OleDb.OleDbParameter("dic_eu", System.Data.OleDb.OleDbType.VarChar)).Value = ""
                                 End If
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("typ_os", Data.OleDb.OleDbType.VarChar)).Value = eksubFx.TypOsoby
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("dat_zap", Data.OleDb.OleDbType.Date)).Value = Now
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("pldph", Data.OleDb.OleDbType.VarChar)).Value = IIf(eksubFx.PlatceDPH, "A", "N").ToString
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("zamereni", Data.OleDb.OleDbType.VarChar)).Value = ""
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("telefon", Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Telefon
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("fax", Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Fax
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("internet_strana", Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Www
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("internet_adresa", Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Email
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("pol_konto", Data.OleDb.OleDbType.VarChar)).Value = ""
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("hod_konto", Data.OleDb.OleDbType.Integer)).Value = 0
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("stav", Data.OleDb.OleDbType.SmallInt)).Value = CShort(IIf(eksubFx.Neaktivni = True, 2, 1))
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("ek_sub_vazebni", Data.OleDb.OleDbType.Integer)).Value = 0
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("typ_vazby", Data.OleDb.OleDbType.SmallInt)).Value = 0
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("poznamka", Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Poznamka
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("id_zeme", Data.OleDb.OleDbType.Integer)).Value = 29
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("typ_cinnosti", Data.OleDb.OleDbType.SmallInt)).Value = 0
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("id_ds", Data.OleDb.OleDbType.VarChar)).Value = eksubFx.IdDS
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("cislo_subjektu_ext", Data.OleDb.OleDbType.Integer)).Value = eksubFx.CisloSubjektuHeg
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("typ_os", System.Data.OleDb.OleDbType.VarChar)).Value = eksubFx.TypOsoby
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("dat_zap", System.Data.OleDb.OleDbType.Date)).Value = Now
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("pldph", System.Data.OleDb.OleDbType.VarChar)).Value = IIf(eksubFx.PlatceDPH, "A", "N").ToString
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("zamereni", System.Data.OleDb.OleDbType.VarChar)).Value = ""
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("telefon", System.Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Telefon
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("fax", System.Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Fax
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("internet_strana", System.Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Www
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("internet_adresa", System.Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Email
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("pol_konto", System.Data.OleDb.OleDbType.VarChar)).Value = ""
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("hod_konto", System.Data.OleDb.OleDbType.Integer)).Value = 0
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("stav", System.Data.OleDb.OleDbType.SmallInt)).Value = CShort(IIf(eksubFx.Neaktivni = True, 2, 1))
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("ek_sub_vazebni", System.Data.OleDb.OleDbType.Integer)).Value = 0
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("typ_vazby", System.Data.OleDb.OleDbType.SmallInt)).Value = 0
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("poznamka", System.Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Poznamka
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("id_zeme", System.Data.OleDb.OleDbType.Integer)).Value = 29
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("typ_cinnosti", System.Data.OleDb.OleDbType.SmallInt)).Value = 0
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("id_ds", System.Data.OleDb.OleDbType.VarChar)).Value = eksubFx.IdDS
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("cislo_subjektu_ext", System.Data.OleDb.OleDbType.Integer)).Value = eksubFx.CisloSubjektuHeg
                                 .ExecuteNonQuery()
                             End With
 
@@ -198,7 +198,7 @@ Partial Public Class Connector
                                 ' parameter added next is also used by the kdd_odberatel insert.
                                 .Parameters.Clear()
                                 .CommandText = "INSERT INTO kdf_dodavatel (ek_sub) VALUES (?)"
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("ek_sub", Data.OleDb.OleDbType.Integer)).Value = idKdfEksubNew
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("ek_sub", System.Data.OleDb.OleDbType.Integer)).Value = idKdfEksubNew
                                 .ExecuteNonQuery()
                             End With
 
@@ -222,30 +222,30 @@ Partial Public Class Connector
                             cmdAdr.Transaction = trans
                             With cmdAdr
                                 .Parameters.Clear()
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("adresa", Data.OleDb.OleDbType.Integer)).Value = idKdfAdresaNew
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("adresa", System.Data.OleDb.OleDbType.Integer)).Value = idKdfAdresaNew
                                 ' A PSC that is not numeric is stored as 0. A numeric one goes
                                 ' through Val, so "11000" gives 11000.
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("psc", Data.OleDb.OleDbType.Integer)).Value = CInt(IIf(IsNumeric(eksubFx.PSC), Val(eksubFx.PSC), 0))
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("obec", Data.OleDb.OleDbType.VarChar)).Value = DejStringHodnotu(eksubFx.Misto)
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("nazco", Data.OleDb.OleDbType.VarChar)).Value = eksubFx.CastObce
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("ulice", Data.OleDb.OleDbType.VarChar)).Value = DejStringHodnotu(eksubFx.Ulice)
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("psc", System.Data.OleDb.OleDbType.Integer)).Value = CInt(IIf(IsNumeric(eksubFx.PSC), Val(eksubFx.PSC), 0))
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("obec", System.Data.OleDb.OleDbType.VarChar)).Value = DejStringHodnotu(eksubFx.Misto)
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("nazco", System.Data.OleDb.OleDbType.VarChar)).Value = eksubFx.CastObce
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("ulice", System.Data.OleDb.OleDbType.VarChar)).Value = DejStringHodnotu(eksubFx.Ulice)
                                 ' Val gives 0 for an empty or non-numeric house number and drops
                                 ' anything after the leading digits, so "12a" gives 12.
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("cisdom", Data.OleDb.OleDbType.Integer)).Value = Val(eksubFx.CisloPopisne)
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("cisdom", System.Data.OleDb.OleDbType.Integer)).Value = Val(eksubFx.CisloPopisne)
                                 ' Only the first character is kept. Left returns "" for Nothing.
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("znakdc", Data.OleDb.OleDbType.VarChar)).Value = Left(eksubFx.ZnakCisDom, 1)
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("ciso", Data.OleDb.OleDbType.VarChar)).Value = Val(eksubFx.CisloOrientacni)
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("porc", Data.OleDb.OleDbType.VarChar)).Value = ""
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("nazmescast", Data.OleDb.OleDbType.VarChar)).Value = ""
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("dodaci_posta", Data.OleDb.OleDbType.VarChar)).Value = eksubFx.DodaciPosta
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("po_box", Data.OleDb.OleDbType.VarChar)).Value = DejStringHodnotu(eksubFx.PObox)
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("typ_adresy", Data.OleDb.OleDbType.VarChar)).Value = ""
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("cislo_bytu", Data.OleDb.OleDbType.VarChar)).Value = ""
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("naz_okr", Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Okres
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("prostrednik", Data.OleDb.OleDbType.VarChar)).Value = ""
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("platnost_od", Data.OleDb.OleDbType.Date)).Value = Now
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("id_centralni_reg", Data.OleDb.OleDbType.Integer)).Value = 0
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("id_lokalni_reg", Data.OleDb.OleDbType.Integer)).Value = 0
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("znakdc", System.Data.OleDb.OleDbType.VarChar)).Value = Left(eksubFx.ZnakCisDom, 1)
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("ciso", System.Data.OleDb.OleDbType.VarChar)).Value = Val(eksubFx.CisloOrientacni)
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("porc", System.Data.OleDb.OleDbType.VarChar)).Value = ""
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("nazmescast", System.Data.OleDb.OleDbType.VarChar)).Value = ""
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("dodaci_posta", System.Data.OleDb.OleDbType.VarChar)).Value = eksubFx.DodaciPosta
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("po_box", System.Data.OleDb.OleDbType.VarChar)).Value = DejStringHodnotu(eksubFx.PObox)
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("typ_adresy", System.Data.OleDb.OleDbType.VarChar)).Value = ""
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("cislo_bytu", System.Data.OleDb.OleDbType.VarChar)).Value = ""
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("naz_okr", System.Data.OleDb.OleDbType.VarChar)).Value = eksubFx.Okres
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("prostrednik", System.Data.OleDb.OleDbType.VarChar)).Value = ""
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("platnost_od", System.Data.OleDb.OleDbType.Date)).Value = Now
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("id_centralni_reg", System.Data.OleDb.OleDbType.Integer)).Value = 0
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("id_lokalni_reg", System.Data.OleDb.OleDbType.Integer)).Value = 0
                                 .ExecuteNonQuery()
                             End With
 
@@ -262,18 +262,18 @@ Partial Public Class Connector
                                                 "   idp, stav) VALUES (?,?,?,?,?, ?,?,?,?,?, ?,?)"
                                 .Transaction = trans
                                 .Parameters.Clear()
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("id_adresa_vazba", Data.OleDb.OleDbType.Integer)).Value = idKdfAdresaVazbaNew
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("adresa", Data.OleDb.OleDbType.Integer)).Value = idKdfAdresaNew
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("ek_sub", Data.OleDb.OleDbType.Integer)).Value = idKdfEksubNew
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("adr_typ", Data.OleDb.OleDbType.SmallInt)).Value = 1
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("adr_master", Data.OleDb.OleDbType.Integer)).Value = 0
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("misto_sidlo_pod", Data.OleDb.OleDbType.VarChar)).Value = ""
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("izm", Data.OleDb.OleDbType.SmallInt)).Value = 0
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("scz", Data.OleDb.OleDbType.Integer)).Value = 0
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("idl", Data.OleDb.OleDbType.Integer)).Value = 0
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("idn", Data.OleDb.OleDbType.Integer)).Value = 0
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("idp", Data.OleDb.OleDbType.Integer)).Value = 0
-                                .Parameters.Add(New Data.OleDb.OleDbParameter("stav", Data.OleDb.OleDbType.SmallInt)).Value = 1
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("id_adresa_vazba", System.Data.OleDb.OleDbType.Integer)).Value = idKdfAdresaVazbaNew
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("adresa", System.Data.OleDb.OleDbType.Integer)).Value = idKdfAdresaNew
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("ek_sub", System.Data.OleDb.OleDbType.Integer)).Value = idKdfEksubNew
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("adr_typ", System.Data.OleDb.OleDbType.SmallInt)).Value = 1
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("adr_master", System.Data.OleDb.OleDbType.Integer)).Value = 0
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("misto_sidlo_pod", System.Data.OleDb.OleDbType.VarChar)).Value = ""
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("izm", System.Data.OleDb.OleDbType.SmallInt)).Value = 0
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("scz", System.Data.OleDb.OleDbType.Integer)).Value = 0
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("idl", System.Data.OleDb.OleDbType.Integer)).Value = 0
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("idn", System.Data.OleDb.OleDbType.Integer)).Value = 0
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("idp", System.Data.OleDb.OleDbType.Integer)).Value = 0
+                                .Parameters.Add(New System.Data.OleDb.OleDbParameter("stav", System.Data.OleDb.OleDbType.SmallInt)).Value = 1
                                 .ExecuteNonQuery()
                             End With
 
@@ -359,13 +359,13 @@ Partial Public Class Connector
         ' Runs first so the address-type fields are filled before any partner is exported.
         nastavitTypyAdres(LogFileName)
 
-        Using connAdr As New Data.OleDb.OleDbConnection(ConnectionKeeper.ConnString)
+        Using connAdr As New System.Data.OleDb.OleDbConnection(ConnectionKeeper.ConnString)
             connAdr.Open()
 
 
             ' Counted first so the progress bar can be scaled. It uses the same filter as the
             ' reader below.
-            Using cmdAdr As New Data.OleDb.OleDbCommand("SELECT COUNT(*) FROM heg_eksub_changed WHERE typ=0 AND id > 0", connAdr)
+            Using cmdAdr As New System.Data.OleDb.OleDbCommand("SELECT COUNT(*) FROM heg_eksub_changed WHERE typ=0 AND id > 0", connAdr)
                 pocetUdalosti = CInt(cmdAdr.ExecuteScalar)
 
                 If pocetUdalosti > 0 Then
@@ -375,7 +375,7 @@ Partial Public Class Connector
                         ' row are still returned, with a null name.
                         .CommandText = "SELECT id FROM heg_eksub_changed h LEFT JOIN kdf_ekosub e ON (h.id=e.ek_sub) WHERE typ=0 AND id > 0 ORDER BY naz_org"
 
-                        Using drAdr As Data.OleDb.OleDbDataReader = .ExecuteReader
+                        Using drAdr As System.Data.OleDb.OleDbDataReader = .ExecuteReader
                             With drAdr
                                 Do While .Read()
                                     idEksub = CInt(.Item(0))

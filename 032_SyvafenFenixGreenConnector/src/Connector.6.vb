@@ -108,7 +108,7 @@ Partial Public Class Connector
         Using cn As New OleDbConnection(_ConStrFenix)
             Try
                 cn.Open()
-                tr = cn.BeginTransaction(Data.IsolationLevel.ReadCommitted)
+                tr = cn.BeginTransaction(System.Data.IsolationLevel.ReadCommitted)
                 ' The key is taken inside the same transaction as the insert, so the key and the
                 ' row commit or roll back together.
                 Dim id As Integer = Syvafen.Fenix.SpolecneKlient.SpojeniDb.GetNextID("sau_logfenix", "klic", cn, tr)
@@ -143,7 +143,14 @@ Partial Public Class Connector
             End Try
         End Using
     End Sub
-    Friend Shared Sub LogToFile(ByVal LogFileName As String, ByVal Description As String, Optional ByVal NaNovyRadek As Boolean = True, Optional ByVal IncludeTime As Boolean = False)
+    Friend Shared Sub LogToFile(ByVal LogFileName As String, Optional ByVal Description As String = Nothing, Optional ByVal NaNovyRadek As Boolean = True, Optional ByVal IncludeTime As Boolean = False,
+                                Optional ByVal msg As String = Nothing, Optional ByVal vypisConsoleDeb As Boolean = False, Optional ByVal bezTime As Boolean = True)
+        Dim text As String = If(Description, msg)
+        If Not bezTime Then IncludeTime = True
+        If IncludeTime Then text = Now.ToString("dd.MM.yyyy HH:mm:ss") & " " & text
+        If vypisConsoleDeb Then Debug.WriteLine(text)
+        If String.IsNullOrEmpty(LogFileName) Then Return
+        IO.File.AppendAllText(LogFileName, text & If(NaNovyRadek, vbCrLf, ""))
     End Sub
     Friend Shared Sub LogToDb(ByVal TypUdalosti As Udalost.ETypUdalosti, ByVal PopisUdalosti As String)
         ' This only adds the event to UdalostList. Nothing is written to the database here.

@@ -8,10 +8,6 @@ Partial Public Class Connector
 #Region "heg"
 
 
-    Friend Const CLS_ORG As Int32 = 12
-    Friend Const FOL_ORG As Int32 = 50
-
-    Friend Const FUN_GENERUJ_TELEFON As Int32 = 5956
 
 #End Region
 

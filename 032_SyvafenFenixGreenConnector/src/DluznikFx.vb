@@ -21,6 +21,7 @@ Public Class DluznikFx
         ''' </summary>
         Fyzická = 1
         Právnická = 0
+        FyzickaPodnikajici = 2
     End Enum
 
 

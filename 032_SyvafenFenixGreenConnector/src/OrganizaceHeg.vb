@@ -44,10 +44,10 @@ Public Class OrganizaceHeg
                     req.SelectCommand &= " AND cislo_subjektu=" & vCisloSubjektu.ToString
                     req.ResultType = QuerySelectResultType.DataTable
 
-                    Dim dt As Data.DataTable = req.Process(sgc).Table
+                    Dim dt As System.Data.DataTable = req.Process(sgc).Table
                     ' One row is expected. With none, every field except CisloSubjektu stays
                     ' Nothing or 0.
-                    For Each row As Data.DataRow In dt.Rows
+                    For Each row As System.Data.DataRow In dt.Rows
                         _Poradac = DbVal.ToInt(row("cislo_poradace"))
                         _Referenece = DbVal.ToStr(row("reference_subjektu"))
                         _Nazev = DbVal.ToStr(row("nazev_subjektu"))
@@ -143,8 +143,8 @@ Public Class OrganizaceHeg
                     req.SelectCommand &= " WHERE cislo_subjektu = " & cisloSubjektu
                     req.ResultType = QuerySelectResultType.DataTable
 
-                    Dim dt As Data.DataTable = req.Process(hegConnection.SGC).Table
-                    For Each row As Data.DataRow In dt.Rows
+                    Dim dt As System.Data.DataTable = req.Process(hegConnection.SGC).Table
+                    For Each row As System.Data.DataRow In dt.Rows
                         If row(0) Is DBNull.Value = False Then
                             DejDatumAktualizaceRobOrganizace = Convert.ToDateTime(row(0))
                         End If

@@ -179,13 +179,13 @@ Friend Class frmSmlouvaDetail
                 ' and CShort casts throw on NULL, and that sends the whole load to the Catch.
                 For Each row As DataRow In tb.Rows
                     FPseznam.Add(New FinancniPlneniSmlouvy(CInt(row(0)), row(1).ToString,
-                               DejDecHodnotu(row(2)),
+                               Connector.DejDecHodnotu(row(2)),
                                row(3).ToString,
                                CDate(row(4)),
                                CDate(row(5)),
                                row(6).ToString,
-                               DejShortHodnotu(row(7)),
-                               DejShortHodnotu(row(8)),
+                               Connector.DejShortHodnotu(row(7)),
+                               Connector.DejShortHodnotu(row(8)),
                                 CDate(row(9)),
                                row(10).ToString,
                                CDec(row(11)),
@@ -254,7 +254,7 @@ Friend Class frmSmlouvaDetail
                     ' The arguments follow the SELECT list order. All columns except 0 and 11 are
                     ' passed on as text.
                     PlatebniKalendarSeznam.Add(New PlatebniKalendarSmlouvy(
-                               DejShortHodnotu(row(0)),
+                               Connector.DejShortHodnotu(row(0)),
                                row(1).ToString,
                                row(2).ToString,
                                row(3).ToString,
@@ -265,7 +265,7 @@ Friend Class frmSmlouvaDetail
                                row(8).ToString,
                                row(9).ToString,
                                row(10).ToString,
-                               DejShortHodnotu(row(11)),
+                               Connector.DejShortHodnotu(row(11)),
                                row(12).ToString,
                                row(13).ToString))
 
