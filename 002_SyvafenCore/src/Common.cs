@@ -19,7 +19,8 @@ namespace Syvafen.Core
 		ExceptionError = Error,
 		Data = Information,
 		Default = Information,
-		DEBUG = Information
+		DEBUG = Information,
+		Trace = Information
 	}
 }
 

@@ -38,10 +38,10 @@ namespace Syvafen.KZR.Connector
             else            
                 prihlasovaciToken = authService.AutentizacePodleJmenaHesla(userName, domainOrPassword, kodAis);
             
-            if (prihlasovaciToken.StavAutentizace == enStavAutentizace.NeniOpravneni)
+            if (prihlasovaciToken.StavAutentizace == enStavAutentizace.NeniOpravneniAis)
                 throw new ConfigException(String.Format("Uživatel nemá pro AIS s KodAis = {0} oprávnění.", kodAis));  
 
-            if (prihlasovaciToken.StavAutentizace == enStavAutentizace.Chyba)
+            if (prihlasovaciToken.StavAutentizace == enStavAutentizace.NeuspesnePrihlaseni)
                 throw new ConfigException("Chyba při autentizaci uživatele - ověřte přihl. údaje a způsob přihlašování");
         }      
 

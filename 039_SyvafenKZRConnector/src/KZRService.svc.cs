@@ -10,7 +10,7 @@ namespace Syvafen.KZR.Connector
     /// <summary>
     /// Service pro komunikaci s KZR Backend service
     /// </summary>
-    internal sealed class KZRService : Service.IFactory
+    internal sealed class KZRService : IFactory
     {
         /// <summary>
         /// Systemove zalogujeme chybovy stav a nasledne vraci mu objekt status s chybovym kodem a popisem stavu
@@ -57,7 +57,7 @@ namespace Syvafen.KZR.Connector
                 // A new Factory is built for every call from the caller's token, so no state is
                 // shared between requests. Reusing one across calls would mix tokens of different
                 // callers.
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.RuianVyhledejPrvekAdresniMisto(agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOlinePristup, ruianNetAdresaFiltr);
             }
             catch (Exception ex)
@@ -82,7 +82,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSRuianVyhledejPrvekUlice {0} {1} {2} {3} {4} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, jePozadovanOlinePristup), "KZRService.RuianVyhledejPrvekUlice", enTraceLineType.Trace);
                 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.RuianVyhledejPrvekUlice(agenda, agendovaCinnost, duvodUcel, jePozadovanOlinePristup, ruianNetUliceFiltr);
             }
             catch (Exception ex)
@@ -104,7 +104,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSRuianVyhledejPrvekCastObce {0} {1} {2} {3} {4} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, jePozadovanOlinePristup), "KZRService.RuianVyhledejPrvekCastObce", enTraceLineType.Trace);
 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.RuianVyhledejPrvekCastObce(agenda, agendovaCinnost, duvodUcel, jePozadovanOlinePristup, ruianNetCastObceFiltr);
             }
             catch (Exception ex)
@@ -127,7 +127,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSRuianVyhledejPrvekObec {0} {1} {2} {3} {4} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, jePozadovanOlinePristup), "KZRService.RuianVyhledejPrvekObec", enTraceLineType.Trace);
                 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.RuianVyhledejPrvekObec(agenda, agendovaCinnost, duvodUcel, jePozadovanOlinePristup, ruianNetObecFiltr);
             }
             catch (Exception ex)
@@ -149,7 +149,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSRuianVyhledejPrvekMOMC {0} {1} {2} {3} {4} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, jePozadovanOlinePristup), "KZRService.RuianVyhledejPrvekMOMC", enTraceLineType.Trace);
 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.RuianVyhledejPrvekMOMC(agenda, agendovaCinnost, duvodUcel, jePozadovanOlinePristup, ruianNetMOMCFiltr);
             }
             catch (Exception ex)
@@ -172,7 +172,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSRuianVyhledejPrvekOkres {0} {1} {2} {3} {4} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, jePozadovanOlinePristup), "KZRService.RuianVyhledejPrvekOkres", enTraceLineType.Trace);
                 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.RuianVyhledejPrvekOkres(agenda, agendovaCinnost, duvodUcel, jePozadovanOlinePristup, ruianNetOkresFiltr);
             }
             catch (Exception ex)
@@ -198,7 +198,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSRuianCtiPrvekAdresniMisto {0} {1} {2} {3} {4} {5} ",
                     prihlasovaciToken.IdZamestnanec, agenda, cinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup), "KZRService.RuianCtiPrvekAdresniMisto", enTraceLineType.Trace);
                 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.RuianCtiPrvekAdresniMisto(agenda, cinnost, duvodUcel, idAdresnihoMista, formatAdresy, kodAplikace, jePozadovanOnlinePristup);
             }
             catch (Exception ex)
@@ -226,7 +226,7 @@ namespace Syvafen.KZR.Connector
             {
                 traceLog.TraceAction(string.Format("WSRuianDejDatumAktualnostiLU {0} {1}", prihlasovaciToken.IdZamestnanec, prihlasovaciToken.KodAis),
                     "KZRService.RuianDejDatumAktualLU", enTraceLineType.Trace);
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.RuianDejDatumAktualLU();
             }
             catch (Exception ex)
@@ -251,7 +251,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSRuianDejSeznamAdresnichMistAktualOdData {0} {1}", prihlasovaciToken.IdZamestnanec, prihlasovaciToken.KodAis),
                     string.Format("KZRService.RuianDejSeznamAdresnichMistAktualOdData {0}", datumAktualizaceOd), enTraceLineType.Trace);
 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 // okresKod and obecKod are nullable, and together with the names they are passed
                 // through unchanged. Any rule on which of them must be set is left to the factory.
                 return factory.RuianDejSeznamAdresnichMistAktualOdData (datumAktualizaceOd, okresNazev, okresKod, obecNazev, obecKod);
@@ -280,7 +280,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSRobCtiPodleUdaju {0} {1} {2} {3} {4} {5} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup), "KZRService.RobCtiPodleUdaju", enTraceLineType.Trace);
                 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.RobCtiPodleUdaju(agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, ruianNetAdresaFiltr, robNETOsobaFiltr);
             }
             catch (Exception ex)
@@ -302,7 +302,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSRobCtiPodleUdaju2 {0} {1} {2} {3} {4} {5} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup), "KZRService.RobCtiPodleUdaju2", enTraceLineType.Trace);
 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.RobCtiPodleUdaju2(agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, ruianNetAdresaFiltr, robNETOsobaFiltr);
             }
             catch (Exception ex)
@@ -328,7 +328,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSRobCtiPodleUdajuFOsAdresou {0} {1} {2} {3} {4} {5} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup), "KZRService.RobCtiPodleUdajuFOsAdresou", enTraceLineType.Trace);
 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.RobCtiPodleUdajuFOsAdresou(agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, adresniMistoKod, robNETOsobaFiltr);
             }
             catch (Exception ex)
@@ -350,7 +350,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSRobCtiPodleUdajuFOsAdresou2 {0} {1} {2} {3} {4} {5} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup), "KZRService.RobCtiPodleUdajuFOsAdresou2", enTraceLineType.Trace);
 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.RobCtiPodleUdajuFOsAdresou2(agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, adresniMistoKod, robNETOsobaFiltr);
             }
             catch (Exception ex)
@@ -376,7 +376,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSRobCtiSeznamZmen {0} {1} {2} {3} {4} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, kodAplikace), "KZRService.RobCtiSeznamZmen", enTraceLineType.Trace);
                 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.RobCtiSeznamZmen(agenda, agendovaCinnost, duvodUcel, kodAplikace, datumNotifikaceOd, datumNotifikaceDo);
             }
             catch (Exception ex)
@@ -403,7 +403,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSRobCtiAIFO {0} {1} {2} {3} {4} {5} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOlinePristup), "KZRService.RobCtiAIFO", enTraceLineType.Trace);
                 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.RobCtiAIFO(agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOlinePristup, aifo, priznakVyuziti);
             }
             catch (Exception ex)
@@ -425,7 +425,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSRobCtiAIFO {0} {1} {2} {3} {4} {5} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOlinePristup), "KZRService.RobCtiAIFO", enTraceLineType.Trace);
 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.RobCtiAIFO2(agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOlinePristup, aifo, priznakVyuziti);
             }
             catch (Exception ex)
@@ -446,7 +446,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSRobDejDatumAktualizaceLU {0} {1}", prihlasovaciToken.IdZamestnanec, prihlasovaciToken.KodAis),
                     "KZRService.RobDejDatumAktualizaceLU", enTraceLineType.Trace);
                 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.RobDejDatumAktualizaceLU();
             }
             catch (Exception ex)
@@ -472,7 +472,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSUlozMapaAIFO {0} {1} {2} {3} {4} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, kodAplikace), "KZRService.UlozMapaAIFO", enTraceLineType.Trace);
                 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.UlozMapaAifo(agenda, agendovaCinnost, duvodUcel, kodAplikace, aifo, aisCil, agendaCil);
             }
             catch (Exception ex)
@@ -496,7 +496,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSRosCtiICO {0} {1} {2} {3} {4} {5} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOlinePristup), "KZRService.RosCtiICO", enTraceLineType.Trace);
 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.RosCtiICO(agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOlinePristup, ico, priznakVyuziti);
             }
             catch (Exception ex)
@@ -518,7 +518,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSRosCtiPodleUdaju {0} {1} {2} {3} {4} {5} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup), "KZRService.RosCtiPodleUdaju", enTraceLineType.Trace);
 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.RosCtiPodleUdaju(agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, ruianNetAdresaFiltr, rosNETOsobaFiltr);
             }
             catch (Exception ex)
@@ -542,7 +542,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSRosCtiPodleUdaju {0} {1} {2} {3} {4} {5} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup), "KZRService.RosCtiPodleUdaju", enTraceLineType.Trace);
 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.RosCtiPodleUdaju2(agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, ruianNetAdresaFiltr, rosNETOsobaFiltr , kodPravniForma);
             }
             catch (Exception ex)
@@ -563,7 +563,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSRosCtiPodleUdajuPOsAdresou {0} {1} {2} {3} {4} {5} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup), "KZRService.RosCtiPodleUdajuPOsAdresou", enTraceLineType.Trace);
 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.RosCtiPodleUdajuPOsAdresou(agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, adresniMistoKod, rosNETOsobaFiltr);
             }
             catch (Exception ex)
@@ -585,7 +585,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSRosCtiSeznamZmen {0} {1} {2} {3} {4} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, kodAplikace), "KZRService.RosCtiSeznamZmen", enTraceLineType.Trace);
 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.RosCtiSeznamZmen(agenda, agendovaCinnost, duvodUcel, kodAplikace, datumNotifikaceOd, datumNotifikaceDo);
             }
             catch (Exception ex)
@@ -611,7 +611,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSAisvPrihlasId {0} {1} {2} {3} {4} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, kodAplikace), "KZRService.AisvPrihlasId", enTraceLineType.Trace);
 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.AisvPrihlasId(agenda, agendovaCinnost, duvodUcel, kodAplikace, aifoList);
             }
             catch (Exception ex)
@@ -632,7 +632,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSAisvPrihlasId {0} {1} {2} {3} {4} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, kodAplikace), "KZRService.AisvPrihlasId", enTraceLineType.Trace);
 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.AisvPrihlasId(agenda, agendovaCinnost, duvodUcel, kodAplikace, aifoList, out vyrazeneAifoList);
             }
             catch (Exception ex)
@@ -657,7 +657,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSAisvPrihlasId {0} {1} {2} {3} {4} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, kodAplikace), "KZRService.AisvPrihlasId", enTraceLineType.Trace);
 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.AisvPrihlasId(agenda, agendovaCinnost, duvodUcel, kodAplikace, icoList);
             }
             catch (Exception ex)
@@ -678,7 +678,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSorgPrihlasAIFO {0} {1} {2} {3} {4} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, kodAplikace), "KZRService.orgPrihlasAIFO", enTraceLineType.Trace);
 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.OrgPrihlasAIFO(agenda, agendovaCinnost, duvodUcel, kodAplikace, aifo);
             }
             catch (Exception ex)
@@ -701,7 +701,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSAisvOdhlasId {0} {1} {2} {3} {4} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, kodAplikace), "KZRService.AisvOdhlasId", enTraceLineType.Trace);
 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.AisvOdhlasId(agenda, agendovaCinnost, duvodUcel, kodAplikace, aifoList);
             }
             catch (Exception ex)
@@ -723,7 +723,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSAisvOdhlasId {0} {1} {2} {3} {4} ",
                     prihlasovaciToken.IdZamestnanec, agenda, cinnost, duvodUcel, kodAplikace), "KZRService.AisvOdhlasId", enTraceLineType.Trace);
 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.AisvOdhlasId(agenda, cinnost, duvodUcel, kodAplikace, aifoList, out vyrazeneAifoList);
             }
             catch (Exception ex)
@@ -744,7 +744,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSAisvOdhlasId {0} {1} {2} {3} {4} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, kodAplikace), "KZRService.AisvOdhlasId", enTraceLineType.Trace);
 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.AisvOdhlasId(agenda, agendovaCinnost, duvodUcel, kodAplikace, icoList);
             }
             catch (Exception ex)
@@ -767,7 +767,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSOrgOdhlasAIFO {0} {1} {2} {3} {4} ",
                     prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, kodAplikace), "KZRService.OrgOdhlasAIFO", enTraceLineType.Trace);
                 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.OrgOdhlasAIFO(agenda, agendovaCinnost, duvodUcel, kodAplikace, aifo);
             }
             catch (Exception ex)
@@ -792,7 +792,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSAiseoCtiPodleUdaju {0} {1} {2} {3} {4} ",
                   prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, kodAplikace), "KZRService.AiseoCtiPodleUdaju", enTraceLineType.Trace);
 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.AiseoCtiPodleUdaju(agenda, agendovaCinnost, duvodUcel, kodAplikace, aiseoNETOsobaFiltr);
             }
             catch (Exception ex)
@@ -817,7 +817,7 @@ namespace Syvafen.KZR.Connector
                 traceLog.TraceAction(string.Format("WSAiseoCtiPodleUdaju {0} {1} {2} {3} {4} ",
                   prihlasovaciToken.IdZamestnanec, agenda, agendovaCinnost, duvodUcel, kodAplikace), "KZRService.AiseoCtiAifo", enTraceLineType.Trace);
 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 return factory.AiseoCtiAifo(agenda, agendovaCinnost, duvodUcel, kodAplikace, aifo);
             }
             catch (Exception ex)
@@ -881,7 +881,7 @@ namespace Syvafen.KZR.Connector
                     $"WSAisvNastavitKonfiguraci {prihlasovaciToken.IdZamestnanec} {nastavAisv} {maxPocet}",
                     "KZRService.AisvNastavitKonfiguraci", enTraceLineType.Trace);
                 
-                Service.Factory factory = new Service.Factory(prihlasovaciToken);
+                Factory factory = new Factory(prihlasovaciToken);
                 // maxPocet is passed through without range checks here. Zero or negative values
                 // reach the factory as given.
                 return factory.AisvNastavitKonfiguraci(agenda, agendovaCinnost, duvodUcel, kodAplikace, nastavAisv, maxPocet);

@@ -24,7 +24,7 @@ namespace Syvafen.KZR.Connector
                 // The status is overwritten for every element, so after the loop it holds the
                 // result of the last element only. An empty array leaves the status as it was and
                 // still stores an empty list.
-                robNETOsoba.DokladyCislaStav = Common.VypocteniStavuISZRRob(autorizacniToken, doklad.stavSpecified, doklad.stav, enOpravneniROB.DokladyCislaPolozka, true);
+                robNETOsoba.DokladyCislaStav = Common.VypocteniStavuISZRRob(autorizacniToken, doklad.stavSpecified, doklad.stav, enOpravneniROB.Doklad, true);
                 // Only elements whose status comes back as "OK" are copied. The others are dropped
                 // without an entry in the list.
                 if (robNETOsoba.DokladyCislaStav == "OK")
@@ -48,7 +48,7 @@ namespace Syvafen.KZR.Connector
             List<RobNetDoklad> dokladColObj = new List<RobNetDoklad>();
             foreach (global::Syvafen.KZR.ISZR.RobCtiPodleUdaju.DokladStavType doklad in doklady)
             {
-                robNETOsoba.DokladyCislaStav = Common.VypocteniStavuISZRRob(autorizacniToken, doklad.stavSpecified, doklad.stav, enOpravneniROB.DokladyCislaPolozka, true);
+                robNETOsoba.DokladyCislaStav = Common.VypocteniStavuISZRRob(autorizacniToken, doklad.stavSpecified, doklad.stav, enOpravneniROB.Doklad, true);
                 if (robNETOsoba.DokladyCislaStav == "OK")
                 {
                     if (doklad.zmenaCasSpecified && maxdatumAktualizace.CompareTo(doklad.zmenaCas) < 0)
@@ -70,7 +70,7 @@ namespace Syvafen.KZR.Connector
             List<RobNetDoklad> dokladColObj = new List<RobNetDoklad>();
             foreach (Syvafen.KZR.ISZR.RobCtiPodleUdaju2.DokladStavType doklad in doklady)
             {
-                robNETOsoba.DokladyCislaStav = Common.VypocteniStavuISZRRob(autorizacniToken, doklad.stavSpecified, doklad.stav, enOpravneniROB.DokladyCislaPolozka, true);
+                robNETOsoba.DokladyCislaStav = Common.VypocteniStavuISZRRob(autorizacniToken, doklad.stavSpecified, doklad.stav, enOpravneniROB.Doklad, true);
                 if (robNETOsoba.DokladyCislaStav == "OK")
                 {
                     if (doklad.zmenaCasSpecified && maxdatumAktualizace.CompareTo(doklad.zmenaCas) < 0)
@@ -88,7 +88,7 @@ namespace Syvafen.KZR.Connector
             List<RobNetDoklad> dokladColObj = new List<RobNetDoklad>();
             foreach (global::Syvafen.KZR.ISZR.RobCtiAifo.DokladStavType doklad in doklady)
             {
-                robNETOsoba.DokladyCislaStav = Common.VypocteniStavuISZRRob(autorizacniToken, doklad.stavSpecified, doklad.stav, enOpravneniROB.DokladyCislaPolozka, true);
+                robNETOsoba.DokladyCislaStav = Common.VypocteniStavuISZRRob(autorizacniToken, doklad.stavSpecified, doklad.stav, enOpravneniROB.Doklad, true);
                 if (robNETOsoba.DokladyCislaStav == "OK")
                 {
                     if (doklad.zmenaCasSpecified && maxdatumAktualizace.CompareTo(doklad.zmenaCas) < 0)
@@ -106,7 +106,7 @@ namespace Syvafen.KZR.Connector
             List<RobNetDoklad> dokladColObj = new List<RobNetDoklad>();
             foreach (Syvafen.KZR.ISZR.RobCtiAifo2.DokladStavType doklad in doklady)
             {
-                robNETOsoba.DokladyCislaStav = Common.VypocteniStavuISZRRob(autorizacniToken, doklad.stavSpecified, doklad.stav, enOpravneniROB.DokladyCislaPolozka, true);
+                robNETOsoba.DokladyCislaStav = Common.VypocteniStavuISZRRob(autorizacniToken, doklad.stavSpecified, doklad.stav, enOpravneniROB.Doklad, true);
                 if (robNETOsoba.DokladyCislaStav == "OK")
                 {
                     if (doklad.zmenaCasSpecified && maxdatumAktualizace.CompareTo(doklad.zmenaCas) < 0)
@@ -147,7 +147,7 @@ namespace Syvafen.KZR.Connector
             {
                 // As with documents, CertifikatyStav ends up reflecting the last certificate
                 // processed.
-                robNETOsoba.CertifikatyStav = Common.VypocteniStavuISZRRob(autorizacniToken, certifikat.stavSpecified, certifikat.stav, enOpravneniROB.CertifikatyPolozka, true);
+                robNETOsoba.CertifikatyStav = Common.VypocteniStavuISZRRob(autorizacniToken, certifikat.stavSpecified, certifikat.stav, enOpravneniROB.Certifikat, true);
                 if (robNETOsoba.CertifikatyStav == "OK")
                 {
                     if (certifikat.zmenaCasSpecified && maxdatumAktualizace.CompareTo(certifikat.zmenaCas) < 0)
@@ -175,7 +175,7 @@ namespace Syvafen.KZR.Connector
             List<RobNetCertifikat> certifikatyObj = new List<RobNetCertifikat>();
             foreach (Syvafen.KZR.ISZR.RobCtiPodleUdaju2.CertifikatStavType certifikat in certifikaty)
             {
-                robNETOsoba.CertifikatyStav = Common.VypocteniStavuISZRRob(autorizacniToken, certifikat.stavSpecified, certifikat.stav, enOpravneniROB.CertifikatyPolozka, true);
+                robNETOsoba.CertifikatyStav = Common.VypocteniStavuISZRRob(autorizacniToken, certifikat.stavSpecified, certifikat.stav, enOpravneniROB.Certifikat, true);
                 if (robNETOsoba.CertifikatyStav == "OK")
                 {
                     if (certifikat.zmenaCasSpecified && maxdatumAktualizace.CompareTo(certifikat.zmenaCas) < 0)
@@ -225,58 +225,58 @@ namespace Syvafen.KZR.Connector
             StringBuilder iszrString = new StringBuilder();
 
             #region ICO
-            rosNETOsoba.IcoStav = autorizacniToken.DejStavPolozky(enOpravneniROS.IcoPolozka);
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.IcoPolozka))
+            rosNETOsoba.IcoStav = autorizacniToken.DejStavPolozky(enOpravneniROS.Ico);
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Ico))
             {
                 rosNETOsoba.Ico = rosOsoba.Ico;
-                iszrString.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.IcoPolozka) + ", ");
+                iszrString.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Ico) + ", ");
             }
             #endregion
             #region Prava forma
-            rosNETOsoba.PravniFormaStav = autorizacniToken.DejStavPolozky(enOpravneniROS.PravniFormaPolozka);
+            rosNETOsoba.PravniFormaStav = autorizacniToken.DejStavPolozky(enOpravneniROS.PravniForma);
             // Legal form and legal status are copied without adding their names to the returned
             // list, unlike ICO and the other items.
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.PravniFormaPolozka))
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.PravniForma))
                 rosNETOsoba.PravniFormaKod = rosOsoba.PravniFormaKod;
             #endregion
             #region Pravni stav
-            rosNETOsoba.PravniStavStav = autorizacniToken.DejStavPolozky(enOpravneniROS.PravniStavPolozka);
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.PravniStavPolozka))
+            rosNETOsoba.PravniStavStav = autorizacniToken.DejStavPolozky(enOpravneniROS.PravniStav);
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.PravniStav))
                 rosNETOsoba.PravniStavKod = rosOsoba.PravniStavKod;
             #endregion
             #region Podnikatel
-            rosNETOsoba.PodnikatelStav = autorizacniToken.DejStavPolozky(enOpravneniROS.PodnikatelPolozka);
+            rosNETOsoba.PodnikatelStav = autorizacniToken.DejStavPolozky(enOpravneniROS.FyzickaOsoba);
             // The entrepreneur is filled only when the record has one. If the token allows the
             // item but RosPodnikatel is null, the status is still the token's, yet no object is
             // built and no name is appended.
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.PodnikatelPolozka) && rosOsoba.RosPodnikatel != null)
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.FyzickaOsoba) && rosOsoba.RosPodnikatel != null)
             {
                 rosNETOsoba.PodnikatelObj = vytvoreniPodnikatele(rosOsoba.RosPodnikatel, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
-                iszrString.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.PodnikatelPolozka) + ", ");
+                iszrString.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.FyzickaOsoba) + ", ");
             }
             #endregion
             #region Statutarni organ
-            rosNETOsoba.StatutarniOrganyStav = autorizacniToken.DejStavPolozky(enOpravneniROS.StatutarniOrganPolozka);
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.StatutarniOrganPolozka))
+            rosNETOsoba.StatutarniOrganyStav = autorizacniToken.DejStavPolozky(enOpravneniROS.StatutarniOrgany);
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.StatutarniOrgany))
             {
                 rosNETOsoba.StatutarniOrganColObj = vytvoreniSeznamuStatutarnichOrganu(rosOsoba, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
-                iszrString.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.StatutarniOrganPolozka) + ", ");
+                iszrString.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.StatutarniOrgany) + ", ");
             }
             #endregion
             #region Datova schranka
-            rosNETOsoba.DatovaSchrankaStav = autorizacniToken.DejStavPolozky(enOpravneniROS.DatovaSchrankaPolozka);
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatovaSchrankaPolozka))
+            rosNETOsoba.DatovaSchrankaStav = autorizacniToken.DejStavPolozky(enOpravneniROS.DatovaSchrankaROS);
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatovaSchrankaROS))
             {
                 rosNETOsoba.DatovaSchrankaColObj = vytvoreniSeznamuDatovychSchranek(rosOsoba);
-                iszrString.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatovaSchrankaPolozka) + ", ");
+                iszrString.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatovaSchrankaROS) + ", ");
             }
             #endregion
             #region Provozovani
-            rosNETOsoba.ProvozovnyStav = autorizacniToken.DejStavPolozky(enOpravneniROS.ProvozovanoPolozka);
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.ProvozovanoPolozka))
+            rosNETOsoba.ProvozovnyStav = autorizacniToken.DejStavPolozky(enOpravneniROS.Provozovny);
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Provozovny))
             {
                 rosNETOsoba.ProvozovnaColObj = vytvoreniSeznamuProvozoven(rosOsoba, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
-                iszrString.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.ProvozovanoPolozka) + ", ");
+                iszrString.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Provozovny) + ", ");
             }
             #endregion
             #region Osoba agendy
@@ -308,15 +308,15 @@ namespace Syvafen.KZR.Connector
             StringBuilder iszrString = new StringBuilder();
             // The statutory-body status is only preset here. This method never fills the bodies,
             // so an authorised caller always sees "Nejsou data".
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.StatutarniOrganPolozka))
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.StatutarniOrgany))
                 rosNETOsoba.StatutarniOrganyStav = "Nejsou data";
             else
                 rosNETOsoba.StatutarniOrganyStav = "Není oprávnění";
 
             #region ICO
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.IcoPolozka))
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Ico))
             {
-                iszrString.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.IcoPolozka) + ", ");
+                iszrString.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Ico) + ", ");
                 rosNETOsoba.IcoStav = "OK";
                 rosNETOsoba.Ico = osobaResponse.Ico;
             }
@@ -337,7 +337,7 @@ namespace Syvafen.KZR.Connector
             rosNETOsoba.OsobaAgendyColObj = vytvoreniSeznamuOsobaAgendy(osobaResponse, autorizacniToken, jePozadovanOnlinePristup, iszrString, prihlasovaciToken);
             #endregion
             #region Prava forma
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.PravniFormaPolozka))
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.PravniForma))
             {
                 if (osobaResponse.PravniForma != null)
                 {
@@ -345,7 +345,7 @@ namespace Syvafen.KZR.Connector
                     // "Není oprávnění", even though the token allowed the item.
                     if (!osobaResponse.PravniForma.stavSpecified || osobaResponse.PravniForma.stav == 0)
                     {
-                        iszrString.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.PravniFormaPolozka) + ", ");
+                        iszrString.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.PravniForma) + ", ");
                         rosNETOsoba.PravniFormaStav = "OK";
                         rosNETOsoba.PravniFormaKod = osobaResponse.PravniForma.KodPravniFormy;
                     }
@@ -359,13 +359,13 @@ namespace Syvafen.KZR.Connector
                 rosNETOsoba.PravniFormaStav = "Není oprávnění";
             #endregion
             #region Pravni stav
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.PravniStavPolozka))
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.PravniStav))
             {
                 if (osobaResponse.PravniStav != null)
                 {
                     if (!osobaResponse.PravniStav.stavSpecified || osobaResponse.PravniStav.stav == 0)
                     {
-                        iszrString.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.PravniStavPolozka) + ", ");
+                        iszrString.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.PravniStav) + ", ");
                         rosNETOsoba.PravniStavStav = "OK";
                         rosNETOsoba.PravniStavKod = osobaResponse.PravniStav.KodPravnihoStavu;
                     }
@@ -379,7 +379,7 @@ namespace Syvafen.KZR.Connector
                 rosNETOsoba.PravniStavStav = "Není oprávnění";
             #endregion
             #region Datova schranka
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatovaSchrankaPolozka))
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatovaSchrankaROS))
             {
                 if (osobaResponse.DatoveSchranky != null)
                 {
@@ -387,7 +387,7 @@ namespace Syvafen.KZR.Connector
                     // only if it reports "OK".
                     rosNETOsoba.DatovaSchrankaColObj = vytvoreniSeznamuDatovychSchranek(osobaResponse, rosNETOsoba);
                     if (rosNETOsoba.DatovaSchrankaStav == "OK")
-                        iszrString.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatovaSchrankaPolozka) + ", ");
+                        iszrString.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatovaSchrankaROS) + ", ");
                 }
                 else
                     rosNETOsoba.DatovaSchrankaStav = "Nejsou data";
@@ -396,7 +396,7 @@ namespace Syvafen.KZR.Connector
                 rosNETOsoba.DatovaSchrankaStav = "Není oprávnění";
             #endregion
             #region Podnikatel
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.PodnikatelPolozka))
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.FyzickaOsoba))
             {
                 if (osobaResponse.Fo != null)
                 {
@@ -406,7 +406,7 @@ namespace Syvafen.KZR.Connector
                     {
                         rosNETOsoba.PodnikatelStav = "OK";
                         rosNETOsoba.PodnikatelObj = vytvoreniPodnikatele(osobaResponse, response, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
-                        iszrString.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.PodnikatelPolozka) + ", ");
+                        iszrString.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.FyzickaOsoba) + ", ");
                     }
                     else
                         rosNETOsoba.PodnikatelStav = "Není oprávnění";
@@ -418,7 +418,7 @@ namespace Syvafen.KZR.Connector
                 rosNETOsoba.PodnikatelStav = "Není oprávnění";
             #endregion
             #region Provozovani
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.ProvozovanoPolozka))
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Provozovny))
             {
                 // Establishments have no status code of their own. A non-null list is always
                 // treated as "OK".
@@ -426,7 +426,7 @@ namespace Syvafen.KZR.Connector
                 {
                     rosNETOsoba.ProvozovnyStav = "OK";
                     rosNETOsoba.ProvozovnaColObj = vytvoreniSeznamuProvozoven(osobaResponse, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
-                    iszrString.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.ProvozovanoPolozka) + ", ");
+                    iszrString.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Provozovny) + ", ");
                 }
                 else
                     rosNETOsoba.ProvozovnyStav = "Nejsou data";

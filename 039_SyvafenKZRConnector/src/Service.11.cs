@@ -62,9 +62,9 @@ namespace Syvafen.KZR.Connector
       }
 
       // The ico parameter is never read; the value always comes from osobaResponse.Ico.
-      if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.IcoText))
+      if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Ico))
       {
-        posloupnostZpracovaniSeznamu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.IcoText) + ", ");
+        posloupnostZpracovaniSeznamu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Ico) + ", ");
         rosNETOsoba.IcoStav = "OK";
         rosNETOsoba.Ico = osobaResponse.Ico;
       }
@@ -145,7 +145,7 @@ namespace Syvafen.KZR.Connector
         rosNETOsoba.PravniStavStav = "Není oprávnění";
       }
 
-      if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatoveSchranky))
+      if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatovaSchrankaROS))
       {
         if (osobaResponse.DatoveSchranky != null)
         {
@@ -154,7 +154,7 @@ namespace Syvafen.KZR.Connector
           rosNETOsoba.DatovaSchrankaColObj = vytvoreniSeznamuDatovychSchranek(osobaResponse, rosNETOsoba);
           if (rosNETOsoba.DatovaSchrankaStav == "OK")
             posloupnostZpracovaniSeznamu.Append(
-              autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatoveSchranky) + ", ");
+              autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatovaSchrankaROS) + ", ");
         }
         else
         {
@@ -166,7 +166,7 @@ namespace Syvafen.KZR.Connector
         rosNETOsoba.DatovaSchrankaStav = "Není oprávnění";
       }
 
-      if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Podnikatel))
+      if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.FyzickaOsoba))
       {
         if (osobaResponse.Fo != null)
         {
@@ -181,7 +181,7 @@ namespace Syvafen.KZR.Connector
             rosNETOsoba.PodnikatelStav = "OK";
             rosNETOsoba.PodnikatelObj = vytvoreniPodnikatele(osobaResponse, response, autorizacniToken,
               jePozadovanOnlinePristup, prihlasovaciToken);
-            posloupnostZpracovaniSeznamu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Podnikatel) +
+            posloupnostZpracovaniSeznamu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.FyzickaOsoba) +
                                                 ", ");
           }
         }
@@ -242,9 +242,9 @@ namespace Syvafen.KZR.Connector
         rosNETOsoba.StatutarniOrganyStav = "Není oprávnění";
       }
 
-      if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.IcoText))
+      if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Ico))
       {
-        posloupnostZpracovaniSeznamu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.IcoText) + ", ");
+        posloupnostZpracovaniSeznamu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Ico) + ", ");
         rosNETOsoba.IcoStav = "OK";
         rosNETOsoba.Ico = osobaResponse.Ico;
       }
@@ -321,14 +321,14 @@ namespace Syvafen.KZR.Connector
         rosNETOsoba.PravniStavStav = "Není oprávnění";
       }
 
-      if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatoveSchranky))
+      if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatovaSchrankaROS))
       {
         if (osobaResponse.DatoveSchranky != null)
         {
           rosNETOsoba.DatovaSchrankaColObj = vytvoreniSeznamuDatovychSchranek(osobaResponse, rosNETOsoba);
           if (rosNETOsoba.DatovaSchrankaStav == "OK")
             posloupnostZpracovaniSeznamu.Append(
-              autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatoveSchranky) + ", ");
+              autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatovaSchrankaROS) + ", ");
         }
         else
         {
@@ -340,7 +340,7 @@ namespace Syvafen.KZR.Connector
         rosNETOsoba.DatovaSchrankaStav = "Není oprávnění";
       }
 
-      if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Podnikatel))
+      if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.FyzickaOsoba))
       {
         if (osobaResponse.Fo != null)
         {
@@ -353,7 +353,7 @@ namespace Syvafen.KZR.Connector
             rosNETOsoba.PodnikatelStav = "OK";
             rosNETOsoba.PodnikatelObj = vytvoreniPodnikatele(osobaResponse, response, autorizacniToken,
               jePozadovanOnlinePristup, prihlasovaciToken);
-            posloupnostZpracovaniSeznamu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Podnikatel) +
+            posloupnostZpracovaniSeznamu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.FyzickaOsoba) +
                                                 ", ");
           }
         }
@@ -408,9 +408,9 @@ namespace Syvafen.KZR.Connector
 
       // The order of Append calls sets the order of names in the returned list; here provozovny
       // are listed before podnikatel and statutární orgány.
-      if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.IcoText))
+      if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Ico))
       {
-        posloupnostZpracovaniSeznamu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.IcoText) + ", ");
+        posloupnostZpracovaniSeznamu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Ico) + ", ");
         rosNETOsoba.IcoStav = "OK";
         rosNETOsoba.Ico = osobaResponse.Ico;
       }
@@ -487,14 +487,14 @@ namespace Syvafen.KZR.Connector
         rosNETOsoba.PravniStavStav = "Není oprávnění";
       }
 
-      if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatoveSchranky))
+      if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatovaSchrankaROS))
       {
         if (osobaResponse.DatoveSchranky != null)
         {
           rosNETOsoba.DatovaSchrankaColObj = vytvoreniSeznamuDatovychSchranek(osobaResponse, rosNETOsoba);
           if (rosNETOsoba.DatovaSchrankaStav == "OK")
             posloupnostZpracovaniSeznamu.Append(
-              autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatoveSchranky) + ", ");
+              autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatovaSchrankaROS) + ", ");
         }
         else
         {
@@ -530,7 +530,7 @@ namespace Syvafen.KZR.Connector
 
       // A legal person has no entrepreneur data in this response, so a caller with the right gets
       // "Nejsou data".
-      if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Podnikatel))
+      if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.FyzickaOsoba))
       {
         rosNETOsoba.PodnikatelStav = "Nejsou data";
       }

@@ -55,7 +55,7 @@ namespace Syvafen.KZR.Connector
             if (seznamOsob.Status.Stav == enStav.Ok)
             {
                 AutorizacniToken token;
-                seznamOsob.Status = AutorizaceOpravneniVytvoreniStatusu(agenda, cinnost, duvodUcel, kodAplikace, enRegistr.Rob, jePozadovanOnlinePristup, out token, prihlasovaciToken);
+                seznamOsob.Status = AutorizaceOpravneniVytvoreniStatusu(agenda, cinnost, duvodUcel, kodAplikace, enRegistr.ROB, jePozadovanOnlinePristup, out token, prihlasovaciToken);
 
                 if (seznamOsob.Status.Stav == enStav.Ok)
                 {
@@ -220,7 +220,7 @@ namespace Syvafen.KZR.Connector
             bool jsouAdresySverejneZBaliku = new AuthService().ZjistiPouzitiLokalnihoUlozisteRUIAN(prihlasovaciToken.KodAis, prihlasovaciToken);
 
             AutorizacniToken token;
-            seznamOsob.Status = AutorizaceOpravneniVytvoreniStatusu(agenda, cinnost, duvodUcel, kodAplikace, enRegistr.Rob, jePozadovanOnlinePristup, out token, prihlasovaciToken);
+            seznamOsob.Status = AutorizaceOpravneniVytvoreniStatusu(agenda, cinnost, duvodUcel, kodAplikace, enRegistr.ROB, jePozadovanOnlinePristup, out token, prihlasovaciToken);
 
             string parametry = string.Empty;
 
@@ -234,7 +234,7 @@ namespace Syvafen.KZR.Connector
                 if (robNETOsobaFiltr.DatumNarozeni != null && !token.VycetAtributu.HasFlag(enOpravneniROB.DatumNarozeni)) { parametry += "Datum narození, "; robNETOsobaFiltr.DatumNarozeni = null; }
                 if (robNETOsobaFiltr.DatumUmrti != null && !token.VycetAtributu.HasFlag(enOpravneniROB.DatumUmrti)) { parametry += "Datum úmrtí, "; robNETOsobaFiltr.DatumUmrti = null; }
                 if (!string.IsNullOrEmpty(robNETOsobaFiltr.CisloDokladu) && !token.VycetAtributu.HasFlag(enOpravneniROB.Doklad)) { parametry += "Doklad, "; robNETOsobaFiltr.CisloDokladu = null; }            
-                if (robNETOsobaFiltr.CertifikatCislo != null && robNETOsobaFiltr.CertifikatCislo > 0 && !token.VycetAtributu.HasFlag(enOpravneniROB.CertifikatDokladu)) { parametry += "Certifikát, "; robNETOsobaFiltr.CertifikatCislo = null;  }
+                if (robNETOsobaFiltr.CertifikatCislo != null && robNETOsobaFiltr.CertifikatCislo > 0 && !token.VycetAtributu.HasFlag(enOpravneniROB.Certifikat)) { parametry += "Certifikát, "; robNETOsobaFiltr.CertifikatCislo = null;  }
             }
 
 
@@ -448,7 +448,7 @@ namespace Syvafen.KZR.Connector
             {
 
                 AutorizacniToken token;
-                seznamOsob.Status = AutorizaceOpravneniVytvoreniStatusu(agenda, cinnost, duvodUcel, kodAplikace, enRegistr.Rob, jePozadovanOnlinePristup, out token, prihlasovaciToken);
+                seznamOsob.Status = AutorizaceOpravneniVytvoreniStatusu(agenda, cinnost, duvodUcel, kodAplikace, enRegistr.ROB, jePozadovanOnlinePristup, out token, prihlasovaciToken);
 
                 if (seznamOsob.Status.Stav == enStav.Ok)
                 {

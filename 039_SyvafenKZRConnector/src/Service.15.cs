@@ -49,26 +49,26 @@ namespace Syvafen.KZR.Connector {
             {
                 if (string.IsNullOrWhiteSpace(rosNETOsobaFiltr.ObchodniNazev) && !rosNETOsobaFiltr.Ico.HasValue)
                 {
-                    vrat.Status.Stav = Business.enStav.ChybaData;
+                    vrat.Status.Stav = enStav.ChybaData;
                     vrat.Status.PopisStavu = "Není naplněna ani jedna povinná filtrační položka ObchodniNazev, Ico";
                 }
             }
             else
             {
-                vrat.Status.Stav = Business.enStav.ChybaData;
+                vrat.Status.Stav = enStav.ChybaData;
                 vrat.Status.PopisStavu = "Filtr osoby nesmí být null";
             }
             #endregion
 
             // Authorisation and the data read run only when the filter is valid. Otherwise the
             // filter error is returned without any registry or log access.
-            if (vrat.Status.Stav == Business.enStav.OK)
+            if (vrat.Status.Stav == enStav.OK)
             {
                 AutorizacniToken autorizacniToken = null;
                 // The returned status replaces the one created in the constructor. From here on,
                 // only this authorisation result decides whether data is read.
                 vrat.Status = AutorizaceOpravneniVytvoreniStatusu(agenda, cinnost, duvodUcel, kodAplikace, Syvafen.IDM.Business.enRegistr.ROS, jePozadovanOnlinePristup, out autorizacniToken, prihlasovaciToken);
-                if (vrat.Status.Stav == Business.enStav.OK)
+                if (vrat.Status.Stav == enStav.OK)
                 {
                     StringBuilder uzivatelInfoLzXrOsoby = null;
                     if (jePozadovanOnlinePristup)
@@ -124,7 +124,7 @@ namespace Syvafen.KZR.Connector {
                         }
                         else
                         {
-                            vrat.Status.Stav = Business.enStav.ChybaData;
+                            vrat.Status.Stav = enStav.ChybaData;
                             vrat.Status.PopisStavu = "Dle nastavených kritérií nebyla nalezena žádná osoba.";
 
                             //načtení a okomentování výsledků z generických chyb z Agendového systému                            
@@ -220,7 +220,7 @@ namespace Syvafen.KZR.Connector {
                         }
                         else
                         {
-                            vrat.Status.Stav = Business.enStav.ChybaData;
+                            vrat.Status.Stav = enStav.ChybaData;
                             vrat.Status.PopisStavu = "Dle nastavených kritérií nebyla nalezena žádná osoba.";
                         }
                     }
@@ -240,7 +240,7 @@ namespace Syvafen.KZR.Connector {
                             // method. The list is emptied and the logging error replaces the
                             // status, even though the lookup itself succeeded.
                             vrat.SeznamOsob.Clear();
-                            vrat.Status.Stav = Business.enStav.ChybaLogovani;
+                            vrat.Status.Stav = enStav.ChybaLogovani;
                             vrat.Status.PopisStavu = zprava;
                         }
                     }
@@ -276,17 +276,17 @@ namespace Syvafen.KZR.Connector {
             //kontrola data
             if (datumNotifikaceOd < new DateTime(2012, 7, 1))
             {
-                vrat.Status.Stav = Business.enStav.ChybaData;
+                vrat.Status.Stav = enStav.ChybaData;
                 vrat.Status.PopisStavu = "datumOd musí být větší než 30.6.2012";
             }
 
-            if (vrat.Status.Stav == Business.enStav.OK)
+            if (vrat.Status.Stav == enStav.OK)
             {
                 AutorizacniToken autorizacniToken = null;
                 // Authorisation is always requested for local access (false). Change lists are
                 // read only from the local copy, never from the gateway.
                 vrat.Status = AutorizaceOpravneniVytvoreniStatusu(agenda, cinnost, duvodUcel, kodAplikace, Syvafen.IDM.Business.enRegistr.ROS, false, out autorizacniToken, prihlasovaciToken);
-                if (vrat.Status.Stav == Business.enStav.OK)
+                if (vrat.Status.Stav == enStav.OK)
                 {
                     // The change list is scoped to the AIS of the calling token and to the agenda.
                     // The AIS code is resolved to its internal id first.
@@ -307,7 +307,7 @@ namespace Syvafen.KZR.Connector {
                     // Callers must treat ChybaData here as "nothing changed" as well as a failure.
                     if (vrat.SeznamOsob.Count == 0)
                     {
-                        vrat.Status.Stav = Business.enStav.ChybaData;
+                        vrat.Status.Stav = enStav.ChybaData;
                         vrat.Status.PopisStavu = "Dle nastavených kritérií nebyla nalezena žádná osoba.";
                     }
                 }
@@ -336,7 +336,7 @@ namespace Syvafen.KZR.Connector {
         )
         {
             // Status is set to OK explicitly, because all later steps are gated on it.
-            RuianNetAdresaSeznamAktual vrat = new RuianNetAdresaSeznamAktual() { Status = { Stav = Business.enStav.OK } };
+            RuianNetAdresaSeznamAktual vrat = new RuianNetAdresaSeznamAktual() { Status = { Stav = enStav.OK } };
 
             #region Validace zadaných vstupních paramteru
             System.Text.StringBuilder popisChyby = new System.Text.StringBuilder();
@@ -363,13 +363,13 @@ namespace Syvafen.KZR.Connector {
             // once rather than only the first.
             if (popisChyby.Length > 0)
             {
-                vrat.Status.Stav = Business.enStav.ChybaVstupnichParametru;
+                vrat.Status.Stav = enStav.ChybaVstupnichParametru;
                 vrat.Status.PopisStavu = popisChyby.ToString();
             }
             #endregion
 
             #region Spuštění služby dle validace dat
-            if (vrat.Status.Stav == Business.enStav.OK)
+            if (vrat.Status.Stav == enStav.OK)
             {
                 //když aplikace nemá dovolené používat LU, tak nemůže získat adresu žádným jiným nelegitimním"kouzlem"
                 if (_authService.ZjistiPouzitiLokalnihoUlozisteRUIAN(prihlasovaciToken.KodAis, prihlasovaciToken))
@@ -392,7 +392,7 @@ namespace Syvafen.KZR.Connector {
                     // The update date reported is that of the last loaded data file, not of the
                     // newest address found.
                     vrat.DatumAktual = RnSoubor.GetLastDatumSouboru();
-                    vrat.Status.Stav = Business.enStav.OK;
+                    vrat.Status.Stav = enStav.OK;
                 }
                 else
                 {
@@ -400,7 +400,7 @@ namespace Syvafen.KZR.Connector {
                     // reaches the caller.
                     vrat.SeznamAdres.Clear();
                     vrat.DatumAktual = null;
-                    vrat.Status.Stav = Business.enStav.ChybaData;
+                    vrat.Status.Stav = enStav.ChybaData;
                     vrat.Status.PopisStavu = string.Format("Lokální úložiště RUIAN je v konfiguraci AISu kod={0} zakázáno. Data nelze načíst.", prihlasovaciToken.KodAis);
                 }
             }
@@ -430,17 +430,17 @@ namespace Syvafen.KZR.Connector {
                 if (_authService.ZjistiPouzitiLokalnihoUlozisteRUIAN(prihlasovaciToken.KodAis, prihlasovaciToken))
                 {
                     vrat.Datum = RnSoubor.GetLastDatumSouboru();
-                    vrat.Status.Stav = Business.enStav.OK;
+                    vrat.Status.Stav = enStav.OK;
                 }
                 else
                 {
-                    vrat.Status.Stav = Business.enStav.ChybaData;
+                    vrat.Status.Stav = enStav.ChybaData;
                     vrat.Status.PopisStavu = "Lokální úložiště RUIAN je v konfiguraci AISu zakázáno. Datum nelze zjistit.";
                 }
             }
             catch (Exception ex)
             {
-                vrat.Status.Stav = Business.enStav.ChybaObecna;
+                vrat.Status.Stav = enStav.ChybaObecna;
                 // The full exception text, including the stack trace, is returned to the caller in
                 // the status description.
                 vrat.Status.PopisStavu = ex.ToString();
@@ -472,11 +472,11 @@ namespace Syvafen.KZR.Connector {
             // requests pass this check regardless of the local permission.
             if (!lzLU && !jePozadovanOnlinePristup)
             {
-                rNetAdresa.Status.Stav = Business.enStav.ChybaData;
+                rNetAdresa.Status.Stav = enStav.ChybaData;
                 rNetAdresa.Status.PopisStavu = "Jsou požadována data z LU, které není povoleno";
             }
 
-            if (rNetAdresa.Status.Stav == Business.enStav.OK)
+            if (rNetAdresa.Status.Stav == enStav.OK)
             {
                 #region Čtení z ISZR
                 if (jePozadovanOnlinePristup && autorizacniToken != null)
@@ -489,7 +489,7 @@ namespace Syvafen.KZR.Connector {
                     }
                     else
                     {
-                        rNetAdresa.Status.Stav = Business.enStav.ChybaData;
+                        rNetAdresa.Status.Stav = enStav.ChybaData;
                         rNetAdresa.Status.PopisStavu = "Dle nastavených kritérií nebyla nalezena žádná adresa.";
 
                         //načtení a okomentování výsledků z generických chyb
@@ -552,7 +552,7 @@ namespace Syvafen.KZR.Connector {
                     }
                     else
                     {
-                        rNetAdresa.Status.Stav = Business.enStav.ChybaData;
+                        rNetAdresa.Status.Stav = enStav.ChybaData;
                         // The code is concatenated directly before "nebyla", with no space between
                         // them.
                         rNetAdresa.Status.PopisStavu = "Adresa " + Convert.ToString(adresniMistoKod) + "nebyla v LU nalezena";
@@ -589,7 +589,7 @@ namespace Syvafen.KZR.Connector {
             }
 
             //Pouze pokud je víše vše potvrzeno tak spustíme použití služby
-            if (rNetAdresa.Status.Stav == Business.enStav.OK)
+            if (rNetAdresa.Status.Stav == enStav.OK)
             {
                 // The inner call returns a new object, so the authorisation status is replaced by
                 // the result of the read.
@@ -630,7 +630,7 @@ namespace Syvafen.KZR.Connector {
             kontrolaVstupnichParametru(vrat.Status, agenda, cinnost, duvodUcel, null, false);
 
             //Pouze pokud je víše vše potvrzeno tak spustíme použití služby
-            if (vrat.Status.Stav == Business.enStav.OK)
+            if (vrat.Status.Stav == enStav.OK)
             {
                 //Ověření zda AIS má dané ZSKI na povolené používání lokálního úložiště RUIAN
                 bool lzLU = authService.ZjistiPouzitiLokalnihoUlozisteRUIAN(prihlasovaciToken.KodAis, prihlasovaciToken);
@@ -640,7 +640,7 @@ namespace Syvafen.KZR.Connector {
                 {
                     if (string.IsNullOrWhiteSpace(ruianNetAdresaFiltr.Obec))
                     {
-                        vrat.Status.Stav = Business.enStav.ChybaVstupnichParametru;
+                        vrat.Status.Stav = enStav.ChybaVstupnichParametru;
                         vrat.Status.PopisStavu = "Není naplněna povinná filtrační položka Obec";
                     }
 
@@ -648,19 +648,19 @@ namespace Syvafen.KZR.Connector {
                     // message remains in the status.
                     if (!lzLU && !jePozadovanOnlinePristup)
                     {
-                        vrat.Status.Stav = Business.enStav.ChybaVstupnichParametru;
+                        vrat.Status.Stav = enStav.ChybaVstupnichParametru;
                         vrat.Status.PopisStavu = "Jsou požadována data z LU, které není povoleno";
                     }
                 }
                 else
                 {
-                    vrat.Status.Stav = Business.enStav.ChybaVstupnichParametru;
+                    vrat.Status.Stav = enStav.ChybaVstupnichParametru;
                     vrat.Status.PopisStavu = "Filtr adresy nesmí být null";
                 }
                 #endregion
 
                 #region Spuštění služby dle validace dat
-                if (vrat.Status.Stav == Business.enStav.OK)
+                if (vrat.Status.Stav == enStav.OK)
                 {
                     #region Čtení z ISZR
                     // Only the online path calls AutorizaceOpravneniVytvoreniStatusu. The local
@@ -670,7 +670,7 @@ namespace Syvafen.KZR.Connector {
                         AutorizacniToken autorizacniToken;
                         vrat.Status = AutorizaceOpravneniVytvoreniStatusu(agenda, cinnost, duvodUcel, kodAplikace, Syvafen.IDM.Business.enRegistr.RUIAN, jePozadovanOnlinePristup, out autorizacniToken, prihlasovaciToken);
                         //kontrola, jestli se vše povedlo
-                        if (vrat.Status.Stav == Business.enStav.OK)
+                        if (vrat.Status.Stav == enStav.OK)
                         {
                             RuianVyhledejPrvekAdresniMisto2ResponseType httpResponse = ZpracovaniVyhledejPrvekAdresniMisto2.Poslizadost(prihlasovaciToken, autorizacniToken, ruianNetAdresaFiltr.Obec, ruianNetAdresaFiltr.CastObce, ruianNetAdresaFiltr.Ulice, ruianNetAdresaFiltr.CisloDomovni, ruianNetAdresaFiltr.TypCislaDomovniho, ruianNetAdresaFiltr.CisloOrientacni, ruianNetAdresaFiltr.CisloOrientacniPismeno, ruianNetAdresaFiltr.MOMCNazev, ruianNetAdresaFiltr.PSC, ruianNetAdresaFiltr.KodStavebniObjekt);
 
@@ -691,7 +691,7 @@ namespace Syvafen.KZR.Connector {
                             }
                             else
                             {
-                                vrat.Status.Stav = Business.enStav.ChybaData;
+                                vrat.Status.Stav = enStav.ChybaData;
                                 vrat.Status.PopisStavu = "Dle nastavených kritérií nebyla nalezena žádná adresa.";
 
                                 //načtení a okomentování výsledků z generických chyb

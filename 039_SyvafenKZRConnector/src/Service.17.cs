@@ -317,9 +317,9 @@ namespace Syvafen.KZR.Connector
 
                 // The status is set even when the value is withheld, so the caller can tell a
                 // refusal from a missing value.
-                rosNetOsobaAgendy.ObchodniNazevStav = autorizacniToken.DejStavPolozky(enOpravneniROS.Nazev);
+                rosNetOsobaAgendy.ObchodniNazevStav = autorizacniToken.DejStavPolozky(enOpravneniROS.ObchodniNazev);
 
-                if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Nazev))
+                if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.ObchodniNazev))
                 {
                     rosNetOsobaAgendy.ObchodniNazev = osobaAgendy.ObchodniNazev;
 
@@ -327,7 +327,7 @@ namespace Syvafen.KZR.Connector
                     // record is checked against the same token, so later passes would only repeat
                     // the same names.
                     if (prvniCyklus_kvuliVycetuUdaju==true)
-                        vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Nazev) + ", ");
+                        vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.ObchodniNazev) + ", ");
                 }
 
                 rosNetOsobaAgendy.AdresaSidlaStav = autorizacniToken.DejStavPolozky(enOpravneniROS.AdresaSidla);
@@ -388,7 +388,7 @@ namespace Syvafen.KZR.Connector
 
                 // The token check comes first. A refused item is marked refused even when the
                 // registry sent no data for it.
-                if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Nazev))
+                if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.ObchodniNazev))
                 {
                     if (osobaResponse.OsobaAgendy.NazevOsoby != null)
                     {
@@ -399,7 +399,7 @@ namespace Syvafen.KZR.Connector
                             rosNetOsobaAgendy.ObchodniNazev = osobaResponse.OsobaAgendy.NazevOsoby.Value;
                             // Only items actually returned are named in vycetUdaju, unlike the
                             // business-record overload, which names every item the token allows.
-                            vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Nazev) + ", ");
+                            vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.ObchodniNazev) + ", ");
                         }
                         else
                         {

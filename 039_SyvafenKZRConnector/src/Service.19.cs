@@ -54,7 +54,7 @@ namespace Syvafen.KZR.Connector
         {
           osobaAgendyZaznam.ObchodniNazevStav = "Není oprávnění";
         }
-        if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Sidlo))
+        if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.AdresaSidla))
         {
           if (osobaResponse.OsobaAgendy.AdresaSidla != null && osobaResponse.OsobaAgendy.AdresaSidla.AdresaSidlaUdaj != null)
           {
@@ -74,7 +74,7 @@ namespace Syvafen.KZR.Connector
               }
               // This is appended for both address forms, because the item was released whichever
               // form the registry used.
-              vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Sidlo) + ", ");
+              vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.AdresaSidla) + ", ");
             }
             else
             {
@@ -90,7 +90,7 @@ namespace Syvafen.KZR.Connector
         {
           osobaAgendyZaznam.AdresaSidlaStav = "Není oprávnění";
         }
-        if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatumVzniku))
+        if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatumVznikuOpravneni))
         {
           if (osobaResponse.OsobaAgendy.DatumVznikuOpravneni != null && osobaResponse.OsobaAgendy.DatumVznikuOpravneni.DatumVznikuOpravneniUdaj != null)
           {
@@ -98,7 +98,7 @@ namespace Syvafen.KZR.Connector
             {
               osobaAgendyZaznam.DatumVznikuOpravneniStav = "OK";
               osobaAgendyZaznam.DatumVznikuOpravneni = osobaResponse.OsobaAgendy.DatumVznikuOpravneni.DatumVznikuOpravneniUdaj.Value;
-              vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatumVzniku) + ", ");
+              vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatumVznikuOpravneni) + ", ");
             }
             else
             {
@@ -114,7 +114,7 @@ namespace Syvafen.KZR.Connector
         {
           osobaAgendyZaznam.DatumVznikuOpravneniStav = "Není oprávnění";
         }
-        if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatumZaniku))
+        if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatumZanikuOpravneni))
         {
           if (osobaResponse.OsobaAgendy.DatumZanikuOpravneni != null && osobaResponse.OsobaAgendy.DatumZanikuOpravneni.DatumZanikuOpravneniUdaj != null)
           {
@@ -122,7 +122,7 @@ namespace Syvafen.KZR.Connector
             {
               osobaAgendyZaznam.DatumZanikuOpravneniStav = "OK";
               osobaAgendyZaznam.DatumZanikuOpravneni = osobaResponse.OsobaAgendy.DatumZanikuOpravneni.DatumZanikuOpravneniUdaj.Value;
-              vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatumZaniku) + ", ");
+              vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatumZanikuOpravneni) + ", ");
             }
             else
             {
@@ -187,7 +187,7 @@ namespace Syvafen.KZR.Connector
           {
             osobaAgendyZaznam.ObchodniNazevStav = "Není oprávnění";
           }
-          if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Sidlo))
+          if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.AdresaSidla))
           {
             if (osoba.AdresaSidla != null && osoba.AdresaSidla.AdresaSidlaUdaj != null)
             {
@@ -204,7 +204,7 @@ namespace Syvafen.KZR.Connector
                 }
                 if (prvniZaznam)
                 {
-                  vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Sidlo) + ", ");
+                  vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.AdresaSidla) + ", ");
                 }
               }
               else
@@ -221,7 +221,7 @@ namespace Syvafen.KZR.Connector
           {
             osobaAgendyZaznam.AdresaSidlaStav = "Není oprávnění";
           }
-          if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatumVzniku))
+          if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatumVznikuOpravneni))
           {
             if (osoba.DatumVznikuOpravneni != null && osoba.DatumVznikuOpravneni.DatumVznikuOpravneniUdaj != null)
             {
@@ -231,7 +231,7 @@ namespace Syvafen.KZR.Connector
                 osobaAgendyZaznam.DatumVznikuOpravneni = osoba.DatumVznikuOpravneni.DatumVznikuOpravneniUdaj.Value;
                 if (prvniZaznam)
                 {
-                  vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatumVzniku) + ", ");
+                  vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatumVznikuOpravneni) + ", ");
                 }
               }
               else
@@ -248,7 +248,7 @@ namespace Syvafen.KZR.Connector
           {
             osobaAgendyZaznam.DatumVznikuOpravneniStav = "Není oprávnění";
           }
-          if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatumZaniku))
+          if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatumZanikuOpravneni))
           {
             if (osoba.DatumZanikuOpravneni != null && osoba.DatumZanikuOpravneni.DatumZanikuOpravneniUdaj != null)
             {
@@ -258,7 +258,7 @@ namespace Syvafen.KZR.Connector
                 osobaAgendyZaznam.DatumZanikuOpravneni = osoba.DatumZanikuOpravneni.DatumZanikuOpravneniUdaj.Value;
                 if (prvniZaznam)
                 {
-                  vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatumZaniku) + ", ");
+                  vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatumZanikuOpravneni) + ", ");
                 }
               }
               else
@@ -319,7 +319,7 @@ namespace Syvafen.KZR.Connector
         {
           osobaAgendyZaznam.ObchodniNazevStav = "Není oprávnění";
         }
-        if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Sidlo))
+        if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.AdresaSidla))
         {
           if (osobaResponse.OsobaAgendy.AdresaSidla != null && osobaResponse.OsobaAgendy.AdresaSidla.AdresaSidlaUdaj != null)
           {
@@ -336,7 +336,7 @@ namespace Syvafen.KZR.Connector
               {
                 osobaAgendyZaznam.AdresaSidlaObj = RuianCtiPrvekAdresniMisto((int)((Syvafen.KZR.ISZR.RosCtiSeznamIco2.AdresaType)osobaResponse.OsobaAgendy.AdresaSidla.AdresaSidlaUdaj).Item, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
               }
-              vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Sidlo) + ", ");
+              vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.AdresaSidla) + ", ");
             }
             else
             {
@@ -352,7 +352,7 @@ namespace Syvafen.KZR.Connector
         {
           osobaAgendyZaznam.AdresaSidlaStav = "Není oprávnění";
         }
-        if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatumVzniku))
+        if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatumVznikuOpravneni))
         {
           if (osobaResponse.OsobaAgendy.DatumVznikuOpravneni != null && osobaResponse.OsobaAgendy.DatumVznikuOpravneni.DatumVznikuOpravneniUdaj != null)
           {
@@ -360,7 +360,7 @@ namespace Syvafen.KZR.Connector
             {
               osobaAgendyZaznam.DatumVznikuOpravneniStav = "OK";
               osobaAgendyZaznam.DatumVznikuOpravneni = osobaResponse.OsobaAgendy.DatumVznikuOpravneni.DatumVznikuOpravneniUdaj.Value;
-              vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatumVzniku) + ", ");
+              vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatumVznikuOpravneni) + ", ");
             }
             else
             {
@@ -376,7 +376,7 @@ namespace Syvafen.KZR.Connector
         {
           osobaAgendyZaznam.DatumVznikuOpravneniStav = "Není oprávnění";
         }
-        if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatumZaniku))
+        if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatumZanikuOpravneni))
         {
           if (osobaResponse.OsobaAgendy.DatumZanikuOpravneni != null && osobaResponse.OsobaAgendy.DatumZanikuOpravneni.DatumZanikuOpravneniUdaj != null)
           {
@@ -384,7 +384,7 @@ namespace Syvafen.KZR.Connector
             {
               osobaAgendyZaznam.DatumZanikuOpravneniStav = "OK";
               osobaAgendyZaznam.DatumZanikuOpravneni = osobaResponse.OsobaAgendy.DatumZanikuOpravneni.DatumZanikuOpravneniUdaj.Value;
-              vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatumZaniku) + ", ");
+              vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatumZanikuOpravneni) + ", ");
             }
             else
             {
@@ -444,7 +444,7 @@ namespace Syvafen.KZR.Connector
           {
             osobaAgendyZaznam.ObchodniNazevStav = "Není oprávnění";
           }
-          if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Sidlo))
+          if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.AdresaSidla))
           {
             if (osoba.AdresaSidla != null && osoba.AdresaSidla.AdresaSidlaUdaj != null)
             {
@@ -463,7 +463,7 @@ namespace Syvafen.KZR.Connector
                 // overload.
                 if (prvniZaznam)
                 {
-                  vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Sidlo) + ", ");
+                  vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.AdresaSidla) + ", ");
                 }
               }
               else
@@ -480,7 +480,7 @@ namespace Syvafen.KZR.Connector
           {
             osobaAgendyZaznam.AdresaSidlaStav = "Není oprávnění";
           }
-          if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatumVzniku))
+          if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatumVznikuOpravneni))
           {
             if (osoba.DatumVznikuOpravneni != null && osoba.DatumVznikuOpravneni.DatumVznikuOpravneniUdaj != null)
             {
@@ -490,7 +490,7 @@ namespace Syvafen.KZR.Connector
                 osobaAgendyZaznam.DatumVznikuOpravneni = osoba.DatumVznikuOpravneni.DatumVznikuOpravneniUdaj.Value;
                 if (prvniZaznam)
                 {
-                  vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatumVzniku) + ", ");
+                  vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatumVznikuOpravneni) + ", ");
                 }
               }
               else
@@ -507,7 +507,7 @@ namespace Syvafen.KZR.Connector
           {
             osobaAgendyZaznam.DatumVznikuOpravneniStav = "Není oprávnění";
           }
-          if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatumZaniku))
+          if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatumZanikuOpravneni))
           {
             if (osoba.DatumZanikuOpravneni != null && osoba.DatumZanikuOpravneni.DatumZanikuOpravneniUdaj != null)
             {
@@ -517,7 +517,7 @@ namespace Syvafen.KZR.Connector
                 osobaAgendyZaznam.DatumZanikuOpravneni = osoba.DatumZanikuOpravneni.DatumZanikuOpravneniUdaj.Value;
                 if (prvniZaznam)
                 {
-                  vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatumZaniku) + ", ");
+                  vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatumZanikuOpravneni) + ", ");
                 }
               }
               else

@@ -73,19 +73,19 @@ namespace Syvafen.KZR.Connector
             // AIFO has no element in the reply, so its status is computed with stavSpecified false
             // and a complete state, and only the authorization for ROB1 can make it differ from
             // "OK".
-            robNETOsoba.AifoStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.ROB1, true);
+            robNETOsoba.AifoStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.Aifo, true);
             if (robNETOsoba.AifoStav == "OK")
             {
                 robNETOsoba.Aifo = aifo;
             }
             if (robNETOsoba.AifoStav != "Není oprávnění")
             {
-                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.ROB1) + ", ");
+                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Aifo) + ", ");
             }
 
             if (osobaResponse.Jmeno != null)
             {
-                robNETOsoba.JmenoStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.Jmeno.stavSpecified, (StavType)osobaResponse.Jmeno.stav, enOpravneniROB.ROB16, true);
+                robNETOsoba.JmenoStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.Jmeno.stavSpecified, (StavType)osobaResponse.Jmeno.stav, enOpravneniROB.Jmeno, true);
                 if (robNETOsoba.JmenoStav == "OK")
                 {
                     if (osobaResponse.Jmeno.zmenaCasSpecified && datumNejstarsiHodnoty.CompareTo(osobaResponse.Jmeno.zmenaCas) < 0)
@@ -100,16 +100,16 @@ namespace Syvafen.KZR.Connector
                 // The attribute is missing from the reply. The status is still computed, with the
                 // final argument false, so the attribute still gets a status and can still be
                 // added to the returned list.
-                robNETOsoba.JmenoStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.ROB16, false);
+                robNETOsoba.JmenoStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.Jmeno, false);
             }
             if (robNETOsoba.JmenoStav != "Není oprávnění")
             {
-                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.ROB16) + ", ");
+                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Jmeno) + ", ");
             }
 
             if (osobaResponse.Prijmeni != null)
             {
-                robNETOsoba.PrijmeniStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.Prijmeni.stavSpecified, (StavType)osobaResponse.Prijmeni.stav, enOpravneniROB.ROB2, true);
+                robNETOsoba.PrijmeniStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.Prijmeni.stavSpecified, (StavType)osobaResponse.Prijmeni.stav, enOpravneniROB.Prijmeni, true);
                 if (robNETOsoba.PrijmeniStav == "OK")
                 {
                     if (osobaResponse.Prijmeni.zmenaCasSpecified && datumNejstarsiHodnoty.CompareTo(osobaResponse.Prijmeni.zmenaCas) < 0)
@@ -121,17 +121,17 @@ namespace Syvafen.KZR.Connector
             }
             else
             {
-                robNETOsoba.PrijmeniStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.ROB2, false);
+                robNETOsoba.PrijmeniStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.Prijmeni, false);
             }
             if (robNETOsoba.PrijmeniStav != "Není oprávnění")
             {
-                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.ROB2) + ", ");
+                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Prijmeni) + ", ");
             }
 
 
             if (osobaResponse.DatumNarozeni != null)
             {
-                robNETOsoba.NarozeniDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatumNarozeni.stavSpecified, (StavType)osobaResponse.DatumNarozeni.stav, enOpravneniROB.ROB128, true);
+                robNETOsoba.NarozeniDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatumNarozeni.stavSpecified, (StavType)osobaResponse.DatumNarozeni.stav, enOpravneniROB.DatumNarozeni, true);
                 if (robNETOsoba.NarozeniDatumStav == "OK")
                 {
                     if (osobaResponse.DatumNarozeni.zmenaCasSpecified && datumNejstarsiHodnoty.CompareTo(osobaResponse.DatumNarozeni.zmenaCas) < 0)
@@ -143,16 +143,16 @@ namespace Syvafen.KZR.Connector
             }
             else
             {
-                robNETOsoba.NarozeniDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.ROB128, false);
+                robNETOsoba.NarozeniDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.DatumNarozeni, false);
             }
             if (robNETOsoba.NarozeniDatumStav != "Není oprávnění")
             {
-                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.ROB128) + ", ");
+                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DatumNarozeni) + ", ");
             }
 
             if (osobaResponse.MistoNarozeni != null)
             {
-                robNETOsoba.NarozeniMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.MistoNarozeni.stavSpecified, (StavType)osobaResponse.MistoNarozeni.stav, enOpravneniROB.ROB256, true);
+                robNETOsoba.NarozeniMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.MistoNarozeni.stavSpecified, (StavType)osobaResponse.MistoNarozeni.stav, enOpravneniROB.MistoNarozeni, true);
                 if (robNETOsoba.NarozeniMistoTextStav == "OK")
                 {
                     if (osobaResponse.MistoNarozeni.zmenaCasSpecified && datumNejstarsiHodnoty.CompareTo(osobaResponse.MistoNarozeni.zmenaCas) < 0)
@@ -202,17 +202,17 @@ namespace Syvafen.KZR.Connector
             }
             else
             {
-                robNETOsoba.NarozeniMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.ROB256, false);
+                robNETOsoba.NarozeniMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.MistoNarozeni, false);
             }
             if (robNETOsoba.NarozeniMistoTextStav != "Není oprávnění")
             {
-                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.ROB256) + ", ");
+                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.MistoNarozeni) + ", ");
             }
 
 
             if (osobaResponse.DatumUmrti != null)
             {
-                robNETOsoba.UmrtiDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatumUmrti.stavSpecified, (StavType)osobaResponse.DatumUmrti.stav, enOpravneniROB.ROB512, true);
+                robNETOsoba.UmrtiDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatumUmrti.stavSpecified, (StavType)osobaResponse.DatumUmrti.stav, enOpravneniROB.DatumUmrti, true);
                 if (robNETOsoba.UmrtiDatumStav == "OK")
                 {
                     if (osobaResponse.DatumUmrti.zmenaCasSpecified && datumNejstarsiHodnoty.CompareTo(osobaResponse.DatumUmrti.zmenaCas) < 0)
@@ -224,16 +224,16 @@ namespace Syvafen.KZR.Connector
             }
             else
             {
-                robNETOsoba.UmrtiDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.ROB512, false);
+                robNETOsoba.UmrtiDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.DatumUmrti, false);
             }
             if (robNETOsoba.UmrtiDatumStav != "Není oprávnění")
             {
-                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.ROB512) + ", ");
+                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DatumUmrti) + ", ");
             }
 
             if (osobaResponse.MistoUmrti != null)
             {
-                robNETOsoba.UmrtiMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.MistoUmrti.stavSpecified, (StavType)osobaResponse.MistoUmrti.stav, enOpravneniROB.ROB2048, true);
+                robNETOsoba.UmrtiMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.MistoUmrti.stavSpecified, (StavType)osobaResponse.MistoUmrti.stav, enOpravneniROB.MistoUmrti, true);
                 if (robNETOsoba.UmrtiMistoTextStav == "OK")
                 {
                     if (osobaResponse.MistoUmrti.zmenaCasSpecified && datumNejstarsiHodnoty.CompareTo(osobaResponse.MistoUmrti.zmenaCas) < 0)
@@ -274,16 +274,16 @@ namespace Syvafen.KZR.Connector
             }
             else
             {
-                robNETOsoba.UmrtiMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.ROB2048, false);
+                robNETOsoba.UmrtiMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.MistoUmrti, false);
             }
             if (robNETOsoba.UmrtiMistoTextStav != "Není oprávnění")
             {
-                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.ROB2048) + ", ");
+                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.MistoUmrti) + ", ");
             }
 
             if (osobaResponse.DatumPravniMociUmrti != null)
             {
-                robNETOsoba.UmrtiDatumPmRozhodnutiStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatumPravniMociUmrti.stavSpecified, (StavType)osobaResponse.DatumPravniMociUmrti.stav, enOpravneniROB.ROB1024, true);
+                robNETOsoba.UmrtiDatumPmRozhodnutiStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatumPravniMociUmrti.stavSpecified, (StavType)osobaResponse.DatumPravniMociUmrti.stav, enOpravneniROB.DatumPravniMociUmrti, true);
                 if (robNETOsoba.UmrtiDatumPmRozhodnutiStav == "OK")
                 {
                     if (osobaResponse.DatumPravniMociUmrti.zmenaCasSpecified && datumNejstarsiHodnoty.CompareTo(osobaResponse.DatumPravniMociUmrti.zmenaCas) < 0)
@@ -295,11 +295,11 @@ namespace Syvafen.KZR.Connector
             }
             else
             {
-                robNETOsoba.UmrtiDatumPmRozhodnutiStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.ROB1024, false);
+                robNETOsoba.UmrtiDatumPmRozhodnutiStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.DatumPravniMociUmrti, false);
             }
             if (robNETOsoba.UmrtiDatumPmRozhodnutiStav != "Není oprávnění")
             {
-                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.ROB1024) + ", ");
+                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DatumPravniMociUmrti) + ", ");
             }
 
             if (osobaResponse.Obcanstvi != null)
@@ -311,7 +311,7 @@ namespace Syvafen.KZR.Connector
                 // collection sets no status at all.
                 foreach (ISZR.ObcanstviStavType obcanstvi in osobaResponse.Obcanstvi)
                 {
-                    robNETOsoba.StatniObcanstviStav = Common.VypocteniStavuISZRRob(autorizacniToken, obcanstvi.stavSpecified, (StavType)obcanstvi.stav, enOpravneniROB.ROB131072, true);
+                    robNETOsoba.StatniObcanstviStav = Common.VypocteniStavuISZRRob(autorizacniToken, obcanstvi.stavSpecified, (StavType)obcanstvi.stav, enOpravneniROB.Obcanstvi, true);
                     if (robNETOsoba.StatniObcanstviStav == "OK")
                     {
                         if (obcanstvi.zmenaCasSpecified && datumNejstarsiHodnoty.CompareTo(obcanstvi.zmenaCas) < 0)
@@ -331,11 +331,11 @@ namespace Syvafen.KZR.Connector
             }
             else
             {
-                robNETOsoba.StatniObcanstviStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.ROB131072, false);
+                robNETOsoba.StatniObcanstviStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.Obcanstvi, false);
             }
             if (robNETOsoba.StatniObcanstviStav != "Není oprávnění")
             {
-                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.ROB131072) + ", ");
+                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Obcanstvi) + ", ");
             }
 
             if (osobaResponse.Doklady != null)
@@ -347,16 +347,16 @@ namespace Syvafen.KZR.Connector
             }
             else
             {
-                robNETOsoba.DokladyCislaStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.ROB16384, false);
+                robNETOsoba.DokladyCislaStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.Doklad, false);
             }
             if (robNETOsoba.DokladyCislaStav != "Není oprávnění")
             {
-                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.ROB16384) + ", ");
+                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Doklad) + ", ");
             }
 
             if (osobaResponse.DatovaSchranka != null)
             {
-                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatovaSchranka.stavSpecified, (StavType)osobaResponse.DatovaSchranka.stav, enOpravneniROB.ROB4096, true);
+                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatovaSchranka.stavSpecified, (StavType)osobaResponse.DatovaSchranka.stav, enOpravneniROB.DatovaSchrankaROB, true);
                 if (robNETOsoba.IddsStav == "OK")
                 {
                     if (osobaResponse.DatovaSchranka.zmenaCasSpecified && datumNejstarsiHodnoty.CompareTo(osobaResponse.DatovaSchranka.zmenaCas) < 0)
@@ -368,16 +368,16 @@ namespace Syvafen.KZR.Connector
             }
             else
             {
-                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.ROB4096, false);
+                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.DatovaSchrankaROB, false);
             }
             if (robNETOsoba.IddsStav != "Není oprávnění")
             {
-                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.ROB4096) + ", ");
+                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DatovaSchrankaROB) + ", ");
             }
 
             if (osobaResponse.AdresaPobytu != null)
             {
-                robNETOsoba.TrvalyPobytStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.AdresaPobytu.stavSpecified, (StavType)osobaResponse.AdresaPobytu.stav, enOpravneniROB.ROB32, true);
+                robNETOsoba.TrvalyPobytStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.AdresaPobytu.stavSpecified, (StavType)osobaResponse.AdresaPobytu.stav, enOpravneniROB.AdresaPobytu, true);
                 if (robNETOsoba.TrvalyPobytStav == "OK")
                 {
                     // Only the permanent address records its own change time, in
@@ -399,16 +399,16 @@ namespace Syvafen.KZR.Connector
             }
             else
             {
-                robNETOsoba.TrvalyPobytStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.ROB32, false);
+                robNETOsoba.TrvalyPobytStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.AdresaPobytu, false);
             }
             if (robNETOsoba.TrvalyPobytStav != "Není oprávnění")
             {
-                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.ROB32) + ", ");
+                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.AdresaPobytu) + ", ");
             }
 
             if (osobaResponse.DorucovaciAdresa != null)
             {
-                robNETOsoba.DorucovaciAdresaStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DorucovaciAdresa.stavSpecified, (StavType)osobaResponse.DorucovaciAdresa.stav, enOpravneniROB.ROB64, true);
+                robNETOsoba.DorucovaciAdresaStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DorucovaciAdresa.stavSpecified, (StavType)osobaResponse.DorucovaciAdresa.stav, enOpravneniROB.DorucovaciAdresa, true);
                 if (robNETOsoba.DorucovaciAdresaStav == "OK")
                 {
                     if (osobaResponse.DorucovaciAdresa.zmenaCasSpecified && datumNejstarsiHodnoty.CompareTo(osobaResponse.DorucovaciAdresa.zmenaCas) < 0)
@@ -454,11 +454,11 @@ namespace Syvafen.KZR.Connector
             }
             else
             {
-                robNETOsoba.DorucovaciAdresaStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.ROB64, false);
+                robNETOsoba.DorucovaciAdresaStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, enStavPlatnostZapisuPrvku.StavUplny, enOpravneniROB.DorucovaciAdresa, false);
             }
             if (robNETOsoba.DorucovaciAdresaStav != "Není oprávnění")
             {
-                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.ROB64) + ", ");
+                zakazaneAtributy.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DorucovaciAdresa) + ", ");
             }
             
             // This is the latest change time among values actually copied, not the time the reply

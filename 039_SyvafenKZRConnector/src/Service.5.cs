@@ -308,16 +308,16 @@ namespace Syvafen.KZR.Connector
                 vytvoreniSeznamuDokladu(autorizacniToken, osobaResponse.Doklady, robNETOsoba, ref casAktualizace);
             else
                 robNETOsoba.DokladyCislaStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.VDatech,
-                    enOpravneniROB.Doklady, false);
+                    enOpravneniROB.Doklad, false);
 
             if (robNETOsoba.DokladyCislaStav != "Není oprávnění")
-                nastaveniVratilo.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Doklady) + ", ");
+                nastaveniVratilo.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Doklad) + ", ");
 
             if (osobaResponse.DatovaSchranka != null)
             {
                 robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken,
                     osobaResponse.DatovaSchranka.stavSpecified, osobaResponse.DatovaSchranka.stav,
-                    enOpravneniROB.Idds, true);
+                    enOpravneniROB.DatovaSchrankaROB, true);
                 if (robNETOsoba.IddsStav == "OK")
                 {
                     if (osobaResponse.DatovaSchranka.zmenaCasSpecified &&
@@ -329,11 +329,11 @@ namespace Syvafen.KZR.Connector
             else
             {
                 robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.VDatech,
-                    enOpravneniROB.Idds, false);
+                    enOpravneniROB.DatovaSchrankaROB, false);
             }
 
             if (robNETOsoba.IddsStav != "Není oprávnění")
-                nastaveniVratilo.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Idds) + ", ");
+                nastaveniVratilo.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DatovaSchrankaROB) + ", ");
 
             if (osobaResponse.AdresaPobytu != null)
             {

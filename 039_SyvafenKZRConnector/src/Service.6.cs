@@ -35,7 +35,7 @@ namespace Syvafen.KZR.Connector
             // The identifier never comes from the response. Its status is computed as not
             // specified with StatType.Error, and the value is copied only when that status is
             // "OK".
-            robNETOsoba.AifoStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.aifo, true);
+            robNETOsoba.AifoStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.Aifo, true);
             if (robNETOsoba.AifoStav == "OK")
                 robNETOsoba.Aifo = aifo;
 
@@ -43,7 +43,7 @@ namespace Syvafen.KZR.Connector
             // oprávnění" status keeps the name out of the audit list. "OK" and error statuses are
             // both recorded.
             if (robNETOsoba.AifoStav != "Není oprávnění")
-                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.aifo) + ", ");
+                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Aifo) + ", ");
 
             #region Jmeno
 
@@ -53,7 +53,7 @@ namespace Syvafen.KZR.Connector
             // "OK".
             if (osobaResponse.Jmeno != null)
             {
-                robNETOsoba.JmenoStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.Jmeno.stavSpecified, osobaResponse.Jmeno.stav, enOpravneniROB.jmeno, true);
+                robNETOsoba.JmenoStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.Jmeno.stavSpecified, osobaResponse.Jmeno.stav, enOpravneniROB.Jmeno, true);
                 if (robNETOsoba.JmenoStav == "OK")
                 {
                     if (osobaResponse.Jmeno.zmenaCasSpecified && casNejstarsihoZaznamu.CompareTo(osobaResponse.Jmeno.zmenaCas) < 0)
@@ -67,10 +67,10 @@ namespace Syvafen.KZR.Connector
                 // A missing part of the response gets a status computed as not specified with
                 // StavType.Error. The last argument is false here, unlike the true passed for a
                 // present part. The audit check below still runs on this status.
-                robNETOsoba.JmenoStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.jmeno, false);
+                robNETOsoba.JmenoStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.Jmeno, false);
             }
             if (robNETOsoba.JmenoStav != "Není oprávnění")
-                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.jmeno) + ", ");
+                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Jmeno) + ", ");
 
             #endregion
 
@@ -78,7 +78,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.Prijmeni != null)
             {
-                robNETOsoba.PrijmeniStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.Prijmeni.stavSpecified, osobaResponse.Prijmeni.stav, enOpravneniROB.prijmeni, true);
+                robNETOsoba.PrijmeniStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.Prijmeni.stavSpecified, osobaResponse.Prijmeni.stav, enOpravneniROB.Prijmeni, true);
                 if (robNETOsoba.PrijmeniStav == "OK")
                 {
                     if (osobaResponse.Prijmeni.zmenaCasSpecified && casNejstarsihoZaznamu.CompareTo(osobaResponse.Prijmeni.zmenaCas) < 0)
@@ -89,10 +89,10 @@ namespace Syvafen.KZR.Connector
             } 
             else
             {
-                robNETOsoba.PrijmeniStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.prijmeni, false);
+                robNETOsoba.PrijmeniStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.Prijmeni, false);
             }
             if (robNETOsoba.PrijmeniStav != "Není oprávnění")
-                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.prijmeni) + ", ");
+                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Prijmeni) + ", ");
 
             #endregion
 
@@ -100,7 +100,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.DatumNarozeni != null)
             {
-                robNETOsoba.NarozeniDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatumNarozeni.stavSpecified, osobaResponse.DatumNarozeni.stav, enOpravneniROB.narozeniDatum, true);
+                robNETOsoba.NarozeniDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatumNarozeni.stavSpecified, osobaResponse.DatumNarozeni.stav, enOpravneniROB.DatumNarozeni, true);
                 if (robNETOsoba.NarozeniDatumStav == "OK")
                 {
                     if (osobaResponse.DatumNarozeni.zmenaCasSpecified && casNejstarsihoZaznamu.CompareTo(osobaResponse.DatumNarozeni.zmenaCas) < 0)
@@ -110,11 +110,11 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else {
-                robNETOsoba.NarozeniDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.narozeniDatum, false);
+                robNETOsoba.NarozeniDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.DatumNarozeni, false);
             }
 
             if (robNETOsoba.NarozeniDatumStav != "Není oprávnění")
-                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.narozeniDatum) + ", ");
+                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DatumNarozeni) + ", ");
 
             #endregion
 
@@ -122,7 +122,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.MistoNarozeni != null)
             {
-                robNETOsoba.NarozeniMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.MistoNarozeni.stavSpecified, osobaResponse.MistoNarozeni.stav, enOpravneniROB.narozeniMistoText, true);
+                robNETOsoba.NarozeniMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.MistoNarozeni.stavSpecified, osobaResponse.MistoNarozeni.stav, enOpravneniROB.MistoNarozeni, true);
                 if (robNETOsoba.NarozeniMistoTextStav == "OK")
                 {
                     if (osobaResponse.MistoNarozeni.zmenaCasSpecified && casNejstarsihoZaznamu.CompareTo(osobaResponse.MistoNarozeni.zmenaCas) < 0)
@@ -176,10 +176,10 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else{
-                robNETOsoba.NarozeniMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.narozeniMistoText, false);
+                robNETOsoba.NarozeniMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.MistoNarozeni, false);
             }
             if (robNETOsoba.NarozeniMistoTextStav != "Není oprávnění")
-                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.narozeniMistoText) + ", ");
+                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.MistoNarozeni) + ", ");
 
             #endregion
 
@@ -187,7 +187,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.DatumUmrti != null)
             {
-                robNETOsoba.UmrtiDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatumUmrti.stavSpecified, osobaResponse.DatumUmrti.stav, enOpravneniROB.umrtiDatum, true);
+                robNETOsoba.UmrtiDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatumUmrti.stavSpecified, osobaResponse.DatumUmrti.stav, enOpravneniROB.DatumUmrti, true);
                 if (robNETOsoba.UmrtiDatumStav == "OK")
                 {
                     if (osobaResponse.DatumUmrti.zmenaCasSpecified && casNejstarsihoZaznamu.CompareTo(osobaResponse.DatumUmrti.zmenaCas) < 0)
@@ -197,18 +197,18 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else {
-                robNETOsoba.UmrtiDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.umrtiDatum, false);
+                robNETOsoba.UmrtiDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.DatumUmrti, false);
             }
 
             if (robNETOsoba.UmrtiDatumStav != "Není oprávnění")
-                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.umrtiDatum) + ", ");
+                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DatumUmrti) + ", ");
 
             #endregion
 
             #region UmrtiMisto
             if (osobaResponse.MistoUmrti != null)
             {
-                robNETOsoba.UmrtiMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.MistoUmrti.stavSpecified, osobaResponse.MistoUmrti.stav, enOpravneniROB.umrtiMistoText, true);
+                robNETOsoba.UmrtiMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.MistoUmrti.stavSpecified, osobaResponse.MistoUmrti.stav, enOpravneniROB.MistoUmrti, true);
                 if (robNETOsoba.UmrtiMistoTextStav == "OK")
                 {
                     if (osobaResponse.MistoUmrti.zmenaCasSpecified && casNejstarsihoZaznamu.CompareTo(osobaResponse.MistoUmrti.zmenaCas) < 0)
@@ -245,11 +245,11 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else {
-                robNETOsoba.UmrtiMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.umrtiMistoText, false);
+                robNETOsoba.UmrtiMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.MistoUmrti, false);
             }
 
             if (robNETOsoba.UmrtiMistoTextStav != "Není oprávnění")
-                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.umrtiMistoText) + ", ");
+                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.MistoUmrti) + ", ");
 
             #endregion
 
@@ -257,7 +257,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.DatumPravniMociUmrti != null)
             {
-                robNETOsoba.UmrtiDatumPmRozhodnutiStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatumPravniMociUmrti.stavSpecified, osobaResponse.DatumPravniMociUmrti.stav, enOpravneniROB.umrtiDatumPmRozhodnuti, true);
+                robNETOsoba.UmrtiDatumPmRozhodnutiStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatumPravniMociUmrti.stavSpecified, osobaResponse.DatumPravniMociUmrti.stav, enOpravneniROB.DatumPravniMociUmrti, true);
                 if (robNETOsoba.UmrtiDatumPmRozhodnutiStav == "OK")
                 {
                     if (osobaResponse.DatumPravniMociUmrti.zmenaCasSpecified && casNejstarsihoZaznamu.CompareTo(osobaResponse.DatumPravniMociUmrti.zmenaCas) < 0)
@@ -267,11 +267,11 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else {
-                robNETOsoba.UmrtiDatumPmRozhodnutiStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.umrtiDatumPmRozhodnuti, false);
+                robNETOsoba.UmrtiDatumPmRozhodnutiStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.DatumPravniMociUmrti, false);
             }
 
             if (robNETOsoba.UmrtiDatumPmRozhodnutiStav != "Není oprávnění")
-                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.umrtiDatumPmRozhodnuti) + ", ");
+                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DatumPravniMociUmrti) + ", ");
 
             #endregion
 
@@ -285,7 +285,7 @@ namespace Syvafen.KZR.Connector
                 foreach (ObcanstviStavType obc in osobaResponse.Obcanstvi)
                 {
 
-                    robNETOsoba.StatniObcanstviStav = Common.VypocteniStavuISZRRob(autorizacniToken, obc.stavSpecified, obc.stav, enOpravneniROB.statniObcanstvi, true);
+                    robNETOsoba.StatniObcanstviStav = Common.VypocteniStavuISZRRob(autorizacniToken, obc.stavSpecified, obc.stav, enOpravneniROB.Obcanstvi, true);
                     if (robNETOsoba.StatniObcanstviStav == "OK")
                     {
                         if (obc.zmenaCasSpecified && casNejstarsihoZaznamu.CompareTo(obc.zmenaCas) < 0)
@@ -307,10 +307,10 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else {
-                robNETOsoba.StatniObcanstviStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.statniObcanstvi, false);
+                robNETOsoba.StatniObcanstviStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.Obcanstvi, false);
             }
             if (robNETOsoba.StatniObcanstviStav != "Není oprávnění")
-                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.statniObcanstvi) + ", ");
+                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Obcanstvi) + ", ");
 
             #endregion
 
@@ -324,10 +324,10 @@ namespace Syvafen.KZR.Connector
                 vytvoreniSeznamuDokladu(autorizacniToken, osobaResponse.Doklady, robNETOsoba, ref casNejstarsihoZaznamu);
             }
             else {
-                robNETOsoba.DokladyCislaStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.dokladyCisla, false);
+                robNETOsoba.DokladyCislaStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.Doklad, false);
             }
             if (robNETOsoba.DokladyCislaStav != "Není oprávnění")
-                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.dokladyCisla) + ", ");
+                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Doklad) + ", ");
 
             #endregion
 
@@ -335,7 +335,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.DatovaSchranka != null)
             {
-                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatovaSchranka.stavSpecified, osobaResponse.DatovaSchranka.stav, enOpravneniROB.idds, true);
+                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatovaSchranka.stavSpecified, osobaResponse.DatovaSchranka.stav, enOpravneniROB.DatovaSchrankaROB, true);
                 if (robNETOsoba.IddsStav == "OK")
                 {
                     if (osobaResponse.DatovaSchranka.zmenaCasSpecified && casNejstarsihoZaznamu.CompareTo(osobaResponse.DatovaSchranka.zmenaCas) < 0)
@@ -345,11 +345,11 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else {
-                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.idds, false);
+                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.DatovaSchrankaROB, false);
             }
 
             if (robNETOsoba.IddsStav != "Není oprávnění")
-                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.idds) + ", ");
+                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DatovaSchrankaROB) + ", ");
 
             #endregion
 
@@ -357,7 +357,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.AdresaPobytu != null)
             {
-                robNETOsoba.TrvalyPobytStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.AdresaPobytu.stavSpecified, osobaResponse.AdresaPobytu.stav, enOpravneniROB.trvalyPobytText, true);
+                robNETOsoba.TrvalyPobytStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.AdresaPobytu.stavSpecified, osobaResponse.AdresaPobytu.stav, enOpravneniROB.AdresaPobytu, true);
                 if (robNETOsoba.TrvalyPobytStav == "OK")
                 {
                     // The permanent address change time is kept both in the overall maximum and
@@ -379,10 +379,10 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else {
-                robNETOsoba.TrvalyPobytStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.trvalyPobytText, false);
+                robNETOsoba.TrvalyPobytStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.AdresaPobytu, false);
             }
             if (robNETOsoba.TrvalyPobytStav != "Není oprávnění")
-                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.trvalyPobytText) + ", ");
+                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.AdresaPobytu) + ", ");
 
 
             #endregion
@@ -391,7 +391,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.DorucovaciAdresa != null)
             {
-                robNETOsoba.DorucovaciAdresaStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DorucovaciAdresa.stavSpecified, osobaResponse.DorucovaciAdresa.stav, enOpravneniROB.dorucovaciAdresaText, true);
+                robNETOsoba.DorucovaciAdresaStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DorucovaciAdresa.stavSpecified, osobaResponse.DorucovaciAdresa.stav, enOpravneniROB.DorucovaciAdresa, true);
                 if (robNETOsoba.DorucovaciAdresaStav == "OK")
                 {
                     if (osobaResponse.DorucovaciAdresa.zmenaCasSpecified && casNejstarsihoZaznamu.CompareTo(osobaResponse.DorucovaciAdresa.zmenaCas) < 0)
@@ -434,11 +434,11 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else {
-                robNETOsoba.DorucovaciAdresaStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.dorucovaciAdresaText, false);
+                robNETOsoba.DorucovaciAdresaStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.DorucovaciAdresa, false);
             }
 
             if (robNETOsoba.DorucovaciAdresaStav != "Není oprávnění")
-                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.dorucovaciAdresaText) + ", ");
+                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DorucovaciAdresa) + ", ");
 
             #endregion
 
@@ -446,7 +446,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.RodnePrijmeni != null)
             {
-                robNETOsoba.RodnePrijmeniStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.RodnePrijmeni.stavSpecified, osobaResponse.RodnePrijmeni.stav, enOpravneniROB.rodnePrijmeni, true);
+                robNETOsoba.RodnePrijmeniStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.RodnePrijmeni.stavSpecified, osobaResponse.RodnePrijmeni.stav, enOpravneniROB.RodnePrijmeni, true);
                 if (robNETOsoba.RodnePrijmeniStav == "OK")
                 {
                     if (osobaResponse.RodnePrijmeni.zmenaCasSpecified && casNejstarsihoZaznamu.CompareTo(osobaResponse.RodnePrijmeni.zmenaCas) < 0)
@@ -456,11 +456,11 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else {
-                robNETOsoba.RodnePrijmeniStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.rodnePrijmeni, false);
+                robNETOsoba.RodnePrijmeniStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.RodnePrijmeni, false);
             }
 
             if (robNETOsoba.RodnePrijmeniStav != "Není oprávnění")
-                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.rodnePrijmeni) + ", ");
+                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.RodnePrijmeni) + ", ");
 
             #endregion
 
@@ -468,7 +468,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.Pohlavi != null)
             {
-                robNETOsoba.PohlaviStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.Pohlavi.stavSpecified, osobaResponse.Pohlavi.stav, enOpravneniROB.pohlavi, true);
+                robNETOsoba.PohlaviStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.Pohlavi.stavSpecified, osobaResponse.Pohlavi.stav, enOpravneniROB.Pohlavi, true);
                 if (robNETOsoba.PohlaviStav == "OK")
                 {
                     if (osobaResponse.Pohlavi.zmenaCasSpecified && casNejstarsihoZaznamu.CompareTo(osobaResponse.Pohlavi.zmenaCas) < 0)
@@ -478,10 +478,10 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else {
-                robNETOsoba.PohlaviStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.pohlavi, false);
+                robNETOsoba.PohlaviStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.Pohlavi, false);
             }
             if (robNETOsoba.PohlaviStav != "Není oprávnění")
-                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.pohlavi) + ", ");
+                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Pohlavi) + ", ");
 
             #endregion
 
@@ -489,7 +489,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.RodinnyStavPartnerstvi != null)
             {
-                robNETOsoba.RodinnyStavPartnerstviStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.RodinnyStavPartnerstvi.stavSpecified, osobaResponse.RodinnyStavPartnerstvi.stav, enOpravneniROB.rodinnyStavPartnerstvi, true);
+                robNETOsoba.RodinnyStavPartnerstviStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.RodinnyStavPartnerstvi.stavSpecified, osobaResponse.RodinnyStavPartnerstvi.stav, enOpravneniROB.RodinnyStavPartnerstvi, true);
                 if (robNETOsoba.RodinnyStavPartnerstviStav == "OK")
                 {
                     if (osobaResponse.RodinnyStavPartnerstvi.zmenaCasSpecified && casNejstarsihoZaznamu.CompareTo(osobaResponse.RodinnyStavPartnerstvi.zmenaCas) < 0)
@@ -499,17 +499,17 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else {
-                robNETOsoba.RodinnyStavPartnerstviStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.rodinnyStavPartnerstvi, false);
+                robNETOsoba.RodinnyStavPartnerstviStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.RodinnyStavPartnerstvi, false);
             }
             if (robNETOsoba.RodinnyStavPartnerstviStav != "Není oprávnění")
-                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.rodinnyStavPartnerstvi) + ", ");
+                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.RodinnyStavPartnerstvi) + ", ");
 
             #endregion
             #region OmezeniSvepravnosti
 
             if (osobaResponse.OmezeniSvepravnosti != null)
             {
-                robNETOsoba.OmezeniSvepravnostiStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.OmezeniSvepravnosti.stavSpecified, osobaResponse.OmezeniSvepravnosti.stav, enOpravneniROB.omezeniSvepravnosti, true);
+                robNETOsoba.OmezeniSvepravnostiStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.OmezeniSvepravnosti.stavSpecified, osobaResponse.OmezeniSvepravnosti.stav, enOpravneniROB.OmezeniSvepravnosti, true);
                 if (robNETOsoba.OmezeniSvepravnostiStav == "OK")
                 {
                     if (osobaResponse.OmezeniSvepravnosti.zmenaCasSpecified && casNejstarsihoZaznamu.CompareTo(osobaResponse.OmezeniSvepravnosti.zmenaCas) < 0)
@@ -519,10 +519,10 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else {
-                robNETOsoba.OmezeniSvepravnostiStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.omezeniSvepravnosti, false);
+                robNETOsoba.OmezeniSvepravnostiStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.OmezeniSvepravnosti, false);
             }
             if (robNETOsoba.OmezeniSvepravnostiStav != "Není oprávnění")
-                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.omezeniSvepravnosti) + ", ");
+                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.OmezeniSvepravnosti) + ", ");
 
             #endregion
 
@@ -530,7 +530,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.Email != null)
             {
-                robNETOsoba.EmailStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.Email.stavSpecified, osobaResponse.Email.stav, enOpravneniROB.email, true);
+                robNETOsoba.EmailStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.Email.stavSpecified, osobaResponse.Email.stav, enOpravneniROB.Email, true);
                 if (robNETOsoba.EmailStav == "OK")
                 {
                     if (osobaResponse.Email.zmenaCasSpecified && casNejstarsihoZaznamu.CompareTo(osobaResponse.Email.zmenaCas) < 0)
@@ -540,11 +540,11 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else {
-                robNETOsoba.EmailStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.email, false);
+                robNETOsoba.EmailStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.Email, false);
             }
 
             if (robNETOsoba.EmailStav != "Není oprávnění")
-                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.email) + ", ");
+                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Email) + ", ");
 
             #endregion
 
@@ -552,7 +552,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.Telefon != null)
             {
-                robNETOsoba.TelefonStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.Telefon.stavSpecified, osobaResponse.Telefon.stav, enOpravneniROB.telefon, true);
+                robNETOsoba.TelefonStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.Telefon.stavSpecified, osobaResponse.Telefon.stav, enOpravneniROB.Telefon, true);
                 if (robNETOsoba.TelefonStav == "OK")
                 {
                     if (osobaResponse.Telefon.zmenaCasSpecified && casNejstarsihoZaznamu.CompareTo(osobaResponse.Telefon.zmenaCas) < 0)
@@ -562,10 +562,10 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else {
-                robNETOsoba.TelefonStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.telefon, false);
+                robNETOsoba.TelefonStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.Telefon, false);
             }
             if (robNETOsoba.TelefonStav != "Není oprávnění")
-                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.telefon) + ", ");
+                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Telefon) + ", ");
 
             #endregion
 
@@ -588,10 +588,10 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else {
-                robNETOsoba.CertifikatyStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.seznamCertifikatu, false);
+                robNETOsoba.CertifikatyStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Error, enOpravneniROB.Certifikat, false);
             }
             if (robNETOsoba.CertifikatyStav != "Není oprávnění")
-                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.seznamCertifikatu) + ", ");
+                zapisNeuspechuAtributuDoAuditu.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Certifikat) + ", ");
 
             #endregion
 

@@ -32,7 +32,7 @@ namespace Syvafen.KZR.Connector
             {
                 robNETOsoba.AifoStav = "OK";
                 robNETOsoba.Aifo = robOsoba.Aifo;
-                vytvorenaAutorizace.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.AIFO) + ", ");
+                vytvorenaAutorizace.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Aifo) + ", ");
             }
             else
             {
@@ -62,7 +62,7 @@ namespace Syvafen.KZR.Connector
             {
                 robNETOsoba.NarozeniDatumStav = "OK";
                 robNETOsoba.NarozeniDatum = robOsoba.NarozeniDatum;
-                vytvorenaAutorizace.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.NarozeniDatum) + ", ");
+                vytvorenaAutorizace.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DatumNarozeni) + ", ");
             }
             else
             {
@@ -106,7 +106,7 @@ namespace Syvafen.KZR.Connector
             if (naplnenoNarMisto)
             {
                 robNETOsoba.NarozeniMistoTextStav = "OK";
-                vytvorenaAutorizace.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.NarozeniMistoText) + ", ");
+                vytvorenaAutorizace.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.MistoNarozeni) + ", ");
             }
             else
             {
@@ -118,7 +118,7 @@ namespace Syvafen.KZR.Connector
             {
                 robNETOsoba.UmrtiDatumStav = "OK";
                 robNETOsoba.UmrtiDatum = robOsoba.UmrtiDatum;
-                vytvorenaAutorizace.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.UmrtiDatum) + ", ");
+                vytvorenaAutorizace.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DatumUmrti) + ", ");
             }
             else
             {
@@ -158,7 +158,7 @@ namespace Syvafen.KZR.Connector
             if (naplnenoUmrtMisto)
             {
                 robNETOsoba.UmrtiMistoTextStav = "OK";
-                vytvorenaAutorizace.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.UmrtiMistoText) + ", ");
+                vytvorenaAutorizace.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.MistoUmrti) + ", ");
             }
             else
             {
@@ -168,7 +168,7 @@ namespace Syvafen.KZR.Connector
             {
                 robNETOsoba.UmrtiDatumPmRozhodnutiStav = "OK";
                 robNETOsoba.UmrtiDatumPmRozhodnuti = robOsoba.UmrtiDatumPmRozhodnuti;
-                vytvorenaAutorizace.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.UmrtiDatumPmRozhodnuti) + ", ");
+                vytvorenaAutorizace.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DatumPravniMociUmrti) + ", ");
             }
             else
             {
@@ -178,7 +178,7 @@ namespace Syvafen.KZR.Connector
             {
                 robNETOsoba.StatniObcanstviStav = "OK";
                 robNETOsoba.StatniObcanstvi = robOsoba.StatniObcanstvi;
-                vytvorenaAutorizace.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.StatniObcanstvi) + ", ");
+                vytvorenaAutorizace.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Obcanstvi) + ", ");
             }
             else
             {
@@ -190,7 +190,7 @@ namespace Syvafen.KZR.Connector
             {
                 robNETOsoba.DokladyCislaStav = "OK";
                 vytvoreniSeznamuDokladu(robOsoba, robNETOsoba);
-                vytvorenaAutorizace.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DokladCislo) + ", ");
+                vytvorenaAutorizace.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Doklad) + ", ");
             }
             else
             {
@@ -201,7 +201,7 @@ namespace Syvafen.KZR.Connector
                 robNETOsoba.IddsStav = "OK";
                 robNETOsoba.Idds = robOsoba.Idds;
                 robNETOsoba.TypNazevDs = robOsoba.TypNazevDs;
-                vytvorenaAutorizace.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Idds) + ", ");
+                vytvorenaAutorizace.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DatovaSchrankaROB) + ", ");
             }
             else
             {
@@ -215,7 +215,7 @@ namespace Syvafen.KZR.Connector
                 // JeAdresaUradu is copied only when a permanent address exists.
                 robNETOsoba.TrvalyPobytObj = RuianCtiPrvekAdresniMisto((int)robOsoba.TrvalyPobytKod, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
                 robNETOsoba.JeAdresaUradu = robOsoba.JeAdresaUradu;
-                vytvorenaAutorizace.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.TrvalyPobytKod) + ", ");
+                vytvorenaAutorizace.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.AdresaPobytu) + ", ");
             }
             else
             {
@@ -234,7 +234,7 @@ namespace Syvafen.KZR.Connector
                 robNETOsoba.DorucovaciAdresaDodavaciSchranka = robOsoba.DorucovaciAdresaDodavaciSchranka;
                 robNETOsoba.DorucovaciAdresaPostovniPrihradka = robOsoba.DorucovaciAdresaPostovniPrihradka;
                 robNETOsoba.DorucovaciAdresaStav = "OK";
-                vytvorenaAutorizace.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DorucovaciAdresaKod) + ", ");
+                vytvorenaAutorizace.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DorucovaciAdresa) + ", ");
             }
             else
             {

@@ -257,7 +257,7 @@ namespace Syvafen.KZR.Connector
                 // "OK" contribute a value.
                 foreach (ObcanstviStavType statniObcanstviISZR in osobaResponse.Obcanstvi)
                 {
-                    robNETOsoba.StatniObcanstviStav = Common.VypocteniStavuISZRRob(autorizacniToken, statniObcanstviISZR.stavSpecified, statniObcanstviISZR.stav, enOpravneniROB.StatniObcanstvi, true);
+                    robNETOsoba.StatniObcanstviStav = Common.VypocteniStavuISZRRob(autorizacniToken, statniObcanstviISZR.stavSpecified, statniObcanstviISZR.stav, enOpravneniROB.Obcanstvi, true);
                     if (robNETOsoba.StatniObcanstviStav == "OK")
                     {
                         if (statniObcanstviISZR.zmenaCasSpecified && zmenaCasMax.CompareTo(statniObcanstviISZR.zmenaCas) < 0)
@@ -273,9 +273,9 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else
-                robNETOsoba.StatniObcanstviStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Nedostupny, enOpravneniROB.StatniObcanstvi, false);
+                robNETOsoba.StatniObcanstviStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Nedostupny, enOpravneniROB.Obcanstvi, false);
             if (!String.Equals(robNETOsoba.StatniObcanstviStav, "Není oprávnění"))
-                nedostatecnaOpravneniDotazeno.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.StatniObcanstvi) + ", ");
+                nedostatecnaOpravneniDotazeno.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Obcanstvi) + ", ");
 
             // Doklady
             if (osobaResponse.Doklady != null)
@@ -285,14 +285,14 @@ namespace Syvafen.KZR.Connector
                 vytvoreniSeznamuDokladu(autorizacniToken, osobaResponse.Doklady, robNETOsoba, ref zmenaCasMax);
             }
             else
-                robNETOsoba.DokladyCislaStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Nedostupny, enOpravneniROB.DokladyCislo, false);
+                robNETOsoba.DokladyCislaStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Nedostupny, enOpravneniROB.Doklad, false);
             if (!String.Equals(robNETOsoba.DokladyCislaStav, "Není oprávnění"))
-                nedostatecnaOpravneniDotazeno.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DokladyCislo) + ", ");
+                nedostatecnaOpravneniDotazeno.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Doklad) + ", ");
 
             // DatovaSchranka
             if (osobaResponse.DatovaSchranka != null)
             {
-                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatovaSchranka.stavSpecified, osobaResponse.DatovaSchranka.stav, enOpravneniROB.DokladyCislo, true);
+                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatovaSchranka.stavSpecified, osobaResponse.DatovaSchranka.stav, enOpravneniROB.Doklad, true);
                 if (robNETOsoba.IddsStav == "OK")
                 {
                     if (osobaResponse.DatovaSchranka.zmenaCasSpecified && zmenaCasMax.CompareTo(osobaResponse.DatovaSchranka.zmenaCas) < 0)
@@ -301,9 +301,9 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else
-                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Nedostupny, enOpravneniROB.DokladyCislo, false);
+                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Nedostupny, enOpravneniROB.Doklad, false);
             if (!String.Equals(robNETOsoba.IddsStav, "Není oprávnění"))
-                nedostatecnaOpravneniDotazeno.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DatovaSchranka) + ", ");
+                nedostatecnaOpravneniDotazeno.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DatovaSchrankaROB) + ", ");
 
             // Trvalý pobyt
             if (osobaResponse.AdresaPobytu != null)

@@ -111,7 +111,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.DatumNarozeni != null)
             {
-                robNETOsoba.NarozeniDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatumNarozeni.stavSpecified, osobaResponse.DatumNarozeni.stav, enOpravneniROB.NarozeniDatum, true);
+                robNETOsoba.NarozeniDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatumNarozeni.stavSpecified, osobaResponse.DatumNarozeni.stav, enOpravneniROB.DatumNarozeni, true);
                 if (robNETOsoba.NarozeniDatumStav == "OK")
                 {
                     // datum nejnovejšího záznamu v získávaných hodnotách
@@ -124,10 +124,10 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else
-                robNETOsoba.NarozeniDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, Syvafen.IDM.ISZR.StavType.nespravny, enOpravneniROB.NarozeniDatum, false);
+                robNETOsoba.NarozeniDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, Syvafen.IDM.ISZR.StavType.nespravny, enOpravneniROB.DatumNarozeni, false);
 
             if (robNETOsoba.NarozeniDatumStav != "Není oprávnění")
-                CIS.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.NarozeniDatum) + ", ");
+                CIS.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DatumNarozeni) + ", ");
 
             #endregion
 
@@ -135,7 +135,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.MistoNarozeni != null)
             {
-                robNETOsoba.NarozeniMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.MistoNarozeni.stavSpecified, osobaResponse.MistoNarozeni.stav, enOpravneniROB.NarozeniMistoText, true);
+                robNETOsoba.NarozeniMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.MistoNarozeni.stavSpecified, osobaResponse.MistoNarozeni.stav, enOpravneniROB.MistoNarozeni, true);
                 if (robNETOsoba.NarozeniMistoTextStav == "OK")
                 {
                     // datum nejnovejšího záznamu v získávaných hodnotách
@@ -189,10 +189,10 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else
-                robNETOsoba.NarozeniMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, Syvafen.IDM.ISZR.StavType.nespravny, enOpravneniROB.NarozeniMistoText, false);
+                robNETOsoba.NarozeniMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, Syvafen.IDM.ISZR.StavType.nespravny, enOpravneniROB.MistoNarozeni, false);
 
             if (robNETOsoba.NarozeniMistoTextStav != "Není oprávnění")
-                CIS.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.NarozeniMistoText) + ", ");
+                CIS.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.MistoNarozeni) + ", ");
 
             #endregion
 
@@ -200,7 +200,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.DatumUmrti != null)
             {
-                robNETOsoba.UmrtiDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatumUmrti.stavSpecified, osobaResponse.DatumUmrti.stav, enOpravneniROB.UmrtiDatum, true);
+                robNETOsoba.UmrtiDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatumUmrti.stavSpecified, osobaResponse.DatumUmrti.stav, enOpravneniROB.DatumUmrti, true);
                 if (robNETOsoba.UmrtiDatumStav == "OK")
                 {
                     // datum nejnovejšího záznamu v získávaných hodnotách
@@ -213,10 +213,10 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else
-                robNETOsoba.UmrtiDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, Syvafen.IDM.ISZR.StavType.nespravny, enOpravneniROB.UmrtiDatum, false);
+                robNETOsoba.UmrtiDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, Syvafen.IDM.ISZR.StavType.nespravny, enOpravneniROB.DatumUmrti, false);
 
             if (robNETOsoba.UmrtiDatumStav != "Není oprávnění")
-                CIS.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.UmrtiDatum) + ", ");
+                CIS.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DatumUmrti) + ", ");
 
             #endregion
 
@@ -224,7 +224,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.MistoUmrti != null)
             {
-                robNETOsoba.UmrtiMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.MistoUmrti.stavSpecified, osobaResponse.MistoUmrti.stav, enOpravneniROB.UmrtiMistoText, true);
+                robNETOsoba.UmrtiMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.MistoUmrti.stavSpecified, osobaResponse.MistoUmrti.stav, enOpravneniROB.MistoUmrti, true);
                 if (robNETOsoba.UmrtiMistoTextStav == "OK")
                 {
                     // datum nejnovejšího záznamu v získávaných hodnotách
@@ -267,9 +267,9 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else
-                robNETOsoba.UmrtiMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, Syvafen.IDM.ISZR.StavType.nespravny, enOpravneniROB.UmrtiMistoText, false);
+                robNETOsoba.UmrtiMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, Syvafen.IDM.ISZR.StavType.nespravny, enOpravneniROB.MistoUmrti, false);
             if (robNETOsoba.UmrtiMistoTextStav != "Není oprávnění")
-                CIS.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.UmrtiMistoText) + ", ");
+                CIS.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.MistoUmrti) + ", ");
 
             #endregion
 
@@ -277,7 +277,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.DatumPravniMociUmrti != null)
             {
-                robNETOsoba.UmrtiDatumPmRozhodnutiStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatumPravniMociUmrti.stavSpecified, osobaResponse.DatumPravniMociUmrti.stav, enOpravneniROB.UmrtiDatumPmRozhodnuti, true);
+                robNETOsoba.UmrtiDatumPmRozhodnutiStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatumPravniMociUmrti.stavSpecified, osobaResponse.DatumPravniMociUmrti.stav, enOpravneniROB.DatumPravniMociUmrti, true);
                 if (robNETOsoba.UmrtiDatumPmRozhodnutiStav == "OK")
                 {
                     // datum nejnovejšího záznamu v získávaných hodnotách
@@ -290,10 +290,10 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else
-                robNETOsoba.UmrtiDatumPmRozhodnutiStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, Syvafen.IDM.ISZR.StavType.nespravny, enOpravneniROB.UmrtiDatumPmRozhodnuti, false);
+                robNETOsoba.UmrtiDatumPmRozhodnutiStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, Syvafen.IDM.ISZR.StavType.nespravny, enOpravneniROB.DatumPravniMociUmrti, false);
 
             if (robNETOsoba.UmrtiDatumPmRozhodnutiStav != "Není oprávnění")
-                CIS.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.UmrtiDatumPmRozhodnuti) + ", ");
+                CIS.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DatumPravniMociUmrti) + ", ");
 
             #endregion
 
@@ -308,7 +308,7 @@ namespace Syvafen.KZR.Connector
                 {
                     // Each record is judged on its own, so records that are not "OK" are skipped
                     // while the others are still collected.
-                    robNETOsoba.StatniObcanstviStav = Common.VypocteniStavuISZRRob(autorizacniToken, zaznam.stavSpecified, zaznam.stav, enOpravneniROB.StatniObcanstvi, true);
+                    robNETOsoba.StatniObcanstviStav = Common.VypocteniStavuISZRRob(autorizacniToken, zaznam.stavSpecified, zaznam.stav, enOpravneniROB.Obcanstvi, true);
 
                     if (robNETOsoba.StatniObcanstviStav == "OK")
                     {
@@ -329,10 +329,10 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else
-                robNETOsoba.StatniObcanstviStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, Syvafen.IDM.ISZR.StavType.nespravny, enOpravneniROB.StatniObcanstvi, false);
+                robNETOsoba.StatniObcanstviStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, Syvafen.IDM.ISZR.StavType.nespravny, enOpravneniROB.Obcanstvi, false);
 
             if (robNETOsoba.StatniObcanstviStav != "Není oprávnění")
-                CIS.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.StatniObcanstvi) + ", ");
+                CIS.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Obcanstvi) + ", ");
 
             #endregion
 
@@ -345,10 +345,10 @@ namespace Syvafen.KZR.Connector
                 vytvoreniSeznamuDokladu(autorizacniToken, osobaResponse.Doklady, robNETOsoba, ref maxDatumAktualizace);
             }
             else
-                robNETOsoba.DokladyCislaStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, Syvafen.IDM.ISZR.StavType.nespravny, enOpravneniROB.DokladyCislo, false);
+                robNETOsoba.DokladyCislaStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, Syvafen.IDM.ISZR.StavType.nespravny, enOpravneniROB.Doklad, false);
 
             if (robNETOsoba.DokladyCislaStav != "Není oprávnění")
-                CIS.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DokladyCislo) + ", ");
+                CIS.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Doklad) + ", ");
 
             #endregion
 
@@ -358,7 +358,7 @@ namespace Syvafen.KZR.Connector
             {
                 // The state here is computed with the DokladyCislo right, while the listing below
                 // uses the Idds name.
-                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatovaSchranka.stavSpecified, osobaResponse.DatovaSchranka.stav, enOpravneniROB.DokladyCislo, true);
+                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatovaSchranka.stavSpecified, osobaResponse.DatovaSchranka.stav, enOpravneniROB.Doklad, true);
                 if (robNETOsoba.IddsStav == "OK")
                 {
                     // datum nejnovejšího záznamu v získávaných hodnotách
@@ -371,10 +371,10 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else
-                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, Syvafen.IDM.ISZR.StavType.nespravny, enOpravneniROB.DokladyCislo, false);
+                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, Syvafen.IDM.ISZR.StavType.nespravny, enOpravneniROB.Doklad, false);
 
             if (robNETOsoba.IddsStav != "Není oprávnění")
-                CIS.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Idds) + ", ");
+                CIS.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DatovaSchrankaROB) + ", ");
 
             #endregion
 
@@ -382,7 +382,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.AdresaPobytu != null)
             {
-                robNETOsoba.TrvalyPobytStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.AdresaPobytu.stavSpecified, osobaResponse.AdresaPobytu.stav, enOpravneniROB.TrvalyPobytText, true);
+                robNETOsoba.TrvalyPobytStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.AdresaPobytu.stavSpecified, osobaResponse.AdresaPobytu.stav, enOpravneniROB.AdresaPobytu, true);
                 if (robNETOsoba.TrvalyPobytStav == "OK")
                 {
                     // datum nejnovejšího záznamu v získávaných hodnotách
@@ -405,17 +405,17 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else
-                robNETOsoba.TrvalyPobytStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, Syvafen.IDM.ISZR.StavType.nespravny, enOpravneniROB.TrvalyPobytText, false);
+                robNETOsoba.TrvalyPobytStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, Syvafen.IDM.ISZR.StavType.nespravny, enOpravneniROB.AdresaPobytu, false);
 
             if (robNETOsoba.TrvalyPobytStav != "Není oprávnění")
-                CIS.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.TrvalyPobytText) + ", ");
+                CIS.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.AdresaPobytu) + ", ");
             #endregion
 
             #region Načtení DorucovaciAdresa
 
             if (osobaResponse.DorucovaciAdresa != null)
             {
-                robNETOsoba.DorucovaciAdresaStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DorucovaciAdresa.stavSpecified, osobaResponse.DorucovaciAdresa.stav, enOpravneniROB.DorucovaciAdresaText, true);
+                robNETOsoba.DorucovaciAdresaStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DorucovaciAdresa.stavSpecified, osobaResponse.DorucovaciAdresa.stav, enOpravneniROB.DorucovaciAdresa, true);
                 if (robNETOsoba.DorucovaciAdresaStav == "OK")
                 {
                     // datum nejnovejšího záznamu v získávaných hodnotách
@@ -462,10 +462,10 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else
-                robNETOsoba.DorucovaciAdresaStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, Syvafen.IDM.ISZR.StavType.nespravny, enOpravneniROB.DorucovaciAdresaText, false);
+                robNETOsoba.DorucovaciAdresaStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, Syvafen.IDM.ISZR.StavType.nespravny, enOpravneniROB.DorucovaciAdresa, false);
 
             if (robNETOsoba.DorucovaciAdresaStav != "Není oprávnění")
-                CIS.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DorucovaciAdresaText) + ", ");
+                CIS.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DorucovaciAdresa) + ", ");
             #endregion
 
             #region Načtení RodnePrijmeni
@@ -623,10 +623,10 @@ namespace Syvafen.KZR.Connector
                 vytvoreniSeznamuCertifikatu(autorizacniToken, osobaResponse.Certifikaty, robNETOsoba, ref maxDatumAktualizace);
             }
             else
-                robNETOsoba.CertifikatyStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, Syvafen.IDM.ISZR.StavType.nespravny, enOpravneniROB.CertifikatInfo, false);
+                robNETOsoba.CertifikatyStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, Syvafen.IDM.ISZR.StavType.nespravny, enOpravneniROB.Certifikat, false);
 
             if (robNETOsoba.CertifikatyStav != "Není oprávnění")
-                CIS.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.CertifikatInfo) + ", ");
+                CIS.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Certifikat) + ", ");
 
             #endregion
             // This is the largest zmenaCas among the items with state "OK" that have it specified,

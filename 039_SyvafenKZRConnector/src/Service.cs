@@ -27,7 +27,7 @@ namespace Syvafen.KZR.Connector
             if (aiseoNETOsoba.Status.Stav == enStav.OK)
             {
                 AutorizacniToken autorizacniToken = null;
-                aiseoNETOsoba.Status = AutorizaceOpravneniVytvoreniStatusu(agenda, cinnost, duvodUcel, kodAplikace, enRegistr.KAISO, true, out autorizacniToken, prihlasovaciToken);
+                aiseoNETOsoba.Status = AutorizaceOpravneniVytvoreniStatusu(agenda, cinnost, duvodUcel, kodAplikace, enRegistr.AISEO, true, out autorizacniToken, prihlasovaciToken);
 
                 if (aiseoNETOsoba.Status.Stav == enStav.OK)
                 {
@@ -49,7 +49,7 @@ namespace Syvafen.KZR.Connector
                                     // The AifoStav value is computed from the authorization token
                                     // for the ctiOsVedene permission only, not from anything in
                                     // the response.
-                                    aiseoNETOsoba.AifoStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, IDM.ISZR.StavType.RefAgModul, enOpravneniROB.ctiOsVedene, true);
+                                    aiseoNETOsoba.AifoStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, IDM.ISZR.StavType.RefAgModul, enOpravneniROB.Aifo, true);
                                     naplneniAtributuAiseoNetOsobaCtiAifo(iszrOdpoved.MapaAifo, aiseoNETOsoba, iszrOdpoved.AiseoOdpoved.AiseoCtiAifo2DataResponse.Osoba, autorizacniToken, prihlasovaciToken);
                                 }
                             }
@@ -153,8 +153,8 @@ namespace Syvafen.KZR.Connector
                                 // than used directly. The cast assumes every returned person has
                                 // an Aifo value.
                                 aiseoNetOsoba.Aifo = ZpracovaniCommon.DejAifo(iszrOdpoved.MapaAifo, (Guid)osobaAifo.Aifo.Value);
-                                aiseoNetOsoba.AifoStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, IDM.ISZR.StavType.RefAgModul, enOpravneniROB.ctiOsVedene, true);
-                                strErrorDetail.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.ctiOsVedene));
+                                aiseoNetOsoba.AifoStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, IDM.ISZR.StavType.RefAgModul, enOpravneniROB.Aifo, true);
+                                strErrorDetail.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Aifo));
                                 aiseoOsobaSeznam.SeznamOsob.Add(aiseoNetOsoba);
                             }
                         }

@@ -21,7 +21,7 @@ namespace Syvafen.KZR.Connector
             // separator, and an empty builder means nothing was granted.
             StringBuilder sbLog = new StringBuilder();
             //statutarni organ
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Statutarni))
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.StatutarniOrgany))
                 rosNETOsoba.StatutarniOrganyStav = "Nejsou data";
             else
                 rosNETOsoba.StatutarniOrganyStav = "Není oprávnění";
@@ -96,7 +96,7 @@ namespace Syvafen.KZR.Connector
                 rosNETOsoba.PravniStavStav = "Není oprávnění";
 
             //data schranka
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Datova))
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatovaSchrankaROS))
             {
                 if (osobaResponse.DatoveSchranky != null)
                 {
@@ -106,7 +106,7 @@ namespace Syvafen.KZR.Connector
                     // granted item whose boxes yield nothing is left out of the log.
                     rosNETOsoba.DatovaSchrankaColObj = vytvoreniSeznamuDatovychSchranek(osobaResponse, rosNETOsoba);
                     if (rosNETOsoba.DatovaSchrankaStav == "OK")
-                        sbLog.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Datova) + ", ");
+                        sbLog.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatovaSchrankaROS) + ", ");
                 }
                 else
                     rosNETOsoba.DatovaSchrankaStav = "Nejsou data";
@@ -115,7 +115,7 @@ namespace Syvafen.KZR.Connector
                 rosNETOsoba.DatovaSchrankaStav = "Není oprávnění";
 
             //podnikatel
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Podnikatel))
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.FyzickaOsoba))
             {
                 if (osobaResponse.Fo != null)
                 {
@@ -127,7 +127,7 @@ namespace Syvafen.KZR.Connector
                         // vytvoreniPodnikatele throws, the record already claims success.
                         rosNETOsoba.PodnikatelStav = "OK";
                         rosNETOsoba.PodnikatelObj = vytvoreniPodnikatele(osobaResponse, response, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
-                        sbLog.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Podnikatel) + ", ");
+                        sbLog.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.FyzickaOsoba) + ", ");
                     }
                     else
                         rosNETOsoba.PodnikatelStav = "Není oprávnění";
@@ -139,7 +139,7 @@ namespace Syvafen.KZR.Connector
                 rosNETOsoba.PodnikatelStav = "Není oprávnění";
 
             //provozovny
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Provozovna))
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Provozovny))
             {
                 if (osobaResponse.Provozovny != null)
                 {
@@ -147,7 +147,7 @@ namespace Syvafen.KZR.Connector
                     // logged and reported "OK".
                     rosNETOsoba.ProvozovnyStav = "OK";
                     rosNETOsoba.ProvozovnaColObj = vytvoreniSeznamuProvozoven(osobaResponse, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
-                    sbLog.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Provozovna) + ", ");
+                    sbLog.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Provozovny) + ", ");
                 }
                 else
                     rosNETOsoba.ProvozovnyStav = "Nejsou data";
@@ -174,7 +174,7 @@ namespace Syvafen.KZR.Connector
         {
             StringBuilder sbLog = new StringBuilder();
             //statutarni organ
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Statutarni))
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.StatutarniOrgany))
                 rosNETOsoba.StatutarniOrganyStav = "Nejsou data";
             else
                 rosNETOsoba.StatutarniOrganyStav = "Není oprávnění";
@@ -243,13 +243,13 @@ namespace Syvafen.KZR.Connector
                 rosNETOsoba.PravniStavStav = "Není oprávnění";
 
             //data schranka
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Datova))
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatovaSchrankaROS))
             {
                 if (osobaResponse.DatoveSchranky != null)
                 {
                     rosNETOsoba.DatovaSchrankaColObj = vytvoreniSeznamuDatovychSchranek(osobaResponse, rosNETOsoba);
                     if (rosNETOsoba.DatovaSchrankaStav == "OK")
-                        sbLog.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Datova) + ", ");
+                        sbLog.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatovaSchrankaROS) + ", ");
                 }
                 else
                     rosNETOsoba.DatovaSchrankaStav = "Nejsou data";
@@ -258,7 +258,7 @@ namespace Syvafen.KZR.Connector
                 rosNETOsoba.DatovaSchrankaStav = "Není oprávnění";
 
             //podnikatel
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Podnikatel))
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.FyzickaOsoba))
             {
                 if (osobaResponse.Fo != null)
                 {
@@ -268,7 +268,7 @@ namespace Syvafen.KZR.Connector
                     {
                         rosNETOsoba.PodnikatelStav = "OK";
                         rosNETOsoba.PodnikatelObj = vytvoreniPodnikatele(osobaResponse, response, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
-                        sbLog.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Podnikatel) + ", ");
+                        sbLog.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.FyzickaOsoba) + ", ");
                     }
                     else
                         rosNETOsoba.PodnikatelStav = "Není oprávnění";
@@ -280,14 +280,14 @@ namespace Syvafen.KZR.Connector
                 rosNETOsoba.PodnikatelStav = "Není oprávnění";
 
             //provozovny
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Provozovna))
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Provozovny))
             {
                 if (osobaResponse.Provozovny != null)
                 {
                     // A non-null but empty collection still yields "OK" and a log entry.
                     rosNETOsoba.ProvozovnyStav = "OK";
                     rosNETOsoba.ProvozovnaColObj = vytvoreniSeznamuProvozoven(osobaResponse, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
-                    sbLog.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Provozovna) + ", ");
+                    sbLog.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Provozovny) + ", ");
                 }
                 else
                     rosNETOsoba.ProvozovnyStav = "Nejsou data";
@@ -378,13 +378,13 @@ namespace Syvafen.KZR.Connector
                 rosNETOsoba.PravniStavStav = "Není oprávnění";
 
             //data schranka
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Datova))
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatovaSchrankaROS))
             {
                 if (osobaResponse.DatoveSchranky != null)
                 {
                     rosNETOsoba.DatovaSchrankaColObj = vytvoreniSeznamuDatovychSchranek(osobaResponse, rosNETOsoba);
                     if (rosNETOsoba.DatovaSchrankaStav == "OK")
-                        sbLog.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Datova) + ", ");
+                        sbLog.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatovaSchrankaROS) + ", ");
                 }
                 else
                     rosNETOsoba.DatovaSchrankaStav = "Nejsou data";
@@ -393,20 +393,20 @@ namespace Syvafen.KZR.Connector
                 rosNETOsoba.DatovaSchrankaStav = "Není oprávnění";
 
             //podnikatel
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Podnikatel))
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.FyzickaOsoba))
                 rosNETOsoba.PodnikatelStav = "Nejsou data";
             else
                 rosNETOsoba.PodnikatelStav = "Není oprávnění";
 
             //provozovny
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Provozovna))
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Provozovny))
             {
                 if (osobaResponse.Provozovny != null)
                 {
                     // A non-null but empty collection still yields "OK" and a log entry.
                     rosNETOsoba.ProvozovnyStav = "OK";
                     rosNETOsoba.ProvozovnaColObj = vytvoreniSeznamuProvozoven(osobaResponse, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
-                    sbLog.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Provozovna) + ", ");
+                    sbLog.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Provozovny) + ", ");
                 }
                 else
                     rosNETOsoba.ProvozovnyStav = "Nejsou data";
@@ -415,7 +415,7 @@ namespace Syvafen.KZR.Connector
                 rosNETOsoba.ProvozovnyStav = "Není oprávnění";
 
             //statutarni organ
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Statutarni))
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.StatutarniOrgany))
             {
                 if (osobaResponse.StatutarniOrgany != null)
                 {
@@ -424,7 +424,7 @@ namespace Syvafen.KZR.Connector
                     // item is logged only when the call reported "OK".
                     rosNETOsoba.StatutarniOrganColObj = vytvoreniSeznamuStatutarnichOrganu(osobaResponse, response, rosNETOsoba, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
                     if (rosNETOsoba.StatutarniOrganyStav == "OK")
-                        sbLog.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Statutarni) + ", ");
+                        sbLog.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.StatutarniOrgany) + ", ");
                 }
                 else
                     rosNETOsoba.StatutarniOrganyStav = "Nejsou data";
@@ -516,13 +516,13 @@ namespace Syvafen.KZR.Connector
                 rosNETOsoba.PravniStavStav = "Není oprávnění";
 
             //data schranka
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Datova))
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.DatovaSchrankaROS))
             {
                 if (osobaResponse.DatoveSchranky != null)
                 {
                     rosNETOsoba.DatovaSchrankaColObj = vytvoreniSeznamuDatovychSchranek(osobaResponse, rosNETOsoba);
                     if (rosNETOsoba.DatovaSchrankaStav == "OK")
-                        sbLog.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Datova) + ", ");
+                        sbLog.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatovaSchrankaROS) + ", ");
                 }
                 else
                     rosNETOsoba.DatovaSchrankaStav = "Nejsou data";
@@ -531,13 +531,13 @@ namespace Syvafen.KZR.Connector
                 rosNETOsoba.DatovaSchrankaStav = "Není oprávnění";
 
             //provozovny
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Provozovna))
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Provozovny))
             {
                 if (osobaResponse.Provozovny != null)
                 {
                     // Here the name is logged before the list is built, unlike the other variants.
                     // An exception in vytvoreniSeznamuProvozoven leaves the entry in the log.
-                    sbLog.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Provozovna) + ", ");
+                    sbLog.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Provozovny) + ", ");
                     rosNETOsoba.ProvozovnyStav = "OK";
                     rosNETOsoba.ProvozovnaColObj = vytvoreniSeznamuProvozoven(osobaResponse, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
                 }
@@ -548,13 +548,13 @@ namespace Syvafen.KZR.Connector
                 rosNETOsoba.ProvozovnyStav = "Není oprávnění";
 
             //podnikatel
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Podnikatel))
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.FyzickaOsoba))
                 rosNETOsoba.PodnikatelStav = "Nejsou data";
             else
                 rosNETOsoba.PodnikatelStav = "Není oprávnění";
 
             //statutarni organ
-            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.Statutarni))
+            if (autorizacniToken.JeOpravneniPolozky(enOpravneniROS.StatutarniOrgany))
             {
                 if (osobaResponse.StatutarniOrgany != null)
                 {
@@ -563,7 +563,7 @@ namespace Syvafen.KZR.Connector
                     // first.
                     rosNETOsoba.StatutarniOrganColObj = vytvoreniSeznamuStatutarnichOrganu(osobaResponse, response, rosNETOsoba, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
                     if (rosNETOsoba.StatutarniOrganyStav == "OK")
-                        sbLog.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.Statutarni) + ", ");
+                        sbLog.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.StatutarniOrgany) + ", ");
                 }
                 else
                     rosNETOsoba.StatutarniOrganyStav = "Nejsou data";

@@ -60,7 +60,29 @@ namespace Syvafen.Core.Data
       FenixKorist = FENIX,
       FenixPantheon = PANTHEON,
       FenixIdm = IDM,
-      FenixIdmUser = IDM
+      FenixIdmUser = IDM,
+      // Names the KZR library (051), its service (039) and the register browser (001) use: the local
+      // register copies (kzr_rn_*, code lists) lie in the RUIAN store, the ROB and ROS tables in theirs,
+      // logs and statistics in the IDM database.
+      KZR = RUIAN,
+      KZRDB = RUIAN,
+      kzr_rn = RUIAN,
+      Ruian = RUIAN,
+      IRZP = RUIAN,
+      KodovnikySQL = RUIAN,
+      zdkmnb = RUIAN,
+      SQLServerTransakce = RUIAN,
+      SGM = RUIAN,
+      rob = ROB,
+      AIS_ZOR = ROB,
+      Tabulky = ROB,
+      ros = ROS,
+      AIS_ROS = ROS,
+      REGISTRY = ROS,
+      CoreIdmConnection = IDM,
+      SQL_IDMIsdp = IDM,
+      MasterSOR = IDM,
+      STATISTIKA = IDM
     }
 
     /// <summary>

@@ -654,7 +654,11 @@ namespace Syvafen.IDM.Business
         IszrInfo = 10,
         ROF = 11,
         ROH = 12,
-        ROB_ZK = 13
+        ROB_ZK = 13,
+        /// <summary>
+        /// Notification service (AISV subscriptions); no attribute list of its own.
+        /// </summary>
+        Isns = 14
     }
 
     /// <summary>

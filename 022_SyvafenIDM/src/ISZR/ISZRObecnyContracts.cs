@@ -63,6 +63,18 @@ namespace Syvafen.IDM.ISZR
         
         /// <remarks/>
         nespravnyTvar,
+
+        // Names used by the KZR library (051) and its service (039); not written to XML.
+        [XmlIgnore] OK = spravny,
+        [XmlIgnore] A = spravny,
+        [XmlIgnore] Item = spravny,
+        [XmlIgnore] Item1 = nespravny,
+        [XmlIgnore] Item2 = nedefinovany,
+        [XmlIgnore] Item3 = nespravnyTvar,
+        [XmlIgnore] Error = nespravny,
+        [XmlIgnore] VDatech = nedefinovany,
+        [XmlIgnore] Nedostupny = nedefinovany,
+        [XmlIgnore] RefAgModul = nedefinovany,
     }    
 
     /// <remarks/>

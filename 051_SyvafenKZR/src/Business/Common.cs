@@ -8,6 +8,7 @@ using Syvafen.IDM.Data;
 using Syvafen.IDM.Business;
 using System.Data.OleDb;
 using System.Reflection;
+using DataException = Syvafen.Core.Exceptions.DataException;
 
 namespace Syvafen.KZR.Business
 {

@@ -57,7 +57,7 @@ namespace Syvafen.KZR.Business
         private string _kodCinnosti;
         private string _sluzba;
         private string _zprava;
-        private Enums.enTypUdalosti _typUdalosti;
+        private enTypUdalosti _typUdalosti;
         private Nullable<Guid> _uidZadost;
         private Nullable<Guid> _uidZadostISZR;
         /// <summary>
@@ -162,7 +162,7 @@ namespace Syvafen.KZR.Business
             get { return this._zprava; }
         }
 
-        public Enums.enTypUdalosti TypUdalosti
+        public enTypUdalosti TypUdalosti
         {
             set { this._typUdalosti = value; }
             get { return this._typUdalosti; }
@@ -231,7 +231,7 @@ namespace Syvafen.KZR.Business
             Zprava = DAKonverze.ToString(row["zprava"]);
             // Convert.ToInt16 throws on DBNull, so typ_udalosti must be filled. The cast accepts
             // any number, even one with no matching enum member.
-            TypUdalosti = (Enums.enTypUdalosti)Convert.ToInt16(row["typ_udalosti"]);
+            TypUdalosti = (enTypUdalosti)Convert.ToInt16(row["typ_udalosti"]);
             // iszr_odpoved_status must be filled as well. The number is cast to the enum without a
             // range check.
             ISZROdpovedStatus = (Enums.enISZROdpovedStatus)Convert.ToInt32(row["iszr_odpoved_status"]);

@@ -21,7 +21,7 @@ namespace Syvafen.KZR.Business
             List<string> vylouceneAtributy = new List<string>();
             // The AIFO item is always put on the excluded list first, before any attribute is
             // processed, so it is logged as left out for every lookup.
-            vylouceneAtributy.Add(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.ROB_AIFO));
+            vylouceneAtributy.Add(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Aifo));
             // MinValue is a sentinel here. Leaving it unchanged until the check near the end is
             // what shows that no attribute supplied a change time.
             DatumAktualizace = DateTime.MinValue;

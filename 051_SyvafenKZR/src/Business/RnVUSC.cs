@@ -6,6 +6,7 @@ using System.Linq;
 using System.Xml.Serialization;
 using Syvafen.Core.Data;
 using Syvafen.Core.Exceptions;
+using DataException = Syvafen.Core.Exceptions.DataException;
 
 namespace Syvafen.KZR.Business
 {

@@ -3,6 +3,7 @@ using System.Data;
 using System.Data.OleDb;
 using Syvafen.Core.Data;
 using Syvafen.Core.Exceptions;
+using DataException = Syvafen.Core.Exceptions.DataException;
 
 namespace Syvafen.KZR.Business
 {

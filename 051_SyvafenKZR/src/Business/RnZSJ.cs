@@ -4,6 +4,7 @@ using System.Data.OleDb;
 using System.Linq;
 using Syvafen.Core.Data;
 using Syvafen.Core.Exceptions;
+using DataException = Syvafen.Core.Exceptions.DataException;
 
 namespace Syvafen.KZR.Business
 {

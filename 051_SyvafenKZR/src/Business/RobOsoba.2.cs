@@ -17,7 +17,7 @@ namespace Syvafen.KZR.Business
             List<string> zakonnyLog = new List<string>();
 
             // přidám přiznání do zákonného logu
-            zakonnyLog.Add(autorizacniToken.CeskyNazevPolozky(Syvafen.IDM.Business.enOpravneniROB.RobCtiHromadneAifo));
+            zakonnyLog.Add(autorizacniToken.CeskyNazevPolozky(Syvafen.IDM.Business.enOpravneniROB.Aifo));
 
             // předvyplním DatumAktualizace;
             DatumAktualizace = DateTime.MinValue;

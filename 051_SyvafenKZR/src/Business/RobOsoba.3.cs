@@ -19,7 +19,7 @@ namespace Syvafen.KZR.Business
             List<string> seznamDohledatelnychAtributu = new List<string>();
             // The list always starts with the name of the Zaznam item, so the log gets at least
             // one entry even if no attribute adds its own name.
-            seznamDohledatelnychAtributu.Add(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Zaznam));
+            seznamDohledatelnychAtributu.Add(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Aifo));
 
             // DatumAktualizace starts at DateTime.MinValue as a "not set" marker. The check before
             // logging relies on it: if it still holds MinValue, it is turned into null.

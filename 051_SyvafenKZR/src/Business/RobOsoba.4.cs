@@ -30,7 +30,7 @@ namespace Syvafen.KZR.Business
             // The legal access log always begins with the read permission's name; each naplnit*
             // call may append to this list through ref, and the whole list is written once at the
             // end.
-            List<string> zakonnyLog = new List<string> { autorizacniToken.CeskyNazevPolozky(enOpravneniROB.CTENI) };
+            List<string> zakonnyLog = new List<string> { autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Aifo) };
 
             // Must be reset before any naplnit* call, because the check at the end treats MinValue
             // as "no attribute supplied an update date"; leaving an older value would carry it

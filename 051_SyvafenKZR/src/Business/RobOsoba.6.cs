@@ -32,7 +32,7 @@ namespace Syvafen.KZR.Business
 			// below receives this list by ref, so the log reflects exactly what was filled.
 			List<string> parametry = new List<string>();
 
-			parametry.Add(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.ZoR_OsobaAifo));
+			parametry.Add(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Aifo));
 
 			// Vymaže data, jestliže v naplnění bylo již nastavené datum aktualizace 
 			DatumAktualizace = DateTime.MinValue;
@@ -84,7 +84,7 @@ namespace Syvafen.KZR.Business
 		{
 			List<string> parametry = new List<string>();
 
-			parametry.Add(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.ZoR_OsobaAifo));
+			parametry.Add(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Aifo));
 
 			// Vymaže data, jestliže v naplnění bylo již nastavené datum aktualizace 
 			DatumAktualizace = DateTime.MinValue;
@@ -123,7 +123,7 @@ namespace Syvafen.KZR.Business
 		{
 			List<string> parametry = new List<string>();
 
-			parametry.Add(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.ZoR_OsobaAifo));
+			parametry.Add(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Aifo));
 
 			// Vymaže data, jestliže v naplnění bylo již nastavené datum aktualizace 
 			DatumAktualizace = DateTime.MinValue;

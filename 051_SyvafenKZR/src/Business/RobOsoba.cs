@@ -390,7 +390,7 @@ namespace Syvafen.KZR.Business {
 			// The item's display name goes into the log whenever the reply has no element or has
 			// one in state A. It is skipped only when a state other than A is given.
 			if (plos) {
-				log.Add(token.CeskyNazevPolozky(enOpravneniROB.ROB_JMENO));
+				log.Add(token.CeskyNazevPolozky(enOpravneniROB.Jmeno));
 			}
 		}
 
@@ -413,7 +413,7 @@ namespace Syvafen.KZR.Business {
 				}
 			}
 			if (plos) {
-				log.Add(token.CeskyNazevPolozky(enOpravneniROB.ROB_PRIJMENI));
+				log.Add(token.CeskyNazevPolozky(enOpravneniROB.Prijmeni));
 			}
 		}
 
@@ -437,7 +437,7 @@ namespace Syvafen.KZR.Business {
 				}
 			}
 			if (plos) {
-				log.Add(token.CeskyNazevPolozky(enOpravneniROB.ROB_NAROZENI_DATUM));
+				log.Add(token.CeskyNazevPolozky(enOpravneniROB.DatumNarozeni));
 			}
 		}
 
@@ -519,7 +519,7 @@ namespace Syvafen.KZR.Business {
 				}
 			}
 			if (plos) {
-				log.Add(token.CeskyNazevPolozky(enOpravneniROB.ROB_NAROZENI_MISTO));
+				log.Add(token.CeskyNazevPolozky(enOpravneniROB.MistoNarozeni));
 			}
 		}
 
@@ -543,7 +543,7 @@ namespace Syvafen.KZR.Business {
 				}
 			}
 			if (plos) {
-				log.Add(token.CeskyNazevPolozky(enOpravneniROB.ROB_DATUM_UMRTI));
+				log.Add(token.CeskyNazevPolozky(enOpravneniROB.DatumUmrti));
 			}
 		}
 		#endregion

@@ -117,7 +117,7 @@ namespace Syvafen.KZR.Business {
             }
             if (zalogovat) {
                 // Log gets the localized name of the permission item, not the value read.
-                log.Add(token.CeskyNazevPolozky(enOpravneniROB.ROB_UMRTI_MISTO));
+                log.Add(token.CeskyNazevPolozky(enOpravneniROB.MistoUmrti));
             }
         }
 
@@ -143,7 +143,7 @@ namespace Syvafen.KZR.Business {
                 }
             }
             if (zalogovat) {
-                log.Add(token.CeskyNazevPolozky(enOpravneniROB.ROB_UMRTI_DATUM));
+                log.Add(token.CeskyNazevPolozky(enOpravneniROB.DatumUmrti));
             }
         }
 
@@ -179,7 +179,7 @@ namespace Syvafen.KZR.Business {
             // "X,Y". Entries with other states are left out.
             this.StatniObcanstvi = String.Join(",", obcanstvi.ToArray());
             if (zalogovat) {
-                log.Add(token.CeskyNazevPolozky(enOpravneniROB.ROB_STATNI_OBCANSTVI));
+                log.Add(token.CeskyNazevPolozky(enOpravneniROB.Obcanstvi));
             }
         }
 
@@ -204,7 +204,7 @@ namespace Syvafen.KZR.Business {
                 }
             }
             if (zalogovat) {
-                log.Add(token.CeskyNazevPolozky(enOpravneniROB.ROB_IDDS));
+                log.Add(token.CeskyNazevPolozky(enOpravneniROB.DatovaSchrankaROB));
             }
         }
 
@@ -253,7 +253,7 @@ namespace Syvafen.KZR.Business {
                 }
             }
             if (zalogovat) {
-                log.Add(token.CeskyNazevPolozky(enOpravneniROB.ROB_DORUCOVACI_ADRESA));
+                log.Add(token.CeskyNazevPolozky(enOpravneniROB.DorucovaciAdresa));
             }
         }
 
@@ -286,7 +286,7 @@ namespace Syvafen.KZR.Business {
                 }
             }
             if (zalogovat) {
-                log.Add(token.CeskyNazevPolozky(enOpravneniROB.ROB_ADRESA_POBYTU));
+                log.Add(token.CeskyNazevPolozky(enOpravneniROB.AdresaPobytu));
             }
         }
 
@@ -320,7 +320,7 @@ namespace Syvafen.KZR.Business {
                 zalogovat = true;
             }
             if (zalogovat) {
-                log.Add(token.CeskyNazevPolozky(enOpravneniROB.ROB_DOKLAD));
+                log.Add(token.CeskyNazevPolozky(enOpravneniROB.Doklad));
             }
         }
 
@@ -353,7 +353,7 @@ namespace Syvafen.KZR.Business {
                 zalogovat = true;
             }
             if (zalogovat) {
-                log.Add(token.CeskyNazevPolozky(enOpravneniROB.ROB_DOKLAD));
+                log.Add(token.CeskyNazevPolozky(enOpravneniROB.Doklad));
             }
         }
 
@@ -378,7 +378,7 @@ namespace Syvafen.KZR.Business {
                 }
             }
             if (zalogovat) {
-                log.Add(token.CeskyNazevPolozky(enOpravneniROB.ROB_RODNE_PRIJMENI));
+                log.Add(token.CeskyNazevPolozky(enOpravneniROB.RodnePrijmeni));
             }
         }
 
@@ -418,7 +418,7 @@ namespace Syvafen.KZR.Business {
                 }
             }
             if (zalogovat) {
-                log.Add(token.CeskyNazevPolozky(enOpravneniROB.ROB_POHLAVI));
+                log.Add(token.CeskyNazevPolozky(enOpravneniROB.Pohlavi));
             }
         }
 
@@ -444,7 +444,7 @@ namespace Syvafen.KZR.Business {
                 }
             }
             if (zalogovat) {
-                log.Add(token.CeskyNazevPolozky(enOpravneniROB.ROB_EMAIL));
+                log.Add(token.CeskyNazevPolozky(enOpravneniROB.Email));
             }
         }
 
@@ -468,7 +468,7 @@ namespace Syvafen.KZR.Business {
                 }
             }
             if (zalogovat) {
-                log.Add(token.CeskyNazevPolozky(enOpravneniROB.ROB_TELEFON));
+                log.Add(token.CeskyNazevPolozky(enOpravneniROB.Telefon));
             }
         }
 
@@ -501,7 +501,7 @@ namespace Syvafen.KZR.Business {
                 }
             }
             if (zalogovat) {
-                log.Add(token.CeskyNazevPolozky(enOpravneniROB.ROB_RODINNY_STAV_PARTNERSTVI));
+                log.Add(token.CeskyNazevPolozky(enOpravneniROB.RodinnyStavPartnerstvi));
             }
         }
 
@@ -539,7 +539,7 @@ namespace Syvafen.KZR.Business {
                 }
             }
             if (zalogovat) {
-                log.Add(token.CeskyNazevPolozky(enOpravneniROB.ROB_OMEZENO_SVEPRAVNE));
+                log.Add(token.CeskyNazevPolozky(enOpravneniROB.OmezeniSvepravnosti));
             }
         }
 
@@ -578,7 +578,7 @@ namespace Syvafen.KZR.Business {
                 zalogovat = true;
             }
             if (zalogovat) {
-                log.Add(token.CeskyNazevPolozky(enOpravneniROB.ROB_CERTIFIKATY));
+                log.Add(token.CeskyNazevPolozky(enOpravneniROB.Certifikat));
             }
         }
     }

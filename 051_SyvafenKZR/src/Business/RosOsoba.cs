@@ -207,7 +207,7 @@ namespace Syvafen.KZR.Business
 		private void naplnitPravniForma(PravniFormaResponseType pravniForma, AutorizacniToken token, ref List<string> log)
 		{
 			PravniFormaKod = null;
-			if (token.JeOpravneniPolozky(enOpravneniROS.PravniFormaKod))
+			if (token.JeOpravneniPolozky(enOpravneniROS.PravniForma))
 			{
 				bool logPravniFormaKod = true;
 				if (pravniForma != null)
@@ -227,7 +227,7 @@ namespace Syvafen.KZR.Business
 
 				if (logPravniFormaKod)
 				{
-					log.Add(token.CeskyNazevPolozky(enOpravneniROS.PravniFormaKod));
+					log.Add(token.CeskyNazevPolozky(enOpravneniROS.PravniForma));
 				}
 			}
 		}
@@ -235,7 +235,7 @@ namespace Syvafen.KZR.Business
 		private void naplnitPravniStav(PravniStavResponseType pravniStav, AutorizacniToken token, ref List<string> log)
 		{
 			PravniStavKod = null;
-			if (token.JeOpravneniPolozky(enOpravneniROS.PravniStavKod))
+			if (token.JeOpravneniPolozky(enOpravneniROS.PravniStav))
 			{
 				bool logPravniStavKod = true;
 				if (pravniStav != null)
@@ -254,7 +254,7 @@ namespace Syvafen.KZR.Business
 
 				if (logPravniStavKod)
 				{
-					log.Add(token.CeskyNazevPolozky(enOpravneniROS.PravniStavKod));
+					log.Add(token.CeskyNazevPolozky(enOpravneniROS.PravniStav));
 				}
 			}
 		}
@@ -267,7 +267,7 @@ namespace Syvafen.KZR.Business
 			}
 			RosDatovaSchrankaSeznam.Clear();
 
-			if (token.JeOpravneniPolozky(enOpravneniROS.DatovaSchranka))
+			if (token.JeOpravneniPolozky(enOpravneniROS.DatovaSchrankaROS))
 			{
 				bool logDatovaSchranka = false;
 				if (datoveSchranky != null)
@@ -289,7 +289,7 @@ namespace Syvafen.KZR.Business
 				}
 				if (logDatovaSchranka)
 				{
-					log.Add(token.CeskyNazevPolozky(enOpravneniROS.DatovaSchranka));
+					log.Add(token.CeskyNazevPolozky(enOpravneniROS.DatovaSchrankaROS));
 				}
 			}
 		}
@@ -302,7 +302,7 @@ namespace Syvafen.KZR.Business
 			}
 			RosProvozovnaSeznam.Clear();
 
-			if (token.JeOpravneniPolozky(enOpravneniROS.Provozovna))
+			if (token.JeOpravneniPolozky(enOpravneniROS.Provozovny))
 			{
 				bool logProvozovna = false;
 				if (provozovny != null)
@@ -352,7 +352,7 @@ namespace Syvafen.KZR.Business
 
 				if (logProvozovna)
 				{
-					log.Add(token.CeskyNazevPolozky(enOpravneniROS.Provozovna));
+					log.Add(token.CeskyNazevPolozky(enOpravneniROS.Provozovny));
 				}
 			}
 		}
@@ -508,7 +508,7 @@ namespace Syvafen.KZR.Business
 			RosPodnikatel.JmenoAifo = null;
 			RosPodnikatel.AdresaText = null;
 			RosPodnikatel.JmenoText = null;
-			if (token.JeOpravneniPolozky(enOpravneniROS.PodnikanaOsoba))
+			if (token.JeOpravneniPolozky(enOpravneniROS.FyzickaOsoba))
 			{
 				bool logPodnikatel = true;
 
@@ -542,7 +542,7 @@ namespace Syvafen.KZR.Business
 
 				if (logPodnikatel)
 				{
-					log.Add(token.CeskyNazevPolozky(enOpravneniROS.PodnikanaOsoba));
+					log.Add(token.CeskyNazevPolozky(enOpravneniROS.FyzickaOsoba));
 				}
 			}
 		}
@@ -553,7 +553,7 @@ namespace Syvafen.KZR.Business
 			RosPodnikatel.JmenoAifo = null;
 			RosPodnikatel.AdresaText = null;
 			RosPodnikatel.JmenoText = null;
-			if (token.JeOpravneniPolozky(enOpravneniROS.PodnikanaOsoba))
+			if (token.JeOpravneniPolozky(enOpravneniROS.FyzickaOsoba))
 			{
 				bool logPodnikatel = true;
 
@@ -585,7 +585,7 @@ namespace Syvafen.KZR.Business
 
 				if (logPodnikatel)
 				{
-					log.Add(token.CeskyNazevPolozky(enOpravneniROS.PodnikanaOsoba));
+					log.Add(token.CeskyNazevPolozky(enOpravneniROS.FyzickaOsoba));
 				}
 			}
 		}
@@ -598,7 +598,7 @@ namespace Syvafen.KZR.Business
 				return;
 			}
 
-			if (token.JeOpravneniPolozky(enOpravneniROS.StatutarniOrgan))
+			if (token.JeOpravneniPolozky(enOpravneniROS.StatutarniOrgany))
 			{
 				bool logStatutarniOrgan = false;
 
@@ -662,7 +662,7 @@ namespace Syvafen.KZR.Business
 
 				if (logStatutarniOrgan)
 				{
-					log.Add(token.CeskyNazevPolozky(enOpravneniROS.StatutarniOrgan));
+					log.Add(token.CeskyNazevPolozky(enOpravneniROS.StatutarniOrgany));
 				}
 			}
 		}
@@ -675,7 +675,7 @@ namespace Syvafen.KZR.Business
 				return;
 			}
 
-			if (token.JeOpravneniPolozky(enOpravneniROS.StatutarniOrgan))
+			if (token.JeOpravneniPolozky(enOpravneniROS.StatutarniOrgany))
 			{
 				bool logStatutarniOrgan = false;
 
@@ -736,7 +736,7 @@ namespace Syvafen.KZR.Business
 
 				if (logStatutarniOrgan)
 				{
-					log.Add(token.CeskyNazevPolozky(enOpravneniROS.StatutarniOrgan));
+					log.Add(token.CeskyNazevPolozky(enOpravneniROS.StatutarniOrgany));
 				}
 			}
 		}
@@ -753,7 +753,7 @@ namespace Syvafen.KZR.Business
 
 		internal void Naplnit(FyzickaOsobaResponseType fyzickaOsoba, MapaAifoType mapaAifo, PrihlasovaciToken prihlasovaciToken, AutorizacniToken autorizacniToken)
 		{
-			var log = new List<string> { autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatumAktualizaceOsoby) };
+			var log = new List<string> { autorizacniToken.CeskyNazevPolozky(enOpravneniROS.ObchodniNazev) };
 			// MinValue marks that no change time has been seen yet. Each helper raises
 			// DatumAktualizace to the latest CasZmeny among accepted items. For example, items
 			// changed at 03.01 and at 10.02 leave 10.02.
@@ -778,7 +778,7 @@ namespace Syvafen.KZR.Business
 
 		internal void Naplnit(ISZR.RosCtiSeznamIco.FyzickaOsobaResponseType fyzickaOsoba, ISZR.RosCtiSeznamIco2.MapaAifoType mapaAifo, PrihlasovaciToken prihlasovaciToken, AutorizacniToken autorizacniToken)
 		{
-			var log = new List<string> { autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatumAktualizaceOsoby) };
+			var log = new List<string> { autorizacniToken.CeskyNazevPolozky(enOpravneniROS.ObchodniNazev) };
 			DatumAktualizace = DateTime.MinValue;
 			TypOsoby = (int)enOsoba.FyzickaOsoba;
 			naplnitPravniForma(fyzickaOsoba.PravniForma, autorizacniToken, ref log);
@@ -796,7 +796,7 @@ namespace Syvafen.KZR.Business
 
 		internal void Naplnit(PravnickaOsobaResponseType pravnickaOsoba, MapaAifoType mapaAifo, PrihlasovaciToken prihlasovaciToken, AutorizacniToken autorizacniToken)
 		{
-			var log = new List<string> { autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatumAktualizaceOsoby) };
+			var log = new List<string> { autorizacniToken.CeskyNazevPolozky(enOpravneniROS.ObchodniNazev) };
 			DatumAktualizace = DateTime.MinValue;
 			TypOsoby = (int)enOsoba.PravnickaOsoba;
 			naplnitPravniForma(pravnickaOsoba.PravniForma, autorizacniToken, ref log);
@@ -817,7 +817,7 @@ namespace Syvafen.KZR.Business
 
 		internal void Naplnit(ISZR.RosCtiSeznamIco.PravnickaOsobaResponseType pravnickaOsoba, ISZR.RosCtiSeznamIco2.MapaAifoType mapaAifo, PrihlasovaciToken prihlasovaciToken, AutorizacniToken autorizacniToken)
 		{
-			var log = new List<string> { autorizacniToken.CeskyNazevPolozky(enOpravneniROS.DatumAktualizaceOsoby) };
+			var log = new List<string> { autorizacniToken.CeskyNazevPolozky(enOpravneniROS.ObchodniNazev) };
 			DatumAktualizace = DateTime.MinValue;
 			TypOsoby = (int)enOsoba.PravnickaOsoba;
 			naplnitPravniForma(pravnickaOsoba.PravniForma, autorizacniToken, ref log);

@@ -66,7 +66,7 @@ namespace Syvafen.KZR.ISZR
             requestData.AutorizaceInfo = new AutorizaceType();
             // Zero here changes the caller's token object, not a local copy.
             autorizacniToken.VycetAtributu = 0; //předvyplníme všechny
-            requestData.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.RFO);
+            requestData.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.AISEO);
             // This fixed list overwrites the one built just above, so only this list is sent.
             requestData.AutorizaceInfo.SeznamUdaju = "Aifo Prijmeni Jmeno AdresaPobytu DorucovaciAdresa DatumNarozeni MistoNarozeni DatumUmrti DatumPravniMociUmrti MistoUmrti DatovaSchrankaROB Doklad Obcanstvi ROBCti";
 

@@ -77,13 +77,13 @@ namespace Syvafen.KZR.ISZR
         {
             // A null token is not checked and passes. Only a present token whose state is not
             // Uspesna stops the call, and the message carries that state.
-            if (prihlasovaciToken != null && prihlasovaciToken.StavAutentizace != enStavAutentizace.Uspesna)
+            if (prihlasovaciToken != null && prihlasovaciToken.StavAutentizace != enStavAutentizace.UspesnePrihlaseni)
             {
                 throw new InvalidOperationException(string.Format("Ais není úspěšně přihlášen - stav: {0}", prihlasovaciToken.StavAutentizace));
             }
             // The authorization message also includes PopisStavu, so the registers' reason for
             // refusing reaches the caller.
-            if (autorizacniToken != null && autorizacniToken.StavAutorizace != enStavAutorizace.Uspesna)
+            if (autorizacniToken != null && autorizacniToken.StavAutorizace != enStavAutorizace.OK)
             {
                 throw new InvalidOperationException(string.Format("Autorizace oprávnění nebyla úspěšná - stav: {0}, Popis: {1}", autorizacniToken.StavAutorizace, autorizacniToken.PopisStavu));
             }

@@ -78,7 +78,7 @@ namespace Syvafen.KZR.ISZR
             zprava.AutorizaceInfo = new OrgCtiZmenyAifo.AutorizaceType();
             // The list of requested data items is taken from the token's VycetAtributu.
             zprava.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(
-                autorizacniToken.VycetAtributu, enRegistr.SeznamIszrAifo, Constants.RobVerzeSchemata);
+                autorizacniToken.VycetAtributu, enRegistr.ROB, Constants.RobVerzeSchemata);
 
             // Po nastavení všeho, aby se všechny vlastnosti předaly správně v logu, nebo při chybovém hlášení
             Syvafen.IDM.ISZR.ZadostInfoIszrType zadostInfoTemp = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(
@@ -202,7 +202,7 @@ namespace Syvafen.KZR.ISZR
             // Nastavení AutorizaceInfo
             zprava.AutorizaceInfo = new OrgCtiDavkuAifo.AutorizaceType();
             zprava.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(
-                autorizacniToken.VycetAtributu, enRegistr.SeznamIszrAifo, Constants.RobVerzeSchemata);
+                autorizacniToken.VycetAtributu, enRegistr.ROB, Constants.RobVerzeSchemata);
 
             // Po nastavení všeho, aby se všechny vlastnosti předaly správně v logu, nebo při chybovém hlášení
             Syvafen.IDM.ISZR.ZadostInfoIszrType zadostInfoTemp = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(

@@ -98,7 +98,7 @@ namespace Syvafen.KZR.ISZR
             {
                 bool pridat = true; // Implicitně přidej novou agendu
 
-                IDM.Business.Scheduler scheduler = new IDM.Business.Scheduler(prihlasovaciToken.KodAis, enRegistr.Rob);
+                IDM.Business.Scheduler scheduler = new IDM.Business.Scheduler(prihlasovaciToken.KodAis, enRegistr.ROB);
 
                 // The agenda is matched by code only; the activity code is not compared.
                 foreach (IDM.Business.SchedulerAgenda agenda in scheduler.SchedulerAgendaSeznam)

@@ -48,7 +48,7 @@ namespace Syvafen.KZR.ISZR
             service.AutorizaceInfo = new AutorizaceType();
             // The authorised attribute list is built from the token's own value before it is
             // overwritten below.
-            service.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.Rob, "");
+            service.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.ROB, "");
 
             // This assignment changes the caller's token object, so later requests that use the
             // same token see 417779 instead of its former value.

@@ -62,7 +62,7 @@ namespace Syvafen.KZR.ISZR
             // Nastavení AutorizaceInfo
             zprava.AutorizaceInfo = new AutorizaceType();
             // The data list is built from VycetAtributu as it stands at this point.
-            zprava.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.SeznamIszrAifo, Constants.RobVerzeSchemata);
+            zprava.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.ROB, Constants.RobVerzeSchemata);
 
             // Pro jistotu nastavit pevně attributy, i když to v aktuální verzi nebude brát v potaz
             autorizacniToken.VycetAtributu = 417779;

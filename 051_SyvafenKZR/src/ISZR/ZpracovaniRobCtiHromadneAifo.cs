@@ -52,7 +52,7 @@ namespace Syvafen.KZR.ISZR
             // afterwards.
             autorizacniToken.VycetAtributu = 417779;
 
-            service.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.Rob, "");
+            service.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.ROB, "");
 
             service.MapaAifo = mapaAifo;
 

@@ -55,7 +55,7 @@ namespace Syvafen.KZR.ISZR
 
             // Nastavení AutorizaceInfo
             zprava.AutorizaceInfo = new AutorizaceType();
-            zprava.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.SeznamIszrAifo, Constants.RobVerzeSchemata);
+            zprava.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.ROB, Constants.RobVerzeSchemata);
 
             // The map is attached before ZadostInfo is built, so the request logged on error
             // already contains all identifiers.

@@ -40,21 +40,21 @@ namespace Syvafen.KZR.ISZR
             // When a birth date is given, the birth date right is missing and the configuration
             // allows it, the right's flag value is added to the token. The HasFlag check keeps the
             // flag from being added twice, which would carry into another bit.
-            if (datumNarozeni.HasValue && !((enOpravneniROB)autorizacniToken.VycetAtributu).HasFlag(enOpravneniROB.datum_narozeni) && ac.PridatParametryDatumNarozeniDoklad)
+            if (datumNarozeni.HasValue && !((enOpravneniROB)autorizacniToken.VycetAtributu).HasFlag(enOpravneniROB.DatumNarozeni) && ac.PridatParametryDatumNarozeniDoklad)
             {
-                autorizacniToken.VycetAtributu = autorizacniToken.VycetAtributu + (int)enOpravneniROB.datum_narozeni;
+                autorizacniToken.VycetAtributu = autorizacniToken.VycetAtributu + (int)enOpravneniROB.DatumNarozeni;
             }
 
             // Same rule for the document right when a document number is given. Both additions
             // change the caller's token.
-            if (!string.IsNullOrEmpty(cisloDokladu) && !((enOpravneniROB)autorizacniToken.VycetAtributu).HasFlag(enOpravneniROB.doklad) && ac.PridatParametryDatumNarozeniDoklad)
+            if (!string.IsNullOrEmpty(cisloDokladu) && !((enOpravneniROB)autorizacniToken.VycetAtributu).HasFlag(enOpravneniROB.Doklad) && ac.PridatParametryDatumNarozeniDoklad)
             {
-                autorizacniToken.VycetAtributu = autorizacniToken.VycetAtributu + (int)enOpravneniROB.doklad;
+                autorizacniToken.VycetAtributu = autorizacniToken.VycetAtributu + (int)enOpravneniROB.Doklad;
             }
 
             // The attribute list must be built after both additions so that the added rights are
             // sent.
-            service.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.Rob, "");
+            service.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.ROB, "");
 
             // Names are compared in the ascii mode.
             service.Zadost.RobCtiPodleUdajuData.typPorovnani = TypPorovnaniType.ascii;

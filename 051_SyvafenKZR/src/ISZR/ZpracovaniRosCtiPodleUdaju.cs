@@ -43,7 +43,7 @@ namespace Syvafen.KZR.ISZR
 
             RosCtiPodleUdajuType request = new RosCtiPodleUdajuType();
             request.AutorizaceInfo = new AutorizaceType();
-            request.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.KZR, "");
+            request.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.ROS, "");
             request.Zadost = new RosCtiPodleUdajuTypeZadost();
             request.Zadost.RosCtiPodleUdajuData = new RosCtiPodleUdajuDataType();
 
@@ -150,7 +150,7 @@ namespace Syvafen.KZR.ISZR
             // VycetAtributu is set to 0 while the data list is built. This token is the caller's
             // object, so the change is visible outside this method.
             autorizacniToken.VycetAtributu = 0; // Z nějakého důvodu se zpracovávají požadavky i bez specifikace seznamu údajů v autorizačním tokenu...
-            request.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.KZR, "");
+            request.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.ROS, "");
 
             // The attribute set is overwritten with 2047 after SeznamUdaju is built. It therefore
             // affects only the later VytvorZadostInfoWS call and the caller's token, not the data

@@ -43,7 +43,7 @@ namespace Syvafen.KZR.ISZR
 
             RosCtiPodleUdaju2Type request = new RosCtiPodleUdaju2Type();
             request.AutorizaceInfo = new AutorizaceType();
-            request.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.KZR, "");
+            request.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.ROS, "");
             request.Zadost = new RosCtiPodleUdaju2TypeZadost();
             request.Zadost.RosCtiPodleUdaju2Data = new RosCtiPodleUdaju2DataType();
 
@@ -146,7 +146,7 @@ namespace Syvafen.KZR.ISZR
             request.AutorizaceInfo.MaximalniPocetZaznamu = 100; // Optimální
             // SeznamUdaju is built from the caller's VycetAtributu as passed in. Unlike the first
             // version's PosliZadost2, the value is not reset to 0 beforehand.
-            request.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.KZR, "");
+            request.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.ROS, "");
 
             // Overwrites the caller's attribute set with 2047 after the data list is built. Only
             // the later request-info call and the caller's token see the new value.

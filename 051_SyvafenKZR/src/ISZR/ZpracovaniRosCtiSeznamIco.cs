@@ -55,7 +55,7 @@ namespace Syvafen.KZR.ISZR
             request.Zadost.RosCtiSeznamIcoData.NacistProvozniUdaje = true;
 
             request.AutorizaceInfo = new AutorizaceType();
-            request.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.KZR, "");
+            request.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.ROS, "");
 
             request.ZadostInfo = (RosCtiSeznamIco.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E29", false, iszrLogin);
 

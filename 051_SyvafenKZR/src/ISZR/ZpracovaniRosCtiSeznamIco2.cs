@@ -96,7 +96,7 @@ namespace Syvafen.KZR.ISZR
             request.AutorizaceInfo = new WS.AutorizaceType();
             // The attribute list comes from the authorisation token, so the request carries only
             // the attributes that token allows for the KZR register.
-            request.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.KZR, "");
+            request.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.ROS, "");
 
             // vytvoření sekce ZadostInfo
             Syvafen.IDM.ISZR.ZadostInfoIszrType zah = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(

@@ -87,7 +87,7 @@ namespace Syvafen.KZR.ISZR
 
             request.AutorizaceInfo = new WS.AutorizaceType()
                                          {
-                                             SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.KZR, "")
+                                             SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.ROS, "")
                                          };
             try
             {

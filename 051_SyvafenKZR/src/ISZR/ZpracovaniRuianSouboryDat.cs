@@ -5,6 +5,7 @@ using Syvafen.KZR.Business;
 using Syvafen.KZR.ISZR.RuianSouboryDat;
 using System;
 using System.Diagnostics;
+using Common = Syvafen.IDM.ISZR.Common;
 
 
 namespace Syvafen.KZR.ISZR

@@ -4,6 +4,7 @@ using Syvafen.IDM.Business;
 using Syvafen.IDM.ISZR;
 using Syvafen.KZR.Business;
 using Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto;
+using Common = Syvafen.IDM.ISZR.Common;
 
 
 namespace Syvafen.KZR.ISZR

@@ -12,6 +12,7 @@ using Syvafen.Core.Exceptions;
 using Syvafen.Data;
 
 using IszrIdm = Syvafen.IDM.ISZR;
+using LogProvozni = Syvafen.KZR.Business.LogProvozni;
 
 namespace Syvafen.KZR.ISZR
 {

@@ -1,0 +1,1213 @@
+using System;
+using System.CodeDom.Compiler;
+using System.ComponentModel;
+using System.Diagnostics;
+using System.Web.Services;
+using System.Web.Services.Protocols;
+using System.Xml.Serialization;
+using Syvafen.IDM.ISZR;
+using Syvafen.KZR.ISZR.Services;
+using Syvafen.KZR.ISZR.Services.Interfaces;
+
+// Schema and proxy types of this ISZR service that the code uses and the repository lacks. Where the same
+// schema type stands in another service's proxy (051, 022), its declaration is repeated here; the others
+// and the Iszr*Service proxy class are written from their calls.
+namespace Syvafen.KZR.ISZR.RobCtiHromadneAifo
+{
+
+    public partial class RobCtiHromadneAifoResponseType {
+    }
+
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [Serializable()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace = "urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public partial class MapaAifoType
+    {
+
+        private PrevodAifoType[] itemsField;
+
+        private int lokalniAifoOdField;
+
+        private bool lokalniAifoOdFieldSpecified;
+
+        private bool nacistDataField;
+
+        private bool nacistDataFieldSpecified;
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute("PrevodAifo")]
+        public PrevodAifoType[] Items
+        {
+            get
+            {
+                return this.itemsField;
+            }
+            set
+            {
+                this.itemsField = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public int lokalniAifoOd
+        {
+            get
+            {
+                return this.lokalniAifoOdField;
+            }
+            set
+            {
+                this.lokalniAifoOdField = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        public bool lokalniAifoOdSpecified
+        {
+            get
+            {
+                return this.lokalniAifoOdFieldSpecified;
+            }
+            set
+            {
+                this.lokalniAifoOdFieldSpecified = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public bool nacistData
+        {
+            get
+            {
+                return this.nacistDataField;
+            }
+            set
+            {
+                this.nacistDataField = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        public bool nacistDataSpecified
+        {
+            get
+            {
+                return this.nacistDataFieldSpecified;
+            }
+            set
+            {
+                this.nacistDataFieldSpecified = value;
+            }
+        }
+    }
+
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [Serializable()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace = "urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public partial class OdpovedInfoType
+    {
+
+        private System.DateTime casOdpovediField;
+
+        private StatusType statusField;
+
+        private string agendaZadostIdField;
+
+        private string iszrZadostIdField;
+
+        private string regOdpovedIdField;
+
+        /// <remarks/>
+        public System.DateTime CasOdpovedi
+        {
+            get
+            {
+                return this.casOdpovediField;
+            }
+            set
+            {
+                this.casOdpovediField = value;
+            }
+        }
+
+        /// <remarks/>
+        public StatusType Status
+        {
+            get
+            {
+                return this.statusField;
+            }
+            set
+            {
+                this.statusField = value;
+            }
+        }
+
+        /// <remarks/>
+        public string AgendaZadostId
+        {
+            get
+            {
+                return this.agendaZadostIdField;
+            }
+            set
+            {
+                this.agendaZadostIdField = value;
+            }
+        }
+
+        /// <remarks/>
+        public string IszrZadostId
+        {
+            get
+            {
+                return this.iszrZadostIdField;
+            }
+            set
+            {
+                this.iszrZadostIdField = value;
+            }
+        }
+
+        /// <remarks/>
+        public string RegOdpovedId
+        {
+            get
+            {
+                return this.regOdpovedIdField;
+            }
+            set
+            {
+                this.regOdpovedIdField = value;
+            }
+        }
+    }
+
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.7.2556.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="urn:cz:isvs:rob:schemas:RobDotazyData:v1")]
+    public partial class RobCtiHromadneAifoDataResponseTypeOsoba {
+        
+        private AdresaPobytuStavType adresaPobytuField;
+        
+        private LokalniAifoStavType aifoField;
+        
+        private byte[] aifoKontrolaTypeField;
+        
+        private DatovaSchrankaStavType1 datovaSchrankaField;
+        
+        private DatumNarozeniStavType datumNarozeniField;
+        
+        private DatumPravniMociUmrtiStavType datumPravniMociUmrtiField;
+        
+        private DatumUmrtiStavType datumUmrtiField;
+        
+        private DorucovaciAdresaStavType dorucovaciAdresaField;
+        
+        private JmenoStavType jmenoField;
+        
+        private MistoNarozeniStavType mistoNarozeniField;
+        
+        private MistoUmrtiStavType mistoUmrtiField;
+        
+        private PrijmeniStavType prijmeniField;
+        
+        private DokladStavType[] dokladyField;
+        
+        private ObcanstviStavType[] obcanstviField;
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true)]
+        public AdresaPobytuStavType AdresaPobytu {
+            get {
+                return this.adresaPobytuField;
+            }
+            set {
+                this.adresaPobytuField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public LokalniAifoStavType Aifo {
+            get {
+                return this.aifoField;
+            }
+            set {
+                this.aifoField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute(DataType="base64Binary")]
+        public byte[] AifoKontrolaType {
+            get {
+                return this.aifoKontrolaTypeField;
+            }
+            set {
+                this.aifoKontrolaTypeField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true)]
+        public DatovaSchrankaStavType1 DatovaSchranka {
+            get {
+                return this.datovaSchrankaField;
+            }
+            set {
+                this.datovaSchrankaField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true)]
+        public DatumNarozeniStavType DatumNarozeni {
+            get {
+                return this.datumNarozeniField;
+            }
+            set {
+                this.datumNarozeniField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true)]
+        public DatumPravniMociUmrtiStavType DatumPravniMociUmrti {
+            get {
+                return this.datumPravniMociUmrtiField;
+            }
+            set {
+                this.datumPravniMociUmrtiField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true)]
+        public DatumUmrtiStavType DatumUmrti {
+            get {
+                return this.datumUmrtiField;
+            }
+            set {
+                this.datumUmrtiField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true)]
+        public DorucovaciAdresaStavType DorucovaciAdresa {
+            get {
+                return this.dorucovaciAdresaField;
+            }
+            set {
+                this.dorucovaciAdresaField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true)]
+        public JmenoStavType Jmeno {
+            get {
+                return this.jmenoField;
+            }
+            set {
+                this.jmenoField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true)]
+        public MistoNarozeniStavType MistoNarozeni {
+            get {
+                return this.mistoNarozeniField;
+            }
+            set {
+                this.mistoNarozeniField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true)]
+        public MistoUmrtiStavType MistoUmrti {
+            get {
+                return this.mistoUmrtiField;
+            }
+            set {
+                this.mistoUmrtiField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute(IsNullable=true)]
+        public PrijmeniStavType Prijmeni {
+            get {
+                return this.prijmeniField;
+            }
+            set {
+                this.prijmeniField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute("Doklady")]
+        public DokladStavType[] Doklady {
+            get {
+                return this.dokladyField;
+            }
+            set {
+                this.dokladyField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute("Obcanstvi")]
+        public ObcanstviStavType[] Obcanstvi {
+            get {
+                return this.obcanstviField;
+            }
+            set {
+                this.obcanstviField = value;
+            }
+        }
+    }
+
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [Serializable()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace = "urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public partial class StatusType
+    {
+
+        private VysledekKodType vysledekKodField;
+
+        private StatusTypeVysledekDetail[] vysledekDetailField;
+
+        /// <remarks/>
+        public VysledekKodType VysledekKod
+        {
+            get
+            {
+                return this.vysledekKodField;
+            }
+            set
+            {
+                this.vysledekKodField = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute("VysledekDetail")]
+        public StatusTypeVysledekDetail[] VysledekDetail
+        {
+            get
+            {
+                return this.vysledekDetailField;
+            }
+            set
+            {
+                this.vysledekDetailField = value;
+            }
+        }
+    }
+
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [Serializable()]
+    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType = true, Namespace = "urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public partial class StatusTypeVysledekDetail
+    {
+
+        private VysledekSubKodType vysledekSubKodField;
+
+        private string vysledekPopisField;
+
+        private SystemType puvodceField;
+
+        private SystemType prijemceField;
+
+        /// <remarks/>
+        public VysledekSubKodType VysledekSubKod
+        {
+            get
+            {
+                return this.vysledekSubKodField;
+            }
+            set
+            {
+                this.vysledekSubKodField = value;
+            }
+        }
+
+        /// <remarks/>
+        public string VysledekPopis
+        {
+            get
+            {
+                return this.vysledekPopisField;
+            }
+            set
+            {
+                this.vysledekPopisField = value;
+            }
+        }
+
+        /// <remarks/>
+        public SystemType Puvodce
+        {
+            get
+            {
+                return this.puvodceField;
+            }
+            set
+            {
+                this.puvodceField = value;
+            }
+        }
+
+        /// <remarks/>
+        public SystemType Prijemce
+        {
+            get
+            {
+                return this.prijemceField;
+            }
+            set
+            {
+                this.prijemceField = value;
+            }
+        }
+    }
+
+    /// <remarks/>
+    [GeneratedCode("System.Xml", "4.0.30319.233")]
+    [Serializable()]
+    [XmlType(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public enum VysledekKodType {
+        
+        /// <remarks/>
+        OK,
+        
+        /// <remarks/>
+        CHYBA,
+        
+        /// <remarks/>
+        VAROVANI,
+    }
+
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [Serializable()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace = "urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public partial class SystemType
+    {
+
+        private object itemField;
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute("Agenda", typeof(string), DataType = "NMTOKEN")]
+        [System.Xml.Serialization.XmlElementAttribute("Ais", typeof(int))]
+        [System.Xml.Serialization.XmlElementAttribute("Registr", typeof(SystemTypeRegistr))]
+        public object Item
+        {
+            get
+            {
+                return this.itemField;
+            }
+            set
+            {
+                this.itemField = value;
+            }
+        }
+    }
+
+    /// <remarks/>
+    [GeneratedCode("System.Xml", "4.0.30319.233")]
+    [Serializable()]
+    [XmlType(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public enum VysledekSubKodType {
+        
+        /// <remarks/>
+        [XmlEnum("PREKROCEN CAS")]
+        PREKROCENCAS,
+        
+        /// <remarks/>
+        [XmlEnum("PREKROCEN SEZNAM")]
+        PREKROCENSEZNAM,
+        
+        /// <remarks/>
+        [XmlEnum("NENI OPRAVNENI EGON")]
+        NENIOPRAVNENIEGON,
+        
+        /// <remarks/>
+        [XmlEnum("NENI OPRAVNENI")]
+        NENIOPRAVNENI,
+        
+        /// <remarks/>
+        [XmlEnum("AIFO NEEXISTUJE")]
+        AIFONEEXISTUJE,
+        
+        /// <remarks/>
+        [XmlEnum("AIFO ZRUSENO")]
+        AIFOZRUSENO,
+        
+        /// <remarks/>
+        [XmlEnum("ZIFO ZRUSENO")]
+        ZIFOZRUSENO,
+        
+        /// <remarks/>
+        [XmlEnum("ADRESA NEEXISTUJE")]
+        ADRESANEEXISTUJE,
+        
+        /// <remarks/>
+        [XmlEnum("ADRESA SMAZANA")]
+        ADRESASMAZANA,
+        
+        /// <remarks/>
+        [XmlEnum("JENOM ASYNC")]
+        JENOMASYNC,
+        
+        /// <remarks/>
+        [XmlEnum("MIMO PORADI")]
+        MIMOPORADI,
+        
+        /// <remarks/>
+        [XmlEnum("NEPLATNY CAS")]
+        NEPLATNYCAS,
+        
+        /// <remarks/>
+        [XmlEnum("STARSI VERZE")]
+        STARSIVERZE,
+        
+        /// <remarks/>
+        [XmlEnum("NEPLATNA VERZE")]
+        NEPLATNAVERZE,
+        
+        /// <remarks/>
+        [XmlEnum("DUPLICITNI ZADOST")]
+        DUPLICITNIZADOST,
+        
+        /// <remarks/>
+        [XmlEnum("NENI IMPLEMENTOVANO")]
+        NENIIMPLEMENTOVANO,
+        
+        /// <remarks/>
+        [XmlEnum("NENI K DISPOZICI")]
+        NENIKDISPOZICI,
+        
+        /// <remarks/>
+        NENALEZENO,
+        
+        /// <remarks/>
+        [XmlEnum("PROBIHA ZPRACOVANI")]
+        PROBIHAZPRACOVANI,
+        
+        /// <remarks/>
+        [XmlEnum("NEVALIDNI DATA")]
+        NEVALIDNIDATA,
+        
+        /// <remarks/>
+        [XmlEnum("NEVALIDNI ZADOST")]
+        NEVALIDNIZADOST,
+        
+        /// <remarks/>
+        [XmlEnum("APLIKACNI CHYBA")]
+        APLIKACNICHYBA,
+
+        /// <remarks/>
+        [XmlEnum("CHYBA VOLANI REGISTRU")]
+        CHYBAVOLANIREGISTRU,
+
+        /// <remarks/>
+        [XmlEnum("CHYBA VOLANI AIS")]
+        CHYBAVOLANIAIS,
+
+        /// <remarks/>
+        [XmlEnum("SPECIFIKACE V POPISU")]
+        SPECIFIKACEVPOPISU,
+    }
+
+    /// <remarks/>
+    [Serializable()]
+    [GeneratedCode("System.Xml", "4.0.30319.233")]
+    [XmlType(AnonymousType=true, Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public enum SystemTypeRegistr {
+        
+        /// <remarks/>
+        ISZR,
+        
+        /// <remarks/>
+        RPP,
+        
+        /// <remarks/>
+        ROB,
+        
+        /// <remarks/>
+        ROS,
+        
+        /// <remarks/>
+        RUIAN,
+        
+        /// <remarks/>
+        ORG,
+    }
+
+    [GeneratedCode("System.Web.Services", "4.8.4084.0")]
+    [DebuggerStepThrough()]
+    [DesignerCategory("code")]
+    [WebServiceBinding(Name = "IszrRobCtiHromadneAifoBinding", Namespace = "urn:cz:isvs:iszr:services:IszrRobCtiHromadneAifo:v1")]
+    public partial class IszrRobCtiHromadneAifoService : SoapHttpClientProtocol, Syvafen.Core.Data.IIszrService
+    {
+        public string LastErrResponseString { get; private set; }
+
+        protected override System.Net.WebResponse GetWebResponse(System.Net.WebRequest request)
+        {
+            var response = base.GetWebResponse(request);
+            LastErrResponseString = Syvafen.IDM.ISZR.Common.GetResponseString(response);
+            return response;
+        }
+
+        [SoapDocumentMethod("IszrRobCtiHromadneAifo", Use = System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle = SoapParameterStyle.Bare)]
+        [return: XmlElement("RobCtiHromadneAifoResponse", Namespace = "urn:cz:isvs:iszr:schemas:IszrRobCtiHromadneAifo:v1")]
+        public RobCtiHromadneAifoResponseType IszrRobCtiHromadneAifo([XmlElement(Namespace = "urn:cz:isvs:iszr:schemas:IszrRobCtiHromadneAifo:v1")] RobCtiHromadneAifoType RobCtiHromadneAifo)
+        {
+            object[] results = this.Invoke("IszrRobCtiHromadneAifo", new object[] { RobCtiHromadneAifo });
+            return (RobCtiHromadneAifoResponseType)results[0];
+        }
+    }
+
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [Serializable()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace = "urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public partial class LokalniAifoType
+    {
+
+        private PrevodAifoStatusType prevodAifoStatusField;
+
+        private bool prevodAifoStatusFieldSpecified;
+
+        private bool stavOvereniAifoField;
+
+        private bool stavOvereniAifoFieldSpecified;
+
+        private int valueField;
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public PrevodAifoStatusType prevodAifoStatus
+        {
+            get
+            {
+                return this.prevodAifoStatusField;
+            }
+            set
+            {
+                this.prevodAifoStatusField = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        public bool prevodAifoStatusSpecified
+        {
+            get
+            {
+                return this.prevodAifoStatusFieldSpecified;
+            }
+            set
+            {
+                this.prevodAifoStatusFieldSpecified = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public bool stavOvereniAifo
+        {
+            get
+            {
+                return this.stavOvereniAifoField;
+            }
+            set
+            {
+                this.stavOvereniAifoField = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        public bool stavOvereniAifoSpecified
+        {
+            get
+            {
+                return this.stavOvereniAifoFieldSpecified;
+            }
+            set
+            {
+                this.stavOvereniAifoFieldSpecified = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlTextAttribute()]
+        public int Value
+        {
+            get
+            {
+                return this.valueField;
+            }
+            set
+            {
+                this.valueField = value;
+            }
+        }
+    }
+
+	[GeneratedCode("System.Xml", "4.8.4084.0")]
+	[Serializable]
+	[DebuggerStepThrough]
+	[DesignerCategory("code")]
+	[XmlType(Namespace = "urn:cz:isvs:rob:schemas:RobTypy:v1")]
+	public partial class MistoCrType
+	{
+		[XmlAttribute]
+		public bool obec { get; set; }
+
+		[XmlIgnore]
+		public bool obecSpecified { get; set; }
+
+		[XmlText]
+		public int Value { get; set; }
+	}
+
+	[GeneratedCode("System.Xml", "4.8.4084.0")]
+	[Serializable]
+	[DebuggerStepThrough]
+	[DesignerCategory("code")]
+	[XmlType(Namespace = "urn:cz:isvs:rob:schemas:RobTypy:v1")]
+	public partial class MistoSvetType
+	{
+		public string MistoSvet { get; set; }
+
+		public int Stat { get; set; }
+	}
+
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [Serializable()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace = "urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public partial class PrevodAifoType
+    {
+
+        private LokalniAifoType lokalniAifoField;
+
+        private byte[] globalniAifoField;
+
+        private string agendaField;
+
+        private int aisField;
+
+        private bool aisFieldSpecified;
+
+        /// <remarks/>
+        public LokalniAifoType LokalniAifo
+        {
+            get
+            {
+                return this.lokalniAifoField;
+            }
+            set
+            {
+                this.lokalniAifoField = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute(DataType = "base64Binary")]
+        public byte[] GlobalniAifo
+        {
+            get
+            {
+                return this.globalniAifoField;
+            }
+            set
+            {
+                this.globalniAifoField = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute(DataType = "NMTOKEN")]
+        public string agenda
+        {
+            get
+            {
+                return this.agendaField;
+            }
+            set
+            {
+                this.agendaField = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlAttributeAttribute()]
+        public int ais
+        {
+            get
+            {
+                return this.aisField;
+            }
+            set
+            {
+                this.aisField = value;
+            }
+        }
+
+        /// <remarks/>
+        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        public bool aisSpecified
+        {
+            get
+            {
+                return this.aisFieldSpecified;
+            }
+            set
+            {
+                this.aisFieldSpecified = value;
+            }
+        }
+    }
+
+    public partial class RobCtiHromadneAifoDataType {
+    }
+
+    public partial class RobCtiHromadneAifoType {
+    }
+
+    public partial class RobCtiHromadneAifoTypeZadost {
+    }
+
+    /// <remarks/>
+    [GeneratedCode("System.Xml", "4.0.30319.233")]
+    [Serializable()]
+    [XmlType(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public enum StavType {
+        
+        /// <remarks/>
+        spravny,
+        
+        /// <remarks/>
+        nespravny,
+        
+        /// <remarks/>
+        nedefinovany,
+        
+        /// <remarks/>
+        nespravnyTvar,
+
+        // Names used by the KZR library (051) and its service (039); not written to XML.
+        [XmlIgnore] OK = spravny,
+        [XmlIgnore] A = spravny,
+        [XmlIgnore] Item = spravny,
+        [XmlIgnore] Item1 = nespravny,
+        [XmlIgnore] Item2 = nedefinovany,
+        [XmlIgnore] Item3 = nespravnyTvar,
+        [XmlIgnore] Error = nespravny,
+        [XmlIgnore] VDatech = nedefinovany,
+        [XmlIgnore] Nedostupny = nedefinovany,
+        [XmlIgnore] RefAgModul = nedefinovany,
+    }
+
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.233")]
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:rob:schemas:RobTypy:v1")]
+    public enum TypDorucovaciAdresyType {
+        
+        adresaCrOdkaz,
+        
+        adresaCrOdkazProstrednik,
+        
+        adresaCrText,
+        
+        adresaSvet,
+        
+        adresaPostovniPrihradky,
+    }
+
+  /// <remarks/>
+  [global::System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+  [global::System.SerializableAttribute()]
+  [global::System.Diagnostics.DebuggerStepThroughAttribute()]
+  [global::System.ComponentModel.DesignerCategoryAttribute("code")]
+  [global::System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
+  public partial class ZadostInfoIszrType : ZadostInfoType, global::Syvafen.IDM.ISZR.Interfaces.IZadostInfoIszrType {
+    
+    /// <summary>
+    /// PrioritaAis follows the same rule as Ais: it is written only while PrioritaAisSpecified is
+    /// true. ZadostInfoType lists this subclass in XmlInclude so it can travel as xsi:type through
+    /// a ZadostInfoType reference.
+    /// </summary>
+    private int prioritaAisField;
+    
+    private bool prioritaAisFieldSpecified;
+    
+    /// <remarks/>
+    public int PrioritaAis {
+      get {
+        return this.prioritaAisField;
+      }
+      set {
+        this.prioritaAisField = value;
+      }
+    }
+    
+    /// <remarks/>
+    [global::System.Xml.Serialization.XmlIgnoreAttribute()]
+    public bool PrioritaAisSpecified {
+      get {
+        return this.prioritaAisFieldSpecified;
+      }
+      set {
+        this.prioritaAisFieldSpecified = value;
+      }
+    }
+  }
+
+    /// <remarks/>
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(ZadostInfoIszrType))]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public partial class ZadostInfoType {
+        
+        private System.DateTime casZadostiField;
+        
+        private string agendaField;
+        
+        private string agendovaRoleField;
+        
+        private string ovmField;
+        
+        private int aisField;
+        
+        private bool aisFieldSpecified;
+
+        private string subjektField;
+
+        private string uzivatelField;
+        
+        private string duvodUcelField;
+        
+        private string agendaZadostIdField;
+        
+        private string predchoziZadostIdField;
+        
+        private string iszrZadostIdField;
+        
+        private byte[] aisKontrolaField;
+        
+        private byte[] iszrKontrolaField;
+        
+        /// <remarks/>
+        public System.DateTime CasZadosti {
+            get {
+                return this.casZadostiField;
+            }
+            set {
+                this.casZadostiField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute(DataType="NMTOKEN")]
+        public string Agenda {
+            get {
+                return this.agendaField;
+            }
+            set {
+                this.agendaField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute(DataType="NMTOKEN")]
+        public string AgendovaRole {
+            get {
+                return this.agendovaRoleField;
+            }
+            set {
+                this.agendovaRoleField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute(DataType="NMTOKEN")]
+        public string Ovm {
+            get {
+                return this.ovmField;
+            }
+            set {
+                this.ovmField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public int Ais {
+            get {
+                return this.aisField;
+            }
+            set {
+                this.aisField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlIgnoreAttribute()]
+        public bool AisSpecified {
+            get {
+                return this.aisFieldSpecified;
+            }
+            set {
+                this.aisFieldSpecified = value;
+            }
+        }
+
+        public string Subjekt {
+            get {
+                return this.subjektField;
+            }
+            set {
+                this.subjektField = value;
+            }
+        }
+
+        public string Uzivatel {
+            get {
+                return this.uzivatelField;
+            }
+            set {
+                this.uzivatelField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public string DuvodUcel {
+            get {
+                return this.duvodUcelField;
+            }
+            set {
+                this.duvodUcelField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public string AgendaZadostId {
+            get {
+                return this.agendaZadostIdField;
+            }
+            set {
+                this.agendaZadostIdField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public string PredchoziZadostId {
+            get {
+                return this.predchoziZadostIdField;
+            }
+            set {
+                this.predchoziZadostIdField = value;
+            }
+        }
+        
+        /// <remarks/>
+        public string IszrZadostId {
+            get {
+                return this.iszrZadostIdField;
+            }
+            set {
+                this.iszrZadostIdField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute(DataType="base64Binary")]
+        public byte[] AisKontrola {
+            get {
+                return this.aisKontrolaField;
+            }
+            set {
+                this.aisKontrolaField = value;
+            }
+        }
+        
+        /// <remarks/>
+        [System.Xml.Serialization.XmlElementAttribute(DataType="base64Binary")]
+        public byte[] IszrKontrola {
+            get {
+                return this.iszrKontrolaField;
+            }
+            set {
+                this.iszrKontrolaField = value;
+            }
+        }
+    }
+
+    public partial class RobCtiHromadneAifoType
+    {
+        public AutorizaceType AutorizaceInfo { get; set; }
+        public MapaAifoType MapaAifo { get; set; }
+        public RobCtiHromadneAifoTypeZadost Zadost { get; set; }
+        public ZadostInfoType ZadostInfo { get; set; }
+    }
+
+    public partial class RobCtiHromadneAifoResponseType
+    {
+        public OdpovedInfoType OdpovedInfo { get; set; }
+    }
+
+
+
+    public partial class Interfaces {
+    }
+
+    public partial class RobCtiHromadneAifoTypeZadost
+    {
+        public RobCtiHromadneAifoDataType RobCtiHromadneAifoData { get; set; }
+    }
+
+    public partial class RobCtiHromadneAifoDataResponseTypeOsoba
+    {
+        public EmailStavType Email { get; set; }
+        public OmezeniSvepravnostiStavType OmezeniSvepravnosti { get; set; }
+        public PohlaviStavType Pohlavi { get; set; }
+        public RodinnyStavPartnerstviStavType RodinnyStavPartnerstvi { get; set; }
+        public RodnePrijmeniStavType RodnePrijmeni { get; set; }
+        public TelefonStavType Telefon { get; set; }
+    }
+}
