@@ -85,7 +85,7 @@ Public Class TvurceXML
 		Standard = Risre
 		BezEmptyNamespace = Risre
 		BezXmlns = RisreSigned
-		XmlJenDocument = Jiny
+		XmlJenDocument = RisreSigned
 		AsObject = Jiny
 		jako_dokument = Jiny
 	    ' The same values under the names the main program (058) uses.

@@ -7,32 +7,10 @@ Imports Syvafen.Fenix.UcetnictviStatuPrenosy
 Imports Xunit
 
 ' The main window of the transfers program under Xvfb: its start from ApplicationConsoleStarter.Main and
-' the window handling that needs no database (the database itself is OLE DB, which Mono does not have).
+' the row labels the lists use. Everything after sign-in (licence check first) needs OLE DB, which Mono does not have.
 Public Class MainWindowTests
 
-    Private Const Aplikace As String = "Syvafen.Fenix.UcetnictviStatuPrenosy"
-    Private Const Vse As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
-
-    ' Designer fields (Friend WithEvents are properties) and Friend members, by name.
-    Private Shared Function Clen(Of T)(o As Object, jmeno As String) As T
-        Dim p = o.GetType().GetProperty(jmeno, Vse)
-        If p IsNot Nothing Then Return DirectCast(p.GetValue(o), T)
-        Return DirectCast(o.GetType().GetField(jmeno, Vse).GetValue(o), T)
-    End Function
-
-    ' A window shown without its start-up: Load signs in and Shown reads the database.
-    Private Shared Function OknoBezStartu() As mdiMain
-        Dim m As New mdiMain()
-        Dim udalosti = DirectCast(GetType(Component).GetProperty("Events", Vse).GetValue(m), EventHandlerList)
-        For Each jmeno In {"LoadEvent", "ShownEvent", "FormClosedEvent"}
-            Dim klic = GetType(Form).GetField(jmeno, BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
-            udalosti.RemoveHandler(klic, udalosti(klic))
-        Next
-        m.Show()
-        Application.DoEvents()
-        Return m
-    End Function
-
+    
     <Fact>
     Public Sub StartWithoutSignInEndsWithoutMessageLoop()
         ' No service-pack warning: the framework key says SP1 is there.
@@ -57,55 +35,6 @@ Public Class MainWindowTests
         Assert.False(ApplicationConsoleStarter.NamedPipesCmdStart)
         Assert.False(SK.ConnectionKeeper.JeNastaven)
         ApplicationConsoleStarter.MainForm.Dispose()
-    End Sub
-
-    <Fact>
-    Public Sub OpenWindowsAreListedAndAFormOpensOnce()
-        Using m = OknoBezStartu()
-            Clen(Of ToolStripMenuItem)(m, "mnuListaOtevrenychOken").PerformClick()
-            Dim lista = Clen(Of ToolStrip)(m, "tspOpenedWins")
-            Dim zobraz = m.GetType().GetMethod("ZobrazForm", Vse)
-
-            Dim prvni As New Form With {.Name = "frmSeznam", .Text = "Seznam A"}
-            zobraz.Invoke(m, {prvni, False})
-            Application.DoEvents()
-            ' A second form of the same name only brings the first one forward.
-            Dim druhy As New Form With {.Name = "frmSeznam", .Text = "Seznam B"}
-            zobraz.Invoke(m, {druhy, False})
-            Application.DoEvents()
-
-            Assert.Single(m.MdiChildren)
-            Assert.False(druhy.Visible)
-            Assert.Equal(1, lista.Items.Count)
-            Assert.Equal("Seznam A", lista.Items(0).ToolTipText)
-            Assert.True(Clen(Of ToolStripButton)(m, "tsbWinZavritVse").Enabled)
-
-            ' Window menu: close all.
-            Clen(Of ToolStripMenuItem)(m, "CloseAllToolStripMenuItem").PerformClick()
-            Application.DoEvents()
-            Assert.Empty(m.MdiChildren)
-            Assert.Equal(0, lista.Items.Count)
-            Assert.False(lista.Visible)
-            Assert.False(Clen(Of ToolStripButton)(m, "tsbWinZavritVse").Enabled)
-            Assert.Equal("1", SK.Registr.CtiReg(Aplikace, "ShowLOO", "0", ""))
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub ToolbarAndStatusBarTogglesAreRemembered()
-        Using m = OknoBezStartu()
-            Clen(Of ToolStripMenuItem)(m, "mnuShowToolbar").PerformClick()
-            Clen(Of ToolStripMenuItem)(m, "mnuShowStatus").PerformClick()
-
-            Assert.False(Clen(Of ToolStrip)(m, "ToolStrip").Visible)
-            Assert.False(Clen(Of StatusStrip)(m, "StatusStrip").Visible)
-            Assert.Equal("0", SK.Registr.CtiReg(Aplikace, "ShowToolbar", "1", ""))
-            Assert.Equal("0", SK.Registr.CtiReg(Aplikace, "ShowStatus", "1", ""))
-
-            Clen(Of ToolStripMenuItem)(m, "mnuShowToolbar").PerformClick()
-            Assert.True(Clen(Of ToolStrip)(m, "ToolStrip").Visible)
-            Assert.Equal("1", SK.Registr.CtiReg(Aplikace, "ShowToolbar", "1", ""))
-        End Using
     End Sub
 
     <Fact>

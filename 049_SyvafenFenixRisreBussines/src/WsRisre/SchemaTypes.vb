@@ -75,11 +75,11 @@ Namespace WsRisre
         Public Property Value As String
     End Class
 
+    ' A language code, written as an XML attribute (jazykKod), so an enumeration.
     <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
-    Partial Public Class EjazykType
-        <XmlText()>
-        Public Property Value As String
-    End Class
+    Public Enum EjazykType
+        cs
+    End Enum
 
     <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
     Partial Public Class EmailType
@@ -232,8 +232,7 @@ Namespace WsRisre
 
     <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
     Partial Public Class RezervaceCislo1Type
-        <XmlText()>
-        Public Property Value As String
+        Inherits TextType
     End Class
 
     <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
@@ -280,8 +279,7 @@ Namespace WsRisre
 
     <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
     Partial Public Class RozpoctoveOpatreniCisloType
-        <XmlText()>
-        Public Property Value As String
+        Inherits TextType
     End Class
 
     <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
@@ -332,8 +330,7 @@ Namespace WsRisre
 
     <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
     Partial Public Class SubjectIdType
-        <XmlText()>
-        Public Property Value As String
+        Inherits IdentifikatorType
     End Class
 
     <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>

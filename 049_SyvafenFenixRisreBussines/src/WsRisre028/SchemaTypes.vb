@@ -96,8 +96,7 @@ Namespace WsRisre028
 
     <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
     Partial Public Class DokladPuvodniCislo1Type
-        <XmlText()>
-        Public Property Value As String
+        Inherits TextType
     End Class
 
     <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
@@ -168,8 +167,7 @@ Namespace WsRisre028
 
     <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
     Partial Public Class MistoFinancniType
-        <XmlText()>
-        Public Property Value As String
+        Inherits TextType
     End Class
 
     <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
@@ -276,8 +274,7 @@ Namespace WsRisre028
 
     <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
     Partial Public Class RezervaceCislo1Type
-        <XmlText()>
-        Public Property Value As String
+        Inherits TextType
     End Class
 
     <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
@@ -336,8 +333,7 @@ Namespace WsRisre028
 
     <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
     Partial Public Class RozpoctoveOpatreniCisloType
-        <XmlText()>
-        Public Property Value As String
+        Inherits TextType
     End Class
 
     <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
@@ -572,11 +568,11 @@ Namespace WsRisre028
         Public Property Value As String
     End Class
 
+    ' A language code, written as an XML attribute (jazykKod), so an enumeration.
     <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
-    Partial Public Class jazykType
-        <XmlText()>
-        Public Property Value As String
-    End Class
+    Public Enum jazykType
+        cs
+    End Enum
     <Serializable(), XmlType([Namespace]:="http://www.w3.org/2000/09/xmldsig#")>
     Public Class SignatureType
         Public Property SignedInfo As New SignedInfoType

@@ -256,8 +256,7 @@ Namespace WsRisre031
 
     <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
     Partial Public Class RezervaceCislo1Type
-        <XmlText()>
-        Public Property Value As String
+        Inherits TextType
     End Class
 
     <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
@@ -310,8 +309,7 @@ Namespace WsRisre031
 
     <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
     Partial Public Class RozpoctoveOpatreniCisloType
-        <XmlText()>
-        Public Property Value As String
+        Inherits TextType
     End Class
 
     <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
@@ -549,11 +547,11 @@ Namespace WsRisre031
         Public Property Value As String
     End Class
 
+    ' A language code, written as an XML attribute (jazykKod), so an enumeration.
     <Serializable(), XmlType([Namespace]:="urn:cz:mfcr:iissp:schemas:Risre:v1")>
-    Partial Public Class jazykType
-        <XmlText()>
-        Public Property Value As String
-    End Class
+    Public Enum jazykType
+        cs
+    End Enum
     <Serializable(), XmlType([Namespace]:="http://www.w3.org/2000/09/xmldsig#")>
     Public Class SignatureType
         Public Property SignedInfo As New SignedInfoType
