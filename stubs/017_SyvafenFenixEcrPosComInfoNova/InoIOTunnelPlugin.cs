@@ -1,7 +1,9 @@
 // STAND-IN for the card-terminal vendor's SDK (Infonova.InoIOTunnelPlugin), which can't be had here.
-// A plain device stand-in: it holds the settings it is given, talks to no terminal and approves every
-// call with a result that carries only the result code, the configured currency and the time; a
-// communicator that has been disposed refuses further calls like a closed port. Only the members
+// A plain device stand-in: it holds the settings it is given and talks to no terminal. A payment, refund
+// or cancellation is refused (result code 1, as a declined card) unless a test's own call has set
+// Approves; a day total and the readiness check answer as a terminal would. Results carry only the
+// result code, the configured currency and the time; a communicator that has been disposed refuses
+// further calls like a closed port. Only the members
 // that 017_SyvafenFenixEcrPosComInfoNova calls are here.
 using System;
 using System.IO;
@@ -61,17 +63,30 @@ namespace Infonova.InoIOTunnelPlugin
             _currencyCode = currencyCode;
         }
 
-        public CardTransactionResult DoPayment(decimal amount, string referenceNo) => Approve();
+        /// <summary>Set only by a test's own call: whether card transactions are approved.</summary>
+        public static bool Approves { get; set; }
 
-        public CardTransactionResult DoCancellation(decimal amount, string authCode) => Approve();
+        public CardTransactionResult DoPayment(decimal amount, string referenceNo) => Transaction();
 
-        public CardTransactionResult DoRefund(decimal amount) => Approve();
+        public CardTransactionResult DoCancellation(decimal amount, string authCode) => Transaction();
+
+        public CardTransactionResult DoRefund(decimal amount) => Transaction();
 
         public CardTransactionResult DoTotal() => Approve();
 
         public void CheckTerminalReady() => Approve();
 
         public void Dispose() => _disposed = true;
+
+        private CardTransactionResult Transaction()
+        {
+            CardTransactionResult result = Approve();
+            if (!Approves)
+            {
+                result.ResultCode = 1;
+            }
+            return result;
+        }
 
         private CardTransactionResult Approve()
         {

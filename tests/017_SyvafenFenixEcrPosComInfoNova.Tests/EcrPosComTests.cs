@@ -4,10 +4,20 @@ using Xunit;
 using Csob = Syvafen.Fenix.EcrPosComInfoNova.EcrPosComCsob;
 using Gpe = Syvafen.Fenix.EcrPosComInfoNova.EcrPosComGpe;
 
-// Run against the terminal SDK stand-in in stubs/, which approves every call and reports no amount,
-// type or variable symbol of its own.
+// Run against the terminal SDK stand-in in stubs/, which refuses card transactions unless a test
+// approves them, and reports no amount, type or variable symbol of its own.
 public class EcrPosComCsobTests
 {
+    public EcrPosComCsobTests() => Infonova.InoIOTunnelPlugin.CardTerminalComCommunicatorBase.Approves = true;
+
+    [Fact]
+    public void DoPayment_RefusedByTheTerminal_IsReportedAsRefused()
+    {
+        Infonova.InoIOTunnelPlugin.CardTerminalComCommunicatorBase.Approves = false;
+        Csob.CardTransResult r = Connected().DoPayment(250.5, "12345");
+        Assert.Equal(Csob.CardTransResultCode.Refused, r.ResultCode);
+    }
+
     private static Csob Connected()
     {
         var pos = new Csob();
@@ -94,6 +104,8 @@ public class EcrPosComCsobTests
 
 public class EcrPosComGpeTests
 {
+    public EcrPosComGpeTests() => Infonova.InoIOTunnelPlugin.CardTerminalComCommunicatorBase.Approves = true;
+
     [Fact]
     public void Operations_ReportTheirTypeAndAmount()
     {
