@@ -115,6 +115,14 @@ namespace Syvafen.Browser.Code
             }
         }
 
+        // The municipality code table is not among the sources: the table starts empty, so GetObec throws
+        // KeyNotFoundException for every code and its callers keep the code as it came.
+        private static void ObecListInit()
+        {
+            if (_obecList == null)
+                _obecList = new Dictionary<int, string>();
+        }
+
         private static void OkresListInit()
         {
             // Built once on first use, like the legal-form table.

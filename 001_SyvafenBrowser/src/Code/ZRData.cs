@@ -1,6 +1,7 @@
 using Syvafen.Browser.KzrService;
 using Syvafen.Browser.Models;
 using Syvafen.IDM.Business;
+using PrihlasovaciToken = Syvafen.Browser.KzrService.PrihlasovaciToken;
 using System;
 using System.Collections.Generic;
 using System.Data;

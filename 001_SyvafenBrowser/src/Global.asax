@@ -1,0 +1,1 @@
+<%@ Application Codebehind="Browser_home/Global.asax.cs" Inherits="Browser_home.MvcApplication" Language="C#" %>

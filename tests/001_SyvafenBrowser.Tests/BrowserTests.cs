@@ -1,0 +1,120 @@
+using System;
+using System.Collections.Generic;
+using System.Linq;
+using System.Web;
+using System.Web.Mvc;
+using System.Web.Routing;
+using Syvafen.Browser.Code;
+using Syvafen.Browser.Controllers;
+using Syvafen.Browser.KzrService;
+using Syvafen.Browser.Models;
+using Xunit;
+
+namespace Syvafen.Browser.Tests
+{
+    public class BrowserTests
+    {
+        private class TestSession : HttpSessionStateBase
+        {
+            public readonly Dictionary<string, object> Values = new Dictionary<string, object>();
+            public override object this[string name]
+            {
+                get { object v; return Values.TryGetValue(name, out v) ? v : null; }
+                set { Values[name] = value; }
+            }
+            public override void RemoveAll() { Values.Clear(); }
+        }
+
+        private class TestContext : HttpContextBase
+        {
+            public readonly TestSession TestSessionState = new TestSession();
+            public override HttpSessionStateBase Session { get { return TestSessionState; } }
+        }
+
+        private static T WithContext<T>(T controller, TestContext context) where T : Controller
+        {
+            controller.ControllerContext = new ControllerContext(context, new RouteData(), controller);
+            return controller;
+        }
+
+        private static IEnumerable<string> Errors(Controller controller)
+        {
+            return controller.ModelState.Values.SelectMany(s => s.Errors).Select(e => e.ErrorMessage);
+        }
+
+        [Fact]
+        public void SignInPage_ReadsTheAisCodeFromTheIdmDatabase_AndShowsItsError()
+        {
+            var controller = WithContext(new AccountController(), new TestContext());
+            var result = Assert.IsType<ViewResult>(controller.LogOn());
+            Assert.IsType<LogOnModel>(result.Model);
+            // Mono has no OLE DB: the page reaches the IDM database call and shows its error.
+            Assert.Contains("Chyba při čtení dat z databáze", Errors(controller));
+        }
+
+        [Fact]
+        public void SignIn_WithFailedChecks_ShowsTheFormAgainAndLeavesTheSessionEmpty()
+        {
+            var context = new TestContext();
+            var controller = WithContext(new AccountController(), context);
+            var result = Assert.IsType<ViewResult>(controller.LogOn(new LogOnModel { UserName = "novak", Password = "x" }, null));
+            Assert.NotEmpty(Errors(controller));
+            Assert.Empty(context.TestSessionState.Values);
+        }
+
+        [Fact]
+        public void SignOut_ClearsTheSessionAndReturnsToSignIn()
+        {
+            var context = new TestContext();
+            context.TestSessionState["wsConnector"] = "connector";
+            context.TestSessionState["OVM"] = "Obec";
+            var result = Assert.IsType<RedirectToRouteResult>(WithContext(new AccountController(), context).LogOff());
+            Assert.Empty(context.TestSessionState.Values);
+            Assert.Equal("LogOn", result.RouteValues["action"]);
+            Assert.Equal("Account", result.RouteValues["controller"]);
+        }
+
+        [Fact]
+        public void Searches_WithoutSignIn_RedirectToSignIn()
+        {
+            var home = WithContext(new HomeController(), new TestContext());
+            foreach (ActionResult r in new ActionResult[] { home.RobMain(new FiltrRob()), home.RosMain(new FiltrRos(), null),
+                         home.RuianDetail(1), home.AiseoMain(new FiltrAiseo(), null) })
+                Assert.Equal("LogOn", Assert.IsType<RedirectToRouteResult>(r).RouteValues["action"]);
+        }
+
+        [Fact]
+        public void Gateway_Unreachable_GivesTheIdmConnectionError()
+        {
+            // Outside ASP.NET the constructor cannot read Web.config: the addresses it would read are set as it sets
+            // them, pointing at a port on this machine where nothing listens.
+            var connector = (WSConnector)System.Runtime.Serialization.FormatterServices.GetUninitializedObject(typeof(WSConnector));
+            foreach (string field in new[] { "_urlIdm", "_urlKzr" })
+                typeof(WSConnector).GetField(field, System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance)
+                    .SetValue(connector, "http://127.0.0.1:9/");
+            Assert.Equal(WsConnectionState.ErrorConnectingIdm, connector.ConnectToWebServices());
+            Assert.Null(connector.LoginToken);
+        }
+
+        [Fact]
+        public void CodeTables_TurnRegisterCodesIntoText()
+        {
+            Assert.Equal("Hlavní město Praha", InputItems.GetOkres(3100));
+            Assert.Null(InputItems.GetOkres(null));
+            Assert.Throws<KeyNotFoundException>(() => InputItems.GetObec(999999));
+        }
+
+        [Fact]
+        public void Documents_AnswerFromTheRegister_MapToNumberAndValidity()
+        {
+            var doklady = new[]
+            {
+                new RobNetDoklad { DruhDokladu = "ID", CisloDokladu = "123456789" },
+                new RobNetDoklad { DruhDokladu = "P", CisloDokladu = "P111", PlatnostDo = new DateTime(2030, 3, 5) },
+            };
+            Assert.Equal("123456789", InputItems.GetDoklad(doklady, "ID"));
+            Assert.Equal("5.3.2030", InputItems.GetPlatnost(doklady, "P"));
+            Assert.Equal(string.Empty, InputItems.GetPlatnost(doklady, "ID"));
+        }
+    }
+}
