@@ -13,10 +13,11 @@ using System.Xml.Serialization;
 using Syvafen.IDM.ISZR.IszrProbe;
 using Agendy = Syvafen.IDM.ISZR.RppVypisSeznamAgend;
 using Agendu6 = Syvafen.IDM.ISZR.RppVypisAgendu6;
+using Rob = Syvafen.KZR.ISZR.RobCtiAifo;
 
 namespace Syvafen.Stubs.Iszr
 {
-    public sealed class IszrStub : IDisposable
+    public sealed partial class IszrStub : IDisposable
     {
         private const string SoapNs = "http://schemas.xmlsoap.org/soap/envelope/";
         private const string ProbeNs = "urn:cz:isvs:iszr:schemas:IszrProbe:v1";
@@ -68,6 +69,9 @@ namespace Syvafen.Stubs.Iszr
                             break;
                         case "IszrRppVypisAgendu6":
                             answer = Envelope(Agenda6(Read<Agendu6.RppVypisAgendu6Type>(body, "RppVypisAgendu6", Ns(action))), "RppVypisAgendu6Response", Ns(action));
+                            break;
+                        case "IszrRobCtiAifo":
+                            answer = Envelope(OsobaPodleAifo(Read<Rob.RobCtiAifoType>(body, "RobCtiAifo", Ns(action))), "RobCtiAifoResponse", Ns(action));
                             break;
                         default:
                             throw new NotSupportedException("Služba " + action + " není k dispozici.");

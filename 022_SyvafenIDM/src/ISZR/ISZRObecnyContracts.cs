@@ -181,6 +181,9 @@ namespace Syvafen.IDM.ISZR
         /// <remarks/>
         [XmlEnum("SPECIFIKACE V POPISU")]
         SPECIFIKACEVPOPISU,
+
+        /// <remarks/>
+        ISZR_VSK_16,
     }
 
 

@@ -10,6 +10,7 @@ using Syvafen.IDM.Data;
 using Syvafen.KZR.ISZR;
 using Syvafen.KZR.ISZR.RosCtiSeznamIco;
 using MapaAifoType = Syvafen.KZR.ISZR.RosCtiSeznamIco.MapaAifoType;
+using LokalniAifoType = Syvafen.KZR.ISZR.RosCtiSeznamIco.LokalniAifoType;
 
 using DataException = Syvafen.Core.Exceptions.DataException;
 

@@ -21,7 +21,7 @@ namespace Syvafen.KZR.ISZR
   [global::System.Diagnostics.DebuggerStepThroughAttribute()]
   [global::System.ComponentModel.DesignerCategoryAttribute("code")]
   [global::System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:rob:schemas:RobTypy:v1")]
-  public partial class AdresaPobytuStavType {
+  public partial class AdresaPobytuStavType : IAdresaPobytuStavType {
     
     /// <summary>
     /// stav and zmenaCas become XML attributes and are written only while their Specified flags are
@@ -93,7 +93,7 @@ namespace Syvafen.KZR.ISZR
     }
   }
 
-    public partial class DatovaSchrankaStavType1 {
+    public partial class DatovaSchrankaStavType1 : IDatovaSchrankaStavType {
     }
 
     [GeneratedCode("System.Xml", "4.8.9032.0")]
@@ -298,5 +298,37 @@ namespace Syvafen.KZR.ISZR
     public partial class AdresaPobytuStavType
     {
         public bool adresaUraduSpecified { get; set; }
+    }
+
+    public partial class RobCtiAifoDataResponseType
+    {
+        public CertifikatStavType[] Certifikaty { get; set; }
+    }
+
+    public partial class CertifikatStavType
+    {
+        public long Item { get; set; }
+    }
+
+    public partial class AdresaPobytuStavType
+    {
+        public bool adresaUradu { get; set; }
+    }
+
+    public partial class DokladStavType
+    {
+        public System.DateTime PlatnostDo { get; set; }
+    }
+
+    public partial class DatovaSchrankaStavType1
+    {
+        public string Value { get; set; }
+        public Syvafen.IDM.ISZR.StavType stav { get; set; }
+        public System.DateTime zmenaCas { get; set; }
+    }
+
+    public partial class RobCtiHromadneAifoDataResponseTypeOsoba
+    {
+        public CertifikatStavType[] Certifikaty { get; set; }
     }
 }

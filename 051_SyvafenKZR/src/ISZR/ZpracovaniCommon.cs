@@ -73,7 +73,7 @@ namespace Syvafen.KZR.ISZR
         /// <summary>
         /// Ověří přítomnost tokenů
         /// </summary>
-        internal static void OverTokeny(PrihlasovaciToken prihlasovaciToken, AutorizacniToken autorizacniToken)
+        internal static void OverTokeny(PrihlasovaciToken prihlasovaciToken, AutorizacniToken autorizacniToken = null)
         {
             // A null token is not checked and passes. Only a present token whose state is not
             // Uspesna stops the call, and the message carries that state.

@@ -35,7 +35,7 @@ namespace Syvafen.KZR.ISZR
 
             OrgOdhlasAifoType service = new OrgOdhlasAifoType();
 
-            MapaAifoType mapaAifo = null;
+            OrgOdhlasAifo.MapaAifoType mapaAifo = null;
 
             // mapaAifo starts null and is filled by reference; the map is sent with the request,
             // and the return value is not used here.

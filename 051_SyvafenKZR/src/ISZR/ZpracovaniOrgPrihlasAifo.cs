@@ -36,7 +36,7 @@ namespace Syvafen.KZR.ISZR
 
             OrgPrihlasAifoType service= new OrgPrihlasAifoType();
 
-            MapaAifoType mapaAifo = null;
+            OrgPrihlasAifo.MapaAifoType mapaAifo = null;
 
             ZpracovaniCommon.PridejAifo(prihlasovaciToken, autorizacniToken, ref mapaAifo, aifo);
 

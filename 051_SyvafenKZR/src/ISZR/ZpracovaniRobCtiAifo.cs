@@ -33,11 +33,11 @@ namespace Syvafen.KZR.ISZR
 
             service.Zadost = new RobCtiAifoTypeZadost();
 
-            MapaAifoType mapaAifo = null;
+            RobCtiAifo.MapaAifoType mapaAifo = null;
 
             service.Zadost.RobCtiAifoData = new RobCtiAifoDataType();
 
-            service.Zadost.RobCtiAifoData.Aifo = new LokalniAifoType();
+            service.Zadost.RobCtiAifoData.Aifo = new RobCtiAifo.LokalniAifoType();
 
             // The value sent in the request is the one returned by PridejAifo, not the Guid passed
             // in; the same call also fills the map.

@@ -47,13 +47,13 @@ namespace Syvafen.KZR.ISZR
             IszrRobCtiAifo2Service iszr = new IszrRobCtiAifo2Service();
             RobCtiAifo2ResponseType response = null;
             RobCtiAifo2Type zprava = new RobCtiAifo2Type();
-            MapaAifoType mapaAifo = null;
+            RobCtiAifo2.MapaAifoType mapaAifo = null;
 
             zprava.Zadost = new RobCtiAifo2TypeZadost();
 
             // Nastavení 
             zprava.Zadost.RobCtiAifo2Data = new RobCtiAifoDataType();
-            zprava.Zadost.RobCtiAifo2Data.Aifo = new LokalniAifoType();
+            zprava.Zadost.RobCtiAifo2Data.Aifo = new RobCtiAifo2.LokalniAifoType();
             // PridejAifo adds the identifier to mapaAifo and returns its local value for the
             // request. The map must be attached as well, or the local value could not be resolved.
             zprava.Zadost.RobCtiAifo2Data.Aifo.Value =  ZpracovaniCommon.PridejAifo(prihlasovaciToken, autorizacniToken, ref mapaAifo, aifo);

@@ -28,7 +28,7 @@ namespace Syvafen.KZR.ISZR
             if (seznamAifo == null || seznamAifo.Count == 0)
                 throw new ArgumentNullException("seznamAifo");
 
-            MapaAifoType mapaAifo = null;
+            RobCtiHromadneAifo.MapaAifoType mapaAifo = null;
 
             // Every identifier is added to one shared map; duplicates are passed on as given.
             foreach (Guid item in seznamAifo)

@@ -38,7 +38,7 @@ namespace Syvafen.KZR.ISZR
             }
 
             // Vytvoření zprávy
-            MapaAifoType mapaAifo = null;
+            RobCtiHromadneAifo2.MapaAifoType mapaAifo = null;
             RobCtiHromadneAifo2ResponseType response;
             RobCtiHromadneAifo2Type zprava = new RobCtiHromadneAifo2Type();
             

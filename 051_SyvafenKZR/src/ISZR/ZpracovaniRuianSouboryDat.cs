@@ -53,7 +53,7 @@ namespace Syvafen.KZR.ISZR
 
             // "E40" identifies this service in the request metadata and in the exception thrown on
             // failure.
-            var zadostInfo = Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E40", false, souboryDatService);
+            var zadostInfo = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E40", false, souboryDatService);
 
             // The shared ZadostInfo is copied field by field because each proxy declares its own
             // ZadostInfoIszrType.

@@ -50,7 +50,7 @@ namespace Syvafen.KZR.ISZR
 
             // "E39" identifies this service both in the request metadata and in the EGONException
             // thrown on failure.
-            var zadostInfo = Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E39", false, souboryZmenService);
+            var zadostInfo = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E39", false, souboryZmenService);
 
             request.ZadostInfo = new RuianSouboryZmen.ZadostInfoIszrType()
             {

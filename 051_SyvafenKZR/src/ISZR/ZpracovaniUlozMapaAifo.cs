@@ -33,7 +33,7 @@ namespace Syvafen.KZR.ISZR
             var request = new IszrUlozMapaAifoType();
             request.Zadost = new IszrUlozMapaAifoTypeZadost();
 
-            MapaAifoType mapaAifo = null;
+            IszrUlozMapaAifo.MapaAifoType mapaAifo = null;
 
             //Sekce parametrů získaných na základě vstupu WS operace
             request.Zadost.IszrUlozMapaAifoData = new IszrUlozMapaAifoDataType();
@@ -68,7 +68,7 @@ namespace Syvafen.KZR.ISZR
             request.MapaAifo = mapaAifo;
 
             //Získání a zpracování ZadostInfo
-            var zadostInfo = Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E175", false, mapaAifoService);
+            var zadostInfo = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E175", false, mapaAifoService);
 
             request.ZadostInfo = new IszrUlozMapaAifo.ZadostInfoIszrType()
             {

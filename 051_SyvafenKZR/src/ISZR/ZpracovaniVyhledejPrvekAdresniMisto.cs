@@ -151,7 +151,7 @@ namespace Syvafen.KZR.ISZR
 
             // "E34a" identifies this service in the request metadata and in the exception thrown
             // on failure.
-            var zadostInfo = Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E34a", false, vyhledejService);
+            var zadostInfo = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E34a", false, vyhledejService);
 
             request.ZadostInfo = new RuianVyhledejPrvekAdresniMisto.ZadostInfoIszrType()
             {

@@ -226,7 +226,7 @@ namespace Syvafen.KZR.ISZR
                 // The agenda request id is parsed as a Guid to find the operational log entry for
                 // this request; a value that is not a Guid makes this line throw instead of the
                 // EGONException below.
-                LogProvozni.DoplneniInformaceDoExistujicihoLogProvozniLogovaniChybyWS(prihlasovaciToken, new Guid(zprava.ZadostInfo.AgendaZadostId), ex.ToString());
+                Syvafen.IDM.Business.LogProvozni.DoplneniInformaceDoExistujicihoLogProvozniLogovaniChybyWS(prihlasovaciToken, new Guid(zprava.ZadostInfo.AgendaZadostId), ex.ToString());
 
                 // The failure is rethrown as an EGONException under the same code "E249a" used to
                 // build the request info, keeping the original exception as the inner one.
@@ -251,13 +251,13 @@ namespace Syvafen.KZR.ISZR
                 foreach (RuianVyhledejPrvekAdresniMisto2.StatusTypeVysledekDetail detailOdpovedi in odpoved.OdpovedInfo.Status.VysledekDetail)
                 {
                     IszrIdm.StatusTypeVysledekDetail detailStatusu = new IszrIdm.StatusTypeVysledekDetail();
-                    detailStatusu.VysledekSubKod = detailOdpovedi.VysledekSubKod;
+                    detailStatusu.VysledekSubKod = (Syvafen.IDM.ISZR.VysledekSubKodType)detailOdpovedi.VysledekSubKod;
                     detailStatusu.VysledekPopis = detailOdpovedi.VysledekPopis;
                     iStatusTypeVysledekDetail = iStatusTypeVysledekDetail + 1;
                     odpovedInfo_Status_VysledekDetail[iStatusTypeVysledekDetail] = detailStatusu;
                 }
             }
-            odpovedInfo_Status.VysledekKod = odpoved.OdpovedInfo.Status.VysledekKod;
+            odpovedInfo_Status.VysledekKod = (Syvafen.IDM.ISZR.VysledekKodType)odpoved.OdpovedInfo.Status.VysledekKod;
             if (odpovedInfo_Status_VysledekDetail != null)
                 odpovedInfo_Status.VysledekDetail = odpovedInfo_Status_VysledekDetail;
             IszrIdm.OdpovedInfoType odpovedInfo = new IszrIdm.OdpovedInfoType()

@@ -18,7 +18,11 @@ namespace Syvafen.KZR.ISZR.AiseoCtiAifo2
     }
 
     public partial class IszrAiseoCtiAifo2CompletedEventArgs : System.ComponentModel.AsyncCompletedEventArgs {
-        internal IszrAiseoCtiAifo2CompletedEventArgs() : base(null, false, null) { }
+        private object[] results;
+
+        internal IszrAiseoCtiAifo2CompletedEventArgs(object[] results, System.Exception exception, bool cancelled, object userState) : base(exception, cancelled, userState) {
+            this.results = results;
+        }
     }
 
     /// <remarks/>
@@ -708,7 +712,9 @@ namespace Syvafen.KZR.ISZR.AiseoCtiAifo2
         }
     }
 
-    public partial class VysledekType {
+    /// <summary>Result of the call: the OK code of VysledekKodType.</summary>
+    public static class VysledekType {
+        public const VysledekKodType OK = VysledekKodType.OK;
     }
 
   /// <remarks/>

@@ -670,7 +670,9 @@ namespace Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2
         }
     }
 
-    public partial class VysledekType {
+    /// <summary>Result of the call: the OK code of VysledekKodType.</summary>
+    public static class VysledekType {
+        public const VysledekKodType OK = VysledekKodType.OK;
     }
 
   /// <remarks/>
@@ -943,5 +945,26 @@ namespace Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2
     {
         public string Jmeno { get; set; }
         public string RodnePrijmeni { get; set; }
+    }
+
+    public partial class AiseoCtiPodleUdaju2DataTypeParametr12RCJmPrijDatNar
+    {
+        public string RodneCislo { get; set; }
+    }
+
+    public partial class AiseoCtiPodleUdaju2TypeZadostAiseoCtiPodleUdaju2Data
+    {
+        public object Item { get; set; }
+        public TypPorovnaniType typPorovnani { get; set; }
+    }
+
+    public partial class AiseoCtiPodleUdaju2DataTypeParametr1RCJmPrij
+    {
+        public string RodneCislo { get; set; }
+    }
+
+    public partial class AiseoCtiPodleUdaju2DataTypeParametr5RCJmRodPrij
+    {
+        public string RodneCislo { get; set; }
     }
 }

@@ -1384,4 +1384,40 @@ namespace Syvafen.KZR.ISZR.AiseoZtotozneni
         public bool stavSpecified { get; set; }
         public bool zmenaCasSpecified { get; set; }
     }
+
+    public partial class AdresaPobytuStavType
+    {
+        public bool adresaUradu { get; set; }
+    }
+
+    public partial class DokladStavType
+    {
+        public string Cislo { get; set; }
+        public string Druh { get; set; }
+        public Syvafen.IDM.ISZR.StavType stav { get; set; }
+        public System.DateTime zmenaCas { get; set; }
+    }
+
+    public partial class ObcanstviStavType
+    {
+        public string Value { get; set; }
+        public Syvafen.IDM.ISZR.StavType stav { get; set; }
+        public System.DateTime zmenaCas { get; set; }
+    }
+
+    public partial class AiseoZtotozneniTypeZadostAiseoZtotozneniData
+    {
+        public string RC { get; set; }
+    }
+
+    public partial class AiseoZtotozneniResponseType
+    {
+        /// <summary>The ROB answer of the identification: the persons found.</summary>
+        public AiseoZtotozneniResponseTypeRobOdpoved RobOdpoved { get; set; }
+    }
+
+    public partial class AiseoZtotozneniResponseTypeRobOdpoved
+    {
+        public RobCtiHromadneAifoDataResponseType RobCtiHromadneAifoDataResponse { get; set; }
+    }
 }

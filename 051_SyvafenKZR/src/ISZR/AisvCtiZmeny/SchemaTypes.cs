@@ -34,6 +34,8 @@ namespace Syvafen.KZR.ISZR.AisvCtiZmeny
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
     public partial class AutorizaceType
     {
+        public string SeznamUdajuKodRpp { get; set; }
+
         private int maximalniPocetZaznamuField;
 
         private bool maximalniPocetZaznamuFieldSpecified;
@@ -354,5 +356,23 @@ namespace Syvafen.KZR.ISZR.AisvCtiZmeny
         public bool idzSpecified { get; set; }
         public bool zu { get; set; }
         public bool zuSpecified { get; set; }
+    }
+
+    public enum IdTypType
+    {
+        AIFO,
+    }
+
+    public partial class AisvCtiZmenyResponseType
+    {
+        public Syvafen.KZR.ISZR.OrgPrihlasAifo.OdpovedInfoType OdpovedInfo { get; set; }
+    }
+
+    public partial class AisvCtiZmenyDataType
+    {
+        public System.DateTime CasDo { get; set; }
+        public System.DateTime CasOd { get; set; }
+        public IdTypType IdTyp { get; set; }
+        public int Pais { get; set; }
     }
 }

@@ -1580,4 +1580,9 @@ namespace Syvafen.KZR.ISZR.AisvOdhlasId
     {
         public PaisIdType[] PaisId { get; set; }
     }
+
+    public partial class PaisIdType
+    {
+        public object Item { get; set; }
+    }
 }

@@ -490,20 +490,11 @@ namespace Syvafen.KZR.ISZR.AisvPrihlasId
         }
     }
 
-    /// <remarks/>
-    [GeneratedCode("System.Xml", "4.0.30319.233")]
-    [Serializable()]
-    [XmlType(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
-    public enum VysledekKodType {
-        
-        /// <remarks/>
-        OK,
-        
-        /// <remarks/>
-        CHYBA,
-        
-        /// <remarks/>
-        VAROVANI,
+    /// <summary>The answer info of this service is the ORG one (OrgPrihlasAifo.OdpovedInfoType); its result codes under this service's name.</summary>
+    public static class VysledekKodType {
+        public const OrgPrihlasAifo.VysledekKodType OK = OrgPrihlasAifo.VysledekKodType.OK;
+        public const OrgPrihlasAifo.VysledekKodType CHYBA = OrgPrihlasAifo.VysledekKodType.CHYBA;
+        public const OrgPrihlasAifo.VysledekKodType VAROVANI = OrgPrihlasAifo.VysledekKodType.VAROVANI;
     }
 
   /// <remarks/>
@@ -768,5 +759,42 @@ namespace Syvafen.KZR.ISZR.AisvPrihlasId
     public partial class AisvPrihlasIdDataType
     {
         public AisvPrihlasId.PaisIdType[] PaisId { get; set; }
+    }
+
+    public partial class AisvPrihlasIdType
+    {
+        public AutorizaceType AutorizaceInfo { get; set; }
+    }
+
+    public partial class PaisIdType
+    {
+        public object Item { get; set; }
+    }
+
+    public partial class AisvPrihlasIdResponseType
+    {
+        public Syvafen.KZR.ISZR.OrgPrihlasAifo.OdpovedInfoType OdpovedInfo { get; set; }
+    }
+
+    public partial class AisvPrihlasIdResponseType
+    {
+        /// <summary>The ORG answer: the state of each AIFO sent.</summary>
+        public AisvPrihlasIdResponseTypeOrgOdpoved OrgOdpoved { get; set; }
+    }
+
+    public partial class AisvPrihlasIdResponseTypeOrgOdpoved
+    {
+        public OrgCtiAifoDataResponseType OrgCtiAifoDataResponse { get; set; }
+    }
+
+    public partial class OrgCtiAifoDataResponseType
+    {
+        public OrgStatusType OrgStatus { get; set; }
+    }
+
+    public partial class OrgStatusType
+    {
+        [XmlElement("OrgAifoStatus")]
+        public OrgAifoStatusType[] OrgAifoStatus { get; set; }
     }
 }

@@ -672,7 +672,9 @@ namespace Syvafen.KZR.ISZR.IszrUlozMapaAifo
     public partial class PrijemceType {
     }
 
-    public partial class VysledekType {
+    /// <summary>Result of the call: the OK code of VysledekKodType.</summary>
+    public static class VysledekType {
+        public const VysledekKodType OK = VysledekKodType.OK;
     }
 
   /// <remarks/>
@@ -909,9 +911,28 @@ namespace Syvafen.KZR.ISZR.IszrUlozMapaAifo
         public bool AisSpecified { get; set; }
     }
 
-    public partial class IszrUlozMapaAifoService
+    [GeneratedCode("System.Web.Services", "4.8.4084.0")]
+    [DebuggerStepThrough()]
+    [DesignerCategory("code")]
+    [WebServiceBinding(Name = "IszrUlozMapaAifoBinding", Namespace = "urn:cz:isvs:iszr:services:IszrUlozMapaAifo:v1")]
+    public partial class IszrUlozMapaAifoService : SoapHttpClientProtocol, Syvafen.Core.Data.IIszrService
     {
-        public IszrUlozMapaAifoType IszrUlozMapaAifo { get; set; }
+        public string LastErrResponseString { get; private set; }
+
+        protected override System.Net.WebResponse GetWebResponse(System.Net.WebRequest request)
+        {
+            var response = base.GetWebResponse(request);
+            LastErrResponseString = Syvafen.IDM.ISZR.Common.GetResponseString(response);
+            return response;
+        }
+
+        [SoapDocumentMethod("IszrUlozMapaAifo", Use = System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle = SoapParameterStyle.Bare)]
+        [return: XmlElement("IszrUlozMapaAifoResponse", Namespace = "urn:cz:isvs:iszr:schemas:IszrUlozMapaAifo:v1")]
+        public IszrUlozMapaAifoResponseType IszrUlozMapaAifo([XmlElement(Namespace = "urn:cz:isvs:iszr:schemas:IszrUlozMapaAifo:v1")] IszrUlozMapaAifoType IszrUlozMapaAifo)
+        {
+            object[] results = this.Invoke("IszrUlozMapaAifo", new object[] { IszrUlozMapaAifo });
+            return (IszrUlozMapaAifoResponseType)results[0];
+        }
     }
 
     public partial class IszrUlozMapaAifoTypeZadost
@@ -923,5 +944,10 @@ namespace Syvafen.KZR.ISZR.IszrUlozMapaAifo
     {
         public string DobaUlozeniDnu { get; set; }
         public PrijemceType[] SeznamPrijemcu { get; set; }
+    }
+
+    public partial class PrijemceType
+    {
+        public int Ais { get; set; }
     }
 }

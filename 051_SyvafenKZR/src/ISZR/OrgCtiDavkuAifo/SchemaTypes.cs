@@ -347,4 +347,39 @@ namespace Syvafen.KZR.ISZR.OrgCtiDavkuAifo
     {
         public MapaAifoType MapaAifo { get; set; }
     }
+
+    public partial class OrgDavkaType
+    {
+        public int CisloDavky { get; set; }
+        public int PocetDavek { get; set; }
+    }
+
+    public partial class OrgCtiDavkuAifoResponseType
+    {
+        public Syvafen.KZR.ISZR.OrgPrihlasAifo.OdpovedInfoType OdpovedInfo { get; set; }
+    }
+
+    public partial class OrgCtiDavkuAifoResponseType
+    {
+        /// <summary>The ORG answer: the edges between invalid and new AIFO.</summary>
+        public OrgCtiDavkuAifoResponseTypeOrgOdpoved OrgOdpoved { get; set; }
+    }
+
+    public partial class OrgCtiDavkuAifoResponseTypeOrgOdpoved
+    {
+        public OrgCtiDavkuAifoDataResponseType OrgCtiDavkuAifoDataResponse { get; set; }
+    }
+
+    public partial class OrgCtiDavkuAifoDataResponseType
+    {
+        [XmlArrayItem("Hrana")]
+        public HranyTypeHrana[] Hrany { get; set; }
+    }
+
+    public partial class HranyTypeHrana
+    {
+        /// <summary>The invalid (source) and the new (target) local AIFO.</summary>
+        public LokalniAifoType Zdroj { get; set; }
+        public LokalniAifoType Cil { get; set; }
+    }
 }

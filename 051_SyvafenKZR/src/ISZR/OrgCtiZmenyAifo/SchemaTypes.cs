@@ -354,4 +354,52 @@ namespace Syvafen.KZR.ISZR.OrgCtiZmenyAifo
     {
         public MapaAifoType MapaAifo { get; set; }
     }
+
+    public partial class OrgCtiZmenyAifoResponseType
+    {
+        public Syvafen.KZR.ISZR.OrgPrihlasAifo.OdpovedInfoType OdpovedInfo { get; set; }
+    }
+
+    public partial class HranyTypeHrana
+    {
+        public LokalniAifoType Cil { get; set; }
+        public LokalniAifoType Zdroj { get; set; }
+    }
+
+    public partial class CtiZmenyAifoDataType
+    {
+        public bool CelyAis { get; set; }
+    }
+
+    public partial class OrgOmezeniType
+    {
+        public System.DateTime DatumDo { get; set; }
+        public System.DateTime DatumOd { get; set; }
+        public int PocetZaznamu { get; set; }
+    }
+
+    public partial class OrgCtiZmenyAifoResponseType
+    {
+        /// <summary>The ORG answer: the edges between invalid and new AIFO.</summary>
+        public OrgCtiZmenyAifoResponseTypeOrgOdpoved OrgOdpoved { get; set; }
+    }
+
+    public partial class OrgCtiZmenyAifoResponseTypeOrgOdpoved
+    {
+        public OrgCtiZmenyAifoDataResponseType OrgCtiZmenyAifoDataResponse { get; set; }
+    }
+
+    public partial class OrgCtiZmenyAifoDataResponseType
+    {
+        [XmlArrayItem("Hrana")]
+        public HranyTypeHrana[] Hrany { get; set; }
+        public OrgDavkaType OrgDavka { get; set; }
+    }
+
+    /// <summary>Batch of the answer: its number and the number of batches.</summary>
+    public partial class OrgDavkaType
+    {
+        public int CisloDavky { get; set; }
+        public int PocetDavek { get; set; }
+    }
 }

@@ -652,7 +652,11 @@ namespace Syvafen.KZR.ISZR.OrgPrihlasAifo
     }
 
     public partial class IszrOrgPrihlasAifoCompletedEventArgs : System.ComponentModel.AsyncCompletedEventArgs {
-        internal IszrOrgPrihlasAifoCompletedEventArgs() : base(null, false, null) { }
+        private object[] results;
+
+        internal IszrOrgPrihlasAifoCompletedEventArgs(object[] results, System.Exception exception, bool cancelled, object userState) : base(exception, cancelled, userState) {
+            this.results = results;
+        }
     }
 
   /// <remarks/>

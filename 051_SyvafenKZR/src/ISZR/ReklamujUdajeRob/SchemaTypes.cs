@@ -491,7 +491,11 @@ namespace Syvafen.KZR.ISZR.ReklamujUdajeRob
     }
 
     public partial class IszrReklamujUdajeRobCompletedEventArgs : System.ComponentModel.AsyncCompletedEventArgs {
-        internal IszrReklamujUdajeRobCompletedEventArgs() : base(null, false, null) { }
+        private object[] results;
+
+        internal IszrReklamujUdajeRobCompletedEventArgs(object[] results, System.Exception exception, bool cancelled, object userState) : base(exception, cancelled, userState) {
+            this.results = results;
+        }
     }
 
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]

@@ -6428,20 +6428,17 @@ namespace Syvafen.KZR.ISZR.RobCtiAifo
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.233")]
     [System.SerializableAttribute()]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:rob:schemas:RobTypy:v1")]
-    public enum TypDorucovaciAdresyType {
-        
-        adresaCrOdkaz,
-        
-        adresaCrOdkazProstrednik,
-        
-        adresaCrText,
-        
-        adresaSvet,
-        
-        adresaPostovniPrihradky,
+    public static class TypDorucovaciAdresyType {
+        public const Syvafen.KZR.ISZR.TypDorucovaciAdresyType adresaCrOdkaz = Syvafen.KZR.ISZR.TypDorucovaciAdresyType.adresaCrOdkaz;
+        public const Syvafen.KZR.ISZR.TypDorucovaciAdresyType adresaCrOdkazProstrednik = Syvafen.KZR.ISZR.TypDorucovaciAdresyType.adresaCrOdkazProstrednik;
+        public const Syvafen.KZR.ISZR.TypDorucovaciAdresyType adresaCrText = Syvafen.KZR.ISZR.TypDorucovaciAdresyType.adresaCrText;
+        public const Syvafen.KZR.ISZR.TypDorucovaciAdresyType adresaSvet = Syvafen.KZR.ISZR.TypDorucovaciAdresyType.adresaSvet;
+        public const Syvafen.KZR.ISZR.TypDorucovaciAdresyType adresaPostovniPrihradky = Syvafen.KZR.ISZR.TypDorucovaciAdresyType.adresaPostovniPrihradky;
     }
 
-    public partial class VysledekType {
+    /// <summary>Result of the call: the OK code of VysledekKodType.</summary>
+    public static class VysledekType {
+        public const VysledekKodType OK = VysledekKodType.OK;
     }
 
     public partial class RobCtiAifoResponseType
@@ -6477,5 +6474,28 @@ namespace Syvafen.KZR.ISZR.RobCtiAifo
     {
         public bool stavSpecified { get; set; }
         public bool zmenaCasSpecified { get; set; }
+    }
+
+    public partial class DokladStavType
+    {
+        public string Cislo { get; set; }
+        public string Druh { get; set; }
+        public Syvafen.IDM.ISZR.StavType stav { get; set; }
+        public System.DateTime zmenaCas { get; set; }
+    }
+
+    public partial class ObcanstviStavType
+    {
+        public string Value { get; set; }
+        public Syvafen.IDM.ISZR.StavType stav { get; set; }
+        public System.DateTime zmenaCas { get; set; }
+    }
+
+    /// <summary>The register's StavType is the shared one of the IDM library (Syvafen.IDM.ISZR.StavType); its values under this service's name.</summary>
+    public static class StavType {
+        public const Syvafen.IDM.ISZR.StavType spravny = Syvafen.IDM.ISZR.StavType.spravny;
+        public const Syvafen.IDM.ISZR.StavType nespravny = Syvafen.IDM.ISZR.StavType.nespravny;
+        public const Syvafen.IDM.ISZR.StavType nedefinovany = Syvafen.IDM.ISZR.StavType.nedefinovany;
+        public const Syvafen.IDM.ISZR.StavType nespravnyTvar = Syvafen.IDM.ISZR.StavType.nespravnyTvar;
     }
 }

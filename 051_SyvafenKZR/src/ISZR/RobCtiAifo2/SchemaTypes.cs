@@ -1032,7 +1032,9 @@ namespace Syvafen.KZR.ISZR.RobCtiAifo2
     public partial class RobCtiAifoDataType {
     }
 
-    public partial class VysledekType {
+    /// <summary>Result of the call: the OK code of VysledekKodType.</summary>
+    public static class VysledekType {
+        public const VysledekKodType OK = VysledekKodType.OK;
     }
 
     public partial class RobCtiAifo2Type
@@ -1068,5 +1070,45 @@ namespace Syvafen.KZR.ISZR.RobCtiAifo2
     {
         public bool stavSpecified { get; set; }
         public bool zmenaCasSpecified { get; set; }
+    }
+
+    public partial class DokladStavType
+    {
+        public string Cislo { get; set; }
+        public string Druh { get; set; }
+        public Syvafen.IDM.ISZR.StavType stav { get; set; }
+        public System.DateTime zmenaCas { get; set; }
+    }
+
+    public partial class ObcanstviStavType
+    {
+        public string Value { get; set; }
+        public Syvafen.IDM.ISZR.StavType stav { get; set; }
+        public System.DateTime zmenaCas { get; set; }
+    }
+
+    public partial class RobCtiAifoDataResponseType
+    {
+        public Syvafen.KZR.ISZR.PohlaviStavType Pohlavi { get; set; }
+        public Syvafen.KZR.ISZR.EmailStavType Email { get; set; }
+        public Syvafen.KZR.ISZR.TelefonStavType Telefon { get; set; }
+        public Syvafen.KZR.ISZR.RodnePrijmeniStavType RodnePrijmeni { get; set; }
+        public Syvafen.KZR.ISZR.RodinnyStavPartnerstviStavType RodinnyStavPartnerstvi { get; set; }
+        public Syvafen.KZR.ISZR.OmezeniSvepravnostiStavType OmezeniSvepravnosti { get; set; }
+        [System.Xml.Serialization.XmlArrayItem("Certifikat")]
+        public CertifikatStavType[] Certifikaty { get; set; }
+    }
+
+    public partial class CertifikatStavType
+    {
+        /// <summary>Serial number of the certificate.</summary>
+        public long Item { get; set; }
+    }
+
+    public partial class DokladStavType
+    {
+        public System.DateTime PlatnostDo { get; set; }
+        [System.Xml.Serialization.XmlIgnore]
+        public bool PlatnostDoSpecified { get; set; }
     }
 }

@@ -914,47 +914,22 @@ namespace Syvafen.KZR.ISZR.RobCtiHromadneAifo
     [GeneratedCode("System.Xml", "4.0.30319.233")]
     [Serializable()]
     [XmlType(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
-    public enum StavType {
-        
-        /// <remarks/>
-        spravny,
-        
-        /// <remarks/>
-        nespravny,
-        
-        /// <remarks/>
-        nedefinovany,
-        
-        /// <remarks/>
-        nespravnyTvar,
-
-        // Names used by the KZR library (051) and its service (039); not written to XML.
-        [XmlIgnore] OK = spravny,
-        [XmlIgnore] A = spravny,
-        [XmlIgnore] Item = spravny,
-        [XmlIgnore] Item1 = nespravny,
-        [XmlIgnore] Item2 = nedefinovany,
-        [XmlIgnore] Item3 = nespravnyTvar,
-        [XmlIgnore] Error = nespravny,
-        [XmlIgnore] VDatech = nedefinovany,
-        [XmlIgnore] Nedostupny = nedefinovany,
-        [XmlIgnore] RefAgModul = nedefinovany,
+    public static class StavType {
+        public const Syvafen.IDM.ISZR.StavType spravny = Syvafen.IDM.ISZR.StavType.spravny;
+        public const Syvafen.IDM.ISZR.StavType nespravny = Syvafen.IDM.ISZR.StavType.nespravny;
+        public const Syvafen.IDM.ISZR.StavType nedefinovany = Syvafen.IDM.ISZR.StavType.nedefinovany;
+        public const Syvafen.IDM.ISZR.StavType nespravnyTvar = Syvafen.IDM.ISZR.StavType.nespravnyTvar;
     }
 
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.233")]
     [System.SerializableAttribute()]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:rob:schemas:RobTypy:v1")]
-    public enum TypDorucovaciAdresyType {
-        
-        adresaCrOdkaz,
-        
-        adresaCrOdkazProstrednik,
-        
-        adresaCrText,
-        
-        adresaSvet,
-        
-        adresaPostovniPrihradky,
+    public static class TypDorucovaciAdresyType {
+        public const Syvafen.KZR.ISZR.TypDorucovaciAdresyType adresaCrOdkaz = Syvafen.KZR.ISZR.TypDorucovaciAdresyType.adresaCrOdkaz;
+        public const Syvafen.KZR.ISZR.TypDorucovaciAdresyType adresaCrOdkazProstrednik = Syvafen.KZR.ISZR.TypDorucovaciAdresyType.adresaCrOdkazProstrednik;
+        public const Syvafen.KZR.ISZR.TypDorucovaciAdresyType adresaCrText = Syvafen.KZR.ISZR.TypDorucovaciAdresyType.adresaCrText;
+        public const Syvafen.KZR.ISZR.TypDorucovaciAdresyType adresaSvet = Syvafen.KZR.ISZR.TypDorucovaciAdresyType.adresaSvet;
+        public const Syvafen.KZR.ISZR.TypDorucovaciAdresyType adresaPostovniPrihradky = Syvafen.KZR.ISZR.TypDorucovaciAdresyType.adresaPostovniPrihradky;
     }
 
   /// <remarks/>

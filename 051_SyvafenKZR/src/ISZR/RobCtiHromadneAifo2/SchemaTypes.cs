@@ -936,23 +936,18 @@ namespace Syvafen.KZR.ISZR.RobCtiHromadneAifo2
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0")]
     [System.SerializableAttribute()]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:rob:schemas:RobTypy:v1")]
-    public enum OmezeniSvepravnostiType {
-        
-        ano,
-        
-        ne,
+    public static class OmezeniSvepravnostiType {
+        public const Syvafen.KZR.ISZR.OmezeniSvepravnostiType ano = Syvafen.KZR.ISZR.OmezeniSvepravnostiType.ano;
+        public const Syvafen.KZR.ISZR.OmezeniSvepravnostiType ne = Syvafen.KZR.ISZR.OmezeniSvepravnostiType.ne;
     }
 
     [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "8.0.0")]
     [System.SerializableAttribute()]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:rob:schemas:RobTypy:v1")]
-    public enum PohlaviType {
-        
-        muz,
-        
-        zena,
-        
-        neurceno,
+    public static class PohlaviType {
+        public const Syvafen.KZR.ISZR.PohlaviType muz = Syvafen.KZR.ISZR.PohlaviType.muz;
+        public const Syvafen.KZR.ISZR.PohlaviType zena = Syvafen.KZR.ISZR.PohlaviType.zena;
+        public const Syvafen.KZR.ISZR.PohlaviType neurceno = Syvafen.KZR.ISZR.PohlaviType.neurceno;
     }
 
     /// <remarks/>
@@ -1056,90 +1051,38 @@ namespace Syvafen.KZR.ISZR.RobCtiHromadneAifo2
     [System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.Tools.ServiceModel.Svcutil", "8.0.0")]
     [System.SerializableAttribute()]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:rob:schemas:RobTypy:v1")]
-    public enum RodinnyStavPartnerstviType {
-        
-        [System.Xml.Serialization.XmlEnumAttribute("SVOBODNY/SVOBODNA")]
-        SVOBODNYSVOBODNA,
-        
-        [System.Xml.Serialization.XmlEnumAttribute("ZENATY/VDANA")]
-        ZENATYVDANA,
-        
-        [System.Xml.Serialization.XmlEnumAttribute("ROZVEDENY/ROZVEDENA")]
-        ROZVEDENYROZVEDENA,
-        
-        [System.Xml.Serialization.XmlEnumAttribute("ZANIKLE MANZELSTVI")]
-        ZANIKLEMANZELSTVI,
-        
-        [System.Xml.Serialization.XmlEnumAttribute("VDOVEC/VDOVA")]
-        VDOVECVDOVA,
-        
-        [System.Xml.Serialization.XmlEnumAttribute("REGISTROVANE PARTNERSTVI")]
-        PARTNERSTVI,
-        
-        [System.Xml.Serialization.XmlEnumAttribute("ZANIKLE REGISTROVANE PARTNERSTVI ROZHODNUTIM")]
-        ZANIKLEPARTNERSTVIROZHODNUTIM,
-        
-        [System.Xml.Serialization.XmlEnumAttribute("ZANIKLE REGISTROVANE PARTNERSTVI")]
-        ZANIKLEPARTNERSTVI,
-        
-        [System.Xml.Serialization.XmlEnumAttribute("ZANIKLE REGISTROVANE PARTNERSTVI SMRTI")]
-        ZANIKLEPARTNERSTVISMRTI,
-        
-        [System.Xml.Serialization.XmlEnumAttribute("ODLOUCENY/ODLOUCENA")]
-        ODLOUCENYODLOUCENA,
-        
-        [System.Xml.Serialization.XmlEnumAttribute("PARTNERSTVI")]
-        B,
-        
-        [System.Xml.Serialization.XmlEnumAttribute("ZANIKLE PARTNERSTVI")]
-        C,
+    public static class RodinnyStavPartnerstviType {
+        public const Syvafen.KZR.ISZR.RodinnyStavPartnerstviType SVOBODNYSVOBODNA = Syvafen.KZR.ISZR.RodinnyStavPartnerstviType.SVOBODNYSVOBODNA;
+        public const Syvafen.KZR.ISZR.RodinnyStavPartnerstviType ZENATYVDANA = Syvafen.KZR.ISZR.RodinnyStavPartnerstviType.ZENATYVDANA;
+        public const Syvafen.KZR.ISZR.RodinnyStavPartnerstviType ROZVEDENYROZVEDENA = Syvafen.KZR.ISZR.RodinnyStavPartnerstviType.ROZVEDENYROZVEDENA;
+        public const Syvafen.KZR.ISZR.RodinnyStavPartnerstviType ZANIKLEMANZELSTVI = Syvafen.KZR.ISZR.RodinnyStavPartnerstviType.ZANIKLEMANZELSTVI;
+        public const Syvafen.KZR.ISZR.RodinnyStavPartnerstviType VDOVECVDOVA = Syvafen.KZR.ISZR.RodinnyStavPartnerstviType.VDOVECVDOVA;
+        public const Syvafen.KZR.ISZR.RodinnyStavPartnerstviType PARTNERSTVI = Syvafen.KZR.ISZR.RodinnyStavPartnerstviType.PARTNERSTVI;
+        public const Syvafen.KZR.ISZR.RodinnyStavPartnerstviType ZANIKLEPARTNERSTVIROZHODNUTIM = Syvafen.KZR.ISZR.RodinnyStavPartnerstviType.ZANIKLEPARTNERSTVIROZHODNUTIM;
+        public const Syvafen.KZR.ISZR.RodinnyStavPartnerstviType ZANIKLEPARTNERSTVI = Syvafen.KZR.ISZR.RodinnyStavPartnerstviType.ZANIKLEPARTNERSTVI;
+        public const Syvafen.KZR.ISZR.RodinnyStavPartnerstviType ZANIKLEPARTNERSTVISMRTI = Syvafen.KZR.ISZR.RodinnyStavPartnerstviType.ZANIKLEPARTNERSTVISMRTI;
+        public const Syvafen.KZR.ISZR.RodinnyStavPartnerstviType ODLOUCENYODLOUCENA = Syvafen.KZR.ISZR.RodinnyStavPartnerstviType.ODLOUCENYODLOUCENA;
+        public const Syvafen.KZR.ISZR.RodinnyStavPartnerstviType B = Syvafen.KZR.ISZR.RodinnyStavPartnerstviType.B;
+        public const Syvafen.KZR.ISZR.RodinnyStavPartnerstviType C = Syvafen.KZR.ISZR.RodinnyStavPartnerstviType.C;
     }
 
-    /// <remarks/>
-    [GeneratedCode("System.Xml", "4.0.30319.233")]
-    [Serializable()]
-    [XmlType(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
-    public enum StavType {
-        
-        /// <remarks/>
-        spravny,
-        
-        /// <remarks/>
-        nespravny,
-        
-        /// <remarks/>
-        nedefinovany,
-        
-        /// <remarks/>
-        nespravnyTvar,
-
-        // Names used by the KZR library (051) and its service (039); not written to XML.
-        [XmlIgnore] OK = spravny,
-        [XmlIgnore] A = spravny,
-        [XmlIgnore] Item = spravny,
-        [XmlIgnore] Item1 = nespravny,
-        [XmlIgnore] Item2 = nedefinovany,
-        [XmlIgnore] Item3 = nespravnyTvar,
-        [XmlIgnore] Error = nespravny,
-        [XmlIgnore] VDatech = nedefinovany,
-        [XmlIgnore] Nedostupny = nedefinovany,
-        [XmlIgnore] RefAgModul = nedefinovany,
+    /// <summary>The register's StavType is the shared one of the IDM library (Syvafen.IDM.ISZR.StavType); its values under this service's name.</summary>
+    public static class StavType {
+        public const Syvafen.IDM.ISZR.StavType spravny = Syvafen.IDM.ISZR.StavType.spravny;
+        public const Syvafen.IDM.ISZR.StavType nespravny = Syvafen.IDM.ISZR.StavType.nespravny;
+        public const Syvafen.IDM.ISZR.StavType nedefinovany = Syvafen.IDM.ISZR.StavType.nedefinovany;
+        public const Syvafen.IDM.ISZR.StavType nespravnyTvar = Syvafen.IDM.ISZR.StavType.nespravnyTvar;
     }
 
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.233")]
     [System.SerializableAttribute()]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:rob:schemas:RobTypy:v1")]
-    public enum TypDorucovaciAdresyType {
-        
-        adresaCrOdkaz,
-        
-        adresaCrOdkazProstrednik,
-        
-        adresaCrText,
-        
-        adresaSvet,
-        
-        adresaPostovniPrihradky,
+    public static class TypDorucovaciAdresyType {
+        public const Syvafen.KZR.ISZR.TypDorucovaciAdresyType adresaCrOdkaz = Syvafen.KZR.ISZR.TypDorucovaciAdresyType.adresaCrOdkaz;
+        public const Syvafen.KZR.ISZR.TypDorucovaciAdresyType adresaCrOdkazProstrednik = Syvafen.KZR.ISZR.TypDorucovaciAdresyType.adresaCrOdkazProstrednik;
+        public const Syvafen.KZR.ISZR.TypDorucovaciAdresyType adresaCrText = Syvafen.KZR.ISZR.TypDorucovaciAdresyType.adresaCrText;
+        public const Syvafen.KZR.ISZR.TypDorucovaciAdresyType adresaSvet = Syvafen.KZR.ISZR.TypDorucovaciAdresyType.adresaSvet;
+        public const Syvafen.KZR.ISZR.TypDorucovaciAdresyType adresaPostovniPrihradky = Syvafen.KZR.ISZR.TypDorucovaciAdresyType.adresaPostovniPrihradky;
     }
 
   /// <remarks/>
@@ -1404,5 +1347,38 @@ namespace Syvafen.KZR.ISZR.RobCtiHromadneAifo2
         public RodinnyStavPartnerstviStavType RodinnyStavPartnerstvi { get; set; }
         public RodnePrijmeniStavType RodnePrijmeni { get; set; }
         public TelefonStavType Telefon { get; set; }
+    }
+
+    public partial class DokladStavType
+    {
+        public string Cislo { get; set; }
+        public string Druh { get; set; }
+        public Syvafen.IDM.ISZR.StavType stav { get; set; }
+        public System.DateTime zmenaCas { get; set; }
+    }
+
+    public partial class ObcanstviStavType
+    {
+        public string Value { get; set; }
+        public Syvafen.IDM.ISZR.StavType stav { get; set; }
+        public System.DateTime zmenaCas { get; set; }
+    }
+
+    public partial class RobCtiHromadneAifoDataResponseTypeOsoba
+    {
+        public CertifikatStavType[] Certifikaty { get; set; }
+    }
+
+    public partial class CertifikatStavType
+    {
+        /// <summary>Serial number of the certificate.</summary>
+        public long Item { get; set; }
+    }
+
+    public partial class DokladStavType
+    {
+        public System.DateTime PlatnostDo { get; set; }
+        [System.Xml.Serialization.XmlIgnore]
+        public bool PlatnostDoSpecified { get; set; }
     }
 }

@@ -736,7 +736,9 @@ namespace Syvafen.KZR.ISZR.RobCtiPodleUdaju
         }
     }
 
-    public partial class VysledekType {
+    /// <summary>Result of the call: the OK code of VysledekKodType.</summary>
+    public static class VysledekType {
+        public const VysledekKodType OK = VysledekKodType.OK;
     }
 
   /// <remarks/>
@@ -1099,5 +1101,17 @@ namespace Syvafen.KZR.ISZR.RobCtiPodleUdaju
         public DateTime? DatumUmrti { get; set; }
         public string Jmeno { get; set; }
         public string Prijmeni { get; set; }
+    }
+
+    public partial class DokladType
+    {
+        public string Cislo { get; set; }
+        public string Druh { get; set; }
+    }
+
+    public partial class RobCtiPodleUdajuDataType
+    {
+        public string DatovaSchrankaId { get; set; }
+        public TypPorovnaniType typPorovnani { get; set; }
     }
 }

@@ -6256,7 +6256,9 @@ namespace Syvafen.KZR.ISZR.RobCtiPodleUdaju2
     public partial class RobCtiPodleUdaju2TypeZadost {
     }
 
-    public partial class VysledekType {
+    /// <summary>Result of the call: the OK code of VysledekKodType.</summary>
+    public static class VysledekType {
+        public const VysledekKodType OK = VysledekKodType.OK;
     }
 
     public partial class RobCtiPodleUdaju2Type
@@ -6292,5 +6294,19 @@ namespace Syvafen.KZR.ISZR.RobCtiPodleUdaju2
         public string Jmeno { get; set; }
         public string Prijmeni { get; set; }
         public string RodnePrijmeni { get; set; }
+    }
+
+    public partial class RobCtiPodleUdaju2DataType
+    {
+        public string DatovaSchrankaId { get; set; }
+        public object Item { get; set; }
+        public string VydavatelCertifikatu { get; set; }
+        public TypPorovnaniType typPorovnani { get; set; }
+    }
+
+    public partial class DokladType
+    {
+        public string Cislo { get; set; }
+        public string Druh { get; set; }
     }
 }

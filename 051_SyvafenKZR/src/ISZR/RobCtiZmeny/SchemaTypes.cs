@@ -893,4 +893,9 @@ namespace Syvafen.KZR.ISZR.RobCtiZmeny
     {
         public RobCtiZmenyDataType RobCtiZmenyData { get; set; }
     }
+
+    public partial class RobCtiZmenyDataType
+    {
+        public object Item { get; set; }
+    }
 }

@@ -1407,4 +1407,35 @@ namespace Syvafen.KZR.ISZR.RobCtiZmenyZaloz
         public RodnePrijmeniStavType RodnePrijmeni { get; set; }
         public TelefonStavType Telefon { get; set; }
     }
+
+    public partial class AdresaPobytuStavType
+    {
+        public bool adresaUradu { get; set; }
+    }
+
+    public partial class DokladStavType
+    {
+        public string Cislo { get; set; }
+        public string Druh { get; set; }
+        public Syvafen.IDM.ISZR.StavType stav { get; set; }
+        public System.DateTime zmenaCas { get; set; }
+    }
+
+    public partial class ObcanstviStavType
+    {
+        public string Value { get; set; }
+        public Syvafen.IDM.ISZR.StavType stav { get; set; }
+        public System.DateTime zmenaCas { get; set; }
+    }
+
+    public partial class RobCtiHromadneAifoDataResponseTypeOsoba
+    {
+        public CertifikatStavType[] Certifikaty { get; set; }
+    }
+
+    public partial class RobCtiZmenyZalozDataType
+    {
+        public System.DateTime CasDo { get; set; }
+        public object Item { get; set; }
+    }
 }

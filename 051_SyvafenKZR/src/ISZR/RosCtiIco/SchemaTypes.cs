@@ -893,4 +893,9 @@ namespace Syvafen.KZR.ISZR.RosCtiIco
     {
         public RosCtiIcoDataType RosCtiIcoData { get; set; }
     }
+
+    public partial class RosCtiIcoDataType
+    {
+        public int Ico { get; set; }
+    }
 }

@@ -338,4 +338,14 @@ namespace Syvafen.KZR.ISZR.RosCtiIco2
     {
         public RosCtiIco2DataType RosCtiIco2Data { get; set; }
     }
+
+    public partial class RosCtiIco2ResponseType
+    {
+        public Syvafen.IDM.ISZR.OdpovedInfoType OdpovedInfo { get; set; }
+    }
+
+    public partial class RosCtiIco2DataType
+    {
+        public int Ico { get; set; }
+    }
 }

@@ -917,4 +917,20 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju
     {
         public AdresaType AdresaSidla { get; set; }
     }
+
+    public partial class RosCtiPodleUdajuDataType
+    {
+        public int Ico { get; set; }
+        public int KodPravniFormy { get; set; }
+    }
+
+    public partial class OsobaAgendyFiltrType
+    {
+        public string NazevOsoby { get; set; }
+    }
+
+    public partial class AdresaType
+    {
+        public object Item { get; set; }
+    }
 }

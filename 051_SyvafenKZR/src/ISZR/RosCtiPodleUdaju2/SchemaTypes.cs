@@ -377,7 +377,7 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju2
     public partial class StatusTypeVysledekDetail
     {
 
-        private VysledekSubKodType vysledekSubKodField;
+        private Syvafen.IDM.ISZR.VysledekSubKodType vysledekSubKodField;
 
         private string vysledekPopisField;
 
@@ -386,7 +386,7 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju2
         private SystemType prijemceField;
 
         /// <remarks/>
-        public VysledekSubKodType VysledekSubKod
+        public Syvafen.IDM.ISZR.VysledekSubKodType VysledekSubKod
         {
             get
             {
@@ -948,5 +948,43 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju2
     public partial class OsobaAgendyFiltrType
     {
         public AdresaType AdresaSidla { get; set; }
+    }
+
+    public partial class RosCtiPodleUdaju2DataType
+    {
+        public int Ico { get; set; }
+        public int KodPravniFormy { get; set; }
+    }
+
+    public partial class OsobaAgendyFiltrType
+    {
+        public string NazevOsoby { get; set; }
+    }
+
+    public partial class RosCtiPodleUdaju2ResponseType
+    {
+        public OdpovedInfoType OdpovedInfo { get; set; }
+    }
+
+    public partial class AdresaType
+    {
+        public object Item { get; set; }
+    }
+
+    /// <summary>Answer info of this service: result code (the IDM one) and this service's details.</summary>
+    public partial class OdpovedInfoType
+    {
+        public System.DateTime CasOdpovedi { get; set; }
+        public StatusType Status { get; set; }
+        public string AgendaZadostId { get; set; }
+        public string IszrZadostId { get; set; }
+        public string RegOdpovedId { get; set; }
+    }
+
+    public partial class StatusType
+    {
+        public Syvafen.IDM.ISZR.VysledekKodType VysledekKod { get; set; }
+        [XmlElement("VysledekDetail")]
+        public StatusTypeVysledekDetail[] VysledekDetail { get; set; }
     }
 }

@@ -21,13 +21,13 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco
   [global::System.Diagnostics.DebuggerStepThroughAttribute()]
   [global::System.ComponentModel.DesignerCategoryAttribute("code")]
   [global::System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:rob:schemas:RobTypy:v1")]
-  public partial class AdresaPobytuStavType {
+  public partial class AdresaPobytuStavType : IAdresaPobytuStavType {
     
     /// <summary>
     /// stav and zmenaCas become XML attributes and are written only while their Specified flags are
     /// true. Value becomes the element's text and is always written, so an unset instance sends 0.
     /// </summary>
-    private StavType stavField;
+    private Syvafen.IDM.ISZR.StavType stavField;
     
     private bool stavFieldSpecified;
     
@@ -39,7 +39,7 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco
     
     /// <remarks/>
     [global::System.Xml.Serialization.XmlAttributeAttribute()]
-    public StavType stav {
+    public Syvafen.IDM.ISZR.StavType stav {
       get {
         return this.stavField;
       }
@@ -239,7 +239,12 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco
         }
     }
 
-    public partial class MistoNarozeniStavType {
+    public partial class MistoNarozeniStavType : IMistoNarozeniStavType {
+        [XmlAttribute] public Syvafen.IDM.ISZR.StavType stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
+        [XmlAttribute] public DateTime zmenaCas { get; set; }
+        [XmlIgnore] public bool zmenaCasSpecified { get; set; }
+        [XmlElement] public object Item { get; set; }
     }
 
     public partial class NazevAdresaType {
@@ -7175,7 +7180,7 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco
 
     public partial class FoTextemPobytType
     {
-        public AdresaPobytuType AdresaPobytu { get; set; }
+        public AdresaRosType AdresaPobytu { get; set; }
     }
 
     public partial class StatutarniOrganResponseType
@@ -7185,7 +7190,7 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco
 
     public partial class FyzickaOsobaResponseType
     {
-        public FoType Fo { get; set; }
+        public FoResponseType Fo { get; set; }
     }
 
     public partial class RosCtiSeznamIcoResponseType
@@ -7201,5 +7206,15 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco
         public RodinnyStavPartnerstviStavType RodinnyStavPartnerstvi { get; set; }
         public RodnePrijmeniStavType RodnePrijmeni { get; set; }
         public TelefonStavType Telefon { get; set; }
+    }
+
+    public partial class AdresaPobytuStavType
+    {
+        public bool adresaUradu { get; set; }
+    }
+
+    public partial class RobCtiHromadneAifoDataResponseTypeOsoba
+    {
+        public CertifikatStavType[] Certifikaty { get; set; }
     }
 }

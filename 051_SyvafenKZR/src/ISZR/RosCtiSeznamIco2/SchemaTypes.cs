@@ -6217,7 +6217,7 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco2
     public partial class StatusTypeVysledekDetail
     {
 
-        private VysledekSubKodType vysledekSubKodField;
+        private Syvafen.IDM.ISZR.VysledekSubKodType vysledekSubKodField;
 
         private string vysledekPopisField;
 
@@ -6226,7 +6226,7 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco2
         private SystemType prijemceField;
 
         /// <remarks/>
-        public VysledekSubKodType VysledekSubKod
+        public Syvafen.IDM.ISZR.VysledekSubKodType VysledekSubKod
         {
             get
             {
@@ -6445,5 +6445,32 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco2
         public RodinnyStavPartnerstviStavType RodinnyStavPartnerstvi { get; set; }
         public RodnePrijmeniStavType RodnePrijmeni { get; set; }
         public TelefonStavType Telefon { get; set; }
+    }
+
+    public partial class RobCtiHromadneAifoDataResponseTypeOsoba
+    {
+        public CertifikatStavType[] Certifikaty { get; set; }
+    }
+
+    public partial class RosCtiSeznamIco2ResponseType
+    {
+        public OdpovedInfoType OdpovedInfo { get; set; }
+    }
+
+    /// <summary>Answer info of this service: result code (the IDM one) and this service's details.</summary>
+    public partial class OdpovedInfoType
+    {
+        public System.DateTime CasOdpovedi { get; set; }
+        public StatusType Status { get; set; }
+        public string AgendaZadostId { get; set; }
+        public string IszrZadostId { get; set; }
+        public string RegOdpovedId { get; set; }
+    }
+
+    public partial class StatusType
+    {
+        public Syvafen.IDM.ISZR.VysledekKodType VysledekKod { get; set; }
+        [XmlElement("VysledekDetail")]
+        public StatusTypeVysledekDetail[] VysledekDetail { get; set; }
     }
 }

@@ -477,6 +477,8 @@ namespace Syvafen.KZR.ISZR.RosCtiZmeny
     [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni:v1")]
     public enum ItemsChoiceType
     {
+        IdZmeny,
+        CasZmenyOd,
         KodOvm,
         KodAgendy,
         DatumPlatnostiAgendyOd,
@@ -737,5 +739,15 @@ namespace Syvafen.KZR.ISZR.RosCtiZmeny
     {
         public object[] Items { get; set; }
         public ItemsChoiceType[] ItemsElementName { get; set; }
+    }
+
+    public enum TypZmenyType
+    {
+        V,
+    }
+
+    public partial class RosCtiZmenyDataType
+    {
+        public TypZmenyType TypZmeny { get; set; }
     }
 }

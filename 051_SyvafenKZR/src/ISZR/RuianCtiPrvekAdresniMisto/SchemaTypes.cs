@@ -1444,7 +1444,11 @@ namespace Syvafen.KZR.ISZR.RuianCtiPrvekAdresniMisto
     }
 
     public partial class IszrRuianCtiPrvekAdresniMistoCompletedEventArgs : System.ComponentModel.AsyncCompletedEventArgs {
-        internal IszrRuianCtiPrvekAdresniMistoCompletedEventArgs() : base(null, false, null) { }
+        private object[] results;
+
+        internal IszrRuianCtiPrvekAdresniMistoCompletedEventArgs(object[] results, System.Exception exception, bool cancelled, object userState) : base(exception, cancelled, userState) {
+            this.results = results;
+        }
     }
 
   /// <remarks/>
@@ -5491,5 +5495,11 @@ namespace Syvafen.KZR.ISZR.RuianCtiPrvekAdresniMisto
     public partial class RuianCtiPrvekAdresniMistoResponseType
     {
         public OdpovedInfoType OdpovedInfo { get; set; }
+    }
+
+    public partial class UlicePolozkyBaseType
+    {
+        public bool VsechnyInformace { get; set; }
+        public bool VsechnyInformaceSpecified { get; set; }
     }
 }

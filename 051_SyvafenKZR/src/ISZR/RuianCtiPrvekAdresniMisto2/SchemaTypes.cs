@@ -1466,7 +1466,11 @@ namespace Syvafen.KZR.ISZR.RuianCtiPrvekAdresniMisto2
     }
 
     public partial class IszrRuianCtiPrvekAdresniMisto2CompletedEventArgs : System.ComponentModel.AsyncCompletedEventArgs {
-        internal IszrRuianCtiPrvekAdresniMisto2CompletedEventArgs() : base(null, false, null) { }
+        private object[] results;
+
+        internal IszrRuianCtiPrvekAdresniMisto2CompletedEventArgs(object[] results, System.Exception exception, bool cancelled, object userState) : base(exception, cancelled, userState) {
+            this.results = results;
+        }
     }
 
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
@@ -5668,5 +5672,11 @@ namespace Syvafen.KZR.ISZR.RuianCtiPrvekAdresniMisto2
     public partial class RuianCtiPrvekAdresniMisto2ResponseType
     {
         public OdpovedInfoType OdpovedInfo { get; set; }
+    }
+
+    public partial class UlicePolozkyBaseType
+    {
+        public bool VsechnyInformace { get; set; }
+        public bool VsechnyInformaceSpecified { get; set; }
     }
 }

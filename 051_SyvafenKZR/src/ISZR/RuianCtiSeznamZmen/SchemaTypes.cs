@@ -668,4 +668,14 @@ namespace Syvafen.KZR.ISZR.RuianCtiSeznamZmen
     {
         public CtiSeznamZmenVerzeType Zacatek { get; set; }
     }
+
+    public partial class CtiSeznamZmenVerzeType
+    {
+        public object Item { get; set; }
+    }
+
+    public partial class CtiSeznamZmenDotazType
+    {
+        public ZmenaAtributuType[] OmezeniNaZmenuAtributu { get; set; }
+    }
 }

@@ -700,4 +700,9 @@ namespace Syvafen.KZR.ISZR.RuianSouboryZmen
     {
         public TypVymennehoFormatuType TypVymennehoFormatu { get; set; }
     }
+
+    public partial class SouboryZmenDotazType
+    {
+        public System.DateTime DatumOd { get; set; }
+    }
 }

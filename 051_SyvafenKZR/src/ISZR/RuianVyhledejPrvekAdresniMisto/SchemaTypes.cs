@@ -2125,7 +2125,11 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     }
 
     public partial class IszrRuianVyhledejPrvekAdresniMistoCompletedEventArgs : System.ComponentModel.AsyncCompletedEventArgs {
-        internal IszrRuianVyhledejPrvekAdresniMistoCompletedEventArgs() : base(null, false, null) { }
+        private object[] results;
+
+        internal IszrRuianVyhledejPrvekAdresniMistoCompletedEventArgs(object[] results, System.Exception exception, bool cancelled, object userState) : base(exception, cancelled, userState) {
+            this.results = results;
+        }
     }
 
     [Serializable()]
@@ -2158,5 +2162,11 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     public partial class RuianVyhledejPrvekAdresniMistoResponseType
     {
         public OdpovedInfoType OdpovedInfo { get; set; }
+    }
+
+    public partial class UlicePolozkyBaseType
+    {
+        public bool VsechnyInformace { get; set; }
+        public bool VsechnyInformaceSpecified { get; set; }
     }
 }

@@ -1536,7 +1536,11 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto2
     }
 
     public partial class IszrRuianVyhledejPrvekAdresniMisto2CompletedEventArgs : System.ComponentModel.AsyncCompletedEventArgs {
-        internal IszrRuianVyhledejPrvekAdresniMisto2CompletedEventArgs() : base(null, false, null) { }
+        private object[] results;
+
+        internal IszrRuianVyhledejPrvekAdresniMisto2CompletedEventArgs(object[] results, System.Exception exception, bool cancelled, object userState) : base(exception, cancelled, userState) {
+            this.results = results;
+        }
     }
 
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
@@ -5430,5 +5434,11 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto2
     public partial class RuianVyhledejPrvekAdresniMisto2ResponseType
     {
         public OdpovedInfoType OdpovedInfo { get; set; }
+    }
+
+    public partial class UlicePolozkyBaseType
+    {
+        public bool VsechnyInformace { get; set; }
+        public bool VsechnyInformaceSpecified { get; set; }
     }
 }

@@ -1,0 +1,66 @@
+using System;
+using System.IO;
+using System.Text;
+using Syvafen.IDM.Business;
+using Syvafen.KZR.ISZR;
+using Syvafen.Stubs.Iszr;
+using Xunit;
+using Rob = Syvafen.KZR.ISZR.RobCtiAifo;
+
+namespace Syvafen.KZR.Tests
+{
+    public class RobCtiAifoTests
+    {
+        private static Rob.RobCtiAifoType Zadost(byte[] aifo)
+        {
+            return new Rob.RobCtiAifoType
+            {
+                ZadostInfo = new Rob.ZadostInfoType { AgendaZadostId = "5b1e" },
+                MapaAifo = new Rob.MapaAifoType { Items = new[] { new Rob.PrevodAifoType { LokalniAifo = new Rob.LokalniAifoType { Value = 2 }, GlobalniAifo = aifo } } },
+                Zadost = new Rob.RobCtiAifoTypeZadost { RobCtiAifoData = new Rob.RobCtiAifoDataType { Aifo = new Rob.LokalniAifoType { Value = 2 } } }
+            };
+        }
+
+        [Fact]
+        public void PersonIsReadByAifoAndAGatewayErrorIsDescribedForTheLog()
+        {
+            string dir = Path.Combine(Path.GetTempPath(), "rob-" + Guid.NewGuid().ToString("N"));
+            Directory.CreateDirectory(dir);
+            File.WriteAllText(Path.Combine(dir, "osoby.txt"), "AQIDBAUGBwgJCgsMDQ4PEA==;Jan;Novák\n");
+            int port = 20000 + new Random().Next(1000);
+            using (IszrStub stub = new IszrStub("http://127.0.0.1:" + port + "/", Path.Combine(dir, "rozhrani.txt")))
+            {
+                stub.Start();
+                Rob.IszrRobCtiAifoService service = new Rob.IszrRobCtiAifoService { Url = "http://127.0.0.1:" + port + "/E276" };
+
+                Rob.RobCtiAifoResponseType nalezena = service.IszrRobCtiAifo(Zadost(Convert.FromBase64String("AQIDBAUGBwgJCgsMDQ4PEA==")));
+                Assert.Equal("5b1e", nalezena.OdpovedInfo.AgendaZadostId);
+                StringBuilder bezChyby = null;
+                ZpracovaniStatus.ZpracujOdpovedInfo(nalezena.OdpovedInfo, ref bezChyby);
+                Assert.Equal("", bezChyby.ToString());
+
+                Rob.RobCtiAifoResponseType chyba = service.IszrRobCtiAifo(Zadost(new byte[] { 9, 9 }));
+                Assert.Equal(Rob.VysledekKodType.CHYBA, chyba.OdpovedInfo.Status.VysledekKod);
+                StringBuilder popis = null;
+                ZpracovaniStatus.ZpracujOdpovedInfo(chyba.OdpovedInfo, ref popis);
+                Assert.Contains("Původce zprávy: ROB", popis.ToString());
+                Assert.Contains("AIFONEEXISTUJE - AIFO 2 v registru není.", popis.ToString());
+            }
+        }
+    }
+
+    public class RosCtiIcoTests
+    {
+        [Fact]
+        public void CompanyByIcoNeedsASignedInAisAndAnIco()
+        {
+            PrihlasovaciToken neprihlaseny = new PrihlasovaciToken(11);
+            AutorizacniToken autorizace = new AutorizacniToken(enRegistr.ROS, "A121", "CR1", "kontrola") { StavAutorizace = enStavAutorizace.OK };
+            InvalidOperationException odmitnuto = Assert.Throws<InvalidOperationException>(() => ZpracovaniRosCtiIco.PosliZadost(neprihlaseny, autorizace, 25596641));
+            Assert.Contains("není úspěšně přihlášen", odmitnuto.Message);
+
+            PrihlasovaciToken prihlaseny = new PrihlasovaciToken(11) { StavAutentizace = enStavAutentizace.UspesnePrihlaseni };
+            Assert.Throws<ArgumentNullException>(() => ZpracovaniRosCtiIco.PosliZadost(prihlaseny, autorizace, 0));
+        }
+    }
+}
