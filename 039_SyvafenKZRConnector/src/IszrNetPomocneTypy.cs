@@ -1,5 +1,5 @@
 using Syvafen.IDM.Business;
-using Syvafen.IDM.Business.Enums;
+using Syvafen.IDM.Business;
 using Syvafen.KZR.Business;
 using Syvafen.KZR.Connector.Business;
 

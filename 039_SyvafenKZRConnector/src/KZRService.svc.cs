@@ -2,7 +2,7 @@ using System;
 using Syvafen.Core;
 using Syvafen.IDM.Business;
 using Syvafen.KZR.Connector.Business;
-using Syvafen.KZR.Connector.Service;
+using static Syvafen.KZR.Connector.Service;
 using Syvafen.IDM.Connector;
 
 namespace Syvafen.KZR.Connector

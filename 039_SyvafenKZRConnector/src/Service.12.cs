@@ -52,12 +52,12 @@ namespace Syvafen.KZR.Connector
 
             // Authorization is only requested for a filter that passed validation, so a bad filter
             // never gets as far as an authorization token.
-            if (seznamOsob.Status.Stav == enStav.Ok)
+            if (seznamOsob.Status.Stav == enStav.OK)
             {
                 AutorizacniToken token;
                 seznamOsob.Status = AutorizaceOpravneniVytvoreniStatusu(agenda, cinnost, duvodUcel, kodAplikace, enRegistr.ROB, jePozadovanOnlinePristup, out token, prihlasovaciToken);
 
-                if (seznamOsob.Status.Stav == enStav.Ok)
+                if (seznamOsob.Status.Stav == enStav.OK)
                 {
                     List<int> adresy = new List<int>();
 
@@ -79,7 +79,7 @@ namespace Syvafen.KZR.Connector
                         else { adresy = seznam.SeznamIdAdresniMista; }
                     }
 
-                    if (seznamOsob.Status.Stav == enStav.Ok)
+                    if (seznamOsob.Status.Stav == enStav.OK)
                     {
                         StringBuilder detail = null;
 
@@ -161,7 +161,7 @@ namespace Syvafen.KZR.Connector
                             // Offline search runs over the local copy of the register, restricted
                             // to the found address places. An empty list means no address
                             // restriction.
-                            List<RobOsoba> osoby = Common.VytvorSeznamOsobRob(robNETOsobaFiltr, prihlasovaciToken.KodAis, agenda, adresy);
+                            List<RobOsoba> osoby = KZR.Business.Common.VytvorSeznamOsobRob(robNETOsobaFiltr, prihlasovaciToken.KodAis, agenda, adresy);
 
                             if (osoby.Count > 0)
                             {
@@ -276,9 +276,9 @@ namespace Syvafen.KZR.Connector
 
             // This status check runs right after validation, so a rejected or unauthorized request
             // returns here without any address search or register access.
-            if (seznamOsob.Status.Stav == enStav.Ok)
+            if (seznamOsob.Status.Stav == enStav.OK)
             {
-                if (seznamOsob.Status.Stav == enStav.Ok)
+                if (seznamOsob.Status.Stav == enStav.OK)
                 {
                     List<int> adresy = new List<int>();
 
@@ -308,7 +308,7 @@ namespace Syvafen.KZR.Connector
                         }
                     }
 
-                    if (seznamOsob.Status.Stav == enStav.Ok)
+                    if (seznamOsob.Status.Stav == enStav.OK)
                     {
                         StringBuilder detail = null;
 
@@ -376,7 +376,7 @@ namespace Syvafen.KZR.Connector
                         else
                         {
                             // The offline search also receives the reduced filter.
-                            List<RobOsoba> osoby = Common.VytvorSeznamOsobRob(robNETOsobaFiltr, prihlasovaciToken.KodAis, agenda, adresy);
+                            List<RobOsoba> osoby = KZR.Business.Common.VytvorSeznamOsobRob(robNETOsobaFiltr, prihlasovaciToken.KodAis, agenda, adresy);
 
                             if (osoby.Count > 0)
                             {
@@ -444,13 +444,13 @@ namespace Syvafen.KZR.Connector
                 seznamOsob.Status.PopisStavu = "Filtr osoby nesmí být null.";
             }
 
-            if (seznamOsob.Status.Stav == enStav.Ok)
+            if (seznamOsob.Status.Stav == enStav.OK)
             {
 
                 AutorizacniToken token;
                 seznamOsob.Status = AutorizaceOpravneniVytvoreniStatusu(agenda, cinnost, duvodUcel, kodAplikace, enRegistr.ROB, jePozadovanOnlinePristup, out token, prihlasovaciToken);
 
-                if (seznamOsob.Status.Stav == enStav.Ok)
+                if (seznamOsob.Status.Stav == enStav.OK)
                 {
                     StringBuilder detail = null;
 
@@ -497,7 +497,7 @@ namespace Syvafen.KZR.Connector
                         List<int> kody = new List<int>();
                         kody.Add(adresniMistoKod);
 
-                        List<RobOsoba> osoby = Common.VytvorSeznamOsobRob(robNETOsobaFiltr, prihlasovaciToken.KodAis, agenda, kody);
+                        List<RobOsoba> osoby = KZR.Business.Common.VytvorSeznamOsobRob(robNETOsobaFiltr, prihlasovaciToken.KodAis, agenda, kody);
 
                         if (osoby.Count > 0)
                         {

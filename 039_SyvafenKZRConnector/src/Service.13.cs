@@ -15,6 +15,7 @@ using Syvafen.KZR.ISZR.RobNetZmenaSeznam;
 using Syvafen.KZR.ISZR.RosDejAgendaZadost;
 using Syvafen.Core.Data;
 using System.Data.OleDb;
+using RobHistorickeAifoSeznam = Syvafen.KZR.Connector.Business.RobHistorickeAifoSeznam;
 
 namespace Syvafen.KZR.Connector
 {
@@ -151,7 +152,7 @@ namespace Syvafen.KZR.Connector
                     // The local lookup takes a list of address codes. Here it always holds just
                     // the single code passed in.
                     adrMistaDat.Add(adresniMistoKod);
-                    List<RobOsoba> osoby = Common.VytvorSeznamOsobRob(robNETOsobaFiltr, prihlasovaciToken.KodAis, agenda, adrMistaDat);
+                    List<RobOsoba> osoby = KZR.Business.Common.VytvorSeznamOsobRob(robNETOsobaFiltr, prihlasovaciToken.KodAis, agenda, adrMistaDat);
                     // An empty result is reported as a data error rather than as OK with an empty
                     // list.
                     if (osoby.Count > 0)

@@ -3,10 +3,10 @@ using System.Collections.Generic;
 using System.Linq;
 using System.ServiceModel;
 using System.Text;
-using Syvafen.Exceptions;
+using Syvafen.Core.Exceptions;
 using Syvafen.IDM.Business;
 using Syvafen.KZR.Connector.Business;
-using Syvafen.KZR.Common;
+using Syvafen.KZR.Business;
 using Syvafen.KZR.Connector.KomponentaOvereniVerzeADMS3Agenda;
 using Service_Services_ISZR = Syvafen.KZR.ISZR;
 
@@ -62,13 +62,13 @@ namespace Syvafen.KZR.Connector
                 rosNetOsobaSeznam.Status.Stav = enStav.ChybaData;
                 rosNetOsobaSeznam.Status.PopisStavu = "Filtr osoby nesmí být null";
             }
-            if (rosNetOsobaSeznam.Status.Stav == enStav.Vse_v_poradku)
+            if (rosNetOsobaSeznam.Status.Stav == enStav.OK)
             {
                 AutorizacniToken autorizacniToken = null;
                 // Authorization runs only after the filter is valid. It replaces the whole status
                 // and yields the token that the register query and the access log both need.
                 rosNetOsobaSeznam.Status = AutorizaceOpravneniVytvoreniStatusu(agenda, cinnost, duvodUcel, kodAplikace, enRegistr.ROS, jePozadovanOnlinePristup, out autorizacniToken, prihlasovaciToken);
-                if (rosNetOsobaSeznam.Status.Stav == enStav.Vse_v_poradku)
+                if (rosNetOsobaSeznam.Status.Stav == enStav.OK)
                 {
                     List<int> RuianAdresniMistoIDList = new();
                     // An address filter is applied only when a municipality is set. Any other
@@ -95,7 +95,7 @@ namespace Syvafen.KZR.Connector
                             RuianAdresniMistoIDList = ruianNetAdresaSeznam.SeznamIdAdresniMista;
                         }
                     }
-                    if (rosNetOsobaSeznam.Status.Stav == enStav.Vse_v_poradku)
+                    if (rosNetOsobaSeznam.Status.Stav == enStav.OK)
                     {
                         // This stays null until the first person is mapped. It then holds the
                         // access-log text, and a non-null value later means at least one record
@@ -360,11 +360,11 @@ namespace Syvafen.KZR.Connector
                 rosNetOsobaSeznam.Status.Stav = enStav.ChybaData;
                 rosNetOsobaSeznam.Status.PopisStavu = "Filtr osoby nesmí být null";
             }
-            if (rosNetOsobaSeznam.Status.Stav == enStav.Vse_v_poradku)
+            if (rosNetOsobaSeznam.Status.Stav == enStav.OK)
             {
                 AutorizacniToken autorizacniToken = null;
                 rosNetOsobaSeznam.Status = AutorizaceOpravneniVytvoreniStatusu(agenda, cinnost, duvodUcel, kodAplikace, enRegistr.ROS, jePozadovanOnlinePristup, out autorizacniToken, prihlasovaciToken);
-                if (rosNetOsobaSeznam.Status.Stav == enStav.Vse_v_poradku)
+                if (rosNetOsobaSeznam.Status.Stav == enStav.OK)
                 {
                     List<int> RuianAdresniMistoIDList = new();
                     // Here an empty Obec also disables the address filter, not just null.
@@ -395,7 +395,7 @@ namespace Syvafen.KZR.Connector
                             RuianAdresniMistoIDList = ruianNetAdresaSeznam.SeznamIdAdresniMista;
                         }
                     }
-                    if (rosNetOsobaSeznam.Status.Stav == enStav.Vse_v_poradku)
+                    if (rosNetOsobaSeznam.Status.Stav == enStav.OK)
                     {
                         StringBuilder stringBuilderinfoEvidenceStav = null;
                         // ONLINE PŘÍSTUP

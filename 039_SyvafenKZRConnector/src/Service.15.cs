@@ -198,7 +198,7 @@ namespace Syvafen.KZR.Connector {
                         seznamKodu.Add(adresniMistoKod);
 
                         //zpracování seznamu osob
-                        List<RosOsoba> seznamOsob = Common.VytvorSeznamOsobRos(rosNETOsobaFiltr, prihlasovaciToken.KodAis, agenda, seznamKodu);
+                        List<RosOsoba> seznamOsob = KZR.Business.Common.VytvorSeznamOsobRos(rosNETOsobaFiltr, prihlasovaciToken.KodAis, agenda, seznamKodu);
                         if (seznamOsob.Count > 0)
                         {
                             foreach (RosOsoba rosNETOsobaItem in seznamOsob)
@@ -383,7 +383,7 @@ namespace Syvafen.KZR.Connector {
                         ObecKod = obecKod
                     };
 
-                    List<RnAdresniMisto> adresaDBs = Common.VytvorSeznamAdresnichMist(filtr);
+                    List<RnAdresniMisto> adresaDBs = KZR.Business.Common.VytvorSeznamAdresnichMist(filtr);
 
                     foreach (RnAdresniMisto adresaDB in adresaDBs)
                     {
@@ -742,7 +742,7 @@ namespace Syvafen.KZR.Connector {
                     {
                         // The local search uses the caller's filter unchanged. All fields, not
                         // only Obec, may narrow the result, and an empty result still returns OK.
-                        List<RnAdresniMisto> adresaDBs = Common.VytvorSeznamAdresnichMist(ruianNetAdresaFiltr);
+                        List<RnAdresniMisto> adresaDBs = KZR.Business.Common.VytvorSeznamAdresnichMist(ruianNetAdresaFiltr);
                         foreach (RnAdresniMisto adresaDB in adresaDBs)
                         {
                             vrat.SeznamAdres.Add(naplneniAtributuRuianNetAdresaVyhledejPrvek(adresaDB));

@@ -408,7 +408,7 @@ namespace Syvafen.KZR.Connector
         /// <param name="status">Aktuální (poslední) stav služby</param>
         /// <param name="prihlasovaciToken">Aktuální přihlašovací token.</param>
         /// <returns>Id uknihované mapy.</returns>
-        internal static Syvafen.KZR.Connector.Business.IszrString UlozMapaAifo(Guid aifo, int aisCil, string agendaCil, Syvafen.IDM.Business.AutorizacniToken autorizacniToken, Syvafen.KZR.Status status, Syvafen.IDM.Business.PrihlasovaciToken prihlasovaciToken)
+        internal static Syvafen.KZR.Connector.Business.IszrString UlozMapaAifo(Guid aifo, int aisCil, string agendaCil, Syvafen.IDM.Business.AutorizacniToken autorizacniToken, Syvafen.KZR.Connector.Status status, Syvafen.IDM.Business.PrihlasovaciToken prihlasovaciToken)
         {
             Syvafen.KZR.Connector.Business.IszrString vystup = new Syvafen.KZR.Connector.Business.IszrString();
             // The incoming status becomes the result status. If it is not OK, the register is

@@ -7,6 +7,7 @@ using Syvafen.IDM.ISZR;
 using Syvafen.KZR.Business;
 using Syvafen.KZR.Connector.Business;
 using Syvafen.KZR.ISZR.RobCtiAifo;
+using StavType = Syvafen.IDM.ISZR.StavType;
 
 namespace Syvafen.KZR.Connector
 {

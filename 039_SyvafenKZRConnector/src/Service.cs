@@ -297,7 +297,7 @@ namespace Syvafen.KZR.Connector
         /// a jako status.PopisStavu jsou naznačeny konkrétní problémy ve vstupních parametrech
         /// </summary>
         private static void kontrolaVstupnichParametru(Status status, string agenda, string cinnost,
-                                                               string duvodUcel, string kodAplikace, bool kontrolovatkodAplikace)
+                                                               string duvodUcel, string kodAplikace, bool kontrolovatkodAplikace = false)
         {
             if (string.IsNullOrWhiteSpace(agenda))
             {

@@ -2,7 +2,7 @@ namespace Syvafen.KZR.Connector.Business
 {
    using System.Runtime.Serialization;
 
-   using Syvafen.Core.Common;
+   using Syvafen.Core;
 
    /// <summary>
    /// Address record sent to the front end. Every field is a string, so codes and names keep the

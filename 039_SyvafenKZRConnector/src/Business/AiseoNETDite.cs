@@ -3,7 +3,7 @@ namespace Syvafen.KZR.Connector.Business
    using System;
    using System.Runtime.Serialization;
 
-   using Syvafen.Core.Common;
+   using Syvafen.Core;
 
    /// <summary>
    /// Child record of a person. DatumNarozeni is a non-nullable DateTime, so a missing date reads

@@ -2,7 +2,7 @@ namespace Syvafen.KZR.Connector.Business
 {
    using System.Runtime.Serialization;
 
-   using Syvafen.Core.Common;
+   using Syvafen.Core;
 
    /// <summary>
    /// Delivery address. It can hold a text form in DorucovaciAdresa, a structured RUIAN form in

@@ -2,7 +2,7 @@ namespace Syvafen.KZR.Connector.Business
 {
    using System.Runtime.Serialization;
 
-   using Syvafen.Core.Common;
+   using Syvafen.Core;
 
    /// <summary>
    /// Guardian record. RCICO is a single string field for either identifier kind named in it.

@@ -2,7 +2,7 @@ namespace Syvafen.KZR.Connector.Business
 {
    using System.Runtime.Serialization;
 
-   using Syvafen.Core.Common;
+   using Syvafen.Core;
 
    /// <summary>
    /// The current partner or spouse. JeManzelstvi tells marriage from partnership, since both share

@@ -3,7 +3,7 @@ namespace Syvafen.KZR.Connector.Business
    using System;
    using System.Runtime.Serialization;
 
-   using Syvafen.Core.Common;
+   using Syvafen.Core;
 
    /// <summary>
    /// A related person, such as a parent or partner. A missing birth date reads as

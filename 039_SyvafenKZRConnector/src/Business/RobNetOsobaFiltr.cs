@@ -1,6 +1,6 @@
 using System.ServiceModel;
 using Syvafen.IDM.Business;
-using Syvafen.IDM.Business.Enums;
+using Syvafen.IDM.Business;
 using Syvafen.KZR.Business;
 
 namespace Syvafen.KZR.Connector.Business

@@ -1,6 +1,6 @@
 using            System;
 using Syvafen.IDM.Business;
-using Syvafen.IDM.Business.Enums;
+using Syvafen.IDM.Business;
 using System.Runtime.Serialization;
 
 namespace Syvafen.KZR.Connector.Business
