@@ -20,7 +20,13 @@ namespace Syvafen.Core
 		Data = Information,
 		Default = Information,
 		DEBUG = Information,
-		Trace = Information
+		Trace = Information,
+		// Names the IDM client (007) uses.
+		Info = Information,
+		kInfo = Information,
+		Informational = Information,
+		System = Information,
+		Action = Information
 	}
 }
 
@@ -52,11 +58,7 @@ namespace Syvafen.Core.Data
 		MSSQL = 1,
 		MySQL = 2,
 		Oracle = 3,
-		ORACLE = Oracle,
-		// Names the configuration editor (008) uses.
-		MSSQLServer = MSSQL,
-		OLEDB = MSSQL,
-		OleDbOracle = Oracle
+		ORACLE = Oracle
 	}
 
 	public enum enStavPrihlaseni : short
@@ -136,6 +138,10 @@ namespace Syvafen.Core.Data
 		tIdm_OPRAVNENI = Opravneni,
 		IDM_Uzivatel = Uzivatel,
 		IDM_INTERNI_ROLE = InterniRole,
+		// Names the IDM client (007) uses.
+		AREAL = Areal,
+		PovereniPusobnost = PovereniPusobnosti,
+		eUvazekZamestnance = Uvazek,
 		#region Fenixy
 		/// <summary>
 		/// This block starts at 201, leaving a gap after Certifikat (21) for further values.
@@ -153,7 +159,13 @@ namespace Syvafen.Core.Data
 		UsrAplikace = Fenix2Aplikace,
 		IdmAdminAplikaceUzivatelPridanOk = Fenix2Aplikace,
 		IdmAdminAplikaceSkupinaPridanaOk = Fenix2Aplikace,
-		IDM_INTERNI_APLIKACE = Fenix2AplikaceInterni
+		IDM_INTERNI_APLIKACE = Fenix2AplikaceInterni,
+		// Names the IDM client (007) uses.
+		AplikaceFenixu = Fenix2Aplikace,
+		FEN2 = Fenix2AplikaceInterni,
+		Fenix2Fenix = Fenix2Fenixy,
+		FenixIIUzivatel = Fenix2Uzivatel,
+		FenixII_Skupina = Fenix2Skupina
 		#endregion
 	}
 
@@ -173,7 +185,10 @@ namespace Syvafen.Core.Data
 		/// <summary>
 		/// Odebrat oprávnění
 		/// </summary>
-		Odeprit = 0
+		Odeprit = 0,
+		// Names the IDM client (007) uses.
+		povolit = Umoznit,
+		zarazit = Odeprit
 	}
 	#endregion
 
@@ -248,6 +263,15 @@ namespace Syvafen.Core.License
 		/// <summary>
 		/// Nadstavba modulu IDM - IDM process manager.
 		/// </summary>
-		IDM = 2
+		IDM = 2,
+		// Parts of the IDM and KZR modules the IDM client (007) asks for: each is licensed with its module.
+		IDMKoncoveAplikace = IDM,
+		IDMInterniRole = IDM,
+		IDMObecne = IDM,
+		KZR_Připojení = KZR,
+		KZR_Použití = KZR,
+		// Versions of the user database the client is sold for: licensed by no record feature yet.
+		IDMFenixI = 3,
+		IDMFenixII = 4
 	}
 }

@@ -241,7 +241,7 @@ namespace Syvafen.Core
         /// <summary>
         /// Logování výjimek do trace logu.
         /// </summary>
-        public void TraceException(Exception ex, string source, enTraceLineType type)
+        public void TraceException(Exception ex, string source, enTraceLineType type = enTraceLineType.Error)
         {
             WriteTraceToFile(BuildTraceLine(type, ex.ToString(), source));
         }

@@ -13,7 +13,7 @@ using Syvafen.IDM.Data;
 using Syvafen.IDM.Client.Business;
 using Syvafen.Fenix.SpolecneKlient;
 using Syvafen.Fenix.SpolecneKlient.Starter;
-using Syvafen.Fenix.SpolecneKlient.SpojeniDb;
+using static Syvafen.Fenix.SpolecneKlient.SpojeniDb;
 using System.Collections.ObjectModel;
 using Syvafen.KZR.Business;
 using Syvafen.KZR.Data;
@@ -62,7 +62,7 @@ namespace Syvafen.IDM.Client
             {
                 String t = cfg.GetConnectStringFile2DB();
                 if (cfg.TypDatabaze == enDatabaze.MSSQL)
-                    ConnectionKeeper.SetConnStringIfEmpty(t, ESupportedProviders.MicrosoftSQL);
+                    ConnectionKeeper.SetConnStringIfEmpty(t, ESupportedProviders.MSSQL_OLEDB);
                 if (cfg.TypDatabaze == enDatabaze.Oracle)
                     ConnectionKeeper.SetConnStringIfEmpty(t, ESupportedProviders.Oracle);
             }

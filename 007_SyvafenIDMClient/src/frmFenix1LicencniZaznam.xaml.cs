@@ -62,12 +62,12 @@ namespace Syvafen.IDM.Client
                 // unset, which the check below reports.
                 if (sql.TypDatabaze == Syvafen.Core.Data.enDatabaze.MSSQL)
                 {
-                    Syvafen.Fenix.SpolecneKlient.ConnectionKeeper.SetConnStringIfEmpty(conn, Syvafen.Fenix.SpolecneKlient.SpojeniDb.ESupportedProviders.SqlCommandEx);
+                    Syvafen.Fenix.SpolecneKlient.ConnectionKeeper.SetConnStringIfEmpty(conn, Syvafen.Fenix.SpolecneKlient.SpojeniDb.ESupportedProviders.MSSQL_OLEDB);
                 }
 
                 if (sql.TypDatabaze == Syvafen.Core.Data.enDatabaze.Oracle)
                 {
-                    Syvafen.Fenix.SpolecneKlient.ConnectionKeeper.SetConnStringIfEmpty(conn, Syvafen.Fenix.SpolecneKlient.SpojeniDb.ESupportedProviders.OracleCommandEx);
+                    Syvafen.Fenix.SpolecneKlient.ConnectionKeeper.SetConnStringIfEmpty(conn, Syvafen.Fenix.SpolecneKlient.SpojeniDb.ESupportedProviders.Oracle_Ora_OLEDB);
                 }
             }
             else

@@ -23,7 +23,7 @@ namespace Syvafen.IDM.Client
         /// passed on to FillListBox for both lists.
         /// </summary>
         public frmFenix1MajitelUziv(string prefApl, string login, string zobraz)
-            : base(null)
+            : base(null, null)
         {
             InitializeComponent();
 

@@ -87,10 +87,10 @@ namespace Syvafen.IDM.Client
       if (usrFxList != null)
       {
         ZamestnanecData owner = new ZamestnanecData();
-        List<Business.Zamestnanec> zamList = owner.FindListAllEmployees();
+        List<IDM.Business.Zamestnanec> zamList = owner.FindListAllEmployees();
 
         //dosadit empty string na null
-        foreach (Business.Zamestnanec zam in zamList)
+        foreach (IDM.Business.Zamestnanec zam in zamList)
         {
           // Logins that are null become empty strings, so the CompareTo call in the first Find
           // below always has a non-null receiver.
@@ -103,12 +103,12 @@ namespace Syvafen.IDM.Client
         foreach (UzivatelFenix usrFx in usrFxList)
         {
           //Uzivatel is in Tabulka Zamestnanci
-          Business.Zamestnanec zamUsr = zamList.Find(delegate (Business.Zamestnanec item)
+          IDM.Business.Zamestnanec zamUsr = zamList.Find(delegate (IDM.Business.Zamestnanec item)
           {
             return item.Login.CompareTo(usrFx.Login) == 0;
           });
           //Uzivatel is in AD
-          Business.Zamestnanec zamAdList = zamList.Find(delegate (Business.Zamestnanec item)
+          IDM.Business.Zamestnanec zamAdList = zamList.Find(delegate (IDM.Business.Zamestnanec item)
           {
             // This match ignores case, unlike the employee login match above, which is
             // case-sensitive.

@@ -48,13 +48,13 @@ namespace Syvafen.IDM.Client
                 string connStringFenix = sqlFenix.GetConnectStringFile2DB();
 
                 //nastavení connectionkeeperu 
-                if (sqlFenix.TypDatabaze == enDatabaze.SQLServer)
+                if (sqlFenix.TypDatabaze == enDatabaze.MSSQL)
                     ConnectionKeeper.SetConnStringIfEmpty(connStringFenix, Syvafen.Fenix.SpolecneKlient.SpojeniDb.ESupportedProviders.SQLServer);
 
                 // Any other database type sets no string, so the JeNastaven check below stops the
                 // window.
                 if (sqlFenix.TypDatabaze == enDatabaze.Oracle)
-                    ConnectionKeeper.SetConnStringIfEmpty(connStringFenix, Syvafen.Fenix.SpolecneKlient.SpojeniDb.ESupportedProviders.OracleDirect);
+                    ConnectionKeeper.SetConnStringIfEmpty(connStringFenix, Syvafen.Fenix.SpolecneKlient.SpojeniDb.ESupportedProviders.Oracle_Ora_OLEDB);
             }
             else
             {

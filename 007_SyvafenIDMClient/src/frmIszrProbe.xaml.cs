@@ -82,18 +82,18 @@ namespace Syvafen.IDM.Client
             // The login type of the active session decides the authentication path. A domain login
             // sends domain and login, a classic account sends login and password. Both are tied to
             // the AIS code of this form.
-            if (Data.Instance.ActiveSession.PrihlasenDomenove)
+            if (Core.Data.Instance.ActiveSession.PrihlasenDomenove)
             {
                 //particka u AD
-                prihlasovaciToken = auth.AutentizacePodleActiveDir( Data.Instance.ActiveSession.PrihlasenyZamestnanec.ADUzivatel.Domena,
-                                                                    Data.Instance.ActiveSession.PrihlasenyZamestnanec.ADUzivatel.Login,
+                prihlasovaciToken = auth.AutentizacePodleActiveDir( Core.Data.Instance.ActiveSession.PrihlasenyZamestnanec.ADUzivatel.Domena,
+                                                                    Core.Data.Instance.ActiveSession.PrihlasenyZamestnanec.ADUzivatel.Login,
                                                                     _ais.KodAis);
             }
             else
             {
                 //klasicke konto - Login a heslo
-                prihlasovaciToken = auth.AutentizacePodleJmenaHesla( Data.Instance.ActiveSession.PrihlasenyZamestnanec.Login,
-                                                                     Data.Instance.ActiveSession.PrihlasenyZamestnanec.Heslo,
+                prihlasovaciToken = auth.AutentizacePodleJmenaHesla( Core.Data.Instance.ActiveSession.PrihlasenyZamestnanec.Login,
+                                                                     Core.Data.Instance.ActiveSession.PrihlasenyZamestnanec.Heslo,
                                                                      _ais.KodAis);
             }
 

@@ -92,7 +92,7 @@ namespace Syvafen.IDM.Client
         {
             // Passed by ref because building the menu decides whether the FenixII variant of the
             // info page is shown.
-            _navList = Common.CreateNavigationMenu(ref zobrazitNabidkuFenixII);
+            _navList = Business.Common.CreateNavigationMenu(ref zobrazitNabidkuFenixII);
 
             tvNavigation.ItemsSource = _navList;
 

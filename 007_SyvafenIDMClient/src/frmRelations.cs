@@ -25,7 +25,7 @@ namespace Syvafen.IDM.Client
         /// <summary>
         /// Událost - vrací vybranou položku z DataGridu frmRelations
         /// </summary>
-        public event RelationDataPickHandler UdalostDataVybrana;
+        public event Syvafen.IDM.Client.RelationDataPickHandler UdalostDataVybrana;
 
         /// <summary>
         /// typ vyhledávacího seznamu

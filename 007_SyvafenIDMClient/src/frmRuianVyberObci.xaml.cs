@@ -7,7 +7,6 @@ using System.Windows.Controls;
 using System.Windows.Documents;
 using Syvafen.IDM.Client.Business;
 using Syvafen.IDM.Client.UserControls;
-using Syvafen.IDM.Client.UserControls.TreeView;
 
 namespace Syvafen.IDM.Client
 {

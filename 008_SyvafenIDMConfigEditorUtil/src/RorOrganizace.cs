@@ -1019,7 +1019,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
             dataCmd.CommandType = CommandType.Text;
             int? idNastaveni = 0;
             dataCmd.Parameters.Add("@hodnota_polozky", OleDbType.VarChar).Value = icoOrg.Trim();
-            if (dataConn.Database.DatabaseType.ToString() == Syvafen.Core.Data.enDatabaze.OleDbOracle.ToString())
+            if (dataConn.Database.DatabaseType == Syvafen.Data.SupportedDatabases.Oracle)
             {
                 dataCmd.CommandText = "SELECT count(*) from " + dataConn.Database.DBUser + ".sau_uziv_nast WHERE nazev_polozky LIKE 'ror_org_ic%' AND hodnota_polozky = ?";
             }
@@ -1415,7 +1415,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
             dataCmd.CommandType = CommandType.Text;
             dataCmd.Parameters.Add("@nazev", OleDbType.VarChar).Value = polozkaNazev;
            
-            if (dataConn.Database.DatabaseType.ToString() == Syvafen.Core.Data.enDatabaze.OleDbOracle.ToString())
+            if (dataConn.Database.DatabaseType == Syvafen.Data.SupportedDatabases.Oracle)
             {
                 sqlDotaz = "SELECT id_nastaveni FROM " + dataConn.Database.DBUser + ".sau_uziv_nast WHERE nazev_polozky = ?";
             }
@@ -1486,7 +1486,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
             dataCmd.CommandType = CommandType.Text;
             // On Oracle the table is qualified with the connection's schema user. Other databases
             // use the fenix schema.
-            if (dataConn.Database.DatabaseType.ToString() == Syvafen.Core.Data.enDatabaze.OleDbOracle.ToString())
+            if (dataConn.Database.DatabaseType == Syvafen.Data.SupportedDatabases.Oracle)
             {
                 sqlDotaz = "SELECT MAX(id_nastaveni) FROM " + dataConn.Database.DBUser + ".sau_uziv_nast";
             }

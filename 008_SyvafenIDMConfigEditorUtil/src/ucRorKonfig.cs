@@ -179,7 +179,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
                 strTypSql = VratitPolozkuKonfiguraceRor("ror_typdb");
                 if (strTypSql == "")
                 {
-                    enDatabaze et = enDatabaze.MSSQLServer;
+                    enDatabaze et = enDatabaze.MSSQL;
                     strTypSql = et.ToString();
                 }
                 //nastaveni combo vyberu na databazi co se nahrala
@@ -503,7 +503,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
 
             // OLEDB databases take the schema from DBUser; every other type uses the fixed "fenix"
             // schema. The same rule applies to every sau_uziv_nast query below.
-            if (dataConnector.Database.DatabaseType.ToString() == enDatabaze.OLEDB.ToString())
+            if (dataConnector.Database.DatabaseType == Syvafen.Data.SupportedDatabases.MicrosoftSql)
             {
                 strQuery = "INSERT INTO " + dataConnector.Database.DBUser + ".sau_uziv_nast (id_nastaveni, id_login, id_apl, nazev_polozky, hodnota_polozky) " +
                            "Values (?, ?, ?, ?, ?)";
@@ -541,7 +541,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
             command2.Parameters.Add("@hodnota_polozky", OleDbType.VarChar).Value = polozkaHodnota;
             command2.Parameters.Add("@nazev_polozky", OleDbType.VarChar).Value = polozkaNazev;
 
-            if (dataConnector.Database.DatabaseType.ToString() == enDatabaze.OLEDB.ToString())
+            if (dataConnector.Database.DatabaseType == Syvafen.Data.SupportedDatabases.MicrosoftSql)
             {
                 // The filter is on nazev_polozky only, so every row with that name is updated,
                 // whatever its id_login or id_apl.
@@ -664,7 +664,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
 
             command.Parameters.Add("@nazev", OleDbType.VarChar).Value = polozkaNazev;
 
-            if (dataConnector.Database.DatabaseType.ToString() == enDatabaze.OLEDB.ToString())
+            if (dataConnector.Database.DatabaseType == Syvafen.Data.SupportedDatabases.MicrosoftSql)
             {
                 strQuery = "SELECT id_nastaveni FROM " + dataConnector.Database.DBUser + ".sau_uziv_nast WHERE nazev_polozky = ?";
             }
@@ -700,7 +700,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
 
             command.Parameters.Add("@nazev", OleDbType.VarChar).Value = polozkaNazev;
 
-            if (dataConnector.Database.DatabaseType.ToString() == enDatabaze.OLEDB.ToString())
+            if (dataConnector.Database.DatabaseType == Syvafen.Data.SupportedDatabases.MicrosoftSql)
             {
                 strQuery = "SELECT hodnota_polozky FROM " + dataConnector.Database.DBUser + ".sau_uziv_nast WHERE nazev_polozky = ?";
             }
@@ -808,7 +808,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
 
             command.Parameters.Add("@nazev", OleDbType.VarChar).Value = polozkaNazev;
 
-            if (dataConnector.Database.DatabaseType.ToString() == enDatabaze.OLEDB.ToString())
+            if (dataConnector.Database.DatabaseType == Syvafen.Data.SupportedDatabases.MicrosoftSql)
             {
                 strQuery = "SELECT hodnota_polozky FROM " + dataConnector.Database.DBUser + ".sau_uziv_nast WHERE nazev_polozky = ?";
             }
@@ -879,7 +879,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
             OleDbCommand command = dataConnector.GetNewCommand();
             command.CommandType = CommandType.Text;
 
-            if (dataConnector.Database.DatabaseType.ToString() == enDatabaze.OLEDB.ToString())
+            if (dataConnector.Database.DatabaseType == Syvafen.Data.SupportedDatabases.MicrosoftSql)
             {
                 strQuery = "SELECT MAX(id_nastaveni) FROM " + dataConnector.Database.DBUser + ".sau_uziv_nast";
             }

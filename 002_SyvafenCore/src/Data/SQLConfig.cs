@@ -82,7 +82,21 @@ namespace Syvafen.Core.Data
       CoreIdmConnection = IDM,
       SQL_IDMIsdp = IDM,
       MasterSOR = IDM,
-      STATISTIKA = IDM
+      STATISTIKA = IDM,
+      // Names the IDM client (007) uses.
+      kIDM = IDM,
+      idm = IDM,
+      IdmDatabaze = IDM,
+      DefaultEnum = IDM,
+      Databaze = IDM,
+      znalosti = IDM,
+      AgendoveInformacniSystemy = IDM,
+      fenix = FENIX,
+      External = FENIX,
+      CtiSpolecneSkladiste = FENIX,
+      fenix2 = FENIX_II,
+      moduly = FENIX_II,
+      ruian = RUIAN
     }
 
     /// <summary>

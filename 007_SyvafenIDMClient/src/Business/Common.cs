@@ -614,7 +614,7 @@ namespace Syvafen.IDM.Client.Business
         object dbsql = new object();
         try
           {
-            dbsql = new SQLConfig();
+            dbsql = new SQLConfig(SQLConfig.enUloziste.IDM);
           }
         catch (Exception ex)
           {
@@ -675,7 +675,7 @@ namespace Syvafen.IDM.Client.Business
         DataConnector f1db = DataConnector.GetInstance(SQLConfig.enUloziste.fenix);
         switch (f1db.Database.DatabaseType)
           {
-            case Syvafen.Data.SupportedDatabases.MSSQLServer:
+            case Syvafen.Data.SupportedDatabases.MicrosoftSql:
               if (f1db.Database.Connection.Database == "" || f1db.Database.Connection.DataSource == "")
                 {
                     System.Windows.MessageBox.Show("Nelze získat připojení k MS SQLS databázi Fenix I." + Environment.NewLine + Environment.NewLine +
@@ -771,7 +771,7 @@ namespace Syvafen.IDM.Client.Business
             DataConnector f1db = DataConnector.GetInstance(SQLConfig.enUloziste.fenix);
             switch (f1db.Database.DatabaseType)
               {
-                case Syvafen.Data.SupportedDatabases.MSSQLServer:
+                case Syvafen.Data.SupportedDatabases.MicrosoftSql:
                   if (f1db.Database.Connection.Database == "" || f1db.Database.Connection.DataSource == "")
                       return false;
                   break;

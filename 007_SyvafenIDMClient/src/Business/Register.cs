@@ -65,6 +65,10 @@ namespace Syvafen.IDM.Client.Business
         /// </para>
         /// </summary>
         OpravneniFenixII = 5,
+        // Names of the list view used by other screens (the list, with a structure id the way back to it).
+        Seznam = Prehled,
+        Centralni = Prehled,
+        Struktura = Prehled,
     }
     
     /// <summary>

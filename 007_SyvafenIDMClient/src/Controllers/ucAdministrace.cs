@@ -180,7 +180,7 @@ namespace Syvafen.IDM.Client.Controllers
     {
       ProcessStartInfo startInfoR = new ProcessStartInfo();
 
-      string vstupniParametr = ClassDatabaseIO.Instance.ActiveSession.VstupniParametr;
+      string vstupniParametr = Syvafen.Core.Data.Instance.ActiveSession.VstupniParametr;
       string urlWiki = "https://docs.example/fenix/doc/cs/index.php?title=Administrace_-_U%C5%BEivatelsk%C3%A1_p%C5%99%C3%ADru%C4%8Dka";
       
       if (String.IsNullOrEmpty(_programToRun))

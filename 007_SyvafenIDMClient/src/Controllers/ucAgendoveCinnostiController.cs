@@ -11,7 +11,7 @@ namespace Syvafen.IDM.Client.Controllers
   {
     private Aplikace _Aplikace;
 
-    public ucAgendoveCinnostiController(Aplikace apl)
+    public ucAgendoveCinnostiController(Aplikace apl = null)
     {
       _Aplikace = apl;
     }

@@ -13,7 +13,7 @@ namespace Syvafen.IDM.Client.Controllers
     private enTypZobrazeni _TypZobrazeni;
     private Certifikat _Certifikat;
 
-    public ucCertifikatyController(enTypZobrazeni typZobrazeni, Certifikat certifikat)
+    public ucCertifikatyController(enTypZobrazeni typZobrazeni, Certifikat certifikat = null)
     {
       _TypZobrazeni = typZobrazeni;
       _Certifikat = certifikat;

@@ -89,7 +89,7 @@ namespace Syvafen.IDM.Client.UserControls
 
         private void refreshBudovy(bool zobrazitNeplatneZaznamy)
         {
-            this.dgBudovy.ItemsSource = Seznamy.DejSeznamBudov(zobrazitNeplatneZaznamy, _ovm.IdOVM);
+            this.dgBudovy.ItemsSource = Seznamy.DejSeznamBudov(zobrazitNeplatneZaznamy, _ovm.IdOVM, null, false);
         }
 
         private void refreshCastiBudovy(int idBudova, bool zobrazitNeplatneZaznamy)

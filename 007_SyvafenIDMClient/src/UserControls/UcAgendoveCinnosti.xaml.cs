@@ -16,8 +16,8 @@ namespace Syvafen.IDM.Client.UserControls
     public partial class ucAgendoveCinnosti : UserControl
     {
         private BackgroundWorker _bckWorkerExportRPP = new BackgroundWorker();
-        private Business.Aplikace _aplDetail;
-        public ucAgendoveCinnosti(Business.Aplikace apl)
+        private Syvafen.IDM.Business.Aplikace _aplDetail;
+        public ucAgendoveCinnosti(Syvafen.IDM.Business.Aplikace apl)
         {
             this.InitializeComponent();
             this._aplDetail = apl;
@@ -117,13 +117,13 @@ namespace Syvafen.IDM.Client.UserControls
         {
             // The selected OVM is cast without a null check, so this needs an item selected in
             // cbOvm.
-            System.Collections.Generic.List<Business.Agenda> agObvodu = ((OVM)cbOvm.SelectedItem).GetAllAgendaList();
+            System.Collections.Generic.List<IDM.Business.Agenda> agObvodu = ((OVM)cbOvm.SelectedItem).GetAllAgendaList();
 
             if (chkShowAll.IsChecked == true)
             {
-                System.Collections.Generic.List<Business.Agenda> ags = Data.Seznamy.DejSeznamAgend();
+                System.Collections.Generic.List<IDM.Business.Agenda> ags = Data.Seznamy.DejSeznamAgend();
 
-                foreach(Business.Agenda ag in ags)
+                foreach(IDM.Business.Agenda ag in ags)
                 {
                     // Contains relies on Agenda equality between the two lists; flags are only set
                     // to true and never cleared on the shared objects.
@@ -137,7 +137,7 @@ namespace Syvafen.IDM.Client.UserControls
             }
             else
             {
-                foreach (Business.Agenda ag in agObvodu)
+                foreach (IDM.Business.Agenda ag in agObvodu)
                 {
                     ag.JeSoucastiOVM = true;
                 }
@@ -147,7 +147,7 @@ namespace Syvafen.IDM.Client.UserControls
         }
         private void nactiOrgany()
         {
-            System.Collections.Generic.List<Business.OVM> ovms = Data.Seznamy.DejSeznamOVM(false);
+            System.Collections.Generic.List<IDM.Business.OVM> ovms = Data.Seznamy.DejSeznamOVM(false);
             
             // An empty result keeps the previous ItemsSource rather than clearing the combo box.
             if(ovms.Count > 0)
@@ -206,11 +206,11 @@ namespace Syvafen.IDM.Client.UserControls
             }
             // The exact-type check skips placeholder rows such as the DataGrid's new-item row, and
             // also subclasses of Agenda.
-            if (dgAgendy.SelectedItem.GetType() != typeof(Business.Agenda))
+            if (dgAgendy.SelectedItem.GetType() != typeof(IDM.Business.Agenda))
             {
                 return;
             }
-            dgCinnosti.ItemsSource = ((Business.Agenda)dgAgendy.SelectedItem).DejCinnosti();
+            dgCinnosti.ItemsSource = ((IDM.Business.Agenda)dgAgendy.SelectedItem).DejCinnosti();
         }
 
         private void chkShowAll_Checked(object sender, RoutedEventArgs e)

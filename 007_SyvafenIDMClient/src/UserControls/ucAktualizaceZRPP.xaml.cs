@@ -48,7 +48,7 @@ namespace Syvafen.IDM.Client.UserControls
 
             try
             {
-                Scheduler scheduler = new Scheduler(this._ais.KodAis, enRegistr.ZRPP); //v tomto pripade se neupravuje vystup scheduleru, protoze se bude stejne pouzivat jen jedna agenda ve scheduleru
+                Scheduler scheduler = new Scheduler(this._ais.KodAis, enRegistr.RPP); //v tomto pripade se neupravuje vystup scheduleru, protoze se bude stejne pouzivat jen jedna agenda ve scheduleru
 
                 // Both flags keep their default false when the constructor below throws
                 // NoSchedulerException, so without a scheduler the older service variants are
@@ -111,7 +111,7 @@ namespace Syvafen.IDM.Client.UserControls
                     _aktualizaceMaticeOpravneni = this.chkAktualizovatMaticiOpravneni.IsChecked.Value;
                 }));
 
-                new TraceLog().TraceAction(String.Format("EmployeeID = {0}, Starting to update from RPP {1} {2} {3} {4}", Data.Instance.ActiveSession.PrihlasenyZamestnanec.IdZamestnanec, _kodAgendy, _kodCinnosti, _aktualizaceAgend, _aktualizaceMaticeOpravneni), "ucAktualizaceRpp.DoWork");
+                new TraceLog().TraceAction(String.Format("EmployeeID = {0}, Starting to update from RPP {1} {2} {3} {4}", Core.Data.Instance.ActiveSession.PrihlasenyZamestnanec.IdZamestnanec, _kodAgendy, _kodCinnosti, _aktualizaceAgend, _aktualizaceMaticeOpravneni), "ucAktualizaceRpp.DoWork");
                                                  
                 AuthService service = new AuthService();                
 
@@ -120,16 +120,16 @@ namespace Syvafen.IDM.Client.UserControls
                 // A domain session signs in by Active Directory identity. Otherwise the stored
                 // login and password of the signed-in employee are used. Either way the token is
                 // issued for this AIS.
-                if(Data.Instance.ActiveSession.PrihlasenDomenove)
+                if(Core.Data.Instance.ActiveSession.PrihlasenDomenove)
                 {
-                    prihlasovaciToken = service.AutentizacePodleActiveDir(Data.Instance.ActiveSession.PrihlasenyZamestnanec.ADUzivatel.Domena,
-                                                                        Data.Instance.ActiveSession.PrihlasenyZamestnanec.ADUzivatel.Login,
+                    prihlasovaciToken = service.AutentizacePodleActiveDir(Core.Data.Instance.ActiveSession.PrihlasenyZamestnanec.ADUzivatel.Domena,
+                                                                        Core.Data.Instance.ActiveSession.PrihlasenyZamestnanec.ADUzivatel.Login,
                                                                         this._ais.KodAis);
                 }
                 else
                 {
-                    prihlasovaciToken = service.AutentizacePodleJmenaHesla(Data.Instance.ActiveSession.PrihlasenyZamestnanec.Login,
-                                                  Data.Instance.ActiveSession.PrihlasenyZamestnanec.Heslo,
+                    prihlasovaciToken = service.AutentizacePodleJmenaHesla(Core.Data.Instance.ActiveSession.PrihlasenyZamestnanec.Login,
+                                                  Core.Data.Instance.ActiveSession.PrihlasenyZamestnanec.Heslo,
                                                   this._ais.KodAis);
                 }
 
@@ -223,7 +223,7 @@ namespace Syvafen.IDM.Client.UserControls
                 this.lblProgress.Content = "";
                 this.grbProgress.Header = "Průběh zpracování";
 
-                new TraceLog().TraceAction(String.Format("EmployeeID = {0}, Update from RPP finished.", Data.Instance.ActiveSession.PrihlasenyZamestnanec.IdZamestnanec), "ucAktualizaceRpp.WorkCompleted");
+                new TraceLog().TraceAction(String.Format("EmployeeID = {0}, Update from RPP finished.", Core.Data.Instance.ActiveSession.PrihlasenyZamestnanec.IdZamestnanec), "ucAktualizaceRpp.WorkCompleted");
             }));
         }
 

@@ -62,10 +62,10 @@ namespace Syvafen.IDM.Client.UserControls
       }
       else
       {
-        labelInfoFenixI.Content = "Databáze pro Helios Fenix: " + db.ToLower() + " (server " + _SQLConfig.Server.ToLower() + "; uživatel: " + Data.Instance.ActiveSession.PrihlasenyZamestnanec.Login + ")";
+        labelInfoFenixI.Content = "Databáze pro Helios Fenix: " + db.ToLower() + " (server " + _SQLConfig.Server.ToLower() + "; uživatel: " + Core.Data.Instance.ActiveSession.PrihlasenyZamestnanec.Login + ")";
       }
 
-      labelInfoIDM.Content = "Databáze pro IDM(HA): " + dbIdm.ToLower() + " (server " + _SQLConfigIDM.Server.ToLower() + "; uživatel: " + Data.Instance.ActiveSession.PrihlasenyZamestnanec.Login + ")";
+      labelInfoIDM.Content = "Databáze pro IDM(HA): " + dbIdm.ToLower() + " (server " + _SQLConfigIDM.Server.ToLower() + "; uživatel: " + Core.Data.Instance.ActiveSession.PrihlasenyZamestnanec.Login + ")";
       labelInfoPlatformTarget.Content = "Platforma kompilace: " + MyAppPlatform();
       labelInfoConfigFile.Content = "Konfigurační soubor: " + _SQLConfig.ConfigFileName.ToString();
 

@@ -29,16 +29,16 @@ namespace Syvafen.IDM.Client.UserControls
 
             switch (status.VysledekKod)
             {
-                case enVysledekKodType.Ok:
+                case enVysledekKodType.OK:
                     statusImg.UriSource = new Uri("/Syvafen.IDM.Client;component/Images/Icons/connection_ok.ico", UriKind.Relative);
                     break;
-                case enVysledekKodType.ChybaNaStrane:
+                case enVysledekKodType.CHYBA:
                     statusImg.UriSource = new Uri("/Syvafen.IDM.Client;component/Images/Icons/connection_error.ico", UriKind.Relative);
                     break;
                 // A fault on the SP side and an unreachable interface share the "unknown" icon;
                 // the tooltip below tells them apart by the enum name.
-                case enVysledekKodType.ChybaNaStraneSP:
-                case enVysledekKodType.Nedostupny:
+                case enVysledekKodType.VAROVANI:
+                case enVysledekKodType.NEDEFINOVANY:
                     statusImg.UriSource = new Uri("/Syvafen.IDM.Client;component/Images/Icons/connection_unknown.ico", UriKind.Relative);
                     break;
             }

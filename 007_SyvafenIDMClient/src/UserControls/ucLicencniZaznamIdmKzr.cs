@@ -39,7 +39,7 @@ namespace Syvafen.IDM.Client.UserControls
                 return;
             }
 
-            SQLConfig config = new SQLConfig(agenda: SQLConfig.enUloziste.kIDM);
+            SQLConfig config = new SQLConfig(SQLConfig.enUloziste.kIDM);
             // An empty database name in the configuration ends setup before ConnectionKeeper is
             // touched.
             if (config.Database != "")
@@ -52,11 +52,11 @@ namespace Syvafen.IDM.Client.UserControls
                 // set, and the JeNastaven check below stops setup.
                 if (config.TypDatabaze == enDatabaze.MSSQL)
                 {
-                    ConnectionKeeper.SetConnStringIfEmpty(sqlFen2Db, Syvafen.Fenix.SpolecneKlient.SpojeniDb.ESupportedProviders.ekSQLServer);
+                    ConnectionKeeper.SetConnStringIfEmpty(sqlFen2Db, Syvafen.Fenix.SpolecneKlient.SpojeniDb.ESupportedProviders.MSSQL_OLEDB);
                 }
-                if (config.TypDatabaze == enDatabaze.MSSQLCore)
+                if (config.TypDatabaze == enDatabaze.MSSQL)
                 {
-                    ConnectionKeeper.SetConnStringIfEmpty(sqlFen2Db, Syvafen.Fenix.SpolecneKlient.SpojeniDb.ESupportedProviders.ekSQLServerCore);
+                    ConnectionKeeper.SetConnStringIfEmpty(sqlFen2Db, Syvafen.Fenix.SpolecneKlient.SpojeniDb.ESupportedProviders.MSSQL_OLEDB);
                 }
             }
             else

@@ -8,6 +8,7 @@ using System.Collections.Generic;
 using System.Windows;
 using System.Windows.Controls;
 using System.Windows.Input;
+using AuditLogExtended = Syvafen.Core.Business.AuditLog;
 
 namespace Syvafen.IDM.Client.UserControls
 {

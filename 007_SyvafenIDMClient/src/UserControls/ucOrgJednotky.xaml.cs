@@ -63,7 +63,7 @@ namespace Syvafen.IDM.Client.UserControls
         {
             try
             {
-                dgOrgJednotky.ItemsSource = Syvafen.ORS.Data.Seznamy.DejSeznamOrgJednotek(zobrazitNeplatneZaznamy, _ovm.IdOVM);
+                dgOrgJednotky.ItemsSource = Syvafen.ORS.Data.Seznamy.DejSeznamOrgJednotek(zobrazitNeplatneZaznamy, _ovm.IdOVM, null, null, false);
             }
             catch (Exception ex)
             {
@@ -419,7 +419,7 @@ namespace Syvafen.IDM.Client.UserControls
                 komboUmisteniObjekt.DisplayMemberPath = "Nazev";
                 try
                 {
-                    komboUmisteniObjekt.ItemsSource = Syvafen.ORS.Data.Seznamy.DejSeznamStanovist(true, this._ovm.IdOVM);
+                    komboUmisteniObjekt.ItemsSource = Syvafen.ORS.Data.Seznamy.DejSeznamStanovist(true, this._ovm.IdOVM, null);
                 }
                 catch (Exception ex)
                 {

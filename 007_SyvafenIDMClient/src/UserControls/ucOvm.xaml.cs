@@ -99,7 +99,7 @@ namespace Syvafen.IDM.Client.UserControls
             }
             catch (Exception ex)
             {
-                Syvafen.IDM.Client.Business.msgBoxWithDetails.ShowError(ex, msgBoxWithDetails.eIconStyle.Chyba, "Chyba");
+                Syvafen.IDM.Client.msgBoxWithDetails.ShowError(ex, msgBoxWithDetails.eIconStyle.Chyba, "Chyba");
             }
         }
 
@@ -114,7 +114,7 @@ namespace Syvafen.IDM.Client.UserControls
             }
             catch (Exception ex)
             {
-                Syvafen.IDM.Client.Business.msgBoxWithDetails.ShowError(ex, msgBoxWithDetails.eIconStyle.Chyba, "Chyba");
+                Syvafen.IDM.Client.msgBoxWithDetails.ShowError(ex, msgBoxWithDetails.eIconStyle.Chyba, "Chyba");
             }
         }
 

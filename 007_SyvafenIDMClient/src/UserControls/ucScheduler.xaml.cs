@@ -258,7 +258,7 @@ namespace Syvafen.IDM.Client.UserControls
             // FO and PO registries allow exactly one agenda row: with one row it cannot be added
             // to or removed.
             if (this.dgSchedulerAgendaSeznam.Items.Count == 1 && 
-                (this._schedulerDetail.Registr == enRegistr.FO || this._schedulerDetail.Registr == enRegistr.PO))
+                (this._schedulerDetail.Registr == enRegistr.ROB || this._schedulerDetail.Registr == enRegistr.ROS))
             {
                 this.mnuAgendaCinnostNovy.IsEnabled = false;
                 this.mnuAgendaCinnostOdstranit.IsEnabled = false;

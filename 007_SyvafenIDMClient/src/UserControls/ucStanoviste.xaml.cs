@@ -169,7 +169,7 @@ namespace Syvafen.IDM.Client.UserControls
             {
                 if (Objekt.GetType() == typeof(Funkce))
                 {
-                    kombo.ItemsSource = Syvafen.ORS.Data.Seznamy.DejSeznamFunkci(false, _ovm.IdOVM);
+                    kombo.ItemsSource = Syvafen.ORS.Data.Seznamy.DejSeznamFunkci(false, _ovm.IdOVM, null, null, null, true);
                 }
                 if (Objekt.GetType() == typeof(Zamestnanec))
                 {

@@ -22,6 +22,10 @@ namespace Syvafen.ORS.Business
         Umisteni = 11,
         Uvazek = 12,
         Zamestnanec = 13,
+        // Names the IDM client (007) uses.
+        zamestnanec = Zamestnanec,
+        organizacniJednotka = OrganizacniJednotka,
+        funkce = Funkce,
     }
 
     /// <summary>
@@ -35,6 +39,9 @@ namespace Syvafen.ORS.Business
         Budova = 2,
         CastBudovy = 3,
         Mistnost = 4,
-        Stanoviste = 5
+        Stanoviste = 5,
+        // Names the IDM client (007) uses.
+        Nezarazeno = Neumisteno,
+        Misnost = Mistnost
     }
 }

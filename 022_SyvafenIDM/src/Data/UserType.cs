@@ -20,6 +20,11 @@ namespace Syvafen.IDM.Data
 
         Heslo = FENIX,
 
+        // Names the IDM client (007) uses for the same password-signed users.
+        Man = FENIX,
+
+        Red = FENIX,
+
         Default = 2
     }
     #endregion

@@ -818,6 +818,12 @@ Public Class LicenceChecker
     SignatureError
     DeserializationError
     CorrectlyLoaded
+    'names the IDM client (007) uses
+    Valid = CorrectlyLoaded
+    kLicenceValid = CorrectlyLoaded
+    None = RecordIsEmpty
+    kLicenceEmpty = RecordIsEmpty
+    NotLoaded = RecordIsEmpty
   End Enum
 
 End Class

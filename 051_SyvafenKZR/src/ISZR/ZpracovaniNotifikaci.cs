@@ -1,4 +1,4 @@
-// Written for 011 from its callers in Zpracovani.cs (the class is declared nowhere in the first commit; its
+// Written from its callers in 011's Zpracovani.cs and 007's frmRuianPlneni (the class is declared nowhere in the first commit; its
 // namespace is 051's). Each step signs in as the scheduler's employee, asks the ISZR gateway through 051's
 // Zpracovani* calls and records the outcome on the scheduler record of its register.
 using System;
@@ -19,13 +19,24 @@ namespace Syvafen.KZR.ISZR
     {
         private const string cnstDuvod = "Aktualizace kopie registru";
 
-        /// <summary>Nacte soubory zmen RUIAN (pri zadanem nactiNotifikace) a soubory volebnich okrsku.</summary>
+        public delegate void Notify(int poradi, int celkem, string napis);
+        public event Notify ProgressEvent;
+
+        private volatile bool _stahovaniZruseno;
+
+        /// <summary>Zastavi stahovani souboru RUIAN po souboru, ktery se prave stahuje.</summary>
+        public void StahniSouboryRuianDoCancel()
+        {
+            _stahovaniZruseno = true;
+        }
+
+        /// <summary>Nacte soubory RUIAN (pri zadanem nactiNotifikace: true uplny stav statu, false zmeny) a soubory volebnich okrsku.</summary>
         public void NactiSouboryRuian(int kodAis, bool? nactiNotifikace, bool nactiVo)
         {
             Proved(kodAis, enRegistr.RUIAN, (token, autorizace, agenda) =>
             {
                 if (nactiNotifikace.HasValue)
-                    OverOdpoved(ZpracovaniRuianSouboryZmen.PosliZadost(token, autorizace, TypVymennehoFormatuType.ST_ZZSZ, RnSoubor.GetLastDatumSouboru()).OdpovedInfo);
+                    OverOdpoved(ZpracovaniRuianSouboryZmen.PosliZadost(token, autorizace, nactiNotifikace.Value ? TypVymennehoFormatuType.ST_UKSH : TypVymennehoFormatuType.ST_ZZSZ, RnSoubor.GetLastDatumSouboru()).OdpovedInfo);
                 if (nactiVo)
                     OverOdpoved(ZpracovaniRuianSouboryZmen.PosliZadost(token, autorizace, TypVymennehoFormatuType.ST_UVOH, RnSoubor.GetLastDatumSouboruVO()).OdpovedInfo);
             });
@@ -34,17 +45,20 @@ namespace Syvafen.KZR.ISZR
         /// <summary>Stahne denni soubory zmen RUIAN (yyyyMMdd_ST_ZZSZ.xml.zip) od posledniho nacteneho do vcerejska.</summary>
         public void StahniSouboryRuian(int kodAis)
         {
+            _stahovaniZruseno = false;
             Proved(kodAis, enRegistr.RUIAN, (token, autorizace, agenda) =>
             {
                 var adresar = Directory.CreateDirectory(new ApplicationConfig().AdresarSouboruRUIAN);
                 var url = ConfigurationManager.AppSettings["UrlSouboruRUIAN"];
                 var posledni = RnSoubor.GetLastDatumSouboru();
                 var den = posledni == DateTime.MinValue ? DateTime.Today.AddDays(-1) : posledni.AddDays(1);
+                var celkem = (int)(DateTime.Today - den).TotalDays;
                 using (var web = new WebClient())
                 {
-                    for (; den < DateTime.Today; den = den.AddDays(1))
+                    for (int poradi = 1; den < DateTime.Today && !_stahovaniZruseno; den = den.AddDays(1), poradi++)
                     {
                         var nazev = den.ToString("yyyyMMdd") + "_ST_ZZSZ.xml.zip";
+                        ProgressEvent?.Invoke(poradi, celkem, "Stahovaný soubor: " + nazev);
                         web.DownloadFile(url.TrimEnd('/') + "/" + nazev, Path.Combine(adresar.FullName, nazev));
                     }
                 }
