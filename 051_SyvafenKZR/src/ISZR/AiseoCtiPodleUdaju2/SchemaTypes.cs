@@ -968,3 +968,510 @@ namespace Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2
         public string RodneCislo { get; set; }
     }
 }
+
+namespace Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2
+{
+    // Schema types of this service that 039 uses; members as called.
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class AdresaEOType
+    {
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class AiseoCtiAifo2DataResponseV01TypeOsoba
+    {
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class DAdresaEOType
+    {
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class MatkaEOType
+    {
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class MistoManzEOType
+    {
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class MistoNarEOType
+    {
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class MistoPartEOType
+    {
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class MistoUmrEOType
+    {
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class OpatrovnikEOType
+    {
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class OsobaDatumyEOType
+    {
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class OsobaEOType
+    {
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class OtecEOType
+    {
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class PartnerEOType
+    {
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class PravZpusEOType
+    {
+    }
+}
+
+// Members of the schema types above that 039 reads, as their callers use them.
+namespace Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2
+{
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class AdresaDatumyEOType
+    {
+        public string TPCRDo { get; set; }
+        public string TPCROd { get; set; }
+    }
+
+    public partial class AdresaEOType
+    {
+        public string AdrStatutKod { get; set; }
+        public string AdrStatutTxt { get; set; }
+        public AdresaEOType AdresaPob { get; set; }
+        public string CObecKod { get; set; }
+        public string CObecKodCSU { get; set; }
+        public string CObecTxt { get; set; }
+        public string CisDomu { get; set; }
+        public string CisDomuDruh { get; set; }
+        public string CisO { get; set; }
+        public string CisOZnak { get; set; }
+        public DAdresaEOType DAdresa { get; set; }
+        public bool DatumNarozeniSpecified { get; set; }
+        public bool DatumUmrtiSpecified { get; set; }
+        public OsobaDatumyEOType Datumy { get; set; }
+        public string MCObecKod { get; set; }
+        public string MCObecKodCSU { get; set; }
+        public string MCObecTxt { get; set; }
+        public MistoNarEOType MistoNarozeni { get; set; }
+        public MistoUmrEOType MistoUmrti { get; set; }
+        public string ObecKod { get; set; }
+        public string ObecKodCSU { get; set; }
+        public string ObecTxt { get; set; }
+        public string OkresKod { get; set; }
+        public string OkresKodCSU { get; set; }
+        public string OkresTxt { get; set; }
+        public OpatrovnikEOType Opatrovnik { get; set; }
+        public string PSC { get; set; }
+        public PartnerEOType Partner { get; set; }
+        public string SpObecKod { get; set; }
+        public string SpObecKodCSU { get; set; }
+        public string SpObecTxt { get; set; }
+        public bool StavOsobyDoSpecified { get; set; }
+        public string TypPobytuKod { get; set; }
+        public string TypPobytuOd { get; set; }
+        public string TypPobytuTxt { get; set; }
+        public string UliceKod { get; set; }
+        public string UliceTxt { get; set; }
+        public PravZpusEOType Zpusobilost { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class AiseoAplikacniStatusType
+    {
+        public VysledekKodType VysledekAiseoKodType { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class AiseoCtiAifo2DataResponseV01Type
+    {
+        public AiseoAplikacniStatusType AiseoAplikacniStatus { get; set; }
+        public AiseoCtiAifo2DataResponseV01TypeOsoba Osoba { get; set; }
+    }
+
+    public partial class AiseoCtiAifo2DataResponseV01TypeOsoba
+    {
+        public OsobaEOType OsobaEO { get; set; }
+    }
+
+    public partial class AiseoCtiPodleUdaju2ResponseType
+    {
+        public AiseoCtiPodleUdaju2ResponseTypeAiseoOdpoved AiseoOdpoved { get; set; }
+        public MapaAifoType MapaAifo { get; set; }
+        public AiseoCtiPodleUdaju2ResponseTypeRobOdpoved RobOdpoved { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class AiseoCtiPodleUdaju2ResponseTypeAiseoOdpoved
+    {
+        public AiseoCtiAifo2DataResponseV01Type AiseoCtiAifo2DataResponse { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class AiseoCtiPodleUdaju2ResponseTypeRobOdpoved
+    {
+        public RobCtiAifoDataResponseType RobCtiAifoDataResponse { get; set; }
+        public RobOverHromadneAifoDataResponseType RobOverHromadneAifoDataResponse { get; set; }
+    }
+
+    public partial class DAdresaEOType
+    {
+        public string DAdr { get; set; }
+        public string DAdrDo { get; set; }
+        public string DAdrOd { get; set; }
+        public string DAdrTyp { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class DiteEOType
+    {
+        public AdresaEOType Adresa { get; set; }
+        public LokalniAifoType Aifo { get; set; }
+        public DAdresaEOType DAdresa { get; set; }
+        public System.DateTime DatumNarozeni { get; set; }
+        public bool DatumNarozeniSpecified { get; set; }
+        public string Jmeno { get; set; }
+        public MistoNarEOType MistoNarozeni { get; set; }
+        public string Prijmeni { get; set; }
+        public string RodneCislo { get; set; }
+        public string RodnePrijmeni { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class JmenoPuvEOType
+    {
+        public string MJmeno { get; set; }
+        public string MJmenoDo { get; set; }
+        public string MJmenoStatut { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class ManzPuvEOType
+    {
+        public string ManzDo { get; set; }
+        public string ManzOd { get; set; }
+        public string ManzZrus { get; set; }
+        public string ManzZrusKod { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class ManzelManzelkaEOType
+    {
+        public LokalniAifoType Aifo { get; set; }
+        public System.DateTime DatumNarozeni { get; set; }
+        public bool DatumNarozeniSpecified { get; set; }
+        public string Jmeno { get; set; }
+        public string Prijmeni { get; set; }
+        public string RodneCislo { get; set; }
+        public string RodnePrijmeni { get; set; }
+    }
+
+    public partial class MatkaEOType
+    {
+        public AdresaEOType Adresa { get; set; }
+        public LokalniAifoType Aifo { get; set; }
+        public DAdresaEOType DAdresa { get; set; }
+        public System.DateTime DatumNarozeni { get; set; }
+        public bool DatumNarozeniSpecified { get; set; }
+        public string Jmeno { get; set; }
+        public string Prijmeni { get; set; }
+        public string RodneCislo { get; set; }
+        public string RodnePrijmeni { get; set; }
+    }
+
+    public partial class MistoManzEOType
+    {
+        public string ManzObec { get; set; }
+        public string ManzObecKod { get; set; }
+        public string ManzObecKodCsu { get; set; }
+        public string ManzStat { get; set; }
+        public string ManzStatKod { get; set; }
+        public string ManzStatKodCSU { get; set; }
+    }
+
+    public partial class MistoNarEOType
+    {
+        public string MNObecKod { get; set; }
+        public string MNObecKodCSU { get; set; }
+        public string MNObecTxt { get; set; }
+        public string MNOkresKod { get; set; }
+        public string MNOkresKodCSU { get; set; }
+        public string MNOkresTxt { get; set; }
+        public string MNStatKod { get; set; }
+        public string MNStatKodCSU { get; set; }
+        public string MNStatTxt { get; set; }
+    }
+
+    public partial class MistoPartEOType
+    {
+        public string PartStat { get; set; }
+        public string PartStatKod { get; set; }
+        public string PartStatKodCSU { get; set; }
+        public string PartZObec { get; set; }
+        public string PartZObecKod { get; set; }
+        public string PartZObecKodCSU { get; set; }
+    }
+
+    public partial class MistoUmrEOType
+    {
+        public string MUObecKod { get; set; }
+        public string MUObecKodCSU { get; set; }
+        public string MUObecTxt { get; set; }
+        public string MUOkresKod { get; set; }
+        public string MUOkresKodCSU { get; set; }
+        public string MUOkresTxt { get; set; }
+        public string MUStatKod { get; set; }
+        public string MUStatKodCSU { get; set; }
+        public string MUStatTxt { get; set; }
+    }
+
+    public partial class OpatrovnikEOType
+    {
+        public string ZZAdresa1 { get; set; }
+        public string ZZAdresa2 { get; set; }
+        public string ZZAdresa3 { get; set; }
+        public string ZZNazev { get; set; }
+        public string ZZRC { get; set; }
+    }
+
+    public partial class OsobaDatumyEOType
+    {
+        public string DatumUZP { get; set; }
+        public string ManzDNPMNeex { get; set; }
+        public string ManzDNPMNepl { get; set; }
+        public string ManzDNPMRozv { get; set; }
+        public string ManzZanikUmr { get; set; }
+        public string PartDNPMNeex { get; set; }
+        public string PartDNPMNepl { get; set; }
+        public string PartZanikUmr { get; set; }
+        public string PartdDNPMZrus { get; set; }
+        public string UmrDatNPM { get; set; }
+    }
+
+    public partial class OsobaEOType
+    {
+        public AdresaDatumyEOType AdresaDatumy { get; set; }
+        public AdresaEOType AdresaPob { get; set; }
+        public DAdresaEOType DAdresa { get; set; }
+        public System.DateTime DatumNarozeni { get; set; }
+        public bool DatumNarozeniSpecified { get; set; }
+        public System.DateTime DatumUmrti { get; set; }
+        public bool DatumUmrtiSpecified { get; set; }
+        public OsobaDatumyEOType Datumy { get; set; }
+        public DiteEOType[] Deti { get; set; }
+        public string Jmeno { get; set; }
+        public JmenoPuvEOType[] JmenoPuv { get; set; }
+        public ManzPuvEOType[] ManzPuv { get; set; }
+        public MistoNarEOType MistoNarozeni { get; set; }
+        public MistoUmrEOType MistoUmrti { get; set; }
+        public OpatrovnikEOType Opatrovnik { get; set; }
+        public PartnerPuvEOType[] PartPuv { get; set; }
+        public PartnerEOType Partner { get; set; }
+        public string Pohlavi { get; set; }
+        public PrijPuvEOType[] PrijPuv { get; set; }
+        public string Prijmeni { get; set; }
+        public string ProhlUmr { get; set; }
+        public RPrijPuvEOType[] RPrijPuv { get; set; }
+        public string RodStavKod { get; set; }
+        public string RodStavPl { get; set; }
+        public string RodStavTxt { get; set; }
+        public RodiceEOType Rodice { get; set; }
+        public string RodneCislo { get; set; }
+        public string RodnePrijmeni { get; set; }
+        public string StObcanKod { get; set; }
+        public string StObcanKodCSU { get; set; }
+        public string StObcanTxt { get; set; }
+        public System.DateTime StavOsobyDo { get; set; }
+        public bool StavOsobyDoSpecified { get; set; }
+        public string TypPobytuKod { get; set; }
+        public string TypPobytuTxt { get; set; }
+        public string UmrCJ { get; set; }
+        public string UmrDatNPM { get; set; }
+        public string UmrInterval { get; set; }
+        public string UmrPlatnost { get; set; }
+        public PravZpusEOType Zpusobilost { get; set; }
+    }
+
+    public partial class OtecEOType
+    {
+        public AdresaEOType Adresa { get; set; }
+        public LokalniAifoType Aifo { get; set; }
+        public DAdresaEOType DAdresa { get; set; }
+        public System.DateTime DatumNarozeni { get; set; }
+        public bool DatumNarozeniSpecified { get; set; }
+        public string Jmeno { get; set; }
+        public string Prijmeni { get; set; }
+        public string RodneCislo { get; set; }
+        public string RodnePrijmeni { get; set; }
+    }
+
+    public partial class PartnerEOType
+    {
+        public AdresaEOType Adresa { get; set; }
+        public DAdresaEOType Dadresa { get; set; }
+        public ManzelManzelkaEOType ManzelManzelka { get; set; }
+        public MistoManzEOType MistoManz { get; set; }
+        public MistoPartEOType MistoPart { get; set; }
+        public PartnerPartnerkaEOType PartnerPartnerka { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class PartnerPartnerkaEOType
+    {
+        public LokalniAifoType Aifo { get; set; }
+        public System.DateTime DatumNarozeni { get; set; }
+        public bool DatumNarozeniSpecified { get; set; }
+        public string Jmeno { get; set; }
+        public string Prijmeni { get; set; }
+        public string RodneCislo { get; set; }
+        public string RodnePrijmeni { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class PartnerPuvEOType
+    {
+        public string PartDo { get; set; }
+        public string PartZOd { get; set; }
+        public string PartZrus { get; set; }
+        public string PartZrusKod { get; set; }
+    }
+
+    public partial class PravZpusEOType
+    {
+        public string OsZpusKod { get; set; }
+        public string OsZpusPrOmez { get; set; }
+        public string OsZpusPrZbav { get; set; }
+        public string OsZpusTxt { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class PrijPuvEOType
+    {
+        public string MPrijmeni { get; set; }
+        public string MPrijmeniDo { get; set; }
+        public string MPrijmeniStatut { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class RPrijPuvEOType
+    {
+        public string MRPrijmeni { get; set; }
+        public string MRPrijmeniDo { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class RobAplikacniStatusType
+    {
+        public RobAplikacniStatusTypeVysledekDetail[] VysledekDetail { get; set; }
+        public VysledekKodType VysledekRobKodType { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class RobCtiAifoDataResponseType
+    {
+        public RobAplikacniStatusType RobAplikacniStatus { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class RobOverHromadneAifoDataResponseType
+    {
+        public RobOverHromadneAifoDataResponseTypeOsoba[] Osoba { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class RobOverHromadneAifoDataResponseTypeOsoba
+    {
+        public LokalniAifoType Aifo { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:aiseo:schemas:AiseoDotazyData:v1")]
+    public partial class RodiceEOType
+    {
+        public MatkaEOType Matka { get; set; }
+        public OtecEOType Otec { get; set; }
+    }
+}

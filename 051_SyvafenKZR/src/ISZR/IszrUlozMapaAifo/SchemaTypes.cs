@@ -951,3 +951,37 @@ namespace Syvafen.KZR.ISZR.IszrUlozMapaAifo
         public int Ais { get; set; }
     }
 }
+
+// Members of the schema types above that 039 reads, as their callers use them.
+namespace Syvafen.KZR.ISZR.IszrUlozMapaAifo
+{
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public partial class IszrUlozMapaAifoDataResponseType
+    {
+        public UlozkaType Ulozka { get; set; }
+    }
+
+    public partial class IszrUlozMapaAifoResponseType
+    {
+        public IszrUlozMapaAifoResponseTypeIszrOdpoved IszrOdpoved { get; set; }
+        public OdpovedInfoType OdpovedInfo { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public partial class IszrUlozMapaAifoResponseTypeIszrOdpoved
+    {
+        public IszrUlozMapaAifoDataResponseType IszrUlozMapaAifoDataResponse { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public partial class UlozkaType
+    {
+        public string UlozkaId { get; set; }
+    }
+}

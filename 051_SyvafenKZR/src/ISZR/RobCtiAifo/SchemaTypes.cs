@@ -6492,7 +6492,7 @@ namespace Syvafen.KZR.ISZR.RobCtiAifo
     }
 
     /// <summary>The register's StavType is the shared one of the IDM library (Syvafen.IDM.ISZR.StavType); its values under this service's name.</summary>
-    public static class StavType {
+    public sealed class StavType {
         public const Syvafen.IDM.ISZR.StavType spravny = Syvafen.IDM.ISZR.StavType.spravny;
         public const Syvafen.IDM.ISZR.StavType nespravny = Syvafen.IDM.ISZR.StavType.nespravny;
         public const Syvafen.IDM.ISZR.StavType nedefinovany = Syvafen.IDM.ISZR.StavType.nedefinovany;

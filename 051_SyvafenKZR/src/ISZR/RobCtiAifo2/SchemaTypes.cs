@@ -1112,3 +1112,22 @@ namespace Syvafen.KZR.ISZR.RobCtiAifo2
         public bool PlatnostDoSpecified { get; set; }
     }
 }
+
+namespace Syvafen.KZR.ISZR.RobCtiAifo2
+{
+    // Schema types of this service that 039 uses; members as called.
+
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public enum StavType {
+
+        spravny,
+
+        nespravny,
+
+        nedefinovany,
+
+        nespravnyTvar,
+    }
+}

@@ -1115,3 +1115,84 @@ namespace Syvafen.KZR.ISZR.RobCtiPodleUdaju
         public TypPorovnaniType typPorovnani { get; set; }
     }
 }
+
+namespace Syvafen.KZR.ISZR.RobCtiPodleUdaju
+{
+    // Schema types of this service that 039 uses; members as called.
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:rob:schemas:RobDotazyData:v1")]
+    public partial class DokladStavType
+    {
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="urn:cz:isvs:rob:schemas:RobDotazyData:v1")]
+    public partial class RobCtiPodleUdajuDataResponseTypeOsoba
+    {
+    }
+}
+
+// Members of the schema types above that 039 reads, as their callers use them.
+namespace Syvafen.KZR.ISZR.RobCtiPodleUdaju
+{
+    public partial class DokladStavType
+    {
+        public string Cislo { get; set; }
+        public string Druh { get; set; }
+        public System.DateTime PlatnostDo { get; set; }
+        public Syvafen.IDM.ISZR.StavType stav { get; set; }
+        public bool stavSpecified { get; set; }
+        public System.DateTime zmenaCas { get; set; }
+        public bool zmenaCasSpecified { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:rob:schemas:RobDotazyData:v1")]
+    public partial class RobCtiPodleUdajuDataResponseType
+    {
+        public RobCtiPodleUdajuDataResponseTypeOsoba[] Osoba { get; set; }
+        public RobAplikacniStatusType RobAplikacniStatus { get; set; }
+    }
+
+    public partial class RobCtiPodleUdajuDataResponseTypeOsoba
+    {
+        public AdresaPobytuType AdresaPobytu { get; set; }
+        public LokalniAifoStavType Aifo { get; set; }
+        public CertifikatStavType[] Certifikaty { get; set; }
+        public DatovaSchrankaStavType DatovaSchranka { get; set; }
+        public DatumNarozeniStavType DatumNarozeni { get; set; }
+        public DatumPravniMociUmrtiStavType DatumPravniMociUmrti { get; set; }
+        public DatumUmrtiStavType DatumUmrti { get; set; }
+        public DokladStavType[] Doklady { get; set; }
+        public DorucovaciAdresaStavType DorucovaciAdresa { get; set; }
+        public EmailStavType Email { get; set; }
+        public JmenoStavType Jmeno { get; set; }
+        public MistoNarozeniStavType MistoNarozeni { get; set; }
+        public MistoUmrtiStavType MistoUmrti { get; set; }
+        public ObcanstviStavType[] Obcanstvi { get; set; }
+        public OmezeniSvepravnostiStavType OmezeniSvepravnosti { get; set; }
+        public PohlaviStavType Pohlavi { get; set; }
+        public PrijmeniStavType Prijmeni { get; set; }
+        public RodinnyStavPartnerstviStavType RodinnyStavPartnerstvi { get; set; }
+        public RodnePrijmeniStavType RodnePrijmeni { get; set; }
+        public TelefonStavType Telefon { get; set; }
+    }
+
+    public partial class RobCtiPodleUdajuResponseType
+    {
+        public MapaAifoType MapaAifo { get; set; }
+        public RobCtiPodleUdajuResponseTypeRobOdpoved RobOdpoved { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:rob:schemas:RobDotazyData:v1")]
+    public partial class RobCtiPodleUdajuResponseTypeRobOdpoved
+    {
+        public RobCtiPodleUdajuDataResponseType RobCtiPodleUdajuDataResponse { get; set; }
+    }
+}

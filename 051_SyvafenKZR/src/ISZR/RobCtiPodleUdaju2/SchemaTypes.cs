@@ -6310,3 +6310,104 @@ namespace Syvafen.KZR.ISZR.RobCtiPodleUdaju2
         public string Druh { get; set; }
     }
 }
+
+namespace Syvafen.KZR.ISZR.RobCtiPodleUdaju2
+{
+    // Schema types of this service that 039 uses; members as called.
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:rob:schemas:RobDotazyData:v1")]
+    public partial class CertifikatStavType
+    {
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:rob:schemas:RobDotazyData:v1")]
+    public partial class DokladStavType
+    {
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="urn:cz:isvs:rob:schemas:RobDotazyData:v1")]
+    public partial class RobCtiPodleUdajuDataResponseTypeOsoba
+    {
+    }
+}
+
+// Members of the schema types above that 039 reads, as their callers use them.
+namespace Syvafen.KZR.ISZR.RobCtiPodleUdaju2
+{
+    public partial class CertifikatStavType
+    {
+        public object Item { get; set; }
+        public System.DateTime OdvolanoOd { get; set; }
+        public bool OdvolanoOdSpecified { get; set; }
+        public System.DateTime PlatnostDo { get; set; }
+        public string Vydavatel { get; set; }
+        public Syvafen.IDM.ISZR.StavType stav { get; set; }
+        public bool stavSpecified { get; set; }
+        public System.DateTime zmenaCas { get; set; }
+        public bool zmenaCasSpecified { get; set; }
+    }
+
+    public partial class DokladStavType
+    {
+        public string Cislo { get; set; }
+        public string Druh { get; set; }
+        public System.DateTime PlatnostDo { get; set; }
+        public Syvafen.IDM.ISZR.StavType stav { get; set; }
+        public bool stavSpecified { get; set; }
+        public System.DateTime zmenaCas { get; set; }
+        public bool zmenaCasSpecified { get; set; }
+    }
+
+    public partial class RobCtiPodleUdaju2ResponseType
+    {
+        public MapaAifoType MapaAifo { get; set; }
+        public RobCtiPodleUdaju2ResponseTypeRobOdpoved RobOdpoved { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:rob:schemas:RobDotazyData:v1")]
+    public partial class RobCtiPodleUdaju2ResponseTypeRobOdpoved
+    {
+        public RobCtiPodleUdajuDataResponseType RobCtiPodleUdaju2DataResponse { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:rob:schemas:RobDotazyData:v1")]
+    public partial class RobCtiPodleUdajuDataResponseType
+    {
+        public RobCtiPodleUdajuDataResponseTypeOsoba[] Osoba { get; set; }
+        public RobAplikacniStatusType RobAplikacniStatus { get; set; }
+    }
+
+    public partial class RobCtiPodleUdajuDataResponseTypeOsoba
+    {
+        public AdresaPobytuType AdresaPobytu { get; set; }
+        public LokalniAifoStavType Aifo { get; set; }
+        public CertifikatStavType[] Certifikaty { get; set; }
+        public DatovaSchrankaStavType DatovaSchranka { get; set; }
+        public DatumNarozeniStavType DatumNarozeni { get; set; }
+        public DatumPravniMociUmrtiStavType DatumPravniMociUmrti { get; set; }
+        public DatumUmrtiStavType DatumUmrti { get; set; }
+        public DokladStavType[] Doklady { get; set; }
+        public DorucovaciAdresaStavType DorucovaciAdresa { get; set; }
+        public EmailStavType Email { get; set; }
+        public JmenoStavType Jmeno { get; set; }
+        public MistoNarozeniStavType MistoNarozeni { get; set; }
+        public MistoUmrtiStavType MistoUmrti { get; set; }
+        public ObcanstviStavType[] Obcanstvi { get; set; }
+        public OmezeniSvepravnostiStavType OmezeniSvepravnosti { get; set; }
+        public PohlaviStavType Pohlavi { get; set; }
+        public PrijmeniStavType Prijmeni { get; set; }
+        public RodinnyStavPartnerstviStavType RodinnyStavPartnerstvi { get; set; }
+        public RodnePrijmeniStavType RodnePrijmeni { get; set; }
+        public TelefonStavType Telefon { get; set; }
+    }
+}

@@ -899,3 +899,235 @@ namespace Syvafen.KZR.ISZR.RosCtiIco
         public int Ico { get; set; }
     }
 }
+
+namespace Syvafen.KZR.ISZR.RosCtiIco
+{
+    // Schema types of this service that 039 uses; members as called.
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class FyzickaOsobaStavResponseType
+    {
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class PravnickaOsobaStavResponseType
+    {
+    }
+}
+
+// Members of the schema types above that 039 reads, as their callers use them.
+namespace Syvafen.KZR.ISZR.RosCtiIco
+{
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class AdresaType
+    {
+        public object Item { get; set; }
+        public StavRosType stav { get; set; }
+        public bool stavSpecified { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class DatovaSchrankaStavType
+    {
+        public string Value { get; set; }
+        public DatovaSchrankaStavTypeStav stav { get; set; }
+        public bool stavSpecified { get; set; }
+        public string typ { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class DatumStavType
+    {
+        public System.DateTime Value { get; set; }
+        public StavRosType stav { get; set; }
+        public bool stavSpecified { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class FoStavType
+    {
+        public object Item { get; set; }
+        public FoStavTypeStav stav { get; set; }
+        public bool stavSpecified { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class FoTextemPobytType
+    {
+        public AdresaType AdresaPobytu { get; set; }
+        public string FoTextem { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class FoType
+    {
+        public object Item { get; set; }
+    }
+
+    public partial class FyzickaOsobaStavResponseType
+    {
+        public DatovaSchrankaStavType[] DatoveSchranky { get; set; }
+        public FoStavType Fo { get; set; }
+        public int Ico { get; set; }
+        public OsobaAgendyStavResponseType[] OsobyAgendy { get; set; }
+        public PravniFormaStavResponseType PravniForma { get; set; }
+        public PravniStavStavResponseType PravniStav { get; set; }
+        public ProvozovnaStavType[] Provozovny { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class NazevAdresaType
+    {
+        public AdresaType Adresa { get; set; }
+        public string Nazev { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class NazevOsobyStavType
+    {
+        public string Value { get; set; }
+        public NazevOsobyStavTypeStav stav { get; set; }
+        public bool stavSpecified { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class OsobaAgendyStavResponseType
+    {
+        public AdresaType AdresaSidla { get; set; }
+        public DatumStavType DatumVznikuOpravneni { get; set; }
+        public DatumStavType DatumZanikuOpravneni { get; set; }
+        public NazevOsobyStavType NazevOsoby { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class PravniFormaStavResponseType
+    {
+        public int KodPravniFormy { get; set; }
+        public PravniFormaStavResponseTypeStav stav { get; set; }
+        public bool stavSpecified { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class PravniStavStavResponseType
+    {
+        public int KodPravnihoStavu { get; set; }
+        public PravniStavStavResponseTypeStav stav { get; set; }
+        public bool stavSpecified { get; set; }
+    }
+
+    public partial class PravnickaOsobaStavResponseType
+    {
+        public DatovaSchrankaStavType[] DatoveSchranky { get; set; }
+        public OsobaAgendyStavResponseType OsobaAgendy { get; set; }
+        public PravniFormaStavResponseType PravniForma { get; set; }
+        public PravniStavStavResponseType PravniStav { get; set; }
+        public ProvozovnaStavType[] Provozovny { get; set; }
+        public StatutarniOrganStavType[] StatutarniOrgany { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class ProvozovnaStavType
+    {
+        public object AdresaProvozovny { get; set; }
+        public System.DateTime DatumUkonceniCinnosti { get; set; }
+        public System.DateTime? DatumZahajeniCinnosti { get; set; }
+        public decimal Icp { get; set; }
+    }
+
+    public partial class RosCtiIcoResponseType
+    {
+        public MapaAifoType MapaAifo { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class StatutarniOrganStavType
+    {
+        public object Item { get; set; }
+        public StatutarniOrganStavTypeStav stav { get; set; }
+        public bool stavSpecified { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum DatovaSchrankaStavTypeStav
+    {
+        OPRAVNĚN,
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum FoStavTypeStav
+    {
+        OK,
+        VR,
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum NazevOsobyStavTypeStav
+    {
+        OK,
+        U,
+        OPRAVNĚN,
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum PravniFormaStavResponseTypeStav
+    {
+        OK,
+        VR,
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum PravniStavStavResponseTypeStav
+    {
+        OK,
+        VR,
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum StavRosType
+    {
+        OK,
+        U,
+    }
+}

@@ -988,3 +988,248 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju2
         public StatusTypeVysledekDetail[] VysledekDetail { get; set; }
     }
 }
+
+namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju2
+{
+    // Schema types of this service that 039 uses; members as called.
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class FyzickaOsobaHrStavResponseType
+    {
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class FyzickaOsobaStavResponse2Type
+    {
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class PravnickaOsobaStavResponse2Type
+    {
+    }
+}
+
+// Members of the schema types above that 039 reads, as their callers use them.
+namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju2
+{
+    public partial class AdresaType
+    {
+        public StavRosType stav { get; set; }
+        public bool stavSpecified { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class DatovaSchrankaStavType
+    {
+        public string Value { get; set; }
+        public DatovaSchrankaStavTypeStav stav { get; set; }
+        public bool stavSpecified { get; set; }
+        public string typ { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class DatumStavType
+    {
+        public System.DateTime Value { get; set; }
+        public StavRosType stav { get; set; }
+        public bool stavSpecified { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class FoStavType
+    {
+        public object Item { get; set; }
+        public FoStavTypeStav stav { get; set; }
+        public bool stavSpecified { get; set; }
+    }
+
+    public partial class FyzickaOsobaHrStavResponseType
+    {
+        public DatovaSchrankaStavType[] DatoveSchranky { get; set; }
+        public FoStavType Fo { get; set; }
+        public int Ico { get; set; }
+        public OsobaAgendyHrStavResponseType[] OsobyAgendy { get; set; }
+        public PravniFormaStavResponseType PravniForma { get; set; }
+        public PravniStavStavResponseType PravniStav { get; set; }
+        public ProvozovnaStavType[] Provozovny { get; set; }
+    }
+
+    public partial class FyzickaOsobaStavResponse2Type
+    {
+        public DatovaSchrankaStavType[] DatoveSchranky { get; set; }
+        public FoStavType Fo { get; set; }
+        public int Ico { get; set; }
+        public OsobaAgendyHrStavResponseType[] OsobyAgendy { get; set; }
+        public PravniFormaStavResponseType PravniForma { get; set; }
+        public PravniStavStavResponseType PravniStav { get; set; }
+        public ProvozovnaStavType[] Provozovny { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class NazevOsobyStavType
+    {
+        public string Value { get; set; }
+        public NazevOsobyStavTypeStav stav { get; set; }
+        public bool stavSpecified { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class OsobaAgendyHrStavResponseType
+    {
+        public AdresaType AdresaSidla { get; set; }
+        public DatumStavType DatumVznikuOpravneni { get; set; }
+        public DatumStavType DatumZanikuOpravneni { get; set; }
+        public NazevOsobyStavType NazevOsoby { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class OsobaHrStavResponseAbstractType
+    {
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class PravniFormaStavResponseType
+    {
+        public int KodPravniFormy { get; set; }
+        public PravniFormaStavResponseTypeStav stav { get; set; }
+        public bool stavSpecified { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class PravniStavStavResponseType
+    {
+        public int KodPravnihoStavu { get; set; }
+        public PravniStavStavResponseTypeStav stav { get; set; }
+        public bool stavSpecified { get; set; }
+    }
+
+    public partial class PravnickaOsobaStavResponse2Type
+    {
+        public DatovaSchrankaStavType[] DatoveSchranky { get; set; }
+        public int Ico { get; set; }
+        public OsobaAgendyHrStavResponseType OsobaAgendy { get; set; }
+        public PravniFormaStavResponseType PravniForma { get; set; }
+        public PravniStavStavResponseType PravniStav { get; set; }
+        public ProvozovnaStavType[] Provozovny { get; set; }
+        public StatOrganZastupceStavResponseType[] StatutarniOrgany { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class ProvozovnaStavType
+    {
+        public AdresaType AdresaProvozovny { get; set; }
+        public System.DateTime DatumUkonceniCinnosti { get; set; }
+        public System.DateTime? DatumZahajeniCinnosti { get; set; }
+        public decimal Icp { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class RosCtiPodleUdaju2DataResponseType
+    {
+        public object[] Items { get; set; }
+    }
+
+    public partial class RosCtiPodleUdaju2ResponseType
+    {
+        public MapaAifoType MapaAifo { get; set; }
+        public RosCtiPodleUdaju2ResponseTypeRosOdpoved RosOdpoved { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class RosCtiPodleUdaju2ResponseTypeRosOdpoved
+    {
+        public RosCtiPodleUdaju2DataResponseType RosCtiPodleUdaju2DataResponse { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class StatOrganZastupceStavResponseType
+    {
+        public object[] Items { get; set; }
+        public StatutarniOrganStavTypeStav stav { get; set; }
+        public bool stavSpecified { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum DatovaSchrankaStavTypeStav
+    {
+        OPRAVNĚN,
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum FoStavTypeStav
+    {
+        OK,
+        VR,
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum NazevOsobyStavTypeStav
+    {
+        OK,
+        U,
+        OPRAVNĚN,
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum PravniFormaStavResponseTypeStav
+    {
+        OK,
+        VR,
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum PravniStavStavResponseTypeStav
+    {
+        OK,
+        VR,
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum StavRosType
+    {
+        OK,
+        U,
+    }
+}

@@ -7218,3 +7218,74 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco
         public CertifikatStavType[] Certifikaty { get; set; }
     }
 }
+
+namespace Syvafen.KZR.ISZR.RosCtiSeznamIco
+{
+    // Schema types of this service that 039 uses; members as called.
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class PriznakType
+    {
+    }
+}
+
+// Members of the schema types above that 039 reads, as their callers use them.
+namespace Syvafen.KZR.ISZR.RosCtiSeznamIco
+{
+    public partial class FyzickaOsobaResponseType
+    {
+        public int Ico { get; set; }
+    }
+
+    public partial class NazevAdresaType
+    {
+        public string Nazev { get; set; }
+    }
+
+    public partial class PravnickaOsobaResponseType
+    {
+        public int Ico { get; set; }
+    }
+
+    public partial class RosCtiSeznamIcoResponseType
+    {
+        public MapaAifoType MapaAifo { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum DatovaSchrankaStavTypeStav
+    {
+        OPRAVNĚN,
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum FoStavTypeStav
+    {
+        OK,
+        VR,
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum PravniFormaStavResponseTypeStav
+    {
+        OK,
+        VR,
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum PravniStavStavResponseTypeStav
+    {
+        OK,
+        VR,
+    }
+}

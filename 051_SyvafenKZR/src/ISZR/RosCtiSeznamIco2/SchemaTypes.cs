@@ -6474,3 +6474,335 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco2
         public StatusTypeVysledekDetail[] VysledekDetail { get; set; }
     }
 }
+
+namespace Syvafen.KZR.ISZR.RosCtiSeznamIco2
+{
+    // Schema types of this service that 039 uses; members as called.
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class FyzickaOsobaResponse2Type
+    {
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class PravnickaOsobaResponse2Type
+    {
+    }
+}
+
+// Members of the schema types above that 039 reads, as their callers use them.
+namespace Syvafen.KZR.ISZR.RosCtiSeznamIco2
+{
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class AdresaSidlaResponseType
+    {
+        public AdresaType AdresaSidlaUdaj { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class AdresaType
+    {
+        public object Item { get; set; }
+        public StavRosType stav { get; set; }
+        public bool stavSpecified { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class DatovaSchrankaResponseType
+    {
+        public DatovaSchrankaStavType DatovaSchrankaUdaj { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class DatovaSchrankaStavType
+    {
+        public string Value { get; set; }
+        public DatovaSchrankaStavTypeStav stav { get; set; }
+        public bool stavSpecified { get; set; }
+        public string typ { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class DatumStavType
+    {
+        public System.DateTime Value { get; set; }
+        public StavRosType stav { get; set; }
+        public bool stavSpecified { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class DatumUkonceniCinnostiResponseType
+    {
+        public DatumStavType DatumUkonceniCinnostiUdaj { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class DatumVznikuOpravneniResponseType
+    {
+        public DatumStavType DatumVznikuOpravneniUdaj { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class DatumZahajeniCinnostiResponseType
+    {
+        public DatumStavType DatumZahajeniCinnostiUdaj { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class DatumZanikuOpravneniResponseType
+    {
+        public DatumStavType DatumZanikuOpravneniUdaj { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class FoStavType
+    {
+        public object Item { get; set; }
+        public FoStavTypeStav stav { get; set; }
+        public bool stavSpecified { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class FoTextemPobytType
+    {
+        public AdresaType AdresaPobytu { get; set; }
+        public string FoTextem { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class FoType
+    {
+        public object Item { get; set; }
+    }
+
+    public partial class FyzickaOsobaResponse2Type
+    {
+        public DatovaSchrankaResponseType[] DatoveSchranky { get; set; }
+        public FoStavType Fo { get; set; }
+        public int Ico { get; set; }
+        public OsobaAgendyResponseType[] OsobyAgendy { get; set; }
+        public PravniFormaStavResponseType PravniForma { get; set; }
+        public PravniStavStavResponseType PravniStav { get; set; }
+        public ProvozovnaResponseType[] Provozovny { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class NalezeneOsobyType
+    {
+        public object[] Items { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class NazevAdresaType
+    {
+        public AdresaType Adresa { get; set; }
+        public string Nazev { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class NazevOsobyResponseType
+    {
+        public NazevOsobyStavType NazevOsobyUdaj { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class NazevOsobyStavType
+    {
+        public string Value { get; set; }
+        public NazevOsobyStavTypeStav stav { get; set; }
+        public bool stavSpecified { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class NenalezenaIcoType
+    {
+        public string Ico { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class OsobaAgendyResponseType
+    {
+        public AdresaSidlaResponseType AdresaSidla { get; set; }
+        public DatumVznikuOpravneniResponseType DatumVznikuOpravneni { get; set; }
+        public DatumZanikuOpravneniResponseType DatumZanikuOpravneni { get; set; }
+        public NazevOsobyResponseType NazevOsoby { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class PravniFormaStavResponseType
+    {
+        public int KodPravniFormy { get; set; }
+        public PravniFormaStavResponseTypeStav stav { get; set; }
+        public bool stavSpecified { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class PravniStavStavResponseType
+    {
+        public int KodPravnihoStavu { get; set; }
+        public PravniStavStavResponseTypeStav stav { get; set; }
+        public bool stavSpecified { get; set; }
+    }
+
+    public partial class PravnickaOsobaResponse2Type
+    {
+        public DatovaSchrankaResponseType[] DatoveSchranky { get; set; }
+        public int Ico { get; set; }
+        public OsobaAgendyResponseType OsobaAgendy { get; set; }
+        public PravniFormaStavResponseType PravniForma { get; set; }
+        public PravniStavStavResponseType PravniStav { get; set; }
+        public ProvozovnaResponseType[] Provozovny { get; set; }
+        public StatOrganZastupceResponseType[] StatutarniOrgany { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class ProvozovnaResponseType
+    {
+        public AdresaType AdresaProvozovny { get; set; }
+        public DatumUkonceniCinnostiResponseType DatumUkonceniCinnosti { get; set; }
+        public DatumZahajeniCinnostiResponseType DatumZahajeniCinnosti { get; set; }
+        public decimal Icp { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class RosCtiSeznamIco2DataResponseType
+    {
+        public NalezeneOsobyType NalezeneOsoby { get; set; }
+        public NenalezenaIcoType[] NenalezenaIco { get; set; }
+    }
+
+    public partial class RosCtiSeznamIco2ResponseType
+    {
+        public MapaAifoType MapaAifo { get; set; }
+        public RosCtiSeznamIco2ResponseTypeRosOdpoved RosOdpoved { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class RosCtiSeznamIco2ResponseTypeRosOdpoved
+    {
+        public RosCtiSeznamIco2DataResponseType RosCtiSeznamIco2DataResponse { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public partial class StatOrganZastupceResponseType
+    {
+        public object[] Items { get; set; }
+        public StatOrganZastupceResponseTypeStav stav { get; set; }
+        public bool stavSpecified { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum DatovaSchrankaStavTypeStav
+    {
+        OPRAVNĚN,
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum FoStavTypeStav
+    {
+        OK,
+        VR,
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum NazevOsobyStavTypeStav
+    {
+        OK,
+        U,
+        OPRAVNĚN,
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum PravniFormaStavResponseTypeStav
+    {
+        OK,
+        VR,
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum PravniStavStavResponseTypeStav
+    {
+        OK,
+        VR,
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum StatOrganZastupceResponseTypeStav
+    {
+        [System.Xml.Serialization.XmlEnumAttribute("0")]
+        Item0,
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum StavRosType
+    {
+        OK,
+        U,
+    }
+}

@@ -5503,3 +5503,28 @@ namespace Syvafen.KZR.ISZR.RuianCtiPrvekAdresniMisto
         public bool VsechnyInformaceSpecified { get; set; }
     }
 }
+
+// Members of the schema types above that 039 reads, as their callers use them.
+namespace Syvafen.KZR.ISZR.RuianCtiPrvekAdresniMisto
+{
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public partial class RuianCtiPrvekAdresniMistoDataResponseType
+    {
+        public AdresniMistoType AdresniMisto { get; set; }
+    }
+
+    public partial class RuianCtiPrvekAdresniMistoResponseType
+    {
+        public RuianCtiPrvekAdresniMistoResponseTypeRuianOdpoved RuianOdpoved { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public partial class RuianCtiPrvekAdresniMistoResponseTypeRuianOdpoved
+    {
+        public RuianCtiPrvekAdresniMistoDataResponseType RuianCtiPrvekAdresniMistoDataResponse { get; set; }
+    }
+}

@@ -5680,3 +5680,33 @@ namespace Syvafen.KZR.ISZR.RuianCtiPrvekAdresniMisto2
         public bool VsechnyInformaceSpecified { get; set; }
     }
 }
+
+// Members of the schema types above that 039 reads, as their callers use them.
+namespace Syvafen.KZR.ISZR.RuianCtiPrvekAdresniMisto2
+{
+    public partial class AdresniMistoType
+    {
+        public System.DateTime PlatiOd { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public partial class RuianCtiPrvekAdresniMisto2DataResponseType
+    {
+        public AdresniMistoType AdresniMisto { get; set; }
+    }
+
+    public partial class RuianCtiPrvekAdresniMisto2ResponseType
+    {
+        public RuianCtiPrvekAdresniMisto2ResponseTypeRuianOdpoved RuianOdpoved { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public partial class RuianCtiPrvekAdresniMisto2ResponseTypeRuianOdpoved
+    {
+        public RuianCtiPrvekAdresniMisto2DataResponseType RuianCtiPrvekAdresniMisto2DataResponse { get; set; }
+    }
+}

@@ -5442,3 +5442,52 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto2
         public bool VsechnyInformaceSpecified { get; set; }
     }
 }
+
+namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto2
+{
+    // Schema types of this service that 039 uses; members as called.
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public partial class AdresniMistoType
+    {
+    }
+}
+
+// Members of the schema types above that 039 reads, as their callers use them.
+namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto2
+{
+    public partial class AdresniMistoType
+    {
+        public int CisloDomovni { get; set; }
+        public int CisloOrientacni { get; set; }
+        public string CisloOrientacniPismeno { get; set; }
+        public Int32 Kod { get; set; }
+        public System.DateTime PlatiOd { get; set; }
+        public int Psc { get; set; }
+        public StavebniObjektType StavebniObjekt { get; set; }
+        public UliceType Ulice { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public partial class RuianVyhledejPrvekAdresniMisto2DataResponseType
+    {
+        public AdresniMistoType[] AdresniMista { get; set; }
+    }
+
+    public partial class RuianVyhledejPrvekAdresniMisto2ResponseType
+    {
+        public RuianVyhledejPrvekAdresniMisto2ResponseTypeRuianOdpoved RuianOdpoved { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public partial class RuianVyhledejPrvekAdresniMisto2ResponseTypeRuianOdpoved
+    {
+        public RuianVyhledejPrvekAdresniMisto2DataResponseType RuianVyhledejPrvekAdresniMisto2DataResponse { get; set; }
+    }
+}
