@@ -2,6 +2,37 @@ Imports Syvafen.Fenix.Data
 
 Namespace Data
     ''' <summary>
+    ''' The rows of one link table loaded by a condition on one column; deleting removes every loaded row.
+    ''' </summary>
+    Friend MustInherit Class CVazbaDataSez(Of T)
+        Inherits List(Of T)
+
+        Protected MustOverride ReadOnly Property Popis() As CPolePopisuDbHodnot
+        Protected MustOverride Function NovyRadek(ByVal aDR As IDataReader, ByVal aTypDatabaze As CDbServer.enTypDatabaze) As T
+        Protected MustOverride Function HodnotyRadku(ByVal aRadek As T) As CPoleDbHodnot
+
+        ''' <summary>Deletes every loaded link from the database.</summary>
+        Friend Sub VseSmazat(ByVal aDbServer As CDbServer)
+            For Each lVazba As T In Me
+                aDbServer.SmazatObjektVDb(HodnotyRadku(lVazba), Popis)
+            Next
+        End Sub
+
+        Protected Sub NaplnitSePodleSqlPodminky(ByVal aPodminka As String, ByVal aDbServer As CDbServer)
+            Me.Clear()
+            Dim lPopis As CPolePopisuDbHodnot = Popis
+            Dim dr As IDataReader = aDbServer.ProvestSqlDotaz("SELECT " & lPopis.DatSeznamSloupcuTabulky(False) & " FROM " & aDbServer.DatJmenoDbSchematuSTeckou() & lPopis.DatNazevTabulky() & " WHERE " & aPodminka)
+            Try
+                While dr.Read()
+                    Me.Add(NovyRadek(dr, aDbServer.DatTypDatabaze()))
+                End While
+            Finally
+                dr.Close()
+            End Try
+        End Sub
+    End Class
+
+    ''' <summary>
     ''' One row of the link table c_ban_vazba_poh: a bank turnover paid into a Fenix receivable instalment.
     ''' </summary>
     Friend Class CBanVazbaPohData
@@ -38,7 +69,7 @@ Namespace Data
     End Class
 
     Friend Class CBanVazbaPohDataSez
-        Inherits List(Of CBanVazbaPohData)
+        Inherits CVazbaDataSez(Of CBanVazbaPohData)
 
         ''' <summary>Loads the links whose id_splatka is the given id.</summary>
         Friend Sub NaplnitPodleIdSplatky(ByVal aId As Int32, ByVal aDbServer As CDbServer)
@@ -47,25 +78,19 @@ Namespace Data
             NaplnitSePodleSqlPodminky(lId.DatSqlPodminku_Rovno(aDbServer, CBanVazbaPohData.PopisDbHodnot.DatPopisSTabulkou(CBanVazbaPohData.enPDH.id_splatka)), aDbServer)
         End Sub
 
-        ''' <summary>Deletes every loaded link from the database.</summary>
-        Friend Sub VseSmazat(ByVal aDbServer As CDbServer)
-            For Each lVazba As CBanVazbaPohData In Me
-                aDbServer.SmazatObjektVDb(lVazba.PoleDbHodnot, CBanVazbaPohData.PopisDbHodnot)
-            Next
-        End Sub
+        Protected Overrides ReadOnly Property Popis() As CPolePopisuDbHodnot
+            Get
+                Return CBanVazbaPohData.PopisDbHodnot
+            End Get
+        End Property
 
-        Private Sub NaplnitSePodleSqlPodminky(ByVal aPodminka As String, ByVal aDbServer As CDbServer)
-            Me.Clear()
-            Dim lPopis As CPolePopisuDbHodnot = CBanVazbaPohData.PopisDbHodnot
-            Dim dr As IDataReader = aDbServer.ProvestSqlDotaz("SELECT " & lPopis.DatSeznamSloupcuTabulky(False) & " FROM " & aDbServer.DatJmenoDbSchematuSTeckou() & lPopis.DatNazevTabulky() & " WHERE " & aPodminka)
-            Try
-                While dr.Read()
-                    Me.Add(New CBanVazbaPohData(dr, aDbServer.DatTypDatabaze()))
-                End While
-            Finally
-                dr.Close()
-            End Try
-        End Sub
+        Protected Overrides Function NovyRadek(ByVal aDR As IDataReader, ByVal aTypDatabaze As CDbServer.enTypDatabaze) As CBanVazbaPohData
+            Return New CBanVazbaPohData(aDR, aTypDatabaze)
+        End Function
+
+        Protected Overrides Function HodnotyRadku(ByVal aRadek As CBanVazbaPohData) As CPoleDbHodnot
+            Return aRadek.PoleDbHodnot
+        End Function
     End Class
 
     ''' <summary>
@@ -105,7 +130,7 @@ Namespace Data
     End Class
 
     Friend Class CBanVazbaSlozPohDataSez
-        Inherits List(Of CBanVazbaSlozPohData)
+        Inherits CVazbaDataSez(Of CBanVazbaSlozPohData)
 
         ''' <summary>Loads the links whose splatka is the given id.</summary>
         Friend Sub NaplnitPodleIdSplatky(ByVal aId As Int32, ByVal aDbServer As CDbServer)
@@ -114,25 +139,19 @@ Namespace Data
             NaplnitSePodleSqlPodminky(lId.DatSqlPodminku_Rovno(aDbServer, CBanVazbaSlozPohData.PopisDbHodnot.DatPopisSTabulkou(CBanVazbaSlozPohData.enPDH.splatka)), aDbServer)
         End Sub
 
-        ''' <summary>Deletes every loaded link from the database.</summary>
-        Friend Sub VseSmazat(ByVal aDbServer As CDbServer)
-            For Each lVazba As CBanVazbaSlozPohData In Me
-                aDbServer.SmazatObjektVDb(lVazba.PoleDbHodnot, CBanVazbaSlozPohData.PopisDbHodnot)
-            Next
-        End Sub
+        Protected Overrides ReadOnly Property Popis() As CPolePopisuDbHodnot
+            Get
+                Return CBanVazbaSlozPohData.PopisDbHodnot
+            End Get
+        End Property
 
-        Private Sub NaplnitSePodleSqlPodminky(ByVal aPodminka As String, ByVal aDbServer As CDbServer)
-            Me.Clear()
-            Dim lPopis As CPolePopisuDbHodnot = CBanVazbaSlozPohData.PopisDbHodnot
-            Dim dr As IDataReader = aDbServer.ProvestSqlDotaz("SELECT " & lPopis.DatSeznamSloupcuTabulky(False) & " FROM " & aDbServer.DatJmenoDbSchematuSTeckou() & lPopis.DatNazevTabulky() & " WHERE " & aPodminka)
-            Try
-                While dr.Read()
-                    Me.Add(New CBanVazbaSlozPohData(dr, aDbServer.DatTypDatabaze()))
-                End While
-            Finally
-                dr.Close()
-            End Try
-        End Sub
+        Protected Overrides Function NovyRadek(ByVal aDR As IDataReader, ByVal aTypDatabaze As CDbServer.enTypDatabaze) As CBanVazbaSlozPohData
+            Return New CBanVazbaSlozPohData(aDR, aTypDatabaze)
+        End Function
+
+        Protected Overrides Function HodnotyRadku(ByVal aRadek As CBanVazbaSlozPohData) As CPoleDbHodnot
+            Return aRadek.PoleDbHodnot
+        End Function
     End Class
 
     ''' <summary>
@@ -177,7 +196,7 @@ Namespace Data
     End Class
 
     Friend Class CBanVazbaGeoPlatbaDataSez
-        Inherits List(Of CBanVazbaGeoPlatbaData)
+        Inherits CVazbaDataSez(Of CBanVazbaGeoPlatbaData)
 
         ''' <summary>Loads the links whose id_obrat is the given id.</summary>
         Friend Sub NaplnitPodleIdObrat(ByVal aId As Int32, ByVal aDbServer As CDbServer)
@@ -186,25 +205,19 @@ Namespace Data
             NaplnitSePodleSqlPodminky(lId.DatSqlPodminku_Rovno(aDbServer, CBanVazbaGeoPlatbaData.PopisDbHodnot.DatPopisSTabulkou(CBanVazbaGeoPlatbaData.enPDH.id_obrat)), aDbServer)
         End Sub
 
-        ''' <summary>Deletes every loaded link from the database.</summary>
-        Friend Sub VseSmazat(ByVal aDbServer As CDbServer)
-            For Each lVazba As CBanVazbaGeoPlatbaData In Me
-                aDbServer.SmazatObjektVDb(lVazba.PoleDbHodnot, CBanVazbaGeoPlatbaData.PopisDbHodnot)
-            Next
-        End Sub
+        Protected Overrides ReadOnly Property Popis() As CPolePopisuDbHodnot
+            Get
+                Return CBanVazbaGeoPlatbaData.PopisDbHodnot
+            End Get
+        End Property
 
-        Private Sub NaplnitSePodleSqlPodminky(ByVal aPodminka As String, ByVal aDbServer As CDbServer)
-            Me.Clear()
-            Dim lPopis As CPolePopisuDbHodnot = CBanVazbaGeoPlatbaData.PopisDbHodnot
-            Dim dr As IDataReader = aDbServer.ProvestSqlDotaz("SELECT " & lPopis.DatSeznamSloupcuTabulky(False) & " FROM " & aDbServer.DatJmenoDbSchematuSTeckou() & lPopis.DatNazevTabulky() & " WHERE " & aPodminka)
-            Try
-                While dr.Read()
-                    Me.Add(New CBanVazbaGeoPlatbaData(dr, aDbServer.DatTypDatabaze()))
-                End While
-            Finally
-                dr.Close()
-            End Try
-        End Sub
+        Protected Overrides Function NovyRadek(ByVal aDR As IDataReader, ByVal aTypDatabaze As CDbServer.enTypDatabaze) As CBanVazbaGeoPlatbaData
+            Return New CBanVazbaGeoPlatbaData(aDR, aTypDatabaze)
+        End Function
+
+        Protected Overrides Function HodnotyRadku(ByVal aRadek As CBanVazbaGeoPlatbaData) As CPoleDbHodnot
+            Return aRadek.PoleDbHodnot
+        End Function
     End Class
 
     ''' <summary>
@@ -249,7 +262,7 @@ Namespace Data
     End Class
 
     Friend Class CBanVazbaSlozGeoDataSez
-        Inherits List(Of CBanVazbaSlozGeoData)
+        Inherits CVazbaDataSez(Of CBanVazbaSlozGeoData)
 
         ''' <summary>Loads the links whose id_platba is the given id.</summary>
         Friend Sub NaplnitPodleIdObrat(ByVal aId As Int32, ByVal aDbServer As CDbServer)
@@ -258,25 +271,19 @@ Namespace Data
             NaplnitSePodleSqlPodminky(lId.DatSqlPodminku_Rovno(aDbServer, CBanVazbaSlozGeoData.PopisDbHodnot.DatPopisSTabulkou(CBanVazbaSlozGeoData.enPDH.id_platba)), aDbServer)
         End Sub
 
-        ''' <summary>Deletes every loaded link from the database.</summary>
-        Friend Sub VseSmazat(ByVal aDbServer As CDbServer)
-            For Each lVazba As CBanVazbaSlozGeoData In Me
-                aDbServer.SmazatObjektVDb(lVazba.PoleDbHodnot, CBanVazbaSlozGeoData.PopisDbHodnot)
-            Next
-        End Sub
+        Protected Overrides ReadOnly Property Popis() As CPolePopisuDbHodnot
+            Get
+                Return CBanVazbaSlozGeoData.PopisDbHodnot
+            End Get
+        End Property
 
-        Private Sub NaplnitSePodleSqlPodminky(ByVal aPodminka As String, ByVal aDbServer As CDbServer)
-            Me.Clear()
-            Dim lPopis As CPolePopisuDbHodnot = CBanVazbaSlozGeoData.PopisDbHodnot
-            Dim dr As IDataReader = aDbServer.ProvestSqlDotaz("SELECT " & lPopis.DatSeznamSloupcuTabulky(False) & " FROM " & aDbServer.DatJmenoDbSchematuSTeckou() & lPopis.DatNazevTabulky() & " WHERE " & aPodminka)
-            Try
-                While dr.Read()
-                    Me.Add(New CBanVazbaSlozGeoData(dr, aDbServer.DatTypDatabaze()))
-                End While
-            Finally
-                dr.Close()
-            End Try
-        End Sub
+        Protected Overrides Function NovyRadek(ByVal aDR As IDataReader, ByVal aTypDatabaze As CDbServer.enTypDatabaze) As CBanVazbaSlozGeoData
+            Return New CBanVazbaSlozGeoData(aDR, aTypDatabaze)
+        End Function
+
+        Protected Overrides Function HodnotyRadku(ByVal aRadek As CBanVazbaSlozGeoData) As CPoleDbHodnot
+            Return aRadek.PoleDbHodnot
+        End Function
     End Class
 
     ''' <summary>
@@ -320,7 +327,7 @@ Namespace Data
     End Class
 
     Friend Class CPokVazbaGeoPlatbaDataSez
-        Inherits List(Of CPokVazbaGeoPlatbaData)
+        Inherits CVazbaDataSez(Of CPokVazbaGeoPlatbaData)
 
         ''' <summary>Loads the links whose pohyb is the given id.</summary>
         Friend Sub NaplnitPodleIdObrat(ByVal aId As Int32, ByVal aDbServer As CDbServer)
@@ -329,25 +336,19 @@ Namespace Data
             NaplnitSePodleSqlPodminky(lId.DatSqlPodminku_Rovno(aDbServer, CPokVazbaGeoPlatbaData.PopisDbHodnot.DatPopisSTabulkou(CPokVazbaGeoPlatbaData.enPDH.pohyb)), aDbServer)
         End Sub
 
-        ''' <summary>Deletes every loaded link from the database.</summary>
-        Friend Sub VseSmazat(ByVal aDbServer As CDbServer)
-            For Each lVazba As CPokVazbaGeoPlatbaData In Me
-                aDbServer.SmazatObjektVDb(lVazba.PoleDbHodnot, CPokVazbaGeoPlatbaData.PopisDbHodnot)
-            Next
-        End Sub
+        Protected Overrides ReadOnly Property Popis() As CPolePopisuDbHodnot
+            Get
+                Return CPokVazbaGeoPlatbaData.PopisDbHodnot
+            End Get
+        End Property
 
-        Private Sub NaplnitSePodleSqlPodminky(ByVal aPodminka As String, ByVal aDbServer As CDbServer)
-            Me.Clear()
-            Dim lPopis As CPolePopisuDbHodnot = CPokVazbaGeoPlatbaData.PopisDbHodnot
-            Dim dr As IDataReader = aDbServer.ProvestSqlDotaz("SELECT " & lPopis.DatSeznamSloupcuTabulky(False) & " FROM " & aDbServer.DatJmenoDbSchematuSTeckou() & lPopis.DatNazevTabulky() & " WHERE " & aPodminka)
-            Try
-                While dr.Read()
-                    Me.Add(New CPokVazbaGeoPlatbaData(dr, aDbServer.DatTypDatabaze()))
-                End While
-            Finally
-                dr.Close()
-            End Try
-        End Sub
+        Protected Overrides Function NovyRadek(ByVal aDR As IDataReader, ByVal aTypDatabaze As CDbServer.enTypDatabaze) As CPokVazbaGeoPlatbaData
+            Return New CPokVazbaGeoPlatbaData(aDR, aTypDatabaze)
+        End Function
+
+        Protected Overrides Function HodnotyRadku(ByVal aRadek As CPokVazbaGeoPlatbaData) As CPoleDbHodnot
+            Return aRadek.PoleDbHodnot
+        End Function
     End Class
 
     ''' <summary>
