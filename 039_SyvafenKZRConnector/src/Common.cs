@@ -49,6 +49,23 @@ namespace Syvafen.KZR.Connector
             return str;
         }
 
+        internal static string VypocteniStavuISZRRob(AutorizacniToken autorizacniToken, bool stavSpecifed, enStavPlatnostZapisuPrvku stav, enOpravneniROB opravneni, bool jeNaplnena)
+        {
+            string str = constOK;
+            str = VypocteniStavu(stavSpecifed, IDM.ISZR.StavType.spravny, jeNaplnena, ref str);
+            return str;
+        }
+
+        private static string VypocteniStavu(bool stavSpecifed, KZR.ISZR.RobCtiAifo.StavType stav, bool jeNaplnena, ref string strReturn)
+        {
+            return VypocteniStavu(stavSpecifed, (IDM.ISZR.StavType)System.Enum.Parse(typeof(IDM.ISZR.StavType), stav.ToString()), jeNaplnena, ref strReturn);
+        }
+
+        private static string VypocteniStavu(bool stavSpecifed, KZR.ISZR.RobCtiAifo2.StavType stav, bool jeNaplnena, ref string strReturn)
+        {
+            return VypocteniStavu(stavSpecifed, (IDM.ISZR.StavType)System.Enum.Parse(typeof(IDM.ISZR.StavType), stav.ToString()), jeNaplnena, ref strReturn);
+        }
+
         private static string VypocteniStavu(bool stavSpecifed, IDM.ISZR.StavType stav, bool jeNaplnena, ref string strReturn)
         {
             if (jeNaplnena)
@@ -82,5 +99,11 @@ namespace Syvafen.KZR.Connector
             }
             return strReturn;
         }
+    }
+
+    /// <summary>Validity of a register entry where the reply carries none; StavUplny = complete.</summary>
+    internal enum enStavPlatnostZapisuPrvku
+    {
+        StavUplny
     }
 }

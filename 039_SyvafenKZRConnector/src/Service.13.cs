@@ -462,14 +462,14 @@ namespace Syvafen.KZR.Connector
                         foreach(Syvafen.KZR.ISZR.RosCtiSeznamIco2.StatusTypeVysledekDetail detail in response.OdpovedInfo.Status.VysledekDetail)
                         {
                             Syvafen.IDM.ISZR.StatusTypeVysledekDetail idmDetail = new Syvafen.IDM.ISZR.StatusTypeVysledekDetail();
-                            idmDetail.VysledekSubKod = detail.VysledekSubKod;
+                            idmDetail.VysledekSubKod = (Syvafen.IDM.ISZR.VysledekSubKodType)detail.VysledekSubKod;
                             idmDetail.VysledekPopis = detail.VysledekPopis;
                             idmDetails[++aktualniDetail] = idmDetail; 
                         }
 
                         Syvafen.IDM.ISZR.StatusType idmStatus = new Syvafen.IDM.ISZR.StatusType
                         {
-                            VysledekKod = response.OdpovedInfo.Status.VysledekKod,
+                            VysledekKod = (Syvafen.IDM.ISZR.VysledekKodType)response.OdpovedInfo.Status.VysledekKod,
                             VysledekDetail = idmDetails
                         };
 

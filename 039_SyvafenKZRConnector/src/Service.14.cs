@@ -233,7 +233,7 @@ namespace Syvafen.KZR.Connector
                                 };
                                 IDM.ISZR.StatusType stavOdpovedi = new ()
                                 {
-                                    VysledekKod = rosCtiPodleUdaju2Response.OdpovedInfo.Status.VysledekKod,
+                                    VysledekKod = (IDM.ISZR.VysledekKodType)rosCtiPodleUdaju2Response.OdpovedInfo.Status.VysledekKod,
                                     VysledekDetail = stavDetail
                                 };
 
@@ -458,7 +458,7 @@ namespace Syvafen.KZR.Connector
                                     foreach (var item in rosCtiPodleUdaju2Response.OdpovedInfo.Status.VysledekDetail)
                                     {
                                         IDM.ISZR.StatusTypeVysledekDetail stav = new IDM.ISZR.StatusTypeVysledekDetail();
-                                        stav.VysledekSubKod = item.VysledekSubKod;
+                                        stav.VysledekSubKod = (IDM.ISZR.VysledekSubKodType)item.VysledekSubKod;
                                         stav.VysledekPopis = item.VysledekPopis;
                                         index++;
                                         stavDetail[index] = stav;
@@ -467,7 +467,7 @@ namespace Syvafen.KZR.Connector
 
                                 IDM.ISZR.StatusType stavOdpovedi = new()
                                 {
-                                    VysledekKod = rosCtiPodleUdaju2Response.OdpovedInfo.Status.VysledekKod,
+                                    VysledekKod = (IDM.ISZR.VysledekKodType)rosCtiPodleUdaju2Response.OdpovedInfo.Status.VysledekKod,
                                     VysledekDetail = stavDetail
                                 };
 

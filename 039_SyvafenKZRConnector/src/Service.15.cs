@@ -147,7 +147,7 @@ namespace Syvafen.KZR.Connector {
                             //naplněnní objekty OdpovedInfo.Status obsahujícího detail chyby
                             Syvafen.IDM.ISZR.StatusType vysledkyWS = new Syvafen.IDM.ISZR.StatusType
                             {
-                                VysledekKod = httpResponse.OdpovedInfo.Status.VysledekKod
+                                VysledekKod = (Syvafen.IDM.ISZR.VysledekKodType)httpResponse.OdpovedInfo.Status.VysledekKod
                                 ,
                                 VysledekDetail = vysledekDetail
                             };
@@ -506,7 +506,7 @@ namespace Syvafen.KZR.Connector {
                             foreach (Syvafen.KZR.ISZR.RuianCtiPrvekAdresniMisto2.StatusTypeVysledekDetail item in httpResponse.OdpovedInfo.Status.VysledekDetail)
                             {
                                 Syvafen.IDM.ISZR.StatusTypeVysledekDetail novaPolozka = new Syvafen.IDM.ISZR.StatusTypeVysledekDetail();
-                                novaPolozka.VysledekSubKod = item.VysledekSubKod;
+                                novaPolozka.VysledekSubKod = (Syvafen.IDM.ISZR.VysledekSubKodType)item.VysledekSubKod;
                                 novaPolozka.VysledekPopis = item.VysledekPopis;
 
                                 pocitadlo++;
@@ -515,7 +515,7 @@ namespace Syvafen.KZR.Connector {
                         }
 
                         Syvafen.IDM.ISZR.StatusType vysledkyWS = new Syvafen.IDM.ISZR.StatusType();
-                        vysledkyWS.VysledekKod = httpResponse.OdpovedInfo.Status.VysledekKod;
+                        vysledkyWS.VysledekKod = (Syvafen.IDM.ISZR.VysledekKodType)httpResponse.OdpovedInfo.Status.VysledekKod;
                         // Detail is assigned only when the gateway sent some. Otherwise the status
                         // keeps its default value.
                         if (vysledekDetail != null)
@@ -706,7 +706,7 @@ namespace Syvafen.KZR.Connector {
                                     foreach (Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto2.StatusTypeVysledekDetail item in httpResponse.OdpovedInfo.Status.VysledekDetail)
                                     {
                                         Syvafen.IDM.ISZR.StatusTypeVysledekDetail novaPolozka = new Syvafen.IDM.ISZR.StatusTypeVysledekDetail();
-                                        novaPolozka.VysledekSubKod = item.VysledekSubKod;
+                                        novaPolozka.VysledekSubKod = (Syvafen.IDM.ISZR.VysledekSubKodType)item.VysledekSubKod;
                                         novaPolozka.VysledekPopis = item.VysledekPopis;
 
                                         pocitadlo++;
@@ -716,7 +716,7 @@ namespace Syvafen.KZR.Connector {
                                 }
 
                                 Syvafen.IDM.ISZR.StatusType vysledkyWS = new Syvafen.IDM.ISZR.StatusType();
-                                vysledkyWS.VysledekKod = httpResponse.OdpovedInfo.Status.VysledekKod;
+                                vysledkyWS.VysledekKod = (Syvafen.IDM.ISZR.VysledekKodType)httpResponse.OdpovedInfo.Status.VysledekKod;
                                 // Unlike the single-address read, VysledekDetail is assigned even
                                 // when it is null.
                                 vysledkyWS.VysledekDetail = vysledekDetail;

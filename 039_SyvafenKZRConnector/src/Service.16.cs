@@ -9,6 +9,7 @@ using Syvafen.KZR.ISZR.RosCtiIco;
 using Syvafen.KZR.ISZR.RosCtiPodleUdaju2;
 using Syvafen.KZR.ISZR.RosCtiSeznamIco;
 using Syvafen.KZR.ISZR.RosCtiSeznamIco2;
+using LokalniAifoType = Syvafen.KZR.ISZR.LokalniAifoType;
 using Syvafen.IDM.Business;
 using Syvafen.IDM.Connector;
 

@@ -8,6 +8,8 @@ using Syvafen.KZR.ISZR;
 using Syvafen.KZR.ISZR.RosCtiSeznamIco;
 
 using Ico2 = Syvafen.KZR.ISZR.RosCtiSeznamIco2;
+using LokalniAifoType = Syvafen.KZR.ISZR.LokalniAifoType;
+using StatutarniOrganStavTypeStav = Syvafen.KZR.ISZR.RosCtiSeznamIco.StatutarniOrganStavTypeStav;
 
 namespace Syvafen.KZR.Connector
 {

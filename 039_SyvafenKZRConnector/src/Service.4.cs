@@ -10,6 +10,7 @@ using Syvafen.IDM.Connector;
 using Syvafen.Core.SUIP;
 using Syvafen.Core.General;
 using Syvafen.KZR.ISZR.AiseoCtiAifo2;
+using StavType = Syvafen.IDM.ISZR.StavType;
 
 namespace Syvafen.KZR.Connector
 {

@@ -8,6 +8,7 @@ using Syvafen.IDM.ISZR;
 using Syvafen.KZR.Connector.Business;
 using Syvafen.KZR.Business;
 using Syvafen.KZR.ISZR.RobCtiAifo2;
+using StavType = Syvafen.IDM.ISZR.StavType;
 using Syvafen.KZR.DAL;
 using Syvafen.KZR.DAL.Business;
 using Syvafen.KZR.DAL.ISZR;

@@ -7,6 +7,7 @@ using Syvafen.KZR.Business;
 using Syvafen.KZR.Connector.Business;
 using Syvafen.KZR.ISZR;
 using Syvafen.KZR.ISZR.RobCtiPodleUdaju;
+using TypDorucovaciAdresyType = Syvafen.KZR.ISZR.RobCtiPodleUdaju.TypDorucovaciAdresyType;
 using System;
 using System.Linq;
 using System.Text;

@@ -152,7 +152,7 @@ namespace Syvafen.KZR.Connector
                                 // The Aifo in the answer is translated through MapaAifo rather
                                 // than used directly. The cast assumes every returned person has
                                 // an Aifo value.
-                                aiseoNetOsoba.Aifo = ZpracovaniCommon.DejAifo(iszrOdpoved.MapaAifo, (Guid)osobaAifo.Aifo.Value);
+                                aiseoNetOsoba.Aifo = ZpracovaniCommon.DejAifo(iszrOdpoved.MapaAifo, osobaAifo.Aifo.Value);
                                 aiseoNetOsoba.AifoStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, IDM.ISZR.StavType.RefAgModul, enOpravneniROB.Aifo, true);
                                 strErrorDetail.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.Aifo));
                                 aiseoOsobaSeznam.SeznamOsob.Add(aiseoNetOsoba);
@@ -253,7 +253,7 @@ namespace Syvafen.KZR.Connector
             kontrolaVstupnichParametru(status, agenda, cinnost, duvodUcel, kodAplikace, true);
             if (status.Stav == enStav.OK)
             {
-                autorizacniToken = authService.AutorizaceOpravneni(prihlasovaciToken, registr, enTypPristupu.Agendovy, kodAplikace, agenda, cinnost, duvodUcel);
+                autorizacniToken = authService.AutorizaceOpravneni(prihlasovaciToken, registr, enTypPristupu.Cteni, kodAplikace, agenda, cinnost, duvodUcel);
                 // An authorization failure carries the token's own description into the status.
                 if (autorizacniToken.StavAutorizace == enStavAutorizace.OK)
                 {

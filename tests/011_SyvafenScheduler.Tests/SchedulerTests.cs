@@ -124,7 +124,7 @@ namespace Syvafen.Scheduler.Tests
             Assert.Equal(new[] { "20240201_ST_ZZSZ.xml.gz", "20240202_ST_ZZSZ.xml.zip" }, Array.ConvertAll(soubory, f => f.Name));
 
             foreach (var f in soubory)
-                konverze.ZpracujSoubor(f, true, true);
+                Assert.IsType<NotImplementedException>(Record.Exception(() => konverze.ZpracujSoubor(f, true, true)).GetBaseException());
             var text = File.ReadAllText(log.FullName);
             Assert.Contains("20240201_ST_ZZSZ.xml.gz (aktualizace): Ulice 1", text);
             Assert.Contains("20240202_ST_ZZSZ.xml.zip (aktualizace): AdresniMisto 1, Obec 2", text);

@@ -184,6 +184,9 @@ namespace Syvafen.IDM.ISZR
 
         /// <remarks/>
         ISZR_VSK_16,
+        // Names used by the KZR service (039) for the same subcode; not written to XML.
+        [XmlIgnore] Item16 = ISZR_VSK_16,
+        [XmlIgnore] KOD_CHYBY_AGENDA_OSTATNI = ISZR_VSK_16,
     }
 
 

@@ -7,10 +7,15 @@ using Syvafen.KZR.ISZR;
 using Syvafen.KZR.ISZR.RobCtiAifo;
 using Syvafen.KZR.ISZR.Services;
 using Syvafen.KZR.ISZR.Services.Interfaces;
+using StavType = Syvafen.IDM.ISZR.StavType;
 
 namespace Syvafen.KZR.Business
 {
     using RobCtiAifoDataResponseType = KZR.ISZR.RobCtiAifo.RobCtiAifoDataResponseType;
+    using MistoNarozeniStavType = KZR.ISZR.MistoNarozeniStavType;
+    using MistoUmrtiStavType = KZR.ISZR.MistoUmrtiStavType;
+    using DorucovaciAdresaStavType = KZR.ISZR.DorucovaciAdresaStavType;
+    using AdresaPobytuStavType = KZR.ISZR.AdresaPobytuStavType;
 
     /// <summary>
     /// Objekt popisuje konkrétní osobu. Obsahuje informace o konkrétní osobě (např. jméno a příjmení jiné atributy) a dále 

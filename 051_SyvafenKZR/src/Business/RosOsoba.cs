@@ -10,7 +10,7 @@ using Syvafen.IDM.Data;
 using Syvafen.KZR.ISZR;
 using Syvafen.KZR.ISZR.RosCtiSeznamIco;
 using MapaAifoType = Syvafen.KZR.ISZR.RosCtiSeznamIco.MapaAifoType;
-using LokalniAifoType = Syvafen.KZR.ISZR.RosCtiSeznamIco.LokalniAifoType;
+using LokalniAifoType = Syvafen.KZR.ISZR.LokalniAifoType;
 
 using DataException = Syvafen.Core.Exceptions.DataException;
 
@@ -213,7 +213,7 @@ namespace Syvafen.KZR.Business
 				bool logPravniFormaKod = true;
 				if (pravniForma != null)
 				{
-					if (!pravniForma.stavSpecified || (pravniForma.stav == enRosUdajStav.VSeznamu))
+					if (!pravniForma.stavSpecified || (pravniForma.stav == PravniFormaStavResponseTypeStav.OK))
 					{
 						PravniFormaKod = pravniForma.KodPravniFormy;
 						// This keeps the later of the current update date and this item's change
@@ -242,7 +242,7 @@ namespace Syvafen.KZR.Business
 				if (pravniStav != null)
 				{
 					if (!pravniStav.stavSpecified ||
-						(pravniStav.stav == enRosUdajStav.VSeznamu))
+						(pravniStav.stav == PravniStavStavResponseTypeStav.OK))
 					{
 						PravniStavKod = pravniStav.KodPravnihoStavu;
 						DatumAktualizace = ((DatumAktualizace ?? DateTime.MinValue) < pravniStav.ProvozniUdaje.CasZmeny ? pravniStav.ProvozniUdaje.CasZmeny : DatumAktualizace);
@@ -275,8 +275,8 @@ namespace Syvafen.KZR.Business
 				{
 					foreach (var datovaSchranka in datoveSchranky)
 					{
-						// Je-li stav null, pak je stav roven VSeznamu
-						if (!datovaSchranka.DatovaSchrankaUdaj.stavSpecified || (datovaSchranka.DatovaSchrankaUdaj.stav == enRosUdajStav.VSeznamu))
+						// Je-li stav null, pak je stav roven OPRAVNĚN
+						if (!datovaSchranka.DatovaSchrankaUdaj.stavSpecified || (datovaSchranka.DatovaSchrankaUdaj.stav == DatovaSchrankaStavTypeStav.OPRAVNĚN))
 						{
 							logDatovaSchranka = true;
 							RosDatovaSchrankaSeznam.Add(new RosDatovaSchranka(this) { Idds = datovaSchranka.DatovaSchrankaUdaj.Value, TypNazevDs = Convert.ToString(datovaSchranka.DatovaSchrankaUdaj.typ) });
@@ -312,7 +312,7 @@ namespace Syvafen.KZR.Business
 					{
 						logProvozovna = true;
 						var rosProvozovna = new RosProvozovna(this) { Icp = provozovna.Icp };
-						if (!provozovna.AdresaProvozovny.stavSpecified || (provozovna.AdresaProvozovny.stav == enRosUdajStav.VSeznamu))
+						if (!provozovna.AdresaProvozovny.stavSpecified || (provozovna.AdresaProvozovny.stav == StavRosType.U))
 						{
 							// The address arrives either as free text or as a numeric address
 							// code. Any other item type leaves both empty.
@@ -328,7 +328,7 @@ namespace Syvafen.KZR.Business
 							DatumAktualizace = ((DatumAktualizace ?? DateTime.MinValue) < provozovna.AdresaProvozovny.ProvozniUdaje.CasZmeny ? provozovna.AdresaProvozovny.ProvozniUdaje.CasZmeny : DatumAktualizace);
 						}
 						if (!provozovna.DatumZahajeniCinnosti.DatumZahajeniCinnostiUdaj.stavSpecified || (provozovna.DatumZahajeniCinnosti.DatumZahajeniCinnostiUdaj.stav ==
-						                                                 enRosUdajStav.VSeznamu))
+						                                                 StavRosType.U))
 						{
 							rosProvozovna.DatumZahajeniCinnosti = (DateTime)provozovna.DatumZahajeniCinnosti.DatumZahajeniCinnostiUdaj.Value;
 							DatumAktualizace = ((DatumAktualizace ?? DateTime.MinValue) < provozovna.DatumZahajeniCinnosti.ProvozniUdaje.CasZmeny ? provozovna.DatumZahajeniCinnosti.ProvozniUdaje.CasZmeny : DatumAktualizace);
@@ -337,7 +337,7 @@ namespace Syvafen.KZR.Business
 						// null check.
 						if (provozovna.DatumUkonceniCinnosti != null && 
 						   (!provozovna.DatumUkonceniCinnosti.DatumUkonceniCinnostiUdaj.stavSpecified || (provozovna.DatumUkonceniCinnosti.DatumUkonceniCinnostiUdaj.stav ==
-						                                                 enRosUdajStav.VSeznamu)))
+						                                                 StavRosType.U)))
 						{
 							rosProvozovna.DatumUkonceniCinnosti = (DateTime)provozovna.DatumUkonceniCinnosti.DatumUkonceniCinnostiUdaj.Value;
 							DatumAktualizace = ((DatumAktualizace ?? DateTime.MinValue) < provozovna.DatumUkonceniCinnosti.ProvozniUdaje.CasZmeny ? provozovna.DatumUkonceniCinnosti.ProvozniUdaje.CasZmeny : DatumAktualizace);
@@ -394,7 +394,7 @@ namespace Syvafen.KZR.Business
 				if (osobaAgendy.NazevOsoby != null && osobaAgendy.NazevOsoby.NazevOsobyUdaj != null)
 				{
 					if (!osobaAgendy.NazevOsoby.NazevOsobyUdaj.stavSpecified || (osobaAgendy.NazevOsoby.NazevOsobyUdaj.stav ==
-					                                                             enRosUdajStav.VSeznamu))
+					                                                             NazevOsobyStavTypeStav.U))
 					{
 						rosOsobaAgendy.ObchodniNazev = osobaAgendy.NazevOsoby.NazevOsobyUdaj.Value;
 						DatumAktualizace = ((DatumAktualizace ?? DateTime.MinValue) < osobaAgendy.NazevOsoby.ProvozniUdaje.CasZmeny ? osobaAgendy.NazevOsoby.ProvozniUdaje.CasZmeny : DatumAktualizace);
@@ -422,7 +422,7 @@ namespace Syvafen.KZR.Business
 				if (osobaAgendy.DatumVznikuOpravneni != null && osobaAgendy.DatumVznikuOpravneni.DatumVznikuOpravneniUdaj != null)
 				{
 					if (!osobaAgendy.DatumVznikuOpravneni.DatumVznikuOpravneniUdaj.stavSpecified || (osobaAgendy.DatumVznikuOpravneni.DatumVznikuOpravneniUdaj.stav ==
-					                                                                                 enRosUdajStav.VSeznamu))
+					                                                                                 StavRosType.U))
 					{
 						rosOsobaAgendy.DatumVznikuOpravneni = (DateTime)osobaAgendy.DatumVznikuOpravneni.DatumVznikuOpravneniUdaj.Value;
 						DatumAktualizace = ((DatumAktualizace ?? DateTime.MinValue) < osobaAgendy.DatumVznikuOpravneni.ProvozniUdaje.CasZmeny ? osobaAgendy.DatumVznikuOpravneni.ProvozniUdaje.CasZmeny : DatumAktualizace);
@@ -447,7 +447,7 @@ namespace Syvafen.KZR.Business
 				if (osobaAgendy.DatumZanikuOpravneni != null && osobaAgendy.DatumZanikuOpravneni.DatumZanikuOpravneniUdaj != null)
 				{
 					if (!osobaAgendy.DatumZanikuOpravneni.DatumZanikuOpravneniUdaj.stavSpecified || (osobaAgendy.DatumZanikuOpravneni.DatumZanikuOpravneniUdaj.stav ==
-					                                                                                 enRosUdajStav.VSeznamu))
+					                                                                                 StavRosType.U))
 					{
 						rosOsobaAgendy.DatumZanikuOpravneni = (DateTime)osobaAgendy.DatumZanikuOpravneni.DatumZanikuOpravneniUdaj.Value;
 						DatumAktualizace = ((DatumAktualizace ?? DateTime.MinValue) < osobaAgendy.DatumZanikuOpravneni.ProvozniUdaje.CasZmeny ? osobaAgendy.DatumZanikuOpravneni.ProvozniUdaje.CasZmeny : DatumAktualizace);
@@ -472,7 +472,7 @@ namespace Syvafen.KZR.Business
 				if (osobaAgendy.AdresaSidla != null && osobaAgendy.AdresaSidla.AdresaSidlaUdaj != null)
 				{
 					if (!osobaAgendy.AdresaSidla.AdresaSidlaUdaj.stavSpecified || (osobaAgendy.AdresaSidla.AdresaSidlaUdaj.stav ==
-					                                                               enRosUdajStav.VSeznamu))
+					                                                               StavRosType.U))
 					{
 						if (osobaAgendy.AdresaSidla.AdresaSidlaUdaj.Item is int)
 						{
@@ -513,7 +513,7 @@ namespace Syvafen.KZR.Business
 			{
 				bool logPodnikatel = true;
 
-				if (!fo.stavSpecified || (fo.stav == enRosUdajStav.VSeznamu))
+				if (!fo.stavSpecified || (fo.stav == FoStavTypeStav.OK))
 				{
 					// The name comes either as a local identifier translated through mapaAifo, or
 					// as text with its own address.
@@ -558,7 +558,7 @@ namespace Syvafen.KZR.Business
 			{
 				bool logPodnikatel = true;
 
-				if (!fo.stavSpecified || (fo.stav == enRosUdajStav.VSeznamu))
+				if (!fo.stavSpecified || (fo.stav == FoStavTypeStav.OK))
 				{
 					if (fo.Item is LokalniAifoType)
 					{
@@ -610,7 +610,7 @@ namespace Syvafen.KZR.Business
 
 				foreach (StatutarniOrganResponseType statutarniOrgan in statutarniOrgany)
 				{
-					if (!statutarniOrgan.stavSpecified || (statutarniOrgan.stav == enRosUdajStav.VSeznamu))
+					if (!statutarniOrgan.stavSpecified || (statutarniOrgan.stav == ISZR.RosCtiSeznamIco.StatutarniOrganStavTypeStav.Item0))
 					{
 						logStatutarniOrgan = true;
 						var rosStatutarniOrgan = new RosStatutarniOrgan(this);
@@ -687,7 +687,7 @@ namespace Syvafen.KZR.Business
 
 				foreach (StatutarniOrganResponseType statutarniOrgan in statutarniOrgany)
 				{
-					if (!statutarniOrgan.stavSpecified || (statutarniOrgan.stav == enRosUdajStav.VSeznamu))
+					if (!statutarniOrgan.stavSpecified || (statutarniOrgan.stav == ISZR.RosCtiSeznamIco.StatutarniOrganStavTypeStav.Item0))
 					{
 						logStatutarniOrgan = true;
 						var rosStatutarniOrgan = new RosStatutarniOrgan(this);

@@ -70,6 +70,15 @@ namespace Syvafen.KZR.ISZR {
         adresaSvet,
         
         adresaPostovniPrihradky,
+
+        // Code-list codes of the address types that the KZR service (039) reads from ROB replies.
+        B00144,
+
+        B00146,
+
+        B00176,
+
+        B00177,
     }
 
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0")]

@@ -21,11 +21,11 @@ namespace Syvafen.KZR.ISZR
   [global::System.Diagnostics.DebuggerStepThroughAttribute()]
   [global::System.ComponentModel.DesignerCategoryAttribute("code")]
   [global::System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:rob:schemas:RobTypy:v1")]
-  public partial class AdresaPobytuStavType : IAdresaPobytuStavType {
+  public partial class AdresaPobytuStavType : AdresaPobytuType, IAdresaPobytuStavType {
     
     /// <summary>
     /// stav and zmenaCas become XML attributes and are written only while their Specified flags are
-    /// true. Value becomes the element's text and is always written, so an unset instance sends 0.
+    /// true.
     /// </summary>
     private StavType stavField;
     
@@ -34,8 +34,6 @@ namespace Syvafen.KZR.ISZR
     private System.DateTime zmenaCasField;
     
     private bool zmenaCasFieldSpecified;
-    
-    private int valueField;
     
     /// <remarks/>
     [global::System.Xml.Serialization.XmlAttributeAttribute()]
@@ -78,17 +76,6 @@ namespace Syvafen.KZR.ISZR
       }
       set {
         this.zmenaCasFieldSpecified = value;
-      }
-    }
-    
-    /// <remarks/>
-    [global::System.Xml.Serialization.XmlTextAttribute()]
-    public int Value {
-      get {
-        return this.valueField;
-      }
-      set {
-        this.valueField = value;
       }
     }
   }
@@ -148,12 +135,20 @@ namespace Syvafen.KZR.ISZR
     [GeneratedCode("System.Xml", "4.8.9032.0")]
     [Serializable]
     [XmlType(Namespace = "urn:cz:isvs:rob:schemas:RobTypy:v1")]
-    public partial class DorucovaciAdresaStavType : IDorucovaciAdresaStavType
+    public partial class DorucovaciAdresaStavType : DorucovaciAdresaType, IDorucovaciAdresaStavType
     {
         [XmlAttribute] public StavType stav { get; set; }
         [XmlIgnore] public bool stavSpecified { get; set; }
         [XmlAttribute] public DateTime zmenaCas { get; set; }
         [XmlIgnore] public bool zmenaCasSpecified { get; set; }
+    }
+
+    [GeneratedCode("System.Xml", "4.8.9032.0")]
+    [Serializable]
+    [XmlInclude(typeof(DorucovaciAdresaStavType))]
+    [XmlType(Namespace = "urn:cz:isvs:rob:schemas:RobTypy:v1")]
+    public partial class DorucovaciAdresaType
+    {
         [XmlElement] public int AdresaCr { get; set; }
         [XmlIgnore] public bool AdresaCrSpecified { get; set; }
         [XmlElement] public string AdresaOstatni { get; set; }
@@ -176,25 +171,45 @@ namespace Syvafen.KZR.ISZR
     [GeneratedCode("System.Xml", "4.8.9032.0")]
     [Serializable]
     [XmlType(Namespace = "urn:cz:isvs:rob:schemas:RobTypy:v1")]
-    public partial class MistoNarozeniStavType : IMistoNarozeniStavType
+    public partial class MistoNarozeniStavType : MistoNarozeniType, IMistoNarozeniStavType
     {
         [XmlAttribute] public StavType stav { get; set; }
         [XmlIgnore] public bool stavSpecified { get; set; }
         [XmlAttribute] public DateTime zmenaCas { get; set; }
         [XmlIgnore] public bool zmenaCasSpecified { get; set; }
-        [XmlElement] public object Item { get; set; }
+    }
+
+    [GeneratedCode("System.Xml", "4.8.9032.0")]
+    [Serializable]
+    [XmlInclude(typeof(MistoNarozeniStavType))]
+    [XmlType(Namespace = "urn:cz:isvs:rob:schemas:RobTypy:v1")]
+    public partial class MistoNarozeniType
+    {
+        [XmlElement("MistoCr", typeof(MistoCrType))]
+        [XmlElement("MistoSvet", typeof(MistoSvetType))]
+        public object Item { get; set; }
     }
 
     [GeneratedCode("System.Xml", "4.8.9032.0")]
     [Serializable]
     [XmlType(Namespace = "urn:cz:isvs:rob:schemas:RobTypy:v1")]
-    public partial class MistoUmrtiStavType : IMistoUmrtiStavType
+    public partial class MistoUmrtiStavType : MistoUmrtiType, IMistoUmrtiStavType
     {
         [XmlAttribute] public StavType stav { get; set; }
         [XmlIgnore] public bool stavSpecified { get; set; }
         [XmlAttribute] public DateTime zmenaCas { get; set; }
         [XmlIgnore] public bool zmenaCasSpecified { get; set; }
-        [XmlElement] public object Item { get; set; }
+    }
+
+    [GeneratedCode("System.Xml", "4.8.9032.0")]
+    [Serializable]
+    [XmlInclude(typeof(MistoUmrtiStavType))]
+    [XmlType(Namespace = "urn:cz:isvs:rob:schemas:RobTypy:v1")]
+    public partial class MistoUmrtiType
+    {
+        [XmlElement("MistoCr", typeof(MistoCrType))]
+        [XmlElement("MistoSvet", typeof(MistoSvetType))]
+        public object Item { get; set; }
     }
 
     [GeneratedCode("System.Xml", "4.8.9032.0")]
@@ -295,11 +310,6 @@ namespace Syvafen.KZR.ISZR
         public TelefonStavType Telefon { get; set; }
     }
 
-    public partial class AdresaPobytuStavType
-    {
-        public bool adresaUraduSpecified { get; set; }
-    }
-
     public partial class RobCtiAifoDataResponseType
     {
         public CertifikatStavType[] Certifikaty { get; set; }
@@ -308,11 +318,6 @@ namespace Syvafen.KZR.ISZR
     public partial class CertifikatStavType
     {
         public long Item { get; set; }
-    }
-
-    public partial class AdresaPobytuStavType
-    {
-        public bool adresaUradu { get; set; }
     }
 
     public partial class DokladStavType

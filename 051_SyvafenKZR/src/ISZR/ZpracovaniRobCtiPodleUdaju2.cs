@@ -86,7 +86,7 @@ namespace Syvafen.KZR.ISZR
                 SeznamIdAdresTypeAdresniMisto adresniMisto = new SeznamIdAdresTypeAdresniMisto();
                 adresniMisto.Value = idAdresaPobytu.Value;
                 requestType.SeznamIdAdres.AdresniMisto = new SeznamIdAdresTypeAdresniMisto[] { adresniMisto };
-                requestType.Zadost.RobCtiPodleUdaju2Data.AdresaPobytu = new AdresaPobytuType();
+                requestType.Zadost.RobCtiPodleUdaju2Data.AdresaPobytu = new RobCtiPodleUdaju2.AdresaPobytuType();
                 requestType.Zadost.RobCtiPodleUdaju2Data.AdresaPobytu.Value = Convert.ToInt32(idAdresaPobytu);
             }
 

@@ -257,14 +257,14 @@ namespace Syvafen.KZR.ISZR
                 foreach (RosCtiPodleUdaju2.StatusTypeVysledekDetail item in response.OdpovedInfo.Status.VysledekDetail)
                 {
                     Syvafen.IDM.ISZR.StatusTypeVysledekDetail temp = new Syvafen.IDM.ISZR.StatusTypeVysledekDetail();
-                    temp.VysledekSubKod = item.VysledekSubKod;
+                    temp.VysledekSubKod = (Syvafen.IDM.ISZR.VysledekSubKodType)item.VysledekSubKod;
                     temp.VysledekPopis = item.VysledekPopis;
                     i++;
                     detail[i] = temp;
                 }
             }
 
-            status.VysledekKod = response.OdpovedInfo.Status.VysledekKod;
+            status.VysledekKod = (Syvafen.IDM.ISZR.VysledekKodType)response.OdpovedInfo.Status.VysledekKod;
             if (detail != null)
             {
                 status.VysledekDetail = detail;

@@ -161,13 +161,13 @@ namespace Syvafen.KZR.ISZR
                 foreach (WS.StatusTypeVysledekDetail detail in response.OdpovedInfo.Status.VysledekDetail)
                 {
                     Syvafen.IDM.ISZR.StatusTypeVysledekDetail newStatus = new Syvafen.IDM.ISZR.StatusTypeVysledekDetail();
-                    newStatus.VysledekSubKod = detail.VysledekSubKod;
+                    newStatus.VysledekSubKod = (Syvafen.IDM.ISZR.VysledekSubKodType)detail.VysledekSubKod;
                     newStatus.VysledekPopis = detail.VysledekPopis;
                     index++;
                     detailReturn[index] = newStatus;
                 }
             }
-            status.VysledekKod = response.OdpovedInfo.Status.VysledekKod;
+            status.VysledekKod = (Syvafen.IDM.ISZR.VysledekKodType)response.OdpovedInfo.Status.VysledekKod;
             if (detailReturn != null)
                 status.VysledekDetail = detailReturn;
 

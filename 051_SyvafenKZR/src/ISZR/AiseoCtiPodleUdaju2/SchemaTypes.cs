@@ -317,6 +317,9 @@ namespace Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2
         
         /// <remarks/>
         VAROVANI,
+
+        // The name the KZR service (039) gives this code; not written to XML.
+        [System.Xml.Serialization.XmlIgnoreAttribute()] ChybaData = CHYBA,
     }
 
     /// <remarks/>

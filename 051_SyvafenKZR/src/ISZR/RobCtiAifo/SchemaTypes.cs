@@ -256,7 +256,6 @@ namespace Syvafen.KZR.ISZR.RobCtiAifo
         
         private ObcanstviStavType[] obcanstviField;
         
-        private PoskytnutiJineOsobeType[] poskytnutiJineOsobeField;
         
         /// <remarks/>
         [System.Xml.Serialization.XmlElementAttribute(IsNullable=true)]
@@ -398,17 +397,6 @@ namespace Syvafen.KZR.ISZR.RobCtiAifo
             }
             set {
                 this.obcanstviField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute("PoskytnutiJineOsobe")]
-        public PoskytnutiJineOsobeType[] PoskytnutiJineOsobe {
-            get {
-                return this.poskytnutiJineOsobeField;
-            }
-            set {
-                this.poskytnutiJineOsobeField = value;
             }
         }
     }
@@ -1248,6 +1236,9 @@ namespace Syvafen.KZR.ISZR.RobCtiAifo
         
         /// <remarks/>
         VAROVANI,
+
+        // The name the KZR service (039) gives the OK code; not written to XML.
+        [System.Xml.Serialization.XmlIgnoreAttribute()] Success = OK,
     }
 
   /// <remarks/>
@@ -6425,17 +6416,6 @@ namespace Syvafen.KZR.ISZR.RobCtiAifo
     public partial class RobCtiAifoTypeZadost {
     }
 
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.233")]
-    [System.SerializableAttribute()]
-    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:rob:schemas:RobTypy:v1")]
-    public static class TypDorucovaciAdresyType {
-        public const Syvafen.KZR.ISZR.TypDorucovaciAdresyType adresaCrOdkaz = Syvafen.KZR.ISZR.TypDorucovaciAdresyType.adresaCrOdkaz;
-        public const Syvafen.KZR.ISZR.TypDorucovaciAdresyType adresaCrOdkazProstrednik = Syvafen.KZR.ISZR.TypDorucovaciAdresyType.adresaCrOdkazProstrednik;
-        public const Syvafen.KZR.ISZR.TypDorucovaciAdresyType adresaCrText = Syvafen.KZR.ISZR.TypDorucovaciAdresyType.adresaCrText;
-        public const Syvafen.KZR.ISZR.TypDorucovaciAdresyType adresaSvet = Syvafen.KZR.ISZR.TypDorucovaciAdresyType.adresaSvet;
-        public const Syvafen.KZR.ISZR.TypDorucovaciAdresyType adresaPostovniPrihradky = Syvafen.KZR.ISZR.TypDorucovaciAdresyType.adresaPostovniPrihradky;
-    }
-
     /// <summary>Result of the call: the OK code of VysledekKodType.</summary>
     public static class VysledekType {
         public const VysledekKodType OK = VysledekKodType.OK;
@@ -6491,11 +6471,11 @@ namespace Syvafen.KZR.ISZR.RobCtiAifo
         public System.DateTime zmenaCas { get; set; }
     }
 
-    /// <summary>The register's StavType is the shared one of the IDM library (Syvafen.IDM.ISZR.StavType); its values under this service's name.</summary>
-    public sealed class StavType {
-        public const Syvafen.IDM.ISZR.StavType spravny = Syvafen.IDM.ISZR.StavType.spravny;
-        public const Syvafen.IDM.ISZR.StavType nespravny = Syvafen.IDM.ISZR.StavType.nespravny;
-        public const Syvafen.IDM.ISZR.StavType nedefinovany = Syvafen.IDM.ISZR.StavType.nedefinovany;
-        public const Syvafen.IDM.ISZR.StavType nespravnyTvar = Syvafen.IDM.ISZR.StavType.nespravnyTvar;
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public enum StavType {
+        spravny,
+        nespravny,
+        nedefinovany,
+        nespravnyTvar,
     }
 }

@@ -226,8 +226,6 @@ namespace Syvafen.KZR.ISZR.RobCtiAifo2
         
         private ObcanstviStavType[] obcanstviField;
         
-        private PoskytnutiJineOsobeType[] poskytnutiJineOsobeField;
-        
         /// <remarks/>
         [System.Xml.Serialization.XmlElementAttribute(IsNullable=true)]
         public AdresaPobytuStavType AdresaPobytu {
@@ -370,17 +368,6 @@ namespace Syvafen.KZR.ISZR.RobCtiAifo2
                 this.obcanstviField = value;
             }
         }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute("PoskytnutiJineOsobe")]
-        public PoskytnutiJineOsobeType[] PoskytnutiJineOsobe {
-            get {
-                return this.poskytnutiJineOsobeField;
-            }
-            set {
-                this.poskytnutiJineOsobeField = value;
-            }
-        }
     }
 
     /// <remarks/>
@@ -508,6 +495,9 @@ namespace Syvafen.KZR.ISZR.RobCtiAifo2
         
         /// <remarks/>
         VAROVANI,
+
+        // The name the KZR service (039) gives the OK code; not written to XML.
+        [System.Xml.Serialization.XmlIgnoreAttribute()] Success = OK,
     }
 
     /// <remarks/>

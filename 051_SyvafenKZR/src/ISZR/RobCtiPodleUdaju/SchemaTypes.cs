@@ -318,6 +318,9 @@ namespace Syvafen.KZR.ISZR.RobCtiPodleUdaju
         
         /// <remarks/>
         VAROVANI,
+
+        // The name the KZR service (039) gives this code; not written to XML.
+        [System.Xml.Serialization.XmlIgnoreAttribute()] AISOVS_ISZRP_OK = OK,
     }
 
     /// <remarks/>
@@ -1160,7 +1163,7 @@ namespace Syvafen.KZR.ISZR.RobCtiPodleUdaju
 
     public partial class RobCtiPodleUdajuDataResponseTypeOsoba
     {
-        public AdresaPobytuType AdresaPobytu { get; set; }
+        public AdresaPobytuStavType AdresaPobytu { get; set; }
         public LokalniAifoStavType Aifo { get; set; }
         public CertifikatStavType[] Certifikaty { get; set; }
         public DatovaSchrankaStavType DatovaSchranka { get; set; }

@@ -927,9 +927,11 @@ namespace Syvafen.KZR.ISZR.RosCtiIco
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class AdresaType
     {
+        [XmlElement("AdresniMistoKod", typeof(int))]
+        [XmlElement("AdresaTextem", typeof(string))]
         public object Item { get; set; }
-        public StavRosType stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlAttribute] public StavRosType stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -937,10 +939,10 @@ namespace Syvafen.KZR.ISZR.RosCtiIco
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class DatovaSchrankaStavType
     {
-        public string Value { get; set; }
-        public DatovaSchrankaStavTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
-        public string typ { get; set; }
+        [XmlText] public string Value { get; set; }
+        [XmlAttribute] public DatovaSchrankaStavTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
+        [XmlAttribute] public string typ { get; set; }
     }
 
     /// <remarks/>
@@ -948,9 +950,9 @@ namespace Syvafen.KZR.ISZR.RosCtiIco
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class DatumStavType
     {
-        public System.DateTime Value { get; set; }
-        public StavRosType stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlText(DataType = "date")] public System.DateTime Value { get; set; }
+        [XmlAttribute] public StavRosType stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -958,9 +960,11 @@ namespace Syvafen.KZR.ISZR.RosCtiIco
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class FoStavType
     {
+        [XmlElement("Aifo", typeof(LokalniAifoType))]
+        [XmlElement("FoTextem", typeof(FoTextemPobytType))]
         public object Item { get; set; }
-        public FoStavTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlAttribute] public FoStavTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -977,18 +981,20 @@ namespace Syvafen.KZR.ISZR.RosCtiIco
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class FoType
     {
+        [XmlElement("Aifo", typeof(LokalniAifoType))]
+        [XmlElement("FoTextem", typeof(FoTextemPobytType))]
         public object Item { get; set; }
     }
 
     public partial class FyzickaOsobaStavResponseType
     {
-        public DatovaSchrankaStavType[] DatoveSchranky { get; set; }
+        [XmlElement("DatovaSchranka")] public DatovaSchrankaStavType[] DatoveSchranky { get; set; }
         public FoStavType Fo { get; set; }
         public int Ico { get; set; }
-        public OsobaAgendyStavResponseType[] OsobyAgendy { get; set; }
+        [XmlElement("OsobaAgendy")] public OsobaAgendyStavResponseType[] OsobyAgendy { get; set; }
         public PravniFormaStavResponseType PravniForma { get; set; }
         public PravniStavStavResponseType PravniStav { get; set; }
-        public ProvozovnaStavType[] Provozovny { get; set; }
+        [XmlElement("Provozovna")] public ProvozovnaStavType[] Provozovny { get; set; }
     }
 
     /// <remarks/>
@@ -1005,9 +1011,9 @@ namespace Syvafen.KZR.ISZR.RosCtiIco
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class NazevOsobyStavType
     {
-        public string Value { get; set; }
-        public NazevOsobyStavTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlText] public string Value { get; set; }
+        [XmlAttribute] public NazevOsobyStavTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -1027,8 +1033,8 @@ namespace Syvafen.KZR.ISZR.RosCtiIco
     public partial class PravniFormaStavResponseType
     {
         public int KodPravniFormy { get; set; }
-        public PravniFormaStavResponseTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlAttribute] public PravniFormaStavResponseTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -1037,18 +1043,18 @@ namespace Syvafen.KZR.ISZR.RosCtiIco
     public partial class PravniStavStavResponseType
     {
         public int KodPravnihoStavu { get; set; }
-        public PravniStavStavResponseTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlAttribute] public PravniStavStavResponseTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     public partial class PravnickaOsobaStavResponseType
     {
-        public DatovaSchrankaStavType[] DatoveSchranky { get; set; }
+        [XmlElement("DatovaSchranka")] public DatovaSchrankaStavType[] DatoveSchranky { get; set; }
         public OsobaAgendyStavResponseType OsobaAgendy { get; set; }
         public PravniFormaStavResponseType PravniForma { get; set; }
         public PravniStavStavResponseType PravniStav { get; set; }
-        public ProvozovnaStavType[] Provozovny { get; set; }
-        public StatutarniOrganStavType[] StatutarniOrgany { get; set; }
+        [XmlElement("Provozovna")] public ProvozovnaStavType[] Provozovny { get; set; }
+        [XmlElement("StatutarniOrgan")] public StatutarniOrganStavType[] StatutarniOrgany { get; set; }
     }
 
     /// <remarks/>
@@ -1056,9 +1062,9 @@ namespace Syvafen.KZR.ISZR.RosCtiIco
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class ProvozovnaStavType
     {
-        public object AdresaProvozovny { get; set; }
-        public System.DateTime DatumUkonceniCinnosti { get; set; }
-        public System.DateTime? DatumZahajeniCinnosti { get; set; }
+        public AdresaType AdresaProvozovny { get; set; }
+        [XmlElement(DataType = "date", IsNullable = true)] public System.DateTime? DatumUkonceniCinnosti { get; set; }
+        [XmlElement(DataType = "date", IsNullable = true)] public System.DateTime? DatumZahajeniCinnosti { get; set; }
         public decimal Icp { get; set; }
     }
 
@@ -1072,9 +1078,12 @@ namespace Syvafen.KZR.ISZR.RosCtiIco
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class StatutarniOrganStavType
     {
+        [XmlElement("FyzickaOsoba", typeof(FoType))]
+        [XmlElement("NazevAdresa", typeof(NazevAdresaType))]
+        [XmlElement("OsobaIco", typeof(int))]
         public object Item { get; set; }
-        public StatutarniOrganStavTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlAttribute] public StatutarniOrganStavTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>

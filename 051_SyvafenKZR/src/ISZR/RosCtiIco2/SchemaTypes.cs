@@ -370,9 +370,11 @@ namespace Syvafen.KZR.ISZR.RosCtiIco2
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class AdresaType
     {
+        [XmlElement("AdresniMistoKod", typeof(int))]
+        [XmlElement("AdresaTextem", typeof(string))]
         public object Item { get; set; }
-        public StavRosType stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlAttribute] public StavRosType stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -380,9 +382,9 @@ namespace Syvafen.KZR.ISZR.RosCtiIco2
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class DatumStavType
     {
-        public System.DateTime Value { get; set; }
-        public StavRosType stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlText(DataType = "date")] public System.DateTime Value { get; set; }
+        [XmlAttribute] public StavRosType stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -390,9 +392,10 @@ namespace Syvafen.KZR.ISZR.RosCtiIco2
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class FoStavType
     {
+        [XmlElement("Aifo", typeof(LokalniAifoType))]
         public object Item { get; set; }
-        public FoStavTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlAttribute] public FoStavTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -400,9 +403,9 @@ namespace Syvafen.KZR.ISZR.RosCtiIco2
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class NazevOsobyStavType
     {
-        public string Value { get; set; }
-        public NazevOsobyStavTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlText] public string Value { get; set; }
+        [XmlAttribute] public NazevOsobyStavTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -422,8 +425,8 @@ namespace Syvafen.KZR.ISZR.RosCtiIco2
     public partial class PravniFormaStavResponseType
     {
         public int KodPravniFormy { get; set; }
-        public PravniFormaStavResponseTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlAttribute] public PravniFormaStavResponseTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -432,19 +435,19 @@ namespace Syvafen.KZR.ISZR.RosCtiIco2
     public partial class PravniStavStavResponseType
     {
         public int KodPravnihoStavu { get; set; }
-        public PravniStavStavResponseTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlAttribute] public PravniStavStavResponseTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     public partial class PravnickaOsobaStavResponse2Type
     {
-        public DatovaSchrankaStavType[] DatoveSchranky { get; set; }
+        [XmlElement("DatovaSchranka")] public DatovaSchrankaStavType[] DatoveSchranky { get; set; }
         public int Ico { get; set; }
         public OsobaAgendyStavResponseType OsobaAgendy { get; set; }
         public PravniFormaStavResponseType PravniForma { get; set; }
         public PravniStavStavResponseType PravniStav { get; set; }
-        public ProvozovnaStavType[] Provozovny { get; set; }
-        public StatOrganZastupceStavResponseType[] StatutarniOrgany { get; set; }
+        [XmlElement("Provozovna")] public ProvozovnaStavType[] Provozovny { get; set; }
+        [XmlElement("StatutarniOrgan")] public StatOrganZastupceStavResponseType[] StatutarniOrgany { get; set; }
     }
 
     /// <remarks/>
@@ -452,9 +455,9 @@ namespace Syvafen.KZR.ISZR.RosCtiIco2
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class ProvozovnaStavType
     {
-        public object AdresaProvozovny { get; set; }
-        public System.DateTime DatumUkonceniCinnosti { get; set; }
-        public System.DateTime? DatumZahajeniCinnosti { get; set; }
+        public AdresaType AdresaProvozovny { get; set; }
+        [XmlElement(DataType = "date", IsNullable = true)] public System.DateTime? DatumUkonceniCinnosti { get; set; }
+        [XmlElement(DataType = "date", IsNullable = true)] public System.DateTime? DatumZahajeniCinnosti { get; set; }
         public decimal Icp { get; set; }
     }
 
@@ -464,8 +467,8 @@ namespace Syvafen.KZR.ISZR.RosCtiIco2
     public partial class StatOrganZastupceStavResponseType
     {
         public object[] Items { get; set; }
-        public StatutarniOrganStavTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlAttribute] public StatutarniOrganStavTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -512,5 +515,6 @@ namespace Syvafen.KZR.ISZR.RosCtiIco2
     {
         OK,
         U,
+        OPRAVNĚN,
     }
 }

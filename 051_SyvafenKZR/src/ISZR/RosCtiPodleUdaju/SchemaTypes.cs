@@ -931,6 +931,8 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju
 
     public partial class AdresaType
     {
+        [XmlElement("AdresniMistoKod", typeof(int))]
+        [XmlElement("AdresaTextem", typeof(string))]
         public object Item { get; set; }
     }
 }
@@ -952,8 +954,8 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju
 {
     public partial class AdresaType
     {
-        public StavRosType stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlAttribute] public StavRosType stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -961,10 +963,10 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class DatovaSchrankaStavType
     {
-        public string Value { get; set; }
-        public DatovaSchrankaStavTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
-        public string typ { get; set; }
+        [XmlText] public string Value { get; set; }
+        [XmlAttribute] public DatovaSchrankaStavTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
+        [XmlAttribute] public string typ { get; set; }
     }
 
     /// <remarks/>
@@ -972,9 +974,9 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class DatumStavType
     {
-        public System.DateTime Value { get; set; }
-        public StavRosType stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlText(DataType = "date")] public System.DateTime Value { get; set; }
+        [XmlAttribute] public StavRosType stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -982,9 +984,11 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class FoStavType
     {
+        [XmlElement("Aifo", typeof(LokalniAifoType))]
+        [XmlElement("FoTextem", typeof(FoTextemPobytType))]
         public object Item { get; set; }
-        public FoStavTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlAttribute] public FoStavTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -1001,18 +1005,20 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class FoType
     {
+        [XmlElement("Aifo", typeof(LokalniAifoType))]
+        [XmlElement("FoTextem", typeof(FoTextemPobytType))]
         public object Item { get; set; }
     }
 
     public partial class FyzickaOsobaHrStavResponseType
     {
-        public DatovaSchrankaStavType[] DatoveSchranky { get; set; }
+        [XmlElement("DatovaSchranka")] public DatovaSchrankaStavType[] DatoveSchranky { get; set; }
         public FoStavType Fo { get; set; }
         public int Ico { get; set; }
-        public OsobaAgendyHrStavResponseType[] OsobyAgendy { get; set; }
+        [XmlElement("OsobaAgendy")] public OsobaAgendyHrStavResponseType[] OsobyAgendy { get; set; }
         public PravniFormaStavResponseType PravniForma { get; set; }
         public PravniStavStavResponseType PravniStav { get; set; }
-        public ProvozovnaStavType[] Provozovny { get; set; }
+        [XmlElement("Provozovna")] public ProvozovnaStavType[] Provozovny { get; set; }
     }
 
     /// <remarks/>
@@ -1029,9 +1035,9 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class NazevOsobyStavType
     {
-        public string Value { get; set; }
-        public NazevOsobyStavTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlText] public string Value { get; set; }
+        [XmlAttribute] public NazevOsobyStavTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -1051,8 +1057,8 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju
     public partial class PravniFormaStavResponseType
     {
         public int KodPravniFormy { get; set; }
-        public PravniFormaStavResponseTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlAttribute] public PravniFormaStavResponseTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -1061,8 +1067,8 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju
     public partial class PravniStavStavResponseType
     {
         public int KodPravnihoStavu { get; set; }
-        public PravniStavStavResponseTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlAttribute] public PravniStavStavResponseTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -1071,8 +1077,8 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju
     public partial class ProvozovnaStavType
     {
         public AdresaType AdresaProvozovny { get; set; }
-        public System.DateTime DatumUkonceniCinnosti { get; set; }
-        public System.DateTime? DatumZahajeniCinnosti { get; set; }
+        [XmlElement(DataType = "date", IsNullable = true)] public System.DateTime? DatumUkonceniCinnosti { get; set; }
+        [XmlElement(DataType = "date", IsNullable = true)] public System.DateTime? DatumZahajeniCinnosti { get; set; }
         public decimal Icp { get; set; }
     }
 

@@ -377,7 +377,7 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju2
     public partial class StatusTypeVysledekDetail
     {
 
-        private Syvafen.IDM.ISZR.VysledekSubKodType vysledekSubKodField;
+        private VysledekSubKodType vysledekSubKodField;
 
         private string vysledekPopisField;
 
@@ -386,7 +386,7 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju2
         private SystemType prijemceField;
 
         /// <remarks/>
-        public Syvafen.IDM.ISZR.VysledekSubKodType VysledekSubKod
+        public VysledekSubKodType VysledekSubKod
         {
             get
             {
@@ -968,10 +968,12 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju2
 
     public partial class AdresaType
     {
+        [XmlElement("AdresniMistoKod", typeof(int))]
+        [XmlElement("AdresaTextem", typeof(string))]
         public object Item { get; set; }
     }
 
-    /// <summary>Answer info of this service: result code (the IDM one) and this service's details.</summary>
+    /// <summary>Answer info of this service: its result code and details.</summary>
     public partial class OdpovedInfoType
     {
         public System.DateTime CasOdpovedi { get; set; }
@@ -983,7 +985,7 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju2
 
     public partial class StatusType
     {
-        public Syvafen.IDM.ISZR.VysledekKodType VysledekKod { get; set; }
+        public VysledekKodType VysledekKod { get; set; }
         [XmlElement("VysledekDetail")]
         public StatusTypeVysledekDetail[] VysledekDetail { get; set; }
     }
@@ -996,21 +998,21 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju2
     /// <remarks/>
     [System.SerializableAttribute()]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
-    public partial class FyzickaOsobaHrStavResponseType
+    public partial class FyzickaOsobaHrStavResponseType : OsobaHrStavResponseAbstractType
     {
     }
 
     /// <remarks/>
     [System.SerializableAttribute()]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
-    public partial class FyzickaOsobaStavResponse2Type
+    public partial class FyzickaOsobaStavResponse2Type : OsobaHrStavResponseAbstractType
     {
     }
 
     /// <remarks/>
     [System.SerializableAttribute()]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
-    public partial class PravnickaOsobaStavResponse2Type
+    public partial class PravnickaOsobaStavResponse2Type : OsobaHrStavResponseAbstractType
     {
     }
 }
@@ -1020,8 +1022,8 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju2
 {
     public partial class AdresaType
     {
-        public StavRosType stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlAttribute] public StavRosType stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -1029,10 +1031,10 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju2
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class DatovaSchrankaStavType
     {
-        public string Value { get; set; }
-        public DatovaSchrankaStavTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
-        public string typ { get; set; }
+        [XmlText] public string Value { get; set; }
+        [XmlAttribute] public DatovaSchrankaStavTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
+        [XmlAttribute] public string typ { get; set; }
     }
 
     /// <remarks/>
@@ -1040,9 +1042,9 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju2
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class DatumStavType
     {
-        public System.DateTime Value { get; set; }
-        public StavRosType stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlText(DataType = "date")] public System.DateTime Value { get; set; }
+        [XmlAttribute] public StavRosType stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -1050,31 +1052,22 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju2
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class FoStavType
     {
+        [XmlElement("Aifo", typeof(LokalniAifoType))]
         public object Item { get; set; }
-        public FoStavTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlAttribute] public FoStavTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     public partial class FyzickaOsobaHrStavResponseType
     {
-        public DatovaSchrankaStavType[] DatoveSchranky { get; set; }
         public FoStavType Fo { get; set; }
-        public int Ico { get; set; }
-        public OsobaAgendyHrStavResponseType[] OsobyAgendy { get; set; }
-        public PravniFormaStavResponseType PravniForma { get; set; }
-        public PravniStavStavResponseType PravniStav { get; set; }
-        public ProvozovnaStavType[] Provozovny { get; set; }
+        [XmlElement("OsobaAgendy")] public OsobaAgendyHrStavResponseType[] OsobyAgendy { get; set; }
     }
 
     public partial class FyzickaOsobaStavResponse2Type
     {
-        public DatovaSchrankaStavType[] DatoveSchranky { get; set; }
         public FoStavType Fo { get; set; }
-        public int Ico { get; set; }
-        public OsobaAgendyHrStavResponseType[] OsobyAgendy { get; set; }
-        public PravniFormaStavResponseType PravniForma { get; set; }
-        public PravniStavStavResponseType PravniStav { get; set; }
-        public ProvozovnaStavType[] Provozovny { get; set; }
+        [XmlElement("OsobaAgendy")] public OsobaAgendyHrStavResponseType[] OsobyAgendy { get; set; }
     }
 
     /// <remarks/>
@@ -1082,9 +1075,9 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju2
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class NazevOsobyStavType
     {
-        public string Value { get; set; }
-        public NazevOsobyStavTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlText] public string Value { get; set; }
+        [XmlAttribute] public NazevOsobyStavTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -1101,8 +1094,16 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju2
     /// <remarks/>
     [System.SerializableAttribute()]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
-    public partial class OsobaHrStavResponseAbstractType
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(FyzickaOsobaHrStavResponseType))]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(FyzickaOsobaStavResponse2Type))]
+    [System.Xml.Serialization.XmlIncludeAttribute(typeof(PravnickaOsobaStavResponse2Type))]
+    public abstract partial class OsobaHrStavResponseAbstractType
     {
+        public int Ico { get; set; }
+        public PravniFormaStavResponseType PravniForma { get; set; }
+        public PravniStavStavResponseType PravniStav { get; set; }
+        [XmlElement("DatovaSchranka")] public DatovaSchrankaStavType[] DatoveSchranky { get; set; }
+        [XmlElement("Provozovna")] public ProvozovnaStavType[] Provozovny { get; set; }
     }
 
     /// <remarks/>
@@ -1111,8 +1112,8 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju2
     public partial class PravniFormaStavResponseType
     {
         public int KodPravniFormy { get; set; }
-        public PravniFormaStavResponseTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlAttribute] public PravniFormaStavResponseTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -1121,19 +1122,14 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju2
     public partial class PravniStavStavResponseType
     {
         public int KodPravnihoStavu { get; set; }
-        public PravniStavStavResponseTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlAttribute] public PravniStavStavResponseTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     public partial class PravnickaOsobaStavResponse2Type
     {
-        public DatovaSchrankaStavType[] DatoveSchranky { get; set; }
-        public int Ico { get; set; }
         public OsobaAgendyHrStavResponseType OsobaAgendy { get; set; }
-        public PravniFormaStavResponseType PravniForma { get; set; }
-        public PravniStavStavResponseType PravniStav { get; set; }
-        public ProvozovnaStavType[] Provozovny { get; set; }
-        public StatOrganZastupceStavResponseType[] StatutarniOrgany { get; set; }
+        [XmlElement("StatutarniOrgan")] public StatOrganZastupceStavResponseType[] StatutarniOrgany { get; set; }
     }
 
     /// <remarks/>
@@ -1142,8 +1138,8 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju2
     public partial class ProvozovnaStavType
     {
         public AdresaType AdresaProvozovny { get; set; }
-        public System.DateTime DatumUkonceniCinnosti { get; set; }
-        public System.DateTime? DatumZahajeniCinnosti { get; set; }
+        [XmlElement(DataType = "date", IsNullable = true)] public System.DateTime? DatumUkonceniCinnosti { get; set; }
+        [XmlElement(DataType = "date", IsNullable = true)] public System.DateTime? DatumZahajeniCinnosti { get; set; }
         public decimal Icp { get; set; }
     }
 
@@ -1152,6 +1148,9 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju2
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class RosCtiPodleUdaju2DataResponseType
     {
+        public AplikacniStatusType AplikacniStatus { get; set; }
+        [XmlElement("FyzickaOsoba", typeof(FyzickaOsobaStavResponse2Type))]
+        [XmlElement("PravnickaOsoba", typeof(PravnickaOsobaStavResponse2Type))]
         public object[] Items { get; set; }
     }
 
@@ -1174,9 +1173,10 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju2
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class StatOrganZastupceStavResponseType
     {
+        [XmlElement("OsobaIco", typeof(int))]
         public object[] Items { get; set; }
-        public StatutarniOrganStavTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlAttribute] public StatutarniOrganStavTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -1231,5 +1231,47 @@ namespace Syvafen.KZR.ISZR.RosCtiPodleUdaju2
     {
         OK,
         U,
+    }
+
+    /// <summary>Result of the ROS application: its code and the details behind it.</summary>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosTypy:v2")]
+    public partial class AplikacniStatusType
+    {
+        public VysledekKodType VysledekKod { get; set; }
+        [XmlElement("VysledekDetail")]
+        public VysledekDetailType[] VysledekDetail { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosTypy:v2")]
+    public partial class VysledekDetailType
+    {
+        public VysledekSubKodRosType VysledekSubKod { get; set; }
+        public string VysledekPopis { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosTypy:v2")]
+    public enum VysledekSubKodRosType
+    {
+        /// <summary>IČO not found.</summary>
+        [System.Xml.Serialization.XmlEnumAttribute("4")]
+        Item4,
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public enum VysledekKodType
+    {
+        OK,
+        CHYBA,
+        VAROVANI,
+
+        // Name used by the KZR service (039) for OK; not written to XML.
+        [XmlIgnore] BEZ_CHYB = OK,
     }
 }

@@ -5,21 +5,15 @@ using System.Xml.Serialization;
 
 namespace Syvafen.KZR.ISZR.RosCtiSeznamIco
 {
-    /// <summary>State of one ROS item.</summary>
-    public enum enRosUdajStav
-    {
-        VSeznamu,
-    }
-
     public partial class ProvozniUdajeType
     {
         public DateTime CasZmeny { get; set; }
     }
 
     /// <summary>An address: an address point code or a text.</summary>
-    public partial class AdresaRosType
+    public partial class AdresaType
     {
-        [XmlAttribute] public enRosUdajStav stav { get; set; }
+        [XmlAttribute] public StavRosType stav { get; set; }
         [XmlIgnore] public bool stavSpecified { get; set; }
         [XmlElement("AdresniMistoKod", typeof(int))]
         [XmlElement("AdresaTextem", typeof(string))]
@@ -27,23 +21,29 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco
         public ProvozniUdajeType ProvozniUdaje { get; set; }
     }
 
-    public partial class DatumUdajType
+    public partial class DatumStavType
     {
-        [XmlAttribute] public enRosUdajStav stav { get; set; }
+        [XmlAttribute] public StavRosType stav { get; set; }
         [XmlIgnore] public bool stavSpecified { get; set; }
         [XmlText(DataType = "date")] public DateTime Value { get; set; }
+
+        /// <summary>039 copies an end-of-activity date element straight into a nullable date.</summary>
+        public static implicit operator DateTime?(DatumStavType datum)
+        {
+            return datum == null ? (DateTime?)null : datum.Value;
+        }
     }
 
-    public partial class TextUdajType
+    public partial class NazevOsobyStavType
     {
-        [XmlAttribute] public enRosUdajStav stav { get; set; }
+        [XmlAttribute] public NazevOsobyStavTypeStav stav { get; set; }
         [XmlIgnore] public bool stavSpecified { get; set; }
         [XmlText] public string Value { get; set; }
     }
 
-    public partial class DatovaSchrankaUdajType
+    public partial class DatovaSchrankaStavType
     {
-        [XmlAttribute] public enRosUdajStav stav { get; set; }
+        [XmlAttribute] public DatovaSchrankaStavTypeStav stav { get; set; }
         [XmlIgnore] public bool stavSpecified { get; set; }
         [XmlAttribute] public string typ { get; set; }
         [XmlText] public string Value { get; set; }
@@ -51,64 +51,66 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco
 
     public partial class DatumZahajeniCinnostiType
     {
-        public DatumUdajType DatumZahajeniCinnostiUdaj { get; set; }
+        public DatumStavType DatumZahajeniCinnostiUdaj { get; set; }
         public ProvozniUdajeType ProvozniUdaje { get; set; }
     }
 
     public partial class DatumUkonceniCinnostiType
     {
-        public DatumUdajType DatumUkonceniCinnostiUdaj { get; set; }
+        public DatumStavType DatumUkonceniCinnostiUdaj { get; set; }
         public ProvozniUdajeType ProvozniUdaje { get; set; }
     }
 
     public partial class DatumVznikuOpravneniType
     {
-        public DatumUdajType DatumVznikuOpravneniUdaj { get; set; }
+        public DatumStavType DatumVznikuOpravneniUdaj { get; set; }
         public ProvozniUdajeType ProvozniUdaje { get; set; }
     }
 
     public partial class DatumZanikuOpravneniType
     {
-        public DatumUdajType DatumZanikuOpravneniUdaj { get; set; }
+        public DatumStavType DatumZanikuOpravneniUdaj { get; set; }
         public ProvozniUdajeType ProvozniUdaje { get; set; }
     }
 
     public partial class NazevOsobyType
     {
-        public TextUdajType NazevOsobyUdaj { get; set; }
+        public NazevOsobyStavType NazevOsobyUdaj { get; set; }
         public ProvozniUdajeType ProvozniUdaje { get; set; }
     }
 
     public partial class AdresaSidlaType
     {
-        public AdresaRosType AdresaSidlaUdaj { get; set; }
+        public AdresaType AdresaSidlaUdaj { get; set; }
         public ProvozniUdajeType ProvozniUdaje { get; set; }
     }
 
     public partial class PravniFormaResponseType
     {
-        [XmlAttribute] public enRosUdajStav stav { get; set; }
+        [XmlAttribute] public PravniFormaStavResponseTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
         public int KodPravniFormy { get; set; }
         public ProvozniUdajeType ProvozniUdaje { get; set; }
     }
 
     public partial class PravniStavResponseType
     {
-        [XmlAttribute] public enRosUdajStav stav { get; set; }
+        [XmlAttribute] public PravniStavStavResponseTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
         public int KodPravnihoStavu { get; set; }
         public ProvozniUdajeType ProvozniUdaje { get; set; }
     }
 
     public partial class DatovaSchrankaResponseType
     {
-        public DatovaSchrankaUdajType DatovaSchrankaUdaj { get; set; }
+        public DatovaSchrankaStavType DatovaSchrankaUdaj { get; set; }
         public ProvozniUdajeType ProvozniUdaje { get; set; }
     }
 
     public partial class ProvozovnaResponseType
     {
         public decimal Icp { get; set; }
-        public AdresaRosType AdresaProvozovny { get; set; }
+        public AdresaType AdresaProvozovny { get; set; }
         public DatumZahajeniCinnostiType DatumZahajeniCinnosti { get; set; }
         public DatumUkonceniCinnostiType DatumUkonceniCinnosti { get; set; }
     }
@@ -126,8 +128,9 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco
     /// <summary>A natural person: a local AIFO or a name in text with an address.</summary>
     public partial class FoResponseType
     {
-        [XmlAttribute] public enRosUdajStav stav { get; set; }
-        [XmlElement("Aifo", typeof(LokalniAifoType))]
+        [XmlAttribute] public FoStavTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
+        [XmlElement("Aifo", typeof(Syvafen.KZR.ISZR.LokalniAifoType))]
         [XmlElement("FoTextem", typeof(FoTextemPobytType))]
         public object Item { get; set; }
         public ProvozniUdajeType ProvozniUdaje { get; set; }
@@ -135,7 +138,7 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco
 
     public partial class FoType
     {
-        [XmlElement("Aifo", typeof(LokalniAifoType))]
+        [XmlElement("Aifo", typeof(Syvafen.KZR.ISZR.LokalniAifoType))]
         [XmlElement("FoTextem", typeof(FoTextemPobytType))]
         public object Item { get; set; }
     }
@@ -147,17 +150,12 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco
 
     public partial class NazevAdresaType
     {
-        public AdresaRosType Adresa { get; set; }
+        public AdresaType Adresa { get; set; }
     }
 
-    /// <summary>A statutory organ: a natural person, a name with an address, or an ICO.</summary>
-    public partial class StatutarniOrganResponseType
+    /// <summary>A statutory organ (its person and state come from StatutarniOrganStavType).</summary>
+    public partial class StatutarniOrganResponseType : StatutarniOrganStavType
     {
-        [XmlAttribute] public enRosUdajStav stav { get; set; }
-        [XmlElement("Fo", typeof(FoType))]
-        [XmlElement("NazevAdresa", typeof(NazevAdresaType))]
-        [XmlElement("Ico", typeof(int))]
-        public object Item { get; set; }
         public ProvozniUdajeType ProvozniUdaje { get; set; }
     }
 
@@ -178,5 +176,27 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco
         [XmlElement("Provozovna")] public ProvozovnaResponseType[] Provozovny { get; set; }
         public OsobaAgendyResponseType OsobaAgendy { get; set; }
         [XmlElement("StatutarniOrgan")] public StatutarniOrganResponseType[] StatutarniOrgany { get; set; }
+    }
+
+    /// <remarks/>
+    [XmlType(Namespace = "urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum StavRosType
+    {
+        U,
+    }
+
+    /// <remarks/>
+    [XmlType(Namespace = "urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
+    public enum NazevOsobyStavTypeStav
+    {
+        U,
+    }
+
+    /// <remarks/>
+    [XmlType(AnonymousType = true, Namespace = "urn:cz:isvs:ros:schemas:RosEditaceTypy:v1")]
+    public enum StatutarniOrganStavTypeStav
+    {
+        [XmlEnum("0")]
+        Item0,
     }
 }

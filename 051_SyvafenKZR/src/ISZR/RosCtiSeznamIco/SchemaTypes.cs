@@ -910,7 +910,7 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco
     public partial class StatutarniOrganResponseType {
     }
 
-    public partial class StatutarniOrganStatusType {
+    public partial class StatutarniOrganStatusType : StatutarniOrganType {
     }
 
     /// <remarks/>
@@ -7083,7 +7083,8 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco
     public partial class PrevodAifoType
     {
 
-        private LokalniAifoType lokalniAifoField;
+        // The local AIFO is the shared one (Syvafen.KZR.ISZR), as in the other ROS proxies.
+        private Syvafen.KZR.ISZR.LokalniAifoType lokalniAifoField;
 
         private byte[] globalniAifoField;
 
@@ -7094,7 +7095,7 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco
         private bool aisFieldSpecified;
 
         /// <remarks/>
-        public LokalniAifoType LokalniAifo
+        public Syvafen.KZR.ISZR.LokalniAifoType LokalniAifo
         {
             get
             {
@@ -7163,29 +7164,9 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco
         }
     }
 
-    public partial class PravniFormaResponseType
-    {
-        public bool stavSpecified { get; set; }
-    }
-
-    public partial class PravniStavResponseType
-    {
-        public bool stavSpecified { get; set; }
-    }
-
-    public partial class FoResponseType
-    {
-        public bool stavSpecified { get; set; }
-    }
-
     public partial class FoTextemPobytType
     {
-        public AdresaRosType AdresaPobytu { get; set; }
-    }
-
-    public partial class StatutarniOrganResponseType
-    {
-        public bool stavSpecified { get; set; }
+        public AdresaType AdresaPobytu { get; set; }
     }
 
     public partial class FyzickaOsobaResponseType

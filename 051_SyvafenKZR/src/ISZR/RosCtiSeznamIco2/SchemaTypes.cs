@@ -6217,7 +6217,7 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco2
     public partial class StatusTypeVysledekDetail
     {
 
-        private Syvafen.IDM.ISZR.VysledekSubKodType vysledekSubKodField;
+        private VysledekSubKodType vysledekSubKodField;
 
         private string vysledekPopisField;
 
@@ -6226,7 +6226,7 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco2
         private SystemType prijemceField;
 
         /// <remarks/>
-        public Syvafen.IDM.ISZR.VysledekSubKodType VysledekSubKod
+        public VysledekSubKodType VysledekSubKod
         {
             get
             {
@@ -6457,7 +6457,7 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco2
         public OdpovedInfoType OdpovedInfo { get; set; }
     }
 
-    /// <summary>Answer info of this service: result code (the IDM one) and this service's details.</summary>
+    /// <summary>Answer info of this service: its result code and details.</summary>
     public partial class OdpovedInfoType
     {
         public System.DateTime CasOdpovedi { get; set; }
@@ -6469,7 +6469,7 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco2
 
     public partial class StatusType
     {
-        public Syvafen.IDM.ISZR.VysledekKodType VysledekKod { get; set; }
+        public VysledekKodType VysledekKod { get; set; }
         [XmlElement("VysledekDetail")]
         public StatusTypeVysledekDetail[] VysledekDetail { get; set; }
     }
@@ -6510,9 +6510,11 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco2
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class AdresaType
     {
+        [XmlElement("AdresniMistoKod", typeof(int))]
+        [XmlElement("AdresaTextem", typeof(string))]
         public object Item { get; set; }
-        public StavRosType stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlAttribute] public StavRosType stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -6528,10 +6530,10 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco2
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class DatovaSchrankaStavType
     {
-        public string Value { get; set; }
-        public DatovaSchrankaStavTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
-        public string typ { get; set; }
+        [XmlText] public string Value { get; set; }
+        [XmlAttribute] public DatovaSchrankaStavTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
+        [XmlAttribute] public string typ { get; set; }
     }
 
     /// <remarks/>
@@ -6539,9 +6541,15 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco2
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class DatumStavType
     {
-        public System.DateTime Value { get; set; }
-        public StavRosType stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlText(DataType = "date")] public System.DateTime Value { get; set; }
+        [XmlAttribute] public StavRosType stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
+
+        /// <summary>039 copies an end-of-activity date element straight into a nullable date.</summary>
+        public static implicit operator System.DateTime?(DatumStavType datum)
+        {
+            return datum == null ? (System.DateTime?)null : datum.Value;
+        }
     }
 
     /// <remarks/>
@@ -6581,9 +6589,11 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco2
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class FoStavType
     {
+        [XmlElement("Aifo", typeof(LokalniAifoType))]
+        [XmlElement("FoTextem", typeof(FoTextemPobytType))]
         public object Item { get; set; }
-        public FoStavTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlAttribute] public FoStavTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -6600,18 +6610,20 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco2
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class FoType
     {
+        [XmlElement("Aifo", typeof(LokalniAifoType))]
+        [XmlElement("FoTextem", typeof(FoTextemPobytType))]
         public object Item { get; set; }
     }
 
     public partial class FyzickaOsobaResponse2Type
     {
-        public DatovaSchrankaResponseType[] DatoveSchranky { get; set; }
+        [XmlElement("DatovaSchranka")] public DatovaSchrankaResponseType[] DatoveSchranky { get; set; }
         public FoStavType Fo { get; set; }
         public int Ico { get; set; }
-        public OsobaAgendyResponseType[] OsobyAgendy { get; set; }
+        [XmlElement("OsobaAgendy")] public OsobaAgendyResponseType[] OsobyAgendy { get; set; }
         public PravniFormaStavResponseType PravniForma { get; set; }
         public PravniStavStavResponseType PravniStav { get; set; }
-        public ProvozovnaResponseType[] Provozovny { get; set; }
+        [XmlElement("Provozovna")] public ProvozovnaResponseType[] Provozovny { get; set; }
     }
 
     /// <remarks/>
@@ -6619,6 +6631,8 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco2
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class NalezeneOsobyType
     {
+        [XmlElement("FyzickaOsoba", typeof(FyzickaOsobaResponse2Type))]
+        [XmlElement("PravnickaOsoba", typeof(PravnickaOsobaResponse2Type))]
         public object[] Items { get; set; }
     }
 
@@ -6644,9 +6658,9 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco2
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class NazevOsobyStavType
     {
-        public string Value { get; set; }
-        public NazevOsobyStavTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlText] public string Value { get; set; }
+        [XmlAttribute] public NazevOsobyStavTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -6655,6 +6669,7 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco2
     public partial class NenalezenaIcoType
     {
         public string Ico { get; set; }
+        public VysledekDetailType VysledekDetail { get; set; }
     }
 
     /// <remarks/>
@@ -6674,8 +6689,8 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco2
     public partial class PravniFormaStavResponseType
     {
         public int KodPravniFormy { get; set; }
-        public PravniFormaStavResponseTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlAttribute] public PravniFormaStavResponseTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -6684,19 +6699,19 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco2
     public partial class PravniStavStavResponseType
     {
         public int KodPravnihoStavu { get; set; }
-        public PravniStavStavResponseTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlAttribute] public PravniStavStavResponseTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     public partial class PravnickaOsobaResponse2Type
     {
-        public DatovaSchrankaResponseType[] DatoveSchranky { get; set; }
+        [XmlElement("DatovaSchranka")] public DatovaSchrankaResponseType[] DatoveSchranky { get; set; }
         public int Ico { get; set; }
         public OsobaAgendyResponseType OsobaAgendy { get; set; }
         public PravniFormaStavResponseType PravniForma { get; set; }
         public PravniStavStavResponseType PravniStav { get; set; }
-        public ProvozovnaResponseType[] Provozovny { get; set; }
-        public StatOrganZastupceResponseType[] StatutarniOrgany { get; set; }
+        [XmlElement("Provozovna")] public ProvozovnaResponseType[] Provozovny { get; set; }
+        [XmlElement("StatutarniOrgan")] public StatOrganZastupceResponseType[] StatutarniOrgany { get; set; }
     }
 
     /// <remarks/>
@@ -6715,8 +6730,9 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco2
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class RosCtiSeznamIco2DataResponseType
     {
+        public AplikacniStatusType AplikacniStatus { get; set; }
         public NalezeneOsobyType NalezeneOsoby { get; set; }
-        public NenalezenaIcoType[] NenalezenaIco { get; set; }
+        [XmlElement("NenalezenaIco")] public NenalezenaIcoType[] NenalezenaIco { get; set; }
     }
 
     public partial class RosCtiSeznamIco2ResponseType
@@ -6738,9 +6754,12 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco2
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosDotazyData:v1")]
     public partial class StatOrganZastupceResponseType
     {
+        [XmlElement("FyzickaOsoba", typeof(FoType))]
+        [XmlElement("NazevAdresa", typeof(NazevAdresaType))]
+        [XmlElement("OsobaIco", typeof(int))]
         public object[] Items { get; set; }
-        public StatOrganZastupceResponseTypeStav stav { get; set; }
-        public bool stavSpecified { get; set; }
+        [XmlAttribute] public StatOrganZastupceResponseTypeStav stav { get; set; }
+        [XmlIgnore] public bool stavSpecified { get; set; }
     }
 
     /// <remarks/>
@@ -6804,5 +6823,47 @@ namespace Syvafen.KZR.ISZR.RosCtiSeznamIco2
     {
         OK,
         U,
+    }
+
+    /// <summary>Result of the ROS application: its code and the details behind it.</summary>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosTypy:v2")]
+    public partial class AplikacniStatusType
+    {
+        public VysledekKodType VysledekKod { get; set; }
+        [XmlElement("VysledekDetail")]
+        public VysledekDetailType[] VysledekDetail { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosTypy:v2")]
+    public partial class VysledekDetailType
+    {
+        public VysledekSubKodRosType VysledekSubKod { get; set; }
+        public string VysledekPopis { get; set; }
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ros:schemas:RosTypy:v2")]
+    public enum VysledekSubKodRosType
+    {
+        /// <summary>IČO not found.</summary>
+        [System.Xml.Serialization.XmlEnumAttribute("4")]
+        Item4,
+    }
+
+    /// <remarks/>
+    [System.SerializableAttribute()]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
+    public enum VysledekKodType
+    {
+        OK,
+        CHYBA,
+        VAROVANI,
+
+        // Name used by the KZR service (039); not written to XML.
+        [XmlIgnore] Chyba = CHYBA,
     }
 }

@@ -5527,4 +5527,9 @@ namespace Syvafen.KZR.ISZR.RuianCtiPrvekAdresniMisto
     {
         public RuianCtiPrvekAdresniMistoDataResponseType RuianCtiPrvekAdresniMistoDataResponse { get; set; }
     }
+
+    public partial class AdresniMistoType
+    {
+        public System.DateTime PlatiOd { get; set; }
+    }
 }

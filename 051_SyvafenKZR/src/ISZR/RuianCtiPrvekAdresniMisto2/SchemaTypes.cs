@@ -4709,6 +4709,9 @@ namespace Syvafen.KZR.ISZR.RuianCtiPrvekAdresniMisto2
         
         /// <remarks/>
         VAROVANI,
+
+        // Name used by the KZR service (039) for OK; not written to XML.
+        [XmlIgnore] BEZ_CHYB = OK,
     }
 
     /// <remarks/>

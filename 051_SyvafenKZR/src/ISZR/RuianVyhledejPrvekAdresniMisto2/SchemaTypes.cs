@@ -4043,6 +4043,9 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto2
         
         /// <remarks/>
         VAROVANI,
+
+        // Name used by the KZR service (039) for OK; not written to XML.
+        [XmlIgnore] BEZ_CHYB = OK,
     }
 
     /// <remarks/>
