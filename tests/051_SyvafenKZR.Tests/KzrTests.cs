@@ -64,3 +64,19 @@ namespace Syvafen.KZR.Tests
         }
     }
 }
+
+namespace Syvafen.KZR.Tests
+{
+    public class IszrProxyTests
+    {
+        // Each ISZR service's proxy builds one XmlSerializer over all its request and reply types when it is
+        // created; two types of one XML name in that graph make the service unusable.
+        [Fact]
+        public void EveryIszrServiceProxyCanBeCreated()
+        {
+            foreach (Type proxy in typeof(ZpracovaniCommon).Assembly.GetTypes())
+                if (proxy.IsSubclassOf(typeof(System.Web.Services.Protocols.SoapHttpClientProtocol)))
+                    Assert.NotNull(Activator.CreateInstance(proxy));
+        }
+    }
+}

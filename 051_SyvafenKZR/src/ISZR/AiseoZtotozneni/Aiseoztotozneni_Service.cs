@@ -1,5 +1,6 @@
 namespace Syvafen.KZR.ISZR.AiseoZtotozneni {
     using System.Xml.Serialization;
+    using StavType = Syvafen.IDM.ISZR.StavType;
 
     [System.Xml.Serialization.XmlIncludeAttribute(typeof(IszrOdpovedAifoStIdAdrIcoPrvekAbstractType))]
     [System.Xml.Serialization.XmlIncludeAttribute(typeof(IszrOdpovedAifoStIcoPrvekAbstractType))]

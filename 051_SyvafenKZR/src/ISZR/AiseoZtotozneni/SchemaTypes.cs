@@ -941,36 +941,6 @@ namespace Syvafen.KZR.ISZR.AiseoZtotozneni
         zrusen,
     }
 
-    /// <remarks/>
-    [GeneratedCode("System.Xml", "4.0.30319.233")]
-    [Serializable()]
-    [XmlType(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
-    public enum StavType {
-        
-        /// <remarks/>
-        spravny,
-        
-        /// <remarks/>
-        nespravny,
-        
-        /// <remarks/>
-        nedefinovany,
-        
-        /// <remarks/>
-        nespravnyTvar,
-
-        // Names used by the KZR library (051) and its service (039); not written to XML.
-        [XmlIgnore] OK = spravny,
-        [XmlIgnore] A = spravny,
-        [XmlIgnore] Item = spravny,
-        [XmlIgnore] Item1 = nespravny,
-        [XmlIgnore] Item2 = nedefinovany,
-        [XmlIgnore] Item3 = nespravnyTvar,
-        [XmlIgnore] Error = nespravny,
-        [XmlIgnore] VDatech = nedefinovany,
-        [XmlIgnore] Nedostupny = nedefinovany,
-        [XmlIgnore] RefAgModul = nedefinovany,
-    }
 
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
     [System.SerializableAttribute()]
@@ -1387,7 +1357,7 @@ namespace Syvafen.KZR.ISZR.AiseoZtotozneni
 
     public partial class AdresaPobytuStavType
     {
-        public bool adresaUradu { get; set; }
+        [System.Xml.Serialization.XmlAttributeAttribute()] public bool adresaUradu { get; set; }
     }
 
     public partial class DokladStavType

@@ -1,3 +1,5 @@
+using StavType = Syvafen.IDM.ISZR.StavType;
+
 namespace Syvafen.KZR.ISZR.ReklamujUdajeRob
 {
   /// <remarks/>

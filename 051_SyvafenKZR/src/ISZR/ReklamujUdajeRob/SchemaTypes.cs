@@ -116,6 +116,8 @@ namespace Syvafen.KZR.ISZR.ReklamujUdajeRob
     public partial class IszrReklamujUdajeRobDataResponseType {
     }
 
+    // The ROB base of the request's data (IszrReklamujUdajeRobDataType1 carries this name in the ISZR namespace).
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:rob:schemas:RobTypy:v1")]
     public partial class IszrReklamujUdajeRobDataType {
     }
 
@@ -231,36 +233,6 @@ namespace Syvafen.KZR.ISZR.ReklamujUdajeRob
     public partial class PrijmeniStavType {
     }
 
-    /// <remarks/>
-    [GeneratedCode("System.Xml", "4.0.30319.233")]
-    [Serializable()]
-    [XmlType(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
-    public enum StavType {
-        
-        /// <remarks/>
-        spravny,
-        
-        /// <remarks/>
-        nespravny,
-        
-        /// <remarks/>
-        nedefinovany,
-        
-        /// <remarks/>
-        nespravnyTvar,
-
-        // Names used by the KZR library (051) and its service (039); not written to XML.
-        [XmlIgnore] OK = spravny,
-        [XmlIgnore] A = spravny,
-        [XmlIgnore] Item = spravny,
-        [XmlIgnore] Item1 = nespravny,
-        [XmlIgnore] Item2 = nedefinovany,
-        [XmlIgnore] Item3 = nespravnyTvar,
-        [XmlIgnore] Error = nespravny,
-        [XmlIgnore] VDatech = nedefinovany,
-        [XmlIgnore] Nedostupny = nedefinovany,
-        [XmlIgnore] RefAgModul = nedefinovany,
-    }
 
     public partial class TypOsobyType {
     }
