@@ -1,6 +1,7 @@
 // Stand-in for the ISZR gateway (the national registers' SOAP gateway), which cannot be reached here.
 // It answers, on this machine, the IszrProbe service from the interface states in rozhrani.txt and the
-// register of agendas (IszrRppVypisSeznamAgend, IszrRppVypisAgendu6) from the agendas in agendy.txt.
+// register of agendas (IszrRppVypisSeznamAgend, IszrRppVypisAgendu6) from the agendas in agendy.txt, and the
+// base registers' reads of IszrStubRob.cs, IszrStubRos.cs and IszrStubRuian.cs.
 using System;
 using System.Collections.Generic;
 using System.IO;
@@ -72,6 +73,12 @@ namespace Syvafen.Stubs.Iszr
                             break;
                         case "IszrRobCtiAifo":
                             answer = Envelope(OsobaPodleAifo(Read<Rob.RobCtiAifoType>(body, "RobCtiAifo", Ns(action))), "RobCtiAifoResponse", Ns(action));
+                            break;
+                        case "IszrRosCtiSeznamIco2":
+                            answer = Envelope(FirmyPodleIco(Read<Syvafen.KZR.ISZR.RosCtiSeznamIco2.RosCtiSeznamIco2Type>(body, "RosCtiSeznamIco2", Ns(action))), "RosCtiSeznamIco2Response", Ns(action));
+                            break;
+                        case "IszrRuianCtiPrvekAdresniMisto2":
+                            answer = Envelope(AdresniMisto(Read<Syvafen.KZR.ISZR.RuianCtiPrvekAdresniMisto2.RuianCtiPrvekAdresniMisto2Type>(body, "RuianCtiPrvekAdresniMisto2", Ns(action))), "RuianCtiPrvekAdresniMisto2Response", Ns(action));
                             break;
                         default:
                             throw new NotSupportedException("Služba " + action + " není k dispozici.");

@@ -1,5 +1,5 @@
 // Stand-in for the ISZR gateway, the base register of persons (ROB): answers IszrRobCtiAifo (E276) from
-// the persons held in osoby.txt, found by the local AIFO that the request carries.
+// the persons held in osoby.txt, found by the local AIFO that the request carries: their name and surname.
 using System;
 using System.IO;
 using System.Linq;
@@ -41,6 +41,15 @@ namespace Syvafen.Stubs.Iszr
                     Status = status,
                     AgendaZadostId = zadost.ZadostInfo?.AgendaZadostId,
                     IszrZadostId = Guid.NewGuid().ToString()
+                },
+                RobOdpoved = osoba == null ? null : new Rob.RobCtiAifoResponseTypeRobOdpoved
+                {
+                    RobCtiAifoDataResponse = new Rob.RobCtiAifoDataResponseType
+                    {
+                        RobAplikacniStatus = new Rob.RobAplikacniStatusType { VysledekRobKodType = Rob.VysledekKodType.OK },
+                        Jmeno = new Syvafen.KZR.ISZR.JmenoStavType { Value = osoba[1] },
+                        Prijmeni = new Syvafen.KZR.ISZR.PrijmeniStavType { Value = osoba[2] }
+                    }
                 }
             };
         }

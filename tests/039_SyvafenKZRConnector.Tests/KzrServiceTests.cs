@@ -6,6 +6,8 @@ using Syvafen.KZR.Connector;
 using Syvafen.KZR.Connector.Business;
 using Xunit;
 using Rob2 = Syvafen.KZR.ISZR.RobCtiAifo2;
+using Ros = Syvafen.KZR.ISZR.RosCtiSeznamIco2;
+using Ruian = Syvafen.KZR.ISZR.RuianCtiPrvekAdresniMisto2;
 
 namespace Syvafen.KZR.Connector.Tests
 {
@@ -77,6 +79,75 @@ namespace Syvafen.KZR.Connector.Tests
             Assert.Equal("P.O. Box 12", osoba.DorucovaciAdresaPostovniPrihradka);
             Assert.Null(osoba.DorucovaciAdresaText);
             Assert.Equal("Nejsou data", osoba.NarozeniDatumStav);
+        }
+
+        [Fact]
+        public void AddressPointReadFromTheGatewayIsMappedIntoTheAddress()
+        {
+            string dir = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "ruian-" + Guid.NewGuid().ToString("N"));
+            System.IO.Directory.CreateDirectory(dir);
+            System.IO.File.WriteAllText(System.IO.Path.Combine(dir, "adresy.txt"), "21698082;Olomouc;Olomouc;Olomouc;Horní náměstí;583;;77900\n");
+            int port = 22000 + new Random().Next(1000);
+            using (Syvafen.Stubs.Iszr.IszrStub stub = new Syvafen.Stubs.Iszr.IszrStub("http://127.0.0.1:" + port + "/", System.IO.Path.Combine(dir, "rozhrani.txt")))
+            {
+                stub.Start();
+                Ruian.IszrRuianCtiPrvekAdresniMisto2Service service = new Ruian.IszrRuianCtiPrvekAdresniMisto2Service { Url = "http://127.0.0.1:" + port + "/E84" };
+                Ruian.RuianCtiPrvekAdresniMisto2ResponseType odpoved = service.IszrRuianCtiPrvekAdresniMisto2(new Ruian.RuianCtiPrvekAdresniMisto2Type
+                {
+                    Zadost = new Ruian.RuianCtiPrvekAdresniMisto2TypeZadost { RuianCtiPrvekAdresniMisto2Data = new Ruian.CtiAdresniMistoDotazType { Kod = 21698082 } }
+                });
+                Assert.Equal(Ruian.VysledekKodType.BEZ_CHYB, odpoved.OdpovedInfo.Status.VysledekKod);
+
+                RuianNetAdresa adresa = new RuianNetAdresa();
+                typeof(IFactory).Assembly.GetType("Syvafen.KZR.Connector.Service", true)
+                    .GetMethod("naplneniAtributuRuianNetAdresa", BindingFlags.NonPublic | BindingFlags.Static, null,
+                        new[] { typeof(Ruian.RuianCtiPrvekAdresniMisto2ResponseType), typeof(RuianNetAdresa), typeof(bool) }, null)
+                    .Invoke(null, new object[] { odpoved, adresa, false });
+
+                Assert.Equal(21698082, adresa.AdresniMistoKod);
+                Assert.Equal("Horní náměstí", adresa.UliceNazev);
+                Assert.Equal("Olomouc", adresa.ObecNazev);
+                Assert.Equal((short)583, adresa.CisloDomovni);
+                Assert.Equal(77900, adresa.PSC);
+                Assert.Null(adresa.MOMCNazev);
+            }
+        }
+
+        [Fact]
+        public void CompanyReadFromTheGatewayIsMappedWithinTheGrantedAttributes()
+        {
+            string dir = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "ros-" + Guid.NewGuid().ToString("N"));
+            System.IO.Directory.CreateDirectory(dir);
+            System.IO.File.WriteAllText(System.IO.Path.Combine(dir, "firmy.txt"), "25596641;Vodárna Horní Lhota a.s.;121\n");
+            int port = 23000 + new Random().Next(1000);
+            using (Syvafen.Stubs.Iszr.IszrStub stub = new Syvafen.Stubs.Iszr.IszrStub("http://127.0.0.1:" + port + "/", System.IO.Path.Combine(dir, "rozhrani.txt")))
+            {
+                stub.Start();
+                Ros.IszrRosCtiSeznamIco2Service service = new Ros.IszrRosCtiSeznamIco2Service { Url = "http://127.0.0.1:" + port + "/E21" };
+                Ros.RosCtiSeznamIco2ResponseType odpoved = service.IszrRosCtiSeznamIco2(new Ros.RosCtiSeznamIco2Type
+                {
+                    Zadost = new Ros.RosCtiSeznamIco2TypeZadost { RosCtiSeznamIco2Data = new Ros.RosCtiSeznamIco2DataType { Ico = new[] { 25596641 } } }
+                });
+                Ros.PravnickaOsobaResponse2Type firma = (Ros.PravnickaOsobaResponse2Type)odpoved.RosOdpoved.RosCtiSeznamIco2DataResponse.NalezeneOsoby.Items[0];
+
+                // The employee may see the ICO, the name and the legal form, not the legal status.
+                AutorizacniToken autorizace = new AutorizacniToken(enRegistr.ROS, "A1", "CR1", "ucel")
+                {
+                    VycetAtributu = (int)(enOpravneniROS.Ico | enOpravneniROS.ObchodniNazev | enOpravneniROS.PravniForma)
+                };
+                RosNetOsoba osoba = new RosNetOsoba();
+                typeof(IFactory).Assembly.GetType("Syvafen.KZR.Connector.Service", true)
+                    .GetMethod("naplneniAtributuRosNetOsobaCtiIco", BindingFlags.NonPublic | BindingFlags.Static, null,
+                        new[] { typeof(int), typeof(RosNetOsoba), typeof(Ros.PravnickaOsobaResponse2Type), typeof(Ros.RosCtiSeznamIco2ResponseType),
+                            typeof(AutorizacniToken), typeof(bool), typeof(PrihlasovaciToken), typeof(bool) }, null)
+                    .Invoke(null, new object[] { 25596641, osoba, firma, odpoved, autorizace, false, new PrihlasovaciToken(1), false });
+
+                Assert.Equal(25596641, osoba.Ico);
+                Assert.Equal(2, osoba.TypOsoby);
+                Assert.Equal(121, osoba.PravniFormaKod);
+                Assert.Equal("Vodárna Horní Lhota a.s.", Assert.Single(osoba.OsobaAgendyColObj).ObchodniNazev);
+                Assert.Equal("Není oprávnění", osoba.PravniStavStav);
+            }
         }
     }
 }

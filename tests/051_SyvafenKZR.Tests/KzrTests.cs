@@ -6,6 +6,7 @@ using Syvafen.KZR.ISZR;
 using Syvafen.Stubs.Iszr;
 using Xunit;
 using Rob = Syvafen.KZR.ISZR.RobCtiAifo;
+using Ros = Syvafen.KZR.ISZR.RosCtiSeznamIco2;
 
 namespace Syvafen.KZR.Tests
 {
@@ -35,6 +36,7 @@ namespace Syvafen.KZR.Tests
 
                 Rob.RobCtiAifoResponseType nalezena = service.IszrRobCtiAifo(Zadost(Convert.FromBase64String("AQIDBAUGBwgJCgsMDQ4PEA==")));
                 Assert.Equal("5b1e", nalezena.OdpovedInfo.AgendaZadostId);
+                Assert.Equal("Novák", nalezena.RobOdpoved.RobCtiAifoDataResponse.Prijmeni.Value);
                 StringBuilder bezChyby = null;
                 ZpracovaniStatus.ZpracujOdpovedInfo(nalezena.OdpovedInfo, ref bezChyby);
                 Assert.Equal("", bezChyby.ToString());
@@ -51,6 +53,31 @@ namespace Syvafen.KZR.Tests
 
     public class RosCtiIcoTests
     {
+        [Fact]
+        public void CompaniesAreReadByIcoListAndUnknownIcosAreListedAsNotFound()
+        {
+            string dir = Path.Combine(Path.GetTempPath(), "ros-" + Guid.NewGuid().ToString("N"));
+            Directory.CreateDirectory(dir);
+            File.WriteAllText(Path.Combine(dir, "firmy.txt"), "25596641;Vodárna Horní Lhota a.s.;121\n");
+            int port = 20000 + new Random().Next(1000);
+            using (IszrStub stub = new IszrStub("http://127.0.0.1:" + port + "/", Path.Combine(dir, "rozhrani.txt")))
+            {
+                stub.Start();
+                Ros.IszrRosCtiSeznamIco2Service service = new Ros.IszrRosCtiSeznamIco2Service { Url = "http://127.0.0.1:" + port + "/E21" };
+                Ros.RosCtiSeznamIco2Type zadost = new Ros.RosCtiSeznamIco2Type
+                {
+                    Zadost = new Ros.RosCtiSeznamIco2TypeZadost { RosCtiSeznamIco2Data = new Ros.RosCtiSeznamIco2DataType { Ico = new[] { 25596641, 1 } } }
+                };
+
+                Ros.RosCtiSeznamIco2DataResponseType data = service.IszrRosCtiSeznamIco2(zadost).RosOdpoved.RosCtiSeznamIco2DataResponse;
+
+                Ros.PravnickaOsobaResponse2Type firma = Assert.IsType<Ros.PravnickaOsobaResponse2Type>(Assert.Single(data.NalezeneOsoby.Items));
+                Assert.Equal("Vodárna Horní Lhota a.s.", firma.OsobaAgendy.NazevOsoby.NazevOsobyUdaj.Value);
+                Assert.Equal(121, firma.PravniForma.KodPravniFormy);
+                Assert.Equal("1", Assert.Single(data.NenalezenaIco).Ico);
+            }
+        }
+
         [Fact]
         public void CompanyByIcoNeedsASignedInAisAndAnIco()
         {
