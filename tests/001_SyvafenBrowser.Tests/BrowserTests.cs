@@ -6,7 +6,7 @@ using System.Web.Mvc;
 using System.Web.Routing;
 using Syvafen.Browser.Code;
 using Syvafen.Browser.Controllers;
-using Syvafen.Browser.KzrService;
+using Syvafen.KZR.Connector.Business;
 using Syvafen.Browser.Models;
 using Xunit;
 
@@ -94,6 +94,39 @@ namespace Syvafen.Browser.Tests
                     .SetValue(connector, "http://127.0.0.1:9/");
             Assert.Equal(WsConnectionState.ErrorConnectingIdm, connector.ConnectToWebServices());
             Assert.Null(connector.LoginToken);
+        }
+
+        [Fact]
+        public void KzrService_AnswersTheBrowsersClientAndToken()
+        {
+            // The KZR service (039) on this machine, hosted as its host example does; the browser's client calls it with
+            // the IDM login token read over into the service's token class.
+            var listener = new System.Net.Sockets.TcpListener(System.Net.IPAddress.Loopback, 0);
+            listener.Start();
+            var address = new Uri("http://127.0.0.1:" + ((System.Net.IPEndPoint)listener.LocalEndpoint).Port + "/KZR/KZRService");
+            listener.Stop();
+            Type service = typeof(Syvafen.KZR.Connector.IFactory).Assembly.GetType("Syvafen.KZR.Connector.KZRService", true);
+            using (var host = new System.ServiceModel.ServiceHost(service, address))
+            {
+                host.AddServiceEndpoint(typeof(Syvafen.KZR.Connector.IFactory), new System.ServiceModel.BasicHttpBinding(), "");
+                host.Open();
+                var client = new Syvafen.Browser.KzrService.FactoryClient(new System.ServiceModel.BasicHttpBinding(), new System.ServiceModel.EndpointAddress(address));
+                Assert.NotNull(client.ServiceInfo());
+
+                var connector = (WSConnector)System.Runtime.Serialization.FormatterServices.GetUninitializedObject(typeof(WSConnector));
+                connector.LoginToken = new Syvafen.Browser.IdmService.PrihlasovaciToken { KodAis = 456, IdZamestnanec = 7,
+                    StavAutentizace = Syvafen.Browser.IdmService.enStavAutentizace.UspesnePrihlaseni };
+                var token = connector.KzrLoginToken;
+                Assert.Equal(456, token.KodAis);
+                Assert.Equal(7, token.IdZamestnanec);
+                Assert.Equal(Syvafen.IDM.Business.enStavAutentizace.UspesnePrihlaseni, token.StavAutentizace);
+                // The service first checks the employee's rights in the IDM database: Mono has no OLE DB, so the answer
+                // carries that error in its status.
+                RuianNetAdresa adresa = client.RuianCtiPrvekAdresniMisto(token, "A1", "C1", "duvod", 12345, Syvafen.KZR.Connector.enFormatAdresy.Polozkovy, "APP", true);
+                Assert.Equal(Syvafen.KZR.Connector.enStav.ChybaObecna, adresa.Status.Stav);
+                Assert.Contains("OleDb", adresa.Status.PopisStavu);
+                client.Close();
+            }
         }
 
         [Fact]

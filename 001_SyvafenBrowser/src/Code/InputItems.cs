@@ -1,4 +1,5 @@
-using Syvafen.Browser.KzrService;
+using Syvafen.KZR.Business;
+using Syvafen.KZR.Connector.Business;
 using System;
 using System.ComponentModel;
 using System.Data;

@@ -1,6 +1,7 @@
 using Syvafen.Browser.IdmService;
 using Syvafen.Browser.KzrService;
 using System;
+using System.Runtime.Serialization;
 using System.ServiceModel;
 using System.ServiceModel.Configuration;
 using System.Web.Configuration;
@@ -19,6 +20,21 @@ namespace Syvafen.Browser.Code
         public FactoryClient FactoryService;
 
         public IdmService.PrihlasovaciToken LoginToken { get; set; }
+
+        /// <summary>
+        /// LoginToken as the KZR service (039 IFactory) takes it: the IDM service's answer read over into the
+        /// service's own token class, which has the same data contract.
+        /// </summary>
+        public Syvafen.IDM.Business.PrihlasovaciToken KzrLoginToken
+        {
+            get
+            {
+                var stream = new System.IO.MemoryStream();
+                new DataContractSerializer(LoginToken.GetType()).WriteObject(stream, LoginToken);
+                stream.Position = 0;
+                return (Syvafen.IDM.Business.PrihlasovaciToken)new DataContractSerializer(typeof(Syvafen.IDM.Business.PrihlasovaciToken)).ReadObject(stream);
+            }
+        }
 
         public WSConnector()
         {

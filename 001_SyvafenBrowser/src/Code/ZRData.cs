@@ -1,7 +1,8 @@
-using Syvafen.Browser.KzrService;
+using Syvafen.KZR.Business;
+using Syvafen.KZR.Connector;
+using Syvafen.KZR.Connector.Business;
 using Syvafen.Browser.Models;
 using Syvafen.IDM.Business;
-using PrihlasovaciToken = Syvafen.Browser.KzrService.PrihlasovaciToken;
 using System;
 using System.Collections.Generic;
 using System.Data;
@@ -68,10 +69,11 @@ namespace Syvafen.Browser.Code
             PrepareServiceParam(IdmService.enRegistr.ROB, model);
 
             RobNETOsobaSeznam seznam = new RobNETOsobaSeznam();
-            seznam.Status = new Status();
+            // The service's list starts empty rather than null and reads as OK: this marks that no answer was taken yet.
+            RobNETOsobaSeznam bezOdpovedi = seznam;
 
             // vytvoreni prihlasovaciho tokenu
-            PrihlasovaciToken token = new PrihlasovaciToken(Connector.LoginToken);
+            PrihlasovaciToken token = Connector.KzrLoginToken;
             // vytvoreni objektu pro filtrovani
             RobNETOsobaFiltr filtr = new RobNETOsobaFiltr()
             {
@@ -99,7 +101,7 @@ namespace Syvafen.Browser.Code
                 CisloOrientacniPismeno = model.flt_CisloOrientacniPismeno == null ? null : model.flt_CisloOrientacniPismeno.Trim(),
                 PSC = model.flt_PSC,
                 // TypCislaDomovniho je vzdy: 1 = Budova s číslem popisným
-                TypCislaDomovniho = EnTypCislaDomovniho._1
+                TypCislaDomovniho = EnTypCislaDomovniho.BudovaCP
             };
 
             //Pokud je zadan jeden z parametru datum narozeni, druh dokladu nebo datum umrti, dotazujeme ROB. 
@@ -118,7 +120,7 @@ namespace Syvafen.Browser.Code
                     var noveSeznamOsob = new List<RobNetOsoba>();
                     foreach (RuianNetAdresa adresa in seznamAdres.SeznamAdres)
                     {
-                        if (seznam.SeznamOsob != null && seznam.Status.Stav == enStav.OK)
+                        if (seznam != bezOdpovedi && seznam.Status.Stav == enStav.OK)
                         {
                             RobNETOsobaSeznam s = Connector.FactoryService.RobCtiPodleUdajuFOsAdresou2(token, _agenda, _cinnost, _duvod, _kodAplikace, OnlinePristup, adresa.AdresniMistoKod, filtr);
                             noveSeznamOsob.AddRange(s.SeznamOsob);
@@ -129,14 +131,13 @@ namespace Syvafen.Browser.Code
                             noveSeznamOsob.AddRange(seznam.SeznamOsob);
                         }
                     }
-                    var novePole = new RobNetOsoba[noveSeznamOsob.Count];
-                    noveSeznamOsob.CopyTo(novePole);
-                    seznam.SeznamOsob = novePole;
+                    seznam.SeznamOsob.Clear();
+                    seznam.SeznamOsob.AddRange(noveSeznamOsob);
                 }
             }
 
             if (seznam.Status.Stav == enStav.OK &&
-                (seznam.SeznamOsob == null || seznam.SeznamOsob.Length == 0))
+                (seznam.SeznamOsob == null || seznam.SeznamOsob.Count == 0))
             {
                 seznam.Status.Stav = enStav.ChybaData;
                 seznam.Status.PopisStavu = "Zadaným parametrům neodpovídá žádný záznam";
@@ -158,7 +159,7 @@ namespace Syvafen.Browser.Code
             PrepareServiceParam(IdmService.enRegistr.ROB, model);
 
             // vytvoreni prihlasovaciho tokenu
-            PrihlasovaciToken token = new PrihlasovaciToken(Connector.LoginToken);
+            PrihlasovaciToken token = Connector.KzrLoginToken;
             return Connector.FactoryService.RobCtiAIFO2(token, _agenda, _cinnost, _duvod, _kodAplikace, OnlinePristup, Guid.Parse(aifo), enPriznakVyuziti.Vyuziti);
         }
 
@@ -175,7 +176,7 @@ namespace Syvafen.Browser.Code
             PrepareServiceParam(IdmService.enRegistr.ROS, model);
 
             // vytvoreni prihlasovaciho tokenu
-            PrihlasovaciToken token = new PrihlasovaciToken(Connector.LoginToken);
+            PrihlasovaciToken token = Connector.KzrLoginToken;
             return Connector.FactoryService.RobCtiAIFO2(token, _agenda, _cinnost, _duvod, _kodAplikace, OnlinePristup, Guid.Parse(aifo), enPriznakVyuziti.Vyuziti);
         }
         #endregion
@@ -193,9 +194,10 @@ namespace Syvafen.Browser.Code
             RosNetOsobaSeznam seznam;
 
             RosNetOsobaSeznam seznam2 = new RosNetOsobaSeznam();
-            seznam2.Status = new Status();
+            // The service's list starts empty rather than null and reads as OK: this marks that no answer was taken yet.
+            RosNetOsobaSeznam bezOdpovedi = seznam2;
             // vytvoreni prihlasovaciho tokenu
-            PrihlasovaciToken token = new PrihlasovaciToken(Connector.LoginToken);
+            PrihlasovaciToken token = Connector.KzrLoginToken;
             // vytvoreni objektu pro filtrovani
             RosNETOsobaFiltr filtr = new RosNETOsobaFiltr()
             {
@@ -215,7 +217,7 @@ namespace Syvafen.Browser.Code
                     var noveSeznamOsob = new List<RosNetOsoba>();
                     foreach (RuianNetAdresa adresa in seznamAdres.SeznamAdres)
                     {
-                        if (seznam2.SeznamOsob != null && seznam2.Status.Stav == enStav.OK)
+                        if (seznam2 != bezOdpovedi && seznam2.Status.Stav == enStav.OK)
                         {
                             seznam = Connector.FactoryService.RosCtiPodleUdajuPOsAdresou(token, _agenda, _cinnost, _duvod, _kodAplikace, OnlinePristup, adresa.AdresniMistoKod, filtr);
                             noveSeznamOsob.AddRange(seznam.SeznamOsob);
@@ -226,12 +228,11 @@ namespace Syvafen.Browser.Code
                             noveSeznamOsob.AddRange(seznam2.SeznamOsob);
                         }
                     }
-                    var novePole = new RosNetOsoba[noveSeznamOsob.Count];
-                    noveSeznamOsob.CopyTo(novePole);
-                    seznam2.SeznamOsob = novePole;
+                    seznam2.SeznamOsob.Clear();
+                    seznam2.SeznamOsob.AddRange(noveSeznamOsob);
                 }
 
-                if (seznam2?.Status?.Stav == enStav.OK && ((seznam2?.SeznamOsob?.Length ?? 0) == 0))
+                if (seznam2?.Status?.Stav == enStav.OK && ((seznam2?.SeznamOsob?.Count ?? 0) == 0))
                 {
                     seznam2.Status.Stav = enStav.ChybaData;
                     seznam2.Status.PopisStavu = "Zadaným parametrům neodpovídá žádný záznam";
@@ -254,7 +255,7 @@ namespace Syvafen.Browser.Code
             PrepareServiceParam(IdmService.enRegistr.ROS, model);
 
             // vytvoreni prihlasovaciho tokenu
-            PrihlasovaciToken token = new PrihlasovaciToken(Connector.LoginToken);
+            PrihlasovaciToken token = Connector.KzrLoginToken;
             return Connector.FactoryService.RosCtiICO(token, _agenda, _cinnost, _duvod, _kodAplikace, OnlinePristup, ico, enPriznakVyuziti.Vyuziti);
         }
         #endregion
@@ -270,14 +271,13 @@ namespace Syvafen.Browser.Code
             // prihlaseni do sluzby, priprava parametru do WSDL
             PrepareServiceParam(IdmService.enRegistr.RUIAN, model);
             RuianNetAdresaSeznam seznam = new RuianNetAdresaSeznam();
-            seznam.Status = new Status();
             // vytvoreni prihlasovaciho tokenu
-            PrihlasovaciToken token = new PrihlasovaciToken(Connector.LoginToken);
+            PrihlasovaciToken token = Connector.KzrLoginToken;
 
             if (model.flt_AdresniMistoKod != null)
             {
                 RuianNetAdresa adresa = GetRuianDetail((int)model.flt_AdresniMistoKod, model);
-                seznam.SeznamAdres = new RuianNetAdresa[] { adresa };
+                seznam.SeznamAdres.Add(adresa);
                 seznam.Status = adresa.Status;
             }
             else if (!string.IsNullOrWhiteSpace(model.flt_Obec) &&
@@ -295,7 +295,7 @@ namespace Syvafen.Browser.Code
                     CisloOrientacniPismeno = model.flt_CisloOrientacniPismeno == null ? null : model.flt_CisloOrientacniPismeno.Trim(),
                     PSC = model.flt_PSC,
                     // TypCislaDomovniho je vzdy: 1 = Budova s číslem popisným
-                    TypCislaDomovniho = EnTypCislaDomovniho._1
+                    TypCislaDomovniho = EnTypCislaDomovniho.BudovaCP
                 };
                 seznam = Connector.FactoryService.RuianVyhledejPrvekAdresniMisto(token, _agenda, _cinnost, _duvod, _kodAplikace, OnlinePristup, filtr);
             }
@@ -315,7 +315,7 @@ namespace Syvafen.Browser.Code
             PrepareServiceParam(IdmService.enRegistr.RUIAN, model);
 
             // vytvoreni prihlasovaciho tokenu
-            PrihlasovaciToken token = new PrihlasovaciToken(Connector.LoginToken);
+            PrihlasovaciToken token = Connector.KzrLoginToken;
             return Connector.FactoryService.RuianCtiPrvekAdresniMisto(token, _agenda, _cinnost, _duvod, kodRuian, enFormatAdresy.Polozkovy, _kodAplikace, OnlinePristup);
         }
         #endregion
@@ -376,10 +376,9 @@ namespace Syvafen.Browser.Code
             PrepareServiceParam(IdmService.enRegistr.AISEO, model);
 
             AiseoNetOsobaSeznam seznam = new AiseoNetOsobaSeznam();
-            seznam.Status = new Status();
 
             // vytvoreni prihlasovaciho tokenu
-            PrihlasovaciToken token = new PrihlasovaciToken(Connector.LoginToken);
+            PrihlasovaciToken token = Connector.KzrLoginToken;
             // vytvoreni objektu pro filtrovani
             AiseoNetOsobaFiltr filtr = new AiseoNetOsobaFiltr()
             {
@@ -413,7 +412,7 @@ namespace Syvafen.Browser.Code
             PrepareServiceParam(IdmService.enRegistr.AISEO, model);
 
             // vytvoreni prihlasovaciho tokenu
-            PrihlasovaciToken token = new PrihlasovaciToken(Connector.LoginToken);
+            PrihlasovaciToken token = Connector.KzrLoginToken;
             return Connector.FactoryService.AiseoCtiAifo(token, _agenda, _cinnost, _duvod, _kodAplikace, Guid.Parse(aifo));
         }
         #endregion

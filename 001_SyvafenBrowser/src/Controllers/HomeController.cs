@@ -8,7 +8,8 @@ using System.ServiceModel;
 using Syvafen.Browser.IdmService;
 using Syvafen.Browser.Code;
 using Syvafen.Browser.Models;
-using Syvafen.Browser.KzrService;
+using Syvafen.KZR.Connector;
+using Syvafen.KZR.Connector.Business;
 
 namespace Syvafen.Browser.Controllers
 {
@@ -85,9 +86,9 @@ namespace Syvafen.Browser.Controllers
                         else
                         {
                             Session["RobList"] = res.SeznamOsob;
-                            ViewBag.RecCnt = res.SeznamOsob.Length;
+                            ViewBag.RecCnt = res.SeznamOsob.Count;
 
-                            if (res.SeznamOsob.Length == 1 && res.SeznamOsob[0].AifoStav.CompareTo("OK") == 0)
+                            if (res.SeznamOsob.Count == 1 && res.SeznamOsob[0].AifoStav.CompareTo("OK") == 0)
                             {
                                 ViewBag.ShowDetail = true;
                                 FindPlaceofBird(res.SeznamOsob[0], zrData);
@@ -254,9 +255,9 @@ namespace Syvafen.Browser.Controllers
                         else
                         {
                             Session["RosList"] = res.SeznamOsob;
-                            ViewBag.RecCnt = res.SeznamOsob.Length;
+                            ViewBag.RecCnt = res.SeznamOsob.Count;
 
-                            if (res.SeznamOsob.Length == 1 && res.SeznamOsob[0].IcoStav.CompareTo("OK")==0)
+                            if (res.SeznamOsob.Count == 1 && res.SeznamOsob[0].IcoStav.CompareTo("OK")==0)
                             {
                                 ViewBag.ShowDetail = true;
                                 ViewData["RosDetail"] = res.SeznamOsob[0];
@@ -363,9 +364,9 @@ namespace Syvafen.Browser.Controllers
                     if (res.Status.Stav == enStav.OK)
                     {
                         Session["RuianList"] = res.SeznamAdres;
-                        ViewBag.RecCnt = res.SeznamAdres.Length;
+                        ViewBag.RecCnt = res.SeznamAdres.Count;
 
-                        if (res.SeznamAdres.Length == 1 && res.SeznamAdres[0].Status.Stav == enStav.OK)
+                        if (res.SeznamAdres.Count == 1 && res.SeznamAdres[0].Status.Stav == enStav.OK)
                         {
                             ViewBag.ShowDetail = true;
                             ViewData["RuianDetail"] = res.SeznamAdres[0];
@@ -480,9 +481,9 @@ namespace Syvafen.Browser.Controllers
                             else
                             {
                                 Session["AiseoList"] = res.SeznamOsob;
-                                ViewBag.RecCnt = res.SeznamOsob.Length;
+                                ViewBag.RecCnt = res.SeznamOsob.Count;
 
-                                if (res.SeznamOsob.Length == 1 && res.SeznamOsob[0].AifoStav.ToString() == "OK")
+                                if (res.SeznamOsob.Count == 1 && res.SeznamOsob[0].AifoStav.ToString() == "OK")
                                 {
                                     String aifo = res.SeznamOsob[0].Aifo.ToString();
                                     AiseoNetOsoba detail = zrData.GetAiseoDetail(aifo, (FiltrAiseo)Session["FiltrAiseo"]);

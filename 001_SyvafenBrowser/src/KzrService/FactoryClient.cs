@@ -1,13 +1,14 @@
-using Syvafen.Browser.Code;
-using Syvafen.Browser.IdmService;
-using Syvafen.Browser.KzrService;
+using Syvafen.IDM.Business;
+using Syvafen.IDM.Connector;
+using Syvafen.KZR.Connector;
+using Syvafen.KZR.Connector.Business;
 using System;
 
 namespace Syvafen.Browser.KzrService
 {
     [System.Diagnostics.DebuggerStepThroughAttribute()]
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")]
-    public class FactoryClient : System.ServiceModel.ClientBase<IFactory>, IFactory
+    public partial class FactoryClient : System.ServiceModel.ClientBase<IFactory>, IFactory
     {
 
         public FactoryClient()
@@ -138,7 +139,7 @@ namespace Syvafen.Browser.KzrService
             return base.Channel.RuianVyhledejPrvekOkres(prihlasovaciToken, agenda, agendovaCinnost, duvodUcel, jePozadovanOlinePristup, ruianNetOkresFiltr);
         }
 
-        public Status OrgPrihlasAIFO(PrihlasovaciToken prihlasovaciToken, string agenda, string agendovaCinnost, string duvodUcel, string kodAplikace, Guid aifo)
+        public OrgPrihlasAifoResult OrgPrihlasAIFO(PrihlasovaciToken prihlasovaciToken, string agenda, string agendovaCinnost, string duvodUcel, string kodAplikace, Guid aifo)
         {
             return base.Channel.OrgPrihlasAIFO(prihlasovaciToken, agenda, agendovaCinnost, duvodUcel, kodAplikace, aifo);
         }

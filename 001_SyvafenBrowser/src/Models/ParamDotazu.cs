@@ -2,7 +2,7 @@ using System;
 using System.Collections.Generic;
 using System.ComponentModel.DataAnnotations;
 using System.Web.Mvc;
-using Syvafen.Browser.KzrService;
+using Syvafen.KZR.Business;
 
 namespace Syvafen.Browser.Models
 {

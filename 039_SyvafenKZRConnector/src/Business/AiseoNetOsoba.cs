@@ -289,7 +289,7 @@ namespace Syvafen.KZR.Connector.Business
       {
          get
          {
-            return this._seznamOsob;
+            return this._seznamOsob ?? (_seznamOsob = new List<AiseoNetOsoba>());
          }
       }
 

@@ -96,13 +96,13 @@ namespace Syvafen.KZR.Connector.Business
         private List<Syvafen.KZR.Connector.Business.RobNetHistorickeAifo> _seznam;
 
         /// <summary>
-        /// The property has no setter, so the list created in the constructor is the one that is
-        /// filled and serialized.
+        /// The property has no setter, so the list created in the constructor (or, when a client reads
+        /// an answer, on first use) is the one that is filled and serialized.
         /// </summary>
         [DataMember]
         public List<Syvafen.KZR.Connector.Business.RobNetHistorickeAifo> Seznam
         {
-            get { return _seznam;}
+            get { return _seznam ?? (_seznam = new List<RobNetHistorickeAifo>());}
         }
 
         /// <summary>

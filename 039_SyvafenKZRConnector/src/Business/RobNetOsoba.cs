@@ -224,7 +224,7 @@ namespace Syvafen.KZR.Connector.Business
         [DataMember]
         public List<RobNetOsoba> SeznamOsob
         {
-            get { return _seznamOsob;}
+            get { return _seznamOsob ?? (_seznamOsob = new List<RobNetOsoba>());}
         }
 
         public RobNETOsobaSeznam()

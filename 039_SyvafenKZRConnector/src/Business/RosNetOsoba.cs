@@ -123,7 +123,7 @@ namespace Syvafen.KZR.Connector.Business
         [DataMember]
         public List<RosNetOsoba> SeznamOsob
         {
-            get { return _seznamOsob;}
+            get { return _seznamOsob ?? (_seznamOsob = new List<RosNetOsoba>());}
         }
 
         /// <summary>

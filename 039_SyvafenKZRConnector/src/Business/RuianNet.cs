@@ -128,7 +128,7 @@ namespace Syvafen.KZR.Connector.Business
         {
             get 
             { 
-                return _seznam; 
+                return _seznam ?? (_seznam = new List<RuianNetUlice>()); 
             }
         }
 

@@ -124,7 +124,7 @@ namespace Syvafen.KZR.Connector.Business
         [DataMember]
         public List<RuianNetAdresa> SeznamAdres
         {
-            get { return _seznam; }
+            get { return _seznam ?? (_seznam = new List<RuianNetAdresa>()); }
         }
 
         /// <summary>

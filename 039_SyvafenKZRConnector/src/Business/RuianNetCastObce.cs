@@ -85,7 +85,7 @@ namespace Syvafen.KZR.Connector.Business
         [DataMember]
         public List<RuianNetCastObce> Seznam
         {
-            get { return _seznam; }
+            get { return _seznam ?? (_seznam = new List<RuianNetCastObce>()); }
         }
 
         public RuianNetCastObceSeznam()

@@ -82,7 +82,7 @@ namespace Syvafen.KZR.Connector.Business
         [DataMember]
         public List<RuianNetMOMC> Seznam
         {
-            get { return _seznam; }
+            get { return _seznam ?? (_seznam = new List<RuianNetMOMC>()); }
         }
 
         public RuianNetMOMCSeznam()

@@ -78,7 +78,7 @@ namespace Syvafen.KZR.Connector.Business
         [DataMember]
         public List<RuianNetObec> Seznam
         {
-            get { return _seznam; }
+            get { return _seznam ?? (_seznam = new List<RuianNetObec>()); }
         }
 
         public RuianNetObecSeznam()

@@ -73,7 +73,7 @@ namespace Syvafen.KZR.Connector.Business
         [DataMember]
         public List<RuianNetOkres> Seznam
         {
-            get { return _seznam; }
+            get { return _seznam ?? (_seznam = new List<RuianNetOkres>()); }
         }
 
         public RuianNetOkresSeznam()
