@@ -384,7 +384,7 @@ namespace Syvafen.IDM.Client
 
             try
             {
-                DataConnector crm = DataConnector.GetInstance(SQLConfig.enUloziste.Fenix);
+                DataConnector crm = DataConnector.GetInstance(SQLConfig.enUloziste.Fenix1);
                 OleDbCommand cmd = crm.GetNewCommand();
                 cmd.CommandType = CommandType.Text;
 
@@ -472,7 +472,7 @@ namespace Syvafen.IDM.Client
             string tabName = string.Empty;
             try
             {
-                DataConnector crm = DataConnector.GetInstance(SQLConfig.enUloziste.Fenix);
+                DataConnector crm = DataConnector.GetInstance(SQLConfig.enUloziste.Fenix1);
                 OleDbCommand cmd = crm.GetNewCommand();
                 tabName = (cmd.Connection.Provider.ToString().ToLower().IndexOf("oracle") >= 0) ? "majitel" : "fenix.majitel";
                 cmd.CommandType = CommandType.Text;
@@ -495,7 +495,7 @@ namespace Syvafen.IDM.Client
         private int ZiskatMaximalniHodnotuAdresaId()
         {
             // Otevření připojení k serveru
-            DataConnector crm = DataConnector.GetInstance(SQLConfig.enUloziste.Fenix);
+            DataConnector crm = DataConnector.GetInstance(SQLConfig.enUloziste.Fenix1);
             OleDbCommand cmd = crm.GetNewCommand();
             cmd.CommandType = CommandType.Text;
 
@@ -524,7 +524,7 @@ namespace Syvafen.IDM.Client
         {
             if (string.IsNullOrEmpty(_fmajitel.Ico.ToString())) return 0;
             // Otevření připojení k serveru
-            DataConnector crm = DataConnector.GetInstance(SQLConfig.enUloziste.Fenix);
+            DataConnector crm = DataConnector.GetInstance(SQLConfig.enUloziste.Fenix1);
             OleDbCommand cmd = crm.GetNewCommand();
             cmd.CommandType = CommandType.Text;
             string tabName = (cmd.Connection.Provider.ToString().ToLower().IndexOf("oracle") >= 0) ? "majitel" : "fenix.majitel";

@@ -8,11 +8,11 @@ namespace Syvafen.IDM.Data
     [DbTable("kdf_adresa")]
     public class Fenix1Adresa : ClassDatabaseIO
     {
-        public Fenix1Adresa() : base(SQLConfig.enUloziste.Fenix)
+        public Fenix1Adresa() : base(SQLConfig.enUloziste.Fenix1)
         {
         }
 
-        public Fenix1Adresa(int adresaId) : base(adresaId, SQLConfig.enUloziste.Fenix)
+        public Fenix1Adresa(int adresaId) : base(adresaId, SQLConfig.enUloziste.Fenix1)
         {
         }
 
