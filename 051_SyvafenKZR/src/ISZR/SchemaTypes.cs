@@ -279,50 +279,10 @@ namespace Syvafen.KZR.ISZR
         [XmlElement] public DateTime PlatnostDo { get; set; }
     }
 
-    public partial class DokladStavType
-    {
-        public bool PlatnostDoSpecified { get; set; }
-    }
-
     public partial class DatovaSchrankaStavType1
     {
         public bool stavSpecified { get; set; }
         public bool zmenaCasSpecified { get; set; }
-    }
-
-    public partial class RobCtiAifoDataResponseType
-    {
-        public EmailStavType Email { get; set; }
-        public OmezeniSvepravnostiStavType OmezeniSvepravnosti { get; set; }
-        public PohlaviStavType Pohlavi { get; set; }
-        public RodinnyStavPartnerstviStavType RodinnyStavPartnerstvi { get; set; }
-        public RodnePrijmeniStavType RodnePrijmeni { get; set; }
-        public TelefonStavType Telefon { get; set; }
-    }
-
-    public partial class RobCtiHromadneAifoDataResponseTypeOsoba
-    {
-        public EmailStavType Email { get; set; }
-        public OmezeniSvepravnostiStavType OmezeniSvepravnosti { get; set; }
-        public PohlaviStavType Pohlavi { get; set; }
-        public RodinnyStavPartnerstviStavType RodinnyStavPartnerstvi { get; set; }
-        public RodnePrijmeniStavType RodnePrijmeni { get; set; }
-        public TelefonStavType Telefon { get; set; }
-    }
-
-    public partial class RobCtiAifoDataResponseType
-    {
-        public CertifikatStavType[] Certifikaty { get; set; }
-    }
-
-    public partial class CertifikatStavType
-    {
-        public long Item { get; set; }
-    }
-
-    public partial class DokladStavType
-    {
-        public System.DateTime PlatnostDo { get; set; }
     }
 
     public partial class DatovaSchrankaStavType1
@@ -330,10 +290,5 @@ namespace Syvafen.KZR.ISZR
         public string Value { get; set; }
         public Syvafen.IDM.ISZR.StavType stav { get; set; }
         public System.DateTime zmenaCas { get; set; }
-    }
-
-    public partial class RobCtiHromadneAifoDataResponseTypeOsoba
-    {
-        public CertifikatStavType[] Certifikaty { get; set; }
     }
 }

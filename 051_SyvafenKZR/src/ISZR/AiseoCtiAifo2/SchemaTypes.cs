@@ -14,9 +14,6 @@ using Syvafen.KZR.ISZR.Services.Interfaces;
 namespace Syvafen.KZR.ISZR.AiseoCtiAifo2
 {
 
-    public partial class AiseoCtiAifo2ResponseType {
-    }
-
     public partial class IszrAiseoCtiAifo2CompletedEventArgs : System.ComponentModel.AsyncCompletedEventArgs {
         private object[] results;
 
@@ -132,8 +129,6 @@ namespace Syvafen.KZR.ISZR.AiseoCtiAifo2
 
         private string iszrZadostIdField;
 
-        private string regOdpovedIdField;
-
         /// <remarks/>
         public System.DateTime CasOdpovedi
         {
@@ -183,19 +178,6 @@ namespace Syvafen.KZR.ISZR.AiseoCtiAifo2
             set
             {
                 this.iszrZadostIdField = value;
-            }
-        }
-
-        /// <remarks/>
-        public string RegOdpovedId
-        {
-            get
-            {
-                return this.regOdpovedIdField;
-            }
-            set
-            {
-                this.regOdpovedIdField = value;
             }
         }
     }
@@ -445,15 +427,6 @@ namespace Syvafen.KZR.ISZR.AiseoCtiAifo2
         SPECIFIKACEVPOPISU,
     }
 
-    public partial class AiseoCtiAifo2Type {
-    }
-
-    public partial class AiseoCtiAifo2TypeZadost {
-    }
-
-    public partial class AiseoCtiAifo2TypeZadostAiseoCtiAifo2Data {
-    }
-
     /// <remarks/>
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.233")]
     [System.SerializableAttribute()]
@@ -462,38 +435,8 @@ namespace Syvafen.KZR.ISZR.AiseoCtiAifo2
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
     public partial class AutorizaceType
     {
-        private int maximalniPocetZaznamuField;
-
-        private bool maximalniPocetZaznamuFieldSpecified;
 
         private string seznamUdajuField;
-
-        /// <remarks/>
-        public int MaximalniPocetZaznamu
-        {
-            get
-            {
-                return this.maximalniPocetZaznamuField;
-            }
-            set
-            {
-                this.maximalniPocetZaznamuField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool MaximalniPocetZaznamuSpecified
-        {
-            get
-            {
-                return this.maximalniPocetZaznamuFieldSpecified;
-            }
-            set
-            {
-                this.maximalniPocetZaznamuFieldSpecified = value;
-            }
-        }
 
         /// <remarks/>
         public string SeznamUdaju
@@ -542,71 +485,7 @@ namespace Syvafen.KZR.ISZR.AiseoCtiAifo2
     public partial class LokalniAifoType
     {
 
-        private PrevodAifoStatusType prevodAifoStatusField;
-
-        private bool prevodAifoStatusFieldSpecified;
-
-        private bool stavOvereniAifoField;
-
-        private bool stavOvereniAifoFieldSpecified;
-
         private int valueField;
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlAttributeAttribute()]
-        public PrevodAifoStatusType prevodAifoStatus
-        {
-            get
-            {
-                return this.prevodAifoStatusField;
-            }
-            set
-            {
-                this.prevodAifoStatusField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool prevodAifoStatusSpecified
-        {
-            get
-            {
-                return this.prevodAifoStatusFieldSpecified;
-            }
-            set
-            {
-                this.prevodAifoStatusFieldSpecified = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlAttributeAttribute()]
-        public bool stavOvereniAifo
-        {
-            get
-            {
-                return this.stavOvereniAifoField;
-            }
-            set
-            {
-                this.stavOvereniAifoField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool stavOvereniAifoSpecified
-        {
-            get
-            {
-                return this.stavOvereniAifoFieldSpecified;
-            }
-            set
-            {
-                this.stavOvereniAifoFieldSpecified = value;
-            }
-        }
 
         /// <remarks/>
         [System.Xml.Serialization.XmlTextAttribute()]
@@ -790,10 +669,6 @@ namespace Syvafen.KZR.ISZR.AiseoCtiAifo2
         
         private string iszrZadostIdField;
         
-        private byte[] aisKontrolaField;
-        
-        private byte[] iszrKontrolaField;
-        
         /// <remarks/>
         public System.DateTime CasZadosti {
             get {
@@ -913,28 +788,6 @@ namespace Syvafen.KZR.ISZR.AiseoCtiAifo2
             }
             set {
                 this.iszrZadostIdField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(DataType="base64Binary")]
-        public byte[] AisKontrola {
-            get {
-                return this.aisKontrolaField;
-            }
-            set {
-                this.aisKontrolaField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(DataType="base64Binary")]
-        public byte[] IszrKontrola {
-            get {
-                return this.iszrKontrolaField;
-            }
-            set {
-                this.iszrKontrolaField = value;
             }
         }
     }
@@ -1083,7 +936,6 @@ namespace Syvafen.KZR.ISZR.AiseoCtiAifo2
     {
         public string AdrStatutKod { get; set; }
         public string AdrStatutTxt { get; set; }
-        public AdresaEOType AdresaPob { get; set; }
         public string CObecKod { get; set; }
         public string CObecKodCSU { get; set; }
         public string CObecTxt { get; set; }
@@ -1091,34 +943,24 @@ namespace Syvafen.KZR.ISZR.AiseoCtiAifo2
         public string CisDomuDruh { get; set; }
         public string CisO { get; set; }
         public string CisOZnak { get; set; }
-        public DAdresaEOType DAdresa { get; set; }
-        public bool DatumNarozeniSpecified { get; set; }
-        public bool DatumUmrtiSpecified { get; set; }
-        public OsobaDatumyEOType Datumy { get; set; }
         public string MCObecKod { get; set; }
         public string MCObecKodCSU { get; set; }
         public string MCObecTxt { get; set; }
-        public MistoNarEOType MistoNarozeni { get; set; }
-        public MistoUmrEOType MistoUmrti { get; set; }
         public string ObecKod { get; set; }
         public string ObecKodCSU { get; set; }
         public string ObecTxt { get; set; }
         public string OkresKod { get; set; }
         public string OkresKodCSU { get; set; }
         public string OkresTxt { get; set; }
-        public OpatrovnikEOType Opatrovnik { get; set; }
         public string PSC { get; set; }
-        public PartnerEOType Partner { get; set; }
         public string SpObecKod { get; set; }
         public string SpObecKodCSU { get; set; }
         public string SpObecTxt { get; set; }
-        public bool StavOsobyDoSpecified { get; set; }
         public string TypPobytuKod { get; set; }
         public string TypPobytuOd { get; set; }
         public string TypPobytuTxt { get; set; }
         public string UliceKod { get; set; }
         public string UliceTxt { get; set; }
-        public PravZpusEOType Zpusobilost { get; set; }
     }
 
     /// <remarks/>

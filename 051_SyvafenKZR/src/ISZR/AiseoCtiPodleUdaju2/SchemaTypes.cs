@@ -14,9 +14,6 @@ using Syvafen.KZR.ISZR.Services.Interfaces;
 namespace Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2
 {
 
-    public partial class AiseoCtiPodleUdaju2ResponseType {
-    }
-
     /// <remarks/>
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
     [System.Diagnostics.DebuggerStepThroughAttribute()]
@@ -27,14 +24,6 @@ namespace Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2
     {
 
         private PrevodAifoType[] itemsField;
-
-        private int lokalniAifoOdField;
-
-        private bool lokalniAifoOdFieldSpecified;
-
-        private bool nacistDataField;
-
-        private bool nacistDataFieldSpecified;
 
         /// <remarks/>
         [System.Xml.Serialization.XmlElementAttribute("PrevodAifo")]
@@ -47,62 +36,6 @@ namespace Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2
             set
             {
                 this.itemsField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlAttributeAttribute()]
-        public int lokalniAifoOd
-        {
-            get
-            {
-                return this.lokalniAifoOdField;
-            }
-            set
-            {
-                this.lokalniAifoOdField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool lokalniAifoOdSpecified
-        {
-            get
-            {
-                return this.lokalniAifoOdFieldSpecified;
-            }
-            set
-            {
-                this.lokalniAifoOdFieldSpecified = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlAttributeAttribute()]
-        public bool nacistData
-        {
-            get
-            {
-                return this.nacistDataField;
-            }
-            set
-            {
-                this.nacistDataField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool nacistDataSpecified
-        {
-            get
-            {
-                return this.nacistDataFieldSpecified;
-            }
-            set
-            {
-                this.nacistDataFieldSpecified = value;
             }
         }
     }
@@ -123,8 +56,6 @@ namespace Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2
         private string agendaZadostIdField;
 
         private string iszrZadostIdField;
-
-        private string regOdpovedIdField;
 
         /// <remarks/>
         public System.DateTime CasOdpovedi
@@ -175,19 +106,6 @@ namespace Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2
             set
             {
                 this.iszrZadostIdField = value;
-            }
-        }
-
-        /// <remarks/>
-        public string RegOdpovedId
-        {
-            get
-            {
-                return this.regOdpovedIdField;
-            }
-            set
-            {
-                this.regOdpovedIdField = value;
             }
         }
     }
@@ -481,30 +399,6 @@ namespace Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2
         ORG,
     }
 
-    public partial class AiseoCtiPodleUdaju2DataTypeParametr10JmRodPrijDatNar {
-    }
-
-    public partial class AiseoCtiPodleUdaju2DataTypeParametr12RCJmPrijDatNar {
-    }
-
-    public partial class AiseoCtiPodleUdaju2DataTypeParametr1RCJmPrij {
-    }
-
-    public partial class AiseoCtiPodleUdaju2DataTypeParametr5RCJmRodPrij {
-    }
-
-    public partial class AiseoCtiPodleUdaju2DataTypeParametr9JmPrijDatNar {
-    }
-
-    public partial class AiseoCtiPodleUdaju2Type {
-    }
-
-    public partial class AiseoCtiPodleUdaju2TypeZadost {
-    }
-
-    public partial class AiseoCtiPodleUdaju2TypeZadostAiseoCtiPodleUdaju2Data {
-    }
-
     /// <remarks/>
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.233")]
     [System.SerializableAttribute()]
@@ -513,38 +407,8 @@ namespace Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
     public partial class AutorizaceType
     {
-        private int maximalniPocetZaznamuField;
-
-        private bool maximalniPocetZaznamuFieldSpecified;
 
         private string seznamUdajuField;
-
-        /// <remarks/>
-        public int MaximalniPocetZaznamu
-        {
-            get
-            {
-                return this.maximalniPocetZaznamuField;
-            }
-            set
-            {
-                this.maximalniPocetZaznamuField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool MaximalniPocetZaznamuSpecified
-        {
-            get
-            {
-                return this.maximalniPocetZaznamuFieldSpecified;
-            }
-            set
-            {
-                this.maximalniPocetZaznamuFieldSpecified = value;
-            }
-        }
 
         /// <remarks/>
         public string SeznamUdaju
@@ -597,12 +461,6 @@ namespace Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2
 
         private byte[] globalniAifoField;
 
-        private string agendaField;
-
-        private int aisField;
-
-        private bool aisFieldSpecified;
-
         /// <remarks/>
         public LokalniAifoType LokalniAifo
         {
@@ -627,48 +485,6 @@ namespace Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2
             set
             {
                 this.globalniAifoField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlAttributeAttribute(DataType = "NMTOKEN")]
-        public string agenda
-        {
-            get
-            {
-                return this.agendaField;
-            }
-            set
-            {
-                this.agendaField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlAttributeAttribute()]
-        public int ais
-        {
-            get
-            {
-                return this.aisField;
-            }
-            set
-            {
-                this.aisField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool aisSpecified
-        {
-            get
-            {
-                return this.aisFieldSpecified;
-            }
-            set
-            {
-                this.aisFieldSpecified = value;
             }
         }
     }
@@ -750,10 +566,6 @@ namespace Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2
         private string predchoziZadostIdField;
         
         private string iszrZadostIdField;
-        
-        private byte[] aisKontrolaField;
-        
-        private byte[] iszrKontrolaField;
         
         /// <remarks/>
         public System.DateTime CasZadosti {
@@ -874,28 +686,6 @@ namespace Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2
             }
             set {
                 this.iszrZadostIdField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(DataType="base64Binary")]
-        public byte[] AisKontrola {
-            get {
-                return this.aisKontrolaField;
-            }
-            set {
-                this.aisKontrolaField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(DataType="base64Binary")]
-        public byte[] IszrKontrola {
-            get {
-                return this.iszrKontrolaField;
-            }
-            set {
-                this.iszrKontrolaField = value;
             }
         }
     }
@@ -1091,7 +881,6 @@ namespace Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2
     {
         public string AdrStatutKod { get; set; }
         public string AdrStatutTxt { get; set; }
-        public AdresaEOType AdresaPob { get; set; }
         public string CObecKod { get; set; }
         public string CObecKodCSU { get; set; }
         public string CObecTxt { get; set; }
@@ -1099,34 +888,24 @@ namespace Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2
         public string CisDomuDruh { get; set; }
         public string CisO { get; set; }
         public string CisOZnak { get; set; }
-        public DAdresaEOType DAdresa { get; set; }
-        public bool DatumNarozeniSpecified { get; set; }
-        public bool DatumUmrtiSpecified { get; set; }
-        public OsobaDatumyEOType Datumy { get; set; }
         public string MCObecKod { get; set; }
         public string MCObecKodCSU { get; set; }
         public string MCObecTxt { get; set; }
-        public MistoNarEOType MistoNarozeni { get; set; }
-        public MistoUmrEOType MistoUmrti { get; set; }
         public string ObecKod { get; set; }
         public string ObecKodCSU { get; set; }
         public string ObecTxt { get; set; }
         public string OkresKod { get; set; }
         public string OkresKodCSU { get; set; }
         public string OkresTxt { get; set; }
-        public OpatrovnikEOType Opatrovnik { get; set; }
         public string PSC { get; set; }
-        public PartnerEOType Partner { get; set; }
         public string SpObecKod { get; set; }
         public string SpObecKodCSU { get; set; }
         public string SpObecTxt { get; set; }
-        public bool StavOsobyDoSpecified { get; set; }
         public string TypPobytuKod { get; set; }
         public string TypPobytuOd { get; set; }
         public string TypPobytuTxt { get; set; }
         public string UliceKod { get; set; }
         public string UliceTxt { get; set; }
-        public PravZpusEOType Zpusobilost { get; set; }
     }
 
     /// <remarks/>

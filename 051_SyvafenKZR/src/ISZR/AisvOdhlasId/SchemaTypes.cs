@@ -151,39 +151,7 @@ namespace Syvafen.KZR.ISZR.AisvOdhlasId
     public partial class SeznamIcoTypeIco
     {
 
-        private bool stavOvereniIcoField;
-
-        private bool stavOvereniIcoFieldSpecified;
-
         private int valueField;
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlAttributeAttribute()]
-        public bool stavOvereniIco
-        {
-            get
-            {
-                return this.stavOvereniIcoField;
-            }
-            set
-            {
-                this.stavOvereniIcoField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool stavOvereniIcoSpecified
-        {
-            get
-            {
-                return this.stavOvereniIcoFieldSpecified;
-            }
-            set
-            {
-                this.stavOvereniIcoFieldSpecified = value;
-            }
-        }
 
         /// <remarks/>
         [System.Xml.Serialization.XmlTextAttribute()]
@@ -208,70 +176,6 @@ namespace Syvafen.KZR.ISZR.AisvOdhlasId
     [System.Xml.Serialization.XmlTypeAttribute(Namespace = "urn:cz:isvs:reg:schemas:RegTypy:v1")]
     public partial class SeznamIdAdresType
     {
-
-        private SeznamIdAdresTypeAdresniMisto[] adresniMistoField;
-
-        private SeznamIdAdresTypeAdresniLokalita[] adresniLokalitaField;
-
-        private bool nacistDataField;
-
-        private bool nacistDataFieldSpecified;
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute("AdresniMisto")]
-        public SeznamIdAdresTypeAdresniMisto[] AdresniMisto
-        {
-            get
-            {
-                return this.adresniMistoField;
-            }
-            set
-            {
-                this.adresniMistoField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute("AdresniLokalita")]
-        public SeznamIdAdresTypeAdresniLokalita[] AdresniLokalita
-        {
-            get
-            {
-                return this.adresniLokalitaField;
-            }
-            set
-            {
-                this.adresniLokalitaField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlAttributeAttribute()]
-        public bool nacistData
-        {
-            get
-            {
-                return this.nacistDataField;
-            }
-            set
-            {
-                this.nacistDataField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool nacistDataSpecified
-        {
-            get
-            {
-                return this.nacistDataFieldSpecified;
-            }
-            set
-            {
-                this.nacistDataFieldSpecified = value;
-            }
-        }
     }
 
     /// <remarks/>
@@ -282,38 +186,6 @@ namespace Syvafen.KZR.ISZR.AisvOdhlasId
     [System.Xml.Serialization.XmlTypeAttribute(AnonymousType = true, Namespace = "urn:cz:isvs:reg:schemas:RegTypy:v1")]
     public partial class SeznamPrvkuTypeOdkazRuian : IdentifikatorRuianType
     {
-
-        private StavOvereniPrvkuRuianType stavOvereniPrvkuField;
-
-        private bool stavOvereniPrvkuFieldSpecified;
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlAttributeAttribute()]
-        public StavOvereniPrvkuRuianType stavOvereniPrvku
-        {
-            get
-            {
-                return this.stavOvereniPrvkuField;
-            }
-            set
-            {
-                this.stavOvereniPrvkuField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool stavOvereniPrvkuSpecified
-        {
-            get
-            {
-                return this.stavOvereniPrvkuFieldSpecified;
-            }
-            set
-            {
-                this.stavOvereniPrvkuFieldSpecified = value;
-            }
-        }
     }
 
     /// <remarks/>
@@ -324,37 +196,6 @@ namespace Syvafen.KZR.ISZR.AisvOdhlasId
     [System.Xml.Serialization.XmlTypeAttribute(Namespace = "urn:cz:isvs:reg:schemas:RegTypy:v1")]
     public partial class IdentifikatorRuianType
     {
-
-        private string kodPrvkuField;
-
-        private TypPrvkuRuianType typPrvkuField;
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(DataType = "NMTOKEN")]
-        public string KodPrvku
-        {
-            get
-            {
-                return this.kodPrvkuField;
-            }
-            set
-            {
-                this.kodPrvkuField = value;
-            }
-        }
-
-        /// <remarks/>
-        public TypPrvkuRuianType TypPrvku
-        {
-            get
-            {
-                return this.typPrvkuField;
-            }
-            set
-            {
-                this.typPrvkuField = value;
-            }
-        }
     }
 
     public partial class IszrOdpovedAifoIcoAbstractType {
@@ -371,68 +212,6 @@ namespace Syvafen.KZR.ISZR.AisvOdhlasId
     [System.Xml.Serialization.XmlTypeAttribute(Namespace = "urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
     public abstract partial class IszrOdpovedAifoIdAdrIcoPrvekAbstractType : IszrOdpovedAbstractType
     {
-
-        private MapaAifoType mapaAifoField;
-
-        private SeznamIdAdresType seznamIdAdresField;
-
-        private SeznamIcoTypeIco[] seznamIcoField;
-
-        private SeznamPrvkuTypeOdkazRuian[] seznamPrvkuField;
-
-        /// <remarks/>
-        public MapaAifoType MapaAifo
-        {
-            get
-            {
-                return this.mapaAifoField;
-            }
-            set
-            {
-                this.mapaAifoField = value;
-            }
-        }
-
-        /// <remarks/>
-        public SeznamIdAdresType SeznamIdAdres
-        {
-            get
-            {
-                return this.seznamIdAdresField;
-            }
-            set
-            {
-                this.seznamIdAdresField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlArrayItemAttribute("Ico", Namespace = "urn:cz:isvs:reg:schemas:RegTypy:v1", IsNullable = false)]
-        public SeznamIcoTypeIco[] SeznamIco
-        {
-            get
-            {
-                return this.seznamIcoField;
-            }
-            set
-            {
-                this.seznamIcoField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlArrayItemAttribute("OdkazRuian", Namespace = "urn:cz:isvs:reg:schemas:RegTypy:v1", IsNullable = false)]
-        public SeznamPrvkuTypeOdkazRuian[] SeznamPrvku
-        {
-            get
-            {
-                return this.seznamPrvkuField;
-            }
-            set
-            {
-                this.seznamPrvkuField = value;
-            }
-        }
     }
 
     public partial class IszrOdpovedAifoStAbstractType {
@@ -454,68 +233,6 @@ namespace Syvafen.KZR.ISZR.AisvOdhlasId
     [System.ComponentModel.DesignerCategoryAttribute("code")]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
     public abstract partial class IszrOdpovedAifoStIdAdrIcoPrvekAbstractType : IszrOdpovedAbstractType {
-        
-        private MapaAifoType mapaAifoField;
-        
-        private SeznamIdAdresType seznamIdAdresField;
-        
-        private SeznamIcoTypeIco[] seznamIcoField;
-        
-        private SeznamPrvkuTypeOdkazRuian[] seznamPrvkuField;
-        
-        private IszrOdpovedAifoStIdAdrIcoPrvekAbstractTypeOrgOdpoved orgOdpovedField;
-
-        /// <remarks/>
-        public MapaAifoType MapaAifo {
-            get {
-                return this.mapaAifoField;
-            }
-            set {
-                this.mapaAifoField = value;
-            }
-        }
-        
-        /// <remarks/>
-        public SeznamIdAdresType SeznamIdAdres {
-            get {
-                return this.seznamIdAdresField;
-            }
-            set {
-                this.seznamIdAdresField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlArrayItemAttribute("Ico", Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1", IsNullable=false)]
-        public SeznamIcoTypeIco[] SeznamIco {
-            get {
-                return this.seznamIcoField;
-            }
-            set {
-                this.seznamIcoField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlArrayItemAttribute("OdkazRuian", Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1", IsNullable=false)]
-        public SeznamPrvkuTypeOdkazRuian[] SeznamPrvku {
-            get {
-                return this.seznamPrvkuField;
-            }
-            set {
-                this.seznamPrvkuField = value;
-            }
-        }
-        
-        /// <remarks/>
-        public IszrOdpovedAifoStIdAdrIcoPrvekAbstractTypeOrgOdpoved OrgOdpoved {
-            get {
-                return this.orgOdpovedField;
-            }
-            set {
-                this.orgOdpovedField = value;
-            }
-        }
     }
 
     public partial class IszrOdpovedIcoAbstractType {
@@ -537,8 +254,6 @@ namespace Syvafen.KZR.ISZR.AisvOdhlasId
         private string agendaZadostIdField;
 
         private string iszrZadostIdField;
-
-        private string regOdpovedIdField;
 
         /// <remarks/>
         public System.DateTime CasOdpovedi
@@ -591,175 +306,9 @@ namespace Syvafen.KZR.ISZR.AisvOdhlasId
                 this.iszrZadostIdField = value;
             }
         }
-
-        /// <remarks/>
-        public string RegOdpovedId
-        {
-            get
-            {
-                return this.regOdpovedIdField;
-            }
-            set
-            {
-                this.regOdpovedIdField = value;
-            }
-        }
     }
 
     public partial class RobCtiZmenyZalozResponseType {
-    }
-
-    /// <remarks/>
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
-    [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.ComponentModel.DesignerCategoryAttribute("code")]
-    [Serializable()]
-    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType = true, Namespace = "urn:cz:isvs:reg:schemas:RegTypy:v1")]
-    public partial class SeznamIdAdresTypeAdresniLokalita
-    {
-
-        private StavOvereniPrvkuRuianType stavOvereniPrvkuField;
-
-        private bool stavOvereniPrvkuFieldSpecified;
-
-        private TypAdresniLokalityType typPrvkuField;
-
-        private int valueField;
-
-        public SeznamIdAdresTypeAdresniLokalita()
-        {
-            this.typPrvkuField = TypAdresniLokalityType.OB;
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlAttributeAttribute()]
-        public StavOvereniPrvkuRuianType stavOvereniPrvku
-        {
-            get
-            {
-                return this.stavOvereniPrvkuField;
-            }
-            set
-            {
-                this.stavOvereniPrvkuField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool stavOvereniPrvkuSpecified
-        {
-            get
-            {
-                return this.stavOvereniPrvkuFieldSpecified;
-            }
-            set
-            {
-                this.stavOvereniPrvkuFieldSpecified = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlAttributeAttribute()]
-        [DefaultValueAttribute(TypAdresniLokalityType.OB)]
-        public TypAdresniLokalityType typPrvku
-        {
-            get
-            {
-                return this.typPrvkuField;
-            }
-            set
-            {
-                this.typPrvkuField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlTextAttribute()]
-        public int Value
-        {
-            get
-            {
-                return this.valueField;
-            }
-            set
-            {
-                this.valueField = value;
-            }
-        }
-    }
-
-    /// <remarks/>
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
-    [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.ComponentModel.DesignerCategoryAttribute("code")]
-    [Serializable()]
-    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType = true, Namespace = "urn:cz:isvs:reg:schemas:RegTypy:v1")]
-    public partial class SeznamIdAdresTypeAdresniMisto
-    {
-
-        private StavOvereniPrvkuRuianType stavOvereniPrvkuField;
-
-        private bool stavOvereniPrvkuFieldSpecified;
-
-        private int valueField;
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlAttributeAttribute()]
-        public StavOvereniPrvkuRuianType stavOvereniPrvku
-        {
-            get
-            {
-                return this.stavOvereniPrvkuField;
-            }
-            set
-            {
-                this.stavOvereniPrvkuField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool stavOvereniPrvkuSpecified
-        {
-            get
-            {
-                return this.stavOvereniPrvkuFieldSpecified;
-            }
-            set
-            {
-                this.stavOvereniPrvkuFieldSpecified = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlTextAttribute()]
-        public int Value
-        {
-            get
-            {
-                return this.valueField;
-            }
-            set
-            {
-                this.valueField = value;
-            }
-        }
-    }
-
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
-    [System.SerializableAttribute()]
-    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
-    public enum StavOvereniPrvkuRuianType {
-        
-        existuje,
-        
-        nenalezen,
-        
-        zrusen,
-    }
-
-    public partial class IszrOdpovedAifoStIdAdrIcoPrvekAbstractTypeOrgOdpoved {
     }
 
     /// <remarks/>
@@ -801,28 +350,6 @@ namespace Syvafen.KZR.ISZR.AisvOdhlasId
                 this.vysledekDetailField = value;
             }
         }
-    }
-
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
-    [System.SerializableAttribute()]
-    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
-    public enum TypAdresniLokalityType {
-        
-        OB,
-        
-        MP,
-    }
-
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
-    [System.SerializableAttribute()]
-    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
-    public enum TypPrvkuRuianType {
-        
-        PA,
-        
-        SO,
-        
-        AD,
     }
 
     /// <remarks/>
@@ -1070,15 +597,6 @@ namespace Syvafen.KZR.ISZR.AisvOdhlasId
         ORG,
     }
 
-    public partial class AisvOdhlasIdDataType {
-    }
-
-    public partial class AisvOdhlasIdType {
-    }
-
-    public partial class AisvOdhlasIdTypeZadost {
-    }
-
     /// <remarks/>
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.233")]
     [System.SerializableAttribute()]
@@ -1087,38 +605,8 @@ namespace Syvafen.KZR.ISZR.AisvOdhlasId
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
     public partial class AutorizaceType
     {
-        private int maximalniPocetZaznamuField;
-
-        private bool maximalniPocetZaznamuFieldSpecified;
 
         private string seznamUdajuField;
-
-        /// <remarks/>
-        public int MaximalniPocetZaznamu
-        {
-            get
-            {
-                return this.maximalniPocetZaznamuField;
-            }
-            set
-            {
-                this.maximalniPocetZaznamuField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool MaximalniPocetZaznamuSpecified
-        {
-            get
-            {
-                return this.maximalniPocetZaznamuFieldSpecified;
-            }
-            set
-            {
-                this.maximalniPocetZaznamuFieldSpecified = value;
-            }
-        }
 
         /// <remarks/>
         public string SeznamUdaju
@@ -1167,71 +655,7 @@ namespace Syvafen.KZR.ISZR.AisvOdhlasId
     public partial class LokalniAifoType
     {
 
-        private PrevodAifoStatusType prevodAifoStatusField;
-
-        private bool prevodAifoStatusFieldSpecified;
-
-        private bool stavOvereniAifoField;
-
-        private bool stavOvereniAifoFieldSpecified;
-
         private int valueField;
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlAttributeAttribute()]
-        public PrevodAifoStatusType prevodAifoStatus
-        {
-            get
-            {
-                return this.prevodAifoStatusField;
-            }
-            set
-            {
-                this.prevodAifoStatusField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool prevodAifoStatusSpecified
-        {
-            get
-            {
-                return this.prevodAifoStatusFieldSpecified;
-            }
-            set
-            {
-                this.prevodAifoStatusFieldSpecified = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlAttributeAttribute()]
-        public bool stavOvereniAifo
-        {
-            get
-            {
-                return this.stavOvereniAifoField;
-            }
-            set
-            {
-                this.stavOvereniAifoField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool stavOvereniAifoSpecified
-        {
-            get
-            {
-                return this.stavOvereniAifoFieldSpecified;
-            }
-            set
-            {
-                this.stavOvereniAifoFieldSpecified = value;
-            }
-        }
 
         /// <remarks/>
         [System.Xml.Serialization.XmlTextAttribute()]
@@ -1246,9 +670,6 @@ namespace Syvafen.KZR.ISZR.AisvOdhlasId
                 this.valueField = value;
             }
         }
-    }
-
-    public partial class PaisIdType {
     }
 
     /// <remarks/>
@@ -1413,10 +834,6 @@ namespace Syvafen.KZR.ISZR.AisvOdhlasId
         
         private string iszrZadostIdField;
         
-        private byte[] aisKontrolaField;
-        
-        private byte[] iszrKontrolaField;
-        
         /// <remarks/>
         public System.DateTime CasZadosti {
             get {
@@ -1536,28 +953,6 @@ namespace Syvafen.KZR.ISZR.AisvOdhlasId
             }
             set {
                 this.iszrZadostIdField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(DataType="base64Binary")]
-        public byte[] AisKontrola {
-            get {
-                return this.aisKontrolaField;
-            }
-            set {
-                this.aisKontrolaField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(DataType="base64Binary")]
-        public byte[] IszrKontrola {
-            get {
-                return this.iszrKontrolaField;
-            }
-            set {
-                this.iszrKontrolaField = value;
             }
         }
     }

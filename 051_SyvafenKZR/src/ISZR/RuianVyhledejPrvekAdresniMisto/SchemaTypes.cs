@@ -18,7 +18,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     [XmlType(Namespace = "urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
     public abstract partial class IszrOdpovedAifoAbstractType : IszrOdpovedAbstractType
     {
-        public MapaAifoType MapaAifo { get; set; }
     }
 
     public partial class IszrOdpovedAifoIcoAbstractType {
@@ -34,9 +33,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     [XmlType(Namespace = "urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
     public abstract partial class IszrOdpovedAifoIdAdrAbstractType : IszrOdpovedAbstractType
     {
-        public MapaAifoType MapaAifo { get; set; }
-
-        public SeznamIdAdresType SeznamIdAdres { get; set; }
     }
 
     public partial class IszrOdpovedIcoAbstractType {
@@ -46,7 +42,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     [XmlType(Namespace = "urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
     public abstract partial class IszrOdpovedIdAdrAbstractType : IszrOdpovedAbstractType
     {
-        public SeznamIdAdresType SeznamIdAdres { get; set; }
     }
 
     /// <summary>
@@ -57,12 +52,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     [XmlType(Namespace = "urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
     public abstract partial class IszrOdpovedPrvekAbstractType : IszrOdpovedAbstractType
     {
-        /// <summary>
-        /// XmlArrayItem maps each array entry to an OdkazRuian element in the RegTypy namespace;
-        /// IsNullable false means null entries are not written as xsi:nil.
-        /// </summary>
-        [XmlArrayItem("OdkazRuian", Namespace = "urn:cz:isvs:reg:schemas:RegTypy:v1", IsNullable = false)]
-        public SeznamPrvkuTypeOdkazRuian[] SeznamPrvku { get; set; }
     }
 
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
@@ -84,17 +73,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     [System.Xml.Serialization.XmlIncludeAttribute(typeof(IszrZadostAifoAbstractType))]
     [System.Xml.Serialization.XmlIncludeAttribute(typeof(RuianCtiPrvekAdresniMisto2Type))]
     public abstract partial class IszrZadostAbstractType : IszrZadostAsyncAbstractType {
-        
-        private AutorizaceType autorizaceInfoField;
-        
-        public AutorizaceType AutorizaceInfo {
-            get {
-                return this.autorizaceInfoField;
-            }
-            set {
-                this.autorizaceInfoField = value;
-            }
-        }
     }
 
   /// <remarks/>
@@ -104,21 +82,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
   [global::System.ComponentModel.DesignerCategoryAttribute("code")]
   [global::System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
   public abstract partial class IszrZadostAifoAbstractType : IszrZadostAbstractType {
-    
-    /// <summary>
-    /// Same MapaAifo mapping as the R variant, but with no registered subclass.
-    /// </summary>
-    private MapaAifoType mapaAifoField;
-    
-    /// <remarks/>
-    public MapaAifoType MapaAifo {
-      get {
-        return this.mapaAifoField;
-      }
-      set {
-        this.mapaAifoField = value;
-      }
-    }
   }
 
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
@@ -127,17 +90,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     [System.ComponentModel.DesignerCategoryAttribute("code")]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
     public abstract partial class IszrZadostAifoAsyncAbstractType : IszrZadostAsyncAbstractType {
-        
-        private MapaAifoType mapaAifoField;
-        
-        public MapaAifoType MapaAifo {
-            get {
-                return this.mapaAifoField;
-            }
-            set {
-                this.mapaAifoField = value;
-            }
-        }
     }
 
   /// <remarks/>
@@ -147,40 +99,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
   [global::System.ComponentModel.DesignerCategoryAttribute("code")]
   [global::System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
   public abstract partial class IszrZadostAifoIcoAbstractType : IszrZadostAbstractType {
-    
-    /// <summary>
-    /// Request types of this family carry MapaAifo together with SeznamIco. A null MapaAifo is left
-    /// out of the XML instead of being written as nil.
-    /// </summary>
-    private MapaAifoType mapaAifoField;
-    
-    /// <summary>
-    /// Serialized as a SeznamIco wrapper with one Ico child per entry, in the RegTypy namespace
-    /// rather than IszrAbstract. A null array omits the wrapper, and an empty array writes an empty
-    /// wrapper. Null entries produce no nil element because IsNullable is false.
-    /// </summary>
-    private SeznamIcoTypeIco[] seznamIcoField;
-    
-    /// <remarks/>
-    public MapaAifoType MapaAifo {
-      get {
-        return this.mapaAifoField;
-      }
-      set {
-        this.mapaAifoField = value;
-      }
-    }
-    
-    /// <remarks/>
-    [global::System.Xml.Serialization.XmlArrayItemAttribute("Ico", Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1", IsNullable=false)]
-    public SeznamIcoTypeIco[] SeznamIco {
-      get {
-        return this.seznamIcoField;
-      }
-      set {
-        this.seznamIcoField = value;
-      }
-    }
   }
 
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
@@ -189,29 +107,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     [System.ComponentModel.DesignerCategoryAttribute("code")]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
     public abstract partial class IszrZadostAifoIcoAsyncAbstractType : IszrZadostAsyncAbstractType {
-        
-        private MapaAifoType mapaAifoField;
-        
-        private SeznamIcoTypeIco[] seznamIcoField;
-        
-        public MapaAifoType MapaAifo {
-            get {
-                return this.mapaAifoField;
-            }
-            set {
-                this.mapaAifoField = value;
-            }
-        }
-        
-        [System.Xml.Serialization.XmlArrayItemAttribute("Ico", Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1", IsNullable=false)]
-        public SeznamIcoTypeIco[] SeznamIco {
-            get {
-                return this.seznamIcoField;
-            }
-            set {
-                this.seznamIcoField = value;
-            }
-        }
     }
 
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
@@ -220,41 +115,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     [DesignerCategoryAttribute("code")]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
     public abstract partial class IszrZadostAifoIcoPrvekAbstractType : IszrZadostAbstractType {
-        
-        private MapaAifoType mapaAifoField;
-        
-        private SeznamIcoTypeIco[] seznamIcoField;
-        
-        private SeznamPrvkuTypeOdkazRuian[] seznamPrvkuField;
-        
-        public MapaAifoType MapaAifo {
-            get {
-                return this.mapaAifoField;
-            }
-            set {
-                this.mapaAifoField = value;
-            }
-        }
-        
-        [System.Xml.Serialization.XmlArrayItemAttribute("Ico", Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1", IsNullable=false)]
-        public SeznamIcoTypeIco[] SeznamIco {
-            get {
-                return this.seznamIcoField;
-            }
-            set {
-                this.seznamIcoField = value;
-            }
-        }
-        
-        [System.Xml.Serialization.XmlArrayItemAttribute("OdkazRuian", Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1", IsNullable=false)]
-        public SeznamPrvkuTypeOdkazRuian[] SeznamPrvku {
-            get {
-                return this.seznamPrvkuField;
-            }
-            set {
-                this.seznamPrvkuField = value;
-            }
-        }
     }
 
   /// <remarks/>
@@ -264,37 +124,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
   [global::System.ComponentModel.DesignerCategoryAttribute("code")]
   [global::System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
   public abstract partial class IszrZadostAifoIdAdrAbstractType : IszrZadostAbstractType {
-    
-    /// <summary>
-    /// Base of IszrReklamujUdajeRobType, so the complaint request inherits both MapaAifo and
-    /// SeznamIdAdres.
-    /// </summary>
-    private MapaAifoType mapaAifoField;
-    
-    /// <summary>
-    /// A single SeznamIdAdres element, not a wrapped array like SeznamIco. Null leaves it out.
-    /// </summary>
-    private SeznamIdAdresType seznamIdAdresField;
-    
-    /// <remarks/>
-    public MapaAifoType MapaAifo {
-      get {
-        return this.mapaAifoField;
-      }
-      set {
-        this.mapaAifoField = value;
-      }
-    }
-    
-    /// <remarks/>
-    public SeznamIdAdresType SeznamIdAdres {
-      get {
-        return this.seznamIdAdresField;
-      }
-      set {
-        this.seznamIdAdresField = value;
-      }
-    }
   }
 
   /// <remarks/>
@@ -304,23 +133,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
   [global::System.ComponentModel.DesignerCategoryAttribute("code")]
   [global::System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
   public abstract partial class IszrZadostIcoAbstractType : IszrZadostAbstractType {
-    
-    /// <summary>
-    /// Same Ico layout as IszrZadostAifoIcoAbstractType, but without MapaAifo. Keep the two
-    /// XmlArrayItem mappings identical so both request families emit Ico the same way.
-    /// </summary>
-    private SeznamIcoTypeIco[] seznamIcoField;
-    
-    /// <remarks/>
-    [global::System.Xml.Serialization.XmlArrayItemAttribute("Ico", Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1", IsNullable=false)]
-    public SeznamIcoTypeIco[] SeznamIco {
-      get {
-        return this.seznamIcoField;
-      }
-      set {
-        this.seznamIcoField = value;
-      }
-    }
   }
 
   /// <remarks/>
@@ -330,21 +142,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
   [global::System.ComponentModel.DesignerCategoryAttribute("code")]
   [global::System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
   public abstract partial class IszrZadostIdAdrAbstractType : IszrZadostAbstractType {
-    
-    /// <summary>
-    /// Same single-field shape as IszrZadostRIdAdrAbstractType. See the note on renaming there.
-    /// </summary>
-    private SeznamIdAdresType seznamIdAdresField;
-    
-    /// <remarks/>
-    public SeznamIdAdresType SeznamIdAdres {
-      get {
-        return this.seznamIdAdresField;
-      }
-      set {
-        this.seznamIdAdresField = value;
-      }
-    }
   }
 
   /// <remarks/>
@@ -354,23 +151,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
   [global::System.ComponentModel.DesignerCategoryAttribute("code")]
   [global::System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
   public abstract partial class IszrZadostPrvekAbstractType : IszrZadostAbstractType {
-    
-    /// <summary>
-    /// Each entry becomes an OdkazRuian element inside a SeznamPrvku wrapper, also in the RegTypy
-    /// namespace. A null array omits the wrapper.
-    /// </summary>
-    private SeznamPrvkuTypeOdkazRuian[] seznamPrvkuField;
-    
-    /// <remarks/>
-    [global::System.Xml.Serialization.XmlArrayItemAttribute("OdkazRuian", Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1", IsNullable=false)]
-    public SeznamPrvkuTypeOdkazRuian[] SeznamPrvku {
-      get {
-        return this.seznamPrvkuField;
-      }
-      set {
-        this.seznamPrvkuField = value;
-      }
-    }
   }
 
   /// <remarks/>
@@ -381,22 +161,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
   [global::System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
   [global::System.Xml.Serialization.XmlIncludeAttribute(typeof(RobCtiAifoType))]
   public abstract partial class IszrZadostRAifoAbstractType : IszrZadostAbstractType {
-    
-    /// <summary>
-    /// The XmlInclude above registers RobCtiAifoType. Without it, the serializer rejects that
-    /// subclass when it is reached through this base type.
-    /// </summary>
-    private MapaAifoType mapaAifoField;
-    
-    /// <remarks/>
-    public MapaAifoType MapaAifo {
-      get {
-        return this.mapaAifoField;
-      }
-      set {
-        this.mapaAifoField = value;
-      }
-    }
   }
 
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
@@ -405,17 +169,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     [System.ComponentModel.DesignerCategoryAttribute("code")]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
     public abstract partial class IszrZadostRAifoAsyncAbstractType : IszrZadostAsyncAbstractType {
-        
-        private MapaAifoType mapaAifoField;
-        
-        public MapaAifoType MapaAifo {
-            get {
-                return this.mapaAifoField;
-            }
-            set {
-                this.mapaAifoField = value;
-            }
-        }
     }
 
   /// <remarks/>
@@ -425,26 +178,7 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
   [global::System.ComponentModel.DesignerCategoryAttribute("code")]
   [global::System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
   public abstract partial class IszrZadostRIdAdrAbstractType : IszrZadostAbstractType {
-    
-    /// <summary>
-    /// The shape matches IszrZadostIdAdrAbstractType, and only the type name differs. The XML type
-    /// name is taken from the class name, so renaming either class changes its xsi:type.
-    /// </summary>
-    private SeznamIdAdresType seznamIdAdresField;
-    
-    /// <remarks/>
-    public SeznamIdAdresType SeznamIdAdres {
-      get {
-        return this.seznamIdAdresField;
-      }
-      set {
-        this.seznamIdAdresField = value;
-      }
-    }
   }
-
-    public partial class RuianVyhledejPrvekAdresniMistoResponseType {
-    }
 
     /// <remarks/>
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
@@ -475,54 +209,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     [System.Xml.Serialization.XmlTypeAttribute(AnonymousType = true, Namespace = "urn:cz:isvs:reg:schemas:RegTypy:v1")]
     public partial class SeznamIcoTypeIco
     {
-
-        private bool stavOvereniIcoField;
-
-        private bool stavOvereniIcoFieldSpecified;
-
-        private int valueField;
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlAttributeAttribute()]
-        public bool stavOvereniIco
-        {
-            get
-            {
-                return this.stavOvereniIcoField;
-            }
-            set
-            {
-                this.stavOvereniIcoField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool stavOvereniIcoSpecified
-        {
-            get
-            {
-                return this.stavOvereniIcoFieldSpecified;
-            }
-            set
-            {
-                this.stavOvereniIcoFieldSpecified = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlTextAttribute()]
-        public int Value
-        {
-            get
-            {
-                return this.valueField;
-            }
-            set
-            {
-                this.valueField = value;
-            }
-        }
     }
 
     /// <remarks/>
@@ -534,45 +220,11 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     public partial class SeznamIdAdresTypeAdresniLokalita
     {
 
-        private StavOvereniPrvkuRuianType stavOvereniPrvkuField;
-
-        private bool stavOvereniPrvkuFieldSpecified;
-
         private TypAdresniLokalityType typPrvkuField;
-
-        private int valueField;
 
         public SeznamIdAdresTypeAdresniLokalita()
         {
             this.typPrvkuField = TypAdresniLokalityType.OB;
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlAttributeAttribute()]
-        public StavOvereniPrvkuRuianType stavOvereniPrvku
-        {
-            get
-            {
-                return this.stavOvereniPrvkuField;
-            }
-            set
-            {
-                this.stavOvereniPrvkuField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool stavOvereniPrvkuSpecified
-        {
-            get
-            {
-                return this.stavOvereniPrvkuFieldSpecified;
-            }
-            set
-            {
-                this.stavOvereniPrvkuFieldSpecified = value;
-            }
         }
 
         /// <remarks/>
@@ -589,20 +241,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
                 this.typPrvkuField = value;
             }
         }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlTextAttribute()]
-        public int Value
-        {
-            get
-            {
-                return this.valueField;
-            }
-            set
-            {
-                this.valueField = value;
-            }
-        }
     }
 
     /// <remarks/>
@@ -613,54 +251,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     [System.Xml.Serialization.XmlTypeAttribute(AnonymousType = true, Namespace = "urn:cz:isvs:reg:schemas:RegTypy:v1")]
     public partial class SeznamIdAdresTypeAdresniMisto
     {
-
-        private StavOvereniPrvkuRuianType stavOvereniPrvkuField;
-
-        private bool stavOvereniPrvkuFieldSpecified;
-
-        private int valueField;
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlAttributeAttribute()]
-        public StavOvereniPrvkuRuianType stavOvereniPrvku
-        {
-            get
-            {
-                return this.stavOvereniPrvkuField;
-            }
-            set
-            {
-                this.stavOvereniPrvkuField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool stavOvereniPrvkuSpecified
-        {
-            get
-            {
-                return this.stavOvereniPrvkuFieldSpecified;
-            }
-            set
-            {
-                this.stavOvereniPrvkuFieldSpecified = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlTextAttribute()]
-        public int Value
-        {
-            get
-            {
-                return this.valueField;
-            }
-            set
-            {
-                this.valueField = value;
-            }
-        }
     }
 
     /// <remarks/>
@@ -671,38 +261,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     [System.Xml.Serialization.XmlTypeAttribute(AnonymousType = true, Namespace = "urn:cz:isvs:reg:schemas:RegTypy:v1")]
     public partial class SeznamPrvkuTypeOdkazRuian : IdentifikatorRuianType
     {
-
-        private StavOvereniPrvkuRuianType stavOvereniPrvkuField;
-
-        private bool stavOvereniPrvkuFieldSpecified;
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlAttributeAttribute()]
-        public StavOvereniPrvkuRuianType stavOvereniPrvku
-        {
-            get
-            {
-                return this.stavOvereniPrvkuField;
-            }
-            set
-            {
-                this.stavOvereniPrvkuField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool stavOvereniPrvkuSpecified
-        {
-            get
-            {
-                return this.stavOvereniPrvkuFieldSpecified;
-            }
-            set
-            {
-                this.stavOvereniPrvkuFieldSpecified = value;
-            }
-        }
     }
 
     /// <remarks/>
@@ -716,14 +274,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
         private int kodField;
 
         private bool kodFieldSpecified;
-
-        private bool nespravnyField;
-
-        private bool nespravnyFieldSpecified;
-
-        private int[] cislaDomovniField;
-
-        private ParcelaType identifikacniParcelaField;
 
         private int typStavebnihoObjektuKodField;
 
@@ -751,48 +301,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
             }
             set {
                 this.kodFieldSpecified = value;
-            }
-        }
-        
-        /// <remarks/>
-        public bool Nespravny {
-            get {
-                return this.nespravnyField;
-            }
-            set {
-                this.nespravnyField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool NespravnySpecified {
-            get {
-                return this.nespravnyFieldSpecified;
-            }
-            set {
-                this.nespravnyFieldSpecified = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlArrayItemAttribute("CisloDomovni", Namespace="urn:cz:isvs:ruian:schemas:CommonTypy:v1", IsNullable=false)]
-        public int[] CislaDomovni {
-            get {
-                return this.cislaDomovniField;
-            }
-            set {
-                this.cislaDomovniField = value;
-            }
-        }
-        
-        /// <remarks/>
-        public ParcelaType IdentifikacniParcela {
-            get {
-                return this.identifikacniParcelaField;
-            }
-            set {
-                this.identifikacniParcelaField = value;
             }
         }
         
@@ -861,9 +369,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
         
         /// <remarks/>
         ORG,
-    }
-
-    public partial class UlicePolozkyBaseType {
     }
 
     /// <remarks/>
@@ -996,37 +501,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     [System.Xml.Serialization.XmlTypeAttribute(Namespace = "urn:cz:isvs:reg:schemas:RegTypy:v1")]
     public partial class IdentifikatorRuianType
     {
-
-        private string kodPrvkuField;
-
-        private TypPrvkuRuianType typPrvkuField;
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(DataType = "NMTOKEN")]
-        public string KodPrvku
-        {
-            get
-            {
-                return this.kodPrvkuField;
-            }
-            set
-            {
-                this.kodPrvkuField = value;
-            }
-        }
-
-        /// <remarks/>
-        public TypPrvkuRuianType TypPrvku
-        {
-            get
-            {
-                return this.typPrvkuField;
-            }
-            set
-            {
-                this.typPrvkuField = value;
-            }
-        }
     }
 
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
@@ -1035,40 +509,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     [DesignerCategoryAttribute("code")]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
     public abstract partial class IszrZadostAifoIcoIdAdrAbstractType : IszrZadostAbstractType {
-        
-        private MapaAifoType mapaAifoField;
-        
-        private SeznamIcoTypeIco[] seznamIcoField;
-        
-        private SeznamIdAdresType seznamIdAdresField;
-        
-        public MapaAifoType MapaAifo {
-            get {
-                return this.mapaAifoField;
-            }
-            set {
-                this.mapaAifoField = value;
-            }
-        }
-        
-        [System.Xml.Serialization.XmlArrayItemAttribute("Ico", Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1", IsNullable=false)]
-        public SeznamIcoTypeIco[] SeznamIco {
-            get {
-                return this.seznamIcoField;
-            }
-            set {
-                this.seznamIcoField = value;
-            }
-        }
-        
-        public SeznamIdAdresType SeznamIdAdres {
-            get {
-                return this.seznamIdAdresField;
-            }
-            set {
-                this.seznamIdAdresField = value;
-            }
-        }
     }
 
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
@@ -1077,17 +517,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     [DesignerCategoryAttribute("code")]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
     public abstract partial class IszrZadostBsiAbstractType : IszrZadostAbstractType {
-        
-        private MapaBsiType mapaBsiField;
-        
-        public MapaBsiType MapaBsi {
-            get {
-                return this.mapaBsiField;
-            }
-            set {
-                this.mapaBsiField = value;
-            }
-        }
     }
 
     /// <remarks/>
@@ -1098,36 +527,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     [System.Xml.Serialization.XmlTypeAttribute(Namespace = "urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
     public abstract partial class IszrZadostRAifoIcoAbstractType : IszrZadostAbstractType
     {
-        private MapaAifoType mapaAifoField;
-
-        private SeznamIcoTypeIco[] seznamIcoField;
-
-        /// <remarks/>
-        public MapaAifoType MapaAifo
-        {
-            get
-            {
-                return this.mapaAifoField;
-            }
-            set
-            {
-                this.mapaAifoField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlArrayItemAttribute("Ico", Namespace = "urn:cz:isvs:reg:schemas:RegTypy:v1", IsNullable = false)]
-        public SeznamIcoTypeIco[] SeznamIco
-        {
-            get
-            {
-                return this.seznamIcoField;
-            }
-            set
-            {
-                this.seznamIcoField = value;
-            }
-        }
     }
 
     public partial class RobCtiAifoType {
@@ -1140,30 +539,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     [System.ComponentModel.DesignerCategoryAttribute("code")]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrRuianCtiPrvekAdresniMisto2:v1")]
     public partial class RuianCtiPrvekAdresniMisto2Type : IszrZadostAbstractType {
-        
-        private RuianCtiPrvekAdresniMisto2TypeZadost zadostField;
-        
-        /// <remarks/>
-        public RuianCtiPrvekAdresniMisto2TypeZadost Zadost {
-            get {
-                return this.zadostField;
-            }
-            set {
-                this.zadostField = value;
-            }
-        }
-    }
-
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
-    [System.SerializableAttribute()]
-    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
-    public enum StavOvereniPrvkuRuianType {
-        
-        existuje,
-        
-        nenalezen,
-        
-        zrusen,
     }
 
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
@@ -1176,433 +551,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
         MP,
     }
 
-    public partial class MapaBsiType {
-    }
-
-    /// <remarks/>
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
-    [System.SerializableAttribute()]
-    [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.ComponentModel.DesignerCategoryAttribute("code")]
-    [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="urn:cz:isvs:iszr:schemas:IszrRuianCtiPrvekAdresniMisto2:v1")]
-    public partial class RuianCtiPrvekAdresniMisto2TypeZadost {
-        
-        private CtiAdresniMistoDotazType ruianCtiPrvekAdresniMisto2DataField;
-        
-        /// <remarks/>
-        public CtiAdresniMistoDotazType RuianCtiPrvekAdresniMisto2Data {
-            get {
-                return this.ruianCtiPrvekAdresniMisto2DataField;
-            }
-            set {
-                this.ruianCtiPrvekAdresniMisto2DataField = value;
-            }
-        }
-    }
-
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
-    [System.SerializableAttribute()]
-    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:reg:schemas:RegTypy:v1")]
-    public enum TypPrvkuRuianType {
-        
-        PA,
-        
-        SO,
-        
-        AD,
-    }
-
-    /// <remarks/>
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
-    [System.SerializableAttribute()]
-    [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.ComponentModel.DesignerCategoryAttribute("code")]
-    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ruian:schemas:CtiAdresniMisto:v2")]
-    public partial class CtiAdresniMistoDotazType {
-        
-        private int kodField;
-        
-        private AdresniMistoPolozkyType pozadovaneUdajeField;
-        
-        /// <remarks/>
-        public int Kod {
-            get {
-                return this.kodField;
-            }
-            set {
-                this.kodField = value;
-            }
-        }
-        
-        /// <remarks/>
-        public AdresniMistoPolozkyType PozadovaneUdaje {
-            get {
-                return this.pozadovaneUdajeField;
-            }
-            set {
-                this.pozadovaneUdajeField = value;
-            }
-        }
-    }
-
-    /// <remarks/>
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
-    [System.SerializableAttribute()]
-    [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.ComponentModel.DesignerCategoryAttribute("code")]
-    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ruian:schemas:AdresniMistoPolozky:v2")]
-    public partial class AdresniMistoPolozkyType {
-        
-        private bool vsechnyInformaceField;
-        
-        private bool vsechnyInformaceFieldSpecified;
-        
-        private bool kodField;
-        
-        private bool kodFieldSpecified;
-        
-        private bool nespravnyField;
-        
-        private bool nespravnyFieldSpecified;
-        
-        private bool cisloDomovniField;
-        
-        private bool cisloDomovniFieldSpecified;
-        
-        private bool cisloOrientacniField;
-        
-        private bool cisloOrientacniFieldSpecified;
-        
-        private bool cisloOrientacniPismenoField;
-        
-        private bool cisloOrientacniPismenoFieldSpecified;
-        
-        private bool pscField;
-        
-        private bool pscFieldSpecified;
-        
-        private StavebniObjektPolozkyBaseType stavebniObjektField;
-        
-        private UlicePolozkyBaseType uliceField;
-        
-        private bool vOKodField;
-        
-        private bool vOKodFieldSpecified;
-        
-        private bool platiOdField;
-        
-        private bool platiOdFieldSpecified;
-        
-        private bool idTransakceField;
-        
-        private bool idTransakceFieldSpecified;
-        
-        private bool globalniIdNavrhuZmenyField;
-        
-        private bool globalniIdNavrhuZmenyFieldSpecified;
-        
-        private bool definicniBodField;
-        
-        private bool definicniBodFieldSpecified;
-        
-        private UupPolozkyBaseType navazaneUUPField;
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(Namespace="urn:cz:isvs:ruian:schemas:AdresniMistoPolozkyBase:v2")]
-        public bool VsechnyInformace {
-            get {
-                return this.vsechnyInformaceField;
-            }
-            set {
-                this.vsechnyInformaceField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool VsechnyInformaceSpecified {
-            get {
-                return this.vsechnyInformaceFieldSpecified;
-            }
-            set {
-                this.vsechnyInformaceFieldSpecified = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(Namespace="urn:cz:isvs:ruian:schemas:AdresniMistoPolozkyBase:v2")]
-        public bool Kod {
-            get {
-                return this.kodField;
-            }
-            set {
-                this.kodField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool KodSpecified {
-            get {
-                return this.kodFieldSpecified;
-            }
-            set {
-                this.kodFieldSpecified = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(Namespace="urn:cz:isvs:ruian:schemas:AdresniMistoPolozkyBase:v2")]
-        public bool Nespravny {
-            get {
-                return this.nespravnyField;
-            }
-            set {
-                this.nespravnyField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool NespravnySpecified {
-            get {
-                return this.nespravnyFieldSpecified;
-            }
-            set {
-                this.nespravnyFieldSpecified = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(Namespace="urn:cz:isvs:ruian:schemas:AdresniMistoPolozkyBase:v2")]
-        public bool CisloDomovni {
-            get {
-                return this.cisloDomovniField;
-            }
-            set {
-                this.cisloDomovniField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool CisloDomovniSpecified {
-            get {
-                return this.cisloDomovniFieldSpecified;
-            }
-            set {
-                this.cisloDomovniFieldSpecified = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(Namespace="urn:cz:isvs:ruian:schemas:AdresniMistoPolozkyBase:v2")]
-        public bool CisloOrientacni {
-            get {
-                return this.cisloOrientacniField;
-            }
-            set {
-                this.cisloOrientacniField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool CisloOrientacniSpecified {
-            get {
-                return this.cisloOrientacniFieldSpecified;
-            }
-            set {
-                this.cisloOrientacniFieldSpecified = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(Namespace="urn:cz:isvs:ruian:schemas:AdresniMistoPolozkyBase:v2")]
-        public bool CisloOrientacniPismeno {
-            get {
-                return this.cisloOrientacniPismenoField;
-            }
-            set {
-                this.cisloOrientacniPismenoField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool CisloOrientacniPismenoSpecified {
-            get {
-                return this.cisloOrientacniPismenoFieldSpecified;
-            }
-            set {
-                this.cisloOrientacniPismenoFieldSpecified = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(Namespace="urn:cz:isvs:ruian:schemas:AdresniMistoPolozkyBase:v2")]
-        public bool Psc {
-            get {
-                return this.pscField;
-            }
-            set {
-                this.pscField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool PscSpecified {
-            get {
-                return this.pscFieldSpecified;
-            }
-            set {
-                this.pscFieldSpecified = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(Namespace="urn:cz:isvs:ruian:schemas:AdresniMistoPolozkyBase:v2")]
-        public StavebniObjektPolozkyBaseType StavebniObjekt {
-            get {
-                return this.stavebniObjektField;
-            }
-            set {
-                this.stavebniObjektField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(Namespace="urn:cz:isvs:ruian:schemas:AdresniMistoPolozkyBase:v2")]
-        public UlicePolozkyBaseType Ulice {
-            get {
-                return this.uliceField;
-            }
-            set {
-                this.uliceField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(Namespace="urn:cz:isvs:ruian:schemas:AdresniMistoPolozkyBase:v2")]
-        public bool VOKod {
-            get {
-                return this.vOKodField;
-            }
-            set {
-                this.vOKodField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool VOKodSpecified {
-            get {
-                return this.vOKodFieldSpecified;
-            }
-            set {
-                this.vOKodFieldSpecified = value;
-            }
-        }
-        
-        /// <remarks/>
-        public bool PlatiOd {
-            get {
-                return this.platiOdField;
-            }
-            set {
-                this.platiOdField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool PlatiOdSpecified {
-            get {
-                return this.platiOdFieldSpecified;
-            }
-            set {
-                this.platiOdFieldSpecified = value;
-            }
-        }
-        
-        /// <remarks/>
-        public bool IdTransakce {
-            get {
-                return this.idTransakceField;
-            }
-            set {
-                this.idTransakceField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool IdTransakceSpecified {
-            get {
-                return this.idTransakceFieldSpecified;
-            }
-            set {
-                this.idTransakceFieldSpecified = value;
-            }
-        }
-        
-        /// <remarks/>
-        public bool GlobalniIdNavrhuZmeny {
-            get {
-                return this.globalniIdNavrhuZmenyField;
-            }
-            set {
-                this.globalniIdNavrhuZmenyField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool GlobalniIdNavrhuZmenySpecified {
-            get {
-                return this.globalniIdNavrhuZmenyFieldSpecified;
-            }
-            set {
-                this.globalniIdNavrhuZmenyFieldSpecified = value;
-            }
-        }
-        
-        /// <remarks/>
-        public bool DefinicniBod {
-            get {
-                return this.definicniBodField;
-            }
-            set {
-                this.definicniBodField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool DefinicniBodSpecified {
-            get {
-                return this.definicniBodFieldSpecified;
-            }
-            set {
-                this.definicniBodFieldSpecified = value;
-            }
-        }
-        
-        /// <remarks/>
-        public UupPolozkyBaseType NavazaneUUP {
-            get {
-                return this.navazaneUUPField;
-            }
-            set {
-                this.navazaneUUPField = value;
-            }
-        }
-    }
-
-    public partial class UupPolozkyBaseType {
-    }
-
     /// <remarks/>
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
     [System.SerializableAttribute()]
@@ -1610,10 +558,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     [System.ComponentModel.DesignerCategoryAttribute("code")]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:ruian:schemas:AdresniMistoPodminka:v2")]
     public partial class AdresniMistoPodminkaType {
-        
-        private int kodField;
-
-        private bool kodFieldSpecified;
 
         private int cisloDomovniField;
 
@@ -1632,33 +576,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
         private StavebniObjektType stavebniObjektField;
 
         private UliceType uliceField;
-
-        private int vOKodField;
-
-        private bool vOKodFieldSpecified;
-
-        private MultiSurfacePropertyType ohradaField;
-        
-        /// <remarks/>
-        public int Kod {
-            get {
-                return this.kodField;
-            }
-            set {
-                this.kodField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool KodSpecified {
-            get {
-                return this.kodFieldSpecified;
-            }
-            set {
-                this.kodFieldSpecified = value;
-            }
-        }
         
         /// <remarks/>
         public int CisloDomovni {
@@ -1750,37 +667,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
             }
             set {
                 this.uliceField = value;
-            }
-        }
-        
-        /// <remarks/>
-        public int VOKod {
-            get {
-                return this.vOKodField;
-            }
-            set {
-                this.vOKodField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool VOKodSpecified {
-            get {
-                return this.vOKodFieldSpecified;
-            }
-            set {
-                this.vOKodFieldSpecified = value;
-            }
-        }
-        
-        /// <remarks/>
-        public MultiSurfacePropertyType Ohrada {
-            get {
-                return this.ohradaField;
-            }
-            set {
-                this.ohradaField = value;
             }
         }
     }
@@ -1911,8 +797,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     [System.Xml.Serialization.XmlIncludeAttribute(typeof(IszrZadostAsyncAbstractType))]
     public partial class IszrRuianVyhledejPrvekAdresniMistoService : System.Web.Services.Protocols.SoapHttpClientProtocol, Syvafen.Core.Data.IIszrService {
         
-        private System.Threading.SendOrPostCallback IszrRuianVyhledejPrvekAdresniMistoOperationCompleted;
-        
         private bool useDefaultCredentialsSetExplicitly;
 
         public string LastErrResponseString { get; private set; }
@@ -1961,41 +845,12 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
         }
         
         /// <remarks/>
-        public event IszrRuianVyhledejPrvekAdresniMistoCompletedEventHandler IszrRuianVyhledejPrvekAdresniMistoCompleted;
-        
-        /// <remarks/>
         [System.Web.Services.Protocols.SoapDocumentMethodAttribute("IszrRuianVyhledejPrvekAdresniMisto", Use=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle=System.Web.Services.Protocols.SoapParameterStyle.Bare)]
         [return: System.Xml.Serialization.XmlElementAttribute("RuianVyhledejPrvekAdresniMistoResponse", Namespace="urn:cz:isvs:iszr:schemas:IszrRuianVyhledejPrvekAdresniMisto:v1")]
         public RuianVyhledejPrvekAdresniMistoResponseType IszrRuianVyhledejPrvekAdresniMisto([System.Xml.Serialization.XmlElementAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrRuianVyhledejPrvekAdresniMisto:v1")] RuianVyhledejPrvekAdresniMistoType RuianVyhledejPrvekAdresniMisto) {
             object[] results = this.Invoke("IszrRuianVyhledejPrvekAdresniMisto", new object[] {
                         RuianVyhledejPrvekAdresniMisto});
             return ((RuianVyhledejPrvekAdresniMistoResponseType)(results[0]));
-        }
-        
-        /// <remarks/>
-        public void IszrRuianVyhledejPrvekAdresniMistoAsync(RuianVyhledejPrvekAdresniMistoType RuianVyhledejPrvekAdresniMisto) {
-            this.IszrRuianVyhledejPrvekAdresniMistoAsync(RuianVyhledejPrvekAdresniMisto, null);
-        }
-        
-        /// <remarks/>
-        public void IszrRuianVyhledejPrvekAdresniMistoAsync(RuianVyhledejPrvekAdresniMistoType RuianVyhledejPrvekAdresniMisto, object userState) {
-            if ((this.IszrRuianVyhledejPrvekAdresniMistoOperationCompleted == null)) {
-                this.IszrRuianVyhledejPrvekAdresniMistoOperationCompleted = new System.Threading.SendOrPostCallback(this.OnIszrRuianVyhledejPrvekAdresniMistoOperationCompleted);
-            }
-            this.InvokeAsync("IszrRuianVyhledejPrvekAdresniMisto", new object[] {
-                        RuianVyhledejPrvekAdresniMisto}, this.IszrRuianVyhledejPrvekAdresniMistoOperationCompleted, userState);
-        }
-        
-        private void OnIszrRuianVyhledejPrvekAdresniMistoOperationCompleted(object arg) {
-            if ((this.IszrRuianVyhledejPrvekAdresniMistoCompleted != null)) {
-                System.Web.Services.Protocols.InvokeCompletedEventArgs invokeArgs = ((System.Web.Services.Protocols.InvokeCompletedEventArgs)(arg));
-                this.IszrRuianVyhledejPrvekAdresniMistoCompleted(this, new IszrRuianVyhledejPrvekAdresniMistoCompletedEventArgs(invokeArgs.Results, invokeArgs.Error, invokeArgs.Cancelled, invokeArgs.UserState));
-            }
-        }
-        
-        /// <remarks/>
-        public new void CancelAsync(object userState) {
-            base.CancelAsync(userState);
         }
         
         private bool IsLocalFileSystemWebService(string url) {
@@ -2084,8 +939,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     {
     }
 
-    public delegate void IszrRuianVyhledejPrvekAdresniMistoCompletedEventHandler(object sender, IszrRuianVyhledejPrvekAdresniMistoCompletedEventArgs e);
-
     public partial class MluvnickeCharakteristikyType {
     }
 
@@ -2093,9 +946,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     [XmlType(Namespace = "urn:cz:isvs:iszr:schemas:IszrProbe:v1")]
     public partial class OdpovedRozhraniType
     {
-        public string NazevRozhrani { get; set; }
-        public ProbeStatusType ProbeStatus { get; set; }
-        public OdpovedRozhraniTypeOdpoved Odpoved { get; set; }
     }
 
     public partial class OmezeniType {
@@ -2108,11 +958,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     [XmlType(Namespace = "urn:cz:isvs:iszr:schemas:IszrAsyncVypisFronty:v1")]
     public partial class PolozkaFrontyType
     {
-        public string KodAsyncSluzby { get; set; }
-        public DateTime CasVytvoreni { get; set; }
-        public DateTime CasExpirace { get; set; }
-        public decimal IdTransakce { get; set; }
-        public string IszrZadostId { get; set; }
     }
 
     public partial class TransakceType {
@@ -2122,41 +967,6 @@ namespace Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto
     }
 
     public partial class VyhledejAdresniMistoResponseType {
-    }
-
-    public partial class IszrRuianVyhledejPrvekAdresniMistoCompletedEventArgs : System.ComponentModel.AsyncCompletedEventArgs {
-        private object[] results;
-
-        internal IszrRuianVyhledejPrvekAdresniMistoCompletedEventArgs(object[] results, System.Exception exception, bool cancelled, object userState) : base(exception, cancelled, userState) {
-            this.results = results;
-        }
-    }
-
-    [Serializable()]
-    [XmlType(AnonymousType = true, Namespace = "urn:cz:isvs:iszr:schemas:IszrProbe:v1")]
-    public partial class OdpovedRozhraniTypeOdpoved
-    {
-        public bool StatusDat { get; set; }
-        public DateTime CasVydejeOdpovedi { get; set; }
-    }
-
-    [Serializable()]
-    [XmlType(Namespace = "urn:cz:isvs:iszr:schemas:IszrProbe:v1")]
-    public partial class ProbeStatusType
-    {
-        public VysledekProbeKodType VysledekProbeKodType { get; set; }
-
-        [XmlElement("VysledekDetail")]
-        public StatusTypeVysledekDetail[] VysledekDetail { get; set; }
-    }
-
-    [Serializable()]
-    [XmlType(Namespace = "urn:cz:isvs:iszr:schemas:IszrProbe:v1")]
-    public enum VysledekProbeKodType
-    {
-        OK,
-        CHYBA,
-        VAROVANI,
     }
 
     public partial class RuianVyhledejPrvekAdresniMistoResponseType
