@@ -27,11 +27,38 @@ namespace Syvafen.Stubs.Iszr
         private readonly string agendyFile;
         private Thread worker;
 
+        // Further services of the base registers: each part of this class (IszrStubRob.cs, IszrStubRos.cs,
+        // IszrStubRuian.cs, IszrStubOstatni.cs) adds its own in its Sluzby* method, by SOAPAction.
+        private readonly Dictionary<string, Func<XmlElement, string>> sluzby = new Dictionary<string, Func<XmlElement, string>>();
+
+        partial void SluzbyRob();
+        partial void SluzbyRos();
+        partial void SluzbyRuian();
+        partial void SluzbyOstatni();
+
         public IszrStub(string prefix, string dataFile, string agendyFile = null)
         {
             this.dataFile = dataFile;
             this.agendyFile = agendyFile ?? Path.Combine(Path.GetDirectoryName(dataFile), "agendy.txt");
             listener.Prefixes.Add(prefix);
+            SluzbyRob();
+            SluzbyRos();
+            SluzbyRuian();
+            SluzbyOstatni();
+        }
+
+        /// <summary>Answers one service: its request element is the SOAPAction without "Iszr", in the action's namespace.</summary>
+        private static string Odpoved<TZadost, TOdpoved>(XmlElement body, string action, Func<TZadost, TOdpoved> odpovez, string ns = null)
+        {
+            string element = action.Substring("Iszr".Length);
+            return Envelope(odpovez(Read<TZadost>(body, element, ns ?? Ns(action))), element + "Response", ns ?? Ns(action));
+        }
+
+        /// <summary>The data lines of a file beside the data file (no empty lines, no # comments), split at ';'.</summary>
+        private string[][] Radky(string soubor)
+        {
+            return File.ReadAllLines(Path.Combine(Path.GetDirectoryName(dataFile), soubor), Encoding.UTF8)
+                .Where(l => l.Trim().Length > 0 && !l.StartsWith("#")).Select(l => l.Split(';')).ToArray();
         }
 
         public void Start()
@@ -81,7 +108,10 @@ namespace Syvafen.Stubs.Iszr
                             answer = Envelope(AdresniMisto(Read<Syvafen.KZR.ISZR.RuianCtiPrvekAdresniMisto2.RuianCtiPrvekAdresniMisto2Type>(body, "RuianCtiPrvekAdresniMisto2", Ns(action))), "RuianCtiPrvekAdresniMisto2Response", Ns(action));
                             break;
                         default:
-                            throw new NotSupportedException("Služba " + action + " není k dispozici.");
+                            if (!sluzby.TryGetValue(action, out Func<XmlElement, string> sluzba))
+                                throw new NotSupportedException("Služba " + action + " není k dispozici.");
+                            answer = sluzba(body);
+                            break;
                     }
                     Write(ctx, 200, answer);
                 }
