@@ -39,7 +39,7 @@ namespace Syvafen.KZR.Connector
             aiseoNETOsoba.PartManPuvodni = naplneniPartManPuvodni(osobaResponse.OsobaEO);
             aiseoNETOsoba.OsobaDatumy = naplneniOsobaDatumy(osobaResponse.OsobaEO.Datumy);
             aiseoNETOsoba.JmenoPuvodni = naplneniJmenoPuvodni(osobaResponse.OsobaEO);
-            aiseoNETOsoba.PrijmeniPuvodni = naplneniJmenoPuvodni(osobaResponse.OsobaEO);
+            aiseoNETOsoba.PrijmeniPuvodni = naplneniPrijmeniPuvodni(osobaResponse.OsobaEO);
             aiseoNETOsoba.RodnePrijmeniPuvodni = naplneniRodnePrijmeniPuvodni(osobaResponse.OsobaEO);
             aiseoNETOsoba.Jmeno = osobaResponse.OsobaEO.Jmeno;
             aiseoNETOsoba.Prijmeni = osobaResponse.OsobaEO.Prijmeni;

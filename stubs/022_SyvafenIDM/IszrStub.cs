@@ -182,7 +182,14 @@ namespace Syvafen.Stubs.Iszr
         private static T Read<T>(XmlElement body, string element, string ns)
         {
             XmlSerializer inSer = new XmlSerializer(typeof(T), new XmlRootAttribute(element) { Namespace = ns });
-            return (T)inSer.Deserialize(new XmlNodeReader(body.FirstChild));
+            // The request is read on its own, with the namespace declarations of the envelope it stood in,
+            // so that values typed by a prefix declared there (xsi:type="xsd:long") keep their type.
+            XmlElement zadost = (XmlElement)body.FirstChild.CloneNode(true);
+            for (XmlNode predek = body; predek is XmlElement e; predek = predek.ParentNode)
+                foreach (XmlAttribute a in e.Attributes)
+                    if (a.NamespaceURI == "http://www.w3.org/2000/xmlns/" && !zadost.HasAttribute(a.Name))
+                        zadost.Attributes.Append((XmlAttribute)a.Clone());
+            return (T)inSer.Deserialize(new StringReader(zadost.OuterXml));
         }
 
         private static string Envelope<T>(T response, string element, string ns)

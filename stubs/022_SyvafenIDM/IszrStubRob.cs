@@ -1,27 +1,47 @@
-// Stand-in for the ISZR gateway, the base register of persons (ROB): answers IszrRobCtiAifo (E276) from
-// the persons held in osoby.txt, found by the local AIFO that the request carries: their name and surname.
+// Stand-in for the ISZR gateway, the base register of persons (ROB): answers IszrRobCtiAifo (E276) by the local
+// AIFO, IszrRobCtiPodleUdaju2 (E278) by name, surname, birth date and address point, and IszrRobCtiHromadneAifo2
+// (E277) by a list of AIFO, from the persons held in osoby.txt; and IszrRobCtiZmeny from the changes held in
+// zmenyrob.txt. A person, AIFO or change it does not hold is answered as not found.
 using System;
-using System.IO;
+using System.Globalization;
 using System.Linq;
 using System.Text;
+using System.Xml;
 using Rob = Syvafen.KZR.ISZR.RobCtiAifo;
+using Udaje2 = Syvafen.KZR.ISZR.RobCtiPodleUdaju2;
+using Hromadne2 = Syvafen.KZR.ISZR.RobCtiHromadneAifo2;
+using Zmeny = Syvafen.KZR.ISZR.RobCtiZmeny;
 
 namespace Syvafen.Stubs.Iszr
 {
     public sealed partial class IszrStub
     {
+        partial void SluzbyRob()
+        {
+            sluzby["IszrRobCtiPodleUdaju2"] = body => Odpoved<Udaje2.RobCtiPodleUdaju2Type, Udaje2.RobCtiPodleUdaju2ResponseType>(body, "IszrRobCtiPodleUdaju2", OsobyPodleUdaju);
+            sluzby["IszrRobCtiHromadneAifo2"] = body => Odpoved<Hromadne2.RobCtiHromadneAifo2Type, Hromadne2.RobCtiHromadneAifo2ResponseType>(body, "IszrRobCtiHromadneAifo2", OsobyPodleSeznamuAifo);
+            sluzby["IszrRobCtiZmeny"] = body => Odpoved<Zmeny.RobCtiZmenyType, Zmeny.RobCtiZmenyResponseType>(body, "IszrRobCtiZmeny", ZmenyRob);
+        }
+
         /// <summary>
-        /// Persons of osoby.txt: AIFO (Guid);jméno;příjmení. The request's local AIFO is resolved through
-        /// its MapaAifo; an AIFO the register does not hold is answered with CHYBA / AIFO NEEXISTUJE.
+        /// The global AIFO as osoby.txt holds it: the 16 bytes of the person's identifier, without the check byte
+        /// that the AIS appends (ZpracovaniCommon.PridejAifo).
+        /// </summary>
+        private static string GlobalniAifo(byte[] aifo)
+        {
+            return aifo == null ? null : Convert.ToBase64String(aifo, 0, Math.Min(aifo.Length, 16));
+        }
+
+        /// <summary>
+        /// Persons of osoby.txt: AIFO (Guid);jméno;příjmení;datum narození;kód adresního místa pobytu. The request's
+        /// local AIFO is resolved through its MapaAifo; an AIFO the register does not hold is answered with CHYBA / AIFO NEEXISTUJE.
         /// </summary>
         public Rob.RobCtiAifoResponseType OsobaPodleAifo(Rob.RobCtiAifoType zadost)
         {
             int lokalni = zadost.Zadost?.RobCtiAifoData?.Aifo?.Value ?? 0;
             Rob.PrevodAifoType prevod = zadost.MapaAifo?.Items?.FirstOrDefault(p => p.LokalniAifo != null && p.LokalniAifo.Value == lokalni);
-            string aifo = prevod == null ? null : Convert.ToBase64String(prevod.GlobalniAifo ?? new byte[0]);
-            string osobyFile = Path.Combine(Path.GetDirectoryName(dataFile), "osoby.txt");
-            string[] osoba = File.ReadAllLines(osobyFile, Encoding.UTF8).Where(l => l.Trim().Length > 0 && !l.StartsWith("#"))
-                .Select(l => l.Split(';')).FirstOrDefault(f => aifo != null && f[0] == aifo);
+            string aifo = prevod == null ? null : GlobalniAifo(prevod.GlobalniAifo ?? new byte[0]);
+            string[] osoba = Radky("osoby.txt").FirstOrDefault(f => aifo != null && f[0] == aifo);
             Rob.StatusType status = new Rob.StatusType { VysledekKod = osoba == null ? Rob.VysledekKodType.CHYBA : Rob.VysledekKodType.OK };
             if (osoba == null)
                 status.VysledekDetail = new[]
@@ -50,6 +70,126 @@ namespace Syvafen.Stubs.Iszr
                         Jmeno = new Syvafen.KZR.ISZR.JmenoStavType { Value = osoba[1] },
                         Prijmeni = new Syvafen.KZR.ISZR.PrijmeniStavType { Value = osoba[2] }
                     }
+                }
+            };
+        }
+
+        /// <summary>Text compared as the ascii comparison does: without diacritics and case.</summary>
+        private static string Ascii(string text)
+        {
+            return new string(text.Normalize(NormalizationForm.FormD).Where(c => CharUnicodeInfo.GetUnicodeCategory(c) != UnicodeCategory.NonSpacingMark).ToArray()).ToUpperInvariant();
+        }
+
+        /// <summary>
+        /// Persons of osoby.txt that fit every criterion the request gives and the register holds (name, surname,
+        /// birth date, address point of residence); each found person gets the next local AIFO in the answer's
+        /// MapaAifo. None found: no persons, and the ROB application status VAROVANI / ZAZNAM NENALEZEN.
+        /// </summary>
+        public Udaje2.RobCtiPodleUdaju2ResponseType OsobyPodleUdaju(Udaje2.RobCtiPodleUdaju2Type zadost)
+        {
+            Udaje2.RobCtiPodleUdaju2DataType filtr = zadost.Zadost?.RobCtiPodleUdaju2Data ?? new Udaje2.RobCtiPodleUdaju2DataType();
+            string[][] osoby = Radky("osoby.txt")
+                .Where(f => (string.IsNullOrEmpty(filtr.Jmeno) || Ascii(f[1]) == Ascii(filtr.Jmeno))
+                    && (string.IsNullOrEmpty(filtr.Prijmeni) || Ascii(f[2]) == Ascii(filtr.Prijmeni))
+                    && (!filtr.DatumNarozeniSpecified || f.Length > 3 && f[3].Length > 0 && DateTime.Parse(f[3], CultureInfo.InvariantCulture) == filtr.DatumNarozeni.Value.Date)
+                    && (filtr.AdresaPobytu == null || f.Length > 4 && f[4].Length > 0 && int.Parse(f[4]) == filtr.AdresaPobytu.Value))
+                .ToArray();
+            Udaje2.RobAplikacniStatusType aplikacniStatus = new Udaje2.RobAplikacniStatusType { VysledekRobKodType = osoby.Length > 0 ? Udaje2.VysledekKodType.OK : Udaje2.VysledekKodType.VAROVANI };
+            if (osoby.Length == 0)
+                aplikacniStatus.VysledekDetail = new[] { new Syvafen.KZR.ISZR.RobAplikacniStatusTypeVysledekDetail { VysledekSubKod = Syvafen.KZR.ISZR.VysledekSubKodRobType.ZAZNAMNENALEZEN, VysledekPopis = "Osoba dle zadaných údajů v registru není." } };
+            return new Udaje2.RobCtiPodleUdaju2ResponseType
+            {
+                OdpovedInfo = new Udaje2.OdpovedInfoType
+                {
+                    CasOdpovedi = DateTime.Now,
+                    Status = new Udaje2.StatusType { VysledekKod = Udaje2.VysledekKodType.OK },
+                    AgendaZadostId = zadost.ZadostInfo?.AgendaZadostId,
+                    IszrZadostId = Guid.NewGuid().ToString()
+                },
+                MapaAifo = osoby.Length == 0 ? null : new Udaje2.MapaAifoType
+                {
+                    Items = osoby.Select((f, i) => new Udaje2.PrevodAifoType { LokalniAifo = new Syvafen.KZR.ISZR.LokalniAifoType { Value = i + 1 }, GlobalniAifo = Convert.FromBase64String(f[0]) }).ToArray()
+                },
+                RobOdpoved = new Udaje2.RobCtiPodleUdaju2ResponseTypeRobOdpoved
+                {
+                    RobCtiPodleUdaju2DataResponse = new Udaje2.RobCtiPodleUdajuDataResponseType
+                    {
+                        RobAplikacniStatus = aplikacniStatus,
+                        Osoba = osoby.Length == 0 ? null : osoby.Select((f, i) => new Udaje2.RobCtiPodleUdajuDataResponseTypeOsoba
+                        {
+                            Aifo = new Syvafen.KZR.ISZR.LokalniAifoStavType { Value = i + 1 },
+                            Jmeno = new Syvafen.KZR.ISZR.JmenoStavType { Value = f[1] },
+                            Prijmeni = new Syvafen.KZR.ISZR.PrijmeniStavType { Value = f[2] },
+                            DatumNarozeni = f.Length > 3 && f[3].Length > 0 ? new Syvafen.KZR.ISZR.DatumNarozeniStavType { Value = DateTime.Parse(f[3], CultureInfo.InvariantCulture) } : null,
+                            AdresaPobytu = f.Length > 4 && f[4].Length > 0 ? new Udaje2.AdresaPobytuStavType { Value = int.Parse(f[4]) } : null
+                        }).ToArray()
+                    }
+                }
+            };
+        }
+
+        /// <summary>
+        /// The persons of the request's MapaAifo looked up in osoby.txt: OK when the register holds all of them, else
+        /// VAROVANI with an AIFO NEEXISTUJE detail for each local AIFO it does not hold.
+        /// </summary>
+        public Hromadne2.RobCtiHromadneAifo2ResponseType OsobyPodleSeznamuAifo(Hromadne2.RobCtiHromadneAifo2Type zadost)
+        {
+            string[] drzene = Radky("osoby.txt").Select(f => f[0]).ToArray();
+            Hromadne2.StatusTypeVysledekDetail[] nenalezene = (zadost.MapaAifo?.Items ?? new Hromadne2.PrevodAifoType[0])
+                .Where(p => !drzene.Contains(GlobalniAifo(p.GlobalniAifo)))
+                .Select(p => new Hromadne2.StatusTypeVysledekDetail
+                {
+                    VysledekSubKod = Hromadne2.VysledekSubKodType.AIFONEEXISTUJE,
+                    VysledekPopis = "AIFO " + p.LokalniAifo?.Value + " v registru není.",
+                    Puvodce = new Hromadne2.SystemType { Item = Hromadne2.SystemTypeRegistr.ROB }
+                }).ToArray();
+            return new Hromadne2.RobCtiHromadneAifo2ResponseType
+            {
+                OdpovedInfo = new Hromadne2.OdpovedInfoType
+                {
+                    CasOdpovedi = DateTime.Now,
+                    Status = new Hromadne2.StatusType
+                    {
+                        VysledekKod = nenalezene.Length == 0 ? Hromadne2.VysledekKodType.OK : Hromadne2.VysledekKodType.VAROVANI,
+                        VysledekDetail = nenalezene.Length == 0 ? null : nenalezene
+                    },
+                    AgendaZadostId = zadost.ZadostInfo?.AgendaZadostId,
+                    IszrZadostId = Guid.NewGuid().ToString()
+                }
+            };
+        }
+
+        /// <summary>
+        /// Changes of zmenyrob.txt (change ID;AIFO) read from a change ID or from a time: OK, or CHYBA / NENALEZENO
+        /// for a change ID the register does not hold.
+        /// </summary>
+        public Zmeny.RobCtiZmenyResponseType ZmenyRob(Zmeny.RobCtiZmenyType zadost)
+        {
+            // Item is typed by xsi:type; the request body is read apart from its envelope, whose xsd prefix the
+            // reader under Mono does not resolve, so the value may arrive as its attribute and text nodes.
+            object od = zadost.Zadost?.RobCtiZmenyData?.Item;
+            string text = od is XmlNode[] uzly ? string.Concat(uzly.OfType<XmlText>().Select(t => t.Value)) : Convert.ToString(od, CultureInfo.InvariantCulture);
+            long? idZmeny = long.TryParse(text, out long id) ? id : (long?)null;
+            bool znama = idZmeny == null || Radky("zmenyrob.txt").Any(f => long.Parse(f[0]) == idZmeny);
+            Zmeny.StatusType status = new Zmeny.StatusType { VysledekKod = znama ? Zmeny.VysledekKodType.OK : Zmeny.VysledekKodType.CHYBA };
+            if (!znama)
+                status.VysledekDetail = new[]
+                {
+                    new Zmeny.StatusTypeVysledekDetail
+                    {
+                        VysledekSubKod = Zmeny.VysledekSubKodType.NENALEZENO,
+                        VysledekPopis = "Změna " + idZmeny + " v registru není.",
+                        Puvodce = new Zmeny.SystemType { Item = Zmeny.SystemTypeRegistr.ROB }
+                    }
+                };
+            return new Zmeny.RobCtiZmenyResponseType
+            {
+                OdpovedInfo = new Zmeny.OdpovedInfoType
+                {
+                    CasOdpovedi = DateTime.Now,
+                    Status = status,
+                    AgendaZadostId = zadost.ZadostInfo?.AgendaZadostId,
+                    IszrZadostId = Guid.NewGuid().ToString()
                 }
             };
         }

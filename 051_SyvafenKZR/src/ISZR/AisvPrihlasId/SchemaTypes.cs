@@ -768,6 +768,8 @@ namespace Syvafen.KZR.ISZR.AisvPrihlasId
 
     public partial class PaisIdType
     {
+        // The id of a recipient: its local AIFO (the only kind 051 sends).
+        [System.Xml.Serialization.XmlElementAttribute("Aifo", typeof(LokalniAifoType))]
         public object Item { get; set; }
     }
 

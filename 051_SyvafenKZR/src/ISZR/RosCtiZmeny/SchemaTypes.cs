@@ -474,7 +474,7 @@ namespace Syvafen.KZR.ISZR.RosCtiZmeny
     }
 
     [Serializable()]
-    [XmlType(Namespace = "urn:cz:isvs:rpp:schemas:RppVypisOpravneni:v1")]
+    [XmlType(IncludeInSchema = false)]
     public enum ItemsChoiceType
     {
         IdZmeny,
@@ -737,7 +737,12 @@ namespace Syvafen.KZR.ISZR.RosCtiZmeny
 
     public partial class RosCtiZmenyDataType
     {
+        [XmlElement("IdZmeny", typeof(long))]
+        [XmlElement("CasZmenyOd", typeof(System.DateTime))]
+        [XmlChoiceIdentifier("ItemsElementName")]
         public object[] Items { get; set; }
+        [XmlElement("ItemsElementName")]
+        [XmlIgnore]
         public ItemsChoiceType[] ItemsElementName { get; set; }
     }
 

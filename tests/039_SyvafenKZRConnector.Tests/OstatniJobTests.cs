@@ -1,0 +1,62 @@
+using System;
+using System.IO;
+using System.Reflection;
+using Syvafen.IDM.Business;
+using Syvafen.KZR.Connector.Business;
+using Xunit;
+using Aifo2 = Syvafen.KZR.ISZR.AiseoCtiAifo2;
+
+namespace Syvafen.KZR.Connector.Tests
+{
+    public class OstatniJobTests
+    {
+        [Fact]
+        public void ForeignerReadFromTheGatewayIsMappedWithHerMotherThroughTheAnswersMap()
+        {
+            Guid olena = Guid.NewGuid(), halyna = Guid.NewGuid();
+            string dir = Path.Combine(Path.GetTempPath(), "aiseo-" + Guid.NewGuid().ToString("N"));
+            Directory.CreateDirectory(dir);
+            File.WriteAllText(Path.Combine(dir, "cizinci.txt"),
+                olena + ";Olena;Kovalenko;1988-04-12;Z;UKR;Ukrajina;8854121234;Brno;Cejl;12;60200;" + halyna + ";Shevchenko\n"
+                + halyna + ";Halyna;Kovalenko;1962-09-30;Z;UKR;Ukrajina;;Lviv;;;;\n");
+            int port = 27000 + new Random().Next(1000);
+            using (Syvafen.Stubs.Iszr.IszrStub stub = new Syvafen.Stubs.Iszr.IszrStub("http://127.0.0.1:" + port + "/", Path.Combine(dir, "rozhrani.txt")))
+            {
+                stub.Start();
+                Aifo2.IszrAiseoCtiAifo2Service service = new Aifo2.IszrAiseoCtiAifo2Service { Url = "http://127.0.0.1:" + port + "/E171" };
+                // The request as ZpracovaniAiseoCtiAifo2 sends it: the AIFO under local AIFO 1, bound persons asked for.
+                Aifo2.AiseoCtiAifo2ResponseType odpoved = service.IszrAiseoCtiAifo2(new Aifo2.AiseoCtiAifo2Type
+                {
+                    MapaAifo = new Aifo2.MapaAifoType
+                    {
+                        Items = new[] { new Aifo2.PrevodAifoType { LokalniAifo = new Aifo2.LokalniAifoType { Value = 1 }, GlobalniAifo = olena.ToByteArray() } },
+                        lokalniAifoOd = 2, lokalniAifoOdSpecified = true, nacistData = true, nacistDataSpecified = true
+                    },
+                    Zadost = new Aifo2.AiseoCtiAifo2TypeZadost
+                    {
+                        AiseoCtiAifo2Data = new Aifo2.AiseoCtiAifo2TypeZadostAiseoCtiAifo2Data { vazaneOsobyCti = true, vazaneOsobyCtiSpecified = true }
+                    }
+                });
+
+                AiseoNetOsoba osoba = new AiseoNetOsoba();
+                typeof(IFactory).Assembly.GetType("Syvafen.KZR.Connector.Service", true)
+                    .GetMethod("naplneniAtributuAiseoNetOsobaCtiAifo", BindingFlags.NonPublic | BindingFlags.Static, null, new[] { typeof(Aifo2.MapaAifoType),
+                        typeof(AiseoNetOsoba), typeof(Aifo2.AiseoCtiAifo2DataResponseV01TypeOsoba), typeof(AutorizacniToken), typeof(PrihlasovaciToken) }, null)
+                    .Invoke(null, new object[] { odpoved.MapaAifo, osoba, odpoved.AiseoOdpoved.AiseoCtiAifo2DataResponse.Osoba,
+                        new AutorizacniToken(enRegistr.AISEO, "A1", "CR1", "ucel"), new PrihlasovaciToken(1) });
+
+                Assert.Equal("Olena", osoba.Jmeno);
+                Assert.Equal("Shevchenko", Assert.Single(osoba.PrijmeniPuvodni).StrPuvodni);
+                Assert.Empty(osoba.JmenoPuvodni);
+                Assert.Equal(new DateTime(1988, 4, 12), osoba.DatumNarozeni);
+                Assert.Equal("UKR", osoba.StObcanKod);
+                Assert.Equal("Brno", osoba.AdresaPobytu.ObecTxt);
+                Assert.Equal("60200", osoba.AdresaPobytu.PSC);
+                Assert.Equal(halyna, osoba.Matka.Aifo);
+                Assert.Equal("Halyna", osoba.Matka.Jmeno);
+                Assert.Null(osoba.Otec);
+                Assert.Empty(osoba.Deti);
+            }
+        }
+    }
+}

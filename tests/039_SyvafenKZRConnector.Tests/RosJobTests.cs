@@ -1,0 +1,56 @@
+using System;
+using System.IO;
+using System.Reflection;
+using Syvafen.IDM.Business;
+using Syvafen.KZR.Connector.Business;
+using Xunit;
+using Udaje2 = Syvafen.KZR.ISZR.RosCtiPodleUdaju2;
+
+namespace Syvafen.KZR.Connector.Tests
+{
+    public class RosJobTests
+    {
+        [Fact]
+        public void CompanyFoundByNameIsMappedWithinTheGrantedAttributes()
+        {
+            string dir = Path.Combine(Path.GetTempPath(), "ros-" + Guid.NewGuid().ToString("N"));
+            Directory.CreateDirectory(dir);
+            File.WriteAllText(Path.Combine(dir, "firmy.txt"), "25596641;Vodárna Horní Lhota a.s.;121;21698082\n27074358;Lhotecká pekárna s.r.o.;112;\n");
+            int port = 25000 + new Random().Next(1000);
+            using (Syvafen.Stubs.Iszr.IszrStub stub = new Syvafen.Stubs.Iszr.IszrStub("http://127.0.0.1:" + port + "/", Path.Combine(dir, "rozhrani.txt")))
+            {
+                stub.Start();
+                Udaje2.IszrRosCtiPodleUdaju2Service service = new Udaje2.IszrRosCtiPodleUdaju2Service { Url = "http://127.0.0.1:" + port + "/E259" };
+                Udaje2.RosCtiPodleUdaju2ResponseType odpoved = service.IszrRosCtiPodleUdaju2(new Udaje2.RosCtiPodleUdaju2Type
+                {
+                    Zadost = new Udaje2.RosCtiPodleUdaju2TypeZadost
+                    {
+                        RosCtiPodleUdaju2Data = new Udaje2.RosCtiPodleUdaju2DataType { OsobaAgendy = new Udaje2.OsobaAgendyFiltrType { NazevOsoby = "pekárna" } }
+                    }
+                });
+                Udaje2.PravnickaOsobaStavResponse2Type firma = (Udaje2.PravnickaOsobaStavResponse2Type)Assert.Single(odpoved.RosOdpoved.RosCtiPodleUdaju2DataResponse.Items);
+
+                // The employee may see the ICO, the name and the legal form, not the seat nor the legal status.
+                AutorizacniToken autorizace = new AutorizacniToken(enRegistr.ROS, "A1", "CR1", "ucel")
+                {
+                    VycetAtributu = (int)(enOpravneniROS.Ico | enOpravneniROS.ObchodniNazev | enOpravneniROS.PravniForma)
+                };
+                RosNetOsoba osoba = new RosNetOsoba();
+                typeof(IFactory).Assembly.GetType("Syvafen.KZR.Connector.Service", true)
+                    .GetMethod("naplneniAtributuRosNetOsobaPodleUdaju", BindingFlags.NonPublic | BindingFlags.Static, null,
+                        new[] { typeof(RosNetOsoba), typeof(Udaje2.PravnickaOsobaStavResponse2Type), typeof(Udaje2.RosCtiPodleUdaju2ResponseType),
+                            typeof(AutorizacniToken), typeof(bool), typeof(PrihlasovaciToken), typeof(bool) }, null)
+                    .Invoke(null, new object[] { osoba, firma, odpoved, autorizace, true, new PrihlasovaciToken(1), false });
+
+                Assert.Equal(27074358, osoba.Ico);
+                Assert.Equal(2, osoba.TypOsoby);
+                Assert.Equal(112, osoba.PravniFormaKod);
+                RosNetOsobaAgendy agenda = Assert.Single(osoba.OsobaAgendyColObj);
+                Assert.Equal("Lhotecká pekárna s.r.o.", agenda.ObchodniNazev);
+                Assert.Equal("Není oprávnění", agenda.AdresaSidlaStav);
+                Assert.Equal("Není oprávnění", osoba.PravniStavStav);
+                Assert.Equal(odpoved.OdpovedInfo.CasOdpovedi, osoba.DatumOvereni);
+            }
+        }
+    }
+}
