@@ -1,19 +1,23 @@
 // Stand-in for the ISZR gateway, the other registers that KZR calls:
 // - the agenda system of foreigners (AISEO): IszrAiseoCtiAifo2 (a foreigner by the AIFO of the request's map, with the
-//   bound persons on request) and IszrAiseoZtotozneni (a foreigner found by name, birth date and birth number, answered
-//   by his AIFO), both from the foreigners held in cizinci.txt;
+//   bound persons on request), IszrAiseoZtotozneni (a foreigner found by name, birth date and birth number, answered
+//   by his AIFO) and IszrAiseoCtiPodleUdaju2 (the foreigners found by one of its parameter sets: one in full, several
+//   by their AIFO, none as not found), all from the foreigners held in cizinci.txt;
 // - the register of identifier conversion (ORG): IszrOrgPrihlasAifo / IszrOrgOdhlasAifo, and the notifications (AISV):
 //   IszrAisvPrihlasId / IszrAisvOdhlasId; the subscriptions they are given are kept in memory for the life of this
-//   object, so a second subscription, or an unsubscription of one not held, is refused;
+//   object, so a second subscription, or an unsubscription of one not held, is refused; the AISV changes
+//   (IszrAisvCtiZmeny) are read within the bounds the register keeps (from at most 35 days back, up to now);
 // - the AIFO map store IszrUlozMapaAifo: a map is taken for the recipients (AIS and agenda) held in prijemci.txt and
 //   answered with a new storage id; a recipient not held, or an empty map, is refused.
 using System;
 using System.Collections.Generic;
 using System.Linq;
 using Aifo2 = Syvafen.KZR.ISZR.AiseoCtiAifo2;
+using AisvZ = Syvafen.KZR.ISZR.AisvCtiZmeny;
 using AisvO = Syvafen.KZR.ISZR.AisvOdhlasId;
 using AisvP = Syvafen.KZR.ISZR.AisvPrihlasId;
 using Mapa = Syvafen.KZR.ISZR.IszrUlozMapaAifo;
+using Udaje2 = Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2;
 using OrgO = Syvafen.KZR.ISZR.OrgOdhlasAifo;
 using OrgP = Syvafen.KZR.ISZR.OrgPrihlasAifo;
 using Ztot = Syvafen.KZR.ISZR.AiseoZtotozneni;
@@ -29,6 +33,8 @@ namespace Syvafen.Stubs.Iszr
         partial void SluzbyOstatni()
         {
             sluzby["IszrAiseoCtiAifo2"] = body => Odpoved<Aifo2.AiseoCtiAifo2Type, Aifo2.AiseoCtiAifo2ResponseType>(body, "IszrAiseoCtiAifo2", CizinecPodleAifo);
+            sluzby["IszrAiseoCtiPodleUdaju2"] = body => Odpoved<Udaje2.AiseoCtiPodleUdaju2Type, Udaje2.AiseoCtiPodleUdaju2ResponseType>(body, "IszrAiseoCtiPodleUdaju2", CizinciPodleUdaju);
+            sluzby["IszrAisvCtiZmeny"] = body => Odpoved<AisvZ.AisvCtiZmenyType, AisvZ.AisvCtiZmenyResponseType>(body, "IszrAisvCtiZmeny", ZmenyAisv);
             sluzby["IszrAiseoZtotozneni"] = body => Odpoved<Ztot.AiseoZtotozneniType, Ztot.AiseoZtotozneniResponseType>(body, "IszrAiseoZtotozneni", ZtotozneniCizince);
             sluzby["IszrOrgPrihlasAifo"] = body => Odpoved<OrgP.OrgPrihlasAifoType, OrgP.OrgPrihlasAifoResponseType>(body, "IszrOrgPrihlasAifo", OrgPrihlas);
             sluzby["IszrOrgOdhlasAifo"] = body => Odpoved<OrgO.OrgOdhlasAifoType, OrgO.OrgOdhlasAifoResponseType>(body, "IszrOrgOdhlasAifo", OrgOdhlas);
@@ -175,6 +181,104 @@ namespace Syvafen.Stubs.Iszr
         }
 
         /// <summary>
+        /// The foreigners of the request's parameter set (names compared as ascii, birth surname in the last column of
+        /// cizinci.txt): one is answered in full, several by their AIFO through the answer's map, none as not found.
+        /// </summary>
+        public Udaje2.AiseoCtiPodleUdaju2ResponseType CizinciPodleUdaju(Udaje2.AiseoCtiPodleUdaju2Type zadost)
+        {
+            string jmeno = null, prijmeni = null, rodnePrijmeni = null, rodneCislo = null;
+            DateTime? narozeni = null;
+            switch (zadost.Zadost?.AiseoCtiPodleUdaju2Data?.Item)
+            {
+                case Udaje2.AiseoCtiPodleUdaju2DataTypeParametr1RCJmPrij p: jmeno = p.Jmeno; prijmeni = p.Prijmeni; rodneCislo = p.RodneCislo; break;
+                case Udaje2.AiseoCtiPodleUdaju2DataTypeParametr5RCJmRodPrij p: jmeno = p.Jmeno; rodnePrijmeni = p.RodnePrijmeni; rodneCislo = p.RodneCislo; break;
+                case Udaje2.AiseoCtiPodleUdaju2DataTypeParametr9JmPrijDatNar p: jmeno = p.Jmeno; prijmeni = p.Prijmeni; narozeni = p.DatumNarozeni; break;
+                case Udaje2.AiseoCtiPodleUdaju2DataTypeParametr10JmRodPrijDatNar p: jmeno = p.Jmeno; rodnePrijmeni = p.RodnePrijmeni; narozeni = p.DatumNarozeni; break;
+                case Udaje2.AiseoCtiPodleUdaju2DataTypeParametr12RCJmPrijDatNar p: jmeno = p.Jmeno; prijmeni = p.Prijmeni; rodneCislo = p.RodneCislo; narozeni = p.DatumNarozeni; break;
+            }
+            string[][] nalezeni = jmeno == null ? new string[0][] : Radky("cizinci.txt").Where(f => Ascii(f[1]) == Ascii(jmeno)
+                && (prijmeni == null || Ascii(f[2]) == Ascii(prijmeni))
+                && (rodnePrijmeni == null || f.Length > 14 && Ascii(f[14]) == Ascii(rodnePrijmeni))
+                && (rodneCislo == null || f[7] == rodneCislo)
+                && (narozeni == null || DateTime.Parse(f[3]) == narozeni.Value.Date)).ToArray();
+            Udaje2.AiseoCtiPodleUdaju2ResponseType odpoved = new Udaje2.AiseoCtiPodleUdaju2ResponseType
+            {
+                OdpovedInfo = new Udaje2.OdpovedInfoType
+                {
+                    CasOdpovedi = DateTime.Now,
+                    Status = new Udaje2.StatusType { VysledekKod = nalezeni.Length == 0 ? Udaje2.VysledekKodType.CHYBA : Udaje2.VysledekKodType.OK },
+                    AgendaZadostId = zadost.ZadostInfo?.AgendaZadostId,
+                    IszrZadostId = Guid.NewGuid().ToString()
+                }
+            };
+            if (nalezeni.Length == 0)
+            {
+                odpoved.OdpovedInfo.Status.VysledekDetail = new[]
+                {
+                    new Udaje2.StatusTypeVysledekDetail { VysledekSubKod = Udaje2.VysledekSubKodType.NENALEZENO, VysledekPopis = "Osoba zadaných údajů v evidenci cizinců není." }
+                };
+                odpoved.AiseoOdpoved = new Udaje2.AiseoCtiPodleUdaju2ResponseTypeAiseoOdpoved
+                {
+                    AiseoCtiAifo2DataResponse = new Udaje2.AiseoCtiAifo2DataResponseV01Type
+                    {
+                        AiseoAplikacniStatus = new Udaje2.AiseoAplikacniStatusType { VysledekAiseoKodType = Udaje2.VysledekKodType.CHYBA }
+                    }
+                };
+            }
+            else if (nalezeni.Length > 1)
+            {
+                // Several foreigners fit: each is answered by a local AIFO, which the answer's map turns into the global one.
+                odpoved.MapaAifo = new Udaje2.MapaAifoType
+                {
+                    Items = nalezeni.Select((f, i) => new Udaje2.PrevodAifoType
+                    {
+                        LokalniAifo = new Syvafen.KZR.ISZR.LokalniAifoType { Value = i + 1 },
+                        GlobalniAifo = Guid.Parse(f[0]).ToByteArray()
+                    }).ToArray()
+                };
+                odpoved.RobOdpoved = new Udaje2.AiseoCtiPodleUdaju2ResponseTypeRobOdpoved
+                {
+                    RobOverHromadneAifoDataResponse = new Udaje2.RobOverHromadneAifoDataResponseType
+                    {
+                        Osoba = nalezeni.Select((f, i) => new Udaje2.RobOverHromadneAifoDataResponseTypeOsoba
+                        {
+                            Aifo = new Syvafen.KZR.ISZR.LokalniAifoType { Value = i + 1 }
+                        }).ToArray()
+                    }
+                };
+            }
+            else
+            {
+                string[] c = nalezeni[0];
+                odpoved.AiseoOdpoved = new Udaje2.AiseoCtiPodleUdaju2ResponseTypeAiseoOdpoved
+                {
+                    AiseoCtiAifo2DataResponse = new Udaje2.AiseoCtiAifo2DataResponseV01Type
+                    {
+                        AiseoAplikacniStatus = new Udaje2.AiseoAplikacniStatusType { VysledekAiseoKodType = Udaje2.VysledekKodType.OK },
+                        Osoba = new Udaje2.AiseoCtiAifo2DataResponseV01TypeOsoba
+                        {
+                            OsobaEO = new Udaje2.OsobaEOType
+                            {
+                                Jmeno = c[1],
+                                Prijmeni = c[2],
+                                DatumNarozeni = DateTime.Parse(c[3]),
+                                DatumNarozeniSpecified = true,
+                                Pohlavi = c[4],
+                                StObcanKod = c[5],
+                                StObcanTxt = c[6],
+                                RodneCislo = c[7].Length == 0 ? null : c[7],
+                                AdresaPob = new Udaje2.AdresaEOType { ObecTxt = c[8], UliceTxt = c[9], CisDomu = c[10], PSC = c[11] },
+                                PrijPuv = c.Length > 13 && c[13].Length > 0 ? new[] { new Udaje2.PrijPuvEOType { MPrijmeni = c[13] } } : null,
+                                RodnePrijmeni = c.Length > 14 && c[14].Length > 0 ? c[14] : null
+                            }
+                        }
+                    }
+                };
+            }
+            return odpoved;
+        }
+
+        /// <summary>
         /// Subscribes the ids of a request (agenda + id) all or none: when one of them is held already, none is
         /// subscribed and those held are named; unsubscribes the same way when one of them is not held.
         /// </summary>
@@ -290,6 +394,22 @@ namespace Syvafen.Stubs.Iszr
                     IszrZadostId = Guid.NewGuid().ToString()
                 }
             };
+        }
+
+        /// <summary>
+        /// The AISV changes of the request's agenda: read from at most 35 days back and up to now (the register's bounds);
+        /// a request past them is refused. The answer carries its status only.
+        /// </summary>
+        public AisvZ.AisvCtiZmenyResponseType ZmenyAisv(AisvZ.AisvCtiZmenyType zadost)
+        {
+            AisvZ.AisvCtiZmenyDataType d = zadost.Zadost?.AisvCtiZmenyData;
+            DateTime ted = DateTime.Now;
+            List<string> chyby = new List<string>();
+            if (d != null && d.CasOdSpecified && d.CasOd < ted.AddDays(-35))
+                chyby.Add("Změny lze číst nejvýše 35 dnů nazpět.");
+            if (d != null && d.CasDoSpecified && d.CasDo > ted)
+                chyby.Add("Změny lze číst nejvýše do současnosti.");
+            return new AisvZ.AisvCtiZmenyResponseType { OdpovedInfo = OdpovedInfoOrg(zadost.ZadostInfo?.AgendaZadostId, chyby.ToArray(), OrgP.SystemTypeRegistr.ISZR) };
         }
 
         /// <summary>Recipients of prijemci.txt: AIS;agenda. A map is taken only for recipients held there.</summary>

@@ -5,6 +5,7 @@ using Syvafen.IDM.Business;
 using Syvafen.KZR.Connector.Business;
 using Xunit;
 using Aifo2 = Syvafen.KZR.ISZR.AiseoCtiAifo2;
+using Udaje2 = Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2;
 
 namespace Syvafen.KZR.Connector.Tests
 {
@@ -56,6 +57,51 @@ namespace Syvafen.KZR.Connector.Tests
                 Assert.Equal("Halyna", osoba.Matka.Jmeno);
                 Assert.Null(osoba.Otec);
                 Assert.Empty(osoba.Deti);
+            }
+        }
+
+        [Fact]
+        public void ForeignerFoundByHerDataIsMappedIntoTheKzrEntity()
+        {
+            string dir = Path.Combine(Path.GetTempPath(), "aiseo-" + Guid.NewGuid().ToString("N"));
+            Directory.CreateDirectory(dir);
+            File.WriteAllText(Path.Combine(dir, "cizinci.txt"),
+                Guid.NewGuid() + ";Olena;Kovalenko;1988-04-12;Z;UKR;Ukrajina;8854121234;Brno;Cejl;12;60200;;Shevchenko;Shevchenko\n");
+            int port = 27000 + new Random().Next(1000);
+            using (Syvafen.Stubs.Iszr.IszrStub stub = new Syvafen.Stubs.Iszr.IszrStub("http://127.0.0.1:" + port + "/", Path.Combine(dir, "rozhrani.txt")))
+            {
+                stub.Start();
+                Udaje2.IszrAiseoCtiPodleUdaju2Service service = new Udaje2.IszrAiseoCtiPodleUdaju2Service { Url = "http://127.0.0.1:" + port + "/E172" };
+                // The request as ZpracovaniAiseoCtiPodleUdaju2 sends it for a birth number without a birth date (set 1).
+                Udaje2.AiseoCtiPodleUdaju2ResponseType odpoved = service.IszrAiseoCtiPodleUdaju2(new Udaje2.AiseoCtiPodleUdaju2Type
+                {
+                    Zadost = new Udaje2.AiseoCtiPodleUdaju2TypeZadost
+                    {
+                        AiseoCtiPodleUdaju2Data = new Udaje2.AiseoCtiPodleUdaju2TypeZadostAiseoCtiPodleUdaju2Data
+                        {
+                            typPorovnani = Syvafen.KZR.ISZR.TypPorovnaniType.ascii,
+                            Item = new Udaje2.AiseoCtiPodleUdaju2DataTypeParametr1RCJmPrij { Jmeno = "Olena", Prijmeni = "Kovalenko", RodneCislo = "8854121234" }
+                        }
+                    }
+                });
+
+                // Service.AiseoCtiPodleUdaju maps a single person of an OK application status so.
+                Assert.Equal(Udaje2.VysledekKodType.OK, odpoved.AiseoOdpoved.AiseoCtiAifo2DataResponse.AiseoAplikacniStatus.VysledekAiseoKodType);
+                AiseoNetOsoba osoba = new AiseoNetOsoba();
+                typeof(IFactory).Assembly.GetType("Syvafen.KZR.Connector.Service", true)
+                    .GetMethod("naplneniAtributuAiseoNetOsobaCtiAifo", BindingFlags.NonPublic | BindingFlags.Static, null, new[] { typeof(Udaje2.MapaAifoType),
+                        typeof(AiseoNetOsoba), typeof(Udaje2.AiseoCtiAifo2DataResponseV01TypeOsoba), typeof(AutorizacniToken), typeof(PrihlasovaciToken) }, null)
+                    .Invoke(null, new object[] { odpoved.MapaAifo, osoba, odpoved.AiseoOdpoved.AiseoCtiAifo2DataResponse.Osoba,
+                        new AutorizacniToken(enRegistr.ROB, "A1", "CR1", "ucel"), new PrihlasovaciToken(1) });
+
+                Assert.Equal("Kovalenko", osoba.Prijmeni);
+                Assert.Equal("Shevchenko", osoba.RodnePrijmeni);
+                Assert.Equal("Shevchenko", Assert.Single(osoba.PrijmeniPuvodni).StrPuvodni);
+                Assert.Equal("8854121234", osoba.RodneCislo);
+                Assert.Equal(new DateTime(1988, 4, 12), osoba.DatumNarozeni);
+                Assert.Equal("Ukrajina", osoba.StObcanTxt);
+                Assert.Equal("Cejl", osoba.AdresaPobytu.UliceTxt);
+                Assert.Null(osoba.Matka);
             }
         }
     }

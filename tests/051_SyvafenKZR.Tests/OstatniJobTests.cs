@@ -7,9 +7,11 @@ using Syvafen.KZR.ISZR;
 using Syvafen.Stubs.Iszr;
 using Xunit;
 using Aifo2 = Syvafen.KZR.ISZR.AiseoCtiAifo2;
+using AisvZ = Syvafen.KZR.ISZR.AisvCtiZmeny;
 using AisvO = Syvafen.KZR.ISZR.AisvOdhlasId;
 using AisvP = Syvafen.KZR.ISZR.AisvPrihlasId;
 using Mapa = Syvafen.KZR.ISZR.IszrUlozMapaAifo;
+using Udaje2 = Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2;
 using OrgO = Syvafen.KZR.ISZR.OrgOdhlasAifo;
 using OrgP = Syvafen.KZR.ISZR.OrgPrihlasAifo;
 using Ztot = Syvafen.KZR.ISZR.AiseoZtotozneni;
@@ -24,11 +26,11 @@ namespace Syvafen.KZR.Tests
         private static readonly PrihlasovaciToken Ais = new PrihlasovaciToken(11);
         private static readonly AutorizacniToken Agenda = new AutorizacniToken(enRegistr.ROB, "A121", "CR1", "kontrola");
 
-        private static IszrStub Brana(out string url)
+        private static IszrStub Brana(out string url, string dalsiCizinci = "")
         {
             string dir = Path.Combine(Path.GetTempPath(), "ostatni-" + Guid.NewGuid().ToString("N"));
             Directory.CreateDirectory(dir);
-            File.WriteAllText(Path.Combine(dir, "cizinci.txt"), "# AIFO;jméno;příjmení;...\n" + Olena + ";Olena;Kovalenko;1988-04-12;Z;UKR;Ukrajina;8854121234;Brno;Cejl;12;60200;\n");
+            File.WriteAllText(Path.Combine(dir, "cizinci.txt"), "# AIFO;jméno;příjmení;...\n" + Olena + ";Olena;Kovalenko;1988-04-12;Z;UKR;Ukrajina;8854121234;Brno;Cejl;12;60200;;Shevchenko;Shevchenko\n" + dalsiCizinci);
             File.WriteAllText(Path.Combine(dir, "prijemci.txt"), "7209;A483\n");
             url = "http://127.0.0.1:" + (27000 + new Random().Next(1000)) + "/";
             IszrStub stub = new IszrStub(url, Path.Combine(dir, "rozhrani.txt"));
@@ -230,6 +232,84 @@ namespace Syvafen.KZR.Tests
                 ZpracovaniStatus.ZpracujOdpovedInfo(odmitnuta.OdpovedInfo, ref popis);
                 Assert.Contains("Původce zprávy: ORG", popis.ToString());
                 Assert.Contains("NENALEZENO - Příjemce 1234/A483 není registrován.", popis.ToString());
+            }
+        }
+
+        private static Udaje2.AiseoCtiPodleUdaju2ResponseType CtiPodleUdaju(Udaje2.IszrAiseoCtiPodleUdaju2Service service, object parametry)
+        {
+            // As ZpracovaniAiseoCtiPodleUdaju2.PosliZadost fills it: ascii comparison and the parameter set of its inputs.
+            return service.IszrAiseoCtiPodleUdaju2(new Udaje2.AiseoCtiPodleUdaju2Type
+            {
+                Zadost = new Udaje2.AiseoCtiPodleUdaju2TypeZadost
+                {
+                    AiseoCtiPodleUdaju2Data = new Udaje2.AiseoCtiPodleUdaju2TypeZadostAiseoCtiPodleUdaju2Data { typPorovnani = TypPorovnaniType.ascii, Item = parametry }
+                }
+            });
+        }
+
+        [Fact]
+        public void ForeignersAreFoundByTheirDataOneInFullSeveralByTheirAifoAndNoneIsDescribed()
+        {
+            Guid jmenovkyne = Guid.NewGuid();
+            using (Brana(out string url, jmenovkyne + ";Olena;Kovalenko;1988-04-12;Z;UKR;Ukrajina;8854129999;Praha;;;;\n"))
+            {
+                Udaje2.IszrAiseoCtiPodleUdaju2Service service = new Udaje2.IszrAiseoCtiPodleUdaju2Service { Url = url + "E172" };
+                DateTime narozeni = new DateTime(1988, 4, 12);
+
+                Udaje2.AiseoCtiPodleUdaju2ResponseType jedna = CtiPodleUdaju(service, new Udaje2.AiseoCtiPodleUdaju2DataTypeParametr12RCJmPrijDatNar
+                {
+                    Jmeno = "OLENA", Prijmeni = "Kovalenko", RodneCislo = "8854121234", DatumNarozeni = narozeni
+                });
+                Assert.Equal(Udaje2.VysledekKodType.OK, jedna.OdpovedInfo.Status.VysledekKod);
+                Assert.Null(jedna.RobOdpoved);
+                Udaje2.OsobaEOType osoba = jedna.AiseoOdpoved.AiseoCtiAifo2DataResponse.Osoba.OsobaEO;
+                Assert.Equal("Brno", osoba.AdresaPob.ObecTxt);
+                Assert.Equal("Shevchenko", osoba.RodnePrijmeni);
+
+                Udaje2.AiseoCtiPodleUdaju2ResponseType obe = CtiPodleUdaju(service, new Udaje2.AiseoCtiPodleUdaju2DataTypeParametr9JmPrijDatNar
+                {
+                    Jmeno = "Olena", Prijmeni = "KOVALENKO", DatumNarozeni = narozeni
+                });
+                Assert.Null(obe.AiseoOdpoved);
+                Assert.Equal(new[] { Olena, jmenovkyne }, Array.ConvertAll(obe.RobOdpoved.RobOverHromadneAifoDataResponse.Osoba, o => ZpracovaniCommon.DejAifo(obe.MapaAifo, o.Aifo.Value)));
+
+                Udaje2.AiseoCtiPodleUdaju2ResponseType zadna = CtiPodleUdaju(service, new Udaje2.AiseoCtiPodleUdaju2DataTypeParametr10JmRodPrijDatNar
+                {
+                    Jmeno = "Olena", RodnePrijmeni = "Kovalenko", DatumNarozeni = narozeni
+                });
+                Assert.Equal(Udaje2.VysledekKodType.CHYBA, zadna.AiseoOdpoved.AiseoCtiAifo2DataResponse.AiseoAplikacniStatus.VysledekAiseoKodType);
+                Assert.Null(zadna.AiseoOdpoved.AiseoCtiAifo2DataResponse.Osoba);
+                StringBuilder popis = null;
+                ZpracovaniStatus.ZpracujOdpovedInfo(zadna.OdpovedInfo, ref popis);
+                Assert.Equal("    NENALEZENO - Osoba zadaných údajů v evidenci cizinců není." + Environment.NewLine + Environment.NewLine, popis.ToString());
+            }
+        }
+
+        [Fact]
+        public void AisvChangesAreReadWithinTheRegistersBoundsAndARequestPastThemFailsTheNotificationRun()
+        {
+            using (Brana(out string url))
+            {
+                AisvZ.IszrAisvCtiZmenyService service = new AisvZ.IszrAisvCtiZmenyService { Url = url + "E317" };
+                // As ZpracovaniAisvCtiZmeny.PosliZadost fills it for ROB, with the lower bound when one is given.
+                Func<DateTime?, OrgP.OdpovedInfoType> cti = od => service.IszrAisvCtiZmeny(new AisvZ.AisvCtiZmenyType
+                {
+                    Zadost = new AisvZ.AisvCtiZmenyTypeZadost
+                    {
+                        AisvCtiZmenyData = new AisvZ.AisvCtiZmenyDataType
+                        {
+                            Pagenda = "A101", Pais = 1192, IdTyp = AisvZ.IdTypType.AIFO, CasOd = od ?? default(DateTime), CasOdSpecified = od.HasValue
+                        }
+                    }
+                }).OdpovedInfo;
+                // The scheduler's AISV notification step (ZpracovaniNotifikaci.NactiNotifikaceROBAisv) checks the answer with this.
+                MethodInfo overOdpoved = typeof(ZpracovaniNotifikaci).GetMethod("OverOdpoved", BindingFlags.NonPublic | BindingFlags.Static);
+
+                overOdpoved.Invoke(null, new object[] { cti(null) });
+                overOdpoved.Invoke(null, new object[] { cti(DateTime.Now.AddDays(-30)) });
+
+                TargetInvocationException selhani = Assert.Throws<TargetInvocationException>(() => overOdpoved.Invoke(null, new object[] { cti(DateTime.Now.AddDays(-40)) }));
+                Assert.Equal("ISZR: CHYBA Změny lze číst nejvýše 35 dnů nazpět.", selhani.InnerException.Message);
             }
         }
     }

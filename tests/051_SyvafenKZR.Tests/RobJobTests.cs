@@ -8,7 +8,10 @@ using Syvafen.KZR.ISZR;
 using Syvafen.Stubs.Iszr;
 using Xunit;
 using Hromadne2 = Syvafen.KZR.ISZR.RobCtiHromadneAifo2;
+using Rob2 = Syvafen.KZR.ISZR.RobCtiAifo2;
+using Udaje = Syvafen.KZR.ISZR.RobCtiPodleUdaju;
 using Udaje2 = Syvafen.KZR.ISZR.RobCtiPodleUdaju2;
+using Zaloz = Syvafen.KZR.ISZR.RobCtiZmenyZaloz;
 using Zmeny = Syvafen.KZR.ISZR.RobCtiZmeny;
 
 namespace Syvafen.KZR.Tests
@@ -116,6 +119,101 @@ namespace Syvafen.KZR.Tests
                 Assert.Equal(Zmeny.VysledekKodType.CHYBA, chyba.Status.VysledekKod);
                 TargetInvocationException selhani = Assert.Throws<TargetInvocationException>(() => overOdpoved.Invoke(null, new object[] { chyba }));
                 Assert.Equal("ISZR: CHYBA Změna 99 v registru není.", selhani.InnerException.Message);
+            }
+        }
+
+        [Fact]
+        public void PersonIsReadByAifoInTheSecondVersionAndAnAifoTheRegisterLacksIsDescribed()
+        {
+            using (Brana(out string url))
+            {
+                PrihlasovaciToken prihlaseni = new PrihlasovaciToken(11);
+                AutorizacniToken autorizace = new AutorizacniToken(enRegistr.ROB, "A121", "CR1", "ucel");
+                Rob2.IszrRobCtiAifo2Service service = new Rob2.IszrRobCtiAifo2Service { Url = url + "E276" };
+                // As ZpracovaniRobCtiAifo2.PosliZadost builds it: the local AIFO, and the map that resolves it.
+                Func<Guid, Rob2.RobCtiAifo2ResponseType> cti = aifo =>
+                {
+                    Rob2.MapaAifoType mapa = null;
+                    int lokalni = ZpracovaniCommon.PridejAifo(prihlaseni, autorizace, ref mapa, aifo);
+                    return service.IszrRobCtiAifo2(new Rob2.RobCtiAifo2Type
+                    {
+                        MapaAifo = mapa,
+                        Zadost = new Rob2.RobCtiAifo2TypeZadost { RobCtiAifo2Data = new Rob2.RobCtiAifoDataType { Aifo = new Rob2.LokalniAifoType { Value = lokalni } } }
+                    });
+                };
+
+                Rob2.RobCtiAifo2ResponseType nalezena = cti(Novak);
+                Assert.Equal(Rob2.VysledekKodType.OK, nalezena.OdpovedInfo.Status.VysledekKod);
+                Rob2.RobCtiAifoDataResponseType osoba = nalezena.RobOdpoved.RobCtiAifo2DataResponse;
+                Assert.Equal(Rob2.VysledekKodType.OK, osoba.RobAplikacniStatus.VysledekRobKodType);
+                Assert.Equal("Novák", osoba.Prijmeni.Value);
+                Assert.Equal(new DateTime(1980, 5, 17), osoba.DatumNarozeni.Value);
+                Assert.Equal(21698082, osoba.AdresaPobytu.Value);
+
+                // The KZR service describes a failed read with this.
+                Rob2.RobCtiAifo2ResponseType nenalezena = cti(Guid.NewGuid());
+                Assert.Null(nenalezena.RobOdpoved);
+                StringBuilder popis = null;
+                ZpracovaniStatus.ZpracujOdpovedInfo(nenalezena.OdpovedInfo, ref popis);
+                Assert.Equal("Původce zprávy: ROB" + Environment.NewLine + "    AIFONEEXISTUJE - AIFO 1 v registru není." + Environment.NewLine + Environment.NewLine, popis.ToString());
+            }
+        }
+
+        [Fact]
+        public void PersonsAreFoundByTheirDataInTheFirstVersionAndADataBoxTheRegisterLacksFindsNobody()
+        {
+            using (Brana(out string url))
+            {
+                Udaje.IszrRobCtiPodleUdajuService service = new Udaje.IszrRobCtiPodleUdajuService { Url = url + "E05" };
+                // As ZpracovaniRobCtiPodleUdaju.PosliZadost fills it: ascii comparison, the address point in both places.
+                Func<string, Udaje.RobCtiPodleUdajuResponseType> hledej = datovaSchranka => service.IszrRobCtiPodleUdaju(new Udaje.RobCtiPodleUdajuType
+                {
+                    SeznamIdAdres = new Udaje.SeznamIdAdresType { AdresniMisto = new[] { new Udaje.SeznamIdAdresTypeAdresniMisto { Value = 21698082 } } },
+                    Zadost = new Udaje.RobCtiPodleUdajuTypeZadost
+                    {
+                        RobCtiPodleUdajuData = new Udaje.RobCtiPodleUdajuDataType
+                        {
+                            typPorovnani = TypPorovnaniType.ascii,
+                            Prijmeni = "NOVAKOVA",
+                            DatovaSchrankaId = datovaSchranka,
+                            DatumNarozeni = new DateTime(1984, 11, 2),
+                            DatumNarozeniSpecified = true,
+                            AdresaPobytu = new AdresaPobytuType { Value = 21698082 }
+                        }
+                    }
+                });
+
+                Udaje.RobCtiPodleUdajuResponseType nalezena = hledej(null);
+                Assert.Equal(Udaje.VysledekKodType.OK, nalezena.RobOdpoved.RobCtiPodleUdajuDataResponse.RobAplikacniStatus.VysledekRobKodType);
+                Udaje.RobCtiPodleUdajuDataResponseTypeOsoba osoba = Assert.Single(nalezena.RobOdpoved.RobCtiPodleUdajuDataResponse.Osoba);
+                Assert.Equal("Marie", osoba.Jmeno.Value);
+                Assert.Equal(new Guid(Convert.FromBase64String("EBESExQVFhcYGRobHB0eHw==")), ZpracovaniCommon.DejAifo(nalezena.MapaAifo, osoba.Aifo.Value));
+
+                Udaje.RobCtiPodleUdajuResponseType nenalezena = hledej("abc2def");
+                Assert.Null(nenalezena.RobOdpoved.RobCtiPodleUdajuDataResponse.Osoba);
+                Assert.Equal(VysledekSubKodRobType.ZAZNAMNENALEZEN, Assert.Single(nenalezena.RobOdpoved.RobCtiPodleUdajuDataResponse.RobAplikacniStatus.VysledekDetail).VysledekSubKod);
+            }
+        }
+
+        [Fact]
+        public void RobChangeBatchIsPreparedFromAChangeIdOrATimeAndAnIdTheRegisterLacksFailsTheNotificationRun()
+        {
+            using (Brana(out string url))
+            {
+                Zaloz.IszrRobCtiZmenyZalozService service = new Zaloz.IszrRobCtiZmenyZalozService { Url = url + "E103" };
+                // As ZpracovaniRobCtiZmenyZaloz.PosliZadost fills it: a positive change ID, else the time to read from.
+                Func<object, Zaloz.OdpovedInfoType> zaloz = od => service.IszrRobCtiZmenyZaloz(new Zaloz.RobCtiZmenyZalozType
+                {
+                    Zadost = new Zaloz.RobCtiZmenyZalozTypeZadost { RobCtiZmenyZalozData = new Zaloz.RobCtiZmenyZalozDataType { Item = od } }
+                }).OdpovedInfo;
+                // The scheduler's step NactiAZpracujNotifikaceROB checks the answer with this.
+                MethodInfo overOdpoved = typeof(ZpracovaniNotifikaci).GetMethod("OverOdpoved", BindingFlags.NonPublic | BindingFlags.Static);
+
+                overOdpoved.Invoke(null, new object[] { zaloz(2002L) });
+                overOdpoved.Invoke(null, new object[] { zaloz(DateTime.Today.AddDays(-1)) });
+
+                TargetInvocationException selhani = Assert.Throws<TargetInvocationException>(() => overOdpoved.Invoke(null, new object[] { zaloz(2003L) }));
+                Assert.Equal("ISZR: CHYBA Změna 2003 v registru není.", selhani.InnerException.Message);
             }
         }
     }

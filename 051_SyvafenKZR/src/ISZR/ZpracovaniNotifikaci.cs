@@ -80,7 +80,9 @@ namespace Syvafen.KZR.ISZR
         public void NactiAZpracujNotifikaceROB(int kodAis)
         {
             Proved(kodAis, enRegistr.ROB, (token, autorizace, agenda) =>
-                OverOdpoved(ZpracovaniRobCtiZmenyZaloz.PosliZadost(token, autorizace, agenda.ISZRZmenaId, null, null).OdpovedInfo));
+                // The register requires a start time; it counts only where the agenda has no change ID yet. The
+                // scheduler runs daily, so a first batch starts with the previous day.
+                OverOdpoved(ZpracovaniRobCtiZmenyZaloz.PosliZadost(token, autorizace, agenda.ISZRZmenaId, DateTime.Today.AddDays(-1), null).OdpovedInfo));
         }
 
         public void ZpracujNotifikaceROB2(int kodAis)

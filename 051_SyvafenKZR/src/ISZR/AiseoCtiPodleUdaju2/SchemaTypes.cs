@@ -747,6 +747,11 @@ namespace Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2
 
     public partial class AiseoCtiPodleUdaju2TypeZadostAiseoCtiPodleUdaju2Data
     {
+        [System.Xml.Serialization.XmlElementAttribute("Parametr1RCJmPrij", typeof(AiseoCtiPodleUdaju2DataTypeParametr1RCJmPrij))]
+        [System.Xml.Serialization.XmlElementAttribute("Parametr5RCJmRodPrij", typeof(AiseoCtiPodleUdaju2DataTypeParametr5RCJmRodPrij))]
+        [System.Xml.Serialization.XmlElementAttribute("Parametr9JmPrijDatNar", typeof(AiseoCtiPodleUdaju2DataTypeParametr9JmPrijDatNar))]
+        [System.Xml.Serialization.XmlElementAttribute("Parametr10JmRodPrijDatNar", typeof(AiseoCtiPodleUdaju2DataTypeParametr10JmRodPrijDatNar))]
+        [System.Xml.Serialization.XmlElementAttribute("Parametr12RCJmPrijDatNar", typeof(AiseoCtiPodleUdaju2DataTypeParametr12RCJmPrijDatNar))]
         public object Item { get; set; }
         public TypPorovnaniType typPorovnani { get; set; }
     }
