@@ -269,23 +269,21 @@ namespace Syvafen.Stubs.Iszr
         }
 
         /// <summary>
-        /// Changes of zmenyrob.txt (change ID;AIFO) read from a change ID or from a time: OK, or CHYBA / NENALEZENO
-        /// for a change ID the register does not hold.
-        /// </summary>
-        /// <summary>
         /// Whether zmenyrob.txt holds the change ID a change read starts from (a read from a time always fits);
         /// idZmeny is that ID, or null for a time.
         /// </summary>
         private bool ZnamaZmena(object od, out long? idZmeny)
         {
-            // Item is typed by xsi:type; the request body is read apart from its envelope, whose xsd prefix the
-            // reader under Mono does not resolve, so the value may arrive as its attribute and text nodes.
-            string text = od is XmlNode[] uzly ? string.Concat(uzly.OfType<XmlText>().Select(t => t.Value)) : Convert.ToString(od, CultureInfo.InvariantCulture);
-            long? id = long.TryParse(text, out long cislo) ? cislo : (long?)null;
-            idZmeny = id;
-            return id == null || Radky("zmenyrob.txt").Any(f => long.Parse(f[0]) == id);
+            // Item is the change ID (long) or the time (DateTime), typed by xsi:type.
+            idZmeny = od is long id ? id : (long?)null;
+            long? hledana = idZmeny;
+            return hledana == null || Radky("zmenyrob.txt").Any(f => long.Parse(f[0]) == hledana);
         }
 
+        /// <summary>
+        /// Changes of zmenyrob.txt (change ID;AIFO) read from a change ID or from a time: OK, or CHYBA / NENALEZENO
+        /// for a change ID the register does not hold.
+        /// </summary>
         public Zmeny.RobCtiZmenyResponseType ZmenyRob(Zmeny.RobCtiZmenyType zadost)
         {
             bool znama = ZnamaZmena(zadost.Zadost?.RobCtiZmenyData?.Item, out long? idZmeny);

@@ -27,9 +27,7 @@ namespace Syvafen.Stubs.Iszr
         /// <summary>Companies of firmy.txt: ICO;name;legal form code.</summary>
         public Ros.RosCtiSeznamIco2ResponseType FirmyPodleIco(Ros.RosCtiSeznamIco2Type zadost)
         {
-            string firmyFile = Path.Combine(Path.GetDirectoryName(dataFile), "firmy.txt");
-            string[][] firmy = File.ReadAllLines(firmyFile, Encoding.UTF8).Where(l => l.Trim().Length > 0 && !l.StartsWith("#"))
-                .Select(l => l.Split(';')).ToArray();
+            string[][] firmy = Radky("firmy.txt");
             int[] ica = zadost.Zadost?.RosCtiSeznamIco2Data?.Ico ?? new int[0];
             string[][] nalezene = ica.Select(ico => firmy.FirstOrDefault(f => int.Parse(f[0]) == ico)).Where(f => f != null).ToArray();
             int[] nenalezena = ica.Where(ico => !firmy.Any(f => int.Parse(f[0]) == ico)).ToArray();

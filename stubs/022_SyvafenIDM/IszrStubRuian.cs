@@ -106,9 +106,7 @@ namespace Syvafen.Stubs.Iszr
         public Ruian.RuianCtiPrvekAdresniMisto2ResponseType AdresniMisto(Ruian.RuianCtiPrvekAdresniMisto2Type zadost)
         {
             int kod = zadost.Zadost?.RuianCtiPrvekAdresniMisto2Data?.Kod ?? 0;
-            string adresyFile = Path.Combine(Path.GetDirectoryName(dataFile), "adresy.txt");
-            string[] a = File.ReadAllLines(adresyFile, Encoding.UTF8).Where(l => l.Trim().Length > 0 && !l.StartsWith("#"))
-                .Select(l => l.Split(';')).FirstOrDefault(f => int.Parse(f[0]) == kod);
+            string[] a = Radky("adresy.txt").FirstOrDefault(f => int.Parse(f[0]) == kod);
             Ruian.RuianCtiPrvekAdresniMisto2ResponseType odpoved = new Ruian.RuianCtiPrvekAdresniMisto2ResponseType
             {
                 OdpovedInfo = new Ruian.OdpovedInfoType

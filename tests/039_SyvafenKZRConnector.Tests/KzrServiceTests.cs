@@ -4,6 +4,7 @@ using System.ServiceModel;
 using Syvafen.IDM.Business;
 using Syvafen.KZR.Connector;
 using Syvafen.KZR.Connector.Business;
+using Syvafen.KZR.Tests;
 using Xunit;
 using Rob2 = Syvafen.KZR.ISZR.RobCtiAifo2;
 using Ros = Syvafen.KZR.ISZR.RosCtiSeznamIco2;
@@ -84,14 +85,9 @@ namespace Syvafen.KZR.Connector.Tests
         [Fact]
         public void AddressPointReadFromTheGatewayIsMappedIntoTheAddress()
         {
-            string dir = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "ruian-" + Guid.NewGuid().ToString("N"));
-            System.IO.Directory.CreateDirectory(dir);
-            System.IO.File.WriteAllText(System.IO.Path.Combine(dir, "adresy.txt"), "21698082;Olomouc;Olomouc;Olomouc;Horní náměstí;583;;77900\n");
-            int port = 22000 + new Random().Next(1000);
-            using (Syvafen.Stubs.Iszr.IszrStub stub = new Syvafen.Stubs.Iszr.IszrStub("http://127.0.0.1:" + port + "/", System.IO.Path.Combine(dir, "rozhrani.txt")))
+            using (IszrNahrada.Spustit(out string url, ("adresy.txt", "21698082;Olomouc;Olomouc;Olomouc;Horní náměstí;583;;77900\n")))
             {
-                stub.Start();
-                Ruian.IszrRuianCtiPrvekAdresniMisto2Service service = new Ruian.IszrRuianCtiPrvekAdresniMisto2Service { Url = "http://127.0.0.1:" + port + "/E84" };
+                Ruian.IszrRuianCtiPrvekAdresniMisto2Service service = new Ruian.IszrRuianCtiPrvekAdresniMisto2Service { Url = url + "E84" };
                 Ruian.RuianCtiPrvekAdresniMisto2ResponseType odpoved = service.IszrRuianCtiPrvekAdresniMisto2(new Ruian.RuianCtiPrvekAdresniMisto2Type
                 {
                     Zadost = new Ruian.RuianCtiPrvekAdresniMisto2TypeZadost { RuianCtiPrvekAdresniMisto2Data = new Ruian.CtiAdresniMistoDotazType { Kod = 21698082 } }
@@ -116,14 +112,9 @@ namespace Syvafen.KZR.Connector.Tests
         [Fact]
         public void CompanyReadFromTheGatewayIsMappedWithinTheGrantedAttributes()
         {
-            string dir = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "ros-" + Guid.NewGuid().ToString("N"));
-            System.IO.Directory.CreateDirectory(dir);
-            System.IO.File.WriteAllText(System.IO.Path.Combine(dir, "firmy.txt"), "25596641;Vodárna Horní Lhota a.s.;121\n");
-            int port = 23000 + new Random().Next(1000);
-            using (Syvafen.Stubs.Iszr.IszrStub stub = new Syvafen.Stubs.Iszr.IszrStub("http://127.0.0.1:" + port + "/", System.IO.Path.Combine(dir, "rozhrani.txt")))
+            using (IszrNahrada.Spustit(out string url, ("firmy.txt", "25596641;Vodárna Horní Lhota a.s.;121\n")))
             {
-                stub.Start();
-                Ros.IszrRosCtiSeznamIco2Service service = new Ros.IszrRosCtiSeznamIco2Service { Url = "http://127.0.0.1:" + port + "/E21" };
+                Ros.IszrRosCtiSeznamIco2Service service = new Ros.IszrRosCtiSeznamIco2Service { Url = url + "E21" };
                 Ros.RosCtiSeznamIco2ResponseType odpoved = service.IszrRosCtiSeznamIco2(new Ros.RosCtiSeznamIco2Type
                 {
                     Zadost = new Ros.RosCtiSeznamIco2TypeZadost { RosCtiSeznamIco2Data = new Ros.RosCtiSeznamIco2DataType { Ico = new[] { 25596641 } } }

@@ -3,6 +3,7 @@ using System.IO;
 using System.Reflection;
 using Syvafen.IDM.Business;
 using Syvafen.KZR.Connector.Business;
+using Syvafen.KZR.Tests;
 using Xunit;
 using Aifo2 = Syvafen.KZR.ISZR.AiseoCtiAifo2;
 using Udaje2 = Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2;
@@ -15,16 +16,10 @@ namespace Syvafen.KZR.Connector.Tests
         public void ForeignerReadFromTheGatewayIsMappedWithHerMotherThroughTheAnswersMap()
         {
             Guid olena = Guid.NewGuid(), halyna = Guid.NewGuid();
-            string dir = Path.Combine(Path.GetTempPath(), "aiseo-" + Guid.NewGuid().ToString("N"));
-            Directory.CreateDirectory(dir);
-            File.WriteAllText(Path.Combine(dir, "cizinci.txt"),
-                olena + ";Olena;Kovalenko;1988-04-12;Z;UKR;Ukrajina;8854121234;Brno;Cejl;12;60200;" + halyna + ";Shevchenko\n"
-                + halyna + ";Halyna;Kovalenko;1962-09-30;Z;UKR;Ukrajina;;Lviv;;;;\n");
-            int port = 27000 + new Random().Next(1000);
-            using (Syvafen.Stubs.Iszr.IszrStub stub = new Syvafen.Stubs.Iszr.IszrStub("http://127.0.0.1:" + port + "/", Path.Combine(dir, "rozhrani.txt")))
+            using (IszrNahrada.Spustit(out string url, ("cizinci.txt", olena + ";Olena;Kovalenko;1988-04-12;Z;UKR;Ukrajina;8854121234;Brno;Cejl;12;60200;" + halyna + ";Shevchenko\n"
+                + halyna + ";Halyna;Kovalenko;1962-09-30;Z;UKR;Ukrajina;;Lviv;;;;\n")))
             {
-                stub.Start();
-                Aifo2.IszrAiseoCtiAifo2Service service = new Aifo2.IszrAiseoCtiAifo2Service { Url = "http://127.0.0.1:" + port + "/E171" };
+                Aifo2.IszrAiseoCtiAifo2Service service = new Aifo2.IszrAiseoCtiAifo2Service { Url = url + "E171" };
                 // The request as ZpracovaniAiseoCtiAifo2 sends it: the AIFO under local AIFO 1, bound persons asked for.
                 Aifo2.AiseoCtiAifo2ResponseType odpoved = service.IszrAiseoCtiAifo2(new Aifo2.AiseoCtiAifo2Type
                 {
@@ -63,15 +58,9 @@ namespace Syvafen.KZR.Connector.Tests
         [Fact]
         public void ForeignerFoundByHerDataIsMappedIntoTheKzrEntity()
         {
-            string dir = Path.Combine(Path.GetTempPath(), "aiseo-" + Guid.NewGuid().ToString("N"));
-            Directory.CreateDirectory(dir);
-            File.WriteAllText(Path.Combine(dir, "cizinci.txt"),
-                Guid.NewGuid() + ";Olena;Kovalenko;1988-04-12;Z;UKR;Ukrajina;8854121234;Brno;Cejl;12;60200;;Shevchenko;Shevchenko\n");
-            int port = 27000 + new Random().Next(1000);
-            using (Syvafen.Stubs.Iszr.IszrStub stub = new Syvafen.Stubs.Iszr.IszrStub("http://127.0.0.1:" + port + "/", Path.Combine(dir, "rozhrani.txt")))
+            using (IszrNahrada.Spustit(out string url, ("cizinci.txt", Guid.NewGuid() + ";Olena;Kovalenko;1988-04-12;Z;UKR;Ukrajina;8854121234;Brno;Cejl;12;60200;;Shevchenko;Shevchenko\n")))
             {
-                stub.Start();
-                Udaje2.IszrAiseoCtiPodleUdaju2Service service = new Udaje2.IszrAiseoCtiPodleUdaju2Service { Url = "http://127.0.0.1:" + port + "/E172" };
+                Udaje2.IszrAiseoCtiPodleUdaju2Service service = new Udaje2.IszrAiseoCtiPodleUdaju2Service { Url = url + "E172" };
                 // The request as ZpracovaniAiseoCtiPodleUdaju2 sends it for a birth number without a birth date (set 1).
                 Udaje2.AiseoCtiPodleUdaju2ResponseType odpoved = service.IszrAiseoCtiPodleUdaju2(new Udaje2.AiseoCtiPodleUdaju2Type
                 {

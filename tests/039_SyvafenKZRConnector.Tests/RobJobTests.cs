@@ -4,6 +4,7 @@ using System.Reflection;
 using Syvafen.IDM.Business;
 using Syvafen.KZR.Connector.Business;
 using Syvafen.Stubs.Iszr;
+using Syvafen.KZR.Tests;
 using Xunit;
 using Rob2 = Syvafen.KZR.ISZR.RobCtiAifo2;
 using Udaje = Syvafen.KZR.ISZR.RobCtiPodleUdaju;
@@ -16,15 +17,9 @@ namespace Syvafen.KZR.Connector.Tests
         private static readonly Guid Novak = new Guid(Convert.FromBase64String("AQIDBAUGBwgJCgsMDQ4PEA=="));
 
         // The ISZR stand-in on a random port, holding one person with no residence.
-        private static IszrStub Brana(out int port)
+        private static IszrStub Brana(out string url)
         {
-            string dir = Path.Combine(Path.GetTempPath(), "rob-" + Guid.NewGuid().ToString("N"));
-            Directory.CreateDirectory(dir);
-            File.WriteAllText(Path.Combine(dir, "osoby.txt"), "AQIDBAUGBwgJCgsMDQ4PEA==;Jan;Novák;1980-05-17\n");
-            port = 26000 + new Random().Next(1000);
-            IszrStub stub = new IszrStub("http://127.0.0.1:" + port + "/", Path.Combine(dir, "rozhrani.txt"));
-            stub.Start();
-            return stub;
+            return IszrNahrada.Spustit(out url, ("osoby.txt", "AQIDBAUGBwgJCgsMDQ4PEA==;Jan;Novák;1980-05-17\n"));
         }
 
         private static MethodInfo Naplneni(string nazev, params Type[] typy)
@@ -35,9 +30,9 @@ namespace Syvafen.KZR.Connector.Tests
         [Fact]
         public void PersonFoundByDataAtTheGatewayIsMappedIntoThePersonWithItsGlobalAifo()
         {
-            using (Brana(out int port))
+            using (Brana(out string url))
             {
-                Udaje2.IszrRobCtiPodleUdaju2Service service = new Udaje2.IszrRobCtiPodleUdaju2Service { Url = "http://127.0.0.1:" + port + "/E278" };
+                Udaje2.IszrRobCtiPodleUdaju2Service service = new Udaje2.IszrRobCtiPodleUdaju2Service { Url = url + "E278" };
                 Udaje2.RobCtiPodleUdaju2ResponseType odpoved = service.IszrRobCtiPodleUdaju2(new Udaje2.RobCtiPodleUdaju2Type
                 {
                     Zadost = new Udaje2.RobCtiPodleUdaju2TypeZadost { RobCtiPodleUdaju2Data = new Udaje2.RobCtiPodleUdaju2DataType { Jmeno = "Jan", Prijmeni = "Novák" } }
@@ -63,9 +58,9 @@ namespace Syvafen.KZR.Connector.Tests
         [Fact]
         public void PersonFoundByDataInTheFirstVersionIsMappedIntoThePersonWithItsGlobalAifo()
         {
-            using (Brana(out int port))
+            using (Brana(out string url))
             {
-                Udaje.IszrRobCtiPodleUdajuService service = new Udaje.IszrRobCtiPodleUdajuService { Url = "http://127.0.0.1:" + port + "/E05" };
+                Udaje.IszrRobCtiPodleUdajuService service = new Udaje.IszrRobCtiPodleUdajuService { Url = url + "E05" };
                 Udaje.RobCtiPodleUdajuResponseType odpoved = service.IszrRobCtiPodleUdaju(new Udaje.RobCtiPodleUdajuType
                 {
                     Zadost = new Udaje.RobCtiPodleUdajuTypeZadost { RobCtiPodleUdajuData = new Udaje.RobCtiPodleUdajuDataType { Jmeno = "Jan", Prijmeni = "Novák" } }
@@ -88,9 +83,9 @@ namespace Syvafen.KZR.Connector.Tests
         [Fact]
         public void PersonReadByAifoInTheSecondVersionIsMappedIntoThePerson()
         {
-            using (Brana(out int port))
+            using (Brana(out string url))
             {
-                Rob2.IszrRobCtiAifo2Service service = new Rob2.IszrRobCtiAifo2Service { Url = "http://127.0.0.1:" + port + "/E276" };
+                Rob2.IszrRobCtiAifo2Service service = new Rob2.IszrRobCtiAifo2Service { Url = url + "E276" };
                 Rob2.RobCtiAifo2ResponseType odpoved = service.IszrRobCtiAifo2(new Rob2.RobCtiAifo2Type
                 {
                     MapaAifo = new Rob2.MapaAifoType { Items = new[] { new Rob2.PrevodAifoType { LokalniAifo = new Rob2.LokalniAifoType { Value = 1 }, GlobalniAifo = Novak.ToByteArray() } } },

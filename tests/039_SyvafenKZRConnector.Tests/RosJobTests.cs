@@ -3,6 +3,7 @@ using System.IO;
 using System.Reflection;
 using Syvafen.IDM.Business;
 using Syvafen.KZR.Connector.Business;
+using Syvafen.KZR.Tests;
 using Xunit;
 using Udaje2 = Syvafen.KZR.ISZR.RosCtiPodleUdaju2;
 
@@ -13,14 +14,9 @@ namespace Syvafen.KZR.Connector.Tests
         [Fact]
         public void CompanyFoundByNameIsMappedWithinTheGrantedAttributes()
         {
-            string dir = Path.Combine(Path.GetTempPath(), "ros-" + Guid.NewGuid().ToString("N"));
-            Directory.CreateDirectory(dir);
-            File.WriteAllText(Path.Combine(dir, "firmy.txt"), "25596641;Vodárna Horní Lhota a.s.;121;21698082\n27074358;Lhotecká pekárna s.r.o.;112;\n");
-            int port = 25000 + new Random().Next(1000);
-            using (Syvafen.Stubs.Iszr.IszrStub stub = new Syvafen.Stubs.Iszr.IszrStub("http://127.0.0.1:" + port + "/", Path.Combine(dir, "rozhrani.txt")))
+            using (IszrNahrada.Spustit(out string url, ("firmy.txt", "25596641;Vodárna Horní Lhota a.s.;121;21698082\n27074358;Lhotecká pekárna s.r.o.;112;\n")))
             {
-                stub.Start();
-                Udaje2.IszrRosCtiPodleUdaju2Service service = new Udaje2.IszrRosCtiPodleUdaju2Service { Url = "http://127.0.0.1:" + port + "/E259" };
+                Udaje2.IszrRosCtiPodleUdaju2Service service = new Udaje2.IszrRosCtiPodleUdaju2Service { Url = url + "E259" };
                 Udaje2.RosCtiPodleUdaju2ResponseType odpoved = service.IszrRosCtiPodleUdaju2(new Udaje2.RosCtiPodleUdaju2Type
                 {
                     Zadost = new Udaje2.RosCtiPodleUdaju2TypeZadost

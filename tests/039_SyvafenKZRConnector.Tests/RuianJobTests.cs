@@ -4,6 +4,7 @@ using System.Reflection;
 using Syvafen.KZR.Business;
 using Syvafen.KZR.Connector.Business;
 using Syvafen.Stubs.Iszr;
+using Syvafen.KZR.Tests;
 using Xunit;
 using Hledej = Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto2;
 
@@ -35,17 +36,11 @@ namespace Syvafen.KZR.Connector.Tests
         [Fact]
         public void AddressPointFoundByMunicipalityStreetAndNumberIsMappedAndAMissOnlyDescribesWhy()
         {
-            string dir = Path.Combine(Path.GetTempPath(), "ruian-" + Guid.NewGuid().ToString("N"));
-            Directory.CreateDirectory(dir);
-            File.WriteAllText(Path.Combine(dir, "adresy.txt"),
-                "21698082;Olomouc;Olomouc;Olomouc;Horní náměstí;583;;77900;1;;;16361661\n" +
+            using (IszrNahrada.Spustit(out string url, ("adresy.txt", "21698082;Olomouc;Olomouc;Olomouc;Horní náměstí;583;;77900;1;;;16361661\n" +
                 "21698091;Olomouc;Olomouc;Olomouc;Horní náměstí;584;2;77900;1;a;;16361679\n" +
-                "26032992;Olomouc;Hlubočky;Hrubá Voda;;584;;78361;2;;;26003431\n");
-            int port = 24000 + new Random().Next(1000);
-            using (IszrStub stub = new IszrStub("http://127.0.0.1:" + port + "/", Path.Combine(dir, "rozhrani.txt")))
+                "26032992;Olomouc;Hlubočky;Hrubá Voda;;584;;78361;2;;;26003431\n")))
             {
-                stub.Start();
-                Hledej.IszrRuianVyhledejPrvekAdresniMisto2Service service = new Hledej.IszrRuianVyhledejPrvekAdresniMisto2Service { Url = "http://127.0.0.1:" + port + "/E249a" };
+                Hledej.IszrRuianVyhledejPrvekAdresniMisto2Service service = new Hledej.IszrRuianVyhledejPrvekAdresniMisto2Service { Url = url + "E249a" };
 
                 Hledej.RuianVyhledejPrvekAdresniMisto2ResponseType odpoved = Vyhledej(service, "OLOMOUC", "Horní náměstí", 584);
                 Assert.Equal(Hledej.VysledekKodType.BEZ_CHYB, odpoved.OdpovedInfo.Status.VysledekKod);

@@ -25,14 +25,9 @@ namespace Syvafen.KZR.Tests
         [Fact]
         public void PersonIsReadByAifoAndAGatewayErrorIsDescribedForTheLog()
         {
-            string dir = Path.Combine(Path.GetTempPath(), "rob-" + Guid.NewGuid().ToString("N"));
-            Directory.CreateDirectory(dir);
-            File.WriteAllText(Path.Combine(dir, "osoby.txt"), "AQIDBAUGBwgJCgsMDQ4PEA==;Jan;Novák\n");
-            int port = 20000 + new Random().Next(1000);
-            using (IszrStub stub = new IszrStub("http://127.0.0.1:" + port + "/", Path.Combine(dir, "rozhrani.txt")))
+            using (IszrNahrada.Spustit(out string url, ("osoby.txt", "AQIDBAUGBwgJCgsMDQ4PEA==;Jan;Novák\n")))
             {
-                stub.Start();
-                Rob.IszrRobCtiAifoService service = new Rob.IszrRobCtiAifoService { Url = "http://127.0.0.1:" + port + "/E276" };
+                Rob.IszrRobCtiAifoService service = new Rob.IszrRobCtiAifoService { Url = url + "E276" };
 
                 Rob.RobCtiAifoResponseType nalezena = service.IszrRobCtiAifo(Zadost(Convert.FromBase64String("AQIDBAUGBwgJCgsMDQ4PEA==")));
                 Assert.Equal("5b1e", nalezena.OdpovedInfo.AgendaZadostId);
@@ -56,14 +51,9 @@ namespace Syvafen.KZR.Tests
         [Fact]
         public void CompaniesAreReadByIcoListAndUnknownIcosAreListedAsNotFound()
         {
-            string dir = Path.Combine(Path.GetTempPath(), "ros-" + Guid.NewGuid().ToString("N"));
-            Directory.CreateDirectory(dir);
-            File.WriteAllText(Path.Combine(dir, "firmy.txt"), "25596641;Vodárna Horní Lhota a.s.;121\n");
-            int port = 20000 + new Random().Next(1000);
-            using (IszrStub stub = new IszrStub("http://127.0.0.1:" + port + "/", Path.Combine(dir, "rozhrani.txt")))
+            using (IszrNahrada.Spustit(out string url, ("firmy.txt", "25596641;Vodárna Horní Lhota a.s.;121\n")))
             {
-                stub.Start();
-                Ros.IszrRosCtiSeznamIco2Service service = new Ros.IszrRosCtiSeznamIco2Service { Url = "http://127.0.0.1:" + port + "/E21" };
+                Ros.IszrRosCtiSeznamIco2Service service = new Ros.IszrRosCtiSeznamIco2Service { Url = url + "E21" };
                 Ros.RosCtiSeznamIco2Type zadost = new Ros.RosCtiSeznamIco2Type
                 {
                     Zadost = new Ros.RosCtiSeznamIco2TypeZadost { RosCtiSeznamIco2Data = new Ros.RosCtiSeznamIco2DataType { Ico = new[] { 25596641, 1 } } }

@@ -28,14 +28,7 @@ namespace Syvafen.KZR.Tests
 
         private static IszrStub Brana(out string url, string dalsiCizinci = "")
         {
-            string dir = Path.Combine(Path.GetTempPath(), "ostatni-" + Guid.NewGuid().ToString("N"));
-            Directory.CreateDirectory(dir);
-            File.WriteAllText(Path.Combine(dir, "cizinci.txt"), "# AIFO;jméno;příjmení;...\n" + Olena + ";Olena;Kovalenko;1988-04-12;Z;UKR;Ukrajina;8854121234;Brno;Cejl;12;60200;;Shevchenko;Shevchenko\n" + dalsiCizinci);
-            File.WriteAllText(Path.Combine(dir, "prijemci.txt"), "7209;A483\n");
-            url = "http://127.0.0.1:" + (27000 + new Random().Next(1000)) + "/";
-            IszrStub stub = new IszrStub(url, Path.Combine(dir, "rozhrani.txt"));
-            stub.Start();
-            return stub;
+            return IszrNahrada.Spustit(out url, ("cizinci.txt", "# AIFO;jméno;příjmení;...\n" + Olena + ";Olena;Kovalenko;1988-04-12;Z;UKR;Ukrajina;8854121234;Brno;Cejl;12;60200;;Shevchenko;Shevchenko\n" + dalsiCizinci), ("prijemci.txt", "7209;A483\n"));
         }
 
         private static Aifo2.AiseoCtiAifo2ResponseType CtiAifo2(Aifo2.IszrAiseoCtiAifo2Service service, Guid aifo)

@@ -23,14 +23,9 @@ namespace Syvafen.KZR.Tests
         // The ISZR stand-in on a random port, holding two persons at one address and two ROB changes.
         private static IszrStub Brana(out string url)
         {
-            string dir = Path.Combine(Path.GetTempPath(), "rob-" + Guid.NewGuid().ToString("N"));
-            Directory.CreateDirectory(dir);
-            File.WriteAllText(Path.Combine(dir, "osoby.txt"), "AQIDBAUGBwgJCgsMDQ4PEA==;Jan;Novák;1980-05-17;21698082\nEBESExQVFhcYGRobHB0eHw==;Marie;Nováková;1984-11-02;21698082\n");
-            File.WriteAllText(Path.Combine(dir, "zmenyrob.txt"), "2001;AQIDBAUGBwgJCgsMDQ4PEA==\n2002;EBESExQVFhcYGRobHB0eHw==\n");
-            url = "http://127.0.0.1:" + (25000 + new Random().Next(1000)) + "/";
-            IszrStub stub = new IszrStub(url, Path.Combine(dir, "rozhrani.txt"));
-            stub.Start();
-            return stub;
+            return IszrNahrada.Spustit(out url,
+                ("osoby.txt", "AQIDBAUGBwgJCgsMDQ4PEA==;Jan;Novák;1980-05-17;21698082\nEBESExQVFhcYGRobHB0eHw==;Marie;Nováková;1984-11-02;21698082\n"),
+                ("zmenyrob.txt", "2001;AQIDBAUGBwgJCgsMDQ4PEA==\n2002;EBESExQVFhcYGRobHB0eHw==\n"));
         }
 
         [Fact]

@@ -14,14 +14,9 @@ namespace Syvafen.KZR.Tests
         // The ISZR stand-in on a random port, holding two companies and two ROS changes.
         private static IszrStub Brana(out string url)
         {
-            string dir = Path.Combine(Path.GetTempPath(), "ros-" + Guid.NewGuid().ToString("N"));
-            Directory.CreateDirectory(dir);
-            File.WriteAllText(Path.Combine(dir, "firmy.txt"), "25596641;Vodárna Horní Lhota a.s.;121;21698082\n27074358;Lhotecká pekárna s.r.o.;112;\n");
-            File.WriteAllText(Path.Combine(dir, "zmenyros.txt"), "1001;25596641\n1002;27074358\n");
-            url = "http://127.0.0.1:" + (24000 + new Random().Next(1000)) + "/";
-            IszrStub stub = new IszrStub(url, Path.Combine(dir, "rozhrani.txt"));
-            stub.Start();
-            return stub;
+            return IszrNahrada.Spustit(out url,
+                ("firmy.txt", "25596641;Vodárna Horní Lhota a.s.;121;21698082\n27074358;Lhotecká pekárna s.r.o.;112;\n"),
+                ("zmenyros.txt", "1001;25596641\n1002;27074358\n"));
         }
 
         [Fact]

@@ -15,14 +15,8 @@ namespace Syvafen.KZR.Tests
     {
         private static IszrStub Stub(out string url)
         {
-            string dir = Path.Combine(Path.GetTempPath(), "ruian-" + Guid.NewGuid().ToString("N"));
-            Directory.CreateDirectory(dir);
-            File.WriteAllText(Path.Combine(dir, "soubory_ruian.txt"),
-                "ST_UKSH;2026-11-30;20261130_ST_UKSH.xml.zip\nST_ZZSZ;2026-12-12;20261212_ST_ZZSZ.xml.zip\n");
-            url = "http://127.0.0.1:" + (25000 + new Random().Next(1000)) + "/";
-            IszrStub stub = new IszrStub(url, Path.Combine(dir, "rozhrani.txt"));
-            stub.Start();
-            return stub;
+            return IszrNahrada.Spustit(out url,
+                ("soubory_ruian.txt", "ST_UKSH;2026-11-30;20261130_ST_UKSH.xml.zip\nST_ZZSZ;2026-12-12;20261212_ST_ZZSZ.xml.zip\n"));
         }
 
         // The scheduler's step (ZpracovaniNotifikaci.NactiSouboryRuian) asks for change files from the date of the last

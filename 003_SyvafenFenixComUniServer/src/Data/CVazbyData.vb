@@ -18,6 +18,13 @@ Namespace Data
             Next
         End Sub
 
+        ''' <summary>Loads the rows whose Int32 column aSloupec holds aId.</summary>
+        Protected Sub NaplnitPodleSloupce(ByVal aSloupec As Integer, ByVal aId As Int32, ByVal aDbServer As CDbServer)
+            Dim lId As New CDbHodnotaInt32
+            lId.Hodnota = aId
+            NaplnitSePodleSqlPodminky(lId.DatSqlPodminku_Rovno(aDbServer, Popis.DatPopisSTabulkou(aSloupec)), aDbServer)
+        End Sub
+
         Protected Sub NaplnitSePodleSqlPodminky(ByVal aPodminka As String, ByVal aDbServer As CDbServer)
             Me.Clear()
             Dim lPopis As CPolePopisuDbHodnot = Popis
@@ -73,9 +80,7 @@ Namespace Data
 
         ''' <summary>Loads the links whose id_splatka is the given id.</summary>
         Friend Sub NaplnitPodleIdSplatky(ByVal aId As Int32, ByVal aDbServer As CDbServer)
-            Dim lId As New CDbHodnotaInt32
-            lId.Hodnota = aId
-            NaplnitSePodleSqlPodminky(lId.DatSqlPodminku_Rovno(aDbServer, CBanVazbaPohData.PopisDbHodnot.DatPopisSTabulkou(CBanVazbaPohData.enPDH.id_splatka)), aDbServer)
+            NaplnitPodleSloupce(CBanVazbaPohData.enPDH.id_splatka, aId, aDbServer)
         End Sub
 
         Protected Overrides ReadOnly Property Popis() As CPolePopisuDbHodnot
@@ -134,9 +139,7 @@ Namespace Data
 
         ''' <summary>Loads the links whose splatka is the given id.</summary>
         Friend Sub NaplnitPodleIdSplatky(ByVal aId As Int32, ByVal aDbServer As CDbServer)
-            Dim lId As New CDbHodnotaInt32
-            lId.Hodnota = aId
-            NaplnitSePodleSqlPodminky(lId.DatSqlPodminku_Rovno(aDbServer, CBanVazbaSlozPohData.PopisDbHodnot.DatPopisSTabulkou(CBanVazbaSlozPohData.enPDH.splatka)), aDbServer)
+            NaplnitPodleSloupce(CBanVazbaSlozPohData.enPDH.splatka, aId, aDbServer)
         End Sub
 
         Protected Overrides ReadOnly Property Popis() As CPolePopisuDbHodnot
@@ -200,9 +203,7 @@ Namespace Data
 
         ''' <summary>Loads the links whose id_obrat is the given id.</summary>
         Friend Sub NaplnitPodleIdObrat(ByVal aId As Int32, ByVal aDbServer As CDbServer)
-            Dim lId As New CDbHodnotaInt32
-            lId.Hodnota = aId
-            NaplnitSePodleSqlPodminky(lId.DatSqlPodminku_Rovno(aDbServer, CBanVazbaGeoPlatbaData.PopisDbHodnot.DatPopisSTabulkou(CBanVazbaGeoPlatbaData.enPDH.id_obrat)), aDbServer)
+            NaplnitPodleSloupce(CBanVazbaGeoPlatbaData.enPDH.id_obrat, aId, aDbServer)
         End Sub
 
         Protected Overrides ReadOnly Property Popis() As CPolePopisuDbHodnot
@@ -266,9 +267,7 @@ Namespace Data
 
         ''' <summary>Loads the links whose id_platba is the given id.</summary>
         Friend Sub NaplnitPodleIdObrat(ByVal aId As Int32, ByVal aDbServer As CDbServer)
-            Dim lId As New CDbHodnotaInt32
-            lId.Hodnota = aId
-            NaplnitSePodleSqlPodminky(lId.DatSqlPodminku_Rovno(aDbServer, CBanVazbaSlozGeoData.PopisDbHodnot.DatPopisSTabulkou(CBanVazbaSlozGeoData.enPDH.id_platba)), aDbServer)
+            NaplnitPodleSloupce(CBanVazbaSlozGeoData.enPDH.id_platba, aId, aDbServer)
         End Sub
 
         Protected Overrides ReadOnly Property Popis() As CPolePopisuDbHodnot
@@ -331,9 +330,7 @@ Namespace Data
 
         ''' <summary>Loads the links whose pohyb is the given id.</summary>
         Friend Sub NaplnitPodleIdObrat(ByVal aId As Int32, ByVal aDbServer As CDbServer)
-            Dim lId As New CDbHodnotaInt32
-            lId.Hodnota = aId
-            NaplnitSePodleSqlPodminky(lId.DatSqlPodminku_Rovno(aDbServer, CPokVazbaGeoPlatbaData.PopisDbHodnot.DatPopisSTabulkou(CPokVazbaGeoPlatbaData.enPDH.pohyb)), aDbServer)
+            NaplnitPodleSloupce(CPokVazbaGeoPlatbaData.enPDH.pohyb, aId, aDbServer)
         End Sub
 
         Protected Overrides ReadOnly Property Popis() As CPolePopisuDbHodnot
