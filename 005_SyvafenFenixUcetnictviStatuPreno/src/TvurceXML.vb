@@ -86,7 +86,7 @@ Public Class TvurceXML
 		BezEmptyNamespace = Risre
 		BezXmlns = RisreSigned
 		XmlJenDocument = RisreSigned
-		AsObject = Jiny
+		AsObject = RisreSigned
 		jako_dokument = Jiny
 	    ' The same values under the names the main program (058) uses.
 	    Plugin = Envelope

@@ -2,6 +2,7 @@ Imports Syvafen.Fenix.Risre.Bussines
 Imports Xunit
 Imports Risre = Syvafen.Fenix.Risre.Bussines.WsRisre
 Imports Risre028 = Syvafen.Fenix.Risre.Bussines.WsRisre028
+Imports Risre031 = Syvafen.Fenix.Risre.Bussines.WsRisre031
 
 ' The RISRE web-service jobs through 049's own clients (WsRisreConnector, WsRisreConnector028) against the
 ' local replacement of the services; the database steps that follow a call are outside (OLE DB).
@@ -16,9 +17,39 @@ Public Class RisreSluzbyTests
                                polozky, RezervaceFx.ETypKnihy.Výdajové_rezervace, 1, "SR1", Nothing, Objednavka.EStavObj.Realizovaná)
     End Function
 
-    ' The signed messages (OdeslatZalozeniRezervaceDirect, OdeslatAktualizaciRezervaceDirect, OdeslatDokladPreuctovani) are
-    ' serialized as ETypKSerializaci.XmlJenDocument, and SignEnvelope puts the signature into "msg:EnvelopeFooter";
-    ' 005 maps XmlJenDocument to Jiny, which writes no msg prefix, so these wait for that alias in 005.
+    ' The 031 interface (the one 058's reservation screen uses) signs the envelope it serializes: RISRE keeps a
+    ' reservation whose body is as signed, and refuses one changed on its way after signing.
+    <Fact>
+    Public Sub Rezervace031PodepsanaSePrijmeAZmenenaPoPodpisuOdmitne()
+        NastavitRisre()
+        Dim rez As Risre031.RezervaceType = Volat(Rezervace(), "DejRezervaciRis031")
+        rez.DokladPuvodniCislo.Value = "4731"
+        Dim odpoved As Risre031.RezervaceOdpovedType = Nothing
+
+        SDialogy(Sub() odpoved = Volat(New WsRisreConnector031, "OdeslatZalozeniRezervaceDirect", rez, Osoba(), Jednotka(), Podpis))
+
+        Assert.Equal(Sluzba.Rezervace.Single(Function(r) r.DokladPuvodniCislo = "4731").Cislo, odpoved.RezervaceIdentifikace.RezervaceCislo.Value)
+        Dim p = VolnyPortPoZavreni()
+        Dim dialogy As List(Of String)
+        Using cesta As New System.Net.HttpListener
+            cesta.Prefixes.Add("http://127.0.0.1:" & p & "/")
+            cesta.Start()
+            System.Threading.Tasks.Task.Run(Sub()
+                                                Dim c = cesta.GetContext()
+                                                Dim pozadavek = New IO.StreamReader(c.Request.InputStream).ReadToEnd().Replace(">4732<", ">4733<")
+                                                Dim b = Text.Encoding.UTF8.GetBytes(Sluzba.Zpracuj("B_EKIS_SP_REZ", pozadavek))
+                                                c.Response.OutputStream.Write(b, 0, b.Length)
+                                                c.Response.Close()
+                                            End Sub)
+            NastavitRisre("http://127.0.0.1:" & p & "/risre/ws/")
+            rez.DokladPuvodniCislo.Value = "4732"
+            dialogy = SDialogy(Sub() odpoved = Volat(New WsRisreConnector031, "OdeslatZalozeniRezervaceDirect", rez, Osoba(), Jednotka(), Podpis))
+        End Using
+
+        Assert.Null(odpoved)
+        Assert.DoesNotContain(Sluzba.Rezervace, Function(r) r.DokladPuvodniCislo = "4733")
+        Assert.Contains(dialogy, Function(t) t.Contains("Typ hlášení:Chyba") AndAlso t.Contains("Podpis zprávy není platný"))
+    End Sub
 
     <Fact>
     Public Sub PodepsanaRezervaceSeZalozIAVratiCisloZRisre()
