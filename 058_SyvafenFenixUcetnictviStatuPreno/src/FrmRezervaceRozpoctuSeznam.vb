@@ -294,7 +294,7 @@ Public Class frmRezervaceRozpoctuSeznam
 
                 ' Nastavení typu sloupce AutoSize.
                 .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
-                .Columns(0).Width = 0
+                .Columns(0).Width = .Columns(0).MinimumWidth
             End If
         End With
 

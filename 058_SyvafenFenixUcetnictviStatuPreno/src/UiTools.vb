@@ -17,6 +17,7 @@ Friend Module UiTools
         Dim sl1 As New DataGridViewTextBoxColumn
         sl1.Name = Nazev
         sl1.DataPropertyName = Properta
+        Sirka = Math.Max(Sirka, sl1.MinimumWidth) ' as .NET raises a width below MinimumWidth (Mono throws)
         sl1.Width = Sirka
         sl1.DefaultCellStyle.Alignment = Zarovnani
 

@@ -110,7 +110,7 @@ Public Class frmRozpoctoveOpatreniSeznam
 
                 ' The ID column is kept in the grid but shrunk, since Cells(0) is still read from
                 ' it.
-                .Columns(0).Width = 1
+                .Columns(0).Width = .Columns(0).MinimumWidth
                 .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
             End If
         End With
