@@ -2,8 +2,10 @@
 // Envelope in and one Envelope back, namespace urn:cz:mfcr:iissp:schemas:Messaging:v1).
 // Listens on 127.0.0.1 only. A message sent in the envelope body is kept in memory under a new
 // id and answered with its processing state (StavZpracovani); an Inbox request lists the kept
-// messages (Inbox/SeznamZpravVypis for SeznamZpravPozadavek) or returns the state of one of them
-// (StavZpracovani for ZpravaPozadavek), or an error (Inbox/ZpravaChyba) for an unknown id.
+// messages (Inbox/SeznamZpravVypis for SeznamZpravPozadavek: each a processing-state message,
+// new until its state is read; only new ones when the request asks for status N) or returns the
+// state of one of them (StavZpracovani for ZpravaPozadavek), or an error (Inbox/ZpravaChyba) for
+// an unknown id.
 using System;
 using System.Collections.Generic;
 using System.IO;
@@ -20,6 +22,7 @@ namespace CsuisInboxStub
         public string Nazev;
         public string Ico;
         public DateTime Vytvoreno;
+        public bool Precteno;
     }
 
     public class InboxService
@@ -52,7 +55,8 @@ namespace CsuisInboxStub
                 {
                     Id = "CSUIS-" + (++posledniId).ToString("D6"),
                     Nazev = item.Name.LocalName,
-                    Ico = item.Descendants().FirstOrDefault(e => e.Name.LocalName == "SubjektICO" || e.Name.LocalName == "IC")?.Value,
+                    Ico = item.Descendants().FirstOrDefault(e => e.Name.LocalName == "SubjektICO" || e.Name.LocalName == "IC")?.Value
+                        ?? envelope.Element(Msg + "EnvelopeHeader")?.Descendants().FirstOrDefault(e => e.Parent.Name.LocalName == "Sender" && (e.Name.LocalName == "IC" || e.Name.LocalName == "SubjectId"))?.Value,
                     Vytvoreno = DateTime.Now,
                 };
                 lock (zpravy) zpravy.Add(zprava);
@@ -73,18 +77,23 @@ namespace CsuisInboxStub
                 var id = pozadavek.Element(Msg + "ZpravaId")?.Value;
                 Zprava zprava;
                 lock (zpravy) zprava = zpravy.FirstOrDefault(z => z.Id == id);
+                if (zprava != null) zprava.Precteno = true;
                 return zprava != null ? StavZpracovani(zprava) : Chyba("1", "Zpráva " + id + " neexistuje.");
             }
             if (pozadavek?.Name == Msg + "SeznamZpravPozadavek")
             {
                 var ico = pozadavek.Element(Common + "IC")?.Value;
+                var jenNove = pozadavek.Element(Msg + "ZpravaStatus")?.Value == "N";
                 List<Zprava> vybrane;
-                lock (zpravy) vybrane = zpravy.Where(z => string.IsNullOrEmpty(ico) || z.Ico == ico).ToList();
+                lock (zpravy) vybrane = zpravy.Where(z => (string.IsNullOrEmpty(ico) || z.Ico == ico) && !(jenNove && z.Precteno)).ToList();
                 return new XElement(Msg + "Inbox", new XElement(Msg + "SeznamZpravVypis",
                     vybrane.Select(z => new XElement(Msg + "Zprava",
                         new XElement(Msg + "ZpravaId", z.Id),
                         z.Ico == null ? null : new XElement(Common + "IC", z.Ico),
                         new XElement(Msg + "ZpravaDatumVytvoreni", z.Vytvoreno.ToString("yyyy-MM-ddTHH:mm:ss")),
+                        new XElement(Msg + "ZpravaDatumPublikace", z.Vytvoreno.ToString("yyyy-MM-ddTHH:mm:ss")),
+                        new XElement(Msg + "ZpravaStatus", z.Precteno ? "P" : "N"),
+                        new XElement(Common + "TypDatoveZpravy", "ADIS_002"),
                         new XElement(Msg + "ZpravaNazev", z.Nazev))),
                     new XElement(Msg + "PocetZprav", vybrane.Count)));
             }
