@@ -75,7 +75,6 @@ Public Class Konfigurace
         End Get
     End Property
 
-    ''' <summary>Základní útvar spisové služby</summary>
     ''' <summary>The stored password, for the logon of this library only (Friend keeps it out of COM).</summary>
     Friend ReadOnly Property HesloWs() As String
         Get
@@ -83,6 +82,7 @@ Public Class Konfigurace
         End Get
     End Property
 
+    ''' <summary>Základní útvar spisové služby</summary>
     Public ReadOnly Property Utvar() As String
         Get
             Return fUtvar
