@@ -56,9 +56,8 @@ Public Class Podepisovac
 
         signReference.AddTransform(New System.Security.Cryptography.Xml.XmlDsigEnvelopedSignatureTransform())
         signed.AddReference(signReference)
-        Dim hmac As New System.Security.Cryptography.HMACSHA256()
         'Podpis požadavku FIN pøi pøihlášení
-        signed.ComputeSignature(hmac)
+        signed.ComputeSignature()
 
         Dim xmlDigitalSignature As System.Xml.XmlElement = signed.GetXml()
 

@@ -21,30 +21,34 @@ Public Class SigningTests
 
         Dim signedDoc = Podepisovac.PodepsatInvoice(doc, cert, "Footer")
 
-        Dim signature = DirectCast(signedDoc.GetElementsByTagName("Signature", SignedXml.XmlDsigNamespaceUrl)(0), XmlElement)
-        Assert.Equal("Footer", signature.ParentNode.Name)
-        Dim check As New SignedXml(signedDoc)
-        check.LoadXml(signature)
-        Assert.True(check.CheckSignature(cert, True))
+        Assert.Equal("Footer", signedDoc.GetElementsByTagName("Signature", SignedXml.XmlDsigNamespaceUrl)(0).ParentNode.Name)
+        Assert.True(SignatureVerifies(signedDoc, cert))
 
         signedDoc.GetElementsByTagName("Amount")(0).InnerText = "1000"
-        Dim tampered As New SignedXml(signedDoc)
-        tampered.LoadXml(signature)
-        Assert.False(tampered.CheckSignature(cert, True))
+        Assert.False(SignatureVerifies(signedDoc, cert))
     End Sub
 
+    Private Shared Function SignatureVerifies(doc As XmlDocument, cert As X509Certificate2) As Boolean
+        Dim check As New SignedXml(doc)
+        check.LoadXml(DirectCast(doc.GetElementsByTagName("Signature", SignedXml.XmlDsigNamespaceUrl)(0), XmlElement))
+        Return check.CheckSignature(cert, True)
+    End Function
+
     <Fact>
-    Public Sub MessageGetsItsSignatureInTheFooterWithoutDeclaration()
+    Public Sub MessageIsSignedWithTheCertificateInTheFooterWithoutDeclaration()
         Dim cert = SelfSignedCertificate()
         Dim message As String = "<?xml version=""1.0""?><Message xmlns:cus=""urn:test""><Body Id=""elementToSign"">data</Body><cus:MessageFooter/></Message>"
 
         Dim signedText As String = Podepisovac.PodepsatZpravu(message, cert, "cus:MessageFooter")
 
-        Dim doc As New XmlDocument()
+        Dim doc As New XmlDocument() With {.PreserveWhitespace = True}
         doc.LoadXml(signedText)
         Assert.IsNotType(Of XmlDeclaration)(doc.FirstChild)
         Assert.Equal("cus:MessageFooter", doc.GetElementsByTagName("Signature", SignedXml.XmlDsigNamespaceUrl)(0).ParentNode.Name)
         Assert.Contains("CN=Jan Novak", signedText)
+        Assert.True(SignatureVerifies(doc, cert))
+        doc.GetElementsByTagName("Body")(0).InnerText = "changed"
+        Assert.False(SignatureVerifies(doc, cert))
         ' without a certificate the message stays unsigned
         Assert.DoesNotContain("Signature", Podepisovac.PodepsatZpravu(message, Nothing))
     End Sub
