@@ -34,6 +34,27 @@ public class PermissionsDataTests
     }
 
     [Fact]
+    public void EditDialogListsAllRolesAndOwnersAndSaveGrantsTheTickedOnes()
+    {
+        TestPermissionsData data = new TestPermissionsData();
+        AssignedPermissions assignment = data.FindAssignedPermissions(data.FindAllApplications()[0], data.FindAllUsers()[1]);
+        AssignedPermissionsEditController editor = new AssignedPermissionsEditController(assignment, data);
+        Control content = editor.CreateContent();
+        CheckedListBox roles = (CheckedListBox)content.Controls[0], owners = (CheckedListBox)content.Controls[1];
+        Assert.Equal(new object[] { "Účetní", "Čtenář" }, roles.Items.Cast<object>());
+        Assert.Equal(new object[] { "Obec A", "Obec B" }, owners.Items.Cast<object>());
+        Assert.Empty(roles.CheckedIndices.Cast<int>().Concat(owners.CheckedIndices.Cast<int>()));
+        roles.SetItemChecked(1, true);
+        owners.SetItemChecked(0, true);
+
+        Assert.ThrowsAny<Exception>(() => { editor.Save(); });
+
+        Assert.Equal(DataRowState.Added, data.Rows.uzivsk.FindByid_uzivid_skup(11, 101).RowState);
+        Assert.Null(data.Rows.uzivsk.FindByid_uzivid_skup(11, 100));
+        Assert.Equal(DataRowState.Added, data.Rows.apl_maj_uziv.FindByid_aplid_uzivico(1, 11, 12345678m).RowState);
+    }
+
+    [Fact]
     public void NewIntervalGetsAGeneratedKeyAndBadAssignmentsAreRefused()
     {
         TestPermissionsData data = new TestPermissionsData();

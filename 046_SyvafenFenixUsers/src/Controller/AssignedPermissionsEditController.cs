@@ -7,8 +7,8 @@ namespace Syvafen.Fenix.Users.Controller
     using Syvafen.Fenix.Users.Permissions;
 
     /// <summary>
-    /// Lists the roles and owners of an assignment, all ticked. Save revokes the ones unticked and
-    /// stores the assignment.
+    /// Lists all roles of the assignment's application and all owners, ticked where granted. Save
+    /// grants the ticked ones, revokes the others and stores the assignment.
     /// </summary>
     [System.CLSCompliant(false)]
     public class AssignedPermissionsEditController : IEditableContentController
@@ -17,11 +17,15 @@ namespace Syvafen.Fenix.Users.Controller
         private PermissionsData data;
         private CheckedListBox roles;
         private CheckedListBox owners;
+        private ApplicationRoleCollection allRoles;
+        private OwnerCollection allOwners;
 
         public Control CreateContent()
         {
-            roles = createList(assignment.GrantedRoles(), role => role.Name);
-            owners = createList(assignment.GrantedOwners(), owner => owner.Name);
+            allRoles = data.FindAllRoles(assignment.Application);
+            allOwners = data.FindAllOwners();
+            roles = createList(allRoles, role => role.Name, role => assignment.GrantedRoles().ContainsById(role.Id.Value));
+            owners = createList(allOwners, owner => owner.Name, owner => assignment.GrantedOwners().Contains(owner));
             TableLayoutPanel content = new TableLayoutPanel() { ColumnCount = 2, RowCount = 1, Size = new System.Drawing.Size(500, 300) };
             content.ColumnStyles.Add(new ColumnStyle(SizeType.Percent, 50));
             content.ColumnStyles.Add(new ColumnStyle(SizeType.Percent, 50));
@@ -30,31 +34,29 @@ namespace Syvafen.Fenix.Users.Controller
             return content;
         }
 
-        private static CheckedListBox createList<T>(IList<T> items, System.Func<T, string> text)
+        private static CheckedListBox createList<T>(IList<T> items, System.Func<T, string> text, System.Func<T, bool> granted)
         {
             CheckedListBox list = new CheckedListBox() { Dock = DockStyle.Fill, CheckOnClick = true };
             foreach (T item in items)
             {
-                list.Items.Add(text(item), true);
+                list.Items.Add(text(item), granted(item));
             }
             return list;
         }
 
         public void Save()
         {
-            revokeUnchecked(assignment.GrantedRoles(), roles);
-            revokeUnchecked(assignment.GrantedOwners(), owners);
+            grantChecked(allRoles, roles, assignment.GrantedRoles());
+            grantChecked(allOwners, owners, assignment.GrantedOwners());
             data.ResetAssignment(assignment);
         }
 
-        private static void revokeUnchecked<T>(IList<T> granted, CheckedListBox list)
+        private static void grantChecked<T>(IList<T> items, CheckedListBox list, IList<T> granted)
         {
-            for (int index = list.Items.Count - 1; index >= 0; index--)
+            granted.Clear();
+            foreach (int index in list.CheckedIndices)
             {
-                if (!list.GetItemChecked(index))
-                {
-                    granted.RemoveAt(index);
-                }
+                granted.Add(items[index]);
             }
         }
 

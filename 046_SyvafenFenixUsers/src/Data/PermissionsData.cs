@@ -235,6 +235,17 @@ namespace Syvafen.Fenix.Users.Data
 			return roles;
 		}
 
+		public virtual ApplicationRoleCollection FindAllRoles(Application application)
+		{
+			fillAll();
+			ApplicationRoleCollection roles = new ApplicationRoleCollection();
+			foreach (PermissionsDataSet.aplskupRow roleRow in data.aplikace.FindByid_apl(application.Id.Value).GetaplskupRows())
+			{
+				roles.Add(createApplicationRoleFromRow(application, roleRow));
+			}
+			return roles;
+		}
+
 		private ApplicationRole createApplicationRoleFromRow(Application application, PermissionsDataSet.aplskupRow row)
 		{
 			return new ApplicationRole(application, row.id_skup, row.nazev_skup.Trim(), row.popis_skup.Trim());
@@ -257,6 +268,17 @@ namespace Syvafen.Fenix.Users.Data
 						owners.Add(createOwnerFromRow(owner));
 					}
 				}
+			}
+			return owners;
+		}
+
+		public virtual OwnerCollection FindAllOwners()
+		{
+			fillAll();
+			OwnerCollection owners = new OwnerCollection();
+			foreach (PermissionsDataSet.majitelRow row in data.majitel)
+			{
+				owners.Add(createOwnerFromRow(row));
 			}
 			return owners;
 		}
