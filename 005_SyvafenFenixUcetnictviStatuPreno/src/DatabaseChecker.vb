@@ -99,7 +99,7 @@ Public Class DatabaseChecker
             ' UPDATE ... FROM is SQL Server syntax, so the backfill runs only there; on Oracle
             ' both columns are left as they are. It needs the ico column added by the step above,
             ' and it runs only in the call that adds datum_preuctovani.
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 'impicitn8 zajisteni vyplneni ico a datumu preuctovani - v dalsi metode se provede nulovou davku k doplneni financniho mista na davce
                 VykonejSkript("UPDATE uc_doklad_ris SET ico = d.ico, datum_preuctovani = d.dat_dokl FROM uc_doklad d WHERE d.doklad = uc_doklad_ris.doklad")
             End If
@@ -158,7 +158,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_INBOX_ZPRAVA_STAV
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 Return "CREATE TABLE usp_inbox_zprava_stav (id_inbox_zprava_stav int NOT NULL, id_obalka int NOT NULL, zprava_stav_id char (36) NOT NULL, stav_id varchar (10) NOT NULL, stav_nazev varchar (255) NOT NULL, stav_popis varchar (255) NOT NULL, stav_typ varchar (10) NOT NULL, ref_id_prenosu char (36) NULL, datum_vytvoreni datetime NOT NULL)"
             Else
                 Return "CREATE TABLE usp_inbox_zprava_stav (id_inbox_zprava_stav int NOT NULL, id_obalka int NOT NULL, zprava_stav_id char (36) NOT NULL, stav_id varchar (10) NOT NULL, stav_nazev varchar (255) NOT NULL, stav_popis varchar (255) NOT NULL, stav_typ varchar (10) NOT NULL, ref_id_prenosu char (36) NULL, datum_vytvoreni timestamp NOT NULL)"
@@ -169,7 +169,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_INBOX_ZPRAVA_STAV_IX1
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 ' CLUSTERED exists only in SQL Server, so the Oracle branch creates the same
                 ' unique index without it. The table defines no primary key, so this index is what
                 ' keeps id_inbox_zprava_stav distinct.
@@ -183,7 +183,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_INBOX_ZPRAVA_DETAIL
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 Return "CREATE TABLE usp_inbox_zprava_stav_detail(id_inbox_zprava_stav_detail int NOT NULL, id_inbox_zprava_stav int NOT NULL, cas_zaznamu datetime NOT NULL, typ_zaznamu varchar (10) NOT NULL, zaznam text NOT NULL)"
             Else
                 ' Oracle has no text type, so LONG holds the large text instead. Oracle allows
@@ -196,7 +196,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_INBOX_ZPRAVA_DETAIL_IX1
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 Return "CREATE UNIQUE CLUSTERED INDEX IX_usp_inbox_zprava_stav_detail ON usp_inbox_zprava_stav_detail(id_inbox_zprava_stav_detail ASC)"
             Else
                 ' The Oracle name is shorter because IX_usp_inbox_zprava_stav_detail has 31
@@ -209,7 +209,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property ALTER_ZPRAVA_ADD_TYPCASTKY
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 Return "ALTER TABLE usp_zprava ADD typ_castky_vykazu smallint NULL"
             Else
                 ' Oracle needs added columns in parentheses and uses NUMBER(5,0) where SQL Server
@@ -228,7 +228,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property ALTER_OBALKA_ADD_STAV As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 Return "ALTER TABLE usp_obalka ADD stav smallint NULL"
             Else
                 Return "ALTER TABLE usp_obalka ADD(stav number(5,0) NULL)"
@@ -238,7 +238,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_PRENOSY As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 ' The vbTab and leading spaces only pad the statement; both parsers ignore them.
                 ' tran_id is varchar(36), enough for a GUID in text form: 32 hex digits plus 4
                 ' hyphens.
@@ -276,7 +276,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_PRENOSY_IX_ID As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 Return "CREATE UNIQUE CLUSTERED INDEX IX_usp_prenos ON usp_prenos (id_prenos ASC)"
             Else
                 Return "CREATE UNIQUE INDEX IX_usp_prenos ON usp_prenos (id_prenos ASC)"
@@ -308,7 +308,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_CERTIFIKAT As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 Return "CREATE TABLE usp_certifikat(id_certifikat int  NOT NULL," & _
                        "klic varchar(15) NOT NULL," & _
                        "certifikat image NOT NULL, " & _
@@ -328,7 +328,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_CERTIFIKAT_IX_ID As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 Return "CREATE UNIQUE CLUSTERED INDEX IX_usp_certifikat_id ON usp_certifikat (id_certifikat ASC)"
             Else
                 Return "CREATE UNIQUE INDEX IX_usp_certifikat_id ON usp_certifikat (id_certifikat ASC)"
@@ -344,7 +344,7 @@ Public Class DatabaseChecker
     End Property
     Private Shared ReadOnly Property COL_LOGIN_RISRE_ZO As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 Return "ALTER TABLE usp_zodpovedna_osoba ADD login_risre VARCHAR(20) NULL"
             Else
                 ' Both branches are the same because Oracle accepts ADD without parentheses for a
@@ -356,7 +356,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_RISRE_DAVKA As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 Return "CREATE TABLE usp_risre_davka(id_risre_davka int NOT NULL," & _
                        "typ_davky smallint NOT NULL," & _
                        "vytvoreno datetime NOT NULL," & _
@@ -373,7 +373,7 @@ Public Class DatabaseChecker
     End Property
     Private Shared ReadOnly Property TBL_RISRE_DAVKA_IX_ID As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 Return "CREATE UNIQUE CLUSTERED INDEX IX_usp_risre_davka ON usp_risre_davka (id_risre_davka ASC)"
             Else
                 Return "CREATE UNIQUE INDEX IX_usp_risre_davka ON usp_risre_davka (id_risre_davka ASC)"
@@ -382,7 +382,7 @@ Public Class DatabaseChecker
     End Property
     Private Shared ReadOnly Property TBL_RISRE_DAVKA_POLOZKA As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 Return "CREATE TABLE usp_risre_davka_polozka(id_risre_davka int NOT NULL,polozka smallint NOT NULL,id_rezervace int NOT NULL)"
             Else
                 Return "CREATE TABLE usp_risre_davka_polozka(id_risre_davka int NOT NULL,polozka number(5,0) NOT NULL,id_rezervace int NOT NULL)"
@@ -392,7 +392,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_RISRE_DAVKA_POLOZKA_IX As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 ' Unique on both columns, so a polozka value cannot repeat within one
                 ' id_risre_davka, but may repeat across different ones.
                 Return "CREATE UNIQUE NONCLUSTERED INDEX IX_usp_risre_davka_polozka ON usp_risre_davka_polozka (id_risre_davka ASC,polozka ASC)"
@@ -404,7 +404,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_UC_DOKLAD_RIS As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 ' SQL Server takes several comma-separated columns after one ADD. Oracle needs
                 ' them inside parentheses.
                 Return "ALTER TABLE uc_doklad_ris ADD ico DECIMAL(10,0) NULL, doklad_ris VARCHAR(10) NULL"
@@ -416,7 +416,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_UC_DOKLAD_RIS_DATPRE As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 Return "ALTER TABLE uc_doklad_ris ADD datum_preuctovani datetime NULL"
             Else
                 Return "ALTER TABLE uc_doklad_ris ADD(datum_preuctovani timestamp NULL)"
@@ -426,7 +426,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_ZADANKA_PKZ As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 Return "CREATE TABLE usp_zadanka_pkz(id_zadanka INTEGER NOT NULL, zadanka_identifikace VARCHAR(12) NOT NULL, ico DECIMAL(10, 0) NOT NULL,xml_zadanka TEXT NOT NULL)"
             Else
                 Return "CREATE TABLE usp_zadanka_pkz(id_zadanka INTEGER NOT NULL, zadanka_identifikace VARCHAR(12) NOT NULL, ico DECIMAL(10, 0) NOT NULL,xml_zadanka LONG NOT NULL)"
@@ -436,7 +436,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_ZADANKA_PKZ_IX_ID As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 Return "CREATE UNIQUE CLUSTERED INDEX ix_usp_zadanka ON usp_zadanka_pkz (id_zadanka ASC)"
             Else
                 Return "CREATE UNIQUE INDEX ix_usp_zadanka ON usp_zadanka_pkz (id_zadanka ASC)"
@@ -446,7 +446,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_ZADANKA_PKZ_IX_IDENTIFIKACE As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 ' The same zadanka_identifikace may appear under different ico values, but not
                 ' twice for one ico.
                 Return "CREATE UNIQUE INDEX ix_usp_zadanka_identifikace ON usp_zadanka_pkz (ico ASC, zadanka_identifikace ASC)"
@@ -458,7 +458,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_INBOX_ZPRAVA_ZADANKA As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 Return "CREATE TABLE usp_inbox_zprava_zadanka(id_inbox_zprava_zadanka INTEGER NOT NULL, id_zadanka INTEGER NOT NULL, zprava_zadanka_id CHAR(36) NOT NULL, zadanka_nazev VARCHAR(255) NOT NULL, ref_id_prenosu CHAR(36) NULL, datum_vytvoreni DATETIME NOT NULL)"
             Else
                 Return "CREATE TABLE usp_inbox_zprava_zadanka(id_inbox_zprava_zadanka INTEGER NOT NULL, id_zadanka INTEGER NOT NULL, zprava_zadanka_id CHAR(36) NOT NULL, zadanka_nazev VARCHAR(255) NOT NULL, ref_id_prenosu CHAR(36) NULL, datum_vytvoreni TIMESTAMP NOT NULL)"
@@ -468,7 +468,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_INBOX_ZPRAVA_ZADANKA_IX_ID As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 Return "CREATE UNIQUE CLUSTERED INDEX ix_usp_inbox_zprava_zadanka ON usp_inbox_zprava_zadanka (id_inbox_zprava_zadanka ASC)"
             Else
                 Return "CREATE UNIQUE INDEX ix_usp_inbox_zprava_zadanka ON usp_inbox_zprava_zadanka (id_inbox_zprava_zadanka ASC)"
@@ -478,7 +478,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_INBOX_ZPRAVA_ZADANKA_IX_ZADANKA As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 ' ix_usp_inbox_zpr_zadanka_idzad is exactly 30 characters, the most older Oracle
                 ' releases allow. Any longer name would fail there.
                 Return "CREATE INDEX ix_usp_inbox_zpr_zadanka_idzad ON usp_inbox_zprava_zadanka (id_zadanka ASC)"
@@ -490,7 +490,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_DAVKA_BANKA_UCET_VLASTNIK As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 Return "CREATE TABLE usp_davka_banka_ucet_vlastnik(" & _
                                     "id_davka INTEGER NOT NULL, " & _
                                     "id_davka_ext VARCHAR(30) NOT NULL, " & _
@@ -530,7 +530,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_DAVKA_BANKA_UCET_VLASTNIK_IX_ID As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 Return "CREATE UNIQUE CLUSTERED INDEX pk_usp_dbuv_id_davka ON usp_davka_banka_ucet_vlastnik (id_davka ASC)"
             Else
                 Return "CREATE UNIQUE INDEX pk_usp_dbuv_id_davka ON usp_davka_banka_ucet_vlastnik (id_davka ASC)"
@@ -540,7 +540,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_DAVKA_BANKA_UCET_VLASTNIK_IX_ID_EXT As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 ' id_davka_ext must be unique as well as id_davka, so the same external id cannot
                 ' be stored twice.
                 Return "CREATE UNIQUE INDEX ix_usp_dbuv_id_davka_ext ON usp_davka_banka_ucet_vlastnik (id_davka_ext ASC)"
@@ -552,7 +552,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_ZO_PERSONAL_CODES As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 Return "CREATE TABLE usp_zo_personal_codes(id_zodpovedna_osoba int  NOT NULL, personal_storage image NOT NULL)"
             Else
                 Return "CREATE TABLE usp_zo_personal_codes(id_zodpovedna_osoba int  NOT NULL, personal_storage blob NOT NULL)"
@@ -562,7 +562,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_ZO_PERSONAL_CODES_PK As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 Return "CREATE UNIQUE CLUSTERED INDEX pk_usp_zo_personal_code ON usp_zo_personal_codes (id_zodpovedna_osoba ASC)"
             Else
                 Return "CREATE UNIQUE INDEX pk_usp_zo_personal_code ON usp_zo_personal_codes (id_zodpovedna_osoba ASC)"
@@ -572,7 +572,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_UC_PRIP_ROP_RIS As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 Return "ALTER TABLE uc_prip_rop_ris ADD rzam_rok VARCHAR(4) NULL, rzam_obdobi VARCHAR(1) NULL"
             Else
                 Return "ALTER TABLE uc_prip_rop_ris ADD(rzam_rok VARCHAR(4) NULL, rzam_obdobi VARCHAR(1) NULL)"
@@ -582,7 +582,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_ZO_CERTIFIKAT As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 Return "CREATE TABLE usp_zo_certifikat(" & _
                         "id_zodpovedna_osoba INTEGER NOT NULL, " & _
                         "stav CHAR(1) NOT NULL, " & _
@@ -600,7 +600,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_ZO_CERTIFIKAT_PK As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 ' The unique index on id_zodpovedna_osoba allows at most one usp_zo_certifikat row
                 ' per id_zodpovedna_osoba.
                 Return "CREATE UNIQUE CLUSTERED INDEX pk_usp_zo_certifikat ON usp_zo_certifikat (id_zodpovedna_osoba ASC)"
@@ -612,7 +612,7 @@ Public Class DatabaseChecker
 
     Private Shared ReadOnly Property TBL_ZO_CERTIFIKAT_IX_ID As String
         Get
-            If ci.Provider = SpojeniDb.ESupportedProviders.SQLServer Then
+            If ci.Provider = SpojeniDb.ESupportedProviders.MSSQL_OLEDB Then
                 Return "CREATE INDEX ix_usp_zo_certifikat_id ON usp_zo_certifikat (id_certifikat ASC)"
             Else
                 Return "CREATE INDEX ix_usp_zo_certifikat_id ON usp_zo_certifikat (id_certifikat ASC)"

@@ -187,7 +187,7 @@ Public Class ZodpovednaOsobaList
             ' Oracle needs FROM dual for a SELECT without a table. Other providers take the
             ' bare SELECT.
             Dim cmdText As String = "SELECT 1 " _
-                & IIf(ConnectionKeeper.TypOleDb = SpojeniDb.ESupportedProviders.Oracle, "FROM dual", "") _
+                & IIf(ConnectionKeeper.TypOleDb = SpojeniDb.ESupportedProviders.Oracle_Ora_OLEDB, "FROM dual", "") _
                 & " WHERE EXISTS (SELECT id_zodpovedna_osoba FROM usp_obalka " _
                 & " WHERE id_zodpovedna_osoba=?)"
             Using cmd As New OleDbCommand(cmdText, conn)

@@ -64,7 +64,7 @@ namespace Syvafen.IDM.Client
                 if (cfg.TypDatabaze == enDatabaze.MSSQL)
                     ConnectionKeeper.SetConnStringIfEmpty(t, ESupportedProviders.MSSQL_OLEDB);
                 if (cfg.TypDatabaze == enDatabaze.Oracle)
-                    ConnectionKeeper.SetConnStringIfEmpty(t, ESupportedProviders.Oracle);
+                    ConnectionKeeper.SetConnStringIfEmpty(t, ESupportedProviders.Oracle_Ora_OLEDB);
             }
 
             // All WPF rendering in this process is done in software.

@@ -49,7 +49,7 @@ namespace Syvafen.IDM.Client
 
                 //nastavení connectionkeeperu 
                 if (sqlFenix.TypDatabaze == enDatabaze.MSSQL)
-                    ConnectionKeeper.SetConnStringIfEmpty(connStringFenix, Syvafen.Fenix.SpolecneKlient.SpojeniDb.ESupportedProviders.SQLServer);
+                    ConnectionKeeper.SetConnStringIfEmpty(connStringFenix, Syvafen.Fenix.SpolecneKlient.SpojeniDb.ESupportedProviders.MSSQL_OLEDB);
 
                 // Any other database type sets no string, so the JeNastaven check below stops the
                 // window.

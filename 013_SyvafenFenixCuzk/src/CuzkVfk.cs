@@ -184,7 +184,7 @@ namespace Syvafen.Fenix.Cuzk
             if (ConnectionKeeper.JeNastaven == false)
             {
                 // pouze v případě, že "spojovač" není zaizolován použiju řetězec
-                ConnectionKeeper.SetConnStringIfEmpty(KnihovnaCuzk.ConnString, SpojeniDb.ESupportedProviders.OleDB);
+                ConnectionKeeper.SetConnStringIfEmpty(KnihovnaCuzk.ConnString, SpojeniDb.ESupportedProviders.MSSQL_OLEDB);
             }
 
             return result;

@@ -188,7 +188,7 @@ namespace Syvafen.Fenix.Cuzk
 			// true.
 			if (!Syvafen.Fenix.SpolecneKlient.ConnectionKeeper.JeNastaven)
 			{
-				Syvafen.Fenix.SpolecneKlient.ConnectionKeeper.SetConnStringIfEmpty(KnihovnaCuzk.ConnString, Syvafen.Fenix.SpolecneKlient.SpojeniDb.ESupportedProviders.SQLServer);
+				Syvafen.Fenix.SpolecneKlient.ConnectionKeeper.SetConnStringIfEmpty(KnihovnaCuzk.ConnString, Syvafen.Fenix.SpolecneKlient.SpojeniDb.ESupportedProviders.MSSQL_OLEDB);
 			}
 
 			return _Initialized;

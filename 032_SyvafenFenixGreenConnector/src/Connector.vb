@@ -270,7 +270,7 @@ Partial Public Class Connector
             ConnectionKeeper.Reset()
         End If
         If Not ConnectionKeeper.JeNastaven Then
-            ConnectionKeeper.SetConnStringIfEmpty(_ConStrFenix, SpojeniDb.ESupportedProviders.SqlServer)
+            ConnectionKeeper.SetConnStringIfEmpty(_ConStrFenix, SpojeniDb.ESupportedProviders.MSSQL_OLEDB)
         End If
         ' The database is checked and prepared before the saved settings are read from it.
         OveritPripravitDatabazi()

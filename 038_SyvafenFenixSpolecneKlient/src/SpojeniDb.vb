@@ -36,11 +36,6 @@ Public Class SpojeniDb
         MSSQL_OLEDB      'Microsoft OLEDB Provider for SQL Server
         Oracle_MS_OLEDB  'Microsoft OLEDB Provider for Oracle (Legacy support)
         Oracle_Ora_OLEDB 'OLEDB Provider for Oracle
-        SQLServer = MSSQL_OLEDB        'name used by 005 (USP)
-        Oracle = Oracle_Ora_OLEDB      'name used by 005 (USP)
-        Fenix = MSSQL_OLEDB            'name used by 055 (Croseus): the Fenix database on SQL Server
-        SQLClient = MSSQL_OLEDB        'name used by 040 (InfoChannel): SQL Server
-        OleDB = MSSQL_OLEDB            'name used by 013 (Cuzk): the Fenix database over OLE DB (SQL Server)
     End Enum
 
     Public Enum ETypUzivatele

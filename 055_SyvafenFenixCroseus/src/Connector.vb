@@ -257,7 +257,7 @@ Public Class Connector
     Public Function PripojitOledb(connection As OleDb.OleDbConnection, vAppName As String, vUserName As String) As Boolean
         Dim bOK As Boolean = True
         ConnectionKeeper.Reset()
-        ConnectionKeeper.SetConnStringIfEmpty(connection.ConnectionString, IIf(connection.Provider.IndexOf("oracle", StringComparison.OrdinalIgnoreCase) >= 0, SpojeniDb.ESupportedProviders.Oracle, SpojeniDb.ESupportedProviders.Fenix))
+        ConnectionKeeper.SetConnStringIfEmpty(connection.ConnectionString, IIf(connection.Provider.IndexOf("oracle", StringComparison.OrdinalIgnoreCase) >= 0, SpojeniDb.ESupportedProviders.Oracle_Ora_OLEDB, SpojeniDb.ESupportedProviders.MSSQL_OLEDB))
         Try
             If connection.State <> ConnectionState.Open Then
                 connection.Open()

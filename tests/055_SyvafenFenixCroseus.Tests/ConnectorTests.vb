@@ -111,7 +111,7 @@ Public Class ConnectorTests
     Public Sub EveryJobBuildsItsServiceClientFromTheOwnersSettings()
         Dim connector As Connector = InitializedConnector(Ico)
         Syvafen.Fenix.SpolecneKlient.ConnectionKeeper.Reset()
-        Syvafen.Fenix.SpolecneKlient.ConnectionKeeper.SetConnStringIfEmpty("Provider=SQLOLEDB;Data Source=dbsrv;Initial Catalog=Ucetnictvi", Syvafen.Fenix.SpolecneKlient.SpojeniDb.ESupportedProviders.Fenix)
+        Syvafen.Fenix.SpolecneKlient.ConnectionKeeper.SetConnStringIfEmpty("Provider=SQLOLEDB;Data Source=dbsrv;Initial Catalog=Ucetnictvi", Syvafen.Fenix.SpolecneKlient.SpojeniDb.ESupportedProviders.MSSQL_OLEDB)
 
         ' the login and password (CROS_Login/CROS_Pwd with the owner's IČO), or the attachment's store, come through OLE DB
         For Each job In RunJobs(connector)

@@ -79,9 +79,9 @@ Namespace Fenix.InfoChannel
                 Select Case Trim(LCase(constrPart(0)))
                     ' Any provider other than OraOLEDB.Oracle counts as SQL client.
                     Case "provider" : If Trim(LCase(constrPart(1))) = "oraoledb.oracle" Then
-                            _Provider = ESupportedProviders.Oracle
+                            _Provider = ESupportedProviders.Oracle_Ora_OLEDB
                         Else
-                            _Provider = ESupportedProviders.SQLClient
+                            _Provider = ESupportedProviders.MSSQL_OLEDB
                         End If
                     Case "data source" : _Server = constrPart(1)
                     Case "initial catalog" : _Database = constrPart(1)
@@ -89,7 +89,7 @@ Namespace Fenix.InfoChannel
                         ' For Oracle the user id also serves as the database. This applies only
                         ' when the provider key comes earlier in the string, since _Provider is
                         ' set only when that key is read.
-                        If _Provider = ESupportedProviders.Oracle Then _Database = constrPart(1)
+                        If _Provider = ESupportedProviders.Oracle_Ora_OLEDB Then _Database = constrPart(1)
                     Case "password" : _DbPassword = constrPart(1)
                 End Select
             Next
@@ -113,7 +113,7 @@ Namespace Fenix.InfoChannel
         Friend Function GetInfoConnectorSessionText() As String
             Dim InfoConnectorSessionText As String = "Syvafen.Fenix.InfoConnector" & _outerDelimiter
 
-            If _Provider = ESupportedProviders.Oracle Then
+            If _Provider = ESupportedProviders.Oracle_Ora_OLEDB Then
                 InfoConnectorSessionText = InfoConnectorSessionText & "ORA"
             Else
                 InfoConnectorSessionText = InfoConnectorSessionText & "SQL"
