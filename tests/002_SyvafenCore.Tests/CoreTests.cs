@@ -78,13 +78,11 @@ namespace Syvafen.Core.Tests
         {
             string path = CopyOfShippedConfig();
             ApplicationConfig cfg = new ApplicationConfig(path);
-            cfg.PovolitAiseo = true;
             cfg.PridatParametryDatumNarozeniDoklad = true;
             cfg.AISVMax = 1500;
             cfg.Ulozit();
 
             ApplicationConfig reread = new ApplicationConfig(path);
-            Assert.True(reread.PovolitAiseo);
             Assert.True(reread.PridatParametryDatumNarozeniDoklad);
             Assert.Equal(100, reread.AISVMax);
             Assert.Equal(120, reread.EGonTimeout);

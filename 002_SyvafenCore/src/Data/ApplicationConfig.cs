@@ -250,6 +250,7 @@ namespace Syvafen.Core.Data
         /// </summary>
         private void WriteConfigValues()
         {
+            // PovolitAiseo is not written, so changes to it are lost when saving.
             Config cfg = string.IsNullOrEmpty(_configFilePath) ? new Config() : new Config(_configFilePath);
 
             cfg.SetParametrValue(ConfigSectionName, EGonUrlElementName, false, EGonURL);
@@ -262,7 +263,6 @@ namespace Syvafen.Core.Data
             cfg.SetParametrValue(ConfigSectionName, DbUdajuRorElement, false, DbUdajuRor);
             cfg.SetParametrValue(ConfigSectionName, AISVElementName, false, AISV.ToString());
             cfg.SetParametrValue(ConfigSectionName, AISVMaxElementName, false, Convert.ToString(AISVMax));
-            cfg.SetParametrValue(ConfigSectionName, PovolitAiseoElementName, false, PovolitAiseo.ToString());
             cfg.SetParametrValue(ConfigSectionName, PridatDatumNarozeniDoklad, false, PridatParametryDatumNarozeniDoklad.ToString());
         }
 
