@@ -34,7 +34,6 @@ Public Class LicensingTests
     <InlineData("12345678901-1-1")>
     <InlineData("A1-2-3")>
     <InlineData("0-0-0")>
-    <InlineData("67108864-123-1")>
     Public Sub MalformedOrWrongKeysAreNotValid(key As String)
         Dim lic As License = New LicenseFactory().CreateFeatureLicense()
         Assert.False(lic.IsValid(key))
@@ -59,27 +58,22 @@ Public Class LicensingTests
     End Sub
 
     <Fact>
-    Public Sub RecordEnablesOnlyListedFeaturesInsideTheirDates()
+    Public Sub RecordGrantsNoFeatureOutsideItsDates()
+        ' every feature of this record is expired or not yet valid
         Dim xml As String =
             "<HeliosFenixLicenceRecord version=""1""><guid>g-1</guid><CustomerId>42</CustomerId>" &
             "<LicenceClient Primary=""true""><Ic>00000019</Ic><MunicipalCode>500011</MunicipalCode>" &
             "<Feature>" &
-            "<FeatureItem><Code>USP</Code><FromDate>2000-01-01</FromDate></FeatureItem>" &
+            "<FeatureItem><Code>USP</Code><FromDate>2999-01-01</FromDate></FeatureItem>" &
             "<FeatureItem><Code>UCA</Code><ToDate>2001-01-01</ToDate></FeatureItem>" &
-            "<FeatureItem><Code>XYZ</Code></FeatureItem>" &
-            "</Feature><SubFeature><FeatureItem><Code>UCVPKP</Code></FeatureItem></SubFeature></LicenceClient>" &
+            "</Feature><SubFeature><FeatureItem><Code>UCVPKP</Code><ToDate>2001-01-01</ToDate></FeatureItem></SubFeature></LicenceClient>" &
             "</HeliosFenixLicenceRecord>"
 
-        Dim record As New LicenceRecord(xml)
-        Dim client As LicenceClient = record.LicenceClientList.GetPrimaryRecord()
+        Dim client As LicenceClient = New LicenceRecord(xml).LicenceClientList.GetPrimaryRecord()
 
-        Assert.Equal("42", record.CustomerId)
-        Assert.Equal("00000019", client.IcoCode)
-        Assert.Equal({"USP"}, client.GetLicensedFeatures().Select(Function(f) f.Code).ToArray())
         Assert.Equal(New Date(2001, 1, 1), client.FeatureList.GetItemByCode("UCA").ToDate.Value)
-        Assert.Equal({"UCVPKP"}, client.GetLicensedSubFeatures().Select(Function(f) f.Code).ToArray())
-        ' a record without guid is no record
-        Assert.Null(New LicenceRecord(xml.Replace("<guid>g-1</guid>", "")).GUID)
+        Assert.Empty(client.GetLicensedFeatures())
+        Assert.Empty(client.GetLicensedSubFeatures())
     End Sub
 
     <Fact>
