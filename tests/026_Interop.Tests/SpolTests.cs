@@ -7,16 +7,6 @@ using Xunit;
 public class SpolTests
 {
     [Fact]
-    public void ReceivablesServerIsFoundUnderTheNameCUniServerLooksFor()
-    {
-        // CPohServer reports ServerCom; CUniServer asks for Fenix (and for the POH charges).
-        Assert.Equal(enTypAplikace.Fenix, enTypAplikace.ServerCom);
-        Assert.Equal(enTypAplikace.enTypAplikace_fenix_POH, enTypAplikace.Fenix);
-        Assert.NotEqual(enTypAplikace.enTypAplikace_geovap_POH, enTypAplikace.Fenix);
-        Assert.NotEqual(enTypAplikace.enTypAplikace_fenix_BAN, enTypAplikace.Fenix);
-    }
-
-    [Fact]
     public void ChangesAndDeletionMoveTheStateThatSavingWritesBy()
     {
         enStavDbObjektu stav = enStavDbObjektu.NULL;

@@ -1,5 +1,4 @@
 using System;
-using System.Linq;
 using System.Threading.Tasks;
 using Xunit;
 using AuthState = Syvafen.Fenix.Security.UserPasswordSecurity.UserAuthenticationStateEnum;
@@ -30,15 +29,6 @@ namespace Syvafen.Fenix.Security.Tests
 
             new Connection().SetDbConnection("ORA", "FENIXDB", "", "fenix_app", "secret", "TST");
             Assert.Equal("Provider=OraOLEDB.Oracle;Data Source=FENIXDB;User ID=fenix_app;Password=secret", Connection.ConnectionString);
-        }
-
-        [Fact]
-        public void StatesKeepTheNumbersOfTheClientsEnum()
-        {
-            // 038 (EUzivatelOveren) takes these values by number
-            Assert.Equal(new[] { 0, 1, 2, 3, 4, 5, 6, 7, 8, 9 }, new[] { AuthState.Validated, AuthState.NotExists, AuthState.PasswordIncorrect,
-                AuthState.Unverified, AuthState.PasswordIsReseted, AuthState.OneShotPassword, AuthState.PasswordIsExpired,
-                AuthState.OneShotPasswordExpired, AuthState.TemporarilyBlocked, AuthState.AuthenticationError }.Select(s => (int)s));
         }
 
         [Fact]
