@@ -1,7 +1,3 @@
-Imports System.Data.OleDb
-Imports Noris.Clients.ServiceGate
-Imports Syvafen.Fenix.SpolecneKlient
-
 Partial Public Class Connector
 
     ''' <summary>
