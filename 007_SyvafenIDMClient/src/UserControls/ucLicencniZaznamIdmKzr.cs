@@ -48,12 +48,8 @@ namespace Syvafen.IDM.Client.UserControls
                 // held, so a string left from an earlier setup would otherwise win.
                 ConnectionKeeper.Reset();
                 string sqlFen2Db = config.GetConnectStringFile2DB();
-                // Only MSSQL and MSSQLCore set a string; for any other database type nothing is
+                // Only MSSQL sets a string; for any other database type nothing is
                 // set, and the JeNastaven check below stops setup.
-                if (config.TypDatabaze == enDatabaze.MSSQL)
-                {
-                    ConnectionKeeper.SetConnStringIfEmpty(sqlFen2Db, Syvafen.Fenix.SpolecneKlient.SpojeniDb.ESupportedProviders.MSSQL_OLEDB);
-                }
                 if (config.TypDatabaze == enDatabaze.MSSQL)
                 {
                     ConnectionKeeper.SetConnStringIfEmpty(sqlFen2Db, Syvafen.Fenix.SpolecneKlient.SpojeniDb.ESupportedProviders.MSSQL_OLEDB);
