@@ -1,5 +1,6 @@
-// Stand-in for the xsp4 web server (Debian's xsp4 4.2 fails to start under Mono 6.8, mono/mono#18500):
-// hosts an ASP.NET application folder through System.Web.Hosting and answers HTTP requests with HttpListener.
+// Stand-in for the xsp4 web server (Debian's xsp4 4.2 fails to start under Mono 6.8 with a TypeLoadException in
+// Mono.Security): hosts an ASP.NET application folder through System.Web.Hosting and answers HTTP requests with
+// HttpListener.
 // Usage: mono Syvafen.Browser.WebHost.exe <application folder> <http://127.0.0.1:port/>
 using System;
 using System.IO;
