@@ -1,5 +1,6 @@
 // Shared ISZR header and status types of this service proxy (XML types of RegTypy and IszrAbstract),
-// as the proxy generator emits them into each service namespace.
+// as the proxy generator emits them into each service namespace: only the types and members the code sets or reads
+// (the enums whole, as a reply may carry any of their values).
 namespace Syvafen.IDM.ISZR.AsyncVypisFronty {
     using System;
     using System.CodeDom.Compiler;
@@ -19,8 +20,6 @@ namespace Syvafen.IDM.ISZR.AsyncVypisFronty {
         private string agendaZadostIdField;
         
         private string iszrZadostIdField;
-        
-        private string regOdpovedIdField;
         
         public System.DateTime CasOdpovedi {
             get {
@@ -58,14 +57,6 @@ namespace Syvafen.IDM.ISZR.AsyncVypisFronty {
             }
         }
         
-        public string RegOdpovedId {
-            get {
-                return this.regOdpovedIdField;
-            }
-            set {
-                this.regOdpovedIdField = value;
-            }
-        }
     }
 
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.233")]
@@ -288,128 +279,10 @@ namespace Syvafen.IDM.ISZR.AsyncVypisFronty {
     [System.Xml.Serialization.XmlIncludeAttribute(typeof(ZadostInfoIszrType))]
     public partial class ZadostInfoType {
         
-        private System.DateTime casZadostiField;
-        
-        private string agendaField;
-        
-        private string agendovaRoleField;
-        
-        private string ovmField;
-        
-        private int aisField;
-
-        private bool aisFieldSpecified;
-        
-        private string subjektField;
-        
-        private string uzivatelField;
-        
-        private string duvodUcelField;
-
         private string agendaZadostIdField;
-
-        private string predchoziZadostIdField;
-
-        private string iszrZadostIdField;
 
         public ZadostInfoType()
         {
-        }
-
-        /// <remarks/>
-        public System.DateTime CasZadosti {
-            get {
-                return this.casZadostiField;
-            }
-            set {
-                this.casZadostiField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(DataType="NMTOKEN")]
-        public string Agenda
-        {
-            get {
-                return this.agendaField;
-            }
-            set {
-                this.agendaField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(DataType="NMTOKEN")]
-        public string AgendovaRole {
-            get {
-                return this.agendovaRoleField;
-            }
-            set {
-                this.agendovaRoleField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlElementAttribute(DataType="NMTOKEN")]
-        public string Ovm
-        {
-            get {
-                return this.ovmField;
-            }
-            set {
-                this.ovmField = value;
-            }
-        }
-        
-        /// <remarks/>
-        public int Ais {
-            get {
-                return this.aisField;
-            }
-            set {
-                this.aisField = value;
-            }
-        }
-        
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool AisSpecified {
-            get {
-                return this.aisFieldSpecified;
-            }
-            set {
-                this.aisFieldSpecified = value;
-            }
-        }
-        
-        /// <remarks/>
-        public string Subjekt {
-            get {
-                return this.subjektField;
-            }
-            set {
-                this.subjektField = value;
-            }
-        }
-        
-        /// <remarks/>
-        public string Uzivatel {
-            get {
-                return this.uzivatelField;
-            }
-            set {
-                this.uzivatelField = value;
-            }
-        }
-        
-        /// <remarks/>
-        public string DuvodUcel {
-            get {
-                return this.duvodUcelField;
-            }
-            set {
-                this.duvodUcelField = value;
-            }
         }
 
         /// <remarks/>
@@ -425,32 +298,6 @@ namespace Syvafen.IDM.ISZR.AsyncVypisFronty {
             }
         }
 
-        /// <remarks/>
-        public string PredchoziZadostId
-        {
-            get
-            {
-                return this.predchoziZadostIdField;
-            }
-            set
-            {
-                this.predchoziZadostIdField = value;
-            }
-        }
-
-        /// <remarks/>
-        public string IszrZadostId
-        {
-            get
-            {
-                return this.iszrZadostIdField;
-            }
-            set
-            {
-                this.iszrZadostIdField = value;
-            }
-        }
-
     }
 
     /// <remarks/>
@@ -461,91 +308,6 @@ namespace Syvafen.IDM.ISZR.AsyncVypisFronty {
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
     public partial class ZadostInfoIszrType : ZadostInfoType
     {
-        private int prioritaAisField;
-
-        private bool prioritaAisFieldSpecified;
-
-        /// <remarks/>
-        public int PrioritaAis
-        {
-            get
-            {
-                return this.prioritaAisField;
-            }
-            set
-            {
-                this.prioritaAisField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool PrioritaAisSpecified
-        {
-            get
-            {
-                return this.prioritaAisFieldSpecified;
-            }
-            set
-            {
-                this.prioritaAisFieldSpecified = value;
-            }
-        }
-    }
-
-    /// <remarks/>
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.233")]
-    [System.SerializableAttribute()]
-    [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.ComponentModel.DesignerCategoryAttribute("code")]
-    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
-    public partial class AutorizaceType
-    {
-        private int maximalniPocetZaznamuField;
-
-        private bool maximalniPocetZaznamuFieldSpecified;
-
-        private string seznamUdajuField;
-
-        /// <remarks/>
-        public int MaximalniPocetZaznamu
-        {
-            get
-            {
-                return this.maximalniPocetZaznamuField;
-            }
-            set
-            {
-                this.maximalniPocetZaznamuField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool MaximalniPocetZaznamuSpecified
-        {
-            get
-            {
-                return this.maximalniPocetZaznamuFieldSpecified;
-            }
-            set
-            {
-                this.maximalniPocetZaznamuFieldSpecified = value;
-            }
-        }
-
-        /// <remarks/>
-        public string SeznamUdaju
-        {
-            get
-            {
-                return this.seznamUdajuField;
-            }
-            set
-            {
-                this.seznamUdajuField = value;
-            }
-        }
     }
 
 }

@@ -1,5 +1,6 @@
 // Shared ISZR header and status types of this service proxy (XML types of RegTypy and IszrAbstract),
-// as the proxy generator emits them into each service namespace.
+// as the proxy generator emits them into each service namespace: only the types and members the code sets or reads
+// (the enums whole, as a reply may carry any of their values).
 namespace Syvafen.IDM.ISZR.RppVypisAgendu {
     using System;
     using System.CodeDom.Compiler;
@@ -19,8 +20,6 @@ namespace Syvafen.IDM.ISZR.RppVypisAgendu {
         private string agendaZadostIdField;
         
         private string iszrZadostIdField;
-        
-        private string regOdpovedIdField;
         
         public System.DateTime CasOdpovedi {
             get {
@@ -58,14 +57,6 @@ namespace Syvafen.IDM.ISZR.RppVypisAgendu {
             }
         }
         
-        public string RegOdpovedId {
-            get {
-                return this.regOdpovedIdField;
-            }
-            set {
-                this.regOdpovedIdField = value;
-            }
-        }
     }
 
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.233")]
@@ -530,61 +521,6 @@ namespace Syvafen.IDM.ISZR.RppVypisAgendu {
             set
             {
                 this.prioritaAisFieldSpecified = value;
-            }
-        }
-    }
-
-    /// <remarks/>
-    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.0.30319.233")]
-    [System.SerializableAttribute()]
-    [System.Diagnostics.DebuggerStepThroughAttribute()]
-    [System.ComponentModel.DesignerCategoryAttribute("code")]
-    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:isvs:iszr:schemas:IszrAbstract:v1")]
-    public partial class AutorizaceType
-    {
-        private int maximalniPocetZaznamuField;
-
-        private bool maximalniPocetZaznamuFieldSpecified;
-
-        private string seznamUdajuField;
-
-        /// <remarks/>
-        public int MaximalniPocetZaznamu
-        {
-            get
-            {
-                return this.maximalniPocetZaznamuField;
-            }
-            set
-            {
-                this.maximalniPocetZaznamuField = value;
-            }
-        }
-
-        /// <remarks/>
-        [System.Xml.Serialization.XmlIgnoreAttribute()]
-        public bool MaximalniPocetZaznamuSpecified
-        {
-            get
-            {
-                return this.maximalniPocetZaznamuFieldSpecified;
-            }
-            set
-            {
-                this.maximalniPocetZaznamuFieldSpecified = value;
-            }
-        }
-
-        /// <remarks/>
-        public string SeznamUdaju
-        {
-            get
-            {
-                return this.seznamUdajuField;
-            }
-            set
-            {
-                this.seznamUdajuField = value;
             }
         }
     }
