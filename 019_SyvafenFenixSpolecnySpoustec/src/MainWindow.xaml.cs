@@ -1,6 +1,7 @@
 using Syvafen.Fenix.SpolecneKlient.Licensing;
 using static Syvafen.Fenix.SpolecneKlient.SpojeniDb;
 using Syvafen.Fenix.SpolecnySpoustec.DbContexts;
+using Syvafen.Fenix.SpolecnySpoustec.Models;
 using Syvafen.Fenix.SpolecnySpoustec.Models.Modules;
 using Syvafen.Fenix.SpolecnySpoustec.Models.Modules.SQLFunctions;
 using Syvafen.Fenix.SpolecnySpoustec.Models.Shared;
@@ -25,6 +26,43 @@ namespace Syvafen.Fenix.SpolecnySpoustec
             this.Initialized += (s, e) => { MainWindow_Initialized(s, e); };
             this.Closed += (s, e) => { MainWindow_Closed(s, e); };
             InitializeComponent();
+            icModuly.ItemsSource = ModuleMenu();
+            Loaded += async (s, e) => icInfokanal.ItemsSource = await InfokanalItemCollection.BuildInfokanalItemCollectionAsync();
+        }
+
+        /// <summary>
+        /// One menu item per module of the signed-in user (filled by DbConnect); each opens its module in a new tab.
+        /// </summary>
+        private ModuleMenuCollection ModuleMenu()
+        {
+            var menu = new ModuleMenuCollection();
+            foreach (var modul in Globals.Instance.ModulyPrihlasenehoUzivatele)
+            {
+                var item = new ModuleMenuItem { ModulShort = modul.Prefixplikace, ModulName = modul.NazevAplikace };
+                item.FilePath = menu.GetExeFilePath(item.ModulShort, out string subsystem);
+                item.Subsystem = subsystem;
+                item.CmdOpen = new CommandHandler(() => OpenModule(item), true);
+                menu.Add(item);
+            }
+            return menu;
+        }
+
+        private async void OpenModule(ModuleMenuItem item)
+        {
+            try
+            {
+                var modul = new UniversalModul(item.ModulShort, item.FilePath, item.ModulName, tabControlModuly.ActualHeight, tabControlModuly.ActualWidth, Globals.Instance.PathFenixConnectionFile, true);
+                if (!await modul.SpustitAplikaciAsync())
+                    return;
+                var grid = new Grid();
+                grid.SizeChanged += (s, e) => modul.ZmenitVelikostAplikace(e.NewSize.Height, e.NewSize.Width);
+                grid.Children.Add(modul.WindowsFormsHost);
+                tabControlModuly.SelectedIndex = tabControlModuly.Items.Add(new TabItem { Header = item.ModulName, Content = grid });
+            }
+            catch (Exception ex)
+            {
+                MessageBox.Show(ex.Message);
+            }
         }
 
         private void MainWindow_Closed(object sender, EventArgs e)
