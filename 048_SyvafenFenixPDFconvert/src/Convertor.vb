@@ -289,9 +289,11 @@ Public Class Convertor : Implements IConvertor
         If viditelne Then
             ' Pokud už běží, nespouštěj nové okno
             If progressThread IsNot Nothing AndAlso progressThread.IsAlive Then Return
+            Dim zobrazeno As New ManualResetEvent(False)
             progressThread = New Thread(
                 Sub()
                     progressForm = New Form()
+                    AddHandler progressForm.Shown, Sub() zobrazeno.Set()
                     With progressForm
                         .Size = New Size(350, 100)
                         .Text = NadpisInfo
@@ -329,6 +331,8 @@ Public Class Convertor : Implements IConvertor
             ' Windows Forms needs a single-threaded apartment thread.
             progressThread.SetApartmentState(ApartmentState.STA)
             progressThread.Start()
+            ' A close that came before the window is shown would find no window to close.
+            zobrazeno.WaitOne()
         Else
             ' Zavření okna
             If progressForm IsNot Nothing Then

@@ -143,6 +143,17 @@ Public Class ConvertorTests
         Assert.Equal(60 + 2 * (2 + 3), result(1).Texts + result(2).Texts)
     End Sub
 
+    ' A text-only report is done before the progress thread has its window: the close comes at once.
+    <Fact>
+    Public Sub ProgressWindowClosedAtOnce_DoesNotStay()
+        Convertor.OvladatProgress(True, "Generování PDF")
+        Convertor.OvladatProgress(False, "")
+
+        ' A window still to come is up within this time.
+        Threading.Thread.Sleep(1000)
+        Assert.DoesNotContain("Generování PDF", Application.OpenForms.Cast(Of Form)().Select(Function(f) f.Text))
+    End Sub
+
     <Fact>
     Public Sub MissingSourceOrEmptyReport_IsReported()
         Call New Convertor().ConvertTxtToPdf(Path.Combine(work, "missing.txt"), Path.Combine(work, "a.pdf"))
