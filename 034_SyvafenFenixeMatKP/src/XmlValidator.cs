@@ -113,13 +113,13 @@ namespace Syvafen.Fenix.eMatKP
                 }
                 catch (Exception ex)
                 {
-                    // A parse exception, for example malformed XML, is appended to whatever text
-                    // the caller passed in.
-                    if (!(string.IsNullOrEmpty(messageResult)))
+                    // A parse exception, for example malformed XML, joins the schema messages, so
+                    // the file fails.
+                    if (!(string.IsNullOrEmpty(validateErrorString)))
                     {
-                        messageResult = messageResult + Environment.NewLine;
+                        validateErrorString = validateErrorString + Environment.NewLine;
                     }
-                    messageResult = messageResult + ex.Message;
+                    validateErrorString = validateErrorString + ex.Message;
                 }
                 finally
                 {
@@ -127,15 +127,10 @@ namespace Syvafen.Fenix.eMatKP
                 }
             }
 
-            // The result depends only on collected schema messages. A parse exception alone leaves
-            // the string empty, so the method returns true and the exception text is left in
-            // messageResult.
             if (string.IsNullOrEmpty(validateErrorString))
                 return true;
             else
             {
-                // This overwrites messageResult, so any parse exception text appended above is
-                // dropped.
                 messageResult = "Při kontrole souboru " + pathAndNameXML + " byly nalezeny nedostatky: " + Environment.NewLine;
                 messageResult = messageResult + validateErrorString;
                 return false;

@@ -691,12 +691,12 @@ namespace Syvafen.Fenix.eMatKM
                 }
                 catch (System.Exception ex)
                 {
-                    if (!string.IsNullOrEmpty(messageResult))
+                    if (!string.IsNullOrEmpty(validateErrorString))
                     {
-                        messageResult += System.Environment.NewLine;
+                        validateErrorString += System.Environment.NewLine;
                     }
 
-                    messageResult += ex.Message;
+                    validateErrorString += ex.Message;
                 }
 
                 reader.Close();

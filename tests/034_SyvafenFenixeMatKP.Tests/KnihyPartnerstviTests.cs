@@ -105,6 +105,26 @@ public class KnihyPartnerstviTests
     }
 
     [Fact]
+    public void CutOffFileIsRefusedWithTheParsersMessage()
+    {
+        string file = Written(Book(Guid.NewGuid().ToString()));
+        try
+        {
+            string text = File.ReadAllText(file);
+            File.WriteAllText(file, text.Substring(0, text.Length / 2));
+            string parser = Assert.Throws<System.Xml.XmlException>(() => XDocument.Load(file)).Message;
+            string message = "";
+            Assert.False(new XmlValidator().ValidateFileXML(file, Schema, ref message));
+            Assert.StartsWith("Při kontrole souboru " + file + " byly nalezeny nedostatky: ", message);
+            Assert.Contains(parser, message);
+        }
+        finally
+        {
+            File.Delete(file);
+        }
+    }
+
+    [Fact]
     public void SerializeToXmlRefusesAReadOnlyOrHiddenFileAndLeavesIt()
     {
         string dir = Path.Combine(Path.GetTempPath(), "kp-" + Guid.NewGuid().ToString("N"));

@@ -119,6 +119,26 @@ public class KnihyManzelstviTests
     }
 
     [Fact]
+    public void CutOffFileIsRefusedWithTheParsersMessage()
+    {
+        string file = Written(Book("2"));
+        try
+        {
+            string text = File.ReadAllText(file);
+            File.WriteAllText(file, text.Substring(0, text.Length / 2));
+            string parser = Assert.Throws<System.Xml.XmlException>(() => XDocument.Load(file)).Message;
+            string message = "";
+            Assert.False(new XmlValidator().ValidateFileXML(file, Schema, ref message));
+            Assert.StartsWith("Při kontrole souboru " + file + " byly nalezeny nedostatky: ", message);
+            Assert.Contains(parser, message);
+        }
+        finally
+        {
+            File.Delete(file);
+        }
+    }
+
+    [Fact]
     public void SerializeToXmlRefusesAReadOnlyOrHiddenFileAndLeavesIt()
     {
         string dir = Path.Combine(Path.GetTempPath(), "km-" + Guid.NewGuid().ToString("N"));
