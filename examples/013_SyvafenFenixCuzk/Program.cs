@@ -10,6 +10,8 @@ static class Program
 {
     static int Main(string[] args)
     {
+        // The host runs with Czech regional settings.
+        System.Threading.Thread.CurrentThread.CurrentCulture = new System.Globalization.CultureInfo("cs-CZ");
         try
         {
             string message = "";

@@ -14,9 +14,11 @@ Module Program
             Console.WriteLine("PohlHost nacist <pohl-id> [k-datu] | vs <var-sym> | neuhrazene <rok> <typy> <k-datu> |" & vbLf &
                               "  parovani <pohl-id> | po-splatnosti <ico> <rok> <k-datu> <typy> <dnu> | a101 <ico> <rok> <typy> [k-datu] | a102|a104 <ico> <rok> <typy> |" & vbLf &
                               "  nastaveni <ico> <parametr> [hodnota] | prenest <pohl-id> <rok> | archivovat <pohl-id> <rok> |" & vbLf &
-                              "  podrozvaha <pohl-id> | docasna <nazev> | eobec <vec> <soubor> | test | verze")
+                              "  podrozvaha <pohl-id> <predpis-id> | docasna <nazev> | eobec <vec> <soubor> | test | verze")
             Return 2
         End If
+        ' The host runs with Czech regional settings.
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("cs-CZ")
         Try
             Dim lFenOdbc As Object = CreateObject("FenOdbcForNet.CFenOdbcForNet")
             lFenOdbc.ConnectionString = If(Environment.GetEnvironmentVariable("FENIX_POHL_ODBC"), conVychoziOdbc)
@@ -106,6 +108,16 @@ Module Program
                 Dim lPoh As Object = Nacist(args(1), Date.Today)
                 lPodr.Id = lPoh.PohledavkaId : lPodr.rok = lPoh.Rok : lPodr.ico = lPoh.Ico : lPodr.var_sym = lPoh.VarSym
                 lPodr.typ_pohl_id = lPoh.TypPohledavkyId : lPodr.dluznik_id = lPoh.DluznikId : lPodr.celkem_pohl = lPoh.CelkemPohl
+                lPodr.dat_pohl = lPoh.DatumPohledavky
+                ' The charge to move, as the host passes the one the user picked.
+                Dim lOcplat As Object = Nothing
+                For Each lPredpis As Object In lPoh.OcplatSezAll
+                    If lPredpis.OcplatId = CInt(args(2)) Then lOcplat = lPredpis
+                Next
+                If lOcplat Is Nothing Then Throw New ArgumentException("predpis " & args(2) & " nepatri k pohledavce " & args(1))
+                lPodr.Predpis.Id = lOcplat.OcplatId : lPodr.Predpis.dat_spl = lOcplat.DatumSplatnosti : lPodr.Predpis.PredepsanaCastka = lOcplat.PlatbaOc
+                lPodr.Predpis.text = lOcplat.Text : lPodr.Predpis.typ_ocplat = lOcplat.TypOcplat
+                lPodr.Predpis.dat_vytvor = Date.Now : lPodr.Predpis.login_uziv = Environment.UserName
                 Dim lZprava As String = ""
                 Console.WriteLine(If(lPodr.PresunNaPodrozvahu(lZprava), "presunuto", "nepresunuto") & " " & lZprava)
             Case "docasna"
