@@ -110,7 +110,8 @@ public class WsdpServer : IDisposable
         var detail = new Ctios.OSDetailType
         {
             jmeno = (string)o.Attribute("jmeno"), prijmeni = (string)o.Attribute("prijmeni"), nazev = (string)o.Attribute("nazev"),
-            rodneCislo = (string)o.Attribute("rodneCislo"), obec = (string)o.Attribute("obec")
+            rodneCislo = (string)o.Attribute("rodneCislo"), obec = (string)o.Attribute("obec"), ico = (string)o.Attribute("ico"),
+            opsubType = (Ctios.TypVlastnikaType)Enum.Parse(typeof(Ctios.TypVlastnikaType), (string)o.Attribute("opsubType"))
         };
         return new Ctios.OSType { pOSIdent = posIdent, Items = new object[] { posIdent.Substring(1), detail } };
     }

@@ -26,8 +26,10 @@ namespace FenOdbcForNet
         {
             if (mConnection == null)
             {
-                mConnection = new OdbcConnection(ConnectionString);
-                mConnection.Open();
+                // Kept only once open, so a failed Open is reported again by the next call.
+                OdbcConnection spojeni = new OdbcConnection(ConnectionString);
+                spojeni.Open();
+                mConnection = spojeni;
             }
             return mConnection;
         }
