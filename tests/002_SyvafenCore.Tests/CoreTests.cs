@@ -124,7 +124,8 @@ namespace Syvafen.Core.Tests
         [Fact]
         public void GZipRoundTripKeepsContentAndIsRecognised()
         {
-            Environment.SetEnvironmentVariable("temp", Path.GetTempPath());
+            // no temp variable, as on Linux: the system temp folder takes its place
+            Environment.SetEnvironmentVariable("temp", null);
             string dir = Path.Combine(Path.GetTempPath(), "core-gz-" + Guid.NewGuid().ToString("N"));
             Directory.CreateDirectory(dir);
             FileInfo source = new FileInfo(Path.Combine(dir, "data.xml"));
@@ -138,6 +139,7 @@ namespace Syvafen.Core.Tests
 
             FileInfo unpacked = FileCompressor.GZIPDecompress(packed);
             Assert.Equal("data.xml", unpacked.Name);
+            Assert.StartsWith(Path.GetTempPath(), unpacked.FullName);
             Assert.Equal("<a>obsah</a>", File.ReadAllText(unpacked.FullName));
         }
 
