@@ -15,7 +15,8 @@ namespace Syvafen.IDM.Connector.Host
             Uri address = new Uri(args.Length > 0 ? args[0] : "http://127.0.0.1:8733/IDM/AuthService");
             using (ServiceHost host = new ServiceHost(typeof(AuthService), address))
             {
-                host.AddServiceEndpoint(typeof(IAuthService), new BasicHttpBinding(), "");
+                // Exact host name: the listener takes only the address given, not all of this machine's.
+                host.AddServiceEndpoint(typeof(IAuthService), new BasicHttpBinding { HostNameComparisonMode = HostNameComparisonMode.Exact }, "");
                 host.Open();
                 Console.WriteLine("IDM AuthService: {0} (Ctrl+C ukončí)", address);
 

@@ -17,7 +17,8 @@ namespace KZRServiceHost
             Type service = typeof(IFactory).Assembly.GetType("Syvafen.KZR.Connector.KZRService", true);
             using (ServiceHost host = new ServiceHost(service, address))
             {
-                host.AddServiceEndpoint(typeof(IFactory), new BasicHttpBinding { MaxReceivedMessageSize = int.MaxValue }, "");
+                // Exact host name: the listener takes only the address given, not all of this machine's.
+                host.AddServiceEndpoint(typeof(IFactory), new BasicHttpBinding { MaxReceivedMessageSize = int.MaxValue, HostNameComparisonMode = HostNameComparisonMode.Exact }, "");
                 host.Open();
                 Console.WriteLine("KZR KZRService: {0} (Ctrl+C ukončí)", address);
 
