@@ -18,8 +18,8 @@ namespace Syvafen.Fenix.UpdateService
         public static database ActConnDB { get; private set; }
 
         /// <summary>
-        /// -c: value: "Server;Name;ODBC;DbLogin;DbPwd;ULogin;UPwd", or "¤|session|nonce" of a session
-        /// vault entry holding that text hex-encoded.
+        /// -c: value: the launcher's session "DSN;DbLogin;DbPwd;ULogin;UPwd", or "¤|session|nonce" of a
+        /// session vault entry holding that text hex-encoded. It names no server or database.
         /// </summary>
         public static void ReadConnectionInfo(string ConnectionInfo)
         {
@@ -35,13 +35,11 @@ namespace Syvafen.Fenix.UpdateService
             string Value(int index) => index < values.Length ? values[index].Trim() : string.Empty;
             ActConnDB = new database
             {
-                Server = Value(0),
-                Name = Value(1),
-                ODBC = Value(2),
-                DbLogin = Value(3),
-                DbPwd = Value(4),
-                ULogin = Value(5),
-                UPwd = Value(6),
+                ODBC = Value(0),
+                DbLogin = Value(1),
+                DbPwd = Value(2),
+                ULogin = Value(3),
+                UPwd = Value(4),
                 MakeBackup = databaseMakeBackup.no,
                 BackupFolder = string.Empty,
                 TempFolder = string.Empty,
@@ -56,8 +54,11 @@ namespace Syvafen.Fenix.UpdateService
 
         private static string GetConnectionString(database Db)
         {
+            // the session's database by its ODBC data source, with the password as typed
+            if (Db == ActConnDB)
+                return "Provider=MSDASQL;DSN=" + Db.ODBC + ";UID=" + Db.DbLogin + ";PWD=" + Db.DbPwd + ";";
             return "Provider=SQLOLEDB;Data Source=" + Db.Server + ";Initial Catalog=" + Db.Name +
-                   ";User ID=" + Db.DbLogin + ";Password=" + ConfigurationManager.ConvertFromHexPwd(Db.DbPwd) + ";";
+                   ";User ID=" + Db.DbLogin + ";Password=" + ConfigurationManager.SimpleXorCrypt(ConfigurationManager.ConvertFromHexPwd(Db.DbPwd)) + ";";
         }
 
         /// <summary>

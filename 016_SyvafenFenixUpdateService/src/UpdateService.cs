@@ -477,7 +477,7 @@ namespace Syvafen.Fenix.UpdateService
                 {
                     //{sessionsDirectory}//SAU//Zalohovani.NET//Zalohovani.exe -up -s[ServName]:[DBSesion] -p[LoginUser] -h[ServName]:[LoginPassword] -l[DatabaseFileName] -f[ZipCommand] -w1
                     fileName = Path.Combine(InstallationTools.InstalledProductTargetPathFenix, @"SAU\Zalohovani.NET\Zalohovani.exe");
-                    string parameters = ConfigurationManager.GetBackupCommandLineWithSession(databaseIndex - 1);
+                    string parameters = ConfigurationManager.GetBackupCommandLine(databaseIndex - 1);
                     string description = "Záloha databáze: " + ConfigurationManager.Configuration.databases[databaseIndex - 1].ODBC;
                     WatchedProcess processWatch = new WatchedProcess(fileName, parameters, description, LogFileRecord.LogProcessType.BackupDB);
                     processWatch.Run(ref output);

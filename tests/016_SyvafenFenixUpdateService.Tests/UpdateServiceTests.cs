@@ -60,15 +60,17 @@ namespace Syvafen.Fenix.UpdateService.Tests
         public void ConnectionInfo_ReadThroughSessionVault()
         {
             SessionVaultClientProperties vault = new SessionVaultClientProperties();
-            vault.CreateSession(StringToHexaConvertor.TextToHexa("srv01;FENIX;dsn;sa;7061"));
+            // the launcher's session, as 019 writes it: DSN;DbLogin;DbPwd;user;userPwd
+            vault.CreateSession(StringToHexaConvertor.TextToHexa("fenix;sa;heslo;novak;tajne"));
             Assert.NotEmpty(vault.SessionId);
 
             Repository.ReadConnectionInfo("¤|" + vault.SessionId + "|" + vault.Nonce);
 
-            Assert.Equal("srv01", Repository.ActConnDB.Server);
-            Assert.Equal("FENIX", Repository.ActConnDB.Name);
+            Assert.Equal("fenix", Repository.ActConnDB.ODBC);
             Assert.Equal("sa", Repository.ActConnDB.DbLogin);
-            Assert.Equal("7061", Repository.ActConnDB.DbPwd);
+            Assert.Equal("heslo", Repository.ActConnDB.DbPwd);
+            Assert.Equal("novak", Repository.ActConnDB.ULogin);
+            Assert.Equal("tajne", Repository.ActConnDB.UPwd);
             // the session is closed after reading: a second read finds nothing
             Assert.Equal(string.Empty, new SessionVaultClientProperties().ReadSession(vault.SessionId, vault.Nonce));
             new SessionVaultClient().ShutdownServer();

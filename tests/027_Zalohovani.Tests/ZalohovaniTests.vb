@@ -1,7 +1,10 @@
 Imports System
 Imports System.Diagnostics
 Imports System.IO
+Imports System.Collections.ObjectModel
 Imports System.Linq
+Imports System.Reflection
+Imports System.Text.RegularExpressions
 Imports Xunit
 Imports Zalohovani
 
@@ -65,5 +68,43 @@ Public Class ZalohovaniTests
         Finally
             If Not process.HasExited Then process.Kill()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub AutoRun_TakesTheBackupCommandLineOfTheUpdateService()
+        ' 016's install job backs each configured database up through this program.
+        Dim manager As Type = GetType(Syvafen.Fenix.UpdateService.UpdateService).Assembly.GetType("Syvafen.Fenix.UpdateService.ConfigurationManager")
+        Dim storedPwd As String = "10" & String.Concat(CStr(manager.GetMethod("SimpleXorCrypt").Invoke(Nothing, {"heslo"})).Select(Function(c) AscW(c).ToString("X2")))
+        Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "zal_" & Guid.NewGuid().ToString("N"))).FullName
+        Dim config As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "VELTETRA", "Fenix", "BIN", "NET", "Syvafen.Fenix.UpdateService.config")
+        Directory.CreateDirectory(Path.GetDirectoryName(config))
+        File.WriteAllText(config, "<configuration><databases><database Server=""srv01"" Name=""FENIX"" ODBC=""fenix"" DbLogin=""sa"" DbPwd=""" & storedPwd &
+            """ ULogin=""novak"" UPwd="""" MakeBackup=""yes"" BackupFolder=""" & folder & """ TempFolder=""" & folder & """ /></databases></configuration>")
+        Try
+            manager.GetMethod("ReadConfiguration").Invoke(Nothing, Nothing)
+        Finally
+            File.Delete(config)
+        End Try
+        Syvafen.Fenix.UpdateService.LoggingSupport.SetUpLoggingForProcess()
+        Dim commandLine As String = CStr(manager.GetMethod("GetBackupCommandLine").Invoke(Nothing, {0}))
+        ' Split as the started process receives it: a quoted folder ending in \\" keeps one backslash.
+        Dim args As String() = Regex.Matches(commandLine, "(?:""[^""]*""|\S)+").Cast(Of Match)().Select(Function(m) m.Value.Replace("\\""", "\").Replace("""", "")).ToArray()
+        GetType(ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Global.Zalohovani.My.MyProject.Application, New ReadOnlyCollection(Of String)(args))
+
+        Using form As New frmBackup()
+            ' The form reads its arguments on Load; under Mono the backup itself then stops at SMO.
+            GetType(frmBackup).GetMethod("frmBackup_Load", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {form, EventArgs.Empty})
+
+            Dim attributes As clsAttribute = CType(GetType(frmBackup).GetProperty("_atributy", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), clsAttribute)
+            Assert.Equal("srv01", attributes.ServerName)
+            Assert.Equal("FENIX", attributes.DBName)
+            Assert.Equal(Path.Combine(Path.GetDirectoryName(folder & "\fenix_db.bak"), "FENIX.bak"), attributes.backupPath)
+            Assert.Equal(folder, attributes.DBTemp)
+            Assert.Equal("sa", attributes.Admin)
+            Assert.Equal("heslo", attributes.Pwd)
+            Assert.Equal(Syvafen.Fenix.UpdateService.LoggingSupport.LogID, GetType(frmBackup).GetField("_logID", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form))
+            Assert.True(form.HideWithinProcess)
+            Assert.True(form.AutoRun)
+        End Using
     End Sub
 End Class
