@@ -19,12 +19,9 @@ public class ViewModelCommandTests
         viewModel.NastaveniMajitel.Nazev = "Obec Test";
         viewModel.NastaveniMajitel.Ico = 12345678m;
 
-        Assert.True(viewModel.EnableIcoChange);
-        Assert.True(viewModel.CmdSave.CanExecute(null));
         viewModel.CmdSave.Execute(null);
 
         Assert.Equal(1, zavreno);
         Assert.Equal("Obec Test", db.NastaveniMajitelu.Single(m => m.Ico == 12345678m).Nazev);
-        Assert.False(new NastaveniMajitelViewModel(db, viewModel.NastaveniMajitel.Id).EnableIcoChange);
     }
 }

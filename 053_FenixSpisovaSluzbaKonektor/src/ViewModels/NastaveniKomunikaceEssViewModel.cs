@@ -912,8 +912,10 @@ namespace Fenix.SpisovaSluzba.Konektor.ViewModels
             vysledek = vysledekStatusEssForm;
             if (subjekt != null)
                 Subjekty = subjekt.AdresatSubjektuSeznam;
+            NastaveniAtributu();
             NactiSubjekt();
             NastaveniForm();
+            NastaveniSubjektu();
         }
 
         #endregion

@@ -332,6 +332,7 @@ namespace Syvafen.Fenix.SpisovaSluzba.Konektor.ViewModels
 		{
 			this.dbContext = _dbContext;
 			this.NastaveniMajitel = nastaveniMajitel;
+			IcoMajitele = nastaveniMajitel?.Ico;
 			this.frmNastaveniApp = frmNastaveni;
 			this.vyberNastaveniVlastnikViewModel = vyberNastaveniVlastnik;
 			// Attribute changes are enabled only for a new record, set below.
