@@ -2,6 +2,7 @@ using System;
 using System.Collections.Generic;
 using System.Data.OleDb;
 using System.Linq;
+using Microsoft.Win32;
 
 namespace Syvafen.Fenix.UpdateService
 {
@@ -19,7 +20,7 @@ namespace Syvafen.Fenix.UpdateService
 
         /// <summary>
         /// -c: value: the launcher's session "DSN;DbLogin;DbPwd;ULogin;UPwd", or "¤|session|nonce" of a
-        /// session vault entry holding that text hex-encoded. It names no server or database.
+        /// session vault entry holding that text hex-encoded. Server and database come from the DSN's ODBC entry.
         /// </summary>
         public static void ReadConnectionInfo(string ConnectionInfo)
         {
@@ -33,8 +34,11 @@ namespace Syvafen.Fenix.UpdateService
 
             string[] values = ConnectionInfo.Split(';');
             string Value(int index) => index < values.Length ? values[index].Trim() : string.Empty;
+            string Dsn(string name) => Registry.GetValue(@"HKEY_LOCAL_MACHINE\SOFTWARE\ODBC\ODBC.INI\" + Value(0), name, null) as string;
             ActConnDB = new database
             {
+                Server = Dsn("Server"),
+                Name = Dsn("Database"),
                 ODBC = Value(0),
                 DbLogin = Value(1),
                 DbPwd = Value(2),

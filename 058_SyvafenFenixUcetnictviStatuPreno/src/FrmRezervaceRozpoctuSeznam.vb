@@ -347,7 +347,7 @@ Public Class frmRezervaceRozpoctuSeznam
 
             ' Nastavení typu sloupce AutoSize.
             .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
-            .Columns(0).Width = 1
+            .Columns(0).Width = .Columns(0).MinimumWidth
         End With
     End Sub
 

@@ -169,9 +169,9 @@ Public Class frmObalkaSeznam
             PridejSloupec("Stav zpracování", "Stav", 75, DataGridViewContentAlignment.MiddleLeft)
 
             'Nastavení šířky sloupce
-            .Columns(0).Width = 0
+            .Columns(0).Width = .Columns(0).MinimumWidth
             ' The order in which PridejSloupec adds columns fixes the cell indexes used across
-            ' this form: 0 = Id (hidden by zero width), 1 = IČO, 2 = type, 5 = state. This width
+            ' this form: 0 = Id (narrowed to its minimum width), 1 = IČO, 2 = type, 5 = state. This width
             ' overrides the 70 given above.
             .Columns(1).Width = 60
 

@@ -145,7 +145,7 @@ Public Class frmRozpoctoveOpatreniSeznam
                 UiTools.PridejSloupec(dgvPolozkyRopu, "Měna", "Kodmeny", 100, DataGridViewContentAlignment.MiddleCenter, True)
                 UiTools.PridejSloupec(dgvPolozkyRopu, "Popis", "Text", 200, DataGridViewContentAlignment.MiddleLeft, True)
 
-                .Columns(0).Width = 1
+                .Columns(0).Width = .Columns(0).MinimumWidth
                 .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
             End If
         End With

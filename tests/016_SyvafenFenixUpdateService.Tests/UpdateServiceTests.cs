@@ -2,6 +2,7 @@ using System;
 using System.IO;
 using System.Linq;
 using System.Reflection;
+using Microsoft.Win32;
 using Xunit;
 
 namespace Syvafen.Fenix.UpdateService.Tests
@@ -63,14 +64,26 @@ namespace Syvafen.Fenix.UpdateService.Tests
             // the launcher's session, as 019 writes it: DSN;DbLogin;DbPwd;user;userPwd
             vault.CreateSession(StringToHexaConvertor.TextToHexa("fenix;sa;heslo;novak;tajne"));
             Assert.NotEmpty(vault.SessionId);
+            // the DSN's ODBC entry names the server and the database
+            using (RegistryKey dsn = Registry.LocalMachine.CreateSubKey(@"SOFTWARE\ODBC\ODBC.INI\fenix"))
+            {
+                dsn.SetValue("Server", "srv01");
+                dsn.SetValue("Database", "FENIX");
+            }
 
             Repository.ReadConnectionInfo("¤|" + vault.SessionId + "|" + vault.Nonce);
+            Registry.LocalMachine.DeleteSubKeyTree(@"SOFTWARE\ODBC\ODBC.INI\fenix");
 
             Assert.Equal("fenix", Repository.ActConnDB.ODBC);
             Assert.Equal("sa", Repository.ActConnDB.DbLogin);
             Assert.Equal("heslo", Repository.ActConnDB.DbPwd);
             Assert.Equal("novak", Repository.ActConnDB.ULogin);
             Assert.Equal("tajne", Repository.ActConnDB.UPwd);
+            // with no configuration file, the session's database is the one the install upgrades
+            ConfigurationManager.ReadConfiguration();
+            database db = Assert.Single(ConfigurationManager.Configuration.databases);
+            Assert.Equal("srv01", db.Server);
+            Assert.Equal("FENIX", db.Name);
             // the session is closed after reading: a second read finds nothing
             Assert.Equal(string.Empty, new SessionVaultClientProperties().ReadSession(vault.SessionId, vault.Nonce));
             new SessionVaultClient().ShutdownServer();
