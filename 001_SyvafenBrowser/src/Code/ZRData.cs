@@ -115,6 +115,7 @@ namespace Syvafen.Browser.Code
             else
             {
                 RuianNetAdresaSeznam seznamAdres = GetRuianList(model);
+                PrepareServiceParam(IdmService.enRegistr.ROB, model);
                 if (seznamAdres.Status.Stav == enStav.OK)
                 {
                     var noveSeznamOsob = new List<RobNetOsoba>();
@@ -212,6 +213,7 @@ namespace Syvafen.Browser.Code
             else
             {
                 RuianNetAdresaSeznam seznamAdres = GetRuianList(model);
+                PrepareServiceParam(IdmService.enRegistr.ROS, model);
                 if (seznamAdres.Status.Stav == enStav.OK)
                 {
                     var noveSeznamOsob = new List<RosNetOsoba>();
@@ -335,6 +337,7 @@ namespace Syvafen.Browser.Code
                 // Pokud aplikace používá nastavení v rámci interních rolí, tak se nastaví dle přihlášeného uživatele.
                 if ((bool)(Convert.IsDBNull(tabAplikace.Rows[0]["pouzivat_interni_role"]) ? false : tabAplikace.Rows[0]["pouzivat_interni_role"]))
                 {
+                    _kodAplikace = null;
                     foreach (DataRow row in tabAplikace.Rows)
                     {
                         Aplikace aplikace = new Aplikace();
