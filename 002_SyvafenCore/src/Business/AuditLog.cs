@@ -54,10 +54,10 @@ namespace Syvafen.Core.Business
 
         cmd.Parameters.Add("@idObjekt", OleDbType.Integer).Value = IdObjekt;
         cmd.Parameters.Add("@trida", OleDbType.SmallInt).Value = Trida;
-        cmd.Parameters.Add("@nazevAtributu", OleDbType.VarChar).Value = NazevAtributu;
-        cmd.Parameters.Add("@puvodniHodnota", OleDbType.VarChar).Value = PuvodniHodnota;
-        cmd.Parameters.Add("@novaHodnota", OleDbType.VarChar).Value = NovaHodnota;
-        cmd.Parameters.Add("@autorZmeny", OleDbType.VarChar).Value = AutorZmeny;
+        cmd.Parameters.Add("@nazevAtributu", OleDbType.VarChar).Value = (object)NazevAtributu ?? DBNull.Value;
+        cmd.Parameters.Add("@puvodniHodnota", OleDbType.VarChar).Value = (object)PuvodniHodnota ?? DBNull.Value;
+        cmd.Parameters.Add("@novaHodnota", OleDbType.VarChar).Value = (object)NovaHodnota ?? DBNull.Value;
+        cmd.Parameters.Add("@autorZmeny", OleDbType.VarChar).Value = (object)AutorZmeny ?? DBNull.Value;
 
         if (_idAuditLog == Defaults.DefaultInt)
         {
