@@ -184,6 +184,10 @@ namespace Syvafen.Core.Data
             {
                 throw new Exceptions.ConfigException(String.Format("Chyba při přidání sekce {0} do konfig. souboru", sectionName), x);
             }
+            if (_config != null)
+            {
+                SetSectionReader();
+            }
         }
 
 
@@ -291,9 +295,8 @@ namespace Syvafen.Core.Data
                 case enConfigurationType.WebConfig:
                     {
                       
-                        // The path is relative to the current directory and not to
-                        // _configurationPath, and the file is opened as a machine configuration.
-                        var configFileMap = new ConfigurationFileMap("..\\web.config");
+                        // The file at _configurationPath is opened as a machine configuration.
+                        var configFileMap = new ConfigurationFileMap(_configurationPath.PhysicalPath);
                         _config = ConfigurationManager.OpenMappedMachineConfiguration(configFileMap);
                         _sectionReader = new ExeApplicationSectionReader(_config);
                         break;
