@@ -146,7 +146,7 @@ namespace Syvafen.Core.Data {
             DateTime curDateTime = curDateTimeNow.AddHours(-curDateTimeNow.Hour);
             curDateTime = curDateTime.AddMinutes(-curDateTimeNow.Minute);
             curDateTime = curDateTime.AddSeconds(-curDateTimeNow.Second);
-            return curDateTime.AddMilliseconds(-curDateTimeNow.Millisecond);
+            return curDateTime.AddMilliseconds(-curDateTimeNow.Millisecond).Date;
         }
 
         public int? GetScalar(OleDbCommand cmd) {
