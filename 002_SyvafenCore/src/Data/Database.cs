@@ -62,18 +62,17 @@ namespace Syvafen.Core.Data
             if (GetReferenceColumn(referenceOfObject, this) != null)
             {
                 // The key value of the referenced object is used as the filter value for this
-                // type's referencing property name.
+                // type's referencing column.
                 object pkValue = referenceOfObject.DataType.GetProperty(referenceOfObject.KeyPropertyName).GetValue(referenceOfObject, referenceOfObject.DataType.GetProperty(referenceOfObject.KeyPropertyName).GetIndexParameters());
-                Filter.Add(GetReferenceColumn(referenceOfObject, this), pkValue);
+                Filter.Add(GetColumnName(GetReferenceColumn(referenceOfObject, this)), pkValue);
                 Select();
             }
             else
             if (GetReferenceColumn(this, referenceOfObject) != null)
             {
                 object pkValue = referenceOfObject.DataType.GetProperty(GetReferenceColumn(this, referenceOfObject)).GetValue(referenceOfObject, referenceOfObject.DataType.GetProperty(GetReferenceColumn(this, referenceOfObject)).GetIndexParameters());
-                // The filter key here is a property name and is put straight into the WHERE text,
-                // so it only matches when the property and column names are the same.
-                Filter.Add(KeyPropertyName, pkValue);
+                // The filter key here is the key column name and is put straight into the WHERE text.
+                Filter.Add(GetColumnName(KeyPropertyName), pkValue);
                 Select();
             }
         }
@@ -285,6 +284,7 @@ namespace Syvafen.Core.Data
             DataTable dataTable = dbc.GetData(comm);
             // DataList is replaced even when the query returns nothing, so RowCount becomes 0 and
             // not -1.
+            PkSet = false;
             _dataList = new List<DataRow>();
             if (dataTable != null)
             {
@@ -393,7 +393,7 @@ namespace Syvafen.Core.Data
                         // DateTime.MinValue is treated as "no date" and sent as a null parameter.
                         if ((DateTime)props[i].GetValue(this, props[i].GetIndexParameters()) == DateTime.MinValue)
                         {
-                            comm.Parameters.AddWithValue("@" + dbColName, null);
+                            comm.Parameters.AddWithValue("@" + dbColName, DBNull.Value);
                             continue;
                         }
                     }
