@@ -56,9 +56,9 @@ namespace Syvafen.Core.Data.Scripting
             if (radek != null)
             {
               // A line counts as a batch separator when its first two characters are GO in any
-              // case, so a line that merely starts with "GOTO" also splits the batch.
+              // case and nothing but whitespace follows them directly.
               if (radek.Length > 1)
-                if (radek.Substring(0, 2).ToUpper().Equals("GO"))
+                if (radek.Substring(0, 2).ToUpper().Equals("GO") && (radek.Length == 2 || Char.IsWhiteSpace(radek[2])))
                 {
                   bAppend = false;
                   if (commandBuilder.Length > 0)
@@ -181,7 +181,7 @@ namespace Syvafen.Core.Data.Scripting
         // "A.Scripts.001.sql" with path "Scripts" gives "001.sql".
         var resourcePath = assemblyName + "." + scriptResourcePartialPath + ".";
         foreach (var resource in assembly.GetManifestResourceNames())
-        if (!scriptNamesFromSysinfo.Contains(resource.Remove(0, resourcePath.Length)) & resource.Contains(scriptResourcePartialPath) & resource.EndsWith(".sql")
+        if (!scriptNamesFromSysinfo.Contains(resource.Length >= resourcePath.Length ? resource.Remove(0, resourcePath.Length) : resource) & resource.Contains(scriptResourcePartialPath) & resource.EndsWith(".sql")
           && !resource.Contains("fenix2"))
         {
 
