@@ -75,7 +75,7 @@ namespace Syvafen.Core.Data.Scripting
                         decimal? intVal = DAKonverze.ToDecimal(row.ItemArray[i]);
                         if (intVal != null)
                         {
-                            values.Add(intVal.Value.ToString());
+                            values.Add(intVal.Value.ToString(System.Globalization.CultureInfo.InvariantCulture));
                         }
                         else
                         {
@@ -83,10 +83,14 @@ namespace Syvafen.Core.Data.Scripting
                         }
                         break;
                     case "System.Boolean":
-                        if ((bool)row.ItemArray[i])
+                        if (row.ItemArray[i] == System.DBNull.Value)
                         {
-                            // A true value is written as -1 and false as 0; a DBNull here fails
-                            // the cast.
+                            values.Add("Null");
+                        }
+                        else if ((bool)row.ItemArray[i])
+                        {
+                            // A true value is written as -1 and false as 0; a DBNull is written
+                            // as Null.
                             values.Add("-1");
                         }
                         else
@@ -117,8 +121,8 @@ namespace Syvafen.Core.Data.Scripting
                         }
                         else
                         {
-                            // A null string is written as the quoted text 'Null', not as SQL NULL.
-                            values.Add("'Null'");
+                            // A null string is written as SQL NULL.
+                            values.Add("Null");
                         }
                         break;
                     default:
