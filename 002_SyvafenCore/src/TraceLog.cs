@@ -203,8 +203,8 @@ namespace Syvafen.Core
             foreach (string prm in connPrms)
             {
                 // Removes the password item before the connection string is logged; matching
-                // ignores case only for "pwd".
-                if (prm.Contains("Password") || prm.Contains("password") || prm.Trim().StartsWith("pwd", StringComparison.OrdinalIgnoreCase))
+                // ignores case.
+                if (prm.IndexOf("password", StringComparison.OrdinalIgnoreCase) >= 0 || prm.Trim().StartsWith("pwd", StringComparison.OrdinalIgnoreCase))
                 {
                     // The index is looked up again in the already shortened array, so each removal
                     // uses the current positions.
