@@ -92,7 +92,7 @@ namespace Syvafen.IDM.Client
                 Instance.CreateSession(s);
 
                 // Only the first two arguments are passed on as process arguments.
-                CommandLine.SetProcessArguments(new ReadOnlyCollection<string>(new string[] { e.Args[0], e.Args[1] }));
+                CommandLine.SetProcessArguments(new ReadOnlyCollection<string>(e.Args.Length > 1 ? new string[] { e.Args[0], e.Args[1] } : new string[] { e.Args[0] }));
 
                 if (QuietConnectionArguments.SessionExists())
                 {
@@ -134,7 +134,7 @@ namespace Syvafen.IDM.Client
                     result.FxUzivatel = fenixUser = qArgs.UserName;
                     result.FxUzivPWD = fenixUserPassword = qArgs.UserPassword;
                     // pokud bylo načteno vše, nastavit příznak
-                    spustitPrihlaseni = true;
+                    spustitPrihlaseni = !String.IsNullOrEmpty(dsnSettings.DatabaseName) || jeOracle;
 
                     // Quiet login needs both a user name and a password from the launcher.
                     if (String.IsNullOrEmpty(fenixUser) || String.IsNullOrEmpty(fenixUserPassword))
