@@ -410,6 +410,8 @@ namespace Syvafen.IDM.Client.Business
 
                 TreeNavigationItem root_fenix2New2Interni = new TreeNavigationItem(enTypPolozkyMenu.Fenix2Aplikace, new ucFenix2AplikaceInterniController(), null);
                 TreeViewItemProps.SetItemImageName(root_fenix2New2Interni, Common.DejCestuKIkone16(enIkona16.AplikaceInterni));
+                root_fenix.Items.Add(root_fenix2New);
+                root_fenix.Items.Add(root_fenix2New2Interni);
               }
 
             #endregion
