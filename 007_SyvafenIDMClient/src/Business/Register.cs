@@ -6,6 +6,7 @@ namespace Syvafen.IDM.Client.Business
     /// <summary>
     /// Struktura pro panel tlacitek
     /// </summary>
+    [StructLayout(LayoutKind.Sequential, CharSet = CharSet.Unicode)]
     public struct ThumbButton
     {
         /// <summary>
