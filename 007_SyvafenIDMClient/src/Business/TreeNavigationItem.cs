@@ -91,7 +91,7 @@ namespace Syvafen.IDM.Client.Business
                 // header alone decide.
                 if (_organVerejneMoci != null)
                 {
-                    if (_organVerejneMoci.KodOVM == tni._organVerejneMoci.KodOVM)
+                    if (tni._organVerejneMoci != null && _organVerejneMoci.KodOVM == tni._organVerejneMoci.KodOVM)
                         return true;
                     else
                         return false;
