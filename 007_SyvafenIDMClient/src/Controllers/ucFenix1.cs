@@ -156,7 +156,7 @@ namespace Syvafen.IDM.Client.Controllers
 
             // Reached after both success and failure, so the cursor override is always cleared
             // before the modal box.
-            Mouse.OverrideCursor = Cursors.Arrow;
+            Mouse.OverrideCursor = null;
             System.Windows.MessageBox.Show(zprava.ToString(), "Test webové služby WsIdm");
         }
 
@@ -293,10 +293,11 @@ namespace Syvafen.IDM.Client.Controllers
             catch (Exception)
             {
                 MessageBox.Show("cesta SAU.exe: " + proc.StartInfo.FileName);
+                return;
             }
 
-            // If Start threw, the process never started and WaitForExit throws
-            // InvalidOperationException, which this method does not catch.
+            // Reached only when Start succeeded, so a process is associated with
+            // this object for the wait.
             proc.WaitForExit();
         }
 
