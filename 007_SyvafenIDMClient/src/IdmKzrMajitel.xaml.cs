@@ -168,6 +168,7 @@ namespace Syvafen.IDM.Client
         // After a successful save the window goes back to the object it was opened for, so a
         // record created by NewRecord is no longer the one being edited.
         _fmajitel = (IdmKzrMajitel)_dbObject;
+        FillForm(gridGeneral, _fmajitel);
       }
     }
 
@@ -466,8 +467,8 @@ namespace Syvafen.IDM.Client
           cmd.Parameters.Add("@platnost_od", System.Data.OleDb.OleDbType.Date).Value = DateTime.Now;
           cmd.Parameters.Add("@id_centralni_reg", System.Data.OleDb.OleDbType.Integer).Value = 0;
           cmd.Parameters.Add("@id_lokalni_reg", System.Data.OleDb.OleDbType.Integer).Value = 0;
-          cmd.Parameters.Add("@centralni_reg_aktualizace", System.Data.OleDb.OleDbType.Date).Value = null;
-          cmd.Parameters.Add("@lokalni_reg_aktualizace", System.Data.OleDb.OleDbType.Date).Value = null;
+          cmd.Parameters.Add("@centralni_reg_aktualizace", System.Data.OleDb.OleDbType.Date).Value = DBNull.Value;
+          cmd.Parameters.Add("@lokalni_reg_aktualizace", System.Data.OleDb.OleDbType.Date).Value = DBNull.Value;
           cmd.Parameters.Add("@doruc_adr_postovni_prihradka", System.Data.OleDb.OleDbType.VarChar).Value = "";
           cmd.Parameters.Add("@doruc_adr_dodavaci_schranka", System.Data.OleDb.OleDbType.VarChar).Value = "";
 
