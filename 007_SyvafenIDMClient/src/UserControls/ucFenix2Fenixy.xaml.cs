@@ -1247,8 +1247,8 @@ namespace Syvafen.IDM.Client.UserControls
         }
 
         /// <summary>
-        /// Validates the New form and inserts _fenixNovy. The success message is shown before
-        /// akceOk is checked, so it also appears when the save failed. When budeNovaAplikace is
+        /// Validates the New form and inserts _fenixNovy. The success message is shown only after
+        /// akceOk confirms the insert, and a failed save keeps the form. When budeNovaAplikace is
         /// true the form is kept, because the caller goes on to the application screen with
         /// _fenixNovy.
         /// </summary>
@@ -1289,6 +1289,8 @@ namespace Syvafen.IDM.Client.UserControls
 
             _fenixNovy.Popis = txtAddPopis.Text.Trim();
             _fenixNovy.UlozitNovyZaznam();
+            if (!_fenixNovy.akceOk)
+                return false;
 
             if (!budeNovaAplikace)
                 MessageBox.Show("Nový Fenix byl úspěšně uložen.", "Uložení Fenixu", MessageBoxButton.OK, MessageBoxImage.Information);
