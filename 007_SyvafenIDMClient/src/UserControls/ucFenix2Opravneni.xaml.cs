@@ -215,11 +215,11 @@ namespace Syvafen.IDM.Client.UserControls
                                             tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Odeprit = odepritOtec2 || opravneniObjektu3.Odeprit;
                                             tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Tag = opravneniObjektu3.IdOpravneni;
                                             tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].IdRodicUzlu = idOpravneniOtec2;
-                                            // Leaves apply the default-allow rule without checking
-                                            // existujiOpravneni, so a default leaf that is not
-                                            // denied shows allowed even when stored rights exist.
-                                            // Node items check the flag first.
-                                            if (opravneniObjektu3.Defaultni && !opravneniObjektu3.Odeprit && !odepritOtec2)
+                                            // Leaves, like node items, apply the default-allow
+                                            // rule only while existujiOpravneni is false, so a
+                                            // default leaf that is not denied shows allowed only
+                                            // when no stored rights exist.
+                                            if (!existujiOpravneni && opravneniObjektu3.Defaultni && !opravneniObjektu3.Odeprit && !odepritOtec2)
                                             {
                                                 tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Umoznit = true;
                                             }
@@ -237,7 +237,7 @@ namespace Syvafen.IDM.Client.UserControls
                                     tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Odeprit = odepritTyp || opravneniObjektu2.Odeprit;
                                     tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Tag = opravneniObjektu2.IdOpravneni;
                                     tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].IdRodicUzlu = idOpravneniOtec1;
-                                    if (opravneniObjektu2.Defaultni && !opravneniObjektu2.Odeprit && !odepritTyp)
+                                    if (!existujiOpravneni && opravneniObjektu2.Defaultni && !opravneniObjektu2.Odeprit && !odepritTyp)
                                     {
                                         tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Umoznit = true;
                                     }
@@ -255,7 +255,7 @@ namespace Syvafen.IDM.Client.UserControls
                             tree2.SubItems[j].SubItems[iOpravneni].Odeprit = odepritOtec || opravneniObjektu.Odeprit;
                             tree2.SubItems[j].SubItems[iOpravneni].Tag = opravneniObjektu.IdOpravneni;
                             tree2.SubItems[j].SubItems[iOpravneni].IdRodicUzlu = idOpravneniOtec;
-                            if (opravneniObjektu.Defaultni && !opravneniObjektu.Odeprit && !odepritOtec)
+                            if (!existujiOpravneni && opravneniObjektu.Defaultni && !opravneniObjektu.Odeprit && !odepritOtec)
                             {
                                 tree2.SubItems[j].SubItems[iOpravneni].Umoznit = true;
                             }
@@ -502,8 +502,9 @@ namespace Syvafen.IDM.Client.UserControls
             foreach (CheckBox chkCheckBox in FindVisualChildren<CheckBox>(tvOpravneni))
             {
                 var chkName = chkCheckBox.Name;
-                // The Tag must parse as an integer on every CheckBox in the tree. The "use
-                // condition" column has no Tag and is also enumerated here.
+                // The Tag must parse as an integer on every tagged CheckBox in the tree. The "use
+                // condition" column has no Tag and is skipped here.
+                if (chkCheckBox.Tag == null) continue;
                 bool chkTagUzel = int.Parse(chkCheckBox.Tag.ToString()) < 0;//jde o checkbox uzlu
                 string chkTag = Math.Abs(int.Parse(chkCheckBox.Tag.ToString().Trim())).ToString().Trim(); //ostatni checkboxy
                 if ((chkCheckBox.Uid.ToString().Trim() == chkTagVstupni && chkTag != chkTagVstupni.Trim())) //podřízené checkboxy
@@ -791,6 +792,7 @@ namespace Syvafen.IDM.Client.UserControls
 
             foreach (CheckBox chkCheckBox in FindVisualChildren<CheckBox>(tvOpravneni))
             {
+                if (chkCheckBox.Tag == null) continue;
                 bool chkTagUzel = int.Parse(chkCheckBox.Tag.ToString()) < 0;//jde o checkbox uzlu
                 string chkTag = Math.Abs(int.Parse(chkCheckBox.Tag.ToString().Trim())).ToString().Trim(); //ostatni checkboxy
 
@@ -850,7 +852,7 @@ namespace Syvafen.IDM.Client.UserControls
         {
             foreach (CheckBox chk in FindVisualChildren<CheckBox>(tvOpravneni))
             {
-                if (chk.Name == chkName && chk.Tag.ToString() == chkTag)
+                if (chk.Name == chkName && chk.Tag != null && chk.Tag.ToString() == chkTag)
                 {
                     return chk;
                 }
@@ -906,9 +908,9 @@ namespace Syvafen.IDM.Client.UserControls
         {
             IInputElement element = Keyboard.FocusedElement;
 
-            // Keyboard.FocusedElement can be null when nothing has focus, and GetType is called on
-            // it directly.
-            if (element.GetType() != typeof(CheckBox))
+            // Keyboard.FocusedElement can be null when nothing has focus; then no question is
+            // asked.
+            if (element != null && element.GetType() != typeof(CheckBox))
             {
                 if (_zapsatZmeny)
                 {
