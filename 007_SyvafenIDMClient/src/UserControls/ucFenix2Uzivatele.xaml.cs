@@ -879,6 +879,8 @@ namespace Syvafen.IDM.Client.UserControls
            // fields. They are disabled again here to match the unchecked IDM box.
            txtAddIdmLogin.IsEnabled = txtAddIdmHeslo.IsEnabled = txtAddIdmHesloOvereni.IsEnabled = false;
            dgSkupinyAdd.Columns.Clear();
+           dgSkupinyAdd.Items.Clear();
+           Array.Resize(ref seznamIdSkupinNovyUzivatel, 0);
 
         }
 
@@ -1279,6 +1281,8 @@ namespace Syvafen.IDM.Client.UserControls
            {
                noveUzivatel.IdUzivatel = idUzivatel;
            }
+
+           if (!noveUzivatel.akceOk) { return; }
 
      
            // trideni uzivatele do skupin pouze v pipade uspesneho vlozeni noveho uzivatele
