@@ -285,8 +285,11 @@ namespace Syvafen.IDM.Client.UserControls
                 {
                     // přepnutí úvodní stránky na strukturu
                     DockPanel dockP = this.Parent as DockPanel;
+                    if (dockP != null)
+                    {
                     dockP.Children.Clear();                    
                     dockP.Children.Add(new ucLogickaStruktura(null, _ovm, 5, _strukturaId, null));
+                    }
                 }
             }
 
@@ -513,14 +516,15 @@ namespace Syvafen.IDM.Client.UserControls
                 // them only when a strukturaId is given. This time the "show invalid" checkbox is
                 // honoured.
                 refreshPodrizeneFunkce(funkce.IdOrgJednotka, Convert.ToBoolean(checkDetailFunkcePlatneZaznamy.IsChecked));
+                tabDetail.IsEnabled = true;
                 tabDetail.IsSelected = true;
                 e.Handled = true;
                 return;
             }
             else
             {
-                // A double-click with no selected row disables the detail tab, and no path in this
-                // control enables it again.
+                // A double-click with no selected row disables the detail tab until a row is
+                // opened again.
                 tabDetail.IsEnabled = false;
                 tabDetail.IsSelected = false;
                 tabList.IsSelected = true;
