@@ -216,6 +216,7 @@ namespace Syvafen.IDM.Client.UserControls
         {
           if (TreeViewItemProps.GetItemObjektTyp(tvi) == objektTyp && TreeViewItemProps.GetItemObjektId(tvi) == objektId)
           {
+            ExpandParents(tvi);
             tvi.BringIntoView();
             tvi.IsSelected = true;
           }
@@ -228,11 +229,19 @@ namespace Syvafen.IDM.Client.UserControls
           if (TreeViewItemProps.GetItemObjektTyp(tvi) == objektTyp && TreeViewItemProps.GetItemObjektId(tvi) == objektId
             && TreeViewItemProps.GetItemNadrizenyObjektId(tvi) == objektNadrizeneId)
           {
+            ExpandParents(tvi);
             tvi.BringIntoView();
             tvi.IsSelected = true;
           }
         }
       }
+    }
+
+    private void ExpandParents(TreeViewItem tvi)
+    {
+      for (TreeViewItem p = tvi.Parent as TreeViewItem; p != null; p = p.Parent as TreeViewItem)
+        p.IsExpanded = true;
+      tvi.UpdateLayout();
     }
 
     private void ChkAll_Click(object sender, RoutedEventArgs e)
