@@ -56,6 +56,7 @@ namespace Syvafen.IDM.Client.UserControls
                 // Store the role first, because the audit log refresh at the end of this method
                 // reads _inrDetail.IdInterniRole.
                 _inrDetail = interniRole;
+                _okruhPusobnosti = null;
 
                 txtDetailOkruhPusobnosti.Text = _inrDetail.OkruhPusobnosti.ToString();
                 dpDetailOd.SelectedDate = _inrDetail.PlatnostOd;
@@ -247,9 +248,9 @@ namespace Syvafen.IDM.Client.UserControls
         {
             try
             {
-                // The scope id is rewritten from the role's own loaded OkruhPusobnosti, together
+                // The scope id is taken from the scope picked in the dialog, if any, together
                 // with the application and the validity values from the detail form.
-                _inrDetail.IdOkruhPusobnosti = _inrDetail.OkruhPusobnosti.IdOkruhPusobnosti;
+                _inrDetail.IdOkruhPusobnosti = _okruhPusobnosti != null ? _okruhPusobnosti.IdOkruhPusobnosti : _inrDetail.OkruhPusobnosti.IdOkruhPusobnosti;
                 _inrDetail.IdAplikace = _aplDetail.IdAplikace;
                 _inrDetail.PlatnostOd = dpDetailOd.SelectedDate;
                 _inrDetail.DuvodOd = txtDetailOd.Text;
