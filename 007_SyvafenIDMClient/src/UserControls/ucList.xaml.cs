@@ -47,6 +47,7 @@ namespace Syvafen.IDM.Client.UserControls
         {
             this._dbObject = dbObject;
             this._frmType = frmType;
+            dgList.Columns.Clear();
             InitGrid();
         }
 
