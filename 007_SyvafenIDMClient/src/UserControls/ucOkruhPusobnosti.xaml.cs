@@ -425,14 +425,15 @@ namespace Syvafen.IDM.Client.UserControls
       {
         if (_okruhPusobnostiDetail != null)
         {
-              if (_okruhPusobnostiDetail.IdOrganizacniJednotka == 0)
+          // Nothing selected maps to 0, the value the validation treats as "no unit".
+          int idOrgJednotka = (cbDetailOrgJednotky.Items.Count == 0 || cbDetailOrgJednotky.SelectedItem == null ? 0 : ((OrganizacniJednotka)cbDetailOrgJednotky.SelectedItem).IdOrgJednotka);
+              if (idOrgJednotka == 0)
               {             
                 MessageBox.Show("Organizační jednotka musí být vybrána", "Chybně vyplněný formulář", MessageBoxButton.OK, MessageBoxImage.Hand);
                 return;
               }
 
-          // Nothing selected maps to 0, the value the validation treats as "no unit".
-          _okruhPusobnostiDetail.IdOrganizacniJednotka = (cbDetailOrgJednotky.Items.Count == 0 || cbDetailOrgJednotky.SelectedItem == null ? 0 : ((OrganizacniJednotka)cbDetailOrgJednotky.SelectedItem).IdOrgJednotka);
+          _okruhPusobnostiDetail.IdOrganizacniJednotka = idOrgJednotka;
           _okruhPusobnostiDetail.PlatnostOd = dpDetaildOd.SelectedDate;
           _okruhPusobnostiDetail.DuvodOd = txtDetailDuvodOd.Text;
           _okruhPusobnostiDetail.PlatnostDo = dpDetailDo.SelectedDate;
@@ -600,6 +601,10 @@ namespace Syvafen.IDM.Client.UserControls
 
     private void OnGridRowListFunkceDoubleClick(object sender, RoutedEventArgs e)
     {
+      if (dgNavazaneFunkce.SelectedItem == null)
+      {
+        return;
+      }
       // True makes the next save update the selected record loaded by the SubDetail view rather
       // than insert a copy.
       _detailChanged = true;
