@@ -513,6 +513,7 @@ namespace Syvafen.IDM.Client.UserControls
                 // The view is switched before the detail is filled, so the tabs are visible when
                 // the combos are populated.
                 this._typZobrazeni = enTypZobrazeni.Detail;
+                this.tabDetail.IsEnabled = true;
                 this.zmenZobrazeni();
                 this.naplnDetail(orgJednotka);
                 this.refreshPodrizeneOrgJednotky(orgJednotka.IdOrgJednotka, Convert.ToBoolean(this.checkDetailOrgJednotkyPlatneZaznamy.IsChecked));
@@ -546,11 +547,10 @@ namespace Syvafen.IDM.Client.UserControls
         private void btnPridat_Click(object sender, RoutedEventArgs e)
         {
             this._typZobrazeni = enTypZobrazeni.Novy;
-            this.zmenZobrazeni();
-            // The flag is cleared only after zmenZobrazeni has used it. An add started from the
-            // list after a detail-initiated add can therefore still preselect and lock the earlier
-            // parent.
+            // The flag is cleared before zmenZobrazeni uses it, so an add started from the list
+            // does not preselect and lock a parent.
             this._vratitZpetNaDetail = false;
+            this.zmenZobrazeni();
         }
 
         private void cbDetailUmisteniTyp_SelectionChanged(object sender, RoutedEventArgs e)
