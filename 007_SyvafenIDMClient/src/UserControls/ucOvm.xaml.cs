@@ -427,7 +427,7 @@ namespace Syvafen.IDM.Client.UserControls
             var email = new Syvafen.Core.Business.Mail();
             try
             {
-                // idEmail comes from the last OdchoziPostaNaplnUdaje call; when it is still
+                // idEmail comes from the last OdchoziPostaNaplnUdaje call, or is reset for a new OVM; when it is still
                 // Defaults.DefaultInt the record is stored as a new one for this OVM.
                 email.idMail = idEmail;
                 email.idOVM = idOvm;
@@ -509,6 +509,7 @@ namespace Syvafen.IDM.Client.UserControls
                 obnovDataGrid(Convert.ToBoolean(checkPlatneZaznamy.IsChecked));
 
                 // zapíšu údaje ohledně odchozí pošty
+                idEmail = Syvafen.Core.Defaults.DefaultInt;
                 if (!OdchoziPostaUlozitUdaje(ovm.IdOVM))
                 {
                     e.Handled = true;
