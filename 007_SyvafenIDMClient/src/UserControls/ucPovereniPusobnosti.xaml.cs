@@ -557,7 +557,7 @@ namespace Syvafen.IDM.Client.UserControls
             try
             {
                 //Načtení dat a naplnění datového zdroje pro grid dgAuditLog
-                dgAuditLog.ItemsSource = Syvafen.IDM.Data.Seznamy.DejAuditLog(Syvafen.Core.Data.enTrida.PovereniPusobnost, _povereniPusobnostiDetail.IdUvazek);
+                dgAuditLog.ItemsSource = Syvafen.IDM.Data.Seznamy.DejAuditLog(Syvafen.Core.Data.enTrida.PovereniPusobnost, _povereniPusobnostiDetail.IdPovereniPusobnosti);
             }
             catch (Exception ex)
             {
