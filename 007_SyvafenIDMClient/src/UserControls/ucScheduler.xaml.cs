@@ -342,9 +342,9 @@ namespace Syvafen.IDM.Client.UserControls
                 // grid.
                 smazanyItem.Smazat();
                 _schedulerDetail.SchedulerAgendaSeznam.Remove(smazanyItem);
-                // Re-entering Detail mode reloads the detail fields from _schedulerDetail,
-                // dropping unsaved Aplikace and Zamestnanec picks.
-                this.zmenZobrazeni();
+                // Re-entering Detail mode with true rebinds only the agenda list, keeping
+                // unsaved Aplikace and Zamestnanec picks.
+                this.zmenZobrazeni(true);
             }
         }
     }
