@@ -151,7 +151,7 @@ namespace Syvafen.IDM.Client.UserControls
         {
             try
             {
-                dgPodrizeneFunkce.ItemsSource = Syvafen.ORS.Data.Seznamy.DejSeznamFunkciNaUvazku(idUvazek, false);
+                dgPodrizeneFunkce.ItemsSource = Syvafen.ORS.Data.Seznamy.DejSeznamFunkciNaUvazku(idUvazek, zobrazitNeplatneZaznamy);
                 
             }catch (Exception e)
             {
@@ -571,6 +571,8 @@ namespace Syvafen.IDM.Client.UserControls
                 _typZobrazeni = enTypZobrazeni.Detail;
                 zmenZobrazeni();
                 naplnFormularUvazekDetail(uvazek);
+                refreshPodrizeneFunkce(uvazek.IdUvazek, Convert.ToBoolean(checkDetailFunkcePlatneZaznamy.IsChecked));
+                refreshZamestnanciNaUvazku(uvazek.IdUvazek, Convert.ToBoolean(this.checkPlatneZaznamyZamestnanci.IsChecked));
 
                 tabDetail.IsSelected = true;
                 this.cbDetailZamestnanec.IsEnabled = true;
@@ -651,7 +653,7 @@ namespace Syvafen.IDM.Client.UserControls
                 
 
 
-                if (_seznamUvazkySelected)
+                if (_seznamUvazkySelected || _zamestnanecDetail == null)
                 {
                     _typZobrazeni = enTypZobrazeni.Prehled;
                 }
@@ -881,9 +883,9 @@ namespace Syvafen.IDM.Client.UserControls
         {
             Uvazek uvazek;
 
-            // The employee's grid wins when it has a selection, so it is checked before the
-            // overview list; only the grid that was used is refreshed.
-            if (dgUvazky.SelectedItem != null)
+            // The employee's grid is used while its view is shown and has a selection, so it is
+            // checked before the overview list; only the grid that was used is refreshed.
+            if (_typZobrazeni == enTypZobrazeni.SubDetail && dgUvazky.SelectedItem != null)
             {
                 uvazek = (Uvazek)this.dgUvazky.SelectedItem;
 
