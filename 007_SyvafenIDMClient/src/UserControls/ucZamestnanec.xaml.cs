@@ -409,7 +409,6 @@ namespace Syvafen.IDM.Client.UserControls {
 						}
 					}
 				}
-				Crypto crypto = new Crypto();
 				_zamestananecDetail.OsobniCislo = txtDetailZamestnanceOsobni.Text;
 				_zamestananecDetail.ADUzivatel = new ActiveDirectoryUser(txtDetailZamestnanceDomena.Text, txtDetailZamestnanceLoginAD.Text);
 				_zamestananecDetail.DuvodDo = txtDetailZamestnanceDuvodDo.Text;
@@ -426,9 +425,8 @@ namespace Syvafen.IDM.Client.UserControls {
 				_zamestananecDetail.DatumNarozeni = dtpDetailZamestnanceDatNarozeni.SelectedDate;
 				_zamestananecDetail.JeExterni = chbDetailZamestnanceJeExterni.IsChecked;
 				_zamestananecDetail.Login = txtDetailZamestnanceLogin.Text;
-				// The stored password is taken from the add form's password box, not from the
-				// detail view.
-				_zamestananecDetail.Heslo = crypto.Crypt(txtPridatZamestnanceHeslo.Text);
+				// The password is left as stored: the update does not write it, and the credentials
+				// button changes it.
 				new TraceLog().TraceAction($"EmployeeID = {Instance.ActiveSession.PrihlasenyZamestnanec.IdZamestnanec}, Saving employee {_zamestananecDetail.IdZamestnanec} {_zamestananecDetail.CeleJmeno}", "ucZamestnanec.Save", enTraceLineType.Info);
 				// The save runs with a ref argument, so _zamestananecDetail can be replaced by the
 				// instance that comes back from the save.
@@ -516,7 +514,7 @@ namespace Syvafen.IDM.Client.UserControls {
 				}
 				// najit uzivatele
 				var uzivFenix2 = new FenixIIUzivatel(_zamestananecDetail.Login.Trim());
-				if(uzivFenix2.akceOk) {
+				if(uzivFenix2.akceOk && !string.IsNullOrEmpty(txtDetailHeslo.Password) && !string.IsNullOrEmpty(txtDetailZamestnanceLogin.Text)) {
 					uzivFenix2.Login = txtDetailZamestnanceLogin.Text.Trim();
 					uzivFenix2.Ulozit();
 					if(uzivFenix2.akceOk) {
@@ -869,7 +867,7 @@ namespace Syvafen.IDM.Client.UserControls {
 					f1Uziv.Save();
 					// This is skipped only when a typed password and a stored password are both
 					// absent. The stored password wins whenever one exists.
-					if(txtDetailHeslo.Password.Length != 0 || _zamestananecDetail.Heslo.Length == 0) {
+					if(txtDetailHeslo.Password.Length != 0 || _zamestananecDetail.Heslo.Length != 0) {
 						string heslo = _zamestananecDetail.Heslo.Length == 0 ? txtDetailHeslo.Password : _zamestananecDetail.Heslo;
 						Crypto.SavePwd(cisloFenix, heslo);
 					}
@@ -927,9 +925,13 @@ namespace Syvafen.IDM.Client.UserControls {
 			seznamVybranychUzivatelu = (List<FenixIIUzivatel>)returnObject;
 			for(int i = 0; i < seznamVybranychUzivatelu.Count; i++) {
 				FenixIIUzivatel uziv = seznamVybranychUzivatelu[i];
-				// When one user fails to save, the exception stops the loop, so later users are
-				// skipped and the list is not reloaded.
-				UlozitUzivateleFenix2JakoZamestnanceDoIDM(uziv);
+				// When one user fails to save, the error is shown and the loop continues with the
+				// next user.
+				try {
+					UlozitUzivateleFenix2JakoZamestnanceDoIDM(uziv);
+				} catch(Exception ex) {
+					msgBoxWithDetails.ShowError(ex, msgBoxWithDetails.eIconStyle.Chyba, "Chyba");
+				}
 			}
 			LoadDataGrid();
 		}
