@@ -293,13 +293,13 @@ namespace Syvafen.IDM.Client
             string tagName = string.Empty;
             Type type = null;
 
-			// Casting every child to Control throws if the grid holds a non-Control element such
-			// as a TextBlock.
-			foreach (Control control in grid.Children)
+			// Only children that are Controls are read; other elements such as a TextBlock are
+			// skipped.
+			foreach (Control control in grid.Children.OfType<Control>())
 			{
-                if (control.Tag != null)
+                if (control.Tag != null || control.GetType() == typeof(GroupBox))
                 {
-                    tagName = control.Tag.ToString();
+                    tagName = Convert.ToString(control.Tag);
                     type = control.GetType();
 
                     if (type == typeof(TextBox))
