@@ -44,17 +44,20 @@ namespace Syvafen.IDM.Client
         {
             try
             {
-                // The directory query runs inside Dispatcher.Invoke, so it executes on the UI
-                // thread and the window stays blocked until it returns; the worker thread only
-                // waits.
+                // The directory query runs on the worker thread; only control access goes
+                // through the dispatcher, so the window stays responsive.
+                string skupina = null;
                 Dispatcher.Invoke(new Action(() =>
                                       {
                                           Cursor = Cursors.Wait;
                                           // The selected group is read on the UI thread, where the
                                           // control can be accessed.
-                                          dgActiveDirectoryUzivatele.ItemsSource =
-                                              ActiveDirectoryServices.NactiUzivateleZeSkupiny(
-                                                  cmbSkupiny.SelectedItem.ToString());
+                                          skupina = cmbSkupiny.SelectedItem.ToString();
+                                      }));
+                var uzivatele = ActiveDirectoryServices.NactiUzivateleZeSkupiny(skupina);
+                Dispatcher.Invoke(new Action(() =>
+                                      {
+                                          dgActiveDirectoryUzivatele.ItemsSource = uzivatele;
                                       }));
             }
             catch (Exception ex)
@@ -78,14 +81,20 @@ namespace Syvafen.IDM.Client
         {
             try
             {
-                // As with users, the group lookup itself runs on the UI thread through the
-                // dispatcher.
+                // As with users, the group lookup itself runs on the worker thread; controls are
+                // accessed through the dispatcher.
+                string filtr = null;
                 Dispatcher.Invoke(new Action(() =>
                 {
                     Cursor = Cursors.Wait;
+                    filtr = txtSkupina.Text;
+                }));
+                var skupiny = ActiveDirectoryServices.NactiSeznamSkupin((Zamestnanec)null, filtr);
+                Dispatcher.Invoke(new Action(() =>
+                {
                     // The text box is passed as the filter for group names; the first match is
                     // preselected so Zobrazit can be pressed straight away.
-                    cmbSkupiny.ItemsSource = ActiveDirectoryServices.NactiSeznamSkupin((Zamestnanec)null, txtSkupina.Text);
+                    cmbSkupiny.ItemsSource = skupiny;
                     if (cmbSkupiny.Items.Count > 0)
                         cmbSkupiny.SelectedIndex = 0;
                 }));
