@@ -37,6 +37,7 @@ namespace Syvafen.IDM.Client
         private void btnSync_Click(object sender, RoutedEventArgs e)
         {
             int i = 0;
+            List<string> chyby = new List<string>();
 
             foreach (ActiveDirectoryUser adUser in _seznamUzivatelu)
             {
@@ -72,14 +73,17 @@ namespace Syvafen.IDM.Client
                     zamData.Save(ref zam);
                     i++;
                 }
-                catch (Exception)
+                catch (Exception ex)
                 {
+                    chyby.Add(string.Format("{0}: {1}", adUser.Login, ex.Message));
                 }
             }
 
             // The count includes only employees whose save returned without an exception; others
-            // are dropped silently.
+            // are listed to the operator afterwards.
             MessageBox.Show(string.Format("Bylo zavedeno celkem {0} nových zaměstnanců z Active Directory.", i.ToString()), "Informace o zavedení uživatelů");
+            if (chyby.Count > 0)
+                MessageBox.Show("Nepodařilo se zavést tyto uživatele:" + Environment.NewLine + string.Join(Environment.NewLine, chyby.ToArray()), "Informace o zavedení uživatelů");
             this.Close();
         }
 
