@@ -169,7 +169,7 @@ namespace Syvafen.IDM.Client
             {
                 FillForm(gridGeneral, _fmajitel);
             }
-            if (_dbObject.GetType() == typeof (Fenix1Majitel) || _dbObject.GetType() == typeof (Fenix1MajitelZalJmeni))
+            if (_fmajitel != null && (_dbObject.GetType() == typeof (Fenix1Majitel) || _dbObject.GetType() == typeof (Fenix1MajitelZalJmeni)))
             {
                 refreshTexty();
             }
@@ -242,7 +242,10 @@ namespace Syvafen.IDM.Client
             // through save or back.
             tabTextDetail.IsSelected = detail;
             tabBusinessList.IsSelected = !detail;
-            _windowToolBar.Show(!detail);
+            if (_windowToolBar != null)
+            {
+                _windowToolBar.Show(!detail);
+            }
 
             tabTextDetail.Visibility = detail ? Visibility.Visible : Visibility.Collapsed;
             tabGeneral.Visibility = detail ? Visibility.Collapsed : Visibility.Visible;
@@ -419,8 +422,8 @@ namespace Syvafen.IDM.Client
                     cmd.Parameters.Add("@platnost_od", OleDbType.Date).Value = DateTime.Now;
                     cmd.Parameters.Add("@id_centralni_reg", OleDbType.Integer).Value = 0;
                     cmd.Parameters.Add("@id_lokalni_reg", OleDbType.Integer).Value = 0;
-                    cmd.Parameters.Add("@centralni_reg_aktualizace", OleDbType.Date).Value = null;
-                    cmd.Parameters.Add("@lokalni_reg_aktualizace", OleDbType.Date).Value = null;
+                    cmd.Parameters.Add("@centralni_reg_aktualizace", OleDbType.Date).Value = DBNull.Value;
+                    cmd.Parameters.Add("@lokalni_reg_aktualizace", OleDbType.Date).Value = DBNull.Value;
                     cmd.Parameters.Add("@doruc_adr_postovni_prihradka", OleDbType.VarChar).Value = "";
                     cmd.Parameters.Add("@doruc_adr_dodavaci_schranka", OleDbType.VarChar).Value = "";
 
