@@ -29,6 +29,9 @@ namespace Syvafen.IDM.Client
             InitializeComponent();
 
             ucListKzrApl.dgList.SelectionChanged += new SelectionChangedEventHandler(dgList_SelectionChanged);
+            // Every row keeps its own cells, so rows out of view can be read and their set values
+            // are not lost or reused when the list scrolls.
+            ucListKzrApl.dgList.EnableRowVirtualization = false;
 
             _windowToolBar = new WindowToolBar(this, grid, Visibility.Hidden);
 
@@ -76,8 +79,8 @@ namespace Syvafen.IDM.Client
         }
 
         /// <summary>
-        /// Works through the visible cell TextBlocks, so only rows whose cells have been generated
-        /// can be read.
+        /// Works through the cell TextBlocks of every row; row virtualization is off for this list,
+        /// so the cells of all rows are generated.
         /// </summary>
         private void SaveAplSettings()
         {
