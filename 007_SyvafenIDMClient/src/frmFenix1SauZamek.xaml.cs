@@ -30,6 +30,10 @@ namespace Syvafen.IDM.Client
 
         public override void Save()
         {
+            if (((radZamknutoDo.IsChecked.Value || radZamknuto.IsChecked.Value) && dtpZamekOd.SelectedDate == null)
+                || (radZamknutoDo.IsChecked.Value && dtpZamekDo.SelectedDate == null))
+                return;
+
             // The table is emptied before every save, so at most one lock row exists; PkSet is
             // reset so SaveForm writes a new row rather than an update.
             _fSauZamek.Delete("DELETE FROM sau_zamek");
