@@ -27,6 +27,9 @@ namespace Syvafen.IDM.Client
             TestDbOracle();
             _windowToolBar = new WindowToolBar(this, menuGrid, Visibility.Hidden);
             ucListSkupOrg.MouseDoubleClick += new MouseButtonEventHandler(ucListSkupOrg_MouseDoubleClick);
+            // Every row keeps its own cells, so the flags toggled in them can all be read and are
+            // not lost or reused when the list scrolls.
+            ucListSkupOrg.dgList.EnableRowVirtualization = false;
             Fill();
         }
 
@@ -36,6 +39,7 @@ namespace Syvafen.IDM.Client
             TestDbOracle();
             _windowToolBar = new WindowToolBar(this, menuGrid, Visibility.Hidden);
             ucListSkupOrg.MouseDoubleClick += new MouseButtonEventHandler(ucListSkupOrg_MouseDoubleClick);
+            ucListSkupOrg.dgList.EnableRowVirtualization = false;
             _prefApl = prefApl;
             _login = login;
             Fill();
@@ -175,8 +179,8 @@ namespace Syvafen.IDM.Client
 
             for (int i = 0; i < ucListSkupOrg.dgList.Items.Count; i++)
             {
-                // Column 2 holds the flag; a row must be realized on screen for GetCellContent to
-                // return its TextBlock.
+                // Column 2 holds the flag; row virtualization is off for this list, so every row
+                // has its TextBlock.
                 if (((TextBlock)ucListSkupOrg.dgList.Columns[2].GetCellContent(ucListSkupOrg.dgList.Items[i])).Text.CompareTo("X") == 0)
                 {
                     short iSkupOrg1;
