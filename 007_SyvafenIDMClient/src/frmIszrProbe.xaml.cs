@@ -158,6 +158,14 @@ namespace Syvafen.IDM.Client
         /// </summary>
         private void _bckWorker_RunWorkerCompleted(object sender, RunWorkerCompletedEventArgs e)
         {
+            if (e.Error != null)
+            {
+                TextBlock tbError = new TextBlock();
+                tbError.Foreground = Brushes.Red;
+                tbError.TextWrapping = TextWrapping.Wrap;
+                tbError.Text = e.Error.Message;
+                lblStatus.Content = tbError;
+            }
             enableForm(true);
         }
     }
