@@ -23,8 +23,8 @@ namespace Syvafen.IDM.Client
             // The host is aligned top-left and not stretched, so it is sized by hand on every
             // resize. Its size is derived from the window's outer size, for example 800x600 gives
             // 790x570.
-            windowsFormsHost1.Width = (int)this.Width -10;
-            windowsFormsHost1.Height = (int)this.Height - 30;
+            windowsFormsHost1.Width = (int)e.NewSize.Width -10;
+            windowsFormsHost1.Height = (int)e.NewSize.Height - 30;
         }
     }
 }
