@@ -495,6 +495,9 @@ namespace Syvafen.IDM.Client
                     case enSeznam.UzivatelskePristupy:
                         UdalostDataVybrana((Uzivatel)(dgRels.SelectedItem));
                         break;
+                    case enSeznam.OrganyVerejneMoci:
+                        UdalostDataVybrana(dgRels.SelectedItem);
+                        break;
                 }
             }
             // This runs whether or not a row is selected, so the window also closes when nothing
