@@ -20,6 +20,10 @@ namespace Syvafen.IDM.Client
         /// every OK click and read by the background job.
         /// </summary>
         IList<int> _seznamKodObec;
+        /// <summary>
+        /// Codes of changed municipalities that are newly checked; rebuilt together with _seznamKodObec.
+        /// </summary>
+        HashSet<int> _seznamKodObecZapnuto;
         BackgroundWorker _bckWorker = null;
          /// <summary>
          /// Created only once the user confirms; the worker and completion handlers call it without
@@ -83,6 +87,8 @@ namespace Syvafen.IDM.Client
             {
                 //doslo ke zmene a jelikoz se jedna u obci rovnou o pridani, nebo odebrani....
                 _seznamKodObec.Add(polozka.ObecKod.Value);
+                if (polozka.IsChecked == true)
+                    _seznamKodObecZapnuto.Add(polozka.ObecKod.Value);
             }
         }
 
@@ -95,6 +101,7 @@ namespace Syvafen.IDM.Client
             try
             {
                 _seznamKodObec = new List<int>();
+                _seznamKodObecZapnuto = new HashSet<int>();
                 foreach (RuianViewModel item in tree.Items)
                 {
                     zpracujPolozku(item);
@@ -105,7 +112,7 @@ namespace Syvafen.IDM.Client
                     // The default button is No, so pressing Enter does not start the irreversible
                     // delete.
                     MessageBoxResult res = MessageBox.Show(
-                                        String.Format("Změnil se výčet obcí, pro které se má provádět plnění/aktualizace parcel.\r\nTímto dojde k trvalému odstranění parcel, z lokálního úložiště registru RUIAN, pro obce, jejichž výběr jste v tomto přehledu zrušili.\r\n\r\nPočet obcí, pro které budou parcely odstraněny = {0}\r\n\r\n!!! Tato akce je nevratná !!!\r\n\r\nChcete pokračovat?", _seznamKodObec.Count),
+                                        String.Format("Změnil se výčet obcí, pro které se má provádět plnění/aktualizace parcel.\r\nTímto dojde k trvalému odstranění parcel, z lokálního úložiště registru RUIAN, pro obce, jejichž výběr jste v tomto přehledu zrušili.\r\n\r\nPočet obcí, pro které budou parcely odstraněny = {0}\r\n\r\n!!! Tato akce je nevratná !!!\r\n\r\nChcete pokračovat?", _seznamKodObec.Count - _seznamKodObecZapnuto.Count),
                                         "Výčet obcí pro plnění parcel",
                                         MessageBoxButton.YesNo,
                                         MessageBoxImage.Warning,
@@ -199,9 +206,9 @@ namespace Syvafen.IDM.Client
 
                     Syvafen.KZR.Business.RnObec rnObec = new Syvafen.KZR.Business.RnObec(kodObce);
                     _notifyZpracovani(poradi, _seznamKodObec.Count, String.Format("{0} ({1})", rnObec.Nazev, kodObce));
-                    // Clears the import flag and deletes the stored parcels; Ulozit persists both
-                    // in the current transaction.
-                    rnObec.SetJeProImportThenDeleteSeznamParcela(false);
+                    // Sets the import flag to the new check state (deleting the stored parcels when
+                    // cleared); Ulozit persists the change in the current transaction.
+                    rnObec.SetJeProImportThenDeleteSeznamParcela(_seznamKodObecZapnuto.Contains(kodObce));
                     rnObec.Ulozit();
 
                     if (!isInTransaction)
