@@ -118,7 +118,8 @@ namespace Syvafen.IDM.Client
       if (_jeOracle)
       {
         where = string.Format("DELETE FROM uzivsk " +
-                                     "WHERE uzivsk.id_skup IN" +
+                                     "WHERE uzivsk.id_uziv IN (SELECT uzivatel.id_uziv FROM uzivatel WHERE uzivatel.login_uziv = '{0}')" +
+                                     " AND uzivsk.id_skup IN" +
                                               " (SELECT uzivsk.id_skup" +
                                                " FROM uzivsk" +
                                                 " INNER JOIN skupfun ON uzivsk.id_skup = skupfun.id_skup" +
