@@ -116,7 +116,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
                     return null;
                 }
 
-                if (rorResultWs.OrganizationsArr.Length == 0)
+                if (rorResultWs == null || rorResultWs.OrganizationsArr == null || rorResultWs.OrganizationsArr.Length == 0)
                 {
                     return null;
                 }
