@@ -373,8 +373,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
             int id;
             if (_appConfig.DbUdajuRor == "PNT")
             {
-                UlozitKonfiguraciRorPantheon(polozka, hodnota);
-                return true;
+                return UlozitKonfiguraciRorPantheon(polozka, hodnota);
             }
 
             // Fenix path: an existing name is updated; a new name gets MAX(id_nastaveni)+1 as its
@@ -626,7 +625,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
 
         internal int ExistujePolozkaHodnotaPantheon(string polozkaNazev, string polozkaHodnota)
         {
-            HegPripojeni();
+            if (!HegPripojeni()) return 0;
             using (LogOnScope scope = new LogOnScope(_HegConnection.SGC, _HegConnection.LogonInfo))
             {
                 try
