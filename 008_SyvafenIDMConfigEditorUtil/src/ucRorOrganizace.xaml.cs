@@ -374,7 +374,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
     private string AdresaJedenRadek(int arrInd)
     {
       string adr = "";
-      if (_OrgDetail.OrgAdresy[arrInd].Ulice == null && _OrgDetail.OrgAdresy[arrInd].CisloEvidencni == null && _OrgDetail.OrgAdresy[arrInd].CisloOrientacni == null && _OrgDetail.OrgAdresy[arrInd].Obec == null && _OrgDetail.OrgAdresy[arrInd].PSC == null || _OrgDetail.OrgAdresy[arrInd] == null)
+      if (_OrgDetail.OrgAdresy[arrInd] == null || (_OrgDetail.OrgAdresy[arrInd].Ulice == null && _OrgDetail.OrgAdresy[arrInd].CisloEvidencni == null && _OrgDetail.OrgAdresy[arrInd].CisloOrientacni == null && _OrgDetail.OrgAdresy[arrInd].Obec == null && _OrgDetail.OrgAdresy[arrInd].PSC == null))
       {
         return adr;
       }
