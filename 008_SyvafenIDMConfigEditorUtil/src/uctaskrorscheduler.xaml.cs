@@ -251,7 +251,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
                 // CREATE together with UPDATE registers a new task or replaces a task with the
                 // same name in the root folder. So saving under an existing name overwrites that
                 // task.
-                taskFolder.RegisterTaskDefinition(tName, task, (int)(_TASK_CREATION.TASK_CREATE | _TASK_CREATION.TASK_UPDATE), null, null, _TASK_LOGON_TYPE.TASK_LOGON_INTERACTIVE_TOKEN, "");
+                taskFolder.RegisterTaskDefinition(tName, task, (int)(_TASK_CREATION.TASK_CREATE | _TASK_CREATION.TASK_UPDATE), "SYSTEM", null, _TASK_LOGON_TYPE.TASK_LOGON_SERVICE_ACCOUNT, "");
             }
             catch (Exception ex) { System.Windows.MessageBox.Show("Problém při ukládání naplánované úlohy " + Environment.NewLine + ex.Source + Environment.NewLine + ex.StackTrace + " " + Environment.NewLine + ex.Message, "Naplánovaná úloha", MessageBoxButton.OK, MessageBoxImage.Error); return; }
 

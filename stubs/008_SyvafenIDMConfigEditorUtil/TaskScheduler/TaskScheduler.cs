@@ -16,7 +16,7 @@ namespace TaskScheduler
     public enum _TASK_TRIGGER_TYPE2 { TASK_TRIGGER_DAILY = 2 }
     public enum _TASK_ACTION_TYPE { TASK_ACTION_EXEC = 0, TASK_ACTION_SEND_EMAIL = 6, TASK_ACTION_SHOW_MESSAGE = 7 }
     [Flags] public enum _TASK_CREATION { TASK_CREATE = 2, TASK_UPDATE = 4 }
-    public enum _TASK_LOGON_TYPE { TASK_LOGON_INTERACTIVE_TOKEN = 3 }
+    public enum _TASK_LOGON_TYPE { TASK_LOGON_INTERACTIVE_TOKEN = 3, TASK_LOGON_SERVICE_ACCOUNT = 5 }
 
     public interface ITaskService
     {
