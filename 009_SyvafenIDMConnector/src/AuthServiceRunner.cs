@@ -107,10 +107,14 @@ namespace Syvafen.IDM.Connector
             System.Collections.Generic.List<Opravneni> opravneniList = aplikace.DejOpravneniPodleIdAgendy(agenda.IdAgenda);
 
             int countOpr = 0;
+            Opravneni platneOpravneni = null;
             foreach (Opravneni opr in opravneniList)
             {
                 if(opr.JeAktualnePlatny && opr.JePovolenPristup)
+                {
                     countOpr++;
+                    platneOpravneni = opr;
+                }
             }
 
             if(countOpr == 0)
@@ -138,7 +142,7 @@ namespace Syvafen.IDM.Connector
                         String.Format("Neexistuje Činnost s kódem \"{0}\" [agenda.Kod = \"{1}\"].",
                             KodCinnosti, agenda.Kod), "KodCinnosti");
 
-                var agendoveRole = opravneniList[0].DejAgendoveRolePodleCinnostiRegistru(cinnost.IdCinnost, registr);
+                var agendoveRole = platneOpravneni.DejAgendoveRolePodleCinnostiRegistru(cinnost.IdCinnost, registr);
 
                 if(agendoveRole.Count == 0)
                 {
