@@ -69,6 +69,9 @@ namespace Syvafen.ORS.Business
         {
             get
             {
+                if (IdAreal == null)
+                    return null;
+
                 if (_areal == null || _areal._IdAreal != IdAreal)
                     _areal = new Areal((int) IdAreal);
 
