@@ -22,7 +22,7 @@ namespace Syvafen.ORS.Business
 
         private bool _prvotniNaplneni;
         /// <summary>
-        /// Entries are kept after a save, so saving the same object again writes them again.
+        /// Entries are cleared once they have been written on save.
         /// </summary>
         private List<AuditLog> _auditChanges = new List<AuditLog>();
 
@@ -49,7 +49,7 @@ namespace Syvafen.ORS.Business
         {
             get
             {
-                if (_budova is null && !IdBudova.HasValue)
+                if (!IdBudova.HasValue)
                 {
                     return null;
                 }
@@ -261,7 +261,7 @@ namespace Syvafen.ORS.Business
                 // Both bounds are inclusive. A null bound makes the comparison false, so the
                 // record counts as not valid.
                 var now = DataConnector.GetInstance().getServerDateTime();
-                if (PlatnostOd <= now && PlatnostDo >= now)
+                if (PlatnostOd <= now && PlatnostDo >= now.Date)
                 {
                     return true;
                 }
@@ -435,6 +435,7 @@ namespace Syvafen.ORS.Business
                     {
                         log.Ulozit();
                     }
+                    _auditChanges.Clear();
                 }
             }
             catch (Exception e)
