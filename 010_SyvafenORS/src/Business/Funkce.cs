@@ -271,8 +271,10 @@ namespace Syvafen.ORS.Business
       {
         get 
         {
-          // The cast throws when _idOrgJednotka is null, which happens on a new instance that was
+          // Returns null when _idOrgJednotka is null, which happens on a new instance that was
           // never assigned one. Each read of this property loads the unit anew.
+          if (_idOrgJednotka == null)
+              return null;
           OrganizacniJednotka orgJed = new OrganizacniJednotka((int)_idOrgJednotka);
 
           return orgJed.Nazev;
@@ -300,10 +302,9 @@ namespace Syvafen.ORS.Business
               if (dtblFunkce.Rows.Count == 1)
               {
                  _idFunkce = id;
-                 // A database null is stored as 0, not null. Because of this, a loaded position
-                 // writes 0 back on save.
-                 IdFunkceNadr = DAKonverze.ToInt32(dtblFunkce.Rows[0]["id_funkce_nadr"]) ?? 0;
-                 IdOrgJednotka = DAKonverze.ToInt32(dtblFunkce.Rows[0]["id_organizacni_jednotka"]) ?? 0;
+                 // A database null is kept as null, so a loaded position writes null back on save.
+                 IdFunkceNadr = DAKonverze.ToInt32(dtblFunkce.Rows[0]["id_funkce_nadr"]);
+                 IdOrgJednotka = DAKonverze.ToInt32(dtblFunkce.Rows[0]["id_organizacni_jednotka"]);
                  Nazev = DAKonverze.ToString(dtblFunkce.Rows[0]["nazev"]);
                  Zkratka = DAKonverze.ToString(dtblFunkce.Rows[0]["zkratka"]);
                  Kod = DAKonverze.ToString(dtblFunkce.Rows[0]["kod"]);
@@ -359,21 +360,20 @@ namespace Syvafen.ORS.Business
               DataConnector connectorUlozAudit = DataConnector.GetInstance(SQLConfig.enUloziste.uloAudit);
               OleDbCommand command = connectorUlozAudit.GetNewCommand();
               command.CommandType = System.Data.CommandType.Text;
-              // A null IdFunkceNadr or IdOrgJednotka on a new instance is passed to the parameter
-              // as-is.
-              command.Parameters.Add("@idFunkceNadr", OleDbType.Integer).Value = IdFunkceNadr;
-              command.Parameters.Add("@idOrgJed", OleDbType.Integer).Value = IdOrgJednotka;
-              command.Parameters.Add("@nazev", OleDbType.VarChar).Value = Nazev;
-              command.Parameters.Add("@zkratka", OleDbType.VarChar).Value = Zkratka;
-              command.Parameters.Add("@kod", OleDbType.VarChar).Value = Kod;
-              command.Parameters.Add("@popis", OleDbType.VarChar).Value = Popis;
+              // A null value is passed to the parameter as a database null.
+              command.Parameters.Add("@idFunkceNadr", OleDbType.Integer).Value = (object)IdFunkceNadr ?? DBNull.Value;
+              command.Parameters.Add("@idOrgJed", OleDbType.Integer).Value = (object)IdOrgJednotka ?? DBNull.Value;
+              command.Parameters.Add("@nazev", OleDbType.VarChar).Value = (object)Nazev ?? DBNull.Value;
+              command.Parameters.Add("@zkratka", OleDbType.VarChar).Value = (object)Zkratka ?? DBNull.Value;
+              command.Parameters.Add("@kod", OleDbType.VarChar).Value = (object)Kod ?? DBNull.Value;
+              command.Parameters.Add("@popis", OleDbType.VarChar).Value = (object)Popis ?? DBNull.Value;
               command.Parameters.Add("@jeVedouci", OleDbType.Boolean).Value = JeVedouci;
               // The parameter order must match the order of the ? placeholders in both the INSERT
               // and the UPDATE, because OLE DB binds by position.
-              command.Parameters.Add("@platnostOd", OleDbType.Date).Value = PlatnostOd;
-              command.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = DuvodOd;
-              command.Parameters.Add("@platnostDo", OleDbType.Date).Value = PlatnostDo;
-              command.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = DuvodDo;
+              command.Parameters.Add("@platnostOd", OleDbType.Date).Value = (object)PlatnostOd ?? DBNull.Value;
+              command.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = (object)DuvodOd ?? DBNull.Value;
+              command.Parameters.Add("@platnostDo", OleDbType.Date).Value = (object)PlatnostDo ?? DBNull.Value;
+              command.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = (object)DuvodDo ?? DBNull.Value;
 
 
               if (_idFunkce == Defaults.DefaultInt)
@@ -394,11 +394,12 @@ namespace Syvafen.ORS.Business
                     " WHERE id_funkce=?";
                   connectorUlozAudit.ExecuteNonQuery(command);
                   // Queued changes are written only after the UPDATE succeeds, and the list is
-                  // never cleared.
+                  // cleared afterwards.
                   foreach (Syvafen.Core.Business.AuditLog item in _auditChanges)
                   {
                       item.Ulozit();
                   }
+                  _auditChanges.Clear();
               }
           }
           catch (Exception ex)
