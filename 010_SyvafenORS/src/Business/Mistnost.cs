@@ -521,6 +521,10 @@ namespace Syvafen.ORS.Business
                 oCmd.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = DuvodOd;
                 oCmd.Parameters.Add("@platnostDo", OleDbType.Date).Value = PlatnostDo;
                 oCmd.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = DuvodDo;
+                foreach (OleDbParameter par in oCmd.Parameters)
+                {
+                    if (par.Value == null) { par.Value = DBNull.Value; }
+                }
 
                 // jedná se o nové místnosti
                 if (_IdMistnost == Defaults.DefaultInt)
@@ -538,12 +542,13 @@ namespace Syvafen.ORS.Business
                     oCmd.CommandText = "UPDATE idm_ors_mistnost SET  id_budova=?, id_cast_budovy=?, nazev=?, oznaceni=?, popis=?, plocha=?, objem=?, kapacita_osob=?, poschodi=?, platnost_od=?, duvod_od=?, platnost_do=?, duvod_do=?  WHERE id_mistnost=?";
                     da.ExecuteNonQuery(oCmd);
 
-                    // Queued entries are saved only on update and the list is not cleared, so
-                    // saving again writes the same entries once more.
+                    // Queued entries are saved only on update and the list is then cleared, so
+                    // saving again does not write the same entries once more.
                     foreach (var log in _auditChanges)
                     {
                         log.Ulozit();
                     }
+                    _auditChanges.Clear();
                 }
             }
             catch (Exception exc)
