@@ -329,11 +329,11 @@ namespace Syvafen.ORS.Business
                 // These parameters fill the positional ? markers in order, so the order must
                 // follow the column lists.
                 oCmd.Parameters.Add("@idOrgJednotka", OleDbType.Integer).Value = IdOrganizacniJednotka;
-                oCmd.Parameters.Add("@popis", OleDbType.VarChar).Value = Popis;
+                oCmd.Parameters.Add("@popis", OleDbType.VarChar).Value = (object)Popis ?? DBNull.Value;
                 oCmd.Parameters.Add("@platnostOd", OleDbType.Date).Value = PlatnostOd;
-                oCmd.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = DuvodOd;
+                oCmd.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = (object)DuvodOd ?? DBNull.Value;
                 oCmd.Parameters.Add("@platnostDo", OleDbType.Date).Value = PlatnostDo;
-                oCmd.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = DuvodDo;
+                oCmd.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = (object)DuvodDo ?? DBNull.Value;
 
                 // jedná se o nové okruhy působností
                 if (_IdOkruhPusobnosti == Defaults.DefaultInt)
@@ -353,12 +353,13 @@ namespace Syvafen.ORS.Business
                     oCmd.CommandText = "UPDATE idm_ors_okruh_pusobnosti SET  id_organizacni_jednotka=?, popis=?, platnost_od=?, duvod_od=?, platnost_do=?, duvod_do=?  WHERE id_okruh_pusobnosti=?";
                     da.ExecuteNonQuery(oCmd);
 
-                    // The queued list is not cleared after saving, so a repeated save writes the
-                    // same entries again.
+                    // The queued list is cleared after saving, so a repeated save writes only new
+                    // entries.
                     foreach (var log in _auditChanges)
                     {
                         log.Ulozit();
                     }
+                    _auditChanges.Clear();
                 }
             }
             catch (Exception exc)
