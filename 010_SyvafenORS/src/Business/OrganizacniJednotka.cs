@@ -337,8 +337,8 @@ namespace Syvafen.ORS.Business
 					_IdOrgJednotka = id;
 					Utvar = DAKonverze.ToString(t.Rows[0]["utvar"]);
 					IdOvm = DAKonverze.ToInt32(t.Rows[0]["id_ovm"]) ?? default;
-					// A null parent or address column becomes 0, not null, through "?? default",
-					// so the next save writes 0 back instead of NULL.
+					// A null parent or address column becomes 0 through "?? default", the value the
+					// client stores for none; top-level units are listed by a parent id of at most 0.
 					IdOrgJednotkaNadr = DAKonverze.ToInt32(t.Rows[0]["id_organizacni_jednotka_nadr"]) ?? default;
 					IdAdresa = DAKonverze.ToInt32(t.Rows[0]["id_adresa"]) ?? default;
 					IdUmisteni = DAKonverze.ToInt32(t.Rows[0]["id_umisteni"]) ?? default;
@@ -401,8 +401,8 @@ namespace Syvafen.ORS.Business
 				o.Parameters.Add("@idOvm", OleDbType.Integer).Value = IdOvm;
 				o.Parameters.Add("@utvar", OleDbType.VarChar).Value = Utvar;
 				o.Parameters.Add("@uroven", OleDbType.Integer).Value = Uroven;
-				o.Parameters.Add("@idOrgJednotkaNadr", OleDbType.Integer).Value = IdOrgJednotkaNadr;
-				o.Parameters.Add("@idAdresa", OleDbType.Integer).Value = IdAdresa;
+				o.Parameters.Add("@idOrgJednotkaNadr", OleDbType.Integer).Value = (object)IdOrgJednotkaNadr ?? DBNull.Value;
+				o.Parameters.Add("@idAdresa", OleDbType.Integer).Value = (object)IdAdresa ?? DBNull.Value;
 				o.Parameters.Add("@idUmisteni", OleDbType.Integer).Value = IdUmisteni;
 				o.Parameters.Add("@typUmisteni", OleDbType.Integer).Value = TypUmisteni;
 				o.Parameters.Add("@kod", OleDbType.VarChar).Value = Kod;
@@ -434,12 +434,13 @@ namespace Syvafen.ORS.Business
 						+ " WHERE id_organizacni_jednotka=?";
 					da.ExecuteNonQuery(o);
 
-					// Entries are written after the row update and are kept in the list
-					// afterwards, so a second Ulozit on the same object writes them again.
+					// Entries are written after the row update and are removed from the list
+					// afterwards, so a second Ulozit on the same object does not write them again.
 					foreach (AuditLog a in _auditChanges)
 					{
 						a.Ulozit();
 					}
+					_auditChanges.Clear();
 				}
 			}
 			catch (Exception ex)
