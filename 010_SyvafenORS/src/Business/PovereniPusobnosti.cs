@@ -153,7 +153,7 @@ namespace Syvafen.ORS.Business
 
 				if (PlatnostOd <= dnes)
 				{
-					if (PlatnostDo >= dnes)
+					if (PlatnostDo >= dnes.Date)
 					{
 						return true;
 					}
