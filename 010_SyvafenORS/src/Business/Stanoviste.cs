@@ -196,8 +196,8 @@ namespace Syvafen.ORS.Business
         {
             get
             {
-                var date = DataConnector.GetInstance(enUloziste.ORS).getServerDateTime();
-                // Compares against the server date and time, so a record whose PlatnostDo is
+                var date = DataConnector.GetInstance(enUloziste.ORS).getServerDate();
+                // Compares against the server date, so a record whose PlatnostDo is
                 // yesterday's date is already invalid today; both bounds are inclusive.
                 if (this.PlatnostOd <= date && this.PlatnostDo >= date)
                 {
@@ -334,12 +334,12 @@ namespace Syvafen.ORS.Business
                 // column order of the SQL text; the id is added last because the UPDATE's WHERE
                 // comes last.
                 cmd.Parameters.Add("@nazev", System.Data.OleDb.OleDbType.VarChar).Value = this.Nazev;
-                cmd.Parameters.Add("@idMistnost", System.Data.OleDb.OleDbType.Integer).Value = this.IdMistnost;
+                cmd.Parameters.Add("@idMistnost", System.Data.OleDb.OleDbType.Integer).Value = (object)this.IdMistnost ?? DBNull.Value;
                 cmd.Parameters.Add("@idZamestnanec", System.Data.OleDb.OleDbType.Integer).Value = this.IdZamestnanec;
                 cmd.Parameters.Add("@platnostOd", System.Data.OleDb.OleDbType.Date).Value = this.PlatnostOd;
-                cmd.Parameters.Add("@duvodOd", System.Data.OleDb.OleDbType.VarChar).Value = this.DuvodOd;
+                cmd.Parameters.Add("@duvodOd", System.Data.OleDb.OleDbType.VarChar).Value = (object)this.DuvodOd ?? DBNull.Value;
                 cmd.Parameters.Add("@platnostDo", System.Data.OleDb.OleDbType.Date).Value = this.PlatnostDo;
-                cmd.Parameters.Add("@duvodDo", System.Data.OleDb.OleDbType.VarChar).Value = this.DuvodDo;
+                cmd.Parameters.Add("@duvodDo", System.Data.OleDb.OleDbType.VarChar).Value = (object)this.DuvodDo ?? DBNull.Value;
                 if (_IdStanoviste == Defaults.DefaultInt)
                 {
                     cmd.CommandText = "INSERT INTO idm_ors_stanoviste" +
@@ -357,7 +357,7 @@ namespace Syvafen.ORS.Business
                         " nazev=?, id_mistnost=?, id_zamestnanec=?, platnost_od=?, duvod_od=?, platnost_do=?, duvod_do=? " +
                         " WHERE id_stanoviste=?";
                     // Queued audit entries are written only after a successful update, and only
-                    // for updates; the list is not cleared, so saving again writes them again.
+                    // for updates; the list is then cleared, so saving again does not write them again.
                     conn.ExecuteNonQuery(cmd);
 
                     //zalogovani zmen
@@ -365,6 +365,7 @@ namespace Syvafen.ORS.Business
                     {
                         log.Ulozit();
                     }
+                    _auditChanges.Clear();
                 }
             }
             catch (Exception ex)
