@@ -57,10 +57,10 @@ namespace Syvafen.ORS.Business
         {
             get
             {
-                // Validity is checked against the server date and time, with both bounds
-                // inclusive; date is not used.
+                // PlatnostOd is checked against the server date and time, PlatnostDo against the
+                // server date, with both bounds inclusive.
                 var date = DataConnector.GetInstance(enUloziste.ORS).getServerDate();
-                if (this.PlatnostOd <= DataConnector.GetInstance(enUloziste.ORS).getServerDateTime() && this.PlatnostDo >= DataConnector.GetInstance(enUloziste.ORS).getServerDateTime())
+                if (this.PlatnostOd <= DataConnector.GetInstance(enUloziste.ORS).getServerDateTime() && this.PlatnostDo >= date)
                 {
                     return true;
                 }
@@ -133,8 +133,8 @@ namespace Syvafen.ORS.Business
                 System.Data.OleDb.OleDbCommand cmd = conn.GetNewCommand();
                 cmd.CommandType = System.Data.CommandType.Text;
 
-                // The id is the first positional parameter, matching id_umisteni first in both the
-                // INSERT column list and the UPDATE SET list; the order of additions must follow
+                // The id is the first positional parameter, matching id_umisteni first in the
+                // UPDATE SET list; the INSERT removes it; the order of additions must follow
                 // the SQL text.
                 cmd.Parameters.Add("@idUmisteni", System.Data.OleDb.OleDbType.Integer).Value = this.IdUmisteni;
                 cmd.Parameters.Add("@nazev", System.Data.OleDb.OleDbType.VarChar).Value = this.Nazev;
@@ -144,9 +144,10 @@ namespace Syvafen.ORS.Business
                 cmd.Parameters.Add("@duvodDo", System.Data.OleDb.OleDbType.VarChar).Value = this.DuvodDo;
                 if (_idUmisteni == Defaults.DefaultInt)
                 {
+                    cmd.Parameters.RemoveAt("@idUmisteni");
                     cmd.CommandText = "INSERT INTO idm_ors_umisteni" +
-                        " (id_umisteni, nazev,  platnost_od,  duvod_od,  platnost_do,  duvod_do)" +
-                        " Values (?, ?, ?, ?, ?, ?)";
+                        " (nazev,  platnost_od,  duvod_od,  platnost_do,  duvod_do)" +
+                        " Values (?, ?, ?, ?, ?)";
                     // The returned identity replaces the id, so later saves update this row.
                     _idUmisteni = conn.GetIdentity(cmd);
                 }
