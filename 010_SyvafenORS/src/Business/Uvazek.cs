@@ -37,8 +37,8 @@ namespace Syvafen.ORS.Business
       private DateTime? _platnostDo = null;
       private string _duvodDo;
       /// <summary>
-      /// Pending field changes are written only by the UPDATE branch of Ulozit. The list is never
-      /// cleared, so saving the same instance twice writes every queued entry again.
+      /// Pending field changes are written only by the UPDATE branch of Ulozit. The list is
+      /// cleared once they are written, so each queued entry is written only once.
       /// </summary>
       private List<AuditLog> _auditChanges = new List<AuditLog>();
 
@@ -197,7 +197,7 @@ namespace Syvafen.ORS.Business
           DateTime datumServer = DataConnector.GetInstance(SQLConfig.enUloziste.uloAudit).getServerDateTime();
           // PlatnostOd may carry the date alone, while datumServer carries the time as well. A
           // record starting today therefore counts as valid from midnight.
-          if (this.PlatnostOd <= datumServer && PlatnostDo >= datumServer)
+          if (this.PlatnostOd <= datumServer && PlatnostDo >= datumServer.Date)
             return true;
           else
             return false;
@@ -399,6 +399,7 @@ namespace Syvafen.ORS.Business
                   {
                       item.Ulozit();
                   }
+                  _auditChanges.Clear();
               }
           }
           catch (Exception ex)
