@@ -48,14 +48,14 @@ namespace Syvafen.ORS.Data
 					// must be added before the "to" value, in the same order as platnost_od<=? AND
 					// platnost_do>=? in the SQL text.
 					dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datum;
-					// This derives midnight of the server day while keeping the sub-second part.
-					// For example, a server time of 14:35:20.250 gives 00:00:00.250 on the same
+					// This derives midnight of the server day, dropping the sub-second part too.
+					// For example, a server time of 14:35:20.250 gives 00:00:00.000 on the same
 					// day. platnost_od is compared with the current moment and platnost_do with
 					// this start of day, so a record whose validity ends today still counts as
 					// valid.
 					DateTime pomDatum = datum.AddHours(-datum.Hour);
 					pomDatum = pomDatum.AddMinutes(-datum.Minute);
-					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = pomDatum.AddSeconds(-datum.Second);
+					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = pomDatum.AddSeconds(-datum.Second).AddTicks(-(datum.Ticks % TimeSpan.TicksPerSecond));
 					dCommand.CommandText = "SELECT id_zamestnanec FROM idm_zamestnanec WHERE platnost_od<=? AND platnost_do>=?";
 				}
 				// Only the id_zamestnanec column is selected, so the returned table has a single
@@ -1046,7 +1046,7 @@ namespace Syvafen.ORS.Data
 				// A non-zero root id selects its direct children. A zero root id selects the units
 				// whose parent id is at most zero, which are treated as top-level units.
 				sqlWhere += (idOrgJednotkaKoren == null || (int)idOrgJednotkaKoren == 0) ? " AND (id_organizacni_jednotka_nadr <= " +
-					idOrgJednotkaKoren + ")" : " AND (id_organizacni_jednotka_nadr = " + idOrgJednotkaKoren + ")";
+					(idOrgJednotkaKoren ?? 0) + ")" : " AND (id_organizacni_jednotka_nadr = " + idOrgJednotkaKoren + ")";
 				// The ordering by name is what callers get. It must stay last in the text, after
 				// every WHERE condition.
 				sqlWhere += " ORDER BY nazev";
