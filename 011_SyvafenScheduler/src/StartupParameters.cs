@@ -226,9 +226,10 @@ namespace Syvafen.Scheduler
             break;
 
 
-          // The switch text must be typed exactly as written here, with its doubled syllable, to
-          // be recognised.
+          // The switch is recognised both in its correct spelling and in the older spelling with
+          // a doubled syllable.
           case "nactinotififikacerobaisv":
+          case "nactinotifikacerobaisv":
             NactiNotifikaceROBAisv = true;
             break;
 
