@@ -233,7 +233,7 @@ namespace Syvafen.Scheduler
             else if (expirace.CompareTo(datumDnesni) == 0)
                 dobaExpirace = ((TimeSpan)(datumDnesni - expirace)).Days;
             else
-                dobaExpirace = ((TimeSpan)(expirace - datumDnesni)).Days;
+                dobaExpirace = ((TimeSpan)(datumCertifikatu - datumDnesni.Date)).Days;
 
             // Mails are sent in two windows of up to 5 days below each threshold, plus daily once
             // 7 or fewer days are left. Example: with pocetDnu1 = 30 and pocetDnu2 = 14, days
