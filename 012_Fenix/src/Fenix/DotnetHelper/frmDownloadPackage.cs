@@ -50,9 +50,9 @@ namespace Fenix.DotnetHelper
 
         public void PaintFullProgressBarState()
         {
-            // Relies on the designer Maximum of 500: 499 plus one Step of 1 fills the bar. After
-            // StartPseudoProgress sets Maximum to 100, 499 is out of range and throws.
-            this.pgbDownload.Value = 499;
+            // One below the current Maximum plus one Step of 1 fills the bar, whether Maximum is
+            // the designer value of 500 or the 100 set by StartPseudoProgress.
+            this.pgbDownload.Value = this.pgbDownload.Maximum - 1;
             this.pgbDownload.PerformStep();
             this.pgbDownload.Refresh();
             // Blocks the calling thread for 350 ms, keeping the full bar on screen.
