@@ -6,7 +6,7 @@ namespace Syvafen.Fenix.Cuzk
     [ComVisible(true)]
     [Guid("61217E29-DD67-4409-81EA-64E1E00D3AB6")]
     [ClassInterface(ClassInterfaceType.AutoDual)]
-    class CDatovyBlok
+    public class CDatovyBlok
     {
         /// <summary>
         /// Holds a data block abbreviation and its record count for COM callers.
