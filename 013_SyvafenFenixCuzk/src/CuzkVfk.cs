@@ -342,6 +342,9 @@ namespace Syvafen.Fenix.Cuzk
                     case "VLA":
                         mListDataBlocksPlay.Add(item);
                         break;
+                    case "UCEL":
+                        mListDataBlocksPlay.Add(item);
+                        break;
                     default:
                         break;
                 }
@@ -1113,8 +1116,9 @@ namespace Syvafen.Fenix.Cuzk
                         }
                         else if (newChar == ';')
                         {
-                            // A ';' ends the field only after a closing quote has set dataEnd.
-                            // Otherwise it is kept as part of the value.
+                            // Inside a quoted value, a ';' ends the field only after a closing
+                            // quote has set dataEnd; otherwise it is kept as part of the value.
+                            // Before any quote, a ';' ends an empty field.
                             if (dataStart)
                             {
                                 if (dataEnd)
@@ -1131,8 +1135,7 @@ namespace Syvafen.Fenix.Cuzk
                             }
                             else
                             {
-                                _ = vOutput.Append(newChar);
-                                continue;
+                                break;
                             }
                         }
                         else
@@ -4122,6 +4125,26 @@ namespace Syvafen.Fenix.Cuzk
                         {
                             break;
                         }
+
+                        this.mListCMBud = null;
+                        this.mListCMZdpaze = null;
+                        this.mListCMPar = null;
+                        this.mListCMOkresy = null;
+                        this.mListCMObce = null;
+                        this.mListCMKatUze = null;
+                        this.mListCMZpOchN = null;
+                        this.mListCMRzo = null;
+                        this.mListCMZpVyPo = null;
+                        this.mListCMDruPoz = null;
+                        this.mListCMZpVyBu = null;
+                        this.mListCMTypBud = null;
+                        this.mListCMTypRav = null;
+                        this.mListCMCasObc = null;
+                        this.mListCMZpUrVy = null;
+                        this.mListCMTel = null;
+                        this.mListCMOpSub = null;
+                        this.mListCMVla = null;
+                        this.mListCMUcel = null;
                     }
 
                     // The log id is taken as max + 1 before each insert, so the two rows written
