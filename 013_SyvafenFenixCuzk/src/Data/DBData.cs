@@ -541,6 +541,14 @@ namespace Syvafen.Fenix.Cuzk.Data
         }
 
         /// <summary>
+        /// Zdvojuje apostrofy v textové hodnotě vkládané do SQL literálu
+        /// </summary>
+        private static string ZdvojApostrofy(object hodnota)
+        {
+            return hodnota == null ? null : hodnota.ToString().Replace("'", "''");
+        }
+
+        /// <summary>
         /// Vkládá data do tabulky rkn_evid
         /// </summary>
         /// <param name="aEvid">Třída Evid</param>
@@ -561,27 +569,27 @@ namespace Syvafen.Fenix.Cuzk.Data
             sb.AppendLine("INSERT INTO rkn_evid (id_evid, verze, vytvoreno, puvod, jmeno, platnost_od, platnost_do, zm, dat_aktual, uziv, cteno, osobdata) VALUES(");
             sb.Append(aEvid.Id);
             sb.Append(",'");
-            sb.Append(aEvid.Verze);
+            sb.Append(ZdvojApostrofy(aEvid.Verze));
             sb.Append("','");
-            sb.Append(aEvid.Vytvoreno);
+            sb.Append(ZdvojApostrofy(aEvid.Vytvoreno));
             sb.Append("','");
-            sb.Append(aEvid.Puvod);
+            sb.Append(ZdvojApostrofy(aEvid.Puvod));
             sb.Append("','");
-            sb.Append(aEvid.Jmeno);
+            sb.Append(ZdvojApostrofy(aEvid.Jmeno));
             sb.Append("','");
-            sb.Append(aEvid.PlatnostOd);            
+            sb.Append(ZdvojApostrofy(aEvid.PlatnostOd));            
             sb.Append("','");
-            sb.Append(aEvid.PlatnostDo);
+            sb.Append(ZdvojApostrofy(aEvid.PlatnostDo));
             sb.Append("','");
-            sb.Append(aEvid.Zm);
+            sb.Append(ZdvojApostrofy(aEvid.Zm));
             sb.Append("','");
-            sb.Append(aEvid.DatAktual);
+            sb.Append(ZdvojApostrofy(aEvid.DatAktual));
             sb.Append("','");
-            sb.Append(aEvid.Uziv);
+            sb.Append(ZdvojApostrofy(aEvid.Uziv));
             sb.Append("',");
             sb.Append(aEvid.Cteno);
             sb.Append(",'");
-            sb.Append(aEvid.Osobdata);
+            sb.Append(ZdvojApostrofy(aEvid.Osobdata));
             sb.AppendLine("')");
 
             sql = sb.ToString();
@@ -1459,9 +1467,9 @@ namespace Syvafen.Fenix.Cuzk.Data
                           ", rizeni_id_vzni2, kod_adrm, id_nadrizene_po) VALUES(");
             sb.Append(aOPSUB.Id);
             sb.Append(",'");
-            sb.Append(aOPSUB.IdIskn);
+            sb.Append(ZdvojApostrofy(aOPSUB.IdIskn));
             sb.Append("','");
-            sb.Append(aOPSUB.OpSubType);
+            sb.Append(ZdvojApostrofy(aOPSUB.OpSubType));
             sb.Append("',");
             sb.Append(aOPSUB.CharOS);
             sb.Append(",");
@@ -1469,45 +1477,45 @@ namespace Syvafen.Fenix.Cuzk.Data
             sb.Append(",");
             sb.Append(aOPSUB.DoplICO);
             sb.Append(",'");
-            sb.Append(aOPSUB.ObchNazev);
+            sb.Append(ZdvojApostrofy(aOPSUB.ObchNazev));
             sb.Append("','");
-            sb.Append(aOPSUB.ObchNazevU);
+            sb.Append(ZdvojApostrofy(aOPSUB.ObchNazevU));
             sb.Append("','");
-            sb.Append(aOPSUB.IdJe1BSM);
+            sb.Append(ZdvojApostrofy(aOPSUB.IdJe1BSM));
             sb.Append("','");
-            sb.Append(aOPSUB.IdJe2BSM);
+            sb.Append(ZdvojApostrofy(aOPSUB.IdJe2BSM));
             sb.Append("','");
-            sb.Append(aOPSUB.RodneCislo);
+            sb.Append(ZdvojApostrofy(aOPSUB.RodneCislo));
             sb.Append("','");
-            sb.Append(aOPSUB.TitulyPred);
+            sb.Append(ZdvojApostrofy(aOPSUB.TitulyPred));
             sb.Append("','");
-            sb.Append(aOPSUB.Jmeno);
+            sb.Append(ZdvojApostrofy(aOPSUB.Jmeno));
             sb.Append("','");
-            sb.Append(aOPSUB.JmenoU);
+            sb.Append(ZdvojApostrofy(aOPSUB.JmenoU));
             sb.Append("','");
-            sb.Append(aOPSUB.Prijmeni);
+            sb.Append(ZdvojApostrofy(aOPSUB.Prijmeni));
             sb.Append("','");
-            sb.Append(aOPSUB.PrijmeniU);
+            sb.Append(ZdvojApostrofy(aOPSUB.PrijmeniU));
             sb.Append("','");
-            sb.Append(aOPSUB.TitulyZa);
+            sb.Append(ZdvojApostrofy(aOPSUB.TitulyZa));
             sb.Append("',");
             sb.Append(aOPSUB.CisDomovni);
             sb.Append(",'");
-            sb.Append(aOPSUB.CisOrient);
+            sb.Append(ZdvojApostrofy(aOPSUB.CisOrient));
             sb.Append("','");
-            sb.Append(aOPSUB.NazevUlice);
+            sb.Append(ZdvojApostrofy(aOPSUB.NazevUlice));
             sb.Append("','");
-            sb.Append(aOPSUB.CastObce);
+            sb.Append(ZdvojApostrofy(aOPSUB.CastObce));
             sb.Append("','");
-            sb.Append(aOPSUB.Obec);
+            sb.Append(ZdvojApostrofy(aOPSUB.Obec));
             sb.Append("','");
-            sb.Append(aOPSUB.Okres);
+            sb.Append(ZdvojApostrofy(aOPSUB.Okres));
             sb.Append("','");
-            sb.Append(aOPSUB.Stat);
+            sb.Append(ZdvojApostrofy(aOPSUB.Stat));
             sb.Append("',");
             sb.Append(aOPSUB.PSC);
             sb.Append(",'");
-            sb.Append(aOPSUB.IdZdroj);
+            sb.Append(ZdvojApostrofy(aOPSUB.IdZdroj));
             sb.Append("',");
             sb.Append(aOPSUB.StavDat);
             sb.Append(",'");
@@ -1521,7 +1529,7 @@ namespace Syvafen.Fenix.Cuzk.Data
             sb.Append(",");
             sb.Append(aOPSUB.RizeniIdZani);
             sb.Append(",'");
-            sb.Append(aOPSUB.MestskaCast);
+            sb.Append(ZdvojApostrofy(aOPSUB.MestskaCast));
             sb.Append("',");
             sb.Append(aOPSUB.CPCE);
             sb.Append(",'");
@@ -1531,7 +1539,7 @@ namespace Syvafen.Fenix.Cuzk.Data
             sb.Append(",");
             sb.Append(aOPSUB.KodAdrm);
             sb.Append(",'");
-            sb.Append(aOPSUB.IdNadrizenePo);
+            sb.Append(ZdvojApostrofy(aOPSUB.IdNadrizenePo));
             sb.AppendLine("')");
 
 
