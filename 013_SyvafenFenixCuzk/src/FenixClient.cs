@@ -46,9 +46,9 @@ namespace Syvafen.Fenix.Cuzk
                 catch (Exception e)
                 {
                     resultFx.State = EnResultState.UnspeciffiedError;
-                    // The error description includes the full connection string, along with the
+                    // The error description includes the data source of the connection, along with the
                     // exception message only, not its stack trace.
-                    resultFx.Description = "Nepodařilo se připojit k DB,  connection string :" + conStringFx;
+                    resultFx.Description = "Nepodařilo se připojit k DB,  data source :" + connection.DataSource;
                     resultFx.Description = resultFx.Description + System.Environment.NewLine + e.Message;
                 }
             }
