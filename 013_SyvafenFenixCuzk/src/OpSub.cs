@@ -659,6 +659,7 @@ namespace Syvafen.Fenix.Cuzk
             data.Stat = Stat;
             data.PSC = PSC;
             data.MestskaCast = MestskaCast;
+            data.CPCE = CPCE;
         }
         #endregion
         #region Public metody

@@ -183,7 +183,7 @@ namespace Syvafen.Fenix.Cuzk.Data
                         "UPDATE rkn_opsu" +
                         " SET onazev=?, nazev_u=?, rodne_cislo=?, titul_pred=?, titul_za=?" +
                         ", jmeno=?, jmeno_u=?, prijmeni=?, prijmeni_u=?" +
-                        ", cisdom=?, cisori=?, nazev_ulice=?, cast_obce=?, obec=?, okres=?, stat=?, psc=?, mestska_cast=?" +
+                        ", cisdom=?, cisori=?, nazev_ulice=?, cast_obce=?, obec=?, okres=?, stat=?, psc=?, mestska_cast=?, cp_ce=?" +
                         " WHERE id_iskn =?", conn, transaction))
                     {
                         cmd.Parameters.Add(new OleDbParameter("@onazev", OleDbType.VarChar)).Value =
@@ -224,6 +224,8 @@ namespace Syvafen.Fenix.Cuzk.Data
                             cmOpsub.PSC;
                         cmd.Parameters.Add(new OleDbParameter("@mestska_cast", OleDbType.VarChar)).Value =
                             cmOpsub.MestskaCast;
+                        cmd.Parameters.Add(new OleDbParameter("@cp_ce", OleDbType.Integer)).Value =
+                            cmOpsub.CPCE;
                         cmd.Parameters.Add(new OleDbParameter("@id_iskn", OleDbType.VarChar)).Value =
                             cmOpsub.PosIdent;
                         cmd.ExecuteNonQuery();
