@@ -985,8 +985,8 @@ namespace Syvafen.Fenix.Cuzk
                 ToolFile.ToolTextFile.Line vfkReadLine;
                 while ((vfkReadLine = vfkFile.ReadLine()) != null)
                 {
-                    // Substring(0, 2) requires every line to have at least two characters.
-                    if (vfkReadLine.Content.Substring(0, 2) == "&B")
+                    // An empty line holds no block.
+                    if (vfkReadLine.Content.StartsWith("&B"))
                     {
                         if (!mDictDataBlocks.ContainsKey(vfkReadLine.Content.Substring(0, vfkReadLine.Content.IndexOf(";"))))
                         {

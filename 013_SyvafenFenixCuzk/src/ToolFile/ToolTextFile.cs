@@ -260,7 +260,7 @@ namespace ToolFile
                     {
                         // A line ends only on the pair CR LF; a lone LF is kept as part of the
                         // line content.
-                        if (positionInLineBuffer > 1 && lineBuffer[(positionInLineBuffer - 1)] == constCarriageReturn) // End of line 
+                        if (positionInLineBuffer > 0 && lineBuffer[(positionInLineBuffer - 1)] == constCarriageReturn) // End of line 
                         {
                             // When the byte before CR LF is 164, the pair is rewritten to CR LF
                             // and the LF is still stored below, so the line continues instead of
@@ -274,7 +274,9 @@ namespace ToolFile
                                 return new Line(Encoding.GetEncoding((int)encodingSettings).GetString(lineBuffer, 0, positionInLineBuffer - 1), localPositionInFile, true);
                         }
                         else // Read LF
-                            positionInLineBuffer = _InsertByteToLineBuffer(positionInLineBuffer, tmpByte);
+                        {
+                            // The LF is stored below with the other bytes
+                        }
                     }
                     positionInLineBuffer = _InsertByteToLineBuffer(positionInLineBuffer, tmpByte);
                 }
