@@ -19,10 +19,10 @@ namespace Syvafen.ZipTools
                 File.Delete(vystup.FullName);
 
             // ExtractToDirectory throws if any entry's file already exists, so the earlier delete
-            // only helps for the expected name; failures are swallowed and the path is still
-            // returned.
+            // only helps for the expected name; failures are reported to the caller as an
+            // IOException.
             try{ZipFile.ExtractToDirectory(soubor.FullName, adresar);}
-            catch{}
+            catch(Exception ex){throw new IOException("Extraction of " + soubor.FullName + " to " + adresar + " failed.", ex);}
 
             return vystup;
         }
