@@ -959,7 +959,7 @@ namespace Syvafen.Fenix.UpdateService
             {
                 MsiError retCode = MsiInterop.MsiGetProductInfo("{" + ProductCode + "}", PropertyName, propValue, ref msiPathLen);
                 if (retCode == MsiError.Success)
-                    return propValue.Substring(0, (int)msiPathLen - 1);
+                    return propValue.Substring(0, (int)msiPathLen);
                 else
                     return DefaultValue;
             }
