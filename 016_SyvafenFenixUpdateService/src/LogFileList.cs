@@ -306,6 +306,12 @@ namespace Syvafen.Fenix.UpdateService
                 }
             }
 
+            if (opening != string.Empty)
+            {
+                reviewText.Insert(0, " [    ]  -  " + opening + "\r\n\r\n");
+                IsOk = false;
+            }
+
             // Every WriteLog entry begins with a timestamp line, so these are the first and last
             // entries; a main file with no timestamp lines would throw here.
             reviewText.Insert(0, " Konec: " + dateTimes[dateTimes.Count-1] + "\r\n\r\n");
