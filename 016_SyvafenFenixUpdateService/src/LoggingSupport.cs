@@ -131,11 +131,12 @@ namespace Syvafen.Fenix.UpdateService
             }
             string logFolder = SystemSupport.GetTempDir();
             
-            // Create mode writes the text without a timestamp line, unlike the folder log.
-            FileStream fs = new FileStream(GetLogFileName(logID, logFolder, level), FileMode.Create);
+            // Append mode writes the text on its own line without a timestamp line, unlike the
+            // folder log.
+            FileStream fs = new FileStream(GetLogFileName(logID, logFolder, level), FileMode.Append);
             byte[] bs;
 
-            bs = System.Text.Encoding.UTF8.GetBytes(LogText);
+            bs = System.Text.Encoding.UTF8.GetBytes(LogText + "\r\n");
             fs.Write(bs, 0, bs.Length);
             fs.Close();
         }
