@@ -114,16 +114,13 @@ namespace Syvafen.Fenix.UpdateService
         /// <param name="SuppressKeyPress"></param>
         public static void DgvEditKeyPressInsertNumeralsOnly(System.Windows.Forms.DataGridView dgv, int RowEditIndex, int ColIndex, int MaxLength, Keys KeyCode, ref bool SuppressKeyPress)
         {
-            // FindForm returns null when the grid sits on no form. Its ActiveControl is expected
-            // to be the editing TextBox while a cell is being edited.
-            Form activeForm = dgv.FindForm();
             // Filtering only happens while the given column's cell is being edited on a valid row.
             // Every other key event passes through unchanged.
             if (RowEditIndex != -1 && dgv.Rows.Count > RowEditIndex && dgv.IsCurrentCellInEditMode && dgv.CurrentCell.ColumnIndex == ColIndex)
             {
-                // This direct cast throws InvalidCastException if the active control is anything
-                // other than a TextBox, so it only works with text box columns.
-                TextBox txt = (TextBox)activeForm.ActiveControl;
+                // The grid's editing control is used; it is null unless it is a TextBox, so only
+                // text box columns are filtered.
+                TextBox txt = dgv.EditingControl as TextBox;
                 // Backspace is always allowed through, so the user can shorten text that is
                 // already at full length.
                 if (txt != null && KeyCode != Keys.Back)
