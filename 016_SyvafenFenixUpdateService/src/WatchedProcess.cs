@@ -43,6 +43,8 @@ namespace Syvafen.Fenix.UpdateService
         /// </summary>
         private bool cont;
 
+        private Exception asyncError;
+
 
         public WatchedProcess()
         {
@@ -170,11 +172,13 @@ namespace Syvafen.Fenix.UpdateService
                 proc.Start();
  
                 string resp = string.Empty;
+                bool exited = false;
 
                 do
                 {
-                    // Polling stops as soon as the tool has exited, so output still buffered after
-                    // the exit check may never be read.
+                    // Polling continues after the tool has exited until a read returns no more
+                    // output, so lines written just before the exit are still processed.
+                    exited = proc.HasExited;
                     resp = SystemSupport.ReadFromCmdProcess();
                     if (resp != String.Empty)
                     {
@@ -185,7 +189,7 @@ namespace Syvafen.Fenix.UpdateService
                             UtilizeOutputText(line);
                     }
                 }
-                while (!proc.HasExited);
+                while (!exited || resp != String.Empty);
             
 
                 // if checking needed, check results output by logs
@@ -325,14 +329,16 @@ namespace Syvafen.Fenix.UpdateService
 
                 // volame dany proces, vcetne vyhodnocovani konzolove vystupu
                 CallAsyncProcess();
-                // If RunProcessAsync throws, the async void method never sets cont, and this loop
-                // never ends.
+                // If RunProcessAsync throws, cont is still set and the error is rethrown here.
                 do
                 {
                     System.Threading.Thread.Sleep(20);
                     Application.DoEvents();
                 }
                 while (!cont);
+
+                if (asyncError != null)
+                    throw asyncError;
 
                 // call last x.x sec
                 if (PauseAfter != 0)
@@ -371,11 +377,21 @@ namespace Syvafen.Fenix.UpdateService
         private async void CallAsyncProcess()
         {
             cont = false;
+            asyncError = null;
 
-            SystemSupport oSyst = new SystemSupport();
-            await oSyst.RunProcessAsync(_ToolPath, _CmdLine);
-
-            cont = true;
+            try
+            {
+                SystemSupport oSyst = new SystemSupport();
+                await oSyst.RunProcessAsync(_ToolPath, _CmdLine);
+            }
+            catch (Exception ex)
+            {
+                asyncError = ex;
+            }
+            finally
+            {
+                cont = true;
+            }
         }
 
         /// <summary>
