@@ -175,7 +175,7 @@ namespace WindowsInstaller {
         /// <summary>
         /// Control will be multi-line.
         /// </summary>
-        MultiLine = 0x00001000,
+        MultiLine = 0x00010000,
 
         /// <summary>
         /// Control's text will be an asterisk (*) for each character.
