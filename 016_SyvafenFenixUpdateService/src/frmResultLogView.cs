@@ -121,7 +121,11 @@ namespace Syvafen.Fenix.UpdateService
                 Application.DoEvents();
 
                 Thread.Sleep(100);
-            } while (procentst > 0);
+            } while (procentst > 0 && this.timeDecrement > 0 && Visible);
+
+            tmr.Stop();
+            tmr.Elapsed -= new System.Timers.ElapsedEventHandler(Tmr_Elapsed);
+            tmr.Dispose();
 
             // timeDecrement also serves as the stop flag: zero means the user clicked, and the
             // window stays open.
