@@ -409,14 +409,14 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
 
         /// <summary>
         /// Both results are kept in fields rather than locals, so the catch blocks can rebuild a
-        /// result from whatever the last call stored. If the call threw before assigning, the value
-        /// from an earlier operation on this instance is reused.
+        /// result from whatever the last call stored. A payment clears the stored origin first; for
+        /// other operations, if the call threw before assigning, the value from an earlier operation
+        /// on this instance is reused.
         /// </summary>
         private CardTransResult _tranResultCsob;
         /// <summary>
-        /// This field is null until the first successful call to the plugin. The transformation
-        /// dereferences it without a check, so an exception on the very first operation will throw
-        /// again inside the catch block.
+        /// This field is null until the first successful call to the plugin, and a payment clears it
+        /// before calling. The transformation returns an empty result when it is null.
         /// </summary>
         private CardTransactionResult _tranResultOrigin;
 
@@ -545,6 +545,8 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             try
             {
 
+                _tranResultOrigin = null;
+
                 // The COM-facing double is converted to decimal for the plugin. A value outside
                 // the decimal range, or NaN, throws here and lands in the generic catch.
                 _tranResultOrigin = _comCommunicatorCsob.DoPayment((decimal)amount, referenceNo);
@@ -557,8 +559,8 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             catch (InoIOTimeOutException ex)
             {
 
-                // The result is rebuilt from _tranResultOrigin, which still holds the previous
-                // result if the call threw before assigning.
+                // The result is rebuilt from _tranResultOrigin, which is null if the call threw
+                // before assigning.
                 _tranResultCsob = tranformaceTranResult(_tranResultOrigin, amount, CardTransactionType.Payment, referenceNo);
 
                 // A failure that would otherwise look like success is reported as PosNotConnected.
@@ -591,7 +593,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
                 // This runs on every path, including the early returns, so a communicator is used
                 // for exactly one operation and a new SetPosParams call is required before the
                 // next.
-                _comCommunicatorCsob.Dispose();
+                _comCommunicatorCsob?.Dispose();
 
             }
 
@@ -648,7 +650,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             finally
             {
 
-                _comCommunicatorCsob.Dispose();
+                _comCommunicatorCsob?.Dispose();
 
             }
 
@@ -703,7 +705,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             finally
             {
 
-                _comCommunicatorCsob.Dispose();
+                _comCommunicatorCsob?.Dispose();
 
             }
 
@@ -768,7 +770,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             finally
             {
 
-                _comCommunicatorCsob.Dispose();
+                _comCommunicatorCsob?.Dispose();
 
             }
 
@@ -984,8 +986,13 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
         private CardTransResult tranformaceTranResult(CardTransactionResult tranResultOrigin, double? amountInput, CardTransactionType? transactionTypeInput, string referenceNoInput)
         {
 
-            // This throws a NullReferenceException if tranResultOrigin is null, which can happen
-            // in a catch block after the first operation fails.
+            // A null tranResultOrigin, which can happen in a catch block when the call failed
+            // before returning, yields an empty result.
+            if (tranResultOrigin == null)
+            {
+                return new CardTransResult();
+            }
+
             var tranResultCsob = new CardTransResult
             {
                 AuthCode = tranResultOrigin.AuthCode,
