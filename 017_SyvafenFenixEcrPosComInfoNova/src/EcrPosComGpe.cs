@@ -70,9 +70,9 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             }
             catch (Exception ex)
             {
-                // _tranResultGpe keeps the previous call's result; on the first failure it is the
-                // default struct with ResultCode OK (0), which this line turns into
-                // PosNotConnected. A later failure appends its message to the old result's text.
+                // _tranResultGpe is reset to the default struct with ResultCode OK (0), which this
+                // line turns into PosNotConnected.
+                _tranResultGpe = new CardTransResult();
                 if (_tranResultGpe.ResultCode == CardTransResultCode.OK) _tranResultGpe.ResultCode = CardTransResultCode.PosNotConnected;
                 _tranResultGpe.ResponseMessage += "Error DoPayment" + ex.Message.ToString();
                
@@ -97,6 +97,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             }
             catch (Exception ex)
             {
+                _tranResultGpe = new CardTransResult();
                 if (_tranResultGpe.ResultCode == CardTransResultCode.OK) _tranResultGpe.ResultCode = CardTransResultCode.PosNotConnected;
                 _tranResultGpe.ResponseMessage += "Error DoCancellation" + ex.Message.ToString();
              
@@ -121,6 +122,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             }
             catch (Exception ex)
             {
+                _tranResultGpe = new CardTransResult();
                 if (_tranResultGpe.ResultCode == CardTransResultCode.OK) _tranResultGpe.ResultCode = CardTransResultCode.PosNotConnected;
                 _tranResultGpe.ResponseMessage += "Error DoRefund " + ex.Message.ToString();
                 
@@ -162,6 +164,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             }
             catch (Exception ex)
             {
+                _tranResultGpe = new CardTransResult();
                 if (_tranResultGpe.ResultCode == CardTransResultCode.OK) _tranResultGpe.ResultCode = CardTransResultCode.PosNotConnected;
                 _tranResultGpe.ResponseMessage += "Error DoTotal" + ex.Message.ToString();
                 return _tranResultGpe;
