@@ -117,7 +117,7 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Installation
                 Int32 dbVersionCount = Globals.Instance.CisloVerzeDatabazeFenix.Count;
 
                 //v případě nedadostatku záznamů databáze
-                if (dbVersionCount < 2)
+                if (dbVersionCount < 2 || !isDbInMinimumVersion())
                 {
                     result = false;
                 }
