@@ -299,8 +299,7 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Shared
 					{
 						// A new id is MAX(id_nastaveni) + 1 (for example 41 becomes 42), read in
 						// the same context without a lock, so two concurrent inserts can pick the
-						// same id. On an empty table maxItem is null, the add throws and the catch
-						// drops the save.
+						// same id. On an empty table maxItem is null and the first id is 1.
 						var items = dbContext.UzivatelskaNastaveniSqlServer
 							.FromSqlRaw(
 								"SELECT id_nastaveni, id_login, id_apl, nazev_polozky, hodnota_polozky FROM fenix.sau_uziv_nast WHERE id_nastaveni = (SELECT MAX(id_nastaveni) FROM fenix.sau_uziv_nast u2)")
@@ -308,7 +307,7 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Shared
 						var maxItem = items.FirstOrDefault();
 						result.Add(new SauUzivNast
 						{
-							IdNastaveni = maxItem.IdNastaveni + 1,
+							IdNastaveni = (maxItem?.IdNastaveni ?? 0) + 1,
 							IdLogin = (int)idUziv,
 							IdApl = (short)idApp,
 							NazevPolozky = settingName,
@@ -358,7 +357,7 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Shared
 						var maxItem = items.FirstOrDefault();
 						result.Add(new SauUzivNastOra
 						{
-							IdNastaveni = maxItem.IdNastaveni + 1,
+							IdNastaveni = (maxItem?.IdNastaveni ?? 0) + 1,
 							IdLogin = (int)idUziv,
 							IdApl = (short)idApp,
 							NazevPolozky = settingName,
