@@ -19,6 +19,9 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Shared
         private static extern IntPtr LoadCursor(IntPtr hInstance, int lpCursorName);
 
         [DllImport("user32.dll", SetLastError = true)]
+        private static extern IntPtr CopyIcon(IntPtr hIcon);
+
+        [DllImport("user32.dll", SetLastError = true)]
         private static extern bool SystemParametersInfo(uint uiAction, uint uiParam, IntPtr pvParam, uint fWinIni);
 
         /// <summary>
@@ -28,7 +31,7 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Shared
         public static void SetWaitCursor()
         {
             IntPtr waitCursor = LoadCursor(IntPtr.Zero, OCR_WAIT);
-            SetSystemCursor(waitCursor, OCR_NORMAL);
+            SetSystemCursor(CopyIcon(waitCursor), OCR_NORMAL);
         }
 
         public static void RestoreCursor()
