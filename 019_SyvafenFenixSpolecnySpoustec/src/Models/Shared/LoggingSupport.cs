@@ -38,7 +38,14 @@ internal class LoggingSupport
         // This is a 20-digit timestamp down to microseconds. A new call replaces LogID and
         // LogFolder, so later entries go to a new folder.
         LogID = DateTime.Now.ToString("yyyyMMddHHmmssffffff");
-        LogFolder = EnsureFolderInProgramData(LogID);
+        try
+        {
+            LogFolder = EnsureFolderInProgramData(LogID);
+        }
+        catch (Exception)
+        {
+            LogFolder = string.Empty;
+        }
         if (LogFolder == string.Empty)
             return false;
 
@@ -315,14 +322,15 @@ internal class LoggingSupport
     public static string GetConnStringForLog(string connstringOriginal, string passwordKeyWord = "password")
     {
         // The lowered string is searched for the keyword as given, so the keyword must be passed
-        // in lower case. The keyword must follow ';' or a space. Example:
+        // in lower case. The keyword must start the string or follow ';' or a space. Example:
         // "Server=s;Password=x;Db=d" becomes "Server=s;Password=*****;Db=d".
         int posStart = connstringOriginal.ToLower().IndexOf(";" + passwordKeyWord);
         if (posStart == -1)
             posStart = connstringOriginal.ToLower().IndexOf(" " + passwordKeyWord);
+        bool atStart = posStart == -1 && connstringOriginal.ToLower().StartsWith(passwordKeyWord, StringComparison.Ordinal);
 
         string sAnonymizedConnString = string.Empty;
-        if (posStart != -1)
+        if (posStart != -1 || atStart)
         {
             // This skips the separator and the keyword; the '=' search starts right after them.
             posStart += passwordKeyWord.Length + 1;
