@@ -13,6 +13,7 @@ internal class ModulGridSizeChangedEventHandlerSetting
     private int startDelay;
     private MainWindowModel vybranyModul;
     private Abstracts.Aplikace aplikace;
+    private volatile bool actionSucceeded;
 
     public ModulGridSizeChangedEventHandlerSetting(MainWindowModel VybranyModul, int StartDelay, int AccessTimeout)
     {
@@ -35,6 +36,7 @@ internal class ModulGridSizeChangedEventHandlerSetting
         var cts = new CancellationTokenSource(accessTimeout);
 
         // Start the thread.
+        actionSucceeded = false;
         thread = new(() => ExecuteAction(cts));
         thread.IsBackground = true;
         thread.Start();
@@ -48,7 +50,7 @@ internal class ModulGridSizeChangedEventHandlerSetting
                 cts.Token.ThrowIfCancellationRequested();
             } while (thread.IsAlive);
 
-            aplikace.SizeChangedSubscribed = true;
+            aplikace.SizeChangedSubscribed = actionSucceeded;
         }
         catch
         {
@@ -80,6 +82,9 @@ internal class ModulGridSizeChangedEventHandlerSetting
 
                 // This guard stops a second SizeChanged handler from being added when the same
                 // module is set up again.
+                double height = 0, width = 0;
+                vybranyModul.ModulAplikaceGrid.Dispatcher.Invoke(() =>
+                {
                 if (!aplikace.SizeChangedSubscribed)
                 {
                     // Od této doby bude načítám aplikace naroztahovat a dynamicky měňit její velikost podle velikosti zvoleného panelu
@@ -90,8 +95,12 @@ internal class ModulGridSizeChangedEventHandlerSetting
                     vybranyModul.ModulAplikace.SizeChangedSubscribed = true;
                 }
 
-                aplikace.ZmenitVelikostAplikace(vybranyModul.ModulAplikaceGrid.ActualHeight,
-                    vybranyModul.ModulAplikaceGrid.ActualWidth);
+                height = vybranyModul.ModulAplikaceGrid.ActualHeight;
+                width = vybranyModul.ModulAplikaceGrid.ActualWidth;
+                });
+
+                aplikace.ZmenitVelikostAplikace(height, width);
+                actionSucceeded = true;
             }
         }
         catch
