@@ -58,6 +58,14 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Shared.WindowHandling
         protected TaskCompletionSource<int> tscInnerTaskThreadId;
         protected int innerTaskThreadId;
 
+        private TaskCompletionSource<bool>? terminateSource;
+        private int terminateThreadId;
+        private int cleanThreadId;
+        private int windowHandleOsThreadId;
+
+        [DllImport("kernel32.dll")]
+        private static extern uint GetCurrentThreadId();
+
         protected System.Timers.Timer tmrInitialize;
         protected System.Timers.Timer tmrTerminate;
 
@@ -92,6 +100,8 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Shared.WindowHandling
             {
                 Thread.Sleep(60);
             }
+            terminateSource = taskCompletionSource;
+            terminateThreadId = innerTaskThreadId;
             tmrTerminate = new System.Timers.Timer(millisecondsTimeout);
             tmrTerminate.AutoReset = false;
             tmrTerminate.Elapsed += TmrTerminate_Elapsed;
@@ -170,11 +180,14 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Shared.WindowHandling
             tmrTerminate.Elapsed -= TmrTerminate_Elapsed;
             addLogText(nameof(TmrTerminate_Elapsed), "01", null);
             //uklízecí část
-            taskCompletionSource = null;
-            tscInnerTaskThreadId = null;
+            if (taskCompletionSource == terminateSource)
+            {
+                taskCompletionSource = null;
+                tscInnerTaskThreadId = null;
+            }
             // A thread id not found among the process threads reads as Terminated, so a thread
             // that has already exited is skipped.
-            if (innerTaskThreadId != 0 && getThreadStateById(innerTaskThreadId) != ThreadState.Terminated)
+            if (terminateThreadId != 0 && getThreadStateById(terminateThreadId) != ThreadState.Terminated)
             {
                 //je ještě třeba k očistě
                 CleanInnerTask();
@@ -194,6 +207,7 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Shared.WindowHandling
             {
                 Thread.Sleep(60);
             }
+            cleanThreadId = terminateThreadId;
             tmrClean = new System.Timers.Timer(5000);
             tmrClean.AutoReset = false;
             tmrClean.Elapsed += TmrClean_Elapsed;
@@ -208,9 +222,9 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Shared.WindowHandling
             addLogText(nameof(TmrClean_Elapsed), "01", null);
             // The state is read again after the grace period; only a thread still alive is
             // terminated.
-            if (innerTaskThreadId != 0 && getThreadStateById(innerTaskThreadId) != ThreadState.Terminated)
+            if (cleanThreadId != 0 && getThreadStateById(cleanThreadId) != ThreadState.Terminated)
             {
-                destroyWindowHandleThread(innerTaskThreadId);
+                destroyWindowHandleThread(cleanThreadId);
             }
             addLogText(nameof(TmrClean_Elapsed), "02", null);
             tmrClean.Dispose();
@@ -230,6 +244,7 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Shared.WindowHandling
             {
                 await Task.Delay(InnerTaskStartDelay);
             }
+            windowHandleOsThreadId = 0;
             windowHandleThread = new Thread(ExecuteHandleAction);
             windowHandleThread.IsBackground = true;
             windowHandleThread.Start();
@@ -254,9 +269,8 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Shared.WindowHandling
             if (windowHandleThread.IsAlive)
             {
                 addLogText(nameof(GoInSingleThread), "03(timeout)", null);
-                // ManagedThreadId is passed as a Win32 thread id to OpenThread; the kill works
-                // only where the two are the same.
-                destroyWindowHandleThread(windowHandleThread.ManagedThreadId);
+                // The Win32 thread id recorded by the worker thread is passed to OpenThread.
+                destroyWindowHandleThread(windowHandleOsThreadId);
             }
             else
             {
@@ -274,6 +288,7 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Shared.WindowHandling
         {
             try
             {
+                windowHandleOsThreadId = (int)GetCurrentThreadId();
                 addLogText(nameof(ExecuteHandleAction), "01", null);
 
                 Go();
