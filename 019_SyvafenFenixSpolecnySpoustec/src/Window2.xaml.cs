@@ -95,6 +95,10 @@ namespace Syvafen.Fenix.SpolecnySpoustec
           fullPath = openFileDialog.FileName;
           filePath = openFileDialog.SafeFileName;
         }
+        else
+        {
+          return;
+        }
 
         var spustenaUloha = new MainWindowModel();
 
