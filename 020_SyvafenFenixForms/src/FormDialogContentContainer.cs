@@ -73,7 +73,8 @@ namespace Syvafen.Fenix.Forms {
         /// <see cref="FormDialog">container</see> as a <see cref="Form.ShowDialog">modal dialog</see>.
         /// </summary>
         public DialogResult ShowDialog() {
-            // Each call adds one more Click handler, while Dispose removes only one.
+            // Any earlier Click handler is removed first, so only one stays bound.
+            unbindEvents();
             bindEvents();
             return container.ShowDialog();
         }
