@@ -119,12 +119,14 @@ namespace Syvafen.Fenix.Forms {
 		public bool CanRemoveContent()
 		{
 			checkDisposedState();
+			if ( view.Tree.SelectedNode == null ) { return true; }
 			return selectedNodeWorker.CanRemoveContent();
 		}
 
 		public void CleanUpAfterContentRemoved() 
 		{
 			checkDisposedState();
+			if ( view.Tree.SelectedNode == null ) { return; }
 			selectedNodeWorker.CleanUpAfterNodeContentRemoved();
 		}
 
