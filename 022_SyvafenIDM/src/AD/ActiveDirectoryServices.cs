@@ -110,6 +110,11 @@ namespace Syvafen.IDM.AD
             }
             catch (Exception ex)
             {
+                if (search != null)
+                {
+                    search.Dispose();
+                }
+                ldapConnection.Dispose();
                 throw new DataException("Vyhledávání v Active Directory se nezdařilo.", ex);
             }
 
@@ -128,6 +133,12 @@ namespace Syvafen.IDM.AD
             catch (Exception ex)
             {
                 throw new DataException("Nezdařilo se získat záznamy z Active Directory.", ex);
+            }
+            finally
+            {
+                SearchResults.Dispose();
+                search.Dispose();
+                ldapConnection.Dispose();
             }
 
             // Sorted with the default string comparer, which follows the current culture.
@@ -162,6 +173,10 @@ namespace Syvafen.IDM.AD
             };
 
             SearchResult sr = search.FindOne();
+            if (sr == null)
+            {
+                return result;
+            }
             search.PropertiesToLoad.Add("member");
 
             foreach (string member in sr.Properties["member"])
@@ -186,19 +201,19 @@ namespace Syvafen.IDM.AD
                     string lokalita = "";
                     string telefon = "";
                     string email = "";
-                    // A missing attribute throws at its index. That field and every field after it
-                    // stay empty strings, but the user is still added to the result.
+                    // A missing attribute yields an empty string for that field only, and the
+                    // user is still added to the result.
                     try
                     {
                         // This is the domain of the running process, not read from the member
                         // entry.
                         domain = Environment.UserDomainName;
-                        login = de.Properties["samaccountName"][0].ToString();
-                        jmeno = de.Properties["givenname"][0].ToString();
-                        prijmeni = de.Properties["sn"][0].ToString();
-                        lokalita = de.Properties["department"][0].ToString();
-                        telefon = de.Properties["telephonenumber"][0].ToString();
-                        email = de.Properties["mail"][0].ToString();
+                        login = (de.Properties["samaccountName"].Count != 0) ? de.Properties["samaccountName"][0].ToString() : string.Empty;
+                        jmeno = (de.Properties["givenname"].Count != 0) ? de.Properties["givenname"][0].ToString() : string.Empty;
+                        prijmeni = (de.Properties["sn"].Count != 0) ? de.Properties["sn"][0].ToString() : string.Empty;
+                        lokalita = (de.Properties["department"].Count != 0) ? de.Properties["department"][0].ToString() : string.Empty;
+                        telefon = (de.Properties["telephonenumber"].Count != 0) ? de.Properties["telephonenumber"][0].ToString() : string.Empty;
+                        email = (de.Properties["mail"].Count != 0) ? de.Properties["mail"][0].ToString() : string.Empty;
                     }
                     catch (Exception)
                     {
@@ -249,7 +264,8 @@ namespace Syvafen.IDM.AD
                 //aktivace
                 ds.Filter = string.Format(sablona, OsetriHodnotuFiltru(jmeno), OsetriHodnotuFiltru(prijmeni));
 
-                foreach (System.DirectoryServices.SearchResult item in ds.FindAll())
+                using (SearchResultCollection vysledky = ds.FindAll())
+                foreach (System.DirectoryServices.SearchResult item in vysledky)
                
                 {
                     string domain = "";
