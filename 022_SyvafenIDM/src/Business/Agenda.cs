@@ -130,10 +130,9 @@ namespace Syvafen.IDM.Business
                 command.Parameters.Add("@kod", OleDbType.VarChar).Value = this.Kod;
                 command.Parameters.Add("@nazev", OleDbType.VarChar).Value = this.Nazev;
                 command.Parameters.Add("@popis", OleDbType.VarChar).Value = this.Popis;
-                // The nullable dates are assigned directly to the parameter values, so a missing
-                // date reaches the provider as a null reference.
-                command.Parameters.Add("@platnostOd", OleDbType.Date).Value = this.PlatnostOd;
-                command.Parameters.Add("@platnostDo", OleDbType.Date).Value = this.PlatnostDo;
+                // A missing date reaches the provider as a database null.
+                command.Parameters.Add("@platnostOd", OleDbType.Date).Value = (object)this.PlatnostOd ?? System.DBNull.Value;
+                command.Parameters.Add("@platnostDo", OleDbType.Date).Value = (object)this.PlatnostDo ?? System.DBNull.Value;
 
                 // A new record gets its id from GetIdentity. After that, later calls to Ulozit
                 // update the row instead of inserting again.
@@ -283,7 +282,7 @@ namespace Syvafen.IDM.Business
 
                 command.CommandType = CommandType.Text;
                 command.Parameters.Add("@idAis", OleDbType.Integer).Value = idAis;
-                command.CommandText = "Select ag.* From idm_agenda ag " +
+                command.CommandText = "Select distinct ag.* From idm_agenda ag " +
                                                 "Join idm_opravneni opr On ag.id_agenda = opr.id_agenda " +
                                                 "Join idm_aplikace app On opr.id_aplikace = app.id_aplikace " +
                                                 "Where id_ais = ?";
@@ -359,6 +358,8 @@ namespace Syvafen.IDM.Business
                 else
                 {
                     Kod = kodAgenda;                    
+                    _idAgenda = Syvafen.Core.Defaults.DefaultInt;
+                    _provazaneCinnosti = null;
                 }
             }
             catch (System.Exception e)
