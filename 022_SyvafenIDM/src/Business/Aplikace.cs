@@ -414,6 +414,20 @@ namespace Syvafen.IDM.Business
                                                 " and idm_zamestnanec.id_zamestnanec = idm_ors_uvazek.id_zamestnanec";
 
                     }
+                    else
+                    {
+                        DateTime aktualniDatum = dataConnector.getServerDateTime();
+                        dbCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = aktualniDatum;
+                        dbCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = aktualniDatum;
+                        dbCommand.CommandText = "select idm_ors_okruh_pusobnosti.popis, idm_zamestnanec.id_zamestnanec, idm_interni_role.platnost_od, idm_interni_role.platnost_do" +
+                                                " from idm_interni_role, idm_ors_okruh_pusobnosti, idm_ors_povereni_pusobnosti, idm_ors_uvazek, idm_zamestnanec" +
+                                                " where idm_interni_role.id_aplikace = ?" +
+                                                " and idm_interni_role.platnost_od <= ? and idm_interni_role.platnost_do >= ?" +
+                                                " and idm_ors_okruh_pusobnosti.id_okruh_pusobnosti = idm_interni_role.id_okruh_pusobnosti" +
+                                                " and idm_ors_povereni_pusobnosti.id_okruh_pusobnosti = idm_ors_okruh_pusobnosti.id_okruh_pusobnosti" +
+                                                " and idm_ors_uvazek.id_uvazek = idm_ors_povereni_pusobnosti.id_uvazek" +
+                                                " and idm_zamestnanec.id_zamestnanec = idm_ors_uvazek.id_zamestnanec";
+                    }
 
                     DataTable data = dataConnector.GetData(dbCommand);
                     if (data.Rows.Count > 0)
