@@ -405,13 +405,6 @@ namespace Syvafen.IDM.Business
                     kodChyby = AplikaceFenix1.enChyba.HesloKratsiNez4Znaky;
                     return 0;
                 }
-                // The password is saved before the duplicate-login check and the insert, so it
-                // stays stored even when creation fails later.
-                if (!UlozitHesloUzivatele(login, hesloUziv))
-                {
-                    kodChyby = enChyba.HesloNelzeUlozit;
-                    return 0;
-                }
             }
 
             try
@@ -426,6 +419,13 @@ namespace Syvafen.IDM.Business
                 if (existuje > 0)
                 {
                     kodChyby = enChyba.UzivatelExistuje;
+                    return 0;
+                }
+                // The password is saved after the duplicate-login check and before the insert, so
+                // it stays stored even when the insert fails later.
+                if (!string.IsNullOrEmpty(hesloUziv) && !UlozitHesloUzivatele(login, hesloUziv))
+                {
+                    kodChyby = enChyba.HesloNelzeUlozit;
                     return 0;
                 }
 
@@ -498,6 +498,7 @@ namespace Syvafen.IDM.Business
                 return false;
             }
 
+            bool transakceZahajena = false;
             try
             {
                 System.Data.OleDb.OleDbCommand objCMD = this._dataConn.GetNewCommand();
@@ -514,6 +515,7 @@ namespace Syvafen.IDM.Business
                 // links are written below. On success it is committed; if the owner step fails it
                 // is rolled back, so the grant and the owner links are kept or undone together.
                 this._dataConn.BeginTrans();
+                transakceZahajena = true;
                 this._dataConn.ExecuteNonQuery(objCMD);
             }
             catch (Exception ex)
@@ -521,8 +523,9 @@ namespace Syvafen.IDM.Business
                 kodChyby = enChyba.ChybaVykonaniSqlPrikazu;
                 string messTxt = "Chyba při přiřazení aplikace k uživateli s idUzivatel=" + idUzivatel.ToString() + ", idAplikace=" + idAplikace.ToString();
                 new Syvafen.Core.TraceLog().TraceException(ex, Environment.NewLine + "metoda ws: AplikaceFenix1.PriraditAplikaciUzivateli: " + messTxt + Environment.NewLine, Syvafen.Core.enTraceLineType.ERROR);
-                // When the insert fails, the code returns without rolling back the transaction
-                // opened just above.
+                // When the insert fails, the transaction opened just above is rolled back.
+                if (transakceZahajena)
+                    this._dataConn.RollbackTrans();
                 return false;
             }
 
@@ -687,9 +690,8 @@ namespace Syvafen.IDM.Business
                 return true;
             }
 
-            // Any failure of the grant shows up only through success and kodChyby, since chyba is
-            // not passed here.
-            success = this.UzivatelPriraditAplikaci(idUzivatel, idAplikace, ref kodChyby);
+            // Any failure of the grant sets chyba, so the check below rolls back the group insert.
+            success = this.UzivatelPriraditAplikaci(idUzivatel, idAplikace, ref chyba);
             if (chyba != enChyba.BezChyby)
             {
                 kodChyby = chyba;
@@ -741,16 +743,15 @@ namespace Syvafen.IDM.Business
                 kodChyby = enChyba.UzivatelNeniZarazenVeSkupine;
                 return true;
             }
-            // The removal writes its errors to kodChyby, so the check on chyba that follows does
-            // not react to them.
-            this.UzivatelOdebratZeSkupiny(idUzivatel, idAplikace, idSkupina, ref kodChyby);
+            // The removal writes its errors to chyba, so the check that follows reacts to them.
+            this.UzivatelOdebratZeSkupiny(idUzivatel, idAplikace, idSkupina, ref chyba);
             if (chyba != enChyba.BezChyby)
             {
                 kodChyby = chyba;
                 return false;
             }
 
-            bool zustalClenemAplikace = this.UzivatelJeClenemJakekolivSkupinyAplikace(idUzivatel, idAplikace, ref kodChyby);
+            bool zustalClenemAplikace = this.UzivatelJeClenemJakekolivSkupinyAplikace(idUzivatel, idAplikace, ref chyba);
             if (chyba != enChyba.BezChyby)
             {
                 kodChyby = chyba;
