@@ -424,10 +424,10 @@ namespace Syvafen.IDM.Business
             command.Parameters.Add("@idZamestnanec", OleDbType.Integer).Value = IdZamestnanec;
             command.Parameters.Add("@idAis", OleDbType.Integer).Value = IdAis;
             command.Parameters.Add("@idAplikace", OleDbType.Integer).Value = IdAplikace;
-            command.Parameters.Add("@registr", OleDbType.SmallInt).Value = (Registr == null) ? (short?)null : ((short)Registr.GetValueOrDefault());
+            command.Parameters.Add("@registr", OleDbType.SmallInt).Value = (Registr == null) ? (object)DBNull.Value : ((short)Registr.GetValueOrDefault());
             command.Parameters.Add("@jeAsyncFronta", OleDbType.Boolean).Value = JeAsyncFronta;
-            command.Parameters.Add("@posledniDokonceni", OleDbType.Date).Value = PosledniDokonceni;
-            command.Parameters.Add("@chyba", OleDbType.VarChar, 1000).Value = Chyba;
+            command.Parameters.Add("@posledniDokonceni", OleDbType.Date).Value = (object)PosledniDokonceni ?? DBNull.Value;
+            command.Parameters.Add("@chyba", OleDbType.VarChar, 1000).Value = (object)Chyba ?? DBNull.Value;
 
             return command;
         }
