@@ -159,8 +159,8 @@ namespace Syvafen.IDM.Business
                 cmd.Parameters.Add("@kod", OleDbType.VarChar, 15).Value = this.Kod;
                 cmd.Parameters.Add("@nazev", OleDbType.VarChar, 250).Value = this.Nazev;
                 cmd.Parameters.Add("@popis", OleDbType.VarChar, 400).Value = this.Popis;
-                cmd.Parameters.Add("@platnostOd", OleDbType.Date).Value = this.PlatnostOd;
-                cmd.Parameters.Add("@platnostDo", OleDbType.Date).Value = this.PlatnostDo;
+                cmd.Parameters.Add("@platnostOd", OleDbType.Date).Value = (object)this.PlatnostOd ?? DBNull.Value;
+                cmd.Parameters.Add("@platnostDo", OleDbType.Date).Value = (object)this.PlatnostDo ?? DBNull.Value;
                 cmd.Parameters.Add("@idAgenda", OleDbType.Integer).Value = this.IdAgenda;
                 if (this._idCinnost == DefaultInt)
                 {
