@@ -28,7 +28,7 @@ namespace Syvafen.IDM.Business
 
         /// <summary>
         /// Pending audit entries from the setters. Only the UPDATE branch of Ulozit writes them,
-        /// and nothing here empties the list.
+        /// and it empties the list once they are written.
         /// </summary>
         private List<AuditLog> _auditChanges = new List<AuditLog>();
 
@@ -113,7 +113,7 @@ namespace Syvafen.IDM.Business
                     {
                         // The old value is written as a short date and the new one with full
                         // ToString, so the two audit columns differ in format.
-                        _auditChanges.Add(new AuditLog(_idInterniRole, enTrida.IDM_INTERNI_ROLE, Resources.DetailPlatnostOd, _platnostOd.Value.ToShortDateString(), value.Value.ToString()));
+                        _auditChanges.Add(new AuditLog(_idInterniRole, enTrida.IDM_INTERNI_ROLE, Resources.DetailPlatnostOd, _platnostOd?.ToShortDateString() ?? "-", value.Value.ToString()));
                     }
                     _platnostOd = value;
                 }
@@ -137,7 +137,7 @@ namespace Syvafen.IDM.Business
                 {
                     if (_prvotniNaplneni)
                     {
-                        _auditChanges.Add(new AuditLog(_idInterniRole, enTrida.IDM_INTERNI_ROLE, Resources.DetailPlatnostDo, _platnostDo.Value.ToShortDateString(), value.Value.ToString()));
+                        _auditChanges.Add(new AuditLog(_idInterniRole, enTrida.IDM_INTERNI_ROLE, Resources.DetailPlatnostDo, _platnostDo?.ToShortDateString() ?? "-", value.Value.ToString()));
                     }
                     _platnostDo = value;
                 }
@@ -274,6 +274,7 @@ namespace Syvafen.IDM.Business
                     {
                         auditChange.Ulozit();
                     }
+                    _auditChanges.Clear();
                 }
             }
             catch (Exception ex)
