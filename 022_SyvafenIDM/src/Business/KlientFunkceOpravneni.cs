@@ -75,7 +75,11 @@ namespace Syvafen.IDM.Business
 
                 // The in-memory flag is set before the command runs.
                 _povolenPristup = opr;
-                dc.ExecuteNonQuery(dbCommand);
+                // After an insert, the id of the new row is kept so that later saves update it.
+                if (_idOpravneni > 0)
+                    dc.ExecuteNonQuery(dbCommand);
+                else
+                    _idOpravneni = dc.GetIdentity(dbCommand);
             }
             catch (Exception ex)
             {
