@@ -377,7 +377,7 @@ namespace Syvafen.IDM.Business
             // Loading the id from the row is what makes a later Ulozit run an UPDATE instead of an
             // INSERT.
             IdLogProvozni = DAKonverze.ToInt32(row, "id_log_provozni").Value;
-            IdZamestnanec = DAKonverze.ToInt32(row["id_zamestnanec"]).Value;
+            IdZamestnanec = DAKonverze.ToInt32(row["id_zamestnanec"]);
             IdAis = DAKonverze.ToInt32(row["id_ais"]).Value;
             KodAgenda = DAKonverze.ToString(row["kod_agenda"]);
             KodCinnosti = DAKonverze.ToString(row["kod_cinnosti"]);
