@@ -296,7 +296,7 @@ namespace Syvafen.IDM.Business
                             "join idm_cinnost cin on a.id_cinnost = cin.id_cinnost " +
                             "join idm_agenda ag on cin.id_agenda = ag.id_agenda " +
                     "where " +
-                        "(opr.platnost_do < getdate() or opr.platnost_do = convert(datetime, '12/31/9999', 101)) " +
+                        "(opr.platnost_do >= getdate() or opr.platnost_do = convert(datetime, '12/31/9999', 101)) " +
                             "and (a.registr = 1 or a.registr = 2) " +
                             "and opr.id_ovm = ? " +
                     "order by " +
