@@ -550,10 +550,10 @@ namespace Syvafen.IDM.Business
                 cmd.Parameters.Add(new OleDbParameter("@idOvm", OleDbType.Integer)).Value = this.IdOVM;
                 cmd.Parameters.Add(new OleDbParameter("@idAgenda", OleDbType.Integer)).Value = this.IdAgenda;
                 cmd.Parameters.Add(new OleDbParameter("@idAplikace", OleDbType.Integer)).Value = this.IdAplikace;
-                cmd.Parameters.Add(new OleDbParameter("@platnostOd", OleDbType.Date)).Value = this.PlatnostOd;
-                cmd.Parameters.Add(new OleDbParameter("@duvodOd", OleDbType.VarChar)).Value = this.DuvodOd;
-                cmd.Parameters.Add(new OleDbParameter("@platnostDo", OleDbType.Date)).Value = this.PlatnostDo;
-                cmd.Parameters.Add(new OleDbParameter("@duvodDo", OleDbType.VarChar)).Value = this.DuvodDo;
+                cmd.Parameters.Add(new OleDbParameter("@platnostOd", OleDbType.Date)).Value = (object)this.PlatnostOd ?? DBNull.Value;
+                cmd.Parameters.Add(new OleDbParameter("@duvodOd", OleDbType.VarChar)).Value = (object)this.DuvodOd ?? DBNull.Value;
+                cmd.Parameters.Add(new OleDbParameter("@platnostDo", OleDbType.Date)).Value = (object)this.PlatnostDo ?? DBNull.Value;
+                cmd.Parameters.Add(new OleDbParameter("@duvodDo", OleDbType.VarChar)).Value = (object)this.DuvodDo ?? DBNull.Value;
                 cmd.Parameters.Add(new OleDbParameter("@jePovolenPristup", OleDbType.Boolean)).Value = this.JePovolenPristup;
 
                 if (_idOpravneni == Defaults.DefaultInt)
@@ -580,12 +580,13 @@ namespace Syvafen.IDM.Business
 
                     dc.ExecuteNonQuery(cmd);
 
-                    // The queue is not cleared after writing, so saving the same instance again
-                    // writes the same entries again.
+                    // The queue is cleared after writing, so saving the same instance again
+                    // writes only entries queued since the last save.
                     foreach (AuditLog log in _auditChanges)
                     {
                         log.Ulozit();
                     }
+                    _auditChanges.Clear();
                 }
 
             }
