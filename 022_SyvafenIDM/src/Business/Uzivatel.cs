@@ -406,11 +406,12 @@ namespace Syvafen.IDM.Business {
                     dataConnector.ExecuteNonQuery(command);
 
                     // Audit entries are written only after the UPDATE has executed. The list is
-                    // not cleared, so it keeps growing across saves.
+                    // cleared afterwards, so each entry is written once.
                     foreach (var item in _auditChanges)
                     {
                         item.Ulozit();
                     }
+                    _auditChanges.Clear();
 
                 }
             }
