@@ -192,6 +192,9 @@ namespace Syvafen.IDM.Data
             if (deleteObject.IdAplikace == Defaults.DefaultInt)
                 return;
 
+            if (!Instance.ActiveSession.JeOpravnenProFunkci(202))
+                throw new DataException("Nemáte dostatečná oprávnění k mazání z tabulky idm_aplikace.");
+
             OleDbCommand cmd = DataConnection.GetNewCommand();
             cmd.CommandType = CommandType.Text;
 
