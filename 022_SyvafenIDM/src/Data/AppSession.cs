@@ -101,9 +101,9 @@ namespace Syvafen.IDM.Data
 
             var zamestnanec = new IDM.Business.Zamestnanec(usrName, usrPassword);
 
-            // Password sign-in checks only that the record exists, while domain sign-in below also
-            // requires JeAktualnePlatny.
-            if (!zamestnanec.Exists())
+            // Password sign-in, like domain sign-in below, requires the record to exist and
+            // JeAktualnePlatny.
+            if (!zamestnanec.Exists() || !zamestnanec.JeAktualnePlatny)
                 throw new DataException("Přihlášení se nezdařilo, zaměstnanec se zadaným přihlašovacím jménem a heslem v systému neexistuje, nebo již není nadále platný.");
 
             // State is set only after the lookup succeeds, so an exception leaves the session
