@@ -25,7 +25,7 @@ namespace Syvafen.IDM.Data
             // columns and the same module list.
             if (cmd.Connection.Provider.ToString().ToLower().IndexOf("oracle") >= 0)
                 this.SqlCommand = string.Format("SELECT apl.prefix_apl, hodnota_par as kod_Ais FROM aplikace apl " +
-                    "LEFT JOIN uc_param_ico par ON apl.prefix_apl = SUBSTR(par.NAZEV_PAR, -2, 3) and par.ico = {0} " +
+                    "LEFT JOIN uc_param_ico par ON apl.prefix_apl = SUBSTR(par.NAZEV_PAR, -3, 3) and par.ico = {0} " +
                     "WHERE prefix_apl IN ('KDF', 'MAJ', 'MAT', 'POH', 'REN', 'ROB', 'UIR', 'VOL', 'VIL') ORDER BY prefix_apl", ico);
             else
                 this.SqlCommand = string.Format("SELECT apl.prefix_apl, hodnota_par as kod_Ais FROM aplikace apl " +
