@@ -72,9 +72,9 @@ namespace Syvafen.IDM.Data
             cmd.CommandText = "DELETE FROM " + this.GetTableName() +
                               " WHERE id_skup = " + IdSkupiny.ToString();
 
-            // This returns true only when exactly one row was deleted. Clearing a group that has
-            // two or more functions, or none, returns false.
-            return dc.ExecuteNonQuery(cmd) == 1;
+            // This returns true when the delete ran, whatever the number of rows removed,
+            // including none.
+            return dc.ExecuteNonQuery(cmd) >= 0;
         }
         #endregion
     }
