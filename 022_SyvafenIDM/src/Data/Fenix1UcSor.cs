@@ -43,8 +43,8 @@ namespace Syvafen.IDM.Data
                     "LEFT JOIN (SELECT s.skup_org1 FROM uc_sor s " +
                         "INNER JOIN uc_skupina sk ON (s.skup_org1 = sk.skup_org1) " +
                         "INNER JOIN uc_majitel um ON (sk.ico = um.ico) " +
-                        "INNER JOIN apl_maj_uziv amu ON (amu.ico =  sk.ico) " +
-                        "WHERE amu.id_apl = {0} AND amu.id_uziv = {1} " +
+                        "LEFT JOIN apl_maj_uziv amu ON (amu.ico =  sk.ico " +
+                        "AND amu.id_apl = {0} AND amu.id_uziv = {1}) " +
                         "GROUP BY s.skup_org1 HAVING COUNT(sk.ico) = COUNT(amu.ico) ) skupIcoSet ON skupIcoSet.skup_org1 = s.skup_org1 " +
                     " ORDER BY 2",
                     idApl, idUziv
