@@ -573,6 +573,7 @@ namespace Syvafen.IDM.Data
 
                     // The id is written to the object only after the INSERT succeeds.
                     lxid = _idAplikace = tmpIdAplikace;
+                    _idConnect = tmpIdConnect;
                     _akceOk = true;
 
                     // Creation is logged as a single entry. Queued property changes are not
@@ -666,13 +667,15 @@ namespace Syvafen.IDM.Data
                                         "WHERE id_apl=?";
 
                 connector.ExecuteNonQuery(command);
+                _idConnect = tmpIdConnect;
 
-                // Audit entries are written only after the UPDATE succeeds. The list is not
-                // cleared, so a second Ulozit on the same object writes them again.
+                // Audit entries are written only after the UPDATE succeeds. The list is then
+                // cleared, so a second Ulozit on the same object does not write them again.
                 foreach (AuditLog e in _auditChanges)
                 {
                     e.Ulozit();
                 }
+                _auditChanges.Clear();
 
                 _akceOk = true;
             }
