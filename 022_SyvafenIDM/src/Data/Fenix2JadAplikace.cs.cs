@@ -321,12 +321,14 @@ namespace Syvafen.IDM.Data
                     "UPDATE jad_f2_aplikace SET  nazev=?, typ=?, platnost_od=?, platnost_do=? WHERE id_aplikace=?";
                 dc.ExecuteNonQuery(dcmd);
 
-                // Queued audits are written only after the update succeeds; the list is not
-                // cleared, so a second save writes them again.
+                // Queued audits are written only after the update succeeds; the list is then
+                // cleared, so a second save does not write them again.
                 foreach (var audit in _auditChanges)
                 {
                     audit.Ulozit();
                 }
+
+                _auditChanges.Clear();
 
 
                 _akceOk = true;
