@@ -231,8 +231,8 @@ namespace Syvafen.IDM.Data
                     "Chyba při získání hodnoty z tabulky jad_f2_aplikace ", e);
             }
 
-            // Like the id maximum, the cast throws on an empty table where MAX yields no value.
-            return (int)dc.GetScalar(dcmd);
+            // On an empty table, where MAX yields no value, 0 is returned.
+            return dc.GetScalar(dcmd).GetValueOrDefault();
         }
 
         // Ověření zda je nějaká interní aplikace zařazena do Fenixu 
