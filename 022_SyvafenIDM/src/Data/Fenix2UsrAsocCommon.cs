@@ -157,7 +157,7 @@ namespace Syvafen.IDM.Data
         _akceOk = false;
         throw new DataException("Chyba při získání hodnoty z tabulky usr_asoc_common ", ex);
       }
-      Int32 tmpScz = dtconector.GetScalar(cmdSelect).Value;
+      Int32 tmpScz = dtconector.GetScalar(cmdSelect).GetValueOrDefault();
       _scz = tmpScz;
 
       _akceOk = true;
