@@ -256,9 +256,7 @@ namespace Syvafen.IDM.Data
 
 				if (_id == Defaults.DefaultInt)
 				{
-					dmlCommand.CommandText = "INSERT INTO idm_ors_areal (id_ovm, id_adresa, nazev, oznaceni, popis, platnost_od, duvod_od, platnost_do, duvod_do) " +
-											 "Values (?, ?, ?, ?, ?, ?, ?, ?, ?)";
-					_id = cn.GetIdentity(dmlCommand);
+					Ulozit();
 				}
 				else
 				{
@@ -296,9 +294,8 @@ namespace Syvafen.IDM.Data
 				throw new Syvafen.Core.Exceptions.DataException("Chyba při získání hodnoty z tabulky usr_common ", ex);
 			}
 
-			// .Value throws if GetScalar returns no value, e.g. when MAX(scz) over an empty table
-			// is null.
-			_MaxScz = (cn.GetScalar(selectCommand).Value);
+			// An empty table, where MAX(scz) is null, gives 0.
+			_MaxScz = (cn.GetScalar(selectCommand).GetValueOrDefault());
 			// Overwrites this object's scz with the current maximum as a side effect.
 			_scz = _MaxScz;
 
