@@ -256,8 +256,6 @@ namespace Syvafen.IDM.Data
         cmdInsert.CommandText = "INSERT INTO usr_connect (application_name, connect_timeout, current_language, data_source, initial_catalog, integrated_security, user_id, password) "
                               + " Values (?, ?, ?, ?, ?, ?, ?, ?)";
 
-        dtconector.ExecuteNonQuery(cmdInsert);
-       
         this._idConnect = dtconector.GetIdentity(cmdInsert);
             
         result = this._idConnect;
