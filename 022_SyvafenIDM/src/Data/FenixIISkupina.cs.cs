@@ -280,6 +280,7 @@ namespace Syvafen.IDM.Data
                 {
                     audit.Ulozit();
                 }
+                _auditChanges.Clear();
 
                 // Versioning runs for any note other than empty, including an unchanged or null
                 // note.
@@ -308,8 +309,7 @@ namespace Syvafen.IDM.Data
                     bakCommon.Scz = latestCommon.Scz;
                     bakCommon.Ulozit();
 
-                    // The same queued audit records are saved a second time, tied to the group id
-                    // captured when each was queued.
+                    // The queue was emptied after saving above, so no record is saved twice.
                     foreach (var audit in _auditChanges)
                     {
                         audit.Ulozit();
