@@ -629,7 +629,7 @@ namespace Syvafen.IDM.Data
                     // From here on, the instance refers to the newly created row, and the old id
                     // is passed on only for the duplicate-login check.
                     this._idUzivatel = fenix2UsrCommon.Id;
-					this.UlozitNovyZaznam(idOpravSubj);
+					if (this.UlozitNovyZaznam(idOpravSubj) == 0) return;
 
                     // The same audit entries were already written after the UPDATE, so on this
                     // path each change is logged twice.
