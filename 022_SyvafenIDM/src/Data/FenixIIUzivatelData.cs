@@ -171,20 +171,22 @@ namespace Syvafen.IDM.Data {
             }
             try {
                 cmd.CommandText = strSQL;
+                // The query runs inside the try, so a failure here is wrapped in a DataException
+                // and the connection is closed in this method.
+                int? i = dc.GetScalar(cmd);
+                if (i != null) {
+                    return i.Value;
+                }
+                return 0;
             } catch (Exception ex) {
                 if (proIdm) {
                     throw new DataException("Chyba při ověření duplicity loginu IDM uživatele", ex);
                 } else {
                     throw new DataException("Chyba při ověření duplicity loginu uživatele", ex);
                 }
+            } finally {
+                dc.CloseDatabase();
             }
-            // The query runs outside the try, so a failure here is not wrapped in a DataException
-            // and the connection is not closed in this method.
-            int? i = dc.GetScalar(cmd);
-            if (i != null) {
-                return i.Value;
-            }
-            return 0;
         }
 
         /// <summary>
@@ -217,9 +219,13 @@ namespace Syvafen.IDM.Data {
                     throw new DataException("Chyba při hledání uživatele podle hodnoty loginu", ex);
                 }
             }
-            DataTable dt = dc.GetData(cmd);
-            if (dt.Rows.Count == 1) {
-                dR = dt.Rows[0];
+            try {
+                DataTable dt = dc.GetData(cmd);
+                if (dt.Rows.Count == 1) {
+                    dR = dt.Rows[0];
+                }
+            } finally {
+                dc.CloseDatabase();
             }
             return dR;
         }
@@ -244,7 +250,7 @@ namespace Syvafen.IDM.Data {
                     znacky[i] = "?";
                     cmd.Parameters.Add("@idAplikace" + i.ToString(), OleDbType.Integer).Value = seznamIdAplikaci[i];
                 }
-                wAplikace = " AND NOT(id_uziv IN (" + string.Join(",", znacky) + "))";
+                wAplikace = " AND NOT(usr_aplikace.id_apl IN (" + string.Join(",", znacky) + "))";
             }
             string select = "SELECT usr_aplikace.*, jad_f2_aplikace.nazev as typ_nazev, jad_f2_aplikace.platnost_od as typ_platnost_od, jad_f2_aplikace.platnost_do as typ_platnost_do, stav_hist " +
                              " FROM usr_aplikace, jad_f2_aplikace, usr_apl_opravs, usr_common " +
