@@ -646,10 +646,11 @@ namespace Syvafen.IDM.Data
                 {
                     for (int i = 0; i < table.Rows.Count; i++)
                     {
-                        // The ico column is selected but never copied, so ico stays 0 on the
-                        // returned objects. A later Smazat or Ulozit on them matches ico = 0.
+                        // The ico column is copied too, so a later Smazat or Ulozit on the
+                        // returned objects matches the owner's ico.
                         MajitelText text = new MajitelText();
                         text.majJmeniId = Convert.ToInt32(table.Rows[i]["maj_jmeni_id"]);
+                        text.ico = Convert.ToDecimal(table.Rows[i]["ico"]);
                         // Convert.ToString turns a DBNull note into an empty string, so poznamka
                         // is never null on loaded records.
                         text.poznamka = Convert.ToString(table.Rows[i]["poznamka"]);
