@@ -57,9 +57,9 @@ namespace Syvafen.IDM.Data
                                    + "platnost_do>=?";
             DataTable result = DataConnection.GetData(objCommand);
             new TraceLog().TraceSqlQuery(objCommand, "Uzivatel.GetValidAccess", result.Rows.Count);
-            // Exactly one matching row counts as access; zero rows, and also two or more
-            // overlapping valid rows for the same employee and AIS, both return false.
-            return (result.Rows.Count == 1);
+            // One or more matching rows count as access, including overlapping valid rows for
+            // the same employee and AIS; zero rows return false.
+            return (result.Rows.Count > 0);
 
         }
 
