@@ -503,15 +503,20 @@ namespace Syvafen.IDM.Data
             {
                 return;
             }
+            if (!Core.Data.Instance.ActiveSession.JeOpravnenProFunkci(202))   // 202 = "Ukládat záznamy tabulky idm_zamestnanec"
+            {
+                throw new DataException("Nemáte dostatečná oprávnění k ukládání do tabulky idm_zamestnanec.");
+            }
             #region query
             OleDbCommand objCommand = DataConnection.GetNewCommand();
             objCommand.CommandType = CommandType.Text;
             objCommand.Parameters.Add("@zamestnanecId", OleDbType.Integer).Value = deleteObject.IdZamestnanec;
-            // The delete is physical and writes no audit record; Disable is the alternative that
+            // The delete is physical and leaves only an audit record; Disable is the alternative that
             // keeps history.
             objCommand.CommandText = "DELETE FROM idm_zamestnanec WHERE id_zamestnanec=?";
             DataConnection.ExecuteNonQuery(objCommand);
             new TraceLog().TraceSqlQuery(objCommand, "Zamestnanec.Delete", Defaults.DefaultInt);
+            new AuditLog(deleteObject.IdZamestnanec, enTrida.Zamestnanec, "Smazání záznamu", "-", "-").Ulozit();
             #endregion
         }
 
