@@ -103,13 +103,18 @@ namespace Syvafen.IDM.ISZR
                                     opakovat = false;
                                     try
                                     {
-                                        // If opening the file throws for any reason, the timestamp
-                                        // is bumped by one tick and the open is tried again. The
-                                        // loop only ends once a StreamWriter is created.
+                                        // If opening the file throws while a file of that name
+                                        // already exists, the timestamp is bumped by one tick and
+                                        // the open is tried again. Any other failure goes to the
+                                        // outer catch.
                                         sw = new StreamWriter(string.Format(soubor, adresar, maskaLogu, timestamp, index, priponaLogu));
                                     }
                                     catch (Exception)
                                     {
+                                        if (!File.Exists(string.Format(soubor, adresar, maskaLogu, timestamp, index, priponaLogu)))
+                                        {
+                                            throw;
+                                        }
                                         opakovat = true;
                                         timestamp++;
                                     }
