@@ -168,9 +168,9 @@ namespace Syvafen.IDM.ISZR
 
         void onAsyncCompleted(object sender, IszrRppVypisAgenduCompletedEventArgs e)
         {
-            #region ulozime chybu a vyhodime vyjimku
-            // This exception is thrown on the completion callback, not to the caller of
-            // PosliZadost, so the caller sees no exception and the event is not raised.
+            #region ulozime chybu a oznamime odberatele
+            // On failure the error is logged and the event is raised with a null response, since
+            // the caller of PosliZadost cannot catch anything thrown on the completion callback.
             if (e.Error != null)
             {
                 Common.UlozLog(this._request, this._sluzbaISZR);
@@ -178,7 +178,8 @@ namespace Syvafen.IDM.ISZR
                 //musime zaknihovat chybu
                 LogProvozni.DoplneniInformaceDoExistujicihoLogProvozniLogovaniChybyWS(this._prihlasovaciToken, new Guid(this._request.ZadostInfo.AgendaZadostId), e.Error.ToString());
 
-                throw new EGONException("E107", e.Error, this._sluzbaISZR);
+                raiseAgendaZpracovanaEvent(null);
+                return;
             }
             #endregion
 

@@ -46,6 +46,11 @@ namespace Syvafen.IDM.ISZR
         /// </summary>
         static ConcurrentDictionary<string, RppVypisAgendu.RppVypisAgenduResponseType> _seznamZpracovavanychAgend = null;
         static ConcurrentDictionary<string, RppVypisAgendu6.RppVypisAgendu6ResponseType> _seznamZpracovavanychAgend2 = null;
+        /// <summary>
+        /// Set by a reply callback when an asynchronous request has failed, so that the polling
+        /// loop stops instead of waiting for a reply that never comes.
+        /// </summary>
+        static volatile bool _chybaAsynchronniOdpovedi = false;
         public event Notify ProgressEvent;
 
         /// <summary>
@@ -69,6 +74,7 @@ namespace Syvafen.IDM.ISZR
             _kodAgenda = kodAgenda;
             _kodCinnosti = kodCinnosti;
             _seznamZpracovavanychAgend = new ConcurrentDictionary<string, RppVypisAgendu.RppVypisAgenduResponseType>();
+            _chybaAsynchronniOdpovedi = false;
 
 
             raiseProgressEvent(0, 1, "Načítání seznamu agend z ISZR");
@@ -140,10 +146,11 @@ namespace Syvafen.IDM.ISZR
                     int pocetAgend = _seznamZpracovavanychAgend.Count();
                     int zpracovanoAgend = 0;
 
-                    // Polling loop for the asynchronous replies. It ends only when every agenda
-                    // code added in the first phase has received its reply and been removed. The
-                    // commit below runs only after that, so the agendas, their activities and the
-                    // replies are all written or all rolled back together.
+                    // Polling loop for the asynchronous replies. It ends when every agenda code
+                    // added in the first phase has received its reply and been removed, or throws
+                    // when a request has failed. The commit below runs only after that, so the
+                    // agendas, their activities and the replies are all written or all rolled back
+                    // together.
                     do
                     {
 
@@ -154,6 +161,8 @@ namespace Syvafen.IDM.ISZR
                         // Short pause so the loop does not spin while the replies for the
                         // asynchronous calls are still arriving through agendaBylaZpracovana.
                         Thread.Sleep(50);
+                        if (_chybaAsynchronniOdpovedi)
+                            throw new InvalidOperationException("Dotaz do ISZR na agendu se nezdařil, chyba je zapsána v provozním logu.");
 
                         for (int i = 0; i < _seznamZpracovavanychAgend.Count(); i++)
                         {
@@ -279,7 +288,12 @@ namespace Syvafen.IDM.ISZR
         {
             // Reply callback for the asynchronous call. The indexer adds the entry or overwrites
             // it. A non-null value is what the polling loop treats as "reply arrived, ready to
-            // process".
+            // process". A null response reports a failed request.
+            if (response == null)
+            {
+                _chybaAsynchronniOdpovedi = true;
+                return;
+            }
             _seznamZpracovavanychAgend[response.RppOdpoved.RppVypisAgenduDataResponse.Agenda.Kod] = response;
         }
 
