@@ -166,8 +166,9 @@ namespace Syvafen.IDM.ISZR
 
         void onAsyncCompleted(object sender, IszrRppVypisAgendu6CompletedEventArgs e)
         {
-            #region ulozime chybu a vyhodime vyjimku
-            // Thrown on the completion thread, so it does not reach the original caller.
+            #region ulozime chybu a oznamime odberatele
+            // On failure the error is logged and the event is raised with a null response, since
+            // the caller of PosliZadost cannot catch anything thrown on the completion callback.
             if (e.Error != null)
             {
                 Common.UlozLog(this._request, this._sluzbaISZR);
@@ -175,7 +176,8 @@ namespace Syvafen.IDM.ISZR
                 //musime zaknihovat chybu
                 LogProvozni.DoplneniInformaceDoExistujicihoLogProvozniLogovaniChybyWS(this._prihlasovaciToken, new Guid(this._request.ZadostInfo.AgendaZadostId), e.Error.ToString());
 
-                throw new EGONException("E293", e.Error, this._sluzbaISZR);
+                raiseAgenda6ZpracovanaEvent(null);
+                return;
             }
             #endregion
 

@@ -312,6 +312,7 @@ namespace Syvafen.IDM.ISZR
             _kodAgenda = kodAgenda;
             _kodCinnosti = kodCinnosti;
             _seznamZpracovavanychAgend2 = new ConcurrentDictionary<string, RppVypisAgendu6.RppVypisAgendu6ResponseType>();
+            _chybaAsynchronniOdpovedi = false;
 
 
             raiseProgressEvent(0, 1, "Načítání seznamu agend z ISZR");
@@ -419,9 +420,9 @@ namespace Syvafen.IDM.ISZR
                         int pocetAgend = _seznamZpracovavanychAgend2.Count();
                         int zpracovanoAgend = 0;
 
-                        // The loop exits only when the dictionary is empty. Every agenda
-                        // registered in the first phase must get a reply through
-                        // agenda2BylaZpracovana before the transaction is committed.
+                        // The loop exits when the dictionary is empty, or throws when a request
+                        // has failed. Every agenda registered in the first phase must get a reply
+                        // through agenda2BylaZpracovana before the transaction is committed.
                         do
                         {
 
@@ -430,6 +431,8 @@ namespace Syvafen.IDM.ISZR
 
 
                             Thread.Sleep(50);
+                            if (_chybaAsynchronniOdpovedi)
+                                throw new InvalidOperationException("Dotaz do ISZR na agendu se nezdařil, chyba je zapsána v provozním logu.");
 
                             // Same snapshot-and-step-back scheme as the older variant: ToArray()
                             // is taken again each pass and i-- below revisits the index after a
@@ -477,7 +480,12 @@ namespace Syvafen.IDM.ISZR
         {
             // Same role as agendaBylaZpracovana for the version 6 replies. The entry is keyed by
             // KodAgendy, so it must match the Kod used when the entry was added, or the polling
-            // loop would keep waiting for the null entry.
+            // loop would keep waiting for the null entry. A null response reports a failed request.
+            if (response == null)
+            {
+                _chybaAsynchronniOdpovedi = true;
+                return;
+            }
             _seznamZpracovavanychAgend2[response.RppOdpoved.RppVypisAgendu6DataResponse.KodAgendy] = response;
         }
 
