@@ -101,10 +101,28 @@ namespace Syvafen.IDM.ISZR
             RppVypisOpravneni.RppVypisOpravneniResponseType response;
             RppVypisOpravneni.RppVypisOpravneniType request = new RppVypisOpravneni.RppVypisOpravneniType();
 
-            // This overload casts the result of VytvorZadostInfoWS to the RppVypisOpravneni header
-            // type directly, whereas the other overload copies fields from the shared type.
-            request.ZadostInfo = (RppVypisOpravneni.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, kodAgendy, kodCinnosti,
+            // Like the other overload, this one copies the fields of the shared type into the
+            // RppVypisOpravneni header type.
+            ZadostInfoIszrType zadostInfoIszrType = (ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, kodAgendy, kodCinnosti,
                     enRegistr.RPP, "Načtení oprávnění OVM", "E148", false, ws);
+
+            request.ZadostInfo = new RppVypisOpravneni.ZadostInfoIszrType()
+            {
+                Agenda = zadostInfoIszrType.Agenda,
+                AgendaZadostId = zadostInfoIszrType.AgendaZadostId,
+                AgendovaRole = zadostInfoIszrType.AgendovaRole,
+                AisSpecified = zadostInfoIszrType.AisSpecified,
+                Ais = zadostInfoIszrType.Ais,
+                CasZadosti = zadostInfoIszrType.CasZadosti,
+                DuvodUcel = zadostInfoIszrType.DuvodUcel,
+                IszrZadostId = zadostInfoIszrType.IszrZadostId,
+                Ovm = zadostInfoIszrType.Ovm,
+                PredchoziZadostId = zadostInfoIszrType.PredchoziZadostId,
+                PrioritaAis = zadostInfoIszrType.PrioritaAis,
+                PrioritaAisSpecified = zadostInfoIszrType.PrioritaAisSpecified,
+                Subjekt = zadostInfoIszrType.Subjekt,
+                Uzivatel = zadostInfoIszrType.Uzivatel
+            };
 
             request.Zadost = new RppVypisOpravneni.RppVypisOpravneniTypeZadost();
             request.Zadost.RppVypisOpravneniData = new RppVypisOpravneni.RppVypisOpravneniDataType();
