@@ -612,7 +612,7 @@ namespace Syvafen.IDM.ISZR
 
                                         foreach (AgendovaRole agRole in zakonneAgendoveRole)
                                         {
-                                            if (rppCinnost.Kod == agRole.KodCinnosti)
+                                            if (rppCinnost.Kod == agRole.KodCinnosti && agRole.Registr == registr)
                                             {
                                                 aktualniAgendovaRole = agRole;
                                                 // Removing while iterating is allowed only because
@@ -768,6 +768,7 @@ namespace Syvafen.IDM.ISZR
                                 // Each validity period in the reply rewrites and saves the same
                                 // authorisation, so the dates of the last period are the ones that
                                 // remain stored.
+                                List<string> kodyCinnosti = new List<string>();
                                 foreach (PusobnostOvm3RType myRppPointer in rppPusobnostOvmAgendy.SeznamPusobnostiOvm3R)
                                 {
                                     opravneni.PlatnostOd = myRppPointer.PlatnostOd;
@@ -782,14 +783,14 @@ namespace Syvafen.IDM.ISZR
 
                                     opravneni.Ulozit();
 
-                                    // The roles are read again for each period. Roles left over
-                                    // after each period are deleted, but roles matched in an
-                                    // earlier period have already been saved.
+                                    // The roles are read again for each period. Roles left
+                                    // unmatched by every period are deleted after the last period.
                                     List<AgendovaRole> zakonneAgendoveRole = opravneni.DejPrivazaneAgendoveRole();
 
                                     foreach (PusobnostOvmCinnost3Type rppCinnost in myRppPointer.SeznamPusobnostiOvmCinnost3)
                                     {
                                         string Napis3 = Napis2 + " - činnost " + rppCinnost.KodCinnosti;
+                                        kodyCinnosti.Add(rppCinnost.KodCinnosti);
                                         raiseProgressEvent(cnt, agendy.Count, Napis3);
 
                                         foreach (enRegistr registr in _seznamRegistru)
@@ -799,9 +800,9 @@ namespace Syvafen.IDM.ISZR
                                             foreach (AgendovaRole agRole in zakonneAgendoveRole)
                                             {
                                                 // In this variant the activity code comes from
-                                                // KodCinnosti. The matching and deletion rules are
-                                                // the same as in AktualizaceOpravneni.
-                                                if (rppCinnost.KodCinnosti == agRole.KodCinnosti)
+                                                // KodCinnosti. The matching rule is the same as in
+                                                // AktualizaceOpravneni.
+                                                if (rppCinnost.KodCinnosti == agRole.KodCinnosti && agRole.Registr == registr)
                                                 {
                                                     aktualniAgendovaRole = agRole;
                                                     zakonneAgendoveRole.Remove(aktualniAgendovaRole);
@@ -845,11 +846,22 @@ namespace Syvafen.IDM.ISZR
 
                                     }
 
-                                    //a nakonec zbylé smažeme, protože v odpovědi není pro tuto činnost a registr
-                                    foreach (AgendovaRole agRole in zakonneAgendoveRole)
+                                }
+
+                                //a nakonec zbylé smažeme, protože v odpovědi není pro tuto činnost a registr
+                                List<AgendovaRole> zbyleAgendoveRole = opravneni.DejPrivazaneAgendoveRole();
+                                foreach (string kodRppCinnosti in kodyCinnosti.Distinct())
+                                {
+                                    foreach (enRegistr registrRole in _seznamRegistru)
                                     {
-                                        agRole.Smazat();
+                                        AgendovaRole pouzitaRole = zbyleAgendoveRole.FirstOrDefault(x => x.KodCinnosti == kodRppCinnosti && x.Registr == registrRole);
+                                        if (pouzitaRole != null)
+                                            zbyleAgendoveRole.Remove(pouzitaRole);
                                     }
+                                }
+                                foreach (AgendovaRole agRole in zbyleAgendoveRole)
+                                {
+                                    agRole.Smazat();
                                 }
                             }
                         }
