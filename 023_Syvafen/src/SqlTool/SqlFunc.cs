@@ -72,7 +72,7 @@ namespace SqlTool
                     // On Oracle the name is shared, so any leftover table of that name is dropped
                     // first; this needs commandODBC, so it only works after the command
                     // constructor.
-                    so.OraDropTbl(outTableName, commandODBC, testMode, ref succesLog, wriLog);
+                    so.OraDropTbl(outTableName.ToUpper(), commandODBC, testMode, ref succesLog, wriLog);
                     break;
             }
 
