@@ -205,11 +205,11 @@ namespace Syvafen.Fenix.RobTool
                                 odbCmd.CommandText = "Select Count(*) From " + MyTestTableName;
                                 using (var myreader = odbCmd.ExecuteReader())
                                 {
-                                    Int16 pocet = 0;
+                                    Int64 pocet = 0;
 
                                     while (myreader.Read())
                                     {
-                                        pocet = myreader.GetInt16(0);
+                                        pocet = Convert.ToInt64(myreader.GetValue(0));
                                     }
 
                                     // An empty temp table ends the run early. The finally block
