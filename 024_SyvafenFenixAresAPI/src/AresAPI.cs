@@ -82,8 +82,7 @@ namespace Syvafen.Fenix.AresAPI
            //handlování chybové hlášky
             AresAPISync AresAPIObj = new AresAPISync();
             string response = AresAPIObj.PostVyhledat_Json(filtr, out msgErr);
-            // An empty response with no error means a non-success HTTP status, since
-            // PostVyhledat_Json leaves the response empty then without setting msgErr.
+            // An empty response with no error means the register answered with an empty body.
             if ((response == null || response.Length == 0) && msgErr.Length == 0)
             {
                 msgErr = "Chyba při volání ARES API: Vzdálený server vrátil chybu: (404) Nenalezeno. Na požadavek nebyla nalezena žádná data.";

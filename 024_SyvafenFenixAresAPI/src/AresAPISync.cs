@@ -166,6 +166,10 @@ namespace Syvafen.Fenix.AresAPI
                     {
                         response = s.Content.ReadAsStringAsync().Result;
                     }
+                    else
+                    {
+                        msgErr = "Chyba při volání ARES API: Vzdálený server vrátil chybu: (" + (int)s.StatusCode + ") " + s.ReasonPhrase + ".";
+                    }
                 }
                 
             }
