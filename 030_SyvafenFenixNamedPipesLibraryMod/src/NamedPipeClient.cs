@@ -30,7 +30,7 @@ namespace Syvafen.Fenix.NamedPipesLibrary.Models
         public int StartModuleTimeout { get => startModuleTimeout; set => startModuleTimeout = value; }
         public CancellationTokenSource ClientCommandCancellationTokenSource { get => _clientCommandCancellationTokenSource; set => _clientCommandCancellationTokenSource = value; }
 
-        private static Timer tmr = null;
+        private Timer tmr = null;
         private string _sendText;
         public delegate string RetrivePipeCommand_Delegate(string Text);
         public event RetrivePipeCommand_Delegate RetrivePipeCommand;
@@ -167,7 +167,7 @@ namespace Syvafen.Fenix.NamedPipesLibrary.Models
                                                 {
                                                     // An empty value marks a pending slot, so only a
                                                     // non-empty answer ends the wait.
-                                                    if (RetrivePipeCommandReturnValue.Exists(where => where.Key.Equals(keyName) && !where.Value.Equals(string.Empty)))
+                                                    if (RetrivePipeCommandReturnValue.Exists(where => where.Key.Equals(keyName) && !string.Equals(where.Value, string.Empty)))
                                                     {
                                                         break;
                                                     }
@@ -191,7 +191,7 @@ namespace Syvafen.Fenix.NamedPipesLibrary.Models
 
                                             lock (_retriveLock)
                                             {
-                                                var existingValue = RetrivePipeCommandReturnValue.FirstOrDefault(where => where.Key.Equals(keyName) && !where.Value.Equals(string.Empty));
+                                                var existingValue = RetrivePipeCommandReturnValue.FirstOrDefault(where => where.Key.Equals(keyName) && !string.Equals(where.Value, string.Empty));
 
                                                 // default tuple has a null Key, which is how "no
                                                 // answer found" is detected.
@@ -295,13 +295,17 @@ namespace Syvafen.Fenix.NamedPipesLibrary.Models
                 Text = $"{ex.Message}";
             }
 
-            tmr = null;
+            bool current = ReferenceEquals(tmr, sender);
+            if (current)
+            {
+                tmr = null;
+            }
             lock (_retriveLock)
             {
                 // Matches only the still-empty slot for this text; if the slot was already removed
                 // after a timeout, the result is discarded.
                 int index = RetrivePipeCommandReturnValue.IndexOf((_sendText, string.Empty));
-                if (index >= 0)
+                if (current && index >= 0)
                 {
                     RetrivePipeCommandReturnValue[index] = (_sendText, Text);
                 }
