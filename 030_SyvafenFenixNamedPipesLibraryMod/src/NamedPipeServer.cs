@@ -148,8 +148,8 @@ namespace Syvafen.Fenix.NamedPipesLibrary.Models
                 {
                     Thread.Sleep(100);
 
-                    // On timeout the worker thread is left running; the catch releases the
-                    // semaphore so later sends are not blocked, and an empty string is returned.
+                    // On timeout the worker thread is left running; the catch closes its pipe so
+                    // the worker releases the semaphore itself, and an empty string is returned.
                     ServerPipeCancellationTokenSource.Token.ThrowIfCancellationRequested();
                 }
                 while (thread.IsAlive);
@@ -157,14 +157,11 @@ namespace Syvafen.Fenix.NamedPipesLibrary.Models
             }
             catch
             {
-                if (SlowStuffSemaphore.CurrentCount == 0)
+                try
                 {
-                    try
-                    {
-                        SlowStuffSemaphore.Release();
-                    }
-                    catch { }
+                    NamedPipe?.Dispose();
                 }
+                catch { }
                 return string.Empty;
             }
             finally
