@@ -183,6 +183,11 @@ namespace Syvafen.Fenix.Security {
 		/// OS rejects does not stop the others from being enabled.
 		/// </summary>
 		internal static void SetSecurityProtocols() {
+			// When the runtime already lets the OS choose protocols, that choice is kept as is.
+			if (ServicePointManager.SecurityProtocol == SecurityProtocolType.SystemDefault) {
+				return;
+			}
+
 			try {
 				if (!ServicePointManager.SecurityProtocol.HasFlag(SecurityProtocolType.Tls)) {
 					ServicePointManager.SecurityProtocol |= SecurityProtocolType.Tls;
