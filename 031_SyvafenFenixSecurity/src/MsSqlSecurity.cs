@@ -526,7 +526,7 @@ namespace Syvafen.Fenix.Security
             //nakopírovat zálohovací soubor ze zadaného umístění do pracovního adresáře pro serverové zálohy a obnově
             try
             {
-                File.Copy(path, strMsSqlBackupFilePath);
+                File.Copy(path, strMsSqlBackupFilePath, true);
             }
             catch (Exception ex)
             {
@@ -567,6 +567,16 @@ namespace Syvafen.Fenix.Security
                 }
 
                 throw new Exception(strMsg, ex);
+            }
+            finally
+            {
+                //odstranit pracovní kopii souboru zálohy z adresáře serveru
+                try
+                {
+                    File.Delete(strMsSqlBackupFilePath);
+                }
+                catch
+                { }
             }
 
             //zabezpečit obnovenou DatabaseMasterKey klíčem na úrovni serveru
