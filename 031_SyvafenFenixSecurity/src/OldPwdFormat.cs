@@ -130,7 +130,7 @@ namespace Syvafen.Fenix.Security
 
                                 pwd = Sifruj(pwd, "heslo");
 
-                                if (pwd.Trim() == login.Trim())
+                                if (login.EndsWith(" ") ? pwd == login : pwd.Trim() == login.Trim())
                                 {
                                     using (OleDbCommand myCommand = new OleDbCommand("DELETE FROM logpwd WHERE log12=? AND log34=? AND log56=? AND log78=? AND log9a=? AND logbc=? AND logde=? AND logfg=? AND loghi=? AND logjk=?", connection))
                                     {
