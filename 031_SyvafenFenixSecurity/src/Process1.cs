@@ -339,7 +339,7 @@ namespace Syvafen.Fenix.Security
 
         internal static void FenixUserAuthorisation(string actionDescription, actionUserAccessTypeEnum actionUserAccess, string login)
         {
-            if (actionUserAccess == actionUserAccessTypeEnum.OneselfOnly || actionUserAccess == actionUserAccessTypeEnum.OneselfOrAdmin)
+            if (actionUserAccess == actionUserAccessTypeEnum.OneselfOnly || actionUserAccess == actionUserAccessTypeEnum.OneselfOrAdmin || actionUserAccess == actionUserAccessTypeEnum.AdminAndNotOneself)
             {
             }
             else
