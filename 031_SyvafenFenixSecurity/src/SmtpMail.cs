@@ -175,7 +175,7 @@ namespace Syvafen.Fenix.Security
 								Odesilatel = Convert.ToString(objReader[1]);
 								_Adresati = new List<string>();
 								_Adresati.Clear();
-								foreach (string odesilatel in Convert.ToString(objReader[2]).Split(JOIN_SEPARATOR.ToCharArray()))
+								foreach (string odesilatel in Convert.ToString(objReader[2]).Split(JOIN_SEPARATOR.ToCharArray(), StringSplitOptions.RemoveEmptyEntries))
 								{
 									_Adresati.Add(odesilatel);
 								}
