@@ -102,10 +102,10 @@ namespace Syvafen.Fenix.Security
                         isLocal = true;
                         reasons.Add($"client_net_address = {ca} (loopback).");
                     }
-                    else if (localIPs.Contains(ca))
+                    else if (localIPs.Contains(ca) && EqualsIgnoreCase(ca, info.LocalNetAddress))
                     {
                         isLocal = true;
-                        reasons.Add($"client_net_address = {ca} patří mezi lokální IP klienta.");
+                        reasons.Add($"client_net_address = {ca} shodná s local_net_address serveru.");
                     }
                 }
             }
