@@ -40,7 +40,11 @@ namespace SqlTool {
                     break;
                 case "O":
                     SqlOraFunc sqOr = new SqlOraFunc();
-                    sqOr.OraDropTbl(tableName, commandODBC, testMode, ref succesLog, wriLog);
+                    if (commandODBC != null) {
+                        sqOr.OraDropTbl(tableName, commandODBC, testMode, ref succesLog, wriLog);
+                    } else {
+                        sqOr.OraDropTbl(tableName, connectString, testMode, ref succesLog, wriLog);
+                    }
                     break;
                 default:
                     break;
