@@ -71,14 +71,15 @@ namespace Syvafen.KZR.Connector.Business
                 if (_status == null)
                 {
                     _status = new Status();
-                    // OK is the default state. Any failure has to be set on this instance after
-                    // the first read.
+                    // OK is the default state. Any failure is set on this instance or through
+                    // the setter.
                     _status.Stav = enStav.OK;
                 }
                 return _status;
             }
             set 
             { 
+                _status = value;
             }
         }
     }
@@ -117,6 +118,7 @@ namespace Syvafen.KZR.Connector.Business
             }
             set 
             { 
+                _status = value;
             }
         }
 
