@@ -49,7 +49,7 @@ namespace Syvafen.KZR.Connector.Business
                 return _status;
             }
 
-            set { }
+            set { _status = value; }
         }
     }
 
@@ -74,7 +74,7 @@ namespace Syvafen.KZR.Connector.Business
                 return _status;
             }
 
-            set { }
+            set { _status = value; }
         }
 
         private List<RuianNetCastObce> _seznam;
