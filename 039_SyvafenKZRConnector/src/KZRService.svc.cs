@@ -858,12 +858,13 @@ namespace Syvafen.KZR.Connector
                     "KZRService.RobCtiSeznamNeplatneAifo", enTraceLineType.Trace);
                 return Service.RobCtiSeznamNeplatneAifo(prihlasovaciToken, ais, kodAgenda, datumOd, datumDo);
             }
-            catch
+            catch (Exception ex)
             {
-                // ignored
+                return new RobHistorickeAifoSeznam()
+                {
+                    Status = this.dejChybovyStatus(ex)
+                };
             }
-
-            return null;
         }//RobCtiSeznamNeplatneAifo
         
         /// <summary>

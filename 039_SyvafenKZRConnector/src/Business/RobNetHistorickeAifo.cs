@@ -89,7 +89,7 @@ namespace Syvafen.KZR.Connector.Business
                 }
                 return _status;
             }
-            set { }
+            set { _status = value; }
         }
 
 
