@@ -432,7 +432,7 @@ namespace Syvafen.KZR.Connector
             {
                 // Either a data box ID or a document is required. Failing that, both surname and
                 // first name must be present.
-                if ((string.IsNullOrWhiteSpace(robNETOsobaFiltr.Idds) || (string.IsNullOrWhiteSpace(robNETOsobaFiltr.CisloDokladu) && string.IsNullOrWhiteSpace(robNETOsobaFiltr.DruhDokladu.ToString()))) && (string.IsNullOrWhiteSpace(robNETOsobaFiltr.Prijmeni) || string.IsNullOrWhiteSpace(robNETOsobaFiltr.Jmeno)))
+                if ((string.IsNullOrWhiteSpace(robNETOsobaFiltr.Idds) && (string.IsNullOrWhiteSpace(robNETOsobaFiltr.CisloDokladu) || string.IsNullOrWhiteSpace(robNETOsobaFiltr.DruhDokladu.ToString()))) && (string.IsNullOrWhiteSpace(robNETOsobaFiltr.Prijmeni) || string.IsNullOrWhiteSpace(robNETOsobaFiltr.Jmeno)))
                 {
                     seznamOsob.Status.Stav = enStav.ChybaVstupnichParametru;
                     seznamOsob.Status.PopisStavu = " Nepovolená kombinace filtračních údajů osoby.";
