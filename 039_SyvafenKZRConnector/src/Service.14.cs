@@ -378,12 +378,13 @@ namespace Syvafen.KZR.Connector
                             // Nestažen RUIAN Registr jako LU
                             rosNetOsobaSeznam.Status.Stav = enStav.ChybaData;
                             rosNetOsobaSeznam.Status.PopisStavu = "Dle nastavených kritérií je nutné mít nastavenu vazbu na LU Ruian";
+                            return rosNetOsobaSeznam;
                         }
                         // The address search always uses the local RUIAN store (false), whatever
                         // the requested access mode. The IDs come from the local copy even for
                         // online person queries.
                         RuianNetAdresaSeznam ruianNetAdresaSeznam = RuianVyhledejPrvekAdresniMisto(agenda, cinnost, duvodUcel, kodAplikace, false, ruianNetAdresaFiltr, prihlasovaciToken);
-                        // This status replaces the one set by the RUIAN store check above.
+                        // This status replaces the one set by authorization above.
                         rosNetOsobaSeznam.Status = ruianNetAdresaSeznam.Status;
                         if (ruianNetAdresaSeznam.SeznamAdres.Count == 0)
                         {
