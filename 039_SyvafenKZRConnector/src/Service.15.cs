@@ -678,8 +678,9 @@ namespace Syvafen.KZR.Connector {
                             if (httpResponse.OdpovedInfo.Status.VysledekKod == Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto2.VysledekKodType.BEZ_CHYB && httpResponse.RuianOdpoved != null)
                             {
                                 // Success is judged by the transport status and a non-null
-                                // RuianOdpoved only. The address list itself is then enumerated
-                                // directly.
+                                // RuianOdpoved only. A missing address list gives an empty
+                                // result.
+                                if (httpResponse.RuianOdpoved.RuianVyhledejPrvekAdresniMisto2DataResponse.AdresniMista != null)
                                 foreach (Syvafen.KZR.ISZR.RuianVyhledejPrvekAdresniMisto2.AdresniMistoType item in httpResponse.RuianOdpoved.RuianVyhledejPrvekAdresniMisto2DataResponse.AdresniMista)
                                 {
                                     RuianNetAdresa rNetAdresa = new RuianNetAdresa();
