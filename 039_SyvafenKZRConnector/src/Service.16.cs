@@ -422,8 +422,8 @@ namespace Syvafen.KZR.Connector
 
             if (vystup.Status.Stav == enStav.OK)
             {
-                // The last argument is passed as an empty string on every call.
-                IszrUlozMapaAifoResponseType response = ZpracovaniUlozMapaAifo.PosliZadost(prihlasovaciToken, autorizacniToken, aifo, aisCil, "");
+                // The target agenda is passed as the last argument.
+                IszrUlozMapaAifoResponseType response = ZpracovaniUlozMapaAifo.PosliZadost(prihlasovaciToken, autorizacniToken, aifo, aisCil, agendaCil);
 
                 //Změna statusu odpovědi ISZR
                 if (response.OdpovedInfo.Status.VysledekKod == Syvafen.KZR.ISZR.IszrUlozMapaAifo.VysledekKodType.Item0 && response.IszrOdpoved != null)
@@ -441,9 +441,9 @@ namespace Syvafen.KZR.Connector
                         vystup.Status.PopisStavu = odpovedTxt.ToString();
                 }
 
-                // A legal log entry is written only when no map id was set, which covers both the
-                // error path and a success reply with an empty id.
-                if (string.IsNullOrWhiteSpace(vystup.MyString))
+                // A legal log entry is written only when a map id was set, which means the map was
+                // stored successfully.
+                if (!string.IsNullOrWhiteSpace(vystup.MyString))
                 {
                     bool jeLog;
                     string chyba;
