@@ -38,6 +38,7 @@ namespace Syvafen.KZR.Connector
                     // detail produces text, that text replaces the generic message.
                     if (iszrOdpoved.OdpovedInfo.Status.VysledekKod == Syvafen.KZR.ISZR.AiseoCtiAifo2.VysledekKodType.OK)
                     {
+                        bool osobaNactena = false;
                         if (iszrOdpoved.AiseoOdpoved != null)
                         {
                             if (iszrOdpoved.AiseoOdpoved.AiseoCtiAifo2DataResponse != null)
@@ -51,8 +52,14 @@ namespace Syvafen.KZR.Connector
                                     // the response.
                                     aiseoNETOsoba.AifoStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, IDM.ISZR.StavType.RefAgModul, enOpravneniROB.Aifo, true);
                                     naplneniAtributuAiseoNetOsobaCtiAifo(iszrOdpoved.MapaAifo, aiseoNETOsoba, iszrOdpoved.AiseoOdpoved.AiseoCtiAifo2DataResponse.Osoba, autorizacniToken, prihlasovaciToken);
+                                    osobaNactena = true;
                                 }
                             }
+                        }
+                        if (!osobaNactena)
+                        {
+                            aiseoNETOsoba.Status.Stav = enStav.ChybaData;
+                            aiseoNETOsoba.Status.PopisStavu = "Dle nastavených kritérií nebyla nalezena žádná osoba.";
                         }
                     }
                     else
@@ -162,7 +169,8 @@ namespace Syvafen.KZR.Connector
                         {
                             // Otherwise a single full personal record is expected in AiseoOdpoved.
                             // Only an OK application status adds it to the list.
-                            if (iszrOdpoved.AiseoOdpoved.AiseoCtiAifo2DataResponse != null
+                            if (iszrOdpoved.AiseoOdpoved != null
+                                && iszrOdpoved.AiseoOdpoved.AiseoCtiAifo2DataResponse != null
                                 && iszrOdpoved.AiseoOdpoved.AiseoCtiAifo2DataResponse.AiseoAplikacniStatus.VysledekAiseoKodType == Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2.VysledekKodType.OK)
                             {
                                 naplneniAtributuAiseoNetOsobaCtiAifo(iszrOdpoved.MapaAifo, aiseoNetOsoba, iszrOdpoved.AiseoOdpoved.AiseoCtiAifo2DataResponse.Osoba, autorizacniToken, prihlasovaciToken);
@@ -177,7 +185,7 @@ namespace Syvafen.KZR.Connector
 
                                 StringBuilder strChybaDetail = new StringBuilder();
                                 ZpracovaniStatus.ZpracujOdpovedInfo(iszrOdpoved.OdpovedInfo, ref strChybaDetail);
-                                if (iszrOdpoved.RobOdpoved != null)
+                                if (iszrOdpoved.RobOdpoved != null && iszrOdpoved.RobOdpoved.RobCtiAifoDataResponse != null)
                                 {
                                     if (iszrOdpoved.RobOdpoved.RobCtiAifoDataResponse.RobAplikacniStatus.VysledekRobKodType != Syvafen.KZR.ISZR.AiseoCtiPodleUdaju2.VysledekKodType.OK)
                                     {
@@ -195,6 +203,7 @@ namespace Syvafen.KZR.Connector
                                     aiseoOsobaSeznam.Status.PopisStavu = strChybaDetail.ToString();
                                 }
                             }
+                        }
                             // Only text longer than two characters is logged. An empty builder
                             // means no log entry is written and the list stays as filled.
                             if (strErrorDetail != null && strErrorDetail.Length > 2)
@@ -216,7 +225,6 @@ namespace Syvafen.KZR.Connector
                                     aiseoOsobaSeznam.Status.PopisStavu = stavProvedeniZmeny;
                                 }
                             }
-                        }
                     }
                 }
             }
