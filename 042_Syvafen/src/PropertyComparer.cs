@@ -79,7 +79,7 @@ public class PropertyComparer<T> : Comparer<T>
             if (CheckDate(xValue.ToString(), out dateX) && CheckDate(yValue.ToString(), out dateY))
                 result = dateX.Value.CompareTo(dateY.Value);
             else
-                result = ((string)xValue).CompareTo((string)yValue);
+                result = xValue.ToString().CompareTo(yValue.ToString());
         }
         return result;
     }
@@ -109,6 +109,8 @@ public class PropertyComparer<T> : Comparer<T>
     {
         // Use reflection to get property on the source object
         System.Reflection.PropertyInfo propInfo = Value.GetType().GetProperty(Property);
+        if (propInfo == null)
+            return property.GetValue(Value);
         return propInfo.GetValue(Value, null);
     }
 }
