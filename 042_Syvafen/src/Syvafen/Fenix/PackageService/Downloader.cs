@@ -87,6 +87,16 @@ namespace Syvafen.Fenix.PackageService
 
         private void DownloadFileCompleted(object sender, AsyncCompletedEventArgs e)
         {
+            if (e.Error != null || e.Cancelled)
+            {
+                // The listeners end their wait on completion; no file name tells them that
+                // nothing was downloaded.
+                this.LocalPackageFileName = String.Empty;
+                this.DownloadCompleted = true;
+                NotifyDownloadState();
+                awcl = null;
+                return;
+            }
             //NEZOBRAZUJU HNED stav 100 pro potřeby vyhodnocení pokroku instalace
             //DokoncitInstalaci musi zavolat az potřebuji hasnout 100% pro doběnhutí procesu instalace
             this.ProgressPercentage = 99;
