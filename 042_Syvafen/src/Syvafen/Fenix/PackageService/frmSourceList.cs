@@ -261,6 +261,8 @@ namespace Syvafen.Fenix.PackageService
               "Chybové hlášení:\r\n" + error;
         
         LoggingSupport.WriteLog(logMessage, true);
+        if (DownloaderMode)
+          this.Close();
       }
     }
     
