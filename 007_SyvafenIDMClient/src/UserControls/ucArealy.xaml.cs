@@ -216,8 +216,8 @@ namespace Syvafen.IDM.Client.UserControls {
     /// <summary>
     /// Switches the screen to the mode in _typZobrazeni by showing only that mode's tabs. In
     /// overview mode with a _strukturaId set, it never shows the list tab. Instead it replaces this
-    /// control in the parent DockPanel with the structure view. The parent must be a DockPanel,
-    /// otherwise the cast yields null and Children throws.
+    /// control in the parent DockPanel with the structure view; once the control has left its
+    /// parent (Unloaded), nothing is replaced.
     /// </summary>
     private void zmenZobrazeni () 
     {
@@ -226,8 +226,10 @@ namespace Syvafen.IDM.Client.UserControls {
       if (_typZobrazeni == enTypZobrazeni.Prehled && _strukturaId != null)
       {
         DockPanel oDockPanel = this.Parent as DockPanel;
-        oDockPanel.Children.Clear();
-        oDockPanel.Children.Add(new ucFyzickaStruktura(_ovm,2, this._strukturaId));
+        if (oDockPanel != null) {
+          oDockPanel.Children.Clear();
+          oDockPanel.Children.Add(new ucFyzickaStruktura(_ovm,2, this._strukturaId));
+        }
       }
       else if (_typZobrazeni == enTypZobrazeni.Novy) {
         tabDetail.Visibility = Visibility.Collapsed;
@@ -277,7 +279,7 @@ namespace Syvafen.IDM.Client.UserControls {
     /// <summary>
     /// Resets to the mode the control was created with, so a reload starts where it began. This
     /// also runs when save, back or invalidate has already swapped the control out, and in overview
-    /// mode with _strukturaId set, zmenZobrazeni then touches Parent again.
+    /// mode with _strukturaId set, zmenZobrazeni then finds no parent and leaves it.
     /// </summary>
     private void UserControl_Unloaded(object sender, RoutedEventArgs e) {
       _typZobrazeni = _defaultZobrazeni;
