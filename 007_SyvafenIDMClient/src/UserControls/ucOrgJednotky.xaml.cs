@@ -226,12 +226,15 @@ namespace Syvafen.IDM.Client.UserControls
             {
                 if (_strukturaId.HasValue)
                 {
-                    // Assumes the control sits directly in a DockPanel. The whole panel content is
-                    // replaced by the structure view, so with a structure id the overview returns
-                    // to that view instead of this list.
+                    // The whole panel content is replaced by the structure view, so with a
+                    // structure id the overview returns to that view instead of this list. Once
+                    // the control has left its panel (Unloaded), there is nothing to replace.
                     DockPanel parent = this.Parent as DockPanel;
-                    parent.Children.Clear();
-                    parent.Children.Add(new ucLogickaStruktura(null, this._ovm, 8, this._strukturaId));
+                    if (parent != null)
+                    {
+                        parent.Children.Clear();
+                        parent.Children.Add(new ucLogickaStruktura(null, this._ovm, 8, this._strukturaId));
+                    }
                 }
             }
 
