@@ -359,6 +359,7 @@ namespace Syvafen.IDM.Client.UserControls
         refreshNavazaneFunkce(item.IdOkruhPusobnosti, Convert.ToBoolean(checkDetailOrgJednotkyPlatneZaznamy.IsChecked));
         refreshZamestnanceOkruhuPusobnosti(item.IdOkruhPusobnosti, Convert.ToBoolean(checkDetailOrgJednotkyPlatneZaznamy.IsChecked));
 
+        tabDetail.IsEnabled = true;
         tabDetail.IsSelected = true;
         e.Handled = true;
       }
