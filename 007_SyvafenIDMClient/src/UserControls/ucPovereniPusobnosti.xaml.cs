@@ -367,6 +367,7 @@ namespace Syvafen.IDM.Client.UserControls
                 this.naplnFormularDetail(povereni);
                 this.refreshNavazaneUvazky(povereni.IdPovereniPusobnosti, Convert.ToBoolean(this.checkDetailFunkcePlatneZaznamy.IsChecked));
                 refreshNavazaneOkruhyPusobnosti(_povereniPusobnostiDetail.IdPovereniPusobnosti, Convert.ToBoolean(checkPlatneZaznamyZamestnanci.IsChecked));
+                tabDetail.IsEnabled = true;
                 tabDetail.IsSelected = true;
                 e.Handled = true;
             }
