@@ -264,6 +264,7 @@ namespace Syvafen.IDM.Client.UserControls
                     {
                         if (TreeViewItemProps.GetItemObjektId(itemStrom) == objektId)
                         {
+                            ExpandParents(itemStrom);
                             itemStrom.BringIntoView();
                             itemStrom.IsSelected = true;
                         }
@@ -277,6 +278,7 @@ namespace Syvafen.IDM.Client.UserControls
                         {
                             if (TreeViewItemProps.GetItemNadrizenyObjektId(itemStrom) == objektNadrizeneId)
                             {
+                                ExpandParents(itemStrom);
                                 itemStrom.BringIntoView();
                                 itemStrom.IsSelected = true;
                             }
@@ -284,6 +286,13 @@ namespace Syvafen.IDM.Client.UserControls
                     }
                 }
             }
+        }
+
+        private void ExpandParents(TreeViewItem itemStrom)
+        {
+            for (TreeViewItem p = itemStrom.Parent as TreeViewItem; p != null; p = p.Parent as TreeViewItem)
+                p.IsExpanded = true;
+            itemStrom.UpdateLayout();
         }
 
         private void MenuItem_Click(object sender, System.Windows.RoutedEventArgs e)
