@@ -233,8 +233,8 @@ namespace Syvafen.IDM.Data
                     "Chyba při získání hodnoty ID z tabulky jad_f2_aplikace ", e);
             }
 
-            // The cast throws when MAX returns no value, as on an empty table.
-            return (int)dc.GetScalar(dcmd);
+            // On an empty table, where MAX yields no value, 0 is returned.
+            return dc.GetScalar(dcmd).GetValueOrDefault();
         }
 
         #endregion
