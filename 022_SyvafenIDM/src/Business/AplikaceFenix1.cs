@@ -930,10 +930,8 @@ namespace Syvafen.IDM.Business
             try
             {
                 objCMD.CommandText = res;
-                // .Value throws when GetScalar returns null, and the catch then turns that into
-                // DataException. On an empty table the result therefore depends on what GetScalar
-                // returns for a NULL MAX.
-                idCislo = objDC.GetScalar(objCMD).Value;
+                // On an empty table, where MAX is null, the next id is 1.
+                idCislo = objDC.GetScalar(objCMD).GetValueOrDefault();
             }
             catch (Exception ex)
             {
