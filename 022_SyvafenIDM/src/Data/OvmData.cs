@@ -132,6 +132,7 @@ namespace Syvafen.IDM.Data
                 {
                     log.Ulozit();
                 }
+                saveObject.GetPendingAuditChanges().Clear();
 
             }
         }
