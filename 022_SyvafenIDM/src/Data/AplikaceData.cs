@@ -136,6 +136,7 @@ namespace Syvafen.IDM.Data
                 {
                     auditLog.Ulozit();
                 }
+                changes.Clear();
             }
         }
 
