@@ -322,6 +322,7 @@ namespace Syvafen.IDM.Data
 
                 foreach (var auditLog in saveObject.GetPendingAuditChanges())
                     auditLog.Ulozit();
+                saveObject.GetPendingAuditChanges().Clear();
             }
         }
 
