@@ -414,6 +414,7 @@ namespace Syvafen.IDM.Data
                 {
                     audit.Ulozit();
                 }
+                saveObject.GetPendingAuditChanges().Clear();
 
             }
             #endregion
