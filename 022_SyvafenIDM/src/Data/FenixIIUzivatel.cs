@@ -21,8 +21,8 @@ namespace Syvafen.IDM.Data
         /// </summary>
         private bool _prvotniNaplneni;
         /// <summary>
-        /// Pending field changes. Ulozit writes every entry here and does not clear the list, so a
-        /// second save of the same instance writes the same entries again.
+        /// Pending field changes. Ulozit writes every entry here and then clears the list, so a
+        /// second save of the same instance writes only later changes.
         /// </summary>
         private List<AuditLog> _auditChanges = new List<AuditLog>();
 
@@ -554,6 +554,7 @@ namespace Syvafen.IDM.Data
 
                 foreach (var ac in _auditChanges)
                     ac.Ulozit();
+                _auditChanges.Clear();
 
                 _akceOk = true;
 
@@ -631,8 +632,7 @@ namespace Syvafen.IDM.Data
                     this._idUzivatel = fenix2UsrCommon.Id;
 					if (this.UlozitNovyZaznam(idOpravSubj) == 0) return;
 
-                    // The same audit entries were already written after the UPDATE, so on this
-                    // path each change is logged twice.
+                    // The queue was emptied after the UPDATE, so no entry is written twice.
                     foreach (var ac in _auditChanges)
                         ac.Ulozit();
 
