@@ -376,10 +376,10 @@ namespace Syvafen.IDM.Business {
                 command.Parameters.Add("@idZamestnanec", OleDbType.Integer).Value = IdZamestnanec;
                 command.Parameters.Add("@idAis", OleDbType.Integer).Value = IdAIS;
                 command.Parameters.Add("@jeAdmin", OleDbType.Boolean).Value = JeAdmin;
-                command.Parameters.Add("@platnostOd", OleDbType.Date).Value = PlatnostOd;
-                command.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = DuvodOd;
-                command.Parameters.Add("@platnostDo", OleDbType.Date).Value = PlatnostDo;
-                command.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = DuvodDo;
+                command.Parameters.Add("@platnostOd", OleDbType.Date).Value = (object)PlatnostOd ?? DBNull.Value;
+                command.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = (object)DuvodOd ?? DBNull.Value;
+                command.Parameters.Add("@platnostDo", OleDbType.Date).Value = (object)PlatnostDo ?? DBNull.Value;
+                command.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = (object)DuvodDo ?? DBNull.Value;
 
 
 
