@@ -248,10 +248,10 @@ namespace Syvafen.IDM.Business
                 // must match the order of the ? placeholders in both the INSERT and the UPDATE.
                 dbCommand.Parameters.Add("@idOkruhPusobnosti", OleDbType.Integer).Value = IdOkruhPusobnosti;
                 dbCommand.Parameters.Add("@idAplikace", OleDbType.Integer).Value = IdAplikace;
-                dbCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = PlatnostOd;
-                dbCommand.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = DuvodOd;
-                dbCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = PlatnostDo;
-                dbCommand.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = DuvodDo;
+                dbCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = (object)PlatnostOd ?? DBNull.Value;
+                dbCommand.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = (object)DuvodOd ?? DBNull.Value;
+                dbCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = (object)PlatnostDo ?? DBNull.Value;
+                dbCommand.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = (object)DuvodDo ?? DBNull.Value;
                 if (_idInterniRole == Defaults.DefaultInt)
                 {
                     dbCommand.CommandText = "INSERT INTO idm_interni_role (id_okruh_pusobnosti, id_aplikace, platnost_od,duvod_od,platnost_do,duvod_do) Values (?, ?, ?, ?, ?, ?)";
