@@ -102,10 +102,10 @@ namespace Syvafen.IDM.Data
             // update the id is added last to fill WHERE.
             command.Parameters.Add("@kod", OleDbType.VarChar).Value = saveObject.KodOVM;
             command.Parameters.Add("@nazev", OleDbType.VarChar).Value = saveObject.NazevOVM;
-            command.Parameters.Add("@platnostOd", OleDbType.Date).Value = saveObject.PlatnostOd;
-            command.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = saveObject.DuvodOd;
-            command.Parameters.Add("@platnostDo", OleDbType.Date).Value = saveObject.PlatnostDo;
-            command.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = saveObject.DuvodDo;
+            command.Parameters.Add("@platnostOd", OleDbType.Date).Value = (object)saveObject.PlatnostOd ?? DBNull.Value;
+            command.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = (object)saveObject.DuvodOd ?? DBNull.Value;
+            command.Parameters.Add("@platnostDo", OleDbType.Date).Value = (object)saveObject.PlatnostDo ?? DBNull.Value;
+            command.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = (object)saveObject.DuvodDo ?? DBNull.Value;
 
             if (saveObject.IdOVM == Syvafen.Core.Defaults.DefaultInt)
             {
