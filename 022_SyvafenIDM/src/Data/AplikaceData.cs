@@ -93,10 +93,10 @@ namespace Syvafen.IDM.Data
             cmd.Parameters.Add("@nazev", OleDbType.VarChar).Value = saveObject.NazevAplikace;
             cmd.Parameters.Add("@kodAplikace", OleDbType.VarChar, 16).Value = saveObject.KodAplikace;
             cmd.Parameters.Add("@charakteristika", OleDbType.VarChar).Value = saveObject.Charakteristika;
-            cmd.Parameters.Add("@platnostOd", OleDbType.Date).Value = saveObject.PlatnostOd;
-            cmd.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = saveObject.DuvodOd;
-            cmd.Parameters.Add("@platnostDo", OleDbType.Date).Value = saveObject.PlatnostDo;
-            cmd.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = saveObject.DuvodDo;
+            cmd.Parameters.Add("@platnostOd", OleDbType.Date).Value = (object)saveObject.PlatnostOd ?? DBNull.Value;
+            cmd.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = (object)saveObject.DuvodOd ?? DBNull.Value;
+            cmd.Parameters.Add("@platnostDo", OleDbType.Date).Value = (object)saveObject.PlatnostDo ?? DBNull.Value;
+            cmd.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = (object)saveObject.DuvodDo ?? DBNull.Value;
 
             // An id equal to Defaults.DefaultInt marks an application that has not been stored yet
             // and leads to an insert.
