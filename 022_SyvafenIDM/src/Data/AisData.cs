@@ -284,10 +284,10 @@ namespace Syvafen.IDM.Data
             cmd.Parameters.Add("@jePouzivatLokalniUlozisteRuian", OleDbType.Boolean).Value = saveObject.PouzivatLokalniUlozisteRuian;
             cmd.Parameters.Add("@pouzivatSpravuAgend", OleDbType.Boolean).Value = saveObject.IsAccessAgendaControlled;
             cmd.Parameters.Add("@pouzivatInterniRole", OleDbType.Boolean).Value = saveObject.IsAccessApplicationControlled;
-            cmd.Parameters.Add("@platnostOd", OleDbType.Date).Value = saveObject.PlatnostOd;
-            cmd.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = saveObject.DuvodOd;
-            cmd.Parameters.Add("@platnostDo", OleDbType.Date).Value = saveObject.PlatnostDo;
-            cmd.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = saveObject.DuvodDo;
+            cmd.Parameters.Add("@platnostOd", OleDbType.Date).Value = (object)saveObject.PlatnostOd ?? DBNull.Value;
+            cmd.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = (object)saveObject.DuvodOd ?? DBNull.Value;
+            cmd.Parameters.Add("@platnostDo", OleDbType.Date).Value = (object)saveObject.PlatnostDo ?? DBNull.Value;
+            cmd.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = (object)saveObject.DuvodDo ?? DBNull.Value;
 
             //pokud je  to novy zaznam, provedeme insert
             if (saveObject.IdAis == Defaults.DefaultInt)
