@@ -372,10 +372,10 @@ namespace Syvafen.IDM.Data
             objCommand.Parameters.Add("@lokalita", OleDbType.VarChar).Value = saveObject.Lokalita;
             objCommand.Parameters.Add("@email", OleDbType.VarChar).Value = saveObject.Mail;
             objCommand.Parameters.Add("@telefon", OleDbType.VarChar).Value = saveObject.Telefon;
-            objCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = saveObject.PlatnostOd;
-            objCommand.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = saveObject.DuvodOd;
-            objCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = saveObject.PlatnostDo;
-            objCommand.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = saveObject.DuvodDo;
+            objCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = (object)saveObject.PlatnostOd ?? DBNull.Value;
+            objCommand.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = (object)saveObject.DuvodOd ?? DBNull.Value;
+            objCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = (object)saveObject.PlatnostDo ?? DBNull.Value;
+            objCommand.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = (object)saveObject.DuvodDo ?? DBNull.Value;
             #endregion
 
             #region insert
