@@ -75,6 +75,10 @@ namespace Syvafen.ORS.Business
                 cmd.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = DuvodOd;
                 cmd.Parameters.Add("@platnostDo", OleDbType.Date).Value = PlatnostDo;
                 cmd.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = DuvodDo;
+                foreach (OleDbParameter par in cmd.Parameters)
+                {
+                    if (par.Value == null) { par.Value = DBNull.Value; }
+                }
 
                 // On insert the audit list is not written. The loading constructor never ran for a
                 // new object, so the list stays empty.
@@ -99,11 +103,11 @@ namespace Syvafen.ORS.Business
                         " cislo_orientacni_hodnota=?, cislo_orientacni_pismeno=?, psc=?, momc_nazev=?, platnost_od=?, duvod_od=?, platnost_do=?, duvod_do=?  " +
                         "WHERE id_adresa=?";
                     DC.ExecuteNonQuery(cmd);
-                    // Audit entries are written only after the UPDATE succeeds. The list is not
-                    // cleared here, so a second save of the same object writes the same entries
-                    // again.
+                    // Audit entries are written only after the UPDATE succeeds. The list is then
+                    // cleared, so a second save of the same object does not write them again.
                     foreach (AuditLog log in _auditChanges)
                         log.Ulozit();
+                    _auditChanges.Clear();
                 }
             }
             catch (Exception ex)
@@ -380,8 +384,8 @@ namespace Syvafen.ORS.Business
 
         /// <summary>
         /// True when the server time falls inside the closed interval from PlatnostOd to
-        /// PlatnostDo. It asks the server each time it is read. Any comparison with a null date is
-        /// false.
+        /// PlatnostDo, whose whole day counts. It asks the server each time it is read. Any
+        /// comparison with a null date is false.
         /// </summary>
         public bool JeAktualnePlatny
         {
@@ -389,7 +393,7 @@ namespace Syvafen.ORS.Business
             {
                 DateTime dbTime = DataConnector.GetInstance().getServerDateTime();
                 if (PlatnostOd <= dbTime)
-                    if (PlatnostDo >= dbTime)
+                    if (PlatnostDo >= dbTime.Date)
                         return true;
                 return false;
             }
