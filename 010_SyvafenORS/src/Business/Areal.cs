@@ -76,6 +76,10 @@ namespace Syvafen.ORS.Business
                 cmd.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = DuvodOd;
                 cmd.Parameters.Add("@platnostDo", OleDbType.Date).Value = PlatnostDo;
                 cmd.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = DuvodDo;
+                foreach (OleDbParameter par in cmd.Parameters)
+                {
+                    if (par.Value == null) { par.Value = DBNull.Value; }
+                }
                 if (_IdAreal == DefaultInt)
                 {
                     cmd.CommandText =
@@ -92,10 +96,11 @@ namespace Syvafen.ORS.Business
                         " id_ovm=?, id_adresa=?, nazev=?, oznaceni=?, popis=?, platnost_od=?, duvod_od=?, platnost_do=?, duvod_do=?  " +
                         "WHERE id_areal=?";
                     DC.ExecuteNonQuery(cmd);
-                    // Runs only after a successful UPDATE. The list is not cleared, so saving
-                    // again writes the entries again.
+                    // Runs only after a successful UPDATE. The list is then cleared, so saving
+                    // again does not write the entries again.
                     foreach (AuditLog log in _auditChanges)
                         log.Ulozit();
+                    _auditChanges.Clear();
                 }
             }
             catch (Exception ex)
@@ -245,8 +250,8 @@ namespace Syvafen.ORS.Business
         }
 
         /// <summary>
-        /// Inclusive check of the validity interval against the server's date and time, evaluated
-        /// on every read.
+        /// Inclusive check of the validity interval against the server's date and time (the whole
+        /// day of PlatnostDo counts), evaluated on every read.
         /// </summary>
         public bool JeAktualnePlatny
         {
@@ -254,7 +259,7 @@ namespace Syvafen.ORS.Business
             {
                 DateTime dbTime = DataConnector.GetInstance().getServerDateTime();
                 if (PlatnostOd <= dbTime)
-                    if (PlatnostDo >= dbTime)
+                    if (PlatnostDo >= dbTime.Date)
                         return true;
                 return false;
             }
