@@ -260,7 +260,7 @@ namespace Syvafen.ORS.Business
             get
             {
                 DateTime now = DataConnector.GetInstance().getServerDateTime();
-                if (PlatnostOd <= now && PlatnostDo >= now)
+                if (PlatnostOd <= now && PlatnostDo >= now.Date)
                 {
                     return true;
                 }
@@ -325,6 +325,10 @@ namespace Syvafen.ORS.Business
                 command.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = DuvodOd;
                 command.Parameters.Add("@platnostDo", OleDbType.Date).Value = PlatnostDo;
                 command.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = DuvodDo;
+                foreach (OleDbParameter par in command.Parameters)
+                {
+                    if (par.Value == null) { par.Value = DBNull.Value; }
+                }
 
                 //nova budova
                 if (_IdBudova == Defaults.DefaultInt)
@@ -342,6 +346,7 @@ namespace Syvafen.ORS.Business
 
                     foreach (AuditLog log in _auditChanges)
                         log.Ulozit();
+                    _auditChanges.Clear();
                 }
             }
             catch (Exception ex)
