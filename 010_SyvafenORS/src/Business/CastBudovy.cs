@@ -383,6 +383,10 @@ namespace Syvafen.ORS.Business
                 cmd.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = this.DuvodOd;
                 cmd.Parameters.Add("@platnostDo", OleDbType.Date).Value = this.PlatnostDo;
                 cmd.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = this.DuvodDo;
+                foreach (OleDbParameter par in cmd.Parameters)
+                {
+                    if (par.Value == null) { par.Value = DBNull.Value; }
+                }
 
                 //INSERT
                 if (_IdCastBudovy == Defaults.DefaultInt)
