@@ -249,15 +249,15 @@ namespace Syvafen.ORS.Business
       }
 
       /// <summary>
-      /// True when the server time lies between PlatnostOd and PlatnostDo, both ends inclusive. The
-      /// result is false if either bound is null.
+      /// True when the server time lies between PlatnostOd and PlatnostDo, both ends inclusive (the
+      /// whole day of PlatnostDo counts). The result is false if either bound is null.
       /// </summary>
       public bool JeAktualnePlatny
       {
         get
         {
           DateTime datumServer = DataConnector.GetInstance(SQLConfig.enUloziste.uloAudit).getServerDateTime();
-          if (this.PlatnostOd <= datumServer && PlatnostDo >= datumServer)
+          if (this.PlatnostOd <= datumServer && PlatnostDo >= datumServer.Date)
             return true;
           else
             return false;
