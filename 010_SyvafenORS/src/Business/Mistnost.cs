@@ -456,14 +456,15 @@ namespace Syvafen.ORS.Business
 
         /// <summary>
         /// True when the server's current date and time fall within PlatnostOd..PlatnostDo, both
-        /// ends inclusive; a null date makes the comparison false.
+        /// ends inclusive (the whole day of PlatnostDo counts); a null date makes the comparison
+        /// false.
         /// </summary>
         public bool JeAktualnePlatny
         {
             get
             {
                 DateTime dtn = DataConnector.GetInstance().getServerDateTime();
-                if (PlatnostOd <= dtn && PlatnostDo >= dtn)
+                if (PlatnostOd <= dtn && PlatnostDo >= dtn.Date)
                 {
                     return true;
                 }
