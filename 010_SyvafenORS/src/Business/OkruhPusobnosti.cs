@@ -252,14 +252,14 @@ namespace Syvafen.ORS.Business
 
         /// <summary>
         /// Valid when the server's current date and time lie between PlatnostOd and PlatnostDo
-        /// inclusive.
+        /// inclusive, the whole day of PlatnostDo counting.
         /// </summary>
         public bool JeAktualnePlatny
         {
             get
             {
                 DateTime dtn = DataConnector.GetInstance().getServerDateTime();
-                if (PlatnostOd <= dtn && PlatnostDo >= dtn)
+                if (PlatnostOd <= dtn && PlatnostDo >= dtn.Date)
                 {
                     return true;
                 }
