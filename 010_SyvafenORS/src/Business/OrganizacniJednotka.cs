@@ -275,14 +275,14 @@ namespace Syvafen.ORS.Business
 		{
 			get
 			{
-				// Uses the server time rather than the local clock. Both bounds are inclusive, and
-				// a null date on either side makes the comparison false, so an unloaded object
-				// reads as not valid.
+				// Uses the server time rather than the local clock. Both bounds are inclusive (the
+				// whole day of PlatnostDo counts), and a null date on either side makes the
+				// comparison false, so an unloaded object reads as not valid.
 				DateTime dnes = DataConnector.GetInstance().getServerDateTime();
 
 				if (PlatnostOd <= dnes)
 				{
-					if (PlatnostDo >= dnes)
+					if (PlatnostDo >= dnes.Date)
 					{
 						return true;
 					}
@@ -414,6 +414,10 @@ namespace Syvafen.ORS.Business
 				o.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = DuvodOd;
 				o.Parameters.Add("@platnostDo", OleDbType.Date).Value = PlatnostDo;
 				o.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = DuvodDo;
+				foreach (OleDbParameter par in o.Parameters)
+				{
+					if (par.Value == null) { par.Value = DBNull.Value; }
+				}
 				if (_IdOrgJednotka == Defaults.DefaultInt)
 				{
 					o.CommandText = "INSERT INTO idm_ors_organizacni_jednotka (id_ovm, utvar, uroven, id_organizacni_jednotka_nadr, id_adresa, id_umisteni, umisteni_typ, "
