@@ -249,6 +249,10 @@ namespace Syvafen.ORS.Business
 				o.Parameters.Add("@platnostDo", OleDbType.Date).Value = PlatnostDo;
 				o.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = DuvodDo;
 				o.Parameters.Add("@idFunkce", OleDbType.Integer).Value = IdFunkce;
+				foreach (OleDbParameter par in o.Parameters)
+				{
+					if (par.Value == null) { par.Value = DBNull.Value; }
+				}
 				// Parameter order must match the "?" order in both statements; the id is appended
 				// last only for the UPDATE.
 				if (_IdPovereniPusobnosti == Defaults.DefaultInt)
@@ -265,11 +269,12 @@ namespace Syvafen.ORS.Business
 						+ " WHERE id_povereni_pusobnosti=?";
 					da.ExecuteNonQuery(o);
 
-					// Audit entries are stored only on update and remain in the list after saving.
+					// Audit entries are stored only on update and are then removed from the list.
 					foreach (AuditLog a in _auditChanges)
 					{
 						a.Ulozit();
 					}
+					_auditChanges.Clear();
 				}
 			}
 			catch (Exception ex)
