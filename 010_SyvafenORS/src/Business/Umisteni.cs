@@ -142,6 +142,10 @@ namespace Syvafen.ORS.Business
                 cmd.Parameters.Add("@duvodOd", System.Data.OleDb.OleDbType.VarChar).Value = this.DuvodOd;
                 cmd.Parameters.Add("@platnostDo", System.Data.OleDb.OleDbType.Date).Value = this.PlatnostDo;
                 cmd.Parameters.Add("@duvodDo", System.Data.OleDb.OleDbType.VarChar).Value = this.DuvodDo;
+                foreach (System.Data.OleDb.OleDbParameter par in cmd.Parameters)
+                {
+                    if (par.Value == null) { par.Value = DBNull.Value; }
+                }
                 if (_idUmisteni == Defaults.DefaultInt)
                 {
                     cmd.Parameters.RemoveAt("@idUmisteni");
