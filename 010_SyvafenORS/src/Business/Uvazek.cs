@@ -364,12 +364,16 @@ namespace Syvafen.ORS.Business
               command.Parameters.Add("@idZamestnanec", OleDbType.Integer).Value = IdZamestnanec;
               command.Parameters.Add("@idFunkce", OleDbType.Integer).Value = IdFunkce;
               command.Parameters.Add("@nazev", OleDbType.VarChar).Value = Nazev;
-              // A null PlatnostOd, possible on a new instance that was never assigned one, is
-              // passed to the parameter as-is.
+              // A null PlatnostOd, possible on a new instance that was never assigned one, or any
+              // other null value is passed to the parameter as a database null (below).
               command.Parameters.Add("@platnostOd", OleDbType.Date).Value = PlatnostOd;
               command.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = DuvodOd;
               command.Parameters.Add("@platnostDo", OleDbType.Date).Value = PlatnostDo;
               command.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = DuvodDo;
+              foreach (OleDbParameter par in command.Parameters)
+              {
+                  if (par.Value == null) { par.Value = DBNull.Value; }
+              }
 
             
               if (_idUvazek == Defaults.DefaultInt)
