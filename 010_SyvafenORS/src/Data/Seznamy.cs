@@ -93,7 +93,7 @@ namespace Syvafen.ORS.Data
 					dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datum;
 					DateTime pomDatum = datum.AddHours(-datum.Hour);
 					pomDatum = pomDatum.AddMinutes(-datum.Minute);
-					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = pomDatum.AddSeconds(-datum.Second);
+					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = pomDatum.AddSeconds(-datum.Second).AddTicks(-(datum.Ticks % TimeSpan.TicksPerSecond));
 					dCommand.CommandText = "SELECT id_zamestnanec FROM idm_zamestnanec WHERE platnost_od<=? AND platnost_do>=?";
 				}
 				DataTable dtSeznam = dataConn.GetData(dCommand);
@@ -130,7 +130,7 @@ namespace Syvafen.ORS.Data
 				dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datum;
 				DateTime pomDatum = datum.AddHours(-datum.Hour);
 				pomDatum = pomDatum.AddMinutes(-datum.Minute);
-				dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = pomDatum.AddSeconds(-datum.Second);
+				dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = pomDatum.AddSeconds(-datum.Second).AddTicks(-(datum.Ticks % TimeSpan.TicksPerSecond));
 				// The function id and the optional employee id are put straight into the SQL text.
 				// A null employee id is replaced by Defaults.DefaultInt, so the text always holds
 				// a number there.
@@ -174,11 +174,10 @@ namespace Syvafen.ORS.Data
 				{
 					DateTime datum = dataConn.getServerDateTime();
 
-					// Unlike the employee query, both bounds here are the full current server
-					// moment. A record ending earlier today at a time before now is therefore left
-					// out.
+					// As in the employee query, the end bound is the start of the server day, so a
+					// record whose validity ends today is still listed.
 					dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datum;
-					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datum;
+					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datum.Date;
 					dCommand.CommandText = "SELECT id_adresa FROM idm_ors_adresa WHERE platnost_od<=? AND platnost_do>=?";
 				}
 				DataTable dtSeznam = dataConn.GetData(dCommand);
@@ -241,7 +240,7 @@ namespace Syvafen.ORS.Data
 					DateTime datum = dataConn.getServerDateTime();
 
 					dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datum;
-					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datum;
+					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datum.Date;
 					dCommand.CommandText = "SELECT id_areal FROM idm_ors_areal" + (String.IsNullOrEmpty(sqlSelWhere) ?
 						" WHERE" : sqlSelWhere) + " platnost_od<=? AND platnost_do>=?";
 				}
@@ -309,7 +308,7 @@ namespace Syvafen.ORS.Data
 					DateTime datum = dataConn.getServerDateTime();
 
 					dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datum;
-					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datum;
+					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datum.Date;
 					// When sqlAreal is empty this still writes " AND " before the validity
 					// condition, which then follows directly. When sqlAreal is set, it already
 					// ends with " AND".
@@ -379,7 +378,7 @@ namespace Syvafen.ORS.Data
 					DateTime datum = dataConn.getServerDateTime();
 
 					dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datum;
-					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datum;
+					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datum.Date;
 					dCommand.CommandText = "SELECT id_cast_budovy FROM idm_ors_cast_budovy WHERE id_budova IN " +
 						" (SELECT id_budova FROM idm_ors_budova WHERE (id_ovm = " + idOvm + "))" +
 						" AND " + sqlBud + " platnost_od<=? AND platnost_do>=?";
@@ -457,7 +456,7 @@ namespace Syvafen.ORS.Data
 					DateTime datum = dataConn.getServerDateTime();
 
 					dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datum;
-					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datum;
+					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datum.Date;
 					// The validity columns are qualified with M, because the building table is
 					// also in the join and is filtered by validity only through the rooms.
 					dCommand.CommandText = "SELECT M.* FROM idm_ors_mistnost M, idm_ors_budova B WHERE (B.id_budova = M.id_budova AND B.id_ovm = " + idOvm + ") AND " +
@@ -519,7 +518,7 @@ namespace Syvafen.ORS.Data
 					DateTime datum = dataConn.getServerDateTime();
 
 					dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datum;
-					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datum;
+					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datum.Date;
 					dCommand.CommandText = "SELECT S.* FROM idm_ors_stanoviste S, idm_ors_mistnost M, idm_ors_budova B "
 						+ " WHERE (S.id_mistnost = M.id_mistnost AND B.id_budova = M.id_budova AND B.id_ovm =" + idOvm + ")"
 						+ " AND " + sqlMis + " S.platnost_od<=? AND S.platnost_do>=?";
@@ -576,7 +575,7 @@ namespace Syvafen.ORS.Data
 					// validity is checked on the area row (op), not on the organisational unit.
 					DateTime pomDatumOd = datumOd.AddHours(-datumOd.Hour);
 					pomDatumOd = pomDatumOd.AddMinutes(-datumOd.Minute);
-					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = pomDatumOd.AddSeconds(-datumOd.Second);
+					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = pomDatumOd.AddSeconds(-datumOd.Second).AddTicks(-(datumOd.Ticks % TimeSpan.TicksPerSecond));
 
 					dCommand.CommandText = "SELECT oj.id_organizacni_jednotka FROM idm_ors_organizacni_jednotka oj, "
 						+ "idm_ors_okruh_pusobnosti op "
@@ -631,7 +630,7 @@ namespace Syvafen.ORS.Data
 					dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datumOd;
 					DateTime pomDatumOd = datumOd.AddHours(-datumOd.Hour);
 					pomDatumOd = pomDatumOd.AddMinutes(-datumOd.Minute);
-					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = pomDatumOd.AddSeconds(-datumOd.Second);
+					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = pomDatumOd.AddSeconds(-datumOd.Second).AddTicks(-(datumOd.Ticks % TimeSpan.TicksPerSecond));
 
 					// The validity condition is appended at the end, so the two ? markers are the
 					// last ones in the text and match the parameter order.
@@ -681,7 +680,7 @@ namespace Syvafen.ORS.Data
 					dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datumOd;
 					DateTime pomDatumOd = datumOd.AddHours(-datumOd.Hour);
 					pomDatumOd = pomDatumOd.AddMinutes(-datumOd.Minute);
-					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = pomDatumOd.AddSeconds(-datumOd.Second);
+					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = pomDatumOd.AddSeconds(-datumOd.Second).AddTicks(-(datumOd.Ticks % TimeSpan.TicksPerSecond));
 					// Validity is checked on the authorisation row (pp), not on the assignment
 					// itself.
 					dCommand.CommandText = String.Format("SELECT u.* FROM idm_ors_povereni_pusobnosti pp INNER JOIN idm_ors_uvazek u ON u.id_funkce = pp.id_funkce INNER JOIN idm_zamestnanec z ON z.id_zamestnanec = u.id_zamestnanec WHERE id_okruh_pusobnosti = {0} AND pp.platnost_od<=? AND pp.platnost_do>=?", idOkruhPusobnosti);
@@ -731,7 +730,7 @@ namespace Syvafen.ORS.Data
 					dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datumOd;
 					DateTime pomDatumOd = datumOd.AddHours(-datumOd.Hour);
 					pomDatumOd = pomDatumOd.AddMinutes(-datumOd.Minute);
-					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = pomDatumOd.AddSeconds(-datumOd.Second);
+					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = pomDatumOd.AddSeconds(-datumOd.Second).AddTicks(-(datumOd.Ticks % TimeSpan.TicksPerSecond));
 
 					// Validity is checked on the area (op). An expired authorisation still links
 					// an area that is itself valid.
@@ -785,7 +784,7 @@ namespace Syvafen.ORS.Data
 					dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datumOd;
 					DateTime pomDatumOd = datumOd.AddHours(-datumOd.Hour);
 					pomDatumOd = pomDatumOd.AddMinutes(-datumOd.Minute);
-					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = pomDatumOd.AddSeconds(-datumOd.Second);
+					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = pomDatumOd.AddSeconds(-datumOd.Second).AddTicks(-(datumOd.Ticks % TimeSpan.TicksPerSecond));
 
 					// Only the function's validity is tested. The assignment row given by idUvazek
 					// is matched whatever its validity.
@@ -839,9 +838,8 @@ namespace Syvafen.ORS.Data
 				{
 					DateTime datumOd = dataConn.getServerDateTime();
 					dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datumOd;
-					// Here both bounds are the current moment, unlike DejSeznamUvazkuZamestnance,
-					// which uses midnight for the end bound.
-					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datumOd;
+					// As in DejSeznamUvazkuZamestnance, the end bound is midnight of the server day.
+					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datumOd.Date;
 
 					dCommand.CommandText = "SELECT id_uvazek FROM idm_ors_uvazek u, idm_ors_funkce f, idm_ors_organizacni_jednotka oj "
 						+ " WHERE f.id_organizacni_jednotka = oj.id_organizacni_jednotka "
@@ -889,7 +887,7 @@ namespace Syvafen.ORS.Data
 				{
 					DateTime datumOd = dataConn.getServerDateTime();
 					dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datumOd;
-					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datumOd;
+					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datumOd.Date;
 
 					dCommand.CommandText = String.Format("SELECT pp.*, fce.id_funkce, fce.kod, fce.nazev, fce.je_vedouci FROM idm_ors_povereni_pusobnosti pp INNER JOIN idm_ors_okruh_pusobnosti op ON op.id_okruh_pusobnosti = pp.id_okruh_pusobnosti INNER JOIN idm_ors_organizacni_jednotka oj ON op.id_organizacni_jednotka = oj.id_organizacni_jednotka INNER JOIN idm_ors_funkce fce ON fce.id_funkce = pp.id_funkce WHERE oj.id_ovm = {0} AND pp.platnost_od<=? AND pp.platnost_do>=?", idOvm);
 				}
@@ -951,7 +949,7 @@ namespace Syvafen.ORS.Data
 				{
 					DateTime datumOd = dataConn.getServerDateTime();
 					dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datumOd;
-					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datumOd;
+					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datumOd.Date;
 
 					// The validity condition is appended to whichever of the two queries was
 					// chosen above. Both end in a plain condition, so the AND joins cleanly.
@@ -998,7 +996,7 @@ namespace Syvafen.ORS.Data
 					DateTime datumOd = dataConn.getServerDateTime();
 
 					dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datumOd;
-					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datumOd;
+					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datumOd.Date;
 					dCommand.CommandText = "SELECT id_umisteni FROM idm_ors_umisteni WHERE platnost_od<=? AND platnost_do>=?";
 				}
 				DataTable dtSeznam = dataConn.GetData(dCommand);
@@ -1053,7 +1051,7 @@ namespace Syvafen.ORS.Data
 				dCommand.CommandText += sqlWhere;
 				DateTime datumOd = dataConn.getServerDateTime();
 				dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datumOd;
-				dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datumOd;
+				dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datumOd.Date;
 
 				DataTable dtSeznam = dataConn.GetData(dCommand);
 				if (dtSeznam.Rows.Count > 0)
@@ -1103,7 +1101,7 @@ namespace Syvafen.ORS.Data
 				dCommand.CommandText += sqlWhere;
 				DateTime datumOd = dataConn.getServerDateTime();
 				dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datumOd;
-				dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datumOd;
+				dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datumOd.Date;
 
 				DataTable dtSeznam = dataConn.GetData(dCommand);
 				if (dtSeznam.Rows.Count > 0)
@@ -1182,7 +1180,7 @@ namespace Syvafen.ORS.Data
 					DateTime datum = dataConn.getServerDateTime();
 
 					dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datum;
-					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datum;
+					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datum.Date;
 					dCommand.CommandText = "SELECT id_organizacni_jednotka FROM idm_ors_organizacni_jednotka" +
 						" WHERE (id_ovm = " + idOvm + ")" + sqlVcetOrgJednotkaNadr + sqlVcetOrgJednotkaVyl +
 						" AND platnost_od<=? AND platnost_do>=?";
@@ -1265,7 +1263,7 @@ namespace Syvafen.ORS.Data
 					DateTime datum = dataConn.getServerDateTime();
 
 					dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datum;
-					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datum;
+					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datum.Date;
 					dCommand.CommandText = "SELECT F.* FROM idm_ors_funkce F, idm_ors_organizacni_jednotka OJ " +
 						" WHERE (F.id_organizacni_jednotka = OJ.id_organizacni_jednotka and OJ.id_ovm =" + idOvm +
 						" AND je_vedouci = 1)" + sqlOrgJedn + sqlVcetVyloucFun + sqlVcetOrgFunNadr +
@@ -1347,7 +1345,7 @@ namespace Syvafen.ORS.Data
 					DateTime datum = dataConn.getServerDateTime();
 
 					dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datum;
-					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datum;
+					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datum.Date;
 					dCommand.CommandText = "SELECT F.* FROM idm_ors_funkce F, idm_ors_organizacni_jednotka OJ " +
 						" WHERE (F.id_organizacni_jednotka = OJ.id_organizacni_jednotka and OJ.id_ovm =" + idOvm + ")" +
 						sqlOrgJedn + sqlVcetVyloucFun + sqlVcetOrgFunNadr + " AND F.platnost_od<=? AND F.platnost_do>=?";
@@ -1399,7 +1397,7 @@ namespace Syvafen.ORS.Data
 					DateTime datum = dataConn.getServerDateTime();
 
 					dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datum;
-					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datum;
+					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datum.Date;
 					dCommand.CommandText += " AND F.platnost_od<=? AND F.platnost_do>=?";
 				}
 				DataTable dtSeznam = dataConn.GetData(dCommand);
@@ -1439,7 +1437,7 @@ namespace Syvafen.ORS.Data
 				DateTime datum = dataConn.getServerDateTime();
 
 				dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datum;
-				dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datum;
+				dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datum.Date;
 
 				// The IN list starts with the given unit. Each pass then replaces it with the
 				// comma-joined ids of the direct children of the current level, for example "12"
@@ -1523,7 +1521,7 @@ namespace Syvafen.ORS.Data
 					DateTime datum = dataConn.getServerDateTime();
 
 					dCommand.Parameters.Add("@platnostOd", OleDbType.Date).Value = datum;
-					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datum;
+					dCommand.Parameters.Add("@platnostDo", OleDbType.Date).Value = datum.Date;
 					dCommand.CommandText += " AND pp.platnost_od<=? AND pp.platnost_do>=?";
 				}
 				DataTable dtSeznam = dataConn.GetData(dCommand);
