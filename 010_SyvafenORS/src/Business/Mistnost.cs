@@ -126,13 +126,15 @@ namespace Syvafen.ORS.Business
         private Budova _budova;
 
         /// <summary>
-        /// Throws when IdBudova is null; if the id has changed since the last read, the cached
+        /// Null when IdBudova is null; if the id has changed since the last read, the cached
         /// building is reloaded.
         /// </summary>
         public Budova Budova
         {
             get
             {
+                if (IdBudova == null)
+                    return null;
                 if (_budova == null)
                 {
                     _budova = new Budova(IdBudova.Value);
@@ -165,13 +167,15 @@ namespace Syvafen.ORS.Business
         private CastBudovy _castBudovy;
 
         /// <summary>
-        /// Throws when IdCastBudovy is null; the cached part is reloaded whenever its id no longer
+        /// Null when IdCastBudovy is null; the cached part is reloaded whenever its id no longer
         /// matches IdCastBudovy.
         /// </summary>
         public CastBudovy CastBudovy
         {
             get
             {
+                if (IdCastBudovy == null)
+                    return null;
                 if (_castBudovy == null)
                 {
                     _castBudovy = new CastBudovy(IdCastBudovy.Value);
