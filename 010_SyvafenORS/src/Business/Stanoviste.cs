@@ -100,9 +100,10 @@ namespace Syvafen.ORS.Business
         {
             get
             {
+                if (this.IdMistnost == null)
+                    return null;
                 if (_mistnost == null)
                 {
-                    // Throws InvalidOperationException when IdMistnost is null.
                     _mistnost = new Mistnost(this.IdMistnost.Value);
                 }
 
