@@ -62,5 +62,12 @@ namespace Syvafen.ORS.Tests
             Assert.IsType<NotImplementedException>(SaveError(() => umisteni.Ulozit()));
             Assert.Equal("Budova", Resources.Budova);
         }
+
+        [Fact]
+        public void NewRecordWithoutLinkReadsNoLinkedRecord()
+        {
+            Assert.Null(new Budova().Areal);
+            Assert.Null(new Funkce().OrganizacniJednotkaNazev);
+        }
     }
 }
