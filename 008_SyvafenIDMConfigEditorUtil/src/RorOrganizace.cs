@@ -281,7 +281,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
             string polozkaNazev = string.Empty;
 
             //Smazání organizace v konfiguraci Pantheonu
-            hlavniOkno.ucRorKonfig.HegPripojeni();
+            if (!hlavniOkno.ucRorKonfig.HegPripojeni()) return;
             // Every ERP request here runs inside the logon scope opened just above. HegPripojeni
             // has to prepare the connection first.
             using (new Noris.Clients.ServiceGate.LogOnScope(hlavniOkno.ucRorKonfig.HGConnection.SGC, hlavniOkno.ucRorKonfig.HGConnection.LogonInfo))
@@ -1239,7 +1239,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
             // The result of this call with empty name and value is not used.
             hlavniOkno.ucRorKonfig.ExistujePolozkaHodnotaPantheon(navzev, hodnota);
             //Uložení do Pantheonu
-            hlavniOkno.ucRorKonfig.HegPripojeni();
+            if (!hlavniOkno.ucRorKonfig.HegPripojeni()) return;
             using (new Noris.Clients.ServiceGate.LogOnScope(hlavniOkno.ucRorKonfig.HGConnection.SGC, hlavniOkno.ucRorKonfig.HGConnection.LogonInfo))
             {
                 navzev = "ror_org_id_" + _klicRadek.ToString();
@@ -1451,7 +1451,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
             // u Pantheonu jiné rozhraní k db
             if (jePNT)
             {
-                hlavniOkno.ucRorKonfig.HegPripojeni();
+                if (!hlavniOkno.ucRorKonfig.HegPripojeni()) return 0;
                 using (new Noris.Clients.ServiceGate.LogOnScope(hlavniOkno.ucRorKonfig.HGConnection.SGC, hlavniOkno.ucRorKonfig.HGConnection.LogonInfo))
                 {
                     try
