@@ -48,6 +48,17 @@ namespace Syvafen.Core.Tests
         }
 
         [Fact]
+        public void WebConfigGivenByPathIsReadAndSaved()
+        {
+            string shipped = CopyOfShippedConfig();
+            string path = Path.Combine(Path.GetDirectoryName(shipped), "Web.config");
+            File.Move(shipped, path);
+            new Config(path).SetParametrValue("SQLConfigurationIDM", "Database", false, "jina");
+
+            Assert.Equal("jina", new Config(path).GetParametrValue("SQLConfigurationIDM", "Database", false));
+        }
+
+        [Fact]
         public void StoreSettingsComeFromTheLocatedConfigAndGiveItsConnectString()
         {
             SQLConfig idm = new SQLConfig(SQLConfig.enUloziste.IDM);
