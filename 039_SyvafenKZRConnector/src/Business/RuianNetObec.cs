@@ -42,7 +42,7 @@ namespace Syvafen.KZR.Connector.Business
                 return _status;
             }
 
-            set { }
+            set { _status = value; }
         }
     }
 
@@ -67,7 +67,7 @@ namespace Syvafen.KZR.Connector.Business
                 return _status;
             }
 
-            set { }
+            set { _status = value; }
         }
 
         private List<RuianNetObec> _seznam;
