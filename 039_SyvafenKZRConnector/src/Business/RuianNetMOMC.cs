@@ -46,7 +46,7 @@ namespace Syvafen.KZR.Connector.Business
                 return _status;
             }
 
-            set { }
+            set { _status = value; }
         }
     }
 
@@ -71,7 +71,7 @@ namespace Syvafen.KZR.Connector.Business
                 return _status;
             }
 
-            set { }
+            set { _status = value; }
         }
 
         private List<RuianNetMOMC> _seznam;
