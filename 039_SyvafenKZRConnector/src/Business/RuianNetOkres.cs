@@ -37,7 +37,7 @@ namespace Syvafen.KZR.Connector.Business
                 return _status;
             }
 
-            set { }
+            set { _status = value; }
         }
     }
 
@@ -62,7 +62,7 @@ namespace Syvafen.KZR.Connector.Business
                 return _status;
             }
 
-            set { }
+            set { _status = value; }
         }
 
         private List<RuianNetOkres> _seznam;
