@@ -44,6 +44,28 @@ namespace Syvafen.KZR.Connector.Tests
             }
         }
 
+        [Fact]
+        public void AFailedListQueryReachesTheClientWithItsErrorStatus()
+        {
+            IFactory client;
+            using (Host(out client))
+            {
+                PrihlasovaciToken token = new PrihlasovaciToken(1);
+
+                // A search without a filter is refused before any lookup; the client reads the refusal.
+                RuianNetUliceSeznam ulice = client.RuianVyhledejPrvekUlice(token, "A1", "CR1", "ucel", false, null);
+                Assert.Equal(enStav.ChybaVstupnichParametru, ulice.Status.Stav);
+                Assert.Equal("Filtr ulice nesmí být null", ulice.Status.PopisStavu);
+                RuianNetCastObceSeznam castiObce = client.RuianVyhledejPrvekCastObce(token, "A1", "CR1", "ucel", false, null);
+                Assert.Equal(enStav.ChybaVstupnichParametru, castiObce.Status.Stav);
+
+                // The local store cannot be read here: the list of invalidated AIFOs carries the error.
+                RobHistorickeAifoSeznam neplatna = client.RobCtiSeznamNeplatneAifo(token, 7209, "A1", new DateTime(2026, 1, 1), null);
+                Assert.Equal(enStav.ChybaObecna, neplatna.Status.Stav);
+                Assert.Empty(neplatna.Seznam);
+            }
+        }
+
         private static RobNetOsoba Naplnit(Rob2.RobCtiAifoDataResponseType odpoved, Guid aifo)
         {
             MethodInfo naplneni = typeof(IFactory).Assembly.GetType("Syvafen.KZR.Connector.Service", true)
