@@ -634,7 +634,7 @@ namespace Syvafen.Fenix.Cuzk.Data
             sb.Append(",");
             sb.Append(aOkresy.RegionCode);
             sb.Append(",'");
-            sb.Append(aOkresy.Nazev);
+            sb.Append(ZdvojApostrofy(aOkresy.Nazev));
             sb.Append("','");
             sb.Append(aOkresy.PlatnostOd);
             sb.Append("','");
@@ -679,7 +679,7 @@ namespace Syvafen.Fenix.Cuzk.Data
             sb.Append(",");
             sb.Append(aObce.OkresKod);
             sb.Append(",'");
-            sb.Append(aObce.NazevObec);
+            sb.Append(ZdvojApostrofy(aObce.NazevObec));
             sb.Append("','");
             sb.Append(aObce.PlatnostOd);
             sb.Append("','");
@@ -720,7 +720,7 @@ namespace Syvafen.Fenix.Cuzk.Data
             sb.Append(",");
             sb.Append(aKatuze.ObecKod);
             sb.Append(",'");
-            sb.Append(aKatuze.Nazev);
+            sb.Append(ZdvojApostrofy(aKatuze.Nazev));
             sb.Append("','");
             sb.Append(aKatuze.PlatnostOd);
             sb.Append("','");
@@ -763,7 +763,7 @@ namespace Syvafen.Fenix.Cuzk.Data
             sb.Append(",");
             sb.Append(aZPOCHN.Kod);
             sb.Append(",'");
-            sb.Append(aZPOCHN.Nazev);
+            sb.Append(ZdvojApostrofy(aZPOCHN.Nazev));
             sb.Append("',");
             sb.Append(aZPOCHN.Nemochr);
             sb.Append(",'");            
@@ -865,9 +865,9 @@ namespace Syvafen.Fenix.Cuzk.Data
             sb.Append(",");
             sb.Append(aZPVYPO.Kod);
             sb.Append(",'");
-            sb.Append(aZPVYPO.Nazev);
+            sb.Append(ZdvojApostrofy(aZPVYPO.Nazev));
             sb.Append("','");
-            sb.Append(aZPVYPO.Zkratka);
+            sb.Append(ZdvojApostrofy(aZPVYPO.Zkratka));
             sb.Append("',");
             sb.Append(aZPVYPO.LandUseKind);
             sb.Append(",'");
@@ -908,13 +908,13 @@ namespace Syvafen.Fenix.Cuzk.Data
             sb.Append(",");
             sb.Append(aDRUPOZ.Kod);
             sb.Append(",'");
-            sb.Append(aDRUPOZ.Nazev);
+            sb.Append(ZdvojApostrofy(aDRUPOZ.Nazev));
             sb.Append("','");
             sb.Append(aDRUPOZ.ZemedelskaKultura);
             sb.Append("',");
             sb.Append(aDRUPOZ.LandTypeKind);
             sb.Append(",'");
-            sb.Append(aDRUPOZ.Zkratka);
+            sb.Append(ZdvojApostrofy(aDRUPOZ.Zkratka));
             sb.Append("','");
             sb.Append(aDRUPOZ.StavebniParcela);
             sb.Append("','");
@@ -957,7 +957,7 @@ namespace Syvafen.Fenix.Cuzk.Data
             sb.Append("',");
             sb.Append(aTYPRAV.RightTypeCode);
             sb.Append(",'");
-            sb.Append(aTYPRAV.Nazev);
+            sb.Append(ZdvojApostrofy(aTYPRAV.Nazev));
             sb.Append("','");
             sb.Append(aTYPRAV.Vlastnictvi);
             sb.Append("','");
@@ -1014,9 +1014,9 @@ namespace Syvafen.Fenix.Cuzk.Data
             sb.Append(",");
             sb.Append(aZDPAZE.Kod);
             sb.Append(",'");
-            sb.Append(aZDPAZE.Nazev);
+            sb.Append(ZdvojApostrofy(aZDPAZE.Nazev));
             sb.Append("','");
-            sb.Append(aZDPAZE.Zkratka);
+            sb.Append(ZdvojApostrofy(aZDPAZE.Zkratka));
             sb.Append("','");
             sb.Append(aZDPAZE.PlatnostOd);
             sb.Append("','");
@@ -1055,9 +1055,9 @@ namespace Syvafen.Fenix.Cuzk.Data
             sb.Append(",");
             sb.Append(aZPVYBU.Kod);
             sb.Append(",'");
-            sb.Append(aZPVYBU.Nazev);
+            sb.Append(ZdvojApostrofy(aZPVYBU.Nazev));
             sb.Append("','");
-            sb.Append(aZPVYBU.Zkratka);
+            sb.Append(ZdvojApostrofy(aZPVYBU.Zkratka));
             sb.Append("','");
             sb.Append(aZPVYBU.PlatnostOd);
             sb.Append("','");
@@ -1096,9 +1096,9 @@ namespace Syvafen.Fenix.Cuzk.Data
             sb.Append(",");
             sb.Append(aTYPBUD.Kod);
             sb.Append(",'");
-            sb.Append(aTYPBUD.Nazev);
+            sb.Append(ZdvojApostrofy(aTYPBUD.Nazev));
             sb.Append("','");
-            sb.Append(aTYPBUD.Zkratka);
+            sb.Append(ZdvojApostrofy(aTYPBUD.Zkratka));
             sb.Append("','");
             sb.Append(aTYPBUD.ZadaniCD);
             sb.Append("','");
@@ -1141,7 +1141,7 @@ namespace Syvafen.Fenix.Cuzk.Data
             sb.Append(",");
             sb.Append(aCASOBC.KodObce);
             sb.Append(",'");
-            sb.Append(aCASOBC.Nazev);
+            sb.Append(ZdvojApostrofy(aCASOBC.Nazev));
             sb.Append("','");
             sb.Append(aCASOBC.PlatnostOd);
             sb.Append("','");
@@ -1180,7 +1180,7 @@ namespace Syvafen.Fenix.Cuzk.Data
             sb.Append(",");
             sb.Append(aZPURVY.Kod);
             sb.Append(",'");
-            sb.Append(aZPURVY.Nazev);
+            sb.Append(ZdvojApostrofy(aZPURVY.Nazev));
             sb.Append("','");
             sb.Append(aZPURVY.PlatnostOd);
             sb.Append("','");
@@ -1430,7 +1430,7 @@ namespace Syvafen.Fenix.Cuzk.Data
             sb.Append(",");
             sb.Append(aUCEL.Kod);
             sb.Append(",'");
-            sb.Append(aUCEL.Nazev);
+            sb.Append(ZdvojApostrofy(aUCEL.Nazev));
             sb.Append("','");
             sb.Append(aUCEL.PlatnostOd);
             sb.Append("','");
