@@ -39,6 +39,19 @@ public class ImportTests
         Assert.StartsWith("INSERT INTO rkn_vlas (id_vlas, id_iskn,", sql);
     }
 
+    [Fact]
+    public void AnApostropheInANameStaysInsideItsSqlText()
+    {
+        var db = new DBData();
+        string sql;
+
+        db.InsertOPSUB(new OperatingSubjectVfkRecord { Id = 8, IdIskn = "5001", OpSubType = "OFO", Jmeno = "Sean", Prijmeni = "O'Neill" }, false, out sql);
+        Assert.Contains(",'O''Neill',", sql);
+
+        db.InsertOkresy(new CMOkresy { Id = 1, OkresKod = 3703, Nazev = "Jihlava 'Město'" }, false, out sql);
+        Assert.Contains(",'Jihlava ''Město''','", sql);
+    }
+
     // An owner as loaded from rkn_opsu (the constructor reads the database).
     private static OpSub StoredOwner(string jmeno, string prijmeni)
     {

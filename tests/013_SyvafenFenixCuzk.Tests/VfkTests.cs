@@ -45,6 +45,22 @@ public class VfkTests
     }
 
     [Fact]
+    public void TheUseBlockAndABlockAfterAnEmptyLineAreCounted()
+    {
+        string file = WriteVfk(Header);
+        File.AppendAllText(file, string.Join("\r\n",
+            "&BUCEL;KOD N2;NAZEV T60", "&DUCEL;1;\"bydlení\"", "", "&BPAR;ID N30", "&DPAR;10", "&K") + "\r\n");
+        var vfk = new CuzkVfk();
+        string[] blocks = null, counts = null;
+        vfk.TestCuzkEvent01 += (ref string[] b, ref string[] n) => { blocks = b; counts = n; };
+
+        vfk.CheckFile(file);
+
+        Assert.Equal(new[] { "&BUCEL", "&BPAR" }, blocks);
+        Assert.Equal(new[] { "1", "1" }, counts);
+    }
+
+    [Fact]
     public void AFileWithAWrongHeaderIsRefused()
     {
         // an older format version, and a file of changes only
@@ -76,5 +92,18 @@ public class VfkTests
         Assert.Equal("", vfk.parseDataLine(line, 'T', ref position));
         Assert.Equal("01.02.2003 00:00:00", vfk.parseDataLine(line, 'D', ref position));
         Assert.Equal("17", vfk.parseDataLine(line, 'N', ref position));
+    }
+
+    [Fact]
+    public void AnEmptyDateEndsAtItsSeparator()
+    {
+        var vfk = new CuzkVfk();
+        string line = "&DVLA;40;;\"Novák\"";
+        int position = 0;
+
+        Assert.Equal("&DVLA", vfk.parseDataLine(line, 'H', ref position));
+        Assert.Equal("40", vfk.parseDataLine(line, 'N', ref position));
+        Assert.Equal("", vfk.parseDataLine(line, 'D', ref position));
+        Assert.Equal("Novák", vfk.parseDataLine(line, 'T', ref position));
     }
 }
