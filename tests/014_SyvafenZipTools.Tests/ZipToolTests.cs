@@ -32,4 +32,25 @@ public class ZipToolTests
             Directory.Delete(temp, true);
         }
     }
+
+    [Fact]
+    public void ZIPDecompress_ReportsAnArchiveItCannotRead()
+    {
+        string temp = Path.Combine(Path.GetTempPath(), "ziptool-" + Guid.NewGuid().ToString("N"));
+        Directory.CreateDirectory(temp);
+        string previous = Environment.GetEnvironmentVariable("temp");
+        Environment.SetEnvironmentVariable("temp", temp);
+        try
+        {
+            string archive = Path.Combine(temp, "data.zip");
+            File.WriteAllText(archive, "not a zip archive");
+
+            Assert.Throws<IOException>(() => ZipTool.ZIPDecompress(new FileInfo(archive)));
+        }
+        finally
+        {
+            Environment.SetEnvironmentVariable("temp", previous);
+            Directory.Delete(temp, true);
+        }
+    }
 }
