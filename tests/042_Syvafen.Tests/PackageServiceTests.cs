@@ -97,5 +97,14 @@ namespace Syvafen.Fenix.PackageService.Tests
             Assert.EndsWith("Package871060.exe", service.LocalPackageFileName);
             Assert.Equal(50000, new FileInfo(service.LocalPackageFileName).Length);
         }
+
+        [Fact]
+        public void DownloadDirect_FailedDownloadGivesNoPackage()
+        {
+            PackageService service = new PackageService();
+            service.DownloadDirect("http://localhost:" + StoreServer.Port + "/Missing871061.exe");
+
+            Assert.Equal(string.Empty, service.LocalPackageFileName);
+        }
     }
 }
