@@ -225,7 +225,8 @@ namespace Fenix.DotnetHelper
 
             dwnTargetPackage.DownloadStateChanged += new AsyncDownloadProgressHandler(set_pgbDownload_Value_WithinDownload);
             bool isSuccessfull = dwnTargetPackage.DownloadAsync(out downloadError);
-            downloadPackageProgressForm.ShowDialog();
+            if (isSuccessfull)
+                downloadPackageProgressForm.ShowDialog();
 
             if (!isSuccessfull)
             {
