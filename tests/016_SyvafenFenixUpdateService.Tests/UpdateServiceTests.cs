@@ -116,6 +116,20 @@ namespace Syvafen.Fenix.UpdateService.Tests
         }
 
         [Fact]
+        public void ResultLog_UnfinishedLastStepIsNoSuccess()
+        {
+            Assert.True(LoggingSupport.SetUpLoggingForProcess());
+            LoggingSupport.WriteLog("Začátek: Příprava instalace ...", LoggingSupport.LogMessageLevel.Main);
+            LoggingSupport.WriteLog("Konec: Příprava instalace.", LoggingSupport.LogMessageLevel.Main);
+            LoggingSupport.WriteLog("Začátek: Aktualizace HELIOS Fenix 8.71.060 ...", LoggingSupport.LogMessageLevel.Main);
+
+            string review = new LogFileList(LoggingSupport.LogID, LoggingSupport.LogFolder).GetMainReviewText();
+
+            Assert.Contains("Některé operace nebyly provedeny", review);
+            Assert.Contains(" [    ]  -  Aktualizace HELIOS Fenix 8.71.060", review);
+        }
+
+        [Fact]
         public void WorkstationInfo_Collected()
         {
             WorkstationInfo info = WorkstationInfoCollector.Collect();
