@@ -51,7 +51,14 @@ internal class LoggingSupport
 
         if (setUpUpdateServiceFolder)
         {
-            LogFolderUpdateService = EnsureUpdateServiceFolderInProgramData(LogID);
+            try
+            {
+                LogFolderUpdateService = EnsureUpdateServiceFolderInProgramData(LogID);
+            }
+            catch (Exception)
+            {
+                LogFolderUpdateService = string.Empty;
+            }
             if (LogFolderUpdateService != string.Empty)
                 LogFolderUpdateService += "\\";
         }
