@@ -104,4 +104,10 @@ public class SpoustecTests
         Assert.Equal("Heslo1", (string)VolejStaticky("Configuration.ConfigurationManager", "ConvertFromHexPwd", hex));
         Assert.Equal("", (string)VolejStaticky("Configuration.ConfigurationManager", "ConvertFromHexPwd", ""));
     }
+
+    [Fact]
+    public void PasswordIsMaskedInTheLoggedConnectionStringAlsoAsTheFirstKey()
+    {
+        Assert.Equal("Password=*****;Server=srv", (string)VolejStaticky("Models.Shared.LoggingSupport", "GetConnStringForLog", "Password=tajne;Server=srv", "password"));
+    }
 }
