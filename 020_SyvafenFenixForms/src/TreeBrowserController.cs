@@ -198,7 +198,7 @@ namespace Syvafen.Fenix.Forms {
 		{
 			// The menu is built for the selected node; the node under the pointer is not
 			// consulted. e.Location is relative to the tree, so the menu is shown on the tree.
-			if (e.Button == MouseButtons.Right)
+			if (e.Button == MouseButtons.Right && view.Tree.SelectedNode != null)
 			{
 				ContextMenuBuilder.Build(selectedNodeWorker.CreateContextMenu()).Show(view.Tree, e.Location);
 			}
