@@ -70,6 +70,17 @@ public class TreeBrowserTests
     }
 
     [Fact]
+    public void EmptyTreeLetsTheHostSwitchAway()
+    {
+        using (TreeBrowserController controller = new TreeBrowserController(new Node("root")))
+        {
+            controller.CreateContent();
+            Assert.True(controller.CanRemoveContent());
+            controller.CleanUpAfterContentRemoved();
+        }
+    }
+
+    [Fact]
     public void RefreshCommandFromTheContextMenuReloadsTheNodesSubitems()
     {
         Node users = new Node("Uživatelé");
