@@ -409,14 +409,12 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
 
         /// <summary>
         /// Both results are kept in fields rather than locals, so the catch blocks can rebuild a
-        /// result from whatever the last call stored. A payment clears the stored origin first; for
-        /// other operations, if the call threw before assigning, the value from an earlier operation
-        /// on this instance is reused.
+        /// result from whatever the last call stored. Each operation clears the stored origin first.
         /// </summary>
         private CardTransResult _tranResultCsob;
         /// <summary>
-        /// This field is null until the first successful call to the plugin, and a payment clears it
-        /// before calling. The transformation returns an empty result when it is null.
+        /// This field is null until the first successful call to the plugin, and each operation clears
+        /// it before calling. The transformation returns an empty result when it is null.
         /// </summary>
         private CardTransactionResult _tranResultOrigin;
 
@@ -613,6 +611,8 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             try
             {
 
+                _tranResultOrigin = null;
+
                 _tranResultOrigin = _comCommunicatorCsob.DoCancellation((decimal)amount, authCode);
 
                 // An empty reference is passed, so the variable symbol is never filled in from
@@ -668,6 +668,8 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             // the result relies on the terminal for those fields.
             try
             {
+
+                _tranResultOrigin = null;
 
                 _tranResultOrigin = _comCommunicatorCsob.DoRefund((decimal)amount);
 
@@ -731,6 +733,8 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             // values untouched apart from the rebuilt fields.
             try
             {
+
+                _tranResultOrigin = null;
 
                 _tranResultOrigin = _comCommunicatorCsob.DoTotal();
 
