@@ -80,7 +80,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             }
             finally
             {
-                ((CardTerminalComCommunicatorBase)_comCommunicatorGpe).Dispose();
+                ((CardTerminalComCommunicatorBase)_comCommunicatorGpe)?.Dispose();
                 
             }
         }
@@ -105,7 +105,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             }
             finally
             {
-                ((CardTerminalComCommunicatorBase)_comCommunicatorGpe).Dispose();
+                ((CardTerminalComCommunicatorBase)_comCommunicatorGpe)?.Dispose();
                 
             }
         }
@@ -131,7 +131,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             finally
             {
 
-                ((CardTerminalComCommunicatorBase)_comCommunicatorGpe).Dispose();
+                ((CardTerminalComCommunicatorBase)_comCommunicatorGpe)?.Dispose();
                 
             }
         }
@@ -172,7 +172,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             finally
             {
 
-                ((CardTerminalComCommunicatorBase)_comCommunicatorGpe).Dispose();
+                ((CardTerminalComCommunicatorBase)_comCommunicatorGpe)?.Dispose();
                 
             }
         }
