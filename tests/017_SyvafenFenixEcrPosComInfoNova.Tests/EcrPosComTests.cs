@@ -93,6 +93,22 @@ public class EcrPosComCsobTests
         Assert.StartsWith("Error DoRefund ", r.ResponseMessage);
     }
 
+    [Fact]
+    public void Payment_FailingAfterARefusedOne_IsReportedAsPosNotConnected()
+    {
+        Infonova.InoIOTunnelPlugin.CardTerminalComCommunicatorBase.Approves = false;
+        Csob pos = Connected();
+        pos.DoPayment(10, "1");
+
+        Assert.Equal(Csob.CardTransResultCode.PosNotConnected, pos.DoPayment(10, "1").ResultCode);
+    }
+
+    [Fact]
+    public void Payment_BeforeAnySetPosParams_IsReportedAsPosNotConnected()
+    {
+        Assert.Equal(Csob.CardTransResultCode.PosNotConnected, new Csob().DoPayment(10, "1").ResultCode);
+    }
+
     [Theory]
     [InlineData("InvalidCard", "Neplatná karta")]
     [InlineData("NoSuchReason", "Neznámý důvod chyby")]
@@ -136,5 +152,18 @@ public class EcrPosComGpeTests
 
         Assert.Equal(Gpe.CardTransResultCode.PosNotConnected, r.ResultCode);
         Assert.Contains("Error DoTotal", r.ResponseMessage);
+    }
+
+    [Fact]
+    public void Payment_BeforeSetPosParamsOrFailingAfterARefusedOne_IsReportedAsPosNotConnected()
+    {
+        Infonova.InoIOTunnelPlugin.CardTerminalComCommunicatorBase.Approves = false;
+        var pos = new Gpe();
+        Assert.Equal(Gpe.CardTransResultCode.PosNotConnected, pos.DoPayment(10, "1").ResultCode);
+
+        pos.SetPosParams1("COM2");
+        pos.DoPayment(10, "1");
+
+        Assert.Equal(Gpe.CardTransResultCode.PosNotConnected, pos.DoPayment(10, "1").ResultCode);
     }
 }
