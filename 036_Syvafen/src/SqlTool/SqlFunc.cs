@@ -41,9 +41,9 @@ namespace SqlTool {
                 case "O":
                     SqlOraFunc sqOr = new SqlOraFunc();
                     if (commandODBC != null) {
-                        sqOr.OraDropTbl(tableName, commandODBC, testMode, ref succesLog, wriLog);
+                        sqOr.OraDropTbl(tableName.ToUpper(), commandODBC, testMode, ref succesLog, wriLog);
                     } else {
-                        sqOr.OraDropTbl(tableName, connectString, testMode, ref succesLog, wriLog);
+                        sqOr.OraDropTbl(tableName.ToUpper(), connectString, testMode, ref succesLog, wriLog);
                     }
                     break;
                 default:
