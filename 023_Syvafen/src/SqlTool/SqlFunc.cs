@@ -70,9 +70,12 @@ namespace SqlTool
                     // nejdříve ji zlikviduje (DROP)
                     SqlOraFunc so = new SqlOraFunc();
                     // On Oracle the name is shared, so any leftover table of that name is dropped
-                    // first; this needs commandODBC, so it only works after the command
-                    // constructor.
-                    so.OraDropTbl(outTableName.ToUpper(), commandODBC, testMode, ref succesLog, wriLog);
+                    // first, over the command or, after the connect-string constructor, over its
+                    // own connection.
+                    if (commandODBC != null)
+                        so.OraDropTbl(outTableName.ToUpper(), commandODBC, testMode, ref succesLog, wriLog);
+                    else
+                        so.OraDropTbl(outTableName.ToUpper(), connectString, testMode, ref succesLog, wriLog);
                     break;
             }
 
