@@ -33,15 +33,19 @@ namespace Syvafen.Fenix.AresAPI
 
         /// <summary>
         /// Adds TLS versions to the process-wide ServicePointManager setting, which affects every
-        /// HttpWebRequest in the process, not only this class.
+        /// HttpWebRequest in the process, not only this class; a runtime that lets the OS choose
+        /// the protocols keeps that choice.
         /// </summary>
         public void AresAPI_Initialize()
         {
-            //nastaveni povolenych protokolu spojeni
-            if (!ServicePointManager.SecurityProtocol.HasFlag(SecurityProtocolType.Tls)) ServicePointManager.SecurityProtocol |= SecurityProtocolType.Tls;
-            if (!ServicePointManager.SecurityProtocol.HasFlag(SecurityProtocolType.Tls11)) ServicePointManager.SecurityProtocol |= SecurityProtocolType.Tls11;
-            if (!ServicePointManager.SecurityProtocol.HasFlag(SecurityProtocolType.Tls12)) ServicePointManager.SecurityProtocol |= SecurityProtocolType.Tls12;
-            if (!ServicePointManager.SecurityProtocol.HasFlag(SecurityProtocolType.Tls13)) ServicePointManager.SecurityProtocol |= SecurityProtocolType.Tls13;
+            //nastaveni povolenych protokolu spojeni (kdyz runtime nechava volbu na OS, ponecha se)
+            if (ServicePointManager.SecurityProtocol != SecurityProtocolType.SystemDefault)
+            {
+                if (!ServicePointManager.SecurityProtocol.HasFlag(SecurityProtocolType.Tls)) ServicePointManager.SecurityProtocol |= SecurityProtocolType.Tls;
+                if (!ServicePointManager.SecurityProtocol.HasFlag(SecurityProtocolType.Tls11)) ServicePointManager.SecurityProtocol |= SecurityProtocolType.Tls11;
+                if (!ServicePointManager.SecurityProtocol.HasFlag(SecurityProtocolType.Tls12)) ServicePointManager.SecurityProtocol |= SecurityProtocolType.Tls12;
+                if (!ServicePointManager.SecurityProtocol.HasFlag(SecurityProtocolType.Tls13)) ServicePointManager.SecurityProtocol |= SecurityProtocolType.Tls13;
+            }
             IsInitialized = true;
         }
 
