@@ -60,6 +60,45 @@ public class NamedPipesTests
     }
 
     [Fact]
+    public void CreateClientIn_HandlerReturningNothing_StillReplies()
+    {
+        var client = new NamedPipeClient();
+        client.RetrivePipeCommand += text => null;
+        client.CreateClientIn("USP", "E", -1);
+        try
+        {
+            Assert.Equal("return_", Exchange("E", "MDIForm_Load"));
+        }
+        finally
+        {
+            client.CancelClientPipe(true);
+        }
+    }
+
+    [Fact]
+    public void CreateClientIn_TwoClientsAnswerAtTheSameTime()
+    {
+        var first = new NamedPipeClient();
+        var second = new NamedPipeClient();
+        first.RetrivePipeCommand += text => { Thread.Sleep(1000); return "First"; };
+        second.RetrivePipeCommand += text => { Thread.Sleep(1000); return "Second"; };
+        first.CreateClientIn("USP", "F", -1);
+        second.CreateClientIn("USP", "G", -1);
+        try
+        {
+            Task<string> toFirst = Task.Run(() => Exchange("F", "MDIForm_Load"));
+            Task<string> toSecond = Task.Run(() => Exchange("G", "MDIForm_Load"));
+            Assert.Equal("return_First", toFirst.Result);
+            Assert.Equal("return_Second", toSecond.Result);
+        }
+        finally
+        {
+            first.CancelClientPipe(true);
+            second.CancelClientPipe(true);
+        }
+    }
+
+    [Fact]
     public void CancelClientPipe_StopsListening()
     {
         var client = new NamedPipeClient();
