@@ -90,6 +90,17 @@ public class AresAPITests : IDisposable
     }
 
     [Fact]
+    public void Post_ErrorStatus_IsReportedInMsgErr()
+    {
+        SetAresApiUrl(_server.Url + "jinde/");
+
+        Assert.Null(_api.Post_AresAPIOdpovedi(new AresAPIFiltr { obchodniJmeno = "mlýna" }, out string msgErr));
+
+        Assert.StartsWith("Chyba při volání ARES API: ", msgErr);
+        Assert.Contains("(404)", msgErr);
+    }
+
+    [Fact]
     public void GetByIcoRZP_ReturnsTheTradeLicenceRecords()
     {
         AresAPIOdpovediRZP rzp = _api.GetByIcoRZP_AresAPIOdpovediRZP("26185610", out string msgErr);
@@ -122,6 +133,16 @@ public class AresAPITests : IDisposable
         Assert.Equal(NotFound, msgErr);
         Assert.StartsWith("Chyba při volání ARES API (registr RZP): ", rzpErr);
         Assert.Contains("(404)", rzpErr);
+    }
+
+    [Fact]
+    public void Initialize_KeepsTheSystemsChoiceOfTlsProtocols()
+    {
+        ServicePointManager.SecurityProtocol = SecurityProtocolType.SystemDefault;
+
+        _api.AresAPI_Initialize();
+
+        Assert.Equal(SecurityProtocolType.SystemDefault, ServicePointManager.SecurityProtocol);
     }
 
     [Fact]
