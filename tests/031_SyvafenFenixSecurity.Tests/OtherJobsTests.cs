@@ -1,5 +1,6 @@
 using System;
 using System.IO;
+using System.Net;
 using System.Security;
 using System.Threading.Tasks;
 using Xunit;
@@ -89,6 +90,16 @@ namespace Syvafen.Fenix.Security.Tests
 
             Assert.False((bool)TestSupport.Call(WithMailSettings(closedPort), "mfSendTempPwdEMail", args));
             Assert.Contains("Chyba při odesílání emailu pro zaslání jednorázového uživatelského hesla", (string)args[2]);
+        }
+
+        [Fact]
+        public void MailSetupKeepsTheSystemsChoiceOfTlsProtocols()
+        {
+            ServicePointManager.SecurityProtocol = SecurityProtocolType.SystemDefault;
+
+            InternalTools.SetSecurityProtocols();
+
+            Assert.Equal(SecurityProtocolType.SystemDefault, ServicePointManager.SecurityProtocol);
         }
 
         [Fact]
