@@ -3,6 +3,9 @@ Imports Syvafen.Fenix.Security.Core
 Class SystemTools
 
     Friend Shared Sub SetSecurityProtocols()
+        ' When the runtime already lets the OS choose protocols, that choice is kept as is.
+        If Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.SystemDefault Then Return
+
         Try
             If Not Net.ServicePointManager.SecurityProtocol.HasFlag(Net.SecurityProtocolType.Ssl3) Then
                 Net.ServicePointManager.SecurityProtocol = Net.ServicePointManager.SecurityProtocol Or Net.SecurityProtocolType.Ssl3

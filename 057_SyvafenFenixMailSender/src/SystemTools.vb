@@ -7,6 +7,9 @@ Friend Class SystemTools
     ''' </summary>
     ''' <remarks>feniximplementace81</remarks>
     Friend Shared Sub SetSecurityProtocols()
+        ' When the runtime already lets the OS choose protocols, that choice is kept as is.
+        If ServicePointManager.SecurityProtocol = SecurityProtocolType.SystemDefault Then Return
+
         If Not ServicePointManager.SecurityProtocol.HasFlag(SecurityProtocolType.Ssl3) Then
             ServicePointManager.SecurityProtocol = ServicePointManager.SecurityProtocol Or SecurityProtocolType.Ssl3
         End If
