@@ -280,7 +280,7 @@ Public NotInheritable Class SmtpMail
                             _Adresati = New List(Of String)()
                             _Adresati.Clear() ' seznam musí být empty, pokud neexistuje příjemce
                             'vytvoření pole z jednoho stingu
-                            Dim arrayAdresati As String() = DAKonverze.ToString(datar.Item(2)).Split(JOIN_SEPARATOR.ToCharArray())
+                            Dim arrayAdresati As String() = DAKonverze.ToString(datar.Item(2)).Split(JOIN_SEPARATOR.ToCharArray(), StringSplitOptions.RemoveEmptyEntries)
                             For Each element As String In arrayAdresati
                                 _Adresati.Add(element)
                             Next

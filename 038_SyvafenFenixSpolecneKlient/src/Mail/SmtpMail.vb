@@ -147,7 +147,7 @@ Namespace Mail
 
                             _Adresati = New Generic.List(Of String)()
                             _Adresati.Clear()
-                            For Each adresat As String In DAKonverze.ToString(drReader(2)).Split(JOIN_SEPARATOR.ToCharArray())
+                            For Each adresat As String In DAKonverze.ToString(drReader(2)).Split(JOIN_SEPARATOR.ToCharArray(), StringSplitOptions.RemoveEmptyEntries)
                                 _Adresati.Add(adresat)
                             Next
 
