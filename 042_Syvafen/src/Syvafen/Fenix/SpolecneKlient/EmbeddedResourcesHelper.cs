@@ -25,7 +25,8 @@ namespace Syvafen.Fenix.SpolecneKlient
                     if (sm == null)
                         return null;
 
-                    return (Bitmap)Image.FromStream(sm);
+                    using (Image img = Image.FromStream(sm))
+                        return new Bitmap(img);
                 }
             }
             catch (Exception)
