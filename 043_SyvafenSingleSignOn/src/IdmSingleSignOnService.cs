@@ -52,6 +52,27 @@ namespace Syvafen.SingleSignOn
             return new AuthServiceClient(binding, remoteAddress);
         }
 
+        private static void closeClient(AuthServiceClient client)
+        {
+            if (client.State == CommunicationState.Faulted)
+            {
+                client.Abort();
+                return;
+            }
+            try
+            {
+                client.Close();
+            }
+            catch (CommunicationException)
+            {
+                client.Abort();
+            }
+            catch (TimeoutException)
+            {
+                client.Abort();
+            }
+        }
+
         #endregion
 
 
@@ -63,19 +84,43 @@ namespace Syvafen.SingleSignOn
         /// </summary>
         public bool JeOpravnenProSubsystem(string domena, string domenovyLogin, string subsystem)
         {
-            return GetSubsystemClient(subsystem).JeOpravnenProSubsystem(
-                domena, domenovyLogin, subsystem);
+            var client = GetSubsystemClient(subsystem);
+            try
+            {
+                return client.JeOpravnenProSubsystem(
+                    domena, domenovyLogin, subsystem);
+            }
+            finally
+            {
+                closeClient(client);
+            }
         }
 
         public bool JeOpravnenProAplikaci(string domena, string domenovyLogin, string subsystem, string application)
         {
-            return GetSubsystemClient(subsystem).JeOpravnenProAplikaci(
-                domena, domenovyLogin, subsystem, application);
+            var client = GetSubsystemClient(subsystem);
+            try
+            {
+                return client.JeOpravnenProAplikaci(
+                    domena, domenovyLogin, subsystem, application);
+            }
+            finally
+            {
+                closeClient(client);
+            }
         }
 
         public string GetSummary(string subsystem)
         {
-            return collectServiceInfoProperties(GetSubsystemClient(subsystem).ServiceInfo()).ToString();
+            var client = GetSubsystemClient(subsystem);
+            try
+            {
+                return collectServiceInfoProperties(client.ServiceInfo()).ToString();
+            }
+            finally
+            {
+                closeClient(client);
+            }
         }
 
         /// <summary>
