@@ -217,7 +217,7 @@ namespace Syvafen.KZR.Business
         private void naplnit(DataRow row)
         {
             IdLogProvozni = DAKonverze.ToInt32(row, "id_log_provozni").Value;
-            IdZamestnanec = DAKonverze.ToInt32(row["id_zamestnanec"]).Value;
+            IdZamestnanec = DAKonverze.ToInt32(row["id_zamestnanec"]);
             IdAis = DAKonverze.ToInt32(row["id_ais"]).Value;
             KodAgenda = DAKonverze.ToString(row["kod_agenda"]);
             KodCinnosti = DAKonverze.ToString(row["kod_cinnosti"]);
@@ -2493,7 +2493,7 @@ namespace Syvafen.KZR.Business
             OleDbCommand vCmd = dataConnector.GetNewCommand();
             // An employee id that is missing or below 1 is sent as null rather than as the number.
             if (this.IdZamestnanec == null || this.IdZamestnanec < 1)
-                vCmd.Parameters.Add("@idZamestnanec", OleDbType.Integer).Value = null;
+                vCmd.Parameters.Add("@idZamestnanec", OleDbType.Integer).Value = DBNull.Value;
             else
                 vCmd.Parameters.Add("@idZamestnanec", OleDbType.Integer).Value = this.IdZamestnanec;
             vCmd.Parameters.Add("@idAis", OleDbType.Integer).Value = this.IdAis;
