@@ -14,7 +14,7 @@ namespace Syvafen.KZR.Business
         /// <summary>
         /// Copies every attribute of the register response into this person, passing each through
         /// its own naplnit method together with the authorization token, and then writes the access
-        /// log. The data.Obcanstvi array must not be null, because it is read without a null check.
+        /// log. A null data.Obcanstvi array is treated as an empty one.
         /// </summary>
         internal void Naplnit(RobCtiAifo2.RobCtiAifoDataResponseType data, PrihlasovaciToken prihlasovaciToken, AutorizacniToken autorizacniToken)
         {
@@ -56,9 +56,9 @@ namespace Syvafen.KZR.Business
             naplnitDatumPravniMociUmrti(datumPravniMociUmrti, autorizacniToken, ref vylouceneAtributy);
             // The copy has the same length and order as data.Obcanstvi. An empty array gives an
             // empty array, which is still passed on.
-            ObcanstviStavType[] statniObcanstvi = new ObcanstviStavType[data.Obcanstvi.Length];
+            ObcanstviStavType[] statniObcanstvi = new ObcanstviStavType[data.Obcanstvi?.Length ?? 0];
             int statniObcanstviIndex = 0;
-            foreach (RobCtiAifo2.ObcanstviStavType item in data.Obcanstvi)
+            foreach (RobCtiAifo2.ObcanstviStavType item in data.Obcanstvi ?? new RobCtiAifo2.ObcanstviStavType[0])
             {
                 ObcanstviStavType o = new ObcanstviStavType() { Value = item.Value, stav = item.stav, stavSpecified = item.stavSpecified, zmenaCas = item.zmenaCas, zmenaCasSpecified = item.zmenaCasSpecified };
                 statniObcanstvi[statniObcanstviIndex] = o;
