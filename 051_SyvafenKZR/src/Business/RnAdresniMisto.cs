@@ -484,8 +484,8 @@ namespace Syvafen.KZR.Business
         }
 
         /// <summary>
-        /// Returns rows changed strictly after the given time, filled with the joined-name flag
-        /// set, so the query result must contain the name columns.
+        /// Returns rows changed strictly after the given time, filled from the plain table row;
+        /// the names are loaded lazily by their getters.
         /// </summary>
         public static IList<RnAdresniMisto> getSeznamAktualizaceAdresbniMisto(DateTime datumAktualizaceVyssiNez)
         {
@@ -497,7 +497,7 @@ namespace Syvafen.KZR.Business
                 OleDbCommand.Parameters.Add("@datumAktualizace", OleDbType.DBDate).Value = datumAktualizaceVyssiNez;
                 foreach (DataRow row in dataConnector.GetData(OleDbCommand).Rows)
                 {
-                    resultList.Add(new RnAdresniMisto(row, true));
+                    resultList.Add(new RnAdresniMisto(row, false));
                 }
             }
             return resultList;
