@@ -25,9 +25,8 @@ namespace Syvafen.KZR.Business
 
         private void Naplnit(DataRow BonitDil)
         {
-            // Read through Convert.ToInt32 though the property is decimal, so values outside the
-            // int range throw here.
-            this.ParcelaId = Convert.ToInt32(BonitDil["parcela_id"]);
+            // Read through Convert.ToDecimal to match the decimal property.
+            this.ParcelaId = Convert.ToDecimal(BonitDil["parcela_id"]);
             this.BpejKod = Convert.ToDecimal(BonitDil["bpej_kod"]);
             // Vymera and RizeniId are nullable; the other columns must not hold DB null or Convert
             // throws.
