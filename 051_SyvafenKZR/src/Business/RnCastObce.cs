@@ -302,15 +302,15 @@ namespace Syvafen.KZR.Business
 			cmd.Parameters.Add("@obecKod", OleDbType.Integer).Value = CastObce.ObecKod;
 			cmd.Parameters.Add("@idTransRuian", OleDbType.Numeric, 18).Value = CastObce.IdTransRuian;
 			cmd.Parameters.Add("@nazev", OleDbType.VarChar, 48).Value = CastObce.Nazev;
-			cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = CastObce.Nespravny;
-			cmd.Parameters.Add("@mluvCharPad2", OleDbType.VarChar, 48).Value = CastObce.MluvCharPad2;
-			cmd.Parameters.Add("@mluvCharPad3", OleDbType.VarChar, 48).Value = CastObce.MluvCharPad3;
-			cmd.Parameters.Add("@mluvCharPad4", OleDbType.VarChar, 48).Value = CastObce.MluvCharPad4;
-			cmd.Parameters.Add("@mluvCharPad5", OleDbType.VarChar, 48).Value = CastObce.MluvCharPad5;
-			cmd.Parameters.Add("@mluvCharPad6", OleDbType.VarChar, 48).Value = CastObce.MluvCharPad6;
-			cmd.Parameters.Add("@mluvCharPad7", OleDbType.VarChar, 48).Value = CastObce.MluvCharPad7;
-			cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = CastObce.NzIdGlobalni;
-			cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = CastObce.PlatiOd;
+			cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = (object)CastObce.Nespravny ?? DBNull.Value;
+			cmd.Parameters.Add("@mluvCharPad2", OleDbType.VarChar, 48).Value = (object)CastObce.MluvCharPad2 ?? DBNull.Value;
+			cmd.Parameters.Add("@mluvCharPad3", OleDbType.VarChar, 48).Value = (object)CastObce.MluvCharPad3 ?? DBNull.Value;
+			cmd.Parameters.Add("@mluvCharPad4", OleDbType.VarChar, 48).Value = (object)CastObce.MluvCharPad4 ?? DBNull.Value;
+			cmd.Parameters.Add("@mluvCharPad5", OleDbType.VarChar, 48).Value = (object)CastObce.MluvCharPad5 ?? DBNull.Value;
+			cmd.Parameters.Add("@mluvCharPad6", OleDbType.VarChar, 48).Value = (object)CastObce.MluvCharPad6 ?? DBNull.Value;
+			cmd.Parameters.Add("@mluvCharPad7", OleDbType.VarChar, 48).Value = (object)CastObce.MluvCharPad7 ?? DBNull.Value;
+			cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = (object)CastObce.NzIdGlobalni ?? DBNull.Value;
+			cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = (object)CastObce.PlatiOd ?? DBNull.Value;
 			cmd.Parameters.Add("@kod", OleDbType.Integer).Value = CastObce.Kod;
 
 			return cmd;
