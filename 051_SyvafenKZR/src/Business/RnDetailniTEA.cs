@@ -111,15 +111,15 @@ namespace Syvafen.KZR.Business
 			OleDbCommand cmd = dataConnector.GetNewCommand();
 			cmd.CommandType = CommandType.Text;
 			cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = this.Nespravny;
-			cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = this.PlatiOd;
-			cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = this.NZIdGlobalni;
-			cmd.Parameters.Add("@druhKonstrukdeKod", OleDbType.Integer).Value = this.DruhKonstrukceKod;
-			cmd.Parameters.Add("@pocetBytu", OleDbType.Numeric, 4).Value = this.PocetBytu;
-			cmd.Parameters.Add("@pocetPodlatu", OleDbType.Numeric, 4).Value = this.PocetPodlazi;
-			cmd.Parameters.Add("@pripojeniKanalizaceKod", OleDbType.Integer).Value = this.PripojeniKanalizaceKod;
-			cmd.Parameters.Add("@pripojeniPlynKod", OleDbType.Integer).Value = this.PripojeniPlynKod;
-			cmd.Parameters.Add("@pripojeniVodovodKod", OleDbType.Integer).Value = this.PripojeniVodovodKod;
-			cmd.Parameters.Add("@zpusobVytapeniKod", OleDbType.Integer).Value = this.ZpusobVytapeniKod;
+			cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = (object)this.PlatiOd ?? DBNull.Value;
+			cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = (object)this.NZIdGlobalni ?? DBNull.Value;
+			cmd.Parameters.Add("@druhKonstrukdeKod", OleDbType.Integer).Value = (object)this.DruhKonstrukceKod ?? DBNull.Value;
+			cmd.Parameters.Add("@pocetBytu", OleDbType.Numeric, 4).Value = (object)this.PocetBytu ?? DBNull.Value;
+			cmd.Parameters.Add("@pocetPodlatu", OleDbType.Numeric, 4).Value = (object)this.PocetPodlazi ?? DBNull.Value;
+			cmd.Parameters.Add("@pripojeniKanalizaceKod", OleDbType.Integer).Value = (object)this.PripojeniKanalizaceKod ?? DBNull.Value;
+			cmd.Parameters.Add("@pripojeniPlynKod", OleDbType.Integer).Value = (object)this.PripojeniPlynKod ?? DBNull.Value;
+			cmd.Parameters.Add("@pripojeniVodovodKod", OleDbType.Integer).Value = (object)this.PripojeniVodovodKod ?? DBNull.Value;
+			cmd.Parameters.Add("@zpusobVytapeniKod", OleDbType.Integer).Value = (object)this.ZpusobVytapeniKod ?? DBNull.Value;
 
 			List<String> seznamKodu = new List<string>();
 			if (this.AdresniMistoKod != null)
