@@ -241,20 +241,20 @@ namespace Syvafen.KZR.Business
             OleDbCommand Cmd = DataConnector.GetNewCommand();
 
             Cmd.CommandType = System.Data.CommandType.Text;
-            Cmd.Parameters.Add("@obecKod", OleDbType.Integer).Value = KatastralniUzemi.ObecKod;
+            Cmd.Parameters.Add("@obecKod", OleDbType.Integer).Value = (object)KatastralniUzemi.ObecKod ?? DBNull.Value;
             Cmd.Parameters.Add("@idTransRuian", OleDbType.Numeric, 18).Value = KatastralniUzemi.IdTransRuian;
             Cmd.Parameters.Add("@nazev", OleDbType.VarChar, 48).Value = KatastralniUzemi.Nazev;
-            Cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = KatastralniUzemi.Nespravny;
+            Cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = (object)KatastralniUzemi.Nespravny ?? DBNull.Value;
             Cmd.Parameters.Add("@existujeDigitalniMapa", OleDbType.Boolean).Value = KatastralniUzemi.ExistujeDigitalniMapa;
-            Cmd.Parameters.Add("@mluvCharPad2", OleDbType.VarChar, 48).Value = KatastralniUzemi.MluvCharPad2;
-            Cmd.Parameters.Add("@mluvCharPad3", OleDbType.VarChar, 48).Value = KatastralniUzemi.MluvCharPad3;
-            Cmd.Parameters.Add("@mluvCharPad4", OleDbType.VarChar, 48).Value = KatastralniUzemi.MluvCharPad4;
-            Cmd.Parameters.Add("@mluvCharPad5", OleDbType.VarChar, 48).Value = KatastralniUzemi.MluvCharPad5;
-            Cmd.Parameters.Add("@mluvCharPad6", OleDbType.VarChar, 48).Value = KatastralniUzemi.MluvCharPad6;
-            Cmd.Parameters.Add("@mluvCharPad7", OleDbType.VarChar, 48).Value = KatastralniUzemi.MluvCharPad7;
-            Cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = KatastralniUzemi.NzIdGlobalni;
-            Cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = KatastralniUzemi.PlatiOd;
-            Cmd.Parameters.Add("@rizeniId", OleDbType.Numeric, 18).Value = KatastralniUzemi.RizeniId;
+            Cmd.Parameters.Add("@mluvCharPad2", OleDbType.VarChar, 48).Value = (object)KatastralniUzemi.MluvCharPad2 ?? DBNull.Value;
+            Cmd.Parameters.Add("@mluvCharPad3", OleDbType.VarChar, 48).Value = (object)KatastralniUzemi.MluvCharPad3 ?? DBNull.Value;
+            Cmd.Parameters.Add("@mluvCharPad4", OleDbType.VarChar, 48).Value = (object)KatastralniUzemi.MluvCharPad4 ?? DBNull.Value;
+            Cmd.Parameters.Add("@mluvCharPad5", OleDbType.VarChar, 48).Value = (object)KatastralniUzemi.MluvCharPad5 ?? DBNull.Value;
+            Cmd.Parameters.Add("@mluvCharPad6", OleDbType.VarChar, 48).Value = (object)KatastralniUzemi.MluvCharPad6 ?? DBNull.Value;
+            Cmd.Parameters.Add("@mluvCharPad7", OleDbType.VarChar, 48).Value = (object)KatastralniUzemi.MluvCharPad7 ?? DBNull.Value;
+            Cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = (object)KatastralniUzemi.NzIdGlobalni ?? DBNull.Value;
+            Cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = (object)KatastralniUzemi.PlatiOd ?? DBNull.Value;
+            Cmd.Parameters.Add("@rizeniId", OleDbType.Numeric, 18).Value = (object)KatastralniUzemi.RizeniId ?? DBNull.Value;
             Cmd.Parameters.Add("@kod", OleDbType.Integer).Value = KatastralniUzemi.Kod;
 
             return Cmd;
