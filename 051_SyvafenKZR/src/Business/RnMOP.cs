@@ -238,10 +238,10 @@ namespace Syvafen.KZR.Business
 			result.CommandType = CommandType.Text;
 			result.Parameters.Add("@obecKod", OleDbType.Integer).Value = MOP.ObecKod;
 			result.Parameters.Add("@idTransRuian", OleDbType.Numeric, 18).Value = MOP.IdTransRuian;
-			result.Parameters.Add("@nazev", OleDbType.VarChar, 48).Value = MOP.Nazev;
-			result.Parameters.Add("@nespravny", OleDbType.Boolean).Value = MOP.Nespravny;
-			result.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = MOP.NzIdGlobalni;
-			result.Parameters.Add("@platiOd", OleDbType.Date).Value = MOP.PlatiOd;
+			result.Parameters.Add("@nazev", OleDbType.VarChar, 48).Value = (object)MOP.Nazev ?? DBNull.Value;
+			result.Parameters.Add("@nespravny", OleDbType.Boolean).Value = (object)MOP.Nespravny ?? DBNull.Value;
+			result.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = (object)MOP.NzIdGlobalni ?? DBNull.Value;
+			result.Parameters.Add("@platiOd", OleDbType.Date).Value = (object)MOP.PlatiOd ?? DBNull.Value;
 			result.Parameters.Add("@kod", OleDbType.Integer).Value = MOP.Kod;
 			return result;
 		}
