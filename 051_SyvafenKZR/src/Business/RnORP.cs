@@ -83,6 +83,8 @@ namespace Syvafen.KZR.Business
 						this.Nespravny = DAKonverze.ToBoolean( data.Rows[ 0 ][ "nespravny" ] );
 						this.NzIdGlobalni = DAKonverze.ToDecimal( data.Rows[ 0 ][ "nz_id_globalni" ] );
 						this.PlatiOd = DAKonverze.ToDateTime( data.Rows[ 0 ][ "plati_od" ] );
+						if ( data.Columns.Contains( "okres_kod" ) )
+							this.Okres = Convert.ToInt32( data.Rows[ 0 ][ "okres_kod" ] );
 					}
 				}
 			}
@@ -168,7 +170,7 @@ namespace Syvafen.KZR.Business
 				{
 					using ( OleDbCommand cmd = cmdORP( DataConnector, this ) )
 					{
-						cmd.CommandText = "Insert Into kzr_rn_orp (vusc_kod, spravni_obec_kod, id_trans_ruian, nazev, nespravny, nz_id_globalni, plati_od, kod, okres_kod) Values (?, ?, ?, ?, ?, ?, ?, ?, ?)";
+						cmd.CommandText = "Insert Into kzr_rn_orp (vusc_kod, spravni_obec_kod, id_trans_ruian, nazev, nespravny, nz_id_globalni, plati_od, okres_kod, kod) Values (?, ?, ?, ?, ?, ?, ?, ?, ?)";
 						DataConnector.ExecuteNonQuery( cmd );
 					}
 				}
@@ -230,9 +232,9 @@ namespace Syvafen.KZR.Business
 			cmd.Parameters.Add( "@spravniObecKod", OleDbType.Integer ).Value = ORP.SpravniObecKod;
 			cmd.Parameters.Add( "@idTransRuian", OleDbType.Numeric, 18 ).Value = ORP.IdTransRuian;
 			cmd.Parameters.Add( "@nazev", OleDbType.VarChar, 48 ).Value = ORP.Nazev;
-			cmd.Parameters.Add( "@nespravny", OleDbType.Boolean ).Value = ORP.Nespravny;
-			cmd.Parameters.Add( "@nzIdGlobalni", OleDbType.Numeric, 18 ).Value = ORP.NzIdGlobalni;
-			cmd.Parameters.Add( "@platiOd", OleDbType.Date ).Value = ORP.PlatiOd;
+			cmd.Parameters.Add( "@nespravny", OleDbType.Boolean ).Value = (object)ORP.Nespravny ?? DBNull.Value;
+			cmd.Parameters.Add( "@nzIdGlobalni", OleDbType.Numeric, 18 ).Value = (object)ORP.NzIdGlobalni ?? DBNull.Value;
+			cmd.Parameters.Add( "@platiOd", OleDbType.Date ).Value = (object)ORP.PlatiOd ?? DBNull.Value;
 			cmd.Parameters.Add( "@okresKod", OleDbType.Integer ).Value = ORP.Okres;
 			cmd.Parameters.Add( "@kod", OleDbType.Integer ).Value = ORP.Kod;
 			return cmd;
