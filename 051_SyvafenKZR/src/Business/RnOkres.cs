@@ -238,11 +238,11 @@ namespace Syvafen.KZR.Business
             cmd.Parameters.Add( "@vuscKod", OleDbType.Integer ).Value = Okres.VuscKod;
             cmd.Parameters.Add( "@idTransRuian", OleDbType.Numeric, 18 ).Value = Okres.IdTransRuian;
             cmd.Parameters.Add( "@nazev", OleDbType.VarChar, 32 ).Value = Okres.Nazev;
-            // The cast to object lets null nullable values pass through as the parameter value.
-            cmd.Parameters.Add( "@nespravny", OleDbType.Boolean ).Value = (object)Okres.Nespravny;
-            cmd.Parameters.Add( "@nutsLau", OleDbType.VarChar, 12 ).Value = (object)Okres.NutsLau;
-            cmd.Parameters.Add( "@nzIdGlobalni", OleDbType.Numeric, 18 ).Value = (object)Okres.NzIdGlobalni;
-            cmd.Parameters.Add( "@platiOd", OleDbType.Date ).Value = (object)Okres.PlatiOd;
+            // Null nullable values are passed as DBNull.Value.
+            cmd.Parameters.Add( "@nespravny", OleDbType.Boolean ).Value = (object)Okres.Nespravny ?? DBNull.Value;
+            cmd.Parameters.Add( "@nutsLau", OleDbType.VarChar, 12 ).Value = (object)Okres.NutsLau ?? DBNull.Value;
+            cmd.Parameters.Add( "@nzIdGlobalni", OleDbType.Numeric, 18 ).Value = (object)Okres.NzIdGlobalni ?? DBNull.Value;
+            cmd.Parameters.Add( "@platiOd", OleDbType.Date ).Value = (object)Okres.PlatiOd ?? DBNull.Value;
 
             cmd.Parameters.Add( "@kod", OleDbType.Integer ).Value = Okres.Kod;
 
