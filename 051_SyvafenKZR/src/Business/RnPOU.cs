@@ -117,9 +117,9 @@ namespace Syvafen.KZR.Business {
 			cmd.Parameters.Add("@idTransRuian", OleDbType.Numeric, 18).Value = POU.IdTransRuian;
 			// Names are sent with a 48-character size limit on the parameter.
 			cmd.Parameters.Add("@nazev", OleDbType.VarChar, 48).Value = POU.Nazev;
-			cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = POU.Nespravny;
-			cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = POU.NzIdGlobalni;
-			cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = POU.PlatiOd;
+			cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = (object)POU.Nespravny ?? DBNull.Value;
+			cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = (object)POU.NzIdGlobalni ?? DBNull.Value;
+			cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = (object)POU.PlatiOd ?? DBNull.Value;
 			cmd.Parameters.Add("@kod", OleDbType.Integer).Value = POU.Kod;
 			return cmd;
 		}
