@@ -135,10 +135,10 @@ namespace Syvafen.KZR.Business
             cmd.Parameters.Add("@idTransRuian", OleDbType.Numeric, 18).Value = RegionSoudrznosti.IdTransRuian;
             cmd.Parameters.Add("@statKod", OleDbType.Integer).Value = RegionSoudrznosti.StatKod;
             cmd.Parameters.Add("@nazev", OleDbType.VarChar, 32).Value = RegionSoudrznosti.Nazev;
-            cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = RegionSoudrznosti.Nespravny;
-            cmd.Parameters.Add("@nutsLau", OleDbType.VarChar, 6).Value = RegionSoudrznosti.NutsLau;
-            cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = RegionSoudrznosti.NzIdGlobalni;
-            cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = RegionSoudrznosti.PlatiOd;
+            cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = (object)RegionSoudrznosti.Nespravny ?? DBNull.Value;
+            cmd.Parameters.Add("@nutsLau", OleDbType.VarChar, 6).Value = (object)RegionSoudrznosti.NutsLau ?? DBNull.Value;
+            cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = (object)RegionSoudrznosti.NzIdGlobalni ?? DBNull.Value;
+            cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = (object)RegionSoudrznosti.PlatiOd ?? DBNull.Value;
             cmd.Parameters.Add("@kod", OleDbType.Integer).Value = RegionSoudrznosti.Kod;
 			return cmd;
 		}
