@@ -129,10 +129,10 @@ namespace Syvafen.KZR.Business
             cmd.Parameters.Add("@idTransRuian", OleDbType.Numeric, 18).Value = Stat.IdTransRuian;
             // Nazev is passed with size 50, while the other classes use 32 and 48 for their names.
             cmd.Parameters.Add("@nazev", OleDbType.VarChar, 50).Value = Stat.Nazev;
-            cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = Stat.Nespravny;
-            cmd.Parameters.Add("@nutsLau", OleDbType.VarChar, 6).Value = Stat.NutsLau;
-            cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = Stat.NzIdGlobalni;
-            cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = Stat.PlatiOd;
+            cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = (object)Stat.Nespravny ?? DBNull.Value;
+            cmd.Parameters.Add("@nutsLau", OleDbType.VarChar, 6).Value = (object)Stat.NutsLau ?? DBNull.Value;
+            cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = (object)Stat.NzIdGlobalni ?? DBNull.Value;
+            cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = (object)Stat.PlatiOd ?? DBNull.Value;
             cmd.Parameters.Add("@kod", OleDbType.Integer).Value = Stat.Kod;
 			return cmd;
 		}
