@@ -384,7 +384,11 @@ namespace Syvafen.KZR.Business
                 // Protection records are written inside the same transaction as the building row,
                 // so a failure here also rolls back the building when this method owns the
                 // transaction.
-                foreach (var item in RnZpusobOchranyObjektuSeznam)
+                // The stored rows are replaced by the current list, which is read before the
+                // delete so that a list not yet loaded still comes from the database.
+                var seznamOchrany = RnZpusobOchranyObjektuSeznam;
+                smazatZpusobOchranyObjektu(datKon, this.Kod);
+                foreach (var item in seznamOchrany)
                 {
                     ulozitZpusobOchranyObjektu(item);
                 }
