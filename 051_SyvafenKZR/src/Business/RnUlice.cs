@@ -212,9 +212,9 @@ namespace Syvafen.KZR.Business
             Command.Parameters.Add("@idTransRuian", OleDbType.Numeric, 18).Value = Ulice.IdTransRuian;
             // The street name is sent with a length of 48 characters.
             Command.Parameters.Add("@nazev", OleDbType.VarChar, 48).Value = Ulice.Nazev;
-            Command.Parameters.Add("@nespravny", OleDbType.Boolean).Value = Ulice.Nespravny;
-            Command.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = Ulice.NzIdGlobalni;
-            Command.Parameters.Add("@platiOd", OleDbType.Date).Value = Ulice.PlatiOd;
+            Command.Parameters.Add("@nespravny", OleDbType.Boolean).Value = (object)Ulice.Nespravny ?? DBNull.Value;
+            Command.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = (object)Ulice.NzIdGlobalni ?? DBNull.Value;
+            Command.Parameters.Add("@platiOd", OleDbType.Date).Value = (object)Ulice.PlatiOd ?? DBNull.Value;
             Command.Parameters.Add("@kod", OleDbType.Integer).Value = Ulice.Kod;
 
             return Command;
