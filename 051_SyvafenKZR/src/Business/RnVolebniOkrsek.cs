@@ -47,8 +47,8 @@ namespace Syvafen.KZR.Business
             cmd.Parameters.Add("@poznamka", OleDbType.VarChar).Value = Poznamka;
             cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = PlatiOd;
             cmd.Parameters.Add("@platiDo", OleDbType.Date).Value = PlatiDo;
-            cmd.Parameters.Add("@idTransRuian", OleDbType.Integer).Value = IdTransRuian;
-            cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Integer).Value = NzIdGlobalni;
+            cmd.Parameters.Add("@idTransRuian", OleDbType.Decimal).Value = IdTransRuian;
+            cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Decimal).Value = NzIdGlobalni;
             cmd.Parameters.Add("@kod", OleDbType.Integer).Value = Kod;
 
             return cmd;
