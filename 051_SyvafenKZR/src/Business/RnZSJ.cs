@@ -76,9 +76,9 @@ namespace Syvafen.KZR.Business
                         this.Vymera = DAKonverze.ToDecimal(dataTable.Rows[0], "vymera");
                         this.idTransRuian = DAKonverze.ToDecimal(dataTable.Rows[0], "id_trans_ruian").Value;
                         this.PlatiOd = DAKonverze.ToDateTime(dataTable.Rows[0], "plati_od");
-                        // Value makes a NULL nz_id_globalni throw, even though the property itself
+                        // A NULL nz_id_globalni stays null, as the property itself
                         // is nullable.
-                        this.NzIdGlobalni = DAKonverze.ToDecimal(dataTable.Rows[0], "nz_id_globalni").Value;
+                        this.NzIdGlobalni = DAKonverze.ToDecimal(dataTable.Rows[0], "nz_id_globalni");
                     }
                     else
                     {
@@ -170,18 +170,18 @@ namespace Syvafen.KZR.Business
             cmd.CommandType = CommandType.Text;
             cmd.Parameters.Add("@katuzKod", OleDbType.Integer).Value = this.KatuzKod;
             cmd.Parameters.Add("@charakterZSJKod", OleDbType.Integer).Value = this.CharakterZSJKod;
-            cmd.Parameters.Add("@nazev", OleDbType.VarChar, 48).Value = this.Nazev;
-            cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = this.Nespravny;
-            cmd.Parameters.Add("@mluvCharPad2", OleDbType.VarChar, 48).Value = this.MluvCharPad2;
-            cmd.Parameters.Add("@mluvCharPad3", OleDbType.VarChar, 48).Value = this.MluvCharPad3;
-            cmd.Parameters.Add("@mluvCharPad4", OleDbType.VarChar, 48).Value = this.MluvCharPad4;
-            cmd.Parameters.Add("@mluvCharPad5", OleDbType.VarChar, 48).Value = this.MluvCharPad5;
-            cmd.Parameters.Add("@mluvCharPad6", OleDbType.VarChar, 48).Value = this.MluvCharPad6;
-            cmd.Parameters.Add("@mluvCharPad7", OleDbType.VarChar, 48).Value = this.MluvCharPad7;
-            cmd.Parameters.Add("@vymera", OleDbType.Numeric, 18).Value = this.Vymera;
+            cmd.Parameters.Add("@nazev", OleDbType.VarChar, 48).Value = (object)this.Nazev ?? DBNull.Value;
+            cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = (object)this.Nespravny ?? DBNull.Value;
+            cmd.Parameters.Add("@mluvCharPad2", OleDbType.VarChar, 48).Value = (object)this.MluvCharPad2 ?? DBNull.Value;
+            cmd.Parameters.Add("@mluvCharPad3", OleDbType.VarChar, 48).Value = (object)this.MluvCharPad3 ?? DBNull.Value;
+            cmd.Parameters.Add("@mluvCharPad4", OleDbType.VarChar, 48).Value = (object)this.MluvCharPad4 ?? DBNull.Value;
+            cmd.Parameters.Add("@mluvCharPad5", OleDbType.VarChar, 48).Value = (object)this.MluvCharPad5 ?? DBNull.Value;
+            cmd.Parameters.Add("@mluvCharPad6", OleDbType.VarChar, 48).Value = (object)this.MluvCharPad6 ?? DBNull.Value;
+            cmd.Parameters.Add("@mluvCharPad7", OleDbType.VarChar, 48).Value = (object)this.MluvCharPad7 ?? DBNull.Value;
+            cmd.Parameters.Add("@vymera", OleDbType.Numeric, 18).Value = (object)this.Vymera ?? DBNull.Value;
             cmd.Parameters.Add("@idTransRuian", OleDbType.Numeric, 18).Value = this.idTransRuian;
-            cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = this.PlatiOd;
-            cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = this.NzIdGlobalni;
+            cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = (object)this.PlatiOd ?? DBNull.Value;
+            cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = (object)this.NzIdGlobalni ?? DBNull.Value;
             cmd.Parameters.Add("@kod", OleDbType.Integer).Value = this.Kod;
 
             return cmd;
