@@ -162,7 +162,7 @@ namespace Syvafen.KZR.Business
             // Declared sizes are 2 for druh_dokladu and 20 for cislo_dokladu.
             cmd.Parameters.Add("@druhDokladu", OleDbType.VarChar, 2).Value = doklad.DruhDokladu;
             cmd.Parameters.Add("@cisloDokladu", OleDbType.VarChar, 20).Value = doklad.CisloDokladu;
-            cmd.Parameters.Add("@platnostDo", OleDbType.Date).Value = doklad.PlatnostDo;
+            cmd.Parameters.Add("@platnostDo", OleDbType.Date).Value = (object)doklad.PlatnostDo ?? DBNull.Value;
             return cmd;
         }
 
