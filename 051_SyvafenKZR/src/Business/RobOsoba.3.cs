@@ -72,9 +72,9 @@ namespace Syvafen.KZR.Business
             #region Obcanstvi
             // The target array has the same length as the reply. The running index keeps each
             // citizenship at the position it had in the reply.
-            ObcanstviStavType[] Obcanstvi = new ObcanstviStavType[data.Obcanstvi.Length];
+            ObcanstviStavType[] Obcanstvi = new ObcanstviStavType[data.Obcanstvi == null ? 0 : data.Obcanstvi.Length];
             int cONPomocna = 0;
-            foreach (RobCtiHromadneAifo2.ObcanstviStavType co_param_info_obcan in data.Obcanstvi)
+            foreach (RobCtiHromadneAifo2.ObcanstviStavType co_param_info_obcan in data.Obcanstvi ?? new RobCtiHromadneAifo2.ObcanstviStavType[0])
             {
                 ObcanstviStavType co_co_pom = new ObcanstviStavType { Value = co_param_info_obcan.Value, stav = co_param_info_obcan.stav, stavSpecified = co_param_info_obcan.stavSpecified, zmenaCas = co_param_info_obcan.zmenaCas, zmenaCasSpecified = co_param_info_obcan.zmenaCasSpecified };
                 Obcanstvi[cONPomocna] = co_co_pom;
@@ -167,7 +167,7 @@ namespace Syvafen.KZR.Business
                     // The serial number is taken from Item through a cast to long. OdvolanoOd is
                     // copied only when its Specified flag is set; otherwise it is
                     // DateTime.MinValue.
-                    CertifikatStavType co_cert_pom = new CertifikatStavType { SerioveCislo = co_cert == null ? 0 : (long)co_cert.Item, Vydavatel = co_cert == null ? null : co_cert.Vydavatel, PlatnostDo = co_cert.PlatnostDo, OdvolanoOd = !co_cert.OdvolanoOdSpecified ? DateTime.MinValue : co_cert.OdvolanoOd, stav = co_cert == null ? RobCtiHromadneAifo2.StavType.nedefinovany : co_cert.stav, stavSpecified = co_cert == null ? false : co_cert.stavSpecified, zmenaCas = co_cert == null ? DateTime.MinValue : co_cert.zmenaCas, zmenaCasSpecified = co_cert == null ? false : co_cert.zmenaCasSpecified };
+                    CertifikatStavType co_cert_pom = new CertifikatStavType { SerioveCislo = co_cert == null ? 0 : (long)co_cert.Item, Vydavatel = co_cert == null ? null : co_cert.Vydavatel, PlatnostDo = co_cert == null ? DateTime.MinValue : co_cert.PlatnostDo, OdvolanoOd = co_cert == null || !co_cert.OdvolanoOdSpecified ? DateTime.MinValue : co_cert.OdvolanoOd, stav = co_cert == null ? RobCtiHromadneAifo2.StavType.nedefinovany : co_cert.stav, stavSpecified = co_cert == null ? false : co_cert.stavSpecified, zmenaCas = co_cert == null ? DateTime.MinValue : co_cert.zmenaCas, zmenaCasSpecified = co_cert == null ? false : co_cert.zmenaCasSpecified };
                     Certifikaty[cONPomocna] = co_cert_pom;
                     cONPomocna++;
                 }
