@@ -75,13 +75,13 @@ namespace Syvafen.KZR.Business
             DatumPravniMociUmrtiStavType DatumPravniMociUmrtiSet = new DatumPravniMociUmrtiStavType { Value = data.DatumPravniMociUmrti != null ? data.DatumPravniMociUmrti.Value : DateTime.MinValue, stav = data.DatumPravniMociUmrti != null ? data.DatumPravniMociUmrti.stav : StavType.nedefinovany, stavSpecified = data.DatumPravniMociUmrti != null ? data.DatumPravniMociUmrti.stavSpecified : false, zmenaCas = data.DatumPravniMociUmrti != null ? data.DatumPravniMociUmrti.zmenaCas : DateTime.MinValue, zmenaCasSpecified = data.DatumPravniMociUmrti != null ? data.DatumPravniMociUmrti.zmenaCasSpecified : false };
             naplnitDatumPravniMociUmrti(DatumPravniMociUmrtiSet, autorizacniToken, ref zakonnyLog);
 
-            // Unlike Doklady, data.Obcanstvi is not checked for null, so the response is expected
-            // to always carry a citizenship array, possibly empty; an empty array gives an empty
+            // Unlike Doklady, a missing data.Obcanstvi is treated as an empty citizenship array,
+            // so the citizenship is always filled; an empty array gives an empty
             // result.
-            KZR.ISZR.ObcanstviStavType[] Obcanstvi = new KZR.ISZR.ObcanstviStavType[data.Obcanstvi.Length];
+            KZR.ISZR.ObcanstviStavType[] Obcanstvi = new KZR.ISZR.ObcanstviStavType[data.Obcanstvi?.Length ?? 0];
             int index = 0;
             // The index keeps the copied items in the order of the response.
-            foreach (KZR.ISZR.RobCtiAifo.ObcanstviStavType item in data.Obcanstvi)
+            foreach (KZR.ISZR.RobCtiAifo.ObcanstviStavType item in data.Obcanstvi ?? new KZR.ISZR.RobCtiAifo.ObcanstviStavType[0])
             {
                 KZR.ISZR.ObcanstviStavType ObcanstviItemSet = new KZR.ISZR.ObcanstviStavType { Value = item.Value, stav = item.stav, stavSpecified = item.stavSpecified, zmenaCas = item.zmenaCas, zmenaCasSpecified = item.zmenaCasSpecified };
                 Obcanstvi[index] = ObcanstviItemSet;
