@@ -210,6 +210,7 @@ namespace Syvafen.KZR.Business
 			using (OleDbCommand command = cmdOsoba(dataConnector, this))
 			{
 				bool jeTransakce = false;
+				bool jeNovy = this.IdRobOsoba == Defaults.DefaultInt;
 				try
 				{
 					// If the caller owns the transaction, this method neither commits nor rolls
@@ -290,6 +291,10 @@ namespace Syvafen.KZR.Business
 					if (!jeTransakce)
 					{
 						dataConnector.RollbackTrans();
+						if (jeNovy)
+						{
+							IdRobOsoba = Defaults.DefaultInt;
+						}
 					}
 					throw;
 				}
