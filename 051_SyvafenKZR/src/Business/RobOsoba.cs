@@ -121,7 +121,7 @@ namespace Syvafen.KZR.Business {
 			get {
 				if (_dorucovaciAdresaObj == null) {
 					if (DorucovaciAdresaKod.HasValue) {
-						_dorucovaciAdresaObj = new RnAdresniMisto(this, enTypAdresy.trvala);
+						_dorucovaciAdresaObj = new RnAdresniMisto(this, enTypAdresy.dorucovaci);
 					}
 				}
 				return _dorucovaciAdresaObj;
