@@ -238,10 +238,10 @@ namespace Syvafen.KZR.Business
             cmdOsobaAgendy.Parameters.Add("@kodAgendyZr", OleDbType.VarChar, 15).Value = osoba.KodAgendyZr;
             cmdOsobaAgendy.Parameters.Add("@kodOVM", OleDbType.VarChar, 36).Value = osoba.KodOVM;
             cmdOsobaAgendy.Parameters.Add("@obchodniNazev", OleDbType.VarChar, 2000).Value = osoba.ObchodniNazev;
-            cmdOsobaAgendy.Parameters.Add("@datumVznikuOpravneni", OleDbType.Date).Value = osoba.DatumVznikuOpravneni;
-            cmdOsobaAgendy.Parameters.Add("@datumZanikuOpravneni", OleDbType.Date).Value = osoba.DatumZanikuOpravneni;
-            cmdOsobaAgendy.Parameters.Add("@adresaSidlaText", OleDbType.VarChar, 1500).Value = osoba.AdresaSidlaText;
-            cmdOsobaAgendy.Parameters.Add("@adresaSidlaKod", OleDbType.Integer).Value = osoba.AdresaSidlaKod;
+            cmdOsobaAgendy.Parameters.Add("@datumVznikuOpravneni", OleDbType.Date).Value = (object)osoba.DatumVznikuOpravneni ?? DBNull.Value;
+            cmdOsobaAgendy.Parameters.Add("@datumZanikuOpravneni", OleDbType.Date).Value = (object)osoba.DatumZanikuOpravneni ?? DBNull.Value;
+            cmdOsobaAgendy.Parameters.Add("@adresaSidlaText", OleDbType.VarChar, 1500).Value = (object)osoba.AdresaSidlaText ?? DBNull.Value;
+            cmdOsobaAgendy.Parameters.Add("@adresaSidlaKod", OleDbType.Integer).Value = (object)osoba.AdresaSidlaKod ?? DBNull.Value;
 
             return cmdOsobaAgendy;
         }
