@@ -260,6 +260,7 @@ namespace Syvafen.KZR.Business
                     deleteCommand.CommandText = @"Delete From kzr_ros_podnikatel Where id_ros_podnikatel = ?";
                     deleteCommand.Parameters.Add("@idRosPodnikatel", OleDbType.Integer).Value = IdRosPodnikatel;
                     deleteCommand.ExecuteNonQuery();
+                    IdRosPodnikatel = Defaults.DefaultInt;
                 }
             }
 
@@ -277,10 +278,10 @@ namespace Syvafen.KZR.Business
 
             // Order must match the column list of both INSERT and UPDATE.
             cmdPodnikatel.Parameters.Add("@idRosOsoba", OleDbType.Integer).Value = IdRosOsoba;
-            cmdPodnikatel.Parameters.Add("@jmenoAifo", OleDbType.Guid).Value = JmenoAifo;
-            cmdPodnikatel.Parameters.Add("@jmenoText", OleDbType.VarChar, 2000).Value = JmenoText;
-            cmdPodnikatel.Parameters.Add("@adresaText", OleDbType.VarChar, 1500).Value = AdresaText;
-            cmdPodnikatel.Parameters.Add("@adresaKod", OleDbType.Integer).Value = AdresaKod;
+            cmdPodnikatel.Parameters.Add("@jmenoAifo", OleDbType.Guid).Value = (object)JmenoAifo ?? DBNull.Value;
+            cmdPodnikatel.Parameters.Add("@jmenoText", OleDbType.VarChar, 2000).Value = (object)JmenoText ?? DBNull.Value;
+            cmdPodnikatel.Parameters.Add("@adresaText", OleDbType.VarChar, 1500).Value = (object)AdresaText ?? DBNull.Value;
+            cmdPodnikatel.Parameters.Add("@adresaKod", OleDbType.Integer).Value = (object)AdresaKod ?? DBNull.Value;
 
             return cmdPodnikatel;
         }
