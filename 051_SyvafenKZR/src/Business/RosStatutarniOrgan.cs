@@ -110,6 +110,7 @@ namespace Syvafen.KZR.Business
             NazevText = DAKonverze.ToString(row["nazev_text"]);
             StatutarniOrganIco = DAKonverze.ToInt32(row, "statutarni_organ_ico");
             StatutarniOrganAifo = DAKonverze.ToGUID(row, "statutarni_organ_aifo");
+            AdresaKod = DAKonverze.ToInt32(row, "adresa_kod");
         }
 
         private void naplnit(int idRosStatutarniOrgan)
