@@ -24,14 +24,14 @@ namespace Syvafen.KZR.ISZR
         public static AiseoZtotozneniResponseType PosliZadost(PrihlasovaciToken prihlasovaciToken, 
             AutorizacniToken autorizacniToken, string prijmeni, string jmeno, DateTime datumNar, string rodneCislo)
         {
-            // The authorization token is required here even though only the login token is passed
-            // to the check below.
+            // The authorization token is required here and is passed to the check below together
+            // with the login token.
             if (prihlasovaciToken == null) { throw new ArgumentNullException("prihlasovaciToken"); }
             if (autorizacniToken == null) { throw new ArgumentNullException("autorizacniToken"); }
 
-            // Only the login token is checked; the authorization token is used only for the
-            // request info.
-            ZpracovaniCommon.OverTokeny(prihlasovaciToken, null);
+            // Both the login token and the authorization token are checked; the authorization
+            // token is then used for the request info.
+            ZpracovaniCommon.OverTokeny(prihlasovaciToken, autorizacniToken);
 
             // webová služba OVM
             var request = new IszrAiseoZtotozneniService();
