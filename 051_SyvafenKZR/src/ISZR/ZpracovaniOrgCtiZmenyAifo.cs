@@ -82,7 +82,7 @@ namespace Syvafen.KZR.ISZR
 
             // Po nastavení všeho, aby se všechny vlastnosti předaly správně v logu, nebo při chybovém hlášení
             Syvafen.IDM.ISZR.ZadostInfoIszrType zadostInfoTemp = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(
-                prihlasovaciToken, autorizacniToken, "Čtení změn AIFO", "E78", false, iszr);
+                prihlasovaciToken, autorizacniToken, "Čtení změn AIFO", "E74", false, iszr);
 
             // Konverze typu
             zprava.ZadostInfo = new OrgCtiZmenyAifo.ZadostInfoIszrType
@@ -121,7 +121,7 @@ namespace Syvafen.KZR.ISZR
                     prihlasovaciToken, new Guid(zprava.ZadostInfo.AgendaZadostId), ex.ToString());
 
                 // Vyhození výjimky
-                throw new EGONException("E78", ex, iszr);
+                throw new EGONException("E74", ex, iszr);
             }
 
             // Kniha komunikací je až po dokončení, aby byly odchytnuty i handlerem chyby s pripadnou odpovedi
