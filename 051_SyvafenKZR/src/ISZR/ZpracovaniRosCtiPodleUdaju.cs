@@ -203,9 +203,26 @@ namespace Syvafen.KZR.ISZR
                 }
             }
 
-            // Here the helper's result is cast directly to this service's type, with no copying of
-            // individual fields.
-            request.ZadostInfo = (RosCtiPodleUdaju.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E22", false, iszrLogin);
+            // Here the helper's result is copied field by field into this service's type, as in
+            // PosliZadost.
+            Syvafen.IDM.ISZR.ZadostInfoIszrType zadostInfo = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E22", false, iszrLogin);
+            request.ZadostInfo = new RosCtiPodleUdaju.ZadostInfoIszrType
+            {
+                Agenda = zadostInfo.Agenda,
+                AgendaZadostId = zadostInfo.AgendaZadostId,
+                AgendovaRole = zadostInfo.AgendovaRole,
+                AisSpecified = zadostInfo.AisSpecified,
+                Ais = zadostInfo.Ais,
+                CasZadosti = zadostInfo.CasZadosti,
+                DuvodUcel = zadostInfo.DuvodUcel,
+                IszrZadostId = zadostInfo.IszrZadostId,
+                Ovm = zadostInfo.Ovm,
+                PredchoziZadostId = zadostInfo.PredchoziZadostId,
+                PrioritaAis = zadostInfo.PrioritaAis,
+                PrioritaAisSpecified = zadostInfo.PrioritaAisSpecified,
+                Subjekt = zadostInfo.Subjekt,
+                Uzivatel = zadostInfo.Uzivatel
+            };
 
             try
             {
