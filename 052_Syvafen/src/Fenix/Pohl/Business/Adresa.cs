@@ -216,7 +216,7 @@ namespace Syvafen.Fenix.Pohl.Business
             }
             else if (this.CisloDomovni.Equals(0))
             {
-                AdresaCislo.AppendFormat("{0}{1}", this.CisloOrientacni, this.CisloDomovniZnak);
+                AdresaCislo.AppendFormat("{0}{1}", this.CisloOrientacni, this.CisloOrientacniZnak);
             }
             else if (this.CisloOrientacni.Equals(0))
             {
@@ -289,7 +289,7 @@ namespace Syvafen.Fenix.Pohl.Business
             // No street: the first line carries the locality name in front of the house number.
             if (string.IsNullOrWhiteSpace(this.UliceNazev))
             {
-                if ((this.CastObceNazev.Trim().ToUpper().Contains(this.ObecNazev.Trim().ToUpper())) || string.IsNullOrWhiteSpace(this.CastObceNazev))
+                if (string.IsNullOrWhiteSpace(this.CastObceNazev) || (this.CastObceNazev.Trim().ToUpper().Contains(this.ObecNazev.Trim().ToUpper())))
                 {
                     if (!string.IsNullOrWhiteSpace(this.POBox))
                     {
