@@ -1306,6 +1306,7 @@ namespace Syvafen.Fenix.Pohl.Business
 
                 // The id is requested before knowing whether an address row exists.
                 var idAdresy = DbServer.GetNextId("poh_as_pohl_adresa", "id_as_pohl_adresa");
+                var adresaNalezena = false;
                 sql = $"Select adresa_platce_id, zastupce_id, adresa_zastupce_id, adresa_nemovitosti_id, poznamka From poh_as_pohl_adresa Where pohledavka_id = {pohZdroj.PohledavkaId}";
                 reader = DbServer.ProvestSqlDotaz(sql);
                 try
@@ -1317,6 +1318,7 @@ namespace Syvafen.Fenix.Pohl.Business
                             Int32.Parse(reader[0].ToString()), Int32.Parse(reader[1].ToString()),
                             Int32.Parse(reader[2].ToString()), Int32.Parse(reader[3].ToString()),
                             reader[4].ToString().Replace("'", "''"));
+                        adresaNalezena = true;
                     }
                 }
                 finally
@@ -1326,9 +1328,11 @@ namespace Syvafen.Fenix.Pohl.Business
                         reader.Close();
                     }
                 }
-                // If the source has no address row, sql still holds the year-link insert above and
-                // that statement runs a second time.
-                DbServer.ProvestSqlPrikaz(sql);
+                // The address insert runs only when the source has an address row.
+                if (adresaNalezena)
+                {
+                    DbServer.ProvestSqlPrikaz(sql);
+                }
 
                 if (!idPoplatkuNasledujiciho.Equals(0))
                 {
@@ -1503,6 +1507,7 @@ namespace Syvafen.Fenix.Pohl.Business
                     zustatky.ForEach(ocplat => ocplat.Ulozit());
                     // The new items join OcplatSez so the following balance check includes them.
                     OcplatSez.AddRange(zustatky);
+                    _ocplatSezAll = null;
                     string dummy;
                     CheckReadyForStatements(out dummy);
                     if (!StavPohledavky.Equals(ZustatekVypocitany))
