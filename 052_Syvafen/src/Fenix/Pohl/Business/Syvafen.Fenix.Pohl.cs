@@ -337,9 +337,9 @@ namespace Syvafen.Fenix.Pohl.Business
 
             set
             {
-                _adresa = value;
                 // Assigning null stores -1 as the id, which marks the debtor as having no address.
-                AdresaId = _adresa is null ? -1 : _adresa.AdresaId;
+                AdresaId = value is null ? -1 : value.AdresaId;
+                _adresa = value;
             }
         }
 
