@@ -78,7 +78,7 @@ namespace Syvafen.Fenix.Pohl.Core
                 tmpValue = DateTime.MinValue;
             else if (typeof(T).Name.ToUpper().Equals(typeof(DateTime).Name.ToUpper()))
                 result = DbConvert.DateTimeFromSql(tmpValue);
-            else if (typeof(T).Name.ToUpper().Equals(typeof(Boolean).Name.ToUpper()))
+            else if (!(tmpValue is DBNull) && typeof(T).Name.ToUpper().Equals(typeof(Boolean).Name.ToUpper()))
                 result = (T)Convert.ChangeType((((int)System.Convert.ChangeType(tmpValue, typeof(int), System.Globalization.CultureInfo.InvariantCulture)) != 0), typeof(T), System.Globalization.CultureInfo.InvariantCulture);
             else
             {
