@@ -44,7 +44,7 @@ namespace Syvafen.Fenix.Pohl.Core
         private int fPocetStartu;
         /// <summary>
         /// Only the shared instance reads its own counter. Any other instance delegates to
-        /// SpolecnaInstance.
+        /// SpolecnaInstance, or reads its own counter while there is none.
         /// </summary>
         public int PocetStartu
         {
@@ -57,7 +57,7 @@ namespace Syvafen.Fenix.Pohl.Core
                 }
                 else
                 {
-                    result = SpolecnaInstance.PocetStartu;
+                    result = SpolecnaInstance != null ? SpolecnaInstance.PocetStartu : fPocetStartu;
                 }
                 return result;
             }
@@ -79,7 +79,7 @@ namespace Syvafen.Fenix.Pohl.Core
                 }
                 else
                 {
-                    result = SpolecnaInstance.IzolaceTransakci;
+                    result = SpolecnaInstance != null ? SpolecnaInstance.IzolaceTransakci : fIzolaceTransakci;
                 }
                 return result;
             }
