@@ -43,7 +43,7 @@ namespace Syvafen.Fenix.Pohl.Forms
                 // below does it again. A false value raises no event.
                 chkCurrentYear.IsChecked = _pohledavka.Configuration(_pohledavka.Ico).ShowOnlyCurrentYearAtStavPohledavky;
             }
-            _fillForm();
+            if (_pohledavka != null) _fillForm();
         }
 
         private void _fillForm()
