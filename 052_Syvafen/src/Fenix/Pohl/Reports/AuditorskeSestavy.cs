@@ -801,15 +801,16 @@ namespace Syvafen.Fenix.Pohl.Reports
 
             #region Získání dat podle nastaveného filtru
 
-            // A bound takes effect when it is on or after ConMinDate, so ConMinDate itself already
-            // filters here. Both bounds are inclusive.
+            // A lower bound takes effect when it is on or after ConMinDate. An upper bound takes
+            // effect only when strictly after ConMinDate, so ConMinDate means no upper bound. Both
+            // bounds are inclusive.
             if (filtr.PredpisSplatnostOd.CompareTo(Constants.ConMinDate) >= 0)
             {
                 seznamOcplatFiltered = seznamOcplatFiltered.Where(x => x.DatumSplatnosti.CompareTo(filtr.PredpisSplatnostOd) >= 0).ToList();
                 seznamOcplatZustatkyFiltered = seznamOcplatZustatkyFiltered.Where(x => x.DatumSplatnosti.CompareTo(filtr.PredpisSplatnostOd) >= 0).ToList();
             }
 
-            if (filtr.PredpisSplatnostDo.CompareTo(Constants.ConMinDate) >= 0)
+            if (filtr.PredpisSplatnostDo.CompareTo(Constants.ConMinDate) > 0)
             {
                 seznamOcplatFiltered = seznamOcplatFiltered.Where(x => x.DatumSplatnosti.CompareTo(filtr.PredpisSplatnostDo) <= 0).ToList();
                 seznamOcplatZustatkyFiltered = seznamOcplatZustatkyFiltered.Where(x => x.DatumSplatnosti.CompareTo(filtr.PredpisSplatnostDo) <= 0).ToList();
@@ -820,7 +821,7 @@ namespace Syvafen.Fenix.Pohl.Reports
             if (filtr.SplatkaUhradaOd.CompareTo(Constants.ConMinDate) >= 0)
                 seznamSplatkaFiltered = seznamSplatkaFiltered.Where(x => x.DatSpl.CompareTo(filtr.SplatkaUhradaOd) >= 0).ToList();
 
-            if (filtr.SplatkaUhradaDo.CompareTo(Constants.ConMinDate) >= 0)
+            if (filtr.SplatkaUhradaDo.CompareTo(Constants.ConMinDate) > 0)
                 seznamSplatkaFiltered = seznamSplatkaFiltered.Where(x => x.DatSpl.CompareTo(filtr.SplatkaUhradaDo) <= 0).ToList();
             #endregion
 
@@ -953,7 +954,7 @@ namespace Syvafen.Fenix.Pohl.Reports
                 {
                     if (varianta == EnA103Variant.A103B || varianta == EnA103Variant.A103C)
                         data.Append(0.ToString("#,0.00#").PadLeft(A103SirkaSloupce4B));
-                    data.Append(0.ToString("#,0.00#").PadLeft(A103SirkaSloupce5) +
+                    data.AppendLine(0.ToString("#,0.00#").PadLeft(A103SirkaSloupce5) +
                             0.ToString("#,0.00#").PadLeft(A103SirkaSloupce6 + 1) +
                             new string(' ', A103SirkaSloupce7) +
                             0.ToString("#,0.00#").PadLeft(A103SirkaSloupce6));
