@@ -37,8 +37,6 @@ namespace Syvafen.Fenix.Pohl.Reports.Filters
             get
             {
                 StringBuilder custText = new StringBuilder("Filtr: ");
-                // Throws if TypPohledavkyIdSeznam is still null, because it is not initialised
-                // here and is split without a null check.
                 custText.Append(CoreFilters.GetTextPohledavkyTypPohledavky(DbServer, TypPohledavkyIdSeznam));
 
                 // Each bound is shown on its own, so a range given with only Od or only Do prints

@@ -52,7 +52,7 @@ namespace Syvafen.Fenix.Pohl.Reports.Filters
             custText.Append("Typ předpisu: ");
             // Entries are sorted as strings, so "10" comes before "9"; empty entries from ",," or
             // a trailing comma are dropped.
-            List<string> custSeznam = new List<string>(typPohledavkyIdSeznam.Split(new[] { ',' }, StringSplitOptions.RemoveEmptyEntries)); custSeznam.Sort();
+            List<string> custSeznam = new List<string>((typPohledavkyIdSeznam ?? String.Empty).Split(new[] { ',' }, StringSplitOptions.RemoveEmptyEntries)); custSeznam.Sort();
             if (custSeznam.Count.Equals(0))
             {
                 custText.AppendLine("vše");
