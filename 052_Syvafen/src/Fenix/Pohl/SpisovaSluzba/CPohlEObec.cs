@@ -98,7 +98,7 @@ namespace Syvafen.Fenix.Pohl.SpisovaSluzba
                 // Compensation step: if the local save fails, the service-side reservation is
                 // cancelled so the two sides do not diverge. If that cancellation throws, its
                 // error replaces the save error.
-                ZrusRezervaciCislaJednaciho(aSpisId);
+                ZrusRezervaciCislaJednaciho(ident_dokumentu_ze_spisove_sluzby);
                 throw new Exception("Nepodařilo se rezervovat číslo jednací. " + ex.Message);
             }
         }
@@ -217,6 +217,7 @@ namespace Syvafen.Fenix.Pohl.SpisovaSluzba
             {
                 throw new Exception(ChybaLog);
             }
+            aVypraveniId = OutputVypraveniId;
         }
 
         ////' vypraveni dokumentu ==== konec ====
