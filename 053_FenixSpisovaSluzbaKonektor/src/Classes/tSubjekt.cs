@@ -117,6 +117,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Classes
                 {
                     EnFenixSubejktTyp subjektTyp = vstupniParametry.Adresati[i].OrganizaceTyp;
                     int subjektId = vstupniParametry.Adresati[i].Organizace;
+                    FenixAdresa = null;
 
 
 
@@ -567,12 +568,12 @@ namespace Fenix.SpisovaSluzba.Konektor.Classes
 
                     }
 
-                    if (subjektTyp == EnFenixSubejktTyp.CizíČlověk)
+                    if (subjektTyp == EnFenixSubejktTyp.CizíČlověk || subjektTyp == EnFenixSubejktTyp.Clovek)
                     {
-                        if (FenixAdresa != null && FenixCiziClovek != null)
+                        if (FenixAdresa != null && (subjektTyp == EnFenixSubejktTyp.Clovek ? FenixClovek != null : FenixCiziClovek != null))
                         {
-                            //cizi clovek je fyzicka osoba
-                            if (FenixCiziClovek.TypOsoby == "F")
+                            //clovek nebo cizi clovek je fyzicka osoba
+                            if (subjektTyp == EnFenixSubejktTyp.Clovek || FenixCiziClovek.TypOsoby == "F")
                             {
                                 adresatSubjektu.AdresaTrvala = FenixAdresa.Adresa;
                                 if (FenixAdresa.Psc != null)
@@ -819,7 +820,10 @@ namespace Fenix.SpisovaSluzba.Konektor.Classes
                 TitulPred = FenixEkoSub.titulPred;
                 TitulZa = FenixEkoSub.TitulZa;
                 if (FenixEkoSub.DatNar != null)
+                {
                     DatumNarozeni = FenixEkoSub.DatNar.Value;
+                    DatumNarozeniSpecified = true;
+                }
                 Poznamka = FenixEkoSub.Poznamka;
 
                 if (TypSubjektu == tSubjektTypSubjektu.FO)
@@ -848,7 +852,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Classes
             }
 
 
-            if (FenixCiziClovek != null)
+            if (FenixCiziClovek != null && subjektTyp == EnFenixSubejktTyp.CizíČlověk)
             {
                 switch (FenixCiziClovek.TypOsoby)
                 {
@@ -866,7 +870,10 @@ namespace Fenix.SpisovaSluzba.Konektor.Classes
                 TitulPred = FenixCiziClovek.titulPred;
                 TitulZa = FenixCiziClovek.TitulZa;
                 if (FenixCiziClovek.DatNar != null)
+                {
                     DatumNarozeni = FenixCiziClovek.DatNar.Value;
+                    DatumNarozeniSpecified = true;
+                }
                 Poznamka = FenixCiziClovek.Poznamka;
 
                 if (FenixCiziClovek.InternetAdresa != null)
@@ -895,7 +902,10 @@ namespace Fenix.SpisovaSluzba.Konektor.Classes
                 TitulPred = FenixClovek.titulPred;
                 TitulZa = FenixClovek.TitulZa;
                 if (FenixClovek.DatNar != null)
+                {
                     DatumNarozeni = FenixClovek.DatNar.Value;
+                    DatumNarozeniSpecified = true;
+                }
                 Poznamka = FenixClovek.Poznamka;
                 MistoNarozeni = FenixClovek.MistoNar;
 
@@ -924,7 +934,10 @@ namespace Fenix.SpisovaSluzba.Konektor.Classes
                 TitulPred = FenixPohDluznik.TitulPred;
                 TitulZa = FenixPohDluznik.TitulZa;
                 if (FenixPohDluznik.DatumNarozeni != null)
+                {
                     DatumNarozeni = FenixPohDluznik.DatumNarozeni.Value;
+                    DatumNarozeniSpecified = true;
+                }
 
                 if (FenixPohDluznik.InternetAdresa != null)
                 {
