@@ -246,7 +246,11 @@ namespace Fenix.SpisovaSluzba.Konektor
             var uloha = AplnameConvertor.GetUloha(vstupniParametry.Aplname);
             var majitel = Extensions.VratNastaveniMajitele(dbContext, parametry.IcoMajitele);
             if (parametry.ZalozitNovySpis)
+            {
                 parametry.EssSpis = FenixRepository.PublishNewFolder(dbContext, uloha, vstupniParametry.Uzivatel, nastaveni, parametry.NazevSpisu, vstupniParametry.PopisSpisu, majitel);
+                if (parametry.EssSpis == null)
+                    return new VysledekStatus { Status = EnStatus.ERROR, Zprava = "Spis se nepodařilo uložit." };
+            }
             var dokument = FenixRepository.PublishNewDocument(dbContext, uloha, vstupniParametry.FenixDokumentZdroj, vstupniParametry.FenixDokumentId, vstupniParametry.Uzivatel, parametry.NazevDokumentu ?? vstupniParametry.NazevDokumentu, vstupniParametry.PopisDokumentu, nastaveni, majitel, vstupniParametry.FenixDokTyp, parametry.EssSpis, parametry.EvidovatVeSpisoveSluzbe);
             if (dokument == null)
                 return new VysledekStatus { Status = EnStatus.ERROR, Zprava = "Dokument se nepodařilo uložit." };

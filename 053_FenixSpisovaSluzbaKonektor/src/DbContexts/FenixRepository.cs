@@ -87,9 +87,8 @@ namespace Fenix.SpisovaSluzba.Konektor.DbContexts
                 newAdresa.DatovaSchrankal = adresatSubjektu.IdDb;
                 newAdresa.IcoMajitele = fenixIco;
 
-                // A DbUpdateException is only written to the console. The address is still
-                // returned, its Id may never have been assigned, and the entity remains tracked in
-                // the context.
+                // A DbUpdateException is written to the console, the address is detached from
+                // the context and null is returned.
                 try
                 {
                     _dbContext.EssAdresa.Add(newAdresa);
@@ -98,6 +97,8 @@ namespace Fenix.SpisovaSluzba.Konektor.DbContexts
                 catch (DbUpdateException ex)
                 {
                     Console.WriteLine("Chyba při ukládání adresy: " + ex.InnerException?.Message);
+                    _dbContext.Entry(newAdresa).State = EntityState.Detached;
+                    return null;
                 }
             }
 
@@ -157,6 +158,8 @@ namespace Fenix.SpisovaSluzba.Konektor.DbContexts
                 catch (DbUpdateException ex)
                 {
                     Console.WriteLine("Chyba při ukládání adresy: " + ex.InnerException?.Message);
+                    _dbContext.Entry(newAdresa).State = EntityState.Detached;
+                    return null;
                 }
             }
 
@@ -243,6 +246,8 @@ namespace Fenix.SpisovaSluzba.Konektor.DbContexts
                 catch (DbUpdateException ex)
                 {
                     Console.WriteLine("Chyba při ukládání adresy: " + ex.InnerException?.Message);
+                    _dbContext.Entry(newEssAdresa).State = EntityState.Detached;
+                    return null;
                 }
             }
 
@@ -327,9 +332,11 @@ namespace Fenix.SpisovaSluzba.Konektor.DbContexts
                     catch (DbUpdateException ex)
                     {
                         Console.WriteLine("Chyba při ukládání subjektu: " + ex.InnerException?.Message);
+                        _dbContext.Entry(newEssSubjektVazba).State = EntityState.Detached;
+                        throw;
                     }
-                    // The binding counts as found even if the save above failed. In that case no
-                    // new subject is created, and the unsaved binding is returned.
+                    // The binding counts as found once the save above has succeeded. In that case
+                    // no new subject is created.
                     vazbaNalezena = true;
                 }
             }
@@ -401,9 +408,8 @@ namespace Fenix.SpisovaSluzba.Konektor.DbContexts
                     }
                 }
 
-                // Only an exactly empty Dic marks the subject as not a VAT payer. A null Dic is
-                // not equal to "", so it gives PlatceDph "A" with a null DicIco.
-                if (adresatSubjektu.Dic != "")
+                // A null or empty Dic marks the subject as not a VAT payer.
+                if (!string.IsNullOrEmpty(adresatSubjektu.Dic))
                 {
                     newEssSubjekt.DicIco = adresatSubjektu.Dic;
                     newEssSubjekt.PlatceDph = "A";
@@ -421,13 +427,13 @@ namespace Fenix.SpisovaSluzba.Konektor.DbContexts
                 catch (DbUpdateException ex)
                 {
                     Console.WriteLine("Chyba při ukládání subjektu: " + ex.InnerException?.Message);
+                    _dbContext.Entry(newEssSubjekt).State = EntityState.Detached;
+                    throw;
                 }
 
                 newEssSubjektVazba.FenixSubjektId = adresatSubjektu.organizace;
                 newEssSubjektVazba.FenixSubjektTyp = adresatSubjektu.organizaceTyp;
-                // newEssSubjekt.Id is read after the save. If that insert failed, the binding
-                // points to an id that was never confirmed, and the pending subject is retried by
-                // the next SaveChanges.
+                // newEssSubjekt.Id is read after the save, which has succeeded at this point.
                 newEssSubjektVazba.idSubjekt = newEssSubjekt.Id;
 
                 try
@@ -573,6 +579,8 @@ namespace Fenix.SpisovaSluzba.Konektor.DbContexts
             catch (DbUpdateException ex)
             {
                 Console.WriteLine("Chyba při ukládání subjektu: " + ex.InnerException?.Message);
+                _dbContext.Entry(newEssZasilka).State = EntityState.Detached;
+                return null;
             }
 
             return (newEssZasilka);
@@ -615,6 +623,8 @@ namespace Fenix.SpisovaSluzba.Konektor.DbContexts
             catch (DbUpdateException ex)
             {
                 Console.WriteLine("Chyba při ukládání spisu: " + ex.InnerException?.Message);
+                _dbContext.Entry(newSpis).State = EntityState.Detached;
+                return null;
             }
             return newSpis;
         }
@@ -651,6 +661,8 @@ namespace Fenix.SpisovaSluzba.Konektor.DbContexts
             catch (DbUpdateException ex)
             {
                 Console.WriteLine("Chyba při ukládání spisu: " + ex.InnerException?.Message);
+                _dbContext.Entry(newSpis).State = EntityState.Detached;
+                return null;
             }
             return newSpis;
         }
@@ -768,6 +780,8 @@ namespace Fenix.SpisovaSluzba.Konektor.DbContexts
             catch (DbUpdateException ex)
             {
                 Console.WriteLine("Chyba při ukládání subjektu: " + ex.InnerException?.Message);
+                _dbContext.Entry(newEssDokument).State = EntityState.Detached;
+                return null;
             }
 
             return newEssDokument;

@@ -673,6 +673,9 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                         publishNewEssAdresaVazbaId,
                         publishNewEssAdresaUid,
                         pv2.publishNewEssSubjektVazba.Id);
+                    // A shipment that could not be stored gets no dispatch.
+                    if (essZasilka == null)
+                        continue;
 
                     //vyplnění "komu"
                     int essSubjektVazbaId = 0;
@@ -856,8 +859,6 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                     
                     //ICO of the organization
                     oMessage.FenixIco = pv2.pw.fenixIco;
-                    // essZasilka is used without a null check, so the shipment publish above must
-                    // always return a row.
                     oMessage.IdEssZasilka = essZasilka.Id;
                     oMessage.EssFileCount = pocetSouboru;
 
