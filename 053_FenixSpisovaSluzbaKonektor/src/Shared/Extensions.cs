@@ -969,7 +969,17 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
             {
                 // exceptionInstance is null only when the exception type has a constructor that
                 // returns null, which leaves nothing to show.
-                var (exceptionType, exceptionInstance, error) = GetExceptionFromResponse(responseEx);
+                object? exceptionInstance;
+                string error;
+                try
+                {
+                    (_, exceptionInstance, error) = GetExceptionFromResponse(responseEx);
+                }
+                catch (Exception ex) when (ex is JsonException || ex is InvalidOperationException)
+                {
+                    MessageBox.Show("Nastala chyba při komunikaci s AVA.\n\nPodrobnosti:\n" + responseEx.Message, "Chyba", MessageBoxButton.OK, MessageBoxImage.Error);
+                    return;
+                }
 
                 if (exceptionInstance == null)
                 {
@@ -1064,7 +1074,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                 if (errorResponse == null || string.IsNullOrEmpty(errorResponse.ExceptionType))
                 {
                     // A missing or non-JSON error body leaves the error undecoded and throws; the
-                    // caller that shows the message box does not catch this.
+                    // caller that shows the message box then shows the raw message instead.
                     throw new InvalidOperationException("Invalid exception response format.");
                 }
 
