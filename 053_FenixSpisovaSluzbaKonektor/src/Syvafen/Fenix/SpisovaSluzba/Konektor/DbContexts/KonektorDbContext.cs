@@ -13,10 +13,9 @@ namespace Syvafen.Fenix.SpisovaSluzba.Konektor.DbContexts
     public class KonektorDbContext : DbContext
     {
         /// <summary>
-        /// Static, so every instance shares one connection string and the most recently constructed
-        /// context overwrites it for all others, including ones already alive.
+        /// Held per instance, so each context keeps the connection string it was constructed with.
         /// </summary>
-        static string connectionString;
+        string connectionString;
         public DbTypes DbType { get; }
         public bool TrustServerCertificate { get; set; }
 
