@@ -586,8 +586,9 @@ namespace Syvafen.Fenix.SpisovaSluzba.Konektor.ViewModels
             {
                 // Only the value 1 preselects creating a new case file.
                 ZalozitNovySpis = FenixNactiNastaveniApp.PraceSeSpisem == 1;
-                // Assumes the settings carry a SpisovyPlan whenever they are present.
-                VecnaSkupinaText = FenixNactiNastaveniApp.SpisovyPlan.SpisovyPlanZnak + " " + FenixNactiNastaveniApp.SpisovyPlan.Nazev;
+                // Shown only when the settings carry a SpisovyPlan.
+                if (FenixNactiNastaveniApp.SpisovyPlan != null)
+                    VecnaSkupinaText = FenixNactiNastaveniApp.SpisovyPlan.SpisovyPlanZnak + " " + FenixNactiNastaveniApp.SpisovyPlan.Nazev;
             }
         }
         #endregion
@@ -817,18 +818,42 @@ namespace Syvafen.Fenix.SpisovaSluzba.Konektor.ViewModels
                                             ProgressHelper.Instance.SetStatus("Dokončování ...");
                                             ProgressHelper.Instance.Hide();
                                         }
+                                        MessageBox.Show(ex.Message, "Chyba", MessageBoxButton.OK, MessageBoxImage.Error);
+                                        return;
                                     }
                                 }
 
                                 // FindFile searches FileModels, so it must run after every
                                 // attachment has been fetched into it.
-                                await FindFile();
+                                try
+                                {
+                                    await FindFile();
+                                }
+                                catch (Exception ex)
+                                {
+                                    IsButtonEnabled = true;
+                                    if (ProgressHelper.Instance != null)
+                                    {
+                                        ProgressHelper.Instance.SetStatus("Dokončování ...");
+                                        ProgressHelper.Instance.Hide();
+                                    }
+                                    MessageBox.Show(ex.Message, "Chyba", MessageBoxButton.OK, MessageBoxImage.Error);
+                                    return;
+                                }
                                 IsButtonEnabled = true;
                                 if (ProgressHelper.Instance != null)
                                 {
                                     ProgressHelper.Instance.SetStatus("Dokončování ...");
                                     ProgressHelper.Instance.Hide();
                                 }
+
+                                // A new result object is created only when none was given to the
+                                // constructor.
+                                if (vysledek == null)
+                                    vysledek = new VysledekStatus();
+                                vysledek.KdfEkosubId = kdfEkosubId;
+                                vysledek.KdfEkosubNazev = kdfEkosubNazev;
+                                vysledek.KdfEkosubIco = kdfEkosubIco;
 
                                 // Set only when FindFile showed a chooser. A directly saved ISDOC
                                 // skips the sender lookup.
@@ -844,11 +869,6 @@ namespace Syvafen.Fenix.SpisovaSluzba.Konektor.ViewModels
                                     }
                                 }
 
-                                // A new result object is created only when none was given to the
-                                // constructor.
-                                if (vysledek == null)
-                                    vysledek = new VysledekStatus();
-
                                 if (NastaveniESSSParametry == null)
                                     NastaveniESSSParametry = new NastaveniESSSParametry();
 
@@ -859,9 +879,6 @@ namespace Syvafen.Fenix.SpisovaSluzba.Konektor.ViewModels
                                 vysledek.EssDokumentId = essDokumentId;
                                 vysledek.EssCisloJednaciId = CisloJednaci;
                                 vysledek.DokumentSeSpisem = DokumentSeSpisem;
-                                vysledek.KdfEkosubId = kdfEkosubId;
-                                vysledek.KdfEkosubNazev = kdfEkosubNazev;
-                                vysledek.KdfEkosubIco = kdfEkosubIco;
                                 var essSpis = new EssSpis();
                                 var vkId = 0;
                                 // vkId stays 0 when a new case file is to be created, nothing was
@@ -1503,7 +1520,7 @@ namespace Syvafen.Fenix.SpisovaSluzba.Konektor.ViewModels
                             if (existsFileEncodedContent != null)
                                 fileModel.FileEncodedContent = existsFileEncodedContent;
                             if (externalFilenastaveni != null)
-                                fileModel.MimeType = externalFilenastaveni.Attributes.Where(mt => mt.AttributeId == 1047-1).FirstOrDefault().AttributeValueCharacter;
+                                fileModel.MimeType = externalFilenastaveni.Attributes.Where(mt => mt.AttributeId == 1047-1).FirstOrDefault()?.AttributeValueCharacter ?? fileModel.MimeType;
                             FileModels.Add(fileModel);
 
                         }
