@@ -390,7 +390,8 @@ namespace Syvafen.Fenix.SpisovaSluzba.Konektor.ViewModels
 					// The description properties are filled from the stored codes so the combo
 					// boxes show the current choice; Save converts them back to codes.
 					NastaveniAplikace.PraceSeSpisemNazev = ((EnPraceSeSpisem)NastaveniAplikace.PraceSeSpisem).GetDescription();
-					NastaveniAplikace.EssFormaNazev = ((EnDruhPriloh)NastaveniAplikace.EssForma.Value).GetDescription();
+					if (NastaveniAplikace.EssForma.HasValue)
+						NastaveniAplikace.EssFormaNazev = ((EnDruhPriloh)NastaveniAplikace.EssForma.Value).GetDescription();
 				}
 
 				//ziskani vlastnika
@@ -398,8 +399,9 @@ namespace Syvafen.Fenix.SpisovaSluzba.Konektor.ViewModels
 				// The owner is looked up by the settings id; Kiosek owners get the extra controls
 				// made visible.
 				VybranyVlastnik = dbContext.NastaveniVlastnik.Where(where => where.NastaveniAppId == idNastaveni).FirstOrDefault();
-				VybranyVlastnik.NastaveniMajitel = this.NastaveniMajitel;
-				if (VybranyVlastnik.ZdrojTyp == EnFenixZdrojTyp.Kiosek)
+				if (VybranyVlastnik != null)
+					VybranyVlastnik.NastaveniMajitel = this.NastaveniMajitel;
+				if (VybranyVlastnik != null && VybranyVlastnik.ZdrojTyp == EnFenixZdrojTyp.Kiosek)
 					EnableVisibility = "Visible";
 				NastaveniForm();
 			}
@@ -682,6 +684,8 @@ namespace Syvafen.Fenix.SpisovaSluzba.Konektor.ViewModels
 				dbContext.SaveChanges();
 			}
 
+			if (NastaveniAplikace == null)
+				return;
 			//update UI
 			nastaveniAplikaceId = this.NastaveniAplikace.Id;
 			ulozitNoveNastaveniAplikace = false;
