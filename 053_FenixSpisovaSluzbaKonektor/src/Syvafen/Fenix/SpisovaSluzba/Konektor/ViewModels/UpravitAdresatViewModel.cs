@@ -606,18 +606,22 @@ namespace Syvafen.Fenix.SpisovaSluzba.Konektor.ViewModels
                 // corrected.
                 if (!err)
                 {                    
+                    bool ulozeno = true;
                     try
                     {
                         dbContext.SaveChanges();
                     }
                     catch (DbUpdateException ex)
                     {
+                        ulozeno = false;
                         Console.WriteLine("Chyba při ukládání subjektu: " + ex.InnerException?.Message);
+                        MessageBox.Show("Chyba při ukládání subjektu: " + (ex.InnerException?.Message ?? ex.Message),
+                            "Chyba při ukládání", MessageBoxButton.OK, MessageBoxImage.Error);
                     }
                     finally
                     {
                         //upravit zobrazení v okně
-                        if (frmUpravitAdresat != null)
+                        if (ulozeno && frmUpravitAdresat != null)
                         {
                             if (nastaveniKomunikaceEssViewModel != null)
                             {
