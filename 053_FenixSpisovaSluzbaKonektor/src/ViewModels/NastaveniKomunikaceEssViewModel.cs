@@ -1645,6 +1645,8 @@ namespace Fenix.SpisovaSluzba.Konektor.ViewModels
                     // The picker is opened for a single addressee. Its choice is read back from
                     // CisZpusobVypraveniId and CisZpusobVypraveniNazev after the modal dialog
                     // closes.
+                    CisZpusobVypraveniId = 0;
+                    CisZpusobVypraveniNazev = string.Empty;
                     cisZpusVypraveniViewModel = new CisZpusVypraveniViewModel(dbContext, this, _CalFormVybVypDa, "ZpusobVypAdresatSubjektu", IcoMajitele);
                     _CalFormVybVypDa.DataContext = cisZpusVypraveniViewModel;
                     if (cisZpusVypraveniViewModel.ZpusobVypraveni != null)
