@@ -25,7 +25,9 @@ Public Class EmbeddedResourcesHelper
         Try
             Using reader As Stream = OpenResourceStream(ImageResourceFileName)
                 If reader Is Nothing Then Return Nothing
-                Return CType(Bitmap.FromStream(reader), Bitmap)
+                Using img As Image = Image.FromStream(reader)
+                    Return New Bitmap(img)
+                End Using
             End Using
         Catch ex As Exception
             Return Nothing
