@@ -467,18 +467,18 @@ namespace Syvafen.KZR.Business
             OleDbCommand cmd = dataConnector.GetNewCommand();
             cmd.CommandType = CommandType.Text;
             cmd.Parameters.Add("@stavObjKod", OleDbType.Integer).Value = adresniMisto.StavObjKod;
-            cmd.Parameters.Add("@uliceKod", OleDbType.Integer).Value = adresniMisto.UliceKod;
-            cmd.Parameters.Add("@adrpPSC", OleDbType.Numeric, 5).Value = adresniMisto.AdrpPSC;
-            cmd.Parameters.Add("@cisloOrientacniHodnota", OleDbType.Numeric, 3).Value = adresniMisto.CisloOrientacniHodnota;
-            cmd.Parameters.Add("@cisloOrientacniPismeno", OleDbType.VarChar, 1).Value = adresniMisto.CisloOrientacniPismeno;
+            cmd.Parameters.Add("@uliceKod", OleDbType.Integer).Value = (object)adresniMisto.UliceKod ?? DBNull.Value;
+            cmd.Parameters.Add("@adrpPSC", OleDbType.Numeric, 5).Value = (object)adresniMisto.AdrpPSC ?? DBNull.Value;
+            cmd.Parameters.Add("@cisloOrientacniHodnota", OleDbType.Numeric, 3).Value = (object)adresniMisto.CisloOrientacniHodnota ?? DBNull.Value;
+            cmd.Parameters.Add("@cisloOrientacniPismeno", OleDbType.VarChar, 1).Value = (object)adresniMisto.CisloOrientacniPismeno ?? DBNull.Value;
             cmd.Parameters.Add("@idTransRuian", OleDbType.Numeric, 18).Value = adresniMisto.IdTransRuian;
-            cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = adresniMisto.Nespravny;
-            cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = adresniMisto.NzIdGlobalni;
-            cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = adresniMisto.PlatiOd;
+            cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = (object)adresniMisto.Nespravny ?? DBNull.Value;
+            cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = (object)adresniMisto.NzIdGlobalni ?? DBNull.Value;
+            cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = (object)adresniMisto.PlatiOd ?? DBNull.Value;
             cmd.Parameters.Add("@cisloDomovni", OleDbType.Numeric, 4).Value = adresniMisto.CisloDomovni;
-            cmd.Parameters.Add("@datumAktualizace", OleDbType.Date).Value = adresniMisto.DatumAktualizace;
-            cmd.Parameters.Add("@datumOvereni", OleDbType.Date).Value = adresniMisto.DatumOvereni;
-            cmd.Parameters.Add("@voKod", OleDbType.Integer).Value = adresniMisto.VoKod;
+            cmd.Parameters.Add("@datumAktualizace", OleDbType.Date).Value = (object)adresniMisto.DatumAktualizace ?? DBNull.Value;
+            cmd.Parameters.Add("@datumOvereni", OleDbType.Date).Value = (object)adresniMisto.DatumOvereni ?? DBNull.Value;
+            cmd.Parameters.Add("@voKod", OleDbType.Integer).Value = (object)adresniMisto.VoKod ?? DBNull.Value;
             cmd.Parameters.Add("@kod", OleDbType.Integer).Value = adresniMisto.Kod;
             return cmd;
         }
