@@ -206,9 +206,9 @@ namespace Syvafen.KZR.Business
             Cmd.Parameters.Add("@statKod", OleDbType.Integer).Value = Kraj.StatKod;
             Cmd.Parameters.Add("@idTransRuian", OleDbType.Numeric, 18).Value = Kraj.IdTransRuian;
             Cmd.Parameters.Add("@nazev", OleDbType.VarChar, 32).Value = Kraj.Nazev;
-            Cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = Kraj.Nespravny;
-            Cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = Kraj.NzIdGlobalni;
-            Cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = Kraj.PlatiOd;
+            Cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = (object)Kraj.Nespravny ?? DBNull.Value;
+            Cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = (object)Kraj.NzIdGlobalni ?? DBNull.Value;
+            Cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = (object)Kraj.PlatiOd ?? DBNull.Value;
             // Reads this.Kod rather than Kraj.Kod. The two are the same only because Ulozit always
             // passes this.
             Cmd.Parameters.Add("@kod", OleDbType.Integer).Value = Kod;
