@@ -266,23 +266,23 @@ namespace Syvafen.KZR.Business
 
             Cmd.CommandType = System.Data.CommandType.Text;
             Cmd.Parameters.Add("@obecKod", OleDbType.Integer).Value = momc.ObecKod;
-            Cmd.Parameters.Add("@mopKod", OleDbType.Integer).Value = momc.MOPKod;
-            Cmd.Parameters.Add("@spravObvKod", OleDbType.Integer).Value = momc.SpravObvKod;
+            Cmd.Parameters.Add("@mopKod", OleDbType.Integer).Value = (object)momc.MOPKod ?? DBNull.Value;
+            Cmd.Parameters.Add("@spravObvKod", OleDbType.Integer).Value = (object)momc.SpravObvKod ?? DBNull.Value;
             Cmd.Parameters.Add("@idTransRuian", OleDbType.Numeric, 18).Value = momc.IdTransRuian;
             Cmd.Parameters.Add("@nazev", OleDbType.VarChar, 48).Value = momc.Nazev;
-            Cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = momc.Nespravny;
-            Cmd.Parameters.Add("@mluvCharPad2", OleDbType.VarChar, 48).Value = momc.MluvCharPad2;
-            Cmd.Parameters.Add("@mluvCharPad3", OleDbType.VarChar, 48).Value = momc.MluvCharPad3;
-            Cmd.Parameters.Add("@mluvCharPad4", OleDbType.VarChar, 48).Value = momc.MluvCharPad4;
-            Cmd.Parameters.Add("@mluvCharPad5", OleDbType.VarChar, 48).Value = momc.MluvCharPad5;
-            Cmd.Parameters.Add("@mluvCharPad6", OleDbType.VarChar, 48).Value = momc.MluvCharPad6;
-            Cmd.Parameters.Add("@mluvCharPad7", OleDbType.VarChar, 48).Value = momc.MluvCharPad7;
-            Cmd.Parameters.Add("@vlajkaText", OleDbType.VarChar, 4000).Value = momc.VlajkaText;
-            Cmd.Parameters.Add("@znakText", OleDbType.VarChar, 4000).Value = momc.ZnakText;
-            Cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = momc.NzIdGlobalni;
-            Cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = momc.PlatiOd;
-            Cmd.Parameters.Add("@VlajkaObrazek", OleDbType.Binary).Value = momc.VlajkaObrazek;
-            Cmd.Parameters.Add("@ZnakObrazek", OleDbType.Binary).Value = momc.ZnakObrazek;
+            Cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = (object)momc.Nespravny ?? DBNull.Value;
+            Cmd.Parameters.Add("@mluvCharPad2", OleDbType.VarChar, 48).Value = (object)momc.MluvCharPad2 ?? DBNull.Value;
+            Cmd.Parameters.Add("@mluvCharPad3", OleDbType.VarChar, 48).Value = (object)momc.MluvCharPad3 ?? DBNull.Value;
+            Cmd.Parameters.Add("@mluvCharPad4", OleDbType.VarChar, 48).Value = (object)momc.MluvCharPad4 ?? DBNull.Value;
+            Cmd.Parameters.Add("@mluvCharPad5", OleDbType.VarChar, 48).Value = (object)momc.MluvCharPad5 ?? DBNull.Value;
+            Cmd.Parameters.Add("@mluvCharPad6", OleDbType.VarChar, 48).Value = (object)momc.MluvCharPad6 ?? DBNull.Value;
+            Cmd.Parameters.Add("@mluvCharPad7", OleDbType.VarChar, 48).Value = (object)momc.MluvCharPad7 ?? DBNull.Value;
+            Cmd.Parameters.Add("@vlajkaText", OleDbType.VarChar, 4000).Value = (object)momc.VlajkaText ?? DBNull.Value;
+            Cmd.Parameters.Add("@znakText", OleDbType.VarChar, 4000).Value = (object)momc.ZnakText ?? DBNull.Value;
+            Cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = (object)momc.NzIdGlobalni ?? DBNull.Value;
+            Cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = (object)momc.PlatiOd ?? DBNull.Value;
+            Cmd.Parameters.Add("@VlajkaObrazek", OleDbType.Binary).Value = (object)momc.VlajkaObrazek ?? DBNull.Value;
+            Cmd.Parameters.Add("@ZnakObrazek", OleDbType.Binary).Value = (object)momc.ZnakObrazek ?? DBNull.Value;
             Cmd.Parameters.Add("@kod", OleDbType.Integer).Value = momc.Kod;
 
             return Cmd;
