@@ -264,9 +264,9 @@ namespace Syvafen.KZR.Business {
 			cmd.CommandType = CommandType.Text;
 			cmd.Parameters.Add("@parcelaId", OleDbType.Numeric, 18).Value = BonitDilyParcel.ParcelaId;
 			cmd.Parameters.Add("@bpejKod", OleDbType.Numeric, 5).Value = BonitDilyParcel.BpejKod;
-			cmd.Parameters.Add("@vymera", OleDbType.Numeric, 9).Value = BonitDilyParcel.Vymera;
+			cmd.Parameters.Add("@vymera", OleDbType.Numeric, 9).Value = (object)BonitDilyParcel.Vymera ?? DBNull.Value;
 			cmd.Parameters.Add("@idTransRuian", OleDbType.Numeric, 18).Value = BonitDilyParcel.IdTransRuian;
-			cmd.Parameters.Add("@rizeniId", OleDbType.Numeric, 18).Value = BonitDilyParcel.RizeniId;
+			cmd.Parameters.Add("@rizeniId", OleDbType.Numeric, 18).Value = (object)BonitDilyParcel.RizeniId ?? DBNull.Value;
 			return cmd;
 		}
 
@@ -281,7 +281,7 @@ namespace Syvafen.KZR.Business {
 			cmd.Parameters.Add("@zpusobOchranyKod", OleDbType.Integer).Value = ZpusobOchranyPozemku.ZpusobOchranyKod;
 			cmd.Parameters.Add("@typOchranyKod", OleDbType.Integer).Value = ZpusobOchranyPozemku.TypOchranyKod;
 			cmd.Parameters.Add("@idTransRuian", OleDbType.Numeric, 18).Value = ZpusobOchranyPozemku.IdTransRuian;
-			cmd.Parameters.Add("@rizeniId", OleDbType.Numeric, 18).Value = ZpusobOchranyPozemku.RizeniId;
+			cmd.Parameters.Add("@rizeniId", OleDbType.Numeric, 18).Value = (object)ZpusobOchranyPozemku.RizeniId ?? DBNull.Value;
 			return cmd;
 		}
 
@@ -378,17 +378,17 @@ namespace Syvafen.KZR.Business {
 		private OleDbCommand cmdParcela(DataConnector DataConnector, RnParcela Parcela) {
 			OleDbCommand cmd = DataConnector.GetNewCommand();
 			cmd.CommandType = CommandType.Text;
-			cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = Parcela.Nespravny;
+			cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = (object)Parcela.Nespravny ?? DBNull.Value;
 			cmd.Parameters.Add("@katuzKod", OleDbType.Integer).Value = Parcela.KatuzKod;
-			cmd.Parameters.Add("@druhPozemkuKod", OleDbType.Integer).Value = Parcela.DruhPozemkuKod;
+			cmd.Parameters.Add("@druhPozemkuKod", OleDbType.Integer).Value = (object)Parcela.DruhPozemkuKod ?? DBNull.Value;
 			cmd.Parameters.Add("@druhCislovaniKod", OleDbType.Integer).Value = Parcela.DruhCislovaniKod;
 			cmd.Parameters.Add("@kmenoveCislo", OleDbType.Integer).Value = Parcela.KmenoveCislo;
-			cmd.Parameters.Add("@poddeleniCisla", OleDbType.Integer).Value = Parcela.PoddeleniCisla;
-			cmd.Parameters.Add("@vymeraParcely", OleDbType.Numeric, 18).Value = Parcela.VymeraParcely;
-			cmd.Parameters.Add("@zpusobVyuPozKod", OleDbType.Integer).Value = Parcela.ZpusobVyuPozKod;
+			cmd.Parameters.Add("@poddeleniCisla", OleDbType.Integer).Value = (object)Parcela.PoddeleniCisla ?? DBNull.Value;
+			cmd.Parameters.Add("@vymeraParcely", OleDbType.Numeric, 18).Value = (object)Parcela.VymeraParcely ?? DBNull.Value;
+			cmd.Parameters.Add("@zpusobVyuPozKod", OleDbType.Integer).Value = (object)Parcela.ZpusobVyuPozKod ?? DBNull.Value;
 			cmd.Parameters.Add("@idTransRuian", OleDbType.Numeric, 18).Value = Parcela.IdTransRuian;
-			cmd.Parameters.Add("@rizeniId", OleDbType.Numeric, 18).Value = Parcela.RizeniId;
-			cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = Parcela.PlatiOd;
+			cmd.Parameters.Add("@rizeniId", OleDbType.Numeric, 18).Value = (object)Parcela.RizeniId ?? DBNull.Value;
+			cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = (object)Parcela.PlatiOd ?? DBNull.Value;
 			cmd.Parameters.Add("@id", OleDbType.Numeric, 18).Value = Parcela.Id;
 			return cmd;
 		}
