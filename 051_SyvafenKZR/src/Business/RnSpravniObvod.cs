@@ -132,9 +132,9 @@ namespace Syvafen.KZR.Business
             cmd.Parameters.Add("@spravniMOMCKod", OleDbType.Integer).Value = SpravniObvod.SpravniMOMCKod;
             cmd.Parameters.Add("@idTransRuian", OleDbType.Numeric, 18).Value = SpravniObvod.IdTransRuian;
             cmd.Parameters.Add("@nazev", OleDbType.VarChar, 48).Value = SpravniObvod.Nazev;
-            cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = SpravniObvod.Nespravny;
-            cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = SpravniObvod.NzIdGlobalni;
-            cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = SpravniObvod.PlatiOd;
+            cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = (object)SpravniObvod.Nespravny ?? DBNull.Value;
+            cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = (object)SpravniObvod.NzIdGlobalni ?? DBNull.Value;
+            cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = (object)SpravniObvod.PlatiOd ?? DBNull.Value;
             cmd.Parameters.Add("@kod", OleDbType.Integer).Value = SpravniObvod.Kod;
 			return cmd;
 		}
