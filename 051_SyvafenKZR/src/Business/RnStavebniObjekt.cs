@@ -427,7 +427,7 @@ namespace Syvafen.KZR.Business
 
         /// <summary>
         /// Parameters are added in the exact order of the Insert columns and Update placeholders;
-        /// see the note in Ulozit. Null nullable values are assigned as they are, and the lengths
+        /// see the note in Ulozit. Null values are sent as DBNull.Value, and the lengths
         /// given cap the text and numeric sizes sent.
         /// </summary>
         private OleDbCommand cmdStavebniObjekt(DataConnector DataConnector, RnStavebniObjekt StavebniObjekt)
@@ -435,9 +435,9 @@ namespace Syvafen.KZR.Business
             OleDbCommand Command = DataConnector.GetNewCommand();
 
             Command.CommandType = CommandType.Text;
-            Command.Parameters.Add("@cObceKod", OleDbType.Integer).Value = StavebniObjekt.CObceKod;
-            Command.Parameters.Add("@momcKod", OleDbType.Integer).Value = StavebniObjekt.MOMCKod;
-            Command.Parameters.Add("@identifikacniParcelaID", OleDbType.Numeric, 18).Value = StavebniObjekt.IdentifikacniParcelaID;
+            Command.Parameters.Add("@cObceKod", OleDbType.Integer).Value = (object)StavebniObjekt.CObceKod ?? DBNull.Value;
+            Command.Parameters.Add("@momcKod", OleDbType.Integer).Value = (object)StavebniObjekt.MOMCKod ?? DBNull.Value;
+            Command.Parameters.Add("@identifikacniParcelaID", OleDbType.Numeric, 18).Value = (object)StavebniObjekt.IdentifikacniParcelaID ?? DBNull.Value;
             List<string> tmpCisla = new List<string>();
             foreach (var item in StavebniObjekt.CisloDomovni)
             {
@@ -446,26 +446,26 @@ namespace Syvafen.KZR.Business
             // House numbers are joined back with the same separator that naplnit splits on, so a
             // save and reload round-trips the list. The joined text is limited to 50 characters.
             Command.Parameters.Add("@cisloDomovni", OleDbType.VarChar, 50).Value = string.Join(Core.Defaults.JoinSeparator.ToString(), tmpCisla);
-            Command.Parameters.Add("@dokonceni", OleDbType.Date).Value = StavebniObjekt.Dokonceni;
-            Command.Parameters.Add("@jeVytahKod", OleDbType.Integer).Value = StavebniObjekt.JeVytahKod;
-            Command.Parameters.Add("@druhKonstrukceKod", OleDbType.Integer).Value = StavebniObjekt.DruhKonstrukceKod;
-            Command.Parameters.Add("@zmenaDetailu", OleDbType.VarChar, 2).Value = StavebniObjekt.ZmenaDetailu;
-            Command.Parameters.Add("@obestavenyProstor", OleDbType.Numeric, 8).Value = StavebniObjekt.ObestavenyProstor;
-            Command.Parameters.Add("@pocetBytu", OleDbType.Numeric, 4).Value = StavebniObjekt.PocetBytu;
-            Command.Parameters.Add("@pocetPodlazi", OleDbType.Numeric, 4).Value = StavebniObjekt.PocetPodlazi;
-            Command.Parameters.Add("@podlahovaPlocha", OleDbType.Numeric, 6).Value = StavebniObjekt.PodlahovaPlocha;
-            Command.Parameters.Add("@pripojKanalSitKod", OleDbType.Integer).Value = StavebniObjekt.PripojKanalSitKod;
-            Command.Parameters.Add("@pripojPlynKod", OleDbType.Integer).Value = StavebniObjekt.PripojPlynKod;
-            Command.Parameters.Add("@pripojVodovodKod", OleDbType.Integer).Value = StavebniObjekt.PripojVodovodKod;
+            Command.Parameters.Add("@dokonceni", OleDbType.Date).Value = (object)StavebniObjekt.Dokonceni ?? DBNull.Value;
+            Command.Parameters.Add("@jeVytahKod", OleDbType.Integer).Value = (object)StavebniObjekt.JeVytahKod ?? DBNull.Value;
+            Command.Parameters.Add("@druhKonstrukceKod", OleDbType.Integer).Value = (object)StavebniObjekt.DruhKonstrukceKod ?? DBNull.Value;
+            Command.Parameters.Add("@zmenaDetailu", OleDbType.VarChar, 2).Value = (object)StavebniObjekt.ZmenaDetailu ?? DBNull.Value;
+            Command.Parameters.Add("@obestavenyProstor", OleDbType.Numeric, 8).Value = (object)StavebniObjekt.ObestavenyProstor ?? DBNull.Value;
+            Command.Parameters.Add("@pocetBytu", OleDbType.Numeric, 4).Value = (object)StavebniObjekt.PocetBytu ?? DBNull.Value;
+            Command.Parameters.Add("@pocetPodlazi", OleDbType.Numeric, 4).Value = (object)StavebniObjekt.PocetPodlazi ?? DBNull.Value;
+            Command.Parameters.Add("@podlahovaPlocha", OleDbType.Numeric, 6).Value = (object)StavebniObjekt.PodlahovaPlocha ?? DBNull.Value;
+            Command.Parameters.Add("@pripojKanalSitKod", OleDbType.Integer).Value = (object)StavebniObjekt.PripojKanalSitKod ?? DBNull.Value;
+            Command.Parameters.Add("@pripojPlynKod", OleDbType.Integer).Value = (object)StavebniObjekt.PripojPlynKod ?? DBNull.Value;
+            Command.Parameters.Add("@pripojVodovodKod", OleDbType.Integer).Value = (object)StavebniObjekt.PripojVodovodKod ?? DBNull.Value;
             Command.Parameters.Add("@typKod", OleDbType.Integer).Value = StavebniObjekt.TypKod;
-            Command.Parameters.Add("@zastavenaPlocha", OleDbType.Integer).Value = StavebniObjekt.ZastavenaPlocha;
-            Command.Parameters.Add("@zpusobVytapeniKod", OleDbType.Integer).Value = StavebniObjekt.ZpusobVytapeniKod;
-            Command.Parameters.Add("@zpusobVyuzitiKod", OleDbType.Integer).Value = StavebniObjekt.ZpusobVyuzitiKod;
+            Command.Parameters.Add("@zastavenaPlocha", OleDbType.Integer).Value = (object)StavebniObjekt.ZastavenaPlocha ?? DBNull.Value;
+            Command.Parameters.Add("@zpusobVytapeniKod", OleDbType.Integer).Value = (object)StavebniObjekt.ZpusobVytapeniKod ?? DBNull.Value;
+            Command.Parameters.Add("@zpusobVyuzitiKod", OleDbType.Integer).Value = (object)StavebniObjekt.ZpusobVyuzitiKod ?? DBNull.Value;
             Command.Parameters.Add("@idTransRuian", OleDbType.Numeric, 18).Value = StavebniObjekt.IdTransRuian;
-            Command.Parameters.Add("@nespravny", OleDbType.Boolean).Value = StavebniObjekt.Nespravny;
-            Command.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = StavebniObjekt.NzIdGlobalni;
-            Command.Parameters.Add("@platiOd", OleDbType.Date).Value = StavebniObjekt.PlatiOd;
-            Command.Parameters.Add("@isknBudovaId", OleDbType.Numeric).Value = StavebniObjekt.IsknBudovaId;
+            Command.Parameters.Add("@nespravny", OleDbType.Boolean).Value = (object)StavebniObjekt.Nespravny ?? DBNull.Value;
+            Command.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = (object)StavebniObjekt.NzIdGlobalni ?? DBNull.Value;
+            Command.Parameters.Add("@platiOd", OleDbType.Date).Value = (object)StavebniObjekt.PlatiOd ?? DBNull.Value;
+            Command.Parameters.Add("@isknBudovaId", OleDbType.Numeric).Value = (object)StavebniObjekt.IsknBudovaId ?? DBNull.Value;
             Command.Parameters.Add("@kod", OleDbType.Integer).Value = StavebniObjekt.Kod;
 
             return Command;
@@ -593,7 +593,7 @@ namespace Syvafen.KZR.Business
             Command.Parameters.Add("@zpusobOchranyKod", OleDbType.Integer).Value = zpusobOchranyObjektu.ZpusobOchranyKod;
             Command.Parameters.Add("@typbOchranyKod", OleDbType.Integer).Value = zpusobOchranyObjektu.TypOchranyKod;
             Command.Parameters.Add("@idTransRuian", OleDbType.Numeric, 18).Value = zpusobOchranyObjektu.IdTransRuian;
-            Command.Parameters.Add("@rizeniId", OleDbType.Numeric, 18).Value = zpusobOchranyObjektu.RizeniId;
+            Command.Parameters.Add("@rizeniId", OleDbType.Numeric, 18).Value = (object)zpusobOchranyObjektu.RizeniId ?? DBNull.Value;
 
             return Command;
         }
