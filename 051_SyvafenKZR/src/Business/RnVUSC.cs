@@ -209,14 +209,14 @@ namespace Syvafen.KZR.Business
             var cmd = DataConnector.GetNewCommand();
             cmd.CommandType = CommandType.Text;
 
-            cmd.Parameters.Add("@regSoudrKod", OleDbType.Integer).Value = VUSC.RegSoudrKod;
+            cmd.Parameters.Add("@regSoudrKod", OleDbType.Integer).Value = (object)VUSC.RegSoudrKod ?? DBNull.Value;
             cmd.Parameters.Add("@idTransRuian", OleDbType.Numeric, 18).Value = VUSC.IdTransRuian;
             // The sizes 32 and 6 set the declared parameter lengths for nazev and nuts_lau.
             cmd.Parameters.Add("@nazev", OleDbType.VarChar, 32).Value = VUSC.Nazev;
-            cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = VUSC.Nespravny;
-            cmd.Parameters.Add("@nutsLau", OleDbType.VarChar, 6).Value = VUSC.NutsLau;
-            cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = VUSC.NzIdGlobalni;
-            cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = VUSC.PlatiOd;
+            cmd.Parameters.Add("@nespravny", OleDbType.Boolean).Value = (object)VUSC.Nespravny ?? DBNull.Value;
+            cmd.Parameters.Add("@nutsLau", OleDbType.VarChar, 6).Value = (object)VUSC.NutsLau ?? DBNull.Value;
+            cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Numeric, 18).Value = (object)VUSC.NzIdGlobalni ?? DBNull.Value;
+            cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = (object)VUSC.PlatiOd ?? DBNull.Value;
             cmd.Parameters.Add("@kod", OleDbType.Integer).Value = VUSC.Kod;
 
             return cmd;
