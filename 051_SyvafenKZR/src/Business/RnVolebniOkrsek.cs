@@ -42,11 +42,11 @@ namespace Syvafen.KZR.Business
             cmd.CommandType = CommandType.Text;
 
             cmd.Parameters.Add("@obecKod", OleDbType.Integer).Value = ObecKod;
-            cmd.Parameters.Add("@momcKod", OleDbType.Integer).Value = MomcKod;
+            cmd.Parameters.Add("@momcKod", OleDbType.Integer).Value = (object)MomcKod ?? DBNull.Value;
             cmd.Parameters.Add("@cislo", OleDbType.Integer).Value = Cislo;
-            cmd.Parameters.Add("@poznamka", OleDbType.VarChar).Value = Poznamka;
+            cmd.Parameters.Add("@poznamka", OleDbType.VarChar).Value = (object)Poznamka ?? DBNull.Value;
             cmd.Parameters.Add("@platiOd", OleDbType.Date).Value = PlatiOd;
-            cmd.Parameters.Add("@platiDo", OleDbType.Date).Value = PlatiDo;
+            cmd.Parameters.Add("@platiDo", OleDbType.Date).Value = (object)PlatiDo ?? DBNull.Value;
             cmd.Parameters.Add("@idTransRuian", OleDbType.Decimal).Value = IdTransRuian;
             cmd.Parameters.Add("@nzIdGlobalni", OleDbType.Decimal).Value = NzIdGlobalni;
             cmd.Parameters.Add("@kod", OleDbType.Integer).Value = Kod;
