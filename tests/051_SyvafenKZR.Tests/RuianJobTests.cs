@@ -1,4 +1,5 @@
 using System;
+using System.Data;
 using System.IO;
 using System.Reflection;
 using Syvafen.IDM.Business;
@@ -79,6 +80,21 @@ namespace Syvafen.KZR.Tests
                 ZpracovaniVyhledejPrvekAdresniMisto2.Poslizadost(prihlaseny, autorizace, "Olomouc", null, null, 583, (EnTypCislaDomovniho)4, null, null, null, null, null)).ParamName);
             Assert.Equal("cisloDomovni", Assert.Throws<ArgumentOutOfRangeException>(() =>
                 ZpracovaniVyhledejPrvekAdresniMisto2.Poslizadost(prihlaseny, autorizace, "Olomouc", null, null, 10000, null, null, null, null, null, null)).ParamName);
+        }
+
+        // RnParcela fills its soil-quality parts from the rows of kzr_rn_bonit_dily_parcel; parcel ids run past the int range.
+        [Fact]
+        public void SoilQualityPartKeepsAParcelIdBeyondTheIntegerRange()
+        {
+            DataTable dily = new DataTable();
+            foreach (string sloupec in new[] { "parcela_id", "bpej_kod", "vymera", "id_trans_ruian", "rizeni_id" })
+            {
+                dily.Columns.Add(sloupec, typeof(decimal));
+            }
+            dily.Rows.Add(2815641101m, 50800m, DBNull.Value, 4217953m, DBNull.Value);
+
+            RnBonitDilyParcel dil = new RnBonitDilyParcel(dily.Rows[0]);
+            Assert.Equal(2815641101m, dil.ParcelaId);
         }
     }
 }
