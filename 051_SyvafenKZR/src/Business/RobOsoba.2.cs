@@ -90,11 +90,11 @@ namespace Syvafen.KZR.Business
             datumPravniMociUmrti.zmenaCasSpecified = data.DatumPravniMociUmrti != null ? data.DatumPravniMociUmrti.zmenaCasSpecified : false;
             naplnitDatumPravniMociUmrti(datumPravniMociUmrti, autorizacniToken, ref zakonnyLog);
 
-            // Citizenship is read without a null check, unlike documents, so the response must
-            // always carry this array. The items themselves are also not null-checked.
-            Syvafen.KZR.ISZR.ObcanstviStavType[] obcanstvi = new Syvafen.KZR.ISZR.ObcanstviStavType[data.Obcanstvi.Length];
+            // Unlike documents, a missing citizenship array is treated as an empty one. The items
+            // themselves are not null-checked.
+            Syvafen.KZR.ISZR.ObcanstviStavType[] obcanstvi = new Syvafen.KZR.ISZR.ObcanstviStavType[data.Obcanstvi?.Length ?? 0];
             int i = 0;
-            foreach (var item in data.Obcanstvi)
+            foreach (var item in data.Obcanstvi ?? new Syvafen.KZR.ISZR.ObcanstviStavType[0])
             {
                 Syvafen.KZR.ISZR.ObcanstviStavType o = new Syvafen.KZR.ISZR.ObcanstviStavType();
                 o.Value = item.Value;
