@@ -124,7 +124,7 @@ namespace Syvafen.KZR.Business
                     // The serial number comes from item.Item, widened to long, and defaults to 0
                     // when it is missing. OdvolanoOd is DateTime.MinValue unless its Specified
                     // flag is set.
-                    CertifikatStavType o = new CertifikatStavType() { SerioveCislo = (long)(item?.Item).GetValueOrDefault(), Vydavatel = item?.Vydavatel, PlatnostDo = item.PlatnostDo, OdvolanoOd = (!item.OdvolanoOdSpecified ? DateTime.MinValue : item.OdvolanoOd), stav = (item?.stav).GetValueOrDefault(), stavSpecified = item != null && item.stavSpecified, zmenaCas = (item?.zmenaCas).GetValueOrDefault(), zmenaCasSpecified = (item?.zmenaCasSpecified).GetValueOrDefault() };
+                    CertifikatStavType o = new CertifikatStavType() { SerioveCislo = (long)(item?.Item).GetValueOrDefault(), Vydavatel = item?.Vydavatel, PlatnostDo = (item?.PlatnostDo).GetValueOrDefault(), OdvolanoOd = (item == null || !item.OdvolanoOdSpecified ? DateTime.MinValue : item.OdvolanoOd), stav = (item?.stav).GetValueOrDefault(), stavSpecified = item != null && item.stavSpecified, zmenaCas = (item?.zmenaCas).GetValueOrDefault(), zmenaCasSpecified = (item?.zmenaCasSpecified).GetValueOrDefault() };
                     certifikaty[statniObcanstviIndex] = o;
                     statniObcanstviIndex++;
                 }
