@@ -1944,7 +1944,7 @@ namespace Syvafen.IDM.Business
             // placeholder id such as 0 never lands in id_zamestnanec.
             if (IdZamestnanec == null || IdZamestnanec < 1)
             {
-                cmd.Parameters.Add("@idZamestnanec", OleDbType.Integer).Value = null;
+                cmd.Parameters.Add("@idZamestnanec", OleDbType.Integer).Value = DBNull.Value;
             }
             else
             {
