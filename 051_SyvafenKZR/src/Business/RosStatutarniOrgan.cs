@@ -195,11 +195,11 @@ namespace Syvafen.KZR.Business
             cmd.CommandType = CommandType.Text;
 
             cmd.Parameters.Add("@idRosOsoba", OleDbType.Integer).Value = IdRosOsoba;
-            cmd.Parameters.Add("@adresaText", OleDbType.VarChar, 1500).Value = AdresaText;
-            cmd.Parameters.Add("@nazevText", OleDbType.VarChar, 2000).Value = NazevText;
-            cmd.Parameters.Add("@statutarniOrganIco", OleDbType.Numeric, 10).Value = StatutarniOrganIco;
-            cmd.Parameters.Add("@statutarniOrganAifo", OleDbType.Guid).Value = StatutarniOrganAifo;
-            cmd.Parameters.Add("@adresaKod", OleDbType.Integer).Value = AdresaKod;
+            cmd.Parameters.Add("@adresaText", OleDbType.VarChar, 1500).Value = (object)AdresaText ?? DBNull.Value;
+            cmd.Parameters.Add("@nazevText", OleDbType.VarChar, 2000).Value = (object)NazevText ?? DBNull.Value;
+            cmd.Parameters.Add("@statutarniOrganIco", OleDbType.Numeric, 10).Value = (object)StatutarniOrganIco ?? DBNull.Value;
+            cmd.Parameters.Add("@statutarniOrganAifo", OleDbType.Guid).Value = (object)StatutarniOrganAifo ?? DBNull.Value;
+            cmd.Parameters.Add("@adresaKod", OleDbType.Integer).Value = (object)AdresaKod ?? DBNull.Value;
 
             return cmd;
         }
