@@ -248,12 +248,12 @@ namespace Syvafen.KZR.Business
             cmdProvozovna.CommandType = System.Data.CommandType.Text;
 
             cmdProvozovna.Parameters.Add("@idRosOsoba", OleDbType.Integer).Value = provozovna.IdRosOsoba;
-            cmdProvozovna.Parameters.Add("@AdresaKod", OleDbType.Integer).Value = provozovna.AdresaKod;
-            cmdProvozovna.Parameters.Add("@adresaText", OleDbType.VarChar, 1500).Value = provozovna.AdresaText;
+            cmdProvozovna.Parameters.Add("@AdresaKod", OleDbType.Integer).Value = (object)provozovna.AdresaKod ?? DBNull.Value;
+            cmdProvozovna.Parameters.Add("@adresaText", OleDbType.VarChar, 1500).Value = (object)provozovna.AdresaText ?? DBNull.Value;
             // Parameter order must match both the INSERT and UPDATE column lists.
-            cmdProvozovna.Parameters.Add("@icp", OleDbType.Numeric, 10).Value = provozovna.Icp;
-            cmdProvozovna.Parameters.Add("@datumZahajeniCinnosti", OleDbType.Date).Value = provozovna.DatumZahajeniCinnosti;
-            cmdProvozovna.Parameters.Add("@datumUkonceniCinnosti", OleDbType.Date).Value = provozovna.DatumUkonceniCinnosti;
+            cmdProvozovna.Parameters.Add("@icp", OleDbType.Numeric, 10).Value = (object)provozovna.Icp ?? DBNull.Value;
+            cmdProvozovna.Parameters.Add("@datumZahajeniCinnosti", OleDbType.Date).Value = (object)provozovna.DatumZahajeniCinnosti ?? DBNull.Value;
+            cmdProvozovna.Parameters.Add("@datumUkonceniCinnosti", OleDbType.Date).Value = (object)provozovna.DatumUkonceniCinnosti ?? DBNull.Value;
             return cmdProvozovna;
         }
 
