@@ -937,11 +937,11 @@ namespace Syvafen.KZR.Business
 			cmd.Parameters.Add("@kodAgenda", OleDbType.VarChar, 15).Value = KodAgenda;
 			cmd.Parameters.Add("@ico", OleDbType.Integer).Value = Ico;
 			cmd.Parameters.Add("@typOsoby", OleDbType.Integer).Value = TypOsoby;
-			cmd.Parameters.Add("@pravniFormaKod", OleDbType.Integer).Value = PravniFormaKod;
-			cmd.Parameters.Add("@pravniStavKod", OleDbType.Integer).Value = PravniStavKod;
-			cmd.Parameters.Add("@datumAktualizace", OleDbType.Date).Value = DatumAktualizace;
-			cmd.Parameters.Add("@datumOvereni", OleDbType.Date).Value = DatumOvereni;
-			cmd.Parameters.Add("@datumNotifikace", OleDbType.Date).Value = DatumNotifikace;
+			cmd.Parameters.Add("@pravniFormaKod", OleDbType.Integer).Value = (object)PravniFormaKod ?? DBNull.Value;
+			cmd.Parameters.Add("@pravniStavKod", OleDbType.Integer).Value = (object)PravniStavKod ?? DBNull.Value;
+			cmd.Parameters.Add("@datumAktualizace", OleDbType.Date).Value = (object)DatumAktualizace ?? DBNull.Value;
+			cmd.Parameters.Add("@datumOvereni", OleDbType.Date).Value = (object)DatumOvereni ?? DBNull.Value;
+			cmd.Parameters.Add("@datumNotifikace", OleDbType.Date).Value = (object)DatumNotifikace ?? DBNull.Value;
 			return cmd;
 		}
 
