@@ -347,6 +347,12 @@ namespace Syvafen.KZR.Business
 			command.Parameters.Add("@omezeniSvepravnosti", OleDbType.VarChar, 1).Value = osoba.OmezeniSvepravnosti;
 			command.Parameters.Add("@email", OleDbType.VarChar, 255).Value = osoba.Email;
 			command.Parameters.Add("@telefon", OleDbType.VarChar, 20).Value = osoba.Telefon;
+			// A value that is not set is sent as a database null.
+			foreach (OleDbParameter parametr in command.Parameters)
+			{
+				if (parametr.Value == null)
+					parametr.Value = DBNull.Value;
+			}
 
 			return command;
 		}
