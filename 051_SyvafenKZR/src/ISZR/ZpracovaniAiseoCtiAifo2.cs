@@ -29,7 +29,7 @@ namespace Syvafen.KZR.ISZR
         {
             // The token check runs before the null checks below, so a null prihlasovaciToken
             // reaches OverTokeny before its own ArgumentNullException.
-            ZpracovaniCommon.OverTokeny(prihlasovaciToken);
+            ZpracovaniCommon.OverTokeny(prihlasovaciToken, autorizacniToken);
             // An empty Guid is rejected as a missing AIFO.
             if (aifo == Guid.Empty)
             {
