@@ -46,7 +46,7 @@ namespace Syvafen.KZR.ISZR
                 throw new ArgumentNullException(nameof(autorizacniToken));
             }
 
-            ZpracovaniCommon.OverTokeny(prihlasovaciToken);
+            ZpracovaniCommon.OverTokeny(prihlasovaciToken, autorizacniToken);
 
 
             //  vytvoření služby
