@@ -25,9 +25,7 @@ namespace Syvafen.KZR.ISZR
             if (prihlasovaciToken == null) { throw new System.ArgumentNullException("prihlasovaciToken"); }
             if (autorizacniToken == null) { throw new System.ArgumentNullException("autorizacniToken"); }
 
-            // Only the login token is checked here; the authorization token is passed as null,
-            // unlike the other calls in this namespace.
-            ZpracovaniCommon.OverTokeny(prihlasovaciToken, null);
+            ZpracovaniCommon.OverTokeny(prihlasovaciToken, autorizacniToken);
 
             IszrRuianSouboryDatService souboryDatService = new IszrRuianSouboryDatService();
             RuianSouboryDatResponseType response = null;
