@@ -57,7 +57,20 @@ namespace Syvafen.KZR.ISZR
             request.AutorizaceInfo = new AutorizaceType();
             request.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.ROS, "");
 
-            request.ZadostInfo = (RosCtiSeznamIco.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E29", false, iszrLogin);
+            Syvafen.IDM.ISZR.ZadostInfoIszrType zadostInfo = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E29", false, iszrLogin);
+            request.ZadostInfo = new RosCtiSeznamIco.ZadostInfoIszrType
+            {
+                Agenda = zadostInfo.Agenda,
+                AgendaZadostId = zadostInfo.AgendaZadostId,
+                AgendovaRole = zadostInfo.AgendovaRole,
+                AisSpecified = zadostInfo.AisSpecified,
+                Ais = zadostInfo.Ais,
+                CasZadosti = zadostInfo.CasZadosti,
+                DuvodUcel = zadostInfo.DuvodUcel,
+                Ovm = zadostInfo.Ovm,
+                Subjekt = zadostInfo.Subjekt,
+                Uzivatel = zadostInfo.Uzivatel
+            };
 
             try
             {
