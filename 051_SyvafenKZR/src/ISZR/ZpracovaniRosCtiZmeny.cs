@@ -82,8 +82,25 @@ namespace Syvafen.KZR.ISZR
 
             // The purpose of access is fixed text here and is not taken from the token, unlike the
             // other services.
-            request.ZadostInfo = (WS.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, 
-                                                                "Načtení notifikací ROS", "E28", false, ws);           
+            Syvafen.IDM.ISZR.ZadostInfoIszrType zadostInfo = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, 
+                                                                "Načtení notifikací ROS", "E28", false, ws);
+            request.ZadostInfo = new WS.ZadostInfoIszrType
+            {
+                Agenda = zadostInfo.Agenda,
+                AgendaZadostId = zadostInfo.AgendaZadostId,
+                AgendovaRole = zadostInfo.AgendovaRole,
+                AisSpecified = zadostInfo.AisSpecified,
+                Ais = zadostInfo.Ais,
+                CasZadosti = zadostInfo.CasZadosti,
+                DuvodUcel = zadostInfo.DuvodUcel,
+                IszrZadostId = zadostInfo.IszrZadostId,
+                Ovm = zadostInfo.Ovm,
+                PredchoziZadostId = zadostInfo.PredchoziZadostId,
+                PrioritaAis = zadostInfo.PrioritaAis,
+                PrioritaAisSpecified = zadostInfo.PrioritaAisSpecified,
+                Subjekt = zadostInfo.Subjekt,
+                Uzivatel = zadostInfo.Uzivatel
+            };
 
             request.AutorizaceInfo = new WS.AutorizaceType()
                                          {
