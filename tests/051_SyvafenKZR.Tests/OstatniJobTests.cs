@@ -305,5 +305,19 @@ namespace Syvafen.KZR.Tests
                 Assert.Equal("ISZR: CHYBA Změny lze číst nejvýše 35 dnů nazpět.", selhani.InnerException.Message);
             }
         }
+
+        [Fact]
+        public void AiseoRequestsAreRefusedWithAnAuthorizationTokenThatWasNotGranted()
+        {
+            PrihlasovaciToken prihlaseny = new PrihlasovaciToken(11) { StavAutentizace = enStavAutentizace.UspesnePrihlaseni };
+            AutorizacniToken neudelena = new AutorizacniToken(enRegistr.AISEO, "A121", "CR1", "kontrola") { StavAutorizace = enStavAutorizace.OpravneniNenalezeno };
+            foreach (Action zadost in new Action[]
+            {
+                () => ZpracovaniAiseoZtotozneni.PosliZadost(prihlaseny, neudelena, "Kovalenko", "Olena", new DateTime(1988, 4, 12), null),
+                () => ZpracovaniAiseoCtiAifo2.PosliZadost(prihlaseny, neudelena, Olena),
+                () => ZpracovaniAiseoCtiPodleUdaju2.PosliZadost(prihlaseny, neudelena, "Olena", "Kovalenko", null, null, new DateTime(1988, 4, 12))
+            })
+                Assert.Contains("Autorizace oprávnění nebyla úspěšná - stav: OpravneniNenalezeno", Assert.Throws<InvalidOperationException>(zadost).Message);
+        }
     }
 }
