@@ -74,6 +74,10 @@ namespace Syvafen.Fenix.Pohl.Tests
             Assert.Throws<PohlException>(() => new Pohledavka().NaplnitDleId(0, KDatu));
             Assert.Throws<PohlException>(() => new Pohledavka().NaplnitDleId(999, KDatu));
             Assert.Throws<PohlException>(() => new Pohledavka().NaplnitDleVs(1100000999m, KDatu));
+
+            // a charge whose payment-block flag is NULL loads as not blocked
+            _odbc.SpustitSqlPrikaz("UPDATE poh_ocplat SET je_blokace_uhrad = NULL WHERE ocplat = 101");
+            Assert.False(Nacist(10).OcplatSez.Cast<Ocplat>().Single(o => o.OcplatId == 101).JeBlokaceUhrad);
         }
 
         [Fact]
@@ -168,6 +172,16 @@ namespace Syvafen.Fenix.Pohl.Tests
             Assert.Contains("Novak Jan", sestavy.GenerateA101(12345678m, 0, "5", KDatu, false, out header));
             Assert.DoesNotContain("Novak Jan", sestavy.GenerateA101(12345678m, 0, "5", KDatu, true, out header));
 
+            // no house number: the orientation number keeps its own letter
+            _odbc.SpustitSqlPrikaz("UPDATE kdf_adresa SET cisdom = 0, ciso = 5, porc = 'a' WHERE adresa = 1");
+            Assert.Contains("Novak Jan, Dlouha 5a, 110 00", sestavy.GenerateA101(12345678m, 0, "5", KDatu, false, out header));
+
+            // upper bounds at ConMinDate mean no bound
+            var a103 = sestavy.GenerateA103(EnA103Variant.A103, 12345678m, 0, new AuditorskeSestavyFiltrA103
+                { TypPohledavkyIdSeznam = "5", PredpisSplatnostDo = new DateTime(1950, 1, 1), SplatkaUhradaDo = new DateTime(1950, 1, 1) }, false, out header);
+            Assert.Contains("700.00", a103);
+            Assert.Contains("300.00", a103);
+
             var a104 = sestavy.GenerateA104(12345678m, 0, new AuditorskeSestavyFiltrA104 { TypPohledavkyIdSeznam = "5" }, out header);
             Assert.Matches(@"Celkem:\s+700\.00\s+300\.00\s+400\.00", a104);
         }
@@ -233,6 +247,13 @@ namespace Syvafen.Fenix.Pohl.Tests
                 eObec.NactiDoruceni(eObec.IdDokumentuZeSpisovky, "", ref datum, ref zpusob);
                 Assert.Equal(Syvafen.Fenix.Pohl.Core.Spol.enZpusobDoruceniVeSpisovce.enZpusobDoruceniVeSpisovce_DodejkouDoruceno, zpusob);
                 Assert.Equal(new DateTime(2024, 12, 20), datum);
+
+                // a dispatch to a stored address hands back the service's dispatch id
+                _odbc.SpustitSqlPrikaz("INSERT INTO poh_adr_pro_spisovku (id_adr_pro_spisovku, id_hlavni_dokum_ve_spisovce, typ_adresata, prijmeni, jmeno, obec) " +
+                    "VALUES (1, '" + eObec.IdDokumentuZeSpisovky + "', 0, 'Novak', 'Jan', 'Praha')");
+                int idAdresy = 1; string idVypraveni = "";
+                eObec.ZalozVypraveni(ref idAdresy, ref idVypraveni);
+                Assert.Equal((string)XDocument.Load(sklad).Root.Element("dokument").Elements("vypraveni").Last().Attribute("id"), idVypraveni);
 
                 eObec.ZrusRezervaciCislaJednaciho(eObec.IdDokumentuZeSpisovky);
                 Assert.Throws<Exception>(() => eObec.UlozSoubor(eObec.IdDokumentuZeSpisovky, "x", "a.txt", "a", ref idSouboru));
