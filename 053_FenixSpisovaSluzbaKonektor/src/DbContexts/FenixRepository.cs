@@ -266,6 +266,8 @@ namespace Fenix.SpisovaSluzba.Konektor.DbContexts
                 catch (DbUpdateException ex)
                 {
                     Console.WriteLine("Chyba při ukládání adresy: " + ex.InnerException?.Message);
+                    _dbContext.Entry(newEssAdresaVazba).State = EntityState.Detached;
+                    return null;
                 }
 
             }
@@ -444,6 +446,8 @@ namespace Fenix.SpisovaSluzba.Konektor.DbContexts
                 catch (DbUpdateException ex)
                 {
                     Console.WriteLine("Chyba při ukládání subjektu: " + ex.InnerException?.Message);
+                    _dbContext.Entry(newEssSubjektVazba).State = EntityState.Detached;
+                    throw;
                 }
 
             }
