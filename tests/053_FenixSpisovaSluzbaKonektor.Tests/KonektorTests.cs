@@ -11,6 +11,7 @@ using Fenix.SpisovaSluzba.Konektor.Classes.Models;
 using Fenix.SpisovaSluzba.Konektor.DbContexts;
 using Fenix.SpisovaSluzba.Konektor.Shared;
 using Microsoft.EntityFrameworkCore;
+using Microsoft.EntityFrameworkCore.Infrastructure;
 using Microsoft.Win32;
 using Newtonsoft.Json;
 using Syvafen.Fenix.SpisovaSluzba.Konektor.DbContexts;
@@ -121,6 +122,18 @@ public class KonektorTests
         Assert.Equal("CJ-6", ulozeny.EssCisloJednaciId);
         Assert.Equal(EnFenixDokumentStav.PrijmutoESS, FenixRepository.GetEssDokumentDleId(db, 6).FenixStav);
         Assert.Equal(77, FenixRepository.GetEssDokumentDleId(db, 6).FenixDokumentId);
+    }
+
+    [Fact]
+    public void EachContextKeepsTheDatabaseItWasMadeFor()
+    {
+        using var staging = new KonektorDbContext("Data Source=sql.local;Initial Catalog=staging");
+        using var vystup = new KonektorDbContext("Data Source=sql.local;Initial Catalog=vystup");
+
+        // The connection string that each context configured for itself (SqlClient does not open under Mono).
+        static string Spojeni(DbContext db) => db.GetService<IDbContextOptions>().Extensions.OfType<RelationalOptionsExtension>().Single().ConnectionString;
+        Assert.Contains("Initial Catalog=staging", Spojeni(staging));
+        Assert.Contains("Initial Catalog=vystup", Spojeni(vystup));
     }
 
     static AvaConfiguration Konfigurace(string url, string secret) => new AvaConfiguration
