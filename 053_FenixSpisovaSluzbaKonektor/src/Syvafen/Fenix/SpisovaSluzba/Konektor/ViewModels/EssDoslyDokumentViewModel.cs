@@ -804,29 +804,13 @@ namespace Syvafen.Fenix.SpisovaSluzba.Konektor.ViewModels
 
 
 
-                                for (int i = 0; i < rslts.Count; i++)
-                                {
-                                    try
-                                    {
-                                        await GetExternalFileById(rslts[i].Id, branyDokument[0].Id);
-                                    }
-                                    catch (Exception ex)
-                                    {
-                                        IsButtonEnabled = true;
-                                        if (ProgressHelper.Instance != null)
-                                        {
-                                            ProgressHelper.Instance.SetStatus("Dokončování ...");
-                                            ProgressHelper.Instance.Hide();
-                                        }
-                                        MessageBox.Show(ex.Message, "Chyba", MessageBoxButton.OK, MessageBoxImage.Error);
-                                        return;
-                                    }
-                                }
-
-                                // FindFile searches FileModels, so it must run after every
-                                // attachment has been fetched into it.
                                 try
                                 {
+                                    for (int i = 0; i < rslts.Count; i++)
+                                        await GetExternalFileById(rslts[i].Id, branyDokument[0].Id);
+
+                                    // FindFile searches FileModels, so it must run after every
+                                    // attachment has been fetched into it.
                                     await FindFile();
                                 }
                                 catch (Exception ex)
