@@ -137,7 +137,7 @@ Public Class CompressUtility
     AssyncRunModeFlag = AssyncRunModeEnum.armExtract
     CompressUtilityWorker.RunWorkerAsync(backgroundRunStartInfo)
 
-    Dim iii As Integer = 0
+    Dim pocetCekani As Integer = 0
     Do
       ' On a WinForms UI thread, IsBusy only turns False once the completion message is pumped, so
       ' without DoEvents the loop would always run to its limit.
@@ -148,8 +148,8 @@ Public Class CompressUtility
       End If
 
       Threading.Thread.Sleep(100)
-      iii = iii + 1
-      If iii > 300 Then
+      pocetCekani = pocetCekani + 1
+      If pocetCekani > 300 Then
         Exit Do
       End If
     Loop While CompressUtilityWorker.IsBusy

@@ -88,7 +88,7 @@ Partial Public Class NahravacVykazu
     ''' arrays are checked.
     ''' </summary>
     Private Shared Sub Nahrat_Inbox39_GarancePoskytnute(ByVal GarancePoskytnute As UcetniZaverkaPrilohaGarancePoskytnute, ByVal Vykaz As UcetniVykaz, ByVal TypHodnoty As UcetniVykaz.EHodnotaUkazatele)
-        Dim Garancerik As GaranceRadekType()
+        Dim GaranceRadky As GaranceRadekType()
         Dim Sloupec As Short
         Dim Druh As Integer
 
@@ -96,22 +96,22 @@ Partial Public Class NahravacVykazu
         ' of a part is written.
         For Druh = 1 To 2
             If Druh = 1 Then
-                Garancerik = GarancePoskytnute.GaranceJednorazove
+                GaranceRadky = GarancePoskytnute.GaranceJednorazove
                 Sloupec = 100
                 _JmenoCastiVykazuProLog = "Garance jednorázové"
             Else
-                Garancerik = GarancePoskytnute.GaranceOstatni
+                GaranceRadky = GarancePoskytnute.GaranceOstatni
                 Sloupec = 200
                 _JmenoCastiVykazuProLog = "Garance ostatní"
             End If
 
             ' A missing array writes no rows, but the log name for that part has already been set.
-            If Not Garancerik Is Nothing Then
+            If Not GaranceRadky Is Nothing Then
                 ' Row numbering restarts at 1 for each kind, so only the second argument keeps the
                 ' two kinds apart. For example, the second element of GaranceOstatni goes to 200,
                 ' row 2.
-                For Radek As Integer = 1 To Garancerik.Length
-                    With Garancerik(Radek - 1)
+                For Radek As Integer = 1 To GaranceRadky.Length
+                    With GaranceRadky(Radek - 1)
                         ' Text here is passed explicitly as JinyText, unlike the project rows,
                         ' which use the default kind.
                         If Not .VeritelIC Is Nothing AndAlso Not CType(.VeritelIC, IdentifikatorType).Value Is Nothing Then Vykaz.ZapisJinouHodnotuVykazu(CType(.VeritelIC, IdentifikatorType).Value, Sloupec, Radek, 10, TypHodnoty, UcetniVykaz.ETypJineHodnoty.JinyText)

@@ -231,8 +231,8 @@ Partial Public Class NahravacVykazu
         Dim OBJ_FileStore As New Syvafen.Fenix.File2Db.FileStore(SpolecneKlient.ConnectionKeeper.ConnString, My.Application.Info.ProductName, PrihlasenaOsobaUSP.UzivatelFx.Login)
 
         ' NeschvaleniZapis
-        Dim NoveIDSoboru As String = ""
-        Dim PuvniNazevSouboru As String = ""
+        Dim NoveIDSouboru As String = ""
+        Dim PuvodniNazevSouboru As String = ""
         Dim FileContent As Byte() = Nothing
         Dim ID_uloz As Integer = 0
         If Not .Vykaz.NeschvaleniZapis Is Nothing Then
@@ -242,12 +242,12 @@ Partial Public Class NahravacVykazu
           If Not FileContent Is Nothing AndAlso FileContent.Length > 0 Then
             ' The placeholder name is passed into the check, which can extend it in place. A PDF
             ' with no name is therefore stored as "NEPOJMENOVANÝ.pdf".
-            PuvniNazevSouboru = IIf(.Vykaz.NeschvaleniZapis.souborJmeno Is Nothing, "NEPOJMENOVANÝ", .Vykaz.NeschvaleniZapis.souborJmeno)
+            PuvodniNazevSouboru = IIf(.Vykaz.NeschvaleniZapis.souborJmeno Is Nothing, "NEPOJMENOVANÝ", .Vykaz.NeschvaleniZapis.souborJmeno)
             ' The check runs before saving so that the stored file name carries any extension it
             ' appended. A rejected attachment ends the whole load with False.
-            If SchvalovaniUZ_OtestujPrilohu(FileContent, PuvniNazevSouboru, V) = False Then Return False
-            ID_uloz = OBJ_FileStore.SaveFileAsByteArrayToDb(FileContent, PuvniNazevSouboru, "", NoveIDSoboru, True)
-            V.ZapisTextyPrilohy(Prilohy.EVykazSUZ.Dokumenty, Prilohy.EVykazSUZ_Dokumenty.NeschvaleniZaznamu, 0, 0, ID_uloz.ToString, PuvniNazevSouboru)
+            If SchvalovaniUZ_OtestujPrilohu(FileContent, PuvodniNazevSouboru, V) = False Then Return False
+            ID_uloz = OBJ_FileStore.SaveFileAsByteArrayToDb(FileContent, PuvodniNazevSouboru, "", NoveIDSouboru, True)
+            V.ZapisTextyPrilohy(Prilohy.EVykazSUZ.Dokumenty, Prilohy.EVykazSUZ_Dokumenty.NeschvaleniZaznamu, 0, 0, ID_uloz.ToString, PuvodniNazevSouboru)
           End If
         End If
         ' Zaznamy
@@ -264,13 +264,13 @@ Partial Public Class NahravacVykazu
               If Not ZU Is Nothing Then
                 If Not ZU.Value Is Nothing Then
                   If ZU.Value.Length > 0 Then
-                    ' NoveIDSoboru is cleared before every save so each file starts from an
+                    ' NoveIDSouboru is cleared before every save so each file starts from an
                     ' empty value.
-                    NoveIDSoboru = ""
-                    PuvniNazevSouboru = IIf(ZU.souborJmeno Is Nothing, "NEPOJMENOVANÝ", ZU.souborJmeno)
-                    If SchvalovaniUZ_OtestujPrilohu(ZU.Value, PuvniNazevSouboru, V) = False Then Return False
-                    ID_uloz = OBJ_FileStore.SaveFileAsByteArrayToDb(ZU.Value, PuvniNazevSouboru, "", NoveIDSoboru, True)
-                    V.ZapisTextyPrilohy(Prilohy.EVykazSUZ.Zaznamy, J, 0, 0, ID_uloz.ToString, PuvniNazevSouboru)
+                    NoveIDSouboru = ""
+                    PuvodniNazevSouboru = IIf(ZU.souborJmeno Is Nothing, "NEPOJMENOVANÝ", ZU.souborJmeno)
+                    If SchvalovaniUZ_OtestujPrilohu(ZU.Value, PuvodniNazevSouboru, V) = False Then Return False
+                    ID_uloz = OBJ_FileStore.SaveFileAsByteArrayToDb(ZU.Value, PuvodniNazevSouboru, "", NoveIDSouboru, True)
+                    V.ZapisTextyPrilohy(Prilohy.EVykazSUZ.Zaznamy, J, 0, 0, ID_uloz.ToString, PuvodniNazevSouboru)
                     J += 1
                   End If
                 End If
@@ -288,12 +288,12 @@ Partial Public Class NahravacVykazu
           If Not .Vykaz.JednotkaUcetniVyjadreni.Dokument Is Nothing Then
             FileContent = .Vykaz.JednotkaUcetniVyjadreni.Dokument.Value
             If Not FileContent Is Nothing Then
-              NoveIDSoboru = ""
+              NoveIDSouboru = ""
               If FileContent.Length > 0 Then
-                PuvniNazevSouboru = IIf(.Vykaz.JednotkaUcetniVyjadreni.Dokument.souborJmeno Is Nothing, "NEPOJMENOVANÝ", .Vykaz.JednotkaUcetniVyjadreni.Dokument.souborJmeno)
-                If SchvalovaniUZ_OtestujPrilohu(FileContent, PuvniNazevSouboru, V) = False Then Return False
-                ID_uloz = OBJ_FileStore.SaveFileAsByteArrayToDb(FileContent, PuvniNazevSouboru, "", NoveIDSoboru, True)
-                V.ZapisTextyPrilohy(Prilohy.EVykazSUZ.JednotkaUcetniVyjadreni, Prilohy.EVykazSUZ_JednotkaUcetniVyjadreni.Dokument, 0, 0, ID_uloz.ToString, PuvniNazevSouboru)
+                PuvodniNazevSouboru = IIf(.Vykaz.JednotkaUcetniVyjadreni.Dokument.souborJmeno Is Nothing, "NEPOJMENOVANÝ", .Vykaz.JednotkaUcetniVyjadreni.Dokument.souborJmeno)
+                If SchvalovaniUZ_OtestujPrilohu(FileContent, PuvodniNazevSouboru, V) = False Then Return False
+                ID_uloz = OBJ_FileStore.SaveFileAsByteArrayToDb(FileContent, PuvodniNazevSouboru, "", NoveIDSouboru, True)
+                V.ZapisTextyPrilohy(Prilohy.EVykazSUZ.JednotkaUcetniVyjadreni, Prilohy.EVykazSUZ_JednotkaUcetniVyjadreni.Dokument, 0, 0, ID_uloz.ToString, PuvodniNazevSouboru)
               End If
             End If
           End If

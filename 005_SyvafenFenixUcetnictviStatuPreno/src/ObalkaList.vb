@@ -72,12 +72,12 @@ Public Class ObalkaList
             cn.Open()
             Dim id_zprava As Integer
             Using cmd As New OleDbCommand("SELECT obalka_vytvoreno FROM usp_obalka WHERE id_obalka=" & IdZpravy, cn)
-                Dim POom As DateTime? = cmd.ExecuteScalar
+                Dim DrivejsiObalkaVytvoreno As DateTime? = cmd.ExecuteScalar
                 ' pokud existuje vymazeme ji
-                If POom.HasValue Then
+                If DrivejsiObalkaVytvoreno.HasValue Then
                     MsgBox("V databázi už je dřívejší obálka pro tuto zprávu, vytvořená dne: " _
-                           & POom.Value.ToShortDateString & " " _
-                           & POom.Value.ToShortTimeString _
+                           & DrivejsiObalkaVytvoreno.Value.ToShortDateString & " " _
+                           & DrivejsiObalkaVytvoreno.Value.ToShortTimeString _
                            & vbCrLf & vbCrLf _
                            & "Dřívější obálka bude nahrazena novou obálkou", vbExclamation + vbOKOnly _
                            , "Upozornění")

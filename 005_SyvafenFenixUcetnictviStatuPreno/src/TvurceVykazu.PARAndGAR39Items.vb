@@ -47,23 +47,23 @@ Partial Public Class TvurceVykazu
         '
         ' Získání všech (jediných) řádků Projektů Partnerství
         '
-        Dim iay = VykazPAR.DejRadkyProCast(0, "", 0, 0)
+        Dim radkyProjektu = VykazPAR.DejRadkyProCast(0, "", 0, 0)
         ' With no rows, the result is not an empty array: New ProjektRadekType(0) {} in the
         ' Else branch has upper bound 0, so it holds one element that is Nothing. Callers must
         ' expect that single Nothing entry.
-        If iay.Count > 0 Then
+        If radkyProjektu.Count > 0 Then
             '
             ' Vyplnit počet položek pro Projekty Partnerství
             '
-            Dim radky = New Inbox39.ProjektRadekType(iay.Count - 1) {}
+            Dim radky = New Inbox39.ProjektRadekType(radkyProjektu.Count - 1) {}
             Naplnit_Inbox39_Priloha_ProjektyPartnerstvi = radky
             '
             ' Vyplňovat jednotlivé položky Projektů Partnerství
             '
             For i = 0 To Naplnit_Inbox39_Priloha_ProjektyPartnerstvi.Length - 1
-                ' The array was declared with upper bound iay.Count - 1, so Length equals
-                ' iay.Count. With 3 rows, New ProjektRadekType(2) {} gives indexes 0 to 2, and
-                ' row i of iay maps to element i.
+                ' The array was declared with upper bound radkyProjektu.Count - 1, so Length equals
+                ' radkyProjektu.Count. With 3 rows, New ProjektRadekType(2) {} gives indexes 0 to 2, and
+                ' row i of radkyProjektu maps to element i.
                 radky(i) = New Inbox39.ProjektRadekType()
                 With radky(i)
                     '
@@ -74,7 +74,7 @@ Partial Public Class TvurceVykazu
                     ' Do textového řetězce 
                     ' a) Číslo smlouvy, Název, Číslo smlouvy evid. věstníku
                     ' jsou uvedeny v jedné společné hodnotě uložené v tabulce vykazu 
-                    Retez = VykazPAR.DejJinouHodnotuVykazu(0, iay.Item(i), 1, 0, " ", " ")
+                    Retez = VykazPAR.DejJinouHodnotuVykazu(0, radkyProjektu.Item(i), 1, 0, " ", " ")
                     ' The contract number, project name and official journal number share one
                     ' stored value in column 1. That is why this column feeds both
                     ' ProjektNazev and VerejnaZakazkaCisloEvidencniVestnik, and why every
@@ -101,7 +101,7 @@ Partial Public Class TvurceVykazu
                     End If
 
                     ''' b) 
-                    Retez = VykazPAR.DejJinouHodnotuVykazu(0, iay.Item(i), 2, 0, " ", " ")
+                    Retez = VykazPAR.DejJinouHodnotuVykazu(0, radkyProjektu.Item(i), 2, 0, " ", " ")
 
                     If Retez <> String.Empty Then
                         .ProjektDruh = New Inbox39.ProjektDruhType()
@@ -111,7 +111,7 @@ Partial Public Class TvurceVykazu
                     End If
 
                     ''' c)  Datum
-                    Retez = VykazPAR.DejJinouHodnotuVykazu(0, iay.Item(i), 3, 0, " ", " ")
+                    Retez = VykazPAR.DejJinouHodnotuVykazu(0, radkyProjektu.Item(i), 3, 0, " ", " ")
                     ' IsDate guards CDate, which throws on text it cannot parse. Both use the
                     ' current culture, so a date stored in another culture's format may be
                     ' read differently or treated as no date.
@@ -123,7 +123,7 @@ Partial Public Class TvurceVykazu
                     End If
 
                     ''' d) 
-                    Retez = VykazPAR.DejJinouHodnotuVykazu(0, iay.Item(i), 4, 0, " ", " ")
+                    Retez = VykazPAR.DejJinouHodnotuVykazu(0, radkyProjektu.Item(i), 4, 0, " ", " ")
                     If Retez <> String.Empty Then
                         .DodavatelNazev = New Inbox39.TextType()
                         .DodavatelNazev.Value = Retez
@@ -132,7 +132,7 @@ Partial Public Class TvurceVykazu
                     End If
 
                     ''' e) 
-                    Retez = VykazPAR.DejJinouHodnotuVykazu(0, iay.Item(i), 5, 0, " ", " ")
+                    Retez = VykazPAR.DejJinouHodnotuVykazu(0, radkyProjektu.Item(i), 5, 0, " ", " ")
                     If Retez <> String.Empty Then
                         .DodavatelIC = New Inbox39.SubjektICOType()
                         ' Val keeps only the leading numeric part and skips spaces: "12 34"
@@ -145,7 +145,7 @@ Partial Public Class TvurceVykazu
                     End If
 
                     ''' f) 
-                    Retez = VykazPAR.DejJinouHodnotuVykazu(0, iay.Item(i), 6, 0, " ", " ")
+                    Retez = VykazPAR.DejJinouHodnotuVykazu(0, radkyProjektu.Item(i), 6, 0, " ", " ")
                     If Retez <> String.Empty Then
                         .RokZahajeni = New Inbox39.RokType()
                         ' The year is passed through as the stored text, with no numeric
@@ -156,7 +156,7 @@ Partial Public Class TvurceVykazu
                     End If
 
                     ''' g)
-                    Retez = VykazPAR.DejJinouHodnotuVykazu(0, iay.Item(i), 7, 0, " ", " ")
+                    Retez = VykazPAR.DejJinouHodnotuVykazu(0, radkyProjektu.Item(i), 7, 0, " ", " ")
                     If Retez <> String.Empty Then
                         .RokUkonceni = New Inbox39.RokType()
                         .RokUkonceni.Value = Retez
@@ -169,33 +169,33 @@ Partial Public Class TvurceVykazu
                     .MajetekPorizovanyOceneniSmlouva = New Inbox39.FinancniCastkaType()
                     ' Amounts are always written, even for a zero or missing value, unlike the
                     ' text fields above, which become Nothing when empty.
-                    .MajetekPorizovanyOceneniSmlouva.Value = VykazPAR.DejHodnotuVykazu(0, iay.Item(i), 8, 0, "", "", "")
+                    .MajetekPorizovanyOceneniSmlouva.Value = VykazPAR.DejHodnotuVykazu(0, radkyProjektu.Item(i), 8, 0, "", "", "")
 
                     ''' i) 
                     .VydajePorizeniRokMinus4 = New Inbox39.FinancniCastkaType()
                     ' Columns 9 to 12 hold acquisition spending for year minus 4 to year minus
                     ' 1, and column 13 holds the total. The total is read as stored, not
                     ' summed from the yearly values.
-                    .VydajePorizeniRokMinus4.Value = VykazPAR.DejHodnotuVykazu(0, iay.Item(i), 9, 0, "", "", "")
+                    .VydajePorizeniRokMinus4.Value = VykazPAR.DejHodnotuVykazu(0, radkyProjektu.Item(i), 9, 0, "", "", "")
 
                     ''' j) 
                     .VydajePorizeniRokMinus3 = New Inbox39.FinancniCastkaType()
-                    .VydajePorizeniRokMinus3.Value = VykazPAR.DejHodnotuVykazu(0, iay.Item(i), 10, 0, "", "", "")
+                    .VydajePorizeniRokMinus3.Value = VykazPAR.DejHodnotuVykazu(0, radkyProjektu.Item(i), 10, 0, "", "", "")
 
                     ''' k) 
                     .VydajePorizeniRokMinus2 = New Inbox39.FinancniCastkaType()
-                    .VydajePorizeniRokMinus2.Value = VykazPAR.DejHodnotuVykazu(0, iay.Item(i), 11, 0, "", "", "")
+                    .VydajePorizeniRokMinus2.Value = VykazPAR.DejHodnotuVykazu(0, radkyProjektu.Item(i), 11, 0, "", "", "")
 
                     ''' l)  
                     .VydajePorizeniRokMinus1 = New Inbox39.FinancniCastkaType()
-                    .VydajePorizeniRokMinus1.Value = VykazPAR.DejHodnotuVykazu(0, iay.Item(i), 12, 0, "", "", "")
+                    .VydajePorizeniRokMinus1.Value = VykazPAR.DejHodnotuVykazu(0, radkyProjektu.Item(i), 12, 0, "", "", "")
 
                     ''' m) 
                     .VydajePorizeniCelkem = New Inbox39.FinancniCastkaType()
-                    .VydajePorizeniCelkem.Value = VykazPAR.DejHodnotuVykazu(0, iay.Item(i), 13, 0, "", "", "")
+                    .VydajePorizeniCelkem.Value = VykazPAR.DejHodnotuVykazu(0, radkyProjektu.Item(i), 13, 0, "", "", "")
 
                     ''' n) 
-                    Retez = VykazPAR.DejJinouHodnotuVykazu(0, iay.Item(i), 14, 0, " ", " ")
+                    Retez = VykazPAR.DejJinouHodnotuVykazu(0, radkyProjektu.Item(i), 14, 0, " ", " ")
                     ' Start and end years of the availability payments come from text columns
                     ' 14 and 15, which sit between the acquisition amounts and the
                     ' availability payment amounts.
@@ -207,7 +207,7 @@ Partial Public Class TvurceVykazu
                     End If
 
                     ''' o) 
-                    Retez = VykazPAR.DejJinouHodnotuVykazu(0, iay.Item(i), 15, 0, " ", " ")
+                    Retez = VykazPAR.DejJinouHodnotuVykazu(0, radkyProjektu.Item(i), 15, 0, " ", " ")
                     If Retez <> String.Empty Then
                         .PlatbaDostupnostKonec = New Inbox39.RokType()
                         .PlatbaDostupnostKonec.Value = Retez
@@ -221,63 +221,63 @@ Partial Public Class TvurceVykazu
                     ' Columns 16 to 23 alternate between the payment for each year and its
                     ' asset-acquisition part, from year minus 4 to year minus 1. Column 24
                     ' holds the acquisition-part total.
-                    .PlatbaDostupnostRokMinus4.Value = VykazPAR.DejHodnotuVykazu(0, iay.Item(i), 16, 0, "", "", "")
+                    .PlatbaDostupnostRokMinus4.Value = VykazPAR.DejHodnotuVykazu(0, radkyProjektu.Item(i), 16, 0, "", "", "")
 
                     ''' q) 
                     .PlatbaDostupnostPorizeniMajetkuRokMinus4 = New Inbox39.FinancniCastkaType()
-                    .PlatbaDostupnostPorizeniMajetkuRokMinus4.Value = VykazPAR.DejHodnotuVykazu(0, iay.Item(i), 17, 0, "", "", "")
+                    .PlatbaDostupnostPorizeniMajetkuRokMinus4.Value = VykazPAR.DejHodnotuVykazu(0, radkyProjektu.Item(i), 17, 0, "", "", "")
 
                     ' r) 
                     .PlatbaDostupnostRokMinus3 = New Inbox39.FinancniCastkaType()
-                    .PlatbaDostupnostRokMinus3.Value = VykazPAR.DejHodnotuVykazu(0, iay.Item(i), 18, 0, "", "", "")
+                    .PlatbaDostupnostRokMinus3.Value = VykazPAR.DejHodnotuVykazu(0, radkyProjektu.Item(i), 18, 0, "", "", "")
 
 
                     '' s) 
                     .PlatbaDostupnostPorizeniMajetkuRokMinus3 = New Inbox39.FinancniCastkaType()
-                    .PlatbaDostupnostPorizeniMajetkuRokMinus3.Value = VykazPAR.DejHodnotuVykazu(0, iay.Item(i), 19, 0, "", "", "")
+                    .PlatbaDostupnostPorizeniMajetkuRokMinus3.Value = VykazPAR.DejHodnotuVykazu(0, radkyProjektu.Item(i), 19, 0, "", "", "")
 
                     ' t) 
                     .PlatbaDostupnostRokMinus2 = New Inbox39.FinancniCastkaType()
-                    .PlatbaDostupnostRokMinus2.Value = VykazPAR.DejHodnotuVykazu(0, iay.Item(i), 20, 0, "", "", "")
+                    .PlatbaDostupnostRokMinus2.Value = VykazPAR.DejHodnotuVykazu(0, radkyProjektu.Item(i), 20, 0, "", "", "")
 
                     '' u) 
                     .PlatbaDostupnostPorizeniMajetkuRokMinus2 = New Inbox39.FinancniCastkaType()
-                    .PlatbaDostupnostPorizeniMajetkuRokMinus2.Value = VykazPAR.DejHodnotuVykazu(0, iay.Item(i), 21, 0, "", "", "")
+                    .PlatbaDostupnostPorizeniMajetkuRokMinus2.Value = VykazPAR.DejHodnotuVykazu(0, radkyProjektu.Item(i), 21, 0, "", "", "")
 
                     ' v) 
                     .PlatbaDostupnostRokMinus1 = New Inbox39.FinancniCastkaType()
-                    .PlatbaDostupnostRokMinus1.Value = VykazPAR.DejHodnotuVykazu(0, iay.Item(i), 22, 0, "", "", "")
+                    .PlatbaDostupnostRokMinus1.Value = VykazPAR.DejHodnotuVykazu(0, radkyProjektu.Item(i), 22, 0, "", "", "")
 
                     '' w) 
                     .PlatbaDostupnostPorizeniMajetkuRokMinus1 = New Inbox39.FinancniCastkaType()
-                    .PlatbaDostupnostPorizeniMajetkuRokMinus1.Value = VykazPAR.DejHodnotuVykazu(0, iay.Item(i), 23, 0, "", "", "")
+                    .PlatbaDostupnostPorizeniMajetkuRokMinus1.Value = VykazPAR.DejHodnotuVykazu(0, radkyProjektu.Item(i), 23, 0, "", "", "")
 
                     ' x) 
                     .PlatbaDostupnostPorizeniMajetkuCelkem = New Inbox39.FinancniCastkaType()
-                    .PlatbaDostupnostPorizeniMajetkuCelkem.Value = VykazPAR.DejHodnotuVykazu(0, iay.Item(i), 24, 0, "", "", "")
+                    .PlatbaDostupnostPorizeniMajetkuCelkem.Value = VykazPAR.DejHodnotuVykazu(0, radkyProjektu.Item(i), 24, 0, "", "", "")
 
                     ' y) 
                     .PlatbyDalsiRokMinus4 = New Inbox39.FinancniCastkaType()
                     ' Columns 25 to 28 hold the other payments for year minus 4 to year minus
                     ' 1, and column 29 holds their total.
-                    .PlatbyDalsiRokMinus4.Value = VykazPAR.DejHodnotuVykazu(0, iay.Item(i), 25, 0, "", "", "")
+                    .PlatbyDalsiRokMinus4.Value = VykazPAR.DejHodnotuVykazu(0, radkyProjektu.Item(i), 25, 0, "", "", "")
 
 
                     ' z) 
                     .PlatbyDalsiRokMinus3 = New Inbox39.FinancniCastkaType()
-                    .PlatbyDalsiRokMinus3.Value = VykazPAR.DejHodnotuVykazu(0, iay.Item(i), 26, 0, "", "", "")
+                    .PlatbyDalsiRokMinus3.Value = VykazPAR.DejHodnotuVykazu(0, radkyProjektu.Item(i), 26, 0, "", "", "")
 
                     ' aa) 
                     .PlatbyDalsiRokMinus2 = New Inbox39.FinancniCastkaType()
-                    .PlatbyDalsiRokMinus2.Value = VykazPAR.DejHodnotuVykazu(0, iay.Item(i), 27, 0, "", "", "")
+                    .PlatbyDalsiRokMinus2.Value = VykazPAR.DejHodnotuVykazu(0, radkyProjektu.Item(i), 27, 0, "", "", "")
 
                     ' ab) 
                     .PlatbyDalsiRokMinus1 = New Inbox39.FinancniCastkaType()
-                    .PlatbyDalsiRokMinus1.Value = VykazPAR.DejHodnotuVykazu(0, iay.Item(i), 28, 0, "", "", "")
+                    .PlatbyDalsiRokMinus1.Value = VykazPAR.DejHodnotuVykazu(0, radkyProjektu.Item(i), 28, 0, "", "", "")
 
                     ' ac) 
                     .PlatbyDalsiCelkem = New Inbox39.FinancniCastkaType()
-                    .PlatbyDalsiCelkem.Value = VykazPAR.DejHodnotuVykazu(0, iay.Item(i), 29, 0, "", "", "")
+                    .PlatbyDalsiCelkem.Value = VykazPAR.DejHodnotuVykazu(0, radkyProjektu.Item(i), 29, 0, "", "", "")
 
 
                 End With
@@ -319,7 +319,7 @@ Partial Public Class TvurceVykazu
         '
         ' Naplnit hodnoty
         '
-        Dim iay As List(Of Integer)
+        Dim radkyProjektu As List(Of Integer)
         Dim Retez = ""
         ' The cell number is a Short because it is passed straight to DejRadkyProCast and the
         ' other reads.
@@ -335,12 +335,12 @@ Partial Public Class TvurceVykazu
             '
             ' Získání řádků Garancí
             '
-            iay = VykazGAR.DejRadkyProCast(cisloBunky, "", 0, 0)
-            If iay.Count > 0 Then
+            radkyProjektu = VykazGAR.DejRadkyProCast(cisloBunky, "", 0, 0)
+            If radkyProjektu.Count > 0 Then
                 '
                 ' Vyplnit počet položek pro Garance
                 '
-                Dim pomGarance(iay.Count - 1) As Inbox39.GaranceRadekType
+                Dim pomGarance(radkyProjektu.Count - 1) As Inbox39.GaranceRadekType
 
                 '
                 ' Vyplňovat jednotlivé položky 
@@ -349,7 +349,7 @@ Partial Public Class TvurceVykazu
                     pomGarance(i) = New Inbox39.GaranceRadekType
                     With pomGarance(i)
                         ' a)
-                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, iay.Item(i), 10, 0, " ", " ")
+                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 10, 0, " ", " ")
                         ' In guarantee rows the element is always created and only its Value
                         ' is left unset when the text is empty. The project rows instead set
                         ' such fields to Nothing. Keep each function's own rule when adding
@@ -361,7 +361,7 @@ Partial Public Class TvurceVykazu
 
                         '
                         ' b)
-                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, iay.Item(i), 20, 0, " ", " ")
+                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 20, 0, " ", " ")
                         .VeritelNazev = New Inbox39.TextType
                         If Retez <> String.Empty Then
                             .VeritelNazev.Value = Retez
@@ -369,7 +369,7 @@ Partial Public Class TvurceVykazu
 
                         '
                         ' c)
-                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, iay.Item(i), 30, 0, " ", " ")
+                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 30, 0, " ", " ")
                         .DluznikIC = New Inbox39.SubjektICOType
                         If Retez <> String.Empty Then
                             .DluznikIC.Value = Format(Val(Retez), ICO_FORMAT)
@@ -377,7 +377,7 @@ Partial Public Class TvurceVykazu
 
                         '
                         ' d)
-                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, iay.Item(i), 40, 0, " ", " ")
+                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 40, 0, " ", " ")
                         .DluznikNazev = New Inbox39.TextType
                         If Retez <> String.Empty Then
                             .DluznikNazev.Value = Retez
@@ -385,7 +385,7 @@ Partial Public Class TvurceVykazu
 
                         '
                         ' e)
-                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, iay.Item(i), 50, 0, " ", " ")
+                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 50, 0, " ", " ")
                         ' The object is created before the check, so an unparseable date
                         ' leaves a DatumType with its default Value rather than Nothing.
                         .GaranceDatum = New Inbox39.DatumType
@@ -399,22 +399,22 @@ Partial Public Class TvurceVykazu
                         ' Total, principal and interest (columns 60, 61, 62) are each read as
                         ' stored. Nothing here checks that principal plus interest equals the
                         ' total.
-                        .PohledavkaHodnotaCelkem.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, iay.Item(i), 60, 0, "", "", "")
+                        .PohledavkaHodnotaCelkem.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 60, 0, "", "", "")
 
                         '
                         ' g)
                         .PohledavkaHodnotaJistina = New Inbox39.FinancniCastkaType()
-                        .PohledavkaHodnotaJistina.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, iay.Item(i), 61, 0, "", "", "")
+                        .PohledavkaHodnotaJistina.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 61, 0, "", "", "")
 
                         '
                         ' h)
                         .PohledavkaHodnotaUrok = New Inbox39.FinancniCastkaType()
-                        .PohledavkaHodnotaUrok.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, iay.Item(i), 62, 0, "", "", "")
+                        .PohledavkaHodnotaUrok.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 62, 0, "", "", "")
 
 
                         '
                         ' i)
-                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, iay.Item(i), 70, 0, " ", " ")
+                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 70, 0, " ", " ")
                         ' The performance date is the only guarantee field set to Nothing when
                         ' absent. The guarantee date above always gets a DatumType, even when
                         ' the text is not a date.
@@ -431,26 +431,26 @@ Partial Public Class TvurceVykazu
                         ' Columns 80 to 82 follow the same total, principal and interest split
                         ' for the performance under the bank guarantee. Column 90 holds the
                         ' total since the guarantee was granted.
-                        .PlneniHodnotaCelkem.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, iay.Item(i), 80, 0, "", "", "")
+                        .PlneniHodnotaCelkem.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 80, 0, "", "", "")
 
                         '
                         ' k)
                         .PlneniHodnotaJistina = New Inbox39.FinancniCastkaType()
-                        .PlneniHodnotaJistina.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, iay.Item(i), 81, 0, "", "", "")
+                        .PlneniHodnotaJistina.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 81, 0, "", "", "")
 
                         '
                         ' l)
                         .PlneniHodnotaUrok = New Inbox39.FinancniCastkaType()
-                        .PlneniHodnotaUrok.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, iay.Item(i), 82, 0, "", "", "")
+                        .PlneniHodnotaUrok.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 82, 0, "", "", "")
 
                         '
                         ' m)
                         .PlneniHodnotaCelkemOdPoskytnuti = New Inbox39.FinancniCastkaType()
-                        .PlneniHodnotaCelkemOdPoskytnuti.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, iay.Item(i), 90, 0, "", "", "")
+                        .PlneniHodnotaCelkemOdPoskytnuti.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 90, 0, "", "", "")
 
                         '
                         ' n)
-                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, iay.Item(i), 100, 0, " ", " ")
+                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 100, 0, " ", " ")
                         .NastrojDluhovy = New Inbox39.NastrojDluhovyType1
                         If Retez <> String.Empty Then
                             .NastrojDluhovy.Value = Retez
@@ -459,7 +459,7 @@ Partial Public Class TvurceVykazu
 
                         '
                         ' o)
-                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, iay.Item(i), 110, 0, " ", " ")
+                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 110, 0, " ", " ")
                         .RuceniPredmet = New Inbox39.TextType
                         If Retez <> String.Empty Then
                             .RuceniPredmet.Value = Retez

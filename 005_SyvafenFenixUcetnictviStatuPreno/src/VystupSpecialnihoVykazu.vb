@@ -134,7 +134,7 @@ Public Class VystupSpecialnihoVykazu
     ''' <remarks></remarks>
     Private Function VystoupitDoXMLVykazR67() As Schemas.ResortVN
         Try
-            Dim vyukazy As New UkazatelVykazuList
+            Dim ukazatele As New UkazatelVykazuList
             Dim radek As Integer = 0
             Dim sloupec As Short = 0
             Dim ucet As String
@@ -172,10 +172,10 @@ Public Class VystupSpecialnihoVykazu
                 End If
             End With
 
-            vyukazy = vyukazy.Nacist(_Rok, _Obdobi, _Ico, _TypVykazu.InterniCislo)
+            ukazatele = ukazatele.Nacist(_Rok, _Obdobi, _Ico, _TypVykazu.InterniCislo)
 
             'pokud pro daný rok, měsíc a ICO neni žádný výkaz, pak se bude vracet prázdný výkza (bez položek);
-            If vyukazy.Pocet = 0 Then
+            If ukazatele.Pocet = 0 Then
                 ' ReDim(0) gives one-element arrays whose only slot is Nothing.
                 ReDim r67.Naklady(0)
                 ReDim r67.Vynosy(0)
@@ -185,8 +185,8 @@ Public Class VystupSpecialnihoVykazu
             ' Columns 1 and 2 of the same row and Doplnek merge into one record only when they
             ' come next to each other with column 1 first. Zero values are skipped, so if column 1
             ' is zero, column 2 opens its own record without Hodnota.
-            For i As Long = 0 To vyukazy.Pocet - 1
-                With vyukazy.Item(i)
+            For i As Long = 0 To ukazatele.Pocet - 1
+                With ukazatele.Item(i)
                     hodnota = .HodnotaUkazateleVTisNeboKc2(_Rok)
                     If hodnota = 0 Then Continue For
 
