@@ -695,12 +695,12 @@ Public Class WsRisreConnector
 
 				' All risre:Polozka elements anywhere in the reply are collected. None yields a
 				' zero-length array (bounds 0 to -1).
-				Dim poloaky As XmlNodeList = doc.GetElementsByTagName("risre:Polozka")
-				Dim polField(poloaky.Count - 1) As ZpracovaniHlaseniTypePolozka
+				Dim polozky As XmlNodeList = doc.GetElementsByTagName("risre:Polozka")
+				Dim polField(polozky.Count - 1) As ZpracovaniHlaseniTypePolozka
 
 				Dim index As Integer = 0
 				Dim docPol As New XmlDocument
-				For Each polozkaChyby As XmlNode In poloaky
+				For Each polozkaChyby As XmlNode In polozky
 					polField(index) = New ZpracovaniHlaseniTypePolozka
 					' Each item is reparsed on its own so that the ID/Typ/Text lookups see only
 					' that item and not its siblings. A missing child leaves an empty value
@@ -755,12 +755,12 @@ Public Class WsRisreConnector
                     .ZpracovaniVysledek.TypMaximum.Value = typMaximum
                 End If
 
-                Dim poloaky As XmlNodeList = doc.GetElementsByTagName("risre:Polozka")
-                Dim polField(poloaky.Count - 1) As ZpracovaniHlaseniTypePolozka
+                Dim polozky As XmlNodeList = doc.GetElementsByTagName("risre:Polozka")
+                Dim polField(polozky.Count - 1) As ZpracovaniHlaseniTypePolozka
 
                 Dim index As Integer = 0
                 Dim docPol As New XmlDocument
-                For Each polozkaChyby As XmlNode In poloaky
+                For Each polozkaChyby As XmlNode In polozky
                     polField(index) = New ZpracovaniHlaseniTypePolozka
                     docPol.LoadXml(polozkaChyby.OuterXml)
                     With polField(index)
@@ -875,12 +875,12 @@ Public Class WsRisreConnector
 					.ZpracovaniVysledek.TypMaximum.Value = typMaximum
 				End If
 
-				Dim poloaky As XmlNodeList = doc.GetElementsByTagName("risre:Polozka")
-				Dim polField(poloaky.Count - 1) As ZpracovaniHlaseniTypePolozka
+				Dim polozky As XmlNodeList = doc.GetElementsByTagName("risre:Polozka")
+				Dim polField(polozky.Count - 1) As ZpracovaniHlaseniTypePolozka
 
 				Dim index As Integer = 0
 				Dim docPol As New XmlDocument
-				For Each polozkaChyby As XmlNode In poloaky
+				For Each polozkaChyby As XmlNode In polozky
 					polField(index) = New ZpracovaniHlaseniTypePolozka
 					docPol.LoadXml(polozkaChyby.OuterXml)
 					With polField(index)
