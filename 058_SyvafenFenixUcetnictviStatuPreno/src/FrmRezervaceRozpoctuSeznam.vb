@@ -565,7 +565,7 @@ Public Class frmRezervaceRozpoctuSeznam
 
             If .CurrentRow IsNot Nothing Then
                 Dim curRezervace As New RezervaceFx(CInt(.CurrentRow.Cells(0).Value))
-                Dim odesilac999 As New OdesilacRisre031
+                Dim odesilac As New OdesilacRisre031
                 Dim StatusZpr As New StatusZpracovani
                 If Not curRezervace Is Nothing Then
                     ' Updating is allowed only in RIS state "Z" with EKIS state "O", as the
@@ -576,7 +576,7 @@ Public Class frmRezervaceRozpoctuSeznam
                         lblStatusInfo.Text = "Odesílá se rezervace ..."
                         lblStatusInfo.Visible = True
 
-                        odesilac999.AktualizovatRezervaci(curRezervace, OdesilacRisre031.ETypAkceRezervace.Uprava, StatusZpr, Nothing, Nothing)
+                        odesilac.AktualizovatRezervaci(curRezervace, OdesilacRisre031.ETypAkceRezervace.Uprava, StatusZpr, Nothing, Nothing)
 
                         lblStatusInfo.Visible = False
                         Me.Cursor = Cursors.Default
@@ -619,7 +619,7 @@ Public Class frmRezervaceRozpoctuSeznam
                 Dim curRezervace As New RezervaceFx(CInt(.CurrentRow.Cells(0).Value))
                 ' When LzeUzavrit(True) returns False, this handler shows no message of its own.
                 If curRezervace.LzeUzavrit(True) Then
-                    Dim odesilac999 As New OdesilacRisre031
+                    Dim odesilac As New OdesilacRisre031
                     Dim StatusZpr As New StatusZpracovani
                     If Not curRezervace Is Nothing Then
 
@@ -634,7 +634,7 @@ Public Class frmRezervaceRozpoctuSeznam
                         ' Risre založena a stavEkis != "P" a lze ji uzavřít
                         If curRezervace.StavRis = "Z" Then
 
-                            odesilac999.AktualizovatRezervaci(curRezervace, OdesilacRisre031.ETypAkceRezervace.Uzavreni, StatusZpr, Nothing, Nothing)
+                            odesilac.AktualizovatRezervaci(curRezervace, OdesilacRisre031.ETypAkceRezervace.Uzavreni, StatusZpr, Nothing, Nothing)
 
                             Me.Cursor = Cursors.Default
                             SetStatusInfo("")

@@ -120,12 +120,12 @@ Public Class frmInbox
 
         cTriditko = ""
 
-        Dim ListUjZayis As List(Of Bussines.UcetniJednotka)
-        ListUjZayis = PrihlasenaOsobaUSP.ZodpovednaOsoba.DejSeznamPrirazenychUJ
+        Dim SeznamPrirazenychUJ As List(Of Bussines.UcetniJednotka)
+        SeznamPrirazenychUJ = PrihlasenaOsobaUSP.ZodpovednaOsoba.DejSeznamPrirazenychUJ
 
         ' This list is restricted by the licence for the reporting task, so it can be empty even
         ' when the check above passed.
-        If ListUjZayis.Count = 0 Then
+        If SeznamPrirazenychUJ.Count = 0 Then
             MsgBox("Zodpovědná osoba <" & PrihlasenaOsobaUSP.ZodpovednaOsoba.Prijmeni & " " & PrihlasenaOsobaUSP.ZodpovednaOsoba.Jmeno & "> nemá přiřazené žádné účetní jednotky dle licenčního oprávnění pro úlohu Výkaznictví", MsgBoxStyle.Exclamation, "Nelze zobrazit obsah Inboxu")
             lblNacitaSe.Visible = False
             Cursor = Cursors.Default
@@ -136,7 +136,7 @@ Public Class frmInbox
             ' The envelope is always built for the first assigned accounting unit. The unit filter
             ' is passed separately below. When the combo is enabled, Val reads the leading number
             ' of its text, and it yields 0 if the text has none. When disabled, 0 is sent.
-            ResponseObal_54 = TvurceXML.DejKomunikacniObalku_Inbox54(New Object, PrihlasenaOsobaUSP.ZodpovednaOsoba, Replace(Guid.NewGuid.ToString, "-", ""), New UcetniJednotka(ListUjZayis(0).ICO))
+            ResponseObal_54 = TvurceXML.DejKomunikacniObalku_Inbox54(New Object, PrihlasenaOsobaUSP.ZodpovednaOsoba, Replace(Guid.NewGuid.ToString, "-", ""), New UcetniJednotka(SeznamPrirazenychUJ(0).ICO))
 
             ' SelectedIndex 0 is "Jen nepřečtené", so True asks for unread messages only.
             dgvInbox.DataSource = objInbox.NacistInboxWS(ResponseObal_54, CsuisCertifikat, dtpOd.Value, dtpDo.Value, _
@@ -144,7 +144,7 @@ Public Class frmInbox
                                             IIf(cboUcetniJednotka.Enabled, Val(cboUcetniJednotka.Text), 0), cTriditko, pgbPrubeh)
 
         Else
-            ResponseObal_52 = TvurceXML.DejKomunikacniObalku_Inbox52(New Object, PrihlasenaOsobaUSP.ZodpovednaOsoba, Replace(Guid.NewGuid.ToString, "-", ""), New UcetniJednotka(ListUjZayis(0).ICO))
+            ResponseObal_52 = TvurceXML.DejKomunikacniObalku_Inbox52(New Object, PrihlasenaOsobaUSP.ZodpovednaOsoba, Replace(Guid.NewGuid.ToString, "-", ""), New UcetniJednotka(SeznamPrirazenychUJ(0).ICO))
 
             dgvInbox.DataSource = objInbox.NacistInboxWS(ResponseObal_52, LogJmeno, LogHeslo, dtpOd.Value, dtpDo.Value, _
                                             IIf(cboStavZpravy.SelectedIndex = 0, True, False), _

@@ -312,26 +312,26 @@ Public Class frmNacteniXML
 
         If lvwSouboryXml.Items.Count = 0 Then Exit Sub
 
-        Dim JmenaSouborx As New List(Of String)
+        Dim JmenaSouboru As New List(Of String)
 
         For Each lsvPolozka As ListViewItem In lvwSouboryXml.Items
-            JmenaSouborx.Add(CStr(lsvPolozka.Tag))
+            JmenaSouboru.Add(CStr(lsvPolozka.Tag))
         Next
         ZapsatNastaveniObdobiSUZ()
-        NactiSouboryXml(JmenaSouborx)
+        NactiSouboryXml(JmenaSouboru)
     End Sub
 
     Private Sub btnNacistVybrane_Click(sender As Object, e As EventArgs) Handles btnNacistVybrane.Click
 
         If lvwSouboryXml.SelectedItems.Count = 0 Then Exit Sub
 
-        Dim JmenaSouborx As New List(Of String)
+        Dim JmenaSouboru As New List(Of String)
 
         For Each lsvPolozka As ListViewItem In lvwSouboryXml.SelectedItems
-            JmenaSouborx.Add(CStr(lsvPolozka.Tag))
+            JmenaSouboru.Add(CStr(lsvPolozka.Tag))
         Next
         ZapsatNastaveniObdobiSUZ()
-        NactiSouboryXml(JmenaSouborx)
+        NactiSouboryXml(JmenaSouboru)
     End Sub
 
     Private Sub rbtSoubory_CheckedChanged(sender As Object, e As EventArgs) Handles rbtSouborySeznam.CheckedChanged, rbtSouboryDetaily.CheckedChanged

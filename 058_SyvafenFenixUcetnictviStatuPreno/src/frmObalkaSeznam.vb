@@ -313,11 +313,11 @@ Public Class frmObalkaSeznam
                 ' The last entry of the list is taken as the current state. DELVD, VVKOK and MVKOK
                 ' mean the envelope is still in processing, and PROCOK means it was processed. Any
                 ' other code is judged by comparing its date with the last action.
-                Dim cbezDelvd As String = UCase(Trim(Me.SeznamZprav(Me.SeznamZprav.Count - 1).Id))
+                Dim kodPoslednihoStavu As String = UCase(Trim(Me.SeznamZprav(Me.SeznamZprav.Count - 1).Id))
 
-                If cbezDelvd <> "DELVD" AndAlso cbezDelvd <> "VVKOK" AndAlso cbezDelvd <> "MVKOK" Then
+                If kodPoslednihoStavu <> "DELVD" AndAlso kodPoslednihoStavu <> "VVKOK" AndAlso kodPoslednihoStavu <> "MVKOK" Then
 
-                    If cbezDelvd = "PROCOK" Then
+                    If kodPoslednihoStavu = "PROCOK" Then
                         Me.lblStavZpracovani.Text = "Zpracována v CSÚIS"
                         Me.lblStavZpracovani.ForeColor = Color.DarkGreen
                     Else
@@ -879,7 +879,7 @@ Public Class frmObalkaSeznam
 
         End If
 
-        Dim webserviceNacNac As New WsInbox
+        Dim wsInbox As New WsInbox
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -893,13 +893,13 @@ Public Class frmObalkaSeznam
             ' person must have at least one unit assigned. The GUID without hyphens gives a
             ' 32-character hex id.
             o = TvurceXML.DejKomunikacniObalku_Inbox54(New Object, PrihlasenaOsobaUSP.ZodpovednaOsoba, Replace(Guid.NewGuid().ToString(), "-", ""), New UcetniJednotka(PrihlasenaOsobaUSP.ZodpovednaOsoba.DejSeznamPrirazenychUJ()(0).ICO))
-            webserviceNacNac.NacistInboxWS(o, Me.CsuisCertifikat, PocetDni, JenNeprectene, Nothing, s, Nothing)
+            wsInbox.NacistInboxWS(o, Me.CsuisCertifikat, PocetDni, JenNeprectene, Nothing, s, Nothing)
 
         Else
 
             Dim lo52 As Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox52.EnvelopeType
             lo52 = TvurceXML.DejKomunikacniObalku_Inbox52(New Object, PrihlasenaOsobaUSP.ZodpovednaOsoba, Replace(Guid.NewGuid().ToString(), "-", ""), New UcetniJednotka(PrihlasenaOsobaUSP.ZodpovednaOsoba.DejSeznamPrirazenychUJ()(0).ICO))
-            webserviceNacNac.NacistInboxWS(lo52, Me.WsUid, Me.WsPwd, PocetDni, JenNeprectene, Nothing, s, Nothing)
+            wsInbox.NacistInboxWS(lo52, Me.WsUid, Me.WsPwd, PocetDni, JenNeprectene, Nothing, s, Nothing)
 
         End If
 

@@ -223,11 +223,11 @@ Public Class frmOdesilaniXML
                                 ' WsSleep is in seconds, e.g. 2 gives a pause of 20,000,000 ticks
                                 ' after each send. Sleeping in 100 ms steps with DoEvents keeps
                                 ' the window painting and the cancel button live during the pause.
-                                Dim Tickendy As Object = Now().Ticks + Bussines.Nastaveni.Globalni.WsSleep * 10000000L
+                                Dim KonecCekani As Object = Now().Ticks + Bussines.Nastaveni.Globalni.WsSleep * 10000000L
                                 Do
                                     Threading.Thread.Sleep(100)
                                     Application.DoEvents()
-                                Loop Until Now().Ticks > Tickendy
+                                Loop Until Now().Ticks > KonecCekani
                             End If
 
                             ' Set only in send mode, where it adds the word about sending to the
@@ -302,8 +302,8 @@ Public Class frmOdesilaniXML
     End Sub
     Private Sub UlozitSouborXmlObalka(ByVal AdresarProXML As String, ByVal Obalka As Bussines.Obalka)
         Dim NazevSouboruObalky As String
-        Dim Xmot As String = Obalka.XmlObalka
-        Xmot = Syvafen.Fenix.UcetnictviStatuPrenosy.Bussines.TvurceXML.VyjmoutIdentifikatorCelistvosti(Xmot)
+        Dim XmlObalky As String = Obalka.XmlObalka
+        XmlObalky = Syvafen.Fenix.UcetnictviStatuPrenosy.Bussines.TvurceXML.VyjmoutIdentifikatorCelistvosti(XmlObalky)
         With Obalka.Zprava
             ' The folder string is concatenated directly, so it has to end with a path separator.
             ' The name is Rok, Obdobi padded to two digits (3 becomes "03"), TypVykazu and Ico. A
@@ -313,7 +313,7 @@ Public Class frmOdesilaniXML
 
         Dim SoubORGS As New IO.StreamWriter(NazevSouboruObalky, False)
         If SoubORGS Is Nothing = False Then
-            SoubORGS.Write(Xmot)
+            SoubORGS.Write(XmlObalky)
             SoubORGS.Close()
             SoubORGS = Nothing
 

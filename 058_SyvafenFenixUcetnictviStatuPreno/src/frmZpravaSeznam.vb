@@ -170,7 +170,7 @@ Public Class frmZpravaSeznam
             Exit Sub
         End If
 
-        Dim Zprva As Zprava
+        Dim Zprava As Zprava
         Dim IdVykazu As Integer
         Dim fsrSoubor As IO.StreamWriter
 
@@ -245,26 +245,26 @@ Public Class frmZpravaSeznam
 
             IdVykazu = CInt(drwVykaz.Cells(0).Value)
 
-            Zprva = New Zprava(IdVykazu)
+            Zprava = New Zprava(IdVykazu)
 
             If Nastaveni.Globalni.VykazyDoGXML Then
 
-                Call Zprva.DejVnitrniXMLVykazu() 'zatím nelze využít nic jiného než plné položky
+                Call Zprava.DejVnitrniXMLVykazu() 'zatím nelze využít nic jiného než plné položky
                 ' i_Pozice is already incremented, so i_Pozice - 1 is the zero-based slot for this
                 ' row.
                 davkaVykazu(i_Pozice - 1) = New GXMLDavkaVykazy()
 
                 With davkaVykazu(i_Pozice - 1)
 
-                    .IC = Zprva.Ico
+                    .IC = Zprava.Ico
                     ' IC and UCS both take the message's IČO.
-                    .UCS = Zprva.Ico
-                    .Rok = CStr(Zprva.Rok)
-                    .Mesic = CStr(Zprva.Obdobi)
+                    .UCS = Zprava.Ico
+                    .Rok = CStr(Zprava.Rok)
+                    .Mesic = CStr(Zprava.Obdobi)
 
                     Dim Vykaz(0) As Xml.XmlElement
 
-                    Vykaz(0) = Zprva.DejVnitrniXMLVykazu
+                    Vykaz(0) = Zprava.DejVnitrniXMLVykazu
 
                     If lgPomocna Then
                         .IISSP = New GXMLDavkaVykazyIISSP
@@ -277,7 +277,7 @@ Public Class frmZpravaSeznam
                 End With
 
             Else
-                With Zprva
+                With Zprava
                     ' Example: year 2024, period 3 gives "Vyk202403" + type + IČO + ".xml". Two
                     ' selected rows with the same year, period, type and IČO get the same name, so
                     ' the later one overwrites the earlier file.
@@ -287,7 +287,7 @@ Public Class frmZpravaSeznam
                 fsrSoubor = New IO.StreamWriter(strSlozkaProUloz & strSoubor, False)
 
                 If fsrSoubor IsNot Nothing Then
-                    fsrSoubor.Write(Zprva.Xml)
+                    fsrSoubor.Write(Zprava.Xml)
                     fsrSoubor.Close()
                     fsrSoubor = Nothing
                     sdrSeznamVytvorenychSouboru.Add(strSlozkaProUloz & strSoubor)
