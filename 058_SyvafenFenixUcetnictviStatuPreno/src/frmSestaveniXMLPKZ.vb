@@ -378,53 +378,53 @@ Public Class frmSestaveniXMLPKZ
             ' CZK amounts with GXML give "Částky v KORUNÁCH; Formát GXML".
             lblZpusobSestaveni.Text = "Částky v " & IIf(Nastaveni.Globalni.CenyDoVykazuvKc(cboRok.Text), "KORUNÁCH", "TISÍCÍCH") & IIf(Len(lblZpusobSestaveni.Text) > 0, "; ", "") & lblZpusobSestaveni.Text
         End If
-        Dim LedTXT As String = "Vybrané výkazy zkonvertuje do XML," & ControlChars.CrLf
-        Dim LedTXT2 As String = ControlChars.CrLf & "Částky výkazu v XML zprávě: V " & IIf(Nastaveni.Globalni.CenyDoVykazuvKc(cboRok.Text), "KORUNÁCH", "TISÍCÍCH") & ControlChars.CrLf
+        Dim TextNapovedy As String = "Vybrané výkazy zkonvertuje do XML," & ControlChars.CrLf
+        Dim ZpravaText As String = ControlChars.CrLf & "Částky výkazu v XML zprávě: V " & IIf(Nastaveni.Globalni.CenyDoVykazuvKc(cboRok.Text), "KORUNÁCH", "TISÍCÍCH") & ControlChars.CrLf
         If Nastaveni.Globalni.CenyDoVykazuvKc(cboRok.Text) And Nastaveni.Globalni.VykazyDoGXML Then
             ' Left(…, 36) keeps the first tooltip line including its CrLf: 34 characters of text
             ' plus 2. Later steps rely on each new text starting with those same 36 characters.
-            LedTXT = Strings.Left(LedTXT, 36) & "uloží do databáze a do souboru v zadaném umístění." & LedTXT2
-            LedTXT = LedTXT & "Formát ukládaného souboru: GXML"
-            ttpToolTip.SetToolTip(Me.btnSaveXml, LedTXT)
-            LedTXT = Strings.Left(LedTXT, 36) & "uloží do databáze a připraví k odeslání e-mailem" & ControlChars.CrLf
-            LedTXT = LedTXT & "(případně i odešle - dle lokálního nastavení)." & LedTXT2
-            LedTXT = LedTXT & "Formát odesílaného souboru: GXML"
-            ttpToolTip.SetToolTip(Me.btnSendEmail, LedTXT)
-            LedTXT = Strings.Left(LedTXT, 36) & "a uloží do databáze." & LedTXT2
-            ttpToolTip.SetToolTip(Me.btnSestavit, LedTXT)
+            TextNapovedy = Strings.Left(TextNapovedy, 36) & "uloží do databáze a do souboru v zadaném umístění." & ZpravaText
+            TextNapovedy = TextNapovedy & "Formát ukládaného souboru: GXML"
+            ttpToolTip.SetToolTip(Me.btnSaveXml, TextNapovedy)
+            TextNapovedy = Strings.Left(TextNapovedy, 36) & "uloží do databáze a připraví k odeslání e-mailem" & ControlChars.CrLf
+            TextNapovedy = TextNapovedy & "(případně i odešle - dle lokálního nastavení)." & ZpravaText
+            TextNapovedy = TextNapovedy & "Formát odesílaného souboru: GXML"
+            ttpToolTip.SetToolTip(Me.btnSendEmail, TextNapovedy)
+            TextNapovedy = Strings.Left(TextNapovedy, 36) & "a uloží do databáze." & ZpravaText
+            ttpToolTip.SetToolTip(Me.btnSestavit, TextNapovedy)
         ElseIf Nastaveni.Globalni.CenyDoVykazuvKc(cboRok.Text) And Not Nastaveni.Globalni.VykazyDoGXML Then
-            LedTXT = Strings.Left(LedTXT, 36) & "uloží do databáze a do souboru v zadaném umístění." & LedTXT2
-            LedTXT = LedTXT & "Formát ukládaného souboru: DLE MFČR"
-            ttpToolTip.SetToolTip(Me.btnSaveXml, LedTXT)
-            LedTXT = Strings.Left(LedTXT, 36) & "uloží do databáze a připraví k odeslání e-mailem" & ControlChars.CrLf
-            LedTXT = LedTXT & "(případně i odešle - dle lokálního nastavení)." & LedTXT2
-            LedTXT = LedTXT & "Formát odesílaného souboru: DLE MFČR"
-            ttpToolTip.SetToolTip(Me.btnSendEmail, LedTXT)
-            LedTXT = Strings.Left(LedTXT, 36) & "a uloží do databáze." & LedTXT2
-            ttpToolTip.SetToolTip(Me.btnSestavit, LedTXT)
+            TextNapovedy = Strings.Left(TextNapovedy, 36) & "uloží do databáze a do souboru v zadaném umístění." & ZpravaText
+            TextNapovedy = TextNapovedy & "Formát ukládaného souboru: DLE MFČR"
+            ttpToolTip.SetToolTip(Me.btnSaveXml, TextNapovedy)
+            TextNapovedy = Strings.Left(TextNapovedy, 36) & "uloží do databáze a připraví k odeslání e-mailem" & ControlChars.CrLf
+            TextNapovedy = TextNapovedy & "(případně i odešle - dle lokálního nastavení)." & ZpravaText
+            TextNapovedy = TextNapovedy & "Formát odesílaného souboru: DLE MFČR"
+            ttpToolTip.SetToolTip(Me.btnSendEmail, TextNapovedy)
+            TextNapovedy = Strings.Left(TextNapovedy, 36) & "a uloží do databáze." & ZpravaText
+            ttpToolTip.SetToolTip(Me.btnSestavit, TextNapovedy)
         ElseIf Not Nastaveni.Globalni.CenyDoVykazuvKc(cboRok.Text) And Nastaveni.Globalni.VykazyDoGXML Then
-            LedTXT = Strings.Left(LedTXT, 36) & "uloží do databáze a do souboru v zadaném umístění." & LedTXT2
-            LedTXT = LedTXT & "Formát ukládaného souboru: GXML"
-            ttpToolTip.SetToolTip(Me.btnSaveXml, LedTXT)
-            LedTXT = Strings.Left(LedTXT, 36) & "uloží do databáze a připraví k odeslání e-mailem" & ControlChars.CrLf
-            LedTXT = LedTXT & "(případně i odešle - dle lokálního nastavení)." & LedTXT2
-            LedTXT = LedTXT & "Formát odesílaného souboru: GXML"
-            ttpToolTip.SetToolTip(Me.btnSendEmail, LedTXT)
-            LedTXT = Strings.Left(LedTXT, 36) & "a uloží do databáze." & LedTXT2
-            ttpToolTip.SetToolTip(Me.btnSestavit, LedTXT)
+            TextNapovedy = Strings.Left(TextNapovedy, 36) & "uloží do databáze a do souboru v zadaném umístění." & ZpravaText
+            TextNapovedy = TextNapovedy & "Formát ukládaného souboru: GXML"
+            ttpToolTip.SetToolTip(Me.btnSaveXml, TextNapovedy)
+            TextNapovedy = Strings.Left(TextNapovedy, 36) & "uloží do databáze a připraví k odeslání e-mailem" & ControlChars.CrLf
+            TextNapovedy = TextNapovedy & "(případně i odešle - dle lokálního nastavení)." & ZpravaText
+            TextNapovedy = TextNapovedy & "Formát odesílaného souboru: GXML"
+            ttpToolTip.SetToolTip(Me.btnSendEmail, TextNapovedy)
+            TextNapovedy = Strings.Left(TextNapovedy, 36) & "a uloží do databáze." & ZpravaText
+            ttpToolTip.SetToolTip(Me.btnSestavit, TextNapovedy)
         Else
-            LedTXT = "Vybrané výkazy zkonvertuje do XML," & ControlChars.CrLf
-            LedTXT = LedTXT & "uloží do databáze a do souboru v zadaném umístění." & LedTXT2
-            LedTXT = LedTXT & "Formát ukládaného souboru: DLE MFČR"
-            ttpToolTip.SetToolTip(Me.btnSaveXml, LedTXT)
-            LedTXT = "Vybrané výkazy zkonvertuje do XML," & ControlChars.CrLf
-            LedTXT = LedTXT & "uloží do databáze a připraví k odeslání e-mailem" & ControlChars.CrLf
-            LedTXT = LedTXT & "(případně i odešle - dle lokálního nastavení)." & LedTXT2
-            LedTXT = LedTXT & "Formát odesílaného souboru: DLE MFČR"
-            ttpToolTip.SetToolTip(Me.btnSendEmail, LedTXT)
-            LedTXT = "Vybrané výkazy zkonvertuje do XML" & ControlChars.CrLf
-            LedTXT = LedTXT & "a uloží do databáze." & LedTXT2
-            ttpToolTip.SetToolTip(Me.btnSestavit, LedTXT)
+            TextNapovedy = "Vybrané výkazy zkonvertuje do XML," & ControlChars.CrLf
+            TextNapovedy = TextNapovedy & "uloží do databáze a do souboru v zadaném umístění." & ZpravaText
+            TextNapovedy = TextNapovedy & "Formát ukládaného souboru: DLE MFČR"
+            ttpToolTip.SetToolTip(Me.btnSaveXml, TextNapovedy)
+            TextNapovedy = "Vybrané výkazy zkonvertuje do XML," & ControlChars.CrLf
+            TextNapovedy = TextNapovedy & "uloží do databáze a připraví k odeslání e-mailem" & ControlChars.CrLf
+            TextNapovedy = TextNapovedy & "(případně i odešle - dle lokálního nastavení)." & ZpravaText
+            TextNapovedy = TextNapovedy & "Formát odesílaného souboru: DLE MFČR"
+            ttpToolTip.SetToolTip(Me.btnSendEmail, TextNapovedy)
+            TextNapovedy = "Vybrané výkazy zkonvertuje do XML" & ControlChars.CrLf
+            TextNapovedy = TextNapovedy & "a uloží do databáze." & ZpravaText
+            ttpToolTip.SetToolTip(Me.btnSestavit, TextNapovedy)
         End If
     End Sub
 
