@@ -192,7 +192,7 @@ namespace Syvafen.IDM.Connector
         private PrihlasovaciToken OveritZamestnance(Zamestnanec prihlasenyZamestnanec, string Login, int KodAis)
         {
             PrihlasovaciToken prihlasovaciToken = new PrihlasovaciToken(KodAis);
-            int uzivatelibo = 0;
+            int pocetPlatnychUzivatelu = 0;
 
             TraceLog log = new TraceLog();
 
@@ -212,17 +212,17 @@ namespace Syvafen.IDM.Connector
                 {
                     if(uzi.JeAktualnePlatny && uzi.Ais.JeAktualnePlatny && uzi.Ais.KodAis == KodAis)
                     {
-                        uzivatelibo++;
+                        pocetPlatnychUzivatelu++;
                         u = uzi;
                     }
                 }
 
-                if((uzivatelibo == 0) || (uzivatelibo > 1))
+                if((pocetPlatnychUzivatelu == 0) || (pocetPlatnychUzivatelu > 1))
                 {
                     LogProvozni lpv = new LogProvozni(enTypUdalosti.IDMNeniOpravneniAIS, String.Format("Není oprávnění pro KodAis {0}, IdZamestnanec = {1}", KodAis, prihlasenyZamestnanec.IdZamestnanec), prihlasovaciToken.KodAis,prihlasenyZamestnanec.IdZamestnanec);
                     prihlasovaciToken.StavAutentizace = enStavAutentizace.NeniOpravneniAis;
                 }
-                else if(uzivatelibo == 1)
+                else if(pocetPlatnychUzivatelu == 1)
                 {
                     Crypto crypto = new Crypto();
 
