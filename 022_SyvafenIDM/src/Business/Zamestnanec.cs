@@ -694,8 +694,8 @@ namespace Syvafen.IDM.Business
 
             // This entry is saved at once, unlike the queued entries, and it uses placeholders
             // instead of values.
-            AuditLog logVisitor = new(_idZamestnanec, enTrida.Zamestnanec, Properties.Resources.DetailZamHeslo, "-", "-");
-            logVisitor.Ulozit();
+            AuditLog auditLog = new(_idZamestnanec, enTrida.Zamestnanec, Properties.Resources.DetailZamHeslo, "-", "-");
+            auditLog.Ulozit();
         }
 
         public void ZmenitLogin(string login)
@@ -719,8 +719,8 @@ namespace Syvafen.IDM.Business
 
             // This is saved at once with placeholders. The Login setter may also have queued an
             // entry with the actual values.
-            AuditLog logVisitor = new(_idZamestnanec, enTrida.Zamestnanec, Properties.Resources.DetailZamLogin, "-", "-");
-            logVisitor.Ulozit();
+            AuditLog auditLog = new(_idZamestnanec, enTrida.Zamestnanec, Properties.Resources.DetailZamLogin, "-", "-");
+            auditLog.Ulozit();
         }
         
         /// <summary>
