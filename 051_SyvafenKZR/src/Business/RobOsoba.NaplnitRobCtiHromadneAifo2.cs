@@ -73,12 +73,12 @@ namespace Syvafen.KZR.Business
             // The target array has the same length as the reply. The running index keeps each
             // citizenship at the position it had in the reply.
             ObcanstviStavType[] Obcanstvi = new ObcanstviStavType[data.Obcanstvi == null ? 0 : data.Obcanstvi.Length];
-            int cONPomocna = 0;
-            foreach (RobCtiHromadneAifo2.ObcanstviStavType co_param_info_obcan in data.Obcanstvi ?? new RobCtiHromadneAifo2.ObcanstviStavType[0])
+            int i = 0;
+            foreach (RobCtiHromadneAifo2.ObcanstviStavType item in data.Obcanstvi ?? new RobCtiHromadneAifo2.ObcanstviStavType[0])
             {
-                ObcanstviStavType co_co_pom = new ObcanstviStavType { Value = co_param_info_obcan.Value, stav = co_param_info_obcan.stav, stavSpecified = co_param_info_obcan.stavSpecified, zmenaCas = co_param_info_obcan.zmenaCas, zmenaCasSpecified = co_param_info_obcan.zmenaCasSpecified };
-                Obcanstvi[cONPomocna] = co_co_pom;
-                cONPomocna++;
+                ObcanstviStavType noveObcanstvi = new ObcanstviStavType { Value = item.Value, stav = item.stav, stavSpecified = item.stavSpecified, zmenaCas = item.zmenaCas, zmenaCasSpecified = item.zmenaCasSpecified };
+                Obcanstvi[i] = noveObcanstvi;
+                i++;
             }
             naplnitStatniObcanstvi(Obcanstvi, autorizacniToken, ref seznamDohledatelnychAtributu);
             #endregion
@@ -109,15 +109,15 @@ namespace Syvafen.KZR.Business
             {
                 DokladStavType2[] Doklady = new DokladStavType2[data.Doklady.Length];
                 // The shared index is reset because the citizenship loop already advanced it.
-                cONPomocna = 0;
-                foreach (RobCtiHromadneAifo2.DokladStavType co_doklad in data.Doklady)
+                i = 0;
+                foreach (RobCtiHromadneAifo2.DokladStavType item in data.Doklady)
                 {
                     // A null entry inside the array still takes its slot, with empty fields and
                     // nedefinovany. PlatnostDo is copied only when its Specified flag is set;
                     // otherwise it falls back to DateTime.MinValue.
-                    DokladStavType2 pom_napln_dok = new DokladStavType2 { Cislo = co_doklad == null ? null : co_doklad.Cislo, Druh = co_doklad == null ? null : co_doklad.Druh, PlatnostDo = co_doklad != null && co_doklad.PlatnostDoSpecified ? co_doklad.PlatnostDo : DateTime.MinValue, stav = co_doklad == null ? RobCtiHromadneAifo2.StavType.nedefinovany : co_doklad.stav, stavSpecified = co_doklad == null ? false : co_doklad.stavSpecified, zmenaCas = co_doklad == null ? DateTime.MinValue : co_doklad.zmenaCas, zmenaCasSpecified = co_doklad == null ? false : co_doklad.zmenaCasSpecified };
-                    Doklady[cONPomocna] = pom_napln_dok;
-                    cONPomocna++;
+                    DokladStavType2 novyDoklad = new DokladStavType2 { Cislo = item == null ? null : item.Cislo, Druh = item == null ? null : item.Druh, PlatnostDo = item != null && item.PlatnostDoSpecified ? item.PlatnostDo : DateTime.MinValue, stav = item == null ? RobCtiHromadneAifo2.StavType.nedefinovany : item.stav, stavSpecified = item == null ? false : item.stavSpecified, zmenaCas = item == null ? DateTime.MinValue : item.zmenaCas, zmenaCasSpecified = item == null ? false : item.zmenaCasSpecified };
+                    Doklady[i] = novyDoklad;
+                    i++;
                 }
                 naplnitDoklady(Doklady, autorizacniToken, ref seznamDohledatelnychAtributu);
             }
@@ -161,15 +161,15 @@ namespace Syvafen.KZR.Business
                 CertifikatStavType[] Certifikaty = new CertifikatStavType[data.Certifikaty.Length];
                 // The index is reset again so the certificates fill their own array from position
                 // 0.
-                cONPomocna = 0;
-                foreach (RobCtiHromadneAifo2.CertifikatStavType co_cert in data.Certifikaty)
+                i = 0;
+                foreach (RobCtiHromadneAifo2.CertifikatStavType item in data.Certifikaty)
                 {
                     // The serial number is taken from Item through a cast to long. OdvolanoOd is
                     // copied only when its Specified flag is set; otherwise it is
                     // DateTime.MinValue.
-                    CertifikatStavType co_cert_pom = new CertifikatStavType { SerioveCislo = co_cert == null ? 0 : (long)co_cert.Item, Vydavatel = co_cert == null ? null : co_cert.Vydavatel, PlatnostDo = co_cert == null ? DateTime.MinValue : co_cert.PlatnostDo, OdvolanoOd = co_cert == null || !co_cert.OdvolanoOdSpecified ? DateTime.MinValue : co_cert.OdvolanoOd, stav = co_cert == null ? RobCtiHromadneAifo2.StavType.nedefinovany : co_cert.stav, stavSpecified = co_cert == null ? false : co_cert.stavSpecified, zmenaCas = co_cert == null ? DateTime.MinValue : co_cert.zmenaCas, zmenaCasSpecified = co_cert == null ? false : co_cert.zmenaCasSpecified };
-                    Certifikaty[cONPomocna] = co_cert_pom;
-                    cONPomocna++;
+                    CertifikatStavType novyCertifikat = new CertifikatStavType { SerioveCislo = item == null ? 0 : (long)item.Item, Vydavatel = item == null ? null : item.Vydavatel, PlatnostDo = item == null ? DateTime.MinValue : item.PlatnostDo, OdvolanoOd = item == null || !item.OdvolanoOdSpecified ? DateTime.MinValue : item.OdvolanoOd, stav = item == null ? RobCtiHromadneAifo2.StavType.nedefinovany : item.stav, stavSpecified = item == null ? false : item.stavSpecified, zmenaCas = item == null ? DateTime.MinValue : item.zmenaCas, zmenaCasSpecified = item == null ? false : item.zmenaCasSpecified };
+                    Certifikaty[i] = novyCertifikat;
+                    i++;
                 }
                 naplnitCertifikaty(Certifikaty, autorizacniToken, ref seznamDohledatelnychAtributu);
             }
