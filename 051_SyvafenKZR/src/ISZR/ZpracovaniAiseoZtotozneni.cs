@@ -96,14 +96,14 @@ namespace Syvafen.KZR.ISZR
             try
             {
                 // serializace požadavku
-                System.Xml.Serialization.XmlSerializer xsSxml = new System.Xml.Serialization.XmlSerializer(requestType.GetType());
+                System.Xml.Serialization.XmlSerializer serializer = new System.Xml.Serialization.XmlSerializer(requestType.GetType());
 
                 // The serialized text is never read; only serializer errors can come out of this
                 // step, and they fall into the catch below.
-                StringWriter sww = new StringWriter();
-                xsSxml.Serialize(sww, requestType);
-                sww.Flush();
-                sww.Close();
+                StringWriter writer = new StringWriter();
+                serializer.Serialize(writer, requestType);
+                writer.Flush();
+                writer.Close();
 
                 // Požadavek je odeslán na ISZR
                 response = request.IszrAiseoZtotozneni(requestType);

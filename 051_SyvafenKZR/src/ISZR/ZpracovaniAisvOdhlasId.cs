@@ -193,24 +193,24 @@ namespace Syvafen.KZR.ISZR
                 #endregion
 
                 #region zadostInfo
-                var zadostInfoXX = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E316", false, iszr);
+                var zadostInfoTemp = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E316", false, iszr);
                 //gettea a settea v typu bohuzel chybi....obejdu to... *.xsd to podporovat....
                 request.ZadostInfo = new ZadostInfoIszrType()
                 {
-                    Agenda = zadostInfoXX.Agenda,
-                    AgendaZadostId = zadostInfoXX.AgendaZadostId,
-                    AgendovaRole = zadostInfoXX.AgendovaRole,
-                    AisSpecified = zadostInfoXX.AisSpecified,
-                    Ais = zadostInfoXX.Ais,
-                    CasZadosti = zadostInfoXX.CasZadosti,
-                    DuvodUcel = zadostInfoXX.DuvodUcel,
-                    IszrZadostId = zadostInfoXX.IszrZadostId,
-                    Ovm = zadostInfoXX.Ovm,
-                    PredchoziZadostId = zadostInfoXX.PredchoziZadostId,
-                    PrioritaAis = zadostInfoXX.PrioritaAis,
-                    PrioritaAisSpecified = zadostInfoXX.PrioritaAisSpecified,
-                    Subjekt = zadostInfoXX.Subjekt,
-                    Uzivatel = zadostInfoXX.Uzivatel
+                    Agenda = zadostInfoTemp.Agenda,
+                    AgendaZadostId = zadostInfoTemp.AgendaZadostId,
+                    AgendovaRole = zadostInfoTemp.AgendovaRole,
+                    AisSpecified = zadostInfoTemp.AisSpecified,
+                    Ais = zadostInfoTemp.Ais,
+                    CasZadosti = zadostInfoTemp.CasZadosti,
+                    DuvodUcel = zadostInfoTemp.DuvodUcel,
+                    IszrZadostId = zadostInfoTemp.IszrZadostId,
+                    Ovm = zadostInfoTemp.Ovm,
+                    PredchoziZadostId = zadostInfoTemp.PredchoziZadostId,
+                    PrioritaAis = zadostInfoTemp.PrioritaAis,
+                    PrioritaAisSpecified = zadostInfoTemp.PrioritaAisSpecified,
+                    Subjekt = zadostInfoTemp.Subjekt,
+                    Uzivatel = zadostInfoTemp.Uzivatel
                 };
                 #endregion
 
@@ -344,24 +344,24 @@ namespace Syvafen.KZR.ISZR
             #endregion
 
             #region zadostInfo
-            var zadostInfoXX = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E316", false, iszr);
+            var zadostInfoTemp = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E316", false, iszr);
             //gettea a settea v typu bohuzel chybi....obejdu to... *.xsd to podporovat....
             request.ZadostInfo = new ZadostInfoIszrType()
             {
-                Agenda = zadostInfoXX.Agenda,
-                AgendaZadostId = zadostInfoXX.AgendaZadostId,
-                AgendovaRole = zadostInfoXX.AgendovaRole,
-                AisSpecified = zadostInfoXX.AisSpecified,
-                Ais = zadostInfoXX.Ais,
-                CasZadosti = zadostInfoXX.CasZadosti,
-                DuvodUcel = zadostInfoXX.DuvodUcel,
-                IszrZadostId = zadostInfoXX.IszrZadostId,
-                Ovm = zadostInfoXX.Ovm,
-                PredchoziZadostId = zadostInfoXX.PredchoziZadostId,
-                PrioritaAis = zadostInfoXX.PrioritaAis,
-                PrioritaAisSpecified = zadostInfoXX.PrioritaAisSpecified,
-                Subjekt = zadostInfoXX.Subjekt,
-                Uzivatel = zadostInfoXX.Uzivatel
+                Agenda = zadostInfoTemp.Agenda,
+                AgendaZadostId = zadostInfoTemp.AgendaZadostId,
+                AgendovaRole = zadostInfoTemp.AgendovaRole,
+                AisSpecified = zadostInfoTemp.AisSpecified,
+                Ais = zadostInfoTemp.Ais,
+                CasZadosti = zadostInfoTemp.CasZadosti,
+                DuvodUcel = zadostInfoTemp.DuvodUcel,
+                IszrZadostId = zadostInfoTemp.IszrZadostId,
+                Ovm = zadostInfoTemp.Ovm,
+                PredchoziZadostId = zadostInfoTemp.PredchoziZadostId,
+                PrioritaAis = zadostInfoTemp.PrioritaAis,
+                PrioritaAisSpecified = zadostInfoTemp.PrioritaAisSpecified,
+                Subjekt = zadostInfoTemp.Subjekt,
+                Uzivatel = zadostInfoTemp.Uzivatel
             };
             #endregion
 
