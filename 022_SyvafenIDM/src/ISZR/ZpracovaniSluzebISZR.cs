@@ -769,12 +769,12 @@ namespace Syvafen.IDM.ISZR
                                 // authorisation, so the dates of the last period are the ones that
                                 // remain stored.
                                 List<string> kodyCinnosti = new List<string>();
-                                foreach (PusobnostOvm3RType myRppPointer in rppPusobnostOvmAgendy.SeznamPusobnostiOvm3R)
+                                foreach (PusobnostOvm3RType rppPusobnostOvm in rppPusobnostOvmAgendy.SeznamPusobnostiOvm3R)
                                 {
-                                    opravneni.PlatnostOd = myRppPointer.PlatnostOd;
-                                    if (myRppPointer.PlatnostDoSpecified)
+                                    opravneni.PlatnostOd = rppPusobnostOvm.PlatnostOd;
+                                    if (rppPusobnostOvm.PlatnostDoSpecified)
                                     {
-                                        opravneni.PlatnostDo = myRppPointer.PlatnostDo;
+                                        opravneni.PlatnostDo = rppPusobnostOvm.PlatnostDo;
                                     }
                                     else
                                     {
@@ -787,7 +787,7 @@ namespace Syvafen.IDM.ISZR
                                     // unmatched by every period are deleted after the last period.
                                     List<AgendovaRole> zakonneAgendoveRole = opravneni.DejPrivazaneAgendoveRole();
 
-                                    foreach (PusobnostOvmCinnost3Type rppCinnost in myRppPointer.SeznamPusobnostiOvmCinnost3)
+                                    foreach (PusobnostOvmCinnost3Type rppCinnost in rppPusobnostOvm.SeznamPusobnostiOvmCinnost3)
                                     {
                                         string Napis3 = Napis2 + " - činnost " + rppCinnost.KodCinnosti;
                                         kodyCinnosti.Add(rppCinnost.KodCinnosti);
