@@ -625,7 +625,7 @@ namespace Syvafen.IDM.Business
             // An unknown ID gives an empty employee, and Exists() returns false.
             Zamestnanec activeEmployee = new(idEmployee);
             // Only the first agenda link found for this AIS code and agenda code is used.
-            AgendaUzivatel userInAgenda = activeEmployee.GetEmployeeAccessesToAgendas().Find(agendaUziv => ((Int32)agendaUziv.Uzivatel.Ais.KodAis == kodAis) && (agendaUziv.Agenda.Kod == agenda));
+            AgendaUzivatel userInAgenda = activeEmployee.GetEmployeeAccessesToAgendas().Find(agendaUziv => (agendaUziv.Uzivatel.Ais.KodAis == kodAis) && (agendaUziv.Agenda.Kod == agenda));
             if (userInAgenda != null)
             {
                 var linkTableData = new AgendaUzivatelData();

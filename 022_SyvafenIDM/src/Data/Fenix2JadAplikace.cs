@@ -273,7 +273,7 @@ namespace Syvafen.IDM.Data
                     "INSERT INTO jad_f2_aplikace (uid_aplikace, nazev, typ, platnost_od, platnost_do) VALUES (?, ?, ?, ?, ?)";
                 // The generated identity becomes this instance's id, so later Ulozit calls update
                 // this row.
-                _idAplikace = (int)dc.GetIdentity(dcmd);
+                _idAplikace = dc.GetIdentity(dcmd);
 
                 #region Snapshot Audit
 

@@ -95,9 +95,9 @@ namespace Syvafen.IDM.Data
                 // so 14:35:20 becomes 00:00:00 of the same day. Milliseconds are not subtracted
                 // and stay in the value. A permission stays listed through the whole day its
                 // validity ends, because platnost_do is compared against that day's start.
-                DateTime datum =(DateTime)(dnes.AddHours(-dnes.Hour));
-                datum = (DateTime)(datum.AddMinutes(-dnes.Minute));
-                dtPlatnostDo.Value = (DateTime)(datum.AddSeconds(-dnes.Second)); ;
+                DateTime datum =dnes.AddHours(-dnes.Hour);
+                datum = datum.AddMinutes(-dnes.Minute);
+                dtPlatnostDo.Value = datum.AddSeconds(-dnes.Second); ;
 
                 command.CommandText = "SELECT id_opravneni FROM idm_opravneni WHERE id_ovm=? AND platnost_od<=? AND platnost_do>=?"; 
 
@@ -167,9 +167,9 @@ namespace Syvafen.IDM.Data
                     // Same truncation as for permissions: a server time of 09:10:05 gives 00:00:00
                     // of that day as the platnost_do bound. Only z.platnost_od/do is filtered; the
                     // validity of the function and the contract is not checked.
-                    DateTime dt = (DateTime)(datum.AddHours(-datum.Hour));
-                    dt = (DateTime)(dt.AddMinutes(-datum.Minute));
-                    dtPlatnostDo.Value = (DateTime)(dt.AddSeconds(-datum.Second));
+                    DateTime dt = datum.AddHours(-datum.Hour);
+                    dt = dt.AddMinutes(-datum.Minute);
+                    dtPlatnostDo.Value = dt.AddSeconds(-datum.Second);
                     // The two "?" come after the inlined function id. They bind in the order
                     // platnost_od, then platnost_do.
                     command.CommandText = "SELECT z.id_zamestnanec FROM idm_zamestnanec z, idm_ors_funkce f, idm_ors_uvazek u " +
@@ -224,9 +224,9 @@ namespace Syvafen.IDM.Data
                     DateTime datum = dataConnector.getServerDateTime();
                     command.Parameters.Add("@platnostOd", OleDbType.Date).Value = datum;
                     OleDbParameter dtPlatnostDo = command.Parameters.Add("@platnostDo", OleDbType.Date);
-                    DateTime dt = (DateTime)(datum.AddHours(-datum.Hour));
-                    dt = (DateTime)(dt.AddMinutes(-datum.Minute));
-                    dtPlatnostDo.Value = (DateTime)(dt.AddSeconds(-datum.Second));
+                    DateTime dt = datum.AddHours(-datum.Hour);
+                    dt = dt.AddMinutes(-datum.Minute);
+                    dtPlatnostDo.Value = dt.AddSeconds(-datum.Second);
                     command.CommandText = "SELECT z.id_zamestnanec FROM idm_zamestnanec z, idm_ors_funkce f, idm_ors_uvazek u " +
                                            " WHERE (u.id_funkce = f.id_funkce AND u.id_zamestnanec = z.id_zamestnanec AND u.id_uvazek= " + idUvazek.ToString() + ") " +
                                            "AND z.platnost_od<=? AND z.platnost_do>=?";
@@ -272,9 +272,9 @@ namespace Syvafen.IDM.Data
                      OleDbParameter dtPlatnostDo = command.Parameters.Add("@platnostDo", OleDbType.Date);
                      // Midnight of the server day is the platnost_do bound. An application whose
                      // validity ends today is still listed.
-                     DateTime dt = (DateTime)(datum.AddHours(-datum.Hour));
-                     dt = (DateTime)(dt.AddMinutes(-datum.Minute));
-                     dtPlatnostDo.Value = (DateTime)(dt.AddSeconds(-datum.Second)); 
+                     DateTime dt = datum.AddHours(-datum.Hour);
+                     dt = dt.AddMinutes(-datum.Minute);
+                     dtPlatnostDo.Value = dt.AddSeconds(-datum.Second); 
                      command.CommandText = "SELECT id_aplikace FROM idm_aplikace WHERE platnost_od<=? AND platnost_do>=?";
                  }
 
@@ -397,9 +397,9 @@ namespace Syvafen.IDM.Data
                     OleDbParameter dtPlatnostDo = command.Parameters.Add("@platnostDo", OleDbType.Date);
                     // The truncated server day is the platnost_do bound, as in the other validity
                     // filters.
-                    DateTime dt = (DateTime)(datum.AddHours(-datum.Hour));
-                    dt = (DateTime)(dt.AddMinutes(-datum.Minute));
-                    dtPlatnostDo.Value = (DateTime)(dt.AddSeconds(-datum.Second)); ;
+                    DateTime dt = datum.AddHours(-datum.Hour);
+                    dt = dt.AddMinutes(-datum.Minute);
+                    dtPlatnostDo.Value = dt.AddSeconds(-datum.Second); ;
                     command.CommandText = "SELECT id_interni_role FROM idm_interni_role WHERE platnost_od<=? AND platnost_do>=?";
                 }
 

@@ -1022,7 +1022,7 @@ namespace Syvafen.IDM.ISZR
             try
             {
                 DataConnector conn = DataConnector.GetInstance(enUloziste.Default);
-                OleDbCommand cmd = conn.GetNewCommand() as OleDbCommand;
+                OleDbCommand cmd = conn.GetNewCommand();
                 cmd.CommandType = CommandType.Text;
 
                 cmd.Parameters.Add("@idOpravneni", OleDbType.Integer).Value = idOpravneni;
@@ -1032,7 +1032,7 @@ namespace Syvafen.IDM.ISZR
                 // ignored.
                 cmd.CommandText = "SELECT id_agendova_role FROM idm_agendova_role WHERE id_opravneni=? AND id_cinnost=?";
 
-                DataTable tmp = conn.GetData(cmd) as DataTable;
+                DataTable tmp = conn.GetData(cmd);
                 // Any row means that the role exists. Database errors are wrapped in
                 // DataException.
                 if (tmp.Rows.Count > 0)
