@@ -33,7 +33,7 @@ namespace Syvafen.KZR.ISZR
 
             OrgOdhlasAifoResponseType response;
 
-            OrgOdhlasAifoType service = new OrgOdhlasAifoType();
+            OrgOdhlasAifoType zprava = new OrgOdhlasAifoType();
 
             OrgOdhlasAifo.MapaAifoType mapaAifo = null;
 
@@ -41,11 +41,11 @@ namespace Syvafen.KZR.ISZR
             // and the return value is not used here.
             ZpracovaniCommon.PridejAifo(prihlasovaciToken, autorizacniToken, ref mapaAifo, aifo);
 
-            service.MapaAifo  = mapaAifo;
+            zprava.MapaAifo  = mapaAifo;
 
             IDM.ISZR.ZadostInfoIszrType zadostInfo = (IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E46", false, iszrWebService);
 
-            service.ZadostInfo = new OrgOdhlasAifo.ZadostInfoIszrType
+            zprava.ZadostInfo = new OrgOdhlasAifo.ZadostInfoIszrType
             {
                 Agenda = zadostInfo.Agenda,
                 AgendaZadostId = zadostInfo.AgendaZadostId,
@@ -68,18 +68,18 @@ namespace Syvafen.KZR.ISZR
             // E46.
             try
             {
-                response = iszrWebService.IszrOrgOdhlasAifo(service);
+                response = iszrWebService.IszrOrgOdhlasAifo(zprava);
             }
             catch (Exception ex)
             {
-                Common.UlozLog(service,iszrWebService);
+                Common.UlozLog(zprava,iszrWebService);
 
-                LogProvozni.DoplneniInformaceDoExistujicihoLogProvozniLogovaniChybyWS(prihlasovaciToken, new Guid(service.ZadostInfo.AgendaZadostId), ex.ToString());
+                LogProvozni.DoplneniInformaceDoExistujicihoLogProvozniLogovaniChybyWS(prihlasovaciToken, new Guid(zprava.ZadostInfo.AgendaZadostId), ex.ToString());
 
                 throw new EGONException("E46", ex, iszrWebService);
             } 
 
-            Common.UlozLog(service,response);
+            Common.UlozLog(zprava,response);
 
             // The response header is written into the same operating log entry only after a
             // successful call.

@@ -29,26 +29,26 @@ namespace Syvafen.KZR.ISZR
 
             RobCtiAifoResponseType response = null;
 
-            RobCtiAifoType service = new RobCtiAifoType();
+            RobCtiAifoType zprava = new RobCtiAifoType();
 
-            service.Zadost = new RobCtiAifoTypeZadost();
+            zprava.Zadost = new RobCtiAifoTypeZadost();
 
             RobCtiAifo.MapaAifoType mapaAifo = null;
 
-            service.Zadost.RobCtiAifoData = new RobCtiAifoDataType();
+            zprava.Zadost.RobCtiAifoData = new RobCtiAifoDataType();
 
-            service.Zadost.RobCtiAifoData.Aifo = new RobCtiAifo.LokalniAifoType();
+            zprava.Zadost.RobCtiAifoData.Aifo = new RobCtiAifo.LokalniAifoType();
 
             // The value sent in the request is the one returned by PridejAifo, not the Guid passed
             // in; the same call also fills the map.
-            service.Zadost.RobCtiAifoData.Aifo.Value = ZpracovaniCommon.PridejAifo(prihlasovaciToken, autorizacniToken, ref mapaAifo, aifo);
+            zprava.Zadost.RobCtiAifoData.Aifo.Value = ZpracovaniCommon.PridejAifo(prihlasovaciToken, autorizacniToken, ref mapaAifo, aifo);
 
-            service.MapaAifo = mapaAifo;
+            zprava.MapaAifo = mapaAifo;
 
-            service.AutorizaceInfo = new AutorizaceType();
+            zprava.AutorizaceInfo = new AutorizaceType();
             // The authorised attribute list is built from the token's own value before it is
             // overwritten below.
-            service.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.ROB, "");
+            zprava.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.ROB, "");
 
             // This assignment changes the caller's token object, so later requests that use the
             // same token see 417779 instead of its former value.
@@ -56,7 +56,7 @@ namespace Syvafen.KZR.ISZR
 
             IDM.ISZR.ZadostInfoIszrType zadostInfo = (IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E03", false, iszrWebService);
 
-            service.ZadostInfo = new RobCtiAifo.ZadostInfoIszrType
+            zprava.ZadostInfo = new RobCtiAifo.ZadostInfoIszrType
             {
                 Agenda = zadostInfo.Agenda,
                 AgendaZadostId = zadostInfo.AgendaZadostId,
@@ -78,18 +78,18 @@ namespace Syvafen.KZR.ISZR
             // E03; no response is returned.
             try
             {
-                response = iszrWebService.IszrRobCtiAifo(service);
+                response = iszrWebService.IszrRobCtiAifo(zprava);
             }
             catch (Exception ex)
             {
-                Common.UlozLog(service, iszrWebService);
+                Common.UlozLog(zprava, iszrWebService);
 
-                LogProvozni.DoplneniInformaceDoExistujicihoLogProvozniLogovaniChybyWS(prihlasovaciToken, new Guid(service.ZadostInfo.AgendaZadostId), ex.ToString());
+                LogProvozni.DoplneniInformaceDoExistujicihoLogProvozniLogovaniChybyWS(prihlasovaciToken, new Guid(zprava.ZadostInfo.AgendaZadostId), ex.ToString());
 
                 throw new EGONException("E03", ex, iszrWebService);
             }
 
-            Common.UlozLog(service, response);
+            Common.UlozLog(zprava, response);
 
             ZpracujOdpoved(prihlasovaciToken, response);
 

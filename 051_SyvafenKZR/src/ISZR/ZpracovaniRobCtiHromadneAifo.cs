@@ -40,25 +40,25 @@ namespace Syvafen.KZR.ISZR
 
             RobCtiHromadneAifoResponseType response;
 
-            RobCtiHromadneAifoType service = new RobCtiHromadneAifoType();
+            RobCtiHromadneAifoType zprava = new RobCtiHromadneAifoType();
 
-            service.Zadost = new RobCtiHromadneAifoTypeZadost();
-            service.Zadost.RobCtiHromadneAifoData = new RobCtiHromadneAifoDataType();
+            zprava.Zadost = new RobCtiHromadneAifoTypeZadost();
+            zprava.Zadost.RobCtiHromadneAifoData = new RobCtiHromadneAifoDataType();
 
-            service.AutorizaceInfo = new AutorizaceType();
+            zprava.AutorizaceInfo = new AutorizaceType();
 
             // Here the token value is set before the attribute list is built, so the list always
             // comes from 417779 whatever the caller held; the caller's token keeps this value
             // afterwards.
             autorizacniToken.VycetAtributu = 417779;
 
-            service.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.ROB, "");
+            zprava.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.ROB, "");
 
-            service.MapaAifo = mapaAifo;
+            zprava.MapaAifo = mapaAifo;
 
             IDM.ISZR.ZadostInfoIszrType zadostInfo = (IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, "Zpracování notifikací ROB", "E08", false, iszrWebService);
 
-            service.ZadostInfo = new RobCtiHromadneAifo.ZadostInfoIszrType
+            zprava.ZadostInfo = new RobCtiHromadneAifo.ZadostInfoIszrType
             {
                 Agenda = zadostInfo.Agenda,
                 AgendaZadostId = zadostInfo.AgendaZadostId,
@@ -80,18 +80,18 @@ namespace Syvafen.KZR.ISZR
             // rethrown with code E08.
             try
             {
-                response = iszrWebService.IszrRobCtiHromadneAifo(service);
+                response = iszrWebService.IszrRobCtiHromadneAifo(zprava);
             }
             catch (Exception ex)
             {
-                Common.UlozLog(service,iszrWebService);
+                Common.UlozLog(zprava,iszrWebService);
 
-                LogProvozni.DoplneniInformaceDoExistujicihoLogProvozniLogovaniChybyWS(prihlasovaciToken, new Guid(service.ZadostInfo.AgendaZadostId), ex.ToString());
+                LogProvozni.DoplneniInformaceDoExistujicihoLogProvozniLogovaniChybyWS(prihlasovaciToken, new Guid(zprava.ZadostInfo.AgendaZadostId), ex.ToString());
 
                 throw new EGONException("E08", ex, iszrWebService);
             } 
 
-            Common.UlozLog(service,response);
+            Common.UlozLog(zprava,response);
 
             Syvafen.KZR.Business.LogProvozni.DoplneniInformaceDoExistujicihoLogProvozni(prihlasovaciToken, response.OdpovedInfo, false);
 

@@ -27,15 +27,15 @@ namespace Syvafen.KZR.ISZR
 
             RobCtiPodleUdajuResponseType response = null;
 
-            RobCtiPodleUdajuType service = new RobCtiPodleUdajuType();
+            RobCtiPodleUdajuType zprava = new RobCtiPodleUdajuType();
 
-            service.Zadost = new RobCtiPodleUdajuTypeZadost();
+            zprava.Zadost = new RobCtiPodleUdajuTypeZadost();
 
-            service.Zadost.RobCtiPodleUdajuData = new RobCtiPodleUdajuDataType();
+            zprava.Zadost.RobCtiPodleUdajuData = new RobCtiPodleUdajuDataType();
 
             ApplicationConfig ac = new ApplicationConfig();
 
-            service.AutorizaceInfo = new AutorizaceType();
+            zprava.AutorizaceInfo = new AutorizaceType();
 
             // When a birth date is given, the birth date right is missing and the configuration
             // allows it, the right's flag value is added to the token. The HasFlag check keeps the
@@ -54,69 +54,69 @@ namespace Syvafen.KZR.ISZR
 
             // The attribute list must be built after both additions so that the added rights are
             // sent.
-            service.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.ROB, "");
+            zprava.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.ROB, "");
 
             // Names are compared in the ascii mode.
-            service.Zadost.RobCtiPodleUdajuData.typPorovnani = TypPorovnaniType.ascii;
+            zprava.Zadost.RobCtiPodleUdajuData.typPorovnani = TypPorovnaniType.ascii;
 
             // Zero and negative address ids are ignored. A valid id is sent both in the address
             // list and as the residence address.
             if (idAdresaPobytu != null && idAdresaPobytu > 0)
             {
-                service.SeznamIdAdres = new SeznamIdAdresType();
+                zprava.SeznamIdAdres = new SeznamIdAdresType();
 
                 SeznamIdAdresTypeAdresniMisto adresniMisto = new SeznamIdAdresTypeAdresniMisto();
                 adresniMisto.Value = (int)idAdresaPobytu;
 
-                service.SeznamIdAdres.AdresniMisto = new SeznamIdAdresTypeAdresniMisto[1] { adresniMisto };
+                zprava.SeznamIdAdres.AdresniMisto = new SeznamIdAdresTypeAdresniMisto[1] { adresniMisto };
 
-                service.Zadost.RobCtiPodleUdajuData.AdresaPobytu = new AdresaPobytuType();
-                service.Zadost.RobCtiPodleUdajuData.AdresaPobytu.Value = Convert.ToInt32(idAdresaPobytu);
+                zprava.Zadost.RobCtiPodleUdajuData.AdresaPobytu = new AdresaPobytuType();
+                zprava.Zadost.RobCtiPodleUdajuData.AdresaPobytu.Value = Convert.ToInt32(idAdresaPobytu);
             }
 
             if (!string.IsNullOrEmpty(prijmeni))
             {
-                service.Zadost.RobCtiPodleUdajuData.Prijmeni = prijmeni;
+                zprava.Zadost.RobCtiPodleUdajuData.Prijmeni = prijmeni;
             }
 
             if (!string.IsNullOrEmpty(jmeno))
             {
-                service.Zadost.RobCtiPodleUdajuData.Jmeno = jmeno;
+                zprava.Zadost.RobCtiPodleUdajuData.Jmeno = jmeno;
             }
 
             if (!string.IsNullOrEmpty(idDS))
             {
-                service.Zadost.RobCtiPodleUdajuData.DatovaSchrankaId = idDS;
+                zprava.Zadost.RobCtiPodleUdajuData.DatovaSchrankaId = idDS;
             }
 
             if (!string.IsNullOrEmpty(cisloDokladu))
             {
-                service.Zadost.RobCtiPodleUdajuData.Doklad = new DokladType();
-                service.Zadost.RobCtiPodleUdajuData.Doklad.Cislo = cisloDokladu;
+                zprava.Zadost.RobCtiPodleUdajuData.Doklad = new DokladType();
+                zprava.Zadost.RobCtiPodleUdajuData.Doklad.Cislo = cisloDokladu;
 
                 // A document type is sent only together with a document number.
                 if (!string.IsNullOrEmpty(druhDokladu))
                 {
-                    service.Zadost.RobCtiPodleUdajuData.Doklad.Druh = druhDokladu;
+                    zprava.Zadost.RobCtiPodleUdajuData.Doklad.Druh = druhDokladu;
                 }
             }
 
             // The Specified flags must be set, or the serializer leaves out the dates.
             if (datumNarozeni.HasValue)
             {
-                service.Zadost.RobCtiPodleUdajuData.DatumNarozeni = datumNarozeni;
-                service.Zadost.RobCtiPodleUdajuData.DatumNarozeniSpecified = true;
+                zprava.Zadost.RobCtiPodleUdajuData.DatumNarozeni = datumNarozeni;
+                zprava.Zadost.RobCtiPodleUdajuData.DatumNarozeniSpecified = true;
             }
 
             if (datumUmrti.HasValue)
             {
-                service.Zadost.RobCtiPodleUdajuData.DatumUmrti = datumUmrti;
-                service.Zadost.RobCtiPodleUdajuData.DatumUmrtiSpecified = true;
+                zprava.Zadost.RobCtiPodleUdajuData.DatumUmrti = datumUmrti;
+                zprava.Zadost.RobCtiPodleUdajuData.DatumUmrtiSpecified = true;
             }
 
             IDM.ISZR.ZadostInfoIszrType zadostInfo = (IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E05", false, iszrWebService);
 
-            service.ZadostInfo = new RobCtiPodleUdaju.ZadostInfoIszrType
+            zprava.ZadostInfo = new RobCtiPodleUdaju.ZadostInfoIszrType
             {
                 Agenda = zadostInfo.Agenda,
                 AgendaZadostId = zadostInfo.AgendaZadostId,
@@ -138,18 +138,18 @@ namespace Syvafen.KZR.ISZR
             // rethrown with code E05.
             try
             {
-                response = iszrWebService.IszrRobCtiPodleUdaju(service);
+                response = iszrWebService.IszrRobCtiPodleUdaju(zprava);
             }
             catch (Exception ex)
             {
-                Common.UlozLog(service,iszrWebService);
+                Common.UlozLog(zprava,iszrWebService);
 
-                LogProvozni.DoplneniInformaceDoExistujicihoLogProvozniLogovaniChybyWS(prihlasovaciToken, new Guid(service.ZadostInfo.AgendaZadostId), ex.ToString());
+                LogProvozni.DoplneniInformaceDoExistujicihoLogProvozniLogovaniChybyWS(prihlasovaciToken, new Guid(zprava.ZadostInfo.AgendaZadostId), ex.ToString());
 
                 throw new EGONException("E05", ex, iszrWebService);
             } 
 
-            Common.UlozLog(service,response);
+            Common.UlozLog(zprava,response);
 
             ZpracujOdpoved(prihlasovaciToken, response);
 
