@@ -38,7 +38,7 @@ namespace Syvafen.KZR.ISZR
                 throw new ArgumentNullException("Alespoň jeden z parametrů 'ico' nebo 'obchodniNazev' musí být zadán.");
 
 
-            IszrRosCtiPodleUdajuService iszrLogin = new IszrRosCtiPodleUdajuService();
+            IszrRosCtiPodleUdajuService iszrWebService = new IszrRosCtiPodleUdajuService();
             RosCtiPodleUdajuResponseType response = null;
 
             RosCtiPodleUdajuType request = new RosCtiPodleUdajuType();
@@ -84,7 +84,7 @@ namespace Syvafen.KZR.ISZR
             // The shared helper returns the common request-info type, so it is copied field by
             // field into this service's own generated type. Any field added to one type and not
             // copied here is not sent.
-            Syvafen.IDM.ISZR.ZadostInfoIszrType zadostInfo = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E22", false, iszrLogin);
+            Syvafen.IDM.ISZR.ZadostInfoIszrType zadostInfo = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E22", false, iszrWebService);
             request.ZadostInfo = new RosCtiPodleUdaju.ZadostInfoIszrType
             {
                 Agenda = zadostInfo.Agenda,
@@ -105,15 +105,15 @@ namespace Syvafen.KZR.ISZR
 
             try
             {
-                response = iszrLogin.IszrRosCtiPodleUdaju(request);
+                response = iszrWebService.IszrRosCtiPodleUdaju(request);
             }
             catch (Exception ex)
             {
                 // The request and the service proxy are logged before rethrowing. AgendaZadostId
                 // must parse as a Guid, otherwise a FormatException replaces the original failure.
-                Common.UlozLog(new object[] { request, iszrLogin });
+                Common.UlozLog(new object[] { request, iszrWebService });
                 LogProvozni.DoplneniInformaceDoExistujicihoLogProvozniLogovaniChybyWS(prihlasovaciToken, new Guid(request.ZadostInfo.AgendaZadostId), ex.ToString());
-                throw new Core.Exceptions.EGONException("E22", ex, iszrLogin);
+                throw new Core.Exceptions.EGONException("E22", ex, iszrWebService);
             }
 
 
@@ -138,7 +138,7 @@ namespace Syvafen.KZR.ISZR
         {
             ZpracovaniCommon.OverTokeny(prihlasovaciToken, autorizacniToken);
 
-            IszrRosCtiPodleUdajuService iszrLogin = new IszrRosCtiPodleUdajuService();
+            IszrRosCtiPodleUdajuService iszrWebService = new IszrRosCtiPodleUdajuService();
             RosCtiPodleUdajuResponseType response = null;
 
             RosCtiPodleUdajuType request = new RosCtiPodleUdajuType();
@@ -205,7 +205,7 @@ namespace Syvafen.KZR.ISZR
 
             // Here the helper's result is copied field by field into this service's type, as in
             // PosliZadost.
-            Syvafen.IDM.ISZR.ZadostInfoIszrType zadostInfo = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E22", false, iszrLogin);
+            Syvafen.IDM.ISZR.ZadostInfoIszrType zadostInfo = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E22", false, iszrWebService);
             request.ZadostInfo = new RosCtiPodleUdaju.ZadostInfoIszrType
             {
                 Agenda = zadostInfo.Agenda,
@@ -226,13 +226,13 @@ namespace Syvafen.KZR.ISZR
 
             try
             {
-                response = iszrLogin.IszrRosCtiPodleUdaju(request);
+                response = iszrWebService.IszrRosCtiPodleUdaju(request);
             }
             catch (Exception ex)
             {
-                Common.UlozLog(new object[] { request, iszrLogin });
+                Common.UlozLog(new object[] { request, iszrWebService });
                 LogProvozni.DoplneniInformaceDoExistujicihoLogProvozniLogovaniChybyWS(prihlasovaciToken, new Guid(request.ZadostInfo.AgendaZadostId), ex.ToString());
-                throw new Core.Exceptions.EGONException("E22", ex, iszrLogin);
+                throw new Core.Exceptions.EGONException("E22", ex, iszrWebService);
             }
 
             Common.UlozLog(new object[] { request, response });

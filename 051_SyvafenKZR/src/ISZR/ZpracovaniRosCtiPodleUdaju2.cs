@@ -38,7 +38,7 @@ namespace Syvafen.KZR.ISZR
                 throw new ArgumentNullException("Alespoň jeden z parametrů 'ico' nebo 'obchodniNazev' musí být zadán.");
 
 
-            IszrRosCtiPodleUdaju2Service iszrLogin = new IszrRosCtiPodleUdaju2Service();
+            IszrRosCtiPodleUdaju2Service iszrWebService = new IszrRosCtiPodleUdaju2Service();
             RosCtiPodleUdaju2ResponseType response = null;
 
             RosCtiPodleUdaju2Type request = new RosCtiPodleUdaju2Type();
@@ -82,7 +82,7 @@ namespace Syvafen.KZR.ISZR
 
             // The common request info is copied field by field into this service's generated type.
             // A field that is not copied here is not sent.
-            Syvafen.IDM.ISZR.ZadostInfoIszrType zadostInfo = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E259", false, iszrLogin);
+            Syvafen.IDM.ISZR.ZadostInfoIszrType zadostInfo = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E259", false, iszrWebService);
             request.ZadostInfo = new RosCtiPodleUdaju2.ZadostInfoIszrType
             {
                 Agenda = zadostInfo.Agenda,
@@ -103,15 +103,15 @@ namespace Syvafen.KZR.ISZR
 
             try
             {
-                response = iszrLogin.IszrRosCtiPodleUdaju2(request);
+                response = iszrWebService.IszrRosCtiPodleUdaju2(request);
             }
             catch (Exception ex)
             {
                 // Failures are logged with the request and the proxy, then wrapped under code
                 // E259. AgendaZadostId has to be a valid Guid string.
-                Common.UlozLog(new object[] { request, iszrLogin });
+                Common.UlozLog(new object[] { request, iszrWebService });
                 LogProvozni.DoplneniInformaceDoExistujicihoLogProvozniLogovaniChybyWS(prihlasovaciToken, new Guid(request.ZadostInfo.AgendaZadostId), ex.ToString());
-                throw new Core.Exceptions.EGONException("E259", ex, iszrLogin);
+                throw new Core.Exceptions.EGONException("E259", ex, iszrWebService);
             }
 
 
@@ -136,7 +136,7 @@ namespace Syvafen.KZR.ISZR
         {
             ZpracovaniCommon.OverTokeny(prihlasovaciToken, autorizacniToken);
 
-            IszrRosCtiPodleUdaju2Service iszrLogin = new IszrRosCtiPodleUdaju2Service();
+            IszrRosCtiPodleUdaju2Service iszrWebService = new IszrRosCtiPodleUdaju2Service();
             RosCtiPodleUdaju2ResponseType response = null;
 
             RosCtiPodleUdaju2Type request = new RosCtiPodleUdaju2Type();
@@ -200,7 +200,7 @@ namespace Syvafen.KZR.ISZR
 
             // The shared helper's result is copied field by field into this service's namespace
             // type, as in PosliZadost.
-            Syvafen.IDM.ISZR.ZadostInfoIszrType zadostInfo = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E259", false, iszrLogin);
+            Syvafen.IDM.ISZR.ZadostInfoIszrType zadostInfo = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E259", false, iszrWebService);
             request.ZadostInfo = new RosCtiPodleUdaju2.ZadostInfoIszrType
             {
                 Agenda = zadostInfo.Agenda,
@@ -221,13 +221,13 @@ namespace Syvafen.KZR.ISZR
 
             try
             {
-                response = iszrLogin.IszrRosCtiPodleUdaju2(request);
+                response = iszrWebService.IszrRosCtiPodleUdaju2(request);
             }
             catch (Exception ex)
             {
-                Common.UlozLog(new object[] { request, iszrLogin });
+                Common.UlozLog(new object[] { request, iszrWebService });
                 LogProvozni.DoplneniInformaceDoExistujicihoLogProvozniLogovaniChybyWS(prihlasovaciToken, new Guid(request.ZadostInfo.AgendaZadostId), ex.ToString());
-                throw new Core.Exceptions.EGONException("E259", ex, iszrLogin);
+                throw new Core.Exceptions.EGONException("E259", ex, iszrWebService);
             }
 
             Common.UlozLog(new object[] { request, response });

@@ -44,7 +44,7 @@ namespace Syvafen.KZR.ISZR
                 }
             }
 
-            IszrRosCtiSeznamIcoService iszrLogin = new IszrRosCtiSeznamIcoService();
+            IszrRosCtiSeznamIcoService iszrWebService = new IszrRosCtiSeznamIcoService();
             RosCtiSeznamIcoResponseType response = null;
 
             RosCtiSeznamIcoType request = new RosCtiSeznamIcoType();
@@ -57,7 +57,7 @@ namespace Syvafen.KZR.ISZR
             request.AutorizaceInfo = new AutorizaceType();
             request.AutorizaceInfo.SeznamUdaju = Spol.DejAutorizaceInfo(autorizacniToken.VycetAtributu, enRegistr.ROS, "");
 
-            Syvafen.IDM.ISZR.ZadostInfoIszrType zadostInfo = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E29", false, iszrLogin);
+            Syvafen.IDM.ISZR.ZadostInfoIszrType zadostInfo = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(prihlasovaciToken, autorizacniToken, autorizacniToken.DuvodUcelPristupu, "E29", false, iszrWebService);
             request.ZadostInfo = new RosCtiSeznamIco.ZadostInfoIszrType
             {
                 Agenda = zadostInfo.Agenda,
@@ -74,16 +74,16 @@ namespace Syvafen.KZR.ISZR
 
             try
             {
-                response = iszrLogin.IszrRosCtiSeznamIco(request);
+                response = iszrWebService.IszrRosCtiSeznamIco(request);
             }
             catch (Exception ex)
             {
                 // The request and proxy are logged, and the error is recorded against the
                 // request's AgendaZadostId, which must parse as a Guid. The exception is then
                 // rethrown as E29.
-                Common.UlozLog(new object[] { request, iszrLogin });
+                Common.UlozLog(new object[] { request, iszrWebService });
                 LogProvozni.DoplneniInformaceDoExistujicihoLogProvozniLogovaniChybyWS(prihlasovaciToken, new Guid(request.ZadostInfo.AgendaZadostId), ex.ToString());
-                throw new Core.Exceptions.EGONException("E29", ex, iszrLogin);
+                throw new Core.Exceptions.EGONException("E29", ex, iszrWebService);
             }
 
             // Runs only on success: the request and response are logged, then the response info is
