@@ -1,6 +1,5 @@
-// Written from its callers in 011's Zpracovani.cs and 007's frmRuianPlneni (the class is declared nowhere in the first commit; its
-// namespace is 051's). Each step signs in as the scheduler's employee, asks the ISZR gateway through 051's
-// Zpracovani* calls and records the outcome on the scheduler record of its register.
+// Each step signs in as the scheduler's employee, asks the ISZR gateway through the Zpracovani* calls and records
+// the outcome on the scheduler record of its register.
 using System;
 using System.Collections.Generic;
 using System.Configuration;

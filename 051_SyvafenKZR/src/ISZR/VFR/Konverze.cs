@@ -1,5 +1,4 @@
-// Written from its callers in 011's Zpracovani.cs and 007's frmRuianPlneni (the class is declared nowhere in the first commit; its
-// namespace is 051's). Imports the RUIAN exchange-format (VFR) files into the local RUIAN tables (kzr_rn_*).
+// Imports the RUIAN exchange-format (VFR) files into the local RUIAN tables (kzr_rn_*).
 using System;
 using System.Collections.Generic;
 using System.IO;
