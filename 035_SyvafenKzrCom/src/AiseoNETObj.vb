@@ -260,9 +260,8 @@ End Class
             ' MistoUmrtiObj stays Nothing.
             _MistoUmrtiObj = New AiseoMistoNarozeniUmrti(aTest)
         Else
-            ' The date literal is month/day/year in any culture, so this is 1 January 1753. It is
-            ' not the default Date value.
-            _DatumUmrti = #1/1/1753#
+            ' 1 January 1753, not the default Date value.
+            _DatumUmrti = Connector.MIN_DATE
             _UmrCJ = ""
             _UmrDatNPM = ""
         End If

@@ -23,7 +23,7 @@ Public Class AiseoOsobaFiltr
     Private _Prijmeni As String = ""
     Private _RodnePrijmeni As String = ""
     Private _RodneCislo As String = ""
-    Private _DatumNarozeni As Date = #1/1/1753#
+    Private _DatumNarozeni As Date = Connector.MIN_DATE
 
     Public Property Jmeno As String
         Get

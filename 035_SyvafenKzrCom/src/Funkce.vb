@@ -5,7 +5,7 @@ Module Funkce
         ' Nothing or Date.MinValue becomes 1/1/1753, the empty-date marker that NaNullableDate
         ' turns back into Nothing. When vstup is Nothing the comparison gives Nothing rather than
         ' an error, so OrElse still reaches the null check.
-        If vstup = Date.MinValue OrElse vstup Is Nothing Then Return #1/1/1753#
+        If vstup = Date.MinValue OrElse vstup Is Nothing Then Return Connector.MIN_DATE
         NaDatum = vstup
     End Function
 
@@ -68,7 +68,7 @@ Module Funkce
         NaNullableString = vstup
     End Function
     Friend Function NaNullableDate(ByVal vstup As Date) As Date?
-        If vstup = #1/1/1753# Then Return Nothing
+        If vstup = Connector.MIN_DATE Then Return Nothing
         NaNullableDate = vstup
     End Function
     Friend Function NaNullableDecimal(ByVal vstup As Decimal) As Decimal?

@@ -48,7 +48,7 @@ Public Class RobOsobaFiltr
     ''' Starts at 1 January 1753, not Date.MinValue. This value reaches NaNullableDate whenever the
     ''' caller leaves the birth date unset.
     ''' </summary>
-    Private _DatumNarozeni As DateTime = #1/1/1753#
+    Private _DatumNarozeni As DateTime = Connector.MIN_DATE
     Property DatumNarozeni As DateTime
         Get
             Return _DatumNarozeni
