@@ -119,7 +119,7 @@ namespace Syvafen.IDM.Client.UserControls
                 // and this control is discarded once the part detail is added.
                 DockPanel panel = this.Parent as DockPanel;
                 panel.Children.Clear();
-                panel.Children.Add(new ucCastiBudov(Business.enTypZobrazeni.Detail, _ovm, d, true, _strukturaId) as UserControl);
+                panel.Children.Add(new ucCastiBudov(Business.enTypZobrazeni.Detail, _ovm, d, true, _strukturaId));
             }
         }
 
@@ -273,7 +273,7 @@ namespace Syvafen.IDM.Client.UserControls
             {
                 DockPanel panel = this.Parent as DockPanel;
                 panel.Children.Clear();
-                panel.Children.Add(new ucFyzickaStruktura(_ovm, 3, _strukturaId) as UserControl);
+                panel.Children.Add(new ucFyzickaStruktura(_ovm, 3, _strukturaId));
                 return;
             }
 
@@ -335,7 +335,7 @@ namespace Syvafen.IDM.Client.UserControls
             {
                 DockPanel panel = this.Parent as DockPanel;
                 panel.Children.Clear();
-                panel.Children.Add(new ucArealy(Business.enTypZobrazeni.Detail, _ovm, _budovaDetail.Areal, false, _strukturaId) as UserControl);
+                panel.Children.Add(new ucArealy(Business.enTypZobrazeni.Detail, _ovm, _budovaDetail.Areal, false, _strukturaId));
             }
             else
             {

@@ -429,7 +429,7 @@ namespace Syvafen.IDM.Client.UserControls
                 Fenix2Aplikace apl = (Fenix2Aplikace)dgAplikace.SelectedItem;
                 _typZobrazeni = enTypZobrazeni.Detail;
                 zmenZobrazeni();
-                naplnDetail((Fenix2Aplikace)apl);
+                naplnDetail(apl);
 
                 refreshAdministratoriAplikace(false);
             }
@@ -555,7 +555,7 @@ namespace Syvafen.IDM.Client.UserControls
             // do daného uzlu přidat objekty
             for (int i = 0; i < seznamSkupinSubjektu.Count; i++)
             {
-                Fenix2SubjektAplikace subjekt = (Fenix2SubjektAplikace)seznamSkupinSubjektu[i];
+                Fenix2SubjektAplikace subjekt = seznamSkupinSubjektu[i];
                 subjekt.NazevAplikace = _aplikaceDetail.Nazev;
                 subjekt.SubjektPridatKAplikaci();
             }

@@ -776,7 +776,7 @@ namespace Syvafen.IDM.Client.UserControls
                 //spusť rekurzi
                 if (checkBox.IsChecked.Value == true)
                 {
-                    NastavitZaskrtnutiPodrizenych(checkBox.Name, (string)checkBox.Tag.ToString(), (string)checkBox.Uid.ToString());
+                    NastavitZaskrtnutiPodrizenych(checkBox.Name, checkBox.Tag.ToString(), checkBox.Uid.ToString());
                 }
             }
         }
@@ -815,7 +815,7 @@ namespace Syvafen.IDM.Client.UserControls
 
                         if (chkTagUzel)
                         {
-                            NastavitZaskrtnutiPodrizenych(chkCheckBox.Name, (string)chkCheckBox.Tag.ToString(), (string)chkCheckBox.Uid.ToString());
+                            NastavitZaskrtnutiPodrizenych(chkCheckBox.Name, chkCheckBox.Tag.ToString(), chkCheckBox.Uid.ToString());
                         }
                     }
                 }
@@ -835,7 +835,7 @@ namespace Syvafen.IDM.Client.UserControls
                         bool modraCheckboxStejneIdUidJakoTag = chkCheckBox.Uid.ToString().Trim() == chkCheckBox.Tag.ToString().Trim() && chkCheckBox.Tag.ToString().Trim()!= chkTagVstupni.ToString().Trim();
                         if (chkTagUzel)
                         {
-                            NastavitZaskrtnutiPodrizenych(chkCheckBox.Name, (string)chkCheckBox.Tag.ToString(), (string)chkCheckBox.Uid.ToString());
+                            NastavitZaskrtnutiPodrizenych(chkCheckBox.Name, chkCheckBox.Tag.ToString(), chkCheckBox.Uid.ToString());
                         }
                     }
                 }

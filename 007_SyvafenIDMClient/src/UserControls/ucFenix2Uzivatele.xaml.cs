@@ -1189,7 +1189,7 @@ namespace Syvafen.IDM.Client.UserControls
            OleDbCommand cmd = _dbConnector.GetNewCommand();
            // OLE DB binds parameters by position, not by name. They must be added in the same
            // order as the ? marks in CommandText.
-           cmd.Parameters.Add("@login", OleDbType.VarChar).Value = (object)login;
+           cmd.Parameters.Add("@login", OleDbType.VarChar).Value = login;
            cmd.Parameters.Add("@platnostOd", OleDbType.Date).Value = serverDateTime;
            // The upper bound is today's server date at midnight. For example, 14:35:20 becomes
            // 00:00:00 of the same day, so a record whose platnost_do falls on today still counts
@@ -1219,8 +1219,8 @@ namespace Syvafen.IDM.Client.UserControls
            serverDateTime = _dbConnector.getServerDateTime();
 
            OleDbCommand cmd = _dbConnector.GetNewCommand();
-           cmd.Parameters.Add("@login", OleDbType.VarChar).Value = (object)login;
-           cmd.Parameters.Add("@domena", OleDbType.VarChar).Value = (object)domena;
+           cmd.Parameters.Add("@login", OleDbType.VarChar).Value = login;
+           cmd.Parameters.Add("@domena", OleDbType.VarChar).Value = domena;
            cmd.Parameters.Add("@platnostOd", OleDbType.Date).Value = serverDateTime;
            cmd.Parameters.Add("@platnostDo", OleDbType.Date).Value = serverDateTime.AddHours(-serverDateTime.Hour).AddMinutes(-serverDateTime.Minute).AddSeconds(-serverDateTime.Second);
            cmd.CommandText = "select count(*) from idm_zamestnanec where ad_login=? AND domena=? AND platnost_od<=? AND platnost_do>=?";

@@ -95,7 +95,7 @@ namespace Syvafen.IDM.Client.UserControls
           seznamZaměstnanců.Add(emp);          
         }
 
-        dgSeznamZamestnanci.ItemsSource = (List<Zamestnanec>)seznamZaměstnanců;
+        dgSeznamZamestnanci.ItemsSource = seznamZaměstnanců;
       }
       catch (Exception ex)
       {
