@@ -89,7 +89,7 @@ namespace Syvafen.Browser.Code
 
             Nullable<short> cislo_orientacni = null;
             if (model.flt_CisloOrientacni != null)
-                cislo_orientacni = Convert.ToInt16((Nullable<int>)model.flt_CisloOrientacni);
+                cislo_orientacni = Convert.ToInt16(model.flt_CisloOrientacni);
 
             var filtrAdresaRuian = new RuianNetAdresaFiltr()
             {
