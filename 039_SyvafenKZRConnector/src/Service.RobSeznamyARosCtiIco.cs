@@ -60,7 +60,7 @@ namespace Syvafen.KZR.Connector
             //****************** Kontrola zadaných parametrů  *****************
             if (robNETOsobaFiltr is RobNETOsobaFiltr)
             {
-                RobNETOsobaFiltr robNETFiltr = (RobNETOsobaFiltr)robNETOsobaFiltr;
+                RobNETOsobaFiltr robNETFiltr = robNETOsobaFiltr;
                 // The non-short-circuit & and | evaluate every operand. Because & binds tighter
                 // than |, the second half reads as (both surnames empty) | (first name empty & no
                 // birth date). The filter is rejected only when there is no Idds, the document
