@@ -13,7 +13,7 @@ Public Class AiseoDite
     End Sub
     'pro testovací účely
     Public Sub New(aTest As String)
-        _DatumNarozeni = Funkce.NaDatum(CType(CDate("01.01.2000"), Date?))
+        _DatumNarozeni = Funkce.NaDatum(CDate("01.01.2000"))
         _Jmeno = "TestDítě"
         _Prijmeni = aTest
         _AdresaObj = New AiseoAdresa(aTest)

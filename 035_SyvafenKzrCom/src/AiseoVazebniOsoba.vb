@@ -18,19 +18,19 @@ Public Class AiseoVazebniOsoba
         If aTest = "Matka" Then
             ' The text is parsed with the current culture. Day and month are both 01, so their
             ' order there doesn't change the date.
-            _DatumNarozeni = Funkce.NaDatum(CType(CDate("01.01.1940"), Date?))
+            _DatumNarozeni = Funkce.NaDatum(CDate("01.01.1940"))
             _Jmeno = "TestMatka"
             _Prijmeni = "TestovacíMatka"
             _RodneCislo = "405101054"
             _RodnePrijmeni = "TestovaciMatka"
         ElseIf aTest = "Otec" Then
-            _DatumNarozeni = Funkce.NaDatum(CType(CDate("01.01.1938"), Date?))
+            _DatumNarozeni = Funkce.NaDatum(CDate("01.01.1938"))
             _Jmeno = "TestOtec"
             _Prijmeni = "TestovacíOtec"
             _RodneCislo = "380101054"
             _RodnePrijmeni = "TestovaciOtec"
         ElseIf aTest = "Partner" Then
-            _DatumNarozeni = Funkce.NaDatum(CType(CDate("01.01.1972"), Date?))
+            _DatumNarozeni = Funkce.NaDatum(CDate("01.01.1972"))
             _Jmeno = "TestŽena"
             _Prijmeni = "TestovacíŽena"
             _RodneCislo = "7201010344"
