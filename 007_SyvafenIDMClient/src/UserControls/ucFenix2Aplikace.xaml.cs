@@ -1085,9 +1085,8 @@ namespace Syvafen.IDM.Client.UserControls
             // načíst database connectionstring z konfigurace
             string password;
 
-            // The cast gives the storage kind as a bare number; GetInstance with it also updates
-            // the DataConnector's SQL parameters.
-            Syvafen.Core.Data.DataConnector dconn = Syvafen.Core.Data.DataConnector.GetInstance((Syvafen.Core.Data.SQLConfig.enUloziste)5);  //aktualizuje DataConnector parametry pro SQL připojení
+            // GetInstance also updates the DataConnector's SQL parameters.
+            Syvafen.Core.Data.DataConnector dconn = Syvafen.Core.Data.DataConnector.GetInstance(Syvafen.Core.Data.SQLConfig.enUloziste.FENIX_II);  //aktualizuje DataConnector parametry pro SQL připojení
             OleDbCommand cmd = dconn.GetNewCommand();
             // The password is parsed out of the connection string because only DataSource and the
             // user are read from other properties.
