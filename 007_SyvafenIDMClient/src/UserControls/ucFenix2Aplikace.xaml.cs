@@ -1092,7 +1092,6 @@ namespace Syvafen.IDM.Client.UserControls
             // user are read from other properties.
             GetDatabaseParameters(cmd.Connection.ConnectionString, out password);
 
-            var xx = cmd.Connection.ConnectionString.ToLower().IndexOf("data source");
             txtAddSQLserver.Text = cmd.Connection.DataSource;
             txtAddSQLlogin.Text = dconn.Database.DBUser;
             txtAddHeslo.Password = password;

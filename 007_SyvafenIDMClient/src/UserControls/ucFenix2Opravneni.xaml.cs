@@ -811,8 +811,6 @@ namespace Syvafen.IDM.Client.UserControls
                             modraCheckBox.IsChecked = (modraCheckBox.IsChecked.Value == false && modraCheckBox.IsChecked.Value == true) ? true : false;
                         }
                         
-                        bool nodaTagAConcovyTitulTag1 = chkCheckBox.Uid.ToString().Trim() == chkCheckBox.Tag.ToString().Trim() && chkCheckBox.Tag.ToString().Trim() != chkTagVstupni.ToString().Trim();
-
                         if (chkTagUzel)
                         {
                             NastavitZaskrtnutiPodrizenych(chkCheckBox.Name, chkCheckBox.Tag.ToString(), chkCheckBox.Uid.ToString());
