@@ -208,12 +208,12 @@ namespace Syvafen.IDM.Client
             // loaded from the database.
             if ((cboBox.Tag.ToString().IndexOf(",") == -1))
             {
-                string tempVar = Convert.ToString(dbObject.GetPropertyValue(cboBox.Tag.ToString()));
+                string storedValue = Convert.ToString(dbObject.GetPropertyValue(cboBox.Tag.ToString()));
                 if (cboBox.Items.Count != 0)
                 {
                     for (int i = 0; i < cboBox.Items.Count; i++)
                     {
-                        if (string.Compare(((ComboBoxItem)(cboBox.Items[i])).Tag.ToString(), tempVar) == 0)
+                        if (string.Compare(((ComboBoxItem)(cboBox.Items[i])).Tag.ToString(), storedValue) == 0)
                         {
                             cboBox.SelectedIndex = i;
                             break;
@@ -431,8 +431,8 @@ namespace Syvafen.IDM.Client
             }
             else
             {
-                ClassDatabaseIO tempVar = (ClassDatabaseIO)cboBox.Items[cboBox.SelectedIndex];
-                dbObject.SetPropertyValue(fkArg, tempVar.GetPropertyValue(fkArg));
+                ClassDatabaseIO selectedRow = (ClassDatabaseIO)cboBox.Items[cboBox.SelectedIndex];
+                dbObject.SetPropertyValue(fkArg, selectedRow.GetPropertyValue(fkArg));
             }
         }
 
