@@ -269,9 +269,9 @@ namespace Syvafen.Browser.Code
                 var result = new System.Collections.Generic.List<string>();
                 foreach (var item in odkazNaKodZeme)
                 {
-                    int kzkr;
-                    if (int.TryParse(item, out kzkr) && _countryList.ContainsKey(kzkr))
-                        result.Add(_countryList[kzkr]);
+                    int ciselnyKod;
+                    if (int.TryParse(item, out ciselnyKod) && _countryList.ContainsKey(ciselnyKod))
+                        result.Add(_countryList[ciselnyKod]);
                 }
                 return String.Join(", ", result);
             }
