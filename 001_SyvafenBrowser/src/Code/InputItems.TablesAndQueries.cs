@@ -314,7 +314,7 @@ namespace Syvafen.Browser.Code
             // other, and both must stay in descending order for the greedy loop. With the pairs
             // 990 "XM" and 490 "XD" in the table, 1994 becomes 1000 "M", then 990 "XM", then 4
             // "IV", giving "MXMIV", and 499 becomes "XDIX".
-            int[] numberals = { 1000, 990, 900, 500, 490, 400, 100, 90, 50, 40, 10, 9, 5, 4, 1 };
+            int[] numeralValues = { 1000, 990, 900, 500, 490, 400, 100, 90, 50, 40, 10, 9, 5, 4, 1 };
 
             //output string builder and x
             StringBuilder str = new StringBuilder();
@@ -324,13 +324,13 @@ namespace Syvafen.Browser.Code
             // times as it fits. Because the table ends in 1, any positive number reaches 0 before
             // x runs past the last entry, so the loop stops on number > 0 alone. Zero or a
             // negative number gives an empty string.
-            while ((number > 0) || (numberals.Length == (x - 1)))
+            while ((number > 0) || (numeralValues.Length == (x - 1)))
             {
                 // A value can repeat, as with 3 giving "III", so this is an inner loop rather than
                 // a single test.
-                while (number - numberals[x] >= 0)
+                while (number - numeralValues[x] >= 0)
                 {
-                    number -= numberals[x];
+                    number -= numeralValues[x];
                     str.Append(romanNumerals[x]);
                 }
                 x++;
