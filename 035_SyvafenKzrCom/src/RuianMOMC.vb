@@ -25,14 +25,13 @@ Public Class RuianMOMC
 	''' throws.
 	''' </summary>
 	Friend Sub New(ByVal momc As RuianNetMOMC)
-		Dim m = momc
-		_Kod = Funkce.NaInt(m.Kod)
-		_Nazev = Funkce.NaString(m.Nazev)
-		_NazevObce = Funkce.NaString(m.NazevObce)
-		_NazevOkresu = Funkce.NaString(m.NazevOkresu)
-		_ObecKod = Funkce.NaInt(m.ObecKod)
-		_OkresKod = Funkce.NaInt(m.OkresKod)
-		_Status = New Status(m.Status)
+		_Kod = Funkce.NaInt(momc.Kod)
+		_Nazev = Funkce.NaString(momc.Nazev)
+		_NazevObce = Funkce.NaString(momc.NazevObce)
+		_NazevOkresu = Funkce.NaString(momc.NazevOkresu)
+		_ObecKod = Funkce.NaInt(momc.ObecKod)
+		_OkresKod = Funkce.NaInt(momc.OkresKod)
+		_Status = New Status(momc.Status)
 	End Sub
 
 	Public ReadOnly Property Kod() As Integer

@@ -13,14 +13,13 @@ Public Class RuianObec
 	Friend Sub New(ByVal obec As RuianNetObec)
 		' A Nothing record is accepted and leaves Kod at 0, and Nazev and Status at Nothing.
 		If obec IsNot Nothing Then
-			Dim o = obec
 			' Kod and Nazev are copied as received, without the Funkce conversion used for the
 			' other fields.
-			_Kod = o.Kod
-			_Nazev = o.Nazev
-			_NazevOkresu = Funkce.NaString(o.NazevOkresu)
-			_OkresKod = Funkce.NaInt(o.OkresKod)
-			_Status = New Status(o.Status)
+			_Kod = obec.Kod
+			_Nazev = obec.Nazev
+			_NazevOkresu = Funkce.NaString(obec.NazevOkresu)
+			_OkresKod = Funkce.NaInt(obec.OkresKod)
+			_Status = New Status(obec.Status)
 		End If
 	End Sub
 

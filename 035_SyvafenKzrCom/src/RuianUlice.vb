@@ -18,14 +18,13 @@ Public Class RuianUlice
 	''' every property at its default.
 	''' </summary>
 	Friend Sub New(ByVal ulice As RuianNetUlice)
-		Dim u = ulice
-		_Kod = Funkce.NaInt(u.Kod)
-		_Nazev = Funkce.NaString(u.Nazev)
-		_NazevObce = Funkce.NaString(u.NazevObce)
-		_NazevOkresu = Funkce.NaString(u.NazevOkresu)
-		_ObecKod = Funkce.NaInt(u.ObecKod)
-		_OkresKod = Funkce.NaInt(u.OkresKod)
-		_Status = New Status(u.Status)
+		_Kod = Funkce.NaInt(ulice.Kod)
+		_Nazev = Funkce.NaString(ulice.Nazev)
+		_NazevObce = Funkce.NaString(ulice.NazevObce)
+		_NazevOkresu = Funkce.NaString(ulice.NazevOkresu)
+		_ObecKod = Funkce.NaInt(ulice.ObecKod)
+		_OkresKod = Funkce.NaInt(ulice.OkresKod)
+		_Status = New Status(ulice.Status)
 	End Sub
 
 	Public ReadOnly Property Kod() As Integer
