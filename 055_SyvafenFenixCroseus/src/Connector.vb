@@ -288,7 +288,7 @@ Public Class Connector
     ''' <remarks>Počítá se s tím, že se zde nastaví jednotlivé certifikáty atp</remarks>
     Public Overrides Function Initialize(gConnect As String, vAppName As String, vUserName As String) As Boolean
         Dim bOK As Boolean = MyBase.Initialize(gConnect, vAppName, vUserName)
-        Dim tempPrumer As String = String.Empty
+        Dim pouzitVazbuOdDataText As String = String.Empty
         _userName = vUserName
 
         bOK = InitCroseus(vUserName, _IcoMajitele)
@@ -301,14 +301,14 @@ Public Class Connector
         dataSource = GetGlobal(ConnectionKeeper.ConnString, ParametrPlusIco("CROS_DataSource"), "")
         orgJednotka = GetGlobal(ConnectionKeeper.ConnString, ParametrPlusIco("CROS_OrgJedn"), "")
 
-        tempPrumer = GetGlobal(ConnectionKeeper.ConnString, ParametrPlusIco("CROS_UseDateFrom"), "")
-        If tempPrumer <> String.Empty Then
-            If tempPrumer.Length = 8 Then
+        pouzitVazbuOdDataText = GetGlobal(ConnectionKeeper.ConnString, ParametrPlusIco("CROS_UseDateFrom"), "")
+        If pouzitVazbuOdDataText <> String.Empty Then
+            If pouzitVazbuOdDataText.Length = 8 Then
                 Dim rok As Integer = 0
                 Dim mesic As Integer = 0
                 Dim den As Integer = 0
                 Try
-                    If Integer.TryParse(Left(tempPrumer, 4), rok) AndAlso Integer.TryParse(Mid(tempPrumer, 5, 2), mesic) AndAlso Integer.TryParse(Mid(tempPrumer, 7, 2), den) Then
+                    If Integer.TryParse(Left(pouzitVazbuOdDataText, 4), rok) AndAlso Integer.TryParse(Mid(pouzitVazbuOdDataText, 5, 2), mesic) AndAlso Integer.TryParse(Mid(pouzitVazbuOdDataText, 7, 2), den) Then
                         _PouzitVazbuOdData = New DateTime(rok, mesic, den)
                     End If
                 Catch ex As Exception
@@ -701,7 +701,7 @@ Public Class Connector
         End If
 
         Dim vstup As New PrilohaContent
-        Dim pp As New Priloha
+        Dim prilohaDokladu As New Priloha
         Dim FileStore As New FileStore
 
         If Not FileStore.Initialize(MyBase.GConnect, MyBase.AppName, MyBase.UserName) Then
@@ -710,12 +710,12 @@ Public Class Connector
         End If
         Dim FEnixDocument As New Document(IdPriloha, FileStore)
 
-        pp.DATA = FEnixDocument.Obsah
-        pp.DOKLAD_EID = ExterniId
-        pp.NAZEV = FEnixDocument.Jmeno
-        pp.POPIS = FEnixDocument.Popis
-        pp.TYP_EID = "EIDP1"
-        vstup.CONTENT = pp
+        prilohaDokladu.DATA = FEnixDocument.Obsah
+        prilohaDokladu.DOKLAD_EID = ExterniId
+        prilohaDokladu.NAZEV = FEnixDocument.Jmeno
+        prilohaDokladu.POPIS = FEnixDocument.Popis
+        prilohaDokladu.TYP_EID = "EIDP1"
+        vstup.CONTENT = prilohaDokladu
         vstup.DATA_SOURCE = dataSource
         Using ws As New FinancniKontrolaService_1_4Client(_userName, _urlCroseus, _typCredential, _IcoMajitele, _hlaseniProbehloDne, _indexBezpProtokol)
 
