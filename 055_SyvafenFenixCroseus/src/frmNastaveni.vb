@@ -63,12 +63,12 @@ Friend Class frmNastaveni
             ' today. An impossible month or day makes New Date throw, which is caught, so the date
             ' also stays at today.
             If sDateFrom.Length = 8 Then
-                Dim dr As Integer = 0
-                Dim dm As Integer = 0
-                Dim dd As Integer = 0
+                Dim rok As Integer = 0
+                Dim mesic As Integer = 0
+                Dim den As Integer = 0
                 Try
-                    If Integer.TryParse(Microsoft.VisualBasic.Left(sDateFrom, 4), dr) AndAlso Integer.TryParse(Mid(sDateFrom, 5, 2), dm) AndAlso Integer.TryParse(Mid(sDateFrom, 7, 2), dd) Then
-                        dtDateFrom = New Date(dr, dm, dd)
+                    If Integer.TryParse(Microsoft.VisualBasic.Left(sDateFrom, 4), rok) AndAlso Integer.TryParse(Mid(sDateFrom, 5, 2), mesic) AndAlso Integer.TryParse(Mid(sDateFrom, 7, 2), den) Then
+                        dtDateFrom = New Date(rok, mesic, den)
                     End If
                 Catch ex As Exception
 
