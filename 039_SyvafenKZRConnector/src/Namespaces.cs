@@ -29,12 +29,12 @@ namespace Syvafen.KZR.ISZR.RosDejAgendaZadost { }
 
 namespace Syvafen.KZR.Connector
 {
-    /// <summary>Service contract that <see cref="Service"/> declares it implements (Service.11.cs); no member of it is called.</summary>
+    /// <summary>Service contract that <see cref="Service"/> declares it implements (Service.RosNaplneniSeznamIco.cs); no member of it is called.</summary>
     internal interface IService { }
 }
 
 namespace Syvafen.KZR.Business
 {
-    /// <summary>Target of the <c>ServiceConnector</c> alias in Service.11.cs; nothing uses it.</summary>
+    /// <summary>Target of the <c>ServiceConnector</c> alias in Service.RosNaplneniSeznamIco.cs; nothing uses it.</summary>
     internal sealed class ServiceConnector { }
 }

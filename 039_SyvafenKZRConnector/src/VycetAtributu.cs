@@ -3,7 +3,7 @@ using Syvafen.IDM.Business;
 namespace Syvafen.KZR.Connector
 {
     /// <summary>
-    /// Service.12.cs reads the token's attribute mask (<c>AutorizacniToken.VycetAtributu</c>, an int bit mask of
+    /// Service.RobCtiPodleUdaju.cs reads the token's attribute mask (<c>AutorizacniToken.VycetAtributu</c>, an int bit mask of
     /// <see cref="enOpravneniROB"/>) with <c>HasFlag</c>, as the token itself does.
     /// </summary>
     internal static class VycetAtributu
