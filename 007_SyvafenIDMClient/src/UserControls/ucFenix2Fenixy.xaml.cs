@@ -901,7 +901,6 @@ namespace Syvafen.IDM.Client.UserControls
         private void comboColors_SelectionChanged(object sender, SelectionChangedEventArgs e)
         {
             Color color = (Color)((PropertyInfo)(comboColors.SelectedItem)).GetValue(null, null);
-            SolidColorBrush scb = new SolidColorBrush(color);
             lblDetailBarva.Background = new SolidColorBrush(color);
         }
 
@@ -1338,7 +1337,6 @@ namespace Syvafen.IDM.Client.UserControls
         private void comboAddColors_SelectionChanged(object sender, SelectionChangedEventArgs e)
         {
             Color color = (Color)((PropertyInfo)(comboAddColors.SelectedItem)).GetValue(null, null);
-            SolidColorBrush scb = new SolidColorBrush(color);
             lblAddBarva.Background = new SolidColorBrush(color);
         }
 

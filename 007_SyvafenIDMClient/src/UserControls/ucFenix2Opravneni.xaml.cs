@@ -385,8 +385,6 @@ namespace Syvafen.IDM.Client.UserControls
         {
             List<Fenix2StromOpravneni> uzlyOpravneni = Fenix2StromOpravneniData.SeznamTypuOpravneniAplikaceProSubjekt(_typAplikace, _idAplikace, _idSubjekt);
 
-            int pocetsKoren = uzlyOpravneni.Count;
-
             foreach (Fenix2StromOpravneni opravneni in uzlyOpravneni)
             {
                 if (opravneni.JeUzel)
@@ -576,10 +574,6 @@ namespace Syvafen.IDM.Client.UserControls
                         {
                             if (chkCheckBox.Name == enCheckboxOpravneniTyp.checkBoxUmoznit.ToString())
                             {
-                                var t = chkCheckBox.Tag;
-                                var u = chkCheckBox.Uid;
-                                var n = chkCheckBox.Name;
-
                                 var chkTag2 = "-" + chkCheckBox.Uid.ToString();
                                 var modraCheckBox = NajdiCheckBoxPodleHodnotyTagu(enCheckboxOpravneniTyp.checkBoxUmoznit.ToString(), chkTag2);
                                 if (modraCheckBox != null)
@@ -627,10 +621,6 @@ namespace Syvafen.IDM.Client.UserControls
                         {
                             if (chkCheckBox.Name == enCheckboxOpravneniTyp.checkBoxOdeprit.ToString())
                             {
-                                var t = chkCheckBox.Tag;
-                                var u = chkCheckBox.Uid;
-                                var n = chkCheckBox.Name;
-
                                 var chkTag2 = "-" + chkCheckBox.Uid.ToString();
                                 var modraCheckBox = NajdiCheckBoxPodleHodnotyTagu(enCheckboxOpravneniTyp.checkBoxOdeprit.ToString(), chkTag2);
                                 if (modraCheckBox != null)
@@ -718,7 +708,6 @@ namespace Syvafen.IDM.Client.UserControls
             var chkTagPuvodni  = checkBox.Tag.ToString();
             int chkTag = int.Parse(checkBox.Tag.ToString());
             string chkTagNaPorovnani = Math.Abs(int.Parse(chkTagPuvodni.Trim())).ToString().Trim();
-            var chkUid = checkBox.Uid;
             bool chkTagUzel = chkTag < 0;//true = uzel
 
 
@@ -798,10 +787,6 @@ namespace Syvafen.IDM.Client.UserControls
 
                 if (chkNameVstupni == enCheckboxOpravneniTyp.checkBoxOdeprit.ToString())
                 {
-                    var t = chkCheckBox.Tag;
-                    var u = chkCheckBox.Uid;
-                    var n = chkCheckBox.Name;
-
                     if (chkCheckBox.Name == enCheckboxOpravneniTyp.checkBoxOdeprit.ToString() && chkCheckBox.Uid.ToString().Trim() == chkTagVstupni && chkTag != chkTagVstupni.Trim())
                     {
                         chkCheckBox.IsChecked = true;                        
@@ -820,7 +805,6 @@ namespace Syvafen.IDM.Client.UserControls
 
                 if (chkNameVstupni == enCheckboxOpravneniTyp.checkBoxUmoznit.ToString())
                 {
-                    var t = chkCheckBox.Tag;                   
                     if (chkCheckBox.Name == enCheckboxOpravneniTyp.checkBoxUmoznit.ToString() && chkCheckBox.Uid.ToString().Trim() == chkTagVstupni && chkTag != chkTagVstupni.Trim())
                     {
                         chkCheckBox.IsChecked = true;
@@ -830,7 +814,6 @@ namespace Syvafen.IDM.Client.UserControls
                             modraCheckBox.IsChecked = (modraCheckBox.IsChecked.Value == false && modraCheckBox.IsChecked.Value == true) ? true : false;
                         }
                         
-                        bool modraCheckboxStejneIdUidJakoTag = chkCheckBox.Uid.ToString().Trim() == chkCheckBox.Tag.ToString().Trim() && chkCheckBox.Tag.ToString().Trim()!= chkTagVstupni.ToString().Trim();
                         if (chkTagUzel)
                         {
                             NastavitZaskrtnutiPodrizenych(chkCheckBox.Name, chkCheckBox.Tag.ToString(), chkCheckBox.Uid.ToString());
@@ -891,7 +874,6 @@ namespace Syvafen.IDM.Client.UserControls
             // Assumes the first application window is frmMain and that its content area is a
             // DockPanel; otherwise this throws.
             DockPanel mojeDocker = ((frmMain)Application.Current.Windows[0]).contentMain as DockPanel;
-            Fenix2Aplikace aplicakeFenix = _aplikaceFenix;
             mojeDocker.Children.Clear();
             mojeDocker.Children.Add(new ucFenix2Aplikace(Business.enTypZobrazeni.Detail, _aplikaceFenix, _fenix, false));
         }
