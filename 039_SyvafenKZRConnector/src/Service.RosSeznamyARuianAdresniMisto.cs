@@ -466,11 +466,11 @@ namespace Syvafen.KZR.Connector {
             rNetAdresa.AdresniMistoKod = adresniMistoKod;
 
             //Ověření zda AIS má dané ZSKI na povolené používání lokálního úložiště RUIAN
-            bool lzLU = authService.ZjistiPouzitiLokalnihoUlozisteRUIAN(prihlasovaciToken.KodAis, prihlasovaciToken);
+            bool jePouzitiLokalnihoUloziste = authService.ZjistiPouzitiLokalnihoUlozisteRUIAN(prihlasovaciToken.KodAis, prihlasovaciToken);
 
             // Local data is refused only when it is both disallowed and actually requested. Online
             // requests pass this check regardless of the local permission.
-            if (!lzLU && !jePozadovanOnlinePristup)
+            if (!jePouzitiLokalnihoUloziste && !jePozadovanOnlinePristup)
             {
                 rNetAdresa.Status.Stav = enStav.ChybaData;
                 rNetAdresa.Status.PopisStavu = "Jsou požadována data z LU, které není povoleno";
@@ -485,7 +485,7 @@ namespace Syvafen.KZR.Connector {
                     //kontrola, jestli je všechno OK a máme nějaká data 
                     if (httpResponse.OdpovedInfo.Status.VysledekKod == Syvafen.KZR.ISZR.RuianCtiPrvekAdresniMisto2.VysledekKodType.BEZ_CHYB && httpResponse.RuianOdpoved != null)
                     {
-                        naplneniAtributuRuianNetAdresa(httpResponse, rNetAdresa, lzLU);
+                        naplneniAtributuRuianNetAdresa(httpResponse, rNetAdresa, jePouzitiLokalnihoUloziste);
                     }
                     else
                     {
@@ -633,7 +633,7 @@ namespace Syvafen.KZR.Connector {
             if (vrat.Status.Stav == enStav.OK)
             {
                 //Ověření zda AIS má dané ZSKI na povolené používání lokálního úložiště RUIAN
-                bool lzLU = authService.ZjistiPouzitiLokalnihoUlozisteRUIAN(prihlasovaciToken.KodAis, prihlasovaciToken);
+                bool jePouzitiLokalnihoUloziste = authService.ZjistiPouzitiLokalnihoUlozisteRUIAN(prihlasovaciToken.KodAis, prihlasovaciToken);
 
                 #region Validace zadaných vstupních paramteru
                 if (ruianNetAdresaFiltr != null)
@@ -646,7 +646,7 @@ namespace Syvafen.KZR.Connector {
 
                     // This check runs after the Obec check. If both fail, only the local-storage
                     // message remains in the status.
-                    if (!lzLU && !jePozadovanOnlinePristup)
+                    if (!jePouzitiLokalnihoUloziste && !jePozadovanOnlinePristup)
                     {
                         vrat.Status.Stav = enStav.ChybaVstupnichParametru;
                         vrat.Status.PopisStavu = "Jsou požadována data z LU, které není povoleno";
@@ -686,7 +686,7 @@ namespace Syvafen.KZR.Connector {
                                     RuianNetAdresa rNetAdresa = new RuianNetAdresa();
                                     // The gateway response time is passed on with each address, so
                                     // all addresses from one call carry the same time.
-                                    naplneniAtributuRuianNetAdresa(item, rNetAdresa, httpResponse.OdpovedInfo.CasOdpovedi, lzLU);
+                                    naplneniAtributuRuianNetAdresa(item, rNetAdresa, httpResponse.OdpovedInfo.CasOdpovedi, jePouzitiLokalnihoUloziste);
                                     vrat.SeznamAdres.Add(rNetAdresa);
                                 }
                             }
