@@ -8,7 +8,6 @@ using Syvafen.IDM.Business;
 using Syvafen.KZR.Connector.Business;
 using Syvafen.KZR.Business;
 using Syvafen.KZR.Connector.KomponentaOvereniVerzeADMS3Agenda;
-using Service_Services_ISZR = Syvafen.KZR.ISZR;
 
 namespace Syvafen.KZR.Connector
 {
@@ -105,15 +104,15 @@ namespace Syvafen.KZR.Connector
                         if (jePozadovanOnlinePristup)
                         {
                             // Zavolání služby ISZR
-                            Service_Services_ISZR.RosCtiPodleUdaju2.RosCtiPodleUdaju2ResponseType rosCtiPodleUdaju2Response = ISZR.ZpracovaniRosCtiPodleUdaju2.PosliZadost(prihlasovaciToken, autorizacniToken, rosNETOsobaFiltr.Ico, rosNETOsobaFiltr.ObchodniNazev, null);
+                            ISZR.RosCtiPodleUdaju2.RosCtiPodleUdaju2ResponseType rosCtiPodleUdaju2Response = ISZR.ZpracovaniRosCtiPodleUdaju2.PosliZadost(prihlasovaciToken, autorizacniToken, rosNETOsobaFiltr.Ico, rosNETOsobaFiltr.ObchodniNazev, null);
                             // Any result code other than CHYBA is accepted, warnings included.
                             // Items must be present and the application status must also not be
                             // CHYBA. The null-conditional operator covers a missing RosOdpoved.
-                            if (rosCtiPodleUdaju2Response.OdpovedInfo.Status.VysledekKod != Service_Services_ISZR.RosCtiPodleUdaju2.VysledekKodType.CHYBA
+                            if (rosCtiPodleUdaju2Response.OdpovedInfo.Status.VysledekKod != ISZR.RosCtiPodleUdaju2.VysledekKodType.CHYBA
                                 && rosCtiPodleUdaju2Response.RosOdpoved?.RosCtiPodleUdaju2DataResponse.Items != null
-                                && rosCtiPodleUdaju2Response.RosOdpoved.RosCtiPodleUdaju2DataResponse.AplikacniStatus.VysledekKod != Service_Services_ISZR.RosCtiPodleUdaju2.VysledekKodType.CHYBA)
+                                && rosCtiPodleUdaju2Response.RosOdpoved.RosCtiPodleUdaju2DataResponse.AplikacniStatus.VysledekKod != ISZR.RosCtiPodleUdaju2.VysledekKodType.CHYBA)
                             {
-                                foreach (Service_Services_ISZR.RosCtiPodleUdaju2.OsobaHrStavResponseAbstractType Osoba in rosCtiPodleUdaju2Response.RosOdpoved.RosCtiPodleUdaju2DataResponse.Items)
+                                foreach (ISZR.RosCtiPodleUdaju2.OsobaHrStavResponseAbstractType Osoba in rosCtiPodleUdaju2Response.RosOdpoved.RosCtiPodleUdaju2DataResponse.Items)
                                 {
                                     bool vyhovuje = true;
                                     // An empty ID list means no address filtering, so every
@@ -127,10 +126,10 @@ namespace Syvafen.KZR.Connector
                                             // A natural person may have several registered
                                             // offices, one per agenda record. It matches if any of
                                             // them equals any requested address ID.
-                                            if (Osoba.GetType() == typeof(Service_Services_ISZR.RosCtiPodleUdaju2.FyzickaOsobaStavResponse2Type))
+                                            if (Osoba.GetType() == typeof(ISZR.RosCtiPodleUdaju2.FyzickaOsobaStavResponse2Type))
                                             {
                                                 // Pro fyzickou sobu je možné získat seznam více adres sídla dle adresovatelů z pohledu jiných agend.
-                                                foreach (Service_Services_ISZR.RosCtiPodleUdaju2.OsobaAgendyHrStavResponseType OsobaAgendy in ((Service_Services_ISZR.RosCtiPodleUdaju2.FyzickaOsobaStavResponse2Type)Osoba).OsobyAgendy)
+                                                foreach (ISZR.RosCtiPodleUdaju2.OsobaAgendyHrStavResponseType OsobaAgendy in ((ISZR.RosCtiPodleUdaju2.FyzickaOsobaStavResponse2Type)Osoba).OsobyAgendy)
                                                 {
                                                     // The address item is checked for int before the
                                                     // cast, so non-numeric address forms are skipped
@@ -152,10 +151,10 @@ namespace Syvafen.KZR.Connector
                                             }
                                             // A legal entity has a single agenda record, so only
                                             // one office address is compared.
-                                            if (Osoba.GetType() == typeof(Service_Services_ISZR.RosCtiPodleUdaju2.PravnickaOsobaStavResponse2Type))
+                                            if (Osoba.GetType() == typeof(ISZR.RosCtiPodleUdaju2.PravnickaOsobaStavResponse2Type))
                                             {
                                                 // Pro právnickou osobu je možné získat pouze jednu adresu sídla evidující pod zadanou agendu.
-                                                Service_Services_ISZR.RosCtiPodleUdaju2.OsobaAgendyHrStavResponseType OsobaAgendy = ((Service_Services_ISZR.RosCtiPodleUdaju2.PravnickaOsobaStavResponse2Type)Osoba).OsobaAgendy;
+                                                ISZR.RosCtiPodleUdaju2.OsobaAgendyHrStavResponseType OsobaAgendy = ((ISZR.RosCtiPodleUdaju2.PravnickaOsobaStavResponse2Type)Osoba).OsobaAgendy;
                                                 if (OsobaAgendy.AdresaSidla.Item.GetType() == typeof(int)
                                                     && (int)OsobaAgendy.AdresaSidla.Item == RuianAdresniMistoID)
                                                 {
@@ -181,24 +180,24 @@ namespace Syvafen.KZR.Connector
                                         // person is natural (true) or legal (false).
                                         if (stringBuilderinfoEvidenceStav == null)
                                         {
-                                            if (Osoba.GetType() == typeof(Service_Services_ISZR.RosCtiPodleUdaju2.FyzickaOsobaStavResponse2Type))
+                                            if (Osoba.GetType() == typeof(ISZR.RosCtiPodleUdaju2.FyzickaOsobaStavResponse2Type))
                                             {
-                                                stringBuilderinfoEvidenceStav = naplneniAtributuRosNetOsobaPodleUdaju(rosNetOsoba, (Service_Services_ISZR.RosCtiPodleUdaju2.FyzickaOsobaStavResponse2Type)Osoba, rosCtiPodleUdaju2Response, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken, true);
+                                                stringBuilderinfoEvidenceStav = naplneniAtributuRosNetOsobaPodleUdaju(rosNetOsoba, (ISZR.RosCtiPodleUdaju2.FyzickaOsobaStavResponse2Type)Osoba, rosCtiPodleUdaju2Response, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken, true);
                                             }
-                                            if (Osoba.GetType() == typeof(Service_Services_ISZR.RosCtiPodleUdaju2.PravnickaOsobaStavResponse2Type))
+                                            if (Osoba.GetType() == typeof(ISZR.RosCtiPodleUdaju2.PravnickaOsobaStavResponse2Type))
                                             {
-                                                stringBuilderinfoEvidenceStav = naplneniAtributuRosNetOsobaPodleUdaju(rosNetOsoba, (Service_Services_ISZR.RosCtiPodleUdaju2.PravnickaOsobaStavResponse2Type)Osoba, rosCtiPodleUdaju2Response, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken, false);
+                                                stringBuilderinfoEvidenceStav = naplneniAtributuRosNetOsobaPodleUdaju(rosNetOsoba, (ISZR.RosCtiPodleUdaju2.PravnickaOsobaStavResponse2Type)Osoba, rosCtiPodleUdaju2Response, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken, false);
                                             }
                                         }
                                         else
                                         {
-                                            if (Osoba.GetType() == typeof(Service_Services_ISZR.RosCtiPodleUdaju2.FyzickaOsobaStavResponse2Type))
+                                            if (Osoba.GetType() == typeof(ISZR.RosCtiPodleUdaju2.FyzickaOsobaStavResponse2Type))
                                             {
-                                                naplneniAtributuRosNetOsobaPodleUdaju(rosNetOsoba, (Service_Services_ISZR.RosCtiPodleUdaju2.FyzickaOsobaStavResponse2Type)Osoba, rosCtiPodleUdaju2Response, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken, true);
+                                                naplneniAtributuRosNetOsobaPodleUdaju(rosNetOsoba, (ISZR.RosCtiPodleUdaju2.FyzickaOsobaStavResponse2Type)Osoba, rosCtiPodleUdaju2Response, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken, true);
                                             }
-                                            if (Osoba.GetType() == typeof(Service_Services_ISZR.RosCtiPodleUdaju2.PravnickaOsobaStavResponse2Type))
+                                            if (Osoba.GetType() == typeof(ISZR.RosCtiPodleUdaju2.PravnickaOsobaStavResponse2Type))
                                             {
-                                                naplneniAtributuRosNetOsobaPodleUdaju(rosNetOsoba, (Service_Services_ISZR.RosCtiPodleUdaju2.PravnickaOsobaStavResponse2Type)Osoba, rosCtiPodleUdaju2Response, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken, false);
+                                                naplneniAtributuRosNetOsobaPodleUdaju(rosNetOsoba, (ISZR.RosCtiPodleUdaju2.PravnickaOsobaStavResponse2Type)Osoba, rosCtiPodleUdaju2Response, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken, false);
                                             }
                                         }
                                         // A person of any other concrete type still gets added, as
@@ -252,7 +251,7 @@ namespace Syvafen.KZR.Connector
                                 // blank line.
                                 if (rosCtiPodleUdaju2Response.RosOdpoved != null
                                     && rosCtiPodleUdaju2Response.RosOdpoved.RosCtiPodleUdaju2DataResponse != null
-                                    && rosCtiPodleUdaju2Response.RosOdpoved.RosCtiPodleUdaju2DataResponse.AplikacniStatus.VysledekKod != Service_Services_ISZR.RosCtiPodleUdaju2.VysledekKodType.OK)
+                                    && rosCtiPodleUdaju2Response.RosOdpoved.RosCtiPodleUdaju2DataResponse.AplikacniStatus.VysledekKod != ISZR.RosCtiPodleUdaju2.VysledekKodType.OK)
                                 {
                                     foreach (var item in rosCtiPodleUdaju2Response.RosOdpoved.RosCtiPodleUdaju2DataResponse.AplikacniStatus.VysledekDetail)
                                     {
@@ -403,38 +402,38 @@ namespace Syvafen.KZR.Connector
                         if (jePozadovanOnlinePristup)
                         {
                             // Zavolání služby ISZR
-                            Service_Services_ISZR.RosCtiPodleUdaju2.RosCtiPodleUdaju2ResponseType rosCtiPodleUdaju2Response = ISZR.ZpracovaniRosCtiPodleUdaju2.PosliZadost2(prihlasovaciToken, autorizacniToken, rosNETOsobaFiltr.Ico, rosNETOsobaFiltr.ObchodniNazev, RuianAdresniMistoIDList, kodPravniForma);
+                            ISZR.RosCtiPodleUdaju2.RosCtiPodleUdaju2ResponseType rosCtiPodleUdaju2Response = ISZR.ZpracovaniRosCtiPodleUdaju2.PosliZadost2(prihlasovaciToken, autorizacniToken, rosNETOsobaFiltr.Ico, rosNETOsobaFiltr.ObchodniNazev, RuianAdresniMistoIDList, kodPravniForma);
                             // Only an OK result at both the transport and application level is
                             // accepted. Warnings are treated as failures here.
-                            if (rosCtiPodleUdaju2Response.OdpovedInfo.Status.VysledekKod == Service_Services_ISZR.RosCtiPodleUdaju2.VysledekKodType.OK
+                            if (rosCtiPodleUdaju2Response.OdpovedInfo.Status.VysledekKod == ISZR.RosCtiPodleUdaju2.VysledekKodType.OK
                                 && rosCtiPodleUdaju2Response.RosOdpoved?.RosCtiPodleUdaju2DataResponse.Items != null
-                                && rosCtiPodleUdaju2Response.RosOdpoved.RosCtiPodleUdaju2DataResponse.AplikacniStatus.VysledekKod == Service_Services_ISZR.RosCtiPodleUdaju2.VysledekKodType.OK)
+                                && rosCtiPodleUdaju2Response.RosOdpoved.RosCtiPodleUdaju2DataResponse.AplikacniStatus.VysledekKod == ISZR.RosCtiPodleUdaju2.VysledekKodType.OK)
                             {
-                                foreach (Service_Services_ISZR.RosCtiPodleUdaju2.OsobaHrStavResponseAbstractType Osoba in rosCtiPodleUdaju2Response.RosOdpoved.RosCtiPodleUdaju2DataResponse.Items)
+                                foreach (ISZR.RosCtiPodleUdaju2.OsobaHrStavResponseAbstractType Osoba in rosCtiPodleUdaju2Response.RosOdpoved.RosCtiPodleUdaju2DataResponse.Items)
                                 {
                                     // Every returned item is mapped. The register has already
                                     // applied the address filter.
                                     RosNetOsoba rosNetOsoba = new();
                                     if (stringBuilderinfoEvidenceStav == null)
                                     {
-                                        if (Osoba.GetType() == typeof(Service_Services_ISZR.RosCtiPodleUdaju2.FyzickaOsobaStavResponse2Type))
+                                        if (Osoba.GetType() == typeof(ISZR.RosCtiPodleUdaju2.FyzickaOsobaStavResponse2Type))
                                         {
-                                            stringBuilderinfoEvidenceStav = naplneniAtributuRosNetOsobaPodleUdaju(rosNetOsoba, (Service_Services_ISZR.RosCtiPodleUdaju2.FyzickaOsobaStavResponse2Type)Osoba, rosCtiPodleUdaju2Response, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken, true);
+                                            stringBuilderinfoEvidenceStav = naplneniAtributuRosNetOsobaPodleUdaju(rosNetOsoba, (ISZR.RosCtiPodleUdaju2.FyzickaOsobaStavResponse2Type)Osoba, rosCtiPodleUdaju2Response, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken, true);
                                         }
-                                        if (Osoba.GetType() == typeof(Service_Services_ISZR.RosCtiPodleUdaju2.PravnickaOsobaStavResponse2Type))
+                                        if (Osoba.GetType() == typeof(ISZR.RosCtiPodleUdaju2.PravnickaOsobaStavResponse2Type))
                                         {
-                                            stringBuilderinfoEvidenceStav = naplneniAtributuRosNetOsobaPodleUdaju(rosNetOsoba, (Service_Services_ISZR.RosCtiPodleUdaju2.PravnickaOsobaStavResponse2Type)Osoba, rosCtiPodleUdaju2Response, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken, false);
+                                            stringBuilderinfoEvidenceStav = naplneniAtributuRosNetOsobaPodleUdaju(rosNetOsoba, (ISZR.RosCtiPodleUdaju2.PravnickaOsobaStavResponse2Type)Osoba, rosCtiPodleUdaju2Response, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken, false);
                                         }
                                     }
                                     else
                                     {
-                                        if (Osoba.GetType() == typeof(Service_Services_ISZR.RosCtiPodleUdaju2.FyzickaOsobaStavResponse2Type))
+                                        if (Osoba.GetType() == typeof(ISZR.RosCtiPodleUdaju2.FyzickaOsobaStavResponse2Type))
                                         {
-                                            naplneniAtributuRosNetOsobaPodleUdaju(rosNetOsoba, (Service_Services_ISZR.RosCtiPodleUdaju2.FyzickaOsobaStavResponse2Type)Osoba, rosCtiPodleUdaju2Response, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken, true);
+                                            naplneniAtributuRosNetOsobaPodleUdaju(rosNetOsoba, (ISZR.RosCtiPodleUdaju2.FyzickaOsobaStavResponse2Type)Osoba, rosCtiPodleUdaju2Response, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken, true);
                                         }
-                                        if (Osoba.GetType() == typeof(Service_Services_ISZR.RosCtiPodleUdaju2.PravnickaOsobaStavResponse2Type))
+                                        if (Osoba.GetType() == typeof(ISZR.RosCtiPodleUdaju2.PravnickaOsobaStavResponse2Type))
                                         {
-                                            naplneniAtributuRosNetOsobaPodleUdaju(rosNetOsoba, (Service_Services_ISZR.RosCtiPodleUdaju2.PravnickaOsobaStavResponse2Type)Osoba, rosCtiPodleUdaju2Response, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken, false);
+                                            naplneniAtributuRosNetOsobaPodleUdaju(rosNetOsoba, (ISZR.RosCtiPodleUdaju2.PravnickaOsobaStavResponse2Type)Osoba, rosCtiPodleUdaju2Response, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken, false);
                                         }
                                     }
                                     rosNetOsobaSeznam.SeznamOsob.Add(rosNetOsoba);
@@ -483,7 +482,7 @@ namespace Syvafen.KZR.Connector
 
                                 if (rosCtiPodleUdaju2Response.RosOdpoved != null
                                     && rosCtiPodleUdaju2Response.RosOdpoved.RosCtiPodleUdaju2DataResponse != null
-                                    && rosCtiPodleUdaju2Response.RosOdpoved.RosCtiPodleUdaju2DataResponse.AplikacniStatus.VysledekKod != Service_Services_ISZR.RosCtiPodleUdaju2.VysledekKodType.OK)
+                                    && rosCtiPodleUdaju2Response.RosOdpoved.RosCtiPodleUdaju2DataResponse.AplikacniStatus.VysledekKod != ISZR.RosCtiPodleUdaju2.VysledekKodType.OK)
                                 {
                                     foreach (var item in rosCtiPodleUdaju2Response.RosOdpoved.RosCtiPodleUdaju2DataResponse.AplikacniStatus.VysledekDetail)
                                     {
