@@ -247,14 +247,14 @@ Public Class Connector
 
         Try
             Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
-                Dim output3 As RuianNetAdresaFiltr = Nothing
+                Dim adresaFiltrSluzby As RuianNetAdresaFiltr = Nothing
 
                 ' adresaFiltr may be Nothing, but osobaFiltr may not. A Nothing osobaFiltr throws
                 ' inside the Try and comes back in status as a service error.
                 If Not adresaFiltr Is Nothing Then
-                    output3 = adresaFiltr.DejAdresaFiltr
+                    adresaFiltrSluzby = adresaFiltr.DejAdresaFiltr
                 End If
-                output2 = ws.RobCtiPodleUdaju(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, output3, osobaFiltr.DejOsobaFiltr)
+                output2 = ws.RobCtiPodleUdaju(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, adresaFiltrSluzby, osobaFiltr.DejOsobaFiltr)
             End Using
         Catch ex As Exception
             ' status is written only here or from the reply. If the service returns Nothing
@@ -332,12 +332,12 @@ Public Class Connector
 
         Try
             Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
-                Dim output3 As RuianNetAdresaFiltr = Nothing
+                Dim adresaFiltrSluzby As RuianNetAdresaFiltr = Nothing
 
                 If Not adresaFiltr Is Nothing Then
-                    output3 = adresaFiltr.DejAdresaFiltr
+                    adresaFiltrSluzby = adresaFiltr.DejAdresaFiltr
                 End If
-                output2 = ws.RobCtiPodleUdaju2(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, output3, osobaFiltr.DejOsobaFiltr)
+                output2 = ws.RobCtiPodleUdaju2(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, adresaFiltrSluzby, osobaFiltr.DejOsobaFiltr)
             End Using
         Catch ex As Exception
             status = New Status("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby)
