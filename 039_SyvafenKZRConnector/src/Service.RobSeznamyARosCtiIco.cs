@@ -452,7 +452,6 @@ namespace Syvafen.KZR.Connector
                         rosNetOsoba.Status.PopisStavu = response.OdpovedInfo.Status.VysledekKod + " dle nastavených kritérií nebyla nalezena žádná osoba. ";
 
                         // Seskladani popisu stavu pro pripad chyby
-                        StringBuilder pomStavPopis = new StringBuilder();
 
                         // The status details are copied into the IDM types so that the shared IDM
                         // formatter can build the description. The array has one slot per detail,

@@ -569,7 +569,6 @@ namespace Syvafen.KZR.Connector
           // the premises is still added.
           if (provozovna.AdresaKod != null)
           {
-            Status status = new Status();
             // AdresaKod is already known to be non-null here, so the Defaults.DefaultInt branch is
             // not taken and the lookup always receives the real code.
             provozovnaZaznam.AdresaObj = RuianCtiPrvekAdresniMisto((provozovna.AdresaKod != null ? provozovna.AdresaKod.GetValueOrDefault() : Defaults.DefaultInt), autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);

@@ -264,7 +264,6 @@ namespace Syvafen.KZR.Connector
                 }
                 else
                 {
-                    Status status = new Status();
                     {
                         // The AIFO takes precedence. StatutarniOrganIco is copied only when there
                         // is no AIFO, and it may itself be null.
