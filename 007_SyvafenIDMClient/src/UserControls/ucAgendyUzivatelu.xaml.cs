@@ -165,7 +165,6 @@ namespace Syvafen.IDM.Client.UserControls
             {
                 txtZamestnanec.Tag = returnObject;
                 _zvolenyZamestnanec = (Zamestnanec)returnObject;
-                DateTime? datNarozeni = _zvolenyZamestnanec.DatumNarozeni;
                 // If DatumNarozeni is null, the date part formats to an empty string and only the
                 // name and a trailing space remain.
                 txtZamestnanec.Text = _zvolenyZamestnanec.CeleJmeno + " " + String.Format("{0:dd.MM.yyyy}", _zvolenyZamestnanec.DatumNarozeni);
