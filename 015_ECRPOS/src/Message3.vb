@@ -158,15 +158,15 @@ Public Class Message3
                     Return 0
                 ' Code 0 and any code above 3 take this branch.
                 Case Else
-                    Dim rilrc As Integer ' pozice ETX znaku
-                    rilrc = InStr(ls_message, ChrW(3))
+                    Dim li_etxpos As Integer ' pozice ETX znaku
+                    li_etxpos = InStr(ls_message, ChrW(3))
 
                     ' The span runs from character 2 through the first ETX, the same span Message1
-                    ' checksums. With no ETX, rilrc is 0, the negative length makes Mid throw, and
+                    ' checksums. With no ETX, li_etxpos is 0, the negative length makes Mid throw, and
                     ' the function returns 0.
-                    Dim ls_lrcpart As String = Mid(message_pos, 2, rilrc - 1)
+                    Dim ls_lrcpart As String = Mid(message_pos, 2, li_etxpos - 1)
                     ' The checksum is the single character right after ETX.
-                    If CChar(Mid(ls_message, rilrc + 1, 1)) <> uf_LRC(ls_lrcpart) Then
+                    If CChar(Mid(ls_message, li_etxpos + 1, 1)) <> uf_LRC(ls_lrcpart) Then
 
                         mschybamsg = "Nesouhlasí LRC(Opakovaná chyba, pokus o čtení 3 krát)."
                         Return 2
