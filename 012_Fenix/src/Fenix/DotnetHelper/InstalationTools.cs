@@ -34,7 +34,7 @@ namespace Fenix.DotnetHelper
             }
             catch (Exception)
             {
-                return (int)0;
+                return 0;
             }
         }
 
