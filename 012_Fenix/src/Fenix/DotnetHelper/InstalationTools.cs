@@ -159,22 +159,22 @@ namespace Fenix.DotnetHelper
                     {
                         System.Threading.Thread.Sleep(1000);
 
-                        bool AresultInstaled = false;
+                        bool runtimeInstalled = false;
 
                         switch (dotnetInstallPackageType)
                         {
                             case dotnetInstallPackageTypeEnum.x64Desktop:
-                                AresultInstaled = DotNetRuntimeVersionDetector.IsInstalledWindowsDesktop80xx(false);
+                                runtimeInstalled = DotNetRuntimeVersionDetector.IsInstalledWindowsDesktop80xx(false);
                                 break;
                             case dotnetInstallPackageTypeEnum.x86Desktop:
-                                AresultInstaled = DotNetRuntimeVersionDetector.IsInstalledWindowsDesktop80xx(true);
+                                runtimeInstalled = DotNetRuntimeVersionDetector.IsInstalledWindowsDesktop80xx(true);
                                 break;
                             case dotnetInstallPackageTypeEnum.x86Asp:
-                                AresultInstaled = DotNetRuntimeVersionDetector.IsInstalledAspDotnet80xx(true);
+                                runtimeInstalled = DotNetRuntimeVersionDetector.IsInstalledAspDotnet80xx(true);
                                 break;
                         }
 
-                        if (AresultInstaled)
+                        if (runtimeInstalled)
                         {
                             break;
                         }
@@ -275,10 +275,10 @@ namespace Fenix.DotnetHelper
             return;
         }
 
-        private static void set_pgbDownload_Value_WithinDownload(int progressPercentage, bool downloadCompleted, long totaBytesToReceive)
+        private static void set_pgbDownload_Value_WithinDownload(int progressPercentage, bool downloadCompleted, long totalBytesToReceive)
         {
             downloadPackageProgressForm.ProgressBarValue = progressPercentage * 5;
-            if(totaBytesToReceive < 1000000)
+            if(totalBytesToReceive < 1000000)
             {
                 downloadPackageProgressForm.RefreshProgresBar();
                 System.Threading.Thread.Sleep(50);
