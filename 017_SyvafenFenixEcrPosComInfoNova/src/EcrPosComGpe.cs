@@ -62,7 +62,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             {
                 // The double amount is converted to decimal here and back to double in the result,
                 // so amounts such as 0.1 can pick up binary rounding on the way in.
-                var tranResult = ((CardTerminalComCommunicatorBase)_comCommunicatorGpe).DoPayment((decimal)amount, referenceNo);
+                var tranResult = _comCommunicatorGpe.DoPayment((decimal)amount, referenceNo);
 
                 _tranResultGpe = _tranformaceTranResult(tranResult, amount, CardTransactionType.Payment, referenceNo);
 
@@ -80,7 +80,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             }
             finally
             {
-                ((CardTerminalComCommunicatorBase)_comCommunicatorGpe)?.Dispose();
+                _comCommunicatorGpe?.Dispose();
                 
             }
         }
@@ -105,7 +105,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             }
             finally
             {
-                ((CardTerminalComCommunicatorBase)_comCommunicatorGpe)?.Dispose();
+                _comCommunicatorGpe?.Dispose();
                 
             }
         }
@@ -131,7 +131,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             finally
             {
 
-                ((CardTerminalComCommunicatorBase)_comCommunicatorGpe)?.Dispose();
+                _comCommunicatorGpe?.Dispose();
                 
             }
         }
@@ -144,7 +144,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
         {
             try
             {
-                ((CardTerminalComCommunicatorBase)_comCommunicatorGpe).Dispose();
+                _comCommunicatorGpe.Dispose();
             }
             catch
             { }
@@ -172,7 +172,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             finally
             {
 
-                ((CardTerminalComCommunicatorBase)_comCommunicatorGpe)?.Dispose();
+                _comCommunicatorGpe?.Dispose();
                 
             }
         }
