@@ -568,7 +568,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
 
                 // The text is appended with no separator after any existing terminal message. If
                 // ResponseMessage is null, the concatenation treats it as empty.
-                _tranResultCsob.ResponseMessage += "Error InoIOTimeOutException DoPayment " + ex.Message.ToString();
+                _tranResultCsob.ResponseMessage += "Error InoIOTimeOutException DoPayment " + ex.Message;
 
                 return _tranResultCsob;
 
@@ -581,7 +581,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
                 if (_tranResultCsob.ResultCode == CardTransResultCode.OK)
                     _tranResultCsob.ResultCode = CardTransResultCode.PosNotConnected;
 
-                _tranResultCsob.ResponseMessage += "Error DoPayment " + ex.Message.ToString();
+                _tranResultCsob.ResponseMessage += "Error DoPayment " + ex.Message;
 
                 return _tranResultCsob;
             }
@@ -630,7 +630,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
                 if (_tranResultCsob.ResultCode == CardTransResultCode.OK)
                     _tranResultCsob.ResultCode = CardTransResultCode.PosNotConnected;
 
-                _tranResultCsob.ResponseMessage += "Error InoIOTimeOutException DoCancellation " + ex.Message.ToString();
+                _tranResultCsob.ResponseMessage += "Error InoIOTimeOutException DoCancellation " + ex.Message;
 
                 return _tranResultCsob;
 
@@ -643,7 +643,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
                 if (_tranResultCsob.ResultCode == CardTransResultCode.OK)
                     _tranResultCsob.ResultCode = CardTransResultCode.PosNotConnected;
 
-                _tranResultCsob.ResponseMessage += "Error DoCancellation " + ex.Message.ToString();
+                _tranResultCsob.ResponseMessage += "Error DoCancellation " + ex.Message;
 
                 return _tranResultCsob;
             }
@@ -686,7 +686,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
                 if (_tranResultCsob.ResultCode == CardTransResultCode.OK)
                     _tranResultCsob.ResultCode = CardTransResultCode.PosNotConnected;
 
-                _tranResultCsob.ResponseMessage += "Error InoIOTimeOutException DoRefund " + ex.Message.ToString();
+                _tranResultCsob.ResponseMessage += "Error InoIOTimeOutException DoRefund " + ex.Message;
 
                 return _tranResultCsob;
 
@@ -699,7 +699,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
                 if (_tranResultCsob.ResultCode == CardTransResultCode.OK)
                     _tranResultCsob.ResultCode = CardTransResultCode.PosNotConnected;
 
-                _tranResultCsob.ResponseMessage += "Error DoRefund " + ex.Message.ToString();
+                _tranResultCsob.ResponseMessage += "Error DoRefund " + ex.Message;
 
                 return _tranResultCsob;
 
@@ -753,7 +753,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
                 if (_tranResultCsob.ResultCode == CardTransResultCode.OK)
                     _tranResultCsob.ResultCode = CardTransResultCode.PosNotConnected;
 
-                _tranResultCsob.ResponseMessage += "Error InoIOTimeOutException DoTotal " + ex.Message.ToString();
+                _tranResultCsob.ResponseMessage += "Error InoIOTimeOutException DoTotal " + ex.Message;
 
                 return _tranResultCsob;
 
@@ -766,7 +766,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
                 if (_tranResultCsob.ResultCode == CardTransResultCode.OK)
                     _tranResultCsob.ResultCode = CardTransResultCode.PosNotConnected;
 
-                _tranResultCsob.ResponseMessage += "Error DoTotal " + ex.Message.ToString();
+                _tranResultCsob.ResponseMessage += "Error DoTotal " + ex.Message;
 
                 return _tranResultCsob;
 

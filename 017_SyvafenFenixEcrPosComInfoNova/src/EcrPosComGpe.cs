@@ -74,7 +74,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
                 // line turns into PosNotConnected.
                 _tranResultGpe = new CardTransResult();
                 if (_tranResultGpe.ResultCode == CardTransResultCode.OK) _tranResultGpe.ResultCode = CardTransResultCode.PosNotConnected;
-                _tranResultGpe.ResponseMessage += "Error DoPayment" + ex.Message.ToString();
+                _tranResultGpe.ResponseMessage += "Error DoPayment" + ex.Message;
                
                 return _tranResultGpe;
             }
@@ -99,7 +99,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             {
                 _tranResultGpe = new CardTransResult();
                 if (_tranResultGpe.ResultCode == CardTransResultCode.OK) _tranResultGpe.ResultCode = CardTransResultCode.PosNotConnected;
-                _tranResultGpe.ResponseMessage += "Error DoCancellation" + ex.Message.ToString();
+                _tranResultGpe.ResponseMessage += "Error DoCancellation" + ex.Message;
              
                 return _tranResultGpe;
             }
@@ -124,7 +124,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             {
                 _tranResultGpe = new CardTransResult();
                 if (_tranResultGpe.ResultCode == CardTransResultCode.OK) _tranResultGpe.ResultCode = CardTransResultCode.PosNotConnected;
-                _tranResultGpe.ResponseMessage += "Error DoRefund " + ex.Message.ToString();
+                _tranResultGpe.ResponseMessage += "Error DoRefund " + ex.Message;
                 
                 return _tranResultGpe;
             }
@@ -166,7 +166,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             {
                 _tranResultGpe = new CardTransResult();
                 if (_tranResultGpe.ResultCode == CardTransResultCode.OK) _tranResultGpe.ResultCode = CardTransResultCode.PosNotConnected;
-                _tranResultGpe.ResponseMessage += "Error DoTotal" + ex.Message.ToString();
+                _tranResultGpe.ResponseMessage += "Error DoTotal" + ex.Message;
                 return _tranResultGpe;
             }
             finally
