@@ -431,8 +431,8 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
         /// Sdileny COM port je vytvoren pro komunikaci s COM Centrem
         /// </remarks>
         /// </summary>
-        /// <param name="comAddressd">Adresa COM portu, na kterem je pripojen platebni terminal</param>
-        public void SetPosParams1(string comAddressd)
+        /// <param name="comAddress">Adresa COM portu, na kterem je pripojen platebni terminal</param>
+        public void SetPosParams1(string comAddress)
         {
             // Dropping the reference and then forcing a collection plus WaitForPendingFinalizers
             // makes the old communicator's finalizer close its port handles before the new
@@ -444,7 +444,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             // The communicator is rebuilt on every SetPosParams call. Because each operation
             // disposes it in its finally block, a SetPosParams call is needed before every
             // operation.
-            _comCommunicatorCsob = new ComCommunicatorCsob(comAddressd);
+            _comCommunicatorCsob = new ComCommunicatorCsob(comAddress);
         }
 
         /// <summary>

@@ -26,7 +26,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
         /// One of the SetPosParams overloads must run before any transaction, otherwise every Do
         /// method works on a null communicator.
         /// </summary>
-        public void SetPosParams1(string comAddressd)
+        public void SetPosParams1(string comAddress)
         {
             // The previous communicator is dropped and finalizers are run before a new one is
             // created, so the old instance's finalizer has run before the replacement is
@@ -34,7 +34,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             _comCommunicatorGpe = null;
             GC.Collect();
             GC.WaitForPendingFinalizers();
-            _comCommunicatorGpe = new ComCommunicatorGpe(comAddressd);
+            _comCommunicatorGpe = new ComCommunicatorGpe(comAddress);
         }
         public void SetPosParams2(string comAddress, int logging, string logPath, int logPeriod)
         {
