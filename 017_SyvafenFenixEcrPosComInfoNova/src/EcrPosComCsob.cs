@@ -1059,7 +1059,7 @@ namespace Syvafen.Fenix.EcrPosComInfoNova
             // symbol to null.
             if ((tranResultCsob.VariableSymbol == string.Empty || tranResultCsob.VariableSymbol == null) && referenceNoInput != string.Empty)
             {
-                tranResultCsob.VariableSymbol = (string)referenceNoInput;
+                tranResultCsob.VariableSymbol = referenceNoInput;
             }
 
             // The native code is returned unchanged next to the mapped ResultCode, so callers can
