@@ -71,8 +71,7 @@ namespace Syvafen.Fenix.AresAPI
                     // the root element the serializer expects for EkonomickySubjekt.
                     jsonEkoSubjektString = "{\"EkonomickySubjekt\":" + jsonEkoSubjektString + "}";
 
-                    XmlDocument xmlDoc = new XmlDocument();
-                    xmlDoc = Newtonsoft.Json.JsonConvert.DeserializeXmlNode(jsonEkoSubjektString);
+                    XmlDocument xmlDoc = Newtonsoft.Json.JsonConvert.DeserializeXmlNode(jsonEkoSubjektString);
                     string xmlEkonomickySubjektString = xmlDoc.InnerXml;
                     EkonomickySubjekt subject = TryParseXmlToEkonomickySubjekt(xmlEkonomickySubjektString);
                     return subject;
@@ -120,8 +119,7 @@ namespace Syvafen.Fenix.AresAPI
                 {
                     userinfo = "{\"AresAPIOdpovediRZP\":" + userinfo + "}";
 
-                    XmlDocument xmlDoc = new XmlDocument();
-                    xmlDoc = Newtonsoft.Json.JsonConvert.DeserializeXmlNode(userinfo);
+                    XmlDocument xmlDoc = Newtonsoft.Json.JsonConvert.DeserializeXmlNode(userinfo);
                     string xmlRZPString = xmlDoc.InnerXml;
                     AresAPIOdpovediRZP odpoved = TryParseXmlToAresAPIOdpovediRZP(xmlRZPString);
                     // A reply with no records still returns the object, but with msgErr set.
@@ -195,8 +193,7 @@ namespace Syvafen.Fenix.AresAPI
                 if (jsonString != null && jsonString.Length > 0)
                 {
                     jsonString = "{\"AresAPIOdpovedi\":" + jsonString + "}";
-                    XmlDocument xmlDoc = new XmlDocument();
-                    xmlDoc = Newtonsoft.Json.JsonConvert.DeserializeXmlNode(jsonString);
+                    XmlDocument xmlDoc = Newtonsoft.Json.JsonConvert.DeserializeXmlNode(jsonString);
                     string xmlString = xmlDoc.InnerXml;
                     AresAPIOdpovedi odpoved = TryParseXmlToAresAPIOdpovedi(xmlString);
                     // A zero total is reported as not found, though the object is still returned.
@@ -246,7 +243,7 @@ namespace Syvafen.Fenix.AresAPI
         /// </summary>
         private EkonomickySubjekt TryParseXmlToEkonomickySubjekt(string xmlString)
         {
-            EkonomickySubjekt ekonomickySubject = new EkonomickySubjekt();
+            EkonomickySubjekt ekonomickySubject;
             XmlSerializer serializer = new XmlSerializer(typeof(EkonomickySubjekt));
             using (var reader = new StringReader(xmlString))
             {
@@ -259,7 +256,7 @@ namespace Syvafen.Fenix.AresAPI
 
         private AresAPIOdpovedi TryParseXmlToAresAPIOdpovedi(string xmlString) 
         {
-             AresAPIOdpovedi odpoved = new AresAPIOdpovedi();
+             AresAPIOdpovedi odpoved;
             XmlSerializer serializer = new XmlSerializer(typeof(AresAPIOdpovedi));
             using (var reader = new StringReader(xmlString))
             {
@@ -271,7 +268,7 @@ namespace Syvafen.Fenix.AresAPI
 
         private AresAPIOdpovediRZP TryParseXmlToAresAPIOdpovediRZP(string xmlString)
         {
-            AresAPIOdpovediRZP odpoved = new AresAPIOdpovediRZP();
+            AresAPIOdpovediRZP odpoved;
             XmlSerializer serializer = new XmlSerializer(typeof(AresAPIOdpovediRZP));
             using (var reader = new StringReader(xmlString))
             {
