@@ -215,14 +215,14 @@ Public Class CRPDPHConnector
         Dim arrDic(0) As String
         Dim sStavOvereni As wsCrpDph.StatusType
         Dim aPlatceDPH(0) As wsCrpDph.InformaceOPlatciType
-        Dim sInfoOPlatci As Syvafen.Fenix.CrpDph.StavOvereni = New Syvafen.Fenix.CrpDph.StavOvereni
+        Dim sVysledekOvereni As Syvafen.Fenix.CrpDph.StavOvereni = New Syvafen.Fenix.CrpDph.StavOvereni
         arrDic(0) = Dic
-        sInfoOPlatci.StavOvereniKod = -1 'Neuspesne overovani
+        sVysledekOvereni.StavOvereniKod = -1 'Neuspesne overovani
         ' This must run before the request. It changes ServicePointManager for the whole process,
         ' so every later connection in it is limited to TLS 1.2.
         If Not SetSecurityProtocolTypeTLS12() Then
             MsgBox("Pro komunikaci na internetu není k dispozici Security Protokol TLS 1.2, nelze proto navázat zabezpečené spojení a získat data z registru plátců DPH.", MsgBoxStyle.Critical, "POZOR")
-            Return sInfoOPlatci
+            Return sVysledekOvereni
         End If
 
         Try
@@ -231,14 +231,14 @@ Public Class CRPDPHConnector
             ' Timeout is in milliseconds: 60000 means 60 seconds.
             oWsCrpDph.Timeout = 60000
             sStavOvereni = oWsCrpDph.getStatusNespolehlivyPlatce(arrDic, aPlatceDPH)
-            sInfoOPlatci.DatumOdpovedi = sStavOvereni.odpovedGenerovana
-            sInfoOPlatci.StavOvereniKod = sStavOvereni.statusCode
-            sInfoOPlatci.StavOvereniText = sStavOvereni.statusText
+            sVysledekOvereni.DatumOdpovedi = sStavOvereni.odpovedGenerovana
+            sVysledekOvereni.StavOvereniKod = sStavOvereni.statusCode
+            sVysledekOvereni.StavOvereniText = sStavOvereni.statusText
         Catch ex As Exception
             MsgBox("Při volání webové služby pro ověření spolehlivosti plátce DPH nastala chyba: " & vbNewLine & vbNewLine & ex.Message, MsgBoxStyle.Critical, "CHYBA")
-            sInfoOPlatci.StavOvereniText = "Chyba při volání webové služby pro ověření spolehlivosti plátce DPH. Spolehlivost plátce DPH se nepodařilo ověřit."
-            sInfoOPlatci.StavOvereniKod = -1
-            Return sInfoOPlatci
+            sVysledekOvereni.StavOvereniText = "Chyba při volání webové služby pro ověření spolehlivosti plátce DPH. Spolehlivost plátce DPH se nepodařilo ověřit."
+            sVysledekOvereni.StavOvereniKod = -1
+            Return sVysledekOvereni
         End Try
         ' Only the first record is read, which matches the single DIC sent.
         If aPlatceDPH.Length > 0 Then
@@ -260,7 +260,7 @@ Public Class CRPDPHConnector
                 End With
             End If
         End If
-        Return sInfoOPlatci
+        Return sVysledekOvereni
     End Function
     ''' <summary>
     ''' Returns False only when the assignment throws, for example when the runtime does not offer
