@@ -143,7 +143,7 @@ Partial Class frmKonfig
         End If
     End Sub
 
-    Private Sub SaRegCOMUiKonfigFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmKonfig_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         InitForm()
     End Sub
 
