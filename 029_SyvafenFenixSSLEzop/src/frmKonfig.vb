@@ -194,9 +194,7 @@ Partial Class frmKonfig
     Private Sub btnTestWs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTestWs.Click
         Dim app As New Ezop
         Dim sess As Session = Nothing
-        Dim res As New Result
-
-        res = app.LogonAuto(sess)
+        Dim res As Result = app.LogonAuto(sess)
 
         ' A result ID of 0 means success; any other value is shown together with its
         ' description.
