@@ -191,7 +191,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
 
                 // Anonymous-type values with the with expressions below keep the owner and
                 // selected owner together while the lookup narrows step by step.
-                var pv = new
+                var hledani = new
                 {
                     ico,
                     NastaveniMajitel = default(NastaveniMajitel),
@@ -204,11 +204,11 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                 //dotahnuti majitel
                 dbContext.NastaveniMajitelu.Load();
 
-                // The lambda reads pv.ico from the value of pv at the time the query runs, which
+                // The lambda reads hledani.ico from the value of hledani at the time the query runs, which
                 // still holds the IČO passed in.
-                pv = pv with { NastaveniMajitel = dbContext.NastaveniMajitelu.FirstOrDefault(where => where.Ico == pv.ico) };
+                hledani = hledani with { NastaveniMajitel = dbContext.NastaveniMajitelu.FirstOrDefault(where => where.Ico == hledani.ico) };
 
-                if (pv.NastaveniMajitel != null)
+                if (hledani.NastaveniMajitel != null)
                 {
                     dbContext.NastaveniVlastnik.Load();
 
@@ -216,16 +216,16 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                     // record for that owner, task and source type matches; every other source type
                     // must also match zdroj_id.
                     if (zdrojTyp == EnFenixZdrojTyp.Ess_Accounting)
-                        pv = pv with { VybranyVlastnik = dbContext.NastaveniVlastnik.FirstOrDefault(where => where.NastaveniMajitelId == pv.NastaveniMajitel.Id && where.Uloha == uloha && where.ZdrojTyp == zdrojTyp) };
+                        hledani = hledani with { VybranyVlastnik = dbContext.NastaveniVlastnik.FirstOrDefault(where => where.NastaveniMajitelId == hledani.NastaveniMajitel.Id && where.Uloha == uloha && where.ZdrojTyp == zdrojTyp) };
                     else
-                        pv = pv with { VybranyVlastnik = dbContext.NastaveniVlastnik.FirstOrDefault(where => where.NastaveniMajitelId == pv.NastaveniMajitel.Id && where.Uloha == uloha && where.ZdrojTyp == zdrojTyp && where.ZdrojId == pv.zdroj_id) };
+                        hledani = hledani with { VybranyVlastnik = dbContext.NastaveniVlastnik.FirstOrDefault(where => where.NastaveniMajitelId == hledani.NastaveniMajitel.Id && where.Uloha == uloha && where.ZdrojTyp == zdrojTyp && where.ZdrojId == hledani.zdroj_id) };
 
-                    if (pv.VybranyVlastnik != null)
+                    if (hledani.VybranyVlastnik != null)
                     {
                         dbContext.NastaveniAplikace.Load();
                         // The filing plan is loaded with the settings so callers can read it
                         // without another query.
-                        var nast = dbContext.NastaveniAplikace.Include(c => c.SpisovyPlan).FirstOrDefault(where => where.Id == pv.VybranyVlastnik.NastaveniAppId);
+                        var nast = dbContext.NastaveniAplikace.Include(c => c.SpisovyPlan).FirstOrDefault(where => where.Id == hledani.VybranyVlastnik.NastaveniAppId);
                         if (nast != null)
                         {
                             // PraceSeSpisemNazev is filled from the enum description on the
@@ -256,7 +256,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
         {
             // The shared context holds only the IČO; each recipient gets its own AdresatKontext
             // that points back to it.
-            var pv = new VypravaKontext
+            var vypravaKontext = new VypravaKontext
             {
                 fenixIco = fenixIco
             };
@@ -268,9 +268,9 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                 // The collection is read by index, so it must not be changed while this loop runs.
                 for (int i = 0; i < adresatSubjektu.Count; i++)
                 {
-                    var pv2 = new AdresatKontext
+                    var adresatKontext = new AdresatKontext
                     {
-                        pw = pv,
+                        vypravaKontext = vypravaKontext,
                         zpusobVypraveni = adresatSubjektu[i].ZpusobVypraveniId
                     };
 
@@ -283,7 +283,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                     if (!adresatSubjektu[i].Check) //uzivatel nezvolil vypravu
                         continue;
 
-                    if (pv2.zpusobVypraveni == 0) //uzivatel nevybral zpusob vypraveni
+                    if (adresatKontext.zpusobVypraveni == 0) //uzivatel nevybral zpusob vypraveni
                         continue;
 
                     var zpusobVypraveni = adresatSubjektu[i].AdresaVypraveni;
@@ -353,10 +353,10 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                     if (zpusobVypraveni == EnAdresaVypraveni.DatovaZpravaDoDoruceni & idschEmpty)
                         adresaAdr = adresatSubjektu[i].IdDb;
 
-                    pv2.publishNewEssAdresaVazbaDorucovaci = new EssAdresaVazba();
-                    pv2.publishNewEssAdresaVazbaTrvala = new EssAdresaVazba();
-                    pv2.publishNewEssAdresaEmail = new EssAdresa();
-                    pv2.publishNewEssAdresaDs = new EssAdresa();
+                    adresatKontext.publishNewEssAdresaVazbaDorucovaci = new EssAdresaVazba();
+                    adresatKontext.publishNewEssAdresaVazbaTrvala = new EssAdresaVazba();
+                    adresatKontext.publishNewEssAdresaEmail = new EssAdresa();
+                    adresatKontext.publishNewEssAdresaDs = new EssAdresa();
                     Guid? subjektVazbaUid = null;
                     Guid? adresaVazbaDorucovaciUid = null;
                     Guid? adresaVazbaTrvalaUid = null;
@@ -364,17 +364,17 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                     Guid? adresaDatoveSchranceUid = null;
 
                     // subject
-                    pv2.publishNewEssSubjektVazba = FenixRepository.PublishNewEssSubjekt(_dbContext, adresatSubjektu[i], pv2.pw.fenixIco);
+                    adresatKontext.publishNewEssSubjektVazba = FenixRepository.PublishNewEssSubjekt(_dbContext, adresatSubjektu[i], adresatKontext.vypravaKontext.fenixIco);
                     // subject class
                     EssSubjekt? essSubject = null;
 
                     // essSubject stays null when no subject link came back; the address type codes
                     // then stay at their defaults.
-                    if (pv2.publishNewEssSubjektVazba != null)
+                    if (adresatKontext.publishNewEssSubjektVazba != null)
                     {
-                        if (pv2.publishNewEssSubjektVazba.idSubjekt != null)
+                        if (adresatKontext.publishNewEssSubjektVazba.idSubjekt != null)
                         {
-                            essSubject = _dbContext.EssSubjekt.Where(where => where.Id == pv2.publishNewEssSubjektVazba.idSubjekt).FirstOrDefault();
+                            essSubject = _dbContext.EssSubjekt.Where(where => where.Id == adresatKontext.publishNewEssSubjektVazba.idSubjekt).FirstOrDefault();
                         }
                     }
 
@@ -385,11 +385,11 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                     // above.
                     if (zamerovanaAdresaVypraveni)
                     {
-                        pv2.publishNewEssAdresaVazbaDorucovaci = FenixRepository.PublishNewEssAdresa(_dbContext, adresatSubjektu[i], adresatSubjektu[i].Adresa, pv2.publishNewEssSubjektVazba, EnAdresaVypraveni.Dorucovaci, pv2.pw.fenixIco);
+                        adresatKontext.publishNewEssAdresaVazbaDorucovaci = FenixRepository.PublishNewEssAdresa(_dbContext, adresatSubjektu[i], adresatSubjektu[i].Adresa, adresatKontext.publishNewEssSubjektVazba, EnAdresaVypraveni.Dorucovaci, adresatKontext.vypravaKontext.fenixIco);
 
-                        if (pv2.publishNewEssAdresaVazbaDorucovaci != null)
+                        if (adresatKontext.publishNewEssAdresaVazbaDorucovaci != null)
                         {
-                            EssAdresa? essAddress = _dbContext.EssAdresa.Where(where => where.Id == pv2.publishNewEssAdresaVazbaDorucovaci.IdAdresa).FirstOrDefault();
+                            EssAdresa? essAddress = _dbContext.EssAdresa.Where(where => where.Id == adresatKontext.publishNewEssAdresaVazbaDorucovaci.IdAdresa).FirstOrDefault();
 
                             if (essAddress != null)
                             {
@@ -481,11 +481,11 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                     // adresa trvala
                     if (trvalaAdresaEmpty)
                     {
-                        pv2.publishNewEssAdresaVazbaTrvala = FenixRepository.PublishNewEssAdresa(_dbContext, adresatSubjektu[i], adresatSubjektu[i].AdresaTrvala, pv2.publishNewEssSubjektVazba, EnAdresaVypraveni.Trvala, pv2.pw.fenixIco);
+                        adresatKontext.publishNewEssAdresaVazbaTrvala = FenixRepository.PublishNewEssAdresa(_dbContext, adresatSubjektu[i], adresatSubjektu[i].AdresaTrvala, adresatKontext.publishNewEssSubjektVazba, EnAdresaVypraveni.Trvala, adresatKontext.vypravaKontext.fenixIco);
 
-                        if (pv2.publishNewEssAdresaVazbaTrvala != null)
+                        if (adresatKontext.publishNewEssAdresaVazbaTrvala != null)
                         {
-                            EssAdresa? essAddress = _dbContext.EssAdresa.Where(where => where.Id == pv2.publishNewEssAdresaVazbaTrvala.IdAdresa).FirstOrDefault();
+                            EssAdresa? essAddress = _dbContext.EssAdresa.Where(where => where.Id == adresatKontext.publishNewEssAdresaVazbaTrvala.IdAdresa).FirstOrDefault();
 
                             if (essAddress != null)
                             {
@@ -567,15 +567,15 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                     {
                         // The e-mail address record is created whenever an e-mail is present,
                         // whatever the chosen dispatch method.
-                        pv2.publishNewEssAdresaEmail = FenixRepository.PublishNewEssAdresaEmail(_dbContext, adresatSubjektu[i], adresatSubjektu[i].AdresaTrvala, pv2.publishNewEssSubjektVazba, EnAdresaVypraveni.EmailDoPrijeti, pv2.pw.fenixIco);
-                        if (pv2.publishNewEssAdresaEmail != null)
+                        adresatKontext.publishNewEssAdresaEmail = FenixRepository.PublishNewEssAdresaEmail(_dbContext, adresatSubjektu[i], adresatSubjektu[i].AdresaTrvala, adresatKontext.publishNewEssSubjektVazba, EnAdresaVypraveni.EmailDoPrijeti, adresatKontext.vypravaKontext.fenixIco);
+                        if (adresatKontext.publishNewEssAdresaEmail != null)
                         {
                             FenixSubjectAddressModelCreate = new FenixSubjectAddressModelCreate();
                             FenixSubjectAddressModelCreate.Email = adresatSubjektu[i].Email;
                             //EMAIL = EMAIL || ELECTRONIC || MESSAGE_DELIVERY || MESSAGE_PAYMENT
                             FenixSubjectAddressModelCreate.AddressTypeCode = "ELECTRONIC";
 
-                            FenixSubjectModel.SubjectAddressesToCreate.Add(new FenixSubjectAddressModelCreateRequest() { idEssAdresa = pv2.publishNewEssAdresaEmail.Id, createModel = FenixSubjectAddressModelCreate });
+                            FenixSubjectModel.SubjectAddressesToCreate.Add(new FenixSubjectAddressModelCreateRequest() { idEssAdresa = adresatKontext.publishNewEssAdresaEmail.Id, createModel = FenixSubjectAddressModelCreate });
                         }
                     }
 
@@ -584,15 +584,15 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                     {
                         // The data-box address record likewise does not depend on the chosen
                         // dispatch method.
-                        pv2.publishNewEssAdresaDs = FenixRepository.PublishNewEssAdresaDs(_dbContext, adresatSubjektu[i], adresatSubjektu[i].AdresaTrvala, pv2.publishNewEssSubjektVazba, EnAdresaVypraveni.DatovaZpravaDoDoruceni, pv2.pw.fenixIco);
-                        if (pv2.publishNewEssAdresaDs != null)
+                        adresatKontext.publishNewEssAdresaDs = FenixRepository.PublishNewEssAdresaDs(_dbContext, adresatSubjektu[i], adresatSubjektu[i].AdresaTrvala, adresatKontext.publishNewEssSubjektVazba, EnAdresaVypraveni.DatovaZpravaDoDoruceni, adresatKontext.vypravaKontext.fenixIco);
+                        if (adresatKontext.publishNewEssAdresaDs != null)
                         {
                             FenixSubjectAddressModelCreate = new FenixSubjectAddressModelCreate();
                             FenixSubjectAddressModelCreate.DataBoxNumber = adresatSubjektu[i].IdDb;
                             //DATA = DATA || MESSAGE_SERVICE
                             FenixSubjectAddressModelCreate.AddressTypeCode = "DATA";
 
-                            FenixSubjectModel.SubjectAddressesToCreate.Add(new FenixSubjectAddressModelCreateRequest() { idEssAdresa = pv2.publishNewEssAdresaDs.Id, createModel = FenixSubjectAddressModelCreate });
+                            FenixSubjectModel.SubjectAddressesToCreate.Add(new FenixSubjectAddressModelCreateRequest() { idEssAdresa = adresatKontext.publishNewEssAdresaDs.Id, createModel = FenixSubjectAddressModelCreate });
                         }
                     }
 
@@ -604,27 +604,27 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                     //prirazeni adresaid pro e-emaily a datové schránky
                     if (zpusobVypraveni == EnAdresaVypraveni.EmailDoPrijeti)
                     {
-                        if (pv2.publishNewEssAdresaEmail != null)
+                        if (adresatKontext.publishNewEssAdresaEmail != null)
                         {
-                            publishNewEssAdresaUid = pv2.publishNewEssAdresaEmail.Id;
+                            publishNewEssAdresaUid = adresatKontext.publishNewEssAdresaEmail.Id;
                         }
                     }
 
                     if (zpusobVypraveni == EnAdresaVypraveni.DatovaZpravaDoDoruceni)
                     {
-                        if (pv2.publishNewEssAdresaDs != null)
+                        if (adresatKontext.publishNewEssAdresaDs != null)
                         {
-                            publishNewEssAdresaUid = pv2.publishNewEssAdresaDs.Id;
+                            publishNewEssAdresaUid = adresatKontext.publishNewEssAdresaDs.Id;
                         }
                     }
 
                     if (zpusobVypraveni == EnAdresaVypraveni.Trvala)
                     {
-                        if (pv2.publishNewEssAdresaVazbaTrvala != null)
+                        if (adresatKontext.publishNewEssAdresaVazbaTrvala != null)
                         {
-                            publishNewEssAdresaVazbaId = pv2.publishNewEssAdresaVazbaTrvala.Id;
+                            publishNewEssAdresaVazbaId = adresatKontext.publishNewEssAdresaVazbaTrvala.Id;
                             //musi se pozadat o id adresy, vazba ma id adresa vazba
-                            var adr = _dbContext.EssAdresa.Where(where => where.Id == pv2.publishNewEssAdresaVazbaTrvala.IdAdresa && where.IcoMajitele == pv2.pw.fenixIco).FirstOrDefault();
+                            var adr = _dbContext.EssAdresa.Where(where => where.Id == adresatKontext.publishNewEssAdresaVazbaTrvala.IdAdresa && where.IcoMajitele == adresatKontext.vypravaKontext.fenixIco).FirstOrDefault();
                             if (adr != null)
                                 publishNewEssAdresaUid = adr.Id;
                         }
@@ -633,11 +633,11 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                     //adresa dorucovaci
                     if (zpusobVypraveni == EnAdresaVypraveni.Dorucovaci)
                     {
-                        if (pv2.publishNewEssAdresaVazbaDorucovaci != null)
+                        if (adresatKontext.publishNewEssAdresaVazbaDorucovaci != null)
                         {
-                            publishNewEssAdresaVazbaId = pv2.publishNewEssAdresaVazbaDorucovaci.Id;
+                            publishNewEssAdresaVazbaId = adresatKontext.publishNewEssAdresaVazbaDorucovaci.Id;
                             //musi se pozadat o id adresy, vazba ma id adresa vazba
-                            var adr = _dbContext.EssAdresa.Where(where => where.Id == pv2.publishNewEssAdresaVazbaDorucovaci.IdAdresa && where.IcoMajitele == pv2.pw.fenixIco).FirstOrDefault();
+                            var adr = _dbContext.EssAdresa.Where(where => where.Id == adresatKontext.publishNewEssAdresaVazbaDorucovaci.IdAdresa && where.IcoMajitele == adresatKontext.vypravaKontext.fenixIco).FirstOrDefault();
                             if (adr != null)
                                 publishNewEssAdresaUid = adr.Id;
                         }
@@ -655,10 +655,10 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                             adresatSubjektu[i],
                             nazevAdr,
                             adresaAdr,
-                            pv2.publishNewEssSubjektVazba,
+                            adresatKontext.publishNewEssSubjektVazba,
                             publishNewEssAdresaVazbaId,
                             publishNewEssAdresaUid,
-                            pv2.publishNewEssSubjektVazba.Id);
+                            adresatKontext.publishNewEssSubjektVazba.Id);
                     }
                     var essZasilka = FenixRepository.PublishNewEssZasilka(
                         _dbContext,
@@ -669,10 +669,10 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                         adresatSubjektu[i],
                         nazevAdr,
                         adresaAdr,
-                        pv2.publishNewEssSubjektVazba,
+                        adresatKontext.publishNewEssSubjektVazba,
                         publishNewEssAdresaVazbaId,
                         publishNewEssAdresaUid,
-                        pv2.publishNewEssSubjektVazba.Id);
+                        adresatKontext.publishNewEssSubjektVazba.Id);
                     // A shipment that could not be stored gets no dispatch.
                     if (essZasilka == null)
                         continue;
@@ -681,10 +681,10 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                     int essSubjektVazbaId = 0;
                     // essSubjektVazbaId stays 0 when no subject is found for this organisation,
                     // and 0 is then passed to PublishSubjectAsync.
-                    if (pv2.publishNewEssSubjektVazba != null)
+                    if (adresatKontext.publishNewEssSubjektVazba != null)
                     {
                         var essSubjektVazba = _dbContext.EssSubjekt
-                            .Where(where => where.Id == pv2.publishNewEssSubjektVazba.idSubjekt && where.IcoMajitele == pv2.pw.fenixIco)
+                            .Where(where => where.Id == adresatKontext.publishNewEssSubjektVazba.idSubjekt && where.IcoMajitele == adresatKontext.vypravaKontext.fenixIco)
                             .FirstOrDefault();
 
                         if (essSubjektVazba != null)
@@ -692,7 +692,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                     }
 
                     var postovniSubejktyWeb = _dbContext.CisZpusobyVypraveni
-                        .Where(where => where.Id == pv2.zpusobVypraveni)
+                        .Where(where => where.Id == adresatKontext.zpusobVypraveni)
                         .FirstOrDefault();
                     // The postal service ids are split on ';'; the method lookup is not
                     // null-checked, so the chosen method id must exist in CisZpusobyVypraveni.
@@ -738,7 +738,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                     FenixSubjectModel.SubjectTypeCode = subjektTypeCode;
                     FenixSubjectModel.DateOfBirth = adresatSubjektu[i].DatumNarozeni;
                     FenixSubjectModel.Note = adresatSubjektu[i].PoznamkaSubjektu;
-                    FenixSubjectModel.FenixIco = pv2.pw.fenixIco;
+                    FenixSubjectModel.FenixIco = adresatKontext.vypravaKontext.fenixIco;
 
                     try
                     {
@@ -749,46 +749,46 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                         // the publish is expected to have written them to the local rows.
                         if (PublishSubjectAsync.HasValue && PublishSubjectAsync.Value)
                         {
-                            //zajimaji nas hodnoty v EssSubjektVazba a EssAdresaVazba pokud nabyly hodnoty, prepiseme v pv2 aktualnimi zaznamy, jelikoz jsou v DB ulozeny aktualni
-                            if (pv2.publishNewEssSubjektVazba != null)
+                            //zajimaji nas hodnoty v EssSubjektVazba a EssAdresaVazba pokud nabyly hodnoty, prepiseme v adresatKontext aktualnimi zaznamy, jelikoz jsou v DB ulozeny aktualni
+                            if (adresatKontext.publishNewEssSubjektVazba != null)
                             {
                                 // AsNoTracking makes these reads go to the database instead of
                                 // returning entities the context already holds, which may not
                                 // carry the new ids.
                                 var essSubjektVazba = _dbContext.EssSubjekt.AsNoTracking()
-                                    .Where(where => where.Id == pv2.publishNewEssSubjektVazba.idSubjekt)
+                                    .Where(where => where.Id == adresatKontext.publishNewEssSubjektVazba.idSubjekt)
                                     .FirstOrDefault();
                                 if (essSubjektVazba != null)
                                     subjektVazbaUid = essSubjektVazba.IdUnique;
                             }
-                            if (pv2.publishNewEssAdresaVazbaDorucovaci != null)
+                            if (adresatKontext.publishNewEssAdresaVazbaDorucovaci != null)
                             {
                                 var essAdresaVazba = _dbContext.EssAdresa.AsNoTracking()
-                                .Where(where => where.Id == pv2.publishNewEssAdresaVazbaDorucovaci.IdAdresa)
+                                .Where(where => where.Id == adresatKontext.publishNewEssAdresaVazbaDorucovaci.IdAdresa)
                                 .FirstOrDefault();
                                 if (essAdresaVazba != null)
                                     adresaVazbaDorucovaciUid = essAdresaVazba.IdUnique;
                             }
-                            if (pv2.publishNewEssAdresaVazbaTrvala != null)
+                            if (adresatKontext.publishNewEssAdresaVazbaTrvala != null)
                             {
                                 var essAdresaVazba = _dbContext.EssAdresa.AsNoTracking()
-                                    .Where(where => where.Id == pv2.publishNewEssAdresaVazbaTrvala.IdAdresa)
+                                    .Where(where => where.Id == adresatKontext.publishNewEssAdresaVazbaTrvala.IdAdresa)
                                     .FirstOrDefault();
                                 if (essAdresaVazba != null)
                                     adresaVazbaTrvalaUid = essAdresaVazba.IdUnique;
                             }
-                            if (pv2.publishNewEssAdresaEmail != null)
+                            if (adresatKontext.publishNewEssAdresaEmail != null)
                             {
                                 var essAdresaVazba = _dbContext.EssAdresa.AsNoTracking()
-                                    .Where(where => where.Id == pv2.publishNewEssAdresaEmail.Id)
+                                    .Where(where => where.Id == adresatKontext.publishNewEssAdresaEmail.Id)
                                     .FirstOrDefault();
                                 if (essAdresaVazba != null)
                                     adresaMailUid = essAdresaVazba.IdUnique;
                             }
-                            if (pv2.publishNewEssAdresaDs != null)
+                            if (adresatKontext.publishNewEssAdresaDs != null)
                             {
                                 var essAdresaVazba = _dbContext.EssAdresa.AsNoTracking()
-                                    .Where(where => where.Id == pv2.publishNewEssAdresaDs.Id)
+                                    .Where(where => where.Id == adresatKontext.publishNewEssAdresaDs.Id)
                                 .FirstOrDefault();
                                 if (essAdresaVazba != null)
                                     adresaDatoveSchranceUid = essAdresaVazba.IdUnique;
@@ -806,11 +806,11 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
 
                     var oMessage = new FenixDispatchCreateRequestModel();
 
-                    pv2.ZpusobManipulaceId = postovniSubejktyWeb.IdZpusobManipulace;
+                    adresatKontext.ZpusobManipulaceId = postovniSubejktyWeb.IdZpusobManipulace;
                     string ZpusobManipulaceId = string.Empty;
-                    if (pv2.ZpusobManipulaceId.HasValue)
+                    if (adresatKontext.ZpusobManipulaceId.HasValue)
                     {
-                        var zm = _dbContext.CisZpusobManipulace.Where(where => where.Id == pv2.ZpusobManipulaceId).FirstOrDefault();
+                        var zm = _dbContext.CisZpusobManipulace.Where(where => where.Id == adresatKontext.ZpusobManipulaceId).FirstOrDefault();
                         if (zm != null)
                         {
                             ZpusobManipulaceId = zm.ZpusobManipulaceId;
@@ -818,11 +818,11 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                     }
                     if (ZpusobManipulaceId != string.Empty)
                         oMessage.DeliveryTypeCode = ZpusobManipulaceId;
-                    pv2.DruhZasilkaId = postovniSubejktyWeb.IdDruhZasilky;
+                    adresatKontext.DruhZasilkaId = postovniSubejktyWeb.IdDruhZasilky;
                     string DruhZasilkaId = string.Empty;
-                    if (pv2.DruhZasilkaId.HasValue)
+                    if (adresatKontext.DruhZasilkaId.HasValue)
                     {
-                        var dz = _dbContext.CisDruhZasilky.Where(where => where.Id == pv2.DruhZasilkaId).FirstOrDefault();
+                        var dz = _dbContext.CisDruhZasilky.Where(where => where.Id == adresatKontext.DruhZasilkaId).FirstOrDefault();
                         if (dz != null)
                         {
                             DruhZasilkaId = dz.DruhZasilkyId;
@@ -858,7 +858,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                     }                  
                     
                     //ICO of the organization
-                    oMessage.FenixIco = pv2.pw.fenixIco;
+                    oMessage.FenixIco = adresatKontext.vypravaKontext.fenixIco;
                     oMessage.IdEssZasilka = essZasilka.Id;
                     oMessage.EssFileCount = pocetSouboru;
 
@@ -1621,7 +1621,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
 
         private sealed class AdresatKontext
         {
-            public VypravaKontext pw = null!;
+            public VypravaKontext vypravaKontext = null!;
             public EssSubjektVazba? publishNewEssSubjektVazba;
             public EssAdresaVazba? publishNewEssAdresaVazbaDorucovaci;
             public EssAdresaVazba? publishNewEssAdresaVazbaTrvala;
