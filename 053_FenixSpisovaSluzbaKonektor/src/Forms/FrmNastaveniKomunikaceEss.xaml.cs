@@ -120,14 +120,12 @@ namespace Fenix.SpisovaSluzba.Konektor.Forms
                     // keeps its old id.
                     if (selectedString == Shared.EnumConvertor.GetDescription(EnAdresaVypraveni.ZpusobVypraveniDo))
                     {
-                        var c = context.ZpusVypraveniDoText;
-                        context.Subjekty[index: index].ZpusobVypraveniText = c;
+                        context.Subjekty[index: index].ZpusobVypraveniText = context.ZpusVypraveniDoText;
                         if (context.NastaveniAplikace != null)
                         {
                             if (context.NastaveniAplikace.ZpusobVypDorucId.HasValue)
                             {
-                                var id = context.NastaveniAplikace.ZpusobVypDorucId;
-                                context.Subjekty[index: index].ZpusobVypraveniId = id.Value;
+                                context.Subjekty[index: index].ZpusobVypraveniId = context.NastaveniAplikace.ZpusobVypDorucId.Value;
                             }
                         }
 
@@ -135,42 +133,36 @@ namespace Fenix.SpisovaSluzba.Konektor.Forms
 
                     if (selectedString == Shared.EnumConvertor.GetDescription(EnAdresaVypraveni.ZpusobVypraveniPo))
                     {
-                        var c = context.ZpusVypraveniPoText;
-                        context.Subjekty[index: index].ZpusobVypraveniText = c;
+                        context.Subjekty[index: index].ZpusobVypraveniText = context.ZpusVypraveniPoText;
                         if (context.NastaveniAplikace != null)
                         {
                             if (context.NastaveniAplikace.ZpusobVypPostovniId.HasValue)
                             {
-                                var id = context.NastaveniAplikace.ZpusobVypPostovniId;
-                                context.Subjekty[index: index].ZpusobVypraveniId = id.Value;
+                                context.Subjekty[index: index].ZpusobVypraveniId = context.NastaveniAplikace.ZpusobVypPostovniId.Value;
                             }
                         }
                     }
 
                     if (selectedString == Shared.EnumConvertor.GetDescription(EnAdresaVypraveni.ZpusobVypraveniEl))
                     {
-                        var c = context.ZpusVypraveniElText;
-                        context.Subjekty[index: index].ZpusobVypraveniText = c;
+                        context.Subjekty[index: index].ZpusobVypraveniText = context.ZpusVypraveniElText;
                         if (context.NastaveniAplikace != null)
                         {
                             if (context.NastaveniAplikace.ZpusobVypElId.HasValue)
                             {
-                                var id = context.NastaveniAplikace.ZpusobVypElId;
-                                context.Subjekty[index: index].ZpusobVypraveniId = id.Value;
+                                context.Subjekty[index: index].ZpusobVypraveniId = context.NastaveniAplikace.ZpusobVypElId.Value;
                             }
                         }
                     }
 
                     if (selectedString == Shared.EnumConvertor.GetDescription(EnAdresaVypraveni.ZpusobVypraveniDs))
                     {
-                        var c = context.ZpusVypraveniDsText;
-                        context.Subjekty[index: index].ZpusobVypraveniText = c;
+                        context.Subjekty[index: index].ZpusobVypraveniText = context.ZpusVypraveniDsText;
                         if (context.NastaveniAplikace != null)
                         {
                             if (context.NastaveniAplikace.ZpusobVypDsId.HasValue)
                             {
-                                var id = context.NastaveniAplikace.ZpusobVypDsId;
-                                context.Subjekty[index: index].ZpusobVypraveniId = id.Value;
+                                context.Subjekty[index: index].ZpusobVypraveniId = context.NastaveniAplikace.ZpusobVypDsId.Value;
                             }
                         }
                     }
