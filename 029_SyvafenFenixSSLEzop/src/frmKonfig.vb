@@ -78,7 +78,7 @@ Partial Class frmKonfig
     Private Sub InitForm()
         ' A missing key reads as "0", so registry mode is the default; any nonzero value
         ' selects the database.
-        If Val(CtiReg("ConfigLocation", "0")) = 0 Then
+        If Val(CtiReg("ConfigLocation", "0")) = Konfigurace.EZpusobUlozeni.DoRegistru Then
             rbtKonfigRegistr.Checked = True
 
             txtWsUrl.Text = CtiReg("WsUrl", "")
