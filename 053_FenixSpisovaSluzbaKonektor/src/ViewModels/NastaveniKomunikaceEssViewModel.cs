@@ -1909,14 +1909,14 @@ namespace Fenix.SpisovaSluzba.Konektor.ViewModels
                     TypAdresyDoruc.Add(t);
             }
             //Vykreslení základní forny komunikace
-            var pracperf = ((EnPraceSeSpisem[])Enum.GetValues(typeof(EnPraceSeSpisem))).ToList();
-            foreach (var item in pracperf)
+            var praceSeSpisem = ((EnPraceSeSpisem[])Enum.GetValues(typeof(EnPraceSeSpisem))).ToList();
+            foreach (var item in praceSeSpisem)
             {
                 PraceSeSpisemNazev.Add(EnumConvertor.GetDescription(item));
             }
 
-            var ess = ((EnDruhPriloh[])Enum.GetValues(typeof(EnDruhPriloh))).ToList();
-            foreach (var item in ess)
+            var druhyPriloh = ((EnDruhPriloh[])Enum.GetValues(typeof(EnDruhPriloh))).ToList();
+            foreach (var item in druhyPriloh)
             {
                 EssFormaNazev.Add(EnumConvertor.GetDescription(item));
             }

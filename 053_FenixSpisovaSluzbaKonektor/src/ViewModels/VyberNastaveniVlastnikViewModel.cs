@@ -203,9 +203,9 @@ namespace Fenix.SpisovaSluzba.Konektor.ViewModels
         {
             dbContext.NastaveniVlastnik.Load();
         
-             var asselistVlastnik = (dbContext.NastaveniVlastnik.Where(where => where.NastaveniMajitelId == VybranyMajitel.Id).ToList());
+             var vlastnici = (dbContext.NastaveniVlastnik.Where(where => where.NastaveniMajitelId == VybranyMajitel.Id).ToList());
         
-             NastaveniVlastnikCol = new List<NastaveniVlastnik>(asselistVlastnik);
+             NastaveniVlastnikCol = new List<NastaveniVlastnik>(vlastnici);
 
             for (int i = 0; i < NastaveniVlastnikCol.Count(); i++)
             {
