@@ -691,12 +691,12 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                             essSubjektVazbaId = essSubjektVazba.Id;
                     }
 
-                    var postovniSubejktyWeb = _dbContext.CisZpusobyVypraveni
+                    var cisZpusobVypraveni = _dbContext.CisZpusobyVypraveni
                         .Where(where => where.Id == adresatKontext.zpusobVypraveni)
                         .FirstOrDefault();
                     // The postal service ids are split on ';'; the method lookup is not
                     // null-checked, so the chosen method id must exist in CisZpusobyVypraveni.
-                    var postovniSubejktyWebArray = postovniSubejktyWeb.PostovniSluzbyId?.Split(';').ToList() ?? new List<string>();
+                    var postovniSluzby = cisZpusobVypraveni.PostovniSluzbyId?.Split(';').ToList() ?? new List<string>();
 
                     FenixSubjectModel.Name = nazevAdr;
                     FenixSubjectModel.TitlePre = adresatSubjektu[i].TitulPred;
@@ -806,7 +806,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
 
                     var oMessage = new FenixDispatchCreateRequestModel();
 
-                    adresatKontext.ZpusobManipulaceId = postovniSubejktyWeb.IdZpusobManipulace;
+                    adresatKontext.ZpusobManipulaceId = cisZpusobVypraveni.IdZpusobManipulace;
                     string ZpusobManipulaceId = string.Empty;
                     if (adresatKontext.ZpusobManipulaceId.HasValue)
                     {
@@ -818,7 +818,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                     }
                     if (ZpusobManipulaceId != string.Empty)
                         oMessage.DeliveryTypeCode = ZpusobManipulaceId;
-                    adresatKontext.DruhZasilkaId = postovniSubejktyWeb.IdDruhZasilky;
+                    adresatKontext.DruhZasilkaId = cisZpusobVypraveni.IdDruhZasilky;
                     string DruhZasilkaId = string.Empty;
                     if (adresatKontext.DruhZasilkaId.HasValue)
                     {
@@ -832,7 +832,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                         oMessage.DispatchTypeCode = DruhZasilkaId;
 
                     //POST, POST_DELIVERY, POST_TEMPORARY, POST_COMPANY_MAIN, POST_COMPANY_BRANCH, POST_OFFICE, POST_PERMANENT, ECP, HPP	Kód poštovní služby
-                    oMessage.PostalServiceCode = postovniSubejktyWebArray;
+                    oMessage.PostalServiceCode = postovniSluzby;
 
                     // When the publish failed, the unique ids stay null and ToString() sends an
                     // empty string as the subject or address id.
