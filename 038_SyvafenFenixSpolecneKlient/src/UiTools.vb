@@ -11,8 +11,8 @@ Public Module UiTools
         ByVal Nazev As String, ByVal Properta As String, ByVal Sirka As Integer, _
         ByVal Zarovnani As DataGridViewContentAlignment, Optional ByVal Viditelny As Boolean = True)
         '------------------------------------------------------
-        Dim Sepsalku As New DataGridViewTextBoxColumn
-        With Sepsalku
+        Dim sloupec As New DataGridViewTextBoxColumn
+        With sloupec
             .Name = Nazev
             .DataPropertyName = Properta
             .Width = Sirka
@@ -20,7 +20,7 @@ Public Module UiTools
         End With
         'nesmazat - povoluje měnit šířku směrem zleva doprava
         With dgv
-            .Columns.Add(Sepsalku)
+            .Columns.Add(sloupec)
             .Columns(.Columns.Count - 1).Width = Sirka
             .Columns(.Columns.Count - 1).Visible = Viditelny
         End With
