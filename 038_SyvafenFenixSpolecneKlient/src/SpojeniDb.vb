@@ -1187,14 +1187,14 @@ Public Class SpojeniDb
     End Sub
 
     Private Sub showConnectionError(ex As Exception, connection As ConnectionInfo)
-        Dim xep As New MessageBoxWithDetail With {
+        Dim msgDialog As New MessageBoxWithDetail With {
             .Message = String.Format("Chyba připojení: {0}" & vbCrLf & vbCrLf & "Parametry: {1}", ex.Message, connection.ToString())
         }
-        xep.Detailtext = xep.Message + vbCrLf + vbCrLf + ex.ToString()
-        xep.IconType = MessageBoxIcon.Error
-        xep.Title = My.Application.Info.ProductName
+        msgDialog.Detailtext = msgDialog.Message + vbCrLf + vbCrLf + ex.ToString()
+        msgDialog.IconType = MessageBoxIcon.Error
+        msgDialog.Title = My.Application.Info.ProductName
 
-        xep.ShowDialog(MessageBoxWithDetailButtons.OK)
+        msgDialog.ShowDialog(MessageBoxWithDetailButtons.OK)
     End Sub
 
     Public Shared Function ExistujeTabulka(ByVal JmenoTabulky As String, ByVal Conn As OleDbConnection) As Boolean
