@@ -175,24 +175,24 @@ Friend Class LogonProfileList
     ''' count as off.
     ''' </summary>
     Private Shared Function getIfLogonProfilesAutoFill() As Boolean
-        Dim vb As String = Registr.CtiSpolReg("LogonProfilesAutoFill", "-", SpojeniDb.SUBKEY)
-        If vb = "-" Then
+        Dim registryValue As String = Registr.CtiSpolReg("LogonProfilesAutoFill", "-", SpojeniDb.SUBKEY)
+        If registryValue = "-" Then
             'tzn_ hodnota nebyla nalezena. Nastavíme defaultní a do reg. toho
             Registr.PisSpolReg("LogonProfilesAutoFill", "1", RegistryValueKind.String, SpojeniDb.SUBKEY)
-            vb = "1"
+            registryValue = "1"
         End If
-        Dim vbTrue As Boolean = False
-        vb = LCase(Trim(vb))
-        Select Case vb
+        Dim autoFill As Boolean = False
+        registryValue = LCase(Trim(registryValue))
+        Select Case registryValue
             Case "-1", "a", "ano", "y", "yes", "t", "true"
-                vbTrue = True
+                autoFill = True
             Case Else
-                If vb = "" Then vb = "0"
-                Select Case Left(vb, 1)
+                If registryValue = "" Then registryValue = "0"
+                Select Case Left(registryValue, 1)
                     Case "1", "2", "3", "4", "5", "6", "7", "8", "9"
-                        vbTrue = True
+                        autoFill = True
                 End Select
         End Select
-        Return vbTrue
+        Return autoFill
     End Function
 End Class
