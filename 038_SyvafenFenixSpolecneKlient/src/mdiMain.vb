@@ -472,9 +472,9 @@ Public Class mdiMain
 
     Private Sub WindowsMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles WindowsMenu.Click
         ' Every item in the Okna menu is disabled while no child window is open.
-        Dim twp As Boolean = MdiChildren.Length > 0
+        Dim anyChildOpen As Boolean = MdiChildren.Length > 0
         For Each mi As ToolStripItem In WindowsMenu.DropDownItems
-            mi.Enabled = twp
+            mi.Enabled = anyChildOpen
         Next
     End Sub
 
