@@ -269,16 +269,16 @@ retryRestore:
     Private Sub addMissingLogin(server As Server)
         Try
             Dim newLogin As Login
-            Dim mission As Boolean = False
+            Dim loginExists As Boolean = False
 
             For Each newLogin In server.Logins
                 If LCase(Trim(newLogin.Name)) = "fenix" Then
-                    mission = True
+                    loginExists = True
                     Exit For
                 End If
             Next
 
-            If mission = False Then
+            If loginExists = False Then
                 Dim msgResult As MsgBoxResult
                 RaiseEvent Confirm("Login ""fenix"" neexistuje. Přejete si jej nyní založit?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, msgResult)
 
