@@ -44,9 +44,9 @@ Public Module DbFunkce
         ' falls to HasValue. Both missing and MinValue become 1/1/1753, the earliest SQL Server
         ' datetime.
         If vstup = Date.MinValue Then
-            Return #1/1/1753#
+            Return MIN_DATE
         ElseIf Not vstup.HasValue Then
-            Return #1/1/1753#
+            Return MIN_DATE
         Else
             Return vstup.Value
         End If
@@ -122,7 +122,7 @@ Public Module DbFunkce
 
     Function NaNullableDate(ByVal vstup As Date) As System.Nullable(Of Date)
         ' Reverses NaDatum: the 1/1/1753 sentinel becomes Nothing again.
-        If vstup = #1/1/1753# Then
+        If vstup = MIN_DATE Then
             Return Nothing
         Else
             Return vstup
