@@ -42,7 +42,7 @@ Public Class Podepisovac
         signed.SignedInfo.SignatureMethod = "http://www.w3.org/2000/09/xmldsig#rsa-sha1"
 
         Dim keyinfo As New System.Security.Cryptography.Xml.KeyInfo()
-        Dim keyData As New System.Security.Cryptography.Xml.KeyInfoX509Data(CType(Certifikat, System.Security.Cryptography.X509Certificates.X509Certificate))
+        Dim keyData As New System.Security.Cryptography.Xml.KeyInfoX509Data(Certifikat)
         keyData.AddSubjectName(Certifikat.SubjectName.Name)
         keyinfo.AddClause(keyData)
         signed.KeyInfo = keyinfo
@@ -90,7 +90,7 @@ Public Class Podepisovac
         signed.SigningKey = Certifikat.PrivateKey
 
         Dim keyinfo As New System.Security.Cryptography.Xml.KeyInfo()
-        Dim keyData As New System.Security.Cryptography.Xml.KeyInfoX509Data(CType(Certifikat, System.Security.Cryptography.X509Certificates.X509Certificate))
+        Dim keyData As New System.Security.Cryptography.Xml.KeyInfoX509Data(Certifikat)
         keyData.AddIssuerSerial(Certifikat.Issuer, Certifikat.GetSerialNumberString)
         keyinfo.AddClause(keyData)
         signed.KeyInfo = keyinfo

@@ -588,7 +588,7 @@ Public Class SpojeniDb
                 'Klíč nenalezen
                 Return String.Empty
             End If
-            Dim tcpIpClientConfigAliasNames = CType(tcpIpClientConfigKey.GetValueNames, String())
+            Dim tcpIpClientConfigAliasNames = tcpIpClientConfigKey.GetValueNames
             If tcpIpClientConfigAliasNames Is Nothing Then
                 'Nejsou definovány žádné DB.Serverů typu TCP/IP
                 Return String.Empty
@@ -640,7 +640,7 @@ Public Class SpojeniDb
             Dim regKeyLcoalMachine = Microsoft.Win32.Registry.LocalMachine
             Dim tcpIpClientConfigKey = regKeyLcoalMachine.OpenSubKey(ClientConfigKey)
             If tcpIpClientConfigKey IsNot Nothing Then
-                Dim tcpIpClientConfigAliasNames = DirectCast(tcpIpClientConfigKey.GetValueNames, String())
+                Dim tcpIpClientConfigAliasNames = tcpIpClientConfigKey.GetValueNames
                 If tcpIpClientConfigAliasNames IsNot Nothing Then
                     For Each tcpIpClientConfigAliasName In tcpIpClientConfigAliasNames
                         Dim tcpIpClientConfigValue = tcpIpClientConfigKey.GetValue(tcpIpClientConfigAliasName)
@@ -700,7 +700,7 @@ Public Class SpojeniDb
             If namedPipesClientConfigKey Is Nothing Then
                 Exit Sub
             End If
-            Dim namedPipesClientConfigAliasNames = DirectCast(namedPipesClientConfigKey.GetValueNames, String())
+            Dim namedPipesClientConfigAliasNames = namedPipesClientConfigKey.GetValueNames
             If namedPipesClientConfigAliasNames Is Nothing Then
                 Exit Sub
             End If

@@ -1298,7 +1298,7 @@ Public Class frmLogin941
             If lstLogonProfil.Items.Count - 1 < selectedProfileId Then
                 selectedProfileId = lstLogonProfil.Items.Count - 1
             End If
-            lstLogonProfil.SelectedIndex = CInt(selectedProfileId)
+            lstLogonProfil.SelectedIndex = selectedProfileId
 
         End If
     End Sub

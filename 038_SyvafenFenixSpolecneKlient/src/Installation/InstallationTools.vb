@@ -135,7 +135,7 @@ Class InstallationTools
         ' hfv.inf takes precedence. The Installer VersionString property is the fallback, and an
         ' empty string is returned when both fail.
         If Object.Equals(hfvVersion, String.Empty) Then
-            Return CType(GetProductPropertyValue(FenixProductCode, "VersionString", ""), String)
+            Return GetProductPropertyValue(FenixProductCode, "VersionString", "")
         Else
             Return hfvVersion
         End If

@@ -20,8 +20,7 @@ Namespace Starter
             If hexaAsciiCode.Trim().Length > 2 Then
                 Throw New ArgumentException("Invalid argument length", "hexaAsciiCode")
             End If
-            Dim value As Char = CChar(CStr(Chr(CShort(Val("&H" + hexaAsciiCode)))))
-            Return value
+            Return Chr(CShort(Val("&H" + hexaAsciiCode)))
         End Function
 
         Public Shared Function TextToHexa(ByVal text As String) As String
@@ -43,7 +42,7 @@ Namespace Starter
                 Throw New ArgumentException("Délka není násobkem délky kódu jednoho znaku.", "hexaText")
             End If
             For i As Integer = 1 To lenght Step _hexaCodeLength
-                Dim character As String = CStr(HexaToChar(Mid(hexaText, i, _hexaCodeLength)))
+                Dim character As String = HexaToChar(Mid(hexaText, i, _hexaCodeLength))
                 textBuilder.Append(character)
             Next
             Dim text As String = textBuilder.ToString()
