@@ -19,14 +19,14 @@ Friend Class UnexpectedError
     End Sub
 
     Public Sub RaiseSavedErrorAsUnexpected(sourceFunctionName As String, Optional details As String = "")
-        raise(mSavedError, sourceFunctionName, CStr(details))
+        raise(mSavedError, sourceFunctionName, details)
     End Sub
 
     Public Sub RaiseCurrentErrorAsUnexpected(sourceFunctionName As String, Optional details As String = "")
         Dim currentErr As ErrData
         currentErr = New ErrData
         currentErr.FillWithCurrentErr()
-        raise(currentErr, sourceFunctionName, CStr(details))
+        raise(currentErr, sourceFunctionName, details)
     End Sub
 
     Private Sub raise(sourceErr As ErrData, sourceFunctionName As String, Optional details As String = "")

@@ -79,7 +79,7 @@ Friend Class clsRestore
     Private Sub CopyFromSource()
         ' Keeps the backup's own file name and extension. For example, backupPath "D:\arch\x.bak"
         ' with DBTemp "C:\tmp" gives "C:\tmp\x.bak".
-        _sourceInTemp = IO.Path.Combine(CStr(_attribute.DBTemp), IO.Path.GetFileNameWithoutExtension(CStr(_attribute.backupPath)) & IO.Path.GetExtension(CStr(_attribute.backupPath)))
+        _sourceInTemp = IO.Path.Combine(_attribute.DBTemp, IO.Path.GetFileNameWithoutExtension(_attribute.backupPath) & IO.Path.GetExtension(_attribute.backupPath))
 
         RaiseEvent Inform("Mazání dočasných souborů ...")
         ' File.Copy without overwrite throws if the target exists, so a leftover copy is removed
