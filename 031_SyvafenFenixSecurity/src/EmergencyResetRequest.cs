@@ -75,7 +75,7 @@ namespace Syvafen.Fenix.Security {
             byte[] dpapiProbe = ProtectedData.Protect(probePlain, null, DataProtectionScope.CurrentUser);
 			// Round-trip "o" format, so the exact string can be parsed back and compared character
 			// for character with the response's ExpiresAt.
-			requestExpirationTime = string.Format("{0:o}", DateTime.UtcNow.AddMinutes((double)minutesValid));
+			requestExpirationTime = string.Format("{0:o}", DateTime.UtcNow.AddMinutes(minutesValid));
 
             string requestText = "Action=reset-password-request\n" +
                 $"Nonce={nonce}\n" +
@@ -363,7 +363,7 @@ namespace Syvafen.Fenix.Security {
 			testResponseParamHash(reqDict, "UserSidHash", pwdCredencialBytesResults, "userSid");
 
 				if (reqDict.TryGetValue("DpapiProbe", out value)) {
-					if (!ProtectedData.Unprotect(value.FromBase64NoPadding(), (byte[])null, DataProtectionScope.CurrentUser).SequenceEqual(probePlain)) {
+					if (!ProtectedData.Unprotect(value.FromBase64NoPadding(), null, DataProtectionScope.CurrentUser).SequenceEqual(probePlain)) {
 						throw new Exception(errorStringInvalidResetResponse);
 					}
 			} else {
