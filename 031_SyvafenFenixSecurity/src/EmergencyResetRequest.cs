@@ -196,11 +196,11 @@ namespace Syvafen.Fenix.Security {
                 else {
                     credencialBytes = InternalTools.HashData(entry[1], entry[2].FromBase64NoPadding());
                 }
-				string c1 = entry[0];
+				string name = entry[0];
                 // Format is "salt|hash", both base64 without padding; the salt part is what
                 // ReadResponse splits off to recompute the hash.
-                string c2 = credencialBytes.Salt.ToBase64NoPadding() + "|" + credencialBytes.Hash.ToBase64NoPadding();
-				return (c1, c2);
+                string saltAndHash = credencialBytes.Salt.ToBase64NoPadding() + "|" + credencialBytes.Hash.ToBase64NoPadding();
+				return (name, saltAndHash);
 			}))).ConfigureAwait(false);
 		}
 
