@@ -21,8 +21,7 @@ Namespace Starter
         ''' <returns>Název souboru nebo ¤</returns>
         Public ReadOnly Property FileName() As String
             Get
-                Dim result As String = _fileName
-                Return result
+                Return _fileName
             End Get
         End Property
 
