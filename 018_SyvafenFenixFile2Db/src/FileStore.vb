@@ -773,9 +773,9 @@ Public NotInheritable Class FileStore
     End Function
 
     Public Sub ShowFormWithBoundedDocuments(ByVal tableName As String, ByVal IdXKey As Integer, ByVal userRights As ERightFilesForm, ByVal saveToDb As Boolean)
-        Dim frm2 As New frmSpravaSouboru(tableName, IdXKey, userRights, saveToDb, Me)
-        frm2.StartPosition = FormStartPosition.CenterParent
-        frm2.ShowDialog()
+        Dim frm As New frmSpravaSouboru(tableName, IdXKey, userRights, saveToDb, Me)
+        frm.StartPosition = FormStartPosition.CenterParent
+        frm.ShowDialog()
     End Sub
 
     Public Function GetBoundDocuments(ByVal agendaTableName As String, ByVal IdXKey As Integer) As Document()
