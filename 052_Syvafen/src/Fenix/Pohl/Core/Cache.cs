@@ -34,9 +34,8 @@ namespace Syvafen.Fenix.Pohl.Core
             // Entries are never evicted or refreshed while the server instance stays the same.
             if (!_typPohledavkySeznam.TryGetValue(typPohledavkyId, out TypPohledavky typPohledavky))
             {
-                TypPohledavky custTyp = new TypPohledavky(typPohledavkyId);
-                typPohledavky = custTyp;
-                _typPohledavkySeznam.Add(typPohledavkyId, custTyp);
+                typPohledavky = new TypPohledavky(typPohledavkyId);
+                _typPohledavkySeznam.Add(typPohledavkyId, typPohledavky);
             }
 
             return typPohledavky;
@@ -46,9 +45,8 @@ namespace Syvafen.Fenix.Pohl.Core
         {
             if (!_kalendarSeznamSeznam.TryGetValue(kalendarId, out Kalendar kalendar))
             {
-                Kalendar custKlendar = new Kalendar(kalendarId);
-                kalendar = custKlendar;
-                _kalendarSeznamSeznam.Add(kalendarId, custKlendar);
+                kalendar = new Kalendar(kalendarId);
+                _kalendarSeznamSeznam.Add(kalendarId, kalendar);
             }
 
             return kalendar;
