@@ -185,13 +185,13 @@ namespace Syvafen.Fenix.Pohl.Business
             {
                 // The new key is taken before the insert and written into the column list, because
                 // the list was filled while the id was still -1.
-                int okazovatelId = _dbServer.GetNextId("poh_komodp", "komodp");
-                cols.SetValue("komodp", okazovatelId);
+                int novyKomunalniOdpadId = _dbServer.GetNextId("poh_komodp", "komodp");
+                cols.SetValue("komodp", novyKomunalniOdpadId);
                 string sql = $"Insert Into poh_komodp ({cols.GetSqlColumns()}) values ({cols.GetSqlValues()})";
                 _dbServer.ProvestSqlPrikaz(sql);
                 // The id is set only after the insert succeeds, so if the insert throws the object
                 // keeps -1 and a later call inserts again instead of updating.
-                KomunalniOdpadId = okazovatelId;
+                KomunalniOdpadId = novyKomunalniOdpadId;
             }
             else
             {

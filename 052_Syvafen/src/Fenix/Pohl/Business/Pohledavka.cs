@@ -1012,12 +1012,12 @@ namespace Syvafen.Fenix.Pohl.Business
                         if (ocplatZustatek != null)
                         {
                             // Moves the smaller of the waiver's absolute balance and the charge's
-                            // balance. Example: waiver -300 against charge 200 gives clina -200,
+                            // balance. Example: waiver -300 against charge 200 gives presouvanaCastka -200,
                             // waiver becomes -100 and the charge 0; waiver -100 against charge 200
-                            // gives clina -100, waiver 0 and charge 100.
-                            decimal clina = (Math.Abs(ocplatUpust.ZustatekVypocitany)).CompareTo(ocplatZustatek.ZustatekVypocitany) > 0 ? -ocplatZustatek.ZustatekVypocitany : ocplatUpust.ZustatekVypocitany;
-                            ocplatUpust.ZustatekVypocitany -= clina;
-                            ocplatZustatek.ZustatekVypocitany += clina;
+                            // gives presouvanaCastka -100, waiver 0 and charge 100.
+                            decimal presouvanaCastka = (Math.Abs(ocplatUpust.ZustatekVypocitany)).CompareTo(ocplatZustatek.ZustatekVypocitany) > 0 ? -ocplatZustatek.ZustatekVypocitany : ocplatUpust.ZustatekVypocitany;
+                            ocplatUpust.ZustatekVypocitany -= presouvanaCastka;
+                            ocplatZustatek.ZustatekVypocitany += presouvanaCastka;
                         }
                     }
         
@@ -1052,10 +1052,10 @@ namespace Syvafen.Fenix.Pohl.Business
                                 // balance. Example: payment 500 against charge 300 moves 300,
                                 // leaving payment 200 and charge 0; payment 100 against charge 300
                                 // moves 100, leaving charge 200.
-                                decimal clina = (splatka.ZustatekVypocitany).CompareTo(ocplatZustatek.ZustatekVypocitany) > 0 ? ocplatZustatek.ZustatekVypocitany : splatka.ZustatekVypocitany;
+                                decimal presouvanaCastka = (splatka.ZustatekVypocitany).CompareTo(ocplatZustatek.ZustatekVypocitany) > 0 ? ocplatZustatek.ZustatekVypocitany : splatka.ZustatekVypocitany;
         
-                                splatka.ZustatekVypocitany -= clina;
-                                ocplatZustatek.ZustatekVypocitany -= clina;
+                                splatka.ZustatekVypocitany -= presouvanaCastka;
+                                ocplatZustatek.ZustatekVypocitany -= presouvanaCastka;
         
                                 // A charge only partly covered must be offered again to the next
                                 // payment, so the index is stepped back to undo the increment

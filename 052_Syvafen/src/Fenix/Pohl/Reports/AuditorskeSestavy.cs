@@ -568,14 +568,14 @@ namespace Syvafen.Fenix.Pohl.Reports
                 // The first amount column sums items that count toward the balance. The second
                 // sums only items carrying a balance from previous years. One item can fall into
                 // both sums.
-                Decimal tyAktualni = pohledavka.OcplatSez.Where(x => !x.NezahrnovatDoZustatku).Sum(x  => x.PlatbaOc);
-                Decimal tyLetosni = pohledavka.OcplatSez.Where(x => x.JeZustatekZMinulychLet).Sum(x => x.PlatbaOc);
+                Decimal predpis = pohledavka.OcplatSez.Where(x => !x.NezahrnovatDoZustatku).Sum(x  => x.PlatbaOc);
+                Decimal zustatekZMinulychLet = pohledavka.OcplatSez.Where(x => x.JeZustatekZMinulychLet).Sum(x => x.PlatbaOc);
 
-                celkemPredpis += tyAktualni;
-                celkemZustatek += tyLetosni;
+                celkemPredpis += predpis;
+                celkemZustatek += zustatekZMinulychLet;
 
-                result.Append(tyAktualni.ToString("#,0.00#").PadLeft(A102SirkaSloupce3));
-                result.Append(tyLetosni.ToString("#,0.00#").PadLeft(A102SirkaSloupce4));
+                result.Append(predpis.ToString("#,0.00#").PadLeft(A102SirkaSloupce3));
+                result.Append(zustatekZMinulychLet.ToString("#,0.00#").PadLeft(A102SirkaSloupce4));
                 result.AppendLine();
             }
             if (!_doCancel)
