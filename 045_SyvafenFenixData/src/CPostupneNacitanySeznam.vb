@@ -144,15 +144,15 @@ Public Class CPostupneNacitanySeznam(Of T As IObjektPostupneNacitanehoSeznamu)
     Dim lmPopSlRazenehoSl As CPopisDbHodnotySTabulkou = Me.mRazeneSloupcePopis.Item(0)
     'a) 1 razeny sloupec
     'priprava hledane hodnoty
-    Dim lmHoldNa As CDbHodnota = lmPopSlRazenehoSl.PopisHodnoty.DatDbHodnotuNaplnenou(aHodnotaPrvnihoRazenehoUdaje)
+    Dim lmHledanaHodnota As CDbHodnota = lmPopSlRazenehoSl.PopisHodnoty.DatDbHodnotuNaplnenou(aHodnotaPrvnihoRazenehoUdaje)
     'hledani
     Dim lmRet As Integer
     ' Only fixed strings and decimals can be searched; other column types throw.
     Select Case lmPopSlRazenehoSl.PopisHodnoty.TypHodnoty()
       Case enTypDbHodnoty.enTypDbHodnoty_StringFix
-        lmRet = Me.DatIndexVSerazenemPoliDleTypuString(lmHoldNa)
+        lmRet = Me.DatIndexVSerazenemPoliDleTypuString(lmHledanaHodnota)
       Case enTypDbHodnoty.enTypDbHodnoty_Decimal
-        lmRet = Me.DatIndexVSerazenemPoliDleTypuDecimal(lmHoldNa)
+        lmRet = Me.DatIndexVSerazenemPoliDleTypuDecimal(lmHledanaHodnota)
       Case Else 'neprichazi v uvahu
         Throw New Exception("Chybně zvolený typ proměnné. Místo chyby: CPostupneNacitanySeznam.DatIndexVSerazenemPoli.")
     End Select
@@ -206,15 +206,15 @@ Public Class CPostupneNacitanySeznam(Of T As IObjektPostupneNacitanehoSeznamu)
     ' mSezHodnot, which is in unique key order. Sorted rows carry only key and sort values. The
     ' key is therefore taken from the sorted row and looked up in mSezHodnot by binary search to
     ' reach the cached or lazily loaded record.
-    Dim lmHoldDnou As CPoleDbHodnot
+    Dim lmVlastniKlic As CPoleDbHodnot
     Dim lmIndexVlastnihoKliceZPole_mSezHodnot As Integer
 
     'kontrola zda
     If Not Me.mRazeneSloupcePopis Is Nothing Then
       If Me.mRazeneSloupcePopis.Count > 0 Then
         'v serazenem poli je index na vlastni klic
-        lmHoldDnou = Me.DatHodnotyUnikatnihoVlastnihoKliceZPole_mRazeneSloupceData(aIndex)
-        lmIndexVlastnihoKliceZPole_mSezHodnot = Me.DatIndexVlastnihoKliceZPole_mSezHodnot(lmHoldDnou, 0, Me.mSezHodnot.Count - 1)
+        lmVlastniKlic = Me.DatHodnotyUnikatnihoVlastnihoKliceZPole_mRazeneSloupceData(aIndex)
+        lmIndexVlastnihoKliceZPole_mSezHodnot = Me.DatIndexVlastnihoKliceZPole_mSezHodnot(lmVlastniKlic, 0, Me.mSezHodnot.Count - 1)
         Return Me.DatUplneNaplnenyZaznamZPole_mSezHodnot(lmIndexVlastnihoKliceZPole_mSezHodnot)
       End If
     End If 'Not Me.mRazeneSloupcePopis Is Nothing
@@ -361,14 +361,14 @@ Public Class CPostupneNacitanySeznam(Of T As IObjektPostupneNacitanehoSeznamu)
   ''' absent key throws instead of returning -1.
   ''' </summary>
   Private Function DatIndexVlastnihoKliceZPole_mSezHodnot(ByVal aHledanyKlic As CPoleDbHodnot, ByVal minIndex As Integer, ByVal maxIndex As Integer) As Integer
-    Dim lmHoldNaDava As CPoleDbHodnot
+    Dim lmKlicNaPozici As CPoleDbHodnot
     Dim lmComparer As CPoleDbHodnotComparer = Me.DatComparerProHledaniDleVlastnihoUnikatnihoKlice
     Dim lmCmp As Integer
     '-22.09.2012
     If maxIndex - minIndex >= 5 Then
       Dim lmPom As Integer = (maxIndex + minIndex) \ 2
-      lmHoldNaDava = Me.DatHodnotyUnikatnihoVlastnihoKliceZPole_mSezHodnot(lmPom)
-      lmCmp = lmComparer.Compare(lmHoldNaDava, aHledanyKlic)
+      lmKlicNaPozici = Me.DatHodnotyUnikatnihoVlastnihoKliceZPole_mSezHodnot(lmPom)
+      lmCmp = lmComparer.Compare(lmKlicNaPozici, aHledanyKlic)
       If lmCmp < 0 Then
         Return Me.DatIndexVlastnihoKliceZPole_mSezHodnot(aHledanyKlic, lmPom + 1, maxIndex)
       ElseIf lmCmp > 0 Then
@@ -378,8 +378,8 @@ Public Class CPostupneNacitanySeznam(Of T As IObjektPostupneNacitanehoSeznamu)
       End If
     Else 'maxIndex - minIndex < 5
       For I1 As Integer = minIndex To maxIndex
-        lmHoldNaDava = Me.DatHodnotyUnikatnihoVlastnihoKliceZPole_mSezHodnot(I1)
-        lmCmp = lmComparer.Compare(lmHoldNaDava, aHledanyKlic)
+        lmKlicNaPozici = Me.DatHodnotyUnikatnihoVlastnihoKliceZPole_mSezHodnot(I1)
+        lmCmp = lmComparer.Compare(lmKlicNaPozici, aHledanyKlic)
         If lmCmp = 0 Then
           Return I1
         End If 'lmCmp = 0
@@ -406,9 +406,9 @@ Public Class CPostupneNacitanySeznam(Of T As IObjektPostupneNacitanehoSeznamu)
       For Each lmItem As CPopisDbHodnotySTabulkou In Me.mUnikatniKlicPopis
         ' DataInt is the key column's position in the full row, where
         ' PocatecniNaplneniVlastnichKlicu stored the value.
-        Dim lmHoldNa As CDbHodnota = lmRadekRaw.PoleHodnot.DatHodnotu(lmItem.PopisHodnoty.DataInt)
+        Dim lmHodnotaKlice As CDbHodnota = lmRadekRaw.PoleHodnot.DatHodnotu(lmItem.PopisHodnoty.DataInt)
         If lmPod.Length > 0 Then lmPod &= " AND "
-        lmPod &= "(" & lmItem.PopisHodnoty.NazSloupceVDatabazi & "=" & lmHoldNa.DatHodnotuProSqlDotaz(Me.mDbServer, lmItem.PopisHodnoty) & ")"
+        lmPod &= "(" & lmItem.PopisHodnoty.NazSloupceVDatabazi & "=" & lmHodnotaKlice.DatHodnotuProSqlDotaz(Me.mDbServer, lmItem.PopisHodnoty) & ")"
       Next
       Dim lmTmpPom As String = Me.mDefinicePNS.DatPopisTabulky.DatSqlPodminkuProJoin(Me.mDbServer)
       If lmTmpPom.Length > 0 Then lmPod &= " AND (" & lmTmpPom & ")"
@@ -507,10 +507,10 @@ Public Class CPostupneNacitanySeznam(Of T As IObjektPostupneNacitanehoSeznamu)
       'podminka jednoducha
       Dim lmNZev As String = Me.mDefinicePNS.DatPopisTabulky.PolePopisuHlavniTabulky.DatNazevTabulky
       Dim lmSqlPod As String = Me.mDefinicePNS.DatPopisTabulky.Item(Me.mDbServer)
-      Dim lmJo As String = Me.mDefinicePNS.DatPopisTabulky.DatSqlPodminkuProJoin(Me.mDbServer)
+      Dim lmPodminkaJoin As String = Me.mDefinicePNS.DatPopisTabulky.DatSqlPodminkuProJoin(Me.mDbServer)
       Dim lmUniKli As String = Me.mDefinicePNS.DatPopisTabulky.PolePopisuHlavniTabulky.DatNazvySloupcuUnikatnihoKlice(False)
       lmSql = "SELECT " & lmUniKli & " FROM " & lmSqlPod & " WHERE " & Me.mDefinicePNS.DatPopisTabulky.SqlPodminkaJednoducha
-      If lmJo.Trim.Length > 0 Then lmSql &= " AND " & lmJo
+      If lmPodminkaJoin.Trim.Length > 0 Then lmSql &= " AND " & lmPodminkaJoin
     End If 'Not Me.mDefinicePNS.DatPopisTabulky.SqlPodminkaSlozena Is Nothing
     Return lmSql
   End Function
