@@ -30,12 +30,12 @@ Partial Public Class Connector
     Public Function ZapsatSmlouvuDoHeG(Ico As Integer, CisloSmlouvy As Integer, KlicObjednavky As Integer, CisloObjednavky As String, NazevObjednavky As String, _
      CisloPartnera As Integer, CastkaBezDPH As Double, CastkaDPH As Double, CastkaCelkem As Double, DatumSchvaleni As Date, Vystavil As String, ByRef errMsg As String, Poradac As Integer, _
      Stav As Integer, DatumUcinnosti As Date, DatumPlanovanehoUkonceni As Date) As Integer
-        Dim ikonto As Integer
+        Dim icoRadku As Integer
         Dim retval As Integer = 0
         Dim sacXmlMsg As New XmlDocument
         ' 651 is the ERP class of the contract record; 650, used below, is the class of its
         ' contract type.
-        Dim droorSmlouvyHeg As Integer = 651
+        Dim classIdSmlouvyHeg As Integer = 651
         Dim porad As Integer
         Dim NastaveniPoradacHeg As Boolean = False
         Dim organizaceHeg As OrganizaceHeg
@@ -64,16 +64,16 @@ Partial Public Class Connector
                     Using _reader As OleDb.OleDbDataReader = _command.ExecuteReader
                         With _reader
                             While .Read()
-                                If Not IsDBNull(.Item(2)) Then ikonto = .Item(2)
+                                If Not IsDBNull(.Item(2)) Then icoRadku = .Item(2)
                                 ' Rows come ordered by ico, so a row with ico 0 acts as the
                                 ' default and a later row equal to Ico overrides it and ends the
-                                ' scan. ikonto is not reset per row, so a NULL ico keeps the value
+                                ' scan. icoRadku is not reset per row, so a NULL ico keeps the value
                                 ' read from the previous row.
-                                If ikonto = Ico Or ikonto = 0 Then
+                                If icoRadku = Ico Or icoRadku = 0 Then
                                     'Poradce napevno, pokud neni nastaven v schose a v ponuce
                                     If NastaveniPoradacHeg = False Then Poradac = .Item(0)
                                     If Not IsDBNull(.Item(1)) Then porad = .Item(1)
-                                    If ikonto = Ico Then Exit While
+                                    If icoRadku = Ico Then Exit While
                                 End If
                             End While
                         End With
@@ -89,7 +89,7 @@ Partial Public Class Connector
                 'GREEN nové
                 drPredpis = _irInsertPredpis.Records(0)
 
-                drPredpis.ClassId = droorSmlouvyHeg
+                drPredpis.ClassId = classIdSmlouvyHeg
                 drPredpis.FolderId = Poradac
                 drPredpis.Reference = CisloObjednavky
 

@@ -145,16 +145,16 @@ Partial Public Class Connector
                 ' Only the first character counts. "E" maps to "2", "X" to "3", and anything else,
                 ' including an empty or null value, maps to "1".
                 Dim zn As String = Left(eksub.ZnakCisDom, 1)
-                Dim znaketk As String
+                Dim znakCislaDomovniho As String
                 Select Case zn
                     Case "E"
-                        znaketk = "2"
+                        znakCislaDomovniho = "2"
                     Case "X"
-                        znaketk = "3"
+                        znakCislaDomovniho = "3"
                     Case Else
-                        znaketk = "1"
+                        znakCislaDomovniho = "1"
                 End Select
-                .Master.SetAttribute("znak_cisla_domovniho", znaketk)
+                .Master.SetAttribute("znak_cisla_domovniho", znakCislaDomovniho)
 
 
                 .Master.SetAttribute("dodaci_posta", eksub.DodaciPosta)

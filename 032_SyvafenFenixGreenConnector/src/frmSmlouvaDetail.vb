@@ -58,7 +58,7 @@ Friend Class frmSmlouvaDetail
                 Dim dph As Decimal = Nothing
                 Dim AttributeItems As AttributeItemList
                 Dim RelationItems As RelationItemList
-                Dim casore As Short 'casove_urceni
+                Dim casoveUrceni As Short
                 Dim stav, partner, nazev As String
                 Dim datum As Date
                 Dim referenceFP As RecordReference
@@ -76,8 +76,8 @@ Friend Class frmSmlouvaDetail
                     txtCharakter.Text = IIf(AttributeItems.Item("charakter_smlouvy").Value.ToString = "P", "Pohledávka", "Závazek").ToString
                     ' The text converts implicitly to Short. Values 1 to 4 have a label and
                     ' anything else shows <Nezjištěno>.
-                    casore = AttributeItems.Item("casove_urceni").Value.ToString
-                    Select Case casore
+                    casoveUrceni = AttributeItems.Item("casove_urceni").Value.ToString
+                    Select Case casoveUrceni
                         Case 1
                             txtCasoveUrceni.Text = "Na dobu určitou - daná termíny"
                         Case 2
