@@ -305,11 +305,11 @@ Partial Public Class Connector
                 If cisloNonsubjektuParovaniPlatbaPredpis > 0 Then
                     ' The same class number is used for an existing pairing and, below, for a new
                     ' one.
-                    dr = New Noris.WS.ServiceGate.DataRecord(3800095, cisloNonsubjektuParovaniPlatbaPredpis)
+                    dr = New Noris.WS.ServiceGate.DataRecord(CLS_PRE_PAROVANI_PLATBY, cisloNonsubjektuParovaniPlatbaPredpis)
                 Else
                     JeToNoveParovani = True
                     With dr
-                        .ClassId = 3800095
+                        .ClassId = CLS_PRE_PAROVANI_PLATBY
                         .FolderId = FOL_PRE_PAROVANI_PLATBY
                     End With
                 End If

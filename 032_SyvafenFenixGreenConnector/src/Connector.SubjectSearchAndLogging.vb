@@ -202,7 +202,7 @@ Partial Public Class Connector
                     .SetRelation("evidencni_typ", New DataRecord(CLS_PRE_EV_TYPY, EvidTypKnihyIdHeg))
                     .SetAttribute("vymahat", "A")
                     .SetAttribute("generovani_predpisu", 2)
-                    .SetRelation("poradac_preplatku", New DataRecord(9, FOL_PRE_EV_PREPLATEK))
+                    .SetRelation("poradac_preplatku", New DataRecord(CLS_PORADACE, FOL_PRE_EV_PREPLATEK))
                     .SetAttribute("sankce", 0)
                     .SetAttribute("vyporadat_bud_predpisy", "N")
                 End With

@@ -86,12 +86,12 @@ Public Class OrganizaceHegList
                 request.SelectCommand = "SELECT cislo_subjektu, cislo_poradace, reference_subjektu, nazev_subjektu, ico, ulice, misto FROM lcs.organizace WHERE 1=1 "
                 Select Case Typ
                     Case OrganizaceHeg.ETypOrganizace.Organizace
-                        request.SelectCommand &= "AND cislo_poradace=" & 50
+                        request.SelectCommand &= "AND cislo_poradace=" & Connector.FOL_ORG
                     Case OrganizaceHeg.ETypOrganizace.Občan
-                        request.SelectCommand &= "AND cislo_poradace=" & 6884
+                        request.SelectCommand &= "AND cislo_poradace=" & Connector.FOL_OBC
                     ' Any other type selects partners from both folders, 6884 and 50.
                     Case Else
-                        request.SelectCommand &= "AND (cislo_poradace=" & 6884 & " OR cislo_poradace=" & 50 & ")"
+                        request.SelectCommand &= "AND (cislo_poradace=" & Connector.FOL_OBC & " OR cislo_poradace=" & Connector.FOL_ORG & ")"
                 End Select
                 ' Zero means no filter by subject number.
                 If CisloSubjektu <> 0 Then

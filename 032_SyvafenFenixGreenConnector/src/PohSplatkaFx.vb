@@ -181,7 +181,7 @@ Public Class PohSplatkaFx
                 'Mazeme zaznam
                 Dim delReq = New Noris.WS.ServiceGate.DeleteRequest()
                 ' The deleted record is identified only by the subject number passed in.
-                delReq.Records.Add(New Noris.WS.ServiceGate.DataRecord(3800085, cislo_subjektu))
+                delReq.Records.Add(New Noris.WS.ServiceGate.DataRecord(Connector.CLS_PRE_PLATBA, cislo_subjektu))
                 Dim response As Noris.WS.ServiceGate.DeleteResponse = delReq.Process(hegConn.SGC)
                 If response.State = Noris.WS.ServiceGate.ResponseState.Success Then
                     Return True
