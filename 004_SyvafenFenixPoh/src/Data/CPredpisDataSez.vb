@@ -72,9 +72,9 @@ Namespace Data
             ' The condition is on the ocplat unique key, so at most one row is expected.
             Dim lS As String = "SELECT " & aPP.DatSeznamSloupcuTabulky(False) & " FROM " & aDbServer.DatJmenoDbSchematuSTeckou() & aPP.DatNazevTabulky & " WHERE "
 
-            Dim hil As New CDbHodnotaInt32
-            hil.Hodnota = aIdPredpis
-            lS = lS & hil.DatSqlPodminku_Rovno(aDbServer, aPP.DatPopisSTabulkou(CPredpisData.enUdaj.ocplat))
+            Dim lHodnotaIdPredpisu As New CDbHodnotaInt32
+            lHodnotaIdPredpisu.Hodnota = aIdPredpis
+            lS = lS & lHodnotaIdPredpisu.DatSqlPodminku_Rovno(aDbServer, aPP.DatPopisSTabulkou(CPredpisData.enUdaj.ocplat))
 
             'Provedeni dotazu
             Dim dr As IDataReader = aDbServer.ProvestSqlDotaz(lS)

@@ -53,8 +53,8 @@ Namespace Data
             ' Finally closes the reader even if reading a row throws.
             Try
                 While dr.Read
-                    Dim eci As New CSpolPlatceData(dr, aDbServer.DatTypDatabaze())
-                    Me.Add(eci)
+                    Dim lSpolPlatce As New CSpolPlatceData(dr, aDbServer.DatTypDatabaze())
+                    Me.Add(lSpolPlatce)
                 End While
             Finally
                 dr.Close()

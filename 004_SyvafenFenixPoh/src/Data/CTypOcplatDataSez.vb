@@ -25,13 +25,13 @@ Namespace Data
 
             Dim lS As String = "SELECT " & aPP.DatSeznamSloupcuTabulky(False) & " FROM " & aDbServer.DatJmenoDbSchematuSTeckou() & aPP.DatNazevTabulky & " WHERE "
 
-            ' hq pairs the column with its table, so the condition is table-qualified.
-            Dim hq As New CPopisDbHodnotySTabulkou(aPP, CTypOcplatData.enUdaj.typ_pohl)
-            With CType(hq.PopisHodnoty.DatDbHodnotu, CDbHodnotaInt32)
+            ' lPopisDbHodnotySTabulkou pairs the column with its table, so the condition is table-qualified.
+            Dim lPopisDbHodnotySTabulkou As New CPopisDbHodnotySTabulkou(aPP, CTypOcplatData.enUdaj.typ_pohl)
+            With CType(lPopisDbHodnotySTabulkou.PopisHodnoty.DatDbHodnotu, CDbHodnotaInt32)
                 .Hodnota = aIdTypuPohledavky
                 ' The literal is formatted for CPohServer.DbServer, while the query itself runs on
                 ' aDbServer.
-                lS = lS & .DatSqlPodminku_Rovno(CPohServer.DbServer, hq)
+                lS = lS & .DatSqlPodminku_Rovno(CPohServer.DbServer, lPopisDbHodnotySTabulkou)
             End With
 
             NaplnitSePodleSqlDotazu(lS, aDbServer)
@@ -50,11 +50,11 @@ Namespace Data
             ' Despite the method name, only types whose ico equals aIcoMajitele are loaded.
             Dim lS As String = "SELECT " & aPP.DatSeznamSloupcuTabulky(False) & " FROM " & aDbServer.DatJmenoDbSchematuSTeckou() & aPP.DatNazevTabulky & " WHERE "
 
-            Dim hq As New CPopisDbHodnotySTabulkou(aPP, CTypOcplatData.enUdaj.ico)
-            With CType(hq.PopisHodnoty.DatDbHodnotu, CDbHodnotaDecimal)
+            Dim lPopisDbHodnotySTabulkou As New CPopisDbHodnotySTabulkou(aPP, CTypOcplatData.enUdaj.ico)
+            With CType(lPopisDbHodnotySTabulkou.PopisHodnoty.DatDbHodnotu, CDbHodnotaDecimal)
                 ' The owner number is converted to Decimal to match the Decimal ico column.
                 .Hodnota = CType(aIcoMajitele.Hodnota, Decimal)
-                lS = lS & .DatSqlPodminku_Rovno(CPohServer.DbServer, hq)
+                lS = lS & .DatSqlPodminku_Rovno(CPohServer.DbServer, lPopisDbHodnotySTabulkou)
             End With
 
             NaplnitSePodleSqlDotazu(lS, aDbServer)

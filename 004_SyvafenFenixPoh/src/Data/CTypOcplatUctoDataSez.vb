@@ -45,11 +45,11 @@ Namespace Data
 
             Dim lS As String = "SELECT " & aPP.DatSeznamSloupcuTabulky(False) & " FROM " & aDbServer.DatJmenoDbSchematuSTeckou() & aPP.DatNazevTabulky & " WHERE "
 
-            ' hq qualifies the typ_ocplat_id column with the table name in the condition.
-            Dim hq As New CPopisDbHodnotySTabulkou(aPP, CTypOcplatUctoData.enUdaj.typ_ocplat_id)
-            With CType(hq.PopisHodnoty.DatDbHodnotu, CDbHodnotaInt32)
+            ' lPopisDbHodnotySTabulkou qualifies the typ_ocplat_id column with the table name in the condition.
+            Dim lPopisDbHodnotySTabulkou As New CPopisDbHodnotySTabulkou(aPP, CTypOcplatUctoData.enUdaj.typ_ocplat_id)
+            With CType(lPopisDbHodnotySTabulkou.PopisHodnoty.DatDbHodnotu, CDbHodnotaInt32)
                 .Hodnota = aTypOcplatId
-                lS = lS & .DatSqlPodminku_Rovno(aDbServer, hq)
+                lS = lS & .DatSqlPodminku_Rovno(aDbServer, lPopisDbHodnotySTabulkou)
             End With
 
             Dim dr As IDataReader = aDbServer.ProvestSqlDotaz(lS)
