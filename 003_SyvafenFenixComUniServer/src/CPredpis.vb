@@ -224,9 +224,9 @@ Public Class CPredpis
         ' Missing name or ID text from the geo charge becomes an empty string before the payer is
         ' built.
         If lTextPoplatnika Is Nothing Then lTextPoplatnika = ""
-        Dim lIcorczz As String = Me.mPredpisGeo.IcoRc
-        If lIcorczz Is Nothing Then lIcorczz = ""
-        lPlatce = New CPlatce(lTextPoplatnika, Me.mPredpisGeo.TypPlatce, lIcorczz, Me.mPredpisGeo.dat_narozeni)
+        Dim lIcoRc As String = Me.mPredpisGeo.IcoRc
+        If lIcoRc Is Nothing Then lIcoRc = ""
+        lPlatce = New CPlatce(lTextPoplatnika, Me.mPredpisGeo.TypPlatce, lIcoRc, Me.mPredpisGeo.dat_narozeni)
       Else
         Throw New Exception("mPohledavka ani mPredpis neni naplnen.")
       End If

@@ -119,11 +119,11 @@ Public Class CPredpisBezVazby
 
     Public ReadOnly Property DatumSplatnosti() As Date Implements IPredpis.DatumSplatnosti
         Get
-            Dim mdrkon As Syvafen.Fenix.Spol.CKonstanty
-            mdrkon = New Syvafen.Fenix.Spol.CKonstanty()
+            Dim lKonstanty As Syvafen.Fenix.Spol.CKonstanty
+            lKonstanty = New Syvafen.Fenix.Spol.CKonstanty()
             ' The minimum-date constant serves as the neutral due date. A new CKonstanty is
             ' created on every read.
-            Return mdrkon.conMinDate()
+            Return lKonstanty.conMinDate()
         End Get
     End Property
 
