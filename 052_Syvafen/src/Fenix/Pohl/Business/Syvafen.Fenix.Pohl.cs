@@ -44,7 +44,7 @@ namespace Syvafen.Fenix.Pohl.Business
         /// <summary>
         /// Returns the non-generic enumerator so COM clients can iterate the list.
         /// </summary>
-        public IEnumerator GetEnumerator() => (IEnumerator)base.GetEnumerator();
+        public IEnumerator GetEnumerator() => base.GetEnumerator();
 
         /// <summary>
         /// Loads the instalments for ico that are linked through poh_as_splat_ocplat to payments
@@ -88,7 +88,7 @@ namespace Syvafen.Fenix.Pohl.Business
         /// Comma-and-space separated SplatkaId list for use in a SQL IN clause. It is empty when
         /// nothing matches. It reloads the list as a side effect.
         /// </summary>
-        public string GetSplatkyNaparovaneNaZustatkySeznamIdForWhere(decimal ico) => string.Join(", ", GetSplatkyNaparovaneNaZustatky(ico).Select<Splatka, string>((Func<Splatka, string>)(item => item.SplatkaId.ToString())));
+        public string GetSplatkyNaparovaneNaZustatkySeznamIdForWhere(decimal ico) => string.Join(", ", GetSplatkyNaparovaneNaZustatky(ico).Select<Splatka, string>(item => item.SplatkaId.ToString()));
 
         /// <summary>
         /// Loads the instalments for ico whose zapl_cast differs from the total of their linked
@@ -129,7 +129,7 @@ namespace Syvafen.Fenix.Pohl.Business
         /// The separator is ", " trimmed, so the ids are joined by "," alone, for example "3,7,9".
         /// This call also reloads the list.
         /// </summary>
-        public string GetSplatkyNaparovaneNaChybneCastkySeznamIdForWhere(decimal ico) => string.Join(", ".Trim(), GetSplatkyNaparovaneNaChybneCastky(ico).Select<Splatka, string>((Func<Splatka, string>)(item => item.SplatkaId.ToString())));
+        public string GetSplatkyNaparovaneNaChybneCastkySeznamIdForWhere(decimal ico) => string.Join(", ".Trim(), GetSplatkyNaparovaneNaChybneCastky(ico).Select<Splatka, string>(item => item.SplatkaId.ToString()));
 
         /// <summary>
         /// Loads the instalments of one pohledavka that are due on or before kDatu. The time of day
@@ -169,15 +169,15 @@ namespace Syvafen.Fenix.Pohl.Business
         {
             // This adds the future links into the caller's AsPohledavkaArchivniSez collection, so
             // that collection is changed.
-            vychoziPohledavka.AsPohledavkaArchivniSez.AddRange((IEnumerable<AsPohledavkaArchivni>)vychoziPohledavka.AsPohledavkaBudouciSez);
+            vychoziPohledavka.AsPohledavkaArchivniSez.AddRange(vychoziPohledavka.AsPohledavkaBudouciSez);
             PlatnostKDatu = vychoziPohledavka.PlatnostKDatu.Date;
             Clear();
             // The starting id is always present, so the IN list is never empty.
             List<int> seznamId = new List<int>() { vychoziPohledavka.PohledavkaId };
             // After the AddRange above, future links are also in this collection. Their
             // PohledavkaIdArchivni values are added here as well.
-            vychoziPohledavka.AsPohledavkaArchivniSez.ForEach((Action<AsPohledavkaArchivni>)(x => seznamId.Add(x.PohledavkaIdArchivni)));
-            vychoziPohledavka.AsPohledavkaBudouciSez.ForEach((Action<AsPohledavkaArchivni>)(x => seznamId.Add(x.PohledavkaIdNovyRok)));
+            vychoziPohledavka.AsPohledavkaArchivniSez.ForEach(x => seznamId.Add(x.PohledavkaIdArchivni));
+            vychoziPohledavka.AsPohledavkaBudouciSez.ForEach(x => seznamId.Add(x.PohledavkaIdNovyRok));
             ColumnValueList structure = Splatka.GetStructure(returnWithPk: true);
             string sqlPrikaz = string.Format("Select {0} From poh_splat Where pohl IN ({1}) And dat_spl <= {2}", structure.GetSqlColumns(), string.Join(",", seznamId), DbConvert.DateTimeToSql(PlatnostKDatu));
             IDataReader dataReader = _dbServer.ProvestSqlDotaz(sqlPrikaz);
@@ -202,13 +202,13 @@ namespace Syvafen.Fenix.Pohl.Business
         /// Counts instalments of the given year, ico and claim-type code that fall due on or after
         /// minDatumSplatnosti.
         /// </summary>
-        public int GetCountByFiltr(decimal ic, short zkratkaPohledavky, short rok, DateTime minDatumSplatnosti) => _dbServer.GetScalar(string.Format("Select Count(*) From poh_splat Where rok = {0} AND ico = {1} AND uct_zkr = {2} AND dat_spl >= {3}", (object)rok, (object)ic, (object)zkratkaPohledavky, (object)DbConvert.DateTimeToSql(minDatumSplatnosti)));
+        public int GetCountByFiltr(decimal ic, short zkratkaPohledavky, short rok, DateTime minDatumSplatnosti) => _dbServer.GetScalar(string.Format("Select Count(*) From poh_splat Where rok = {0} AND ico = {1} AND uct_zkr = {2} AND dat_spl >= {3}", rok, ic, zkratkaPohledavky, DbConvert.DateTimeToSql(minDatumSplatnosti)));
 
         /// <summary>
         /// Counts instalments due strictly before predDatem with cid = 0. By the method name, these
         /// are the ones not yet posted.
         /// </summary>
-        public int GetCountNezauctovane(decimal ic, short zkratkaPohledavky, short rok, DateTime predDatem) => _dbServer.GetScalar(string.Format("Select Count(*) From poh_splat Where rok = {0} AND ico = {1} AND uct_zkr = {2} AND dat_spl < {3}  AND cid = 0", (object)rok, (object)ic, (object)zkratkaPohledavky, (object)DbConvert.DateTimeToSql(predDatem)));
+        public int GetCountNezauctovane(decimal ic, short zkratkaPohledavky, short rok, DateTime predDatem) => _dbServer.GetScalar(string.Format("Select Count(*) From poh_splat Where rok = {0} AND ico = {1} AND uct_zkr = {2} AND dat_spl < {3}  AND cid = 0", rok, ic, zkratkaPohledavky, DbConvert.DateTimeToSql(predDatem)));
 
         public SplatkaSez()
         {
@@ -229,13 +229,13 @@ namespace Syvafen.Fenix.Pohl.Business
         {
             if (string.IsNullOrWhiteSpace(fieldName))
                 throw new PohlException("Parametr fieldName musí být zadán");
-            if (typeof(Splatka).GetProperty(fieldName) == (PropertyInfo)null)
-                throw new PohlException("Pro typ Ocplat nebyl nalezen atribut {0}", (object)fieldName);
+            if (typeof(Splatka).GetProperty(fieldName) == null)
+                throw new PohlException("Pro typ Ocplat nebyl nalezen atribut {0}", fieldName);
             // The sort is built into a separate list before Clear, because it reads from this list
             // lazily. Clearing first would produce an empty result.
-            List<Splatka> list = (ascending ? this.OrderBy<Splatka, object>((Func<Splatka, object>)(x => x.GetType().GetProperty(fieldName).GetValue((object)x, (object[])null))) : this.OrderByDescending<Splatka, object>((Func<Splatka, object>)(x => x.GetType().GetProperty(fieldName).GetValue((object)x, (object[])null)))).ToList<Splatka>();
+            List<Splatka> list = (ascending ? this.OrderBy<Splatka, object>(x => x.GetType().GetProperty(fieldName).GetValue(x, null)) : this.OrderByDescending<Splatka, object>(x => x.GetType().GetProperty(fieldName).GetValue(x, null))).ToList<Splatka>();
             Clear();
-            AddRange((IEnumerable<Splatka>)list);
+            AddRange(list);
         }
 
         /// <summary>
@@ -246,7 +246,7 @@ namespace Syvafen.Fenix.Pohl.Business
         /// <summary>
         /// Total of ZaplCast over the loaded instalments. It is 0 for an empty list.
         /// </summary>
-        public Decimal Sum => Enumerable.Sum<Splatka>(this, (Func<Splatka, Decimal>)(x => x.ZaplCast));
+        public Decimal Sum => Enumerable.Sum<Splatka>(this, x => x.ZaplCast);
     }
 
     /// <summary>
