@@ -126,7 +126,7 @@ Public Class CPredpisSez
 	''' </summary>
 	<DispId(-4)> _
 	Public Overloads Function GetEnumerator() As IEnumerator Implements IPredpisSez.GetEnumerator
-		Return CType(MyBase.GetEnumerator(), IEnumerator)
+		Return MyBase.GetEnumerator()
 	End Function
 	''' <summary>
 	''' Arbitrary data for the caller; this class never reads it.
@@ -143,7 +143,7 @@ Public Class CPredpisSez
 
 	Public Sub New()
 		MyBase.New()
-		mData = CType(Nothing, Object)
+		mData = Nothing
 	End Sub
 
 	Private mData As Object

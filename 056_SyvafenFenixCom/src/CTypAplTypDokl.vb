@@ -14,9 +14,9 @@ Public Class CTypAplTypDokl
 	' ---------------------------------------------------------------------------------
 	Private Sub Inicializace()
 
-        ' CType(Nothing, ...) gives the enum's zero value; both lists stay Nothing until their
+        ' Nothing gives the enum's zero value; both lists stay Nothing until their
         ' first read.
-        mTypAplikace = CType(Nothing, enTypAplikace)
+        mTypAplikace = Nothing
         mIdTypDokladuSez = Nothing
         mZkratkaTypDokladuSez = Nothing
 

@@ -14,7 +14,7 @@ Public Class CTypAplTypDoklSez
     ''' Exposes the List enumerator as a non-generic IEnumerator for COM clients.
     ''' </summary>
     Public Overloads Function GetEnumerator() As IEnumerator Implements ITypAplTypDoklSez.GetEnumerator
-        Return CType(MyBase.GetEnumerator(), IEnumerator)
+        Return MyBase.GetEnumerator()
     End Function
 
     Public Overloads Sub Add(ByVal item As CTypAplTypDokl) Implements ITypAplTypDoklSez.Add
