@@ -255,7 +255,7 @@ Public Class CTypOcplatSez 'CBB
     ''' </summary>
     <DispId(-4)>
     Public Function GetEnumerator() As IEnumerator Implements ITypOcplatSez.GetEnumerator
-        Return CType(Me.mSez.GetEnumerator(), IEnumerator)
+        Return Me.mSez.GetEnumerator()
     End Function
 
     Private Sub NaplnitSePodleSeznamuDatovychObjektu(aSezDo As CTypOcplatDataSez)

@@ -129,7 +129,7 @@ Namespace Data
             lSQL = SpojitSqlPodminky(lSQL, lHodnotaVarSym.DatSqlPodminku_Rovno(aDbServer, lPopisDbHodnot.DatPopisSTabulkou(CPohSplatkaData.enUdaj.var_sym)), enOperatorSqlDotazu.AND_OPERATOR)
 
             ' A specific symbol of 0 or less matches instalments with any specific symbol.
-            If CDec(aSpecSym) > 0 Then
+            If aSpecSym > 0 Then
                 Dim lHodnotaSpecSym As CDbHodnotaDecimal
                 lHodnotaSpecSym = New CDbHodnotaDecimal
                 lHodnotaSpecSym.Hodnota = aSpecSym
