@@ -549,10 +549,10 @@ Public Class EksubFx
   End Property
 
   ''' <summary>
-  ''' CDate(Nothing) gives Date.MinValue (1/1/0001). That is not the #1/1/1990# value that
+  ''' Nothing gives Date.MinValue (1/1/0001). That is not the #1/1/1990# value that
   ''' UlozitPfoDoFx treats as no birth date.
   ''' </summary>
-  Private _DatumNarozeni As Date = CDate(Nothing)
+  Private _DatumNarozeni As Date = Nothing
   Public Property DatumNarozeni() As Date
     Get
       Return _DatumNarozeni
