@@ -244,8 +244,6 @@ Public Class CPostupneNacitanySeznam(Of T As IObjektPostupneNacitanehoSeznamu)
   Private Sub NaplnitSerazenePoleZDatabaze()
     If Me.mRazeneSloupcePopis Is Nothing Then Throw New Exception("Me.mRazeneSloupcePopis Is Nothing")
     Dim lmPocLiUnikKlic As Integer = Me.mUnikatniKlicPopis.Count
-    Dim lmPocLiZadaneRazeni As Integer = Me.mRazeneSloupcePopis.Count
-    Dim lmPocLiSloupcuVSeznamu As Integer = lmPocLiUnikKlic + lmPocLiZadaneRazeni - 1
     'a) popis sloupcu vcetne razenych a jejich nacitani ve spravnem poradi - viz pole serazene podle technicek, takze serazene specifickym zpusobem
     Dim lmPopisRazenychSloupcu As CPolePopisuDbHodnotSTabulkou = Me.DatPopisRazenychSloupcuVcetneKlice
     'b) 
@@ -474,7 +472,6 @@ Public Class CPostupneNacitanySeznam(Of T As IObjektPostupneNacitanehoSeznamu)
   Private Function PocatecniNaplneniVlastnichKlicu_DatSqlDotaz() As String
     Dim lmSql As String = String.Empty
     If Not Me.mDefinicePNS.DatPopisTabulky.SqlPodminkaSlozena Is Nothing Then
-      Dim lmPodm12 As String = String.Empty
       Dim lmPodm3 As String = String.Empty
       If Me.mDefinicePNS.DatPopisTabulky.SqlPodminkaSlozena.Podminka3Select.Trim.Length > 0 And _
          Me.mDefinicePNS.DatPopisTabulky.SqlPodminkaSlozena.Podminka3From.Trim.Length > 0 And _
@@ -579,7 +576,6 @@ Public Class CPostupneNacitanySeznam(Of T As IObjektPostupneNacitanehoSeznamu)
     ' this before calling.
     If aPodminkaSlozena.Podminka3Select.Trim.Length > 0 Then
       Dim lmPopSl As List(Of CPopisDbHodnotySTabulkou) = Me.mRazeneSloupcePopis 'neresene slouicu :)
-      Dim lmPodData As List(Of CPoleDbHodnot) = Me.mRazeneSloupceData 'neresene slouicu :)
       '1.
       Dim lmSel As String = " SELECT " & aPodminkaSlozena.Podminka3Select
       Dim lmFm As String = " FROM " & aPodminkaSlozena.Podminka3From
