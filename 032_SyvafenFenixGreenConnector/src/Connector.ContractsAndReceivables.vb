@@ -32,7 +32,6 @@ Partial Public Class Connector
      Stav As Integer, DatumUcinnosti As Date, DatumPlanovanehoUkonceni As Date) As Integer
         Dim icoRadku As Integer
         Dim retval As Integer = 0
-        Dim sacXmlMsg As New XmlDocument
         ' 651 is the ERP class of the contract record; 650, used below, is the class of its
         ' contract type.
         Dim classIdSmlouvyHeg As Integer = 651

@@ -101,7 +101,6 @@ Public Class frmPreSynchroInfo
         End If
 
         Dim dtPlaKal As DateTime = Connector.DejPosledniDatum(Connector.ETypUdalosti.CteniPlatebnihoKalendare)
-        Dim PlatKals As New List(Of PlatebniKalendar)
 
         Using (New ServiceGate.LogOnScope(_sgc, _li))
             Try
