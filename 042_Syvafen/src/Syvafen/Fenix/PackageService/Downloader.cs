@@ -7,7 +7,7 @@ namespace Syvafen.Fenix.PackageService
 {
     public class Downloader
     {
-        private WebClient awcl;
+        private WebClient asyncWebClient;
 
         public string LocalPackageFileName { get; private set; }
         public string RemotePackageURLaddress { get; private set; }
@@ -43,8 +43,8 @@ namespace Syvafen.Fenix.PackageService
         {
             try
             {
-                WebClient fc = new WebClient();
-                fc.DownloadFile(this.RemotePackageURLaddress, this.LocalPackageFileName);
+                WebClient webClient = new WebClient();
+                webClient.DownloadFile(this.RemotePackageURLaddress, this.LocalPackageFileName);
                 ErrMsg = String.Empty;
                 return true;
             }
@@ -59,15 +59,15 @@ namespace Syvafen.Fenix.PackageService
         {
             try
             {
-                awcl = new WebClient();
-                awcl.DownloadProgressChanged += new DownloadProgressChangedEventHandler(DownloadProgressChanged);
-                awcl.DownloadFileCompleted += new AsyncCompletedEventHandler(DownloadFileCompleted);
+                asyncWebClient = new WebClient();
+                asyncWebClient.DownloadProgressChanged += new DownloadProgressChangedEventHandler(DownloadProgressChanged);
+                asyncWebClient.DownloadFileCompleted += new AsyncCompletedEventHandler(DownloadFileCompleted);
 
                 this.ProgressPercentage = 0;
                 this.DownloadCompleted = false;
 
                 Uri webUri = new Uri(RemotePackageURLaddress);
-                awcl.DownloadFileAsync(webUri, LocalPackageFileName);
+                asyncWebClient.DownloadFileAsync(webUri, LocalPackageFileName);
                 ErrMsg = String.Empty;
                 return true;
             }
@@ -94,7 +94,7 @@ namespace Syvafen.Fenix.PackageService
                 this.LocalPackageFileName = String.Empty;
                 this.DownloadCompleted = true;
                 NotifyDownloadState();
-                awcl = null;
+                asyncWebClient = null;
                 return;
             }
             //NEZOBRAZUJU HNED stav 100 pro potřeby vyhodnocení pokroku instalace
@@ -104,7 +104,7 @@ namespace Syvafen.Fenix.PackageService
             this.ProgressPercentage = 100;
             this.DownloadCompleted = true;
             NotifyDownloadState();
-            awcl = null;
+            asyncWebClient = null;
         }
 
         protected void NotifyDownloadState()

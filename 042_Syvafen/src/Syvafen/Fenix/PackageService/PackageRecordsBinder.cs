@@ -9,14 +9,14 @@ namespace Syvafen.Fenix.PackageService
         SourcePackageList patchSpl;
 		string[] actualProductVersion;
 		string actualPatchNumber;
-		string actualProductVersion1;
+		string actualProductVersionText;
 		#endregion Fields
 		#region Constructor
 		public PackageRecordsBinder(string ActProductVersion, string ActPatchNumber)
 		{
 			instalSpl = new SourcePackageList();
             patchSpl = new SourcePackageList();
-			actualProductVersion1 = ActProductVersion;
+			actualProductVersionText = ActProductVersion;
 			actualProductVersion = StringTools.SplitProductVersionString(ActProductVersion);
 			actualPatchNumber = StringTools.FormatVerElement(ActPatchNumber);
 		}
@@ -108,7 +108,7 @@ namespace Syvafen.Fenix.PackageService
                 {
                     // This is an exact match against the raw version string passed to the
                     // constructor, not against the split elements.
-                    if (instalItem.ProductVersion == actualProductVersion1)
+                    if (instalItem.ProductVersion == actualProductVersionText)
                     {
                         if (!omitOlderPatches)
                         {

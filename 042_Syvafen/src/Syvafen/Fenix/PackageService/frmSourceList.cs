@@ -169,21 +169,21 @@ namespace Syvafen.Fenix.PackageService
       if (bindingList == null)
         return;
       ListSortDirection direction;
-      SortOrder sortgphDrt;
+      SortOrder sortGlyphDirection;
       var propName = dgvSourceList.Columns[e.ColumnIndex].DataPropertyName;
       var prop = System.ComponentModel.TypeDescriptor.GetProperties(new SourcePackageRecord()).Find(propName, true);
       if (HeaderGlyph == SortOrder.None || HeaderGlyph == SortOrder.Descending)
       {
         direction = ListSortDirection.Ascending;
-        sortgphDrt = SortOrder.Ascending;
+        sortGlyphDirection = SortOrder.Ascending;
       }
       else
       {
         direction = ListSortDirection.Descending;
-        sortgphDrt = SortOrder.Descending;
+        sortGlyphDirection = SortOrder.Descending;
       }
       bindingList.ApplySort(prop, direction);
-      dgvSourceList.Columns[e.ColumnIndex].HeaderCell.SortGlyphDirection = sortgphDrt;
+      dgvSourceList.Columns[e.ColumnIndex].HeaderCell.SortGlyphDirection = sortGlyphDirection;
     }
 
     private void tsmiSwitchRecordsRange_Click(object sender, EventArgs e)
