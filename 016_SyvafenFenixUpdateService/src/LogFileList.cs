@@ -122,11 +122,11 @@ namespace Syvafen.Fenix.UpdateService
             int n = 0;
             foreach(LogFileRecord fr in this)
             {
-                if ((int)fr.MessageLevel > (int)res)
+                if (fr.MessageLevel > res)
                 {
                     res = fr.MessageLevel;
                 }
-                if ((int)fr.MessageLevel > (int)LoggingSupport.LogMessageLevel.Information)
+                if (fr.MessageLevel > LoggingSupport.LogMessageLevel.Information)
                 {
                     n = n+1;
                     logMessageOutput += "(" + n.ToString() + ") " + fr.ProcessTypeInWords + " - " + fr.MessageLevelInWords + "\r\n";
@@ -168,7 +168,7 @@ namespace Syvafen.Fenix.UpdateService
                         // is excluded by the filter keeps lpt Unknown and is skipped.
                         if (fn.StartsWith("BDB") &&
                             (
-                            ((int)LogProcessTypeFilter == (int)LogFileRecord.LogProcessType.Unknown)
+                            (LogProcessTypeFilter == LogFileRecord.LogProcessType.Unknown)
                             |
                             (LogProcessTypeFilter == LogFileRecord.LogProcessType.BackupDB)
                             ))
@@ -178,7 +178,7 @@ namespace Syvafen.Fenix.UpdateService
                         }
                         else if (fn.StartsWith("HFU") &&
                             (
-                            ((int)LogProcessTypeFilter == (int)LogFileRecord.LogProcessType.Unknown)
+                            (LogProcessTypeFilter == LogFileRecord.LogProcessType.Unknown)
                             |
                             (LogProcessTypeFilter == LogFileRecord.LogProcessType.Install)
                             ))
@@ -188,7 +188,7 @@ namespace Syvafen.Fenix.UpdateService
                         }
                         else if (fn.StartsWith("UPD") &&
                             (
-                            ((int)LogProcessTypeFilter == (int)LogFileRecord.LogProcessType.Unknown)
+                            (LogProcessTypeFilter == LogFileRecord.LogProcessType.Unknown)
                             |
                             (LogProcessTypeFilter == LogFileRecord.LogProcessType.UpgradeDB)
                             ))
@@ -197,7 +197,7 @@ namespace Syvafen.Fenix.UpdateService
                             id = fn.Substring(3);
                         }
 
-                        if ((int)lpt > (int)LogFileRecord.LogProcessType.Unknown)
+                        if (lpt > LogFileRecord.LogProcessType.Unknown)
                         {
                             // Nothing follows the code only for the main review file; it is
                             // remembered for GetMainReviewText.
@@ -320,7 +320,7 @@ namespace Syvafen.Fenix.UpdateService
             LoggingSupport.LogMessageLevel maxLevel = LoggingSupport.LogMessageLevel.Unknown;
             foreach (LogFileRecord fr in this)
             {
-                if ((int)fr.MessageLevel > (int)maxLevel)
+                if (fr.MessageLevel > maxLevel)
                 {
                     maxLevel = fr.MessageLevel;
                 }
