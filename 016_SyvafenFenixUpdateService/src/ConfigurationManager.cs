@@ -139,8 +139,7 @@ namespace Syvafen.Fenix.UpdateService
                              .Where(x => x % 2 == 0)
                              .Select(x => Convert.ToByte(hexPwd.Substring(x, 2), 16))
                              .ToArray();
-            string ascSttr = Encoding.ASCII.GetString(data);
-            return ascSttr;
+            return Encoding.ASCII.GetString(data);
         }
 
         private static string ConvertToHexPwd(string ascPwd)
@@ -295,8 +294,7 @@ namespace Syvafen.Fenix.UpdateService
                 int endPos = value.IndexOf(";", startPos + 1);
                 if (endPos < 0)
                     endPos = value.Length;
-                string encStr = value.Substring(0, startPos + 9) + "*****" + value.Substring(endPos);
-                return encStr;
+                return value.Substring(0, startPos + 9) + "*****" + value.Substring(endPos);
             }
             else
                 return value;
@@ -311,8 +309,7 @@ namespace Syvafen.Fenix.UpdateService
                 int endPos = connStr.IndexOf(";", startPos + 1);
                 if (endPos < 0)
                     endPos = connStr.Length;
-                string returnStr = connStr.Substring(0, startPos + 9) + unMaskedPwd + connStr.Substring(endPos);
-                return returnStr;
+                return connStr.Substring(0, startPos + 9) + unMaskedPwd + connStr.Substring(endPos);
             }
             else
                 return connStr;
