@@ -10,12 +10,12 @@ namespace Syvafen.Fenix.UpdateService
         {
             // Reads two hex digits per byte from each even position; an odd-length input throws on
             // the last Substring, and a non-hex pair throws FormatException.
-            var vs = Enumerable.Range(0, hexaText.Length)
+            var bytes = Enumerable.Range(0, hexaText.Length)
                 .Where(x => x % 2 == 0)
                 .Select(x => Convert.ToByte(hexaText.Substring(x, 2), 16))
                 .ToArray();
 
-            return Encoding.ASCII.GetString(vs);
+            return Encoding.ASCII.GetString(bytes);
         }
 
         public static string TextToHexa(string text)
