@@ -156,7 +156,7 @@ namespace Syvafen.Fenix.NamedPipesLibrary.Models
                                             }
 
                                             // invoke async action to await retriving of data
-                                            TriggerEvent02(keyName);
+                                            TriggerRetrivePipeCommand(keyName);
 
                                             // Polls for at most 45 x 150 ms, about 6.75 s, then
                                             // replies with whatever is there; a slower host answer
@@ -250,7 +250,7 @@ namespace Syvafen.Fenix.NamedPipesLibrary.Models
         /// Only one command is dispatched at a time; while a timer exists a new command gets no
         /// slot and is answered "return_NoReturn".
         /// </summary>
-        private void TriggerEvent02(string sendText)
+        private void TriggerRetrivePipeCommand(string sendText)
         {
             if (tmr == null)
             {
