@@ -82,36 +82,36 @@ namespace Syvafen.Fenix.Cuzk
 			if (POSIdent == null)
 				throw new ArgumentNullException("Argument pOsIdent není definován!");
 
-			string[] seznamPArrType1;
+			string[] seznamPosIdent;
 			if (POSIdent.Count() > maxPocetZaznamuDotazu)
 			{
-				seznamPArrType1 = new string[maxPocetZaznamuDotazu];
+				seznamPosIdent = new string[maxPocetZaznamuDotazu];
 			}
 			else
 			{
-				seznamPArrType1 = new string[POSIdent.Count()];
+				seznamPosIdent = new string[POSIdent.Count()];
 			}
 
 
-			int index2 = -1;
+			int index = -1;
 			foreach (string varItem in POSIdent)
 			{
-				index2++;
+				index++;
 				// Stops once the array is full, e.g. the 101st identifier of 150 ends the loop.
-				if (index2 == seznamPArrType1.Count())
+				if (index == seznamPosIdent.Count())
 					break;
 
 				if (varItem != null)
 				{
 					//jen nenulové hodnoty nejsou prázdné a není v seznamu duplicita - tak jen projdeme
-					if (varItem.Trim() != string.Empty && !seznamPArrType1.Contains(varItem))
+					if (varItem.Trim() != string.Empty && !seznamPosIdent.Contains(varItem))
 					{
-						seznamPArrType1.SetValue(varItem, index2);
+						seznamPosIdent.SetValue(varItem, index);
 					}
 				}
 			} // konec zpracování seznamu
 
-			return seznamPArrType1;
+			return seznamPosIdent;
 		}
 
 		/// <summary>
@@ -356,7 +356,7 @@ namespace Syvafen.Fenix.Cuzk
 		public bool CtiVlastnika(string aPosIdent)
 		{
 			StringBuilder builder = new StringBuilder();
-			string[] seznamPArrType1 = new string[maxPocetZaznamuDotazu];
+			string[] seznamPosIdent = new string[maxPocetZaznamuDotazu];
 
 			ctiosClient client = null;
 
@@ -367,13 +367,13 @@ namespace Syvafen.Fenix.Cuzk
 				client.ClientCredentials.UserName.Password = heslo;
 
 				//tvorba WS požadavku
-				if (!seznamPArrType1.Contains(aPosIdent))
+				if (!seznamPosIdent.Contains(aPosIdent))
 				{
-					seznamPArrType1.SetValue(aPosIdent, 0);
+					seznamPosIdent.SetValue(aPosIdent, 0);
 				}
 
 				//order rq
-				ctiosRequest request = new ctiosRequest(seznamPArrType1);
+				ctiosRequest request = new ctiosRequest(seznamPosIdent);
 
 				if (request == null)
 					throw new ArgumentNullException("ctiosRequest");
