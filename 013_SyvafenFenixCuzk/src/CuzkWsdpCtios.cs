@@ -155,12 +155,12 @@ namespace Syvafen.Fenix.Cuzk
 			
 			ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12;
 
-            string c2 = string.Empty;
+            string netConString = string.Empty;
 
             //connection string se nyní dekrypruje uvnitř
-            c2 = Syvafen.Fenix.SpolecneKlient.SpojeniDb.GetNetConstrFromDsnConnect(gConnect);
+            netConString = Syvafen.Fenix.SpolecneKlient.SpojeniDb.GetNetConstrFromDsnConnect(gConnect);
 
-            bool initStatusL3 = InitializeAndVerifyConnections(c2, JmenoWinUziv);
+            bool initStatusL3 = InitializeAndVerifyConnections(netConString, JmenoWinUziv);
 
             return initStatusL3;
         }
