@@ -73,7 +73,7 @@ Public Class Header
 	Public Sub New()
 		MyBase.New()
 		Me.ID = Spolecne.NewGuid(False)
-		Me.Source = "Syvafen Solutions a.s., Helios - Fenix"
+		Me.Source = Spolecne.HeaderSource
 		Me.Prepared = Spolecne.DatumCasFormated(System.DateTime.Now())
 	End Sub
 
