@@ -10,12 +10,11 @@ Imports System.Xml.Serialization
 <System.SerializableAttribute()> _
 <System.Diagnostics.DebuggerStepThroughAttribute()> _
 <System.ComponentModel.DesignerCategoryAttribute("code")> _
-<Microsoft.VisualBasic.ComClass("8C069A0A-5CAB-4d1b-8B10-C09B57706C8F", "B27B63B9-6BC2-45fd-8064-7B1A55F0ED26", "8B96DCAE-24D9-4e2f-B6F5-C9F9D87FCC12")> _
+<Microsoft.VisualBasic.ComClass(Section.ClassId, Section.InterfaceId, Section.EventsId)> _
 Public Class Section
 
     ''' <summary>
-    ''' These constants repeat the ComClass GUIDs as strings. Change them together with the
-    ''' attribute or not at all.
+    ''' These are the COM registration identity, so changing them breaks existing COM clients.
     ''' </summary>
     Public Const ClassId As String = "8C069A0A-5CAB-4d1b-8B10-C09B57706C8F"
     Public Const InterfaceId As String = "B27B63B9-6BC2-45fd-8064-7B1A55F0ED26"
