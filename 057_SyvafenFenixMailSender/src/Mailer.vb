@@ -112,7 +112,7 @@ Friend Class Mailer
 
         Try
 
-            objApp = GetObject(, "Outlook.Application")
+            objApp = GetObject(, OUTLOOK_APP)
 
         Catch exc As Exception
 
@@ -120,7 +120,7 @@ Friend Class Mailer
 
         Try
 
-            objApp = CreateObject("Outlook.Application")
+            objApp = CreateObject(OUTLOOK_APP)
 
         Catch e As Exception
 
