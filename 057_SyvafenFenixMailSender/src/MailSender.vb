@@ -49,7 +49,7 @@ Public Class MailSender
     End Function
 
     Friend Shared Sub ulozPouziteEmaily(mejly As String)
-        Dim ulozene As String = Registr.CtiSpolReg("EmailList", "", "Mail")
+        Dim ulozene As String = Registr.CtiSpolReg("EmailList", "", SmtpSettings.MAIL_SUBKEY)
 
         ' the send has already turned ";" into ",", so both separate the addresses
         Dim soubor As String() = Split(Replace(mejly, ",", ";"), ";")
@@ -61,7 +61,7 @@ Public Class MailSender
                 End If
             Next
         End If
-        Registr.PisSpolReg("EmailList", ulozene, Microsoft.Win32.RegistryValueKind.String, "Mail")
+        Registr.PisSpolReg("EmailList", ulozene, Microsoft.Win32.RegistryValueKind.String, SmtpSettings.MAIL_SUBKEY)
     End Sub
 
     Public Function SendMailWithAttachments(ByVal SendTo As String, ByVal CopyTo As String, ByVal BlankCopyTo As String, ByVal Subject As String, ByVal Body As String, ByRef FilesToAttach() As String, ByRef ErrMsg As String) As Boolean

@@ -9,7 +9,7 @@ Friend Class frmEmailAddressBook
 
         ' The addresses are kept as one semicolon-separated string; empty pieces from doubled or
         ' trailing semicolons are skipped below.
-        aEmailList = Registr.CtiSpolReg("EmailList", "", "Mail")
+        aEmailList = Registr.CtiSpolReg("EmailList", "", SmtpSettings.MAIL_SUBKEY)
         aEmaily = Split(aEmailList, ";")
         If aEmaily.Length > 0 Then
             For i = 0 To aEmaily.Length - 1

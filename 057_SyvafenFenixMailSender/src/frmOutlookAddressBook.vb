@@ -28,7 +28,7 @@ Public Class frmOutlookAddressBook
         ' Defaults to the last address book. A stored index replaces it only if it is in range;
         ' the "-1" default fails that check.
         cboTypAdresare.SelectedIndex = cboTypAdresare.Items.Count - 1
-        Dim cTypKontak As Integer = Val(Registr.CtiSpolReg("KontaktyType", "-1", "Mail"))
+        Dim cTypKontak As Integer = Val(Registr.CtiSpolReg("KontaktyType", "-1", SmtpSettings.MAIL_SUBKEY))
         If (cTypKontak >= 0) AndAlso (cTypKontak < cboTypAdresare.Items.Count) Then
             cboTypAdresare.SelectedIndex = cTypKontak
         End If
@@ -119,11 +119,11 @@ Public Class frmOutlookAddressBook
     End Sub
 
     Private Sub frmOutlookAddressBook_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        Registr.PisSpolReg("frmWidthOuAdr", Me.Size.Width.ToString, RegistryValueKind.String, "Mail")
-        Registr.PisSpolReg("frmWidthOuAdr", Me.Size.Height.ToString, RegistryValueKind.String, "Mail")
+        Registr.PisSpolReg("frmWidthOuAdr", Me.Size.Width.ToString, RegistryValueKind.String, SmtpSettings.MAIL_SUBKEY)
+        Registr.PisSpolReg("frmWidthOuAdr", Me.Size.Height.ToString, RegistryValueKind.String, SmtpSettings.MAIL_SUBKEY)
 
         ' Read back by naplnSeznamTypuKontaktu to restore the chosen address book.
-        Registr.PisSpolReg("KontaktyType", cboTypAdresare.SelectedIndex.ToString, RegistryValueKind.String, "Mail")
+        Registr.PisSpolReg("KontaktyType", cboTypAdresare.SelectedIndex.ToString, RegistryValueKind.String, SmtpSettings.MAIL_SUBKEY)
     End Sub
 
 End Class

@@ -25,7 +25,7 @@ Friend Class frmSendMail
         ' ---------------------------------------------------------------------------
         ' Uprava rozmeru okna
 
-        Me.Size = New Size(Val(Registr.CtiSpolReg("frmWidth", "800", "Mail")), Val(Registr.CtiSpolReg("frmHeight", "480", "Mail")))
+        Me.Size = New Size(Val(Registr.CtiSpolReg("frmWidth", "800", SmtpSettings.MAIL_SUBKEY)), Val(Registr.CtiSpolReg("frmHeight", "480", SmtpSettings.MAIL_SUBKEY)))
 
         ' ---------------------------------------------------------------------------
         ' prirazeni hodnot
@@ -163,8 +163,8 @@ Friend Class frmSendMail
         ' The outer Size is the same property the constructor sets from these keys, so a 900 x 600
         ' window reopens at 900 x 600. The constructor reads the values back with Val, which
         ' yields 0 for text that does not start with a number.
-        Registr.PisSpolReg("frmWidth", Me.Size.Width.ToString(), Microsoft.Win32.RegistryValueKind.String, "Mail")
-        Registr.PisSpolReg("frmHeight", Me.Size.Height.ToString(), Microsoft.Win32.RegistryValueKind.String, "Mail")
+        Registr.PisSpolReg("frmWidth", Me.Size.Width.ToString(), Microsoft.Win32.RegistryValueKind.String, SmtpSettings.MAIL_SUBKEY)
+        Registr.PisSpolReg("frmHeight", Me.Size.Height.ToString(), Microsoft.Win32.RegistryValueKind.String, SmtpSettings.MAIL_SUBKEY)
     End Sub
 
     ''' <summary>
