@@ -5,7 +5,7 @@
 Friend Class SmtpSettings
 
     Friend Const MAIL_SUBKEY As String = "Mail"
-    Private _UseOutlook As Boolean = True  'feniximplementace81 250610
+    Private _UseOutlook As Boolean = True
     Private _SmtpServer As String = ""
     Private _Port As Integer = 25
     Private _EmailFrom As String
@@ -18,7 +18,7 @@ Friend Class SmtpSettings
         LoadSettings()
     End Sub
 
-    Public Property UseOutlook As Boolean 'feniximplementace81 250610
+    Public Property UseOutlook As Boolean
         Get
             If Mailer.InstalovanaVerzeOutlook() <= 9 Then
                 _UseOutlook = False
@@ -57,7 +57,7 @@ Friend Class SmtpSettings
         End Set
     End Property
 
-    Friend Property UseSSL As Boolean 'feniximplementace81 250610
+    Friend Property UseSSL As Boolean
         Get
             Return _UseSSL
         End Get

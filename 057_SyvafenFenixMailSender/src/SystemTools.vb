@@ -5,7 +5,6 @@ Friend Class SystemTools
     ''' <summary>
     ''' Nastaví SecurityProtocol Ssl3,Tls,Tls11,Tls12 a 12288(Tls 13 - definován až ve Win kompilaci systému od ver. 1903)
     ''' </summary>
-    ''' <remarks>feniximplementace81</remarks>
     Friend Shared Sub SetSecurityProtocols()
         ' When the runtime already lets the OS choose protocols, that choice is kept as is.
         If ServicePointManager.SecurityProtocol = SecurityProtocolType.SystemDefault Then Return
