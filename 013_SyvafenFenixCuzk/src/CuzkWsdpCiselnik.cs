@@ -16,7 +16,7 @@ namespace Syvafen.Fenix.Cuzk
 	/// <b>Historie:</b>
 	/// 06.06.2013 - Verze 1.0.0 - Převzato z projektu CzukWsdp
 	/// 09.12.2014 - 1.0.2 - fixování verze protokolu na TLS 1.2
-	///	15.09.2016	- 10.11.0	- TFS   897644	- Zrušení objektu .NET WSDP SlidingLog
+	///	15.09.2016	- 10.11.0	- Zrušení objektu .NET WSDP SlidingLog
 	/// </pre>
 	[System.Runtime.InteropServices.ComVisible(true),
 		System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None),
