@@ -382,7 +382,7 @@ Public Class Convertor : Implements IConvertor
                 Dim MaxYStranka As Double = vyskaStrany - 60
                 Dim MaxYHorni As Double = 40
                 Dim MaxYSpodni As Double = MaxYStranka
-                Dim y As Double = 40 ' horní margin
+                Dim y As Double = MaxYHorni ' horní margin
 
                 ' The header is parsed again on every page, so every page gets the same header.
                 Dim radkyHlavicky = hlavicka.Split(New String() {vbCrLf}, StringSplitOptions.None)
