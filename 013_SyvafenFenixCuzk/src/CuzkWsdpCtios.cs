@@ -160,9 +160,7 @@ namespace Syvafen.Fenix.Cuzk
             //connection string se nyní dekrypruje uvnitř
             netConString = Syvafen.Fenix.SpolecneKlient.SpojeniDb.GetNetConstrFromDsnConnect(gConnect);
 
-            bool initStatusL3 = InitializeAndVerifyConnections(netConString, JmenoWinUziv);
-
-            return initStatusL3;
+            return InitializeAndVerifyConnections(netConString, JmenoWinUziv);
         }
 
 		/// <summary>
