@@ -203,9 +203,9 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Installation
         private static Int32 GetMaxNumProductPatch(String htmlText)
         {
             String strMajorMinorProductVersion = Globals.getVersionNumberString(); //aktuální verze 
-            String s1 = new string('#', strMajorMinorProductVersion.Length);
-            String searchVersionString = "HELIOSFenix" + s1 + "000" + ".exe";//hledání všech příslušných verzí se zástupnými znaky
-            Int32 posStart = searchVersionString.IndexOf(s1);
+            String versionPlaceholder = new string('#', strMajorMinorProductVersion.Length);
+            String searchVersionString = "HELIOSFenix" + versionPlaceholder + "000" + ".exe";//hledání všech příslušných verzí se zástupnými znaky
+            Int32 posStart = searchVersionString.IndexOf(versionPlaceholder);
             Int32 posEnd = searchVersionString.IndexOf("000");
 
             String str = searchVersionString.Substring(0, posEnd);
