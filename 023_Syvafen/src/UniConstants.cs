@@ -7,14 +7,14 @@ using System.Text;
 static class UniConstants
 {
     public static readonly string EmptyString = string.Empty;                // prázdný string
-    public static readonly string DashLine = string.Empty.PadRight(75, '-');          // string se znaky na celou delku
-    public static readonly string DoubleLine = string.Empty.PadRight(75, '=');          // string se znaky na celou delku
+    public static readonly string DashLine = string.Empty.PadRight(LineLength, '-');          // string se znaky na celou delku
+    public static readonly string DoubleLine = string.Empty.PadRight(LineLength, '=');          // string se znaky na celou delku
     /// <summary>
     /// Each of these prefixes a CRLF so a separator can be appended straight after text already
     /// written.
     /// </summary>
-    public static readonly string NewLineDashLine = "\r\n" + string.Empty.PadRight(75, '-');        // string se znaky na celou delku
-    public static readonly string NewLineDoubleLine = "\r\n" + string.Empty.PadRight(75, '=');        // string se znaky na celou delku
+    public static readonly string NewLineDashLine = "\r\n" + string.Empty.PadRight(LineLength, '-');        // string se znaky na celou delku
+    public static readonly string NewLineDoubleLine = "\r\n" + string.Empty.PadRight(LineLength, '=');        // string se znaky na celou delku
     public const string chyba = "! Přerušeno chybou: ";
     public const short LineLength = 75;                 // string se znaky na celou delku
     public const string Space = " ";
