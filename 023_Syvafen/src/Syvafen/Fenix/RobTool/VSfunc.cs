@@ -492,7 +492,7 @@ namespace Syvafen.Fenix.RobTool
                                         }
                                     }
 
-                                    string bbb = i.JMENO_STAV + i.PRIJMENI_STAV + i.ADRESA_POBYTU_STAV + i.OBCANSTVI_STAV + i.DATUM_NAROZENI_STAV + i.MISTO_NAROZENI_STAV;
+                                    string stavy = i.JMENO_STAV + i.PRIJMENI_STAV + i.ADRESA_POBYTU_STAV + i.OBCANSTVI_STAV + i.DATUM_NAROZENI_STAV + i.MISTO_NAROZENI_STAV;
                                     string nechci = "NXFY";
                                     // The *_STAV fields carry flags N, X, F or Y, and
                                     // ZPOCHYBNENO_UMRTI "A" marks a contested death. The "~*"
@@ -500,7 +500,7 @@ namespace Syvafen.Fenix.RobTool
                                     // item. Example: "jméno /nesprávný, ~*" becomes "jméno
                                     // /nesprávný". The place-of-birth check tests for empty first
                                     // because string.Contains("") is true.
-                                    if (bbb.Contains('N') || bbb.Contains('X') || bbb.Contains('F') || bbb.Contains('Y') || i.ZPOCHYBNENO_UMRTI == "A") 
+                                    if (stavy.Contains('N') || stavy.Contains('X') || stavy.Contains('F') || stavy.Contains('Y') || i.ZPOCHYBNENO_UMRTI == "A") 
                                     {
                                         zpochyb++;
                                         vysZpochyb = vysZpochyb + NR + nasCSV + " - " +
@@ -694,7 +694,7 @@ namespace Syvafen.Fenix.RobTool
                 fw.Write(NR + "----- Nenalezen nebo nalezeno více v ROB ".PadRight(LL, '-') +
                          NR + hlavickaUdaje + obr + NR);
 
-                String x1, x2;
+                String stavy, nechci;
                 
 
                 // IndexOf("") returns 0, so an empty type passes the first test and is rejected
@@ -781,7 +781,7 @@ namespace Syvafen.Fenix.RobTool
                                 try
                                 {
                                     char singleQuote = '\'';
-                                    String sdQ = (new String(singleQuote, 2));
+                                    String doubledQuote = (new String(singleQuote, 2));
 
                                     foreach (var i in data)
                                     {
@@ -821,8 +821,8 @@ namespace Syvafen.Fenix.RobTool
                                             // expression. Example: O'NEIL becomes O''NEIL.
                                             taborHradiste = dt.Select(
                                              String.Format("prijmeni='{0}' and jmeno='{1}' and narozeni='{2}'",
-                                             i.PRIJMENI.Replace(singleQuote.ToString(), sdQ).ToUpper(),
-                                             i.JMENO.Replace(singleQuote.ToString(), sdQ).ToUpper(),
+                                             i.PRIJMENI.Replace(singleQuote.ToString(), doubledQuote).ToUpper(),
+                                             i.JMENO.Replace(singleQuote.ToString(), doubledQuote).ToUpper(),
                                              Convert.ToDateTime(i.DATUM_NAROZENI, new CultureInfo("cs-CZ")).ToString("d", CultureInfo.CreateSpecificCulture("fr-FR"))
                                             )); 
                                         }
@@ -830,8 +830,8 @@ namespace Syvafen.Fenix.RobTool
                                         {
                                             taborHradiste = dt.Select(
                                              String.Format("prijmeni='{0}' and jmeno='{1}' and narozeni=#{2}#",
-                                             i.PRIJMENI.Replace(singleQuote.ToString(), sdQ).ToUpper(),
-                                             i.JMENO.Replace(singleQuote.ToString(), sdQ).ToUpper(),
+                                             i.PRIJMENI.Replace(singleQuote.ToString(), doubledQuote).ToUpper(),
+                                             i.JMENO.Replace(singleQuote.ToString(), doubledQuote).ToUpper(),
                                              Convert.ToDateTime(i.DATUM_NAROZENI, new CultureInfo("cs-CZ")).ToString("d", CultureInfo.CreateSpecificCulture("en-US"))
                                             ));
                                         }
@@ -1001,26 +1001,26 @@ namespace Syvafen.Fenix.RobTool
                                                 break;
                                         }
 
-                                        x1 = i.JMENO_STAV + i.PRIJMENI_STAV + i.ADRESA_POBYTU_STAV + i.OBCANSTVI_STAV + i.DATUM_NAROZENI_STAV;
-                                        x2 = "NXFY";
+                                        stavy = i.JMENO_STAV + i.PRIJMENI_STAV + i.ADRESA_POBYTU_STAV + i.OBCANSTVI_STAV + i.DATUM_NAROZENI_STAV;
+                                        nechci = "NXFY";
                                         // The *_STAV fields carry flags N, X, F or Y, and
                                         // ZPOCHYBNENO_UMRTI "A" marks a contested death. The "~*"
                                         // sentinel lets Replace remove the trailing ", " of the
                                         // last item. Example: "jméno /nesprávný, ~*" becomes
                                         // "jméno /nesprávný". The place-of-birth check tests for
                                         // empty first because string.Contains("") is true.
-                                        if (x1.Contains('N') || x1.Contains('X') || x1.Contains('F') || x1.Contains('Y') || i.ZPOCHYBNENO_UMRTI == "A")
+                                        if (stavy.Contains('N') || stavy.Contains('X') || stavy.Contains('F') || stavy.Contains('Y') || i.ZPOCHYBNENO_UMRTI == "A")
                                         {
                                             zpochyb++;
                                             vysZpochyb = vysZpochyb + NR + nasCSV + " - " +
                                             i.PRIJMENI + " " + i.JMENO + ", " + i.DATUM_NAROZENI + " - " +
                                                 (
-                                                (x2.Contains(i.JMENO_STAV) ? ("jméno" + typZpochyb(i.JMENO_STAV) + ", ") : "") +
-                                                (x2.Contains(i.PRIJMENI_STAV) ? ("příjmení" + typZpochyb(i.PRIJMENI_STAV) + ", ") : "") +
-                                                (x2.Contains(i.ADRESA_POBYTU_STAV) ? ("adresa" + typZpochyb(i.ADRESA_POBYTU_STAV) + ", ") : "") +
-                                                (x2.Contains(i.OBCANSTVI_STAV) ? ("občanství" + typZpochyb(i.OBCANSTVI_STAV) + ", ") : "") +
-                                                (x2.Contains(i.DATUM_NAROZENI_STAV) ? ("datum narození" + typZpochyb(i.DATUM_NAROZENI_STAV) + ", ") : "") + 
-                                                ((!String.IsNullOrEmpty(i.MISTO_NAROZENI_STAV) && x2.Contains(i.MISTO_NAROZENI_STAV)) ? ("místo narození" + typZpochyb(i.MISTO_NAROZENI_STAV) + ", ") : "") + 
+                                                (nechci.Contains(i.JMENO_STAV) ? ("jméno" + typZpochyb(i.JMENO_STAV) + ", ") : "") +
+                                                (nechci.Contains(i.PRIJMENI_STAV) ? ("příjmení" + typZpochyb(i.PRIJMENI_STAV) + ", ") : "") +
+                                                (nechci.Contains(i.ADRESA_POBYTU_STAV) ? ("adresa" + typZpochyb(i.ADRESA_POBYTU_STAV) + ", ") : "") +
+                                                (nechci.Contains(i.OBCANSTVI_STAV) ? ("občanství" + typZpochyb(i.OBCANSTVI_STAV) + ", ") : "") +
+                                                (nechci.Contains(i.DATUM_NAROZENI_STAV) ? ("datum narození" + typZpochyb(i.DATUM_NAROZENI_STAV) + ", ") : "") + 
+                                                ((!String.IsNullOrEmpty(i.MISTO_NAROZENI_STAV) && nechci.Contains(i.MISTO_NAROZENI_STAV)) ? ("místo narození" + typZpochyb(i.MISTO_NAROZENI_STAV) + ", ") : "") + 
                                                 (i.ZPOCHYBNENO_UMRTI == "A" ? "zpochybněné úmrtí, " : "") + "~*"
                                                 ).Replace(", ~*", "") + (!ifSmazat ? "  (osoba nenalezena v ROB !) " : "");
                                         }
@@ -1134,15 +1134,15 @@ namespace Syvafen.Fenix.RobTool
         {
 
             string dotaz, dotgrp, dotord;
-            String hlH;
+            String hraniceNarozeni;
 
             // Only persons who are at least 18 on election day are selected. Example: an election
             // on 15.10.2022 gives a limit of 15.10.2004. Oracle gets "15/10/2004" through TO_DATE
             // DD/MM/YYYY, and SQL Server gets '10/15/2004'.
             if (TypDb == "O")
-                hlH = " TO_DATE('" + DatVoleb.AddYears(-18).ToString("d", CultureInfo.CreateSpecificCulture("fr-FR")) + "', 'DD/MM/YYYY')";
+                hraniceNarozeni = " TO_DATE('" + DatVoleb.AddYears(-18).ToString("d", CultureInfo.CreateSpecificCulture("fr-FR")) + "', 'DD/MM/YYYY')";
             else
-                hlH = "'" + DatVoleb.AddYears(-18).ToString("d", CultureInfo.CreateSpecificCulture("en-US")) + "'";
+                hraniceNarozeni = "'" + DatVoleb.AddYears(-18).ToString("d", CultureInfo.CreateSpecificCulture("en-US")) + "'";
 
             if (TypDb == "O")
             {
@@ -1179,7 +1179,7 @@ FROM robobcan
             dotord = TypSeznamu == "S" ?
                      @" WHERE robobcan.kobc = " + kodObce.ToString() + @"  AND evidence ='T' 
                                 AND robobcan.idobcanstvi = 1 
-                                AND robobcan.narozeni <= " + hlH + @"
+                                AND robobcan.narozeni <= " + hraniceNarozeni + @"
                             Order by prijmeni, jmeno, narozeni"
                      :
                                 " WHERE robobcan.kobc = " + kodObce.ToString() + @"  AND evidence IN('T','W') 
@@ -1187,7 +1187,7 @@ FROM robobcan
                                 (EXISTS(SELECT idstat FROM uirstat WHERE robobcan.idobcanstvi = uirstat.idobcanstvi AND uirstat.clenstvi_eu = 1)
                                 OR EXISTS(SELECT idobcanstvid FROM rob25obcanstvid join uirstat on (rob25obcanstvid.idobcanstvi=uirstat.idobcanstvi) 
                                 WHERE robobcan.pco = rob25obcanstvid.pco AND uirstat.clenstvi_eu = 1)) )
-                                AND robobcan.narozeni <= " + hlH + @"
+                                AND robobcan.narozeni <= " + hraniceNarozeni + @"
                              ORDER BY prijmeni, jmeno, narozeni";
 
             switch (TypDb)
