@@ -97,7 +97,7 @@ namespace Syvafen.Fenix.UirTool
         public bool NactiVOcsvAkce(ref string succesLog, StreamWriter wriLog)
         {
             bool fOld = true; // UIR prázdné -> ověřování se zastaví
-            int rychlost = 0;
+            int pocetOverovanych = 0;
             int pocetChybnych = 0;
             int pocetNoveZaznamu = 0;
             int pocetCisChybnych = 0;
@@ -196,43 +196,43 @@ namespace Syvafen.Fenix.UirTool
 
                         //Na konci Where je mezera, při přidávání za něj textu
 
-                        string Teadd1 = "";
-                        string Teadd2 = "";
-                        string Teadd3;
+                        string tmpZalozeni = "";
+                        string tmpInto = "";
+                        string tmpDotaz;
 
                         // The trailing space lets further text be appended directly after the
                         // condition.
-                        string Vzintemp = "\r\n Where d.kobc =" + kodObce + " ";
+                        string tmpPodminka = "\r\n Where d.kobc =" + kodObce + " ";
 
                         switch (TypDb)
                         {
                             case "M":
-                                Teadd1 = "";
+                                tmpZalozeni = "";
                                 // For "M", SELECT … INTO creates the work table from the query.
-                                Teadd2 = $"\r\n Into { tmpTbl }";
+                                tmpInto = $"\r\n Into { tmpTbl }";
                                 break;
 
                             case "O":
                                 // For "O", the global temporary table keeps its rows after commit
                                 // ("preserve rows"), so the data is still there for the later
                                 // selects in this session.
-                                Teadd1 = $"CREATE GLOBAL TEMPORARY TABLE { tmpTbl }" +
+                                tmpZalozeni = $"CREATE GLOBAL TEMPORARY TABLE { tmpTbl }" +
                                             "\r\n\t                    on commit preserve rows \r\n\t                    as  ";
 
-                                Teadd2 = "";
+                                tmpInto = "";
                                 break;
                         }
 
-                        Teadd3 = Teadd1 + "\r\n Select  o.nazobc, m.nazmc, c.nazco, nu.nazuvp, d.cislod , d.indexd, znakdc, d.ciso, d.porc " + Teadd2 +
+                        tmpDotaz = tmpZalozeni + "\r\n Select  o.nazobc, m.nazmc, c.nazco, nu.nazuvp, d.cislod , d.indexd, znakdc, d.ciso, d.porc " + tmpInto +
                                  "\r\n FROM  uirdat d " +
                                  "\r\n                              Join uirzuj o on o.kobc=d.kobc" +
                                  "\r\n                              Join uirmc m on m.kmc=d.kmc and m.kobc = d.kobc" +
                                  "\r\n                              Join uirco c on c.kco=d.kco and c.kobc = d.kobc" +
                                  "\r\n                              Join uiruvp u on u.cuvp=d.cuvp and u.kobc = d.kobc" +
-                                 "\r\n                              Join uirnuvp nu on nu.pcnuvp=u.pcnuvp " + Vzintemp;
+                                 "\r\n                              Join uirnuvp nu on nu.pcnuvp=u.pcnuvp " + tmpPodminka;
 
 
-                        command.CommandText = Teadd3;
+                        command.CommandText = tmpDotaz;
 
                         if (testMode)
                         {
@@ -273,7 +273,7 @@ namespace Syvafen.Fenix.UirTool
                             cisloRadku++;
 
                             // This pads to five digits, e.g. row 42 is printed as 00042.
-                            var rychlostText = string.Format("{0,5:D5}", cisloRadku);
+                            var cisloRadkuText = string.Format("{0,5:D5}", cisloRadku);
 
                             // This is a text comparison, so a code written with leading zeros
                             // (e.g. "0123") counts as a wrong municipality code.
@@ -281,21 +281,21 @@ namespace Syvafen.Fenix.UirTool
                             {
                                 pocetKod_ObceChybnych++;
 
-                                wriLog.WriteLine(rychlostText + " - neplatný kód obce !");
+                                wriLog.WriteLine(cisloRadkuText + " - neplatný kód obce !");
                             }
                             else if (string.IsNullOrWhiteSpace(a.CisloDomovni))
                             {
                                 pocetCisloDomuChybnych++;
-                                wriLog.WriteLine(rychlostText + " - není uvedeno číslo domu !");
+                                wriLog.WriteLine(cisloRadkuText + " - není uvedeno číslo domu !");
                             }
                             else if (string.IsNullOrWhiteSpace(a.CisloVO))
                             {
                                 pocetCisChybnych++;
-                                wriLog.WriteLine(rychlostText + " - není uvedeno číslo VO pro: " + a.JednoradAdresa);
+                                wriLog.WriteLine(cisloRadkuText + " - není uvedeno číslo VO pro: " + a.JednoradAdresa);
                             }
                             else
                             {
-                                rychlost++;
+                                pocetOverovanych++;
 
                                 // The command object is reused for every statement, so parameters
                                 // left over from the previous query must be cleared first.
@@ -383,7 +383,7 @@ namespace Syvafen.Fenix.UirTool
                                             {
                                                 case 0:
                                                     pocetChybnych++;
-                                                    wriLog.WriteLine(rychlostText + " - nenalezena adresa: " + a.JednoradAdresa);
+                                                    wriLog.WriteLine(cisloRadkuText + " - nenalezena adresa: " + a.JednoradAdresa);
                                                     break;
 
                                                 case 1:
@@ -391,7 +391,7 @@ namespace Syvafen.Fenix.UirTool
                                                     break;
 
                                                 default:
-                                                    wriLog.WriteLine(rychlostText + " - nalezeno více záznamů pro adresu: " + a.JednoradAdresa);
+                                                    wriLog.WriteLine(cisloRadkuText + " - nalezeno více záznamů pro adresu: " + a.JednoradAdresa);
                                                     foreach (DataRow row in inboundTable.Rows)
                                                     {
                                                         // TrimEnd removes the padding of fixed-width
@@ -405,7 +405,7 @@ namespace Syvafen.Fenix.UirTool
                                     catch (Exception e)
                                     {
                                         succesLog += "\r\n! - chyba Table+Rader: \r\n" + e.Message;
-                                        wriLog.WriteLine(rychlostText + " - ! chyba Table+Rader:\r\n" + e);
+                                        wriLog.WriteLine(cisloRadkuText + " - ! chyba Table+Rader:\r\n" + e);
                                         return false; // kvuli chybe
                                     }
 
@@ -463,7 +463,7 @@ namespace Syvafen.Fenix.UirTool
                                         catch (Exception e)
                                         {
                                             succesLog += "\r\n! - chyba v Reader IndexDomu: \r\n" + e.Message;
-                                            wriLog.WriteLine(rychlostText + " - ! chyba v Reader IndexDomu:\r\n" + e);
+                                            wriLog.WriteLine(cisloRadkuText + " - ! chyba v Reader IndexDomu:\r\n" + e);
                                             return false;
                                         }
                                     }
@@ -480,7 +480,7 @@ namespace Syvafen.Fenix.UirTool
                                             if (kdIUIR != CisVOint)
                                             {
                                                 rozdilVO++;
-                                                succesLogUIR += NR + rychlostText + " - rozdíl v čísle VO mezi UIR a CSV(RUIAN): " + kdIUIR + " <> " + CisVOint + "  pro: " + a.JednoradAdresa;
+                                                succesLogUIR += NR + cisloRadkuText + " - rozdíl v čísle VO mezi UIR a CSV(RUIAN): " + kdIUIR + " <> " + CisVOint + "  pro: " + a.JednoradAdresa;
                                             }
 
                                             // The update runs only when the stored value differs,
@@ -498,7 +498,7 @@ namespace Syvafen.Fenix.UirTool
                                                 catch (Exception e)
                                                 {
                                                     succesLog += "\r\n! - chyba Update: \r\n" + e.Message + " - " + command.CommandText;
-                                                    wriLog.WriteLine(rychlostText + " - ! chyba Update:\r\n" + e);
+                                                    wriLog.WriteLine(cisloRadkuText + " - ! chyba Update:\r\n" + e);
                                                     return false;
                                                 }
                                             }
@@ -519,12 +519,12 @@ namespace Syvafen.Fenix.UirTool
                                             {
                                                 pocetNoveZaznamu = pocetNoveZaznamu + command.ExecuteNonQuery();
                                                 rozdilVO++;
-                                                succesLogUIR += NR + rychlostText + " - rozdíl v čísle VO mezi UIR a CSV(RUIAN): " + KOD_UIR + " <> " + CisVOint + "  pro: " + a.JednoradAdresa + "  (nový řádek)";
+                                                succesLogUIR += NR + cisloRadkuText + " - rozdíl v čísle VO mezi UIR a CSV(RUIAN): " + KOD_UIR + " <> " + CisVOint + "  pro: " + a.JednoradAdresa + "  (nový řádek)";
                                             }
                                             catch (Exception e)
                                             {
                                                 succesLog += "\r\n! - chyba Insert: \r\n" + e.Message + " - " + command.CommandText;
-                                                wriLog.WriteLine(rychlostText + " - ! chyba Insert:\r\n" + e);
+                                                wriLog.WriteLine(cisloRadkuText + " - ! chyba Insert:\r\n" + e);
                                                 return false;
                                             }
                                         }
@@ -566,15 +566,15 @@ namespace Syvafen.Fenix.UirTool
 
             // The total line is printed only when at least two error kinds occur. If a single kind
             // makes up the whole total, or all are zero, the line is left out.
-            var totalColips = pocetCisChybnych + pocetKod_ObceChybnych + pocetCisloDomuChybnych;
+            var celkemNeplatnych = pocetCisChybnych + pocetKod_ObceChybnych + pocetCisloDomuChybnych;
 
-            var totalLoktxt = "\r\nBylo zapsáno nových změn: " + pocetNoveZaznamu + " VO z: " + rychlost + "  ověřovaných adres.\r\nNebylo nalezeno: " + pocetChybnych + " adres z CSV." + NRL + (pocetCisChybnych == 0 ? "" : "\r\nPočet řádků s neuvedeným VO: " + pocetCisChybnych) + (pocetKod_ObceChybnych == 0 ? "" : "\r\nPočet řádků s neplatným kódem obce: " + pocetKod_ObceChybnych) + (pocetCisloDomuChybnych == 0 ? "" : "\r\nPočet řádků s neuvedeným číslem domu: " + pocetCisloDomuChybnych) + ((pocetCisChybnych == totalColips || pocetKod_ObceChybnych == totalColips || pocetCisloDomuChybnych == totalColips) ? "" : "\r\nCelkem počet neplatných CSV řádků: " + totalColips) + (pocetCisChybnych == 0 & pocetKod_ObceChybnych == 0 & pocetCisloDomuChybnych == 0 ? "" : NRL) + "\r\nRozdíly ve VO: " + rozdilVO + (testMode ? NR+celkovyCas : "");
+            var souhrn = "\r\nBylo zapsáno nových změn: " + pocetNoveZaznamu + " VO z: " + pocetOverovanych + "  ověřovaných adres.\r\nNebylo nalezeno: " + pocetChybnych + " adres z CSV." + NRL + (pocetCisChybnych == 0 ? "" : "\r\nPočet řádků s neuvedeným VO: " + pocetCisChybnych) + (pocetKod_ObceChybnych == 0 ? "" : "\r\nPočet řádků s neplatným kódem obce: " + pocetKod_ObceChybnych) + (pocetCisloDomuChybnych == 0 ? "" : "\r\nPočet řádků s neuvedeným číslem domu: " + pocetCisloDomuChybnych) + ((pocetCisChybnych == celkemNeplatnych || pocetKod_ObceChybnych == celkemNeplatnych || pocetCisloDomuChybnych == celkemNeplatnych) ? "" : "\r\nCelkem počet neplatných CSV řádků: " + celkemNeplatnych) + (pocetCisChybnych == 0 & pocetKod_ObceChybnych == 0 & pocetCisloDomuChybnych == 0 ? "" : NRL) + "\r\nRozdíly ve VO: " + rozdilVO + (testMode ? NR+celkovyCas : "");
 
             // On success the caller receives only the summary, which replaces any text accumulated
             // earlier.
             if (fOld)
             {
-                succesLog = totalLoktxt;
+                succesLog = souhrn;
             }
 
             return fOld;
