@@ -348,12 +348,12 @@ namespace Syvafen.Fenix.UirTool
                             if (textReader.Name == "vf:Obec" &&
                                 xmlelement[textReader.Depth - 1] == "vf:Obce")
                             {
-                                DataRow row42 = dtObce.NewRow();
-                                row42["ObiKod"] = ObiKod;
-                                row42["ObiNazev"] = ObiNazev;
-                                row42["ObiKodOkres"] = ObiKodOkres;
-                                row42["ObiPlatiOd"] = ObiPlatiOd;
-                                dtObce.Rows.Add(row42);
+                                DataRow newRow = dtObce.NewRow();
+                                newRow["ObiKod"] = ObiKod;
+                                newRow["ObiNazev"] = ObiNazev;
+                                newRow["ObiKodOkres"] = ObiKodOkres;
+                                newRow["ObiPlatiOd"] = ObiPlatiOd;
+                                dtObce.Rows.Add(newRow);
                                 ObiPlatiOd = ObiKodOkres = ObiNazev = ObiKod = ES;
                             }
                         }
@@ -472,12 +472,12 @@ namespace Syvafen.Fenix.UirTool
                             if (textReader.Name == "vf:Momc" &&
                                 xmlelement[textReader.Depth - 1] == "vf:Momc")
                             {
-                                DataRow row42 = dtMomc.NewRow();
-                                row42["MciKod"] = MciKod;
-                                row42["MciNazev"] = MciNazev;
-                                row42["MciKodObec"] = MciKodObec;
-                                row42["MciPlatiOd"] = MciPlatiOd;
-                                dtMomc.Rows.Add(row42);
+                                DataRow newRow = dtMomc.NewRow();
+                                newRow["MciKod"] = MciKod;
+                                newRow["MciNazev"] = MciNazev;
+                                newRow["MciKodObec"] = MciKodObec;
+                                newRow["MciPlatiOd"] = MciPlatiOd;
+                                dtMomc.Rows.Add(newRow);
                                 MciPlatiOd = MciKodObec = MciNazev = MciKod = ES;
                             }
                         }
@@ -550,12 +550,12 @@ namespace Syvafen.Fenix.UirTool
                             if (textReader.Name == "vf:CastObce" &&
                                 xmlelement[textReader.Depth - 1] == "vf:CastiObci")
                             {
-                                DataRow row42 = dtCoi.NewRow();
-                                row42["CoiKod"] = CoiKod;
-                                row42["CoiNazev"] = CoiNazev;
-                                row42["CoiKodObce"] = CoiKodObce;
-                                row42["CoiPlatiOd"] = CoiPlatiOd;
-                                dtCoi.Rows.Add(row42);
+                                DataRow newRow = dtCoi.NewRow();
+                                newRow["CoiKod"] = CoiKod;
+                                newRow["CoiNazev"] = CoiNazev;
+                                newRow["CoiKodObce"] = CoiKodObce;
+                                newRow["CoiPlatiOd"] = CoiPlatiOd;
+                                dtCoi.Rows.Add(newRow);
                                 CoiPlatiOd = CoiKodObce = CoiNazev = CoiKod = ES;
                             }
                         }
@@ -613,12 +613,12 @@ namespace Syvafen.Fenix.UirTool
                             if (textReader.Name == "vf:KatastralniUzemi" &&
                                 xmlelement[textReader.Depth - 1] == "vf:KatastralniUzemi")
                             {
-                                DataRow row42 = dtKui.NewRow();
-                                row42["KuiKod"] = KuiKod;
-                                row42["KuiNazev"] = KuiNazev;
-                                row42["KuiKodObce"] = KuiKodObce;
-                                row42["KuiPlatiOd"] = KuiPlatiOd;
-                                dtKui.Rows.Add(row42);
+                                DataRow newRow = dtKui.NewRow();
+                                newRow["KuiKod"] = KuiKod;
+                                newRow["KuiNazev"] = KuiNazev;
+                                newRow["KuiKodObce"] = KuiKodObce;
+                                newRow["KuiPlatiOd"] = KuiPlatiOd;
+                                dtKui.Rows.Add(newRow);
                                 KuiPlatiOd = KuiKodObce = KuiNazev = KuiKod = ES;
                             }
                         }
@@ -692,12 +692,12 @@ namespace Syvafen.Fenix.UirTool
                             if (textReader.Name == "vf:Zsj" &&
                                 xmlelement[textReader.Depth - 1] == "vf:Zsj")
                             {
-                                DataRow row42 = dtZsj.NewRow();
-                                row42["ZjiKod"] = ZjiKod;
-                                row42["ZjiNazev"] = ZjiNazev;
-                                row42["ZjiKodKui"] = ZjiKodKui;
-                                row42["ZjiPlatiOd"] = ZjiPlatiOd;
-                                dtZsj.Rows.Add(row42);
+                                DataRow newRow = dtZsj.NewRow();
+                                newRow["ZjiKod"] = ZjiKod;
+                                newRow["ZjiNazev"] = ZjiNazev;
+                                newRow["ZjiKodKui"] = ZjiKodKui;
+                                newRow["ZjiPlatiOd"] = ZjiPlatiOd;
+                                dtZsj.Rows.Add(newRow);
                                 ZjiPlatiOd = ZjiKodKui = ZjiNazev = ZjiKod = ES;
                             }
                         }
@@ -771,12 +771,12 @@ namespace Syvafen.Fenix.UirTool
                             if (textReader.Name == "vf:Ulice" &&
                                 xmlelement[textReader.Depth - 1] == "vf:Ulice")
                             {
-                                DataRow row42 = dtUli.NewRow();
-                                row42["UliKod"] = UliKod;
-                                row42["UliNazev"] = UliNazev;
-                                row42["UliKodObce"] = UliKodObce;
-                                row42["UliPlatiOd"] = UliPlatiOd;
-                                dtUli.Rows.Add(row42);
+                                DataRow newRow = dtUli.NewRow();
+                                newRow["UliKod"] = UliKod;
+                                newRow["UliNazev"] = UliNazev;
+                                newRow["UliKodObce"] = UliKodObce;
+                                newRow["UliPlatiOd"] = UliPlatiOd;
+                                dtUli.Rows.Add(newRow);
                                 // UliPlatiOd is not cleared with the other fields, so a street
                                 // without its own validity date carries the previous street's date
                                 // into FENZ041.
@@ -872,13 +872,13 @@ namespace Syvafen.Fenix.UirTool
                             if (textReader.Name == "vf:Parcela" &&
                                 xmlelement[textReader.Depth - 1] == "vf:Parcely")
                             {
-                                DataRow row42 = dtPai.NewRow();
-                                row42["PaiId"] = PaiId;
-                                row42["PaiKodKui"] = PaiKodKui;
-                                row42["PaiKmenoveCislo"] = PaiKmenoveCislo;
-                                row42["PaiPododdeleni"] = PaiPododdeleni;
-                                row42["PaiDruhCislovani"] = PaiDruhCislovani;
-                                dtPai.Rows.Add(row42);
+                                DataRow newRow = dtPai.NewRow();
+                                newRow["PaiId"] = PaiId;
+                                newRow["PaiKodKui"] = PaiKodKui;
+                                newRow["PaiKmenoveCislo"] = PaiKmenoveCislo;
+                                newRow["PaiPododdeleni"] = PaiPododdeleni;
+                                newRow["PaiDruhCislovani"] = PaiDruhCislovani;
+                                dtPai.Rows.Add(newRow);
                                 PaiDruhCislovani = PaiPododdeleni = PaiKmenoveCislo = PaiKodKui = PaiId = ES;
                             }
                         }
@@ -948,16 +948,16 @@ namespace Syvafen.Fenix.UirTool
                         if (textReader.Name == "vf:StavebniObjekt" &&
                             xmlelement[textReader.Depth - 1] == "vf:StavebniObjekty")
                         {
-                            DataRow row42 = dtSoi.NewRow();
-                            row42["SoiKod"] = SoiKod;
-                            row42["SoiCisD"] = SoiCisD;
-                            row42["SoiIdParcela"] = SoiIdParcela;
-                            row42["SoiTypCisD"] = SoiTypCisD;
-                            row42["SoiKodCastObce"] = SoiKodCastObce;
-                            row42["SoiKodMOMC"] = SoiKodMOMC;
-                            row42["SoiPlatiOd"] = SoiPlatiOd;
-                            row42["SoiDokonceni"] = SoiDokonceni;
-                            dtSoi.Rows.Add(row42);
+                            DataRow newRow = dtSoi.NewRow();
+                            newRow["SoiKod"] = SoiKod;
+                            newRow["SoiCisD"] = SoiCisD;
+                            newRow["SoiIdParcela"] = SoiIdParcela;
+                            newRow["SoiTypCisD"] = SoiTypCisD;
+                            newRow["SoiKodCastObce"] = SoiKodCastObce;
+                            newRow["SoiKodMOMC"] = SoiKodMOMC;
+                            newRow["SoiPlatiOd"] = SoiPlatiOd;
+                            newRow["SoiDokonceni"] = SoiDokonceni;
+                            dtSoi.Rows.Add(newRow);
                             SoiDokonceni = SoiPlatiOd = SoiKodMOMC = SoiKodCastObce = SoiTypCisD = SoiIdParcela = SoiCisD = SoiKod = ES;
                         }
                     }
@@ -1018,14 +1018,14 @@ namespace Syvafen.Fenix.UirTool
                                 // so lookups cannot match another municipality's district.
                                 if (VoiKodObec == ObiKod)
                                 {
-                                    DataRow row42 = dtVoi.NewRow();
-                                    row42["VoiKod"] = VoiKod;
-                                    row42["VoiCislo"] = VoiCislo;
-                                    row42["VoiKodObec"] = VoiKodObec;
-                                    row42["VoiKodMc"] = VoiKodMc;
-                                    row42["VoiPlatiOd"] = VoiPlatiOd;
-                                    row42["VoiPoznamka"] = VoiPoznamka;
-                                    dtVoi.Rows.Add(row42);
+                                    DataRow newRow = dtVoi.NewRow();
+                                    newRow["VoiKod"] = VoiKod;
+                                    newRow["VoiCislo"] = VoiCislo;
+                                    newRow["VoiKodObec"] = VoiKodObec;
+                                    newRow["VoiKodMc"] = VoiKodMc;
+                                    newRow["VoiPlatiOd"] = VoiPlatiOd;
+                                    newRow["VoiPoznamka"] = VoiPoznamka;
+                                    dtVoi.Rows.Add(newRow);
                                 }
                                 VoiPoznamka = VoiPlatiOd = VoiKodMc = VoiKodObec = VoiCislo = VoiKod = ES;
                             }
@@ -1125,17 +1125,17 @@ namespace Syvafen.Fenix.UirTool
                             if (textReader.Name == "vf:AdresniMisto" &&
                                 xmlelement[textReader.Depth - 1] == "vf:AdresniMista")
                             {
-                                DataRow row42 = dtAmi.NewRow();
-                                row42["AmiKod"] = AmiKod;
-                                row42["AmiCisD"] = AmiCisD;
-                                row42["AmiPsc"] = AmiPsc;
-                                row42["AmiKodStO"] = AmiKodStO;
-                                row42["AmiKodUlice"] = AmiKodUlice;
-                                row42["AmiVoKod"] = AmiVoKod;
-                                row42["AmiPlatiOd"] = AmiPlatiOd;
-                                row42["AmiCisO"] = AmiCisO;
-                                row42["AmiCisOP"] = AmiCisOP;
-                                dtAmi.Rows.Add(row42);
+                                DataRow newRow = dtAmi.NewRow();
+                                newRow["AmiKod"] = AmiKod;
+                                newRow["AmiCisD"] = AmiCisD;
+                                newRow["AmiPsc"] = AmiPsc;
+                                newRow["AmiKodStO"] = AmiKodStO;
+                                newRow["AmiKodUlice"] = AmiKodUlice;
+                                newRow["AmiVoKod"] = AmiVoKod;
+                                newRow["AmiPlatiOd"] = AmiPlatiOd;
+                                newRow["AmiCisO"] = AmiCisO;
+                                newRow["AmiCisOP"] = AmiCisOP;
+                                dtAmi.Rows.Add(newRow);
                                 AmiCisOP = AmiCisO = AmiPlatiOd = AmiVoKod = AmiKodUlice = AmiKodStO = AmiPsc = AmiCisD = AmiKod = ES;
                             }
                         }
