@@ -388,7 +388,7 @@ namespace Syvafen.Fenix.UirTool
                     // The log asks the operator to check the district name, which is the fourth
                     // field from the end of this record.
                     wriLog.WriteLine(NRS + "Naplněn soubor: FENZ025.DAT - RobOhlasovna (potřeba zkontrolovat údaje - min. název okresu - 4. od konce)\r\n");
-                    using (StreamWriter writer37 = new StreamWriter(pathSlozka + "FENZ025.DAT", false, Encoding.Default))
+                    using (StreamWriter writerFenz025 = new StreamWriter(pathSlozka + "FENZ025.DAT", false, Encoding.Default))
                     {
                         for (poc = 0; poc < dtObce.Rows.Count; poc++)
                         {
@@ -399,14 +399,14 @@ namespace Syvafen.Fenix.UirTool
                                    dtObce.Rows[poc]["ObiKodOkres"] + "|" + uradJeORP + "|";
                             wriLog.WriteLine(text);
                             if (succeslogpsc != "") { wriLog.WriteLine(succeslogpsc); }
-                            writer37.WriteLine(text);
+                            writerFenz025.WriteLine(text);
                             // In batch mode ObiKod is set here from the single row, so the
                             // election-district filter and the default rows in FENZ044 use it.
                             ObiKod = dtObce.Rows[poc]["ObiKod"].ToString();
                         }
                     }
                     wriLog.WriteLine(NRS + "Naplněn soubor: FENZ037.DAT - Identifikace (potřeba zkontrolovat název okresu - první 1)\r\n");
-                    using (StreamWriter writer38 = new StreamWriter(pathSlozka + "FENZ037.DAT", false, Encoding.Default))
+                    using (StreamWriter writerFenz037 = new StreamWriter(pathSlozka + "FENZ037.DAT", false, Encoding.Default))
                     {
                         for (poc = 0; poc < dtObce.Rows.Count; poc++)
                         {
@@ -415,7 +415,7 @@ namespace Syvafen.Fenix.UirTool
                                    dtObce.Rows[poc]["ObiKod"] + "|" + hodnotaNeurc + "|" + "Neurčená" + "|";
                             wriLog.WriteLine(text);
                             if (succeslogpsc != "") { wriLog.WriteLine(succeslogpsc); }
-                            writer38.WriteLine(text);
+                            writerFenz037.WriteLine(text);
                         }
                     }
                     wriLog.WriteLine(NRS + "Kontrola souboru : FENZ038.DAT - Obce\r\n");
@@ -499,13 +499,13 @@ namespace Syvafen.Fenix.UirTool
                     // are only logged, never written.
                     if (dtMomc.Rows.Count == 0)
                     {
-                        using (StreamWriter writer39 = new StreamWriter(pathSlozka + "FENZ039.DAT", true, Encoding.Default))
+                        using (StreamWriter writerFenz039 = new StreamWriter(pathSlozka + "FENZ039.DAT", true, Encoding.Default))
                         {
                             // dtObce.Rows[0] always exists here, since exactly one municipality
                             // row was required above.
                             text = hodnotaNeurc + "|" + "Neurčená                                        " + "|" + dtObce.Rows[0]["ObiKod"] + "|" + "{NULL}" + "|" + "{NULL}" + "|" + 1 + "|" + 0 + "|" + 0 + "|" + 0 + "|" + 0 + "|";
                             wriLog.WriteLine(text);
-                            writer39.WriteLine(text);
+                            writerFenz039.WriteLine(text);
                         }
                     }
                 }
@@ -629,20 +629,20 @@ namespace Syvafen.Fenix.UirTool
                 if (TypAkce == "NU")
                 {
                     wriLog.WriteLine(NRS + "Naplněn soubor: FENZ044.DAT - Katastrální území\r\n");
-                    using (StreamWriter writer36 = new StreamWriter(pathSlozka + "FENZ044.DAT", false, Encoding.Default))
+                    using (StreamWriter writerFenz044 = new StreamWriter(pathSlozka + "FENZ044.DAT", false, Encoding.Default))
                     {
                         for (poc = 0; poc < dtKui.Rows.Count; poc++)
                         {
                             text = dtKui.Rows[poc]["KuiKod"] + "|" + dtKui.Rows[poc]["KuiNazev"] + "|" + dtKui.Rows[poc]["KuiKodObce"] + "|" + 0 + "|" + 0 + "|" + 0 + "|" + 0 + "|";
                             wriLog.WriteLine(text);
-                            writer36.WriteLine(text);
+                            writerFenz044.WriteLine(text);
                         }
                         // Every code table gets a closing "undetermined" row keyed by
                         // hodnotaNeurc, so addresses with no reference still have a target. This
                         // is why the row counts in the ini lines are Count + 1.
                         text = hodnotaNeurc + "|" + "Neurčené" + "|" + ObiKod + "|" + 0 + "|" + 0 + "|" + 0 + "|" + 0 + "|";
                         wriLog.WriteLine(text);
-                        writer36.WriteLine(text);
+                        writerFenz044.WriteLine(text);
                     }
                     // executelog collects the table, row-count and file lines for fen_zal.ini.
                     // Later tables are prepended, and the address tables are appended, to keep the
@@ -708,7 +708,7 @@ namespace Syvafen.Fenix.UirTool
                 if (TypAkce == "NU")
                 {
                     wriLog.WriteLine(NRS + "Naplněn soubor: FENZ043.DAT - Základní sídelní jednotky\r\n");
-                    using (StreamWriter writer35 = new StreamWriter(pathSlozka + "FENZ043.DAT", false, Encoding.Default))
+                    using (StreamWriter writerFenz043 = new StreamWriter(pathSlozka + "FENZ043.DAT", false, Encoding.Default))
                     {
                         for (poc = 0; poc < dtZsj.Rows.Count; poc++)
                         {
@@ -720,11 +720,11 @@ namespace Syvafen.Fenix.UirTool
                             if (ZjiKodObce == "") { ZjiKodObce = dtObce.Rows[0]["ObiKod"].ToString(); }
                             text = dtZsj.Rows[poc]["ZjiKod"] + "|" + 0 + "|" + " " + "|" + dtZsj.Rows[poc]["ZjiNazev"] + "|" + ZjiKodObce + "|" + 0 + "|" + 0 + "|" + 0 + "|" + 0 + "|";
                             wriLog.WriteLine(text);
-                            writer35.WriteLine(text);
+                            writerFenz043.WriteLine(text);
                         }
                         text = hodnotaNeurc + "|" + 0 + "|" + " " + "|" + "Neurčená" + "|" + dtObce.Rows[0]["ObiKod"] + "|" + 0 + "|" + 0 + "|" + 0 + "|" + 0 + "|";
                         wriLog.WriteLine(text);
-                        writer35.WriteLine(text);
+                        writerFenz043.WriteLine(text);
                     }
                     executelog = "TAB043=uirzsj                                             |  " +
                                         (dtZsj.Rows.Count + 1) + " | FENZ043.DAT   |  " + (dtZsj.Rows.Count + 1) + NR +
@@ -790,7 +790,7 @@ namespace Syvafen.Fenix.UirTool
                 if (TypAkce == "NU")
                 {
                     wriLog.WriteLine(NRS + "Naplněn  soubor: FENZ042.DAT - Ulice - názvy - s čísly od 1\r\n");
-                    using (StreamWriter writer40 = new StreamWriter(pathSlozka + "FENZ042.DAT", false, Encoding.Default))
+                    using (StreamWriter writerFenz042 = new StreamWriter(pathSlozka + "FENZ042.DAT", false, Encoding.Default))
                     {
                         for (poc = 0; poc < dtUli.Rows.Count; poc++)
                         {
@@ -799,27 +799,27 @@ namespace Syvafen.Fenix.UirTool
                             // from the same row order.
                             text = (poc + 1) + "|" + dtUli.Rows[poc]["UliNazev"] + "|";
                             wriLog.WriteLine(text);
-                            writer40.WriteLine(text);
+                            writerFenz042.WriteLine(text);
                         }
                         // The undetermined street name gets the fixed number 99001, which FENZ041
                         // uses for its undetermined street row. The number must stay above the
                         // count of real streets.
                         text = 99001 + "|" + "Neurčená" + "|";
                         wriLog.WriteLine(text);
-                        writer40.WriteLine(text);
+                        writerFenz042.WriteLine(text);
                     }
                     wriLog.WriteLine(NRS + "Naplněn  soubor: FENZ041.DAT - Ulice - s čísly od 1\r\n");
-                    using (StreamWriter writer34 = new StreamWriter(pathSlozka + "FENZ041.DAT", false, Encoding.Default))
+                    using (StreamWriter writerFenz041 = new StreamWriter(pathSlozka + "FENZ041.DAT", false, Encoding.Default))
                     {
                         for (poc = 0; poc < dtUli.Rows.Count; poc++)
                         {
                             text = dtUli.Rows[poc]["UliKod"] + "|" + dtUli.Rows[poc]["UliKodObce"] + "|" + (poc + 1) + "|" + 0 + "|" + 0 + "|" + "{NULL}" + "|" + 0 + "|" + 1 + "|" + VratDatumString(dtUli.Rows[poc]["UliPlatiOd"].ToString()) + "|" + "{NULL}" + "|";
                             wriLog.WriteLine(text);
-                            writer34.WriteLine(text);
+                            writerFenz041.WriteLine(text);
                         }
                         text = hodnotaNeurc + "|" + dtObce.Rows[0]["ObiKod"] + "|" + 99001 + "|" + 0 + "|" + 0 + "|" + " " + "|" + 0 + "|" + 1 + "|" + "{NULL}" + "|" + "{NULL}" + "|";
                         wriLog.WriteLine(text);
-                        writer34.WriteLine(text);
+                        writerFenz041.WriteLine(text);
                     }
                     executelog = "TAB041=uiruvp                                             |  " +
                                         (dtUli.Rows.Count + 1) + " | FENZ041.DAT   |  " + (dtUli.Rows.Count + 1) +
@@ -1037,7 +1037,7 @@ namespace Syvafen.Fenix.UirTool
                 if (TypAkce == "NU")
                 {
                     wriLog.WriteLine(NRS + "Naplněn  soubor: FENZ063.DAT - Číselník volebních okrsků : \r\n");
-                    using (StreamWriter writer32 = new StreamWriter(pathSlozka + "FENZ063.DAT", false, Encoding.Default))
+                    using (StreamWriter writerFenz063 = new StreamWriter(pathSlozka + "FENZ063.DAT", false, Encoding.Default))
                     {
                         for (poc = 0; poc < dtVoi.Rows.Count; poc++)
                         {
@@ -1048,7 +1048,7 @@ namespace Syvafen.Fenix.UirTool
                                     dtVoi.Rows[poc]["VoiCislo"] + "|" + " " + "|" + " " + "|" + dtVoi.Rows[poc]["VoiPoznamka"] + "|" + VratDatumString(dtVoi.Rows[poc]["VoiPlatiOd"].ToString()) + "|" +
                                     "{NULL}" + "|" + cisloSoVo + "|" + 1 + "|" + "admin" + "|" + DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") + ".000" + "|" + 4 + "|";
                             wriLog.WriteLine(text);
-                            writer32.WriteLine(text);
+                            writerFenz063.WriteLine(text);
                         }
                     }
                 }
@@ -1145,7 +1145,7 @@ namespace Syvafen.Fenix.UirTool
                 // FENZ045 is always created, because the using block below also drives the update
                 // branch. Only batch mode writes lines to it.
                 if (TypAkce == "NU") { wriLog.WriteLine(NRS + "Naplněn  soubor: FENZ045.DAT - Adresní místa\r\n"); }
-                using (StreamWriter writer33 = new StreamWriter(pathSlozka + "FENZ045.DAT", false, Encoding.Default))
+                using (StreamWriter writerFenz045 = new StreamWriter(pathSlozka + "FENZ045.DAT", false, Encoding.Default))
                 {
                     for (int a = 0; a < dtAmi.Rows.Count; a++)
                     {
@@ -1241,7 +1241,7 @@ namespace Syvafen.Fenix.UirTool
                                    (zapisOverZR ? VratDatumString(dtAmi.Rows[a]["AmiPlatiod"].ToString()) : "{NULL}") + "|" +
                                    (zapisOverZR ? datumXml.ToString("yyyy-MM-dd HH:mm:ss") + ".000" : "{NULL}") + "|";
                             wriLog.WriteLine(text);
-                            writer33.WriteLine(text);
+                            writerFenz045.WriteLine(text);
                         }
                         else
                         {
@@ -1290,7 +1290,7 @@ namespace Syvafen.Fenix.UirTool
                 if (TypAkce == "NU")
                 {
                     wriLog.WriteLine(NRS + "Naplněn  soubor: FENZ046.DAT - Volební okrsky pro jednotlivé objekty\r\n");
-                    using (StreamWriter writer33 = new StreamWriter(pathSlozka + "FENZ046.DAT", false, Encoding.Default))
+                    using (StreamWriter writerFenz046 = new StreamWriter(pathSlozka + "FENZ046.DAT", false, Encoding.Default))
                     {
                         for (int a = 0; a < dtAmi.Rows.Count; a++)
                         {
@@ -1310,7 +1310,7 @@ namespace Syvafen.Fenix.UirTool
                                    "{NULL}" + "|" + "{NULL}" + "|" + "{NULL}" + "|" +
                                    OcisloVo + "|";
                             wriLog.WriteLine(text);
-                            writer33.WriteLine(text);
+                            writerFenz046.WriteLine(text);
                         }
                     }
                     executelog = executelog +
