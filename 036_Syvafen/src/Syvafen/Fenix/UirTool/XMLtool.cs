@@ -1191,22 +1191,22 @@ namespace Syvafen.Fenix.UirTool
                         if (OKuKod == ES) { OKuKod = hodnotaNeurc; }
                         else
                         {
-                            DataRow row43 = dtKui.Rows.Find(OKuKod);
-                            if (row43 != null) { OKuNazev = row43["KuiNazev"].ToString(); }
+                            DataRow rowKu = dtKui.Rows.Find(OKuKod);
+                            if (rowKu != null) { OKuNazev = rowKu["KuiNazev"].ToString(); }
                         }
-                        DataRow row1 = dtMomc.Rows.Find(Omomckod);
-                        if (row1 != null) { OMomcNazev = row1["MciNazev"].ToString(); }
-                        DataRow row2 = dtCoi.Rows.Find(Ocastobce);
-                        if (row2 != null)
+                        DataRow rowMomc = dtMomc.Rows.Find(Omomckod);
+                        if (rowMomc != null) { OMomcNazev = rowMomc["MciNazev"].ToString(); }
+                        DataRow rowCoi = dtCoi.Rows.Find(Ocastobce);
+                        if (rowCoi != null)
                         {
-                            Oobeckod = row2["CoiKodObce"].ToString();
-                            OCastObceNazev = row2["CoiNazev"].ToString();
+                            Oobeckod = rowCoi["CoiKodObce"].ToString();
+                            OCastObceNazev = rowCoi["CoiNazev"].ToString();
                         }
-                        DataRow row3 = dtObce.Rows.Find(Oobeckod);
-                        if (row3 != null)
+                        DataRow rowObec = dtObce.Rows.Find(Oobeckod);
+                        if (rowObec != null)
                         {
-                            Ookreskod = row3["ObiKodOkres"].ToString();
-                            OObecNazev = row3["ObiNazev"].ToString();
+                            Ookreskod = rowObec["ObiKodOkres"].ToString();
+                            OObecNazev = rowObec["ObiNazev"].ToString();
                         }
                         if (dtAmi.Rows[a]["AmiKodUlice"].ToString() != "")
                         {
@@ -1297,11 +1297,11 @@ namespace Syvafen.Fenix.UirTool
                             // FENZ046 is numbered a + 1 in the same order as FENZ045, so line n in
                             // both files refers to the same address point. A missing or empty
                             // district gives number "0".
-                            DataRow row2 = dtVoi.Rows.Find(dtAmi.Rows[a]["AmiVoKod"]);
+                            DataRow rowVoi = dtVoi.Rows.Find(dtAmi.Rows[a]["AmiVoKod"]);
                             OcisloVo = "0";
-                            if (row2 != null)
+                            if (rowVoi != null)
                             {
-                                OcisloVo = row2["VoiCislo"].ToString();
+                                OcisloVo = rowVoi["VoiCislo"].ToString();
                                 if (OcisloVo == "") { OcisloVo = "0"; }
                             }
                             text = (a + 1) + "|" + OcisloVo + "|" +
