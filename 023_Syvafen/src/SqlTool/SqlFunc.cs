@@ -117,13 +117,13 @@ namespace SqlTool
             {
                 using (OdbcConnection sqlConn = new OdbcConnection(connectString))
                 {
-                    sqlConn.ConnectionTimeout = 5;      // timeout je 5 sekund
+                    sqlConn.ConnectionTimeout = UniConstants.timeODBCconn;      // timeout je 5 sekund
                     sqlConn.Open();
                     try
                     {
                         using (OdbcCommand sqlComm = new OdbcCommand(sqlString, sqlConn))
                         {
-                            sqlComm.CommandTimeout = 5;      // timeout je 5 sekund
+                            sqlComm.CommandTimeout = UniConstants.timeODBCcom;      // timeout je 5 sekund
                             // Both names are uppercased because Oracle's dictionary stores
                             // unquoted identifiers in upper case.
                             sqlComm.Parameters.AddWithValue("tableName", tableName.ToUpper());
