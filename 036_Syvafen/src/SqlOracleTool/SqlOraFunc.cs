@@ -71,16 +71,16 @@ namespace SqlOracleTool {
                     if (readerODBC.HasRows) {
                         exist = true;
                         if (testMode) {
-                            resultDrop = resultDrop + "\r\n" + "--- Našel TMP před DROP --- ".PadRight(78, '-');
+                            resultDrop = resultDrop + "\r\n" + "--- Našel TMP před DROP --- ".PadRight(LL, '-');
                         }
                     } else {
                         if (testMode) {
-                            resultDrop = resultDrop + "\r\n" + ("--- NEnašel před DROP: " + "\r\n" + commandODBC.CommandText).PadRight(78, '-');
+                            resultDrop = resultDrop + "\r\n" + ("--- NEnašel před DROP: " + "\r\n" + commandODBC.CommandText).PadRight(LL, '-');
                         }
                     }
                 }
             } catch (Exception ee) {
-                resultDrop = resultDrop + "\r\n" + "! - chyba v: Hledej tabulku k DROPu ".PadRight(78, '-') + "\r\n" + ee;
+                resultDrop = resultDrop + "\r\n" + "! - chyba v: Hledej tabulku k DROPu ".PadRight(LL, '-') + "\r\n" + ee;
                 result = false;
             }
             commandODBC.Parameters.Clear();
@@ -88,19 +88,19 @@ namespace SqlOracleTool {
                 // The TEMP_ prefix guard keeps DROP from touching anything but temporary tables,
                 // because the name is concatenated into the SQL.
                 if (!tableName.StartsWith("TEMP_", StringComparison.Ordinal)) {
-                    resultDrop = resultDrop + "\r\n" + ("! - Nekorektní jméno dočasné tabulky k DROPu: " + tableName).PadRight(78, '-');
+                    resultDrop = resultDrop + "\r\n" + ("! - Nekorektní jméno dočasné tabulky k DROPu: " + tableName).PadRight(LL, '-');
                     result = false;
                 } else {
                     try {
                         commandODBC.CommandText = ("TRUNCATE TABLE " + tableName).ToString();
                         int resEns = commandODBC.ExecuteNonQuery();
-                        if (testMode) { resultDrop = resultDrop + "\r\n" + ("! - TRUNCATE výsledek: " + resEns.ToString()).PadRight(78, '-'); }
+                        if (testMode) { resultDrop = resultDrop + "\r\n" + ("! - TRUNCATE výsledek: " + resEns.ToString()).PadRight(LL, '-'); }
                         // PURGE skips the recycle bin so the name can be reused at once.
                         commandODBC.CommandText = ("DROP TABLE " + tableName + " PURGE").ToString();
                         resEns = commandODBC.ExecuteNonQuery();
-                        if (testMode) { resultDrop = resultDrop + "\r\n" + ("! - DROP výsledek: " + resEns.ToString()).PadRight(78, '-'); }
+                        if (testMode) { resultDrop = resultDrop + "\r\n" + ("! - DROP výsledek: " + resEns.ToString()).PadRight(LL, '-'); }
                     } catch (Exception ee) {
-                        resultDrop = resultDrop + "\r\n" + "! - chyba v: DROP table ".PadRight(78, '-') + "\r\n" + ee;
+                        resultDrop = resultDrop + "\r\n" + "! - chyba v: DROP table ".PadRight(LL, '-') + "\r\n" + ee;
                         result = false;
                     }
                 }

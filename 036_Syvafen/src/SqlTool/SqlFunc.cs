@@ -3,6 +3,7 @@ namespace SqlTool {
     using System.Data.Odbc;
     using System.IO;
     using SqlOracleTool;
+    using UniConstProp;
 
     public class SqlFunc {
         #region Definice proměnných a konstant
@@ -82,13 +83,11 @@ namespace SqlTool {
             string columnParam = columnName.ToUpper();
             try {
                 using (OdbcConnection connectionODBC = new OdbcConnection(connectString)) {
-                    // Hard-coded to 5 seconds, the same as AppConstants.timeODBCconn and
-                    // timeODBCcom.
-                    connectionODBC.ConnectionTimeout = Convert.ToInt16(5);
+                    connectionODBC.ConnectionTimeout = AppConstants.timeODBCconn;
                     connectionODBC.Open();
                     try {
                         using (OdbcCommand command = new OdbcCommand(queryString, connectionODBC)) {
-                            command.CommandTimeout = Convert.ToInt16(5);
+                            command.CommandTimeout = AppConstants.timeODBCcom;
                             // ODBC binds parameters by position, so they must be added in the same
                             // order as the ? marks; the names are ignored.
                             command.Parameters.AddWithValue("@tableName", tableParam);
