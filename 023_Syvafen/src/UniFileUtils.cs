@@ -16,11 +16,11 @@ static class UniFileUtils
         if (!Directory.Exists(pathDir))
             return -1;              // DIR neexistuje
 
-        DirectoryInfo joursDir = new DirectoryInfo(pathDir);
+        DirectoryInfo pathInfo = new DirectoryInfo(pathDir);
         string fullPathFile;
-        foreach (FileInfo joursFile in joursDir.GetFiles(maskFile))
+        foreach (FileInfo file in pathInfo.GetFiles(maskFile))
         {
-            fullPathFile = Path.Combine(pathDir, joursFile.Name);
+            fullPathFile = Path.Combine(pathDir, file.Name);
             // With an empty textHead every file matching the mask is taken; otherwise only files
             // whose first line equals textHead exactly.
             if ((!string.IsNullOrEmpty(textHead) && kontrolaHlavicky(fullPathFile, textHead, true)) || string.IsNullOrEmpty(textHead))
