@@ -43,8 +43,8 @@ namespace UniClass {
             // Copies the list in order. An empty list gives an empty array; a null list throws.
             String[] ret = new String[ListStr.Count];
             int cnt = 0;
-            foreach (var aa in ListStr) {
-                ret[cnt++] = aa;
+            foreach (var item in ListStr) {
+                ret[cnt++] = item;
             }
             return ret;
         }
@@ -62,10 +62,10 @@ namespace UniClass {
                 // StreamReader detects the encoding from the byte order mark and otherwise reads
                 // UTF-8.
                 using (StreamReader sr = new StreamReader(filePath)) {
-                    string aa = sr.ReadLine();
+                    string line = sr.ReadLine();
                     // The comparison is ordinal and case-sensitive, and the line excludes its line
                     // break. An empty file gives null and fails the check.
-                    if (aa != null && aa == textHead) {
+                    if (line != null && line == textHead) {
                         ret = true;
                     } else if (hlaseni) {
                         WriLog.zapisLog("", true, ("\r\n - ! neplatná hlavička souboru: " + filePath));
@@ -86,8 +86,8 @@ namespace UniClass {
             int kdeSeHlLen = kdeSeHleda.Length;
             // Counts non-overlapping matches: "aaaa" with "aa" gives (4 - 0) / 2 = 2. An empty
             // coSeHleda makes Replace throw.
-            string aa = kdeSeHleda.Replace(coSeHleda, "");
-            return (kdeSeHlLen - aa.Length) / coSeHleda.Length;
+            string after = kdeSeHleda.Replace(coSeHleda, "");
+            return (kdeSeHlLen - after.Length) / coSeHleda.Length;
         }
         /// <summary>
         /// Vrací verzi dll a cestu k ní
