@@ -92,11 +92,11 @@ namespace SqlOracleTool {
                     result = false;
                 } else {
                     try {
-                        commandODBC.CommandText = ("TRUNCATE TABLE " + tableName).ToString();
+                        commandODBC.CommandText = "TRUNCATE TABLE " + tableName;
                         int resEns = commandODBC.ExecuteNonQuery();
                         if (testMode) { resultDrop = resultDrop + "\r\n" + ("! - TRUNCATE výsledek: " + resEns.ToString()).PadRight(LL, '-'); }
                         // PURGE skips the recycle bin so the name can be reused at once.
-                        commandODBC.CommandText = ("DROP TABLE " + tableName + " PURGE").ToString();
+                        commandODBC.CommandText = "DROP TABLE " + tableName + " PURGE";
                         resEns = commandODBC.ExecuteNonQuery();
                         if (testMode) { resultDrop = resultDrop + "\r\n" + ("! - DROP výsledek: " + resEns.ToString()).PadRight(LL, '-'); }
                     } catch (Exception ee) {
