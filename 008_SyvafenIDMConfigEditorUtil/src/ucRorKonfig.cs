@@ -923,7 +923,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
                 string ss = itm.Name;
                 // Only tabs that are currently visible are hidden. Tabs that were already hidden
                 // or collapsed keep their state.
-                if (itm.Name.ToString() != "TabSysTaskRor" )
+                if (itm.Name != "TabSysTaskRor" )
                 {
                     //lze takto zviditelnit pouze, pokud predtim nebyly viditelne  (01.09.2020)
                     if (itm.Visibility == System.Windows.Visibility.Visible)
@@ -931,7 +931,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
                         itm.Visibility = System.Windows.Visibility.Hidden;
                     }
                 }
-                if (itm.Name.ToString() == "TabSysTaskRor")
+                if (itm.Name == "TabSysTaskRor")
                 {
                     owner = itm;
                 }
@@ -985,7 +985,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
             foreach (TabItem itm in polozky)
             {
                 string ss = itm.Name;
-                if (itm.Name.ToString() != "TabRorOrganizace")
+                if (itm.Name != "TabRorOrganizace")
                 {
                     //lze takto zviditelnit pouze, pokud predtim nebyly viditelne  (01.09.2020)
                     if (itm.Visibility == System.Windows.Visibility.Visible)
@@ -993,7 +993,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
                         itm.Visibility = System.Windows.Visibility.Hidden;
                     }
                 }
-                if (itm.Name.ToString() == "TabRorOrganizace")
+                if (itm.Name == "TabRorOrganizace")
                 {
                     owner = itm;
                 }

@@ -178,7 +178,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
         // TabItem created above is the one selected, and no visible tab changes.
         foreach (TabItem tabItem in ic)
         {
-          if (tabItem.Name.ToString() != "TabRorOrganizace" && tabItem.Name.ToString() != "TabSysTaskRor" && tabItem.Name.ToString() != "TabFenixII")
+          if (tabItem.Name != "TabRorOrganizace" && tabItem.Name != "TabSysTaskRor" && tabItem.Name != "TabFenixII")
           {
             tabItem.Visibility = Visibility.Visible;
           }
@@ -187,7 +187,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
             tabItem.Visibility = Visibility.Hidden;
           }
 
-          if (tabItem.Name.ToString() == "TabRor")
+          if (tabItem.Name == "TabRor")
           {
             tabR = tabItem;
           }

@@ -165,10 +165,10 @@ namespace Syvafen.IDM.ConfigEditorUtil
             // shown again before returning to TabRor.
             foreach (TabItem titem in collectionTabItems)
             {
-                if (titem.Name.ToString() == "TabRorOrganizace" || titem.Name.ToString() == "TabSysTaskRor") { titem.Visibility = Visibility.Collapsed; }
+                if (titem.Name == "TabRorOrganizace" || titem.Name == "TabSysTaskRor") { titem.Visibility = Visibility.Collapsed; }
                 else { titem.Visibility = Visibility.Visible; }
 
-                if (titem.Name.ToString() == "TabRor") { tiTabulkaRor = titem; }
+                if (titem.Name == "TabRor") { tiTabulkaRor = titem; }
             }
 
             // If no tab is named TabRor, this selects the new TabItem, which is not attached to
