@@ -1234,61 +1234,61 @@ namespace Syvafen.IDM.ConfigEditorUtil
         /// <param name="hlavniOkno"></param>
         public void UlozitPantheon(MainWindow hlavniOkno = null)
         {
-            string navzev = string.Empty;
+            string polozkaNazev = string.Empty;
             string hodnota = string.Empty;
             // The result of this call with empty name and value is not used.
-            hlavniOkno.ucRorKonfig.ExistujePolozkaHodnotaPantheon(navzev, hodnota);
+            hlavniOkno.ucRorKonfig.ExistujePolozkaHodnotaPantheon(polozkaNazev, hodnota);
             //Uložení do Pantheonu
             if (!hlavniOkno.ucRorKonfig.HegPripojeni()) return;
             using (new Noris.Clients.ServiceGate.LogOnScope(hlavniOkno.ucRorKonfig.HGConnection.SGC, hlavniOkno.ucRorKonfig.HGConnection.LogonInfo))
             {
-                navzev = "ror_org_id_" + _klicRadek.ToString();
+                polozkaNazev = "ror_org_id_" + _klicRadek.ToString();
                 hodnota = OrgId;
                 Noris.WS.ServiceGate.DataRecord dataRec1 = new Noris.WS.ServiceGate.DataRecord();
                 dataRec1.ClassId = 3800225;
                 dataRec1.FolderId = 3800262;
                 dataRec1.Master.SetAttribute("cislo_poradace", 3800262);
-                dataRec1.Master.SetAttribute("nazev_polozky", navzev);
+                dataRec1.Master.SetAttribute("nazev_polozky", polozkaNazev);
                 dataRec1.IdentifierSettings.KeyDataItems = new Noris.WS.ServiceGate.KeyDataItemList("nazev_polozky");
                 dataRec1.Master.SetAttribute("hodnota_polozky", hodnota);
 
-                navzev = "ror_orgnadr_id_" + _klicRadek.ToString();
+                polozkaNazev = "ror_orgnadr_id_" + _klicRadek.ToString();
                 hodnota = OrgIdNadrizena;
                 Noris.WS.ServiceGate.DataRecord dataRec2 = new Noris.WS.ServiceGate.DataRecord();
                 dataRec2.ClassId = 3800225;
                 dataRec2.FolderId = 3800262;
                 dataRec2.Master.SetAttribute("cislo_poradace", 3800262);
-                dataRec2.Master.SetAttribute("nazev_polozky", navzev);
+                dataRec2.Master.SetAttribute("nazev_polozky", polozkaNazev);
                 dataRec2.IdentifierSettings.KeyDataItems = new Noris.WS.ServiceGate.KeyDataItemList("nazev_polozky");
                 dataRec2.Master.SetAttribute("hodnota_polozky", hodnota);
 
-                navzev = "ror_org_nazev_" + _klicRadek.ToString();
+                polozkaNazev = "ror_org_nazev_" + _klicRadek.ToString();
                 hodnota = this._orgNazev;
                 Noris.WS.ServiceGate.DataRecord dataRec3 = new Noris.WS.ServiceGate.DataRecord();
                 dataRec3.ClassId = 3800225;
                 dataRec3.FolderId = 3800262;
                 dataRec3.Master.SetAttribute("cislo_poradace", 3800262);
-                dataRec3.Master.SetAttribute("nazev_polozky", navzev);
+                dataRec3.Master.SetAttribute("nazev_polozky", polozkaNazev);
                 dataRec3.IdentifierSettings.KeyDataItems = new Noris.WS.ServiceGate.KeyDataItemList("nazev_polozky");
                 dataRec3.Master.SetAttribute("hodnota_polozky", hodnota);
 
-                navzev = "ror_org_ic_" + _klicRadek.ToString();
+                polozkaNazev = "ror_org_ic_" + _klicRadek.ToString();
                 hodnota = this._orgIco;
                 Noris.WS.ServiceGate.DataRecord dataRec4 = new Noris.WS.ServiceGate.DataRecord();
                 dataRec4.ClassId = 3800225;
                 dataRec4.FolderId = 3800262;
                 dataRec4.Master.SetAttribute("cislo_poradace", 3800262);
-                dataRec4.Master.SetAttribute("nazev_polozky", navzev);
+                dataRec4.Master.SetAttribute("nazev_polozky", polozkaNazev);
                 dataRec4.IdentifierSettings.KeyDataItems = new Noris.WS.ServiceGate.KeyDataItemList("nazev_polozky");
                 dataRec4.Master.SetAttribute("hodnota_polozky", hodnota);
 
-                navzev = "ror_org_delitel_" + _klicRadek.ToString();
+                polozkaNazev = "ror_org_delitel_" + _klicRadek.ToString();
                 hodnota = this.OrgDelitel;
                 Noris.WS.ServiceGate.DataRecord dataRec5 = new Noris.WS.ServiceGate.DataRecord();
                 dataRec5.ClassId = 3800225;
                 dataRec5.FolderId = 3800262;
                 dataRec5.Master.SetAttribute("cislo_poradace", 3800262);
-                dataRec5.Master.SetAttribute("nazev_polozky", navzev);
+                dataRec5.Master.SetAttribute("nazev_polozky", polozkaNazev);
                 dataRec5.IdentifierSettings.KeyDataItems = new Noris.WS.ServiceGate.KeyDataItemList("nazev_polozky");
                 dataRec5.Master.SetAttribute("hodnota_polozky", hodnota);
 
