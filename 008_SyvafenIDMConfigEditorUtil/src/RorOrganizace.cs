@@ -131,7 +131,6 @@ namespace Syvafen.IDM.ConfigEditorUtil
                     {
                         RorOrganizace orgKlic = new RorOrganizace();
                         orgKlic._orgId = rorResultWs.OrganizationsArr[i].Id;
-                        string xOmp = rorResultWs.OrganizationsArr[i].Logo;
                         orgKlic._orgIco = rorResultWs.OrganizationsArr[i].Ic;
                         orgKlic._orgNazev = rorResultWs.OrganizationsArr[i].Name;
                         orgKlic._orgIdNadrizena = rorResultWs.OrganizationsArr[i].IdOrganization;
