@@ -116,16 +116,12 @@ namespace Syvafen.Core.Data.Scripting
     {
       Trace.TraceInformation("GetScriptNamesFromSysinfo - Begin");
       IList<string> retVal = new List<string>();
-      string strDatabase2 = dc.Database.ToString();
       OleDbCommand cmdScriptExists = dc.GetNewCommand();
       cmdScriptExists.CommandType = CommandType.Text;
       cmdScriptExists.CommandText
         = string.Format("select distinct popis from {0} order by 1", sysinfoTableName);
-      string strSQLConnect = cmdScriptExists.Connection.ConnectionString.ToString();
       try
       {
-        strSQLConnect = cmdScriptExists.Connection.ConnectionString.ToString();
-
         var data = dc.GetData(cmdScriptExists);
         foreach (DataRow row in data.Rows)
           retVal.Add(DAKonverze.ToString(row[0]));
