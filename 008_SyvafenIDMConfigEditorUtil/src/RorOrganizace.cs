@@ -1651,7 +1651,6 @@ namespace Syvafen.IDM.ConfigEditorUtil
                     dataCmd.Parameters.Add("@polozkaNazev", OleDbType.VarChar).Value = polozkaNazev;
                     dataCmd.CommandText = "SELECT * from sau_uziv_nast WHERE nazev_polozky =?";
                     dataTbl = dataConn.GetData(dataCmd);
-                    int pocetRadku = dataTbl.Rows.Count;
                     for (int row = 0; row < dataTbl.Rows.Count; row++)
                     {
                         _orgIdNadrizena = Convert.ToString(dataTbl.Rows[row]["hodnota_polozky"]);
@@ -1676,7 +1675,6 @@ namespace Syvafen.IDM.ConfigEditorUtil
                     dataCmd.Parameters.Add("@polozkaNazev", OleDbType.VarChar).Value = polozkaNazev;
                     dataCmd.CommandText = "SELECT * from sau_uziv_nast WHERE nazev_polozky =?";
                     dataTbl = dataConn.GetData(dataCmd);
-                    int pocetRadku = dataTbl.Rows.Count;
                     for (int row = 0; row < dataTbl.Rows.Count; row++)
                     {
                         _orgNazev = Convert.ToString(dataTbl.Rows[row]["hodnota_polozky"]);

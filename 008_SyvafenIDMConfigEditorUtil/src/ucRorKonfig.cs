@@ -218,7 +218,6 @@ namespace Syvafen.IDM.ConfigEditorUtil
             TextBox txt = sender as TextBox;
 
             int nCaretPosition = txt.SelectionStart;
-            int nSelectionLength = txt.SelectionLength;
 
             string sNum = string.Empty;
             // Digits are kept, and so are control characters. Everything else is removed on every

@@ -568,7 +568,6 @@ namespace Syvafen.IDM.ConfigEditorUtil
     {
       TextBox txtSender = sender as TextBox;
       int selectionStart = txtSender.SelectionStart;
-      int selectionLenght = txtSender.SelectionLength;
 
       string strForbidden = string.Empty;
 
