@@ -559,26 +559,25 @@ namespace Syvafen.IDM.ConfigEditorUtil
     }
 
     /// <summary>
-    /// Keeps only digits and control characters, despite the variable name; strForbidden holds the
-    /// allowed text. The caret is put back at its old position, clamped to the new length, and the
-    /// selection length is not restored. Both ID and IČ boxes use this handler, so IDs are
-    /// numeric-only too.
+    /// Keeps only digits and control characters. The caret is put back at its old position, clamped
+    /// to the new length, and the selection length is not restored. Both ID and IČ boxes use this
+    /// handler, so IDs are numeric-only too.
     /// </summary>
     private void txtIco_KeyUp(object sender, System.Windows.Input.KeyEventArgs e)
     {
       TextBox txtSender = sender as TextBox;
       int selectionStart = txtSender.SelectionStart;
 
-      string strForbidden = string.Empty;
+      string strAllowed = string.Empty;
 
       foreach (char c in txtSender.Text.ToCharArray())
       {
         if (Char.IsDigit(c) || Char.IsControl(c))
         {
-          strForbidden += c.ToString();
+          strAllowed += c.ToString();
         }
       }
-      txtSender.Text = strForbidden;
+      txtSender.Text = strAllowed;
 
       // Example: the text "12a3" with the caret at 4 becomes "123", and the caret moves to 3.
       txtSender.SelectionStart = selectionStart <= txtSender.Text.Length ? selectionStart : txtSender.Text.Length;
