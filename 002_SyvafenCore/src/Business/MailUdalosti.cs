@@ -26,8 +26,6 @@ namespace Syvafen.Core.Business
 		/// </summary>
 		private OleDbCommand cmdMailUdalosti(DataConnector DataConnector)
 		{
-			Crypto crypto = new Crypto();
-
 			OleDbCommand cmd = DataConnector.GetNewCommand();
 			cmd.CommandType = CommandType.Text;
 			cmd.Parameters.Add("@idMail", OleDbType.Integer).Value = IdMail;
