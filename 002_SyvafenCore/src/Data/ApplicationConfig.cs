@@ -221,7 +221,7 @@ namespace Syvafen.Core.Data
             value = cfg.GetNotEncryptedParameterValue(ConfigSectionName, VytvaretTraceLogyElementName);
             _logovatTrace = !string.IsNullOrEmpty(value) && Convert.ToBoolean(value);
 
-            _eGonUrl = _eGonUrl = cfg.GetNotEncryptedParameterValue(ConfigSectionName, EGonUrlElementName);
+            _eGonUrl = cfg.GetNotEncryptedParameterValue(ConfigSectionName, EGonUrlElementName);
             _adresarSouboruRuian = cfg.GetNotEncryptedParameterValue(ConfigSectionName, AdresarSouboruRuianElementName);
             _adresarLogovaniIszr = cfg.GetNotEncryptedParameterValue(ConfigSectionName, AdresarLogovaniIszrElementName);
             _adresarLogovaniTrace = cfg.GetNotEncryptedParameterValue(ConfigSectionName, AdresarLogovaniTraceLoguElementName);
