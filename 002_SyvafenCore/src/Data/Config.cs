@@ -108,19 +108,19 @@ namespace Syvafen.Core.Data
         {
 
             Configuration config = ConfigurationManager.OpenExeConfiguration(_configurationPath.Path);
-            ClientSettingsSection session = (ClientSettingsSection)config.GetSection(configSekce);
-            if (session == null)
+            ClientSettingsSection section = (ClientSettingsSection)config.GetSection(configSekce);
+            if (section == null)
             {
                 throw new Exceptions.ConfigException(String.Format("Nelze získat sekci {0}", configSekce));
             }
-            if (session.Settings.Get(novyElement) == null)
+            if (section.Settings.Get(novyElement) == null)
             {
                 SettingElement element = new SettingElement(novyElement, SettingsSerializeAs.String);
                 element.Value.ValueXml = new XmlDocument().CreateElement("value");
                 // New elements start with the value "FNX". An existing element is never
                 // overwritten.
                 element.Value.ValueXml.InnerText = "FNX";
-                session.Settings.Add(element);
+                section.Settings.Add(element);
                 try
                 {
                     config.Save();
