@@ -838,8 +838,6 @@ namespace Syvafen.IDM.ConfigEditorUtil
         {
             // The next id is taken before the IČ check. Both run against ror_konfig.
             int idNastaveni = ZiskatMaximalniId(jePNT, hlavniOkno);
-            string hodnota = string.Empty;
-            string polozkaNazev = string.Empty;
 
             if (idNastaveni == 0)
             {

@@ -468,7 +468,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
 
                 try
                 {
-                    InsertUpdateResponse response = request.Process(_HegConnection.SGC);
+                    request.Process(_HegConnection.SGC);
                     // odpověď je vlastně načtení toho, co bylo zadáno tedy nemusí se to nijak vyčítat.
 
                 }
@@ -919,7 +919,6 @@ namespace Syvafen.IDM.ConfigEditorUtil
             TabItem owner = new TabItem();
             foreach (TabItem itm in polozky)
             {
-                string ss = itm.Name;
                 // Only tabs that are currently visible are hidden. Tabs that were already hidden
                 // or collapsed keep their state.
                 if (itm.Name != "TabSysTaskRor" )
@@ -983,7 +982,6 @@ namespace Syvafen.IDM.ConfigEditorUtil
             TabItem owner = new TabItem();
             foreach (TabItem itm in polozky)
             {
-                string ss = itm.Name;
                 if (itm.Name != "TabRorOrganizace")
                 {
                     //lze takto zviditelnit pouze, pokud predtim nebyly viditelne  (01.09.2020)

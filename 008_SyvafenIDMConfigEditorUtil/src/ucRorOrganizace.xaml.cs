@@ -82,8 +82,6 @@ namespace Syvafen.IDM.ConfigEditorUtil
     public ucRorOrganizace()
     {
       InitializeComponent();
-      Window currentWindow1 = Application.Current.MainWindow;
-      RorOrganizace _rorSeznamOrganizaci = new RorOrganizace();
 
       // The form starts on the list, with both edit tabs hidden until a detail is opened or a new
       // organisation is added.
