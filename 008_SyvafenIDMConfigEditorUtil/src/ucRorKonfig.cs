@@ -183,16 +183,16 @@ namespace Syvafen.IDM.ConfigEditorUtil
                     strTypSql = et.ToString();
                 }
                 //nastaveni combo vyberu na databazi co se nahrala
-                int tt = 0;
-                // tt tracks the position in the same GetValues sequence used to fill the combo.
+                int poradi = 0;
+                // poradi tracks the position in the same GetValues sequence used to fill the combo.
                 // Example: if the stored name is the third enum value, SelectedIndex becomes 2.
                 foreach (enDatabaze item in Enum.GetValues(typeof(enDatabaze)))
                 {
                     if (item.ToString() == strTypSql)
                     {
-                        CmbTypSql.SelectedIndex = tt;
+                        CmbTypSql.SelectedIndex = poradi;
                     }
-                    tt = tt + 1;
+                    poradi = poradi + 1;
                 }
             }        
         }

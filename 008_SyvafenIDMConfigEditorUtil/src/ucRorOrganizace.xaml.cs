@@ -58,15 +58,15 @@ namespace Syvafen.IDM.ConfigEditorUtil
 
     public void NactiSeznamOrganizaciWsRor(string uploadSlozka)
     {
-        RorOrganizace _rorSeznamOrganizaci = new RorOrganizace();
-        _rorSeznamOrganizaci.OrgWsdlRor = _wsdlRor;
+        RorOrganizace rorSeznamOrganizaci = new RorOrganizace();
+        rorSeznamOrganizaci.OrgWsdlRor = _wsdlRor;
         MainWindow mw = Application.Current.MainWindow as MainWindow;
         _jePNT = (mw._appConfig.DbUdajuRor == "PNT") ? true : false;
 
         try
         {
           Cursor = System.Windows.Input.Cursors.Wait;
-          dgOrganizace.ItemsSource = _rorSeznamOrganizaci.SeznamOrganizaciWsRor(_jePNT, mw);
+          dgOrganizace.ItemsSource = rorSeznamOrganizaci.SeznamOrganizaciWsRor(_jePNT, mw);
           Cursor = System.Windows.Input.Cursors.Arrow;
         }
         catch (System.Net.WebException ex)
@@ -76,7 +76,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
         }
         // The connection-test result is copied even after a WebException, so callers can read
         // TestPripojeniWs to see whether the service was reachable.
-        _testPripojeniWs = _rorSeznamOrganizaci.TestPripojeniWs;
+        _testPripojeniWs = rorSeznamOrganizaci.TestPripojeniWs;
     }
     
     public ucRorOrganizace()
@@ -589,14 +589,14 @@ namespace Syvafen.IDM.ConfigEditorUtil
 
       _jePNT = (mw._appConfig.DbUdajuRor == "PNT") ? true : false;
 
-      RorOrganizace _rorSeznamOrganizaci = new RorOrganizace();
-      _rorSeznamOrganizaci.OrgWsdlRor = _wsdlRor;
-      dgOrganizace.ItemsSource = _rorSeznamOrganizaci.SeznamOrganizaciWsRor(_jePNT, mw);
+      RorOrganizace rorSeznamOrganizaci = new RorOrganizace();
+      rorSeznamOrganizaci.OrgWsdlRor = _wsdlRor;
+      dgOrganizace.ItemsSource = rorSeznamOrganizaci.SeznamOrganizaciWsRor(_jePNT, mw);
 
       mw.ucRorOrganizace.Cursor = System.Windows.Input.Cursors.Arrow;
       Cursor = System.Windows.Input.Cursors.Arrow;
 
-      _testPripojeniWs = _rorSeznamOrganizaci.TestPripojeniWs;
+      _testPripojeniWs = rorSeznamOrganizaci.TestPripojeniWs;
     }
 
     private struct FormularAdresaX
@@ -728,19 +728,19 @@ namespace Syvafen.IDM.ConfigEditorUtil
         {
           if (poradiKonfig > 0)
           {
-            ucZalozkaKonfigGraf trD = (ucZalozkaKonfigGraf)tabItem.Content;
-            _OrgDetail.OrgConfigArr[poradiKonfig - 1].ZalozkaName = trD.txtZalozkaNazev.Text.Trim();
-            _OrgDetail.OrgConfigArr[poradiKonfig - 1].FakturyFlg = (trD.checkFakturyRozpad.IsChecked.Value) ? "1" : "0";
-            _OrgDetail.OrgConfigArr[poradiKonfig - 1].GraphId = trD.txtGrafId.Text.Trim();
-            _OrgDetail.OrgConfigArr[poradiKonfig - 1].GraphName = trD.txtGrafJmeno.Text.Trim();
-            _OrgDetail.OrgConfigArr[poradiKonfig - 1].Speed = trD.txtGrafRychlostAnimace.Text.Trim();
+            ucZalozkaKonfigGraf zalozka = (ucZalozkaKonfigGraf)tabItem.Content;
+            _OrgDetail.OrgConfigArr[poradiKonfig - 1].ZalozkaName = zalozka.txtZalozkaNazev.Text.Trim();
+            _OrgDetail.OrgConfigArr[poradiKonfig - 1].FakturyFlg = (zalozka.checkFakturyRozpad.IsChecked.Value) ? "1" : "0";
+            _OrgDetail.OrgConfigArr[poradiKonfig - 1].GraphId = zalozka.txtGrafId.Text.Trim();
+            _OrgDetail.OrgConfigArr[poradiKonfig - 1].GraphName = zalozka.txtGrafJmeno.Text.Trim();
+            _OrgDetail.OrgConfigArr[poradiKonfig - 1].Speed = zalozka.txtGrafRychlostAnimace.Text.Trim();
             for (int i = 0; i < _OrgDetail.OrgConfigArr[poradiKonfig - 1].Color.Length; i++)
             {
               // Colour boxes are looked up by name, txtGrafBarva1, txtGrafBarva2 and so on. A
               // colour with no matching box keeps its previous value.
               string barvaIdx = "txtGrafBarva" + (i + 1).ToString();
 
-              TextBox txtBarva = (TextBox)trD.FindName(barvaIdx);
+              TextBox txtBarva = (TextBox)zalozka.FindName(barvaIdx);
 
               if (txtBarva != null)
               {
