@@ -318,13 +318,13 @@ namespace Syvafen.IDM.ConfigEditorUtil
                     DbProfil = TxtDatabaze.Text,
                 };
 
-                var hegResultBuilder = "";
+                var hegChyba = "";
 
                 this.Cursor = Cursors.Wait;
 
                 // The call blocks the UI thread; the wait cursor shows only because it is set
                 // before the call.
-                if (heg.VerifyHeGConnect(ref hegResultBuilder))
+                if (heg.VerifyHeGConnect(ref hegChyba))
                 {
                     this.Cursor = Cursors.Arrow;
                     msgBoxWithDetails.ShowInformation("Test spojení byl úspěšně dokončen.", "Připojení k db " + heg.DbProfil + " je v pořádku.", msgBoxWithDetails.enIconStyle.Upozorneni, "Informace");
@@ -339,9 +339,9 @@ namespace Syvafen.IDM.ConfigEditorUtil
                 {
                     this.Cursor = Cursors.Arrow;
                     IsConnectionOk = false;
-                    ConnectionOkText = hegResultBuilder;
+                    ConnectionOkText = hegChyba;
                     RefreshConnectionInfoIncludingOtherUc();
-                    msgBoxWithDetails.ShowInformation("Při testu připojení k db Pantheon došlo k chybě.", hegResultBuilder,
+                    msgBoxWithDetails.ShowInformation("Při testu připojení k db Pantheon došlo k chybě.", hegChyba,
                         msgBoxWithDetails.enIconStyle.Chyba, "Problém při testu připojení.");
                 }
                 // Restores the cursor on both paths; if VerifyHeGConnect throws, the cursor stays
