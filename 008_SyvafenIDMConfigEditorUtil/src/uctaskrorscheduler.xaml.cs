@@ -92,11 +92,11 @@ namespace Syvafen.IDM.ConfigEditorUtil
         {
             try
             {
-                string cestaPoznak = VybratSouborExe();
-                if (!String.IsNullOrEmpty(cestaPoznak) == true)
+                string cestaExe = VybratSouborExe();
+                if (!String.IsNullOrEmpty(cestaExe) == true)
                 {
-                    txtCestaZnak.Text = cestaPoznak;
-                    txtCestaZnak.ToolTip = cestaPoznak;
+                    txtCestaZnak.Text = cestaExe;
+                    txtCestaZnak.ToolTip = cestaExe;
                 }
             }
             catch (Exception ex)
@@ -111,18 +111,18 @@ namespace Syvafen.IDM.ConfigEditorUtil
 
         private bool KontrolaSoubor(string soubor)
         {
-            long d = 0;
+            long delka = 0;
 
             // An empty or whitespace-only path fails without showing a message. The caller then
             // shows its own warning.
             if (soubor.Trim().Length == 0) { return false; }
 
-            // If the file can't be read, d stays 0. The zero-size warning then follows as well,
+            // If the file can't be read, delka stays 0. The zero-size warning then follows as well,
             // and the method returns false.
-            try { d = new FileInfo(soubor).Length; }
+            try { delka = new FileInfo(soubor).Length; }
             catch (Exception) { System.Windows.MessageBox.Show("Vybraný soubor nebyl nalezen nebo cesta k němu není správná.", "Kontrola souboru", MessageBoxButton.OK, MessageBoxImage.Warning); }
 
-            if (d == 0)
+            if (delka == 0)
             {
                 System.Windows.MessageBox.Show("Vybraný soubor má nulovou velikost.", "Kontrola souboru", MessageBoxButton.OK, MessageBoxImage.Warning);
                 return false;
@@ -133,7 +133,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
 
         private static string VybratSouborExe()
         {
-            string cestaEditRelace = string.Empty;
+            string cestaExe = string.Empty;
 
             using (OpenFileDialog ofd = new OpenFileDialog())
             {
@@ -145,11 +145,11 @@ namespace Syvafen.IDM.ConfigEditorUtil
                 // string. The caller then leaves the path textbox unchanged.
                 if (string.IsNullOrWhiteSpace(ofd.FileName) == false)
                 {
-                    cestaEditRelace = ofd.FileName;
+                    cestaExe = ofd.FileName;
                 }
             }
 
-            return cestaEditRelace;
+            return cestaExe;
         }
 
         private void btnZpetNaZalozkuRorClick(object sender, RoutedEventArgs e)
@@ -209,8 +209,8 @@ namespace Syvafen.IDM.ConfigEditorUtil
             // This builds the time part of the start boundary. For example, hour 08 and minute 05
             // give "T08:05:00". The date part is today's date, so the string has the form
             // yyyy-MM-ddTHH:mm:ss.
-            string ch = "T" + cmbHodiny.SelectedItem.ToString() + ":" + cmbMinuty.SelectedValue.ToString() + ":00";
-            trigger.StartBoundary = DateTime.Now.ToString("yyyy-MM-dd") + ch;
+            string cas = "T" + cmbHodiny.SelectedItem.ToString() + ":" + cmbMinuty.SelectedValue.ToString() + ":00";
+            trigger.StartBoundary = DateTime.Now.ToString("yyyy-MM-dd") + cas;
             trigger.Enabled = true;
 
             IActionCollection actions = task.Actions;
