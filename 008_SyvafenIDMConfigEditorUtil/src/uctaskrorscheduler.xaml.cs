@@ -227,8 +227,7 @@ namespace Syvafen.IDM.ConfigEditorUtil
                     IExecAction exec = (action as IExecAction);
                     // The working directory is set to the folder of the chosen exe. This replaces
                     // the fixed folder assigned above, so the program runs next to its own files.
-                    string workingDir = Path.GetDirectoryName(exec.Path);
-                    exec.WorkingDirectory = workingDir;
+                    exec.WorkingDirectory = Path.GetDirectoryName(exec.Path);
 
                     break;
 
