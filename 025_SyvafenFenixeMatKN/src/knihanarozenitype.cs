@@ -83,10 +83,10 @@ namespace Syvafen.Fenix.eMatKN
             else
             {
                 int length = this.zaznamField.Length;
-                zaznamtype[] newDd = new zaznamtype[length + 1];
-                System.Array.Copy(this.zaznamField, newDd, length);
-                newDd[length] = zaznam;
-                this.zaznamField = newDd;
+                zaznamtype[] newArray = new zaznamtype[length + 1];
+                System.Array.Copy(this.zaznamField, newArray, length);
+                newArray[length] = zaznam;
+                this.zaznamField = newArray;
             }
 
            

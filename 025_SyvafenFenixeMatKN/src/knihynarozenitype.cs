@@ -54,10 +54,10 @@ namespace Syvafen.Fenix.eMatKN
             else
             {
                 int length=this.knihaNarozeniField.Length;
-                knihanarozenitype[] newDd=new knihanarozenitype[length+1];
-                System.Array.Copy(this.knihaNarozeniField,newDd,length);
-                newDd[length]=knihaNarozeni;
-                this.knihaNarozeniField=newDd;
+                knihanarozenitype[] newArray=new knihanarozenitype[length+1];
+                System.Array.Copy(this.knihaNarozeniField,newArray,length);
+                newArray[length]=knihaNarozeni;
+                this.knihaNarozeniField=newArray;
                 
             }
         }

@@ -62,10 +62,10 @@ namespace Syvafen.Fenix.eMatKN
             else
             {
                 int length = this.verzeField.Length;
-                verzetype[] newDd = new verzetype[length + 1];
-                System.Array.Copy(this.verzeField, newDd, length);
-                newDd[length] = verze;
-                this.verzeField = newDd;
+                verzetype[] newArray = new verzetype[length + 1];
+                System.Array.Copy(this.verzeField, newArray, length);
+                newArray[length] = verze;
+                this.verzeField = newArray;
             }
         }
 
