@@ -73,8 +73,7 @@ namespace Syvafen.Fenix.eMatKN
         {
             if (!emptyGuid) return System.Guid.NewGuid().ToString();
 
-            System.Guid NewId = System.Guid.Empty;
-            return NewId.ToString();
+            return System.Guid.Empty.ToString();
         }
     }
 
