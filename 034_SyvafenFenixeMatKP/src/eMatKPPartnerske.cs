@@ -142,8 +142,7 @@ namespace Syvafen.Fenix.eMatKP {
             if (!emptyGuid)
                 return System.Guid.NewGuid().ToString();
             else {
-                Guid _guidEmpty = Guid.Empty;
-                return _guidEmpty.ToString();
+                return Guid.Empty.ToString();
             }
         }
 

@@ -84,8 +84,7 @@ namespace Syvafen.Fenix.eMatKP
                 return System.Guid.NewGuid().ToString();
             else
             {
-                System.Guid guidNull = System.Guid.Empty;
-                return guidNull.ToString();
+                return System.Guid.Empty.ToString();
             }
         }
     }
