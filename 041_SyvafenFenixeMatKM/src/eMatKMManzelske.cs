@@ -138,8 +138,7 @@ namespace Syvafen.Fenix.eMatKM
                 return System.Guid.NewGuid().ToString();
             else
             {
-                System.Guid myGuid = System.Guid.Empty;
-                return myGuid.ToString();
+                return System.Guid.Empty.ToString();
             }
         }
 
