@@ -66,8 +66,7 @@ namespace Syvafen.Fenix.eMatKU
             }
             else
             {
-                Guid myGuid = Guid.Empty;
-                return myGuid.ToString();
+                return Guid.Empty.ToString();
             }
         }
     }
