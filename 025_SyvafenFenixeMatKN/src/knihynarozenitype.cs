@@ -89,7 +89,7 @@ namespace Syvafen.Fenix.eMatKN
             {
                 using(System.IO.FileStream myfilestream=new System.IO.FileStream(pathAndName,System.IO.FileMode.Create))
                 {
-                    xmlserializ.Serialize(myfilestream, (knihynarozenitype)this);
+                    xmlserializ.Serialize(myfilestream, this);
                 }//using
 
                 return true;
