@@ -60,12 +60,11 @@ namespace Syvafen.Fenix.eMatKP {
         public bool SerializeToXml(string pathAndName, out string exMessage) {
             exMessage = string.Empty;
 
-            var fileName = pathAndName;
-            if (System.IO.File.Exists(fileName)) {
-                System.IO.FileAttributes attributes = System.IO.File.GetAttributes(fileName);
+            if (System.IO.File.Exists(pathAndName)) {
+                System.IO.FileAttributes attributes = System.IO.File.GetAttributes(pathAndName);
                 if (attributes.HasFlag(System.IO.FileAttributes.ReadOnly) ||
                     attributes.HasFlag(System.IO.FileAttributes.Hidden)) {
-                    exMessage = "Chyba při serializaci: Soubor " + fileName + " již existuje a nelze přepsat.";
+                    exMessage = "Chyba při serializaci: Soubor " + pathAndName + " již existuje a nelze přepsat.";
                     return false;
                 }
             }
@@ -74,7 +73,7 @@ namespace Syvafen.Fenix.eMatKP {
             var x = new System.Xml.Serialization.XmlSerializer(typeof(Syvafen.Fenix.eMatKP.knihypartnerstvitype));
 
             try {
-                using (var stream = new System.IO.FileStream(fileName, System.IO.FileMode.Create)) {
+                using (var stream = new System.IO.FileStream(pathAndName, System.IO.FileMode.Create)) {
                     x.Serialize(stream, this);
                 }
                 return true;
