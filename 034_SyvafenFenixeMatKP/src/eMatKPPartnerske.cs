@@ -70,11 +70,11 @@ namespace Syvafen.Fenix.eMatKP {
             }
 
             // Serializace do souboru
-            var x = new System.Xml.Serialization.XmlSerializer(typeof(Syvafen.Fenix.eMatKP.knihypartnerstvitype));
+            var serializer = new System.Xml.Serialization.XmlSerializer(typeof(Syvafen.Fenix.eMatKP.knihypartnerstvitype));
 
             try {
                 using (var stream = new System.IO.FileStream(pathAndName, System.IO.FileMode.Create)) {
-                    x.Serialize(stream, this);
+                    serializer.Serialize(stream, this);
                 }
                 return true;
             }
