@@ -100,7 +100,7 @@ namespace Syvafen.Fenix.RobTool
                 nenalezeno = 0, nalezeno = 0, nalezenoVic = 0, rozdil = 0, zpochyb = 0, nalezenoNavic = 0;
 
             string vysChyba = "", vysZpochyb="", vysNavic="";
-            int k;
+            int celkemNeplatnych;
             bool rozdilAdresy;
             string rodnejm, kodobce, nazco, nazuvp, cislod, ciso;
             string statNar, obcans, obcDalsi, mistoNar, znakdc, koduo1, porc, adresaUradu, pco;
@@ -623,7 +623,7 @@ namespace Syvafen.Fenix.RobTool
 
                 //až po uzavření connectu
 
-                k = chybaObec + chybaUdaje;
+                celkemNeplatnych = chybaObec + chybaUdaje;
 
                 fw.WriteLine(NR + "----- Rozdíly v údajích ZR - ROB ".PadRight(LL, '-') + vysChyba + "\r\n\r\n" +
                              "----- Zpochybněné údaje v ZR  /N-nesprávný, X-nedostupný, F-nesprávný tvar, Y-nenaplněný ".PadRight(LL, '-') + vysZpochyb + "\r\n\r\n" +
@@ -639,7 +639,7 @@ namespace Syvafen.Fenix.RobTool
                     (nalezenoNavic > 0 ? ("\r\nPočet osob navíc v ROB       : " + nalezenoNavic) : "") +
                     (chybaObec > 0 ? obr + "\r\nPočet řádků s neplatným názvem obce : " + chybaObec : "") +
                     (chybaUdaje > 0 ? "\r\nPočet řádků s neuvedeným celým jménem nebo datumem narození osoby: " + chybaUdaje : "") +
-                    (chybaObec == k || chybaUdaje == k ? "" : "\r\nCelkem počet neplatných CSV řádků   : " + k) +
+                    (chybaObec == celkemNeplatnych || chybaUdaje == celkemNeplatnych ? "" : "\r\nCelkem počet neplatných CSV řádků   : " + celkemNeplatnych) +
                     obr + "\r\nKonec porovnání volebního seznamu v ROB.  " + DateTime.Now;
 
                 fw.WriteLine(souhrn + NR + dvojRadek);
@@ -675,7 +675,7 @@ namespace Syvafen.Fenix.RobTool
                 zpochyb = 0, nalezenoNavic = 0;
 
             string vysChyba = "", vysZpochyb = "", vysNavic = "";
-            int k;
+            int celkemNeplatnych;
             bool rozdilAdresy;
             string rodnejm, kodobce, nazco, nazuvp, cislod, ciso;
             string statNar, obcans, obcDalsi, mistoNar, znakdc, koduo1, porc, adresaUradu;
@@ -1091,7 +1091,7 @@ namespace Syvafen.Fenix.RobTool
 
                 //až po uzavření connectu
 
-                k = chybaObec + chybaUdaje;
+                celkemNeplatnych = chybaObec + chybaUdaje;
 
                 fw.WriteLine(NR + "----- Rozdíly v údajích ZR - ROB ".PadRight(LL, '-') + vysChyba + "\r\n\r\n" +
                              "----- Zpochybněné údaje v ZR  /N-nesprávný, X-nedostupný, F-nesprávný tvar, Y-nenaplněný ".PadRight(LL, '-') + vysZpochyb + "\r\n\r\n" +
@@ -1107,7 +1107,7 @@ namespace Syvafen.Fenix.RobTool
                     (nalezenoNavic > 0 ? ("\r\nPočet osob navíc v ROB       : " + nalezenoNavic) : "") +
                     (chybaObec > 0 ? obr + "\r\nPočet řádků s neplatným názvem obce : " + chybaObec : "") +
                     (chybaUdaje > 0 ? "\r\nPočet řádků s neuvedeným celým jménem nebo datumem narození osoby: " + chybaUdaje : "") +
-                    (chybaObec == k || chybaUdaje == k ? "" : "\r\nCelkem počet neplatných CSV řádků   : " + k) +
+                    (chybaObec == celkemNeplatnych || chybaUdaje == celkemNeplatnych ? "" : "\r\nCelkem počet neplatných CSV řádků   : " + celkemNeplatnych) +
                     obr + "\r\nKonec porovnání volebního seznamu v ROB.  " + DateTime.Now;
 
                 fw.WriteLine(souhrn + NR + dvojRadek);
