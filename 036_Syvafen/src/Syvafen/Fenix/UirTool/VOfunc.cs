@@ -69,9 +69,9 @@ namespace Syvafen.Fenix.UirTool
         /// </summary>
         public bool NactiVO_csv(ref string succesLog)
         {
-            bool fOld;
+            bool isOK;
 
-            fOld = true;
+            isOK = true;
 
             using (StreamWriter wriLog = new StreamWriter(fileLog, true))
             {
@@ -82,21 +82,21 @@ namespace Syvafen.Fenix.UirTool
                             "Ze souboru: " + fileCsv + NRL
                             );
 
-                fOld = NactiVOcsvAkce(ref succesLog, wriLog);
+                isOK = NactiVOcsvAkce(ref succesLog, wriLog);
 
 
                 // On success the summary is written; otherwise the collected error text is written
                 // under an "interrupted" header.
-                wriLog.WriteLine(NRL + (fOld ? succesLog : NR + "! Přerušeno chybou: " + NR + succesLog) + NRL + "\r\nZe souboru: " + fileCsv + "\r\nKonec ověření VO v UIR. " + DateTime.Now.ToString() + NRDL);
+                wriLog.WriteLine(NRL + (isOK ? succesLog : NR + "! Přerušeno chybou: " + NR + succesLog) + NRL + "\r\nZe souboru: " + fileCsv + "\r\nKonec ověření VO v UIR. " + DateTime.Now.ToString() + NRDL);
             }
 
-            return fOld;
+            return isOK;
         }
         #endregion
 
         public bool NactiVOcsvAkce(ref string succesLog, StreamWriter wriLog)
         {
-            bool fOld = true; // UIR prázdné -> ověřování se zastaví
+            bool isOK = true; // UIR prázdné -> ověřování se zastaví
             int pocetOverovanych = 0;
             int pocetChybnych = 0;
             int pocetNoveZaznamu = 0;
@@ -131,13 +131,13 @@ namespace Syvafen.Fenix.UirTool
 
             var separatorCSV = ';';
             // The first line is treated as a header and skipped.
-            bool fIfHaveRow = true; // kvůli hlavičce
+            bool header = true; // kvůli hlavičce
 
 
             // The query is deferred, so the lines are split only when the foreach below runs. The
             // "Načtení CSV" time therefore covers just the file read. A line with too few fields
             // throws inside the loop and is reported by the outer "chyba connect" catch.
-            var dataCSV = from line in lines.Skip(fIfHaveRow ? 1 : 0)
+            var dataCSV = from line in lines.Skip(header ? 1 : 0)
                         let ss = line.Split(separatorCSV)
                         let bk = ss.Length == 19 ? 3 : 2
                         select new
@@ -171,7 +171,7 @@ namespace Syvafen.Fenix.UirTool
             {
                 // The counter starts at 1 for the header line, so the first data row is logged as
                 // 00002 and matches its line in the file.
-                int cisloRadku = fIfHaveRow ? 1 : 0;
+                int cisloRadku = header ? 1 : 0;
 
                 // testy pro SQL konekci
                 try
@@ -469,7 +469,7 @@ namespace Syvafen.Fenix.UirTool
                                     }
 
 
-                                    if (fOld)
+                                    if (isOK)
                                     {
                                         if (isOnOkrNum) // nemazat, pouze editovat
                                         {
@@ -572,12 +572,12 @@ namespace Syvafen.Fenix.UirTool
 
             // On success the caller receives only the summary, which replaces any text accumulated
             // earlier.
-            if (fOld)
+            if (isOK)
             {
                 succesLog = souhrn;
             }
 
-            return fOld;
+            return isOK;
         }
 
         private static string SqlText(string hodnota)
