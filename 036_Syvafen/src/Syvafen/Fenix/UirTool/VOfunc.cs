@@ -268,7 +268,7 @@ namespace Syvafen.Fenix.UirTool
 
                         foreach (var a in dataCSV)
                         {
-                            string IndexDomuick = null;
+                            string IndexDomu = null;
 
                             cisloRadku++;
 
@@ -307,10 +307,10 @@ namespace Syvafen.Fenix.UirTool
                                 PridejCislo(command, a.KodADM);
 
                                 object Lindex = command.ExecuteScalar();
-                                if(Lindex != null) { IndexDomuick = Lindex.ToString(); }
+                                if(Lindex != null) { IndexDomu = Lindex.ToString(); }
 
 
-                                if (IndexDomuick == null)
+                                if (IndexDomu == null)
                                 {
                                     command.Parameters.Clear();
                                     string podminky = "";
@@ -377,7 +377,7 @@ namespace Syvafen.Fenix.UirTool
 
                                             // Zero rows count as "not found". More than one row is
                                             // only logged and not counted, and it leaves
-                                            // IndexDomuick null, so no update or insert happens
+                                            // IndexDomu null, so no update or insert happens
                                             // for that address.
                                             switch (inboundTable.Rows.Count)
                                             {
@@ -387,7 +387,7 @@ namespace Syvafen.Fenix.UirTool
                                                     break;
 
                                                 case 1:
-                                                    IndexDomuick = inboundTable.Rows[0]["indexd"].ToString();
+                                                    IndexDomu = inboundTable.Rows[0]["indexd"].ToString();
                                                     break;
 
                                                 default:
@@ -411,7 +411,7 @@ namespace Syvafen.Fenix.UirTool
 
                                 }
 
-                                if (IndexDomuick != null)
+                                if (IndexDomu != null)
                                 {
 
                                     bool isOnOkrNum = false;
@@ -441,7 +441,7 @@ namespace Syvafen.Fenix.UirTool
                                     // COALESCE turns a null cislovo_rn into 0, so GetInt32(1) does
                                     // not fail on a null.
                                     command.CommandText = "Select koduo1, COALESCE(cislovo_rn,0) As cisvorn  From uiriuo  Where indexd=?";
-                                    command.Parameters.AddWithValue("?", IndexDomuick);
+                                    command.Parameters.AddWithValue("?", IndexDomu);
 
                                     using (OdbcDataReader reader = command.ExecuteReader())
                                     {
@@ -489,7 +489,7 @@ namespace Syvafen.Fenix.UirTool
                                             {
                                                 command.Parameters.Clear();
                                                 command.CommandText = "UPDATE uiriuo  SET uiriuo.cislovo_rn = " + CisVOint + "  WHERE uiriuo.indexd = ?";
-                                                command.Parameters.AddWithValue("?", IndexDomuick);
+                                                command.Parameters.AddWithValue("?", IndexDomu);
 
                                                 try
                                                 {
@@ -513,7 +513,7 @@ namespace Syvafen.Fenix.UirTool
                                             // insert is also counted as a difference, reported
                                             // against KOD_UIR.
                                             command.CommandText = "INSERT into uiriuo   \r\n                                            (indexd,koduo1,koduo2,koduo3,koduo4,koduo5,koduo6,koduo7,koduo8,koduo9,koduo10,cislovo_rn)\r\n                                      Values (?," + KOD_UIR + ",0,0,0,0,0,0,0,0,0," + CisVOint + ")";
-                                            command.Parameters.AddWithValue("?", IndexDomuick);
+                                            command.Parameters.AddWithValue("?", IndexDomu);
 
                                             try
                                             {
