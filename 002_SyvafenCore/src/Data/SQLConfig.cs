@@ -40,7 +40,6 @@ namespace Syvafen.Core.Data
       Aplikacni = IDM,
       Server = IDM,
       ADO = IDM,
-      Swprauk = IDM,
       tUlozisteKORADM = IDM,
       // The legacy user database (tables uzivatel, aplikace, aplskup, majitel, sau_*).
       Fenix1 = FENIX,
@@ -70,7 +69,6 @@ namespace Syvafen.Core.Data
       Ruian = RUIAN,
       IRZP = RUIAN,
       KodovnikySQL = RUIAN,
-      zdkmnb = RUIAN,
       SQLServerTransakce = RUIAN,
       SGM = RUIAN,
       rob = ROB,

@@ -91,7 +91,7 @@ namespace Syvafen.IDM.Business
         {
             try
             {
-                DataConnector DataConnector = DataConnector.GetInstance(SQLConfig.enUloziste.Swprauk);
+                DataConnector DataConnector = DataConnector.GetInstance(SQLConfig.enUloziste.IDM);
                 using (OleDbCommand cmd = DataConnector.GetNewCommand())
                 {
                     cmd.CommandText = "Delete From idm_asynchronni_fronta Where id_asynchronni_fronta = ?";
@@ -111,7 +111,7 @@ namespace Syvafen.IDM.Business
         /// </summary>
         public void Ulozit()
         {
-            DataConnector DataConnector = DataConnector.GetInstance(SQLConfig.enUloziste.Swprauk);
+            DataConnector DataConnector = DataConnector.GetInstance(SQLConfig.enUloziste.IDM);
 
             // DefaultInt marks a record that has not been saved; the identity is assigned only by
             // the insert branch.
@@ -175,7 +175,7 @@ namespace Syvafen.IDM.Business
 
             try
             {
-                DataConnector DataConnector = DataConnector.GetInstance(SQLConfig.enUloziste.Swprauk);
+                DataConnector DataConnector = DataConnector.GetInstance(SQLConfig.enUloziste.IDM);
                 using (System.Data.OleDb.OleDbCommand cmd = DataConnector.GetNewCommand())
                 {
                     // Parameters are positional, so sluzba must be added before idAis to match

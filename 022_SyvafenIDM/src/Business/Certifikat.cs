@@ -98,7 +98,7 @@ namespace Syvafen.IDM.Business
             this.JePlatny = true;
             try
             {
-                DataConnector DataConnector = DataConnector.GetInstance(SQLConfig.enUloziste.Swprauk);
+                DataConnector DataConnector = DataConnector.GetInstance(SQLConfig.enUloziste.IDM);
                 System.Data.OleDb.OleDbCommand cmd = DataConnector.GetNewCommand();
                 cmd.CommandType = CommandType.Text;
                 cmd.Parameters.Add("@idCertifikat", OleDbType.Integer).Value = id;
@@ -179,7 +179,7 @@ namespace Syvafen.IDM.Business
                 {
                     throw new DataException("Nemáte dostatečná oprávnění k provedení této operace.");
                 }
-                DataConnector DataConnector = DataConnector.GetInstance(SQLConfig.enUloziste.Swprauk);
+                DataConnector DataConnector = DataConnector.GetInstance(SQLConfig.enUloziste.IDM);
                 Crypto crypta = new Crypto();
 
                 System.Data.OleDb.OleDbCommand cmd = DataConnector.GetNewCommand();
@@ -219,7 +219,7 @@ namespace Syvafen.IDM.Business
             {   // maze se pouze existujici certifikat             
                 try
                 {
-                    DataConnector DataConnector = DataConnector.GetInstance(SQLConfig.enUloziste.Swprauk);
+                    DataConnector DataConnector = DataConnector.GetInstance(SQLConfig.enUloziste.IDM);
                     System.Data.OleDb.OleDbCommand cmd = DataConnector.GetNewCommand();
                     cmd.CommandType = CommandType.Text;
                     cmd.Parameters.Add("@certifikatId", OleDbType.Integer).Value = this._idCertifikat;
@@ -299,7 +299,7 @@ namespace Syvafen.IDM.Business
         {
             try
             {
-                DataConnector DataConnector = DataConnector.GetInstance(SQLConfig.enUloziste.Swprauk);
+                DataConnector DataConnector = DataConnector.GetInstance(SQLConfig.enUloziste.IDM);
                 System.Data.OleDb.OleDbCommand cmd = DataConnector.GetNewCommand();
                 cmd.CommandType = CommandType.Text;
                 cmd.Parameters.Add("@idAis", OleDbType.Integer).Value = IdAis;

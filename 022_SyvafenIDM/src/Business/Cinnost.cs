@@ -93,7 +93,7 @@ namespace Syvafen.IDM.Business
         {
             try
             {
-                DataConnector DataConnector = DataConnector.GetInstance(SQLConfig.enUloziste.Swprauk);
+                DataConnector DataConnector = DataConnector.GetInstance(SQLConfig.enUloziste.IDM);
                 System.Data.OleDb.OleDbCommand cmd = DataConnector.GetNewCommand();
                 cmd.CommandType = CommandType.Text;
                 cmd.Parameters.Add("@idOVM", OleDbType.Integer).Value = id;
@@ -151,7 +151,7 @@ namespace Syvafen.IDM.Business
         {
             try
             {
-                DataConnector DataConnector = DataConnector.GetInstance(SQLConfig.enUloziste.Swprauk);
+                DataConnector DataConnector = DataConnector.GetInstance(SQLConfig.enUloziste.IDM);
                 System.Data.OleDb.OleDbCommand cmd = DataConnector.GetNewCommand();
                 cmd.CommandType = CommandType.Text;
                 // Parameter sizes limit kod to 15, nazev to 250 and popis to 400 characters. The
@@ -193,7 +193,7 @@ namespace Syvafen.IDM.Business
                 try
                 {                   
 
-                    DataConnector DataConnector = DataConnector.GetInstance(SQLConfig.enUloziste.Swprauk);
+                    DataConnector DataConnector = DataConnector.GetInstance(SQLConfig.enUloziste.IDM);
                     System.Data.OleDb.OleDbCommand cmd = DataConnector.GetNewCommand();
                     cmd.CommandType = CommandType.Text;
                     cmd.Parameters.Add("@cinnostId", OleDbType.Integer).Value = this._idCinnost;
@@ -215,7 +215,7 @@ namespace Syvafen.IDM.Business
         {
             try
             {
-                DataConnector DataConnector = DataConnector.GetInstance(SQLConfig.enUloziste.Swprauk);
+                DataConnector DataConnector = DataConnector.GetInstance(SQLConfig.enUloziste.IDM);
                 System.Data.OleDb.OleDbCommand cmd = DataConnector.GetNewCommand();
                 cmd.CommandType = CommandType.Text;
                 cmd.Parameters.Add("@kodCinnost", OleDbType.VarChar).Value = kodCinnost;

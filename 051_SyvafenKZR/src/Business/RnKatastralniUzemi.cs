@@ -96,7 +96,7 @@ namespace Syvafen.KZR.Business
         {
             try
             {
-                DataConnector DataConnector = DataConnector.GetInstance(Syvafen.Core.Data.SQLConfig.enUloziste.zdkmnb);
+                DataConnector DataConnector = DataConnector.GetInstance(Syvafen.Core.Data.SQLConfig.enUloziste.Ruian);
                 using (OleDbCommand Cmd = DataConnector.GetNewCommand())
                 {
                     Cmd.CommandText = "Select * " +
@@ -157,7 +157,7 @@ namespace Syvafen.KZR.Business
         /// </summary>
         public void Ulozit()
         {
-            DataConnector DataConnector = DataConnector.GetInstance(Syvafen.Core.Data.SQLConfig.enUloziste.zdkmnb);
+            DataConnector DataConnector = DataConnector.GetInstance(Syvafen.Core.Data.SQLConfig.enUloziste.Ruian);
 
             int? Pocet;
             using (OleDbCommand Cmd = DataConnector.GetNewCommand())
@@ -267,7 +267,7 @@ namespace Syvafen.KZR.Business
         {
             try
             {
-                DataConnector DataConnector = DataConnector.GetInstance(Syvafen.Core.Data.SQLConfig.enUloziste.zdkmnb);
+                DataConnector DataConnector = DataConnector.GetInstance(Syvafen.Core.Data.SQLConfig.enUloziste.Ruian);
                 using (OleDbCommand Cmd = DataConnector.GetNewCommand())
                 {
                     Cmd.CommandText = "Delete " +

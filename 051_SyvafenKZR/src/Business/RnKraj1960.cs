@@ -56,7 +56,7 @@ namespace Syvafen.KZR.Business
         {
             try
             {
-                DataConnector DataConnector = DataConnector.GetInstance(Syvafen.Core.Data.SQLConfig.enUloziste.zdkmnb);
+                DataConnector DataConnector = DataConnector.GetInstance(Syvafen.Core.Data.SQLConfig.enUloziste.Ruian);
                 using (OleDbCommand Cmd = DataConnector.GetNewCommand())
                 {
                     Cmd.CommandText = "Select * " +
@@ -111,7 +111,7 @@ namespace Syvafen.KZR.Business
         /// </summary>
         public void Ulozit()
         {
-            DataConnector DataConnector = DataConnector.GetInstance(Syvafen.Core.Data.SQLConfig.enUloziste.zdkmnb);
+            DataConnector DataConnector = DataConnector.GetInstance(Syvafen.Core.Data.SQLConfig.enUloziste.Ruian);
 
             int? Pocet;
             using (OleDbCommand Cmd = DataConnector.GetNewCommand())
@@ -223,7 +223,7 @@ namespace Syvafen.KZR.Business
         {
             try
             {
-                DataConnector DataConnector = DataConnector.GetInstance(Syvafen.Core.Data.SQLConfig.enUloziste.zdkmnb);
+                DataConnector DataConnector = DataConnector.GetInstance(Syvafen.Core.Data.SQLConfig.enUloziste.Ruian);
                 using (OleDbCommand Cmd = DataConnector.GetNewCommand())
                 {
                     Cmd.CommandText = "Delete " +

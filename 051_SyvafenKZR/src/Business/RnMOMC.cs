@@ -77,7 +77,7 @@ namespace Syvafen.KZR.Business
         {
             try
             {
-                DataConnector DataConnector = DataConnector.GetInstance(Syvafen.Core.Data.SQLConfig.enUloziste.zdkmnb);
+                DataConnector DataConnector = DataConnector.GetInstance(Syvafen.Core.Data.SQLConfig.enUloziste.Ruian);
                 using (OleDbCommand Cmd = DataConnector.GetNewCommand())
                 {
                     Cmd.CommandText = "Select * " +
@@ -151,7 +151,7 @@ namespace Syvafen.KZR.Business
         {
             try
             {
-                DataConnector DataConnector = DataConnector.GetInstance(Syvafen.Core.Data.SQLConfig.enUloziste.zdkmnb);
+                DataConnector DataConnector = DataConnector.GetInstance(Syvafen.Core.Data.SQLConfig.enUloziste.Ruian);
                 using (OleDbCommand Cmd = DataConnector.GetNewCommand())
                 {
                     Cmd.CommandText = "Delete " +
@@ -179,7 +179,7 @@ namespace Syvafen.KZR.Business
         /// </summary>
         public void Ulozit()
         {
-            DataConnector DataConnector = DataConnector.GetInstance(Syvafen.Core.Data.SQLConfig.enUloziste.zdkmnb);
+            DataConnector DataConnector = DataConnector.GetInstance(Syvafen.Core.Data.SQLConfig.enUloziste.Ruian);
 
             int? Pocet;
             using (OleDbCommand Cmd = DataConnector.GetNewCommand())
