@@ -319,7 +319,7 @@ Partial Public Class TvurceVykazu
         '
         ' Naplnit hodnoty
         '
-        Dim radkyProjektu As List(Of Integer)
+        Dim radkyGaranci As List(Of Integer)
         Dim Retez = ""
         ' The cell number is a Short because it is passed straight to DejRadkyProCast and the
         ' other reads.
@@ -335,12 +335,12 @@ Partial Public Class TvurceVykazu
             '
             ' Získání řádků Garancí
             '
-            radkyProjektu = VykazGAR.DejRadkyProCast(cisloBunky, "", 0, 0)
-            If radkyProjektu.Count > 0 Then
+            radkyGaranci = VykazGAR.DejRadkyProCast(cisloBunky, "", 0, 0)
+            If radkyGaranci.Count > 0 Then
                 '
                 ' Vyplnit počet položek pro Garance
                 '
-                Dim pomGarance(radkyProjektu.Count - 1) As Inbox39.GaranceRadekType
+                Dim pomGarance(radkyGaranci.Count - 1) As Inbox39.GaranceRadekType
 
                 '
                 ' Vyplňovat jednotlivé položky 
@@ -349,7 +349,7 @@ Partial Public Class TvurceVykazu
                     pomGarance(i) = New Inbox39.GaranceRadekType
                     With pomGarance(i)
                         ' a)
-                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 10, 0, " ", " ")
+                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, radkyGaranci.Item(i), 10, 0, " ", " ")
                         ' In guarantee rows the element is always created and only its Value
                         ' is left unset when the text is empty. The project rows instead set
                         ' such fields to Nothing. Keep each function's own rule when adding
@@ -361,7 +361,7 @@ Partial Public Class TvurceVykazu
 
                         '
                         ' b)
-                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 20, 0, " ", " ")
+                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, radkyGaranci.Item(i), 20, 0, " ", " ")
                         .VeritelNazev = New Inbox39.TextType
                         If Retez <> String.Empty Then
                             .VeritelNazev.Value = Retez
@@ -369,7 +369,7 @@ Partial Public Class TvurceVykazu
 
                         '
                         ' c)
-                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 30, 0, " ", " ")
+                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, radkyGaranci.Item(i), 30, 0, " ", " ")
                         .DluznikIC = New Inbox39.SubjektICOType
                         If Retez <> String.Empty Then
                             .DluznikIC.Value = Format(Val(Retez), ICO_FORMAT)
@@ -377,7 +377,7 @@ Partial Public Class TvurceVykazu
 
                         '
                         ' d)
-                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 40, 0, " ", " ")
+                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, radkyGaranci.Item(i), 40, 0, " ", " ")
                         .DluznikNazev = New Inbox39.TextType
                         If Retez <> String.Empty Then
                             .DluznikNazev.Value = Retez
@@ -385,7 +385,7 @@ Partial Public Class TvurceVykazu
 
                         '
                         ' e)
-                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 50, 0, " ", " ")
+                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, radkyGaranci.Item(i), 50, 0, " ", " ")
                         ' The object is created before the check, so an unparseable date
                         ' leaves a DatumType with its default Value rather than Nothing.
                         .GaranceDatum = New Inbox39.DatumType
@@ -399,22 +399,22 @@ Partial Public Class TvurceVykazu
                         ' Total, principal and interest (columns 60, 61, 62) are each read as
                         ' stored. Nothing here checks that principal plus interest equals the
                         ' total.
-                        .PohledavkaHodnotaCelkem.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 60, 0, "", "", "")
+                        .PohledavkaHodnotaCelkem.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, radkyGaranci.Item(i), 60, 0, "", "", "")
 
                         '
                         ' g)
                         .PohledavkaHodnotaJistina = New Inbox39.FinancniCastkaType()
-                        .PohledavkaHodnotaJistina.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 61, 0, "", "", "")
+                        .PohledavkaHodnotaJistina.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, radkyGaranci.Item(i), 61, 0, "", "", "")
 
                         '
                         ' h)
                         .PohledavkaHodnotaUrok = New Inbox39.FinancniCastkaType()
-                        .PohledavkaHodnotaUrok.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 62, 0, "", "", "")
+                        .PohledavkaHodnotaUrok.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, radkyGaranci.Item(i), 62, 0, "", "", "")
 
 
                         '
                         ' i)
-                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 70, 0, " ", " ")
+                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, radkyGaranci.Item(i), 70, 0, " ", " ")
                         ' The performance date is the only guarantee field set to Nothing when
                         ' absent. The guarantee date above always gets a DatumType, even when
                         ' the text is not a date.
@@ -431,26 +431,26 @@ Partial Public Class TvurceVykazu
                         ' Columns 80 to 82 follow the same total, principal and interest split
                         ' for the performance under the bank guarantee. Column 90 holds the
                         ' total since the guarantee was granted.
-                        .PlneniHodnotaCelkem.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 80, 0, "", "", "")
+                        .PlneniHodnotaCelkem.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, radkyGaranci.Item(i), 80, 0, "", "", "")
 
                         '
                         ' k)
                         .PlneniHodnotaJistina = New Inbox39.FinancniCastkaType()
-                        .PlneniHodnotaJistina.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 81, 0, "", "", "")
+                        .PlneniHodnotaJistina.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, radkyGaranci.Item(i), 81, 0, "", "", "")
 
                         '
                         ' l)
                         .PlneniHodnotaUrok = New Inbox39.FinancniCastkaType()
-                        .PlneniHodnotaUrok.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 82, 0, "", "", "")
+                        .PlneniHodnotaUrok.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, radkyGaranci.Item(i), 82, 0, "", "", "")
 
                         '
                         ' m)
                         .PlneniHodnotaCelkemOdPoskytnuti = New Inbox39.FinancniCastkaType()
-                        .PlneniHodnotaCelkemOdPoskytnuti.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 90, 0, "", "", "")
+                        .PlneniHodnotaCelkemOdPoskytnuti.Value = VykazGAR.DejHodnotuVykazu(cisloBunky, radkyGaranci.Item(i), 90, 0, "", "", "")
 
                         '
                         ' n)
-                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 100, 0, " ", " ")
+                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, radkyGaranci.Item(i), 100, 0, " ", " ")
                         .NastrojDluhovy = New Inbox39.NastrojDluhovyType1
                         If Retez <> String.Empty Then
                             .NastrojDluhovy.Value = Retez
@@ -459,7 +459,7 @@ Partial Public Class TvurceVykazu
 
                         '
                         ' o)
-                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, radkyProjektu.Item(i), 110, 0, " ", " ")
+                        Retez = VykazGAR.DejJinouHodnotuVykazu(cisloBunky, radkyGaranci.Item(i), 110, 0, " ", " ")
                         .RuceniPredmet = New Inbox39.TextType
                         If Retez <> String.Empty Then
                             .RuceniPredmet.Value = Retez
