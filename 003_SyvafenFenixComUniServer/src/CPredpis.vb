@@ -415,7 +415,7 @@ Public Class CPredpis
       Dim lPuvodniPoplatnik As Integer = 0
       If mPuvodniPoplatnik = -1 Then
         If Me.mPredpis IsNot Nothing Then
-          If mPredpis.Id.ToString <> "" Or mPredpis.Id.ToString <> "0" Then
+          If mPredpis.Id > 0 Then
             Dim lSQL As String = "Select ocplat_puvodni from poh_ocplat_puvodni where ocplat = " & mPredpis.Id.ToString
             Dim lOdpoved As String = Me.mDbServer.GetScalarDec(lSQL).ToString
             If lOdpoved <> "-1" Then lPuvodniPoplatnik = lOdpoved
@@ -436,6 +436,9 @@ Public Class CPredpis
       Dim lRetu As String
       If mPredpis IsNot Nothing Then
         lRetu = mPredpis.typ_ocplat
+      ElseIf mPohledavka IsNot Nothing Then
+        ' A receivable header uses the charge letter " ", as in DatUcetniSablonu.
+        lRetu = " "
       Else
         lRetu = mPredpisGeo.typ_oc_plat
       End If
