@@ -8,8 +8,9 @@ Friend Class CUcetniSablonaDataSez
     Friend Sub NaplnitVsemi(ByVal aDbServer As Syvafen.Fenix.Data.CDbServer)
         ' Precteni z DB
         Dim lSql As String = "SELECT " & CUcetniSablonaData.PopisDbHodnot.DatSeznamSloupcuTabulky(True) & " FROM " & aDbServer.DatJmenoDbSchematuSTeckou() & CUcetniSablonaData.PopisDbHodnot.DatNazevTabulky()
-        Dim lDr As IDataReader = aDbServer.ProvestSqlDotaz(lSql)
-        NaplnitSePodleVysledkuDotazu(lDr, aDbServer)
+        Using lDr As IDataReader = aDbServer.ProvestSqlDotaz(lSql)
+            NaplnitSePodleVysledkuDotazu(lDr, aDbServer)
+        End Using
     End Sub
 
     Private Sub NaplnitSePodleVysledkuDotazu(ByVal dr As IDataReader, ByVal aDbServer As Syvafen.Fenix.Data.CDbServer)
