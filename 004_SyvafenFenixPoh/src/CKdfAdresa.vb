@@ -332,9 +332,10 @@ Public Class CKdfAdresa
         mListAdres.NaplnitSeDleIdAdresy(aAdresaId, aDbServer)
 
         ' Any count other than exactly one throws. On success the loaded data replaces the current
-        ' data object, and mDbStav keeps the value it had before.
+        ' data object, and mDbStav is set to Nezmeneno.
         If mListAdres.Count = 1 Then
             mDataObj = mListAdres(0)
+            mDbStav = Spol.enStavDbObjektu.Nezmeneno
         Else
             Throw New Exception("V databazi byl v tabulce 'kdf_adresa' nalezen vice nez jeden zaznam pro id = " & aAdresaId & ".")
         End If
