@@ -112,8 +112,8 @@ Public Class CPohPredpisDocasnaData
     End Property ' champ 'predpis' (type Decimal, FieldId '5')
     ''' <summary>
     ''' The setter reads Value.Value, so assigning Nothing throws InvalidOperationException. Unlike
-    ''' the other setters, it never touches mDbStav, so changing only this field leaves the state as
-    ''' it was.
+    ''' the other setters, it marks the state as changed on every assignment, without comparing
+    ''' the values.
     ''' </summary>
     Public Property dat_pohl() As DateTime?
         Get
@@ -122,6 +122,7 @@ Public Class CPohPredpisDocasnaData
         Set(ByVal Value As System.DateTime?)
             'zrusena kontola IF, ptze u pohl setval null a ta nebyla nastavena na klic
             CType(DataObj.PoleDbHodnot.DatHodnotu(6), CDbHodnotaDatumCas).Hodnota = Value.Value
+            Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
         End Set
     End Property ' champ 'dat_pohl' (type DateTime, FieldId '6')
     Public Property rok_uc() As Int16
