@@ -674,6 +674,10 @@ Public Class CPohledavka
             Loop
         Catch ex As Exception
             Throw ex
+        Finally
+            If rDataRead IsNot Nothing AndAlso Not rDataRead.IsClosed Then
+                rDataRead.Close()
+            End If
         End Try
     End Function
 
@@ -709,7 +713,9 @@ Public Class CPohledavka
         Catch ex As Exception
             Throw ex
         Finally
-            rDataRead.Close()
+            If rDataRead IsNot Nothing Then
+                rDataRead.Close()
+            End If
         End Try
     End Function
 
@@ -790,8 +796,10 @@ Public Class CPohledavka
         mDataTypPohledavky = Nothing
         mSezPredpisu = Nothing
         mSezPredpisuZeVsechLetBezZustatku = Nothing
+        mSeznamPredpisuAktulanihoRokuVcetneZustatku = Nothing
         mSezPredpisuSUhradouZeVsechLet = Nothing
         mSezSplatekZeVsechLet = Nothing
+        mSeznamSplatekJednePohledavky = Nothing
         mSezAsSplatOcplat = Nothing
         mSezSplatekPredpisu = Nothing
         mSezAsOcplatOcplatUhrady = Nothing
