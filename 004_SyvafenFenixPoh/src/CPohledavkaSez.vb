@@ -19,8 +19,7 @@ Public Class CPohledavkaSez
 
 
     ''' <summary>
-    ''' aDbServer is used only to read the history. The headers are loaded through the one-argument
-    ''' overload, which reads from CPohServer.DbServer. More than 100 linked years throws.
+    ''' aDbServer is used to read both the history and the headers. More than 100 linked years throws.
     ''' </summary>
     Public Sub NaplnitHlavickamiZeStarsichLet(ByVal aIdPohledavky As Integer, ByVal aDbServer As CDbServer)
 
@@ -38,13 +37,13 @@ Public Class CPohledavkaSez
         Next
 
         ' Naplnim data pohledavek na tydciky
-        NaplnitPodleSeznamuId(vSezIdStarsich)
+        NaplnitPodleSeznamuId(vSezIdStarsich, aDbServer)
 
 
     End Sub
 
     ''' <summary>
-    ''' Mirror of the older-years method using IdNovyRok. The same server split and the same 100-id
+    ''' Mirror of the older-years method using IdNovyRok. The same server use and the same 100-id
     ''' limit apply.
     ''' </summary>
     Public Sub NaplnitHlavickamiMladsichLet(ByVal aIdPohledavky As Integer, ByVal aDbServer As CDbServer)
@@ -62,7 +61,7 @@ Public Class CPohledavkaSez
         Next
 
         ' Naplnim data pohledavek na tydciky
-        NaplnitPodleSeznamuId(vSezIdMladsich)
+        NaplnitPodleSeznamuId(vSezIdMladsich, aDbServer)
 
     End Sub
 
