@@ -334,9 +334,9 @@ Public Class CTypPohledavky
     ' The old data is dropped before the new object is built. If the constructor throws, the
     ' object reads as empty rather than keeping the previous type's values.
     Inicializace()
-    ' Only the value array of the table registered under CPohledavkaData.PopisDbHodnot.Uuid is
+    ' Only the value array of the table registered under CTypPohledavkyData.PopisDbHodnot.Uuid is
     ' used from the extended list.
-    mDataObj = New CTypPohledavkyData(aSeznamPoliHodnot.DatPoleHodnotJedneTabulky(CPohledavkaData.PopisDbHodnot.Uuid).PoleHodnot)
+    mDataObj = New CTypPohledavkyData(aSeznamPoliHodnot.DatPoleHodnotJedneTabulky(CTypPohledavkyData.PopisDbHodnot.Uuid).PoleHodnot)
   End Sub
   Public Sub NaplnitSeDleTypuPohledavky(ByVal aTypPohl As Int16, aDbServer As CDbServer)
     Inicializace()
