@@ -23,10 +23,16 @@ Public Class CPohColSplatkaPredpisu : Inherits System.Collections.Generic.List(O
          ElseIf (SplatkaPred.Splatka.Castka < 0) _
             And (SplatkaPred.Predpis.Id = pSplatka.Id) _
             AndAlso (SplatkaPred.Predpis.TypObjektu = pSplatka.TypObjektu) Then
+            Dim Kopie As New CPohSplatkaPredpisu
             With SplatkaPred
-               .Castka = .Castka * (-1)
+               Kopie.Castka = .Castka * (-1)
+               Kopie.DatumSplatky = .DatumSplatky
+               Kopie.TypZaznamu = .TypZaznamu
+               Kopie.Predpis = .Predpis
+               Kopie.Splatka = .Splatka
+               Kopie.DatumVytvoreniZaznamu = .DatumVytvoreniZaznamu
             End With
-            Col.Add(SplatkaPred)
+            Col.Add(Kopie)
          End If
       Next
       Return (Col)
