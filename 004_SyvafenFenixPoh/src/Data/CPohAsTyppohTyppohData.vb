@@ -54,11 +54,12 @@ Namespace Data
                 pSqlNactiStarou &= .DatSqlPodminku_Rovno(aDbServer, pPopis)
             End With
 
-            Dim pDR As IDataReader = aDbServer.ProvestSqlDotaz(pSqlNactiStarou)
+            Using pDR As IDataReader = aDbServer.ProvestSqlDotaz(pSqlNactiStarou)
 
-            If (pDR.Read) Then
-                mPoleDbHodnot = PopisDbHodnot.DatNovePoleHodnot_NaplnitDleDataReaderu(pDR, aDbServer.DatTypDatabaze)
-            End If
+                If (pDR.Read) Then
+                    mPoleDbHodnot = PopisDbHodnot.DatNovePoleHodnot_NaplnitDleDataReaderu(pDR, aDbServer.DatTypDatabaze)
+                End If
+            End Using
         End Sub
 
         Friend Sub VymazatAsocDleTypPohlSlave(aIdTypPohledavkySlave As Short)
