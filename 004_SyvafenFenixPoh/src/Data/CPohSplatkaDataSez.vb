@@ -60,8 +60,7 @@ Namespace Data
                                       lHodnotaZpPlatby.DatSqlPodminku_Rovno(aDbServer, lPopisDbHodnot.DatPopisSTabulkou(CPohSplatkaData.enUdaj.zp_platby)),
                                       enOperatorSqlDotazu.AND_OPERATOR)
 
-            ' This overload runs the query on CPohServer.DbServer, not on aDbServer.
-            NaplnitSePodleSqlDotazu(lSQL)
+            NaplnitSePodleSqlDotazu(lSQL, aDbServer)
         End Sub
 
         ''' <summary>
@@ -170,7 +169,7 @@ Namespace Data
 
             lOcekPlatbaSplatkaSez.NaplniPodleIdOcekavanePlatby(aIdOcekPlatby, aDbserver)
             lSeznamIdSplatek = lOcekPlatbaSplatkaSez.DatSeznamIdSplatek()
-            ' With no linked instalments no query runs and the list keeps its previous contents.
+            ' With no linked instalments no query runs and the list is only cleared.
             If lSeznamIdSplatek.Count > 0 Then
                 Dim lPoleIdSplatek As String
                 Dim lPopisHodnot As CPolePopisuDbHodnot
@@ -180,10 +179,12 @@ Namespace Data
                 lPopisHodnot = CPohSplatkaData.PopisDbHodnot
                 ' Filters on the first described column, splatka.
                 lSql = "SELECT " & lPopisHodnot.DatSeznamSloupcuTabulky(False) &
-                 " FROM " & lPopisHodnot.DatNazevTabulky() &
+                 " FROM " & aDbserver.DatJmenoDbSchematuSTeckou() & lPopisHodnot.DatNazevTabulky() &
                  " WHERE " & lPopisHodnot.DatPopisSTabulkou(0).PopisHodnoty.NazSloupceVDatabazi & " IN (" & lPoleIdSplatek & ")"
 
                 NaplnitSePodleSqlDotazu(lSql, aDbserver)
+            Else
+                Me.Clear()
             End If
         End Sub
 
@@ -199,6 +200,7 @@ Namespace Data
             Do While dr.Read
                 Me.Add(New CPohSplatkaData(dr, lDbServer.DatTypDatabaze))
             Loop
+            dr.Close()
         End Sub
 
 
@@ -210,10 +212,13 @@ Namespace Data
 
             Me.Clear()
             dr = aDbServer.ProvestSqlDotaz(aSql)
-            Do While dr.Read
-                Me.Add(New CPohSplatkaData(dr, aDbServer.DatTypDatabaze))
-            Loop
-            dr.Close()
+            Try
+                Do While dr.Read
+                    Me.Add(New CPohSplatkaData(dr, aDbServer.DatTypDatabaze))
+                Loop
+            Finally
+                dr.Close()
+            End Try
         End Sub
 
     End Class
