@@ -27,7 +27,7 @@ Namespace Data
             If lUkonIds.Trim.Length > 0 Then
                 lPopisHodnot = CPohUkonData.PopisDbHodnot
                 lSql = "SELECT " & lPopisHodnot.DatSeznamSloupcuTabulky(False) &
-                 " FROM " & lPopisHodnot.DatNazevTabulky() &
+                 " FROM " & aDbServer.DatJmenoDbSchematuSTeckou() & lPopisHodnot.DatNazevTabulky() &
                  " WHERE " & lPopisHodnot.DatPopisSTabulkou(CPohUkonData.enUdaj.id_ukon).PopisHodnoty.NazSloupceVDatabazi & " IN (" & lUkonIds & ")"
 
                 NaplnitSePodleSqlDotazu(lSql, aDbServer)
@@ -45,10 +45,13 @@ Namespace Data
 
             Me.Clear()
             dr = aDbServer.ProvestSqlDotaz(aSql)
-            Do While dr.Read
-                Me.Add(New CPohUkonData(dr, aDbServer.DatTypDatabaze))
-            Loop
-            dr.Close()
+            Try
+                Do While dr.Read
+                    Me.Add(New CPohUkonData(dr, aDbServer.DatTypDatabaze))
+                Loop
+            Finally
+                dr.Close()
+            End Try
         End Sub
 
         Public Sub New()
