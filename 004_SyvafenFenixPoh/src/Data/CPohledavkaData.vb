@@ -210,9 +210,9 @@ Public Class CPohledavkaData
 		lWherePohledavekPomocna = lWherePohledavek
 		Dim lPopisDbHodnotySTabulkou_RokPredpisu As CPopisDbHodnotySTabulkou = PopisDbHodnot.DatPopisSTabulkou(enUdaj.rok)
 		Dim lRokPredpisuDbHodnota = CType(lPopisDbHodnotySTabulkou_RokPredpisu.PopisHodnoty.DatDbHodnotu, CDbHodnotaInt16)
+		lRokPredpisuDbHodnota.Hodnota = 0
 		Dim lWhereRok As String = lRokPredpisuDbHodnota.DatSqlPodminku_Rovno(aDbServer, lPopisDbHodnotySTabulkou_RokPredpisu)
 		If aPar.OmezeniDleRokuPredpisu <> CParametryProVyberPredpisu.enOmezeniDleRokuPredpisu.VsechnyRoky Then
-			lRokPredpisuDbHodnota.Hodnota = 0
 			lWherePohledavek = SpojitSqlPodminky(lWherePohledavek, lWhereRok)
 		End If
 		'---blok pro hledání dle skupin plátců předpisu---
@@ -389,7 +389,7 @@ Public Class CPohledavkaData
 			lSql = lSql & "pp." & lPopisDbHodnotySTabulkou_VariabilniSymbol.PopisHodnoty.NazSloupceVDatabazi()
 			lSql = lSql & "=" & "poh_pohl." & lPopisDbHodnotySTabulkou_VariabilniSymbol.PopisHodnoty.NazSloupceVDatabazi & "+1"
 			lSql = lSql & " AND "
-			lSql = lSql & "pp." & lPopisDbHodnotySTabulkou_TypPohledavky.PopisHodnoty.NazSloupceVDatabazi & "=" & "2" & "))"
+			lSql = lSql & "pp." & lPopisDbHodnotySTabulkou_TypPohledavky.PopisHodnoty.NazSloupceVDatabazi & "=" & CStr(aTypPohledavkyId) & "))"
 		Catch ex As Exception
 			Throw New Exception(ex.Message)
 		End Try
