@@ -40,9 +40,12 @@ Namespace Data
 
 			lSql &= DatSqlProNacteniPodleSeznamuId(aSezId, aDbServer)
 			lDR = aDbServer.ProvestSqlDotaz(lSql)
-			NaplnitSePodleVysledkuDotazu(lDR, aDbServer)
-			lDR.Close()
-			lDR.Dispose()
+			Try
+				NaplnitSePodleVysledkuDotazu(lDR, aDbServer)
+			Finally
+				lDR.Close()
+				lDR.Dispose()
+			End Try
 		End Sub
 
 
@@ -105,7 +108,7 @@ Namespace Data
 			If lDefPNS.DatPopisTabulky.SqlPodminkaSlozena Is Nothing Then
 				lSql = "SELECT " & CPohledavkaData.PopisDbHodnot.DatSeznamSloupcuTabulky(True)
 
-				lSql &= " FROM " & CPohledavkaData.PopisDbHodnot.DatNazevTabulky()
+				lSql &= " FROM " & aDbServer.DatJmenoDbSchematuSTeckou() & CPohledavkaData.PopisDbHodnot.DatNazevTabulky()
 				lSql &= " WHERE ("
 				lSql &= lDefPNS.DatPopisTabulky.SqlPodminkaJednoducha
 				lSql &= ")"
