@@ -29,9 +29,7 @@ Namespace Data
             Dim lPopisDbHodnotySTabulkou As New CPopisDbHodnotySTabulkou(aPP, CTypOcplatData.enUdaj.typ_pohl)
             With CType(lPopisDbHodnotySTabulkou.PopisHodnoty.DatDbHodnotu, CDbHodnotaInt32)
                 .Hodnota = aIdTypuPohledavky
-                ' The literal is formatted for CPohServer.DbServer, while the query itself runs on
-                ' aDbServer.
-                lS = lS & .DatSqlPodminku_Rovno(CPohServer.DbServer, lPopisDbHodnotySTabulkou)
+                lS = lS & .DatSqlPodminku_Rovno(aDbServer, lPopisDbHodnotySTabulkou)
             End With
 
             NaplnitSePodleSqlDotazu(lS, aDbServer)
@@ -54,7 +52,7 @@ Namespace Data
             With CType(lPopisDbHodnotySTabulkou.PopisHodnoty.DatDbHodnotu, CDbHodnotaDecimal)
                 ' The owner number is converted to Decimal to match the Decimal ico column.
                 .Hodnota = CType(aIcoMajitele.Hodnota, Decimal)
-                lS = lS & .DatSqlPodminku_Rovno(CPohServer.DbServer, lPopisDbHodnotySTabulkou)
+                lS = lS & .DatSqlPodminku_Rovno(aDbServer, lPopisDbHodnotySTabulkou)
             End With
 
             NaplnitSePodleSqlDotazu(lS, aDbServer)
@@ -68,13 +66,14 @@ Namespace Data
             Me.Clear()
 
             'Provedeni dotazu
-            Dim dr As IDataReader = aDbServer.ProvestSqlDotaz(aSql)
+            Using dr As IDataReader = aDbServer.ProvestSqlDotaz(aSql)
 
-            'Nahrani vysledku
-            While dr.Read
-                Dim lTypOcplat As New CTypOcplatData(dr, aDbServer.DatTypDatabaze)
-                Me.Add(lTypOcplat)
-            End While
+                'Nahrani vysledku
+                While dr.Read
+                    Dim lTypOcplat As New CTypOcplatData(dr, aDbServer.DatTypDatabaze)
+                    Me.Add(lTypOcplat)
+                End While
+            End Using
         End Sub
 
     End Class
