@@ -23,11 +23,12 @@ Namespace Data
 
             Dim lS As String = "SELECT " & aPP.DatSeznamSloupcuTabulky(False) & " FROM " & aDbServer.DatJmenoDbSchematuSTeckou() & aPP.DatNazevTabulky
 
-            Dim dr As IDataReader = aDbServer.ProvestSqlDotaz(lS)
-            While dr.Read
-                Dim lTOU As New CTypOcplatUctoData(dr, aDbServer.DatTypDatabaze)
-                Add(lTOU)
-            End While
+            Using dr As IDataReader = aDbServer.ProvestSqlDotaz(lS)
+                While dr.Read
+                    Dim lTOU As New CTypOcplatUctoData(dr, aDbServer.DatTypDatabaze)
+                    Add(lTOU)
+                End While
+            End Using
 
         End Sub
 
@@ -52,11 +53,12 @@ Namespace Data
                 lS = lS & .DatSqlPodminku_Rovno(aDbServer, lPopisDbHodnotySTabulkou)
             End With
 
-            Dim dr As IDataReader = aDbServer.ProvestSqlDotaz(lS)
-            While dr.Read
-                Dim lTOU As New CTypOcplatUctoData(dr, aDbServer.DatTypDatabaze)
-                Add(lTOU)
-            End While
+            Using dr As IDataReader = aDbServer.ProvestSqlDotaz(lS)
+                While dr.Read
+                    Dim lTOU As New CTypOcplatUctoData(dr, aDbServer.DatTypDatabaze)
+                    Add(lTOU)
+                End While
+            End Using
 
         End Sub
 
