@@ -116,22 +116,27 @@ Public Class CTypPohledavkyData
                         ' Only these two application types add conditions. Entries of any other
                         ' type in the list are passed over.
                         Case enTypAplikace.EvidencePohledavek, enTypAplikace.VymerPredpisu
-                            ' Ids filter on typ_pohl and short codes filter on zkr_pohl. Each
-                            ' listed value adds one more AND term.
+                            ' Ids filter on typ_pohl and short codes filter on zkr_pohl. The
+                            ' listed values of one column are joined with OR, and that group
+                            ' adds one more AND term.
+                            Dim mSqlNebo As String = ""
                             For Each mTypDokladuId As Integer In .Seznam_TypDokladuId
                                 Dim mPopisHodnotySTabulkou = PopisDbHodnot.DatPopisSTabulkou(enUdaj.typ_pohl)
                                 Dim mDbHodnotaTypDokla = CType(mPopisHodnotySTabulkou.PopisHodnoty.DatDbHodnotu, CDbHodnotaInt16)
                                 mDbHodnotaTypDokla.Hodnota = mTypDokladuId
                                 mSqlVyraz = mDbHodnotaTypDokla.DatSqlPodminku_Rovno(aDbServer, mPopisHodnotySTabulkou)
-                                mSqlPodminka = SpolFce.SpojitSqlPodminky(mSqlPodminka, mSqlVyraz, SpolFce.enOperatorSqlDotazu.opAnd)
+                                mSqlNebo = If(mSqlNebo = "", mSqlVyraz, mSqlNebo & " OR " & mSqlVyraz)
                             Next
+                            If mSqlNebo <> "" Then mSqlPodminka = SpolFce.SpojitSqlPodminky(mSqlPodminka, "(" & mSqlNebo & ")", SpolFce.enOperatorSqlDotazu.opAnd)
+                            mSqlNebo = ""
                             For Each mZkratkaTypuDokladu As Integer In .Seznam_TypDokladuZkratka
                                 Dim mPopisHodnotySTabulkou = PopisDbHodnot.DatPopisSTabulkou(enUdaj.zkr_pohl)
                                 Dim mDbHodnotaTypDokla = CType(mPopisHodnotySTabulkou.PopisHodnoty.DatDbHodnotu, CDbHodnotaInt16)
                                 mDbHodnotaTypDokla.Hodnota = mZkratkaTypuDokladu
                                 mSqlVyraz = mDbHodnotaTypDokla.DatSqlPodminku_Rovno(aDbServer, mPopisHodnotySTabulkou)
-                                mSqlPodminka = SpolFce.SpojitSqlPodminky(mSqlPodminka, mSqlVyraz, SpolFce.enOperatorSqlDotazu.opAnd)
+                                mSqlNebo = If(mSqlNebo = "", mSqlVyraz, mSqlNebo & " OR " & mSqlVyraz)
                             Next mZkratkaTypuDokladu
+                            If mSqlNebo <> "" Then mSqlPodminka = SpolFce.SpojitSqlPodminky(mSqlPodminka, "(" & mSqlNebo & ")", SpolFce.enOperatorSqlDotazu.opAnd)
                     End Select
                 End With
             Next 'mTypAplikaceDok
@@ -164,6 +169,7 @@ Public Class CTypPohledavkyData
             mPoleDbHodnot = PopisDbHodnot.DatNovePoleHodnot_NaplnitDleDataReaderu(mDataReader, aDbServer.DatTypDatabaze)
             mDataReader.Close()
         Else
+            mDataReader.Close()
             Throw New Exception("Zaznam id=" & aId & " nebyl v tabulce " & PopisDbHodnot.DatNazevTabulky() & " nalezen.")
         End If
     End Sub
@@ -191,7 +197,9 @@ Public Class CTypPohledavkyData
         ' If no row matches, this throws, and the message carries both the fee code and the owner.
         If mDataReader.Read = True Then
             mPoleDbHodnot = PopisDbHodnot.DatNovePoleHodnot_NaplnitDleDataReaderu(mDataReader, aDbServer.DatTypDatabaze)
+            mDataReader.Close()
         Else
+            mDataReader.Close()
             Throw New Exception("V tabulce " & PopisDbHodnot.DatNazevTabulky() & " nebyl nalezen zaznam zkr_pohl=" & aKodPoplatku & " ico=" & aIcoMajitele & ".")
         End If
     End Sub
@@ -228,10 +236,14 @@ Friend Class CTypPohledavkyDataSez
         Clear()
         Dim mDataReader As IDataReader = aDbServer.ProvestSqlDotaz(aSql)
 
-        While mDataReader.Read
-            Dim mTypPohledavky = New CTypPohledavkyData(mDataReader, aDbServer)
-            Add(mTypPohledavky)
-        End While
+        Try
+            While mDataReader.Read
+                Dim mTypPohledavky = New CTypPohledavkyData(mDataReader, aDbServer)
+                Add(mTypPohledavky)
+            End While
+        Finally
+            mDataReader.Close()
+        End Try
     End Sub
 
 End Class
