@@ -139,14 +139,16 @@ Namespace Data
             ' Clearing first means a repeated fill never mixes the results of two queries.
             Me.Clear()
 
-            While dr.Read
-                ' Each row is copied into a new CPredpisData before the reader moves on.
-                Dim pd As New CPredpisData(dr, aDbServer)
-                Me.Add(pd)
-            End While
-
-            'Uzavreni ctecky
-            dr.Close()
+            Try
+                While dr.Read
+                    ' Each row is copied into a new CPredpisData before the reader moves on.
+                    Dim pd As New CPredpisData(dr, aDbServer)
+                    Me.Add(pd)
+                End While
+            Finally
+                'Uzavreni ctecky
+                dr.Close()
+            End Try
         End Sub
 
     End Class

@@ -19,7 +19,7 @@ Namespace Data
 
             ' DISTINCT collapses identical rows, and exactly one condition is appended after
             ' WHERE.
-            Dim Sql As String = "SELECT DISTINCT " & PolePopisuDbHodnot.DatSeznamSloupcuTabulky(False) & " FROM " & PolePopisuDbHodnot.DatNazevTabulky() & " WHERE "
+            Dim Sql As String = "SELECT DISTINCT " & PolePopisuDbHodnot.DatSeznamSloupcuTabulky(False) & " FROM " & aDbServer.DatJmenoDbSchematuSTeckou() & PolePopisuDbHodnot.DatNazevTabulky() & " WHERE "
 
             Dim PopisSTbl = PolePopisuDbHodnot.DatPopisSTabulkou(CPohAsTyppohTyppohData.enUdaj.id_typpoh_master)
             ' The descriptor's value object is reused only to render an equality condition, so its
@@ -34,7 +34,7 @@ Namespace Data
         Public Sub NaplnitPodleTypuSlave(ByVal aIdTypPohledavkySlave As Short, ByVal aDbServer As CDbServer)
             Dim PolePopisuDbHodnot As CPolePopisuDbHodnot = CPohAsTyppohTyppohData.PopisDbHodnot
 
-            Dim Sql As String = "SELECT DISTINCT " & PolePopisuDbHodnot.DatSeznamSloupcuTabulky(False) & " FROM " & PolePopisuDbHodnot.DatNazevTabulky() & " WHERE "
+            Dim Sql As String = "SELECT DISTINCT " & PolePopisuDbHodnot.DatSeznamSloupcuTabulky(False) & " FROM " & aDbServer.DatJmenoDbSchematuSTeckou() & PolePopisuDbHodnot.DatNazevTabulky() & " WHERE "
 
             Dim PopisSTbl = PolePopisuDbHodnot.DatPopisSTabulkou(CPohAsTyppohTyppohData.enUdaj.id_typpoh_slave)
             Dim DbHodnota As CDbHodnotaInt16 = PopisSTbl.PopisHodnoty.DatDbHodnotu
@@ -54,11 +54,13 @@ Namespace Data
 
             Dim DR As IDataReader = aDbServer.ProvestSqlDotaz(aSql)
 
-            While DR.Read
-                Add(New CPohAsTyppohTyppohData(DR, aDbServer.DatTypDatabaze))
-            End While
-
-            DR.Close()
+            Try
+                While DR.Read
+                    Add(New CPohAsTyppohTyppohData(DR, aDbServer.DatTypDatabaze))
+                End While
+            Finally
+                DR.Close()
+            End Try
         End Sub
     End Class
 
@@ -192,7 +194,7 @@ Namespace Data
         Public Sub NaplnitPodleIdOcekavanePlatby(ByVal aIdOcekavanePlatby As Integer, ByVal aDbServer As CDbServer)
             Dim PolePopisuDbHodnot As CPolePopisuDbHodnot = CPohAsUkonOcplatData.PopisDbHodnot
 
-            Dim Sql As String = "SELECT DISTINCT " & PolePopisuDbHodnot.DatSeznamSloupcuTabulky(False) & " FROM " & PolePopisuDbHodnot.DatNazevTabulky() & " WHERE "
+            Dim Sql As String = "SELECT DISTINCT " & PolePopisuDbHodnot.DatSeznamSloupcuTabulky(False) & " FROM " & aDbServer.DatJmenoDbSchematuSTeckou() & PolePopisuDbHodnot.DatNazevTabulky() & " WHERE "
 
             Dim PopisSTbl = PolePopisuDbHodnot.DatPopisSTabulkou(CPohAsUkonOcplatData.enUdaj.ocplat_id)
             ' The Int32 value type matches the Integer id, and ocplat_id is declared with
@@ -212,11 +214,13 @@ Namespace Data
 
             Dim DR As IDataReader = aDbServer.ProvestSqlDotaz(aSql)
 
-            While DR.Read
-                Add(New CPohAsUkonOcplatData(DR, aDbServer.DatTypDatabaze))
-            End While
-
-            DR.Close()
+            Try
+                While DR.Read
+                    Add(New CPohAsUkonOcplatData(DR, aDbServer.DatTypDatabaze))
+                End While
+            Finally
+                DR.Close()
+            End Try
         End Sub
     End Class
 
