@@ -85,7 +85,7 @@ Namespace Data
 
                 ' Subquery returning the ocplat ids of every poh_ocplat row whose pohl is in the
                 ' given list.
-                pSqlDotazNaOcplaty = "SELECT " & CPohDbSloupce.ocplat & " FROM " & CPohDbTabulky.poh_ocplat &
+                pSqlDotazNaOcplaty = "SELECT " & CPohDbSloupce.ocplat & " FROM " & aDbServer.DatJmenoDbSchematuSTeckou & CPohDbTabulky.poh_ocplat &
                 " WHERE " & CPohDbSloupce.pohl & " IN (" & aSezIdPohledavek & ")"
 
                 pSqlDotazOper = "SELECT  " & pPopisTabulky.DatSeznamSloupcuTabulky(False) &
@@ -99,7 +99,7 @@ Namespace Data
                 pSql &= pSqlDotazOper &
                         " WHERE (" & CPohDbSloupce.uhrada_ocplat_id & " IN (" & pSqlDotazNaOcplaty & "))"
 
-                NaplnitSePodleSqlDotazu(pSql)
+                NaplnitSePodleSqlDotazu(pSql, aDbServer)
             Else
                 Me.Clear()
             End If
@@ -107,19 +107,23 @@ Namespace Data
 
         ''' <summary>
         ''' Clears first, so the list holds only the rows of the latest query. The query is executed
-        ''' on CPohServer.DbServer.
+        ''' on aDbServer.
         ''' </summary>
-        Private Sub NaplnitSePodleSqlDotazu(aSql As String)
+        Private Sub NaplnitSePodleSqlDotazu(aSql As String, aDbServer As CDbServer)
             Dim pDR As IDataReader
 
             Me.Clear()
 
-            With CPohServer.DbServer
+            With aDbServer
                 pDR = .ProvestSqlDotaz(aSql)
 
-                Do While pDR.Read
-                    Me.Add(New CPohAsOcplatOcplatUhradyData(pDR, .DatTypDatabaze))
-                Loop
+                Try
+                    Do While pDR.Read
+                        Me.Add(New CPohAsOcplatOcplatUhradyData(pDR, .DatTypDatabaze))
+                    Loop
+                Finally
+                    pDR.Close()
+                End Try
             End With
         End Sub
     End Class
@@ -191,7 +195,7 @@ Namespace Data
             Dim pSql As String
 
             pSql = "SELECT DISTINCT " & pPopisTabulky.DatSeznamSloupcuTabulky(False) &
-            " FROM " & pPopisTabulky.DatNazevTabulky & " WHERE "
+            " FROM " & aDbServer.DatJmenoDbSchematuSTeckou & pPopisTabulky.DatNazevTabulky & " WHERE "
 
             Dim pPopis As CPopisDbHodnotySTabulkou = pPopisTabulky.DatPopisSTabulkou(1)
             ' CType throws InvalidCastException unless the column's value object is
@@ -215,7 +219,7 @@ Namespace Data
             Dim pSql As String
 
             pSql = "SELECT DISTINCT " & pPopisTabulky.DatSeznamSloupcuTabulky(False) &
-            " FROM " & pPopisTabulky.DatNazevTabulky & " WHERE "
+            " FROM " & aDbServer.DatJmenoDbSchematuSTeckou & pPopisTabulky.DatNazevTabulky & " WHERE "
 
             Dim pPopis As CPopisDbHodnotySTabulkou = pPopisTabulky.DatPopisSTabulkou(2)
             With CType(pPopis.PopisHodnoty.DatDbHodnotu, CDbHodnotaInt32)
@@ -238,10 +242,13 @@ Namespace Data
 
             pDR = aDbServer.ProvestSqlDotaz(aSql)
 
-            Do While pDR.Read
-                Me.Add(New CPohAsOcplatPodrozvahaData(pDR, aDbServer.DatTypDatabaze))
-            Loop
-            pDR.Close()
+            Try
+                Do While pDR.Read
+                    Me.Add(New CPohAsOcplatPodrozvahaData(pDR, aDbServer.DatTypDatabaze))
+                Loop
+            Finally
+                pDR.Close()
+            End Try
 
         End Sub
 
@@ -321,7 +328,7 @@ Namespace Data
             Dim pSql As String
 
             pSql = "SELECT DISTINCT " & pPopisTabulky.DatSeznamSloupcuTabulky(False) &
-            " FROM " & pPopisTabulky.DatNazevTabulky & " WHERE "
+            " FROM " & aDbServer.DatJmenoDbSchematuSTeckou & pPopisTabulky.DatNazevTabulky & " WHERE "
 
             Dim pPopis As CPopisDbHodnotySTabulkou = pPopisTabulky.DatPopisSTabulkou(1)
             With CType(pPopis.PopisHodnoty.DatDbHodnotu, CDbHodnotaInt32)
@@ -342,7 +349,7 @@ Namespace Data
             Dim pSql As String
 
             pSql = "SELECT DISTINCT " & pPopisTabulky.DatSeznamSloupcuTabulky(False) &
-            " FROM " & pPopisTabulky.DatNazevTabulky & " WHERE "
+            " FROM " & aDbServer.DatJmenoDbSchematuSTeckou & pPopisTabulky.DatNazevTabulky & " WHERE "
 
             Dim pPopis As CPopisDbHodnotySTabulkou = pPopisTabulky.DatPopisSTabulkou(2)
             With CType(pPopis.PopisHodnoty.DatDbHodnotu, CDbHodnotaInt32)
@@ -361,10 +368,13 @@ Namespace Data
 
             pDR = aDbServer.ProvestSqlDotaz(aSql)
 
-            Do While pDR.Read
-                Me.Add(New CPohAsPohlPodrozvahaData(pDR, aDbServer.DatTypDatabaze))
-            Loop
-            pDR.Close()
+            Try
+                Do While pDR.Read
+                    Me.Add(New CPohAsPohlPodrozvahaData(pDR, aDbServer.DatTypDatabaze))
+                Loop
+            Finally
+                pDR.Close()
+            End Try
 
         End Sub
 
@@ -461,7 +471,7 @@ Namespace Data
                 pPopisTabulky.DatPopis(3).NazSloupceVDatabazi & " IN (" & aSezId.DatSezCiselOddelenyCarkou & "))" & _
                 " OR (" & pPopisTabulky.DatPopis(1).NazSloupceVDatabazi & " IN (" & aSezId.DatSezCiselOddelenyCarkou & "))"
 
-                NaplnitSePodleSqlDotazu(pSql)
+                NaplnitSePodleSqlDotazu(pSql, aDbServer)
             Else
                 Me.Clear()
             End If
@@ -484,8 +494,8 @@ Namespace Data
             Dim pDBHod As CDbHodnotaInt32 = New CDbHodnotaInt32() With {.Hodnota = aIdPohledavky}
 
             Dim pSql = "SELECT " & pPopisTbl.DatSeznamSloupcuTabulky(False) &
-                " FROM " & aDbServer.DatJmenoDbSchematuSTeckou & pPopisTbl.DatNazevTabulky & " WHERE " & pDBHod.DatSqlPodminku_Rovno(CPohServer.DbServer(), pPopisSloupce)
-            Me.NaplnitSePodleSqlDotazu(pSql)
+                " FROM " & aDbServer.DatJmenoDbSchematuSTeckou & pPopisTbl.DatNazevTabulky & " WHERE " & pDBHod.DatSqlPodminku_Rovno(aDbServer, pPopisSloupce)
+            Me.NaplnitSePodleSqlDotazu(pSql, aDbServer)
 
             If Me.Count = 1 Then
                 Dim pPohl As CPohAsPohlPohlData = Me(0)
@@ -521,8 +531,8 @@ Namespace Data
             Dim pDBHod As CDbHodnotaInt32 = New CDbHodnotaInt32() With {.Hodnota = aIdPohledavky}
 
             Dim pSql = "SELECT " & pPopisTbl.DatSeznamSloupcuTabulky(False) &
-                " FROM " & aDbServer.DatJmenoDbSchematuSTeckou & pPopisTbl.DatNazevTabulky & " WHERE " & pDBHod.DatSqlPodminku_Rovno(CPohServer.DbServer(), pPopisSloupce)
-            Me.NaplnitSePodleSqlDotazu(pSql)
+                " FROM " & aDbServer.DatJmenoDbSchematuSTeckou & pPopisTbl.DatNazevTabulky & " WHERE " & pDBHod.DatSqlPodminku_Rovno(aDbServer, pPopisSloupce)
+            Me.NaplnitSePodleSqlDotazu(pSql, aDbServer)
 
             If Me.Count = 1 Then
                 Dim pPohl As CPohAsPohlPohlData = Me(0)
@@ -541,19 +551,23 @@ Namespace Data
         End Sub
 
         ''' <summary>
-        ''' Clears first. Rows are read from CPohServer.DbServer.
+        ''' Clears first. Rows are read from aDbServer.
         ''' </summary>
-        Private Sub NaplnitSePodleSqlDotazu(aSql As String)
+        Private Sub NaplnitSePodleSqlDotazu(aSql As String, aDbServer As CDbServer)
             Dim pDR As IDataReader
 
             Me.Clear()
 
-            With CPohServer.DbServer
+            With aDbServer
                 pDR = .ProvestSqlDotaz(aSql)
 
-                Do While pDR.Read
-                    Me.Add(New CPohAsPohlPohlData(pDR, .DatTypDatabaze))
-                Loop
+                Try
+                    Do While pDR.Read
+                        Me.Add(New CPohAsPohlPohlData(pDR, .DatTypDatabaze))
+                    Loop
+                Finally
+                    pDR.Close()
+                End Try
             End With
         End Sub
 
