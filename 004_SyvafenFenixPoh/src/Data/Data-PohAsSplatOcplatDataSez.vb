@@ -113,7 +113,7 @@ Namespace Data
         ''' Filters on splatka_id, enUdaj value 1.
         ''' </summary>
         Friend Sub NaplnitPodleIdSplatky(aIdSplatky As Integer, aDbServer As CDbServer)
-            Dim pDbServer As CDbServer = CPohServer.DbServer
+            Dim pDbServer As CDbServer = aDbServer
             Dim pPopisTabulky As CPolePopisuDbHodnot = CPohAsSplatOcplatData.PopisDbHodnot
 
             Dim pSql As String
@@ -139,7 +139,7 @@ Namespace Data
             Dim pSql As String
 
             pSql = "SELECT DISTINCT " & pPopisTabulky.DatSeznamSloupcuTabulky(False) &
-            " FROM " & pPopisTabulky.DatNazevTabulky & " WHERE "
+            " FROM " & aDbServer.DatJmenoDbSchematuSTeckou & pPopisTabulky.DatNazevTabulky & " WHERE "
 
             Dim pPopis As CPopisDbHodnotySTabulkou = pPopisTabulky.DatPopisSTabulkou(2)
             With CType(pPopis.PopisHodnoty.DatDbHodnotu, CDbHodnotaInt32)
@@ -160,10 +160,13 @@ Namespace Data
 
             pDR = aDbServer.ProvestSqlDotaz(aSql)
 
-            Do While pDR.Read
-                Me.Add(New CPohAsSplatOcplatData(pDR, aDbServer.DatTypDatabaze))
-            Loop
-            pDR.Close()
+            Try
+                Do While pDR.Read
+                    Me.Add(New CPohAsSplatOcplatData(pDR, aDbServer.DatTypDatabaze))
+                Loop
+            Finally
+                pDR.Close()
+            End Try
         End Sub
 
     End Class
