@@ -364,11 +364,15 @@ Namespace Global.Syvafen.Fenix.Poh.Data
 
             ' Only the first row is read; since dluznik is the key, there is at most one. A
             ' missing id throws instead of leaving an empty record.
-            If dr.Read Then
-                mPoleDbHodnot = PopisDbHodnot.DatNovePoleHodnot_NaplnitDleDataReaderu(dr, aDbServer.DatTypDatabaze())
-            Else
-                Throw New Exception("Zaznam id=" & CStr(aId) & " nebyl v tabulce " & PopisDbHodnot.DatNazevTabulky & " nalezen.")
-            End If
+            Try
+                If dr.Read Then
+                    mPoleDbHodnot = PopisDbHodnot.DatNovePoleHodnot_NaplnitDleDataReaderu(dr, aDbServer.DatTypDatabaze())
+                Else
+                    Throw New Exception("Zaznam id=" & CStr(aId) & " nebyl v tabulce " & PopisDbHodnot.DatNazevTabulky & " nalezen.")
+                End If
+            Finally
+                dr.Close()
+            End Try
         End Sub
         '----------
     End Class
@@ -385,7 +389,11 @@ Namespace Global.Syvafen.Fenix.Poh.Data
             Dim sql As String = "SELECT " & CDluznikData.PopisDbHodnot.DatSeznamSloupcuTabulky(True) & " FROM " & aDbServer.DatJmenoDbSchematuSTeckou & CDluznikData.PopisDbHodnot.DatNazevTabulky
 
             Dim dr As System.Data.IDataReader = aDbServer.ProvestSqlDotaz(sql)
-            NaplnitSePodleVysledkuDotazu(dr, aDbServer)
+            Try
+                NaplnitSePodleVysledkuDotazu(dr, aDbServer)
+            Finally
+                dr.Close()
+            End Try
         End Sub
 
 
