@@ -186,6 +186,49 @@ Public Class UniServerJobsTests
         Assert.Equal(1, mServer.DatSeznamPohledavekFenix(Sez(10)).Count)
         Assert.Throws(Of ArgumentNullException)(Sub() mServer.NaplnitPodleDbConnection(Nothing))
     End Sub
+
+    <Fact>
+    Public Sub ReceivableHeaderReportsTheHeaderChargeLetter()
+        Assert.Equal(" ", mServer.DatSeznamPohledavekFenix(Sez(10)).Item(0).TypOcplat)
+    End Sub
+
+    <Fact>
+    Public Sub SearchByTwoReceivableTypesFindsReceivablesOfEither()
+        Dim lTypy As New CTypAplTypDokl With {.TypAplikace = enTypAplikace.enTypAplikace_fenix_POH}
+        lTypy.Seznam_TypDokladuId.AddRange({5, 6})
+        Dim lPar As New CParametryProVyberPredpisu With {.IcoMajitele = New CIco With {.Hodnota = "12345678"}}
+        lPar.Seznam_TypAplikaceTypDokladu.Add(lTypy)
+        Assert.Equal(2, mServer.DatSezPredpisuKUhrade(lPar).Count)
+    End Sub
+
+    <Fact>
+    Public Sub FreeSymbolAfterTheLastOneIsNotTakenByTheSameType()
+        ' Type 5 has used up its last symbol, so the lowest gap is taken; 1100000046 is in use.
+        mFenOdbc.SpustitSqlPrikaz("INSERT INTO poh_pohl (pohl, rok, ico, var_sym, typ_pohl, celkem_pohl, stav_pohl) VALUES " &
+                                  "(12, 0, 12345678, 1109999999, 5, 0, 0), (13, 0, 12345678, 1100000046, 5, 0, 0)")
+        Dim lDb As Syvafen.Fenix.Data.CDbServer = Syvafen.Fenix.Poh.CPohServer.DbServer()
+        Assert.Equal(1100000047D, New Syvafen.Fenix.Poh.CPohledavka().DatVolnyVariabilniSymbolPohledavky(12345678D, 5S, lDb))
+    End Sub
+
+    <Fact>
+    Public Sub AddressLoadedByIdIsUpdatedWhenSaved()
+        Dim lAdresa As New Syvafen.Fenix.Poh.CKdfAdresa
+        lAdresa.NaplnitSeDleId(1, Syvafen.Fenix.Poh.CPohServer.DbServer())
+        lAdresa.obec = "Brno"
+        lAdresa.UlozitSe()
+        Assert.Equal(1L, CLng(Dotaz("SELECT count(*) FROM kdf_adresa")))
+        Assert.Equal("Brno", Dotaz("SELECT obec FROM kdf_adresa WHERE adresa=1"))
+    End Sub
+
+    <Fact>
+    Public Sub ReloadedReceivableShowsItsOwnCharges()
+        Dim lDb As Syvafen.Fenix.Data.CDbServer = Syvafen.Fenix.Poh.CPohServer.DbServer()
+        Dim lPohledavka As New Syvafen.Fenix.Poh.CPohledavka
+        lPohledavka.NaplnitSeDleId(10, lDb)
+        Assert.Equal(1, lPohledavka.SeznamPredpisuAktulanihoRokuVcetneZustatku(lDb).Count)
+        lPohledavka.NaplnitSeDleId(11, lDb)
+        Assert.Equal(0, lPohledavka.SeznamPredpisuAktulanihoRokuVcetneZustatku(lDb).Count)
+    End Sub
 End Class
 
 ''' <summary>The host's payment: a bank turnover of the bank module, paid and posted today.</summary>
