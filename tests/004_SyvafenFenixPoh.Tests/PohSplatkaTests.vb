@@ -24,4 +24,16 @@ Public Class PohSplatkaTests
         Assert.Throws(Of ArgumentException)(Sub() lSplatka.Nastavit_ZpusobPlatby_IdObrat(enZpusobUhrady.Neurceno, 0))
         Assert.Throws(Of ArgumentException)(Sub() lSplatka.Nastavit_ZpusobPlatby_IdObrat(enZpusobUhrady.enZpusobUhrady_SIPO_z_POH, 0))
     End Sub
+
+    <Fact>
+    Public Sub RefundMatchedByChargeReadsPositiveEveryTimeAndStaysStored()
+        ' A refund of 50 (negative instalment) booked against the ordinary charge 3.
+        Dim lPredpis As New CPohCastkaSDatumem With {.Id = 3, .TypObjektu = CPohCastkaSDatumem.enCastkaSDatumem_TypObjektu.PredpisBezny}
+        Dim lSez As New CPohColSplatkaPredpisu
+        lSez.Add(New CPohSplatkaPredpisu With {.Predpis = lPredpis, .Castka = -50D,
+            .Splatka = New CPohCastkaSDatumem With {.Id = 7, .Castka = -50D, .TypObjektu = CPohCastkaSDatumem.enCastkaSDatumem_TypObjektu.Splatka}})
+        Assert.Equal(50D, lSez.DatZaznamyDleSplatky(lPredpis)(0).Castka)
+        Assert.Equal(50D, lSez.DatZaznamyDleSplatky(lPredpis)(0).Castka)
+        Assert.Equal(-50D, lSez(0).Castka)
+    End Sub
 End Class
