@@ -70,7 +70,7 @@ Public Class AkceObalky
                             Me._TypAkce = .Item(1)
                             Me._ZO = New ZodpovednaOsoba(CInt(.Item(2)))
                             Me._DatumCas = .Item(3)
-                            Me._Popis = .Item(4)
+                            Me._Popis = If(.IsDBNull(4), Nothing, CStr(.Item(4)))
                         End While
                     End With
                 End Using

@@ -247,7 +247,7 @@ Public Class Obalka
                         CType(oReader.Item(1), AkceObalky.ETypAkce), _
                         New ZodpovednaOsoba(CInt(oReader.Item(2))), _
                         CDate(oReader.Item(3)), _
-                        CStr(oReader.Item(4)) _
+                        If(oReader.IsDBNull(4), Nothing, CStr(oReader.Item(4))) _
                         )
 
                     End While
