@@ -310,7 +310,7 @@ Public Class ArchivniZpravaInboxuList : Inherits BindingList(Of ArchivniZpravaIn
         End If
         sql &= " JOIN usp_zprava z ON (o.id_obalka = z.id_zprava)"
 
-        sql &= " WHERE  datum_vytvoreni >= ? AND datum_vytvoreni <= ?"
+        sql &= " WHERE  datum_vytvoreni >= ? AND datum_vytvoreni < ?"
         ' Each filter here adds a ? placeholder. The parameters below must be added under exactly
         ' the same conditions and in the same order.
         If Ico > 0 Then
@@ -336,7 +336,7 @@ Public Class ArchivniZpravaInboxuList : Inherits BindingList(Of ArchivniZpravaIn
                     " vytvoreno, NULL AS vytvoril, NULL AS vlozeno_do_obalky, NULL AS typ_castky_vykazu, " &
                     CStr(3108) & " AS typ_datove_zpravy" &
                     " FROM usp_inbox_zprava_zadanka i LEFT OUTER JOIN usp_zadanka_pkz z ON (i.id_zadanka = z.id_zadanka)" &
-                    " WHERE datum_vytvoreni >= ? AND datum_vytvoreni <= ?"
+                    " WHERE datum_vytvoreni >= ? AND datum_vytvoreni < ?"
                 If Ico > 0 Then
                     sql &= " AND z.ico = ?"
                 End If

@@ -74,7 +74,7 @@ Public Class DavkaList
 
         Const SQLCommand As String = _
            "SELECT id_davka ,zahajeno ,dokonceno ,uzivatel ,pocitac ,typ FROM usp_davka" & _
-           " WHERE typ=? AND zahajeno>= ? AND zahajeno <= ?" & _
+           " WHERE typ=? AND zahajeno>= ? AND zahajeno < ?" & _
            " ORDER BY dokonceno DESC"
 
         Using conn As New OleDb.OleDbConnection(ConnectionKeeper.ConnString)
@@ -88,8 +88,8 @@ Public Class DavkaList
                 'Podminka pro datum zahajeni davky
                 cmd.Parameters.Add(New OleDb.OleDbParameter("cas_od", OleDbType.Date)).Value = OdData.Date
                 ' The upper bound is the midnight after DoData, so the whole last day counts.
-                ' Example: DoData 5 March 14:30 gives 6 March 00:00, and because of <= a batch
-                ' started exactly at that midnight is also included.
+                ' Example: DoData 5 March 14:30 gives 6 March 00:00, and a batch started exactly
+                ' at that midnight is left out.
                 cmd.Parameters.Add(New OleDb.OleDbParameter("cas_do", OleDbType.Date)).Value = DateAdd(DateInterval.Day, 1, DoData.Date)
 
                 'Cteni dat

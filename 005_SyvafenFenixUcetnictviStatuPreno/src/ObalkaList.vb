@@ -165,10 +165,10 @@ Public Class ObalkaList
         sql &= " FROM usp_obalka o JOIN usp_zprava z ON (o.id_obalka=z.id_zprava)" _
             & " WHERE rok = ? AND obdobi = ?"
         ' The date filter applies only when a date was given. The range runs from that moment to
-        ' one day later, both ends inclusive, e.g. 5.3. 00:00 to 6.3. 00:00.
+        ' just before one day later, e.g. 5.3. 00:00 up to, not including, 6.3. 00:00.
         If DatumVytvoreni <> Nothing And DatumVytvoreni <> Nothing Then
             ' spojení se zprávou a uplatnění třídících kritérií
-            sql &= " AND obalka_vytvoreno >= ? AND obalka_vytvoreno <= ?"
+            sql &= " AND obalka_vytvoreno >= ? AND obalka_vytvoreno < ?"
         End If
         Dim typyVykazu As List(Of String) = Nothing
         Dim seznamIcoPolozky As List(Of String) = Nothing

@@ -243,7 +243,7 @@ Public Class RisreObalkaBankaUcetVlastnikList
             End If
             If DatumVytvoreni <> DateTime.MinValue Then
                 If StavZpracovani <> 0 Then SqlText &= " AND "
-                SqlText &= "obalka_vytvoreno >= ? AND obalka_vytvoreno <= ?"
+                SqlText &= "obalka_vytvoreno >= ? AND obalka_vytvoreno < ?"
             End If
         End If
         ' Newest batches come first; a later grid sort reorders the list only in memory.
@@ -274,8 +274,8 @@ Public Class RisreObalkaBankaUcetVlastnikList
                 If DatumVytvoreni <> DateTime.MinValue Then
                     ' bereme jenom datový záznam toho zadaného dne, takže první podmínka je od, druhá $ je k
                     DbCmd.Parameters.Add(New OleDb.OleDbParameter("obalka_vytvoreno", OleDb.OleDbType.Date)).Value = DatumVytvoreni
-                    ' The range runs from DatumVytvoreni to the same time one day later, with both
-                    ' ends inclusive. A date at 00:00 of the 5th matches 00:00 of the 5th through
+                    ' The range runs from DatumVytvoreni to just before the same time one day later.
+                    ' A date at 00:00 of the 5th matches 00:00 of the 5th up to, not including,
                     ' 00:00 of the 6th.
                     DbCmd.Parameters.Add(New OleDb.OleDbParameter("obalka_vytvoreno1", OleDb.OleDbType.Date)).Value = DateAdd(DateInterval.Day, 1, DatumVytvoreni)
                 End If
