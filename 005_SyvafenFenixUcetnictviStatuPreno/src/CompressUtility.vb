@@ -31,6 +31,8 @@ Public Class CompressUtility
 
   Private Shared WithEvents CompressUtilityWorker As BackgroundWorker
 
+  Private Shared CompressUtilityWorkerError As Exception
+
   ''' <summary>
   ''' Extrahuje obsah archivu
   ''' </summary>
@@ -66,7 +68,7 @@ Public Class CompressUtility
           ' e extracts without stored folders, -o takes the target directory with no space after
           ' it, and -r recurses; a password follows -p with no space.
           vsCommandArguments = "e " & vsSourceFileName & " -o" & vsDestinationPath & " -r"
-          If vsPassword <> "" Then vsCommandArguments = vsCommandArguments & " -p" & vsPassword
+          If vsPassword <> "" Then vsCommandArguments = vsCommandArguments & " -p""" & vsPassword & """"
         Else
           ' The command-line WZUNZIP is used when present; only the winzip32 branch turns on the
           ' Explorer window handling.
@@ -118,6 +120,9 @@ Public Class CompressUtility
           prevExplorProc = Nothing
         End If
 
+        If CompressUtilityWorkerError IsNot Nothing Then Throw CompressUtilityWorkerError
+        If CompressUtilityWorker.IsBusy Then Return False
+
         Return True
       Else
         MsgBox("Zadejte prosím v lokálním nastavení složku, ve které je nainstalován program WinZip nebo 7-Zip.", vbCritical Or vbOKOnly, "Pozor")
@@ -130,11 +135,12 @@ Public Class CompressUtility
 
   ''' <summary>
   ''' Polls every 100 ms for at most 301 rounds, about 30 s. After that it returns even if the tool
-  ''' is still running, and Extract still reports True.
+  ''' is still running, and Extract then reports False.
   ''' </summary>
   Private Shared Sub DoExtractFileOnBackground(ByVal backgroundRunStartInfo As ProcessStartInfo)
     CompressUtilityWorker = New BackgroundWorker()
     AssyncRunModeFlag = AssyncRunModeEnum.armExtract
+    CompressUtilityWorkerError = Nothing
     CompressUtilityWorker.RunWorkerAsync(backgroundRunStartInfo)
 
     Dim pocetCekani As Integer = 0
@@ -231,7 +237,7 @@ Public Class CompressUtility
           ' The archive is always zip format, whatever the file extension.
           vsCommandArguments = "a -tzip"
           vsCommandArguments = vsCommandArguments & " " & vsDestinationFileName & " " & vsSourcePath
-          If vsPassword <> "" Then vsCommandArguments = vsCommandArguments & " -p" & vsPassword
+          If vsPassword <> "" Then vsCommandArguments = vsCommandArguments & " -p""" & vsPassword & """"
         Else
           ' Compression always uses winzip32; the WZUNZIP lookup applies only to extraction.
           vsCommandFile = vsCommandFile & "\winzip32.exe"
@@ -307,8 +313,9 @@ Public Class CompressUtility
             ListOfFiles = ListOfFiles & FileToCompress & " "
           End If
         Next
-        ' Drops the trailing space. If none of the files exists, the string is empty, the length
-        ' becomes -1 and Mid throws.
+        ' Drops the trailing space. If none of the files exists, the string is empty and the
+        ' empty list is returned.
+        If ListOfFiles = "" Then Return CompressFilesAndReturnPaths
         ListOfFiles = Mid(ListOfFiles, 1, Len(ListOfFiles) - 1)
 
 
@@ -375,10 +382,9 @@ Public Class CompressUtility
           'Zde čeká dokud nebude vytvořen archiv pro přílohu vytvářeného mailu. Ostatní to přeskočí a ani nečekají
           Dim i2 As Short
           i2 = 0
-          ' Only the last archive is awaited, for up to 601 polls of 100 ms, about 60 s. With
-          ' separate archives, the earlier ones may still be in progress. An empty result list
-          ' makes Item(-1) throw here.
-          Do While Not File.Exists(compressedFiles.Item(compressedFiles.Count - 1))
+          ' Every archive is awaited, for up to 601 polls of 100 ms, about 60 s. An empty result
+          ' list ends the wait at once.
+          Do While compressedFiles.Exists(Function(f) Not File.Exists(f))
             Threading.Thread.Sleep(100)
             System.Windows.Forms.Application.DoEvents()
             i2 = i2 + 1
@@ -431,7 +437,7 @@ Public Class CompressUtility
   Private Shared Sub CompressUtilityWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles CompressUtilityWorker.DoWork
 
     ' Blocks the worker thread until the tool exits. An exception from Start goes to e.Error in
-    ' RunWorkerCompleted, which the empty handler does not read.
+    ' RunWorkerCompleted, which keeps it for Extract.
     Dim startInfo As System.Diagnostics.ProcessStartInfo = e.Argument
     Dim zipProcess As New System.Diagnostics.Process()
     zipProcess.StartInfo = startInfo
@@ -441,6 +447,7 @@ Public Class CompressUtility
   End Sub
 
   Private Shared Sub CompressUtilityWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles CompressUtilityWorker.RunWorkerCompleted
+    CompressUtilityWorkerError = e.Error
 
   End Sub
 
