@@ -22,11 +22,10 @@ Public Module DbFunkceB
 
     'Vstupem do funkci jsou text s SQL prikazy. Mohou obsauhovat i vice slov.
     Public Function SQLPocetDniKDnesku(ByVal Sloupec As String, ByVal PocetDni As Integer) As String
-        ' Oracle compares against SYSDATE, which carries the current time, while the other
-        ' branch compares against today's midnight. With PocetDni 30, a value from 30 days ago
-        ' at 08:00 passes the second branch all day, but the Oracle one only until 08:00.
+        ' Both branches compare against today's midnight. With PocetDni 30, a value from
+        ' 30 days ago at 08:00 passes on both platforms all day.
         If ConnectionKeeper.JeOracle Then
-            Return " " & Sloupec & "+" & PocetDni.ToString & " >= SYSDATE "
+            Return " " & Sloupec & "+" & PocetDni.ToString & " >= TRUNC(SYSDATE) "
         Else
             Return " DATEADD(day," & PocetDni.ToString & "," & Sloupec & ") >=" & "DATEADD(DAY,DATEDIFF(DAY,0,GETDATE()),0) "
         End If

@@ -29,10 +29,9 @@ Public Module DbFunkce
     Function SQLPocetDniKDnesku(ByVal Sloupec As String, ByVal PocetDni As Integer) As String
 
         If ConnectionKeeper.JeOracle Then
-            ' Oracle compares against SYSDATE including the time of day, while SQL Server compares
-            ' against today's midnight. So with PocetDni = 30, results can differ on the boundary
-            ' day.
-            Return " " + Sloupec + "+" + PocetDni.ToString() + " >= SYSDATE "
+            ' Both branches compare against today's midnight, so with PocetDni = 30 the boundary
+            ' day gives the same result on both platforms.
+            Return " " + Sloupec + "+" + PocetDni.ToString() + " >= TRUNC(SYSDATE) "
         Else
             Return " DATEADD(day," + PocetDni.ToString() + "," + Sloupec + ") >=DATEADD(DAY,DATEDIFF(DAY,0,GETDATE()),0) "
         End If
