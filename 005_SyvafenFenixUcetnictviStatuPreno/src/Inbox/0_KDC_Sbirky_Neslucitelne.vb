@@ -222,8 +222,8 @@ Namespace Inbox
         
         Public Sub New()
             MyBase.New
-            Me.itemField = New IdentifikatorType()
-            Me.item1Field = New Object()
+            Me.itemField = Nothing
+            Me.item1Field = Nothing
             ' objektID and Rozsireni start as non-Nothing values. An untouched instance therefore
             ' writes the objektID attribute and an empty Rozsireni element. Assign Nothing to
             ' leave either out.
