@@ -52,6 +52,7 @@ Namespace Inbox
             End Set
         End Property
         
+        <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property EmailValue() As String Implements Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Base.IOsobaKontaktni.EmailValue
             Get
                 ' An absent element reads as Nothing, not as an empty string.
@@ -67,6 +68,7 @@ Namespace Inbox
             End Set
         End Property
         
+        <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property JmenoValue() As String Implements Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Base.IOsobaKontaktni.JmenoValue
             Get
                 If OsobaKontaktniJmeno Is Nothing Then Return Nothing
@@ -78,6 +80,7 @@ Namespace Inbox
             End Set
         End Property
         
+        <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property TelefonValue() As String Implements Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Base.IOsobaKontaktni.TelefonValue
             Get
                 If OsobaKontaktniTelefon Is Nothing Then Return Nothing
@@ -150,6 +153,7 @@ Namespace Inbox
             Return
         End Sub
         
+        <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property DatumSestaveniValue() As Date Implements Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Base.IVykazHlavicka.DatumSestaveniValue
             Get
                 ' Returns Date.MinValue when the element is absent. The constructor creates it, so
@@ -163,6 +167,7 @@ Namespace Inbox
             End Set
         End Property
 
+        <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property DatumVykazValue() As Date Implements Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Base.IVykazHlavicka.DatumVykazValue
             Get
                 If DatumVykaz Is Nothing Then Return CDate(Nothing)
@@ -174,6 +179,7 @@ Namespace Inbox
             End Set
         End Property
 
+        <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property SubjektICOValue() As String Implements Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Base.IVykazHlavicka.SubjektICOValue
             Get
                 If SubjektICO Is Nothing Then Return Nothing
@@ -192,6 +198,7 @@ Namespace Inbox
             End Set
         End Property
 
+        <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property KapitolaValue() As String Implements Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Base.IVykazHlavicka.KapitolaValue
             Get
                 If Kapitola Is Nothing Then Return Nothing
@@ -207,6 +214,7 @@ Namespace Inbox
             End Set
         End Property
 
+        <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property FinancniCastkaMenaValue() As String Implements Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Base.IVykazHlavicka.FinancniCastkaMenaValue
             Get
                 If FinancniCastkaMena Is Nothing Then Return Nothing
@@ -222,6 +230,7 @@ Namespace Inbox
             End Set
         End Property
 
+        <System.Xml.Serialization.XmlIgnoreAttribute()>  _
         Public Property FinancniCastkaRadValue() As String Implements Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Base.IVykazHlavicka.FinancniCastkaRadValue
             Get
                 If FinancniCastkaRad Is Nothing Then Return Nothing
