@@ -52,8 +52,8 @@ Namespace Inbox
     End Class
 
     ''' <summary>
-    ''' One asset row. The constructor creates its members, so a fresh row writes each of them even
-    ''' when empty. Set an optional member to Nothing to leave its element out.
+    ''' One asset row. The constructor creates its members other than the choice Item, so a fresh row
+    ''' writes each of them even when empty. Set an optional member to Nothing to leave its element out.
     ''' </summary>
     <System.SerializableAttribute(),  _
       System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0"),  _
@@ -137,7 +137,7 @@ Namespace Inbox
 
         Public Sub New()
             MyBase.New
-            Me.itemField = New Object()
+            Me.itemField = Nothing
             Me.menaField = New MenaKodVycetType()
             Me.oceneniHodnotaRealnaField = New FinancniCastkaKladnaType()
             Me.oceneniMenaCiziField = New FinancniCastkaKladnaType()
