@@ -159,7 +159,7 @@ Public Class InboxZadankaPKZ
 
 
             ' Zero lines leave the array Nothing rather than empty.
-            If .ZadankaRadek.Length > 0 Then
+            If .ZadankaRadek IsNot Nothing AndAlso .ZadankaRadek.Length > 0 Then
                 ReDim Me._InboxZadankaPKZradky(0 To .ZadankaRadek.Length - 1)
                 For i As Integer = 0 To .ZadankaRadek.Length - 1
                     Me._InboxZadankaPKZradky(i) = New InboxZadankaPKZradek(.ZadankaRadek(i))
@@ -324,7 +324,7 @@ Public Class InboxZadankaPKZ
                 ' The header row is inserted first because every line row references idVykaz.
                 ' The same command is reused: parameters are cleared and the text is replaced
                 ' for each line.
-                For Each Radek As InboxZadankaPKZradek In _InboxZadankaPKZradky
+                For Each Radek As InboxZadankaPKZradek In If(_InboxZadankaPKZradky, New InboxZadankaPKZradek() {})
 
                     Prikaz.Parameters.Clear()
                     Prikaz.CommandText = "INSERT INTO uc_vykaz_pkz_radky (id_vykaz, radek_identifikace, partner_ico, typ_krk, id_krk, vykaz_kod, vykaz_cast, polozka, sloupec, "
@@ -369,6 +369,7 @@ Public Class InboxZadankaPKZ
             ' False.
             If Not TransactionProPredmet AndAlso Not Transaction Is Nothing Then Transaction.Rollback()
             Uspesne = False
+            If Not TransactionProPredmet Then OleCon.Close()
 
             Throw New Exception("Při pokusu o uložení žádanky výkazu PKZ " & _ZadankaIdentifikace & " pro IČO " & _IC & " nastala chyba: " & vbNewLine & ex.Message, ex)
 
@@ -546,43 +547,51 @@ Public Class InboxZadankaPKZ
 
         ' The transaction is always passed on, so UlozitXmlObalku never commits or closes by
         ' itself. The commit below covers both rows.
-        Dim idZadanka As Integer = UlozitXmlObalku(Transaction)
+        Try
+            Dim idZadanka As Integer = UlozitXmlObalku(Transaction)
 
-        Dim SelectSQL As String = "INSERT INTO usp_inbox_zprava_zadanka (id_inbox_zprava_zadanka, id_zadanka, zprava_zadanka_id, zadanka_nazev, ref_id_prenosu, datum_vytvoreni)"
-        SelectSQL &= " VALUES (?, ?, ?, ?, ?, ?)"
-        Using Prikaz As New OleDbCommand(SelectSQL, OleCon, Transaction)
+            Dim SelectSQL As String = "INSERT INTO usp_inbox_zprava_zadanka (id_inbox_zprava_zadanka, id_zadanka, zprava_zadanka_id, zadanka_nazev, ref_id_prenosu, datum_vytvoreni)"
+            SelectSQL &= " VALUES (?, ?, ?, ?, ?, ?)"
+            Using Prikaz As New OleDbCommand(SelectSQL, OleCon, Transaction)
 
-            ' The id is obtained inside the same transaction as the insert.
-            Dim idZpravaZadanka As Integer = SpojeniDb.GetNextID("usp_inbox_zprava_zadanka", "id_inbox_zprava_zadanka", OleCon, Transaction)
+                ' The id is obtained inside the same transaction as the insert.
+                Dim idZpravaZadanka As Integer = SpojeniDb.GetNextID("usp_inbox_zprava_zadanka", "id_inbox_zprava_zadanka", OleCon, Transaction)
 
-            Prikaz.Parameters.Add(New OleDbParameter("id_inbox_zprava_zadanka", OleDbType.Integer)).Value = idZpravaZadanka
-            Prikaz.Parameters.Add(New OleDbParameter("id_zadanka", OleDbType.Integer)).Value = idZadanka
-            Prikaz.Parameters.Add(New OleDbParameter("zprava_zadanka_id", OleDbType.Char)).Value = sZadankaId
-            Prikaz.Parameters.Add(New OleDbParameter("zadanka_nazev", OleDbType.VarChar)).Value = sZadankaNazev
-            Prikaz.Parameters.Add(New OleDbParameter("ref_id_prenosu", OleDbType.Char)).Value = sRefIdPrenosu
-            Prikaz.Parameters.Add(New OleDbParameter("datum_vytvoreni", OleDbType.Date)).Value = dtDatumVytvoreni
+                Prikaz.Parameters.Add(New OleDbParameter("id_inbox_zprava_zadanka", OleDbType.Integer)).Value = idZpravaZadanka
+                Prikaz.Parameters.Add(New OleDbParameter("id_zadanka", OleDbType.Integer)).Value = idZadanka
+                Prikaz.Parameters.Add(New OleDbParameter("zprava_zadanka_id", OleDbType.Char)).Value = sZadankaId
+                Prikaz.Parameters.Add(New OleDbParameter("zadanka_nazev", OleDbType.VarChar)).Value = sZadankaNazev
+                Prikaz.Parameters.Add(New OleDbParameter("ref_id_prenosu", OleDbType.Char)).Value = sRefIdPrenosu
+                Prikaz.Parameters.Add(New OleDbParameter("datum_vytvoreni", OleDbType.Date)).Value = dtDatumVytvoreni
 
-            Try
-                Prikaz.ExecuteNonQuery()
+                Try
+                    Prikaz.ExecuteNonQuery()
 
-                ' Commits the envelope and the message row together when this method opened
-                ' the transaction.
-                If Not TransactionProPredmet Then Transaction.Commit()
+                    ' Commits the envelope and the message row together when this method opened
+                    ' the transaction.
+                    If Not TransactionProPredmet Then Transaction.Commit()
 
-                Uspesne = True
+                    Uspesne = True
 
-            Catch ex As Exception
+                Catch ex As Exception
 
-                If Not TransactionProPredmet Then
-                    If Not Transaction Is Nothing Then Transaction.Rollback()
-                End If
+                    If Not TransactionProPredmet Then
+                        If Not Transaction Is Nothing Then Transaction.Rollback()
+                    End If
 
-                Uspesne = False
-                Throw New Exception("Při pokusu o uložení zprávy Inboxu k žádance PKZ do tabulky ""usp_inbox_zprava_zadanka"" nastala chyba: " & vbNewLine & ex.Message, ex)
+                    Uspesne = False
+                    Throw New Exception("Při pokusu o uložení zprávy Inboxu k žádance PKZ do tabulky ""usp_inbox_zprava_zadanka"" nastala chyba: " & vbNewLine & ex.Message, ex)
 
-            End Try
+                End Try
 
-        End Using
+            End Using
+        Catch
+            If Not TransactionProPredmet Then
+                If Transaction.Connection IsNot Nothing Then Transaction.Rollback()
+                OleCon.Close()
+            End If
+            Throw
+        End Try
 
         'zavřít JEN tehdy, když nebyl zadán Transaction
         If Not TransactionProPredmet Then OleCon.Close()
