@@ -85,7 +85,7 @@ Partial Public Class NahravacVykazu
         For Ind = 0 To PolozkaFT.Length - 1 Step 1 'Procházení jednotlivých položek 
             With PolozkaFT(Ind)
                 'Je třeba najít číslo části Výkazu
-                KodCastiVykazu = Vykaz.DejCisloCastiDleTextu(TypOrganizace, .PolozkaCislo.Value, KodCastiVykazuOd, KodCastiVykazuDo, .ObdobiBezne.Value)
+                KodCastiVykazu = Vykaz.DejCisloCastiDleTextu(TypOrganizace, .PolozkaCislo.Value, KodCastiVykazuOd, KodCastiVykazuDo, If(.ObdobiBezne Is Nothing, 0, .ObdobiBezne.Value))
                 ' The row number can only be looked up once the part is known, because
                 ' designations are resolved within one part.
                 If KodCastiVykazu <> 0 Then
@@ -103,7 +103,7 @@ Partial Public Class NahravacVykazu
                 Else
                     ' An unmatched item is logged only when its amount is non-zero. Zero
                     ' amounts are dropped silently.
-                    If .ObdobiBezne.Value <> 0 Then
+                    If .ObdobiBezne Is Nothing = False AndAlso .ObdobiBezne.Value <> 0 Then
                         Dim testUJ As New UcetniJednotka
                         FileWriter.PripojDoSouboru(_JmenoSouboruLogu, "Pro výkaz " & _JmenoVykazuProLog & ", část " & JmenoCastiVykazu & " nebyl nalezen kód části výkazu pro typ organizace """ & UcetniJednotka.DejNazevTypuOrganizace(TypOrganizace) & """ a pro položku """ & .PolozkaCislo.Value & """. Položka nebyla zpracována!", True)
                     End If
