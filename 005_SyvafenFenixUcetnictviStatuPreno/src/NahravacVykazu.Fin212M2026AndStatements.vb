@@ -344,8 +344,9 @@ Partial Public Class NahravacVykazu
           Else
             PomCena = CType(PPVInput.Radek(X1).Skutecnost, Inbox36.CenaType).Value
           End If
-          ' Zero values are skipped, so only non-zero actual values reach column 1.
-          If PomCena <> New Decimal() Then
+          ' Zero values and unmapped items are skipped, so only non-zero actual values of mapped
+          ' lines reach column 1.
+          If PomCisloRadku > 0 AndAlso PomCena <> New Decimal() Then
             VykazPPV.ZapisHodnotuVykazu(PomCena, TypHodnoty, 0, PomCisloRadku, 1, 0, " ", " ", " ", UcetniVykaz.ETypJineHodnoty.Finance, "")
           End If
         Next X1
