@@ -348,7 +348,7 @@ Partial Public Class NahravacVykazu
                                         Text1 = CType(Polozka, Inbox54.TextType).Value
                                         Poradi += 1
                                         j = Poradi
-                                        If Text1 Is Nothing Then Text2 = " "
+                                        If Text1 Is Nothing Then Text1 = " "
                                     End If
                                 End If
 
