@@ -158,7 +158,7 @@ Public Class NahravacXML
                             RozeberObsahObalkyVykazu(nEvent.FirstChild, JmenoSouboru, objEnvelope, objVykaz, IcoVykazu)
                             If objVykaz IsNot Nothing Then
                                 xmlEnvelope = TvurceXML.SerializujObjekt(nEvent.FirstChild, TvurceXML.ETypKSerializaci.Envelope, "")
-                                nEvent = nEvent.FirstChild.SelectSingleNode("//cus:MessageBody", mgr)
+                                nEvent = nEvent.FirstChild.SelectSingleNode(".//cus:MessageBody", mgr)
                                 JmenoVykazu = DejJmenoVykazu(nEvent.FirstChild.Name)
                             End If
                         Else
@@ -178,7 +178,11 @@ Public Class NahravacXML
                                     IcoVykazu = IcoProZadankuPkzOdUzivatele(JmenoSouboru, objVykaz)
                                 End If
 
-                                ret = NahravacVykazu.PKZ_Zadanka_Naplnit(objVykaz, IcoVykazu, xmlEnvelope, JmenoLogu)
+                                If IcoVykazu <> "" Then
+                                    ret = NahravacVykazu.PKZ_Zadanka_Naplnit(objVykaz, IcoVykazu, xmlEnvelope, JmenoLogu)
+                                Else
+                                    ret = False
+                                End If
                             End If
                         Else
                             If objVykaz IsNot Nothing Then
@@ -294,7 +298,7 @@ Public Class NahravacXML
                         ' of the statement inside it.
                         RozeberObsahObalkyVykazu(nEvent.FirstChild, JmenoSouboru, objEnvelope, objVykaz, IcoVykazu)
                         If objVykaz IsNot Nothing Then
-                            nEvent = nEvent.FirstChild.SelectSingleNode("//cus:MessageBody", mgr)
+                            nEvent = nEvent.FirstChild.SelectSingleNode(".//cus:MessageBody", mgr)
                             JmenoVykazu = DejJmenoVykazu(nEvent.FirstChild.Name)
                             lstVykazy.Add(JmenoVykazu)
                         End If
