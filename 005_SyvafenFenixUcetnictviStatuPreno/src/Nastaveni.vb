@@ -185,6 +185,7 @@ Public Class Nastaveni
       _VykazyDoGXML = Nothing
       _TimeoutCSUIS = Nothing
       _WsSleep = Nothing
+      _ImportSuzDoAktObdobi = Nothing
       Proxy.ResetProxy()
       Risre.ResetCache()
       _VystupR67doXML = Nothing
@@ -622,6 +623,7 @@ Public Class Nastaveni
       _UrlRopInfo = Nothing
       _UrlRezer = Nothing
       _UrlRezerAkt = Nothing
+      _UrlSet = -1
       _CertJeVDb = Nothing
       _SignCert = ESignAlgor.Nepodepisovat
       _KopirovatRop = False
