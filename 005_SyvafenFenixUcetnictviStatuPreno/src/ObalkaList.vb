@@ -85,6 +85,9 @@ Public Class ObalkaList
                     ' same id.
                     cmd.CommandText = "DELETE usp_obalka WHERE id_obalka=" & IdZpravy
                     cmd.ExecuteNonQuery()
+                    cmd.CommandText = "DELETE usp_akce_obalky WHERE id_obalka=?"
+                    cmd.Parameters.Add(New OleDbParameter("id_obalka", OleDbType.Integer)).Value = IdZpravy
+                    cmd.ExecuteNonQuery()
                 End If
             End Using
             ' The envelope takes the message id as its own id, so each message has at most one
