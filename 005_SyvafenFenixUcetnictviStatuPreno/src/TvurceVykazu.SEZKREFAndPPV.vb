@@ -55,9 +55,9 @@ Partial Public Class TvurceVykazu
             ' The change type read here keys every value lookup for this row.
             ZmenaRadek = RadkySPartnery(i).TypZmeny
             With Xml.JednotkyUcetniPrehled.JednotkyUcetni(i)
-                ' Only the identification lookup uses the row number from the list; the amounts
-                ' below read row 1, filtered by change type and partner.
-                .PartnerIdentifikace = DejPartneraIdentifikace_Inbox54(RadkySPartnery(i).PartnerAP, Vykaz.DejJinouHodnotuVykazu(102, RadkySPartnery(i).Radek, 1, ZmenaRadek, RadkySPartnery(i).PartnerAP, " "))
+                ' The identification lookup and the amounts below all read row 1, filtered by
+                ' change type and partner.
+                .PartnerIdentifikace = DejPartneraIdentifikace_Inbox54(RadkySPartnery(i).PartnerAP, Vykaz.DejJinouHodnotuVykazu(102, 1, 1, ZmenaRadek, RadkySPartnery(i).PartnerAP, " "))
                 .VlivProcentni = New Csuis.Inbox54.PodilProcentoType()
                 CType(.VlivProcentni, Csuis.Inbox54.NumerickaHodnotaType).Value = Vykaz.DejHodnotuVykazu(102, 1, 2, ZmenaRadek, RadkySPartnery(i).PartnerAP, "", "")
                 .VlivProcentniNeprimy = New Csuis.Inbox54.PodilProcentoType()
