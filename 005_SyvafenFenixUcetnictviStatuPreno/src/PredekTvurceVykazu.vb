@@ -291,8 +291,8 @@ Public Class PredekTvurceVykazu
         hd.DateTimeCreated = New Inbox52.DatumCasType
         With hd
             ' The seconds are always followed by a literal ".0" and "Z"; the time itself comes
-            ' from Now.
-            .DateTimeCreated.Value = Format(Now, DATUM_FORMAT_MESSAGE)
+            ' from UtcNow.
+            .DateTimeCreated.Value = Format(DateTime.UtcNow, DATUM_FORMAT_MESSAGE)
             .MessageId = New Inbox52.MessageIdType
             ' A new GUID is made on every call, so two builds of the same report never share a
             ' message ID.
