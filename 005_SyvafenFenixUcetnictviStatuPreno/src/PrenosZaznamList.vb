@@ -85,7 +85,7 @@ Public Class PrenosZaznamList
 
     Dim Sql As String = "SELECT id_prenos,datum_cas,rok,obdobi,ico,zkratka_typu,kod_zo,url,"
     Sql &= "vysledek,http_kod,popis_chyby,id_obalka,tran_id FROM usp_prenos"
-    Sql &= " WHERE datum_cas >= ? AND datum_cas <= ?"
+    Sql &= " WHERE datum_cas >= ? AND datum_cas < ?"
 
     If Not Vysledek = 0 Then
       Sql &= " AND vysledek="
