@@ -127,13 +127,11 @@ Public Class SoapMessageLogger
         ' instead. Readers must look under the same key "SOAPRequest".
         If Not Embedded Is Nothing Then
             ' Vložit do současného kontextu
-            Embedded.Items.Add("SOAPRequest", soapMsg)
+            Embedded.Items("SOAPRequest") = soapMsg
         Else
             ' Uchovat v datech kontextu volání
             System.Runtime.Remoting.Messaging.CallContext.SetData("SOAPRequest", soapMsg)
         End If
-
-        MsgBox("Request!")
 
         ' Names carry the time only to the second and the files are opened with append False. A
         ' second request within the same second therefore overwrites both files.
@@ -144,26 +142,34 @@ Public Class SoapMessageLogger
             Dim cestaSoapPopis As String = Nastaveni.Lokalni.SoapMessagePath & "\" & nazev & ".txt"
             Dim SOAP As New StreamWriter(cestaSoapXml, False)
 
-            If Not SOAP Is Nothing Then
-                SOAP.Write(soapMsg)
-                SOAP.Close()
-                SOAP = Nothing
-            End If
+            Try
+                If Not SOAP Is Nothing Then
+                    SOAP.Write(soapMsg)
+                    SOAP.Close()
+                    SOAP = Nothing
+                End If
+            Finally
+                If Not SOAP Is Nothing Then SOAP.Close()
+            End Try
 
             Dim INF As New StreamWriter(cestaSoapPopis, False)
 
-            If Not INF Is Nothing Then
-                INF.WriteLine("SOAP zpráva     : " & nazev & ".xml")
-                INF.WriteLine("Odesíláno CSUIS : " & datum)
-                INF.WriteLine("Zodpovědná osoba: " & PrihlasenaOsobaUSP.ZodpovednaOsoba.NazevSlozeny())
-                INF.WriteLine("Telefon ZO      : " & PrihlasenaOsobaUSP.ZodpovednaOsoba.Telefon)
-                INF.WriteLine("E-mail ZO       : " & PrihlasenaOsobaUSP.ZodpovednaOsoba.Email)
-                INF.WriteLine("Metoda          : " & message.MethodInfo.Name)
-                INF.WriteLine("SOAP Version    : " & message.SoapVersion.ToString())
-                INF.WriteLine("URL             : " & message.Url)
-                INF.Close()
-                INF = Nothing
-            End If
+            Try
+                If Not INF Is Nothing Then
+                    INF.WriteLine("SOAP zpráva     : " & nazev & ".xml")
+                    INF.WriteLine("Odesíláno CSUIS : " & datum)
+                    INF.WriteLine("Zodpovědná osoba: " & PrihlasenaOsobaUSP.ZodpovednaOsoba.NazevSlozeny())
+                    INF.WriteLine("Telefon ZO      : " & PrihlasenaOsobaUSP.ZodpovednaOsoba.Telefon)
+                    INF.WriteLine("E-mail ZO       : " & PrihlasenaOsobaUSP.ZodpovednaOsoba.Email)
+                    INF.WriteLine("Metoda          : " & message.MethodInfo.Name)
+                    INF.WriteLine("SOAP Version    : " & message.SoapVersion.ToString())
+                    INF.WriteLine("URL             : " & message.Url)
+                    INF.Close()
+                    INF = Nothing
+                End If
+            Finally
+                If Not INF Is Nothing Then INF.Close()
+            End Try
 
         End If
 
@@ -184,7 +190,7 @@ Public Class SoapMessageLogger
 
         If Not Embedded Is Nothing Then
             ' Vložit do současného kontextu
-            Embedded.Items.Add("SOAPResponse", soapMsg)
+            Embedded.Items("SOAPResponse") = soapMsg
         Else
             ' Uložit v datech kontextu volání
             System.Runtime.Remoting.Messaging.CallContext.SetData("SOAPResponse", soapMsg)

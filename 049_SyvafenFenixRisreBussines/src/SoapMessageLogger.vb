@@ -179,7 +179,7 @@ Public Class SoapMessageLogger
         Dim curContext As HttpContext = HttpContext.Current
         If curContext IsNot Nothing Then
             'ASP avoiding threading issues
-            curContext.Items.Add("SOAPRequest", sEnvelop)
+            curContext.Items("SOAPRequest") = sEnvelop
         Else
             'Other environvments (e.g Windows Forms)
             CallContext.SetData("SOAPRequest", sEnvelop)
@@ -196,17 +196,13 @@ Public Class SoapMessageLogger
             Dim infFileNameWithPath As String = Nastaveni.Lokalni.SoapMessagePath & "\" & xmlFileName & ".txt"
 
             ' Uložení vygenerovaního XML
-            Dim swWriter As New System.IO.StreamWriter(xmlFileNameWithPath, False)
-            If (swWriter IsNot Nothing) Then
+            Using swWriter As New System.IO.StreamWriter(xmlFileNameWithPath, False)
                 swWriter.Write(sEnvelop)
-                swWriter.Close()
-                swWriter = Nothing
-            End If
+            End Using
 
             ' The .txt file records the logged-in responsible person's name, phone and e-mail next
             ' to the method, SOAP version and target URL.
-            Dim swwInfo As New System.IO.StreamWriter(infFileNameWithPath, False)
-            If (swwInfo IsNot Nothing) Then
+            Using swwInfo As New System.IO.StreamWriter(infFileNameWithPath, False)
                 swwInfo.WriteLine("SOAP zpráva     : " & xmlFileName & ".xml")
                 swwInfo.WriteLine("Odesíláno RISRE : " & odesilano)
                 swwInfo.WriteLine("Zodpovědná osoba: " & PrihlasenaOsobaUSP.ZodpovednaOsoba.NazevSlozeny())
@@ -215,9 +211,7 @@ Public Class SoapMessageLogger
                 swwInfo.WriteLine("Metoda          : " & message.MethodInfo.Name)
                 swwInfo.WriteLine("SOAP Version    : " & message.SoapVersion.ToString())
                 swwInfo.WriteLine("URL             : " & message.Url)
-                swwInfo.Close()
-                swwInfo = Nothing
-            End If
+            End Using
 
         End If
 
@@ -236,7 +230,7 @@ Public Class SoapMessageLogger
         Dim curContext As HttpContext = HttpContext.Current
         If curContext IsNot Nothing Then
             'ASP avoiding threading issues
-            curContext.Items.Add("SOAPResponse", sEnvelop)
+            curContext.Items("SOAPResponse") = sEnvelop
         Else
             'Other environvments (e.g Windows Forms)
             CallContext.SetData("SOAPResponse", sEnvelop)
