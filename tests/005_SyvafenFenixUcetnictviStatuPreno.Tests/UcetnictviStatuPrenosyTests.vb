@@ -4,6 +4,7 @@ Imports System.Security.Cryptography.X509Certificates
 Imports System.Threading
 Imports Syvafen.Fenix.SpolecneKlient
 Imports Syvafen.Fenix.UcetnictviStatuPrenosy.Bussines
+Imports Inbox52 = Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox52
 Imports Inbox54 = Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox54
 Imports csuis_v2 = Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.csuis_v2
 Imports Xunit
@@ -95,5 +96,19 @@ Public Class UcetnictviStatuPrenosyTests
         inbox.Inbox(dotaz)
         Dim seznam = DirectCast(DirectCast(dotaz.EnvelopeBody.Item, Inbox54.InboxType).Item, Inbox54.SeznamZpravType)
         Assert.Contains(seznam.Zprava, Function(z) z.ZpravaNazev.Value = "ZpravaTest")
+    End Sub
+
+    <Fact>
+    Public Sub ZadankaPKZBezRadkuSeNacteBezRadku()
+        ' A request with no ZadankaRadek element, as the serializer reads it: the line array is Nothing.
+        Dim zadanka As New Inbox52.ZadankaPKZ With {
+            .Obdobi = New Inbox52.DatumType With {.Value = #12/31/2024#},
+            .TerminZaslani = New Inbox52.DatumType With {.Value = #1/31/2025#},
+            .ZadankaIdentifikace = New Inbox52.ZadankaIdentifikaceType With {.Value = "Z-1"}}
+
+        Dim nactena As New InboxZadankaPKZ(zadanka, "12345")
+
+        Assert.Equal("Z-1", nactena.ZadankaIdentifikace)
+        Assert.Null(nactena.CastkaJednotkaUcetni)
     End Sub
 End Class
