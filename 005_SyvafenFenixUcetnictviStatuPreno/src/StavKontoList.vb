@@ -140,7 +140,7 @@ Public Class StavKontoList
                                 ' in reverse to match the constructor order. Su, Dv and Sr are 0.
                                 StavKontoLst.Add(New StavKonto(0, CType(dr.Item(0), Integer), CType(dr.Item(1), Short), _
                                                  CType(dr.Item(2), Short), CType(dr.Item(3), Short), CType(dr.Item(4), Short), _
-                                                 CType(dr.Item(5), Short), CType(dr.Item(6), Short), 0, 0, _
+                                                 CType(dr.Item(5), Integer), CType(dr.Item(6), Short), 0, 0, _
                                                  CType(dr.Item(8), Decimal), CType(dr.Item(7), Decimal)))
                             Case 2
                                 ' The SELECT lists dv before zazp, so column 5 goes to Dv and
