@@ -193,7 +193,7 @@ Public Class TvurceGxmlTextoveDavky
 
 					If s.Count > 0 Then
 
-						Dim E2(s.Count) As u.PolozkaETypeRadek
+						Dim E2(s.Count - 1) As u.PolozkaETypeRadek
 						p = 0
 						For Each r As PrilohaVykazu In s
 
@@ -218,7 +218,7 @@ Public Class TvurceGxmlTextoveDavky
 
 					If s.Count > 0 Then
 
-						Dim E3(s.Count) As u.PolozkaETypeRadek
+						Dim E3(s.Count - 1) As u.PolozkaETypeRadek
 
 						p = 0
 						For Each r As PrilohaVykazu In s
@@ -244,7 +244,7 @@ Public Class TvurceGxmlTextoveDavky
 
 					If s.Count > 0 Then
 
-						Dim E4(s.Count) As u.PolozkaETypeRadek
+						Dim E4(s.Count - 1) As u.PolozkaETypeRadek
 
 						p = 0
 
