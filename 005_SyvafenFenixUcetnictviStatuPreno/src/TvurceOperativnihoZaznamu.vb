@@ -43,7 +43,7 @@ Public Class TvurceOperativnihoZaznamu
 
 			With Hlavicka
 				If .DateTimeCreated Is Nothing Then .DateTimeCreated = New Inbox54.DatumCasType
-				.DateTimeCreated.Value = CDate(Format(Now, "yyyy-MM-ddTHH:mm:ss.0Z"))
+				.DateTimeCreated.Value = CDate(Format(Now.ToUniversalTime, "yyyy-MM-ddTHH:mm:ss.0Z"))
 
 				If .RecordType Is Nothing Then .RecordType = New Inbox54.DruhReportuType
 				.RecordType.Value = PredekTvurceVykazu.F3(Recordtype)
