@@ -230,6 +230,7 @@ Partial Public Class TvurceVykazu
         Dim sKodVykazu As String = ""
         Dim sPolozkaCislo As String = ""
         Dim bJit As Boolean = False
+        Dim iCil As Integer = -1
         VykazPKP.VykazHlavicka = New Inbox52.VykazKonsolidacniHlavickaType
         NastavHlavickuVykazu_Ifc(VykazPKP.VykazHlavicka, Vykaz, TypOrganizace)
 
@@ -260,7 +261,7 @@ Partial Public Class TvurceVykazu
                             For i As Integer = 0 To iRadek
                                 If CType(.Cast4(i).KodVykazu, Inbox52.IdentifikatorType).Value = sKodVykazu And CType(.Cast4(i).PolozkaCislo, Inbox52.IdentifikatorType).Value = sPolozkaCislo Then
                                     bJit = True
-                                    iRadek = i
+                                    iCil = i
                                     Exit For
                                 End If
                             Next
@@ -268,6 +269,7 @@ Partial Public Class TvurceVykazu
                             If Not bJit Then
                                 iRadek += 1
                                 ReDim Preserve .Cast4(iRadek)
+                                iCil = iRadek
                                 .Cast4(iRadek) = New Inbox52.Cast4RadekType1
                                 .Cast4(iRadek).KodVykazu = New Inbox52.KodVykazuPKPType
                                 CType(.Cast4(iRadek).KodVykazu, Inbox52.IdentifikatorType).Value = sKodVykazu
@@ -279,7 +281,7 @@ Partial Public Class TvurceVykazu
                                 .Cast4(iRadek).ObdobiMinule = New Inbox52.FinancniCastkaType
                             End If
 
-                            With .Cast4(iRadek)
+                            With .Cast4(iCil)
                                 Select Case u.Sloupec
                                     Case 1
                                         CType(.ObdobiBezne, Inbox52.CenaType).Value = u.HodnotaUkazateleVTisNeboKc2(Vykaz.Rok)
