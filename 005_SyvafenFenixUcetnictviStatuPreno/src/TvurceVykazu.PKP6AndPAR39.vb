@@ -41,6 +41,7 @@ Partial Public Class TvurceVykazu
         ' -1 means no row exists yet. The first search loop then runs 0 To -1 and does nothing, so
         ' the first item always creates a row.
         Dim pocetRadku As Integer = -1
+        Dim aktualniRadek As Integer = 0
         Dim textOznaceni As String = ""
         Dim maProcedura As Boolean = False
 
@@ -68,7 +69,7 @@ Partial Public Class TvurceVykazu
                         ' here without a null check.
                         If vykazAIS.Cast6(ix).PolozkaCislo.Value = textOznaceni Then
                             maProcedura = True
-                            pocetRadku = ix
+                            aktualniRadek = ix
                             Exit For
                         End If
                     Next
@@ -76,6 +77,7 @@ Partial Public Class TvurceVykazu
                     If maProcedura = False Then
 
                         pocetRadku = pocetRadku + 1
+                        aktualniRadek = pocetRadku
                         ' ReDim Preserve copies the whole array for every new item, so the cost
                         ' grows with the number of distinct items.
                         ReDim Preserve vykazAIS.Cast6(pocetRadku)
@@ -90,7 +92,7 @@ Partial Public Class TvurceVykazu
 
                     End If
 
-                    With vykazAIS.Cast6(pocetRadku)
+                    With vykazAIS.Cast6(aktualniRadek)
 
                         ' Columns other than 1 and 2 are ignored. A second indicator for the same
                         ' item and column overwrites the earlier amount.
@@ -103,7 +105,7 @@ Partial Public Class TvurceVykazu
                                 .ObdobiMinule.Value = ukazatel.HodnotaUkazateleVTisNeboKc2(Vykaz.Rok)
                         End Select
 
-                    End With ' With vykazAIS.Cast6(pocetRadku)
+                    End With ' With vykazAIS.Cast6(aktualniRadek)
 
                 End If
 
