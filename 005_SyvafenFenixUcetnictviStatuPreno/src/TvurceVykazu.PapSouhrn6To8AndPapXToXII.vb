@@ -178,6 +178,7 @@ Partial Public Class TvurceVykazu
                         bVerejnaZakazka = True
                     End If
                     If ev.ETrziste <> String.Empty Then
+                        bVerejnaZakazka = True
                     End If
                     If ev.NEN <> String.Empty Then
                         .VerejnaZakazkaCisloEvidencniNEN = New Inbox46.VerejnaZakazkaCisloEvidencniNENType With {
