@@ -134,7 +134,7 @@ Partial Public Class TvurceVykazu
         Public Sub NaplnitPodleTextu(text As String)
             Dim hlava As String = String.Empty
             Dim aliasVZ As String = String.Empty
-            Dim cislo As Integer = 0
+            Dim cislo As Double = 0
             text = Trim$(text)
             ' Blank or whitespace-only input leaves every field empty.
             If text = String.Empty Then
@@ -153,7 +153,7 @@ Partial Public Class TvurceVykazu
             End If
 
             If Me.NumbersOnly(hlava) Then
-                cislo = CInt(Val(hlava))
+                cislo = Val(hlava)
                 ' Only an all-digit head whose value lies between 100000 and 99999999 counts as a
                 ' journal number.
                 If cislo >= 100000 And cislo <= 99999999 Then
