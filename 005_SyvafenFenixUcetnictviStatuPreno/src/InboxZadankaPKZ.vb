@@ -734,8 +734,8 @@ Public Class InboxZadankaPKZ
                 CType(.MessageId, C.IdentifikatorType).Value = "001bf99999999f05a08a2015f11a22"
 
                 .DateTimeCreated = New C.DatumCasType
-                ' Now is local time, formatted without conversion to another time zone.
-                .DateTimeCreated.Value = Format(Now(), "yyyy-MM-ddTHH:mm:ss.0Z")
+                ' Now is converted to UTC to match the literal Z that the format writes.
+                .DateTimeCreated.Value = Format(Now.ToUniversalTime(), "yyyy-MM-ddTHH:mm:ss.0Z")
 
             End With
 
@@ -759,7 +759,7 @@ Public Class InboxZadankaPKZ
             .ReferenceTransactionId = Nothing
 
             .DateTimeCreated = New C.DatumCasType
-            .DateTimeCreated.Value = Format(Now(), "yyyy-MM-ddTHH:mm:ss.0Z")
+            .DateTimeCreated.Value = Format(Now.ToUniversalTime(), "yyyy-MM-ddTHH:mm:ss.0Z")
 
             .Sender = New C.SenderSubjectType
             With .Sender

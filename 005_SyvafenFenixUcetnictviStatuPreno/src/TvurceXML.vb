@@ -130,8 +130,8 @@ Public Class TvurceXML
            With EnvelopeHeader
                .DateTimeCreated = New Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox52.DatumCasType
                ' Formatting to text and parsing back cuts the value to whole seconds. Now is
-               ' local time even though the format writes a literal Z.
-               .DateTimeCreated.Value = CDate(Format(Now, DATUM_FORMAT_MESSAGE))
+               ' converted to UTC to match the literal Z that the format writes.
+               .DateTimeCreated.Value = CDate(Format(Now.ToUniversalTime(), DATUM_FORMAT_MESSAGE))
            End With
 
            'PRIJEMCE - Naplněný blok pro příjemce - tj. Oblast CSUIS - IIS SP
@@ -208,7 +208,7 @@ Public Class TvurceXML
 
            'Naplneni HLAVICKY ZPRAVY
            With mheader
-               .DateTimeCreated = New Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox52.DatumCasType() : .DateTimeCreated.Value = CDate(Format(Now, DATUM_FORMAT_MESSAGE))
+               .DateTimeCreated = New Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox52.DatumCasType() : .DateTimeCreated.Value = CDate(Format(Now.ToUniversalTime(), DATUM_FORMAT_MESSAGE))
                .RecordType = New csuis.Inbox52.DruhReportuType() : .RecordType.Value = "001"
                'Generovani noveho GUID
                .MessageId = New csuis.Inbox52.MessageIdType() : .MessageId.Value = Guid.NewGuid().ToString
@@ -265,7 +265,7 @@ Public Class TvurceXML
            EnvelopeHeader.ReferenceTransactionId = Nothing
            With EnvelopeHeader
                .DateTimeCreated = New Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox54.DatumCasType
-               .DateTimeCreated.Value = CDate(Format(Now, DATUM_FORMAT_MESSAGE))
+               .DateTimeCreated.Value = CDate(Format(Now.ToUniversalTime(), DATUM_FORMAT_MESSAGE))
            End With
 
            'PRIJEMCE - Naplněný blok pro příjemce - tj. Oblast CSUIS - IIS SP
@@ -329,7 +329,7 @@ Public Class TvurceXML
 
            'Naplneni HLAVICKY ZPRAVY
            With mheader
-               .DateTimeCreated = New Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox54.DatumCasType() : .DateTimeCreated.Value = CDate(Format(Now, DATUM_FORMAT_MESSAGE))
+               .DateTimeCreated = New Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox54.DatumCasType() : .DateTimeCreated.Value = CDate(Format(Now.ToUniversalTime(), DATUM_FORMAT_MESSAGE))
                .RecordType = New csuis.Inbox54.DruhReportuType() : .RecordType.Value = "001"
                'Generovani noveho GUID
                .MessageId = New csuis.Inbox54.MessageIdType() : .MessageId.Value = Guid.NewGuid().ToString
