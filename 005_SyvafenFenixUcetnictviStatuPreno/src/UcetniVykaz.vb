@@ -697,7 +697,7 @@ Public Class UcetniVykaz
   Public Function DejHodnotuVykazuBezDoplnku(ByVal CastVykazu As Short, ByVal Radek As Integer, ByVal Sloupec As Short) As Decimal
     Dim hodnota As Decimal = 0                                     ' Zde se bude nabírat načtená hodnota
     Dim dotaz As String                                            ' Dotaz
-    dotaz = "SELECT hodnota_" & IIf(Nastaveni.Globalni.CenyDoVykazuvKc(Rok), "kc", "tis").ToString
+    dotaz = "SELECT SUM(hodnota_" & IIf(Nastaveni.Globalni.CenyDoVykazuvKc(Rok), "kc", "tis").ToString & ")"
     dotaz &= " FROM uc_vykaz_ukazatele"
     dotaz &= " WHERE id_vykaz=? AND cast_vykazu=? AND radek=? AND sloupec=? "
     Using cn As New OleDbConnection(ConnectionKeeper.ConnString)
@@ -709,9 +709,10 @@ Public Class UcetniVykaz
           .Add(New OleDbParameter("radek", OleDbType.Integer)).Value = Radek
           .Add(New OleDbParameter("sloupec", OleDbType.SmallInt)).Value = Sloupec
           ' This uses the same 0.01D step as DejHodnotuVykazu: the value is unchanged and has at
-          ' least two decimal places. ExecuteScalar reads only the first row the database returns,
-          ' so no sum is formed over several supplements of the cell. No row gives 0.
-          hodnota = CDec(cm.ExecuteScalar()) + 0.01D - 0.01D
+          ' least two decimal places. The query sums all supplements of the cell. No row gives 0.
+          Dim soucet As Object = cm.ExecuteScalar()
+          If soucet Is DBNull.Value Then soucet = Nothing
+          hodnota = CDec(soucet) + 0.01D - 0.01D
         End With
       End Using
       cn.Close()
@@ -1461,7 +1462,7 @@ Public Class UcetniVykaz
     dotaz &= " JOIN uc_vykaz_prip_radky pr ON (pr.id_vykaz_radky = cr.id_vykaz_radky AND pr.cast_vykazu=cr.cast_vykazu  AND pr.radek=cr.radek)"
     dotaz &= " WHERE pl.rok = ? And pl.interni_cislo_typu_vyk = ? AND cr.radek_text = ?"
     If CastVykazu <> 0 Then
-      dotaz &= " AND pl.cast_vykazu = ?"
+      dotaz &= " AND cr.cast_vykazu = ?"
     End If
     Select Case TypOrganizace
       Case UcetniJednotka.ETypOrg.OrganizacniSlozkaStatu : dotaz &= " AND pr.typ_oss = 1"
@@ -1509,12 +1510,15 @@ Public Class UcetniVykaz
 
         ' The CSUIS types themselves are excluded, so the action just inserted by PridejAkciVykazu
         ' is never moved. Rows at exactly CasAkce count as later and are moved.
-        dotaz = "SELECT typ_akce FROM uc_vykaz_hlavicka_akce WHERE id_vykaz = ? AND interni_cislo_typu_vyk = ? AND typ_akce NOT IN (?, ?, ?) AND okamzik_akce >= ?"
+        Dim podporaZruseniCS As Boolean = DatabaseChecker.ExistujeSloupecVTabulce("uc_vykaz_hlavicka_akce", "interni_cislo_typu_vyk")
+        dotaz = "SELECT typ_akce FROM uc_vykaz_hlavicka_akce WHERE id_vykaz = ?" & IIf(podporaZruseniCS, " AND interni_cislo_typu_vyk = ?", "").ToString() & " AND typ_akce NOT IN (?, ?, ?) AND okamzik_akce >= ?"
         Using cn As New OleDbConnection(ConnectionKeeper.ConnString)
           cn.Open()
           Using cm As New OleDbCommand(dotaz, cn)
             cm.Parameters.Add(New OleDbParameter("id_vykaz", OleDbType.Integer)).Value = ID
-            cm.Parameters.Add(New OleDbParameter("typ_vykazu", OleDbType.SmallInt)).Value = TypVykazu
+            If podporaZruseniCS Then
+              cm.Parameters.Add(New OleDbParameter("typ_vykazu", OleDbType.SmallInt)).Value = TypVykazu
+            End If
             cm.Parameters.Add(New OleDbParameter("typ_akce_CsuisProbihaZpracovani", OleDbType.SmallInt)).Value = AkceVykazu.EAkceVykazu.CsúisProbíháZpracování
             cm.Parameters.Add(New OleDbParameter("typ_akce_CsuisVracenaChyba", OleDbType.SmallInt)).Value = AkceVykazu.EAkceVykazu.CsúisVrácenaChyba
             cm.Parameters.Add(New OleDbParameter("typ_akce_CsuisZpracovanoOK", OleDbType.SmallInt)).Value = AkceVykazu.EAkceVykazu.CsúisZpracovánoOK
@@ -1525,12 +1529,14 @@ Public Class UcetniVykaz
 
                 ' The update is keyed by action type. PridejAkciVykazu deletes before it inserts,
                 ' so one row per statement and action type is expected here.
-                dotaz = "UPDATE uc_vykaz_hlavicka_akce SET okamzik_akce = ? WHERE id_vykaz = ? AND typ_akce = ? AND interni_cislo_typu_vyk = ?"
+                dotaz = "UPDATE uc_vykaz_hlavicka_akce SET okamzik_akce = ? WHERE id_vykaz = ? AND typ_akce = ?" & IIf(podporaZruseniCS, " AND interni_cislo_typu_vyk = ?", "").ToString()
                 Using cm2 As New OleDbCommand(dotaz, cn)
                   cm2.Parameters.Add(New OleDbParameter("okamzik_akce", OleDbType.Date)).Value = cas
                   cm2.Parameters.Add(New OleDbParameter("id_vykaz", OleDbType.Integer)).Value = ID
                   cm2.Parameters.Add(New OleDbParameter("typ_akce", OleDbType.SmallInt)).Value = typPredchoziAkce
-                  cm2.Parameters.Add(New OleDbParameter("typ_vykazu", OleDbType.SmallInt)).Value = TypVykazu
+                  If podporaZruseniCS Then
+                    cm2.Parameters.Add(New OleDbParameter("typ_vykazu", OleDbType.SmallInt)).Value = TypVykazu
+                  End If
                   cm2.ExecuteNonQuery()
                 End Using
               Loop
