@@ -280,7 +280,8 @@ Public Class UcetniVykazList
         ' example, PKP1 to PKP6 all clean only their own parts.
         Dim ObecnyTyp As TypVykazu.EOznaceniTypu = TypVykazu.DejObecnyTypVykazu(InterniCislo)
         Select Case ObecnyTyp
-            Case TypVykazu.EOznaceniTypu.FIN2_M_2026, TypVykazu.EOznaceniTypu.NKUM, TypVykazu.EOznaceniTypu.PKP
+            Case TypVykazu.EOznaceniTypu.FIN2_M_2026, TypVykazu.EOznaceniTypu.NKUM, TypVykazu.EOznaceniTypu.PKP _
+                , TypVykazu.EOznaceniTypu.PAP, TypVykazu.EOznaceniTypu.PAPr
                 vysledek = VycistitAZalozitVykaz_Ifc(Rok, Obdobi, Ico, InterniCislo, Hlavicka, True)
             Case Else
                 vysledek = VycistitAZalozitVykaz_Ifc(Rok, Obdobi, Ico, InterniCislo, Hlavicka)
