@@ -282,6 +282,7 @@ Public Class UcetniVykazPKZ
                 ' The caller's transaction is rolled back here before rethrowing, so the caller
                 ' must not commit or roll it back again after this exception.
                 If Transaction IsNot Nothing Then Transaction.Rollback()
+                If Transaction Is Nothing Then Conn.Close()
                 ' When the database message contains "duplicate key row", a hint to correct the
                 ' loaded XML file is added. The original message is always appended, and the
                 ' original exception is kept as the inner exception.
@@ -335,6 +336,7 @@ Public Class UcetniVykazPKZ
                 ' As in ZapisRadekVykazuPKZ, the caller's transaction is rolled back here before
                 ' the exception is rethrown.
                 If Transaction IsNot Nothing Then Transaction.Rollback()
+                If Transaction Is Nothing Then Conn.Close()
                 Throw New Exception("Při odstraňování řádku """ & RadekIdentifikace & """ výkazu PKZ (id_vykaz = " & IdVykaz.ToString & ") nastala chyba:" & ControlChars.CrLf & ex.Message, ex)
             End Try
         End Using
