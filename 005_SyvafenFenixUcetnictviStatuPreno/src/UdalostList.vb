@@ -56,7 +56,7 @@ Public Class UdalostList
         sSQL = "SELECT id_udalost, ico, typ, uzivatel, pocitac, datumcas, popis FROM usp_udalost"
         ' The placeholders are positional. Parameters below must be added in the same order as
         ' these conditions are appended.
-        sSQL = sSQL & " WHERE datumcas >= ?" & " AND datumcas <= ?"
+        sSQL = sSQL & " WHERE datumcas >= ?" & " AND datumcas < ?"
         If ICO <> -1 Then
             sSQL = sSQL & " AND ico=? "
         End If
