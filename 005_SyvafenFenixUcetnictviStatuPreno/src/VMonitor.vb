@@ -106,9 +106,9 @@ Public Class VMonitor
             End With
 
         Catch eSoap As Web.Services.Protocols.SoapException
-            ' The server's fault text from Detail is added to the message. The SoapException is
-            ' kept as the inner exception.
-            Throw New Exception("Při odesílání požadavku na VMonitor nastala chyba:" & vbCrLf & eSoap.Detail.InnerText, eSoap)
+            ' The server's fault text from Detail, or the fault message when Detail is missing, is
+            ' added to the message. The SoapException is kept as the inner exception.
+            Throw New Exception("Při odesílání požadavku na VMonitor nastala chyba:" & vbCrLf & If(eSoap.Detail IsNot Nothing, eSoap.Detail.InnerText, eSoap.Message), eSoap)
         Catch ex As Exception
             Throw New Exception("Při odesílání požadavku na VMonitor nastala chyba:", ex)
         End Try
@@ -623,8 +623,8 @@ Public Class VMonitor
         Dim seznam As New VMonPrehledZpracovaniOdpovedValuesList
         Dim pole = Me.DejPrehledZpracovani(vDatumVykazu, seznamIc)
         Dim radek As VMonPrehledZpracovaniOdpovedValues = Nothing
-        ' An empty array gives an empty list. The loop needs pole to be an array, not Nothing.
-        For Each p In pole
+        ' An empty array or Nothing gives an empty list.
+        For Each p In If(pole, New PrehledZpracovaniOdpovedTypeRadek() {})
             radek = New VMonPrehledZpracovaniOdpovedValues(p)
             seznam.Add(radek)
         Next
@@ -635,7 +635,7 @@ Public Class VMonitor
         Dim seznam As New VMonSeznamVykazuOdpovedValuesList
         Dim pole = Me.DejSeznamDorucenychVykazu(vDatumVykazu, seznamIc)
         Dim radek As VMonSeznamVykazuOdpovedValues = Nothing
-        For Each p In pole
+        For Each p In If(pole, New SeznamVykazuOdpovedTypeRadek() {})
             radek = New VMonSeznamVykazuOdpovedValues(p)
             seznam.Add(radek)
         Next
@@ -646,7 +646,7 @@ Public Class VMonitor
         Dim seznam As New VMonSeznamZOOdpovedValuesList
         Dim pole = Me.DejSeznamZO(IcoUcetniJednotky)
         Dim radek As VMonSeznamZOOdpovedValues = Nothing
-        For Each p In pole
+        For Each p In If(pole, New SeznamZOOdpovedTypeRadek() {})
             radek = New VMonSeznamZOOdpovedValues(p)
             seznam.Add(radek)
         Next
@@ -657,7 +657,7 @@ Public Class VMonitor
         Dim seznam As New VMonSeznamPrirazenychUJOdpovedValuesList
         Dim pole = Me.DejSeznamPrirazenychUJ()
         Dim radek As VMonSeznamPrirazenychUJOdpovedValues = Nothing
-        For Each p In pole
+        For Each p In If(pole, New SeznamPrirazenychUJOdpovedTypeUcetniJednotka() {})
             radek = New VMonSeznamPrirazenychUJOdpovedValues(p)
             seznam.Add(radek)
         Next
@@ -668,7 +668,7 @@ Public Class VMonitor
         Dim seznam As New VMonKRKPrehledValuesList
         Dim pole = Me.DejPrehledKrizovychKontrol(datumVykazu)
         Dim radek As VMonKRKPrehledValues = Nothing
-        For Each p In pole
+        For Each p In If(pole, New KRKPrehledType() {})
             radek = New VMonKRKPrehledValues(p)
             seznam.Add(radek)
         Next
