@@ -1455,8 +1455,10 @@ Public Class VystupJasu
                                         If (radek = poLeft) Then
                                             sNac = Left(pPaskaProPoradi(poNad), 8)
                                         ElseIf (radek > poLeft) Then
-                                            Do While (poNad <= ro_ucto And poLeft < radek)
-
+                                            Do While (poNad < ro_ucto And poLeft < radek)
+                                                ' Stops at the last entry of the current part, so a
+                                                ' higher row gets no code.
+                                                If CInt(Mid(pPaskaProPoradi(poNad + 1), 9, 3)) <> pRadkuProVystup Then Exit Do
                                                 poNad = poNad + 1
                                                 poLeft = CInt(Mid(pPaskaProPoradi(poNad), 12))
                                             Loop
