@@ -317,7 +317,6 @@ Public Class ZOPersonalCodesStorage
             Dim myFileInfo = New FileInfo(FileDestinationPath)
 
             Dim length = CType(myFileInfo.Length, Integer)
-            If length > 4096 Then length = 4096
 
             Application.DoEvents()
             Threading.Thread.Sleep(200)
