@@ -138,8 +138,6 @@ Public Class ZodpovednaOsobaList
                     cmd.ExecuteNonQuery()
                     cmd.CommandText = "DELETE usp_zo_pro_uj WHERE id_zodpovedna_osoba=?"
                     cmd.ExecuteNonQuery()
-                    cmd.CommandText = "DELETE FROM usp_zo_certifikat WHERE id_zodpovedna_osoba=?"
-                    cmd.ExecuteNonQuery()
                     ' Only certificate rows with key 'ZO_CSUIS' are removed.
                     cmd.CommandText = "DELETE FROM usp_certifikat WHERE EXISTS" _
                                         & "(SELECT id_zodpovedna_osoba FROM usp_zo_certifikat c1 INNER JOIN usp_certifikat c2 ON(c1.id_certifikat = c2.id_certifikat)" _
