@@ -411,7 +411,8 @@ Public Class ZpravaList
         ' query.
         If JenAktualni = True Then
             Sql &= " AND id_zprava IN (SELECT MAX(id_zprava) FROM usp_zprava WHERE rok = ? AND obdobi = ? "
-            Sql &= " AND ico IN (" & prOverSeznam(SeznamIco) & ") GROUP BY ico, typ_vykazu)"
+            If Len(SeznamIco) > 0 Then Sql &= " AND ico IN (" & prOverSeznam(SeznamIco) & ")"
+            Sql &= " GROUP BY ico, typ_vykazu)"
         End If
         ' Newest first; a later sort through the binding list replaces this order.
         Sql &= " ORDER BY vytvoreno DESC"
@@ -500,7 +501,8 @@ Public Class ZpravaList
                 Polozky.Add(If(VApostrofech, "'" & Hodnota & "'", Hodnota))
             End If
         Next
-        Return Strings.Join(Polozky.ToArray(), ",")
+        ' With no value left, NULL keeps the IN list valid and matches no row.
+        Return If(Polozky.Count > 0, Strings.Join(Polozky.ToArray(), ","), "NULL")
     End Function
 
 #End Region
