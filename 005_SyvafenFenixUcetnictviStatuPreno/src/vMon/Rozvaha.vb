@@ -80,7 +80,7 @@ Partial Public Class Rozvaha
         End If
 
         With sw
-            For index = 0 To 12
+            For index = 0 To a1.Count - 1
                 sw.Append(obdobi)
                 sw.Append(";")
                 sw.Append(odksez.Computed.VelkePismenoKratky)
@@ -92,7 +92,7 @@ Partial Public Class Rozvaha
                 sw.Append(String.Format("{0}.R{1}.FS", a1(index), hlavniObdobi.ODOBDOBI__ISVYKAZ))
                 sw.Append(";")
                 sw.Append(" = ")
-                sw.Append(String.Format("[{0}];\n", a2(index)))
+                sw.Append(String.Format("[{0}];", a2(index)) & Environment.NewLine)
             Next
             sw.AppendLine()
             sw.Append(obdobi)
