@@ -111,4 +111,19 @@ Public Class UcetnictviStatuPrenosyTests
         Assert.Equal("Z-1", nactena.ZadankaIdentifikace)
         Assert.Null(nactena.CastkaJednotkaUcetni)
     End Sub
+
+    <Fact>
+    Public Sub ObalkaNeseCasVytvoreniVUtcIMimoZonuUtc()
+        Dim zona As String = Environment.GetEnvironmentVariable("TZ")
+        Environment.SetEnvironmentVariable("TZ", "Europe/Prague")
+        TimeZoneInfo.ClearCachedData()
+        Try
+            Dim envelope As Inbox54.EnvelopeType = TvurceXML.DejKomunikacniObalku_Inbox54(Nothing, Osoba(), "TRANS-2", New UcetniJednotka("12345", "Obec Test"))
+            Dim posun As TimeSpan = envelope.EnvelopeHeader.DateTimeCreated.Value.ToUniversalTime() - DateTime.UtcNow
+            Assert.InRange(Math.Abs(posun.TotalMinutes), 0, 1)
+        Finally
+            Environment.SetEnvironmentVariable("TZ", zona)
+            TimeZoneInfo.ClearCachedData()
+        End Try
+    End Sub
 End Class
