@@ -118,9 +118,9 @@ Public Class Document
                 Throw New ArgumentException("Neplatný název souboru: " & IIf(jmenoPodleId, Me.Id, Me.Jmeno).ToString())
             End If
 
-            Dim fsRight As FileStream = New FileStream(strPath, FileMode.Create)
-            fsRight.Write(Obsah, 0, Obsah.Length)
-            fsRight.Close()
+            Using fsRight As FileStream = New FileStream(strPath, FileMode.Create)
+                fsRight.Write(Obsah, 0, Obsah.Length)
+            End Using
             result = True
         Catch ex As Exception
             MsgBox("Nastala chyba při ukládání souboru " & Me.Jmeno & " (ID=" & Me.Id.ToString & "):" _
