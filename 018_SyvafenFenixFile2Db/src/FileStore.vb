@@ -224,9 +224,9 @@ Public NotInheritable Class FileStore
         If arrByte Is Nothing Then Return
 
         ' FileMode.Create overwrites any existing file with the same name.
-        Dim fs As New FileStream(fullFileName, FileMode.Create)
-        fs.Write(arrByte, 0, arrByte.Length)
-        fs.Close()
+        Using fs As New FileStream(fullFileName, FileMode.Create)
+            fs.Write(arrByte, 0, arrByte.Length)
+        End Using
     End Sub
 
     ''' <summary>
@@ -519,6 +519,8 @@ Public NotInheritable Class FileStore
                     File.Copy(fileName, fullFileName, True)
                     LogFenixEvent("Soubor " & fileName & " byl zkopírován do složky " & folderToSave & " na počítači " & Environment.MachineName)
                     bSaved = True
+                Else
+                    Return bSaved
                 End If
             End If
         Else
@@ -599,7 +601,10 @@ Public NotInheritable Class FileStore
                     trans.Commit()
                 End Using
                 verifyConnection.Close()
-                LogFenixEvent("Soubor <" & fullFileName & "> z počítače " & Environment.MachineName & " byl uložen do databáze s ID=" & idSoubor.ToString)
+                Try
+                    LogFenixEvent("Soubor <" & fullFileName & "> z počítače " & Environment.MachineName & " byl uložen do databáze s ID=" & idSoubor.ToString)
+                Catch
+                End Try
             Catch ex As Exception
                 Try
                     If Not trans Is Nothing Then trans.Rollback()
@@ -623,18 +628,17 @@ Public NotInheritable Class FileStore
         If IsNotInitialized() Then Return idSouboru
 
         'načtu daný soubor jako pole bytů "arrByte"
-        Dim reader As FileStream = Nothing
         If File.Exists(fullFileName) Then
             Dim arrByte As Byte() = Nothing
             If saveContent Then
-                reader = New FileStream(fullFileName, FileMode.Open)
-                Dim finfo As New FileInfo(fullFileName)
-                ' Convert.ToInt32 throws OverflowException when the file is 2 GiB or larger, so
-                ' only smaller files can be stored with content.
-                Dim num As Int32 = Convert.ToInt32(finfo.Length)
-                arrByte = New Byte(num - 1) {}
-                reader.Read(arrByte, 0, num)
-                reader.Close()
+                Using reader As New FileStream(fullFileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+                    Dim finfo As New FileInfo(fullFileName)
+                    ' Convert.ToInt32 throws OverflowException when the file is 2 GiB or larger, so
+                    ' only smaller files can be stored with content.
+                    Dim num As Int32 = Convert.ToInt32(finfo.Length)
+                    arrByte = New Byte(num - 1) {}
+                    reader.Read(arrByte, 0, num)
+                End Using
             End If
 
             ' Without content, arrByte stays Nothing, but the file must still exist before it can
@@ -710,7 +714,10 @@ Public NotInheritable Class FileStore
                     Using Comm As New OleDbCommand("DELETE FROM " & TableName & queryEnd, Connect)
                         Comm.ExecuteNonQuery()
                     End Using
-                    LogFenixEvent("Z databáze byl odstraněn soubor s ID=" & idSoubor.ToString & " (z počítače " & Environment.MachineName & ")")
+                    Try
+                        LogFenixEvent("Z databáze byl odstraněn soubor s ID=" & idSoubor.ToString & " (z počítače " & Environment.MachineName & ")")
+                    Catch
+                    End Try
                 End If
                 Connect.Close()
             End Using
@@ -728,16 +735,15 @@ Public NotInheritable Class FileStore
 
         If IsNotInitialized() Then Return bUpdated
 
-        Dim reader As FileStream = Nothing
         If File.Exists(fullFileName) Then
             Dim arrByte As Byte() = Nothing
             If saveContent Then
-                reader = New FileStream(fullFileName, FileMode.Open)
-                Dim finfo As FileInfo = New FileInfo(fullFileName)
-                Dim num As Int32 = Convert.ToInt32(finfo.Length)
-                arrByte = New Byte(num - 1) {}
-                reader.Read(arrByte, 0, num)
-                reader.Close()
+                Using reader As New FileStream(fullFileName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+                    Dim finfo As FileInfo = New FileInfo(fullFileName)
+                    Dim num As Int32 = Convert.ToInt32(finfo.Length)
+                    arrByte = New Byte(num - 1) {}
+                    reader.Read(arrByte, 0, num)
+                End Using
             End If
 
             Using Connect As New OleDbConnection(_ConStrSoubory)
@@ -754,7 +760,10 @@ Public NotInheritable Class FileStore
                 ' True is set without checking how many rows changed, so an unknown ID still
                 ' reports success.
                 bUpdated = True
-                LogFenixEvent("Soubor s ID=" & idSoubor & " byl nahrazen souborem <" & fullFileName & "> z počítače " & Environment.MachineName & IIf(saveContent, "", " - uložen pouze odkaz").ToString)
+                Try
+                    LogFenixEvent("Soubor s ID=" & idSoubor & " byl nahrazen souborem <" & fullFileName & "> z počítače " & Environment.MachineName & IIf(saveContent, "", " - uložen pouze odkaz").ToString)
+                Catch
+                End Try
 
             End Using
         Else
