@@ -106,20 +106,20 @@ Friend Class frmExportImportSoubory
                       "Pozor") = MsgBoxResult.Cancel Then
                 Return
             End If
-            ' An error stops the clearing part way, but the export still continues into the partly
-            ' cleared folder.
+            ' An error stops the clearing part way, and the export is then not run.
             Try
                 For Each s As String In My.Computer.FileSystem.GetFiles(_workingFolder, FileIO.SearchOption.SearchAllSubDirectories, "*.*")
                     My.Computer.FileSystem.DeleteFile(s, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
                 Next
             Catch ex As Exception
                 MsgBox("Při čištění složky nastala chyba:" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Pozor")
+                Return
             End Try
         End If
 
         ' The count is taken after clearing, and it scales the progress bar for the export.
         Dim numdocs As Integer = _fileStore.GetNumberOfFilesInDb()
-        If numdocs = 0 Then
+        If numdocs <= 0 Then
             MsgBox("V databázi nebyly nalezeny žádné soubory", MsgBoxStyle.Exclamation, "Info")
             Return
         End If
@@ -192,6 +192,7 @@ Friend Class frmExportImportSoubory
 
                         ' The stop flag is checked once per document, after that document is
                         ' written. Answering No clears the flag so the run continues.
+                        Application.DoEvents()
                         If _StopRequested Then
                             If MsgBox("Přerušit export souborů?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Pozor") = MsgBoxResult.Yes Then
                                 LogActionMessage("Export přerušen uživatelem")
@@ -242,9 +243,8 @@ Friend Class frmExportImportSoubory
                     With data
                         lblStatus.Text = "Zpracovává se: " & .ID.ToString & " (" & .Name & ")"
                         Me.Refresh()
-                        ' The row is deleted first because the insert supplies id_soubor
-                        ' explicitly. This is what makes the import replace existing rows.
-                        DeleteRowIfExists(.ID)
+                        ' The existing row is deleted in SaveFileToDbWithID, after the content file
+                        ' is read, because the insert supplies id_soubor explicitly.
                         ' The import expects each content file to be named by the bare ID in the
                         ' working folder.
                         SaveFileToDbWithID(.ID, workingFolder & .ID.ToString, .Name, .Description)
@@ -279,8 +279,8 @@ Friend Class frmExportImportSoubory
     End Sub
 
     ''' <summary>
-    ''' Returns True only when the insert succeeded. Errors are logged, not thrown. By this point
-    ''' the old row has already been deleted.
+    ''' Returns True only when the insert succeeded. Errors are logged, not thrown. The old row is
+    ''' deleted only after the content file has been read.
     ''' </summary>
     Private Function SaveFileToDbWithID(ByVal ID As Integer, ByVal fullFileName As String, ByVal fileNameToStore As String, Optional ByVal fileDescription As String = "") As Boolean
         SaveFileToDbWithID = False
@@ -290,19 +290,24 @@ Friend Class frmExportImportSoubory
 
             If File.Exists(fullFileName) Then
                 Dim tmpFileStream As System.IO.FileStream = Nothing
-                tmpFileStream = New System.IO.FileStream(fullFileName, System.IO.FileMode.Open)
-                Dim filinfo As New System.IO.FileInfo(fullFileName)
-                ' Convert.ToInt32 throws for files larger than Int32.MaxValue bytes. The Catch
-                ' below logs that and no row is inserted.
-                Dim fileSize As Integer = Convert.ToInt32(filinfo.Length)
-                ' A zero-length file gives ReDim(-1), which is an empty array rather than Nothing.
-                ' It is stored as an empty blob, not NULL.
-                ReDim binaryDataFromFile(fileSize - 1)
-                tmpFileStream.Read(binaryDataFromFile, 0, fileSize)
-                tmpFileStream.Close()
+                Try
+                    tmpFileStream = New System.IO.FileStream(fullFileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+                    Dim filinfo As New System.IO.FileInfo(fullFileName)
+                    ' Convert.ToInt32 throws for files larger than Int32.MaxValue bytes. The Catch
+                    ' below logs that and no row is inserted.
+                    Dim fileSize As Integer = Convert.ToInt32(filinfo.Length)
+                    ' A zero-length file gives ReDim(-1), which is an empty array rather than Nothing.
+                    ' It is stored as an empty blob, not NULL.
+                    ReDim binaryDataFromFile(fileSize - 1)
+                    tmpFileStream.Read(binaryDataFromFile, 0, fileSize)
+                Finally
+                    If tmpFileStream IsNot Nothing Then tmpFileStream.Close()
+                End Try
             Else
                 LogActionMessage("Blob souboru " & ID.ToString & " (" & fileNameToStore & ") nebyl nalezen - budou ukládána pouze metadata", True)
             End If
+
+            DeleteRowIfExists(ID)
 
 
             Using oleDBcon As New OleDb.OleDbConnection(_ConnString)
