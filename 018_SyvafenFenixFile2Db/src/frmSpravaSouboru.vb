@@ -254,8 +254,9 @@ Friend Class frmSpravaSouboru
   Private Sub btnPridatNovy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPridatNovy.Click
     Novy = True
     SetDetailEnabled(True)
-    ' A new document always defaults to storing content, whatever saveToDb was in the constructor.
-    rbtUlozitObsah.Checked = True 'výchozí volba, uživatel se může rozhodnout pro zacházení se souborem individuálně
+    ' A new document defaults to the storage option given by saveToDb in the constructor.
+    rbtUlozitObsah.Checked = _SaveToDb 'výchozí volba, uživatel se může rozhodnout pro zacházení se souborem individuálně
+    rbtUlozitCestu.Checked = Not _SaveToDb
     lblTypOperace.Text = " nový dokument"
   End Sub
   Private Sub btnOpravitDokument_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpravitDokument.Click
