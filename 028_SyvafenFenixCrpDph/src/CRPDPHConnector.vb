@@ -107,6 +107,7 @@ Public Class PlatceDphInfo
 
         If InformaceOPlatci.zverejneneUcty IsNot Nothing Then
             ReDim _ZverejneneUcty(InformaceOPlatci.zverejneneUcty.Count - 1)
+            _PocetZverejnenychUctu = 0
             'Veskere zverejnene ucty
             For Each oZverejnenyUcet As ZverejnenyUcetType In InformaceOPlatci.zverejneneUcty
                 ' An account with no end date, or with an end date after today, counts as
