@@ -18,9 +18,9 @@ Friend Class Registr
         ' GetValue returns DefValue when the value name is missing, but Nothing when the key
         ' itself is missing.
         vrat = My.Computer.Registry.GetValue(conUserNode, ValueName, DefValue)
-        ' A missing key therefore yields "" even when the caller passed another DefValue.
+        ' A missing key therefore falls back to the caller's DefValue.
         If vrat Is Nothing Then
-            vrat = ""
+            vrat = DefValue
         End If
 
         Return vrat
