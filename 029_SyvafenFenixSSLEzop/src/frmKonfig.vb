@@ -20,7 +20,7 @@ Partial Class frmKonfig
         Dim AdoCmd As New System.Data.OleDb.OleDbCommand("SELECT * FROM age_konfig WHERE 1=2", AdoCon)
 
         Try
-            AdoCmd.ExecuteReader()
+            AdoCmd.ExecuteReader().Close()
         Catch ex As Exception
             ' The probe query returns no rows and fails only when the table cannot be read, so
             ' the table and its unique index are created only then.
@@ -95,16 +95,18 @@ Partial Class frmKonfig
             txtDbPwd.Text = Sif.DecryptData(CtiReg("DbPwd", ""))
 
             If OtevritSpojeniDB() Then
-                VerifyTable()
-                ' Agent number 5 must match the number used in UlozNastaveni, or saved values
-                ' are not read back.
-                txtWsUrl.Text = CtiDbParamAgenta("WsUrl", 5)
-                txtWsLogin.Text = CtiDbParamAgenta("WsLogin", 5)
-                txtWsPwd.Text = Sif.DecryptData(CtiDbParamAgenta("WsPwd", 5))
-                txtWsAgenda.Text = CtiDbParamAgenta("WsAgenda", 5)
-                txtWsUtvar.Text = CtiDbParamAgenta("WsUtvar", 5)
-
-                AdoCon.Close()
+                Try
+                    VerifyTable()
+                    ' Agent number 5 must match the number used in UlozNastaveni, or saved values
+                    ' are not read back.
+                    txtWsUrl.Text = CtiDbParamAgenta("WsUrl", 5)
+                    txtWsLogin.Text = CtiDbParamAgenta("WsLogin", 5)
+                    txtWsPwd.Text = Sif.DecryptData(CtiDbParamAgenta("WsPwd", 5))
+                    txtWsAgenda.Text = CtiDbParamAgenta("WsAgenda", 5)
+                    txtWsUtvar.Text = CtiDbParamAgenta("WsUtvar", 5)
+                Finally
+                    AdoCon.Close()
+                End Try
             End If
         End If
     End Sub
@@ -129,16 +131,18 @@ Partial Class frmKonfig
             PisReg("DbPwd", Sif.EncryptData(txtDbPwd.Text))
 
             If OtevritSpojeniDB() Then
-                VerifyTable()
-                UlozDbParamAgenta("WsUrl", txtWsUrl.Text, 5)
-                UlozDbParamAgenta("WsLogin", txtWsLogin.Text, 5)
-                ' The password is encrypted with the same key in both stores, and InitForm
-                ' decrypts it when loading.
-                UlozDbParamAgenta("WsPwd", Sif.EncryptData(txtWsPwd.Text), 5)
-                UlozDbParamAgenta("WsAgenda", txtWsAgenda.Text, 5)
-                UlozDbParamAgenta("WsUtvar", txtWsUtvar.Text, 5)
-
-                AdoCon.Close()
+                Try
+                    VerifyTable()
+                    UlozDbParamAgenta("WsUrl", txtWsUrl.Text, 5)
+                    UlozDbParamAgenta("WsLogin", txtWsLogin.Text, 5)
+                    ' The password is encrypted with the same key in both stores, and InitForm
+                    ' decrypts it when loading.
+                    UlozDbParamAgenta("WsPwd", Sif.EncryptData(txtWsPwd.Text), 5)
+                    UlozDbParamAgenta("WsAgenda", txtWsAgenda.Text, 5)
+                    UlozDbParamAgenta("WsUtvar", txtWsUtvar.Text, 5)
+                Finally
+                    AdoCon.Close()
+                End Try
             End If
         End If
     End Sub
