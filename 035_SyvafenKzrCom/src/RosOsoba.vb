@@ -41,8 +41,9 @@ Public Class RosOsoba
                 _PodnikatelObj = New RosPodnikatel(.PodnikatelObj)
                 _PodnikatelStav = NaString(.PodnikatelStav)
                 _PravniFormaKod = NaInt(.PravniFormaKod)
+                _PravniFormaStav = NaString(.PravniFormaStav)
                 _PravniStavKod = NaInt(.PravniStavKod)
-                _PravniStavStav = NaString(_PravniStavStav)
+                _PravniStavStav = NaString(.PravniStavStav)
                 _ProvozovnaColObj = RosProvozovnaList.DejPoleProvozoven(.ProvozovnaColObj)
                 _ProvozovnyStav = NaString(.ProvozovnyStav)
                 ' Replaces the Status created by the field initializer.
