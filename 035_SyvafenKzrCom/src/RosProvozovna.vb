@@ -32,7 +32,7 @@ Public Class RosProvozovna
             _AdresaText = NaString(.AdresaText)
             _DatumUkonceniCinnosti = NaDatum(.DatumUkonceniCinnosti)
             _DatumZahajeniCinnosti = NaDatum(.DatumZahajeniCinnosti)
-            _Icp = .Icp.Value
+            _Icp = NaDecimal(.Icp)
         End With
     End Sub
 
