@@ -109,8 +109,9 @@ Public Class Database
 	End Function
 
 	Public Function ExecuteScalarValue(ByVal sql As String) As DatabaseValue
-        Dim cmd As OleDbCommand = Me.CreateCommand(sql)
-		Return ExecuteScalarValue(cmd)
+		Using cmd As OleDbCommand = Me.CreateCommand(sql)
+			Return ExecuteScalarValue(cmd)
+		End Using
 	End Function
 	''' <summary>
 	''' A missing row and a NULL first column both come back as DatabaseValue.Empty, so callers
@@ -125,8 +126,9 @@ Public Class Database
 	End Function
 
 	Public Function ExecuteScalar(ByVal sql As String) As Object
-        Dim cmd As OleDbCommand = Me.CreateCommand(sql)
-		Return ExecuteScalar(cmd)
+		Using cmd As OleDbCommand = Me.CreateCommand(sql)
+			Return ExecuteScalar(cmd)
+		End Using
 	End Function
 	''' <summary>
 	''' Runs through ExecuteQuery, so it returns the first column of the first row. Further rows are
