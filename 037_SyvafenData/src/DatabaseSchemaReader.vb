@@ -18,14 +18,15 @@ Public MustInherit Class DatabaseSchemaReader
 
 	Private Shared Function readMetadata(ByVal database As Database, ByVal collectionName As String) As DataTable
 		With database
+			Dim wasClosed As Boolean = (.Connection.State = ConnectionState.Closed)
 			Try
-				' Opens and closes the connection directly, so the connection must be closed when
-				' this is called.
-				.Connection.Open()
+				' Opens and closes the connection directly when it is closed on entry; an already
+				' open connection is used as is and left open.
+				If wasClosed Then .Connection.Open()
 
 				Return .Connection.GetSchema(collectionName)
 			Finally
-				.Connection.Close()
+				If wasClosed Then .Connection.Close()
 			End Try
 		End With
 	End Function
@@ -36,12 +37,13 @@ Public MustInherit Class DatabaseSchemaReader
 		End If
 
 		With database
+			Dim wasClosed As Boolean = (.Connection.State = ConnectionState.Closed)
 			Try
-				.Connection.Open()
+				If wasClosed Then .Connection.Open()
 
 				Return .Connection.GetSchema("Tables", buildTablesRestrictions(database))
 			Finally
-				.Connection.Close()
+				If wasClosed Then .Connection.Close()
 			End Try
 		End With
 	End Function
@@ -52,12 +54,13 @@ Public MustInherit Class DatabaseSchemaReader
 		End If
 
 		With database
+			Dim wasClosed As Boolean = (.Connection.State = ConnectionState.Closed)
 			Try
-				.Connection.Open()
+				If wasClosed Then .Connection.Open()
 
 				Return .Connection.GetSchema("Columns", buildColumnsRestrictions(database))
 			Finally
-				.Connection.Close()
+				If wasClosed Then .Connection.Close()
 			End Try
 		End With
 	End Function

@@ -19,16 +19,17 @@ Public MustInherit Class DatabaseSchemaReader
     End Function
 
     ''' <summary>
-    ''' The connection is opened only for the GetSchema call, and Finally leaves it closed even when
-    ''' GetSchema throws. Unlike ReadTables, this does not check for a null database.
+    ''' The connection is opened and closed only when it is closed on entry; an already open
+    ''' connection is used as is and left open. Unlike ReadTables, this does not check for a null database.
     ''' </summary>
     Private Shared Function readMetadata(ByVal database As Database, ByVal collectionName As String) As DataTable
         With database
+            Dim wasClosed As Boolean = (.Connection.State = ConnectionState.Closed)
             Try
-                .Connection.Open()
+                If wasClosed Then .Connection.Open()
                 Return .Connection.GetSchema(collectionName)
             Finally
-                .Connection.Close()
+                If wasClosed Then .Connection.Close()
             End Try
         End With
     End Function
@@ -39,11 +40,12 @@ Public MustInherit Class DatabaseSchemaReader
         End If
 
         With database
+            Dim wasClosed As Boolean = (.Connection.State = ConnectionState.Closed)
             Try
-                .Connection.Open()
+                If wasClosed Then .Connection.Open()
                 Return .Connection.GetSchema("Tables", buildTablesRestrictions(database))
             Finally
-                .Connection.Close()
+                If wasClosed Then .Connection.Close()
             End Try
         End With
     End Function
@@ -54,11 +56,12 @@ Public MustInherit Class DatabaseSchemaReader
         End If
 
         With database
+            Dim wasClosed As Boolean = (.Connection.State = ConnectionState.Closed)
             Try
-                .Connection.Open()
+                If wasClosed Then .Connection.Open()
                 Return .Connection.GetSchema("Columns", buildColumnsRestrictions(database))
             Finally
-                .Connection.Close()
+                If wasClosed Then .Connection.Close()
             End Try
         End With
     End Function
