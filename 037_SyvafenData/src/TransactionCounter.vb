@@ -74,8 +74,14 @@ Public Class TransactionCounter
             ' The opener is created only at the outermost level, and its remembered state is used
             ' when that level ends.
             _opener = New ConnectionOpenerWithPreviousState(_connection)
-            _opener.OpenIfIsNotOpen()
-            _currentTransaction = _connection.BeginTransaction(isolation)
+            Try
+                _opener.OpenIfIsNotOpen()
+                _currentTransaction = _connection.BeginTransaction(isolation)
+            Catch
+                _count -= 1
+                _opener.CloseIfWasOpenHere()
+                Throw
+            End Try
         End If
     End Sub
 
@@ -103,8 +109,14 @@ Public Class TransactionCounter
         ' A count of 1 means the outermost level is finishing, so only then is the real commit
         ' done.
         If _count = 1 Then
-            _currentTransaction.Commit()
-            clearTransactionAndConnection()
+            Try
+                _currentTransaction.Commit()
+            Catch
+                _count -= 1
+                Throw
+            Finally
+                clearTransactionAndConnection()
+            End Try
         End If
         _count -= 1
     End Sub
