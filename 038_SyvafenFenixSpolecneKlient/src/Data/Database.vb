@@ -100,8 +100,9 @@ Namespace Data
 		End Function
 
 		Public Function ExecuteScalarValue(ByVal sql As String) As DatabaseValue
-			Dim command As OleDbCommand = CreateCommand(sql)
-			Return ExecuteScalarValue(command)
+			Using command As OleDbCommand = CreateCommand(sql)
+				Return ExecuteScalarValue(command)
+			End Using
 		End Function
 		Public Function ExecuteScalarValue(ByVal cmd As OleDbCommand) As DatabaseValue
 			Dim value As Object = ExecuteScalar(cmd)
@@ -112,8 +113,9 @@ Namespace Data
 		End Function
 
 		Public Function ExecuteScalar(ByVal sql As String) As Object
-			Dim command As OleDbCommand = CreateCommand(sql)
-			Return ExecuteScalar(command)
+			Using command As OleDbCommand = CreateCommand(sql)
+				Return ExecuteScalar(command)
+			End Using
 		End Function
 		Public Function ExecuteScalar(ByVal cmd As OleDbCommand) As Object
 			If cmd Is Nothing Then Throw New ArgumentNullException("cmd")
