@@ -73,9 +73,15 @@ Public Class TransactionCounter
             ' A new opener is created per outermost transaction, and clearTransactionAndConnection
             ' closes through this same instance.
             _opener = New ConnectionOpenerWithPreviousState(_connection)
-            _opener.OpenIfIsNotOpen()
+            Try
+                _opener.OpenIfIsNotOpen()
 
-            _currentTransaction = _connection.BeginTransaction(isolation)
+                _currentTransaction = _connection.BeginTransaction(isolation)
+            Catch
+                _count -= 1
+                _opener.CloseIfWasOpenHere()
+                Throw
+            End Try
         End If
     End Sub
 
@@ -107,9 +113,14 @@ Public Class TransactionCounter
         If _count = 1 Then
             ' Only the outermost commit reaches the database. Inner commits only decrement the
             ' count.
-            _currentTransaction.Commit()
-
-            clearTransactionAndConnection()
+            Try
+                _currentTransaction.Commit()
+            Catch
+                _count -= 1
+                Throw
+            Finally
+                clearTransactionAndConnection()
+            End Try
         End If
 
         _count -= 1
