@@ -94,4 +94,18 @@ Public Class CrpDphTests
         Assert.Equal(-1, stav.StavOvereniKod)
         Assert.StartsWith("Chyba při volání webové služby", stav.StavOvereniText)
     End Sub
+
+    <Fact>
+    Public Sub NaplnZverejneneUctyPlatce_SecondPayerWithOnlyEndedAccounts_CountsNone()
+        Dim info As New PlatceDphInfo()
+        info.NaplnZverejneneUctyPlatce(New InformaceOPlatciType With {.zverejneneUcty = {
+            New ZverejnenyUcetType With {.datumZverejneni = #4/1/2013#,
+                .Item = New StandardniUcetType With {.cislo = "123457", .kodBanky = "0100"}}}})
+
+        info.NaplnZverejneneUctyPlatce(New InformaceOPlatciType With {.zverejneneUcty = {
+            New ZverejnenyUcetType With {.datumZverejneni = #4/1/2013#, .datumZverejneniUkonceni = Today, .datumZverejneniUkonceniSpecified = True,
+                .Item = New StandardniUcetType With {.cislo = "2000145399", .kodBanky = "0800"}}}})
+
+        Assert.Equal(0, info.PocetZverejnenychUctu)
+    End Sub
 End Class
