@@ -1,4 +1,7 @@
 Imports System.Globalization
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Text
 Imports System.Threading
 Imports Syvafen.KzrCom
 Imports Xunit
@@ -29,5 +32,42 @@ Public Class ConnectorTests
         Assert.Equal(Connector.EStavSluzby.Neinicializovano, kzr.Initialize("http://127.0.0.1:1/KZRService.svc", ""))
         Assert.Equal(Connector.EStavSluzby.ChybaPripojeniIDM, kzr.Initialize("http://127.0.0.1:1/KZRService.svc", "http://127.0.0.1:1/AuthService.svc"))
         Assert.False(kzr.Initialized)
+    End Sub
+
+    <Fact>
+    Public Sub RosCtiIcoKeepsTheLegalFormAndStateStatesAndAPremisesWithoutNumber()
+        Dim probe As New TcpListener(IPAddress.Loopback, 0)
+        probe.Start()
+        Dim url As String = "http://127.0.0.1:" & CType(probe.LocalEndpoint, IPEndPoint).Port & "/KZR/KZRService/"
+        probe.Stop()
+        ' The KZR service's reply to RosCtiICO: both states filled in, one premises with no number.
+        Dim reply As String = "<s:Envelope xmlns:s=""http://schemas.xmlsoap.org/soap/envelope/""><s:Body>" &
+            "<RosCtiICOResponse xmlns=""http://registry-vendor.example/KZR""><RosCtiICOResult " &
+            "xmlns:a=""http://schemas.datacontract.org/2004/07/Syvafen.KZR.Connector.Business"" xmlns:i=""http://www.w3.org/2001/XMLSchema-instance"">" &
+            "<a:Ico>25596641</a:Ico><a:PravniFormaStav>Nejsou data</a:PravniFormaStav><a:PravniStavStav>OK</a:PravniStavStav>" &
+            "<a:ProvozovnaColObj><a:RosNetProvozovna><a:AdresaText>Horní Lhota 1</a:AdresaText><a:Icp i:nil=""true""/></a:RosNetProvozovna></a:ProvozovnaColObj>" &
+            "<a:Status xmlns:b=""http://schemas.datacontract.org/2004/07/Syvafen.KZR.Connector""><b:KodStav>0</b:KodStav><b:PopisStavu>OK</b:PopisStavu><b:Stav>OK</b:Stav></a:Status>" &
+            "</RosCtiICOResult></RosCtiICOResponse></s:Body></s:Envelope>"
+        Using service As New HttpListener()
+            service.Prefixes.Add(url)
+            service.Start()
+            service.BeginGetContext(Sub(ar)
+                                        Dim context As HttpListenerContext = service.EndGetContext(ar)
+                                        Dim body As Byte() = Encoding.UTF8.GetBytes(reply)
+                                        context.Response.ContentType = "text/xml; charset=utf-8"
+                                        context.Response.OutputStream.Write(body, 0, body.Length)
+                                        context.Response.Close()
+                                    End Sub, Nothing)
+            Dim kzr As New Connector()
+            kzr.Initialize(url, "")
+
+            Dim osoba As RosOsoba = kzr.RosCtiICO(New PrihlasovaciToken(), "A1", "CR1", "ucel", False, "app", 25596641, Enums.EPriznakVyuziti.Vyuziti)
+
+            Assert.Equal("OK", osoba.Status.PopisStavu)
+            Assert.Equal("Nejsou data", osoba.PravniFormaStav)
+            Assert.Equal("OK", osoba.PravniStavStav)
+            Assert.Equal("Horní Lhota 1", osoba.ProvozovnaColObj(0).AdresaText)
+            Assert.Equal(0D, osoba.ProvozovnaColObj(0).Icp)
+        End Using
     End Sub
 End Class
