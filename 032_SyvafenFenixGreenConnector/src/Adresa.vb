@@ -429,9 +429,9 @@ Public Class Adresa
                         cmd.Parameters.Add(New OleDbParameter("id_adresa_vazba", OleDbType.Integer)).Value = IdNovyAdresaVazba
                         cmd.Parameters.Add(New OleDbParameter("adresa", OleDbType.Integer)).Value = IdNovyAdresa
                         cmd.Parameters.Add(New OleDbParameter("ek_sub", OleDbType.Integer)).Value = IdEksub
-                        ' The loaders read adr_typ into ModAdresy, so 2 makes the reloaded address
-                        ' Místo_podnikání.
-                        cmd.Parameters.Add(New OleDbParameter("adr_typ", OleDbType.SmallInt)).Value = 2
+                        ' The loaders read adr_typ into ModAdresy, so the role is stored from
+                        ' ModAdresy. Nedefinováno is stored as 2, which reloads as Místo_podnikání.
+                        cmd.Parameters.Add(New OleDbParameter("adr_typ", OleDbType.SmallInt)).Value = If(ModAdresy = EModAdresy.Nedefinováno, 2S, CShort(ModAdresy))
                         cmd.Parameters.Add(New OleDbParameter("adr_master", OleDbType.Integer)).Value = 0
                         cmd.Parameters.Add(New OleDbParameter("misto_sidlo_pod", OleDbType.VarChar)).Value = ""
                         cmd.Parameters.Add(New OleDbParameter("izm", OleDbType.SmallInt)).Value = 0
