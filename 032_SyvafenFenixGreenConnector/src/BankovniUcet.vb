@@ -183,6 +183,7 @@ Public Class BankovniUcet
                             Me._CisloUctu = DbVal.ToStr(dr(3))
                             Me._IBAN = DbVal.ToStr(dr(4))
                             Me._KodBanky = DbVal.ToStr(dr(5))
+                            If Me._KodBanky <> "" Then Me._KodBanky = Me._KodBanky.PadLeft(4, "0"c)
                             ' The currency code is not selected, so it is reset to empty.
                             Me._KodMenyUctu = ""
                             ' Status 1 means active. This matches the value written at insert,
