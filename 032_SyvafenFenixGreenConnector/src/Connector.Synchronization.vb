@@ -29,10 +29,10 @@ Partial Public Class Connector
 
             Try
                 ' Apostrophes are doubled so the IČO stays inside the SQL literal. The join
-                ' through smlouvy_polozka gives one row per matching item, so a contract with
-                ' several items for this partner is listed several times.
+                ' through smlouvy_polozka gives one row per matching item; DISTINCT lists a
+                ' contract with several items for this partner only once.
                 Dim sqlDt As DataTable = (New QuerySelectRequest() With {
-                .SelectCommand = "SELECT h.cislo_subjektu, reference_subjektu, nazev, (castka_bez_dph + castka_dph) as castka_celkem, charakter_smlouvy, datum_uzavreni,datum_ucinnosti,typ_smlouvy,typ_subjektu_vlastni_strany, h.stav, castka_bez_dph, castka_dph,datum_planovaneho_ukonceni" &
+                .SelectCommand = "SELECT DISTINCT h.cislo_subjektu, reference_subjektu, nazev, (castka_bez_dph + castka_dph) as castka_celkem, charakter_smlouvy, datum_uzavreni,datum_ucinnosti,typ_smlouvy,typ_subjektu_vlastni_strany, h.stav, castka_bez_dph, castka_dph,datum_planovaneho_ukonceni" &
                     " FROM lcs.smlouvy_hlavicka h LEFT JOIN lcs.smlouvy_polozka p ON (h.cislo_subjektu=p.cislo_subjektu)" &
                     " JOIN lcs.organizace o ON (p.partner=o.cislo_subjektu)" &
                     " WHERE o.ico='" & Replace(ico, "'", "''") & "'",
@@ -79,6 +79,7 @@ Partial Public Class Connector
         If frmSz.cisloSubjektu > 0 Then
             RaiseEvent ReturnValuesSml(frmSz.cisloSubjektu)
         End If
+        frmSz.Dispose()
     End Sub
 
 
@@ -258,6 +259,7 @@ Partial Public Class Connector
         LogToDb(Udalost.ETypUdalosti.Org_synchronizace, "Dokončen prvotní přenos ekonomických subjektů do Organizací Helios Green; přeneseno bylo " & PocitadloPreneseni.ToString & " záznamů")
         LogToFile(LogFileName, StrDup(80, "="), True, False)
         LogToFile(LogFileName, "", True, False)
+        Return True
     End Function
 
     Public Function AktualizujPlatebniKalendarDleHeG(Optional frmP As frmProgress = Nothing) As Integer
@@ -266,6 +268,7 @@ Partial Public Class Connector
         Dim DatumPosledniSynchronizace As Date = DejPosledniDatum(Connector.ETypUdalosti.CteniPlatebnihoKalendare)
 
         Dim PredavanePlatebniKalendare As New List(Of PlatebniKalendar)
+        Dim DatumDo As Date = Now()
 
         If frmP IsNot Nothing Then
             frmP.Zobraz("Přenos platebních kalendářů do Fenixu", "", 0)
@@ -275,9 +278,8 @@ Partial Public Class Connector
             Try
                 Dim Request As QuerySelectRequest = New QuerySelectRequest()
                 ' The LEFT JOIN to uda_plat_kalendar_hlavicka is filtered with "<> '7'" in the
-                ' WHERE clause, and NULL <> '7' is not true. So calendars with no such row are
-                ' excluded, as they would be with an inner join. The last_update window runs from
-                ' the last saved date to Now().
+                ' WHERE clause; calendars with no such row (NULL) are kept as well. The
+                ' last_update window runs from the last saved date to DatumDo.
                 Request.SelectCommand = "SELECT h.cislo_subjektu AS cis_sub, h.reference_subjektu AS ref_sub, cena_celkem, cena_celkem_mena, sazba1, zaklad1, dan1, sazba2, zaklad2, dan2, sazba3, zaklad3, dan3, sazba4, zaklad4, dan4, h.kod_meny, h.jednotka_kursu, h.kurs, h.datum_kurzu, smer, typ_uhrady, variabilni_symbol, konstantni_symbol, specificky_symbol, cislo_bankovni_spojeni, cislo_ban_spoj_vlastni_pp, zaokrouhleni_celkem, zaokrouhleni_celkem_mena, stav_pp, financni_plneni, druh_platby, cislo_splatky, datum_splatnosti, uhrazeno, uhrazeno_mena, zbyva_uhradit, zbyva_uhradit_mena, castka_pp, castka_pp_mena, organizace, uctovat, h.stav, datum_stornovani, stornoval, datum_porizeni, datum_duzp, expozitura, samovymereni " &
                     " ,o.nazev_subjektu AS org_naz, o.ico AS org_ico" &
                     ", sm.cislo_subjektu AS sml_cis, ssm.reference_subjektu AS sml_ref" &
@@ -289,8 +291,8 @@ Partial Public Class Connector
                     " LEFT JOIN lcs.subjekty ssm ON (sm.cislo_subjektu=ssm.cislo_subjektu)" &
                     " WHERE h.stav<>'S'" &
                     " AND s.last_update>='" & DatumProSQL(DatumPosledniSynchronizace) & "'" &
-                    " AND s.last_update<='" & DatumProSQL(Now()) & "'" &
-                    " AND u.stav_exp_imp_fenix <> '7'"
+                    " AND s.last_update<='" & DatumProSQL(DatumDo) & "'" &
+                    " AND (u.stav_exp_imp_fenix IS NULL OR u.stav_exp_imp_fenix <> '7')"
                 Request.ResultType = QuerySelectResultType.FillDataTable
                 Dim sqlDt As DataTable = Request.Process(_HegConnection.SGC).Table
 
@@ -319,10 +321,11 @@ Partial Public Class Connector
                 LogToDb(Udalost.ETypUdalosti.PK_načtení, "Z Green do Fenix předáváno: " & PredavanePlatebniKalendare.Count.ToString & " platebních kalendářů")
 
                 ' The date is saved only if the query and the read succeed. After an exception the
-                ' same window is read again next time. It is saved before the calendars are
-                ' written to Fenix, so a calendar whose write fails is read again only once its
-                ' last_update reaches the saved date.
-                UlozPosledniDatum(ETypUdalosti.CteniPlatebnihoKalendare, Now())
+                ' same window is read again next time. The saved date is the end of the window
+                ' read, so a calendar changed after the query is read next time. It is saved
+                ' before the calendars are written to Fenix, so a calendar whose write fails is
+                ' read again only once its last_update reaches the saved date.
+                UlozPosledniDatum(ETypUdalosti.CteniPlatebnihoKalendare, DatumDo)
 
             Catch ex As Exception
                 LogToDb(Udalost.ETypUdalosti.ERR_PK_načtení, "!!! Green: chyba při načítání platebního kalendáře: " & ex.ToString)
@@ -382,8 +385,8 @@ Partial Public Class Connector
         'vložit vyse lcs_org v GREEN do FENIXu
         NactiOrganizaceHegDoFenixu(datumSynchroStart, datumSynchronizace, LogFileName, frmP)
 
-        ' The next run's organization window starts from this moment.
-        UlozPosledniDatum(ETypUdalosti.CteniOrganizaci, Now())
+        ' The next run's organization window starts where this run's window ended.
+        UlozPosledniDatum(ETypUdalosti.CteniOrganizaci, datumSynchronizace)
 
         'nacist platebni kalendar
         AktualizujPlatebniKalendarDleHeG(frmP)
@@ -397,6 +400,7 @@ Partial Public Class Connector
 
         If frmP IsNot Nothing Then frmP.Close()
 
+        Return True
     End Function
 
     ''' <summary>
@@ -445,6 +449,7 @@ Partial Public Class Connector
 
         If frmP IsNot Nothing Then frmP.Close()
 
+        Return True
     End Function
 
 End Class
