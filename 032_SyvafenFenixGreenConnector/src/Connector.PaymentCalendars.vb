@@ -68,6 +68,7 @@ Partial Public Class Connector
             frmP.Close()
         End If
 
+        Return True
     End Function
 
 #End Region
