@@ -265,6 +265,7 @@ Partial Public Class Connector
             End Using
         End Using
 
+        Return poradi
     End Function
 
     Friend Function AktualizovatPredpisDoGreenu(predpis As PohPredpisFx, ByRef poradoveCisloPrePredpis As Integer, logFileName As String, frmP As frmProgress) As Integer
