@@ -209,6 +209,7 @@ Partial Public Class Connector
                         cisloPD = resp.Records(0).Reference
                         Return True
                     End If
+                    errMsg = "Green: chyba při volání  ZalozNovyPokladniDokladDoGreenu: Green nevrátil založený záznam, pokladní doklad nebyl uložen!"
                 Catch ex As Exception
                     ' This failure is only returned in errMsg. Unlike the outer catch, it is
                     ' not written to the event log.
@@ -426,7 +427,7 @@ Partial Public Class Connector
                             ' A payment is sent once for each pairing with a charge sent in
                             ' this call. It carries the paired amount, not the whole payment.
                             Dim newid2 = AktualizovatSplatkaDoGreenu(splatka4, PARsplatkaAsOcplat4.OcplatId, PARsplatkaAsOcplat4.Castka, logFileName, frmP)
-                            If newid2 > 0 Then
+                            If newid2 > 0 AndAlso Not _SplatkaHegList.ContainsKey(splatka4.SplatkaId) Then
                                 _SplatkaHegList.Add(splatka4.SplatkaId, newid2)
                             End If
                         End If
