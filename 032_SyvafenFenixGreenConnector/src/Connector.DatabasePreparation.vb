@@ -251,6 +251,7 @@ Partial Public Class Connector
             & "  DECLARE @typpohl INTEGER = 0 " _
             & "  DECLARE @synchro SMALLINT = 0 " _
             & "  SELECT @typpohl=b.typ_pohl FROM deleted b " _
+            & "  IF NOT EXISTS(SELECT * FROM DELETED) SELECT @typpohl=a.typ_pohl FROM inserted a " _
             & "  SELECT @synchro=(SELECT ISNULL(synchroheg,0) FROM poh_typpoh WHERE typ_pohl = @typpohl); " _
             & "  IF (@synchro = 1) " _
             & "   BEGIN " _
