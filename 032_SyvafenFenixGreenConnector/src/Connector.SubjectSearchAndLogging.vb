@@ -184,6 +184,7 @@ Partial Public Class Connector
                 ' number and becomes a new book.
                 If Kniha.IdHeg > 0 Then
                     drK = New DataRecord(CLS_PRE_KNIHA, Kniha.IdHeg)
+                    result = Kniha.IdHeg
                 Else
                     newSubject = True
                 End If
@@ -234,7 +235,7 @@ Partial Public Class Connector
             End Using
         End With
 
-        If Kniha.RokyKnihy.Count > 0 Then
+        If Kniha.RokyKnihy.Count > 0 AndAlso result > 0 Then
             Using logon As New LogOnScope(_HegConnection.SGC, _HegConnection.LogonInfo)
                 Dim reqRk As New InsertUpdateRequest
                 Dim s As String = ""
