@@ -55,6 +55,7 @@ Partial Public Class Connector
             Dim organizaceDr As New DataRecord
             If eksub.CisloSubjektuHeg > 0 Then
                 organizaceDr = New DataRecord(CLS_ORG, eksub.CisloSubjektuHeg)
+                eksubIdOrgHeg = eksub.CisloSubjektuHeg
             Else
                 prazdnySubjektProReject = True
             End If
@@ -133,7 +134,7 @@ Partial Public Class Connector
             oir.Records.Add(organizaceDr)
 
             Try
-                ' eksubIdOrgHeg keeps the value from the Ico lookup unless this response
+                ' eksubIdOrgHeg keeps the stored subject number, if any, unless this response
                 ' replaces it. The accounts and addresses below are linked to that number.
                 Dim response As InsertUpdateResponse = oir.Process(Me._HegConnection.SGC)
                 If Not response.Records Is Nothing Then
@@ -195,8 +196,8 @@ Partial Public Class Connector
                                 .Master.SetAttribute("zamek", IIf(bankovniSpojeni.UcetAktivni, "N", "A").ToString)
                                 .Master.SetAttribute("typ_uctu", "BU")
                                 ' The account is tied to the person record by eksubIdOrgHeg,
-                                ' which is the number just returned when the person was
-                                ' created above.
+                                ' which is the stored number or the number returned when the
+                                ' person was saved above.
                                 .Master.SetRelation(1019, RelationItemSide.Right, New DataRecord() {New DataRecord(CLS_OBC, eksubIdOrgHeg)})
                                 .Master.SetRelation("cislo_bank_ustav", New DataRecord(CLS_BAN_USTAV, DejHegIdBankyDleKodu(bankovniSpojeni.KodBanky)))
                                 .Master.SetAttribute("cislo_organizace_cispor", FOL_OBC)
@@ -235,12 +236,13 @@ Partial Public Class Connector
         If eksub.Adresy.Count > 0 Then
             Using logon As New LogOnScope(Me._HegConnection.SGC, Me._HegConnection.LogonInfo)
                 Dim adresaDr As New DataRecord
-                ' adresaId is declared outside the loop, so it carries the last number
-                ' received into later iterations. The link below uses whatever it holds.
+                ' adresaId starts each iteration from the stored address number and takes the
+                ' number received. The link below is sent only when it holds a number.
                 Dim adresaId As Integer = 0
                 Dim adresavazbaId As Integer = 0
                 ' Each address is sent in its own request, followed by its own link request.
                 For Each adresa In eksub.Adresy
+                    adresaId = adresa.CisloSubjektuHeg
 
                     If adresa.CisloSubjektuHeg > 0 Then
                         adresaDr = New DataRecord(CLS_ADR, adresa.CisloSubjektuHeg)
@@ -289,6 +291,8 @@ Partial Public Class Connector
                         LogToFile(LogFileName, "!!! Green: chyba při Aktualizaci/přidání adresy: " & eksub.Id & " (" & eksub.Ico & "-" & eksub.Nazev & ")" & vbNewLine & ex.ToString & vbNewLine & StrDup(80, "-"), True, False)
                         LogToDb(Udalost.ETypUdalosti.ERR_Org_synchronizace, "!!! Green: chyba při Aktualizaci/přidání adresy: " & eksub.Id & " (" & eksub.Ico & "-" & eksub.Nazev & ")" & vbNewLine & ex.ToString)
                     End Try
+
+                    If adresaId = 0 Then Continue For
 
                     'teď přidám vazbu adresy
                     If adresa.AdresaVazbaHeg > 0 Then
