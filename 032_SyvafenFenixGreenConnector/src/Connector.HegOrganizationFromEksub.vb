@@ -49,6 +49,7 @@ Partial Public Class Connector
             If eksub.CisloSubjektuHeg > 0 Then
                 'UPDATE SUBJEKTU
                 subjekt = New DataRecord(CLS_ORG, eksub.CisloSubjektuHeg)
+                cisloSubjektuOrganizace = eksub.CisloSubjektuHeg
             Else
                 'ADD NOVÉHO SUBJEKTU
                 novySubjekt = True
@@ -280,8 +281,8 @@ Partial Public Class Connector
             'připojím dic díky části tvořící dic. evidenci k organizaci => jen aktualizace organizace, insert dic je již v akci IU výše
             Using logon As New LogOnScope(_HegConnection.SGC, _HegConnection.LogonInfo)
                 ' This runs whenever DIČ and PlatceDPH are set, even if the country lookup failed
-                ' or the DIČ request threw. In those cases cisloSubjektuDic is still 0 and
-                ' evidence_dic is set to record 0.
+                ' or the DIČ request threw. In those cases cisloSubjektuDic is still 0 and the
+                ' request is not sent, so the existing evidence_dic stays.
                 Dim org As New DataRecord(CLS_ORG, cisloSubjektuOrganizace)
                 org.ClassId = CLS_ORG
                 org.FolderId = FOL_ORG
@@ -292,7 +293,7 @@ Partial Public Class Connector
                 u.Records.Add(org)
 
                 Try
-                    u.Process(_HegConnection.SGC)
+                    If cisloSubjektuDic > 0 Then u.Process(_HegConnection.SGC)
                 Catch ex As Exception
                     LogToFile(LogFileName, "!!! Green: chyba při připojení DIČ k Organizaci: " & eksub.Id & " (" & eksub.Ico & "-" & eksub.Nazev & ")" & Chr(13) & Chr(10) & ex.ToString & Chr(13) & Chr(10) & StrDup(80, "-"), True, False)
                     LogToDb(Udalost.ETypUdalosti.ERR_Org_synchronizace, "Green: chyba při připojení DIČ k Organizaci: " & eksub.Id & " (" & eksub.Ico & "-" & eksub.Nazev & ")" & Chr(13) & Chr(10) & ex.ToString)
@@ -401,11 +402,12 @@ Partial Public Class Connector
             Using logon As New LogOnScope(_HegConnection.SGC, _HegConnection.LogonInfo)
 
                 Dim adr As New DataRecord
-                ' These values carry over from one address to the next. If an address request
-                ' throws or returns no records, cisloAdresy keeps the previous address's number,
-                ' or 0 on the first pass. The link record below then uses that number.
+                ' These values carry over from one address to the next. cisloAdresy starts each
+                ' pass at the address's own stored number. If an address request throws or
+                ' returns no records and that number is 0, no link record is sent.
                 Dim cisloAdresy As Integer = 0, cisloAdresaVazby As Integer = 0, typAdresy As Integer = 0, sidloPridano As Boolean = False
                 For Each adresaHeg As Adresa In eksub.Adresy
+                    cisloAdresy = adresaHeg.CisloSubjektuHeg
 
                     If adresaHeg.CisloSubjektuHeg > 0 Then
                         'UPDATE
@@ -462,6 +464,8 @@ Partial Public Class Connector
                         LogToDb(Udalost.ETypUdalosti.ERR_Org_synchronizace, "!!! Green: chyba při Aktualizaci/přidání adresy: " & eksub.Id & " (" & eksub.Ico & "-" & eksub.Nazev & ")" & Chr(13) & Chr(10) & ex.ToString)
                     End Try
 
+
+                    If cisloAdresy = 0 Then Continue For
 
                     'PŘIDÁNÍ ADRESOVÉ VAZBY
                     If adresaHeg.AdresaVazbaHeg > 0 Then
