@@ -86,6 +86,7 @@ Partial Public Class Connector
             ' subject.
             If dluznik.IdDluznikHeg > 0 Then
                 organizace = New DataRecord(CLS_ORG, dluznik.IdDluznikHeg)
+                idOrganizace = dluznik.IdDluznikHeg
             Else
                 insertNovehoZaznamu = True
             End If
@@ -316,8 +317,8 @@ Partial Public Class Connector
             End If
 
 
-            ' Runs whenever reference is set, also after a failed DIČ upsert or an unknown
-            ' country. In those cases heg is still 0 and is sent as the relation.
+            ' The relation is sent only when the DIČ record number is known. After a failed DIČ
+            ' upsert or an unknown country heg is still 0 and the existing relation is kept.
             Using (New Noris.Clients.ServiceGate.LogOnScope(_HegConnection.SGC, _HegConnection.LogonInfo))
                 Dim DLU As New DataRecord(CLS_ORG, idOrganizace)
                 With DLU
@@ -330,7 +331,7 @@ Partial Public Class Connector
                 iu2.Action = InsertUpdateAction.Upsert
                 iu2.Records.Add(DLU)
                 Try
-                    iu2.Process(_HegConnection.SGC)
+                    If heg > 0 Then iu2.Process(_HegConnection.SGC)
                 Catch ex As Exception
                     LogToFile(LogFileName, "!!! Green: chyba při připojení DIČ k Organizaci: " & reference & " (" & dluznik.CisloDluznika & "-" & dluznik.JmenoDluznika & ")" & vbNewLine & ex.ToString & vbNewLine & StrDup(80, "-"), True, False)
                     LogToDb(Udalost.ETypUdalosti.ERR_Org_synchronizace, "Green: chyba při připojení DIČ k Organizaci: " & reference & " (" & dluznik.CisloDluznika & "-" & dluznik.JmenoDluznika & ")" & vbNewLine & ex.ToString)
@@ -366,8 +367,7 @@ Partial Public Class Connector
                     pridejAdresu.Params.SingleRow.SetItem("okres", adr.Okres)
                     ' The first T address becomes the permanent address for a person or the seat
                     ' for a company. Any later T address becomes undefined, so only one address
-                    ' gets the main type. typAdresy is declared outside the loop, so a code other
-                    ' than T, D or K reuses the previous address's type, or 0 for the first one.
+                    ' gets the main type. A code other than T, D or K becomes undefined.
                     Select Case adr.TypAdresyDluznik
                         Case "T" : If dluznik.Typ = DluznikFx.ETypDluznika.Fyzická Then
                                 typAdresy = _TypAdresyTrvala
@@ -380,6 +380,7 @@ Partial Public Class Connector
                             isAdresaUrcena = True
                         Case "D" : typAdresy = _TypAdresyDorucovaci
                         Case "K" : typAdresy = _TypAdresyDodaci1 'kontaktni adresa se v Greenu vede jako dodaci
+                        Case Else : typAdresy = _TypAdresyNedefinovano
                     End Select
                     pridejAdresu.Params.SingleRow.SetItem("typ_adresy", typAdresy)
 
