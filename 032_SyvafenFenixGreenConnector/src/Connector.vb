@@ -291,6 +291,7 @@ Partial Public Class Connector
                     _Initialized = HegConnection.VerifyHeGConnect(sgErrMessage)
                 Else
                     ' Declining leaves without logging and without an error message.
+                    _Initialized = False
                     Return False
                 End If
             Else
