@@ -60,7 +60,7 @@ Friend Class DbVal
         ' WHERE 0=1 returns no rows, so the query only checks that the column resolves.
         Using Com As New OleDbCommand("SELECT " & Sloupec & " FROM " & Tabulka & " WHERE 0=1", con)
             Try
-                Com.ExecuteReader()
+                Com.ExecuteReader().Close()
                 Return True
             Catch ex As Exception
                 Return False
