@@ -814,6 +814,8 @@ Public Class DluznikFx
                 End Using
 
                 ' načtení adres
+                _Adresy.Clear()
+                _AdresyFx = Nothing
                 cmd.CommandText = "SELECT adresa, typ_adr FROM poh_adr_dluznik WHERE dluznik=" & Id & " AND typ_adr in ('T', 'D', 'K')"
                 Using reader As OleDbDataReader = cmd.ExecuteReader
                     With reader
@@ -827,11 +829,10 @@ Public Class DluznikFx
                             ' returned.
                             If adresa.Misto <> String.Empty Then
                                 adresa.TypAdresyDluznik = DbVal.ToStr(.Item(1))
-                                ' Addresses go straight into _Adresy, not through AddAdresa, so
-                                ' AdresyFx keeps whatever AddAdresa last built and does not show
-                                ' this load. _Adresy is never cleared, so calling this method a
-                                ' second time appends the same addresses again.
-                                _Adresy.Add(adresa)
+                                ' Addresses go through AddAdresa, so AdresyFx mirrors this load.
+                                ' _Adresy is cleared before the load, so calling this method a
+                                ' second time replaces the addresses.
+                                AddAdresa(adresa)
                             End If
                         End While
                     End With
