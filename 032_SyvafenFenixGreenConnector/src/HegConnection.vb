@@ -105,6 +105,7 @@ Public Class HegConnection
         ' Only the exact string "1" turns HEG on. A missing key gives "", which means False.
         ' SaveSettings always writes "1" or "0".
         Me.UseGreen = IIf(SauUzivNastaveni.GetGlobal(conStrFx, Connector.KEY_USE_HEG, "") = "1", True, False)
+        Return True
     End Function
 
     ''' <summary>
