@@ -908,9 +908,10 @@ Public Class PlatebniKalendar
                     If bolExists And DejStavFx(CisloSubjektu, conStrFenix) > 10 Then
                         SmazatPlaKalVeFenix(Me.CisloSubjektu, conStrFenix)
                     End If
-                    Using cmd As New OleDb.OleDbCommand
+                    Using tr As OleDb.OleDbTransaction = cn.BeginTransaction(), cmd As New OleDb.OleDbCommand
                         With cmd
                             .Connection = cn
+                            .Transaction = tr
                             ' OLE DB binds the ? placeholders by position, not by parameter name.
                             ' The Parameters.Add calls below must follow this column list exactly:
                             ' 55 columns and 55 placeholders. Here zaklad4, sazba4 and dan4 come
@@ -1015,19 +1016,17 @@ Public Class PlatebniKalendar
                             .Parameters.Add(New OleDb.OleDbParameter("smlouva_reference", OleDb.OleDbType.VarChar)) _
                                 .Value = Me.SmlouvaReference
 
-                            ' The header goes in before any item and no transaction spans the
-                            ' statements. If an item insert fails, the header and the items
-                            ' already written stay stored, the error is logged and the method
-                            ' returns False. That stored row keeps the fx_stav written here, so a
-                            ' later store replaces it only if that state is above 10.
+                            ' The header goes in before any item and one transaction spans the
+                            ' statements. If an item insert fails, the transaction is rolled back,
+                            ' so neither the header nor any item stays stored; the error is logged
+                            ' and the method returns False.
                             .ExecuteNonQuery()
 
 
-                            ' Polozky must already have been filled, by the loading constructor,
-                            ' NaplnPolozkyZHeG or NaplnPolozkyFx. If it is Nothing, this line
-                            ' throws after the header is written, and the catch below logs it. An
-                            ' empty list stores the header alone.
-                            If Polozky.Count > 0 Then
+                            ' Polozky is normally filled by the loading constructor,
+                            ' NaplnPolozkyZHeG or NaplnPolozkyFx. When it is Nothing or an
+                            ' empty list, the header is stored alone.
+                            If Polozky IsNot Nothing AndAlso Polozky.Count > 0 Then
                                 For Each Radek As PolozkaPlatebnihoKalendare In Polozky
                                     ' The same command and connection serve every item; only the
                                     ' text and the parameters change per row.
@@ -1079,6 +1078,7 @@ Public Class PlatebniKalendar
                                 Next
                             End If
                             ' Reached only after the header and all items were inserted.
+                            tr.Commit()
                             bolOK = True
                         End With
 
