@@ -89,7 +89,7 @@ Public Class PohAsUkonOcplatFx
                     cmd.Parameters.Clear()
                     cmd.Parameters.Add(New OleDbParameter("id_as_ukon_ocplat", OleDbType.Integer)).Value = asUkonOcplat
                     cmd.Parameters.Add(New OleDbParameter("ukon_id", OleDbType.Integer)).Value = IdUkon
-                    cmd.Parameters.Add(New OleDbParameter("ocplat_id", OleDbType.VarChar)).Value = IdOcplat
+                    cmd.Parameters.Add(New OleDbParameter("ocplat_id", OleDbType.Integer)).Value = IdOcplat
                     cmd.Parameters.Add(New OleDbParameter("castka", OleDbType.Double)).Value = DbVal.ToDbl(Castka)
                     cmd.ExecuteNonQuery()
                     ' This is set before Commit. The catch resets it to False, so a failed
