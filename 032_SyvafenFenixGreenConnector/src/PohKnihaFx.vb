@@ -189,9 +189,9 @@ Public Class PohKnihaFx
                             _Zkratka = DbVal.ToStr(.Item(4))
                             _Rok = DbVal.ToInt(.Item(5))
                             _Dph = DbVal.ToBool(.Item(6))
-                            ' KonstrukceVS is always set to Ručně_zadáno here, whatever the row
-                            ' holds.
-                            _KonstrukceVS = PohKnihaFx.EKonstrukceVS.Ručně_zadáno
+                            ' KonstrukceVS is taken from the konstr_vs column of the row; an empty
+                            ' column keeps Ručně_zadáno.
+                            If DbVal.ToInt(.Item(7)) > 0 Then _KonstrukceVS = CType(DbVal.ToInt(.Item(7)), PohKnihaFx.EKonstrukceVS)
 
                             Dim pkr As New PohKnihaRokyFx
                             ' Replaces the list created with the instance, so RokyKnihy must be
@@ -201,6 +201,7 @@ Public Class PohKnihaFx
                             ' IBAN is not among the selected columns.
                             _BankovniSpojeniVlastni.IBAN = String.Empty    ' nemam?
                             _BankovniSpojeniVlastni.KodBanky = DbVal.ToStr(.Item(8))
+                            If _BankovniSpojeniVlastni.KodBanky <> "" Then _BankovniSpojeniVlastni.KodBanky = _BankovniSpojeniVlastni.KodBanky.PadLeft(4, "0"c)
                             _BankovniSpojeniVlastni.CisloUctu = DbVal.ToStr(.Item(9))
 
                             ' Validity starts on 1 January of the first year in RokyKnihy (first
