@@ -40,6 +40,7 @@ Public Class PohPredpisFx
     Private _VariabilniSymbol As Decimal = 0
     Private _SpecifickySymbol As Decimal = 0
     Private _ZkratkaTypuPohledavky As Integer = 0
+    Private _OcPlatIdHegNacteno As Boolean = True
 
     Private _OcPlatFx As Syvafen.Fenix.Pohl.Business.Ocplat = Nothing
 
@@ -173,6 +174,7 @@ Public Class PohPredpisFx
     Friend Function DoplnIdOcplatHeg(ByVal OcPlatId As Integer) As Integer
 
         Dim id As Integer = 0
+        Dim nacteno As Boolean = True
         Dim sqlGetCislo As String = " SELECT ocplatheg FROM poh_ocplat_heg WHERE ocplat = ?"
         Try
             Using conn As New System.Data.OleDb.OleDbConnection(Syvafen.Fenix.SpolecneKlient.ConnectionKeeper.ConnString)
@@ -185,12 +187,16 @@ Public Class PohPredpisFx
                 End Using
                 conn.Close()
             End Using
+        Catch ex As InvalidCastException
+            id = 0
         Catch ex As Exception
             id = 0
+            nacteno = False
         End Try
-        ' The looked-up value is cached even when it is 0, so a failed lookup makes the next
-        ' NastavitCisloSubjektuPredpis insert rather than update.
+        ' The looked-up value is cached even when it is 0. A failed lookup is remembered, so the
+        ' next NastavitCisloSubjektuPredpis writes nothing rather than inserting.
         _OcPlatIdHeg = id
+        _OcPlatIdHegNacteno = nacteno
         Return id
 
     End Function
@@ -214,7 +220,8 @@ Public Class PohPredpisFx
                     ' first and ocplat last, so the ocplat parameter is moved to the end. The
                     ' INSERT keeps the order in which the parameters were added. Which branch runs
                     ' depends on _OcPlatIdHeg, so DoplnIdOcplatHeg must be called first; if that
-                    ' field is zero, a new row is inserted.
+                    ' field is zero, a new row is inserted, unless the lookup failed.
+                    If _OcPlatIdHeg <= 0 AndAlso Not _OcPlatIdHegNacteno Then Return False
                     If _OcPlatIdHeg > 0 Then
                         com.CommandText = sqlUpdate
                         Dim prmOcplat As System.Data.OleDb.OleDbParameter = com.Parameters(0)
