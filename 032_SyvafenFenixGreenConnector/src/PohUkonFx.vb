@@ -292,7 +292,7 @@ Public Class PohUkonFx
                         cmd.Parameters.Add(New OleDbParameter("ico", OleDbType.Decimal)).Value = DbVal.ToDec(Ico)
                         cmd.Parameters.Add(New OleDbParameter("pozn_syst", OleDbType.VarChar)).Value = DbVal.ToStr(PoznSyst)
 
-                        cmd.Parameters.Add(New OleDbParameter("stav_ukonu_rucne", OleDbType.Integer)).Value = StavUkonuRucne
+                        cmd.Parameters.Add(New OleDbParameter("stav_ukonu_rucne", OleDbType.Integer)).Value = If(StavUkonuRucne.HasValue, CObj(StavUkonuRucne.Value), DBNull.Value)
 
                     End If
 
