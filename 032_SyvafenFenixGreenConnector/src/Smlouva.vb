@@ -113,7 +113,7 @@ Public Class Smlouva
                                                                    "datum_ucinnosti,typ_smlouvy,typ_subjektu_vlastni_strany, h.stav, castka_bez_dph, castka_dph,datum_planovaneho_ukonceni " & _
                                                                    "FROM lcs.smlouvy_hlavicka h " & _
                                                                    "LEFT JOIN lcs.smlouvy_polozka p ON (h.cislo_subjektu=p.cislo_subjektu) " & _
-                                                                   "JOIN lcs.organizace o ON (p.partner=o.cislo_subjektu) " & _
+                                                                   "LEFT JOIN lcs.organizace o ON (p.partner=o.cislo_subjektu) " & _
                                                                    "WHERE h.cislo_subjektu= " & vCisloSubjektu,
                                                                    .ResultType = QuerySelectResultType.DataTable
                                                                   }).Process(sgc).Table
@@ -128,10 +128,10 @@ Public Class Smlouva
                         _CisloSubjektu = vCisloSubjektu
                         _Reference = R(1).ToString
                         _NazevSmlouvy = R(2).ToString
-                        _CastkaCelkem = CDbl(R(3))
+                        _CastkaCelkem = CDbl(Connector.DejDecHodnotu(R(3)))
                         _Charakter = IIf(R(4).ToString = "P", Smlouva.ECharakter.Pohledávka, Smlouva.ECharakter.Závazek)
                     Catch ex As Exception
-
+                        Throw
                     End Try
                 Next
 
