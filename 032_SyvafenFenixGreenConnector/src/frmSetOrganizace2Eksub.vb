@@ -113,13 +113,14 @@ Friend Class frmSetOrganizace2Eksub
             End If
         Else
             If _Organizace Is Nothing Then
-                If Val(Me.txtCisloSubjektu.Text) > 0 Then
-                    ' Val is above 0 here and MaxLength is 8, so CInt gets at most 99999999, which
-                    ' fits an Integer.
-                    _Organizace = New OrganizaceHeg(CInt(Me.txtCisloSubjektu.Text), _sgc, _li)
+                Dim cislo As Integer
+                If Integer.TryParse(Me.txtCisloSubjektu.Text, cislo) AndAlso cislo > 0 Then
+                    ' MaxLength is 8, so the number is at most 99999999, which fits an Integer.
+                    _Organizace = New OrganizaceHeg(cislo, _sgc, _li)
                     ' An organization without a reference is treated as not found.
                     If _Organizace.Referenece Is Nothing Then
                         MsgBox("Pro zadané číslo subjektu nenalezena organizace", MsgBoxStyle.Exclamation, "Pozor")
+                        _Organizace = Nothing
                         Exit Sub
                     End If
                 Else
@@ -147,7 +148,8 @@ Friend Class frmSetOrganizace2Eksub
                 ' pokud existuje Org. tak ji zobraz
                 _Organizace = Nothing
                 Me.Cursor = Cursors.WaitCursor
-                _Organizace = OrganizaceHegList.DejOrganizaci(CInt(Me.txtCisloSubjektu.Text), _sgc, _li)
+                Dim cislo As Integer
+                If Integer.TryParse(Me.txtCisloSubjektu.Text, cislo) Then _Organizace = OrganizaceHegList.DejOrganizaci(cislo, _sgc, _li)
                 Me.Cursor = Cursors.Default
                 If _Organizace Is Nothing Then
                     MsgBox("Záznam Organizace/Občan s číslem subjektu <" & Me.txtCisloSubjektu.Text & "> nebyl nalezen", MsgBoxStyle.Exclamation, "Pozor")
