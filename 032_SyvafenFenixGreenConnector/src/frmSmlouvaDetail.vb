@@ -121,7 +121,7 @@ Friend Class frmSmlouvaDetail
                         ' Records(0) throws and the Catch below reports the error.
                         nazevFP = slaveRec.Relations.Item("partner").Records(0).Name
                         partner = nazevFP.ToString
-                        cisloPartnera = slaveRec.Relations.Item("partner").Records(0).Name
+                        cisloPartnera = slaveRec.Relations.Item("partner").Records(0).Reference.ToString
                         If Not slaveRec.Attributes.Item("datum_podpisu").Value Is System.DBNull.Value Then
                             datum = CDate(slaveRec.Attributes.Item("datum_podpisu").Value)
                             ' Despite its name, nazev carries the formatted signature date here,
