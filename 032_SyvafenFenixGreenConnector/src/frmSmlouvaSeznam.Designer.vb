@@ -63,7 +63,7 @@ Partial Class frmSmlouvaSeznam
         'btnDetailSmlouvy
         '
         Me.btnDetailSmlouvy.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnDetailSmlouvy.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnDetailSmlouvy.DialogResult = System.Windows.Forms.DialogResult.None
         Me.btnDetailSmlouvy.Location = New System.Drawing.Point(531, 377)
         Me.btnDetailSmlouvy.Name = "btnDetailSmlouvy"
         Me.btnDetailSmlouvy.Size = New System.Drawing.Size(125, 23)
