@@ -35,8 +35,9 @@ Friend Class frmSmlouvaSeznam
 
     Private Sub btnDetailSmlouvy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDetailSmlouvy.Click
         If Not dgvSmlouvy.CurrentRow Is Nothing Then
-            Dim f As New frmSmlouvaDetail(_sgc, _LogOnInfo, CInt(dgvSmlouvy.CurrentRow.Cells(0).Value))
-            f.ShowDialog()
+            Using f As New frmSmlouvaDetail(_sgc, _LogOnInfo, CInt(dgvSmlouvy.CurrentRow.Cells(0).Value))
+                f.ShowDialog()
+            End Using
         End If
     End Sub
 
