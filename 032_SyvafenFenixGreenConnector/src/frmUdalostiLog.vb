@@ -118,10 +118,9 @@ Friend Class frmUdalostiLog
                 .DataSource = UdalostList.DejSeznamUdalosti(nudMinuty.Value, _
                      cboTypUbalosti.SelectedItem, txtPopisObsahuje.Text)
             Else
-                ' The upper bound is the picker value, including its hidden time of day, plus 3
-                ' hours. For example, a picker set to 14:00 gives a bound of 17:00 the same day,
-                ' while 22:30 reaches 01:30 on the next day.
-                .DataSource = UdalostList.DejSeznamUdalosti(dtpOdData.Value, DateAdd(DateInterval.Hour, 3, dtpDoData.Value), _
+                ' The bounds are the start of the chosen first day and midnight after the chosen
+                ' end day, ignoring the pickers' hidden time of day, so both days are included whole.
+                .DataSource = UdalostList.DejSeznamUdalosti(dtpOdData.Value.Date, DateAdd(DateInterval.Day, 1, dtpDoData.Value.Date), _
                  cboTypUbalosti.SelectedItem, txtPopisObsahuje.Text)
             End If
 
@@ -297,6 +296,7 @@ Friend Class frmUdalostiLog
         If vymazUdalostiDialog.DialogResult = Windows.Forms.DialogResult.OK Then
             Me.NaplnZobrazUdalosti()
         End If
+        vymazUdalostiDialog.Dispose()
     End Sub
 
     Private Sub cboTypUbalosti_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cboTypUbalosti.SelectedIndexChanged
