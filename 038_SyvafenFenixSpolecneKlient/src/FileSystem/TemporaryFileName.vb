@@ -60,9 +60,11 @@ Namespace FileSystem
             ' prefix and suffix may be Nothing or empty.
             Dim ext As String = RemoveInvalidCharacters(extension)
 
-            ' Replaces everything after the last dot, so a dot in prefix or suffix cuts the name.
-            ' Example: prefix "a.b" with extension "txt" gives "a.txt".
-            result = Path.ChangeExtension(result, ext)
+            ' Appends the extension, so a dot in prefix or suffix stays part of the name.
+            ' Example: prefix "a.b" with extension "txt" gives "a.b_<random>.txt".
+            If ext.Length > 0 Then
+                result = If(ext(0) = "."c, result & ext, result & "." & ext)
+            End If
 
             Return Path.Combine(TemporaryDirectory.Name(), result)
         End Function
@@ -88,8 +90,8 @@ Namespace FileSystem
         End Function
 
         Private Shared Function buildRandomBaseName() As String
-            ' GetRandomFileName has the form "xxxxxxxx.xxx". The dot is removed so ChangeExtension
-            ' later does not treat the random part as an extension and replace it.
+            ' GetRandomFileName has the form "xxxxxxxx.xxx". The dot is removed so the random part
+            ' does not carry an extension of its own.
             Return Path.GetRandomFileName().Replace(".", String.Empty)
         End Function
 
