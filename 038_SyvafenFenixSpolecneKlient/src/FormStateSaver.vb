@@ -3,11 +3,11 @@ Imports Microsoft.Win32
 Public Class FormStateSaver
     Public Shared Sub Ulozit(ByVal frm As Form)
         With frm
-            ' Size is saved only in the Normal state or for an MDI container, so minimized or
-            ' maximized bounds of ordinary forms never overwrite the stored values.
+            ' Size is saved in the Normal state, or from the restore bounds for an MDI container,
+            ' so minimized or maximized bounds never overwrite the stored values.
             If .WindowState = FormWindowState.Normal Or frm.IsMdiContainer = True Then
-                PisReg(My.Application.Info.AssemblyName, "Width", .Width.ToString, RegistryValueKind.String, .Name)
-                PisReg(My.Application.Info.AssemblyName, "Height", .Height.ToString, RegistryValueKind.String, .Name)
+                PisReg(My.Application.Info.AssemblyName, "Width", IIf(.WindowState = FormWindowState.Normal, .Width, .RestoreBounds.Width).ToString, RegistryValueKind.String, .Name)
+                PisReg(My.Application.Info.AssemblyName, "Height", IIf(.WindowState = FormWindowState.Normal, .Height, .RestoreBounds.Height).ToString, RegistryValueKind.String, .Name)
             End If
             If frm.IsMdiContainer = True Then
                 PisReg(My.Application.Info.AssemblyName, "MdiMax", IIf(.WindowState = FormWindowState.Maximized, "1", "0"), RegistryValueKind.String, .Name)
