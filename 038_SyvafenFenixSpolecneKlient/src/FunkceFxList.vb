@@ -16,7 +16,7 @@ Public Class FunkceFxList
                 Using dr As OleDbDataReader = com.ExecuteReader
                     With dr
                         Do While .Read()
-                            lista.Add(New FunkceFx(DbVal.ToInt(dr(0)), DbVal.ToInt(dr(1)), DbVal.ToStr(dr(2)), DbVal.ToStr(dr(3)), DbVal.ToStr(dr(4))))
+                            lista.Add(New FunkceFx(DbVal.ToInt(dr(1)), DbVal.ToInt(dr(0)), DbVal.ToStr(dr(2)), DbVal.ToStr(dr(3)), DbVal.ToStr(dr(4))))
                         Loop
                     End With
                 End Using
