@@ -183,7 +183,7 @@ Class InstallationTools
             Dim installerResult As MsiError = MsiInterop.MsiGetProductInfo(productStringId, propertyStringId, value, valueSize)
             ' Any other result, or an exception, returns DefaultValue instead of the buffer.
             If installerResult = MsiError.Success Then
-                Return value.Substring(0, valueSize - 1)
+                Return value.Substring(0, valueSize)
             Else
                 Return DefaultValue
             End If
