@@ -160,10 +160,18 @@ Public Class LogonProfile
 
         Select Case Me.Provider
             Case SpojeniDb.ESupportedProviders.MSSQL_OLEDB
-                cnnStr = "Provider=SQLOLEDB.1;Persist Security Info=True;Data Source=" & Server & ";Initial Catalog=" & Databaze & ";User ID=" & Login & ";Password=" & Pwd
+                If Me.Integrated Then
+                    cnnStr = "Provider=SQLOLEDB.1;Integrated Security=SSPI;Persist Security Info=False;Data Source=" & Server & ";Initial Catalog=" & Databaze
+                Else
+                    cnnStr = "Provider=SQLOLEDB.1;Persist Security Info=True;Data Source=" & Server & ";Initial Catalog=" & Databaze & ";User ID=" & Login & ";Password=" & Pwd
+                End If
             Case SpojeniDb.ESupportedProviders.Oracle_Ora_OLEDB
                 ' Oracle takes no catalog, so Databaze is not used here.
-                cnnStr = "Provider=OraOLEDB.Oracle;Data Source=" & Server & ";User ID=" & Login & ";Password=" & Pwd
+                If Me.Integrated Then
+                    cnnStr = "Provider=OraOLEDB.Oracle;Data Source=" & Server & ";OSAuthent=1"
+                Else
+                    cnnStr = "Provider=OraOLEDB.Oracle;Data Source=" & Server & ";User ID=" & Login & ";Password=" & Pwd
+                End If
             Case Else
                 ' This is thrown before the Try, so the caller gets it even when
                 ' ZobrazitZpravu is False.
