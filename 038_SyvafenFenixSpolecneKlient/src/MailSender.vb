@@ -128,13 +128,13 @@ Public Class MailSender
         SystemTools.SetSecurityProtocols()
         Try
 
-            Dim mail As MailMessage = New MailMessage(_smtp.EmailFrom, SendTo, Subject, Body)
-            Dim smtp As SmtpClient = getSmtpClient()
+            Using mail As MailMessage = New MailMessage(_smtp.EmailFrom, SendTo, Subject, Body)
+            Using smtp As SmtpClient = getSmtpClient()
 
             With mail
-                If Not String.IsNullOrEmpty(CopyTo) Then .CC.Add(New MailAddress(CopyTo))
+                If Not String.IsNullOrEmpty(CopyTo) Then .CC.Add(CopyTo)
                 If _smtp.CopyToSender Then .CC.Add(New MailAddress(_smtp.EmailFrom))
-                If Not String.IsNullOrEmpty(BlankCopyTo) Then .Bcc.Add(New MailAddress(BlankCopyTo))
+                If Not String.IsNullOrEmpty(BlankCopyTo) Then .Bcc.Add(BlankCopyTo)
                 If Not FilesToAttach Is Nothing AndAlso FilesToAttach.Length > 0 Then
                     For i As Integer = 0 To FilesToAttach.Length - 1
                         .Attachments.Add(New Attachment(FilesToAttach(i)))
@@ -150,6 +150,8 @@ Public Class MailSender
             ulozPouziteEmaily(SendTo)
             ulozPouziteEmaily(CopyTo)
             ulozPouziteEmaily(BlankCopyTo)
+            End Using
+            End Using
 
         Catch ex As Exception
             ErrMsg = ex.Message
@@ -242,17 +244,17 @@ Public Class MailSender
     End Sub
 
     ''' <summary>
-    ''' Adds each address not yet found anywhere in the stored list, separated by ';'. Starting from
-    ''' an empty list, saving "a@x" stores ";a@x". An empty input adds nothing, because every string
-    ''' contains the empty string.
+    ''' Adds each address not yet stored as an entry of the list, separated by ';'. Starting from
+    ''' an empty list, saving "a@x" stores ";a@x". An empty input adds nothing, because the stored
+    ''' list always yields an empty entry.
     ''' </summary>
     Private Sub ulozPouziteEmaily(mejly As String)
         Dim pouziteEmaily As String = Registr.CtiSpolReg("EmailList", "", SmtpSettings.MAIL_SUBKEY)
-        Dim adresy() As String = Split(mejly, ";")
+        Dim adresy() As String = Split(Replace(mejly, ",", ";"), ";")
 
         If adresy.Length > 0 Then
             For i As Integer = 0 To adresy.Length - 1
-                If Not pouziteEmaily.Contains(adresy(i)) Then
+                If Array.IndexOf(Split(pouziteEmaily, ";"), adresy(i)) < 0 Then
                     pouziteEmaily &= ";" & adresy(i)
                 End If
             Next

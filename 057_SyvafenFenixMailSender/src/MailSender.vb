@@ -56,7 +56,7 @@ Public Class MailSender
         Dim ii As Integer
         If soubor.Length > 0 Then
             For ii = 0 To soubor.Length - 1
-                If Not ulozene.Contains(soubor(ii)) Then
+                If Array.IndexOf(Split(ulozene, ";"), soubor(ii)) < 0 Then
                     ulozene = ulozene & ";" & soubor(ii)
                 End If
             Next
