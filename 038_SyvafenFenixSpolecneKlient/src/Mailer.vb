@@ -163,9 +163,12 @@ Public Class Mailer
                 Next
                 ' Cuts the trailing comma after the last path and closes the quote, so
                 ' "attachment='a.xml,b.xml," becomes "attachment='a.xml,b.xml'". When no listed
-                ' file exists, the character cut is the opening quote itself, and the value stays
-                ' "attachment='".
-                sPrikazy = Left(sPrikazy, sPrikazy.Length - 1) & "'"
+                ' file exists, the whole attachment pair is removed.
+                If sPrikazy.EndsWith(",") Then
+                    sPrikazy = Left(sPrikazy, sPrikazy.Length - 1) & "'"
+                Else
+                    sPrikazy = Left(sPrikazy, sPrikazy.Length - ",attachment='".Length)
+                End If
             End If
 
             Process.Start(sThunderbirdFile, sPrikazy)
@@ -186,7 +189,8 @@ Public Class Mailer
                 ' The mailto link carries only To, subject and body. CC, BCC, Akce and attachments
                 ' are not passed, so attachments are handed over through an Explorer window
                 ' instead.
-                Process.Start("mailto:" & Komu & "?subject=" & Subjekt & "&body=" & Telo)
+                Process.Start("mailto:" & Komu & "?subject=" & Uri.EscapeDataString(If(Subjekt, "")) &
+                              "&body=" & Uri.EscapeDataString(If(Telo, "")))
                 ZobrazitOknoPriloh(SouboryPriloh)
             End If
         End If

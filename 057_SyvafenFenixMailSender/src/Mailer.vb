@@ -63,7 +63,7 @@ Friend Class Mailer
                 Mesage.Display(False)
             End If
         Else
-            Process.Start("mailto:" & Komu & "?subject=" & Subjekt & "&body=" & Telo)
+            Process.Start("mailto:" & Komu & "?subject=" & Uri.EscapeDataString(If(Subjekt, "")) & "&body=" & Uri.EscapeDataString(If(Telo, "")))
             ZobrazitOknoPriloh(SouboryPriloh)
         End If
     End Sub
