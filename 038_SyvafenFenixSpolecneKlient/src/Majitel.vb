@@ -362,6 +362,7 @@ Public Class Majitel
         Else
             _Majitel = MajitelPredchozi
         End If
+        f.Dispose()
 
         Return _Majitel
     End Function
