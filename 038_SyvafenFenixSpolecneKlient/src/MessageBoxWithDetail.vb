@@ -57,6 +57,7 @@ Public Class MessageBoxWithDetail
         ShowDialog = dlg.Result
 
         dlg.Close()
+        dlg.Dispose()
 
     End Function
 
