@@ -41,12 +41,18 @@ Partial Public Class MessageWithDetailForm
     Private Sub btnDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDetail.Click
         ' Overwrites the 15x15 area at (5,5) that holds the arrow painted by Paint. The arrow's
         ' points (x 10–20, y 8–14) fall inside it.
-        If poprve Then DrawRectangle(btnDetail.CreateGraphics())
+        If poprve Then
+            Using g As Graphics = btnDetail.CreateGraphics()
+                DrawRectangle(g)
+            End Using
+        End If
         poprve = False
         'změna směru šipky
         sipka = CType(sipka * -1, ESipka)
 
-        DrawTriangle(btnDetail.CreateGraphics())
+        Using g As Graphics = btnDetail.CreateGraphics()
+            DrawTriangle(g)
+        End Using
 
         ' The first click expands the form to height 360 and shows a 188-high detail box. The next
         ' click shrinks it to 168 and hides the box.
@@ -119,15 +125,18 @@ Partial Public Class MessageWithDetailForm
                 p3 = New Point(20, 14)
                 obrys = New Drawing.Point() {p1, p2, p3}
             Case Else
+                fillBrush.Dispose()
                 Exit Sub
         End Select
         grafika.FillPolygon(fillBrush, obrys)
+        fillBrush.Dispose()
     End Sub
     Private Sub DrawRectangle(ByVal grafika As Graphics)
         Dim fillBrush As Brush
         ' Paints with the button's own back colour, so the old arrow disappears.
         fillBrush = New SolidBrush(btnDetail.BackColor)
         grafika.FillRectangle(fillBrush, 5, 5, 15, 15)
+        fillBrush.Dispose()
     End Sub
 
 
