@@ -62,7 +62,7 @@ Public Class SauUzivNastaveni
             Using scn As New OleDbConnection(ConStr)
                 scn.Open()
 
-                tran = scn.BeginTransaction(IsolationLevel.ReadCommitted)
+                tran = scn.BeginTransaction(IsolationLevel.Serializable)
                 Using cmd As New OleDbCommand("SELECT count(*) FROM sau_uziv_nast WHERE id_apl=? AND id_login=? AND nazev_polozky=?", scn, tran)
 
                     cmd.Parameters.Add(New OleDbParameter("id_apl", OleDbType.Integer)).Value = idApp
