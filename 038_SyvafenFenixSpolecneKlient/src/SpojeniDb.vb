@@ -305,9 +305,11 @@ Public Class SpojeniDb
             sLogStr = sLogStr + " FROM logpwd"
             Using cmd As New OleDbCommand(sLogStr, conn)
                 Using reader As OleDbDataReader = cmd.ExecuteReader
-                    While reader.Read()
-                        iLogLen = reader.Item(0) : iPwdLen = iLogLen
-                        For k = 1 To IIf(bExtendPwd, 19, 13) : iLogIn(k) = reader.Item(k) : Next
+                    While reader.Read() OrElse nove
+                        If reader.HasRows Then
+                            iLogLen = reader.Item(0) : iPwdLen = iLogLen
+                            For k = 1 To IIf(bExtendPwd, 19, 13) : iLogIn(k) = reader.Item(k) : Next
+                        End If
                         k = 1 : sLogStr = ""
                         Do While iLogLen > 0
                             sLogStr = sLogStr & Chr(CType((iLogIn(k) And 65280) / 256, Integer))
@@ -638,7 +640,7 @@ Public Class SpojeniDb
         Try
 
             Dim regKeyLcoalMachine = Microsoft.Win32.Registry.LocalMachine
-            Dim tcpIpClientConfigKey = regKeyLcoalMachine.OpenSubKey(ClientConfigKey)
+            Using tcpIpClientConfigKey = regKeyLcoalMachine.OpenSubKey(ClientConfigKey)
             If tcpIpClientConfigKey IsNot Nothing Then
                 Dim tcpIpClientConfigAliasNames = tcpIpClientConfigKey.GetValueNames
                 If tcpIpClientConfigAliasNames IsNot Nothing Then
@@ -678,6 +680,7 @@ Public Class SpojeniDb
 
                 End If
             End If
+            End Using
 
         Catch ex As Exception
             Return strRetVal
@@ -762,7 +765,7 @@ Public Class SpojeniDb
                               GetParsedValue(FxConnect, "DATABASE") & ";User Id=" & GetParsedValue(FxConnect, "UID") &
                               ";Password=" & GetParsedValue(FxConnect, "PWD") & ";"
             Else
-                resStr = "Provider=OraOLEDB.Oracle;Data Source=" & dsnParamsFromRegistry.Server & ";User ID=" &
+                resStr = "Provider=OraOLEDB.Oracle;Data Source=" & server_name & ";User ID=" &
                               GetParsedValue(FxConnect, "UID") & ";Password=" & GetParsedValue(FxConnect, "PWD") & ";"
             End If
         Else
@@ -787,7 +790,7 @@ Public Class SpojeniDb
         If position > 0 Then
             ParsedString = Mid(ParsedString, position)
             position = InStr(ParsedString, "=") + 1
-            If position < Len(ParsedString) Then
+            If position <= Len(ParsedString) Then
                 ParsedString = Mid(ParsedString, position)
                 If Len(ParsedString) > 0 Then
 
@@ -1208,7 +1211,7 @@ Public Class SpojeniDb
         End If
         CmdExist = New OleDbCommand("SELECT * FROM " & JmenoTabulky & " WHERE 0=1", Conn)
         Try
-            CmdExist.ExecuteReader()
+            CmdExist.ExecuteReader().Close()
             ExistujeTabulka = True
         Catch
             ExistujeTabulka = False

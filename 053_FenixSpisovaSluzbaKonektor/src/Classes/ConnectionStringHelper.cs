@@ -30,12 +30,12 @@ namespace Fenix.SpisovaSluzba.Konektor.Classes {
                 string serverReg = Registr.CtiObecnyReg(@"HKEY_LOCAL_MACHINE\SOFTWARE\ODBC\ODBC.INI\" + sourceName, "Server");
                 string driverReg = Registr.CtiObecnyReg(@"HKEY_LOCAL_MACHINE\SOFTWARE\ODBC\ODBC.INI\" + sourceName, "Driver");
                 // A missing driver or a driver path containing "sqlsrv" takes the raw system
-                // Server value, which may be null if the key is absent; otherwise the empty reader
-                // server is kept.
+                // Server value, which may be null if the key is absent; so does any other driver,
+                // since the reader gave no server.
                 if (String.IsNullOrEmpty(driverReg) || driverReg.Contains("sqlsrv")) {
                     info.DataSource = serverReg;
                 } else {
-                    info.DataSource = odbcReader.Server;
+                    info.DataSource = serverReg;
                 }
             } else {
                 info.DataSource = odbcReader.Server;
