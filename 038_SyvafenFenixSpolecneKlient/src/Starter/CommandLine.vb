@@ -144,10 +144,10 @@ Namespace Starter
             Dim values As New ObjectModel.Collection(Of String)
             If Not String.IsNullOrEmpty(arguments) Then
                 ' Najdi první mezeru mimo shluk uvozovek
-                ' Pokud je navrácený index větský než 0, extrahuj zacházku hodnoty
+                ' Pokud navrácený index není záporný, extrahuj zacházku hodnoty
                 Do
                     Dim tokenEndIndex As Integer = findTokenEnd(arguments)
-                    If tokenEndIndex > 0 Then
+                    If tokenEndIndex >= 0 Then
                         values.Add(arguments.Substring(0, tokenEndIndex + 1).Trim())
                         arguments = arguments.Substring(tokenEndIndex + 1).Trim()
                     Else
@@ -175,7 +175,7 @@ Namespace Starter
                 If result > 0 Then
                     Return result - 1
                 Else
-                    Return 0
+                    Return -1
                 End If
             End If
         End Function
