@@ -10,6 +10,7 @@ Namespace Starter
             If userRegKey IsNot Nothing Then
                 Dim odbcSources_UserEnum As String() = userRegKey.GetSubKeyNames()
                 OdbcSources = New List(Of String)(odbcSources_UserEnum)
+                userRegKey.Close()
             Else
                 OdbcSources = New List(Of String)
             End If
@@ -22,6 +23,7 @@ Namespace Starter
                         OdbcSources.Add(odbcSourceName)
                     End If
                 Next
+                localMachineRegKey.Close()
             End If
 
             Return DejSeznamOdbcSettingsFromList(OdbcSources, supportedProviders)
