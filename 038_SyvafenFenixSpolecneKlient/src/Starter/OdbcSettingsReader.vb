@@ -113,8 +113,10 @@ Namespace Starter
         Private Shared Function canPreferUserSource(ByVal subKey As String) As Boolean
             ' Pokud existuje klíčová složka daného zdroje dat
             ' Pokud existuje klíčová hodnota "Driver", tudíž kompletní zdroj
-            If Registr.Exists(Registry.CurrentUser, subKey) AndAlso Registry.CurrentUser.OpenSubKey(subKey).GetValue("Driver") IsNot Nothing Then
-                Return True
+            If Registr.Exists(Registry.CurrentUser, subKey) Then
+                Using key As RegistryKey = Registry.CurrentUser.OpenSubKey(subKey)
+                    Return key.GetValue("Driver") IsNot Nothing
+                End Using
             Else
                 Return False
             End If
