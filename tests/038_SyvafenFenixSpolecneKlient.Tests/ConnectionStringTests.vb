@@ -91,4 +91,25 @@ Public Class ConnectionStringTests
             ConnectionKeeper.Reset()
         End Try
     End Sub
+    <Fact>
+    Public Sub OdbcConnectStringKeepsAOneCharacterLastValue()
+        QuietStartTests.DefineDsn("FenixOdbc", New Dictionary(Of String, String) From {{"Server", "dbsrv"}, {"Database", "X"}, {"Driver", "sqlncli11.dll"}})
+
+        Assert.Equal("Provider=SQLOLEDB;Data Source=dbsrv;Initial Catalog=Ucetnictvi;User Id=fenix;Password=p;",
+                     SpojeniDb.GetNetConstrFromDsnConnect("DSN=FenixOdbc;DATABASE=Ucetnictvi;UID=fenix;PWD=p"))
+    End Sub
+    <Fact>
+    Public Sub OracleDsnWithoutServerTakesTheSystemDsnServer()
+        ' the user DSN names only the driver; the server stands in the system DSN of that name
+        QuietStartTests.DefineDsn("FenixOraNoSrv", New Dictionary(Of String, String) From {{"Driver", "SQORA32.DLL"}})
+        Using key = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\ODBC\ODBC.INI\FenixOraNoSrv")
+            key.SetValue("Server", "ORCL") : key.SetValue("Driver", "SQORA32.DLL")
+        End Using
+        Try
+            Assert.Equal("Provider=OraOLEDB.Oracle;Data Source=ORCL;User ID=fenix;Password=pw;",
+                         SpojeniDb.GetNetConstrFromDsnConnect("DSN=FenixOraNoSrv;UID=fenix;PWD=pw"))
+        Finally
+            Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\ODBC\ODBC.INI\FenixOraNoSrv", False)
+        End Try
+    End Sub
 End Class
