@@ -71,4 +71,11 @@ Public Class QuietStartTests
         File.Delete(_sessionFile)
         CommandLine.SetProcessArguments(Nothing)
     End Sub
+    <Fact>
+    Public Sub OneCharacterArgumentBeforeTheSessionTagStandsApart()
+        File.WriteAllText(_sessionFile, StringToHexaConvertor.TextToHexa("FenixQuiet;fenixdb;dbheslo;novak;tajne") & vbCrLf)
+        CommandLine.SetProcessArguments(New ObjectModel.ReadOnlyCollection(Of String)({"1", "-px", _sessionFile}))
+
+        Assert.Equal("FenixQuiet;fenixdb;dbheslo;novak;tajne", QuietConnectionArguments.ReadCurrentSessionData())
+    End Sub
 End Class
