@@ -78,7 +78,7 @@ Namespace Starter
         ''' <param name="data">Blok údajů na uložení</param>
         Public Sub SaveData(ByVal data As String)
             Dim hexaData As String = StringToHexaConvertor.TextToHexa(data)
-            If _fileName = "¤" Then
+            If Left(_fileName, 1) = "¤" Then
                 ' New session start
                 ' Save session to vault server
                 With mSessionVaultClientProperties
