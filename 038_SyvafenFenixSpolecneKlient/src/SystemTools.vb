@@ -7,13 +7,6 @@ Class SystemTools
         If Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.SystemDefault Then Return
 
         Try
-            If Not Net.ServicePointManager.SecurityProtocol.HasFlag(Net.SecurityProtocolType.Ssl3) Then
-                Net.ServicePointManager.SecurityProtocol = Net.ServicePointManager.SecurityProtocol Or Net.SecurityProtocolType.Ssl3
-            End If
-        Catch ex As Exception
-        End Try
-
-        Try
             If Not Net.ServicePointManager.SecurityProtocol.HasFlag(Net.SecurityProtocolType.Tls) Then
                 Net.ServicePointManager.SecurityProtocol = Net.ServicePointManager.SecurityProtocol Or Net.SecurityProtocolType.Tls
             End If
