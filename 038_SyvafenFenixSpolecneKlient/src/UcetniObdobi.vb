@@ -5,6 +5,7 @@ Public Class UcetniObdobi
 #Region " Area proměných "
 
     Private Shared _UcetniObdobi As UcetniObdobi
+    Private Shared _ConnString As String
     Private _Rok As Short
     Private _Obdobi As Short
 
@@ -13,10 +14,14 @@ Public Class UcetniObdobi
 #Region " Area konstruktorů "
 
     Private Sub New()
+        Me.New(SpojeniDb.GetConnString)
+    End Sub
+
+    Private Sub New(ByVal connString As String)
         Dim sqlText As String = "SELECT obd_uc, rok_uc FROM uc_obdobi"
 
         Try
-            Using conn As New OleDbConnection(SpojeniDb.GetConnString)
+            Using conn As New OleDbConnection(connString)
                 conn.Open()
 
                 Using cmd As New OleDbCommand(sqlText, conn)
@@ -57,8 +62,9 @@ Public Class UcetniObdobi
 
     'Pouze jako ukázka sinlgletonu
     Public Shared Function VratUcetniObdobi(ByVal connString As String) As UcetniObdobi
-        If _UcetniObdobi Is Nothing Then
-            _UcetniObdobi = New UcetniObdobi
+        If _UcetniObdobi Is Nothing OrElse _ConnString <> connString Then
+            _UcetniObdobi = New UcetniObdobi(connString)
+            _ConnString = connString
         End If
 
         Return _UcetniObdobi
