@@ -46,7 +46,7 @@ Public Module UiTools
                 slp = slpNumumericky
             End If
             For Each row As DataGridViewRow In dgv.Rows
-                If row.Cells(slp).Value.ToString.StartsWith(hledat, StringComparison.CurrentCultureIgnoreCase) Then
+                If Convert.ToString(row.Cells(slp).Value).StartsWith(hledat, StringComparison.CurrentCultureIgnoreCase) Then
                     'označí řádek
                     row.Selected = True
                     'nastaví do aktivní buňky
