@@ -824,6 +824,7 @@ Public Class UserPasswordRoutines
             UdalostFenixList.ZapisUdalostFenix(conn, "Vygenerováno jednorázové heslo pro uživatele """ & ci.FxUzivatel & """", "", ci.FxUzivatel, UdalostFenixList.ZapisLogExInfo.Informace, Nothing, Nothing)
 
             MsgBox("Nové jednorázové uživatelské heslo pro" & Chr(160) & "přihlášení do" & Chr(160) & "systému bylo vygenerováno a zasláno na" & Chr(160) & "e-mailovou adresu dle" & Chr(160) & "platného nastavení.", MsgBoxStyle.Information, "")
+            Return True
 
         Catch exc As Exception
             Throw New Exception("Chyba aktivace jednorázového uživatelského hesla" & Chr(160) & "!", exc)
