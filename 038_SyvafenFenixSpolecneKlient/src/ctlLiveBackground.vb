@@ -117,10 +117,11 @@ Public Class ctlLiveBackground
 
 
     Public Sub btnSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSettings.Click
-        Dim frm As New frmLiveBackgroundSettings()
-        frm.ShowDialog()
-        ' This runs once the dialog closes, whatever the dialog's result.
-        _fDash.SetDashboardType(frm.typObsahu)
+        Using frm As New frmLiveBackgroundSettings()
+            frm.ShowDialog()
+            ' This runs once the dialog closes, whatever the dialog's result.
+            _fDash.SetDashboardType(frm.typObsahu)
+        End Using
     End Sub
 
     Private Sub LiveBackground_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
