@@ -52,16 +52,18 @@ Public Class frmAbout
     End Sub
 
     Private Sub btnHistorieDb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHistorieDb.Click
-        Dim frmHistorieDb_ As New frmHistorieDb
-        frmHistorieDb_.ShowDialog()
+        Using frmHistorieDb_ As New frmHistorieDb
+            frmHistorieDb_.ShowDialog()
+        End Using
         ' All buttons carry DialogResult.Cancel in the designer, so this reset keeps the dialog
         ' open after the child dialog returns.
         Me.DialogResult = Windows.Forms.DialogResult.None
     End Sub
 
     Private Sub btnDetaily_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDetaily.Click
-        Dim frmSysInfo_ As New frmSysInfo
-        frmSysInfo_.ShowDialog()
+        Using frmSysInfo_ As New frmSysInfo
+            frmSysInfo_.ShowDialog()
+        End Using
         Me.DialogResult = Windows.Forms.DialogResult.None
     End Sub
 
