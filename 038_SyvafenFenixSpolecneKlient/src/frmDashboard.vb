@@ -177,7 +177,7 @@ Public Class frmDashboard
 #Region "Operace s obrazky"
 
     Private Sub GetImages()
-        _pictures = Nothing
+        _pictures = New String() {}
         ' Includes subfolders; a missing folder throws here.
         _pictures = System.IO.Directory.GetFiles(_pictureFolder, "*.jpg", IO.SearchOption.AllDirectories)
     End Sub
@@ -191,7 +191,11 @@ Public Class frmDashboard
             End If
             ' The file handle is closed once the picture is loaded.
             Using fs As IO.FileStream = New IO.FileStream(_pictures(_picCounter), IO.FileMode.Open, IO.FileAccess.Read)
-                picBackground.Image = Image.FromStream(fs)
+                Using img As Image = Image.FromStream(fs)
+                    Dim oldImage As Image = picBackground.Image
+                    picBackground.Image = New Bitmap(img)
+                    If oldImage IsNot Nothing Then oldImage.Dispose()
+                End Using
             End Using
             ' Advances only after a successful load.
             _picCounter += 1
@@ -243,6 +247,7 @@ Public Class frmDashboard
             SetDashboardType(frm.typObsahu)
             RaiseEvent BarevneSchemaZmeneno()
         End If
+        frm.Dispose()
     End Sub
 
 End Class
