@@ -38,6 +38,8 @@ Public Class frmEmailAddressBook
     End Sub
     Private Sub frmEmailAddressBook_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         LoadEmailList()
+        ' Cancel closes the dialog without checking the typed address.
+        btnCancel.CausesValidation = False
     End Sub
     Private Sub txtSearchEmail_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSearchEmail.KeyPress
         If e.KeyChar = Chr(13) And txtSearchEmail.TextLength > 0 And lstEmaily.Items.Count > 0 Then
@@ -87,6 +89,7 @@ Public Class frmEmailAddressBook
                 MsgBox("Vložte platnou e-mailovou adresu", MsgBoxStyle.Exclamation, "Neplatný e-mail")
                 txtNewEmail.SelectAll()
                 txtNewEmail.Focus()
+                e.Cancel = True
             End If
         End If
     End Sub
