@@ -158,7 +158,7 @@ Public Class frmLiveBackgroundSettings
     End Sub
 
     Private Sub btnSetColorDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetColorDefault.Click
-        pnlBackColor.BackColor = Control.DefaultBackColor
+        pnlBackColor.BackColor = pnlBackColorDef.BackColor
     End Sub
 
 
