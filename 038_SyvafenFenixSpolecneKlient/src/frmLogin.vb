@@ -107,6 +107,10 @@ Public Class frmLogin
 
     Private _gr As Graphics = Me.CreateGraphics
 
+    Private Sub frmLogin_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        _gr.Dispose()
+    End Sub
+
     ''' <summary>
     ''' Informace o spojení do databáze.
     ''' </summary>
@@ -495,6 +499,7 @@ Public Class frmLogin
             ' The read-only state is reapplied because the dialog may have changed the ODBC flag.
             nastavFormProtection(chkOdbcCompatible.Checked)
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub cboLogonProfil_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboLogonProfil.SelectedIndexChanged
