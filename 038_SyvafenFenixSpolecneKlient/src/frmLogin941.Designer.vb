@@ -710,7 +710,7 @@ Partial Class frmLogin941
         Me.txtDbHeslo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtDbHeslo.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.txtDbHeslo.Location = New System.Drawing.Point(153, 214)
-        Me.txtDbHeslo.Multiline = True
+        Me.txtDbHeslo.Multiline = False
         Me.txtDbHeslo.Name = "txtDbHeslo"
         Me.txtDbHeslo.PasswordChar = Global.Microsoft.VisualBasic.ChrW(8226)
         Me.txtDbHeslo.Size = New System.Drawing.Size(171, 22)
