@@ -586,12 +586,13 @@ Public Class frmLogin941
         If e.KeyCode = Keys.Enter Then
             Try
                 ' Handled and SuppressKeyPress keep Enter out of the box. Focus moves to the login
-                ' button before the log-on runs, and any exception from it is dropped.
+                ' button before the log-on runs, and any exception from it is shown to the user.
                 e.Handled = True
                 e.SuppressKeyPress = True
                 btnLogin.Focus()
                 btnLogin_Click(sender, e)
-            Catch
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "Chyba", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
     End Sub
@@ -685,7 +686,8 @@ Public Class frmLogin941
                 Else
                     SendKeys.Send("{TAB}")
                 End If
-            Catch
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "Chyba", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
 
@@ -1133,6 +1135,7 @@ Public Class frmLogin941
         ' With no unused ODBC entry for this server and database, nothing is changed.
         If (odbcForm.listViewOdbcPripojeni.Items.Count < 1) Then
             MessageBox.Show("Pro vyplněnou kombinaci Serveru a Databáze nebyl dohledán žádný doposud nepoužitý záznam v registrech.", "Upozornění")
+            odbcForm.Dispose()
             Exit Sub
         End If
         ' A single entry matching the typed server and database is applied without showing the
@@ -1141,6 +1144,7 @@ Public Class frmLogin941
             'jeden zaznam - nelze dohledat nejaky jiny zaznam
             mpZpracujVybraneODBC(odbcForm, False)
             nastavFormProtection(chkOdbcCompatible.Checked)
+            odbcForm.Dispose()
             Exit Sub
         End If
         form.ShowDialog()
@@ -1149,6 +1153,7 @@ Public Class frmLogin941
             mpZpracujVybraneODBC(odbcForm, True)
         End If
         nastavFormProtection(chkOdbcCompatible.Checked)
+        form.Dispose()
         form = Nothing
     End Sub
 

@@ -275,6 +275,7 @@ Public Class frmLogonProfiles
             MessageBox.Show("Pro vyplněnou kombinaci Serveru a Databáze nebyl dohledán žádný doposud nepoužitý záznam v registrech.", "Upozornění")
             ' With exactly one match whose server and database equal the form fields, the match is
             ' taken over without showing the selection window.
+            frmVyberOdbc.Dispose()
             Exit Sub
         ElseIf frmVyberOdbc.listViewOdbcPripojeni.Items.Count = 1 AndAlso (frmVyberOdbc.GetLogonProfile.Server.Equals(txtServer.Text) And frmVyberOdbc.GetLogonProfile.Databaze.Equals(txtDatabase.Text)) Then
             'V případě, že existuje pouze jeden nalezený profil a tento se rovná z automatu nastaveným
@@ -298,6 +299,7 @@ Public Class frmLogonProfiles
             ' follows the checkbox.
             NastavFormProtection(chkOdbcCompatible.Checked)
 
+            frmVyberOdbc.Dispose()
             Exit Sub
         End If
 
@@ -318,6 +320,7 @@ Public Class frmLogonProfiles
 
         End If
         NastavFormProtection(chkOdbcCompatible.Checked)
+        frmVyberOdbc.Dispose()
         frmVyberOdbc = Nothing
 
     End Sub
