@@ -89,4 +89,35 @@ Public Class MailTests
         End Using
         Return log.ToString()
     End Function
+
+    <Fact>
+    Public Sub SmtpSendingLeavesSsl3Off()
+        ' a program that chose TLS 1.2 sends a mail: the newer TLS versions are added, SSL 3.0 is not
+        Dim before As SecurityProtocolType = ServicePointManager.SecurityProtocol
+        ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
+        Try
+            Dim listener As TcpListener = Nothing
+            For port As Integer = 25250 To 25350
+                Try
+                    listener = New TcpListener(IPAddress.Loopback, port)
+                    listener.Start()
+                    Exit For
+                Catch ex As SocketException
+                End Try
+            Next
+            Dim server = Threading.Tasks.Task.Run(Function() ServeOneMessage(listener))
+            Dim mail As New SmtpMail() With {.SmtpServer = "127.0.0.1", .SmtpPort = CShort(DirectCast(listener.LocalEndpoint, IPEndPoint).Port),
+                                             .Odesilatel = "fenix@obec.cz", .PrihlasovaciJmeno = "fenix"}
+            mail.PridejAdresata("starosta@obec.cz")
+            mail.ZapisPrihlasovaciHeslo("tajne")
+            mail.OdesliMail("Dobry den", "Vykaz")
+
+            Assert.True(server.Wait(10000))
+            listener.Stop()
+            Assert.True(ServicePointManager.SecurityProtocol.HasFlag(SecurityProtocolType.Tls11))
+            Assert.False(ServicePointManager.SecurityProtocol.HasFlag(SecurityProtocolType.Ssl3))
+        Finally
+            ServicePointManager.SecurityProtocol = before
+        End Try
+    End Sub
 End Class
