@@ -138,4 +138,22 @@ Public Class DialogTests
             Assert.Equal(FormWindowState.Maximized, window.WindowState)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub SlideshowOfAMissingFolderShowsNothingOnEachTick()
+        ' the settings dialog saves a slideshow of a folder that does not exist
+        Using settings As New frmLiveBackgroundSettings()
+            settings.Show()
+            Ctl(Of RadioButton)(settings, "rbtPictures").Checked = True
+            Ctl(Of TextBox)(settings, "txtPictureFolder").Text = IO.Path.Combine(IO.Path.GetTempPath(), "chybi-" & Guid.NewGuid().ToString("N"))
+            Ctl(Of Button)(settings, "btnOk").PerformClick()
+        End Using
+        Using window As New mdiPredek(), dashboard As New frmDashboard(frmDashboard.ETypObsahu.Infopanel, window)
+            Assert.Throws(Of IO.DirectoryNotFoundException)(Sub() dashboard.SetDashboardType(frmDashboard.ETypObsahu.Pictures))
+
+            ' the timer already runs: each tick finds no picture and shows none
+            GetType(frmDashboard).GetMethod("tmrTimer_Tick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(dashboard, {Nothing, EventArgs.Empty})
+            Assert.Null(dashboard.picBackground.Image)
+        End Using
+    End Sub
 End Class
