@@ -131,10 +131,10 @@ Public Class ApplicationCommandLine
         Dim commandLine As String = ""
         Dim startInfo As ProcessStartInfo
 
-        commandLine = Me.GetCommandLine
+        commandLine = Command()
         ' The new instance gets the switch, so it does not ask for confirmation again.
         commandLine = appendArgumentIfMissing(commandLine, mNoNextInstanceConfirmationArgumentName)
-        startInfo = New ProcessStartInfo(commandLine)
+        startInfo = New ProcessStartInfo(Me.GetApplicationExeFileName, commandLine.Trim)
         startInfo.WindowStyle = ProcessWindowStyle.Normal
         Process.Start(startInfo)
     End Sub
