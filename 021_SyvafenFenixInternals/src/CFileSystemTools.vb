@@ -128,8 +128,7 @@ Public Class CFileSystemTools
 
   Private Sub callingAppIsNotNullCheck()
     If CallingApplication Is Nothing Then
-      Utility.ReplacePlaceholders(My.Resources.str101, "CallingApplication")
-      Throw New InvalidOperationException("Calling application is not set.")
+      Throw New InvalidOperationException(Utility.ReplacePlaceholders(My.Resources.str101, "CallingApplication"))
     End If
   End Sub
 
