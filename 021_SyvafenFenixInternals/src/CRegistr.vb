@@ -77,6 +77,7 @@ Public Class CRegistr
             ukaztret = CRegistr.KorenRegistru.HKEY_CURRENT_USER
             sKey = FenixNode & starejmeno
             lret = Syvafen.Fenix.Internals.SafeNative.shlwapi.sHCopyKey(ukaztret, sKey, klic, 0)
+            Syvafen.Fenix.Internals.SafeNative.advapi32.regCloseKey(klic)
         End If
         Return lret
     End Function
@@ -190,6 +191,7 @@ Public Class CRegistr
                     End If
                     CtiRegObecny = sJmeno
             End Select
+            Syvafen.Fenix.Internals.SafeNative.advapi32.regCloseKey(lhkey)
         Else
             'nepodařilo se založit/nalézt klíč v registru
             CtiRegObecny = defhodnota.Trim
@@ -239,6 +241,7 @@ Public Class CRegistr
         ' substitute a non-blank default, while " " has size 2 and reads back, trimmed, as "".
         value = If(hodnota.Length = 0, " ", hodnota)
         lret = Syvafen.Fenix.Internals.SafeNative.advapi32.regSetValueEx(hkey, polozka, 0, REG_SZ, value, value.Length + 1)
+        Syvafen.Fenix.Internals.SafeNative.advapi32.regCloseKey(hkey)
     End Sub
     Public Function CtiRegSpol(ByVal sekce As String, ByVal polozka As String, Optional ByVal defhodnota As String = "") As String
         Dim hkey, lL As Integer
@@ -261,6 +264,7 @@ Public Class CRegistr
                 ' stays and is trimmed to "".
                 If lL > 0 Then txtstr = Left(txtstr, lL - 1)
             End If
+            Syvafen.Fenix.Internals.SafeNative.advapi32.regCloseKey(hkey)
             CtiRegSpol = txtstr.Trim
         Else : CtiRegSpol = defhodnotas.Trim
         End If
@@ -279,6 +283,7 @@ Public Class CRegistr
             Dim value As String
             value = If(hodnota.Length = 0, " ", hodnota)
             lret = Syvafen.Fenix.Internals.SafeNative.advapi32.regSetValueEx(hkey, polozka, 0, REG_SZ, value, value.Length + 1)
+            Syvafen.Fenix.Internals.SafeNative.advapi32.regCloseKey(hkey)
         End If
     End Sub
     ''' <summary>
@@ -293,6 +298,7 @@ Public Class CRegistr
         Dim value As String
         value = If(hodnota.Length = 0, " ", hodnota)
         lret = Syvafen.Fenix.Internals.SafeNative.advapi32.regSetValueEx(hkey, polozka, 0, REG_SZ, value, value.Length + 1)
+        Syvafen.Fenix.Internals.SafeNative.advapi32.regCloseKey(hkey)
     End Sub
     ''' <summary>
     ''' Follows the same rules as CtiRegSpol, under the subtree of module apl.
@@ -313,6 +319,7 @@ Public Class CRegistr
                 retcode = Syvafen.Fenix.Internals.SafeNative.advapi32.regQueryValueEx(hkey, polozka, 0, REG_SZ, txtstr, lL)
                 If lL > 0 Then txtstr = Left(txtstr, lL - 1)
             End If
+            Syvafen.Fenix.Internals.SafeNative.advapi32.regCloseKey(hkey)
             CtiRegJinaApl = txtstr.Trim
         Else : CtiRegJinaApl = defhodnotas.Trim
         End If
@@ -338,6 +345,7 @@ Public Class CRegistr
                 retcode = Syvafen.Fenix.Internals.SafeNative.advapi32.regQueryValueEx(hkey, polozka, 0, REG_SZ, txtstr, lL)
                 If lL > 0 Then txtstr = Left(txtstr, lL - 1)
             End If
+            Syvafen.Fenix.Internals.SafeNative.advapi32.regCloseKey(hkey)
             CtiRegApl = txtstr.Trim
         Else : CtiRegApl = defhodnotas.Trim
         End If
