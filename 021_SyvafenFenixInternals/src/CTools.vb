@@ -26,10 +26,11 @@ Public Class CTools
       .Arguments = arguments
       .WindowStyle = ProcessWindowStyle.Normal
     End With
-    Dim proc As Process = Process.Start(startInfo)
-    proc.WaitForExit()
+    Using proc As Process = Process.Start(startInfo)
+      proc.WaitForExit()
 
-    Return proc.ExitCode
+      Return proc.ExitCode
+    End Using
   End Function
 
 End Class
