@@ -75,7 +75,7 @@ Public Class DateRoutines
 
     result = value
     ' Values that are not dates are returned unchanged. Only date values lose their time part.
-    If (IsDate(value)) Then result = DirectCast(value, Date).Date
+    If (IsDate(value)) Then result = CDate(value).Date
 
     Return result
   End Function
