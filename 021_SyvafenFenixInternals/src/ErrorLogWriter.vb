@@ -165,9 +165,10 @@ Public Class ErrorLogWriter
 
     ' Short date and long time patterns of the current culture, so the text differs between
     ' locales.
-    timeBuilder.Append(Date.Now.ToString("d"))
+    Dim currentTime As Date = Date.Now
+    timeBuilder.Append(currentTime.ToString("d"))
     timeBuilder.AppendSpace()
-    timeBuilder.Append(Date.Now.ToString("T"))
+    timeBuilder.Append(currentTime.ToString("T"))
 
     Return timeBuilder.ToString
   End Function
@@ -208,8 +209,11 @@ Public Class ErrorLogWriter
       ' Append mode creates a missing file. LockWrite blocks other writers while the file is open
       ' but still lets readers in.
       FileOpen(fileNumber, logFileName, OpenMode.Append, OpenAccess.Write, OpenShare.LockWrite)
-      PrintLine(fileNumber, logText)
-      FileClose(fileNumber)
+      Try
+        PrintLine(fileNumber, logText)
+      Finally
+        FileClose(fileNumber)
+      End Try
 
       fileNumber = 0
 
