@@ -44,7 +44,7 @@ Public Class FileCollection
 
       Return result
     Catch ex As Exception
-      ex.Data.Add("FolderName", folderName)
+      If (Not ex.Data.Contains("FolderName")) Then ex.Data.Add("FolderName", folderName)
       Throw
     End Try
   End Function
