@@ -54,6 +54,7 @@ Namespace Forms
 			Dim view As New LogOnLockForm
 			Dim controller As New LogOnLockController(_current, view)
 			controller.ShowDialog()
+			view.Dispose()
 		End Sub
 
 		Private Sub showNonAdminLockDialog()
