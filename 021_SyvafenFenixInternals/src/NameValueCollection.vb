@@ -69,7 +69,7 @@ Public Class NameValueCollection
     excludeNamesList = excludeNamesList.ToUpper()
 
     For Each nv As NameValue In mCol
-      nvExclude = excludeNamesList.IndexOf(nv.Name.ToUpper()) >= 0
+      nvExclude = System.Text.RegularExpressions.Regex.IsMatch(excludeNamesList, "(?<!\w)" & System.Text.RegularExpressions.Regex.Escape(nv.Name.ToUpper()) & "(?!\w)")
       If sb.ToString.Length > 0 Then sb.Append(";")
       If nvExclude Then
         nvValue = New String("*"c, 6)
