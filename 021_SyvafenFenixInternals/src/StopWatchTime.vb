@@ -116,7 +116,7 @@ Public Class StopWatchTime
     ''' </summary>
     Public Sub AddSeconds(ByVal seconds As Integer)
         mTicks += mTicksPerSecond * seconds
-        mTime = mTime.AddDays(TimeSerial(0, 0, seconds).ToOADate())
+        mTime = mTime.AddSeconds(seconds)
     End Sub
 
     ''' <summary>
@@ -215,7 +215,7 @@ Public Class StopWatchTime
     End Function
 
     Private Function getTimeErrorDetail() As String
-        Return "mTime = " & mTime.ToString("ddddd ttttt")
+        Return "mTime = " & mTime.ToString("yyyy\-MM\-dd\ HH\:mm\:ss")
     End Function
 
 End Class
