@@ -120,7 +120,8 @@ Public Class StringRoutines
     ''' </summary>
     Private Shared Function unEnclosePairSymbolsWithoutArgumentChecks( _
            text As String, leftEnclosing As String, rightEnclosing As String) As String
-        If text.StartsWith(leftEnclosing) And text.EndsWith(rightEnclosing) Then
+        If text.StartsWith(leftEnclosing) And text.EndsWith(rightEnclosing) _
+            And text.Length >= leftEnclosing.Length + rightEnclosing.Length Then
             Return text.Substring(leftEnclosing.Length, _
                                   text.Length - (leftEnclosing.Length + rightEnclosing.Length))
         Else
@@ -130,14 +131,14 @@ Public Class StringRoutines
 
     ''' <summary>
     ''' Positions are 1-based, and 0 means not found. Each pass cuts from the first left symbol
-    ''' through the first right symbol and repeats while both are still present.
+    ''' through the first right symbol at or after it and repeats while both are still present.
     ''' </summary>
     Public Shared Function RemoveEnclosedText( _
            text As String, _
            leftEnclosing As String, _
            rightEnclosing As String) As String
         Dim leftPosition As Integer = text.IndexOf(leftEnclosing) + 1
-        Dim rightPosition As Integer = text.IndexOf(rightEnclosing) + 1
+        Dim rightPosition As Integer = text.IndexOf(rightEnclosing, Math.Max(leftPosition - 1, 0)) + 1
         Dim prefix, suffix As String
         Do While leftPosition * rightPosition > 0
             prefix = Left(text, leftPosition - 1)
@@ -152,7 +153,7 @@ Public Class StringRoutines
             End If
             text = prefix + suffix
             leftPosition = text.IndexOf(leftEnclosing) + 1
-            rightPosition = text.IndexOf(rightEnclosing) + 1
+            rightPosition = text.IndexOf(rightEnclosing, Math.Max(leftPosition - 1, 0)) + 1
         Loop
         Return text
     End Function
