@@ -50,10 +50,10 @@ Public Class VariantConvertor
                 Case vbVariant : aResult = "Array of Variants"
                 Case vbError : aResult = "Error"
                 Case vbNull : aResult = "Null"
-                Case vbShort, vbInteger, vbSingle, vbDouble, vbDate
+                Case vbShort, vbInteger, vbLong, vbSingle, vbDouble, vbDate
                     ' CStr formats these with the current culture.
                     aResult = CStr(value)
-                Case vbString : aResult = CStr(value)
+                Case vbString, VariantType.Char : aResult = CStr(value)
                 Case vbBoolean : aResult = CStr(value)
                 Case vbDecimal : aResult = CStr(value)
                 Case vbByte : aResult = CStr(value)
