@@ -19,15 +19,15 @@ Public Class AutoRunLogWriter
             Return True
         End If
 
-        _logFolder = SystemSupport.EnsureFolderInProgramData("BIN\NET\Syvafen.Fenix.UpdateService\" +
+        Dim newLogFolder As String = SystemSupport.EnsureFolderInProgramData("BIN\NET\Syvafen.Fenix.UpdateService\" +
                                                              LogId)
-        If _logFolder = String.Empty Then
+        If newLogFolder = String.Empty Then
             Return False
         Else
             _logID = LogId
             ' The trailing backslash lets BuildLogFileName put the folder straight in front of the
             ' file name.
-            _logFolder = _logFolder + "\"
+            _logFolder = newLogFolder + "\"
             Return True
         End If
     End Function
@@ -154,8 +154,11 @@ Public Class AutoRunLogWriter
             ' The file is opened in append mode, and LockWrite keeps other writers out while the
             ' line is written.
             FileOpen(fileNumber, logFileName, OpenMode.Append, OpenAccess.Write, OpenShare.LockWrite)
-            PrintLine(fileNumber, logText)
-            FileClose(fileNumber)
+            Try
+                PrintLine(fileNumber, logText)
+            Finally
+                FileClose(fileNumber)
+            End Try
             fileNumber = 0
         Catch exp As Exception
             ' The file name is added to the exception data before the exception is rethrown.
@@ -168,13 +171,14 @@ Public Class AutoRunLogWriter
 
     Private Shared Function buildTimeText() As String
         Dim textBuilder As New TextBuilder
+        Dim currentTime As Date = Date.Now
 
         With textBuilder
-            .Append(Date.Now.ToString("yyyy-MM-dd"))
+            .Append(currentTime.ToString("yyyy-MM-dd"))
             .AppendSpace()
             .AppendSpace()
             ' "T" is the current culture's long time pattern, so the time text varies by locale.
-            .Append(Date.Now.ToString("T"))
+            .Append(currentTime.ToString("T"))
         End With
 
         Return textBuilder.ToString
