@@ -12,6 +12,7 @@ Friend Class ConnectionTester
     Public Function IsConnectionValid(settings As clsAttribute, AutoRun As Boolean, HideWithinProcess As Boolean, LogID As String) As Boolean
         Try
             Dim cntServer As ServerConnection = BuildConnectedConnectionOrThrow(settings, AutoRun, HideWithinProcess, LogID)
+            cntServer.Disconnect()
 
             Return True
         Catch ex As Exception
@@ -28,7 +29,7 @@ Friend Class ConnectionTester
     ''' </summary>
     Public Function IsConnectionValidWithDialog(settings As clsAttribute, AutoRun As Boolean, HideWithinProcess As Boolean, LogID As String) As Boolean
         Try
-            BuildConnectedConnectionOrThrow(settings, AutoRun, HideWithinProcess, LogID)
+            BuildConnectedConnectionOrThrow(settings, AutoRun, HideWithinProcess, LogID).Disconnect()
 
             If Not AutoRun And Not HideWithinProcess Then
                 MsgBox("Připojení k """ & settings.ServerName & """ účtem """ & settings.ResolvedLogin & """ proběhlo v pořádku.", MsgBoxStyle.Information, "Test připojení")
