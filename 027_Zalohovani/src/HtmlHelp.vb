@@ -26,7 +26,6 @@ Friend Class HtmlHelp
     ''' </summary>
     ''' <param name="topicPageName">The name of the html page (often referred to as map ID in RoboHelp).</param>
     Public Sub ShowTopic(ByVal topicPageName As String)
-        warnIfFileNotExists()
         executeNavigatorCommand(HelpNavigator.Topic, topicPageName)
     End Sub
 
@@ -69,7 +68,6 @@ Friend Class HtmlHelp
     ''' Starts the full-text search
     ''' </summary>
     Public Sub ShowSearch()
-        warnIfFileNotExists()
         executeNavigatorCommand(HelpNavigator.Find)
     End Sub
 
