@@ -40,7 +40,7 @@ Public Class Program
       ' match ignores case, so "-A:Backup_Auto_Run" gives "backup_auto_run".
       If My.Application.CommandLineArgs.Count >= 7 Then
         For Each arg As String In My.Application.CommandLineArgs
-          Select Case arg.Substring(0, 3).ToLower()
+          Select Case arg.Substring(0, Math.Min(3, arg.Length)).ToLower()
             Case "-a:"
               akce = arg.Substring(3, arg.Length - 3).ToLower
             Case "-l:"
