@@ -44,7 +44,7 @@ Public Class SqlServerSmoDetector
 
       ' The console "Stop:" path needs an existing main form in autorun hidden mode. During
       ' detection in Main no form exists yet, so the dialog is shown.
-      If Program.mainForm IsNot Nothing AndAlso Program.mainForm.AutoRun And Program.mainForm.HideWithinProcess Then
+      If Program.mainForm IsNot Nothing AndAlso Program.mainForm.AutoRun AndAlso Program.mainForm.HideWithinProcess Then
         Console.WriteLine("Stop:" & msg.ToString())
         Application.Exit()
       Else
