@@ -103,12 +103,12 @@ Err_:
         Dim leftIndex As Int16
         leftIndex = InStr(text, leftEnclosing)
         Dim rightIndex As Int16
-        rightIndex = InStr(text, rightEnclosing)
+        rightIndex = InStr(Math.Max(leftIndex, 1), text, rightEnclosing)
 
         Dim leftPart As String
         Dim rightPart As String
 
-        ' The product is positive only while both delimiters are still present.
+        ' The product is positive only while a left delimiter has a right one at or after it.
         Do While leftIndex * rightIndex > 0
             leftPart = Left(text, leftIndex - 1)
             rightPart = Mid(text, rightIndex + 1)
@@ -121,7 +121,7 @@ Err_:
             End If
             text = leftPart & rightPart
             leftIndex = InStr(text, leftEnclosing)
-            rightIndex = InStr(text, rightEnclosing)
+            rightIndex = InStr(Math.Max(leftIndex, 1), text, rightEnclosing)
         Loop
 
         RemoveEnclosedText = text
