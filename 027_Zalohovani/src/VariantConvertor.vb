@@ -67,14 +67,14 @@ Err_:
                 Case vbArray
                     ToString_Renamed = "Array"
                 Case vbObject
-                    ToString_Renamed = "Array of Variants"
+                    ToString_Renamed = "Object"
                 Case VariantType.Error
                     ToString_Renamed = "Error"
                 Case vbNull
                     ToString_Renamed = "Null"
                 Case vbBoolean
                     ToString_Renamed = CStr(value)
-                Case vbString
+                Case vbString, VariantType.Char
                     ToString_Renamed = CStr(value)
                 Case vbUserDefinedType
                     ToString_Renamed = "UserDefinedType"
