@@ -88,6 +88,7 @@ Friend Class clsBackUp
                     AutoRunLogWriter.WriteVarning("clsBackUp.Execute: " & sStop)
                 End If
                 Console.WriteLine("Stop:" & sStop)
+                Exit Sub
             Else
                 MsgBox(sStop, MsgBoxStyle.Information, "Fenix")
                 Exit Sub
@@ -283,6 +284,7 @@ Friend Class clsBackUp
             Else
                 MsgBox("Došlo k chybě při pokusu o provedení zálohy datatabáze: " & ControlChars.CrLf & ControlChars.CrLf & eExc.Message, MsgBoxStyle.Exclamation)
             End If
+            Throw
         Finally
             _backup = Nothing
         End Try
@@ -302,7 +304,7 @@ Friend Class clsBackUp
         Dim uMbOdpoved As MsgBoxResult
 
         RaiseEvent Inform("Probíhá uložení dat na disk ...")
-        sBakFile = Path.Combine(_attribute.DBTemp, Path.GetFileNameWithoutExtension(_attribute.DBName) & _attribute.BackupFileExtension)
+        sBakFile = _bakFile
         If File.Exists(sBakFile) = False Then
             Throw New FileNotFoundException("Soubor zálohy v TEMP adresáři neexistuje.", sBakFile)
         End If
