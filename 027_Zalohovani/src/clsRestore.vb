@@ -126,6 +126,7 @@ Friend Class clsRestore
         ' Each step opens its own connection to master and disconnects at the end.
         Dim cntServer As ServerConnection = ConnectionTester.BuildConnectedConnectionOrThrow(_attribute, _autoRun, _hideWithinProcess, _logID)
         Dim Server = New Server(cntServer)
+        Try
 
         If Not DbExists(Server, _attribute.DBName) Then
             Throw New InvalidOperationException("Na serveru nebyla nalezena databáze """ & _attribute.DBName & """. Databázi, prosím, nejprve vytvořte.")
@@ -135,9 +136,11 @@ Friend Class clsRestore
             Throw New InvalidOperationException("Existující databáze obsahuje více než jeden datový soubor nebo více než jeden transakční log.")
         End If
 
+        Finally
         Server = Nothing
         cntServer.ForceDisconnected()
         cntServer = Nothing
+        End Try
     End Sub
 
     ''' <summary>
@@ -171,6 +174,7 @@ Friend Class clsRestore
     Private Sub performRestore(strDataFile As String, strLogFile As String)
         Dim cntServer As ServerConnection = ConnectionTester.BuildConnectedConnectionOrThrow(_attribute, _autoRun, _hideWithinProcess, _logID)
         Dim server = New Server(cntServer)
+        Try
 
         _restore = New Restore
         With _restore
@@ -196,6 +200,9 @@ Friend Class clsRestore
             .ReplaceDatabase = True
             tryRestorings(_restore, server)
         End With
+        Finally
+            cntServer.ForceDisconnected()
+        End Try
     End Sub
 
     Private Sub verifyBackup(restore As Restore, server As Server)
@@ -218,6 +225,7 @@ retryRestore:
                 If AutoRunLogWriter.SetUpLoggingForProcess(_logID) Then AutoRunLogWriter.WriteError("clsRestore.tryRestorings", ex)
                 Console.WriteLine("Error:" & ex.Message & ";")
                 Application.Exit()
+                Throw New ApplicationException("Restore.SqlRestore failed, error message: " & ex.ToString)
             Else
                 ' Lets the confirmation dialog appear above the main form.
                 Program.mainForm.TopMost = False
@@ -252,13 +260,16 @@ retryRestore:
     Private Sub fixUsersLogin()
         Dim cntServer As ServerConnection = ConnectionTester.BuildConnectedConnectionOrThrow(_attribute, _autoRun, _hideWithinProcess, _logID)
         Dim Server = New Server(cntServer)
+        Try
         addMissingLogin(Server)
         Server.Databases.Refresh()
         Server.Databases(Atribute.DBName).ExecuteNonQuery("sp_change_users_login auto_fix, fenix")
+        Finally
         Server = Nothing
 
         cntServer.ForceDisconnected()
         cntServer = Nothing
+        End Try
     End Sub
 
     ''' <summary>
