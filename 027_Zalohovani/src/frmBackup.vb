@@ -94,7 +94,7 @@ Friend Class frmBackup
                                 Textakce = RTrim(Textakce)
 
                                 ' 03.05.2004, doplnění jména souboru backupu fenix_db.bak při chybějícím názvu souboru
-                                If akce <> "restore_auto_run" Then
+                                If akce <> "restore_auto_run" AndAlso Not System.Linq.Enumerable.Any(My.Application.CommandLineArgs, Function(a) a.ToLower() = "-a:restore_auto_run") Then
 
                                     ' pokud řetězec končí "\" - jde o jméno adresáře, je nutné připojit jméno souboru backupu databáze.
                                     'Pokud  ne doplníme a končících jmen souboru
@@ -182,7 +182,7 @@ Friend Class frmBackup
                     ' String.Empty.
                     If _logID = String.Empty Then
                         For Each item As String In My.Application.CommandLineArgs
-                            Typakce = item.Substring(0, 3).ToLower()
+                            Typakce = VB.Left(item, 3).ToLower()
                             Select Case Typakce
                                 Case "-l:"
                                     _logID = item.Substring(3, item.Length - 3)
