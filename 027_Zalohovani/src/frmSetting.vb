@@ -277,7 +277,7 @@ BYErr_:
             ' is only appended. Otherwise everything from the last dot is replaced, so
             ' "C:\Zaloha\db.old.bak" becomes "C:\Zaloha\db.old" plus BackupFileExtension.
             Dim iPos As Short = InStrRev(txtBackupPath.Text, ".")
-            If iPos Then
+            If iPos > Math.Max(InStrRev(txtBackupPath.Text, "\"), InStrRev(txtBackupPath.Text, "/")) Then
                 txtBackupPath.Text = Microsoft.VisualBasic.Left(txtBackupPath.Text, iPos - 1)
             End If
             txtBackupPath.Text = txtBackupPath.Text & _atributy.BackupFileExtension
