@@ -107,4 +107,22 @@ Public Class ZalohovaniTests
             Assert.True(form.AutoRun)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub AutoRun_RestoreTakesTheGivenFileWhateverTheArgumentOrder()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "FENIX.bak")
+        Dim args As String() = {"-z:" & file, "-a:restore_auto_run", "-s:srv01", "-d:FENIX", "-t:" & Path.GetTempPath(), "-u:sa", "-p:heslo", "-h:1"}
+        GetType(ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Global.Zalohovani.My.MyProject.Application, New ReadOnlyCollection(Of String)(args))
+
+        Using form As New frmBackup(), closer As New Windows.Forms.Timer() With {.Interval = 5000}
+            ' A wrong path stops the reading on an error dialog, which the timer closes.
+            AddHandler closer.Tick, Sub() Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form)().Where(Function(f) f IsNot form).ToList().ForEach(Sub(f) f.Close())
+            closer.Start()
+            GetType(frmBackup).GetMethod("frmBackup_Load", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {form, EventArgs.Empty})
+
+            Dim attributes As clsAttribute = CType(GetType(frmBackup).GetProperty("_atributy", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), clsAttribute)
+            Assert.Equal(file, attributes.backupPath)
+            Assert.True(form.AutoRun)
+        End Using
+    End Sub
 End Class
