@@ -140,36 +140,20 @@ Public Class SoapMessageLogger
             Dim nazev As String = "Soap_" & Format(datum, "yyyyMMdd_HHmmss")
             Dim cestaSoapXml As String = Nastaveni.Lokalni.SoapMessagePath & "\" & nazev & ".xml"
             Dim cestaSoapPopis As String = Nastaveni.Lokalni.SoapMessagePath & "\" & nazev & ".txt"
-            Dim SOAP As New StreamWriter(cestaSoapXml, False)
+            Using SOAP As New StreamWriter(cestaSoapXml, False)
+                SOAP.Write(soapMsg)
+            End Using
 
-            Try
-                If Not SOAP Is Nothing Then
-                    SOAP.Write(soapMsg)
-                    SOAP.Close()
-                    SOAP = Nothing
-                End If
-            Finally
-                If Not SOAP Is Nothing Then SOAP.Close()
-            End Try
-
-            Dim INF As New StreamWriter(cestaSoapPopis, False)
-
-            Try
-                If Not INF Is Nothing Then
-                    INF.WriteLine("SOAP zpráva     : " & nazev & ".xml")
-                    INF.WriteLine("Odesíláno CSUIS : " & datum)
-                    INF.WriteLine("Zodpovědná osoba: " & PrihlasenaOsobaUSP.ZodpovednaOsoba.NazevSlozeny())
-                    INF.WriteLine("Telefon ZO      : " & PrihlasenaOsobaUSP.ZodpovednaOsoba.Telefon)
-                    INF.WriteLine("E-mail ZO       : " & PrihlasenaOsobaUSP.ZodpovednaOsoba.Email)
-                    INF.WriteLine("Metoda          : " & message.MethodInfo.Name)
-                    INF.WriteLine("SOAP Version    : " & message.SoapVersion.ToString())
-                    INF.WriteLine("URL             : " & message.Url)
-                    INF.Close()
-                    INF = Nothing
-                End If
-            Finally
-                If Not INF Is Nothing Then INF.Close()
-            End Try
+            Using INF As New StreamWriter(cestaSoapPopis, False)
+                INF.WriteLine("SOAP zpráva     : " & nazev & ".xml")
+                INF.WriteLine("Odesíláno CSUIS : " & datum)
+                INF.WriteLine("Zodpovědná osoba: " & PrihlasenaOsobaUSP.ZodpovednaOsoba.NazevSlozeny())
+                INF.WriteLine("Telefon ZO      : " & PrihlasenaOsobaUSP.ZodpovednaOsoba.Telefon)
+                INF.WriteLine("E-mail ZO       : " & PrihlasenaOsobaUSP.ZodpovednaOsoba.Email)
+                INF.WriteLine("Metoda          : " & message.MethodInfo.Name)
+                INF.WriteLine("SOAP Version    : " & message.SoapVersion.ToString())
+                INF.WriteLine("URL             : " & message.Url)
+            End Using
 
         End If
 
