@@ -26,17 +26,8 @@ namespace Fenix.SpisovaSluzba.Konektor.Classes {
             // přidáno kvůli možným problémům v registrech
             if (odbcReader.Server.Length == 0) {
                 // Falls back to reading the system DSN key directly when the chosen hive gave no
-                // server value.
-                string serverReg = Registr.CtiObecnyReg(@"HKEY_LOCAL_MACHINE\SOFTWARE\ODBC\ODBC.INI\" + sourceName, "Server");
-                string driverReg = Registr.CtiObecnyReg(@"HKEY_LOCAL_MACHINE\SOFTWARE\ODBC\ODBC.INI\" + sourceName, "Driver");
-                // A missing driver or a driver path containing "sqlsrv" takes the raw system
-                // Server value, which may be null if the key is absent; so does any other driver,
-                // since the reader gave no server.
-                if (String.IsNullOrEmpty(driverReg) || driverReg.Contains("sqlsrv")) {
-                    info.DataSource = serverReg;
-                } else {
-                    info.DataSource = serverReg;
-                }
+                // server value. The raw system Server value may be null if the key is absent.
+                info.DataSource = Registr.CtiObecnyReg(@"HKEY_LOCAL_MACHINE\SOFTWARE\ODBC\ODBC.INI\" + sourceName, "Server");
             } else {
                 info.DataSource = odbcReader.Server;
             }
