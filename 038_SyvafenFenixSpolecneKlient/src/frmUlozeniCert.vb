@@ -93,18 +93,19 @@ Public Class frmUlozeniCert
         ' Also guards a cancelled file dialog, where the name stays empty.
         If File.Exists(sNazevSouboru) Then
 
-            Cert = New X509Certificate2()
+            Dim novyCert As New X509Certificate2()
             Dim heslo = InputBox("Zadejte heslo pro import certifikátu, pokud je vyžadováno:", "Zadejte heslo")
 
             Try
                 ' InputBox returns an empty string both for no input and for Cancel, so both
                 ' import the file without a password.
                 If heslo.Length > 0 Then
-                    Cert.Import(sNazevSouboru, heslo, X509KeyStorageFlags.Exportable)
+                    novyCert.Import(sNazevSouboru, heslo, X509KeyStorageFlags.Exportable)
                 Else
-                    Cert.Import(sNazevSouboru)
+                    novyCert.Import(sNazevSouboru)
                 End If
 
+                Cert = novyCert
                 lblSubjectName.Text = Cert.Subject
 
             Catch ex As Exception
