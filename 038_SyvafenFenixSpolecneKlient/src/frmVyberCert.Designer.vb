@@ -48,7 +48,7 @@ Partial Class frmVyberCert
         Me.dgvCertifikaty.Location = New System.Drawing.Point(12, 25)
         Me.dgvCertifikaty.Name = "dgvCertifikaty"
         Me.dgvCertifikaty.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.dgvCertifikaty.Size = New System.Drawing.Size(613, 225)
+        Me.dgvCertifikaty.Size = New System.Drawing.Size(613, 114)
         Me.dgvCertifikaty.TabIndex = 0
         '
         'btnOK
