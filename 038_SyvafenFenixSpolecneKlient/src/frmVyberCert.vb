@@ -33,10 +33,11 @@ Public Class frmVyberCert
                 If (.NotAfter > Now) And (.NotBefore < Now) Then
                     ' This takes everything after "CN=" to the end, e.g. "CN=A, O=B" gives "A,
                     ' O=B".
-                    certs.Add(New Certifikat(Mid(.SubjectName.Name, InStr(.SubjectName.Name, "CN=") + 3), .Issuer, .NotBefore, .NotAfter, co))
+                    certs.Add(New Certifikat(Mid(.SubjectName.Name, If(InStr(.SubjectName.Name, "CN=") > 0, InStr(.SubjectName.Name, "CN=") + 3, 1)), .Issuer, .NotBefore, .NotAfter, co))
                 End If
             End With
         Next
+        mujstore.Close()
 
         With dgvCertifikaty
             .DataSource = certs
