@@ -90,6 +90,7 @@ Public Class mdiMain
             frm.StartPosition = FormStartPosition.CenterParent
             ' For a modal form the wait cursor is reset only after the dialog closes.
             frm.ShowDialog()
+            frm.Dispose()
         Else
             frm.MdiParent = Me
             frm.StartPosition = FormStartPosition.CenterScreen
@@ -111,9 +112,13 @@ Public Class mdiMain
         Else
             tssStatus.Text = Me.Majitel.NazevOrg
             ' This keeps the title up to and including the first "- " and appends the owner name
-            ' in brackets. If the title has no "- ", InStr returns 0 and only the first character
-            ' is kept before the bracket.
-            Me.Text = Microsoft.VisualBasic.Left(Me.Text, InStr(Me.Text, "- ") + 1) & "[" & Me.Majitel.NazevOrg & "]"
+            ' in brackets. If the title has no "- ", the whole title is kept and " - " is added
+            ' before the bracket.
+            If InStr(Me.Text, "- ") > 0 Then
+                Me.Text = Microsoft.VisualBasic.Left(Me.Text, InStr(Me.Text, "- ") + 1) & "[" & Me.Majitel.NazevOrg & "]"
+            Else
+                Me.Text = Me.Text & " - [" & Me.Majitel.NazevOrg & "]"
+            End If
         End If
     End Sub
 
@@ -596,10 +601,13 @@ Public Class mdiMain
 
     Private Sub mnuFormZavrit_Click(sender As Object, e As EventArgs) Handles mnuFormZavrit.Click
         If _Form IsNot Nothing Then
-            _Form.Dispose()
-            ' List.Remove returns False without error if ChildFormClosed already removed the form.
-            ChildFormList.Remove(_Form)
-            AktualizovatOpenedWinsList()
+            _Form.Close()
+            If _Form.IsDisposed Then
+                ' List.Remove returns False without error if ChildFormClosed already removed the form.
+                ChildFormList.Remove(_Form)
+                AktualizovatOpenedWinsList()
+                _Form = Nothing
+            End If
         End If
     End Sub
 

@@ -147,6 +147,7 @@ Partial Public Class mdiMain
         ' The application name is set on the About form before it is shown.
         fAbout.lblNazevApp.Text = Bussines.Nastaveni.Globalni.NazevAplikace
         ZobrazForm(fAbout, True)
+        fAbout.Dispose()
     End Sub
 
 #End Region
