@@ -64,6 +64,9 @@ Public Class SigningTests
                 picker.Show()
                 Windows.Forms.Application.DoEvents()
                 Dim grid = DirectCast(GetType(frmVyberCert).GetProperty("dgvCertifikaty", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(picker), Windows.Forms.DataGridView)
+                ' the signature fields (author, place, reason) are not covered by the grid
+                Dim podpis = DirectCast(GetType(frmVyberCert).GetProperty("grbDoplnujiciUdaje", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(picker), Windows.Forms.GroupBox)
+                Assert.False(grid.Bounds.IntersectsWith(podpis.Bounds))
                 Dim row = grid.Rows.Cast(Of Windows.Forms.DataGridViewRow).Single(Function(r) DirectCast(r.Cells(4).Value, X509Certificate2).Thumbprint = cert.Thumbprint)
                 grid.CurrentCell = row.Cells(1)
 
