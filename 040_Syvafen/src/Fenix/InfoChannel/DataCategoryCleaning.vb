@@ -96,8 +96,8 @@ Friend Class DataCategoryCleaning
             Return False
         End If
 
-        ' Every ordered pair is compared. A category takes part in at most one merge, because both
-        ' sides must still have an empty new_category_ref.
+        ' Every ordered pair is compared. A redirected category is not paired again; a kept one may
+        ' be paired again, so all categories with the same name end in one merge target.
         For Each cat As DataCategoryItem In categories
             For Each cat2 As DataCategoryItem In categories
 
@@ -105,7 +105,9 @@ Friend Class DataCategoryCleaning
                     ' Names are compared case-insensitively, so "News" and "news" count as
                     ' duplicates.
                     If cat.category_name.ToLower() = cat2.category_name.ToLower() _
-                             AndAlso cat.new_category_ref = String.Empty And cat2.new_category_ref = String.Empty Then
+                             AndAlso (cat.new_category_ref = String.Empty Or cat2.new_category_ref = String.Empty) _
+                             AndAlso (cat.new_category_ref = String.Empty Or cat.new_category_ref = "-") _
+                             AndAlso (cat2.new_category_ref = String.Empty Or cat2.new_category_ref = "-") Then
                         'je treba provest slouceni
                         'pozor: pri slucovani se kategorie nejvyssi hladiny hlubsi
 
@@ -133,6 +135,11 @@ Friend Class DataCategoryCleaning
                                 cat.new_category_ref = cat2.category_ref
                             End If
                         End If
+                        If cat.new_category_ref = "-" Then
+                            redirectMerged(categories, cat2)
+                        Else
+                            redirectMerged(categories, cat)
+                        End If
                     End If
                 End If
             Next
@@ -153,6 +160,17 @@ Friend Class DataCategoryCleaning
         Return DeleteImproperCategories()
 
     End Function
+
+    ''' <summary>
+    ''' categories redirected to the merged one are redirected to its new target
+    ''' </summary>
+    Private Sub redirectMerged(ByVal categories As List(Of DataCategoryItem), ByVal merged As DataCategoryItem)
+        For Each c As DataCategoryItem In categories
+            If c.new_category_ref = merged.category_ref Then
+                c.new_category_ref = merged.new_category_ref
+            End If
+        Next
+    End Sub
 
     ''' <summary>
     ''' zamení vsude v DB kategorii s danou referencí jinou kategorií
