@@ -429,9 +429,16 @@ Namespace Fenix.InfoChannel
                ' Oracle uses MODIFY where SQL Server uses ALTER COLUMN.
                Sql = "ALTER TABLE " & TableName & " MODIFY " & ColumnName & " VARCHAR(" & Length.ToString() & ")"
             Else
-               Sql = "ALTER TABLE " & TableName & " ALTER COLUMN " & ColumnName & " VARCHAR(" & Length.ToString() & ")"
+               ' ALTER COLUMN resets nullability, so the current setting is kept.
+               Sql = "IF COLUMNPROPERTY(OBJECT_ID(?), ?, 'AllowsNull') = 0 " &
+                     "ALTER TABLE " & TableName & " ALTER COLUMN " & ColumnName & " VARCHAR(" & Length.ToString() & ") NOT NULL " &
+                     "ELSE ALTER TABLE " & TableName & " ALTER COLUMN " & ColumnName & " VARCHAR(" & Length.ToString() & ")"
             End If
             Using Cmd As New OleDbCommand(Sql, Cn)
+               If Not JeOracle Then
+                  Cmd.Parameters.Add(New OleDbParameter("table_name", OleDbType.VarChar)).Value = TableName
+                  Cmd.Parameters.Add(New OleDbParameter("column_name", OleDbType.VarChar)).Value = ColumnName
+               End If
                Try
                   Cmd.ExecuteNonQuery()
                Catch ex As Exception
