@@ -42,11 +42,11 @@ Class DefaultSettings
 
     ''' <summary>
     ''' The link is trimmed, lowercased and given a trailing "/" before matching, so case and a
-    ''' missing slash do not matter. Any link other than the known channel gives -1.
+    ''' missing slash do not matter. An empty link gives 0; any other link except the known channel gives -1.
     ''' </summary>
     Friend Shared Function GetChannelId(ByVal link As String) As Integer
         link = Trim(LCase(link))
-        If Right(link, 1) <> "/" Then link = link & "/"
+        If link <> "" AndAlso Right(link, 1) <> "/" Then link = link & "/"
         Select Case link
             Case ""
                 Return 0
