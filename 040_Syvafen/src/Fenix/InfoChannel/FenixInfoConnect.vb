@@ -134,6 +134,7 @@ Namespace Fenix.InfoChannel
             If Not Me.IsNotInitialized() Then
                 frmDbStg = New frmNastaveniUloziste(Me)
                 frmDbStg.ShowDialog()
+                frmDbStg.Dispose()
             End If
 
         End Sub
@@ -349,6 +350,7 @@ Namespace Fenix.InfoChannel
                         System.Threading.Thread.Sleep(500)
                         SecondAttemptShowInfoList = True
                         Me.ShowInfoListThroughInfoConnector()
+                        SecondAttemptShowInfoList = False
                     End If
                 End If
             End If
@@ -548,10 +550,10 @@ Namespace Fenix.InfoChannel
                 ' When ResetConnectionKeeper is True, a second check runs, and its result is what
                 ' gets returned.
                 Dim result As Boolean = SpolecneKlient.SpojeniDb.VerifyConnString(_ConStrInfoChannel, vlConStrValidate, True)
+                If result AndAlso ResetConnectionKeeper Then
+                    result = SpolecneKlient.SpojeniDb.VerifyConnString(_ConStrInfoChannel, vlConStrValidate, False)
+                End If
                 If result Then
-                    If ResetConnectionKeeper Then
-                        result = SpolecneKlient.SpojeniDb.VerifyConnString(_ConStrInfoChannel, vlConStrValidate, False)
-                    End If
                     _ExternDbConnectState = ExternDbConnectStateEnum.ExternDbConnectOn
                 Else
                     _ExternDbConnectState = ExternDbConnectStateEnum.ExternDbConnectErr
