@@ -12,10 +12,12 @@ Namespace Fenix.InfoChannel
             With frm
                 Dim sBaseKey As String = System.Reflection.Assembly.GetExecutingAssembly.GetName.Name
 
-                SpolecneKlient.Registr.PisReg(sBaseKey, "Width", .Width.ToString, Microsoft.Win32.RegistryValueKind.String, .Name)
-                SpolecneKlient.Registr.PisReg(sBaseKey, "Height", .Height.ToString, Microsoft.Win32.RegistryValueKind.String, .Name)
-                SpolecneKlient.Registr.PisReg(sBaseKey, "Left", .Left.ToString, Microsoft.Win32.RegistryValueKind.String, .Name)
-                SpolecneKlient.Registr.PisReg(sBaseKey, "Top", .Top.ToString, Microsoft.Win32.RegistryValueKind.String, .Name)
+                Dim rBounds As Drawing.Rectangle = If(.WindowState = FormWindowState.Normal, .Bounds, .RestoreBounds)
+
+                SpolecneKlient.Registr.PisReg(sBaseKey, "Width", rBounds.Width.ToString, Microsoft.Win32.RegistryValueKind.String, .Name)
+                SpolecneKlient.Registr.PisReg(sBaseKey, "Height", rBounds.Height.ToString, Microsoft.Win32.RegistryValueKind.String, .Name)
+                SpolecneKlient.Registr.PisReg(sBaseKey, "Left", rBounds.Left.ToString, Microsoft.Win32.RegistryValueKind.String, .Name)
+                SpolecneKlient.Registr.PisReg(sBaseKey, "Top", rBounds.Top.ToString, Microsoft.Win32.RegistryValueKind.String, .Name)
             End With
         End Sub
 
