@@ -224,8 +224,8 @@ Namespace Fenix.InfoChannel
                     cmd.Parameters.Add(New OleDbParameter("uri", OleDbType.VarChar)).Value = GlobalSettings.URI
                     cmd.Parameters.Add(New OleDbParameter("file_name", OleDbType.VarChar)).Value = GlobalSettings.FileName
                     cmd.Parameters.Add(New OleDbParameter("periodicity", OleDbType.SmallInt)).Value = GlobalSettings.Periodicity
-                    cmd.Parameters.Add(New OleDbParameter("last_check", OleDbType.Date)).Value = GlobalSettings.LastCheck
-                    cmd.Parameters.Add(New OleDbParameter("last_update", OleDbType.Date)).Value = GlobalSettings.LastUpdate
+                    cmd.Parameters.Add(New OleDbParameter("last_check", OleDbType.Date)).Value = If(GlobalSettings.LastCheck.HasValue, CObj(GlobalSettings.LastCheck.Value), DBNull.Value)
+                    cmd.Parameters.Add(New OleDbParameter("last_update", OleDbType.Date)).Value = If(GlobalSettings.LastUpdate.HasValue, CObj(GlobalSettings.LastUpdate.Value), DBNull.Value)
                     cmd.Parameters.Add(New OleDbParameter("fic_id", OleDbType.Integer)).Value = GlobalSettings.ChannelId
                     Try
                         cmd.ExecuteNonQuery()
@@ -458,6 +458,8 @@ Namespace Fenix.InfoChannel
                             End If
                         End If
 
+                    ElseIf i.action = action.delete Then
+                        cmd.CommandText = ""
                     Else
                         cmd.CommandText = "INSERT INTO fic_channel_item (title, link, html_text, pub_date, valid_from, valid_to, " & _
                                 "fic_id, guid) VALUES (?, ?, ?, ?, ?, ?, ?, ?)"
@@ -476,7 +478,7 @@ Namespace Fenix.InfoChannel
                         If i.validToSpecified Then
                             cmd.Parameters.Add(New OleDbParameter("valid_to", OleDbType.Date)).Value = i.validTo
                         Else
-                            cmd.Parameters.Add(New OleDbParameter("valid_to", OleDbType.Date)).Value = Nothing
+                            cmd.Parameters.Add(New OleDbParameter("valid_to", OleDbType.Date)).Value = DBNull.Value
                         End If
                         cmd.Parameters.Add(New OleDbParameter("fic_id", OleDbType.Integer)).Value = GlobalSettings.ChannelId
                         cmd.Parameters.Add(New OleDbParameter("guid", OleDbType.VarChar)).Value = i.guid
@@ -613,7 +615,7 @@ Namespace Fenix.InfoChannel
                     ' The placeholder order is the same in the INSERT and the UPDATE: opened,
                     ' flag, guid, login, channel.
                     cmd.Parameters.Add(New OleDbParameter("opened", OleDbType.SmallInt)).Value = IIf(opened, CShort(1), CShort(0))
-                    cmd.Parameters.Add(New OleDbParameter("flag", OleDbType.Integer)).Value = flag
+                    cmd.Parameters.Add(New OleDbParameter("flag", OleDbType.Integer)).Value = If(flag.HasValue, CObj(flag.Value), DBNull.Value)
                     cmd.Parameters.Add(New OleDbParameter("guid", OleDbType.VarChar)).Value = itemGuid
                     cmd.Parameters.Add(New OleDbParameter("user_login", OleDbType.Char)).Value = UserSettings.UserLogin
                     cmd.Parameters.Add(New OleDbParameter("fic_id", OleDbType.Integer)).Value = GlobalSettings.ChannelId
@@ -937,8 +939,8 @@ Namespace Fenix.InfoChannel
                     Dim table As String = My.Application.Info.AssemblyName
                     ' The assembly name, possibly shortened, is used as the task value in the log
                     ' row.
-                    If Left$(table, 13) = "Syvafen.Fenix." Then
-                        table = Mid$(table, 14)
+                    If Left$(table, 14) = "Syvafen.Fenix." Then
+                        table = Mid$(table, 15)
                     End If
                     ' The task name written to the log is at most 8 characters.
                     table = Left$(table, 8)
