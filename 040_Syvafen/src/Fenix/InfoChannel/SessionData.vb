@@ -73,9 +73,10 @@ Namespace Fenix.InfoChannel
         Private Sub ParseNetConnString()
             Dim constrParts() As String = Split(_NetConnString, _innerDelimiter)
             For idx As Integer = 0 To constrParts.Length - 1
-                ' Splitting on "=" and ";" cuts any value containing those characters. An empty
-                ' segment from a trailing ";" matches no case and is skipped.
-                Dim constrPart() As String = Split(constrParts(idx), _keyValueDelimiter)
+                ' Splitting on ";" cuts any value containing that character; only the first "="
+                ' separates key from value. An empty segment from a trailing ";" matches no case and
+                ' is skipped.
+                Dim constrPart() As String = Split(constrParts(idx), _keyValueDelimiter, 2)
                 Select Case Trim(LCase(constrPart(0)))
                     ' Any provider other than OraOLEDB.Oracle counts as SQL client.
                     Case "provider" : If Trim(LCase(constrPart(1))) = "oraoledb.oracle" Then
