@@ -7,7 +7,7 @@ Friend Class FrmReminder
 
     Private Sub FrmReminder_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Ochrana aby bylo upozornění při nevědomém dvojkliknutí na ikonu upozornění
-        Me.btnYes.Select()
+        Me.btnNo.Select()
 
         Me._agreement = False
         ' The link covers the whole label text, so a click anywhere on it opens this address.
