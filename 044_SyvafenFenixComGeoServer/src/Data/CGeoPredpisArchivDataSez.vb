@@ -33,10 +33,11 @@ Friend Class CGeoPredpisArchivDataSez
   Private Sub NaplnitSePodleSqlDotazu(ByVal aSql As String, _
                                       ByVal aDbServer As CDbServer)
     Clear()
-    Dim Dr As IDataReader = aDbServer.ProvestSqlDotaz(aSql)
-    While Dr.Read()
-      Add(New CGeoPredpisArchivData(Dr, aDbServer.DatTypDatabaze()))
-    End While
+    Using Dr As IDataReader = aDbServer.ProvestSqlDotaz(aSql)
+      While Dr.Read()
+        Add(New CGeoPredpisArchivData(Dr, aDbServer.DatTypDatabaze()))
+      End While
+    End Using
   End Sub
 
 #End Region
