@@ -25,8 +25,9 @@ Friend Class CGeoPredpisDataSez
         CGeoPredpisData.PopisDbHodnot.DatSeznamSloupcuTabulky(True) & _
         DatSqlProNacteniPodleSeznamuId(aSezId, aDbServer)
 
-    Dim dr As IDataReader = aDbServer.ProvestSqlDotaz(Sql)
-    NaplnitSePodleVysledkuDotazu(dr, aDbServer)
+    Using dr As IDataReader = aDbServer.ProvestSqlDotaz(Sql)
+      NaplnitSePodleVysledkuDotazu(dr, aDbServer)
+    End Using
   End Sub
 
   ''' <summary>
