@@ -15,7 +15,7 @@ Public Class CGeoServer
     ' without reading any data.
     Dim vSql As String = "SELECT * FROM fenix.geo_ucetni_predpis WHERE 0=1"
     Try
-      aDbserver.ProvestSqlDotaz(vSql)
+      aDbserver.ProvestSqlDotaz(vSql).Close()
       Return True
     Catch ex As Exception
       Return False

@@ -339,11 +339,14 @@ Public Class CDbServer
     ''' not call TransakceCommit afterwards, because the count would drop below 0 and throw.
     ''' </summary>
     Public Sub TransakceRollback()
-        If Me.mPocetStartuTransakce_Minus_PocetUkonceni > 0 And Not Me.mTransakce Is Nothing Then
-            Me.mTransakce.Rollback()
-        End If
-        Me.mTransakce = Nothing
-        Me.mPocetStartuTransakce_Minus_PocetUkonceni = 0
+        Try
+            If Not Me.mTransakce Is Nothing Then
+                Me.mTransakce.Rollback()
+            End If
+        Finally
+            Me.mTransakce = Nothing
+            Me.mPocetStartuTransakce_Minus_PocetUkonceni = 0
+        End Try
     End Sub
 
     ''' <summary>
@@ -352,7 +355,8 @@ Public Class CDbServer
     ''' </summary>
     Private Function ExistujeTabulkaDual() As Boolean
         Try
-            Me.ProvestSqlDotaz("SELECT (1+1) FROM dual")
+            Dim reader As IDataReader = Me.ProvestSqlDotaz("SELECT (1+1) FROM dual")
+            reader.Close()
             Return True
         Catch ex As Exception
             Return False

@@ -288,16 +288,17 @@ Public Class CPostupneNacitanySeznam(Of T As IObjektPostupneNacitanehoSeznamu)
         lmSql &= "(" & lmRet3 & ")"
       End If
     End If
-    Dim lmReader As IDataReader = Me.mDbServer.ProvestSqlDotaz(lmSql)
-    'objekt razeneho pole
-    Me.mRazeneSloupceData = New List(Of CPoleDbHodnot)
-    Dim lmTyDb As CDbServer.enTypDatabaze = Me.mDbServer.DatTypDatabaze
-    Dim lmItem As CPoleDbHodnot
-    While lmReader.Read
-      ' Each array is built in lmPopisRazenychSloupcu order: key values first, then sort values.
-      lmItem = lmPopisRazenychSloupcu.DatNovePoleHodnot_NaplnitDleDataReaderu(lmReader, lmTyDb)
-      Me.mRazeneSloupceData.Add(lmItem)
-    End While
+    Using lmReader As IDataReader = Me.mDbServer.ProvestSqlDotaz(lmSql)
+      'objekt razeneho pole
+      Me.mRazeneSloupceData = New List(Of CPoleDbHodnot)
+      Dim lmTyDb As CDbServer.enTypDatabaze = Me.mDbServer.DatTypDatabaze
+      Dim lmItem As CPoleDbHodnot
+      While lmReader.Read
+        ' Each array is built in lmPopisRazenychSloupcu order: key values first, then sort values.
+        lmItem = lmPopisRazenychSloupcu.DatNovePoleHodnot_NaplnitDleDataReaderu(lmReader, lmTyDb)
+        Me.mRazeneSloupceData.Add(lmItem)
+      End While
+    End Using
     'Vytvoreni comparetoru pro razena data a razeni
     Dim lmCom As New CPoleDbHodnotComparer
     Dim lmPocLiKl As Integer = lmPocLiUnikKlic
@@ -413,9 +414,10 @@ Public Class CPostupneNacitanySeznam(Of T As IObjektPostupneNacitanehoSeznamu)
       Dim lmSel As String
       lmSel = "SELECT " & Me.mSezHodnotPopis.DatNazvyVsechSloupcuOddeleneCarkou & " FROM " & Me.mDefinicePNS.DatPopisTabulky.Item(Me.mDbServer) & " WHERE " & lmPod
       Dim lmTyDb As CDbServer.enTypDatabaze = Me.mDbServer.DatTypDatabaze()
-      Dim lmRead As IDataReader = Me.mDbServer.ProvestSqlDotaz(lmSel)
-      If Not lmRead.Read Then Throw New Exception("Nenalezen zaznam v databazi podle unikatniho klice (" & lmPod & ").")
-      lmRadekRaw.PoleHodnot = Me.mSezHodnotPopis.DatNovePoleHodnot_NaplnitDleDataReaderu(lmRead, Me.mDbServer.DatTypDatabaze())
+      Using lmRead As IDataReader = Me.mDbServer.ProvestSqlDotaz(lmSel)
+        If Not lmRead.Read Then Throw New Exception("Nenalezen zaznam v databazi podle unikatniho klice (" & lmPod & ").")
+        lmRadekRaw.PoleHodnot = Me.mSezHodnotPopis.DatNovePoleHodnot_NaplnitDleDataReaderu(lmRead, Me.mDbServer.DatTypDatabaze())
+      End Using
       lmRadekRaw.VsechnyUdajeZaznamuNaplneny = True
       '-16.09.2012
       Dim lmPom As CPoleDbHodnotRozsireneSez = Me.mDefinicePNS.DatPopisTabulky.DatPoleHodnotProJednotliveTabulky(lmRadekRaw.PoleHodnot)
@@ -527,25 +529,26 @@ Public Class CPostupneNacitanySeznam(Of T As IObjektPostupneNacitanehoSeznamu)
     Dim lmPomItem As CRadekPostupneNacitanehoSeznamu
     '----
     Dim lmTyDb As CDbServer.enTypDatabaze = Me.mDbServer.DatTypDatabaze()
-    Dim lmReader As IDataReader = Me.mDbServer.ProvestSqlDotaz(lmSql)
-    Me.mSezHodnot = New List(Of CRadekPostupneNacitanehoSeznamu)
+    Using lmReader As IDataReader = Me.mDbServer.ProvestSqlDotaz(lmSql)
+      Me.mSezHodnot = New List(Of CRadekPostupneNacitanehoSeznamu)
 
-    While lmReader.Read
-      lmPomItem = New CRadekPostupneNacitanehoSeznamu
-      ' Each row gets a full-size array, but only the key slots are filled: the value at reader
-      ' ordinal n goes to that key column's DataInt slot. Example: a first key column at row
-      ' position 4 is read from ordinal 0 into slot 4. The rest is loaded later by
-      ' DatUplneNaplnenyZaznamZPole_mSezHodnot.
-      lmPomItem.PoleHodnot = Me.mDefinicePNS.DatPopisTabulky.DatPopisSloupcuZeVsechTabulek.DatNovePoleDbHodnot
-      Dim lmPom1 As Int16 = 0
-      Dim lmPom2 As Integer
-      For Each lmItem As CPopisDbHodnotySTabulkou In Me.mUnikatniKlicPopis
-        lmPom2 = lmItem.PopisHodnoty.DataInt
-        lmPomItem.PoleHodnot.DatHodnotu(lmPom2).NaplnitSeZDataReaderu(lmReader, lmPom1, lmTyDb, lmItem.PopisHodnoty)
-        lmPom1 += 1
-      Next
-      Me.mSezHodnot.Add(lmPomItem)
-    End While
+      While lmReader.Read
+        lmPomItem = New CRadekPostupneNacitanehoSeznamu
+        ' Each row gets a full-size array, but only the key slots are filled: the value at reader
+        ' ordinal n goes to that key column's DataInt slot. Example: a first key column at row
+        ' position 4 is read from ordinal 0 into slot 4. The rest is loaded later by
+        ' DatUplneNaplnenyZaznamZPole_mSezHodnot.
+        lmPomItem.PoleHodnot = Me.mDefinicePNS.DatPopisTabulky.DatPopisSloupcuZeVsechTabulek.DatNovePoleDbHodnot
+        Dim lmPom1 As Int16 = 0
+        Dim lmPom2 As Integer
+        For Each lmItem As CPopisDbHodnotySTabulkou In Me.mUnikatniKlicPopis
+          lmPom2 = lmItem.PopisHodnoty.DataInt
+          lmPomItem.PoleHodnot.DatHodnotu(lmPom2).NaplnitSeZDataReaderu(lmReader, lmPom1, lmTyDb, lmItem.PopisHodnoty)
+          lmPom1 += 1
+        Next
+        Me.mSezHodnot.Add(lmPomItem)
+      End While
+    End Using
     '23.2.2011
     'Vytvoreni comparetoru pro razena data a razeni
     Dim lmCom As New CPoleDbHodnotComparer
