@@ -116,8 +116,8 @@ Public Class CPopisTabulky
         End Get
     End Property
     ''' <summary>
-    ''' Emits one condition per direct join only, joined with " AND ". Returns "" when there are no
-    ''' joins.
+    ''' Emits one condition per join, including the joins of joined tables, joined with " AND ".
+    ''' Returns "" when there are no joins.
     ''' </summary>
     Public ReadOnly Property DatSqlPodminkuProJoin(ByVal aDbServer As CDbServer) As String
         Get
@@ -125,6 +125,11 @@ Public Class CPopisTabulky
             Dim vysledek As String = ""
             For Each lPopisVazby As CPopisJoinovaneTabulky In mSezJoinovanychTabulek
                 Dim lSql As String = lPopisVazby.Vazba.DatSqlJoin(aDbServer)
+                Dim lSqlVnorene As String = lPopisVazby.Tabulka.DatSqlPodminkuProJoin(aDbServer)
+                If lSqlVnorene.Length > 0 Then
+                    If lSql.Length > 0 Then lSql += " AND "
+                    lSql += lSqlVnorene
+                End If
                 If vysledek.Length > 0 Then
                     vysledek += " AND "
                 End If
