@@ -90,7 +90,7 @@ Public Class CSqlPodminkaSlozena
         mPodminka2 = aPodminka2.Trim
         mPodminka3Select = aPodminka3Select.Trim()
         mPodminka3From = aPodminka3From.Trim()
-        mPodminka3Where = aPodminka3Where
+        mPodminka3Where = aPodminka3Where.Trim()
         ' A partial third part is dropped silently and Operator2 reset to neurcen.
         If (aPodminka3Select.Trim.Length > 0 And aPodminka3From.Trim.Length > 0 And aPodminka3Where.Trim.Length > 0) Then
             If aOperator2 <> CSqlDotaz.enMnozinovyOperatorSql.enMnozinovyOperatorSql_union Then
