@@ -95,6 +95,14 @@ Public Class DbServerTests
         lDbHost.TransakceRollback()
         Assert.Equal(0, lHost.PocetBeginu)
         Assert.Equal(0, lHost.PocetRollbacku)
+
+        ' the outermost commit fails: the caller's rollback still ends the transaction
+        Dim lChyba As New FenOdbc With {.ChybaCommitu = True}
+        Dim lDbChyba As CDbServer = Server(lChyba)
+        lDbChyba.TransakceStart()
+        Assert.ThrowsAny(Of Exception)(Sub() lDbChyba.TransakceCommit())
+        lDbChyba.TransakceRollback()
+        Assert.Equal(1, lChyba.PocetRollbacku)
     End Sub
 End Class
 
@@ -103,6 +111,7 @@ Friend Class FenOdbc
     Implements Interop.FenOdbcForNet.CFenOdbcForNet
     Public MaDual As Boolean
     Public GTrans As Boolean
+    Public ChybaCommitu As Boolean
     Public Vysledek As Object(,)
     Public Prikazy As New List(Of String)
     Public PocetTransakci, PocetBeginu, PocetCommitu, PocetRollbacku As Integer
@@ -119,6 +128,7 @@ Friend Class FenOdbc
         PocetTransakci += 1 : PocetBeginu += 1
     End Sub
     Public Sub TransCommit() Implements Interop.FenOdbcForNet._CFenOdbcForNet.TransCommit
+        If ChybaCommitu Then Throw New Exception("deadlock detected")
         PocetTransakci -= 1 : PocetCommitu += 1
     End Sub
     Public Sub TransRollback() Implements Interop.FenOdbcForNet._CFenOdbcForNet.TransRollback
