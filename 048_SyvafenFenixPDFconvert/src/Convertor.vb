@@ -11,6 +11,7 @@ Imports System.Windows.Forms
 Public Class Convertor : Implements IConvertor
 
     Private Shared ReadOnly base64QRImage As String = "iVBORw0KGgoAAAANSUhEUgAAAUoAAAFKAQAAAABTUiuoAAAB+ElEQVR4nO2ZTc6bMBCGn6mRsgTpO0COYm7Wq8FRcgOzjGT0doHNl2ZRhVYkljqzQBiexSuN5tcmXrT5x6skOOqoo4466uiZqBXrtjfmAWCpn8fTBTh6BI2SpAREZWwEbCRIkvQ7eo4AR4+gSwkhTUuHpvrbzLr3CHD0BeuezgYhG3RZLO8Q4Og/oJr6u0lprdXq3QIc/YPV2OoFezBZnIQBPM7OH9fqaPHWbAAELN4uMpavDKx2vgBHD3vrIYTmARPcrcTb2QIcPT5vjYsZs5lp6iVYOrbHPKw+bzWD7j1hyESt23FrDOfr3RTTWiPv41od3VBN/d3M7KJyBIgJgODTcTMo27YipiDo87bV2N4gSFNdaGj6uFZHi7foc40oVduOqX5zb7WCSrdLjajab9jPBND7nrAdtM5bYwCWiwBhMX1lm6/CWAbvMppBa91SrgmPIOglTXsZ80zYCEopUgmkFOrb9z0JeN1qDu1Lq2F2lcyG1UpYJe/gW0O/746JN7Pio6WDh2VhI1odfbg7Lk3gaqVF3Fv7ZrT+x+g+HQOx1q3Hvr3P+HTcKmo2lCQo1XRo4xsFOHoEjakmwXlg22V4JmwFfb471jyEDKxdTYUhnyrA0b/YE25WBuNSwVT95PNWI+jz3bHKo+zgzxfgqKOOOuqoowfQX3ecKN8NtS8EAAAAAElFTkSuQmCC"
+    Private Shared ReadOnly nacteneKnihovny As New Dictionary(Of String, System.Reflection.Assembly)(StringComparer.OrdinalIgnoreCase)
     ''' <summary>
     ''' A shared constructor runs before the first use of the class, so the resolver is in place
     ''' before any member that needs the embedded libraries is compiled.
@@ -28,8 +29,9 @@ Public Class Convertor : Implements IConvertor
         Dim jmenoSouboru As String = New System.Reflection.AssemblyName(args.Name).Name & ".dll"
 
         Dim assembly = NactiEmbeddedKnihovnu(jmenoSouboru)
-        ' Returning Nothing makes the runtime raise its usual load failure after the message box.
-        If assembly Is Nothing Then
+        ' Returning Nothing makes the runtime raise its usual load failure; the message box is
+        ' shown only for a library that is embedded.
+        If assembly Is Nothing AndAlso System.Reflection.Assembly.GetExecutingAssembly().GetManifestResourceInfo($"Syvafen.Fenix.PDFconvert.{jmenoSouboru}") IsNot Nothing Then
             System.Windows.Forms.MessageBox.Show($"Chyba: Nelze načíst {jmenoSouboru}.", "Chyba", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
         Return assembly
@@ -58,6 +60,10 @@ Public Class Convertor : Implements IConvertor
 
     Public Shared Function NactiEmbeddedKnihovnu(resourceName As String) As System.Reflection.Assembly
         Try
+            SyncLock nacteneKnihovny
+                Dim nactena As System.Reflection.Assembly = Nothing
+                If nacteneKnihovny.TryGetValue(resourceName, nactena) Then Return nactena
+            End SyncLock
             Dim assembly As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
             Dim fullResourceName As String = $"Syvafen.Fenix.PDFconvert.{resourceName}" 'nutno tady dat projectove jmeno dll knihovny
 
@@ -71,7 +77,13 @@ Public Class Convertor : Implements IConvertor
                 Dim assemblyData(stream.Length - 1) As Byte
                 stream.Read(assemblyData, 0, assemblyData.Length)
 
-                Return System.Reflection.Assembly.Load(assemblyData)
+                Dim nactenaKnihovna As System.Reflection.Assembly = System.Reflection.Assembly.Load(assemblyData)
+                SyncLock nacteneKnihovny
+                    Dim existujici As System.Reflection.Assembly = Nothing
+                    If nacteneKnihovny.TryGetValue(resourceName, existujici) Then Return existujici
+                    nacteneKnihovny(resourceName) = nactenaKnihovna
+                End SyncLock
+                Return nactenaKnihovna
             End Using
 
         Catch ex As Exception
@@ -243,6 +255,7 @@ Public Class Convertor : Implements IConvertor
         Dim qrBitmap As System.Drawing.Image = Convertor.GetQrImage()
         Using qrStream As New MemoryStream()
             qrBitmap.Save(qrStream, System.Drawing.Imaging.ImageFormat.Png)
+            qrBitmap.Dispose()
             qrStream.Position = 0
             Dim qrImage = XImage.FromStream(Function() qrStream)
             gfx.DrawImage(qrImage, leftMargin, y, 100, 100) ' velikost QR kódu
@@ -273,7 +286,9 @@ Public Class Convertor : Implements IConvertor
     Public Shared Function GetQrImage() As Bitmap
         Dim bytes As Byte() = Convert.FromBase64String(Convertor.base64QRImage)
         Using ms As New MemoryStream(bytes)
-            Return New Bitmap(ms)
+            Using nacteny As New Bitmap(ms)
+                Return New Bitmap(nacteny)
+            End Using
         End Using
     End Function
 
@@ -367,6 +382,7 @@ Public Class Convertor : Implements IConvertor
         Dim fontZaznamu As New XFont("Courier New", 11, XFontStyle.Regular)
         Dim fontPatickayHlavicka As New XFont("Courier New", 10, XFontStyle.Regular)
         Dim tempPdfs As New List(Of String)
+        Dim uspech As Boolean = False
         OvladatProgress(True, "Generování PDF")
 
         Try
@@ -466,7 +482,7 @@ Public Class Convertor : Implements IConvertor
                     End If
 
 
-                    If s.StartsWith("_img[") Then
+                    If s.StartsWith("_img[") AndAlso s.EndsWith("]_") Then
                         ' Strips "_img[" (5 chars) and the last 2 chars. For example
                         ' "_img[qr.png|0|0|right]_" gives "qr.png|0|0|right".
                         Dim parametry = s.Substring(5, s.Length - 7)
@@ -488,6 +504,7 @@ Public Class Convertor : Implements IConvertor
                             ' deletion.
                             If IsQrCode(cesta) Then
                                 Dim tempPath As String = Path.GetTempFileName()
+                                File.Delete(tempPath)
                                 tempPath = Path.ChangeExtension(tempPath, ".jpg")
                                 Using qrBmp As Bitmap = LoadAndResizeQrImageBitmap(cesta, 450)
                                     qrBmp.Save(tempPath, Imaging.ImageFormat.Jpeg)
@@ -503,8 +520,9 @@ Public Class Convertor : Implements IConvertor
                             Dim height = If(h > 0, h, img.PixelHeight * 72 / img.VerticalResolution)
 
                             ' An image that does not fit leaves aktualniIndex unchanged, so the
-                            ' same line starts the next page.
-                            If y + height > MaxYSpodni Then
+                            ' same line starts the next page; on a page with no content yet it is
+                            ' drawn anyway.
+                            If y + height > MaxYSpodni AndAlso y > yHlavicka + 15 Then
                                 img.Dispose()
                                 Exit While
                             End If
@@ -559,6 +577,7 @@ Public Class Convertor : Implements IConvertor
 
 
                 Dim tempPdf As String = Path.GetTempFileName()
+                File.Delete(tempPdf)
                 tempPdf = Path.ChangeExtension(tempPdf, ".pdf")
                 dokument.Save(tempPdf)
                 dokument.Close()
@@ -580,6 +599,7 @@ Public Class Convertor : Implements IConvertor
             Next
             celku.Save(souborCesta)
             celku.Close()
+            uspech = True
 
             ' Temp QR images are removed only when the merge and save succeeded, because this loop
             ' is inside the Try.
@@ -591,8 +611,8 @@ Public Class Convertor : Implements IConvertor
                 End Try
             Next
         Catch ex As Exception
-            ' Errors are shown and swallowed, so the progress window still closes and the open
-            ' prompt still appears after a failure.
+            ' Errors are shown and swallowed, so the progress window still closes; the open
+            ' prompt appears only after success.
             MsgBox("Chyba: " & ex.Message, MsgBoxStyle.Critical, "Chyba při generování PDF")
         Finally
         End Try
@@ -600,7 +620,7 @@ Public Class Convertor : Implements IConvertor
 
 
         ' Dotaz na otevření
-        If ZobrazitHlaskuNaotevreni = True Then
+        If ZobrazitHlaskuNaotevreni = True AndAlso uspech Then
             If MessageBox.Show("Chcete PDF soubor nyní otevřít?", "Otevřít PDF", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 ' On .NET Framework, Process.Start with a file path opens it in the application
                 ' associated with .pdf.
@@ -708,6 +728,7 @@ Public Class Convertor : Implements IConvertor
 
         ' Pokud obrázek není čtvercový, neměňte ho
         If originalImg.Width <> originalImg.Height Then
+            originalImg.Dispose()
             Return XImage.FromFile(cesta)
         End If
 
