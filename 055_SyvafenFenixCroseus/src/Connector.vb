@@ -259,11 +259,12 @@ Public Class Connector
         ConnectionKeeper.Reset()
         ConnectionKeeper.SetConnStringIfEmpty(connection.ConnectionString, IIf(connection.Provider.IndexOf("oracle", StringComparison.OrdinalIgnoreCase) >= 0, SpojeniDb.ESupportedProviders.Oracle_Ora_OLEDB, SpojeniDb.ESupportedProviders.MSSQL_OLEDB))
         Try
+            Dim bylOtevreno As Boolean = (connection.State = ConnectionState.Open)
             If connection.State <> ConnectionState.Open Then
                 connection.Open()
             End If
             Threading.Thread.Sleep(100)
-            connection.Close()
+            If Not bylOtevreno Then connection.Close()
 
         Catch ex As Exception
             bOK = False
@@ -291,7 +292,7 @@ Public Class Connector
         Dim pouzitVazbuOdDataText As String = String.Empty
         _userName = vUserName
 
-        bOK = InitCroseus(vUserName, _IcoMajitele)
+        bOK = InitCroseus(vUserName, _IcoMajitele) AndAlso bOK
 
         Dim pouzivatCroseus As Boolean = IIf(GetGlobal(ConnectionKeeper.ConnString, ParametrPlusIco("CROS_UseCros"), "0") = "1", True, False)
         _PouzivatCroseusObj = IIf(GetGlobal(ConnectionKeeper.ConnString, ParametrPlusIco("CROS_ObjUseCros"), "1") = "1", True, False)
@@ -437,7 +438,11 @@ Public Class Connector
                 msg = msg & Environment.NewLine & "Zdroj chyby: " & ex.StackTrace
                 result.SetMessage(2, msg)
             Finally
-                If _OteviratZaviratWs Then ws.Close()
+                If ws.State = CommunicationState.Faulted Then
+                    ws.Abort()
+                ElseIf _OteviratZaviratWs Then
+                    ws.Close()
+                End If
                 If ZobrazPrubeh Then _frmPrubeh.StopPruheb()
             End Try
         End Using
@@ -507,7 +512,11 @@ Public Class Connector
                 msg = msg & Environment.NewLine & "Zdroj chyby: " & ex.StackTrace
                 result.SetMessage(2, msg)
             Finally
-                If _OteviratZaviratWs Then ws.Close()
+                If ws.State = CommunicationState.Faulted Then
+                    ws.Abort()
+                ElseIf _OteviratZaviratWs Then
+                    ws.Close()
+                End If
                 If ZobrazPrubeh Then _frmPrubeh.StopPruheb()
             End Try
         End Using
@@ -568,7 +577,11 @@ Public Class Connector
                 msg = msg & Environment.NewLine & "Zdroj chyby: " & ex.StackTrace
                 result.SetMessage(2, msg)
             Finally
-                If _OteviratZaviratWs Then ws.Close()
+                If ws.State = CommunicationState.Faulted Then
+                    ws.Abort()
+                ElseIf _OteviratZaviratWs Then
+                    ws.Close()
+                End If
                 If ZobrazPrubeh Then _frmPrubeh.StopPruheb()
             End Try
         End Using
@@ -613,7 +626,11 @@ Public Class Connector
                 msg = msg & Environment.NewLine & "Zdroj chyby: " & ex.StackTrace
                 result.SetMessage(2, msg)
             Finally
-                If _OteviratZaviratWs Then ws.Close()
+                If ws.State = CommunicationState.Faulted Then
+                    ws.Abort()
+                ElseIf _OteviratZaviratWs Then
+                    ws.Close()
+                End If
                 If ZobrazPrubeh Then _frmPrubeh.StopPruheb()
             End Try
         End Using
@@ -663,7 +680,11 @@ Public Class Connector
                 msg = msg & Environment.NewLine & "Zdroj chyby: " & ex.StackTrace
                 result.SetMessage(2, msg)
             Finally
-                If _OteviratZaviratWs Then ws.Close()
+                If ws.State = CommunicationState.Faulted Then
+                    ws.Abort()
+                ElseIf _OteviratZaviratWs Then
+                    ws.Close()
+                End If
                 If ZobrazPrubeh Then _frmPrubeh.StopPruheb()
             End Try
         End Using
@@ -736,7 +757,11 @@ Public Class Connector
                 msg = msg & Environment.NewLine & "Zdroj chyby: " & ex.StackTrace
                 result.SetMessage(2, msg)
             Finally
-                If _OteviratZaviratWs Then ws.Close()
+                If ws.State = CommunicationState.Faulted Then
+                    ws.Abort()
+                ElseIf _OteviratZaviratWs Then
+                    ws.Close()
+                End If
             End Try
         End Using
 
@@ -786,7 +811,11 @@ Public Class Connector
                 msg = msg & Environment.NewLine & "Zdroj chyby: " & ex.StackTrace
                 result.SetMessage(2, msg)
             Finally
-                If _OteviratZaviratWs Then ws.Close()
+                If ws.State = CommunicationState.Faulted Then
+                    ws.Abort()
+                ElseIf _OteviratZaviratWs Then
+                    ws.Close()
+                End If
             End Try
         End Using
 
@@ -834,7 +863,11 @@ Public Class Connector
                 msg = msg & Environment.NewLine & "Zdroj chyby: " & ex.StackTrace
                 result.SetMessage(2, msg)
             Finally
-                If _OteviratZaviratWs Then ws.Close()
+                If ws.State = CommunicationState.Faulted Then
+                    ws.Abort()
+                ElseIf _OteviratZaviratWs Then
+                    ws.Close()
+                End If
             End Try
         End Using
 
