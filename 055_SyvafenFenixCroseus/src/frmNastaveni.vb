@@ -164,12 +164,12 @@ Friend Class frmNastaveni
     End Sub
 
     Private Sub rbtAutent_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtAutentLoginPwd.CheckedChanged, rbtAutentCertif.CheckedChanged
-        txtLogin.Enabled = rbtAutentLoginPwd.Checked
-        txtPwd.Enabled = rbtAutentLoginPwd.Checked
-        txtCert.Enabled = rbtAutentCertif.Checked
-        nudCertWarning.Enabled = rbtAutentCertif.Checked
-        btnCertVyber.Enabled = rbtAutentCertif.Checked
-        btnCertOdstranit.Enabled = rbtAutentCertif.Checked
+        txtLogin.Enabled = rbtAutentLoginPwd.Checked AndAlso chkPouzivatCroseus.Checked
+        txtPwd.Enabled = rbtAutentLoginPwd.Checked AndAlso chkPouzivatCroseus.Checked
+        txtCert.Enabled = rbtAutentCertif.Checked AndAlso chkPouzivatCroseus.Checked
+        nudCertWarning.Enabled = rbtAutentCertif.Checked AndAlso chkPouzivatCroseus.Checked
+        btnCertVyber.Enabled = rbtAutentCertif.Checked AndAlso chkPouzivatCroseus.Checked
+        btnCertOdstranit.Enabled = rbtAutentCertif.Checked AndAlso chkPouzivatCroseus.Checked
         rbtAutentLoginPwd.Font = New Font(rbtAutentLoginPwd.Font, IIf(rbtAutentLoginPwd.Checked, FontStyle.Bold, FontStyle.Regular))
         rbtAutentCertif.Font = New Font(rbtAutentCertif.Font, IIf(rbtAutentCertif.Checked, FontStyle.Bold, FontStyle.Regular))
     End Sub
@@ -244,6 +244,7 @@ Friend Class frmNastaveni
             Dim aConn As New Connector()
             aConn.SetParams(_IcoMajitele)
             If Not aConn.InitCroseus("Tester", _IcoMajitele) Then
+                Me.Cursor = Cursors.Default
                 Return
             End If
             Me.Cursor = Cursors.Default
