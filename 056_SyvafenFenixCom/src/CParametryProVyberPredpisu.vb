@@ -308,10 +308,10 @@ Public Class CParametryProVyberPredpisu
 
 		Ret.mZpusobVyhledavaniDlePlatce = mZpusobVyhledavaniDlePlatce
 
-		' These two are copied by reference, so the copy and this instance share the same name and
-		' ICO objects.
-		If mPravOs_Nazev IsNot Nothing Then Ret.mPravOs_Nazev = mPravOs_Nazev
-		If mPravOs_Ico IsNot Nothing Then Ret.mPravOs_Ico = mPravOs_Ico
+		' These two are copied through their own DatKlon, so the copy and this instance do not share
+		' the name and ICO objects.
+		If mPravOs_Nazev IsNot Nothing Then Ret.mPravOs_Nazev = mPravOs_Nazev.DatKlon()
+		If mPravOs_Ico IsNot Nothing Then Ret.mPravOs_Ico = mPravOs_Ico.DatKlon()
 
 		' From here on the objects are copied through their own DatKlon, so changing them on the
 		' copy leaves this instance unchanged.
@@ -333,6 +333,10 @@ Public Class CParametryProVyberPredpisu
 		Ret.mVyhledavatPredpisyZeSkupinPlatcu = mVyhledavatPredpisyZeSkupinPlatcu
 
 		Ret.mOmezeniDleStavuPohledavky = mOmezeniDleStavuPohledavky
+		Ret.mOmezeniDleRokuPredpisu = mOmezeniDleRokuPredpisu
+		If mPlatceId IsNot Nothing Then Ret.mPlatceId = mPlatceId.DatKlon()
+		If mPohledavkaId IsNot Nothing Then Ret.mPohledavkaId = mPohledavkaId.DatKlon()
+		If mTypPohledavkyId IsNot Nothing Then Ret.mTypPohledavkyId = mTypPohledavkyId.DatKlon()
 		Ret.mParovatTakeNaPodrozvahu = mParovatTakeNaPodrozvahu
 
 		Return Ret
