@@ -143,6 +143,25 @@ Public Class ConvertorTests
         Assert.Equal(60 + 2 * (2 + 3), result(1).Texts + result(2).Texts)
     End Sub
 
+    ' A line that only begins like an image command is text; an image taller than a whole page is
+    ' drawn on a page of its own instead of being put off to the next page for ever.
+    <Fact>
+    Public Sub VytvorPDFSestavu_DrawsOddImageLines()
+        Dim vysoky As String = Path.Combine(work, "vysoky.png")
+        Using bmp As New Drawing.Bitmap(40, 40)
+            bmp.Save(vysoky, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Dim vystup As String = Path.Combine(work, "sestava.pdf")
+
+        Dim hotovo As Boolean = Threading.Tasks.Task.Run(
+            Sub() Call New Convertor().VytvorPDFSestavu("Hlavička", "_img[ bez konce" & vbCrLf & "_img[" & vysoky & "|100|900|left]_", "Fenix", vystup, False)).
+            Wait(TimeSpan.FromSeconds(60))
+
+        Assert.True(hotovo)
+        Assert.Empty(desktop.Captions)
+        Assert.Equal({(1 + 1 + 3, 0), (1 + 3, 1)}, Pages(vystup))
+    End Sub
+
     ' A text-only report is done before the progress thread has its window: the close comes at once.
     <Fact>
     Public Sub ProgressWindowClosedAtOnce_DoesNotStay()
@@ -158,8 +177,10 @@ Public Class ConvertorTests
     Public Sub MissingSourceOrEmptyReport_IsReported()
         Call New Convertor().ConvertTxtToPdf(Path.Combine(work, "missing.txt"), Path.Combine(work, "a.pdf"))
         Call New Convertor().VytvorPDFSestavu("Hlavička", "", "Fenix", Path.Combine(work, "b.pdf"), False)
+        ' no offer to open a file that was not written
+        Call New Convertor().VytvorPDFSestavu("Hlavička", "", "Fenix", Path.Combine(work, "c.pdf"), True)
 
-        Assert.Equal({"Chyba", "Chyba při generování PDF"}, desktop.Captions)
+        Assert.Equal({"Chyba", "Chyba při generování PDF", "Chyba při generování PDF"}, desktop.Captions)
         Assert.False(File.Exists(Path.Combine(work, "a.pdf")))
     End Sub
 End Class
