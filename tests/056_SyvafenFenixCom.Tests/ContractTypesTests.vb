@@ -41,7 +41,9 @@ Public Class ContractTypesTests
             .VarSym = New CPlatebniSymbol With {.Hodnota = "1100000123"},
             .ZpusobHledaniDleVariabilnihoSymbolu = CParametryProVyberPredpisu.enVyberDleVarSym.enVyberDleVarSym_hledat_ve_VS_i_v_PuvVS,
             .Platce_FyzOs_Prijmeni = New CFenString With {.Hodnota = "Novak"},
-            .VyhledavatPredpisyZeSkupinPlatcu = True}
+            .VyhledavatPredpisyZeSkupinPlatcu = True,
+            .OmezeniDleRokuPredpisu = CParametryProVyberPredpisu.enOmezeniDleRokuPredpisu.enOmezeniDleRokuPredpisu_BezOmezeni,
+            .PlatceId = New CFenInt With {.Hodnota = 42}}
         lPar.Seznam_TypAplikaceTypDokladu.Add(New CTypAplTypDokl With {.TypAplikace = enTypAplikace.enTypAplikace_geovap_POH})
 
         Dim lKlon As CParametryProVyberPredpisu = lPar.DatKlon()
@@ -53,6 +55,8 @@ Public Class ContractTypesTests
         Assert.Equal(CParametryProVyberPredpisu.enVyberDleVarSym.enVyberDleVarSym_hledat_ve_VS_i_v_PuvVS, lKlon.ZpusobHledaniDleVariabilnihoSymbolu)
         Assert.Equal(enTypAplikace.enTypAplikace_geovap_POH, lKlon.Seznam_TypAplikaceTypDokladu(0).TypAplikace)
         Assert.True(lKlon.VyhledavatPredpisyZeSkupinPlatcu)
+        Assert.Equal(CParametryProVyberPredpisu.enOmezeniDleRokuPredpisu.enOmezeniDleRokuPredpisu_BezOmezeni, lKlon.OmezeniDleRokuPredpisu)
+        Assert.Equal(42, lKlon.PlatceId.Hodnota)
 
         lPar.Vycistit()
         Assert.Null(lPar.IcoMajitele)
