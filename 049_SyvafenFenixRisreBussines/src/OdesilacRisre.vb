@@ -74,6 +74,8 @@ Public Class OdesilacRisre
                 RopFx.ZapsatStavRopFx(Val(ropOdpoved.DokladRozpoctovyStav.DokladStatus.Value))
               End If
               status = New StatusZpracovani(StatusZpracovani.ERetCode.OK, "")
+            Else
+              status = New StatusZpracovani(StatusZpracovani.ERetCode.CHYBA, "Nastala chyba při aktualizaci ROP ve Fenix")
             End If
           Else
             If ropOdpoved.ZpracovaniVysledek IsNot Nothing Then
@@ -189,6 +191,8 @@ Public Class OdesilacRisre
             status = New StatusZpracovani(StatusZpracovani.ERetCode.OK, "")
             ' The event is logged only after the local record took the RISRE response.
             UdalostList.ZapisUdalost("Rezervace " & RezFx.CisloEkis & " byla úspěšně odeslána do RISRE", Udalost.ETypUdalosti.Změna_stavu_objektu, 0)
+          Else
+            status = New StatusZpracovani(StatusZpracovani.ERetCode.CHYBA, "Nastala chyba při aktualizaci rezervace ve Fenix")
           End If
         Else
           status = New StatusZpracovani(StatusZpracovani.ERetCode.CHYBA, "Nepodařilo se odeslat rezervaci do RISRE")
@@ -250,9 +254,9 @@ Public Class OdesilacRisre
         If rezOdpoved.RezervaceAktualizovanaPriznak IsNot Nothing Then
           If rezOdpoved.RezervaceAktualizovanaPriznak.Value Then
             If RezFx.UpdateAktualizaceRezervace(rezOdpoved.RezervaceAktualizovanaPriznak.Value, typAkce) Then
-              ' The refresh runs with UzivFenix Nothing, so it reads under the logged-in person.
+              ' The refresh runs under the same person as the update.
               ' Whatever status it sets is replaced by OK on the next line.
-              Me.NacistRezervaciInfo(RezFx, status, Nothing)
+              Me.NacistRezervaciInfo(RezFx, status, UzivFenix)
               status = New StatusZpracovani(StatusZpracovani.ERetCode.OK, "")
               ' IIf returns Object, hence the ToString.
               UdalostList.ZapisUdalost("Rezervace " & RezFx.CisloEkis & " byla úspěšně aktualizována v RISRE - " & IIf(typAkce = ETypAkceRezervace.Uzavrit, "Uzavřena", "Aktualizace").ToString, Udalost.ETypUdalosti.Změna_stavu_objektu, 0)
@@ -317,7 +321,7 @@ Public Class OdesilacRisre
   ''' Odešle požadavek na výpis rozpočtu na WS SŘ
   ''' </summary>
   ''' <returns>Pokud se povede, pak vrací ID uloženého RisreHlavickaStav</returns>
-  Public Function NacistHlavickuRozpocetStav(ByVal RozpocetPozadavek As RozpocetStavPozadavekType, ByVal rok As Int16, ByVal ico As String, ByVal datumStavu As Date, ByVal UzivFenix As String, ByVal NazevDavky As String, ByVal FinancniMisto As String, ByVal status As StatusZpracovani) As Integer
+  Public Function NacistHlavickuRozpocetStav(ByVal RozpocetPozadavek As RozpocetStavPozadavekType, ByVal rok As Int16, ByVal ico As String, ByVal datumStavu As Date, ByVal UzivFenix As String, ByVal NazevDavky As String, ByVal FinancniMisto As String, ByRef status As StatusZpracovani) As Integer
 
     ' 05.07.2021   2021.1 #1523 - Přidáno za použití zastupování
     Dim davkaStav = 0
@@ -363,7 +367,7 @@ Public Class OdesilacRisre
   ''' Odešle požadavek na výpis čerpání rozpočtu na WS SŘ
   ''' </summary>
   ''' <returns>Pokud se povede, pak vrací ID uloženého RisreHlavickaStav</returns>
-  Public Function NacistHlavickuRozpocetCerpani(ByVal RozpocetPozadavek As RozpocetCerpaniStavPozadavekType, ByVal rok As Int16, ByVal ico As String, ByVal datumStavu As Date, ByVal UzivFenix As String, ByVal NazevDavky As String, ByVal FinancniMisto As String, ByVal status As StatusZpracovani) As Integer
+  Public Function NacistHlavickuRozpocetCerpani(ByVal RozpocetPozadavek As RozpocetCerpaniStavPozadavekType, ByVal rok As Int16, ByVal ico As String, ByVal datumStavu As Date, ByVal UzivFenix As String, ByVal NazevDavky As String, ByVal FinancniMisto As String, ByRef status As StatusZpracovani) As Integer
 
     Dim davkaStav = 0
 

@@ -79,6 +79,7 @@ Public Class frmRozpocetZadost
                 Dim odesilac As New OdesilacRisre
                 Dim StatusZpr As New Risre.Bussines.StatusZpracovani
                 NewIdDavky = odesilac.NacistHlavickuRozpocetStav(req, CShort(Me.dtpOdData.Value.Year), Val(Me.cboIco.Text).ToString(), Me.dtpDoData.Value, PrihlasenaOsobaUSP.UzivatelFx.Login, Me.txtNazevdavky.Text, Mf(0).Kod.Value, StatusZpr)
+                If StatusZpr.Kod <> 0 Then MsgBox(StatusZpr.Zprava, MsgBoxStyle.Exclamation, "Pozor")
             Case RisreHlavickaStav.ETypDavky.Stav_čerpání
                 Dim req As New RozpocetCerpaniStavPozadavekType
 
@@ -95,6 +96,7 @@ Public Class frmRozpocetZadost
                 Dim odesilac As New OdesilacRisre
                 Dim StatusZpr As New Risre.Bussines.StatusZpracovani
                 NewIdDavky = odesilac.NacistHlavickuRozpocetCerpani(req, CShort(Me.dtpOdData.Value.Year), Val(Me.cboIco.Text).ToString(), Me.dtpDoData.Value, PrihlasenaOsobaUSP.UzivatelFx.Login, Me.txtNazevdavky.Text, Mf(0).Kod.Value, StatusZpr)
+                If StatusZpr.Kod <> 0 Then MsgBox(StatusZpr.Zprava, MsgBoxStyle.Exclamation, "Pozor")
         End Select
 
         Cursor = Cursors.Default
