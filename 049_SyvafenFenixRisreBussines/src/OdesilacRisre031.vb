@@ -80,6 +80,9 @@ Public Class OdesilacRisre031
                                 RopFx.ZapsatStavRopFx(Val(odpoved.DokladRozpoctovyStav.DokladStatus.Value))
                             End If
                             status = New StatusZpracovani(StatusZpracovani.ERetCode.OK)
+                        Else
+                            status = New StatusZpracovani(StatusZpracovani.ERetCode.Chyba, _
+                                    "Nastala chyba při aktualizaci ROP ve Fenix")
                         End If
                     Else
                         ' neúspěšné zpracování většinou - Chyba
@@ -214,6 +217,9 @@ Public Class OdesilacRisre031
                     If RezFx.UpdateRezervace(odpoved) Then
                         status = New StatusZpracovani(StatusZpracovani.ERetCode.OK)
                         UdalostList.ZapisUdalost("Rezervace " & RezFx.CisloEkis & " byla úspěšně odeslána do RISRE", Udalost.ETypUdalosti.éRISRE)
+                    Else
+                        status = New StatusZpracovani(StatusZpracovani.ERetCode.Chyba, _
+                                "Nastala chyba při aktualizaci rezervace ve Fenix")
                     End If
                 Else
                     ' neúspěch - některá z Chyb
@@ -285,7 +291,7 @@ Public Class OdesilacRisre031
                             ' načtu info o rezervaci
                             ' načtení nemělo vliv na zda je rezervace aktualizována nebo ne, proto nepředávám výsledek funkce, ale pokud nešlo aktualizovat, tak nedohledám důvody.
 
-                            NacistRezervaciInfo(RezFx, status)
+                            NacistRezervaciInfo(RezFx, status, UzivFenix)
 
                             ' This replaces whatever NacistRezervaciInfo wrote, so OK reports
                             ' only that the update succeeded.
@@ -361,7 +367,7 @@ Public Class OdesilacRisre031
     ''' </summary>
     Public Function NacistHlavickuRozpocetStav(ByVal RozpocetPozadavek As RozpocetStavPozadavekType, ByVal rok As Short, ByVal ico As String, _
                                                ByVal datumStavu As DateTime, ByVal UzivFenix As String, ByVal NazevDavky As String, _
-                                               ByVal FinancniMisto As String, ByVal status As StatusZpracovani) As Integer
+                                               ByVal FinancniMisto As String, ByRef status As StatusZpracovani) As Integer
 
         Dim ret As Integer = 0
         Dim osoba As ZodpovednaOsoba = Nothing
@@ -410,7 +416,7 @@ Public Class OdesilacRisre031
     ''' </summary>
     Public Function NacistHlavickuRozpocetCerpani(ByVal RozpocetPozadavek As RozpocetCerpaniStavPozadavekType, ByVal rok As Short, ByVal ico As String, _
                                                   ByVal datumStavu As DateTime, ByVal UzivFenix As String, ByVal NazevDavky As String, _
-                                                   ByVal FinancniMisto As String, ByVal status As StatusZpracovani) As Integer
+                                                   ByVal FinancniMisto As String, ByRef status As StatusZpracovani) As Integer
 
         Dim ret As Integer = 0
         Dim osoba As ZodpovednaOsoba = Nothing
