@@ -99,7 +99,7 @@ Public Class RezervaceFx
 		Using cn As New OleDbConnection(ConnectionKeeper.ConnString)
 			cn.Open()
 			Using cm As New OleDbCommand(sql, cn)
-				cm.Parameters.Add(New OleDbParameter("id_rezervace", OleDbType.SmallInt)).Value = vIdRezervace
+				cm.Parameters.Add(New OleDbParameter("id_rezervace", OleDbType.Integer)).Value = vIdRezervace
 				Using dr As OleDbDataReader = cm.ExecuteReader
 					With dr
 						' With no matching row every field keeps its default and Polozky stays
@@ -1325,7 +1325,7 @@ ByVal StavObj As Objednavka.EStavObj _
 			cn.Open()
 			Using cm As New OleDbCommand(sql, cn)
 				With cm
-					.Parameters.Add(New OleDbParameter("id_rezervace", OleDbType.SmallInt)).Value = Me.IdRezervace
+					.Parameters.Add(New OleDbParameter("id_rezervace", OleDbType.Integer)).Value = Me.IdRezervace
 					Using dr As OleDbDataReader = cm.ExecuteReader
 						With dr
 							While .Read
