@@ -329,9 +329,9 @@ End Property
 
       Using db As New OleDbConnection(ConnString)
           db.Open()
-          ' The ID is taken before any insert. The header and item inserts run as separate
-          ' commands with no transaction here, so a failing item insert leaves the header and
-          ' earlier items written.
+          ' The ID is taken before any insert. The header and item inserts run in one
+          ' transaction, so a failing item insert leaves neither the header nor any items
+          ' written.
           idDavky = CInt(SpojeniDb.GetNextID("usp_risre_davka", "id_risre_davka", db, Nothing))
 
           idExterni = "Fx"
@@ -355,7 +355,8 @@ End Property
           ' Example: ID 42 for a closing batch gives Fx0000042U.
           xmlDavka = Replace(xmlDavka, "FX---", idExterni)
 
-          Using cmd As New OleDbCommand(sql, db)
+          Using tr As OleDbTransaction = db.BeginTransaction()
+          Using cmd As New OleDbCommand(sql, db, tr)
               cmd.Parameters.Add(New OleDbParameter("id_risre_davka", OleDbType.Integer)).Value = idDavky
               cmd.Parameters.Add(New OleDbParameter("typ_davky", OleDbType.SmallInt)).Value = CShort(typDavky)
               cmd.Parameters.Add(New OleDbParameter("vytvoreno", OleDbType.Date)).Value = Now
@@ -384,6 +385,8 @@ End Property
                   cmd.ExecuteNonQuery()
 
               Next
+          End Using
+          tr.Commit()
           End Using
 
           db.Close()
