@@ -544,7 +544,7 @@ Public Class RisreBanUcetList
         End If
 
         item = Me.Item(Index)
-        propInfo = GetType(RisreBanUcet).GetProperty(propertyName)
+        propInfo = GetType(RisreBanUcet).GetProperty(prop.Name)
         Return propInfo.GetValue(item, Nothing)
     End Function
 
