@@ -209,9 +209,9 @@ Public Class RisreHlavickaStav
                     ' written as 2 and Ukončeno_s_chybou as 9.
                     CM.Parameters.Add(New OleDbParameter("typ_davky", OleDbType.SmallInt)).Value = CShort(TypDavky)
                     CM.Parameters.Add(New OleDbParameter("stav_zpracovani", OleDbType.SmallInt)).Value = CShort(StavZpracovani)
-                    CM.Parameters.Add(New OleDbParameter("id_davky_risre", OleDbType.VarChar)).Value = IdDavkyRisre
-                    CM.Parameters.Add(New OleDbParameter("okamzik_ocek_zpracovani", OleDbType.Date)).Value = OcekZpracovani
-                    CM.Parameters.Add(New OleDbParameter("okamzik_vytvoreni", OleDbType.Date)).Value = Vytvoreno
+                    CM.Parameters.Add(New OleDbParameter("id_davky_risre", OleDbType.VarChar)).Value = If(CObj(IdDavkyRisre), DBNull.Value)
+                    CM.Parameters.Add(New OleDbParameter("okamzik_ocek_zpracovani", OleDbType.Date)).Value = If(CObj(OcekZpracovani), DBNull.Value)
+                    CM.Parameters.Add(New OleDbParameter("okamzik_vytvoreni", OleDbType.Date)).Value = If(CObj(Vytvoreno), DBNull.Value)
 
                     ' PROVEDENI
                     CM.ExecuteNonQuery()
