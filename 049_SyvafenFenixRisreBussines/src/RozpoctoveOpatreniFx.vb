@@ -109,7 +109,7 @@ Public Class RozpoctoveOpatreniFx
                             _PracovnikKapitola = DbNaString(.Item("pracovnik_kap"))
                             _Text = DbNaString(.Item("text_ro"))
                             _TextDoprovodny = DbNaString(.Item("text_ro_doprovodny"))
-                            _CisloOprava = DbNaShort(.Item("cislo_ro_oprava"))
+                            _CisloOprava = DbNaNullableShort(.Item("cislo_ro_oprava"))
                             _DatumOprava = DbNaNullableDatum(.Item("datum_chevid_oprava"))
                             _LoginPorizeni = DbNaString(.Item("login_poriz"))
                             _DatumPorizeni = DbNaDatum(.Item("datum_poriz"))
@@ -418,9 +418,9 @@ Public Class RozpoctoveOpatreniFx
                 .TextDoprovodny.Value = TextDoprovodny
             End If
 
-            If DatumOprava Is Nothing Then
+            If DatumOprava Is Nothing AndAlso DatumChronologickaEvidenceRis Is Nothing Then
                 .DokladDatumZaneseniEvidenceChronologicka = Nothing
-            Else
+            ElseIf DatumOprava IsNot Nothing Then
                 .DokladDatumZaneseniEvidenceChronologicka.Value = DbFunkce.NaDatum(DatumOprava)
             End If
 
@@ -584,6 +584,7 @@ Public Class RozpoctoveOpatreniFx
             If (CisloJednaciKapitola Is Nothing) Then
                 .CisloJednaciKapitola = Nothing
             Else
+                .CisloJednaciKapitola = New Syvafen.Fenix.Risre.Bussines.WsRisre031.CisloJednaciType()
                 .CisloJednaciKapitola.Value = CisloJednaciKapitola
             End If
 
@@ -651,9 +652,9 @@ Public Class RozpoctoveOpatreniFx
                 .TextDoprovodny.Value = TextDoprovodny
             End If
 
-            If DatumOprava Is Nothing Then
+            If DatumOprava Is Nothing AndAlso DatumChronologickaEvidenceRis Is Nothing Then
                 .DokladDatumZaneseniEvidenceChronologicka = Nothing
-            Else
+            ElseIf DatumOprava IsNot Nothing Then
                 .DokladDatumZaneseniEvidenceChronologicka = New WsRisre031.DokladDatumType
                 .DokladDatumZaneseniEvidenceChronologicka.Value = DbFunkce.NaDatum(DatumOprava)
             End If

@@ -157,7 +157,7 @@ Public Class RozpoctoveOpatreniFxList
                                                         DbFunkce.DbNaString(.Item("pracovnik_kap")), _
                                                         DbFunkce.DbNaString(.Item("text_ro")), _
                                                         DbFunkce.DbNaString(.Item("text_ro_doprovodny")), _
-                                                        DbFunkce.DbNaShort(.Item("cislo_ro_oprava")), _
+                                                        DbFunkce.DbNaNullableShort(.Item("cislo_ro_oprava")), _
                                                         DbFunkce.DbNaNullableDatum(.Item("datum_chevid_oprava")), _
                                                         DbFunkce.DbNaString(.Item("login_poriz")), _
                                                         DbFunkce.DbNaDatum(.Item("datum_poriz")), _
