@@ -150,8 +150,8 @@ Public Class StavRopFxList
 
                         'Add StavRopFx item to List
                         seznam.Add(New StavRopFx(
-                                    DbFunkce.DbNaInt(r("id_rop_ris_stav")),
                                     DbFunkce.DbNaInt(r("id_rop_ris")),
+                                    DbFunkce.DbNaInt(r("id_rop_ris_stav")),
                                     DbFunkce.DbNaShort(r("stav_ris")),
                                     DbFunkce.DbNaString(r("login_stav_ris")),
                                     DbFunkce.DbNaDatum(r("okamzik_stav_ris"))))
