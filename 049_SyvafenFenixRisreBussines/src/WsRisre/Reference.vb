@@ -33,9 +33,9 @@ Namespace WsRisre
             ' that was sent.
             Me.kapitolaField = New KapitolaType()
             Me.rokField = New RokType()
-            ' This default is a plain TextType, which matches neither element mapping on Item.
-            ' Assign one of the two mapped types before serializing.
-            Me.itemField = New TextType()
+            ' This default is a RozpoctoveOpatreniCisloType, so a new instance writes
+            ' RozpoctoveOpatreniCislo. Assign a DokladPuvodniCislo1Type to write DokladPuvodniCislo.
+            Me.itemField = New RozpoctoveOpatreniCisloType()
         End Sub
         
         '''<remarks/>
@@ -1226,7 +1226,7 @@ Namespace WsRisre
         '''<remarks/>
         Public Sub New()
             MyBase.New
-            Me.idField = ""
+            Me.idField = Nothing
         End Sub
         
         '''<remarks/>
