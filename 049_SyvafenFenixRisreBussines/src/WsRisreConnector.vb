@@ -619,7 +619,7 @@ Public Class WsRisreConnector
 		Dim Doc As XmlDocument = New XmlDocument With {.PreserveWhitespace = False}
 		Doc.LoadXml(xmlString)
 		Dim singXMLObj As SignedXml = New SignedXml(Doc)
-		If Doc.GetElementsByTagName("sig:Signature").Item(0) Is Nothing Then
+		If Doc.GetElementsByTagName("sig:Signature").Item(0) Is Nothing AndAlso Doc.GetElementsByTagName(SignElementName).Item(0) IsNot Nothing Then
 			singXMLObj.LoadXml(Doc.GetElementsByTagName(SignElementName).Item(0))
 		End If
 
@@ -627,13 +627,14 @@ Public Class WsRisreConnector
 		Try
 			Dim odpoved = ""
 
-			Dim requestStream = request.GetRequestStream
-			' The body is encoded as UTF-8, matching the charset in the Content-Type set in
-			' CreateWebRequest.
-			Dim buf = Encoding.UTF8.GetBytes(vstup)
-			requestStream.Write(buf, 0, buf.Length)
-			requestStream.Flush()
-			requestStream.Close()
+			Using requestStream = request.GetRequestStream
+				' The body is encoded as UTF-8, matching the charset in the Content-Type set in
+				' CreateWebRequest.
+				Dim buf = Encoding.UTF8.GetBytes(vstup)
+				requestStream.Write(buf, 0, buf.Length)
+				requestStream.Flush()
+				requestStream.Close()
+			End Using
 
 			Using response As WebResponse = request.GetResponse
 				Using rd As New StreamReader(response.GetResponseStream)
@@ -934,7 +935,8 @@ Public Class WsRisreConnector
 
 			If Nastaveni.Globalni.Proxy.UseProxy Then .Proxy = WsConnector.DejNastavenouProxy
 			'Certifikat, ktery se pouziva pri ukladani dokumentu musi byt stejny s timto.
-			.ClientCertificates.Add(dejCertifikatRisre())
+			Dim cert As X509Certificate2 = dejCertifikatRisre()
+			If cert IsNot Nothing Then .ClientCertificates.Add(cert)
 		End With
         Return rq
     End Function
@@ -1345,12 +1347,12 @@ Public Class WsRisreConnector
 				.SI_B12_DSTAVRqst_OUTSync(zprava)
 				TypPolozky = Nothing
 
-				' The reply may come wrapped in RisreZpravaType, where only a DavkaOdpovedType is
-				' kept, or as InboxType. Any other body throws InvalidCastException, which is
-				' wrapped below.
+				' The reply may come wrapped in RisreZpravaType, where a DavkaOdpovedType or an
+				' error report is kept, or as InboxType. Any other body throws InvalidCastException,
+				' which is wrapped below.
 				If TypeOf zprava.EnvelopeBody.Item Is RisreZpravaType Then
 					rz = DirectCast(zprava.EnvelopeBody.Item, RisreZpravaType)
-					If TypeOf rz.Item Is DavkaOdpovedType Then TypPolozky = DirectCast(rz.Item, DavkaOdpovedType)
+					If TypeOf rz.Item Is DavkaOdpovedType OrElse TypeOf rz.Item Is ZpracovaniHlaseniType Then TypPolozky = rz.Item
 				Else
 					TypPolozky = DirectCast(zprava.EnvelopeBody.Item, InboxType).Item
 				End If
