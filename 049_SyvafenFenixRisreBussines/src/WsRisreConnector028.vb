@@ -352,6 +352,7 @@ Public Class WsRisreConnector028
         ws = PripravitSluzbu(ws, Nastaveni.Risre.UrlBase & "B_EKIS_SP_DBUV")
 
         Dim obalkaSeZpravou As EnvelopeType = SestavitObalkuSeZpravouDbuv(BanUcetList, ZO, UJ, retDavkaID)
+        If obalkaSeZpravou Is Nothing Then Return Nothing
         ' TransactionId is taken before the service call, because obalkaSeZpravou holds the
         ' reply afterwards.
         retTransactionId = obalkaSeZpravou.EnvelopeHeader.TransactionId.Value
@@ -445,6 +446,8 @@ Public Class WsRisreConnector028
                     With CType(obalkaSeZpravou.EnvelopeBody.Item, WsRisre028.RisreZpravaType)
                         If TypeOf .Item Is WsRisre028.DavkaOdpovedType Then
                             item = CType(.Item, WsRisre028.DavkaOdpovedType)
+                        Else
+                            item = .Item
                         End If
                     End With
                 Else
