@@ -674,13 +674,13 @@ Public Class WsRisreConnector031
 
         Dim signedXml As SignedXml = New SignedXml(message)
         ' Only a Signature element with the "sig" prefix is found by this lookup. Otherwise the
-        ' unprefixed Signature is loaded. If the envelope has neither, LoadXml receives Nothing
-        ' and throws ArgumentNullException, so nothing is sent.
+        ' unprefixed Signature is loaded. If the envelope has neither, nothing is loaded and
+        ' the message is sent unsigned.
         Dim signatureTest = message.GetElementsByTagName("sig:Signature").Item(0)
 
         ' Pokud není načteno obsahuje deserialiyované signature
         ' TEST PODPISU
-        If signatureTest Is Nothing Then
+        If signatureTest Is Nothing AndAlso message.GetElementsByTagName(SignElementName).Count > 0 Then
             'test podpisu
             signedXml.LoadXml(message.GetElementsByTagName(SignElementName).Item(0))
         End If
@@ -692,14 +692,16 @@ Public Class WsRisreConnector031
 
             Dim postStream As Stream = Nothing
             postStream = request.GetRequestStream()
+            Try
+                ' Convert the string into a byte array.
+                Dim byteArray() As Byte = Encoding.UTF8.GetBytes(soapEnvelopeString)
 
-            ' Convert the string into a byte array.
-            Dim byteArray() As Byte = Encoding.UTF8.GetBytes(soapEnvelopeString)
-
-            ' Write the byte array to the stream and close.
-            postStream.Write(byteArray, 0, byteArray.Length)
-            postStream.Flush()
-            postStream.Close()
+                ' Write the byte array to the stream and close.
+                postStream.Write(byteArray, 0, byteArray.Length)
+                postStream.Flush()
+            Finally
+                postStream.Close()
+            End Try
 
             Using response As WebResponse = request.GetResponse()
                 Using rd As StreamReader = New StreamReader(response.GetResponseStream())
@@ -1037,7 +1039,10 @@ Public Class WsRisreConnector031
                 .Proxy = WsConnector.DejNastavenouProxy
             End If
 
-            .ClientCertificates.Add(dejCertifikatRisre)
+            Dim certRisre = dejCertifikatRisre()
+            If Not (certRisre Is Nothing) Then
+                .ClientCertificates.Add(certRisre)
+            End If
         End With
 
 
@@ -1561,7 +1566,7 @@ Public Class WsRisreConnector031
                 ' Anything else fails the cast in the Else branch with InvalidCastException.
                 If TypeOf (posterDavky.EnvelopeBody.Item) Is WsRisre031.RisreZpravaType Then
                     zprava = posterDavky.EnvelopeBody.Item
-                    If TypeOf (zprava.Item) Is WsRisre031.DavkaOdpovedType Then
+                    If TypeOf (zprava.Item) Is WsRisre031.DavkaOdpovedType OrElse TypeOf (zprava.Item) Is WsRisre031.ZpracovaniHlaseniType Then
                         odpovedItem = zprava.Item
                     End If
                 Else
