@@ -133,11 +133,11 @@ Public Class SoapMessageLogger
             System.Runtime.Remoting.Messaging.CallContext.SetData("SOAPRequest", soapMsg)
         End If
 
-        ' Names carry the time only to the second and the files are opened with append False. A
-        ' second request within the same second therefore overwrites both files.
+        ' Names carry the time to the second and a unique suffix, so a second request within
+        ' the same second gets files of its own.
         If Nastaveni.Lokalni.SaveSoapMessage Then
             Dim datum As DateTime = Now
-            Dim nazev As String = "Soap_" & Format(datum, "yyyyMMdd_HHmmss")
+            Dim nazev As String = "Soap_" & Format(datum, "yyyyMMdd_HHmmss") & "_" & Guid.NewGuid().ToString("N")
             Dim cestaSoapXml As String = Nastaveni.Lokalni.SoapMessagePath & "\" & nazev & ".xml"
             Dim cestaSoapPopis As String = Nastaveni.Lokalni.SoapMessagePath & "\" & nazev & ".txt"
             Using SOAP As New StreamWriter(cestaSoapXml, False)

@@ -190,7 +190,7 @@ Public Class SoapMessageLogger
             Dim odesilano = Now
 
             ' Vytvoření název souboru pro zaznamenání vygenerovaního XML
-            Dim xmlFileName As String = "Soap_" & Format(odesilano, "yyyyMMdd_HHmmss")
+            Dim xmlFileName As String = "Soap_" & Format(odesilano, "yyyyMMdd_HHmmss") & "_" & Guid.NewGuid().ToString("N")
 
             Dim xmlFileNameWithPath As String = Nastaveni.Lokalni.SoapMessagePath & "\" & xmlFileName & ".xml"
             Dim infFileNameWithPath As String = Nastaveni.Lokalni.SoapMessagePath & "\" & xmlFileName & ".txt"
