@@ -51,6 +51,22 @@ Public Class RisreSluzbyTests
         Assert.Contains(dialogy, Function(t) t.Contains("Typ hlášení:Chyba") AndAlso t.Contains("Podpis zprávy není platný"))
     End Sub
 
+    ' A user who confirms sending unsigned gets RISRE's own answer from both interfaces, not a failure before the
+    ' request goes out.
+    <Fact>
+    Public Sub NepodepsanaRezervaceDojdeDoRisreAUzivatelVidiJejiOdpoved()
+        NastavitRisre()
+        Dim odpovedi As New List(Of Object)
+
+        Dim dialogy = SDialogy(Sub()
+                                   odpovedi.Add(Volat(New WsRisreConnector, "OdeslatZalozeniRezervaceDirect", Volat(Rezervace(), "DejRezervaciRis"), Osoba(), Jednotka(), Nothing))
+                                   odpovedi.Add(Volat(New WsRisreConnector031, "OdeslatZalozeniRezervaceDirect", Volat(Rezervace(), "DejRezervaciRis031"), Osoba(), Jednotka(), Nothing))
+                               End Sub)
+
+        Assert.Equal({Nothing, Nothing}, odpovedi)
+        Assert.Equal(2, dialogy.Where(Function(t) t.Contains("Typ hlášení:Chyba") AndAlso t.Contains("není podepsána")).Count())
+    End Sub
+
     <Fact>
     Public Sub PodepsanaRezervaceSeZalozIAVratiCisloZRisre()
         NastavitRisre()
@@ -129,13 +145,13 @@ Public Class RisreSluzbyTests
         Assert.Contains("SetDokladRisValue", ulozeni.ToString())
     End Sub
 
-    Private Shared Function Opatreni() As RozpoctoveOpatreniFx
+    Private Shared Function Opatreni(Optional cisloJednaciKapitola As String = Nothing) As RozpoctoveOpatreniFx
         Dim polozky As New RozpoctoveOpatreniPolozkaFxList
         polozky.Add(New RozpoctoveOpatreniPolozkaFx(1, 3, 1, "1234", "2219", "5171", "1", "1", "", Nothing, "CZK", -5000D, "Přesun", "R", Nothing))
         polozky.Add(New RozpoctoveOpatreniPolozkaFx(2, 3, 2, "1234", "2219", "6121", "1", "1", "", Nothing, "CZK", 5000D, "Přesun", "R", Nothing))
         Return DirectCast(Activator.CreateInstance(GetType(RozpoctoveOpatreniFx), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing,
             New Object() {3, "12345", CShort(306), CShort(2026), CShort(12), #2/1/2026#, CShort(1), Nothing, Nothing, "CJ-1/2026", "Nová",
-                          Nothing, Nothing, "Přesun na opravu chodníku", Nothing, Nothing, Nothing, "jnova", #2/1/2026#, Nothing,
+                          cisloJednaciKapitola, Nothing, "Přesun na opravu chodníku", Nothing, Nothing, Nothing, "jnova", #2/1/2026#, Nothing,
                           Nothing, Nothing, Nothing, Nothing, polozky, Nothing}, Nothing), RozpoctoveOpatreniFx)
     End Function
 
@@ -159,6 +175,20 @@ Public Class RisreSluzbyTests
         Assert.Equal(drzene.Cislo, vypis.DokladRozpoctovy.RozpoctoveOpatreniCislo.Value)
         Assert.Equal("I", vypis.ZpracovaniVysledek.TypMaximum.Value)
         Assert.DoesNotContain(dialogy, Function(t) t.Contains("Typ hlášení"))
+    End Sub
+
+    ' The 031 interface (the one OdesilacRisre031 sends measures through) with the chapter's reference number set.
+    <Fact>
+    Public Sub Opatreni031SCislemJednacimKapitolySeZaevidujeVRisre()
+        NastavitRisre()
+        Dim rop = Opatreni("KAP-5/2026").DejRozpoctoveOpatreniRis031()
+        rop.DokladPuvodniCislo.Value = "15"
+        Dim odpoved As Risre031.RozpoctoveOpatreniOdpovedType = Nothing
+
+        SDialogy(Sub() odpoved = Volat(New WsRisreConnector031, "OdeslatPozadavekROP", rop, Osoba(), Jednotka()))
+
+        Dim drzene = Sluzba.Opatreni.Single(Function(o) o.Kapitola = "306" AndAlso o.DokladPuvodniCislo = "15")
+        Assert.Equal(drzene.Cislo, odpoved.DokladRozpoctovyStav.RozpoctoveOpatreniCislo.Value)
     End Sub
 
     <Fact>
