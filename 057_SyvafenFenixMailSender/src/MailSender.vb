@@ -112,7 +112,7 @@ Public Class MailSender
             If checkSmtpSettings() Then
                 'OK
             Else
-                If MsgBox("Nejsou správně nastaveny parametry pro odesílání e-mailu." & vbCrLf & "V následujícím dialogu je můžete nastavit.", MsgBoxStyle.OkCancel + MsgBoxStyle.Critical + MsgBoxStyle.Question, "Pozor") = MsgBoxResult.Ok Then
+                If MsgBox("Nejsou správně nastaveny parametry pro odesílání e-mailu." & vbCrLf & "V následujícím dialogu je můžete nastavit.", MsgBoxStyle.OkCancel + MsgBoxStyle.Question, "Pozor") = MsgBoxResult.Ok Then
                     Me.ConfigureMail()
                     _smtp = New SmtpSettings
                     If checkSmtpSettings() Then
@@ -132,10 +132,16 @@ Public Class MailSender
             SystemTools.SetSecurityProtocols()
 
 
-            Using Mail As New MailMessage(_smtp.EmailFrom, SendTo, Subject, Body)
+            Using Mail As New MailMessage()
                 Try
                     Using Smtp As SmtpClient = Me.GetNewSmtpClient
                         With Mail
+                            .From = New MailAddress(_smtp.EmailFrom)
+                            If SendTo.Length > 0 Then
+                                .To.Add(SendTo)
+                            End If
+                            .Subject = Subject
+                            .Body = Body
                             If CopyTo.Length > 0 Then
                                 .CC.Add(CopyTo)
                             End If
@@ -199,50 +205,54 @@ Public Class MailSender
 
             Mailer.VytvoritEmailovouZpravu(SendTo, CopyTo, BlankCopyTo, Subject, Body, souboryPrilohy, Mailer.EAkceEmailoveZpravy.VytvoritAOtevrit)
         Else
-            Dim frm As New frmSendMail(SendTo, CopyTo, BlankCopyTo, Subject, Body, FilesToAttach)
-            frm.ShowDialog()
+            Using frm As New frmSendMail(SendTo, CopyTo, BlankCopyTo, Subject, Body, FilesToAttach)
+                frm.ShowDialog()
+            End Using
         End If
     End Sub
 
     Public Sub ConfigureMail()
-        Dim frm As New frmMailSettings
-        frm.ShowDialog()
+        Using frm As New frmMailSettings
+            frm.ShowDialog()
+        End Using
     End Sub
 
     Public Sub GetEmailAddresses(ByRef ToMails As String, ByRef CopyToMails As String, ByRef BlankCopyToMails As String)
 
         If _smtp.UseOutlook Then
-            Dim frmO As New frmOutlookAddressBook
+            Using frmO As New frmOutlookAddressBook
 
-            '   rozhraní
-            frmO.txtTo.Text = ToMails
-            frmO.txtCc.Text = CopyToMails
-            frmO.txtBc.Text = BlankCopyToMails
+                '   rozhraní
+                frmO.txtTo.Text = ToMails
+                frmO.txtCc.Text = CopyToMails
+                frmO.txtBc.Text = BlankCopyToMails
 
-            '   Zobrazení formuláře.
-            frmO.StartPosition = FormStartPosition.CenterParent
-            frmO.ShowDialog()
+                '   Zobrazení formuláře.
+                frmO.StartPosition = FormStartPosition.CenterParent
+                frmO.ShowDialog()
 
-            If frmO.DialogResult = DialogResult.OK Then
-                ToMails = frmO.txtTo.Text
-                CopyToMails = frmO.txtCc.Text
-                BlankCopyToMails = frmO.txtBc.Text
-            End If
+                If frmO.DialogResult = DialogResult.OK Then
+                    ToMails = frmO.txtTo.Text
+                    CopyToMails = frmO.txtCc.Text
+                    BlankCopyToMails = frmO.txtBc.Text
+                End If
+            End Using
         Else
-            Dim frm As New frmEmailAddressBook
+            Using frm As New frmEmailAddressBook
 
-            'rozhraní
-            frm.txtTo.Text = ToMails
-            frm.txtCc.Text = CopyToMails
-            frm.txtBc.Text = BlankCopyToMails
-            '  Zobrazení formuláře.
-            frm.StartPosition = FormStartPosition.CenterParent
-            frm.ShowDialog()
-            If frm.DialogResult = DialogResult.OK Then
-                ToMails = frm.txtTo.Text
-                CopyToMails = frm.txtCc.Text
-                BlankCopyToMails = frm.txtBc.Text
-            End If
+                'rozhraní
+                frm.txtTo.Text = ToMails
+                frm.txtCc.Text = CopyToMails
+                frm.txtBc.Text = BlankCopyToMails
+                '  Zobrazení formuláře.
+                frm.StartPosition = FormStartPosition.CenterParent
+                frm.ShowDialog()
+                If frm.DialogResult = DialogResult.OK Then
+                    ToMails = frm.txtTo.Text
+                    CopyToMails = frm.txtCc.Text
+                    BlankCopyToMails = frm.txtBc.Text
+                End If
+            End Using
 
         End If
     End Sub
