@@ -96,7 +96,8 @@ Public Class MailService
 		Set(value As Integer)
 			_timeoutSeconds = value
 			If _httpClient IsNot Nothing Then
-				_httpClient.Timeout = TimeSpan.FromSeconds(value)
+				' HttpClient.Timeout cannot change after the first request, so use a new client
+				_httpClient = New HttpClient() With {.Timeout = TimeSpan.FromSeconds(value)}
 			End If
 		End Set
 	End Property
