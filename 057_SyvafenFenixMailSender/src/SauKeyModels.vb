@@ -106,6 +106,8 @@ Public Class SauKeyData
                     keyValueBytes = DirectCast(key.KeyValue, Byte())
                 ElseIf TypeOf key.KeyValue Is String Then
                     keyValueBytes = System.Text.Encoding.UTF8.GetBytes(DirectCast(key.KeyValue, String))
+                Else
+                    keyValueBytes = System.Text.Encoding.UTF8.GetBytes(Convert.ToString(key.KeyValue, System.Globalization.CultureInfo.InvariantCulture))
                 End If
             End If
 
