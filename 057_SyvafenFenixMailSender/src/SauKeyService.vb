@@ -125,7 +125,7 @@ Public Class SauKeyService
         Set(value As Integer)
             _timeoutSeconds = value
             If _httpClient IsNot Nothing Then
-                _httpClient.Timeout = TimeSpan.FromSeconds(value)
+                _httpClient = New HttpClient() With {.Timeout = TimeSpan.FromSeconds(value)}
             End If
         End Set
     End Property
