@@ -61,6 +61,7 @@ Partial Class frmMailSettings
         'btnStorno
         '
         Me.btnStorno.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnStorno.CausesValidation = False
         Me.btnStorno.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.btnStorno.Location = New System.Drawing.Point(290, 232)
         Me.btnStorno.Name = "btnStorno"

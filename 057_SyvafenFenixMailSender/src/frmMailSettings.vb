@@ -20,9 +20,9 @@ Friend Class frmMailSettings
             .SmtpServer = txtSmtpServer.Text
             'Po: email
             .EmailFrom = txtSenderEmail.Text
-            ' CInt throws on empty or non-numeric port text, so nothing after this line runs and
-            ' nothing is saved.
-            .Port = CInt(txtSmtpPort.Text)
+            ' Empty or non-numeric port text keeps the previous port value.
+            Dim port As Integer
+            If Integer.TryParse(txtSmtpPort.Text, port) Then .Port = port
             'SMTP login
             .Login = txtSmtpLogin.Text
             'SMTP heslo
@@ -50,13 +50,15 @@ Friend Class frmMailSettings
                 Try
                     Me.Cursor = Cursors.WaitCursor
                     ' The test message goes from the sender address back to itself.
-                    Dim mm As New Mail.MailMessage(.EmailFrom, .EmailFrom, "Testovací zpráva", "Toto je testovací zpráva pro ověření nastavení knihovny Syvafen.Fenix.MailSender")
-                    Dim sc As New Net.Mail.SmtpClient(.SmtpServer, .Port)
-                    sc.Credentials = New System.Net.NetworkCredential(.Login, .Pwd)
-                    sc.EnableSsl = .UseSSL
+                    Using mm As New Mail.MailMessage(.EmailFrom, .EmailFrom, "Testovací zpráva", "Toto je testovací zpráva pro ověření nastavení knihovny Syvafen.Fenix.MailSender")
+                        Using sc As New Net.Mail.SmtpClient(.SmtpServer, .Port)
+                            sc.Credentials = New System.Net.NetworkCredential(.Login, .Pwd)
+                            sc.EnableSsl = .UseSSL
 
-                    Call SystemTools.SetSecurityProtocols()
-                    sc.Send(mm)
+                            Call SystemTools.SetSecurityProtocols()
+                            sc.Send(mm)
+                        End Using
+                    End Using
                     Me.Cursor = Cursors.Default
                     MsgBox("Testovací zpráva odeslána - ověřte, že dorazila do schránky na adresu: " & .EmailFrom, MsgBoxStyle.Information, "Odeslání")
                 Catch ex As Exception
@@ -267,25 +269,33 @@ Friend Class frmMailSettings
     Private Sub rbtMail_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbtMailOutlook.CheckedChanged, rbtMailSmtp.CheckedChanged
         'změna způsobu odesílání ... 
         If rbtMailOutlook.Checked Then
-            rbtMailOutlook.Font = New Drawing.Font(rbtMailOutlook.Font, FontStyle.Bold)
-            rbtMailSmtp.Font = New Drawing.Font(rbtMailSmtp.Font, FontStyle.Regular)
+            SetFontStyle(rbtMailOutlook, FontStyle.Bold)
+            SetFontStyle(rbtMailSmtp, FontStyle.Regular)
         Else
-            rbtMailOutlook.Font = New Drawing.Font(rbtMailOutlook.Font, FontStyle.Regular)
-            rbtMailSmtp.Font = New Drawing.Font(rbtMailSmtp.Font, FontStyle.Bold)
+            SetFontStyle(rbtMailOutlook, FontStyle.Regular)
+            SetFontStyle(rbtMailSmtp, FontStyle.Bold)
         End If
         ' The SMTP fields are editable only while SMTP sending is selected.
         pnlSmtp.Enabled = rbtMailSmtp.Checked
     End Sub
 
+    Private Shared Sub SetFontStyle(ByVal ctl As RadioButton, ByVal style As FontStyle)
+        If ctl.Font.Style = style Then Return
+        Dim oldFont As Drawing.Font = ctl.Font
+        ctl.Font = New Drawing.Font(oldFont, style)
+        If oldFont IsNot Control.DefaultFont AndAlso (ctl.Parent Is Nothing OrElse oldFont IsNot ctl.Parent.Font) Then oldFont.Dispose()
+    End Sub
+
     Private Sub txtSenderEmail_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtSenderEmail.Validating
         'kontrolovat platnost e-mailu ....
-        Dim strEmailPattern As String = "[a-z0-9!#$%&'*+/=?^_`{|}~-]+(?:\.[a-z0-9!#$%&'*+/=?^_`{|}~-]+)*@(?:[a-z0-9](?:[a-z0-9-]*[a-z0-9])?\.)+[a-z0-9](?:[a-z0-9-]*[a-z0-9])"
+        Dim strEmailPattern As String = "^[a-z0-9!#$%&'*+/=?^_`{|}~-]+(?:\.[a-z0-9!#$%&'*+/=?^_`{|}~-]+)*@(?:[a-z0-9](?:[a-z0-9-]*[a-z0-9])?\.)+[a-z0-9](?:[a-z0-9-]*[a-z0-9])$"
 
-        ' The pattern has no anchors, so the text passes when any part of it matches. Empty text
-        ' passes silently, and e.Cancel is never set, so focus can still leave the box.
+        ' The pattern is anchored, so the whole text must match. Empty text passes silently;
+        ' otherwise e.Cancel keeps focus in the box.
         If Not Regex.Match(txtSenderEmail.Text.Trim, strEmailPattern, RegexOptions.IgnoreCase).Success Then
             If txtSenderEmail.TextLength > 0 Then
                 MsgBox("Vložte platnou e-mailovou adresu", MsgBoxStyle.Exclamation, "Neplatný e-mail")
+                e.Cancel = True
                 txtSenderEmail.SelectAll()
                 txtSenderEmail.Focus()
             End If
