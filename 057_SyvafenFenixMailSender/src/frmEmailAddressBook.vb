@@ -23,9 +23,7 @@ Friend Class frmEmailAddressBook
     Private Sub prenesAdresu(ByVal txtVstup As System.Windows.Forms.TextBox, ByVal txtVyst As System.Windows.Forms.TextBox)
         If txtVstup IsNot Nothing Then
             Dim strMail As String = Mailer.extractEmailAddres(txtVstup.Text)
-            ' The duplicate check is a substring test on the whole field text, not a comparison
-            ' per address.
-            If Not txtVyst.Text.Contains(strMail) Then
+            If strMail.Length > 0 AndAlso Array.IndexOf(Array.ConvertAll(txtVyst.Text.Split(";"c), Function(s As String) s.Trim()), strMail) < 0 Then
                 If txtVyst.Text.Length > 0 Then txtVyst.Text &= "; "
                 txtVyst.Text &= strMail
             End If

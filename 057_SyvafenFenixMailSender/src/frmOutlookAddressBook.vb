@@ -43,7 +43,7 @@ Public Class frmOutlookAddressBook
             ' reads.
             Dim cAdresa As String = Mailer.extractEmailAddres(dgv.CurrentRow.Cells(1).FormattedValue.ToString)
 
-            If (Not txt.Text.Contains(cAdresa)) Then
+            If (cAdresa.Length > 0 AndAlso Array.IndexOf(Array.ConvertAll(txt.Text.Split(";"c), Function(s As String) s.Trim()), cAdresa) < 0) Then
                 If (txt.Text.Length > 0) Then txt.Text &= "; "
                 txt.Text &= cAdresa
             End If
