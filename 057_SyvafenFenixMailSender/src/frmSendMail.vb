@@ -145,9 +145,9 @@ Friend Class frmSendMail
             ' Nastane-li při odesílání e-mailu chyba, je vyvolána a zobrazena hlášenka s hláškou                
             MsgBox("Při odesílání e-mailu došlo k chybě: " & ChybovaHlaska, MsgBoxStyle.Exclamation, "Pozor")
 
-            ' When the form is shown modally, setting DialogResult closes it, so a failed send
-            ' also closes the window and the caller gets Cancel.
-            Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+            ' A failed send leaves DialogResult at None, so the modal window stays open and the
+            ' message and attachments can be corrected and sent again.
+            Me.DialogResult = System.Windows.Forms.DialogResult.None
 
             Exit Sub
         End If
