@@ -186,11 +186,12 @@ Public Class Mailer
                     oMailItem.Display(False)
                 End If
             Else
-                ' The mailto link carries only To, subject and body. CC, BCC, Akce and attachments
-                ' are not passed, so attachments are handed over through an Explorer window
-                ' instead.
+                ' The mailto link carries To, CC, BCC, subject and body. Akce and attachments are
+                ' not passed, so attachments are handed over through an Explorer window instead.
                 Process.Start("mailto:" & Komu & "?subject=" & Uri.EscapeDataString(If(Subjekt, "")) &
-                              "&body=" & Uri.EscapeDataString(If(Telo, "")))
+                              "&body=" & Uri.EscapeDataString(If(Telo, "")) &
+                              If(String.IsNullOrEmpty(Kopie), "", "&cc=" & Uri.EscapeDataString(Kopie)) &
+                              If(String.IsNullOrEmpty(Skryta), "", "&bcc=" & Uri.EscapeDataString(Skryta)))
                 ZobrazitOknoPriloh(SouboryPriloh)
             End If
         End If

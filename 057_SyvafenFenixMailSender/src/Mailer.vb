@@ -63,7 +63,7 @@ Friend Class Mailer
                 Mesage.Display(False)
             End If
         Else
-            Process.Start("mailto:" & Komu & "?subject=" & Uri.EscapeDataString(If(Subjekt, "")) & "&body=" & Uri.EscapeDataString(If(Telo, "")))
+            Process.Start("mailto:" & Komu & "?subject=" & Uri.EscapeDataString(If(Subjekt, "")) & "&body=" & Uri.EscapeDataString(If(Telo, "")) & If(String.IsNullOrEmpty(Kopie), "", "&cc=" & Uri.EscapeDataString(Kopie)) & If(String.IsNullOrEmpty(Skryta), "", "&bcc=" & Uri.EscapeDataString(Skryta)))
             ZobrazitOknoPriloh(SouboryPriloh)
         End If
     End Sub
