@@ -25,6 +25,7 @@ Public Class MailApiTests
 
             Assert.True(service.IsServiceAvailable())
             Assert.True(service.SendMail("SK-1", "urad@obec.cz; starosta@obec.cz", "Výkaz", "Dobrý den", errMsg, False, "", "kopie@obec.cz"), errMsg)
+            service.TimeoutSeconds = 60 ' a script may change the timeout between two mails
             Assert.True(service.SendMailAdvanced("{""sKey"":""SK-1"",""to"":[""urad@obec.cz""],""subject"":""JSON""}", errMsg), errMsg)
 
             Dim sent = Directory.GetFiles(outbox).Select(Function(f) JsonDocument.Parse(File.ReadAllText(f)).RootElement).ToList()

@@ -30,6 +30,10 @@ Public Class MailSenderTests
             Assert.Equal("kopie@obec.cz, fenix@obec.cz", mail.Headers("Cc"))
             Assert.Null(mail.Headers("Bcc"))
             Assert.Equal("Dobrý den", mail.MessageParts(0).BodyData)
+
+            ' a copy recipient alone is enough
+            Assert.True(sender.SendMail("", "kopie@obec.cz", "", "Výkaz", "Dobrý den", errMsg), errMsg)
+            Assert.Equal(2, server.ReceivedEmailCount)
         End Using
         ' each address on its own in the history that the address book offers
         Assert.Equal(";urad@obec.cz;starosta@obec.cz;kopie@obec.cz;skryta@obec.cz", Registr.CtiSpolReg("EmailList", "", "Mail"))
@@ -104,6 +108,38 @@ Public Class MailSenderTests
             Assert.Equal("urad@obec.cz", server.ReceivedEmail(0).Headers("To"))
             Assert.Equal("Dobrý den", server.ReceivedEmail(0).MessageParts(0).BodyData)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ComposeWindowStaysOpenWhenTheSendFails()
+        Dim port As Integer = FreePort()
+        StoreSmtpSettings(port)
+        RegisterOutlook(False)
+        Dim refusing = StartRefusingSmtpServer(port)
+        Dim sentOnce As Boolean = False, openAfterFailure As Boolean = False
+        Try
+            Using timer As New Timer() With {.Interval = 200}
+                ' the user presses Send, reads the error, and finds the message still there
+                AddHandler timer.Tick, Sub()
+                                           Dim compose = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Name = "frmSendMail")
+                                           If compose Is Nothing Then Return
+                                           If Not sentOnce Then
+                                               sentOnce = True
+                                               CType(compose.Controls.Find("btnSend", True)(0), Button).PerformClick()
+                                           ElseIf Not openAfterFailure Then
+                                               openAfterFailure = compose.Visible
+                                               compose.Close()
+                                           End If
+                                       End Sub
+                timer.Start()
+                Dim boxes = AnsweringMessageBoxes(Sub() CType(CreateObject("Syvafen.Fenix.MailSender.MailSender"), Object).CreateMail("urad@obec.cz", "", "", "Výkaz", "Dobrý den"))
+
+                Assert.Equal({"OK Pozor"}, boxes) ' the box that reports the failed send
+            End Using
+            Assert.True(openAfterFailure)
+        Finally
+            refusing.Stop()
+        End Try
     End Sub
 
     <Fact>
