@@ -87,12 +87,15 @@ Public Class ApplicationConsoleStarter
                System.Net.ServicePointManager.SecurityProtocol Or SecurityProtocolType.Tls12
             End If
             ' The flag is ORed in by numeric value, keeping protocols already enabled. If the
-            ' runtime rejects the value, the setter throws and the function returns False, so
-            ' the warning is shown.
-            If Not System.Net.ServicePointManager.SecurityProtocol.HasFlag(CType(12288, SecurityProtocolType)) Then
-                System.Net.ServicePointManager.SecurityProtocol =
-               System.Net.ServicePointManager.SecurityProtocol Or CType(12288, SecurityProtocolType)
-            End If
+            ' runtime rejects the value, the setter throws and the value is skipped, since
+            ' TLS 1.2 is already enabled.
+            Try
+                If Not System.Net.ServicePointManager.SecurityProtocol.HasFlag(CType(12288, SecurityProtocolType)) Then
+                    System.Net.ServicePointManager.SecurityProtocol =
+                   System.Net.ServicePointManager.SecurityProtocol Or CType(12288, SecurityProtocolType)
+                End If
+            Catch
+            End Try
             Return True
         Catch
             Return False
