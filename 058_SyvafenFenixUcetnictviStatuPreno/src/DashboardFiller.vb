@@ -69,6 +69,16 @@ Public Class DashboardFiller
         ' The grid is hidden and the labels and buttons below take its place in Panel1.
         l.dgvFenix.Visible = False
 
+        odeberOvladac(lblVykazyKSestaveni, False)
+        odeberOvladac(lblVykazyKSestaveniValue, True)
+        odeberOvladac(btnVykazyKSestaveni, False)
+        odeberOvladac(lblVykazyKOdeslani, False)
+        odeberOvladac(lblVykazyKOdeslaniValue, True)
+        odeberOvladac(btnVykazyKOdeslani, False)
+        odeberOvladac(lblAktualizaceInboxu, False)
+        odeberOvladac(lblAktualizaceInboxuValue, True)
+        odeberOvladac(btnAktualizaceInboxu, False)
+
         lblVykazyKSestaveni = New Label()
         l.spcVnitrniLevy.Panel1.Controls.Add(lblVykazyKSestaveni)
         With lblVykazyKSestaveni
@@ -183,6 +193,14 @@ Public Class DashboardFiller
 
         lblVykazyKOdeslaniValue.Text = ZpravaList.DejpocetZpravKOdeslani(True).ToString
 
+    End Sub
+
+    Private Shared Sub odeberOvladac(ByVal c As Control, ByVal vlastniFont As Boolean)
+        If c Is Nothing OrElse c.Parent Is Nothing Then Return
+        Dim f As Font = c.Font
+        c.Parent.Controls.Remove(c)
+        c.Dispose()
+        If vlastniFont Then f.Dispose()
     End Sub
 
     Private Shared Sub volejSestaveniXML(ByVal sender As Object, ByVal e As System.EventArgs)
