@@ -11,9 +11,9 @@ Public Class FormStateSaver
     Public Shared Sub Ulozit(ByVal frm As Form)
         With frm
             ' A normal form's size is saved only in the Normal state, so a maximized or minimized
-            ' size never replaces the stored one. An MDI container saves its size in any state.
-            If (.WindowState = FormWindowState.Normal Or frm.IsMdiContainer) Then Registr.PisReg(My.Application.Info.AssemblyName, "Width", frm.Width.ToString, , frm.Name)
-            If (.WindowState = FormWindowState.Normal Or frm.IsMdiContainer) Then Registr.PisReg(My.Application.Info.AssemblyName, "Height", frm.Height.ToString, , frm.Name)
+            ' size never replaces the stored one. An MDI container saves its size in any state but Minimized.
+            If (.WindowState = FormWindowState.Normal Or (frm.IsMdiContainer And .WindowState <> FormWindowState.Minimized)) Then Registr.PisReg(My.Application.Info.AssemblyName, "Width", frm.Width.ToString, , frm.Name)
+            If (.WindowState = FormWindowState.Normal Or (frm.IsMdiContainer And .WindowState <> FormWindowState.Minimized)) Then Registr.PisReg(My.Application.Info.AssemblyName, "Height", frm.Height.ToString, , frm.Name)
             ' Stored as "1" or "0", and Obnovit maximizes only on "1".
             If (frm.IsMdiContainer) Then Registr.PisReg(My.Application.Info.AssemblyName, "MdiMax", IIf(.WindowState = FormWindowState.Maximized, "1", "0"), , .Name)
         End With
