@@ -367,6 +367,7 @@ Public Class frmRezervaceRozpoctuSeznam
 
             For Each dataRow As DataGridViewRow In dgvRezervaceSeznam.Rows
                 If CInt(dataRow.Cells(0).Value) = rezervaceID Then
+                    dgvRezervaceSeznam.CurrentCell = dataRow.Cells(0)
                     dataRow.Selected = True
                     ZobrazPolozkyRezervace(dataRow)
                     Exit Sub
