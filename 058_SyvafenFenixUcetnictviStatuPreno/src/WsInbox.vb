@@ -534,7 +534,11 @@ Public Class WsInbox
                     End With
 
                     ' nastaveni do pole
-                    SeznamZprav.Zprava.SetValue(ZpravaZadanka, 1)
+                    Dim Zpravy As Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox52.ZpravaType() = SeznamZprav.Zprava
+                    Array.Resize(Zpravy, PocetZprav + 1)
+                    Zpravy(PocetZprav) = ZpravaZadanka
+                    SeznamZprav.Zprava = Zpravy
+                    SeznamZprav.PocetZprav.Value = CStr(PocetZprav + 1)
                     Return  ' pro libovolny pocet zprav je pridana pouze jedna testovaci zadanka
                 End If
             Next
@@ -568,7 +572,11 @@ Public Class WsInbox
                     End With
 
                     ' nastaveni do pole
-                    SeznamZprav.Zprava.SetValue(ZpravaZadanka, 1)
+                    Dim Zpravy As Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox54.ZpravaType() = SeznamZprav.Zprava
+                    Array.Resize(Zpravy, PocetZprav + 1)
+                    Zpravy(PocetZprav) = ZpravaZadanka
+                    SeznamZprav.Zprava = Zpravy
+                    SeznamZprav.PocetZprav.Value = CStr(PocetZprav + 1)
                     Return  ' pro libovolny pocet zprav je pridana pouze jedna testovaci zadanka
                 End If
             Next
