@@ -247,8 +247,8 @@ Public Class WsPripojovac
     ''' <remarks></remarks>
     Public Shared Function DejPripojovaciUdaje(ByRef LogJmeno As String,
                                                ByRef LogHeslo As String) As Boolean
-        ' The user is asked when either value is empty. The call fails only when both are still
-        ' empty afterwards, so it can return True with one value empty.
+        ' The user is asked when either value is empty. The call fails when either is still
+        ' empty after the dialog.
         If LogJmeno = "" Or LogHeslo = "" Then
 
 
@@ -264,7 +264,7 @@ Public Class WsPripojovac
                     LogHeslo = frm.txtHeslo.Text
                 End If
 
-                If LogJmeno = "" And LogHeslo = "" Then
+                If LogJmeno = "" Or LogHeslo = "" Then
                     MsgBox("Nebyly zadány přihlašovací údaje pro odeslání",
                             vbExclamation,
                             "Přerušeno")
