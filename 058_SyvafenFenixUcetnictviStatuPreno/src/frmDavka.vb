@@ -26,7 +26,7 @@ Public Class frmDavka
             With Davka
                 txtId.Text = .Id
                 txtCasZahajeni.Text = .CasZahajeni
-                txtCasDokonceni.Text = .CasZahajeni
+                txtCasDokonceni.Text = .CasDokonceni
                 txtTypDavky.Text = .TypDavky.ToString
                 txtUzivatel.Text = .Uzivatel
                 txtPocitac.Text = .Pocitac
