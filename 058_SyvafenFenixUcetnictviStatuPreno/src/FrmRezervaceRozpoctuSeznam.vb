@@ -742,8 +742,9 @@ Public Class frmRezervaceRozpoctuSeznam
         If Not dgvRezervaceSeznam.CurrentRow Is Nothing Then
             Dim curRezervace As New RezervaceFx(CInt(dgvRezervaceSeznam.CurrentRow.Cells(0).Value))
             If Not curRezervace Is Nothing Then
-                Dim frm As New Risre.Bussines.frmRezervaceDetail(curRezervace)
-                frm.ShowDialog()
+                Using frm As New Risre.Bussines.frmRezervaceDetail(curRezervace)
+                    frm.ShowDialog()
+                End Using
             End If
         End If
     End Sub

@@ -89,8 +89,9 @@ Public Class frmDavkaRezervaciSeznam
    ' Cells(0) must stay the IdRezervace column.
    Dim obj As RezervaceFx = New RezervaceFx(CType(dgvPolozkyDavky.CurrentRow.Cells(0).Value, Integer))
    If obj IsNot Nothing Then
-    Dim frmObj As New frmRezervaceDetail(obj)
-    frmObj.ShowDialog()
+    Using frmObj As New frmRezervaceDetail(obj)
+     frmObj.ShowDialog()
+    End Using
    End If
   End If
  End Sub
