@@ -114,7 +114,7 @@ Public Class frmDavkaSeznam
         Else
             VyprazdnitDetail()
         End If
-        dgvDavky.Focus()
+        If Not dtpOd.Focused AndAlso Not dtpDo.Focused Then dgvDavky.Focus()
     End Sub
 
     ''' <summary>

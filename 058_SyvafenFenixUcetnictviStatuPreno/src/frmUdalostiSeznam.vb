@@ -27,7 +27,7 @@ Public Class frmUdalostiSeznam
                                     IIf(txtPopisObsahuje.Text <> "", txtPopisObsahuje.Text, ""))
 
             ' focus na dgv
-            .Focus()
+            If Not dtpOd.Focused AndAlso Not dtpDo.Focused Then .Focus()
         End With
     End Sub
 
