@@ -74,6 +74,9 @@ Public Class frmDekodovatIdentifikacniUdaje
         If Not ZO.ProcessDecode(ChybovaHlaska) Then
             Application.UseWaitCursor = False
             MsgBox(ChybovaHlaska, MsgBoxStyle.Exclamation, "Chyba procesu dekódování")
+
+            Application.DoEvents()
+            ZOPCS.CleanUpDecryptTempSpace()
             Exit Sub
         Else
             ' Vypraseni udaju do formulare pro kontrolu
