@@ -102,8 +102,8 @@ Public Class frmEmailZipConfig
             Case Lokalni.TypVystupuSouboru.JASU
                 defaultFileName = "Vykazy.zip"
         End Select
-        ' This is the name loaded when the dialog opens. Later edits in the text box are not
-        ' copied back here.
+        ' This is the name loaded when the dialog opens. RbtChanged copies a name shown in the
+        ' text box back here before it clears the box.
         fileNames(typVystupuSouboru) = Nastaveni.Lokalni.GetFileNameFilesToZip(typVystupuSouboru, defaultFileName)
 
         ' An empty stored name is replaced by the default and written to the settings at once,
@@ -144,10 +144,12 @@ Public Class frmEmailZipConfig
         PrvkyPro.TxtFileName.Enabled = PrvkyPro.RbtFilesN.Enabled And PrvkyPro.RbtFilesN.Checked
         PrvkyPro.LblFileName.Enabled = PrvkyPro.TxtFileName.Enabled
         If PrvkyPro.TxtFileName.Enabled Then
-            ' The box is refilled from fileNames, so a name typed before switching to per-file
-            ' mode and back is lost.
+            ' The box is refilled from fileNames, which keeps the last name shown in the box.
             PrvkyPro.TxtFileName.Text = fileNames(typVystupuSouboru)
         Else
+            If PrvkyPro.TxtFileName.Text <> "" Then
+                fileNames(typVystupuSouboru) = PrvkyPro.TxtFileName.Text
+            End If
             ' Cleared so that per-file mode saves an empty archive name.
             PrvkyPro.TxtFileName.Text = ""
         End If
@@ -200,8 +202,7 @@ Public Class frmEmailZipConfig
 #Region "PouzitBtn"
 
     Private Sub btnPouzit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPouzit.Click
-        ' Saves without closing. fileNames is not refreshed, so switching radios afterwards shows
-        ' the name loaded at open.
+        ' Saves without closing. Switching radios afterwards shows the last name shown in the box.
         Me.UlozitNastaveni()
     End Sub
 
