@@ -41,7 +41,7 @@ Public Class frmInbox
 
             ' Column indexes follow the property order of the objects returned by NacistInboxWS.
             ' Reordering those properties shifts every header set here.
-            With .Columns(6)
+            With .Columns(7)
                 .HeaderText = "Název - zpráva"
                 .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
             End With
@@ -109,7 +109,7 @@ Public Class frmInbox
         Dim ResponseObal_52 As Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox52.EnvelopeType
         Dim ResponseObal_54 As Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox54.EnvelopeType
 
-        If rbtUjVybrana.Checked Then sIco = CType(cboUcetniJednotka.SelectedItem, Bussines.UcetniJednotka).ICO
+        If rbtUjVybrana.Checked AndAlso cboUcetniJednotka.SelectedItem IsNot Nothing Then sIco = CType(cboUcetniJednotka.SelectedItem, Bussines.UcetniJednotka).ICO
 
         ' The explicit Refresh calls paint the loading label and the empty grid before the web
         ' call. That call blocks the UI thread until it returns.
