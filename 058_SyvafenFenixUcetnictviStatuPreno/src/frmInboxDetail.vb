@@ -50,9 +50,12 @@ Public Class frmInboxDetail
                 Dim Zapis As New StreamWriter(.FileName, False)
                 If Zapis IsNot Nothing Then
                     ' The chosen folder is stored so the next save dialog starts there.
-                    Registr.PisReg(My.Application.Info.AssemblyName, "SaveInboxPath", Adresar, Microsoft.Win32.RegistryValueKind.String, "")
-                    Zapis.Write(Retezec)
-                    Zapis.Close()
+                    Try
+                        Registr.PisReg(My.Application.Info.AssemblyName, "SaveInboxPath", Adresar, Microsoft.Win32.RegistryValueKind.String, "")
+                        Zapis.Write(Retezec)
+                    Finally
+                        Zapis.Close()
+                    End Try
                     Zapis = Nothing
                 End If
                 ' The saved file is opened in the program Windows associates with .xml, and only
