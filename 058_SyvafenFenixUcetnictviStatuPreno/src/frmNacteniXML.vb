@@ -13,6 +13,7 @@ Public Class frmNacteniXML
         ' Clear also removes the columns, so they can be added again below without doubling. A
         ' missing or empty folder leaves the list empty.
         lvwSouboryXml.Clear()
+        VyhodnotitPristupnostObdobiSUZ()
 
         'Kontrola existence složky
         If Not System.IO.Directory.Exists(txtCestaKeXml.Text) Then
