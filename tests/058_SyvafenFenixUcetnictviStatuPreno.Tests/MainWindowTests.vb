@@ -54,4 +54,46 @@ Public Class MainWindowTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub DashboardRefillKeepsOneSetOfRows()
+        Dim d As New SK.frmDashboard(SK.frmDashboard.ETypObsahu.Infopanel, Nothing)
+        Dim panel As Control = d.LiveBackground.spcVnitrniLevy.Panel1
+        Dim pocty As New List(Of Integer)
+        For i As Integer = 1 To 2
+            ' The counts at the end of each fill need OLE DB; the rows are placed before them.
+            Try : DashboardFiller.NaplnObsahDashboardu(d) : Catch : End Try
+            pocty.Add(panel.Controls.Count)
+        Next
+        Assert.Equal(pocty(0), pocty(1))
+        DashboardFiller.NaplnObsahDashboardu(Nothing)
+        d.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub BatchDetailShowsCompletionTime()
+        Dim dokonceni As New Date(2024, 3, 1, 9, 30, 0)
+        Using f As New frmDavka
+            GetType(frmDavka).GetField("Davka", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f,
+                New Bussines.Davka(1, dokonceni.AddHours(-1), dokonceni, "u", "pc", Bussines.Davka.ETypDavky.Zprava))
+            ' The batch's statements load over OLE DB after the header boxes are filled; under Mono a
+            ' failed Load disposes a shown form, so the form's Load event is raised without showing it.
+            Try : GetType(Form).GetMethod("OnLoad", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {EventArgs.Empty}) : Catch : End Try
+            Assert.Equal(CStr(dokonceni), f.Controls.Find("txtCasDokonceni", True)(0).Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ZipConfigKeepsTypedArchiveNameAcrossModeSwitch()
+        Using f As New frmEmailZipConfig
+            f.Show()
+            Dim najdi = Function(n As String) f.Controls.Find(n, True)(0)
+            CType(najdi("chkZipEmailVykaz"), CheckBox).Checked = True
+            CType(najdi("rbtZipConfigVykaz_N"), RadioButton).Checked = True
+            najdi("txtZipConfigFileNameVykaz").Text = "Leden.zip"
+            CType(najdi("rbtZipConfigVykaz_1"), RadioButton).Checked = True
+            CType(najdi("rbtZipConfigVykaz_N"), RadioButton).Checked = True
+            Assert.Equal("Leden.zip", najdi("txtZipConfigFileNameVykaz").Text)
+        End Using
+    End Sub
+
 End Class
