@@ -119,6 +119,7 @@ Public Class frmObalkaSeznam
         ' automatically. For example, with 12 units listed, the fill button and indicator are
         ' shown and nothing is loaded until the user clicks the button.
         If Me.dgvUcetniJednotky.Rows.Count > MAX_ROW_TO_COMPUTE Then
+            If Not Me.btnNaplnitSeznamObalek.Visible Then Me.PovolitPlneniSeznamu = False
             Me.lblNaplnSeznamIndikator.Visible = True
             Me.btnNaplnitSeznamObalek.Visible = True
             Me.btnNaplnitSeznamObalek.Enabled = True
@@ -328,7 +329,7 @@ Public Class frmObalkaSeznam
                         Dim akce As AkceObalky = New Obalka(CInt(drxProZobrazeni.Cells(0).Value)).DejPosledniAkciObalky()
 
                         'Pokud je poslední zpráva o zpracování novější než poslední akce
-                        If Me.SeznamZprav(Me.SeznamZprav.Count - 1).DatumZpravy >= akce.DatumCas Then
+                        If akce Is Nothing OrElse Me.SeznamZprav(Me.SeznamZprav.Count - 1).DatumZpravy >= akce.DatumCas Then
 
                             Me.lblStavZpracovani.Text = "Chyba při zpracování v CSÚIS"
                             Me.lblStavZpracovani.ForeColor = Color.Red
@@ -732,6 +733,11 @@ Public Class frmObalkaSeznam
                 End If
 
                 Dim mz As Bussines.Zprava = obr.Zprava
+
+                If mz Is Nothing Then
+                    MsgBox("Obálka neobsahuje zprávu", MsgBoxStyle.Exclamation, "Pozor")
+                    Exit Sub
+                End If
 
                 ' Uses the same naming pattern as the XML file, with the .xm6 extension.
                 adSoubor = adSoubor + CStr(mz.Rok) + Format(mz.Obdobi, "00") + mz.TypVykazu.ToString + mz.Ico + ".xm6"
