@@ -31,6 +31,7 @@ Public Class frmOdesilaniXML
 
     Private Sub ZobrazSeznamZpravKOdeslani()
         dgvVykazyKOdeslani.DataSource = Bussines.ZpravaList.DejSeznamZpravPripravenychKOdeslani(cboRok.Text, cboObdobi.Text, DejSeznamVybranychTypu, DejSeznamVybranychIc)
+        NastavHlavicku()
     End Sub
 
     ''' <summary>
@@ -167,6 +168,9 @@ Public Class frmOdesilaniXML
             Dim ZprPrenesena As String = ""
             Dim ZprNePrenesena As String = ""
             btnPrerusitZpracovani.Visible = True
+            btnJenUlozitObalku.Enabled = False
+            btnSifrovatUlozit.Enabled = False
+            btnSifrovatOdeslat.Enabled = False
             ' Cleared before the loop so a click from an earlier run does not stop this one.
             InterruptJobRequest = False
             For Each RadekVyk As DataGridViewRow In dgvVykazyKOdeslani.SelectedRows
@@ -259,6 +263,9 @@ Public Class frmOdesilaniXML
                 StatusPruzkum = 33
             Next
             btnPrerusitZpracovani.Visible = False
+            btnJenUlozitObalku.Enabled = True
+            btnSifrovatUlozit.Enabled = True
+            btnSifrovatOdeslat.Enabled = True
             Cursor = Cursors.Default
             pgbPrubeh.Visible = False
             lblStatusInfo.Visible = False
@@ -292,6 +299,13 @@ Public Class frmOdesilaniXML
             ZobrazSeznamZpravKOdeslani()
             StatusPruzkum = 41
         Catch x As Exception
+            btnPrerusitZpracovani.Visible = False
+            btnJenUlozitObalku.Enabled = True
+            btnSifrovatUlozit.Enabled = True
+            btnSifrovatOdeslat.Enabled = True
+            Cursor = Cursors.Default
+            pgbPrubeh.Visible = False
+            lblStatusInfo.Visible = False
             MessageBox.Show("Došlo k chybě při pokusu o zpracování vybraných výkazů:" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Kontrolní bod: " & StatusPruzkum & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & x.Message, "Chyba", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
@@ -323,8 +337,8 @@ Public Class frmOdesilaniXML
             End If
 
             '*** Zapis udalosti o vytvoreni XML souboru
-            With dgvVykazyKOdeslani.CurrentRow
-                Bussines.UdalostList.ZapisUdalost("Uložen XML soubor typu " & .Cells(4).Value.ToString() & " pro IČO " & .Cells(3).Value & " na období " & .Cells(2).Value & "/" & .Cells(1).Value & " do " & NazevSouboruObalky, Bussines.Udalost.ETypUdalosti.Podrobna, .Cells(3).Value)
+            With Obalka.Zprava
+                Bussines.UdalostList.ZapisUdalost("Uložen XML soubor typu " & .TypVykazu.ToString() & " pro IČO " & .Ico & " na období " & .Obdobi & "/" & .Rok & " do " & NazevSouboruObalky, Bussines.Udalost.ETypUdalosti.Podrobna, .Ico)
             End With
 
             'zápis do akcí výkazu
@@ -370,8 +384,8 @@ Public Class frmOdesilaniXML
 
             oFS.Close()
 
-            With dgvVykazyKOdeslani.CurrentRow
-                Bussines.UdalostList.ZapisUdalost("Uložen šifrovaný XM6 soubor typu " & .Cells(4).Value.ToString() & " pro IČO " & .Cells(3).Value & " na období " & .Cells(2).Value & "/" & .Cells(1).Value & " do " & NazevSouboruObalky, Bussines.Udalost.ETypUdalosti.Podrobna, .Cells(3).Value)
+            With Obalka.Zprava
+                Bussines.UdalostList.ZapisUdalost("Uložen šifrovaný XM6 soubor typu " & .TypVykazu.ToString() & " pro IČO " & .Ico & " na období " & .Obdobi & "/" & .Rok & " do " & NazevSouboruObalky, Bussines.Udalost.ETypUdalosti.Podrobna, .Ico)
                 Obalka.PridatAkciObalky(Bussines.AkceObalky.ETypAkce.UlozitObalku_Zai, NazevSouboruObalky)
             End With
 
