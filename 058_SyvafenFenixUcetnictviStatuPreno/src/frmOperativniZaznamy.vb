@@ -17,6 +17,7 @@ Public Class frmOperativniZaznamy
             ' makes Columns return Nothing.
             .Columns("CasSestaveni").HeaderCell.SortGlyphDirection = SortOrder.Ascending
         End With
+        NastavHlavicku()
     End Sub
 
 
@@ -122,6 +123,7 @@ Public Class frmOperativniZaznamy
         Dim NoveId As Integer
         Dim pocitadlo As Integer = 0
         btnPrerusitZpracovani.Visible = True
+        btnSestavit.Enabled = False
         InterruptJobRequest = False
         With dgvOperZaznamy
             For Each vybrano As DataGridViewRow In .SelectedRows
@@ -165,6 +167,7 @@ Public Class frmOperativniZaznamy
 
         End With
         btnPrerusitZpracovani.Visible = False
+        btnSestavit.Enabled = True
         Me.Cursor = Cursors.Default
         pgbPrubeh.Visible = False
         lblStatusInfo.Visible = False

@@ -20,6 +20,7 @@ Public Class frmTextyPrilohy
             ' This only shows the glyph; it does not sort the rows.
             .Columns.Item("CasSestaveni").HeaderCell.SortGlyphDirection = SortOrder.Ascending
         End With
+        NastavHlavicku()
     End Sub
 
     Private Sub NastavHlavicku()

@@ -14,6 +14,7 @@ Public Class frmTypVykazuSeznam
         ' This only draws the arrow on the Zkratka column and does not sort the rows. The bound
         ' list must expose a Zkratka property.
         dgvTypyVykazu.Columns("Zkratka").HeaderCell.SortGlyphDirection = Windows.Forms.SortOrder.Ascending
+        NastavHlavicku()
         Cursor = Cursors.Default
     End Sub
 

@@ -23,6 +23,7 @@ Public Class frmVystupJasu
             ' Only shows the sort glyph; it does not sort the rows.
             .Columns("CasSestaveni").HeaderCell.SortGlyphDirection = SortOrder.Descending
         End With
+        NastavHlavicku()
     End Sub
 
     Private Sub NastavHlavicku()
@@ -107,6 +108,7 @@ Public Class frmVystupJasu
 
 
         btnPrerusitZpracovani.Visible = True
+        btnVystupJasu.Enabled = False
         InterruptJobRequest = False
         pgbPrubeh.Visible = True
         Dim vyk As UcetniVykaz = Nothing
@@ -188,6 +190,7 @@ Public Class frmVystupJasu
 VypadekZeSmycky_Dolu:
 
         btnPrerusitZpracovani.Visible = False
+        btnVystupJasu.Enabled = True
         pgbPrubeh.Visible = False
 
 

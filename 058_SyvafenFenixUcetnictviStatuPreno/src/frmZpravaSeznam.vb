@@ -57,6 +57,7 @@ Public Class frmZpravaSeznam
             ' has no "Vytvoreno" column.
             .Columns("Vytvoreno").HeaderCell.SortGlyphDirection = SortOrder.Descending
         End With
+        Me.NastavHlavicku()
 
         Me.Cursor = Cursors.Default
 
