@@ -68,7 +68,7 @@ Public Class frmPredekZpracVykazu
         End If
 
         'Automatické zahrnutí dceřiných typů výkazu RR
-        If InStr(retez, "671,") Or InStr(retez, "672,") Or InStr(retez, "673,") Or InStr(retez, "674,") Or InStr(retez, "665,") Then
+        If InStr(retez, "671,") Or InStr(retez, "672,") Or InStr(retez, "673,") Or InStr(retez, "674,") Then
             retez += "67,"
         End If
 
@@ -261,7 +261,7 @@ Public Class frmPredekZpracVykazu
         Registr.PisReg(My.Application.Info.AssemblyName, "LastUsedYear", cboRok.Text.ToString, Microsoft.Win32.RegistryValueKind.String, Me.Name)
         Registr.PisReg(My.Application.Info.AssemblyName, "LastUsedMonth", cboObdobi.Text.ToString, Microsoft.Win32.RegistryValueKind.String, Me.Name)
 
-        Registr.PisReg(My.Application.Info.AssemblyName, "SplitterDistance", spcKontejner.SplitterDistance.ToString, Microsoft.Win32.RegistryValueKind.String, Me.Name)
+        Registr.PisReg(My.Application.Info.AssemblyName, "SplitterDistance", (spcKontejner.SplitterDistance + 6).ToString, Microsoft.Win32.RegistryValueKind.String, Me.Name)
     End Sub
 
     Private Sub frmPredekZpracVykazu_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
