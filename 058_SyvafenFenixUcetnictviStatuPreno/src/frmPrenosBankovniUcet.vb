@@ -475,6 +475,7 @@ Public Class frmPrenosBankovniUcet
     ''' </summary>
     Private Sub NacistAUlozitVysledekDavkyZInboxu(DbuvUlozenaObalka As RisreObalkaBankaUcetVlastnik)
         Dim myRisreConnector As WsRisreConnector028 = New WsRisreConnector028
+        Dim myRisreBanUcetList As RisreBanUcetList = _RisreBanUcetList
 
         Dim myZodpovednaOsoba As ZodpovednaOsoba = Nothing
         Dim myUcetniJednotka As UcetniJednotka = Nothing
@@ -592,11 +593,13 @@ Public Class frmPrenosBankovniUcet
 
                 ' The list is attached to the envelope so that UpdateStateInfo reports it as
                 ' stored and locks the action buttons.
-                _RisreBanUcetList.UlozenaObalka = DbuvUlozenaObalka
+                myRisreBanUcetList.UlozenaObalka = DbuvUlozenaObalka
             End If
-            ' The result list is built whenever a result arrived, even if no envelope was passed
-            ' in.
-            _RisreBanUcetListVysledek = _RisreBanUcetList.ZpracujVysledek(myDavkaBankaUcetVlastnikVysledekType)
+            ' The result list is built whenever a result arrived and the same list is still loaded,
+            ' even if no envelope was passed in.
+            If myRisreBanUcetList Is _RisreBanUcetList Then
+                _RisreBanUcetListVysledek = myRisreBanUcetList.ZpracujVysledek(myDavkaBankaUcetVlastnikVysledekType)
+            End If
         End If
         ShowFormState(ShowFormStateAction.HideProcessInfo)
         ' HideProcessInfo always enables all three action buttons. UpdateStateInfo must follow it,
