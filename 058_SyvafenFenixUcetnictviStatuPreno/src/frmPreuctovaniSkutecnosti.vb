@@ -109,7 +109,7 @@ Public Class frmPreuctovaniSkutecnosti
 
   Private Sub frmPreuctovaniSkutecnosti_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
     FormStateSaver.Ulozit(Me)
-    Registr.PisReg(My.Application.Info.AssemblyName, "SplitterDistance", spcPreuctovaniSkut.SplitterDistance.ToString, Microsoft.Win32.RegistryValueKind.String, Me.Name)
+    Registr.PisReg(My.Application.Info.AssemblyName, "SplitterDistance", (spcPreuctovaniSkut.SplitterDistance + 6).ToString, Microsoft.Win32.RegistryValueKind.String, Me.Name)
   End Sub
 
 
@@ -131,7 +131,7 @@ Public Class frmPreuctovaniSkutecnosti
 
   Private Sub dgvDoklady_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgvDoklady.SelectionChanged
     lblPocetDavky.Text = mdiMain.DejPoctyRadku(dgvDoklady, "")
-    If (dgvDoklady.CurrentRow IsNot Nothing And dgvDoklady.Rows.Count > 3) Then
+    If (dgvDoklady.CurrentRow IsNot Nothing And dgvDoklady.Columns.Contains("Ident.EKIS")) Then
       lblNazevDavky.Text = dgvDoklady.CurrentRow.Cells(2).Value.ToString + "  (doklad EKIS: " + dgvDoklady.CurrentRow.Cells("Ident.EKIS").Value.ToString + ")"
     Else
       lblNazevDavky.Text = ""
