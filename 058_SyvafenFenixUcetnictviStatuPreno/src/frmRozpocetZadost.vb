@@ -58,6 +58,7 @@ Public Class frmRozpocetZadost
             Exit Sub
         End If
 
+        Try
         Select Case CType(cboTypZadosti.SelectedItem, RisreHlavickaStav.ETypDavky)
             Case RisreHlavickaStav.ETypDavky.Stav_rozpočtu
                 Dim req As New RozpocetStavPozadavekType
@@ -98,8 +99,9 @@ Public Class frmRozpocetZadost
                 NewIdDavky = odesilac.NacistHlavickuRozpocetCerpani(req, CShort(Me.dtpOdData.Value.Year), Val(Me.cboIco.Text).ToString(), Me.dtpDoData.Value, PrihlasenaOsobaUSP.UzivatelFx.Login, Me.txtNazevdavky.Text, Mf(0).Kod.Value, StatusZpr)
                 If StatusZpr.Kod <> 0 Then MsgBox(StatusZpr.Zprava, MsgBoxStyle.Exclamation, "Pozor")
         End Select
-
-        Cursor = Cursors.Default
+        Finally
+            Cursor = Cursors.Default
+        End Try
         DialogResult = DialogResult.OK
 
 
