@@ -184,10 +184,11 @@ Public Class frmRozpoctoveOpatreniSeznam
             ' the row objects.
             Dim index = CType(CurrentRow.Cells(0).Value, Integer)
             NaplnSeznam()
-            ' If the processed measure no longer matches the filter, no row gets selected. Only
-            ' the Selected flag is set here, and CurrentRow stays where the reload left it.
+            ' If the processed measure no longer matches the filter, no row gets selected. The
+            ' matching row is made current, so the items grid follows it.
             For Each row As DataGridViewRow In dgvRozpoctovaOpatreni.Rows
                 If CType(row.Cells(0).Value, Integer) = index Then
+                    dgvRozpoctovaOpatreni.CurrentCell = row.Cells(1)
                     row.Selected = True
                     Exit For
                 End If
@@ -299,9 +300,10 @@ Public Class frmRozpoctoveOpatreniSeznam
         If dgvRozpoctovaOpatreni.CurrentRow IsNot Nothing Then
             Dim rozpoctoveOpatreni As New RozpoctoveOpatreniFx(CType(dgvRozpoctovaOpatreni.CurrentRow.Cells(0).Value, Integer))
             If rozpoctoveOpatreni IsNot Nothing Then
-                Dim frm As New frmRozpoctoveOpatreniDetail(rozpoctoveOpatreni)
-                ' The detail is modal, and the list is not reloaded after it closes.
-                frm.ShowDialog()
+                Using frm As New frmRozpoctoveOpatreniDetail(rozpoctoveOpatreni)
+                    ' The detail is modal, and the list is not reloaded after it closes.
+                    frm.ShowDialog()
+                End Using
             End If
         End If
     End Sub
