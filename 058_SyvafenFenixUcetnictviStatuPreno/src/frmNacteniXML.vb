@@ -183,6 +183,8 @@ Public Class frmNacteniXML
 
         Dim PosledniProvedenena As Integer = 0
         btnPrerusitZpracovani.Visible = True
+        btnNacistVsechny.Enabled = False
+        btnNacistVybrane.Enabled = False
         ' Cleared before the run so that a click left over from an earlier run cannot stop this
         ' one.
         InterruptJobRequest = False
@@ -229,6 +231,8 @@ Public Class frmNacteniXML
         Next
 
         btnPrerusitZpracovani.Visible = False
+        btnNacistVsechny.Enabled = True
+        btnNacistVybrane.Enabled = True
         pgbPrubeh.Value = 0
         Me.Cursor = Cursors.Default
         FileSystem.FileWriter.PripojDoSouboru(LogFile, "Zpracování dokončeno " & Format(Now, "dd.MM.yyyy HH:mm:ss"), True)

@@ -43,6 +43,7 @@ Inherits frmPredekZpracVykazu
             ' without a CasSestaveni column throws here.
             .Columns("CasSestaveni").HeaderCell.SortGlyphDirection = SortOrder.Ascending
         End With
+        NastavHlavicku()
     End Sub
 
     ''' <summary>
@@ -218,6 +219,9 @@ Inherits frmPredekZpracVykazu
                 Dim GXMLZobrazovatJakoCelociselne As Boolean = Not Nastaveni.Globalni.CenyDoVykazuvKc(CShort(Me.cboRok.Text))
 
                 Me.btnPrerusitZpracovani.Visible = True
+                Me.btnSestavit.Enabled = False
+                Me.btnSaveXml.Enabled = False
+                Me.btnSendEmail.Enabled = False
                 ' The flag is cleared before the loop. It is checked only between rows, after each
                 ' build finishes.
                 InterruptJobRequest = False
@@ -345,7 +349,6 @@ Inherits frmPredekZpracVykazu
                             IdZpravy = TvurceVykazu.SestavXmlVykazDejIdZpravy(VybranyIDVykazu, CertificateForSigning, 0, 0, TvurceVykazu.EVykazPap.Zadny, TvurceVykazu.EVykazPKP.E)
                             If IdZpravy > 0 Then ArrIdVykazuOdeslane.Add(IdZpravy) : ArrIdVykazuPkp.Add(IdZpravy)
                             IdZpravy = TvurceVykazu.SestavXmlVykazDejIdZpravy(VybranyIDVykazu, CertificateForSigning, 0, 0, TvurceVykazu.EVykazPap.Zadny, TvurceVykazu.EVykazPKP.F)
-                            If IdZpravy > 0 Then ArrIdVykazuOdeslane.Add(IdZpravy) : ArrIdVykazuPkp.Add(IdZpravy)
                             If IdZpravy > 0 Then ArrIdVykazuPkp.Add(IdZpravy)
                             ' If part F yields no message, IdZpravy takes the last collected ID.
                             ' This keeps the save or send step below running, so the PKP files
@@ -527,6 +530,9 @@ Inherits frmPredekZpracVykazu
 
                 TvurceVykazu.ResetStavTvorbyVykazu()
                 Me.btnPrerusitZpracovani.Visible = False
+                Me.btnSestavit.Enabled = True
+                Me.btnSaveXml.Enabled = True
+                Me.btnSendEmail.Enabled = True
 
                 ' One GXML file holds every message built in this run. The sender IČO comes from
                 ' the grid's current row, and Poradi and Verze are always "1".
