@@ -28,6 +28,7 @@ Public Class frmSestaveniXMLPKZ
         dgvVykazy.DataSource = UcetniVykazPkzList.DejSeznamPripravenychKeKonverziDoXml(Me.DejSeznamVybranychTypu(), Me.DejSeznamVybranychIc()) 'k sestavení<>pouze odsouhlas.
         ' This sets only the header arrow. Row order comes from the list itself.
         dgvVykazy.Columns("TerminZaslani").HeaderCell.SortGlyphDirection = SortOrder.Ascending
+        NastavHlavicku()
     End Sub
 
     Protected Overrides Function GetDataSourceTypyVykazu() As Object
@@ -185,6 +186,9 @@ Public Class frmSestaveniXMLPKZ
         Dim UkladatCastkyVTisicich As Boolean = Nastaveni.Globalni.CenyDoVykazuvKc(cboRok.Text) = False
         '23.9.2014
         Me.btnPrerusitZpracovani.Visible = True
+        Me.btnSestavit.Enabled = False
+        Me.btnSaveXml.Enabled = False
+        Me.btnSendEmail.Enabled = False
         ' Clears a request left from an earlier run before the loop starts.
         InterruptJobRequest = False
         Dim VsechnyTiskoveVystupy As New List(Of String)
@@ -209,7 +213,7 @@ Public Class frmSestaveniXMLPKZ
             ' and recorded in the batch.
             If IdZpravy > 0 Then
                 SeznamIdVykazuMimoGXML.Add(IdZpravy)
-                UdalostList.ZapisUdalost("Sestaven XML typu " & radek.Cells(5).Value.ToString & " pro IČO " & radek.Cells(1).Value & ".", Udalost.ETypUdalosti.SestavitPkz, radek.Cells(1).Value)
+                UdalostList.ZapisUdalost("Sestaven XML typu " & radek.Cells(2).Value.ToString & " pro IČO " & radek.Cells(1).Value & ".", Udalost.ETypUdalosti.SestavitPkz, radek.Cells(1).Value)
             End If
 
             ' A file or GXML entry is made only in save or e-mail mode, and only for a message
@@ -277,6 +281,9 @@ Public Class frmSestaveniXMLPKZ
         ' Reset again so an interrupted state does not carry into the next run.
         TvurceVykazuPKZ.ResetStavTvorbyVykazu()
         Me.btnPrerusitZpracovani.Visible = False
+        Me.btnSestavit.Enabled = True
+        Me.btnSaveXml.Enabled = True
+        Me.btnSendEmail.Enabled = True
 
         ' One GXML file is written for the whole run. The sender IČO comes from the current row,
         ' and the Vykazy array may contain Nothing entries.
