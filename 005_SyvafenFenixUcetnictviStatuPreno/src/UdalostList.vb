@@ -192,7 +192,8 @@ Public Class UdalostList
     End Function
 
     ''' <summary>
-    ''' Returns enum names, not numbers, with the optional "(všechny)" placeholder first.
+    ''' Returns enum names, not numbers, with the optional "(všechny)" placeholder first. Each
+    ''' value is listed once, under one of its names, so that a name's position is its value.
     ''' </summary>
     Public Shared Function DejSeznamTypuUdalosti(ByVal VcetneVsichni As Boolean) As List(Of String)
         Dim ls As List(Of String) = New List(Of String)
@@ -202,7 +203,7 @@ Public Class UdalostList
         End If
 
         For Each Val As Udalost.ETypUdalosti In ([Enum].GetValues(GetType(Udalost.ETypUdalosti)))
-            ls.Add(Val.ToString)
+            If Not ls.Contains(Val.ToString) Then ls.Add(Val.ToString)
         Next
 
         Return ls

@@ -29,6 +29,7 @@ Public Class frmUdalostiSeznam
             ' focus na dgv
             If Not dtpOd.Focused AndAlso Not dtpDo.Focused Then .Focus()
         End With
+        Call NastavHlavicku()
     End Sub
 
     ''' <summary>
@@ -123,6 +124,7 @@ Public Class frmUdalostiSeznam
     End Sub
 
     Private Sub dgvUdalosti_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvUdalosti.DoubleClick
+        If dgvUdalosti.CurrentRow Is Nothing Then Exit Sub
         With dgvUdalosti.CurrentRow
             ' Cells 3 to 6 are read as user, computer, date and description, in the grid's column
             ' order.
