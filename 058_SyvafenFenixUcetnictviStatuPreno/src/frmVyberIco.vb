@@ -77,6 +77,7 @@ Public Class frmVyberIco
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         ' _Ico is set only on OK. Storno leaves the empty value assigned in Load.
+        If Me.dgvUcetniJednotky.CurrentRow Is Nothing Then Exit Sub
         _Ico = CStr(Me.dgvUcetniJednotky.CurrentRow.Cells(0).Value)
         _PosledniIco = _Ico
     End Sub
