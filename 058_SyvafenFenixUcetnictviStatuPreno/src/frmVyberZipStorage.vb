@@ -85,6 +85,7 @@ Public Class frmVyberZipStorage
         If openFileDialog0.ShowDialog() = Windows.Forms.DialogResult.OK Then
             txtCesta.Text = openFileDialog0.FileName
         End If
+        openFileDialog0.Dispose()
         openFileDialog0 = Nothing
     End Sub
 
