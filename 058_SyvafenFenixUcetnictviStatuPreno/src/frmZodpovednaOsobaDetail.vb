@@ -143,6 +143,7 @@ Public Class frmZodpovednaOsobaDetail
         ' -1 clears the selection. Ulozit then refuses to save until a user is picked.
         cboUzivatelFenix.SelectedIndex = -1
         chkSavedDecodeParams.Checked = False
+        chkNahradni.Checked = False
         lblNeaktivni.Visible = False
 
         ZobrazPrirazeneUJ()
@@ -207,6 +208,7 @@ Public Class frmZodpovednaOsobaDetail
         ' This is reset only after the message, because the message text reads IsNew to say new or
         ' edited.
         IsNew = False
+        PuvodniIdZO = 0
 
 
         ZobrazObjekt()
@@ -255,6 +257,7 @@ Public Class frmZodpovednaOsobaDetail
                 cboUzivatelFenix.Text = .UzivatelFx.Login
             End If
             chkSavedDecodeParams.Checked = .DetectIfPersonalCodesStoredInDB
+            chkNahradni.Checked = .Nahradni
             'Csuis komunikace
             chkCsuisCert.Checked = .CertifikatCsuisAktivni
             ' In codes mode both expressions are False, so neither radio button is checked.
@@ -368,6 +371,7 @@ Public Class frmZodpovednaOsobaDetail
                     e.Cancel = True
                 Case MsgBoxResult.Yes
                     Ulozit()
+                    If IsChanged Then e.Cancel = True
             End Select
         End If
     End Sub
@@ -465,7 +469,11 @@ Public Class frmZodpovednaOsobaDetail
         ' Reloads the remembered person if there is one, otherwise the current record by its Id.
         If PuvodniIdZO = 0 Then PuvodniIdZO = ZO.Id
         ZO = New ZodpovednaOsoba(PuvodniIdZO)
+        PuvodniIdZO = 0
         ZobrazObjekt()
+        ZobrazPrirazeneUJ()
+        ZobrazNEPrirazeneUJ()
+        SetFormState(FormStateEnum.fsStillMode)
     End Sub
 
     Private Sub frmZodpovednaOsobaDetail_HelpRequested(ByVal sender As System.Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles Me.HelpRequested
