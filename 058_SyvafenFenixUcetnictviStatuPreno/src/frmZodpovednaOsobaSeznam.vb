@@ -201,6 +201,7 @@ Public Class frmZodpovednaOsobaSeznam
 
         ' Admin?
         tspToolbar.Enabled = PrihlasenaOsobaUSP.UzivatelFx.JeAdmin
+        tspToolbarMenuBtns.Enabled = PrihlasenaOsobaUSP.UzivatelFx.JeAdmin
 
         'napojení controlu na Toolstripy
         If ApplicationConsoleStarter.NamedPipesCmdStart = True Then
