@@ -126,4 +126,13 @@ Public Class UcetnictviStatuPrenosyTests
             TimeZoneInfo.ClearCachedData()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub TypUdalostiStojiVSeznamuNaPoziciSveHodnoty()
+        ' The events list (058) filters by the position of the chosen type.
+        Dim typy As List(Of String) = UdalostList.DejSeznamTypuUdalosti(True)
+        For pozice As Integer = 1 To typy.Count - 1
+            Assert.Equal(pozice, CInt([Enum].Parse(GetType(Udalost.ETypUdalosti), typy(pozice))))
+        Next
+    End Sub
 End Class
