@@ -96,4 +96,22 @@ Public Class MainWindowTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub OkInTheUnitDialogWithNoUnitListedGivesNoIco()
+        Using f As New frmVyberIco
+            Dim ok As Button = CType(f.Controls.Find("btnOk", True)(0), Button)
+            GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ok, {EventArgs.Empty})
+            Assert.True(String.IsNullOrEmpty(f.Ico))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DoubleClickOnAnEmptyEventListDoesNothing()
+        Using f As New frmUdalostiSeznam
+            Dim dgv As DataGridView = CType(f.Controls.Find("dgvUdalosti", True)(0), DataGridView)
+            GetType(DataGridView).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dgv, {EventArgs.Empty})
+            Assert.Null(dgv.CurrentRow)
+        End Using
+    End Sub
+
 End Class
