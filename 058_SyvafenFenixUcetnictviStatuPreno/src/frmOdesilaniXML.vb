@@ -262,13 +262,7 @@ Public Class frmOdesilaniXML
                 End If
                 StatusPruzkum = 33
             Next
-            btnPrerusitZpracovani.Visible = False
-            btnJenUlozitObalku.Enabled = True
-            btnSifrovatUlozit.Enabled = True
-            btnSifrovatOdeslat.Enabled = True
-            Cursor = Cursors.Default
-            pgbPrubeh.Visible = False
-            lblStatusInfo.Visible = False
+            UkoncitZobrazeniZpracovani()
             StatusPruzkum = 34
 
             'Vložení nastaveních údajů do zpravy typu Davka pro potřeby zobrazení náhledu na tisk a tisk
@@ -299,15 +293,23 @@ Public Class frmOdesilaniXML
             ZobrazSeznamZpravKOdeslani()
             StatusPruzkum = 41
         Catch x As Exception
-            btnPrerusitZpracovani.Visible = False
-            btnJenUlozitObalku.Enabled = True
-            btnSifrovatUlozit.Enabled = True
-            btnSifrovatOdeslat.Enabled = True
-            Cursor = Cursors.Default
-            pgbPrubeh.Visible = False
-            lblStatusInfo.Visible = False
+            UkoncitZobrazeniZpracovani()
             MessageBox.Show("Došlo k chybě při pokusu o zpracování vybraných výkazů:" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Kontrolní bod: " & StatusPruzkum & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & x.Message, "Chyba", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Ends the busy state of a processing run: the start buttons are enabled again and the
+    ''' progress display is hidden.
+    ''' </summary>
+    Private Sub UkoncitZobrazeniZpracovani()
+        btnPrerusitZpracovani.Visible = False
+        btnJenUlozitObalku.Enabled = True
+        btnSifrovatUlozit.Enabled = True
+        btnSifrovatOdeslat.Enabled = True
+        Cursor = Cursors.Default
+        pgbPrubeh.Visible = False
+        lblStatusInfo.Visible = False
     End Sub
 
     Private Sub UlozitSouborXmlObalka(ByVal AdresarProXML As String, ByVal IdObalky As Integer)
