@@ -767,7 +767,7 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox39 {
         }
     }
 
-    // From csuis_v2/csuis_v2.3.cs
+    // From csuis_v2/csuis_v2.RozvahaSoupisyAndPriloha.cs
     /// <remarks/>
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0")]
     [System.SerializableAttribute()]

@@ -75,7 +75,7 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox40 {
         public string ID { get; set; }
     }
 
-    // From csuis_v2/csuis_v2.3.cs
+    // From csuis_v2/csuis_v2.RozvahaSoupisyAndPriloha.cs
     /// <remarks/>
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0")]
     [System.SerializableAttribute()]
@@ -109,7 +109,7 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox40 {
         }
     }
 
-    // From csuis_v2/csuis_v2.3.cs
+    // From csuis_v2/csuis_v2.RozvahaSoupisyAndPriloha.cs
     /// <remarks/>
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0")]
     [System.SerializableAttribute()]
@@ -203,7 +203,7 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox40 {
         }
     }
 
-    // From csuis_v2/csuis_v2.3.cs
+    // From csuis_v2/csuis_v2.RozvahaSoupisyAndPriloha.cs
     /// <remarks/>
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0")]
     [System.SerializableAttribute()]
@@ -238,7 +238,7 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox40 {
         }
     }
 
-    // From csuis_v2/csuis_v2.3.cs
+    // From csuis_v2/csuis_v2.RozvahaSoupisyAndPriloha.cs
     /// <remarks/>
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0")]
     [System.SerializableAttribute()]
@@ -273,7 +273,7 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox40 {
         }
     }
 
-    // From csuis_v2/csuis_v2.3.cs
+    // From csuis_v2/csuis_v2.RozvahaSoupisyAndPriloha.cs
     /// <remarks/>
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0")]
     [System.SerializableAttribute()]

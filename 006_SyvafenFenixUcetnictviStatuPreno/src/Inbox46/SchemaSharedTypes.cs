@@ -706,7 +706,7 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox46 {
         }
     }
 
-    // From Inbox36/Inbox36.3.cs
+    // From Inbox36/Inbox36.PapDetailsAndPKP.cs
     [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="urn:cz:isvs:micr:schemas:PAP:Cast17:v1")]
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
     [System.SerializableAttribute()]
@@ -740,7 +740,7 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox46 {
         }
     }
 
-    // From Inbox36/Inbox36.3.cs
+    // From Inbox36/Inbox36.PapDetailsAndPKP.cs
     [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="urn:cz:isvs:micr:schemas:PAP:Cast17:v1")]
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
     [System.SerializableAttribute()]

@@ -241,7 +241,7 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox52 {
         }
     }
 
-    // From Inbox36/Inbox36.3.cs
+    // From Inbox36/Inbox36.PapDetailsAndPKP.cs
     [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="urn:cz:isvs:micr:schemas:PKP:Cast3:v1")]
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
     [System.SerializableAttribute()]
@@ -275,7 +275,7 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox52 {
         }
     }
 
-    // From Inbox36/Inbox36.3.cs
+    // From Inbox36/Inbox36.PapDetailsAndPKP.cs
     [System.Xml.Serialization.XmlTypeAttribute(AnonymousType=true, Namespace="urn:cz:isvs:micr:schemas:PKP:Cast4:v1")]
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.4084.0")]
     [System.SerializableAttribute()]

@@ -11,7 +11,7 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.vMon {
     using System.Xml.Serialization;
     using Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Base;
 
-    // From Inbox54/Inbox54.4.cs
+    // From Inbox54/Inbox54.EnvelopeTypes.cs
     /// <remarks/>
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0")]
     [System.SerializableAttribute()]
@@ -113,7 +113,7 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.vMon {
         }
     }
 
-    // From Inbox54/Inbox54.4.cs
+    // From Inbox54/Inbox54.EnvelopeTypes.cs
     /// <remarks/>
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0")]
     [System.SerializableAttribute()]
@@ -251,7 +251,7 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.vMon {
         }
     }
 
-    // From Inbox54/Inbox54.4.cs
+    // From Inbox54/Inbox54.EnvelopeTypes.cs
     /// <remarks/>
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0")]
     [System.SerializableAttribute()]
@@ -327,7 +327,7 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.vMon {
         }
     }
 
-    // From Inbox54/Inbox54.4.cs
+    // From Inbox54/Inbox54.EnvelopeTypes.cs
     /// <remarks/>
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0")]
     [System.SerializableAttribute()]
@@ -403,7 +403,7 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.vMon {
         }
     }
 
-    // From Inbox54/Inbox54.4.cs
+    // From Inbox54/Inbox54.EnvelopeTypes.cs
     /// <remarks/>
     [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0")]
     [System.SerializableAttribute()]
