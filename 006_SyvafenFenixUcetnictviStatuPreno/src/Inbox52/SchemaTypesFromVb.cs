@@ -5,7 +5,7 @@
 
 namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox52 {
 
-    // From 005_SyvafenFenixUcetnictviStatuPreno/src/vMon/Reference.2.vb
+    // From 005_SyvafenFenixUcetnictviStatuPreno/src/vMon/Reference.RezervaceAndRozpoctoveOpatreni.vb
     [System.SerializableAttribute()]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Cus:v1")]
     public partial class MessageFooterType {

@@ -36,7 +36,7 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox54 {
 
     }
 
-    // From 005_SyvafenFenixUcetnictviStatuPreno/src/vMon/Reference.3.vb
+    // From 005_SyvafenFenixUcetnictviStatuPreno/src/vMon/Reference.CoreAndPapDetailTypes.vb
     [System.SerializableAttribute()]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:mfcr:iissp:schemas:SeznamUJDKCS:v1")]
     public partial class JednotkyUcetniPrehledType {
@@ -49,7 +49,7 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox54 {
 
     }
 
-    // From 005_SyvafenFenixUcetnictviStatuPreno/src/vMon/Reference.2.vb
+    // From 005_SyvafenFenixUcetnictviStatuPreno/src/vMon/Reference.RezervaceAndRozpoctoveOpatreni.vb
     [System.SerializableAttribute()]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:mfcr:iissp:schemas:Cus:v1")]
     public partial class MessageFooterType {
@@ -75,7 +75,7 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox54 {
 
     }
 
-    // From 005_SyvafenFenixUcetnictviStatuPreno/src/vMon/Reference.3.vb
+    // From 005_SyvafenFenixUcetnictviStatuPreno/src/vMon/Reference.CoreAndPapDetailTypes.vb
     [System.SerializableAttribute()]
     [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:cz:mfcr:iissp:schemas:SeznamUJDKCS:v1")]
     public partial class SpoluvlastnikType {
