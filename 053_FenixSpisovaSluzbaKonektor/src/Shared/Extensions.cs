@@ -646,7 +646,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                     //uložení do zásílkovny
                     if (nastaveni.NastaveniESSSParametry.EssDokument != null)
                     {
-                        var ess = FenixRepository.DeleteOldEssZasilka(
+                        FenixRepository.DeleteOldEssZasilka(
                             _dbContext,
                             dokument,
                             nastaveniMajitel,
