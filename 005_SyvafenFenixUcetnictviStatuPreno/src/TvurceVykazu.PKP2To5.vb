@@ -250,7 +250,6 @@ Partial Public Class TvurceVykazu
                             sPolozkaCislo = Trim(Mid(sCast, iPoz + 1))
                         End If
                         If sKodVykazu <> "" And sPolozkaCislo <> "" Then
-                            '#19998 - 13.02.2017
                             'Pokud je více deklarovaných hodnot (OBDOBIBEZNE / OBDOBIMINULE) tak vypíše zvlášť.
                             'Pokud u jedné pol. nejsou deklarované hodnoty u sloupce OBDOBIMINULE, tak vypíše pouze pol. kterou má vyplněnou. To samé u sloupce OBDOBIBEZNE.
                             bJit = False

@@ -10,7 +10,7 @@ Namespace vMon
 Partial Public Class Rozvaha
 
     ''' <summary>
-    ''' (#145215) Vrací celkový název CSV souboru (bez přípony!)
+    ''' Vrací celkový název CSV souboru (bez přípony!)
     ''' </summary>
     Public Function M_04_VratNazevSouboru(ByVal caseid As String, ByVal obdobi As Integer, custom_paramety As Dictionary(Of String, String)) As String
 
@@ -47,7 +47,7 @@ Partial Public Class Rozvaha
     End Function
 
     ''' <summary>
-    ''' (#145215) Vrací název SESTAVY (bez přípony!), která se bude formátovat do XML souborů!
+    ''' Vrací název SESTAVY (bez přípony!), která se bude formátovat do XML souborů!
     ''' </summary>
     Public Function M_04_VratNazevSestavy(ByVal caseid As String, ByVal obdobi As Integer) As String
 
@@ -60,7 +60,7 @@ Partial Public Class Rozvaha
     End Function
 
     ''' <summary>
-    ''' (#145215) Metoda zformátuje část ( A F N O ) do výstupního CSV, 
+    ''' Metoda zformátuje část ( A F N O ) do výstupního CSV, 
     ''' kde jeho hlavička je KOLEJ a data ve sloupcích
     ''' </summary>
     Public Function M_04_VratZformatovanyOdkaz_AaF(ByVal obdobi As Integer) As String
