@@ -380,7 +380,7 @@ Public Class Convertor : Implements IConvertor
         Dim Page As Integer = 0
         Dim tempImages As New List(Of String)()
         Dim fontZaznamu As New XFont("Courier New", 11, XFontStyle.Regular)
-        Dim fontPatickayHlavicka As New XFont("Courier New", 10, XFontStyle.Regular)
+        Dim fontPaticky As New XFont("Courier New", 10, XFontStyle.Regular)
         Dim tempPdfs As New List(Of String)
         Dim uspech As Boolean = False
         OvladatProgress(True, "Generování PDF")
@@ -564,13 +564,13 @@ Public Class Convertor : Implements IConvertor
                 Dim footerCenter As New XRect(40, footerY + 10, sirkaStrany - 40 - 40, 20)
 
                 ' Patička vlevo
-                gfx.DrawString(paticka, fontPatickayHlavicka, XBrushes.Gray, footerCenter, XStringFormats.CenterLeft)
+                gfx.DrawString(paticka, fontPaticky, XBrushes.Gray, footerCenter, XStringFormats.CenterLeft)
 
                 ' Stránka na střed
-                gfx.DrawString("Strana " & Page, fontPatickayHlavicka, XBrushes.Gray, footerCenter, XStringFormats.Center)
+                gfx.DrawString("Strana " & Page, fontPaticky, XBrushes.Gray, footerCenter, XStringFormats.Center)
 
                 ' Datum a čas vpravo
-                gfx.DrawString("Tisk " & DateTime.Now.ToString("dd.MM.yyyy HH:mm:ss"), fontPatickayHlavicka, XBrushes.Gray, footerCenter, XStringFormats.CenterRight)
+                gfx.DrawString("Tisk " & DateTime.Now.ToString("dd.MM.yyyy HH:mm:ss"), fontPaticky, XBrushes.Gray, footerCenter, XStringFormats.CenterRight)
 
                 ' The graphics object is released before Save so the page content is complete.
                 gfx.Dispose()
