@@ -105,7 +105,7 @@ Public Class Convertor : Implements IConvertor
 
             Using fs As New System.IO.FileStream(outputPdf, System.IO.FileMode.Create, System.IO.FileAccess.Write, System.IO.FileShare.None)
                 Dim doc As New iTextSharp.text.Document
-                Dim writer As iTextSharp.text.pdf.PdfWriter = iTextSharp.text.pdf.PdfWriter.GetInstance(doc, fs)
+                iTextSharp.text.pdf.PdfWriter.GetInstance(doc, fs)
                 doc.Open()
 
                 ' An embedded Identity-H font is used so text outside Latin-1, such as Czech
@@ -142,7 +142,7 @@ Public Class Convertor : Implements IConvertor
 
             Using fs As New System.IO.FileStream(outputPdf, System.IO.FileMode.Create, System.IO.FileAccess.Write, System.IO.FileShare.None)
                 Dim doc As New iTextSharp.text.Document
-                Dim writer As iTextSharp.text.pdf.PdfWriter = iTextSharp.text.pdf.PdfWriter.GetInstance(doc, fs)
+                iTextSharp.text.pdf.PdfWriter.GetInstance(doc, fs)
                 doc.Open()
 
                 ' The control only turns RTF into plain text; all formatting is lost, and it is
