@@ -249,8 +249,7 @@ Public Class Convertor : Implements IConvertor
         rightY += 30
 
         ' QR kód pod obě části
-        Dim leftBoxYMax As Double = Math.Max(y + boxHeight, rightY)
-        y = leftBoxYMax
+        y = Math.Max(y + boxHeight, rightY)
 
         Dim qrBitmap As System.Drawing.Image = Convertor.GetQrImage()
         Using qrStream As New MemoryStream()
@@ -267,8 +266,7 @@ Public Class Convertor : Implements IConvertor
         gfx.DrawLine(XPens.Black, lineLeft, bottomY, lineRight, bottomY)
 
         ' Spodní patička s uživatelem a jménem systému
-        Dim currentUser As String = Environment.UserName
-        Dim footerText As String = "Vytiskl systém Fenix – uživatel: " & currentUser
+        Dim footerText As String = "Vytiskl systém Fenix – uživatel: " & Environment.UserName
 
         gfx.DrawString(footerText, fontSmall, XBrushes.Gray, New XRect(leftMargin, bottomY + 10, page.Width.Point - 2 * leftMargin, 20), XStringFormats.TopLeft)
         ' === Uložení ===
