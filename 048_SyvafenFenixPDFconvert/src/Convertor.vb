@@ -612,7 +612,6 @@ Public Class Convertor : Implements IConvertor
             ' Errors are shown and swallowed, so the progress window still closes; the open
             ' prompt appears only after success.
             MsgBox("Chyba: " & ex.Message, MsgBoxStyle.Critical, "Chyba při generování PDF")
-        Finally
         End Try
         OvladatProgress(False, "")
 
