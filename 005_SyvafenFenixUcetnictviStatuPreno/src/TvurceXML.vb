@@ -153,14 +153,14 @@ Public Class TvurceXML
            SCSUIS = Nothing
 
            'ODESLATEL - Naplněný blok pro odesílatele - tj. ÚJ 
-           Dim MODELO As Inbox52.SenderSubjectType
+           Dim Odesilatel As Inbox52.SenderSubjectType
            With EnvelopeHeader
                .Sender = New csuis.Inbox52.SenderSubjectType
-               MODELO = .Sender
+               Odesilatel = .Sender
            End With
 
            'Odesílací alternativa 2. ÚJ.
-           With MODELO
+           With Odesilatel
                .Module = Nothing 'Není požadováno
                .SubjectName = New csuis.Inbox52.TextType : .SubjectName.Value = UJ.Nazev
                .SubjectUnitId = Nothing 'Žádná jednotka subjektu.
@@ -285,14 +285,14 @@ Public Class TvurceXML
            SCSUIS = Nothing
 
            'ODESLATEL - Naplněný blok pro odesílatele - tj. ÚJ 
-           Dim MODELO As Inbox54.SenderSubjectType
+           Dim Odesilatel As Inbox54.SenderSubjectType
            With EnvelopeHeader
                .Sender = New csuis.Inbox54.SenderSubjectType
-               MODELO = .Sender
+               Odesilatel = .Sender
            End With
 
            'Odesílací alternativa 2. ÚJ.
-           With MODELO
+           With Odesilatel
                .Module = Nothing 'Není požadováno
                .SubjectName = New csuis.Inbox54.TextType : .SubjectName.Value = UJ.Nazev
                .SubjectUnitId = Nothing 'Žádná jednotka subjektu.
