@@ -202,21 +202,21 @@ Partial Public Class TvurceVykazu
 
         'part-VI
         ReDim NewVykaz.UctyBankovniStavyAObraty(3)
-        Dim iu2 As Short = 0
+        Dim cisloRadku As Short = 0
         For iu As Short = 0 To 3
             NewVykaz.UctyBankovniStavyAObraty(iu) = New Csuis.Inbox51.VykazFin212MVykazRadek4()
             With NewVykaz.UctyBankovniStavyAObraty(iu)
                 ' Row numbers step by 10 from 6010, so iu 0 to 3 gives 6010, 6020, 6030 and
                 ' 6040, each read from columns 61 to 63.
-                iu2 = 6010 + 10 * iu
+                cisloRadku = 6010 + 10 * iu
                 .RadekCislo = New Csuis.Inbox51.radekCisloCastVIType()
-                .RadekCislo.Value = iu2.ToString
+                .RadekCislo.Value = cisloRadku.ToString
                 .StavPocatecni = New Csuis.Inbox51.FinancniCastkaType()
-                .StavPocatecni.Value = Vykaz.DejHodnotuVykazu(600, iu2, 61, 0, "", "", "")
+                .StavPocatecni.Value = Vykaz.DejHodnotuVykazu(600, cisloRadku, 61, 0, "", "", "")
                 .StavKonecObdobi = New Csuis.Inbox51.FinancniCastkaType()
-                .StavKonecObdobi.Value = Vykaz.DejHodnotuVykazu(600, iu2, 62, 0, "", "", "")
+                .StavKonecObdobi.Value = Vykaz.DejHodnotuVykazu(600, cisloRadku, 62, 0, "", "", "")
                 .ZmenaStavu = New Csuis.Inbox51.FinancniCastkaType()
-                .ZmenaStavu.Value = Vykaz.DejHodnotuVykazu(600, iu2, 63, 0, "", "", "")
+                .ZmenaStavu.Value = Vykaz.DejHodnotuVykazu(600, cisloRadku, 63, 0, "", "", "")
                 .UcetNazev = Nothing
             End With
         Next
