@@ -520,7 +520,6 @@ Public Class NahravacXML
         '' ale třeba si nahrát všechny sestavy a hlavně obálky, s jakými bylo přicházeno. 
         xmlObalka = Replace(xmlObalka, "<msg:Envelope ", "<msg:EnvelopeType ")
         xmlObalka = Replace(xmlObalka, "</msg:Envelope>", "</msg:EnvelopeType>")
-        Dim T2 As Type = GetType(Inbox56.EnvelopeType)
         Dim reader As StringReader = Nothing
         Dim serializer As XmlSerializer = New XmlSerializer(T, XMLTools.GetXmlNamespaceVykazu(T))
 
