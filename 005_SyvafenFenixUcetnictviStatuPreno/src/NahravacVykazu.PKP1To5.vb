@@ -21,7 +21,7 @@ Partial Public Class NahravacVykazu
             Dim objVykaz As UcetniVykaz
             ' Written only when ZaverkaUcetniKonsolidovana is present. If it is present and False,
             ' "N" is stored; if it is absent, nothing is stored.
-            Dim strKonsolod As String = "N"
+            Dim strKonsolidace As String = "N"
 
             ' souhrny nemaji hlavicku
             intVykazID = UlozNovouHlavickuVykazu(.VykazHlavicka, TypVykazu.EOznaceniTypu.PKP1, Rok, Obdobi, TypHodnoty)
@@ -37,9 +37,9 @@ Partial Public Class NahravacVykazu
 
             If Not IsNothing(.ZaverkaUcetniKonsolidovana) Then
                 If .ZaverkaUcetniKonsolidovana.Value Then
-                    strKonsolod = "A"
+                    strKonsolidace = "A"
                 End If
-                objVykaz.ZapisJinouHodnotuVykazu(strKonsolod, 101, 1, 1, TypHodnoty)
+                objVykaz.ZapisJinouHodnotuVykazu(strKonsolidace, 101, 1, 1, TypHodnoty)
             End If
 
             Dim strpocet As String = "0"

@@ -429,8 +429,8 @@ Public Class UcetniVykaz
       dotaz = dotaz & " WHERE id_vykaz=? AND cast_vykazu=? AND radek=? AND sloupec=?"
       dotaz = dotaz & " AND partner1=? AND partner2=?"
 
-      Dim predpokadType As Boolean = False
-      Dim predpokadDoplnek As Boolean = False
+      Dim predpokladType As Boolean = False
+      Dim predpokladDoplnek As Boolean = False
 
       ' For these statement types and parts the cell is identified by the numeric supplement
       ' radek_doplnek. For all others it is identified by the text supplement radek_doplnek2.
@@ -441,15 +441,15 @@ Public Class UcetniVykaz
         Or InterniCisloTypu = TypVykazu.EOznaceniTypu.PKP5 _
         Or (InterniCisloTypu = TypVykazu.EOznaceniTypu.PKP And CastVykazu = 500) Then
 
-        predpokadType = True
+        predpokladType = True
       Else
-        predpokadDoplnek = True
+        predpokladDoplnek = True
       End If
 
-      If predpokadType Then
+      If predpokladType Then
         dotaz = dotaz & " AND radek_doplnek=?"
       End If
-      If predpokadDoplnek Then
+      If predpokladDoplnek Then
         dotaz = dotaz & " AND radek_doplnek2=?"
       End If
 
@@ -469,10 +469,10 @@ Public Class UcetniVykaz
 
             ' These are added in the same order and under the same flags as the WHERE conditions
             ' above, because markers bind by position.
-            If predpokadType Then
+            If predpokladType Then
               .Add(New OleDbParameter("radek_doplnek", OleDbType.Integer)).Value = RadekDoplnek
             End If
-            If predpokadDoplnek Then
+            If predpokladDoplnek Then
               .Add(New OleDbParameter("radek_doplnek2", OleDbType.VarChar)).Value = Doplnek2
             End If
 

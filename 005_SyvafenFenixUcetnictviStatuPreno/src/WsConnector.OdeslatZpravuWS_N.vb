@@ -20,12 +20,12 @@ Partial Public Class WsConnector
 
         'Inicializace služby CSUIS
         Dim ws As New Csuis.csuis.SI_ENCRYPTED_MESSAGEService() 'V ws se nyní nachází připojení do CSÚIS.
-        Dim cooks As New CookieContainer     'CookieContainer je třída možná pro ukládání souborů cookie.
+        Dim cookies As New CookieContainer     'CookieContainer je třída možná pro ukládání souborů cookie.
 
         'Zpracování chyb - volání služby
         Try
             With ws
-                .CookieContainer = cooks
+                .CookieContainer = cookies
                 .Url = UrlCsuis 'VEREJNY
                 ' Seconds to milliseconds: 60 becomes 60000.
                 .Timeout = 1000 * Nastaveni.Globalni.TimeoutCSUIS

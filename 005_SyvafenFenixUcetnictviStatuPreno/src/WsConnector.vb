@@ -32,12 +32,12 @@ Partial Public Class WsConnector
         'Inicializace služby CSUIS
         Dim ws As New Csuis.csuis_v2.ENVELOPE_MESSAGEService()
         ' A new container on every call, so no cookies carry over between sends.
-        Dim cooks As New CookieContainer
+        Dim cookies As New CookieContainer
 
         'Zpracování chyb - volání služby
         Try
             With ws
-                .CookieContainer = cooks
+                .CookieContainer = cookies
                 .Url = UrlCsuisCert 'VEREJNY_CRT
                 ' TimeoutCSUIS is in seconds and Timeout is in milliseconds: a setting of 30 gives
                 ' 30000.
@@ -148,12 +148,12 @@ Partial Public Class WsConnector
 
         'Inicializace služby CSUIS
         Dim ws As New Csuis.csuis.SI_ENCRYPTED_MESSAGEService() 'V ws se nyní nachází připojení do CSÚIS.
-        Dim cooks As New CookieContainer     'CookieContainer je třída možná pro ukládání souborů cookie.
+        Dim cookies As New CookieContainer     'CookieContainer je třída možná pro ukládání souborů cookie.
 
         'Zpracování chyb - volání služby
         Try
             With ws
-                .CookieContainer = cooks
+                .CookieContainer = cookies
                 .Url = UrlCsuis 'VEREJNY
                 .Timeout = 1000 * Nastaveni.Globalni.TimeoutCSUIS
                 ' Credentials are built on each call from the arguments and are not kept on the

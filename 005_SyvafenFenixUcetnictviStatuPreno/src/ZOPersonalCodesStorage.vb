@@ -201,10 +201,10 @@ Public Class ZOPersonalCodesStorage
 
             bytesBinaryZipFile = CType(Result, Byte())
 
-            Dim strSqlSelct = "SELECT COUNT(id_zodpovedna_osoba) FROM usp_zo_personal_codes WHERE id_zodpovedna_osoba = ?"
+            Dim strSqlSelect = "SELECT COUNT(id_zodpovedna_osoba) FROM usp_zo_personal_codes WHERE id_zodpovedna_osoba = ?"
             Using Conn As New OleDbConnection(ConnectionKeeper.ConnString)
                 Conn.Open()
-                Using myCommand As New OleDbCommand(strSqlSelct, Conn)
+                Using myCommand As New OleDbCommand(strSqlSelect, Conn)
                     myCommand.Parameters.Add(New OleDbParameter("id_zodpovedna_osoba", OleDbType.Integer)).Value = idZodpovednaOsoba
                     Dim PcsCount = myCommand.ExecuteScalar()
                     ' The command is reused, so old parameters must go. OLE DB binds "?" by
