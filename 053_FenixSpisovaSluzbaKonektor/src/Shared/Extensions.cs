@@ -301,35 +301,32 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                             zamerovanaAdresaVypraveni = true;
                     }
 
-                    var emailEmpty = false;
-                    // Despite the name, emailEmpty is true when a non-blank e-mail is present; the
-                    // same inverted meaning holds for idschEmpty and the two AdresaEmpty flags
-                    // below.
+                    var emailPresent = false;
                     if (adresatSubjektu[i].Email != "")
-                        emailEmpty = !string.IsNullOrWhiteSpace(adresatSubjektu[i].Email?.Trim());
+                        emailPresent = !string.IsNullOrWhiteSpace(adresatSubjektu[i].Email?.Trim());
 
-                    var idschEmpty = false;
+                    var idschPresent = false;
                     if (adresatSubjektu[i].IdDb != "")
-                        idschEmpty = !string.IsNullOrWhiteSpace(adresatSubjektu[i].IdDb?.Trim());
+                        idschPresent = !string.IsNullOrWhiteSpace(adresatSubjektu[i].IdDb?.Trim());
 
                     // An address id of 0 means no address; for example Adresa = 0 gives
-                    // dorucovaciAdresaEmpty = false and skips delivery-address dispatch.
-                    var dorucovaciAdresaEmpty = adresatSubjektu[i].Adresa != 0;
-                    var trvalaAdresaEmpty = adresatSubjektu[i].AdresaTrvala != 0;
+                    // dorucovaciAdresaPresent = false and skips delivery-address dispatch.
+                    var dorucovaciAdresaPresent = adresatSubjektu[i].Adresa != 0;
+                    var trvalaAdresaPresent = adresatSubjektu[i].AdresaTrvala != 0;
 
                     // See if message delivery is requested, but mail box ID is empty
-                    if (zpusobVypraveni == EnAdresaVypraveni.EmailDoPrijeti && emailEmpty == false)
+                    if (zpusobVypraveni == EnAdresaVypraveni.EmailDoPrijeti && emailPresent == false)
                         continue;
 
                     // See if message delivery is requested, but DS ID is empty
-                    if (zpusobVypraveni == EnAdresaVypraveni.DatovaZpravaDoDoruceni && idschEmpty == false)
+                    if (zpusobVypraveni == EnAdresaVypraveni.DatovaZpravaDoDoruceni && idschPresent == false)
                         continue;
 
-                    if (zpusobVypraveni == EnAdresaVypraveni.Trvala && trvalaAdresaEmpty == false)
+                    if (zpusobVypraveni == EnAdresaVypraveni.Trvala && trvalaAdresaPresent == false)
                         continue;
 
                     // See if delivery is requested, but delivery address is empty
-                    if (zpusobVypraveni == EnAdresaVypraveni.Dorucovaci && dorucovaciAdresaEmpty == false)
+                    if (zpusobVypraveni == EnAdresaVypraveni.Dorucovaci && dorucovaciAdresaPresent == false)
                         continue;
 
                     String nazevAdr = string.Empty;
@@ -348,9 +345,9 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                     // For e-mail and data-box dispatch the address text is replaced by the e-mail
                     // or data-box id, so the composed postal text chosen above is used only for
                     // postal dispatch.
-                    if (zpusobVypraveni == EnAdresaVypraveni.EmailDoPrijeti & emailEmpty)
+                    if (zpusobVypraveni == EnAdresaVypraveni.EmailDoPrijeti & emailPresent)
                         adresaAdr = adresatSubjektu[i].Email;
-                    if (zpusobVypraveni == EnAdresaVypraveni.DatovaZpravaDoDoruceni & idschEmpty)
+                    if (zpusobVypraveni == EnAdresaVypraveni.DatovaZpravaDoDoruceni & idschPresent)
                         adresaAdr = adresatSubjektu[i].IdDb;
 
                     adresatKontext.publishNewEssAdresaVazbaDorucovaci = new EssAdresaVazba();
@@ -479,7 +476,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                     }
 
                     // adresa trvala
-                    if (trvalaAdresaEmpty)
+                    if (trvalaAdresaPresent)
                     {
                         adresatKontext.publishNewEssAdresaVazbaTrvala = FenixRepository.PublishNewEssAdresa(_dbContext, adresatSubjektu[i], adresatSubjektu[i].AdresaTrvala, adresatKontext.publishNewEssSubjektVazba, EnAdresaVypraveni.Trvala, adresatKontext.vypravaKontext.fenixIco);
 
@@ -563,7 +560,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                     }
 
                     // emailAdresa
-                    if (emailEmpty)
+                    if (emailPresent)
                     {
                         // The e-mail address record is created whenever an e-mail is present,
                         // whatever the chosen dispatch method.
@@ -580,7 +577,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                     }
 
                     // DatoveSchranky
-                    if (idschEmpty)
+                    if (idschPresent)
                     {
                         // The data-box address record likewise does not depend on the chosen
                         // dispatch method.
