@@ -472,7 +472,7 @@ public partial class FrmEssSpisVyber : Window
                 }
                 else
                 {
-                    bool fasleContinue = true;
+                    bool pokracovat = true;
                     if (DataContext is EssSpisVyberViewModel essSpisVyberViewModel)
                     {
                         if (essSpisVyberViewModel.essDoslyDokumentViewModel != null)
@@ -481,10 +481,10 @@ public partial class FrmEssSpisVyber : Window
                             // picked. Choosing "Dokumenty" snaps back to folders, and the document
                             // layout is never shown.
                             RecordTypeComboBox.SelectedIndex = 0;
-                            fasleContinue = false;
+                            pokracovat = false;
                         }
                     }
-                    if (fasleContinue)
+                    if (pokracovat)
                     { 
                         FolderNumberLabel.Visibility = Visibility.Collapsed;
                         FolderNumberTextBox.Visibility = Visibility.Collapsed;
