@@ -34,7 +34,7 @@ Public Class VMonKRKPrehledValues
         Get
             ' Val keeps only the leading number, then pads it to eight digits: "987" becomes
             ' "00000987". Text with no leading digits gives "00000000".
-            Return Format(Val(_Ico), "00000000")
+            Return Format(Val(_Ico), DataGridViewParamSettings.ICO_FORMAT)
         End Get
     End Property
     Public ReadOnly Property UcetniJednotkaNazev As String
@@ -62,7 +62,7 @@ Public Class VMonKRKPrehledValues
         params(0).Width = 72
         params(0).Alignment = DataGridViewContentAlignment.MiddleCenter
         params(0).HeaderText = "IČO"
-        params(0).DefaultCellStyleFormat = "00000000"
+        params(0).DefaultCellStyleFormat = DataGridViewParamSettings.ICO_FORMAT
         params(0).Visible = True
 
         params(1) = New DataGridWiewColumnHeaderParams()
@@ -75,7 +75,7 @@ Public Class VMonKRKPrehledValues
         params(2).Width = 72
         params(2).Alignment = DataGridViewContentAlignment.MiddleCenter
         params(2).HeaderText = "Datum kontroly"
-        params(2).DefaultCellStyleFormat = "dd.MM.yyyy"
+        params(2).DefaultCellStyleFormat = DataGridViewParamSettings.DATUM_FORMAT_CZECH
         params(2).Visible = True
 
         params(3) = New DataGridWiewColumnHeaderParams()

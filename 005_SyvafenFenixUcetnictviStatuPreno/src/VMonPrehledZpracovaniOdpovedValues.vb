@@ -32,7 +32,7 @@ Public Class VMonPrehledZpracovaniOdpovedValues
             ' Val reads only the leading number, and the result is padded to eight digits, so
             ' "12345" becomes "00012345". The property returns text, so the padding is done
             ' here.
-            Return Format(Val(_Ico), "00000000")
+            Return Format(Val(_Ico), DataGridViewParamSettings.ICO_FORMAT)
         End Get
     End Property
     Public ReadOnly Property typDatoveZpravy As String
@@ -60,7 +60,7 @@ Public Class VMonPrehledZpracovaniOdpovedValues
         params(0).Width = 72
         params(0).Alignment = DataGridViewContentAlignment.MiddleCenter
         params(0).HeaderText = "IČO"
-        params(0).DefaultCellStyleFormat = "00000000"
+        params(0).DefaultCellStyleFormat = DataGridViewParamSettings.ICO_FORMAT
         params(0).Visible = True
 
         params(1) = New DataGridWiewColumnHeaderParams()
@@ -73,7 +73,7 @@ Public Class VMonPrehledZpracovaniOdpovedValues
         params(2).Width = 72
         params(2).Alignment = DataGridViewContentAlignment.MiddleCenter
         params(2).HeaderText = "Termín"
-        params(2).DefaultCellStyleFormat = "dd.MM.yyyy"
+        params(2).DefaultCellStyleFormat = DataGridViewParamSettings.DATUM_FORMAT_CZECH
         params(2).Visible = True
 
         params(3) = New DataGridWiewColumnHeaderParams()

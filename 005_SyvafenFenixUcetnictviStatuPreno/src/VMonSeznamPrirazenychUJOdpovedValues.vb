@@ -29,7 +29,7 @@ Public Class VMonSeznamPrirazenychUJOdpovedValues
         Get
             ' Same eight-digit padding as the other rows: "987" gives "00000987". Text with no
             ' leading digits gives "00000000".
-            Return Format(Val(_Ico), "00000000")
+            Return Format(Val(_Ico), DataGridViewParamSettings.ICO_FORMAT)
         End Get
     End Property
     Public ReadOnly Property UcetniJednotkaNazev As String
@@ -73,7 +73,7 @@ Public Class VMonSeznamPrirazenychUJOdpovedValues
         params(0).Width = 72
         params(0).Alignment = DataGridViewContentAlignment.MiddleCenter
         params(0).HeaderText = "IČO"
-        params(0).DefaultCellStyleFormat = "00000000"
+        params(0).DefaultCellStyleFormat = DataGridViewParamSettings.ICO_FORMAT
         params(0).Visible = True
 
         params(1) = New DataGridWiewColumnHeaderParams()

@@ -64,7 +64,7 @@ Public Class VMonSeznamVykazuOdpovedValues
             ' Val takes the number at the start of the text and stops at the first character
             ' that cannot belong to it. The result is padded to eight digits, so "4711" shows
             ' as "00004711" and "47A11" as "00000047".
-            Return Format(Val(_Ico), "00000000")
+            Return Format(Val(_Ico), DataGridViewParamSettings.ICO_FORMAT)
         End Get
     End Property
     Public ReadOnly Property UcetniJednotkaNazev As String
@@ -123,7 +123,7 @@ Public Class VMonSeznamVykazuOdpovedValues
         params(3).HeaderText = "IČO"
         ' The Ico property already returns padded text. This format string does not have to
         ' produce the leading zeros.
-        params(3).DefaultCellStyleFormat = "00000000"
+        params(3).DefaultCellStyleFormat = DataGridViewParamSettings.ICO_FORMAT
         params(3).Visible = True
 
         params(4) = New DataGridWiewColumnHeaderParams()
@@ -143,7 +143,7 @@ Public Class VMonSeznamVykazuOdpovedValues
         params(6).Alignment = DataGridViewContentAlignment.MiddleCenter
         params(6).HeaderText = "Datum přijetí výkazu"
         ' Day first with dots: two-digit day and month, then a four-digit year.
-        params(6).DefaultCellStyleFormat = "dd.MM.yyyy"
+        params(6).DefaultCellStyleFormat = DataGridViewParamSettings.DATUM_FORMAT_CZECH
         params(6).Visible = True
 
         params(7) = New DataGridWiewColumnHeaderParams()

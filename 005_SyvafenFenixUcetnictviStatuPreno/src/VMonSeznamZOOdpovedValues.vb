@@ -104,14 +104,14 @@ Public Class VMonSeznamZOOdpovedValues
         params(4).Width = 72
         params(4).Alignment = DataGridViewContentAlignment.MiddleCenter
         params(4).HeaderText = "Platnost od"
-        params(4).DefaultCellStyleFormat = "dd.MM.yyyy"
+        params(4).DefaultCellStyleFormat = DataGridViewParamSettings.DATUM_FORMAT_CZECH
         params(4).Visible = True
 
         params(5) = New DataGridWiewColumnHeaderParams()
         params(5).Width = 72
         params(5).Alignment = DataGridViewContentAlignment.MiddleCenter
         params(5).HeaderText = "Platnost do"
-        params(5).DefaultCellStyleFormat = "dd.MM.yyyy"
+        params(5).DefaultCellStyleFormat = DataGridViewParamSettings.DATUM_FORMAT_CZECH
         params(5).Visible = True
 
         Return params
