@@ -97,28 +97,27 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis
         /// </summary>
         public static byte[] RemovePadding(byte[] decrypted, bool ivPresent)
         {
-            byte[] decryptedWithoutPadding = decrypted;
-            byte[] decrypted2 = new byte[0];
+            byte[] untilCr = new byte[0];
             if (decrypted.Length < 17)
             {
                 for (int i = 0; i < decrypted.Length; i++)
                 {
                     if (decrypted[i] == 13)
                     {
-                        decrypted2 = new byte[i];
-                        Array.Copy(decrypted, decrypted2, i);
+                        untilCr = new byte[i];
+                        Array.Copy(decrypted, untilCr, i);
                         break;
                     }
                 }
-                if (decrypted2.Length == decryptedWithoutPadding.Length && decrypted2[decrypted2.Length - 1] < 13)
+                if (untilCr.Length == decrypted.Length && untilCr[untilCr.Length - 1] < 13)
                 {
-                    int padding = decrypted2.Length - decrypted2[decrypted2.Length - 1];
+                    int padding = untilCr.Length - untilCr[untilCr.Length - 1];
                     byte[] rectified = new byte[padding];
-                    Array.Copy(decrypted2, rectified, padding);
+                    Array.Copy(untilCr, rectified, padding);
                     return rectified;
                 }
             }
-            return decrypted2;
+            return untilCr;
         }
 
         /// <summary>
@@ -137,17 +136,17 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis
                 byte[] loginBytes = AppendCRLF(Encoding.ASCII.GetBytes(login));
                 byte[] passwdBytes = AppendCRLF(Encoding.ASCII.GetBytes(passwd));
 
-                int l = aesKey.Length + loginBytes.Length + passwdBytes.Length + accEntIDBytes.Length + birthDateBytes.Length + nameBytes.Length + surnameBytes.Length;
+                int totalLength = aesKey.Length + loginBytes.Length + passwdBytes.Length + accEntIDBytes.Length + birthDateBytes.Length + nameBytes.Length + surnameBytes.Length;
 
                 int remainder = 0;
                 byte[] superBase64;
                 byte[] additionalZeros = new byte[0];
                 int offset;
-                // Zero-fills to the next multiple of 64. For example, l = 100 gives remainder 36,
+                // Zero-fills to the next multiple of 64. For example, totalLength = 100 gives remainder 36,
                 // a 128-byte buffer and 28 trailing zeros. An exact multiple adds nothing.
-                if ((remainder = l % 64) != 0)
+                if ((remainder = totalLength % 64) != 0)
                 {
-                    superBase64 = new byte[l + 64 - remainder];
+                    superBase64 = new byte[totalLength + 64 - remainder];
                     additionalZeros = new byte[64 - remainder];
                     for (int i = 0; i < additionalZeros.Length; i++)
                     {
@@ -157,7 +156,7 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis
                 }
                 else
                 {
-                    superBase64 = new byte[l];
+                    superBase64 = new byte[totalLength];
                 }
 
 
@@ -195,11 +194,11 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis
             }
             else
             {
-                byte[] decrypted2 = new byte[decrypted.Length + 2];
-                Array.Copy(decrypted, decrypted2, decrypted.Length);
-                decrypted2[decrypted2.Length - 2] = 13;
-                decrypted2[decrypted2.Length - 1] = 10;
-                return decrypted2;
+                byte[] withCrlf = new byte[decrypted.Length + 2];
+                Array.Copy(decrypted, withCrlf, decrypted.Length);
+                withCrlf[withCrlf.Length - 2] = 13;
+                withCrlf[withCrlf.Length - 1] = 10;
+                return withCrlf;
             }
             return decrypted;
         }
