@@ -11,7 +11,7 @@ namespace Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis
         /// </summary>
         public static string GetXmlNamespaceVykazu(Type vykazType)
         {
-            return ((XmlTypeAttribute)(object)Attribute.GetCustomAttribute(vykazType, typeof(XmlTypeAttribute))).Namespace;
+            return ((XmlTypeAttribute)Attribute.GetCustomAttribute(vykazType, typeof(XmlTypeAttribute))).Namespace;
         }
 
     }
