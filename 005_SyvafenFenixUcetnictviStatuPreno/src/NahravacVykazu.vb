@@ -201,7 +201,7 @@ Partial Public Class NahravacVykazu
             OK = PKZ_Vykaz_Naplnit(DirectCast(ObjVykazu, Inbox52.VykazPKZ))
         Else
             ' Any report type not listed above is logged and fails the load.
-            OK = NeimplemetovanyVykaz(ObjVykazu)
+            OK = NeimplementovanyVykaz(ObjVykazu)
         End If
 
         NahratVykazDoDb = OK
@@ -236,7 +236,7 @@ Partial Public Class NahravacVykazu
     End Function
 
 
-    Private Shared Function NeimplemetovanyVykaz(ByVal ObjVykazu As Object) As Boolean
+    Private Shared Function NeimplementovanyVykaz(ByVal ObjVykazu As Object) As Boolean
         FileWriter.PripojDoSouboru(_JmenoSouboruLogu, "Nepodporovaný typ pro načítání XML: " & ObjVykazu.GetType.ToString, True)
         Return False
     End Function
