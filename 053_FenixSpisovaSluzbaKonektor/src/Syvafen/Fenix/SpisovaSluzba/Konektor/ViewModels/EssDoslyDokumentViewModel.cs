@@ -132,7 +132,7 @@ namespace Syvafen.Fenix.SpisovaSluzba.Konektor.ViewModels
             {
                 // The parameter is the row's EssDokument.
                 return _cmdDetail ??
-                  (_cmdDetail = new CommandHandler((object param) => OtevriDeteil(param), true));
+                  (_cmdDetail = new CommandHandler((object param) => OtevriDetail(param), true));
             }
         }
         public ICommand CmdVyhledat
@@ -1320,7 +1320,7 @@ namespace Syvafen.Fenix.SpisovaSluzba.Konektor.ViewModels
         /// Opens the row's published record in the default browser. A row that was never published
         /// only shows a message.
         /// </summary>
-        private void OtevriDeteil(object parameter)
+        private void OtevriDetail(object parameter)
         {
             if (Dokument != null)
             {
