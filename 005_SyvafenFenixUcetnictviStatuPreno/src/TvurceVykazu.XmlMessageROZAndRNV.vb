@@ -46,8 +46,8 @@ Partial Public Class TvurceVykazu
             MyBase.SetStavTvorbyTestOsobaVyplnujici(KontrolaHlavickaVykazuOsobaVyplnujici(Osoba, Vykaz.InterniCisloTypu))
             If StavTvorbyTestOsobaVyplnujici = EStavTvorbyVykazu.Pokracovat _
             Or StavTvorbyTestOsobaVyplnujici = EStavTvorbyVykazu.PokracovatVynechatUdajKontaktniOsoba Then
-                Dim Osoba2 As Csuis.Base.IOsobaOdpovedna = Vykaz.GetOsobaKontrolujici
-                MyBase.SetStavTvorbyTestOsobaKontrolujici(KontrolaHlavickaVykazuOsobaKontrolujici(Osoba2, Vykaz.InterniCisloTypu))
+                Dim OsobaKontrolujici As Csuis.Base.IOsobaOdpovedna = Vykaz.GetOsobaKontrolujici
+                MyBase.SetStavTvorbyTestOsobaKontrolujici(KontrolaHlavickaVykazuOsobaKontrolujici(OsobaKontrolujici, Vykaz.InterniCisloTypu))
             End If
         ElseIf TypVykazu.TypHlavicky_VykazFin212M2026HlavickaType(Vykaz.InterniCisloTypu) Then
             'OsobaKontaktní
@@ -55,10 +55,10 @@ Partial Public Class TvurceVykazu
             MyBase.SetStavTvorbyTestOsobaKontaktni(KontrolaKontakniOsobaVykazu(Osoba, Vykaz.InterniCisloTypu, Vykaz.Rok, False))
             If StavTvorbyTestOsobaKontaktni = EStavTvorbyVykazu.Pokracovat _
             Or StavTvorbyTestOsobaKontaktni = EStavTvorbyVykazu.PokracovatVynechatUdajKontaktniOsoba Then
-                Dim Osoba2 As Csuis.Base.IOsobaKontaktni = Vykaz.GetOsobaKontaktniRozpocet
+                Dim OsobaKontaktniRozpocet As Csuis.Base.IOsobaKontaktni = Vykaz.GetOsobaKontaktniRozpocet
                 ' The last argument is True only for the budget contact person. The general
                 ' contact person above and the branch below use False.
-                MyBase.SetStavTvorbyTestOsobaKontaktniRozpocet(KontrolaKontakniOsobaVykazu(Osoba2, Vykaz.InterniCisloTypu, Vykaz.Rok, True))
+                MyBase.SetStavTvorbyTestOsobaKontaktniRozpocet(KontrolaKontakniOsobaVykazu(OsobaKontaktniRozpocet, Vykaz.InterniCisloTypu, Vykaz.Rok, True))
             End If
         Else
             Dim Osoba As Csuis.Base.IOsobaKontaktni = Vykaz.GetOsobaKontaktni
