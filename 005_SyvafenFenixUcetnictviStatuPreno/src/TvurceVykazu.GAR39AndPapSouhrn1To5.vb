@@ -13,7 +13,7 @@ Partial Public Class TvurceVykazu
     Private Function SestavitVykazGAR_Balicek39(Vykaz As UcetniVykaz, TypOrganizace As ETypOrg)
         Dim Data As New Csuis.Inbox39.GarancePoskytnute
         Dim Radky As Csuis.Inbox39.GaranceRadekType1()
-        Dim Radky2 As List(Of Integer)
+        Dim CislaRadku As List(Of Integer)
         Dim Cast As Short
         Dim Hodnota As String = ""
 
@@ -24,15 +24,15 @@ Partial Public Class TvurceVykazu
             ' IIf returns Object, so the 100 or 200 is converted to Short when it is assigned to
             ' Cast.
             Cast = IIf(i = 1, 100, 200)
-            Radky2 = Vykaz.DejRadkyProCast(Cast)
-            If Radky2.Count > 0 Then
-                ' The array is sized exactly to the row list, so Radky(j) and Radky2(j) describe
+            CislaRadku = Vykaz.DejRadkyProCast(Cast)
+            If CislaRadku.Count > 0 Then
+                ' The array is sized exactly to the row list, so Radky(j) and CislaRadku(j) describe
                 ' the same report row.
-                ReDim Radky(Radky2.Count - 1)
+                ReDim Radky(CislaRadku.Count - 1)
                 For j As Integer = 0 To Radky.Length - 1
                     Radky(j) = New Csuis.Inbox39.GaranceRadekType1
 
-                    Hodnota = Vykaz.DejJinouHodnotuVykazu(Cast, Radky2(j), 10, 0, " ", " ")
+                    Hodnota = Vykaz.DejJinouHodnotuVykazu(Cast, CislaRadku(j), 10, 0, " ", " ")
                     ' The IČO and text elements are always created. An empty value leaves the
                     ' element present with no Value.
                     Radky(j).VeritelIC = New Csuis.Inbox39.SubjektICOType
@@ -43,25 +43,25 @@ Partial Public Class TvurceVykazu
                         Radky(j).VeritelIC.Value = Format(Val(Hodnota), ICO_FORMAT)
                     End If
 
-                    Hodnota = Vykaz.DejJinouHodnotuVykazu(Cast, Radky2(j), 20, 0, " ", " ")
+                    Hodnota = Vykaz.DejJinouHodnotuVykazu(Cast, CislaRadku(j), 20, 0, " ", " ")
                     Radky(j).VeritelNazev = New Csuis.Inbox39.TextType
                     If Hodnota <> String.Empty Then
                         Radky(j).VeritelNazev.Value = Hodnota
                     End If
 
-                    Hodnota = Vykaz.DejJinouHodnotuVykazu(Cast, Radky2(j), 30, 0, " ", " ")
+                    Hodnota = Vykaz.DejJinouHodnotuVykazu(Cast, CislaRadku(j), 30, 0, " ", " ")
                     Radky(j).DluznikIC = New Csuis.Inbox39.SubjektICOType
                     If Hodnota <> String.Empty Then
                         Radky(j).DluznikIC.Value = Format(Val(Hodnota), ICO_FORMAT)
                     End If
 
-                    Hodnota = Vykaz.DejJinouHodnotuVykazu(Cast, Radky2(j), 40, 0, " ", " ")
+                    Hodnota = Vykaz.DejJinouHodnotuVykazu(Cast, CislaRadku(j), 40, 0, " ", " ")
                     Radky(j).DluznikNazev = New Csuis.Inbox39.TextType
                     If Hodnota <> String.Empty Then
                         Radky(j).DluznikNazev.Value = Hodnota
                     End If
 
-                    Hodnota = Vykaz.DejJinouHodnotuVykazu(Cast, Radky2(j), 50, 0, " ", " ")
+                    Hodnota = Vykaz.DejJinouHodnotuVykazu(Cast, CislaRadku(j), 50, 0, " ", " ")
                     Radky(j).GaranceDatum = New Csuis.Inbox39.DatumType
                     ' Text that is not a date leaves GaranceDatum present but empty.
                     If IsDate(Hodnota) Then
@@ -71,15 +71,15 @@ Partial Public Class TvurceVykazu
                     Radky(j).PohledavkaHodnotaCelkem = New Csuis.Inbox39.FinancniCastkaType
                     ' Amount columns come from DejHodnotuVykazu, while the text and date columns
                     ' above come from DejJinouHodnotuVykazu.
-                    Radky(j).PohledavkaHodnotaCelkem.Value = Vykaz.DejHodnotuVykazu(Cast, Radky2(j), 60, 0)
+                    Radky(j).PohledavkaHodnotaCelkem.Value = Vykaz.DejHodnotuVykazu(Cast, CislaRadku(j), 60, 0)
 
                     Radky(j).PohledavkaHodnotaJistina = New Csuis.Inbox39.FinancniCastkaType
-                    Radky(j).PohledavkaHodnotaJistina.Value = Vykaz.DejHodnotuVykazu(Cast, Radky2(j), 61, 0)
+                    Radky(j).PohledavkaHodnotaJistina.Value = Vykaz.DejHodnotuVykazu(Cast, CislaRadku(j), 61, 0)
 
                     Radky(j).PohledavkaHodnotaUrok = New Csuis.Inbox39.FinancniCastkaType
-                    Radky(j).PohledavkaHodnotaUrok.Value = Vykaz.DejHodnotuVykazu(Cast, Radky2(j), 62, 0)
+                    Radky(j).PohledavkaHodnotaUrok.Value = Vykaz.DejHodnotuVykazu(Cast, CislaRadku(j), 62, 0)
 
-                    Hodnota = Vykaz.DejJinouHodnotuVykazu(Cast, Radky2(j), 70, 0, " ", " ")
+                    Hodnota = Vykaz.DejJinouHodnotuVykazu(Cast, CislaRadku(j), 70, 0, " ", " ")
                     ' Unlike GaranceDatum, PlneniDatum is set to Nothing when there is no valid
                     ' date, so the element is left out.
                     If IsDate(Hodnota) Then
@@ -90,24 +90,24 @@ Partial Public Class TvurceVykazu
                     End If
 
                     Radky(j).PlneniHodnotaCelkem = New Csuis.Inbox39.FinancniCastkaType
-                    Radky(j).PlneniHodnotaCelkem.Value = Vykaz.DejHodnotuVykazu(Cast, Radky2(j), 80, 0)
+                    Radky(j).PlneniHodnotaCelkem.Value = Vykaz.DejHodnotuVykazu(Cast, CislaRadku(j), 80, 0)
 
                     Radky(j).PlneniHodnotaJistina = New Csuis.Inbox39.FinancniCastkaType
-                    Radky(j).PlneniHodnotaJistina.Value = Vykaz.DejHodnotuVykazu(Cast, Radky2(j), 81, 0)
+                    Radky(j).PlneniHodnotaJistina.Value = Vykaz.DejHodnotuVykazu(Cast, CislaRadku(j), 81, 0)
 
                     Radky(j).PlneniHodnotaUrok = New Csuis.Inbox39.FinancniCastkaType
-                    Radky(j).PlneniHodnotaUrok.Value = Vykaz.DejHodnotuVykazu(Cast, Radky2(j), 82, 0)
+                    Radky(j).PlneniHodnotaUrok.Value = Vykaz.DejHodnotuVykazu(Cast, CislaRadku(j), 82, 0)
 
                     Radky(j).PlneniHodnotaCelkemOdPoskytnuti = New Csuis.Inbox39.FinancniCastkaType
-                    Radky(j).PlneniHodnotaCelkemOdPoskytnuti.Value = Vykaz.DejHodnotuVykazu(Cast, Radky2(j), 90, 0)
+                    Radky(j).PlneniHodnotaCelkemOdPoskytnuti.Value = Vykaz.DejHodnotuVykazu(Cast, CislaRadku(j), 90, 0)
 
-                    Hodnota = Vykaz.DejJinouHodnotuVykazu(Cast, Radky2(j), 100, 0, " ", " ")
+                    Hodnota = Vykaz.DejJinouHodnotuVykazu(Cast, CislaRadku(j), 100, 0, " ", " ")
                     Radky(j).NastrojDluhovy = New Csuis.Inbox39.NastrojDluhovyType
                     If Hodnota <> String.Empty Then
                         Radky(j).NastrojDluhovy.Value = Hodnota
                     End If
 
-                    Hodnota = Vykaz.DejJinouHodnotuVykazu(Cast, Radky2(j), 110, 0, " ", " ")
+                    Hodnota = Vykaz.DejJinouHodnotuVykazu(Cast, CislaRadku(j), 110, 0, " ", " ")
                     Radky(j).RuceniPredmet = New Csuis.Inbox39.TextType
                     If Hodnota <> String.Empty Then
                         Radky(j).RuceniPredmet.Value = Hodnota
