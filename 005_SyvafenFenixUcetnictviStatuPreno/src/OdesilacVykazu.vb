@@ -90,17 +90,17 @@ Public Class OdesilacVykazu
         xDoc.PreserveWhitespace = True
         xDoc.Load(New IO.StringReader(ObalkaXML))
 
-        Dim pom__stream As IO.StreamWriter
+        Dim pom_stream As IO.StreamWriter
         Dim AdrImport As String
         If System.Diagnostics.Debugger.IsAttached Then
             AdrImport = IO.Path.GetTempPath & "USP_CSUIS\"
             IO.Directory.CreateDirectory(AdrImport)
 
-            pom__stream = New IO.StreamWriter(AdrImport & "ObalkaPredVlozenimIC.xml", False)
-            If Not pom__stream Is Nothing Then
-                pom__stream.Write(ObalkaXML)
-                pom__stream.Close()
-                pom__stream = Nothing
+            pom_stream = New IO.StreamWriter(AdrImport & "ObalkaPredVlozenimIC.xml", False)
+            If Not pom_stream Is Nothing Then
+                pom_stream.Write(ObalkaXML)
+                pom_stream.Close()
+                pom_stream = Nothing
             End If
         End If
 
@@ -229,17 +229,17 @@ Public Class OdesilacVykazu
         Dim Obalka As Obalka = New Obalka(IdObalka)
         Dim XmlObalka As String = Obalka.XmlObalka
 
-        Dim pom__stream As IO.StreamWriter
+        Dim pom_stream As IO.StreamWriter
         Dim AdrImport As String
         If System.Diagnostics.Debugger.IsAttached Then
             AdrImport = IO.Path.GetTempPath & "USP_CSUIS\"
             IO.Directory.CreateDirectory(AdrImport)
 
-            pom__stream = New IO.StreamWriter(AdrImport & "XmlPredSifrovanim.xml", False)
-            If Not pom__stream Is Nothing Then
-                pom__stream.Write(XmlObalka)
-                pom__stream.Close()
-                pom__stream = Nothing
+            pom_stream = New IO.StreamWriter(AdrImport & "XmlPredSifrovanim.xml", False)
+            If Not pom_stream Is Nothing Then
+                pom_stream.Write(XmlObalka)
+                pom_stream.Close()
+                pom_stream = Nothing
             End If
         End If
 
@@ -309,20 +309,20 @@ Public Class OdesilacVykazu
                 AdrImport = IO.Path.GetTempPath & "USP_CSUIS\"
                 IO.Directory.CreateDirectory(AdrImport)
 
-                pom__stream = New IO.StreamWriter(AdrImport & "XmlPoSifrovani.xm6", False)
-                If Not pom__stream Is Nothing Then
-                    pom__stream.Write(pom_obalka)
-                    pom__stream.Close()
-                    pom__stream = Nothing
+                pom_stream = New IO.StreamWriter(AdrImport & "XmlPoSifrovani.xm6", False)
+                If Not pom_stream Is Nothing Then
+                    pom_stream.Write(pom_obalka)
+                    pom_stream.Close()
+                    pom_stream = Nothing
                 End If
 
                 Dim pom_ob As String
                 pom_ob = PrijimacVykazu.Desifruj(pom_obalka, SkutecnyKlic)
-                pom__stream = New IO.StreamWriter(AdrImport & "DesifrovanaZprava.xml", False)
-                If Not pom__stream Is Nothing Then
-                    pom__stream.Write(pom_ob)
-                    pom__stream.Close()
-                    pom__stream = Nothing
+                pom_stream = New IO.StreamWriter(AdrImport & "DesifrovanaZprava.xml", False)
+                If Not pom_stream Is Nothing Then
+                    pom_stream.Write(pom_ob)
+                    pom_stream.Close()
+                    pom_stream = Nothing
                 End If
 
             End If
