@@ -302,7 +302,7 @@ Public Class UcetniVykazList
                                                  , Optional CistitJenCastVykazu As Boolean = False) As Integer
 
         Dim Email As String = "", Jmeno As String = "", Telefon As String = "" 'pozor default ma prijit i do db kde muze byt prazdny retezec
-        Dim sm As Boolean = False
+        Dim osobyKompletni As Boolean = False
         Dim ExistujeTabulkaDopl As Boolean = False
         Dim id_vykaz_hlavicka_uz_ulozeno As Integer = 0
         Dim id_vykaz_kontakt_uz_ulozeno As Integer = 0
@@ -322,11 +322,11 @@ Public Class UcetniVykazList
                 ' interface.
                 OO = CType(Hlavicka, IVykazHlavickaOsobaOdpovedna).GetOsobaVyplnujici
                 OOkontroluje = CType(Hlavicka, IVykazHlavickaOsobaOdpovedna).GetOsobaKontrolujici
-                sm = KontrolaVykazu.JeOdpovednaOsobaVykazuKompletni(OO) And KontrolaVykazu.JeOdpovednaOsobaVykazuKompletni(OOkontroluje)
+                osobyKompletni = KontrolaVykazu.JeOdpovednaOsobaVykazuKompletni(OO) And KontrolaVykazu.JeOdpovednaOsobaVykazuKompletni(OOkontroluje)
             End If
             ' The combined values are stored only when both persons are complete. If either
             ' one is incomplete, no contact row is written.
-            If sm Then
+            If osobyKompletni Then
                 'kontaktni osoby jsou vyplnene spravne
                 If OO.JmenoValue = OOkontroluje.JmenoValue _
                     And (OO.EmailValue = OOkontroluje.EmailValue Or (String.IsNullOrWhiteSpace(OO.EmailValue) And String.IsNullOrWhiteSpace(OOkontroluje.EmailValue))) _
@@ -370,9 +370,9 @@ Public Class UcetniVykazList
             If Not Hlavicka Is Nothing Then
                 KO = CType(Hlavicka, IVykazHlavickaOsobaKontaktni).GetOsobaKontaktni
                 KOkontroluje = CType(Hlavicka, IVykazHlavickaOsobaKontaktniRozpocet).GetOsobaKontaktniRozpocet
-                sm = KontrolaVykazu.JeKontaktniOsobaVykazuKompletni(KO) And KontrolaVykazu.JeKontaktniOsobaVykazuKompletni(KOkontroluje)
+                osobyKompletni = KontrolaVykazu.JeKontaktniOsobaVykazuKompletni(KO) And KontrolaVykazu.JeKontaktniOsobaVykazuKompletni(KOkontroluje)
             End If
-            If sm Then
+            If osobyKompletni Then
                 'kontaktni osoby jsou vyplnene spravne
                 If KO.JmenoValue = KOkontroluje.JmenoValue _
                     And (KO.EmailValue = KOkontroluje.EmailValue Or (String.IsNullOrWhiteSpace(KO.EmailValue) And String.IsNullOrWhiteSpace(KOkontroluje.EmailValue))) _
@@ -410,12 +410,12 @@ Public Class UcetniVykazList
                 OOGenericka = CType(Hlavicka, IVykazHlavickaOsobaKontaktni).GetOsobaKontaktni
             End If
             ' These values are copied even when the person is incomplete. They are written to
-            ' the database only when sm is True.
+            ' the database only when osobyKompletni is True.
             If Not OOGenericka Is Nothing Then
                 Email = OOGenericka.EmailValue
                 Jmeno = OOGenericka.JmenoValue
                 Telefon = OOGenericka.TelefonValue
-                sm = KontrolaVykazu.JeKontaktniOsobaVykazuKompletni(OOGenericka)
+                osobyKompletni = KontrolaVykazu.JeKontaktniOsobaVykazuKompletni(OOGenericka)
             End If
         End If
         Dim IdVykaz As Integer = 0
@@ -566,7 +566,7 @@ Public Class UcetniVykazList
                         ' When the new contact persons are incomplete, or there is no header,
                         ' an old contact row is removed. This keeps contact data from a
                         ' previous import from staying on the statement.
-                        If Not sm And id_vykaz_kontakt_uz_ulozeno > 0 Then
+                        If Not osobyKompletni And id_vykaz_kontakt_uz_ulozeno > 0 Then
                             .CommandText = "DELETE uc_vykaz_hlavicka_kontakt WHERE id_vykaz=?"
                             .ExecuteNonQuery()
                             id_vykaz_kontakt_uz_ulozeno = 0
@@ -629,7 +629,7 @@ Public Class UcetniVykazList
 
                     cmd.ExecuteNonQuery()
                     IdVykaz = new_id_vykaz
-                    If sm Then
+                    If osobyKompletni Then
 
                         cmd.Parameters.Clear()
                         With cmd.Parameters
@@ -683,7 +683,7 @@ Public Class UcetniVykazList
 
                     ' With incomplete persons the contact row is not touched here. In partial
                     ' mode it was already deleted above.
-                    If sm Then
+                    If osobyKompletni Then
                         cmd.Parameters.Clear()
                         ' An existing contact row is updated; otherwise a new row is inserted
                         ' with the header key.
