@@ -286,7 +286,7 @@ Partial Public Class TvurceVykazu
     Private Function SestavitVykazPKP1(ByVal Vykaz As UcetniVykaz,
                                         ByVal TypOrganizace As UcetniJednotka.ETypOrg) As Object
         Dim pkp As New Inbox52.VykazPKPCast1
-        Dim nx As String = ""
+        Dim textRadku As String = ""
 
         pkp.VykazHlavicka = New Inbox52.VykazKonsolidacniHlavickaType
         ' The consolidation statement uses the consolidation header, not the state annual
@@ -314,17 +314,17 @@ Partial Public Class TvurceVykazu
         Dim radekIdx As Integer = -1
         If ukNes.Count > 0 Then
             For Each uk In ukNes
-                nx = uk.RadekText
-                If nx <> "" Then
+                textRadku = uk.RadekText
+                If textRadku <> "" Then
                     ' The row text is split at its first space: "X 12" gives i = 2, code "X"
                     ' and item "12". Text with no space, or with a leading space (i = 1),
                     ' gives an empty code and the indicator is skipped.
-                    i = InStr(nx, " ")
+                    i = InStr(textRadku, " ")
                     kodvykazu = ""
                     polozkacislo = ""
                     If (i > 0) Then
-                        kodvykazu = Trim(Mid(nx, 1, i - 1))
-                        polozkacislo = Trim(Mid(nx, i + 1))
+                        kodvykazu = Trim(Mid(textRadku, 1, i - 1))
+                        polozkacislo = Trim(Mid(textRadku, i + 1))
                     End If
 
                     ' Both parts must be non-empty after trimming, otherwise the indicator
