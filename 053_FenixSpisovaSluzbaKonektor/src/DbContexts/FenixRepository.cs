@@ -102,8 +102,7 @@ namespace Fenix.SpisovaSluzba.Konektor.DbContexts
                 }
             }
 
-            EssAdresa? adresatSubjektu1 = newAdresa;
-            return adresatSubjektu1;
+            return newAdresa;
         }
 
         public static EssAdresa? PublishNewEssAdresaEmail(KonektorDbContext _dbContext, AdresatSubjektu adresatSubjektu, int adresa, EssSubjektVazba essSubjektVazba, EnAdresaVypraveni adresaVypraveni, decimal fenixIco)
@@ -163,8 +162,7 @@ namespace Fenix.SpisovaSluzba.Konektor.DbContexts
                 }
             }
 
-            EssAdresa? adresatSubjektu1 = newAdresa;
-            return adresatSubjektu1;
+            return newAdresa;
         }
 
         public static EssAdresaVazba? PublishNewEssAdresa(KonektorDbContext _dbContext, AdresatSubjektu adresatSubjektu, int adresa, EssSubjektVazba essSubjektVazba, EnAdresaVypraveni adresaVypraveni, decimal fenixIco)

@@ -61,8 +61,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                 // No extra request headers are added.
                 IEnumerable<IRequestHeaderProvider> enumerable = []; ;
 
-                FenixAvaConnectorClient client = new FenixAvaConnectorClient(fenixAvaConnectorClientOptions, logger, ssoTokenProvider, enumerable, new HttpClient() { Timeout = TimeSpan.FromSeconds(httpTimeout)});
-                return client;
+                return new FenixAvaConnectorClient(fenixAvaConnectorClientOptions, logger, ssoTokenProvider, enumerable, new HttpClient() { Timeout = TimeSpan.FromSeconds(httpTimeout)});
 
         }
     }
