@@ -59,7 +59,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                 ClientTokenProvider ssoTokenProvider = new ClientTokenProvider(Microsoft.Extensions.Options.Options.Create(options), tenantContext);
 
                 // No extra request headers are added.
-                IEnumerable<IRequestHeaderProvider> enumerable = []; ;
+                IEnumerable<IRequestHeaderProvider> enumerable = [];
 
                 return new FenixAvaConnectorClient(fenixAvaConnectorClientOptions, logger, ssoTokenProvider, enumerable, new HttpClient() { Timeout = TimeSpan.FromSeconds(httpTimeout)});
 
