@@ -21,7 +21,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
         /// a new client and a new HttpClient.
         /// </summary>
         public static FenixAvaConnectorClient CreateFenixAvaConnectorClientOptions(
-                 string baseUrln,
+                 string baseUrl,
                  string tenantId,
                  string clientId,
                  string clientSecret,
@@ -35,7 +35,7 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
             //Konfigurace FenixAvaConnectorClientOptions
             FenixAvaConnectorClientOptions fenixAvaConnectorClientOptions = new()
             {
-                BaseUrl = baseUrln
+                BaseUrl = baseUrl
             };
 
                 ILogger<FenixAvaConnectorClient> logger = new loggerIloger();
