@@ -145,7 +145,7 @@ Public Class OdesilacRisre
 
   Public Sub OdeslatRezervaci(ByVal RezFx As RezervaceFx, ByRef status As StatusZpracovani, Optional ByVal certPodpis As System.Security.Cryptography.X509Certificates.X509Certificate2 = Nothing, Optional UzivFenix As String = Nothing)
 
-    ' 05.07.2021   2021.1 #1523 - Přidáno za použití zastupování
+    ' 05.07.2021   2021.1 - Přidáno za použití zastupování
     Dim zodpOsoba As Syvafen.Fenix.UcetnictviStatuPrenosy.Bussines.ZodpovednaOsoba = Nothing
     ' When UzivFenix is given, the logged-in person is not consulted at all.
     If UzivFenix IsNot Nothing Then
@@ -208,7 +208,7 @@ Public Class OdesilacRisre
   Public Sub AktualizovatRezervaci(ByVal RezFx As RezervaceFx, ByVal typAkce As ETypAkceRezervace,
                                    ByRef status As StatusZpracovani, Optional ByVal certPodpis As System.Security.Cryptography.X509Certificates.X509Certificate2 = Nothing, Optional UzivFenix As String = Nothing)
 
-    ' 05.07.2021   2021.1 #1523 - Přidáno za použití zastupování
+    ' 05.07.2021   2021.1 - Přidáno za použití zastupování
     Dim zodpOsoba As Syvafen.Fenix.UcetnictviStatuPrenosy.Bussines.ZodpovednaOsoba = Nothing
     If UzivFenix IsNot Nothing Then
       zodpOsoba = New ZodpovednaOsoba(UzivFenix)
@@ -279,7 +279,7 @@ Public Class OdesilacRisre
 
   Public Sub NacistRezervaciInfo(ByVal RezFx As RezervaceFx, ByRef status As StatusZpracovani, Optional ByVal UzivFenix As String = Nothing)
 
-    ' 05.07.2021   2021.1 #1523 - Přidáno za použití zastupování
+    ' 05.07.2021   2021.1 - Přidáno za použití zastupování
     Dim zodpOsoba As Syvafen.Fenix.UcetnictviStatuPrenosy.Bussines.ZodpovednaOsoba = Nothing
     If UzivFenix IsNot Nothing Then
       zodpOsoba = New ZodpovednaOsoba(UzivFenix)
@@ -323,7 +323,7 @@ Public Class OdesilacRisre
   ''' <returns>Pokud se povede, pak vrací ID uloženého RisreHlavickaStav</returns>
   Public Function NacistHlavickuRozpocetStav(ByVal RozpocetPozadavek As RozpocetStavPozadavekType, ByVal rok As Int16, ByVal ico As String, ByVal datumStavu As Date, ByVal UzivFenix As String, ByVal NazevDavky As String, ByVal FinancniMisto As String, ByRef status As StatusZpracovani) As Integer
 
-    ' 05.07.2021   2021.1 #1523 - Přidáno za použití zastupování
+    ' 05.07.2021   2021.1 - Přidáno za použití zastupování
     Dim davkaStav = 0
     Dim zodpOsoba As Syvafen.Fenix.UcetnictviStatuPrenosy.Bussines.ZodpovednaOsoba = Nothing
     If UzivFenix IsNot Nothing Then
@@ -371,7 +371,7 @@ Public Class OdesilacRisre
 
     Dim davkaStav = 0
 
-    ' 05.07.2021   2021.1 #1523 - Přidáno za použití zastupování
+    ' 05.07.2021   2021.1 - Přidáno za použití zastupování
     Dim zodpOsoba As Syvafen.Fenix.UcetnictviStatuPrenosy.Bussines.ZodpovednaOsoba = Nothing
     If UzivFenix IsNot Nothing Then
       zodpOsoba = New ZodpovednaOsoba(UzivFenix)
