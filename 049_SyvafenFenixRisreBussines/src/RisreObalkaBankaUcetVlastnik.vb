@@ -152,11 +152,11 @@ Public Class RisreObalkaBankaUcetVlastnik
     ''' rows match, the last one read wins.
     ''' </summary>
     Sub New(ByVal IdDavka As Integer)
-        Dim Tel As String = "SELECT id_davka_ext, ico, fin_misto_ris, tran_id, xml_obalka, id_zodpovedna_osoba, obalka_vytvoreno, id_davky_risre, stav_zpracovani, "
-        Tel = Tel & " datum_stavu, okamzik_ocek_zpracovani, xml_vysledek FROM usp_davka_banka_ucet_vlastnik WHERE id_davka = ?"
+        Dim Sql As String = "SELECT id_davka_ext, ico, fin_misto_ris, tran_id, xml_obalka, id_zodpovedna_osoba, obalka_vytvoreno, id_davky_risre, stav_zpracovani, "
+        Sql = Sql & " datum_stavu, okamzik_ocek_zpracovani, xml_vysledek FROM usp_davka_banka_ucet_vlastnik WHERE id_davka = ?"
         Using Con As New OleDbConnection(ConnectionKeeper.ConnString)
             Con.Open()
-            Using Cmd As New OleDbCommand(Tel, Con)
+            Using Cmd As New OleDbCommand(Sql, Con)
                 Cmd.Parameters.Add(New OleDbParameter("id_davka", OleDbType.Integer)).Value = IdDavka
                 Using Rdr As OleDbDataReader = Cmd.ExecuteReader
                     With Rdr
@@ -186,11 +186,11 @@ Public Class RisreObalkaBankaUcetVlastnik
         End Using
     End Sub
     Sub New(ByVal IdDavkaExt As String)
-        Dim Tel As String = "SELECT id_davka, ico, fin_misto_ris, tran_id, xml_obalka, id_zodpovedna_osoba, obalka_vytvoreno, id_davky_risre, stav_zpracovani, "
-        Tel = Tel & " datum_stavu, okamzik_ocek_zpracovani, xml_vysledek FROM usp_davka_banka_ucet_vlastnik WHERE id_davka_ext = ?"
+        Dim Sql As String = "SELECT id_davka, ico, fin_misto_ris, tran_id, xml_obalka, id_zodpovedna_osoba, obalka_vytvoreno, id_davky_risre, stav_zpracovani, "
+        Sql = Sql & " datum_stavu, okamzik_ocek_zpracovani, xml_vysledek FROM usp_davka_banka_ucet_vlastnik WHERE id_davka_ext = ?"
         Using Con As New OleDbConnection(ConnectionKeeper.ConnString)
             Con.Open()
-            Using Cmd As New OleDbCommand(Tel, Con)
+            Using Cmd As New OleDbCommand(Sql, Con)
                 ' The external id is sent as Char, so it is compared as text.
                 Cmd.Parameters.Add(New OleDbParameter("id_davka_ext", OleDbType.Char)).Value = IdDavkaExt
                 Using Rdr As OleDbDataReader = Cmd.ExecuteReader
@@ -226,8 +226,8 @@ Public Class RisreObalkaBankaUcetVlastnik
     Public Sub SetStavZpracovani(Stav As RisreHlavickaStav.EStavZpracovani)
         Using Con As New OleDbConnection(ConnectionKeeper.ConnString)
             Con.Open()
-            Dim Tel As String = "UPDATE usp_davka_banka_ucet_vlastnik SET stav_zpracovani = ? WHERE id_davka = ?"
-            Using Cmd As OleDbCommand = New OleDbCommand(Tel, Con)
+            Dim Sql As String = "UPDATE usp_davka_banka_ucet_vlastnik SET stav_zpracovani = ? WHERE id_davka = ?"
+            Using Cmd As OleDbCommand = New OleDbCommand(Sql, Con)
                 Cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("stav_zpracovani", System.Data.OleDb.OleDbType.SmallInt)).Value = Stav
                 Cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("id_davka", System.Data.OleDb.OleDbType.Integer)).Value = IdDavka
                 Cmd.ExecuteNonQuery()
@@ -243,8 +243,8 @@ Public Class RisreObalkaBankaUcetVlastnik
     Public Sub NastavDatumNacteni(DatumStav As DateTime)
         Using Con As New OleDbConnection(ConnectionKeeper.ConnString)
             Con.Open()
-            Dim Tel As String = "UPDATE usp_davka_banka_ucet_vlastnik SET datum_stavu = ? WHERE id_davka = ?"
-            Using Cmd As OleDbCommand = New OleDbCommand(Tel, Con)
+            Dim Sql As String = "UPDATE usp_davka_banka_ucet_vlastnik SET datum_stavu = ? WHERE id_davka = ?"
+            Using Cmd As OleDbCommand = New OleDbCommand(Sql, Con)
                 Cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("datum_stavu", System.Data.OleDb.OleDbType.Date)).Value = DatumStav
                 Cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("id_davka", System.Data.OleDb.OleDbType.Integer)).Value = IdDavka
                 Cmd.ExecuteNonQuery()
@@ -259,11 +259,11 @@ Public Class RisreObalkaBankaUcetVlastnik
     ''' and a NULL column gives DBNull, whose ToString is empty.
     ''' </summary>
     Shared Function DejIdDavkyRisreDleIdDavka(IdDavka As Integer) As String
-        Dim Tel As String = "SELECT id_davky_risre FROM usp_davka_banka_ucet_vlastnik WHERE id_davka = ?"
+        Dim Sql As String = "SELECT id_davky_risre FROM usp_davka_banka_ucet_vlastnik WHERE id_davka = ?"
         Dim IdDavkyRisre As String = String.Empty
         Using Con As New OleDbConnection(ConnectionKeeper.ConnString)
             Con.Open()
-            Using Cmd As New OleDbCommand(Tel, Con)
+            Using Cmd As New OleDbCommand(Sql, Con)
                 Cmd.Parameters.Add(New OleDbParameter("id_davka", OleDbType.Integer)).Value = IdDavka
                 Dim RisreId As Object = Cmd.ExecuteScalar()
                 If RisreId IsNot Nothing Then IdDavkyRisre = RisreId.ToString
@@ -288,8 +288,8 @@ Public Class RisreObalkaBankaUcetVlastnik
             _XmlVysledek = VysledekXML
             Using Con As New OleDbConnection(ConnectionKeeper.ConnString)
                 Con.Open()
-                Dim Tel As String = "UPDATE usp_davka_banka_ucet_vlastnik SET xml_vysledek = ? WHERE id_davka = ?"
-                Using Cmd As OleDbCommand = New OleDbCommand(Tel, Con)
+                Dim Sql As String = "UPDATE usp_davka_banka_ucet_vlastnik SET xml_vysledek = ? WHERE id_davka = ?"
+                Using Cmd As OleDbCommand = New OleDbCommand(Sql, Con)
                     Cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("xml_vysledek", System.Data.OleDb.OleDbType.LongVarChar)).Value = VysledekXML
                     Cmd.Parameters.Add(New System.Data.OleDb.OleDbParameter("id_davka", System.Data.OleDb.OleDbType.Integer)).Value = IdDavka
                     Cmd.ExecuteNonQuery()
