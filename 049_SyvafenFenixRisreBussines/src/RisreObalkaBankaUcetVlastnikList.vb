@@ -281,20 +281,19 @@ Public Class RisreObalkaBankaUcetVlastnikList
                 End If
 
                 Using dr As OleDb.OleDbDataReader = DbCmd.ExecuteReader()
-                    Dim d As OleDb.OleDbDataReader = dr
-                    Do While d.Read()
-                        DejSeznamObalek.Add(New RisreObalkaBankaUcetVlastnik(DbVal.ToInt(d(IdDavka)),
-                                                DbVal.ToStr(d(IdDavkaExt)),
-                                                DbVal.ToStr(d(ICO_index)),
-                                                DbVal.ToStr(d(FinMistoRis)),
-                                                DbVal.ToStr(d(TranId)),
+                    Do While dr.Read()
+                        DejSeznamObalek.Add(New RisreObalkaBankaUcetVlastnik(DbVal.ToInt(dr(IdDavka)),
+                                                DbVal.ToStr(dr(IdDavkaExt)),
+                                                DbVal.ToStr(dr(ICO_index)),
+                                                DbVal.ToStr(dr(FinMistoRis)),
+                                                DbVal.ToStr(dr(TranId)),
                                                 Nothing,
-                                                DbVal.ToInt(d(IdZodpovednaOsoba)),
-                                                DbVal.ToDate(d(ObalkaVytvoreno)),
-                                                DbVal.ToStr(d(IdDavkyRisre)),
-                                                DbVal.ToInt(d(StavZpracovani_index)),
-                                                DbVal.ToDate(d(DatumStavu)),
-                                                DbVal.ToDate(d(OkamzikOcekZpracovani)),
+                                                DbVal.ToInt(dr(IdZodpovednaOsoba)),
+                                                DbVal.ToDate(dr(ObalkaVytvoreno)),
+                                                DbVal.ToStr(dr(IdDavkyRisre)),
+                                                DbVal.ToInt(dr(StavZpracovani_index)),
+                                                DbVal.ToDate(dr(DatumStavu)),
+                                                DbVal.ToDate(dr(OkamzikOcekZpracovani)),
                                                 Nothing
                                             )
                                         )
