@@ -326,10 +326,10 @@ Public Class RisreObalkaBankaUcetVlastnik
         Dim ticket As WsRisre028.DavkaBankaUcetVlastnikVysledekType = Nothing
 
         Dim sr As IO.StringReader = Nothing
-        Dim x As New System.Xml.Serialization.XmlSerializer(GetType(WsRisre028.DavkaBankaUcetVlastnikVysledekType))
+        Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(WsRisre028.DavkaBankaUcetVlastnikVysledekType))
         Try
             sr = New IO.StringReader(_XmlVysledek)
-            ticket = x.Deserialize(System.Xml.XmlReader.Create(sr))
+            ticket = serializer.Deserialize(System.Xml.XmlReader.Create(sr))
             Return ticket
         Catch
             Return Nothing
@@ -348,7 +348,7 @@ Public Class RisreObalkaBankaUcetVlastnik
         End If
 
         Dim ticket As WsRisre028.EnvelopeType = Nothing
-        Dim x As System.Xml.Serialization.XmlSerializer
+        Dim serializer As System.Xml.Serialization.XmlSerializer
         Dim sr As IO.StringReader = Nothing
         Dim xml As String = _XmlObalka
 
@@ -361,10 +361,10 @@ Public Class RisreObalkaBankaUcetVlastnik
 
         ' This namespace is the default applied to elements the type does not map to a
         ' namespace of its own.
-        x = New System.Xml.Serialization.XmlSerializer(GetType(WsRisre028.EnvelopeType), "urn:cz:mfcr:iissp:schemas:Messaging:v1")
+        serializer = New System.Xml.Serialization.XmlSerializer(GetType(WsRisre028.EnvelopeType), "urn:cz:mfcr:iissp:schemas:Messaging:v1")
         Try
             sr = New IO.StringReader(xml)
-            ticket = x.Deserialize(System.Xml.XmlReader.Create(sr))
+            ticket = serializer.Deserialize(System.Xml.XmlReader.Create(sr))
             Return ticket
         Catch
             Return Nothing
