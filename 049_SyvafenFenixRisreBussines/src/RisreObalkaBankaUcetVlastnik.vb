@@ -323,14 +323,12 @@ Public Class RisreObalkaBankaUcetVlastnik
         ElseIf _XmlVysledek = String.Empty Then
             Return Nothing
         End If
-        Dim ticket As WsRisre028.DavkaBankaUcetVlastnikVysledekType = Nothing
 
         Dim sr As IO.StringReader = Nothing
         Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(WsRisre028.DavkaBankaUcetVlastnikVysledekType))
         Try
             sr = New IO.StringReader(_XmlVysledek)
-            ticket = serializer.Deserialize(System.Xml.XmlReader.Create(sr))
-            Return ticket
+            Return serializer.Deserialize(System.Xml.XmlReader.Create(sr))
         Catch
             Return Nothing
         Finally
@@ -347,7 +345,6 @@ Public Class RisreObalkaBankaUcetVlastnik
             Return Nothing
         End If
 
-        Dim ticket As WsRisre028.EnvelopeType = Nothing
         Dim serializer As System.Xml.Serialization.XmlSerializer
         Dim sr As IO.StringReader = Nothing
         Dim xml As String = _XmlObalka
@@ -364,8 +361,7 @@ Public Class RisreObalkaBankaUcetVlastnik
         serializer = New System.Xml.Serialization.XmlSerializer(GetType(WsRisre028.EnvelopeType), "urn:cz:mfcr:iissp:schemas:Messaging:v1")
         Try
             sr = New IO.StringReader(xml)
-            ticket = serializer.Deserialize(System.Xml.XmlReader.Create(sr))
-            Return ticket
+            Return serializer.Deserialize(System.Xml.XmlReader.Create(sr))
         Catch
             Return Nothing
         Finally
