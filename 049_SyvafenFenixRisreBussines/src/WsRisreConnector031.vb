@@ -1659,10 +1659,10 @@ Public Class WsRisreConnector031
     ''' </summary>
     Public Function OdeslatDokladPreuctovani(ByVal Doklad As DokladRis, ByVal ZO As ZodpovednaOsoba, ByVal UJ As UcetniJednotka, ByVal certPodpis As X509Certificate2, ByVal zobrazitInfo As Boolean) As WsRisre031.ZpracovaniVysledekTypType
         Dim vysledek = New WsRisre031.ZpracovaniVysledekTypType
-        Dim ws = New WsRisre031.PreuctovaniSkutecnostiType
+        Dim preuctovaniSkutecnosti = New WsRisre031.PreuctovaniSkutecnostiType
 
         'Hlavička přeúčtování
-        With ws
+        With preuctovaniSkutecnosti
             .Datum = New WsRisre031.DatumType1
             .Datum.Value = Doklad.DatumPreuctovani
             .DatumOd = Nothing
@@ -1789,10 +1789,10 @@ Public Class WsRisreConnector031
 
         End With
 
-        Dim wsPSKeciSP = New WsRisre031.SI_B25_PSKData_OUTSyncService()
-        wsPSKeciSP = PripravitSluzbu(wsPSKeciSP, Nastaveni.Risre.UrlBase + "B_EKIS_SP_PSK")
+        Dim wsPsk = New WsRisre031.SI_B25_PSKData_OUTSyncService()
+        wsPsk = PripravitSluzbu(wsPsk, Nastaveni.Risre.UrlBase + "B_EKIS_SP_PSK")
 
-        Dim posterDavky = SestavitObalkuPreuctovani(ws, ZO, UJ)
+        Dim posterDavky = SestavitObalkuPreuctovani(preuctovaniSkutecnosti, ZO, UJ)
 
         Try
 
