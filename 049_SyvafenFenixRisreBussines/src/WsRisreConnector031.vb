@@ -142,7 +142,7 @@ Public Class WsRisreConnector031
 
                 .ResponsiblePerson = New WsRisre031.PersonType
                 With .ResponsiblePerson
-                    Dim tel = New List(Of WsRisre031.FaxTelefonCisloType)
+                    Dim telList = New List(Of WsRisre031.FaxTelefonCisloType)
 
                     ' The email is omitted when it is Nothing or only whitespace.
                     If Not ZO.Email Is Nothing Then
@@ -163,25 +163,25 @@ Public Class WsRisreConnector031
                     ' The outer Trim drops the separator when one part is empty: Jmeno "" and
                     ' Prijmeni "B" gives "B", not " B".
                     .PersonName.Value = Trim(Trim(ZO.Jmeno) & " " & Trim(ZO.Prijmeni))
-                    Dim tcom = New WsRisre031.FaxTelefonCisloType
+                    Dim telCislo = New WsRisre031.FaxTelefonCisloType
                     ' VB Trim turns Nothing into "", so a missing number is skipped. Spaces are
                     ' removed: "123 456 789" becomes "123456789".
                     If Not Trim(ZO.Telefon) = "" Then
-                        tcom.Value = Replace(ZO.Telefon, " ", "")
-                        tel.Add(tcom)
+                        telCislo.Value = Replace(ZO.Telefon, " ", "")
+                        telList.Add(telCislo)
                     End If
 
                     If Not Trim(ZO.Mobil) = "" Then
-                        tcom = New WsRisre031.FaxTelefonCisloType
-                        tcom.Value = Replace(ZO.Mobil, " ", "")
-                        tel.Add(tcom)
+                        telCislo = New WsRisre031.FaxTelefonCisloType
+                        telCislo.Value = Replace(ZO.Mobil, " ", "")
+                        telList.Add(telCislo)
                     End If
-                    If tel.Count > 0 Then
-                        Dim ffselem = New WsRisre031.FaxTelefonCisloType(tel.Count - 1) {}
-                        For i = 0 To tel.Count - 1
-                            ffselem(i) = tel.Item(i)
+                    If telList.Count > 0 Then
+                        Dim telCisla = New WsRisre031.FaxTelefonCisloType(telList.Count - 1) {}
+                        For i = 0 To telList.Count - 1
+                            telCisla(i) = telList.Item(i)
                         Next
-                        .PhoneNumber = ffselem
+                        .PhoneNumber = telCisla
                     Else
                         ' With no phone or mobile, PhoneNumber stays Nothing and the element is
                         ' omitted.
