@@ -1536,11 +1536,11 @@ Public Class WsRisreConnector031
     ''' </summary>
     Public Function NacistInboxRisre(ByVal IdDavky As Integer, ByVal IdDavkyRisre As String, ByVal ZO As ZodpovednaOsoba, ByVal UJ As UcetniJednotka) As WsRisre031.ZpracovaniVysledekTypType
         Dim vysledek = New WsRisre031.ZpracovaniVysledekTypType
-        Dim ws = New WsRisre031.DavkaDotazType
+        Dim davkaDotaz = New WsRisre031.DavkaDotazType
         Dim stavDavek = New List(Of String)
 
         'B_SP_EKIS_INBOX
-        With ws
+        With davkaDotaz
             .Item = New WsRisre031.IdentifikatorGUIDType With {.Value = IdDavkyRisre}
             .SeznamZpravPredaniOkamzitePriznak = New WsRisre031.PriznakType With {.Value = True}
         End With
@@ -1550,7 +1550,7 @@ Public Class WsRisreConnector031
 
         ' DavkaDotazType is not an InboxType, so SestavitObalkuObecnou wraps it in
         ' RisreZpravaType.
-        Dim posterDavky = SestavitObalkuObecnou(ws, ZO, UJ)
+        Dim posterDavky = SestavitObalkuObecnou(davkaDotaz, ZO, UJ)
 
         Try
 
@@ -1601,20 +1601,20 @@ Public Class WsRisreConnector031
         End Try
 
         If stavDavek.Count > 0 Then
-            Dim ws1 = New WsRisre031.ZpravaPozadavekType
+            Dim zpPoz = New WsRisre031.ZpravaPozadavekType
             Dim inb = New WsRisre031.InboxType
-            ws1.ZpravaId = New WsRisre031.MessageIdType
+            zpPoz.ZpravaId = New WsRisre031.MessageIdType
 
             Dim wsInbox = New WsRisre031.SI_B11_INBOXRqst_OUTSyncService()
             wsInbox = PripravitSluzbu(wsInbox, Nastaveni.Risre.UrlBase + "B_SP_EKIS_INBOX")
 
 
-            ' ws1 and inb are reused and overwritten on each pass. Each envelope is sent within
+            ' zpPoz and inb are reused and overwritten on each pass. Each envelope is sent within
             ' its own iteration, so it must not be kept beyond it. A failure aborts the remaining
             ' messages, while those already stored stay stored.
             For Each s As String In stavDavek
-                ws1.ZpravaId.Value = s
-                inb.Item = ws1
+                zpPoz.ZpravaId.Value = s
+                inb.Item = zpPoz
                 Dim posterzp = SestavitObalkuObecnou(inb, ZO, UJ)
                 Try
                     Dim xmlZprava = TvurceXML.SerializujObjekt(posterzp, TvurceXML.ETypKSerializaci.Standard, DEFAULT_NAMESPACE)
