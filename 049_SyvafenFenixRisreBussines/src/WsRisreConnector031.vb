@@ -497,7 +497,7 @@ Public Class WsRisreConnector031
 
 
         ' vytvoření zprávy
-        Dim vysledekx = New WsRisre031.RisreZpravaType
+        Dim zprava = New WsRisre031.RisreZpravaType
         Dim dotaz = New WsRisre031.RezervaceDotazType
         ' items(1) declares two elements. The document number goes first and the financial place
         ' second.
@@ -518,12 +518,12 @@ Public Class WsRisreConnector031
         items(1) = MistoOdpovednostiName
 
         dotaz.Items = items
-        vysledekx.Item = dotaz
+        zprava.Item = dotaz
 
 
         ' The query type is not handled by dejZpravaRisre, so its choice name is set here.
-        vysledekx.ItemElementName = WsRisre031.ItemChoiceType.RezervaceDotaz
-        vysledek.EnvelopeBody.Item = vysledekx
+        zprava.ItemElementName = WsRisre031.ItemChoiceType.RezervaceDotaz
+        vysledek.EnvelopeBody.Item = zprava
         vysledek.EnvelopeFooter = dejEnvelopeFooter()
 
         Return vysledek
@@ -536,9 +536,9 @@ Public Class WsRisreConnector031
         vysledek.EnvelopeBody = New WsRisre031.EnvelopeBodyType()
         vysledek.EnvelopeBody.ID = "EnvelopeBody"
 
-        Dim vysledekx = New WsRisre031.RisreZpravaType
-        vysledekx.Item = rozpocetPozadavek
-        vysledek.EnvelopeBody.Item = vysledekx
+        Dim zprava = New WsRisre031.RisreZpravaType
+        zprava.Item = rozpocetPozadavek
+        vysledek.EnvelopeBody.Item = zprava
         vysledek.EnvelopeFooter = dejEnvelopeFooter()
 
         Return vysledek
@@ -572,9 +572,9 @@ Public Class WsRisreConnector031
             If TypeOf (zpravaPolozka) Is WsRisre031.InboxType Then
                 .EnvelopeBody.Item = zpravaPolozka
             Else
-                Dim vysledekx = New WsRisre031.RisreZpravaType
-                vysledekx.Item = zpravaPolozka
-                .EnvelopeBody.Item = vysledekx
+                Dim zprava = New WsRisre031.RisreZpravaType
+                zprava.Item = zpravaPolozka
+                .EnvelopeBody.Item = zprava
             End If
 
             .EnvelopeFooter = dejEnvelopeFooter()
@@ -588,9 +588,9 @@ Public Class WsRisreConnector031
         vysledek.EnvelopeBody = New WsRisre031.EnvelopeBodyType()
         vysledek.EnvelopeBody.ID = "EnvelopeBody"
 
-        Dim vysledekx = New WsRisre031.RisreZpravaType
-        vysledekx.Item = rozpocetPozadavek
-        vysledek.EnvelopeBody.Item = vysledekx
+        Dim zprava = New WsRisre031.RisreZpravaType
+        zprava.Item = rozpocetPozadavek
+        vysledek.EnvelopeBody.Item = zprava
 
         vysledek.EnvelopeFooter = dejEnvelopeFooter()
 
