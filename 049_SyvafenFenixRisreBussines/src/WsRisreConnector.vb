@@ -1332,8 +1332,8 @@ Public Class WsRisreConnector
 		End With
 
 
-		Dim ws As New SI_B12_DSTAVRqst_OUTSyncService
-		ws = DirectCast(PripravitSluzbu(ws, Nastaveni.Risre.UrlBase & "B_SP_EKIS_DSTAV"), SI_B12_DSTAVRqst_OUTSyncService)
+		Dim wsDavky As New SI_B12_DSTAVRqst_OUTSyncService
+		wsDavky = DirectCast(PripravitSluzbu(wsDavky, Nastaveni.Risre.UrlBase & "B_SP_EKIS_DSTAV"), SI_B12_DSTAVRqst_OUTSyncService)
 
 		Dim zprava = SestavitObalkuObecnou(davka, ZO, UJ)
 
@@ -1341,7 +1341,7 @@ Public Class WsRisreConnector
 		Dim TypPolozky As Object 'pokud neprijde zprava
 		Try
 			Dim rz As RisreZpravaType
-			With ws
+			With wsDavky
 				xmlString = TvurceXML.SerializujObjekt(zprava, TvurceXML.ETypKSerializaci.XmlNajetiso, DEFAULT_NAMESPACE)
 
 				.SI_B12_DSTAVRqst_OUTSync(zprava)
@@ -1385,8 +1385,8 @@ Public Class WsRisreConnector
 
 			zpPoz.ZpravaId = New MessageIdType
 
-			Dim ws2 As New SI_B11_INBOXRqst_OUTSyncService
-			ws2 = DirectCast(PripravitSluzbu(ws2, Nastaveni.Risre.UrlBase & "B_SP_EKIS_INBOX"), SI_B11_INBOXRqst_OUTSyncService)
+			Dim wsInbox As New SI_B11_INBOXRqst_OUTSyncService
+			wsInbox = DirectCast(PripravitSluzbu(wsInbox, Nastaveni.Risre.UrlBase & "B_SP_EKIS_INBOX"), SI_B11_INBOXRqst_OUTSyncService)
 
 			For Each zpPozId As String In zpravyId
 				' The same request objects are reused for every id. This works because each
@@ -1396,29 +1396,29 @@ Public Class WsRisreConnector
 				zprava = SestavitObalkuObecnou(inb, ZO, UJ)
 
 				Try
-					Dim xmlString2 As String
-					Dim TypPolozka2
-					With ws2
+					Dim xmlZprava As String
+					Dim odpovedItem
+					With wsInbox
 
-						xmlString2 = TvurceXML.SerializujObjekt(zprava, TvurceXML.ETypKSerializaci.XmlNajetiso, DEFAULT_NAMESPACE)
+						xmlZprava = TvurceXML.SerializujObjekt(zprava, TvurceXML.ETypKSerializaci.XmlNajetiso, DEFAULT_NAMESPACE)
 
 						.SI_B11_INBOXRqst_OUTSync(zprava)
-						TypPolozka2 = DirectCast(zprava.EnvelopeBody.Item, RisreZpravaType).Item
+						odpovedItem = DirectCast(zprava.EnvelopeBody.Item, RisreZpravaType).Item
 
-						If TypeOf (TypPolozka2) Is ZpracovaniHlaseniType Then
-							logovatHlaseni(TypPolozka2, xmlString2)
-						ElseIf TypeOf (TypPolozka2) Is RozpocetStavOdpovedType Then
-							Dim rozpocetStav = DirectCast(TypPolozka2, RozpocetStavOdpovedType)
+						If TypeOf (odpovedItem) Is ZpracovaniHlaseniType Then
+							logovatHlaseni(odpovedItem, xmlZprava)
+						ElseIf TypeOf (odpovedItem) Is RozpocetStavOdpovedType Then
+							Dim rozpocetStav = DirectCast(odpovedItem, RozpocetStavOdpovedType)
 							' States are stored under both the local and the RISRE batch
 							' identifier.
 							RisreHlavickaStavList.UlozStavyRozpoctu(IdDavky, IdDavkyRisre, rozpocetStav)
-						ElseIf TypeOf (TypPolozka2) Is RozpocetCerpaniStavOdpovedType Then
-							Dim rozpocetCerpaniStav = DirectCast(TypPolozka2, RozpocetCerpaniStavOdpovedType)
+						ElseIf TypeOf (odpovedItem) Is RozpocetCerpaniStavOdpovedType Then
+							Dim rozpocetCerpaniStav = DirectCast(odpovedItem, RozpocetCerpaniStavOdpovedType)
 							RisreHlavickaStavList.UlozStavyCerpaniRozpoctu(IdDavky, IdDavkyRisre, rozpocetCerpaniStav)
-						ElseIf TypeOf (TypPolozka2) Is DavkaOdpovedType Then
-							Dim davkaOdp As DavkaOdpovedType = DirectCast(TypPolozka2, DavkaOdpovedType)
+						ElseIf TypeOf (odpovedItem) Is DavkaOdpovedType Then
+							Dim davkaOdp As DavkaOdpovedType = DirectCast(odpovedItem, DavkaOdpovedType)
 
-							logovatHlaseni(DirectCast(TypPolozka2, DavkaOdpovedType).ZpracovaniVysledek, xmlString2)
+							logovatHlaseni(DirectCast(odpovedItem, DavkaOdpovedType).ZpracovaniVysledek, xmlZprava)
 						Else
 
 						End If
