@@ -1366,7 +1366,6 @@ Public Class WsRisreConnector
 					Next
 
 				ElseIf TypeOf (TypPolozky) Is DavkaOdpovedType Then
-					Dim davkaOdp As DavkaOdpovedType = DirectCast(TypPolozky, DavkaOdpovedType)
 
 					logovatHlaseni(DirectCast(TypPolozky, DavkaOdpovedType).ZpracovaniVysledek, xmlString)
 				Else
@@ -1416,7 +1415,6 @@ Public Class WsRisreConnector
 							Dim rozpocetCerpaniStav = DirectCast(odpovedItem, RozpocetCerpaniStavOdpovedType)
 							RisreHlavickaStavList.UlozStavyCerpaniRozpoctu(IdDavky, IdDavkyRisre, rozpocetCerpaniStav)
 						ElseIf TypeOf (odpovedItem) Is DavkaOdpovedType Then
-							Dim davkaOdp As DavkaOdpovedType = DirectCast(odpovedItem, DavkaOdpovedType)
 
 							logovatHlaseni(DirectCast(odpovedItem, DavkaOdpovedType).ZpracovaniVysledek, xmlZprava)
 						Else

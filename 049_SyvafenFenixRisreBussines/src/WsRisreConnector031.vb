@@ -1586,7 +1586,6 @@ Public Class WsRisreConnector031
                     Next
                 ElseIf TypeOf (odpovedItem) Is WsRisre031.DavkaOdpovedType Then
 
-                    Dim dOdpoved = CType(odpovedItem, WsRisre031.DavkaOdpovedType)
 
 
 
@@ -1633,7 +1632,6 @@ Public Class WsRisreConnector031
                     ElseIf TypeOf (odpovedItem) Is WsRisre031.DavkaOdpovedType Then
 
 
-                        Dim dOdpoved = CType(odpovedItem, WsRisre031.DavkaOdpovedType)
                         logovatHlaseni(CType(odpovedItem, WsRisre031.DavkaOdpovedType).ZpracovaniVysledek, xmlZprava) 'vyhození Infa
                     Else
 
