@@ -1421,7 +1421,7 @@ Public Class WsRisreConnector031
         ' whitespace, makes the digest fail.
         doc.LoadXml(xmlDoc)
 
-        Dim Sgdoc = New SignedXml(doc)
+        Dim signedXml = New SignedXml(doc)
 
 
         Dim reference As Reference = New Reference(coPodepsat)
@@ -1440,14 +1440,14 @@ Public Class WsRisreConnector031
 
         registerCryptoApi()
 
-        Sgdoc.SigningKey = cert.PrivateKey
-        Sgdoc.KeyInfo = keyInfo
-        Sgdoc.AddReference(reference)
-        Sgdoc.SignedInfo.SignatureMethod = If(signSha2, SHA2SignatureMethod, SHA1SignatureMethod)
-        Sgdoc.SignedInfo.CanonicalizationMethod = "http://www.w3.org/TR/2001/REC-xml-c14n-20010315"
-        Sgdoc.ComputeSignature()
+        signedXml.SigningKey = cert.PrivateKey
+        signedXml.KeyInfo = keyInfo
+        signedXml.AddReference(reference)
+        signedXml.SignedInfo.SignatureMethod = If(signSha2, SHA2SignatureMethod, SHA1SignatureMethod)
+        signedXml.SignedInfo.CanonicalizationMethod = "http://www.w3.org/TR/2001/REC-xml-c14n-20010315"
+        signedXml.ComputeSignature()
 
-        Dim dataPodpisu = Sgdoc.GetXml()
+        Dim dataPodpisu = signedXml.GetXml()
 
         ' test typ podpisu
         Dim WS = dataPodpisu.OuterXml
