@@ -1449,9 +1449,6 @@ Public Class WsRisreConnector031
 
         Dim dataPodpisu = signedXml.GetXml()
 
-        ' test typ podpisu
-        Dim WS = dataPodpisu.OuterXml
-
         ' OverwriteMethod
         doc.GetElementsByTagName("msg:EnvelopeFooter").Item(0).AppendChild(doc.ImportNode(dataPodpisu, True))
 
