@@ -332,9 +332,9 @@ Public Class WsRisreConnector
 					objData2(1) = x509d
 					ki.Items = objData2
 				Else
-					Dim ojd(0) As Object
-					ojd(0) = x509d
-					ki.Items = ojd
+					Dim objData(0) As Object
+					objData(0) = x509d
+					ki.Items = objData
 
 					Dim objElem(0) As ItemsChoiceType2
 					objElem(0) = ItemsChoiceType2.X509Data
