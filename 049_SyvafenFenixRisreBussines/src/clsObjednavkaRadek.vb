@@ -213,7 +213,7 @@ Public Class ObjednavkaRadekList : Inherits Global.System.ComponentModel.Binding
     ''' an empty list, not Nothing.
     ''' </summary>
     Public Shared Function DejSeznamRadkuObjednavky(IdObjednavky As Integer) As ObjednavkaRadekList
-        Dim rozh As New ObjednavkaRadekList
+        Dim radky As New ObjednavkaRadekList
         Dim dotaz As String
 
         dotaz = "SELECT obj, cis_rad_obj, mn_dod, mer_jedn, predm_obj, predp_cen_obj, limit, stav, idzbozi, realizovano, katcislo, baleni, sazbadph, limit_naklad, izm, scz, idl, idn, idp, rok_rozpoctu, kod_cpv, dat_splatnosti FROM obj_rad"
@@ -235,7 +235,7 @@ Public Class ObjednavkaRadekList : Inherits Global.System.ComponentModel.Binding
 
                             ' Arguments are positional and must follow the constructor's
                             ' parameter order, not the SELECT column order.
-                            rozh.Add(New ObjednavkaRadek(DbFunkce.DbNaInt(dr("obj")), DbFunkce.DbNaInt(dr("cis_rad_obj")),
+                            radky.Add(New ObjednavkaRadek(DbFunkce.DbNaInt(dr("obj")), DbFunkce.DbNaInt(dr("cis_rad_obj")),
                                         DbFunkce.DbNaDecimal(dr("mn_dod")), DbFunkce.DbNaString(dr("mer_jedn")), DbFunkce.DbNaString(dr("predm_obj")),
                                         DbFunkce.DbNaDecimal(dr("predp_cen_obj")), DbFunkce.DbNaInt(dr("limit")), DbFunkce.DbNaString(dr("stav")),
                                         DbFunkce.DbNaInt(dr("idzbozi")), DbFunkce.DbNaDecimal(dr("realizovano")),
@@ -249,7 +249,7 @@ Public Class ObjednavkaRadekList : Inherits Global.System.ComponentModel.Binding
             End Using
             conn.Close()
         End Using
-        Return rozh
+        Return radky
     End Function
 
 End Class
