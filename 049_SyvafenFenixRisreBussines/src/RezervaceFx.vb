@@ -1210,7 +1210,7 @@ ByVal StavObj As Objednavka.EStavObj _
 	''' Sets the RIS identifier and state by hand for the header and all rows. Any failure is
 	''' rethrown with the full exception text.
 	''' </summary>
-	Friend Function RucniUpdateRezerevace(ByVal stavRis As EStavRis, ByVal identifikatorRis As String) As Boolean
+	Friend Function RucniUpdateRezervace(ByVal stavRis As EStavRis, ByVal identifikatorRis As String) As Boolean
 		Dim rtrn As Boolean = False
 
 		Dim statusZkratkaProDb As String = dejZkratkuStavu(stavRis)

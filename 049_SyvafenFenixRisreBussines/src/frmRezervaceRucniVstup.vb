@@ -51,7 +51,7 @@ Public Class frmRezervaceRucniVstup
         If MsgBox("Opravdu chcete ručně nastavit rezervaci?",
                   MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.YesNo,
                   "Pozor") = MsgBoxResult.Yes Then
-            If _rezFx.RucniUpdateRezerevace(CType(cboStavRis.SelectedItem, RezervaceFx.EStavRis), txtIdRis.Text) Then
+            If _rezFx.RucniUpdateRezervace(CType(cboStavRis.SelectedItem, RezervaceFx.EStavRis), txtIdRis.Text) Then
                 ' The identifier is appended to the event text only when one was entered.
                 UdalostList.ZapisUdalost("Ruční nastavení rezerevace " & _rezFx.CisloEkis &
                                          " do stavu " & CType(cboStavRis.SelectedItem, RezervaceFx.EStavRis).ToString &
