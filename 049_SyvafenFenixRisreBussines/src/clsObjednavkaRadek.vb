@@ -17,7 +17,7 @@ Public Class ObjednavkaRadek
     Private _Stav As String
     Private _IdZbozi As Integer
     Private _Realizovano As Decimal
-    Private _KataloCislo As String
+    Private _KatalogCislo As String
     Private _Baleni As String
     Private _SazbaDph As Decimal?
     Private _LimitNaklad As Integer?
@@ -39,7 +39,7 @@ Public Class ObjednavkaRadek
         _DatSplatnosti = vDatSplatnosti
         _IdObjednavky = vIdObjednavky
         _IdZbozi = vIdZbozi
-        _KataloCislo = vKatalogcislo
+        _KatalogCislo = vKatalogcislo
         _KodCpv = vKodCpv
         _Limit = vLimit
         _LimitNaklad = vLimitNaklad
@@ -106,7 +106,7 @@ Public Class ObjednavkaRadek
     End Property
     Public ReadOnly Property KatalogCislo As String
         Get
-            Return _KataloCislo
+            Return _KatalogCislo
         End Get
     End Property
     Public ReadOnly Property Baleni As String
