@@ -50,17 +50,17 @@ Friend Class Mailer
     End Enum
 
     Public Shared Sub VytvoritEmailovouZpravu(Komu As String, Kopie As String, Skryta As String, Subjekt As String, Telo As String, SouboryPriloh As List(Of String), Akce As EAkceEmailoveZpravy)
-        Dim Mesage As Object = Nothing
+        Dim OutlookMessage As Object = Nothing
 
         ' test verzí outlooku.
         SystemTools.SetSecurityProtocols()
 
         If InstalovanaVerzeOutlook() > 9 Then
-            Mesage = PripravitOutlookMessage(Komu, Kopie, Skryta, Subjekt, Telo, SouboryPriloh)
+            OutlookMessage = PripravitOutlookMessage(Komu, Kopie, Skryta, Subjekt, Telo, SouboryPriloh)
             If Akce = EAkceEmailoveZpravy.Odeslat Then
-                Mesage.Send
+                OutlookMessage.Send
             Else
-                Mesage.Display(False)
+                OutlookMessage.Display(False)
             End If
         Else
             Process.Start("mailto:" & Komu & "?subject=" & Uri.EscapeDataString(If(Subjekt, "")) & "&body=" & Uri.EscapeDataString(If(Telo, "")) & If(String.IsNullOrEmpty(Kopie), "", "&cc=" & Uri.EscapeDataString(Kopie)) & If(String.IsNullOrEmpty(Skryta), "", "&bcc=" & Uri.EscapeDataString(Skryta)))
