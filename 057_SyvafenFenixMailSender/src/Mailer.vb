@@ -229,7 +229,7 @@ Friend Class Mailer
                 For Each kon As Outlook.AddressEntry In kontakty
                     kontakt = kon.Name
                     If kontakt.Contains("@") Then
-                        seznamKontaktu.Add(New Kontakt(extractEmailAddres(kontakt), kontakt))
+                        seznamKontaktu.Add(New Kontakt(extractEmailAddress(kontakt), kontakt))
                     End If
                 Next
             End If
@@ -255,7 +255,7 @@ Friend Class Mailer
     ''' <summary>
     ''' vraci retezec adres separovany ";"
     ''' </summary>
-    Friend Shared Function extractEmailAddres(source As String) As String
+    Friend Shared Function extractEmailAddress(source As String) As String
         Dim output As String = ""
         Dim matcher As MatchCollection = Regex.Matches(source, "([a-zA-Z0-9_\-\.]+)@([a-zA-Z0-9_\-\.]+)\.([a-zA-Z]{2,5})")
         For c As Integer = 0 To New String(matcher.Count - 1) {}.Length - 1

@@ -22,7 +22,7 @@ Friend Class frmEmailAddressBook
 
     Private Sub prenesAdresu(ByVal txtVstup As System.Windows.Forms.TextBox, ByVal txtVyst As System.Windows.Forms.TextBox)
         If txtVstup IsNot Nothing Then
-            Dim strMail As String = Mailer.extractEmailAddres(txtVstup.Text)
+            Dim strMail As String = Mailer.extractEmailAddress(txtVstup.Text)
             If strMail.Length > 0 AndAlso Array.IndexOf(Array.ConvertAll(txtVyst.Text.Split(";"c), Function(s As String) s.Trim()), strMail) < 0 Then
                 If txtVyst.Text.Length > 0 Then txtVyst.Text &= "; "
                 txtVyst.Text &= strMail

@@ -41,7 +41,7 @@ Public Class frmOutlookAddressBook
 
             ' Column 1 holds the address and column 0 the name, the same two columns the search
             ' reads.
-            Dim cAdresa As String = Mailer.extractEmailAddres(dgv.CurrentRow.Cells(1).FormattedValue.ToString)
+            Dim cAdresa As String = Mailer.extractEmailAddress(dgv.CurrentRow.Cells(1).FormattedValue.ToString)
 
             If (cAdresa.Length > 0 AndAlso Array.IndexOf(Array.ConvertAll(txt.Text.Split(";"c), Function(s As String) s.Trim()), cAdresa) < 0) Then
                 If (txt.Text.Length > 0) Then txt.Text &= "; "
