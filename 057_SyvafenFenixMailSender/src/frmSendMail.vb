@@ -183,9 +183,9 @@ Friend Class frmSendMail
         ' VSTUPNÍ PARAMETRY:-----------------------------------------------------------------------------------------------------
         ' Sender    -   Objekt, který volal funkci
 
-        Dim MailOfiser As New MailSender()
+        Dim MailNastaveni As New MailSender()
 
-        MailOfiser.ConfigureMail()
+        MailNastaveni.ConfigureMail()
 
     End Sub
 
