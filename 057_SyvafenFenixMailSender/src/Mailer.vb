@@ -242,9 +242,9 @@ Friend Class Mailer
     Private Shared Sub ZobrazitOknoPriloh(SouboryPriloh As List(Of String))
 
         If SouboryPriloh.Count > 0 Then
-            Dim ftest As New FileInfo(SouboryPriloh(0))
-            If ftest.Exists = True Then
-                Dim adresarPrilohy = ftest.DirectoryName
+            Dim prvniPriloha As New FileInfo(SouboryPriloh(0))
+            If prvniPriloha.Exists = True Then
+                Dim adresarPrilohy = prvniPriloha.DirectoryName
                 Process.Start("Explorer.exe", adresarPrilohy)
                 MsgBox("Přetáhněte soubory XML do e-mailové zprávy, odešlete e-mail a pak klepněte na OK", vbInformation, "")
             End If
