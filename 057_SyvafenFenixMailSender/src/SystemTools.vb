@@ -21,8 +21,8 @@ Friend Class SystemTools
             ServicePointManager.SecurityProtocol = ServicePointManager.SecurityProtocol Or SecurityProtocolType.Tls12
         End If
 
-        If Not ServicePointManager.SecurityProtocol.HasFlag(CType(12288, SecurityProtocolType)) Then
-            ServicePointManager.SecurityProtocol = ServicePointManager.SecurityProtocol Or CType(12288, SecurityProtocolType)
+        If Not ServicePointManager.SecurityProtocol.HasFlag(SecurityProtocolType.Tls13) Then
+            ServicePointManager.SecurityProtocol = ServicePointManager.SecurityProtocol Or SecurityProtocolType.Tls13
         End If
     End Sub
 End Class
