@@ -86,13 +86,13 @@ Public Class ApplicationConsoleStarter
                 System.Net.ServicePointManager.SecurityProtocol =
                System.Net.ServicePointManager.SecurityProtocol Or SecurityProtocolType.Tls12
             End If
-            ' The flag is ORed in by numeric value, keeping protocols already enabled. If the
-            ' runtime rejects the value, the setter throws and the value is skipped, since
+            ' The TLS 1.3 flag is ORed in, keeping protocols already enabled. If the
+            ' runtime rejects it, the setter throws and the flag is skipped, since
             ' TLS 1.2 is already enabled.
             Try
-                If Not System.Net.ServicePointManager.SecurityProtocol.HasFlag(CType(12288, SecurityProtocolType)) Then
+                If Not System.Net.ServicePointManager.SecurityProtocol.HasFlag(SecurityProtocolType.Tls13) Then
                     System.Net.ServicePointManager.SecurityProtocol =
-                   System.Net.ServicePointManager.SecurityProtocol Or CType(12288, SecurityProtocolType)
+                   System.Net.ServicePointManager.SecurityProtocol Or SecurityProtocolType.Tls13
                 End If
             Catch
             End Try
