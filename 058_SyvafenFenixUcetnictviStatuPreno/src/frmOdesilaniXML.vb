@@ -143,11 +143,11 @@ Public Class frmOdesilaniXML
                 OV = New Bussines.OdesilacVykazu(WsUid, WsPwd, AESkey)
             End If
             StatusPruzkum = 10
-            Dim Odpovednak As Bussines.ZodpovednaOsoba = Bussines.PrihlasenaOsobaUSP.ZodpovednaOsoba
+            Dim ZodpOsoba As Bussines.ZodpovednaOsoba = Bussines.PrihlasenaOsobaUSP.ZodpovednaOsoba
             StatusPruzkum = 11
             ' From here on the busy cursor, progress bar and status label are already shown, so
             ' every early exit has to hide them again.
-            If Odpovednak Is Nothing Then
+            If ZodpOsoba Is Nothing Then
                 Cursor = Cursors.Default
                 pgbPrubeh.Visible = False
                 lblStatusInfo.Visible = False
@@ -194,7 +194,7 @@ Public Class frmOdesilaniXML
                 Dim IdNR As Integer = RadekVyk.Cells(0).Value
                 ' The envelope is obtained before the organization check below, so this call runs
                 ' for every selected row, including rows that are then skipped.
-                Dim IdKO As Integer = OV.VlozZpravuDoKomunikacniObalky(IdNR, Odpovednak)
+                Dim IdKO As Integer = OV.VlozZpravuDoKomunikacniObalky(IdNR, ZodpOsoba)
                 StatusPruzkum = 17
                 Dim OBKL As New Bussines.Obalka(IdKO)
                 StatusPruzkum = 18
