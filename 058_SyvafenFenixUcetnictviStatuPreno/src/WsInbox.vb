@@ -435,13 +435,13 @@ Public Class WsInbox
         Try
             Dim ZpravaPkz As Bussines.InboxZadankaPKZ = Nothing
             Kontr = 1
-            Dim Oblka As Csuis.Inbox52.EnvelopeType = Nothing
+            Dim PrazdnaObalka As Csuis.Inbox52.EnvelopeType = Nothing
             Kontr = 2
             ' The test environment has no PKZ message in the service, so nothing is requested
             ' here.
             If Bussines.Nastaveni.Globalni.TestModePKZ Then
                 Kontr = 3
-                ZpravaPkz = New Bussines.InboxZadankaPKZ(Oblka) ' Misto tohohle prepsala obalky
+                ZpravaPkz = New Bussines.InboxZadankaPKZ(PrazdnaObalka) ' Misto tohohle prepsala obalky
             Else
                 Kontr = 4
                 Dim objWS As New Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox52.INBOX_ENVELOPEService
