@@ -181,7 +181,7 @@ Public Class frmNacteniXML
         ZpracovavaneSoubory &= New String("-"c, 70)
         FileSystem.FileWriter.PripojDoSouboru(LogFile, ZpracovavaneSoubory, True)
 
-        Dim PosledniProvedenena As Integer = 0
+        Dim PosledniProvedena As Integer = 0
         btnPrerusitZpracovani.Visible = True
         btnNacistVsechny.Enabled = False
         btnNacistVybrane.Enabled = False
@@ -194,7 +194,7 @@ Public Class frmNacteniXML
         AddHandler nahravac.ZadankaPkzImport, AddressOf NactiSouboryXml_ZadankaPkzImport
 
         For Each jmeno As String In JmenaSouboru
-            PosledniProvedenena += 1
+            PosledniProvedena += 1
             btnPrerusitZpracovani.Refresh()
             Me.Refresh()
 
@@ -204,7 +204,7 @@ Public Class frmNacteniXML
             ' The division gives a Double, which is converted to Integer on assignment. For
             ' example, with Maximum 100 and file 3 of 8 the value is 37.5 and shows as 38. The
             ' last file always gives Maximum.
-            pgbPrubeh.Value = (pgbPrubeh.Maximum * PosledniProvedenena) / JmenaSouboru.Count
+            pgbPrubeh.Value = (pgbPrubeh.Maximum * PosledniProvedena) / JmenaSouboru.Count
 
             ' A failed file is only reported. The run goes on with the next file.
             If Not (nahravac.NactiDanyXmlSoubor(jmeno)) Then
