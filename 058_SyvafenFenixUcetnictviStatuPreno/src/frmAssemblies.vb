@@ -11,12 +11,12 @@ Public Class frmAssemblies
     Private Sub NaplnitSeznamAssemblies()
         Dim list As New List(Of Reflection.Assembly)
         ' Snapshot of the loaded assemblies, so ones loaded later appear only after a reload.
-        Dim ass As Reflection.Assembly() = AppDomain.CurrentDomain.GetAssemblies
-        For i As Integer = 0 To ass.Length - 1
+        Dim assemblies As Reflection.Assembly() = AppDomain.CurrentDomain.GetAssemblies
+        For i As Integer = 0 To assemblies.Length - 1
             ' Non-GAC assemblies are always listed. GAC ones are listed only when the box is
             ' checked.
-            If chkGAC.Checked Or Not ass(i).GlobalAssemblyCache Then
-                list.Add(ass(i))
+            If chkGAC.Checked Or Not assemblies(i).GlobalAssemblyCache Then
+                list.Add(assemblies(i))
             End If
         Next
         dgvAssemblies.DataSource = list
