@@ -327,11 +327,11 @@ Public Class frmOdesilaniXML
             NazevSouboruObalky = AdresarProXML & .Rok & Format(.Obdobi, "00") & .TypVykazu.ToString & .Ico & ".xml"
         End With
 
-        Dim SoubORGS As New IO.StreamWriter(NazevSouboruObalky, False)
-        If SoubORGS Is Nothing = False Then
-            SoubORGS.Write(XmlObalky)
-            SoubORGS.Close()
-            SoubORGS = Nothing
+        Dim SouborObalky As New IO.StreamWriter(NazevSouboruObalky, False)
+        If SouborObalky Is Nothing = False Then
+            SouborObalky.Write(XmlObalky)
+            SouborObalky.Close()
+            SouborObalky = Nothing
 
             'Výkaz se připravuje, vkládá se xml do Obálky
             If Obalka.Stav = -1 Or Obalka.Stav > 5 Then
@@ -367,11 +367,11 @@ Public Class frmOdesilaniXML
         End With
 
         'nazev.xm6
-        Dim SoubORGS As New IO.StreamWriter(NazevSouboruObalky, False)
-        If SoubORGS Is Nothing = False Then
-            SoubORGS.Write(SifrovanaObalka)
-            SoubORGS.Close()
-            SoubORGS = Nothing
+        Dim SouborObalky As New IO.StreamWriter(NazevSouboruObalky, False)
+        If SouborObalky Is Nothing = False Then
+            SouborObalky.Write(SifrovanaObalka)
+            SouborObalky.Close()
+            SouborObalky = Nothing
 
             ' The hash is read back from the file after the writer is closed, so it covers the
             ' Base64 text exactly as saved. The .SHA file holds the raw 32-byte SHA-256 value.
@@ -380,9 +380,9 @@ Public Class frmOdesilaniXML
             Dim Hash() As Byte = oSHA256.ComputeHash(oFS)
 
             Dim NazevSouboruSHA = Replace(NazevSouboruObalky, ".xm6", ".SHA")
-            Dim SoubORGSSHA As New IO.BinaryWriter(IO.File.OpenWrite(NazevSouboruSHA))
-            SoubORGSSHA.Write(Hash)
-            SoubORGSSHA.Close()
+            Dim SouborSHA As New IO.BinaryWriter(IO.File.OpenWrite(NazevSouboruSHA))
+            SouborSHA.Write(Hash)
+            SouborSHA.Close()
 
             oFS.Close()
 
