@@ -14,15 +14,15 @@ Friend Module UiTools
     ''' <param name="Viditelny"></param>
     ''' <remarks></remarks>
     Friend Sub PridejSloupec(ByRef dgv As DataGridView, Nazev As String, Properta As String, Sirka As Integer, Optional Zarovnani As DataGridViewContentAlignment = DataGridViewContentAlignment.NotSet, Optional Viditelny As Boolean = True)
-        Dim sl1 As New DataGridViewTextBoxColumn
-        sl1.Name = Nazev
-        sl1.DataPropertyName = Properta
-        Sirka = Math.Max(Sirka, sl1.MinimumWidth) ' as .NET raises a width below MinimumWidth (Mono throws)
-        sl1.Width = Sirka
-        sl1.DefaultCellStyle.Alignment = Zarovnani
+        Dim sloupec As New DataGridViewTextBoxColumn
+        sloupec.Name = Nazev
+        sloupec.DataPropertyName = Properta
+        Sirka = Math.Max(Sirka, sloupec.MinimumWidth) ' as .NET raises a width below MinimumWidth (Mono throws)
+        sloupec.Width = Sirka
+        sloupec.DefaultCellStyle.Alignment = Zarovnani
 
         With dgv
-            .Columns.Add(sl1)
+            .Columns.Add(sloupec)
             ' The added column is the last one, so Count - 1 addresses it.
             .Columns(.Columns.Count - 1).Width = Sirka
             .Columns(.Columns.Count - 1).Visible = Viditelny
