@@ -49,7 +49,7 @@ Public Class frmRozpocetStavCerpaniRisre
       UiTools.PridejSloupec(Me.dgvDavka, "Oček.zpr.", "OcekZpracovani", 120, DataGridViewContentAlignment.MiddleCenter, True)
       UiTools.PridejSloupec(Me.dgvDavka, "Vytvořeno", "Vytvoreno", 120, DataGridViewContentAlignment.MiddleCenter, True)
       ' Any column added before the existing "Id" column would also break the Cells(0) read in
-      ' bntNacistDavku_Click.
+      ' btnNacistDavku_Click.
       UiTools.SetFirstRow(dgvDavka)
     End With
     ' Called directly so the counter, the item grid and the load button follow the new data even
@@ -179,7 +179,7 @@ Public Class frmRozpocetStavCerpaniRisre
     lblPocPolozky.Text = (mdiMain.DejPoziciRadku(dgvPolozky, ""))
   End Sub
 
-  Private Sub bntNacistDavku_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNacistDavku.Click
+  Private Sub btnNacistDavku_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNacistDavku.Click
     If dgvDavka.CurrentRow Is Nothing Then Exit Sub
     Dim rv As New OdesilacRisre
     Dim wsc As New WsRisreConnector
