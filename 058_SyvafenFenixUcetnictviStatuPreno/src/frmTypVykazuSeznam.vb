@@ -8,7 +8,7 @@ Public Class frmTypVykazuSeznam
     '-------------------------------------------------------------------------------
     ' Procedura pro naplnění seznamu
     '-------------------------------------------------------------------------------
-    Private Sub NaplSeznamTypu(ByVal Rok As Int16)
+    Private Sub NaplnSeznamTypu(ByVal Rok As Int16)
         Cursor = Cursors.WaitCursor
         dgvTypyVykazu.DataSource = TypVykazuList.DejSeznamTypu(Rok, TypVykazu.EDruhVykazu.Vse, "", False, False, False)
         ' This only draws the arrow on the Zkratka column and does not sort the rows. The bound
@@ -88,7 +88,7 @@ Public Class frmTypVykazuSeznam
         cboRok.SelectedIndex = (cboRok.Items.Count - 1)
 
         ' Nastavím grid
-        NaplSeznamTypu(Val(cboRok.Text))
+        NaplnSeznamTypu(Val(cboRok.Text))
         ' Must run after the grid is bound, because the columns only exist once the data source
         ' generates them.
         NastavHlavicku()
@@ -102,7 +102,7 @@ Public Class frmTypVykazuSeznam
         ' Load fires this event while it binds the years and picks one, before the form is shown,
         ' so CanFocus skips that; Load fills the grid itself.
         If Me.CanFocus Then
-            NaplSeznamTypu(Val(cboRok.Text))
+            NaplnSeznamTypu(Val(cboRok.Text))
         End If
     End Sub
 End Class
