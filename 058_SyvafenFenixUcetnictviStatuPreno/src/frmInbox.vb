@@ -334,11 +334,11 @@ Public Class frmInbox
         Cursor = Cursors.Default
     End Sub
 
-    Private Sub lblWeekNext_MouseMove1(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblWeekNext.MouseMove
+    Private Sub lblWeekNext_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblWeekNext.MouseMove
         Cursor = Cursors.PanEast
     End Sub
 
-    Private Sub lblWeekPrevious_MouseMove1(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblWeekPrevious.MouseMove
+    Private Sub lblWeekPrevious_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblWeekPrevious.MouseMove
         Cursor = Cursors.PanWest
     End Sub
 
