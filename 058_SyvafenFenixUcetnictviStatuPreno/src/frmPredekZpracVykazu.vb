@@ -258,8 +258,8 @@ Public Class frmPredekZpracVykazu
         ' Values are saved under the form name, so each subclass keeps its own year, period and
         ' splitter.
         FormStateSaver.Ulozit(Me)
-        Registr.PisReg(My.Application.Info.AssemblyName, "LastUsedYear", cboRok.Text.ToString, Microsoft.Win32.RegistryValueKind.String, Me.Name)
-        Registr.PisReg(My.Application.Info.AssemblyName, "LastUsedMonth", cboObdobi.Text.ToString, Microsoft.Win32.RegistryValueKind.String, Me.Name)
+        Registr.PisReg(My.Application.Info.AssemblyName, "LastUsedYear", cboRok.Text, Microsoft.Win32.RegistryValueKind.String, Me.Name)
+        Registr.PisReg(My.Application.Info.AssemblyName, "LastUsedMonth", cboObdobi.Text, Microsoft.Win32.RegistryValueKind.String, Me.Name)
 
         Registr.PisReg(My.Application.Info.AssemblyName, "SplitterDistance", (spcKontejner.SplitterDistance + 6).ToString, Microsoft.Win32.RegistryValueKind.String, Me.Name)
     End Sub
