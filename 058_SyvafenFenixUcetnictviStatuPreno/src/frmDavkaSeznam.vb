@@ -142,7 +142,7 @@ Public Class frmDavkaSeznam
         NaplnDavky()
         NastavHlavickuDavek()
         ZobrazDetailDavky()
-        Me.Text = CStr("Přehled dávek - " & IIf(Me.TypKZobrazeni = Davka.ETypDavky.Sestavene, "sestavené", "odeslané"))
+        Me.Text = "Přehled dávek - " & IIf(Me.TypKZobrazeni = Davka.ETypDavky.Sestavene, "sestavené", "odeslané")
         dgvDavky.BackgroundColor = Color.FromArgb(Nastaveni.Lokalni.GridBackColor)
         dgvVykazy.BackgroundColor = Color.FromArgb(Nastaveni.Lokalni.GridBackColor)
     End Sub
