@@ -149,7 +149,7 @@ Public Class frmZpravaSeznam
     ''' </summary>
     Private Sub ZpracovatVybraneZpravy(ByVal ZpusobZpracovani As EZpusobZpracovani)
 
-        Dim v As Integer
+        Dim PocetVybranych As Integer
 
         Dim strPomocny As String
         Dim lgPomocna As Boolean
@@ -162,11 +162,11 @@ Public Class frmZpravaSeznam
         Dim i_Pozice As Integer
         Dim davkaVykazu As GXMLDavkaVykazy()
 
-        ' v is also the divisor for the progress bar.
-        v = Me.dgvZpravy.SelectedRows.Count
+        ' PocetVybranych is also the divisor for the progress bar.
+        PocetVybranych = Me.dgvZpravy.SelectedRows.Count
 
 
-        If v = 0 Then
+        If PocetVybranych = 0 Then
             MsgBox("Nejsou vybrány žádné výkazy k zpracování", MsgBoxStyle.Information, "Upozornění")
             Exit Sub
         End If
@@ -176,7 +176,7 @@ Public Class frmZpravaSeznam
         Dim fsrSoubor As IO.StreamWriter
 
 
-        strPomocny = "K zpracování do XML je vybráno " & v & " výkazů z celkem " & Me.dgvZpravy.Rows.Count & _
+        strPomocny = "K zpracování do XML je vybráno " & PocetVybranych & " výkazů z celkem " & Me.dgvZpravy.Rows.Count & _
         " nabízených řádků." & vbCrLf & _
         "Chcete záhajit " & IIf(ZpusobZpracovani = EZpusobZpracovani.Ulozit, "ukládání", "odesílání") & " ? "
 
@@ -238,7 +238,7 @@ Public Class frmZpravaSeznam
 
             i_Pozice += 1
             ' Example: Maximum 100, third of four rows gives 100 * 3 / 4 = 75.
-            Me.pgbPrubeh.Value = CInt(Me.pgbPrubeh.Maximum * i_Pozice / v)
+            Me.pgbPrubeh.Value = CInt(Me.pgbPrubeh.Maximum * i_Pozice / PocetVybranych)
             Me.lblStatusInfo.Text = "Zpracovává se zpráva výkazu: " & drwVykaz.Cells(4).Value.ToString & " pro IČO " & _
             drwVykaz.Cells(3).Value & " na období " & drwVykaz.Cells(2).Value & "/" & drwVykaz.Cells(1).Value
 
