@@ -890,22 +890,22 @@ Public Class frmObalkaSeznam
         Me.Cursor = Cursors.WaitCursor
 
         'Volání webservice
-        Dim o As Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox54.EnvelopeType
-        Dim s As String = ""
+        Dim obalka54 As Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox54.EnvelopeType
+        Dim ErrorMessage As String = ""
 
         If PrihlasenaOsobaUSP.CertifikatCsuisAktivni Then
 
             ' The request is built for the first unit assigned to the responsible person, so that
             ' person must have at least one unit assigned. The GUID without hyphens gives a
             ' 32-character hex id.
-            o = TvurceXML.DejKomunikacniObalku_Inbox54(New Object, PrihlasenaOsobaUSP.ZodpovednaOsoba, Replace(Guid.NewGuid().ToString(), "-", ""), New UcetniJednotka(PrihlasenaOsobaUSP.ZodpovednaOsoba.DejSeznamPrirazenychUJ()(0).ICO))
-            wsInbox.NacistInboxWS(o, Me.CsuisCertifikat, PocetDni, JenNeprectene, Nothing, s, Nothing)
+            obalka54 = TvurceXML.DejKomunikacniObalku_Inbox54(New Object, PrihlasenaOsobaUSP.ZodpovednaOsoba, Replace(Guid.NewGuid().ToString(), "-", ""), New UcetniJednotka(PrihlasenaOsobaUSP.ZodpovednaOsoba.DejSeznamPrirazenychUJ()(0).ICO))
+            wsInbox.NacistInboxWS(obalka54, Me.CsuisCertifikat, PocetDni, JenNeprectene, Nothing, ErrorMessage, Nothing)
 
         Else
 
-            Dim lo52 As Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox52.EnvelopeType
-            lo52 = TvurceXML.DejKomunikacniObalku_Inbox52(New Object, PrihlasenaOsobaUSP.ZodpovednaOsoba, Replace(Guid.NewGuid().ToString(), "-", ""), New UcetniJednotka(PrihlasenaOsobaUSP.ZodpovednaOsoba.DejSeznamPrirazenychUJ()(0).ICO))
-            wsInbox.NacistInboxWS(lo52, Me.WsUid, Me.WsPwd, PocetDni, JenNeprectene, Nothing, s, Nothing)
+            Dim obalka52 As Syvafen.Fenix.UcetnictviStatuPrenosy.Csuis.Inbox52.EnvelopeType
+            obalka52 = TvurceXML.DejKomunikacniObalku_Inbox52(New Object, PrihlasenaOsobaUSP.ZodpovednaOsoba, Replace(Guid.NewGuid().ToString(), "-", ""), New UcetniJednotka(PrihlasenaOsobaUSP.ZodpovednaOsoba.DejSeznamPrirazenychUJ()(0).ICO))
+            wsInbox.NacistInboxWS(obalka52, Me.WsUid, Me.WsPwd, PocetDni, JenNeprectene, Nothing, ErrorMessage, Nothing)
 
         End If
 
