@@ -431,9 +431,9 @@ VypadekZeSmycky_Dolu:
     End Sub
 
     Private Sub btnOtevritPrehled_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOtevritPrehled.Click
-        Dim x As New frmJasuPrehled
-        x.JasuPath = txtJasuSavePath.Text
-        x.ShowDialog()
+        Dim frmPrehled As New frmJasuPrehled
+        frmPrehled.JasuPath = txtJasuSavePath.Text
+        frmPrehled.ShowDialog()
     End Sub
 
     Private Sub btnZobrazitVykaz_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnZobrazitVykaz.Click
