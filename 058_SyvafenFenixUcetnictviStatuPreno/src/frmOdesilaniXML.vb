@@ -334,7 +334,7 @@ Public Class frmOdesilaniXML
             SouborObalky = Nothing
 
             'Výkaz se připravuje, vkládá se xml do Obálky
-            If Obalka.Stav = -1 Or Obalka.Stav > 5 Then
+            If Obalka.Stav = Bussines.Obalka.EStavObalky.NeplatnaXML Or Obalka.Stav > 5 Then
                 Obalka.SetStavObalky(Bussines.Obalka.EStavObalky.XmlVlozeno)
             End If
 
@@ -397,9 +397,9 @@ Public Class frmOdesilaniXML
                 Vykaz.PridejAkciVykazu(Bussines.AkceVykazu.EAkceVykazu.UlozitZaifrovaneXM6, Vykaz.InterniCisloTypu, Nothing)
             End If
 
-            ' Same rule as for the plain envelope: only -1 or a state above 5 becomes XM6Ulozeno,
+            ' Same rule as for the plain envelope: only NeplatnaXML or a state above 5 becomes XM6Ulozeno,
             ' and only after the action records are written.
-            If Obalka.Stav = -1 Or Obalka.Stav > 5 Then
+            If Obalka.Stav = Bussines.Obalka.EStavObalky.NeplatnaXML Or Obalka.Stav > 5 Then
                 Obalka.SetStavObalky(Bussines.Obalka.EStavObalky.XM6Ulozeno)
             End If
         End If
