@@ -123,8 +123,8 @@ namespace Syvafen.Browser.Code
                     {
                         if (seznam != bezOdpovedi && seznam.Status.Stav == enStav.OK)
                         {
-                            RobNETOsobaSeznam s = Connector.FactoryService.RobCtiPodleUdajuFOsAdresou2(token, _agenda, _cinnost, _duvod, _kodAplikace, OnlinePristup, adresa.AdresniMistoKod, filtr);
-                            noveSeznamOsob.AddRange(s.SeznamOsob);
+                            RobNETOsobaSeznam seznamNaAdrese = Connector.FactoryService.RobCtiPodleUdajuFOsAdresou2(token, _agenda, _cinnost, _duvod, _kodAplikace, OnlinePristup, adresa.AdresniMistoKod, filtr);
+                            noveSeznamOsob.AddRange(seznamNaAdrese.SeznamOsob);
                         }
                         else
                         {
@@ -192,11 +192,11 @@ namespace Syvafen.Browser.Code
             CheckConnection();
             // prihlaseni do sluzby, priprava parametru do WSDL
             PrepareServiceParam(IdmService.enRegistr.ROS, model);
-            RosNetOsobaSeznam seznam;
+            RosNetOsobaSeznam seznamNaAdrese;
 
-            RosNetOsobaSeznam seznam2 = new RosNetOsobaSeznam();
+            RosNetOsobaSeznam vysledek = new RosNetOsobaSeznam();
             // The service's list starts empty rather than null and reads as OK: this marks that no answer was taken yet.
-            RosNetOsobaSeznam bezOdpovedi = seznam2;
+            RosNetOsobaSeznam bezOdpovedi = vysledek;
             // vytvoreni prihlasovaciho tokenu
             PrihlasovaciToken token = Connector.KzrLoginToken;
             // vytvoreni objektu pro filtrovani
@@ -219,28 +219,28 @@ namespace Syvafen.Browser.Code
                     var noveSeznamOsob = new List<RosNetOsoba>();
                     foreach (RuianNetAdresa adresa in seznamAdres.SeznamAdres)
                     {
-                        if (seznam2 != bezOdpovedi && seznam2.Status.Stav == enStav.OK)
+                        if (vysledek != bezOdpovedi && vysledek.Status.Stav == enStav.OK)
                         {
-                            seznam = Connector.FactoryService.RosCtiPodleUdajuPOsAdresou(token, _agenda, _cinnost, _duvod, _kodAplikace, OnlinePristup, adresa.AdresniMistoKod, filtr);
-                            noveSeznamOsob.AddRange(seznam.SeznamOsob);
+                            seznamNaAdrese = Connector.FactoryService.RosCtiPodleUdajuPOsAdresou(token, _agenda, _cinnost, _duvod, _kodAplikace, OnlinePristup, adresa.AdresniMistoKod, filtr);
+                            noveSeznamOsob.AddRange(seznamNaAdrese.SeznamOsob);
                         }
                         else
                         {
-                            seznam2 = Connector.FactoryService.RosCtiPodleUdajuPOsAdresou(token, _agenda, _cinnost, _duvod, _kodAplikace, OnlinePristup, adresa.AdresniMistoKod, filtr);
-                            noveSeznamOsob.AddRange(seznam2.SeznamOsob);
+                            vysledek = Connector.FactoryService.RosCtiPodleUdajuPOsAdresou(token, _agenda, _cinnost, _duvod, _kodAplikace, OnlinePristup, adresa.AdresniMistoKod, filtr);
+                            noveSeznamOsob.AddRange(vysledek.SeznamOsob);
                         }
                     }
-                    seznam2.SeznamOsob.Clear();
-                    seznam2.SeznamOsob.AddRange(noveSeznamOsob);
+                    vysledek.SeznamOsob.Clear();
+                    vysledek.SeznamOsob.AddRange(noveSeznamOsob);
                 }
 
-                if (seznam2?.Status?.Stav == enStav.OK && ((seznam2?.SeznamOsob?.Count ?? 0) == 0))
+                if (vysledek?.Status?.Stav == enStav.OK && ((vysledek?.SeznamOsob?.Count ?? 0) == 0))
                 {
-                    seznam2.Status.Stav = enStav.ChybaData;
-                    seznam2.Status.PopisStavu = "Zadaným parametrům neodpovídá žádný záznam";
+                    vysledek.Status.Stav = enStav.ChybaData;
+                    vysledek.Status.PopisStavu = "Zadaným parametrům neodpovídá žádný záznam";
                 }
 
-                return seznam2;
+                return vysledek;
             }
         }
 
