@@ -129,16 +129,12 @@ namespace Syvafen.Browser.Code
 
             int maxMessage = max == null ? 524288 : Convert.ToInt32(max) * 1024;
 
-            var maxReceivedMessageSize = maxMessage;
-            var maxBufferSize = maxMessage;
-            var maxBufferPoolSize = maxMessage;
-
-            var binding = new BasicHttpBinding(BasicHttpSecurityMode.None)
+            return new BasicHttpBinding(BasicHttpSecurityMode.None)
             {
                 SendTimeout = TimeSpan.MaxValue,
-                MaxReceivedMessageSize = maxReceivedMessageSize,
-                MaxBufferSize = maxBufferSize,
-                MaxBufferPoolSize = maxBufferPoolSize,
+                MaxReceivedMessageSize = maxMessage,
+                MaxBufferSize = maxMessage,
+                MaxBufferPoolSize = maxMessage,
                 ReaderQuotas =
                 {
                     MaxDepth = 32,
@@ -153,8 +149,6 @@ namespace Syvafen.Browser.Code
                         Transport = { ClientCredentialType = HttpClientCredentialType.None },
                     }
             };            
-
-            return binding;
         }
     }
 }
