@@ -101,7 +101,7 @@ namespace Syvafen.Browser.Code
             GetToken(false, login, password, aisCode);
         }
 
-        private void GetToken(bool activeDirectory, string auth1, string auth2, int aisCode)
+        private void GetToken(bool activeDirectory, string domainOrLogin, string usernameOrPassword, int aisCode)
         {
             if (AuthService == null || FactoryService == null)
             {
@@ -115,8 +115,8 @@ namespace Syvafen.Browser.Code
                 }
 
                 LoginToken = activeDirectory
-                    ? AuthService.AutentizacePodleActiveDir(auth1, auth2, aisCode)
-                    : AuthService.AutentizacePodleJmenaHesla(auth1, auth2, aisCode);
+                    ? AuthService.AutentizacePodleActiveDir(domainOrLogin, usernameOrPassword, aisCode)
+                    : AuthService.AutentizacePodleJmenaHesla(domainOrLogin, usernameOrPassword, aisCode);
             }
         }
 
