@@ -91,7 +91,7 @@ namespace Syvafen.Browser.Controllers
                             if (res.SeznamOsob.Count == 1 && res.SeznamOsob[0].AifoStav.CompareTo("OK") == 0)
                             {
                                 ViewBag.ShowDetail = true;
-                                FindPlaceofBird(res.SeznamOsob[0], zrData);
+                                FindPlaceOfBirth(res.SeznamOsob[0], zrData);
                                 ViewData["RobDetail"] = res.SeznamOsob[0];
                             }
                         }
@@ -132,7 +132,7 @@ namespace Syvafen.Browser.Controllers
                 ZRData zrData = new ZRData(Session["wsConnector"]);
 
                 RobNetOsoba res = zrData.GetRobDetail(aifo, (FiltrRob)Session["FiltrRob"]);
-                FindPlaceofBird(res, zrData);
+                FindPlaceOfBirth(res, zrData);
 
                 if (res.Status.Stav == enStav.OK)
                 {
@@ -178,7 +178,7 @@ namespace Syvafen.Browser.Controllers
         }
 
 
-        private void FindPlaceofBird(RobNetOsoba obyvatel, ZRData zrData)
+        private void FindPlaceOfBirth(RobNetOsoba obyvatel, ZRData zrData)
         {
             try
             {
@@ -488,7 +488,7 @@ namespace Syvafen.Browser.Controllers
                                     String aifo = res.SeznamOsob[0].Aifo.ToString();
                                     AiseoNetOsoba detail = zrData.GetAiseoDetail(aifo, (FiltrAiseo)Session["FiltrAiseo"]);
                                     ViewBag.ShowDetail = true;
-                                    FindPlaceofBird(detail, zrData);
+                                    FindPlaceOfBirth(detail, zrData);
                                     ViewData["AiseoDetail"] = detail;
                                 }
                             }
@@ -521,7 +521,7 @@ namespace Syvafen.Browser.Controllers
 
         }
 
-        private void FindPlaceofBird(AiseoNetOsoba obyvatel, ZRData zrData)
+        private void FindPlaceOfBirth(AiseoNetOsoba obyvatel, ZRData zrData)
         {
             try
             {
