@@ -29,16 +29,12 @@ namespace Syvafen.IDM.Connector
         /// </summary>
         public PrihlasovaciToken AutentizacePodleActiveDir(string Domena, string DomenovyLogin, int KodAis)
         {
-            Zamestnanec z = Spol.PrihlasitZamestnance(new ActiveDirectoryUser(Domena, DomenovyLogin));
-
-            return OveritZamestnance(z, Domena + "\\" + DomenovyLogin, KodAis);
+            return OveritZamestnance(Spol.PrihlasitZamestnance(new ActiveDirectoryUser(Domena, DomenovyLogin)), Domena + "\\" + DomenovyLogin, KodAis);
         }
 
         public PrihlasovaciToken AutentizacePodleJmenaHesla(string PrihlasovaciJmeno, string PrihlasovaciHeslo, int KodAis)
         {
-            Zamestnanec z = Spol.PrihlasitZamestnance(PrihlasovaciJmeno, PrihlasovaciHeslo);
-
-            return OveritZamestnance(z, PrihlasovaciJmeno, KodAis);
+            return OveritZamestnance(Spol.PrihlasitZamestnance(PrihlasovaciJmeno, PrihlasovaciHeslo), PrihlasovaciJmeno, KodAis);
         }
 
         public AutorizacniToken AutorizaceOpravneni(PrihlasovaciToken prihlasovaciToken, enRegistr registr, enTypPristupu typPristupu,
