@@ -215,7 +215,7 @@ namespace Syvafen.IDM.Connector
 
                 if((pocetPlatnychUzivatelu == 0) || (pocetPlatnychUzivatelu > 1))
                 {
-                    LogProvozni lpv = new LogProvozni(enTypUdalosti.IDMNeniOpravneniAIS, String.Format("Není oprávnění pro KodAis {0}, IdZamestnanec = {1}", KodAis, prihlasenyZamestnanec.IdZamestnanec), prihlasovaciToken.KodAis,prihlasenyZamestnanec.IdZamestnanec);
+                    new LogProvozni(enTypUdalosti.IDMNeniOpravneniAIS, String.Format("Není oprávnění pro KodAis {0}, IdZamestnanec = {1}", KodAis, prihlasenyZamestnanec.IdZamestnanec), prihlasovaciToken.KodAis,prihlasenyZamestnanec.IdZamestnanec);
                     prihlasovaciToken.StavAutentizace = enStavAutentizace.NeniOpravneniAis;
                 }
                 else if(pocetPlatnychUzivatelu == 1)
@@ -244,7 +244,7 @@ namespace Syvafen.IDM.Connector
                         prihlasovaciToken.CertifikatHesloCrypted = crypto.Crypt(cert.Heslo);
                     }
 
-                    LogProvozni lp = new LogProvozni(enTypUdalosti.IDMUspesnePrihlaseni,
+                    new LogProvozni(enTypUdalosti.IDMUspesnePrihlaseni,
                         String.Format("KodAis {0}, IdZamestnanec = {1}", KodAis, prihlasenyZamestnanec.IdZamestnanec), 
                         prihlasovaciToken.KodAis, prihlasenyZamestnanec.IdZamestnanec);
                     log.TraceAction(
@@ -268,7 +268,7 @@ namespace Syvafen.IDM.Connector
             }
             else
             {
-                LogProvozni lpv1 = new LogProvozni(enTypUdalosti.IDMNeuspesnePrihlaseni,
+                new LogProvozni(enTypUdalosti.IDMNeuspesnePrihlaseni,
                     String.Format("Neúspěšné přihlášení uživatele {0}", Login), prihlasovaciToken.KodAis, null);
                 prihlasovaciToken.StavAutentizace = enStavAutentizace.NeuspesnePrihlaseni;
             }
