@@ -202,14 +202,14 @@ namespace Syvafen.IDM.Connector
                 prihlasovaciToken.DatumNarozeniZamestnance = (prihlasenyZamestnanec.DatumNarozeni == null ? DateTime.MinValue : prihlasenyZamestnanec.DatumNarozeni.Value);
 
                 System.Collections.Generic.List<Uzivatel> uzivateleZamestnance = prihlasenyZamestnanec.GetUserAllAccesses();
-                Uzivatel u = null;
+                Uzivatel platnyUzivatel = null;
 
                 foreach(Uzivatel uzi in uzivateleZamestnance)
                 {
                     if(uzi.JeAktualnePlatny && uzi.Ais.JeAktualnePlatny && uzi.Ais.KodAis == KodAis)
                     {
                         pocetPlatnychUzivatelu++;
-                        u = uzi;
+                        platnyUzivatel = uzi;
                     }
                 }
 
@@ -223,10 +223,10 @@ namespace Syvafen.IDM.Connector
                     Crypto crypto = new Crypto();
 
                     prihlasovaciToken.StavAutentizace = enStavAutentizace.UspesnePrihlaseni;
-                    prihlasovaciToken.JeAdmin = u.JeAdmin;
+                    prihlasovaciToken.JeAdmin = platnyUzivatel.JeAdmin;
 
                     Certifikat cert = new Certifikat();
-                    cert.DejCertifikatAisu(u.Ais.IdAis);
+                    cert.DejCertifikatAisu(platnyUzivatel.Ais.IdAis);
                     prihlasovaciToken.Certifikat = cert.Cert;
 
                     System.Security.Cryptography.X509Certificates.X509Certificate2 xcert = null;
