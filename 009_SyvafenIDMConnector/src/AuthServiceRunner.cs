@@ -443,9 +443,9 @@ namespace Syvafen.IDM.Connector
         public int UzivatelZalozit(string login, string heslo, string popis, out EnFenix1Chyba kodChyby)
         {
             kodChyby = EnFenix1Chyba.BezChyby;
-            AplikaceFenix1.enChyba ch = AplikaceFenix1.enChyba.BezChyby;
-            int vratitIdUziv = aplikaceF1.UzivatelZalozit(login, heslo, popis, ref ch);
-            kodChyby = (EnFenix1Chyba)(int)ch;
+            AplikaceFenix1.enChyba chyba = AplikaceFenix1.enChyba.BezChyby;
+            int vratitIdUziv = aplikaceF1.UzivatelZalozit(login, heslo, popis, ref chyba);
+            kodChyby = (EnFenix1Chyba)(int)chyba;
             return vratitIdUziv;
         }
 
@@ -456,9 +456,9 @@ namespace Syvafen.IDM.Connector
         public bool UzivatelSmazat(int idUzivatel, out EnFenix1Chyba kodChyby)
         {
             kodChyby = EnFenix1Chyba.BezChyby;
-            AplikaceFenix1.enChyba ch = AplikaceFenix1.enChyba.BezChyby;
-            bool vratitOk = aplikaceF1.UzivatelSmazat(idUzivatel, ref ch);
-            kodChyby = (EnFenix1Chyba)(int)ch;
+            AplikaceFenix1.enChyba chyba = AplikaceFenix1.enChyba.BezChyby;
+            bool vratitOk = aplikaceF1.UzivatelSmazat(idUzivatel, ref chyba);
+            kodChyby = (EnFenix1Chyba)(int)chyba;
             return vratitOk;
         }
 
@@ -468,9 +468,9 @@ namespace Syvafen.IDM.Connector
         public bool UzivatelPriraditAplikaci(int idUzivatel, int idAplikace, out EnFenix1Chyba kodChyby)
         {
             kodChyby = EnFenix1Chyba.BezChyby;
-            AplikaceFenix1.enChyba ch = AplikaceFenix1.enChyba.BezChyby;
-            bool vratitOk = aplikaceF1.UzivatelPriraditAplikaci(idUzivatel, idAplikace, ref ch);
-            kodChyby = (EnFenix1Chyba)(int)ch;
+            AplikaceFenix1.enChyba chyba = AplikaceFenix1.enChyba.BezChyby;
+            bool vratitOk = aplikaceF1.UzivatelPriraditAplikaci(idUzivatel, idAplikace, ref chyba);
+            kodChyby = (EnFenix1Chyba)(int)chyba;
             return vratitOk;
         }
 
@@ -480,9 +480,9 @@ namespace Syvafen.IDM.Connector
         public bool UzivatelOdebratAplikaci(int idUzivatel, int idAplikace, out EnFenix1Chyba kodChyby)
         {
             kodChyby = EnFenix1Chyba.BezChyby;
-            AplikaceFenix1.enChyba ch = AplikaceFenix1.enChyba.BezChyby;
-            bool vratitOk = aplikaceF1.UzivatelOdebratAplikaci(idUzivatel, idAplikace, ref ch);
-            kodChyby = (EnFenix1Chyba)(int)ch;
+            AplikaceFenix1.enChyba chyba = AplikaceFenix1.enChyba.BezChyby;
+            bool vratitOk = aplikaceF1.UzivatelOdebratAplikaci(idUzivatel, idAplikace, ref chyba);
+            kodChyby = (EnFenix1Chyba)(int)chyba;
             return vratitOk;
         }
 
@@ -492,9 +492,9 @@ namespace Syvafen.IDM.Connector
         public bool UzivatelPriraditAplikacniRoli(int idUzivatel, int idAplikace, int idRole, out EnFenix1Chyba kodChyby)
         {
             kodChyby = EnFenix1Chyba.BezChyby;
-            AplikaceFenix1.enChyba ch = AplikaceFenix1.enChyba.BezChyby;
-            bool vratitOk = aplikaceF1.UzivatelPriraditAplikacniRoli(idUzivatel, idAplikace, idRole, ref ch);
-            kodChyby = (EnFenix1Chyba)(int)ch;
+            AplikaceFenix1.enChyba chyba = AplikaceFenix1.enChyba.BezChyby;
+            bool vratitOk = aplikaceF1.UzivatelPriraditAplikacniRoli(idUzivatel, idAplikace, idRole, ref chyba);
+            kodChyby = (EnFenix1Chyba)(int)chyba;
             return vratitOk;
         }
 
@@ -504,9 +504,9 @@ namespace Syvafen.IDM.Connector
         public bool UzivatelOdebratAplikacniRoli(int idUzivatel, int idAplikace, int idRole, out EnFenix1Chyba kodChyby)
         {
             kodChyby = EnFenix1Chyba.BezChyby;
-            AplikaceFenix1.enChyba ch = AplikaceFenix1.enChyba.BezChyby;
-            bool vratitOk = aplikaceF1.UzivatelOdebratAplikacniRoli(idUzivatel, idAplikace, idRole, ref ch);
-            kodChyby = (EnFenix1Chyba)(int)ch;
+            AplikaceFenix1.enChyba chyba = AplikaceFenix1.enChyba.BezChyby;
+            bool vratitOk = aplikaceF1.UzivatelOdebratAplikacniRoli(idUzivatel, idAplikace, idRole, ref chyba);
+            kodChyby = (EnFenix1Chyba)(int)chyba;
             return vratitOk;
         }
         #endregion
