@@ -20,7 +20,7 @@ namespace Syvafen.SingleSignOn
         /// MustUseIdm is true only when the stored value reads exactly "1". A DWORD 1 qualifies,
         /// but "true" or "01" does not.
         /// </summary>
-        private const string mustUseIdmDefalutTurnedOffValue = "0";
+        private const string mustUseIdmDefaultTurnedOffValue = "0";
         private const string mustUseIdmTurnedOnValue = "1";
 
         #endregion
@@ -54,7 +54,7 @@ namespace Syvafen.SingleSignOn
         {
             // When no level sets the flag, it stays off and central identity management is not
             // required.
-            get { return getConfiguredValueOrDefault(mustUseIdmName, mustUseIdmDefalutTurnedOffValue)
+            get { return getConfiguredValueOrDefault(mustUseIdmName, mustUseIdmDefaultTurnedOffValue)
                 == mustUseIdmTurnedOnValue; }
         }
         public virtual bool IsMustUseIdmConfigured
