@@ -66,9 +66,9 @@ namespace Syvafen.Core.Business
       using (FileStream readStartBytes =
                    new FileStream(fileToCheck.FullName, FileMode.Open, FileAccess.Read))
       {
-        int nextByte = readStartBytes.ReadByte();
-        int nextByte1 = readStartBytes.ReadByte();
-        if (nextByte == 0x1f && nextByte1 == 0x8b)
+        int firstByte = readStartBytes.ReadByte();
+        int secondByte = readStartBytes.ReadByte();
+        if (firstByte == 0x1f && secondByte == 0x8b)
         {
           retval = true;
         }
@@ -85,9 +85,9 @@ namespace Syvafen.Core.Business
       using (FileStream readStartBytes =
                    new FileStream(fileToCheck.FullName, FileMode.Open, FileAccess.Read))
       {
-        int nextByte = readStartBytes.ReadByte();
-        int nextByte1 = readStartBytes.ReadByte();
-        if (nextByte == 0x50 && nextByte1 == 0x4b)
+        int firstByte = readStartBytes.ReadByte();
+        int secondByte = readStartBytes.ReadByte();
+        if (firstByte == 0x50 && secondByte == 0x4b)
         {
           retval = true;
         }
