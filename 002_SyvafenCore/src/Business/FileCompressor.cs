@@ -13,10 +13,9 @@ namespace Syvafen.Core.Business
       FileInfo retVal;
       using (FileStream sourceFile = soubor.OpenRead())
       {
-        string hlpS = soubor.Name;
         // Strips the last extension, so "a.sql.gz" becomes "a.sql", written into %temp%\KZR, where
         // an older file of the same name is overwritten (without a temp variable, in the system temp folder).
-        string fileToDecompressName = hlpS.Remove(hlpS.Length - soubor.Extension.Length);
+        string fileToDecompressName = soubor.Name.Remove(soubor.Name.Length - soubor.Extension.Length);
         string tmpLoc = (System.Environment.GetEnvironmentVariable("temp") ?? Path.GetTempPath()) + @"\KZR";
         if (!Directory.Exists(tmpLoc))
         {
