@@ -15,13 +15,13 @@ namespace Syvafen.Core.Business
       {
         // Strips the last extension, so "a.sql.gz" becomes "a.sql", written into %temp%\KZR, where
         // an older file of the same name is overwritten (without a temp variable, in the system temp folder).
-        string fileToDecompressName = soubor.Name.Remove(soubor.Name.Length - soubor.Extension.Length);
+        string decompressedFileName = soubor.Name.Remove(soubor.Name.Length - soubor.Extension.Length);
         string tmpLoc = (System.Environment.GetEnvironmentVariable("temp") ?? Path.GetTempPath()) + @"\KZR";
         if (!Directory.Exists(tmpLoc))
         {
           Directory.CreateDirectory(tmpLoc);
         }
-        retVal = new FileInfo(tmpLoc + "\\" + fileToDecompressName);
+        retVal = new FileInfo(tmpLoc + "\\" + decompressedFileName);
         using (FileStream destinationFile = File.Create(retVal.FullName))
         {
           using (GZipStream decompressionStream = new GZipStream(sourceFile, CompressionMode.Decompress))
@@ -40,8 +40,8 @@ namespace Syvafen.Core.Business
       using (FileStream sourceFile = soubor.OpenRead())
       {
         // Writes "name.gz" next to the source file, replacing any existing file of that name.
-        string fileToCompressName = soubor.Name + ".gz";
-        retVal = new FileInfo(Path.Combine(soubor.Directory.FullName, fileToCompressName));
+        string compressedFileName = soubor.Name + ".gz";
+        retVal = new FileInfo(Path.Combine(soubor.Directory.FullName, compressedFileName));
 
         using (FileStream destinationFile = File.Create(retVal.FullName))
         {
