@@ -44,8 +44,8 @@ namespace Syvafen.Core.Data.Scripting
                     if (cnt == 500)
                     {
                         cnt = 0;
-                        var nxt = enc.GetBytes(string.Format("GO{0}", System.Environment.NewLine));
-                        outFileStream.Write(nxt, 0, nxt.Length);
+                        var goRadek = enc.GetBytes(string.Format("GO{0}", System.Environment.NewLine));
+                        outFileStream.Write(goRadek, 0, goRadek.Length);
                     }
 
                 }
