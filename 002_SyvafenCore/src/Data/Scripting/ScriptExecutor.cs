@@ -37,9 +37,9 @@ namespace Syvafen.Core.Data.Scripting
     {
       Int32 cntCommands = 0;
       Trace.TraceInformation("ExecuteScript - Begin");
-      Boolean ubezTrans = false;
+      Boolean transakceVolajiciho = false;
       if (dc.IsTransactionStarted)
-        ubezTrans = true;
+        transakceVolajiciho = true;
       else
         dc.BeginTrans();
 
@@ -96,7 +96,7 @@ namespace Syvafen.Core.Data.Scripting
               dc.ExecuteNonQuery(scriptCommand);
             }
         }
-        if (!ubezTrans) dc.CommitTrans();
+        if (!transakceVolajiciho) dc.CommitTrans();
       }
       catch (Exception)
       {
