@@ -42,7 +42,7 @@ namespace Syvafen.Core.Business
 		/// </summary>
 		public static List<Mail> DatSeznamMailChyboveHlaseni()
 		{
-			List<Mail> l = new List<Mail>();
+			List<Mail> seznam = new List<Mail>();
 
 			DataConnector dc = DataConnector.GetInstance(SQLConfig.enUloziste.IDM);
 
@@ -54,11 +54,11 @@ namespace Syvafen.Core.Business
 				DataTable dt = dc.GetData(cmd);
 				foreach (DataRow row in dt.Rows)
 				{
-					l.Add(new Mail(row));
+					seznam.Add(new Mail(row));
 				}
 			}
 
-			return l;
+			return seznam;
 		}
 
 		/// <summary>
@@ -67,7 +67,7 @@ namespace Syvafen.Core.Business
 		/// </summary>
 		public static List<Mail> DatSeznamMail(int kodAis, short typUdalosti, bool jeChybaWS)
 		{
-			List<Mail> l = new List<Mail>();
+			List<Mail> seznam = new List<Mail>();
 
 			DataConnector dc = DataConnector.GetInstance(SQLConfig.enUloziste.IDM);
 
@@ -95,11 +95,11 @@ namespace Syvafen.Core.Business
 				DataTable dt = dc.GetData(cmd);
 				foreach (DataRow row in dt.Rows)
 				{
-					l.Add(new Mail(row));
+					seznam.Add(new Mail(row));
 				}
 			}
 
-			return l;
+			return seznam;
 		}
 
 		private void Naplnit(DataRow row)
