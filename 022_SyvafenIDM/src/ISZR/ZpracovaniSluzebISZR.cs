@@ -543,8 +543,8 @@ namespace Syvafen.IDM.ISZR
                         List<Aplikace> aplikace = _ais.GetAllApplications();
                         foreach (Aplikace app in aplikace)
                         {
-                            string Napis2 = Napis + " - aplikace " + app.KodAplikace;
-                            raiseProgressEvent(cnt, agendy.Count, Napis2);
+                            string NapisAplikace = Napis + " - aplikace " + app.KodAplikace;
+                            raiseProgressEvent(cnt, agendy.Count, NapisAplikace);
 
                             Syvafen.IDM.Business.Opravneni opravneni = new Syvafen.IDM.Business.Opravneni();
                             // Naplnit always runs first, because the agenda role depends on
@@ -598,8 +598,8 @@ namespace Syvafen.IDM.ISZR
 
                                 foreach (RppVypisSeznamPusobnostiOvmDataResponseTypeSeznamPusobnostiOvmRozsirenyPusobnostOvmCinnostAgendyPusobnostiOvm rppCinnost in rppPusobnostOvmAgendy.SeznamCinnostiAgendy)
                                 {
-                                    string Napis3 = Napis2 + " - činnost " + rppCinnost.Kod;
-                                    raiseProgressEvent(cnt, agendy.Count, Napis3);
+                                    string NapisCinnost = NapisAplikace + " - činnost " + rppCinnost.Kod;
+                                    raiseProgressEvent(cnt, agendy.Count, NapisCinnost);
 
                                     // For each activity every registry in _seznamRegistru is
                                     // visited. Each visit takes at most one remaining role with
@@ -737,8 +737,8 @@ namespace Syvafen.IDM.ISZR
                         List<Aplikace> aplikace = _ais.GetAllApplications();
                         foreach (Aplikace app in aplikace)
                         {
-                            string Napis2 = Napis + " - aplikace " + app.KodAplikace;
-                            raiseProgressEvent(cnt, agendy.Count, Napis2);
+                            string NapisAplikace = Napis + " - aplikace " + app.KodAplikace;
+                            raiseProgressEvent(cnt, agendy.Count, NapisAplikace);
 
                             Syvafen.IDM.Business.Opravneni opravneni = new Syvafen.IDM.Business.Opravneni();
                             opravneni.Naplnit(app.IdAplikace, agenda.Kod); // musíme ho vždycky naplnit  (kvůli agendové roli, která je závislá na existenci oprávnění)
@@ -789,9 +789,9 @@ namespace Syvafen.IDM.ISZR
 
                                     foreach (PusobnostOvmCinnost3Type rppCinnost in rppPusobnostOvm.SeznamPusobnostiOvmCinnost3)
                                     {
-                                        string Napis3 = Napis2 + " - činnost " + rppCinnost.KodCinnosti;
+                                        string NapisCinnost = NapisAplikace + " - činnost " + rppCinnost.KodCinnosti;
                                         kodyCinnosti.Add(rppCinnost.KodCinnosti);
-                                        raiseProgressEvent(cnt, agendy.Count, Napis3);
+                                        raiseProgressEvent(cnt, agendy.Count, NapisCinnost);
 
                                         foreach (enRegistr registr in _seznamRegistru)
                                         {
@@ -1201,8 +1201,8 @@ namespace Syvafen.IDM.ISZR
 
                         foreach (Cinnost cinnost in agenda.DejCinnosti().Where(x => x.PlatnostDo == null || x.PlatnostDo.Value.CompareTo(DateTime.Now) >= 0))
                         {
-                            string Napis2 = Napis + " - cinnost " + cinnost.Kod;
-                            raiseProgressEvent(cnt, unikatniAgendy.Count(), Napis2);
+                            string NapisCinnost = Napis + " - cinnost " + cinnost.Kod;
+                            raiseProgressEvent(cnt, unikatniAgendy.Count(), NapisCinnost);
 
                             enRegistr? nProverenyRegistr = null;
                             bNastaveno = true;
