@@ -208,13 +208,13 @@ namespace Syvafen.IDM.Business
                 // A null value is replaced by the database server's current date. The server is
                 // queried on every assignment, including non-null ones and loads from FillObject.
                 var dbCon = DataConnector.GetInstance(SQLConfig.enUloziste.Server);
-                var dd = value ?? dbCon.getServerDate();
-                if (_platnostOd == dd) return;
+                var datum = value ?? dbCon.getServerDate();
+                if (_platnostOd == datum) return;
                 // A change is logged only when an earlier date existed, so the first assignment is
                 // never audited. The old value is written as a short date, while the new one uses
                 // the full DateTime.ToString form.
-                if (_prvotniNaplneni && _platnostOd.HasValue) _auditChanges.Add(new AuditLog(_idAis, enTrida.Ais, Resources.DetailPlatnostOd, _platnostOd.Value.ToShortDateString(), dd.ToString()));
-                _platnostOd = dd;
+                if (_prvotniNaplneni && _platnostOd.HasValue) _auditChanges.Add(new AuditLog(_idAis, enTrida.Ais, Resources.DetailPlatnostOd, _platnostOd.Value.ToShortDateString(), datum.ToString()));
+                _platnostOd = datum;
             }
         }
 
@@ -231,10 +231,10 @@ namespace Syvafen.IDM.Business
             {
                 // A null value is stored as Defaults.DefaultDatetime, so after a set PlatnostDo
                 // never holds null.
-                var dd = value ?? Defaults.DefaultDatetime;
-                if (_platnostDo == dd) return;
-                if (_prvotniNaplneni && _platnostDo.HasValue) _auditChanges.Add(new AuditLog(_idAis, enTrida.Ais, Resources.DetailPlatnostDo, _platnostDo.Value.ToShortDateString(), dd.ToString()));
-                _platnostDo = dd;
+                var datum = value ?? Defaults.DefaultDatetime;
+                if (_platnostDo == datum) return;
+                if (_prvotniNaplneni && _platnostDo.HasValue) _auditChanges.Add(new AuditLog(_idAis, enTrida.Ais, Resources.DetailPlatnostDo, _platnostDo.Value.ToShortDateString(), datum.ToString()));
+                _platnostDo = datum;
             }
         }
 
