@@ -100,22 +100,22 @@ namespace Syvafen.IDM.ISZR
 
                     int cnt = 0;
 
-                    foreach (var myAgenda in odpovedSeznamAgend.RppOdpoved.RppVypisSeznamAgendDataResponse.Agenda)
+                    foreach (var rppAgenda in odpovedSeznamAgend.RppOdpoved.RppVypisSeznamAgendDataResponse.Agenda)
                     {
 
                         cnt++;
-                        string Napis = String.Format("Zpracování agendy {0}", myAgenda.Kod);
+                        string Napis = String.Format("Zpracování agendy {0}", rppAgenda.Kod);
 
                         // The total is counted again on every iteration, and counting starts at 1.
                         raiseProgressEvent(cnt, odpovedSeznamAgend.RppOdpoved.RppVypisSeznamAgendDataResponse.Agenda.Count(), Napis);
 
                         Agenda agenda = new Agenda();
 
-                        agenda.NaplnPodleKodu(myAgenda.Kod);
-                        agenda.Nazev = myAgenda.Nazev;
-                        agenda.PlatnostOd = myAgenda.DatumPlatnostiOd;
-                        if (myAgenda.DatumPlatnostiDoSpecified)
-                            agenda.PlatnostDo = myAgenda.DatumPlatnostiDo;
+                        agenda.NaplnPodleKodu(rppAgenda.Kod);
+                        agenda.Nazev = rppAgenda.Nazev;
+                        agenda.PlatnostOd = rppAgenda.DatumPlatnostiOd;
+                        if (rppAgenda.DatumPlatnostiDoSpecified)
+                            agenda.PlatnostDo = rppAgenda.DatumPlatnostiDo;
                         else
                             agenda.PlatnostDo = null;
                         agenda.Ulozit();
@@ -230,21 +230,21 @@ namespace Syvafen.IDM.ISZR
 
                     int cnt = 0;
 
-                    foreach (var myAgenda in odpovedSeznamAgend.RppOdpoved.RppVypisSeznamAgendDataResponse.Agenda)
+                    foreach (var rppAgenda in odpovedSeznamAgend.RppOdpoved.RppVypisSeznamAgendDataResponse.Agenda)
                     {
 
                         cnt++;
-                        string Napis = String.Format("Zpracování agendy {0}", myAgenda.Kod);
+                        string Napis = String.Format("Zpracování agendy {0}", rppAgenda.Kod);
 
                         raiseProgressEvent(cnt, odpovedSeznamAgend.RppOdpoved.RppVypisSeznamAgendDataResponse.Agenda.Count(), Napis);
 
                         Agenda agenda = new Agenda();
 
-                        agenda.NaplnPodleKodu(myAgenda.Kod);
-                        agenda.Nazev = myAgenda.Nazev;
-                        agenda.PlatnostOd = myAgenda.DatumPlatnostiOd;
-                        if (myAgenda.DatumPlatnostiDoSpecified)
-                            agenda.PlatnostDo = myAgenda.DatumPlatnostiDo;
+                        agenda.NaplnPodleKodu(rppAgenda.Kod);
+                        agenda.Nazev = rppAgenda.Nazev;
+                        agenda.PlatnostOd = rppAgenda.DatumPlatnostiOd;
+                        if (rppAgenda.DatumPlatnostiDoSpecified)
+                            agenda.PlatnostDo = rppAgenda.DatumPlatnostiDo;
                         else
                             agenda.PlatnostDo = null;
                         agenda.Ulozit();
@@ -336,18 +336,18 @@ namespace Syvafen.IDM.ISZR
 
                     int cnt = 0;
 
-                    foreach (var myAgenda in odpovedSeznamAgend.RppOdpoved.RppVypisSeznamAgendDataResponse.Agenda)
+                    foreach (var rppAgenda in odpovedSeznamAgend.RppOdpoved.RppVypisSeznamAgendDataResponse.Agenda)
                     {
 
                         cnt++;
                         iPoradi = cnt;
-                        string Napis = String.Format("Zpracování agendy {0}", myAgenda.Kod);
+                        string Napis = String.Format("Zpracování agendy {0}", rppAgenda.Kod);
 
                         raiseProgressEvent(cnt, odpovedSeznamAgend.RppOdpoved.RppVypisSeznamAgendDataResponse.Agenda.Count(), Napis);
 
                         Agenda agenda = new Agenda();
 
-                        Nazev = myAgenda.Kod + " - " + myAgenda.Nazev;
+                        Nazev = rppAgenda.Kod + " - " + rppAgenda.Nazev;
 
 
                         // Agendas whose "code - name" contains "test" in any letter case are never
@@ -359,11 +359,11 @@ namespace Syvafen.IDM.ISZR
                         }
                         else
                         {
-                            agenda.NaplnPodleKodu(myAgenda.Kod);
-                            agenda.Nazev = myAgenda.Nazev;
-                            agenda.PlatnostOd = myAgenda.DatumPlatnostiOd;
-                            if (myAgenda.DatumPlatnostiDoSpecified)
-                                agenda.PlatnostDo = myAgenda.DatumPlatnostiDo;
+                            agenda.NaplnPodleKodu(rppAgenda.Kod);
+                            agenda.Nazev = rppAgenda.Nazev;
+                            agenda.PlatnostOd = rppAgenda.DatumPlatnostiOd;
+                            if (rppAgenda.DatumPlatnostiDoSpecified)
+                                agenda.PlatnostDo = rppAgenda.DatumPlatnostiDo;
                             else
                                 agenda.PlatnostDo = null;
                             agenda.Ulozit();
