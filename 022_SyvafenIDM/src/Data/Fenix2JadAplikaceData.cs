@@ -105,9 +105,9 @@ namespace Syvafen.IDM.Data
             var dcmd = dc.GetNewCommand();
             dcmd.CommandType = CommandType.Text;
 
-            var dateoNow = dc.getServerDateTime();
-            dcmd.Parameters.Add("@platnostOd", OleDbType.Date).Value = dateoNow;
-            dcmd.Parameters.Add("@platnostDo", OleDbType.Date).Value = dateoNow;
+            var dateNow = dc.getServerDateTime();
+            dcmd.Parameters.Add("@platnostOd", OleDbType.Date).Value = dateNow;
+            dcmd.Parameters.Add("@platnostDo", OleDbType.Date).Value = dateNow;
             dcmd.Parameters.Add("@nazev", OleDbType.VarChar).Value = nazev.Trim();
             var sqlString =
                 "SELECT * FROM jad_f2_aplikace WHERE platnost_od<=? AND platnost_do>=? AND nazev =?";
