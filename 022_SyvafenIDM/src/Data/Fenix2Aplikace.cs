@@ -499,13 +499,13 @@ namespace Syvafen.IDM.Data
         public Int32 UlozitNovyZaznam(Fenix2Fenix fenix)
         {
             _akceOk = false;
-            Int32 lxid = 0;
+            Int32 idNovaAplikace = 0;
             try
             {
                 //Oprávnění#402
                 if (!Syvafen.Core.Data.Instance.ActiveSession.JeOpravnenProFunkci(402))
                 {
-                    lxid = 0;
+                    idNovaAplikace = 0;
                     throw new DataException("Nemáte dostatečná oprávnění k provedení této operace.");
                 }
 
@@ -572,7 +572,7 @@ namespace Syvafen.IDM.Data
                     connector.ExecuteNonQuery(command);
 
                     // The id is written to the object only after the INSERT succeeds.
-                    lxid = _idAplikace = tmpIdAplikace;
+                    idNovaAplikace = _idAplikace = tmpIdAplikace;
                     _idConnect = tmpIdConnect;
                     _akceOk = true;
 
@@ -583,7 +583,7 @@ namespace Syvafen.IDM.Data
                 }
                 else
                 {
-                    lxid = 0;
+                    idNovaAplikace = 0;
                 }
             }
             catch (Exception ex)
@@ -593,7 +593,7 @@ namespace Syvafen.IDM.Data
                 throw new DataException("Chyba při ukládání dat do tabulky usr_aplikace ", ex);
             }
 
-            return lxid;
+            return idNovaAplikace;
         }
 
         /// <summary>
