@@ -26,14 +26,14 @@ namespace Syvafen.IDM.Business
             if (string.IsNullOrWhiteSpace(subsystemName)) { throw new ArgumentNullException("subsystemName"); }
             if (string.IsNullOrWhiteSpace(applicationKod)) { throw new ArgumentNullException("applicationKod"); }
 
-            var subsytemApplicationKodes = getSubsytemApplicationKodes(subsystemName);
+            var subsystemApplicationKodes = getSubsystemApplicationKodes(subsystemName);
 
             var applicationKodsPermittedToUser = Finder.FindApplicationKodesPermittedToUser(domain, login);
             // A null result from the finder means no permissions, not an error.
             if (applicationKodsPermittedToUser == null)
                 return false;
 
-            return (selectJoined(applicationKodsPermittedToUser, subsytemApplicationKodes)
+            return (selectJoined(applicationKodsPermittedToUser, subsystemApplicationKodes)
                 .Any(
                     s => string.Equals(s, applicationKod, StringComparison.CurrentCultureIgnoreCase)
                     ));
@@ -48,13 +48,13 @@ namespace Syvafen.IDM.Business
             if (string.IsNullOrWhiteSpace(login)) { throw new ArgumentNullException("login"); }
             if (string.IsNullOrWhiteSpace(subsystemName)) { throw new ArgumentNullException("subsystemName"); }
 
-            var subsytemApplicationKodes = getSubsytemApplicationKodes(subsystemName);
+            var subsystemApplicationKodes = getSubsystemApplicationKodes(subsystemName);
 
             var applicationKodsPermittedToUser = Finder.FindApplicationKodesPermittedToUser(domain, login);
             if (applicationKodsPermittedToUser == null)
                 return false;
 
-            return selectJoined(applicationKodsPermittedToUser, subsytemApplicationKodes)
+            return selectJoined(applicationKodsPermittedToUser, subsystemApplicationKodes)
                 .Any();
         }
 
@@ -71,7 +71,7 @@ namespace Syvafen.IDM.Business
                 .Select(a => a.defined);
         }
 
-        private static IEnumerable<string> getSubsytemApplicationKodes(string subsystemName)
+        private static IEnumerable<string> getSubsystemApplicationKodes(string subsystemName)
         {
             var subsystemDefinition = SubsystemDefinition.GetDefinition(subsystemName);
             return subsystemDefinition.Contents.Select(a => a.Kod);
