@@ -72,16 +72,16 @@ namespace Syvafen.IDM.Business
         {
             // Permissions are only checked against ROB; for any other register the result is false
             // whatever VycetAtributu holds.
-            bool trueorfalse = false;
+            bool jeAktivni = false;
             if (Registr == enRegistr.ROB)
             {
                 // VycetAtributu is a bit mask, and HasFlag is true only when every bit of
                 // opravneni is set. A value of 0 passed as opravneni is always true.
                 enOpravneniROB tmp = (enOpravneniROB)VycetAtributu;
-                trueorfalse = tmp.HasFlag(opravneni);
+                jeAktivni = tmp.HasFlag(opravneni);
             }
 
-            return trueorfalse;
+            return jeAktivni;
         }
 
         /// <summary>
@@ -91,16 +91,16 @@ namespace Syvafen.IDM.Business
         /// <returns>True, pokud je oprávnění aktivní</returns>
         public bool JeOpravneniPolozky(enOpravneniROS opravneni)
         {
-            bool trueorfalse = false;
+            bool jeAktivni = false;
             // Under ROS the same VycetAtributu mask is read with ROS meanings, so a mask is only
             // meaningful for its own register.
             if (Registr == enRegistr.ROS)
             {
                 enOpravneniROS tmp = (enOpravneniROS)VycetAtributu;
-                trueorfalse = tmp.HasFlag(opravneni);
+                jeAktivni = tmp.HasFlag(opravneni);
             }
 
-            return trueorfalse;
+            return jeAktivni;
         }
 
         /// <summary>
