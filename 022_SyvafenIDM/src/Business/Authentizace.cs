@@ -342,10 +342,10 @@ namespace Syvafen.IDM.Business
             IdAis = DAKonverze.ToInt32(row, "id_ais").Value;
             IdAplikace = DAKonverze.ToInt32(row, "id_aplikace").Value;
             IdZamestnanec = DAKonverze.ToInt32(row, "id_zamestnanec").Value;
-            var registrh = DAKonverze.ToShort(row, "registr");
+            var registrHodnota = DAKonverze.ToShort(row, "registr");
             // A NULL register column stays null instead of falling back to the enum's default
             // value.
-            Registr = registrh == null ? (enRegistr?)null : (enRegistr)registrh.GetValueOrDefault();
+            Registr = registrHodnota == null ? (enRegistr?)null : (enRegistr)registrHodnota.GetValueOrDefault();
             JeAsyncFronta = DAKonverze.ToBoolean(row, "je_async_fronta").Value;
             PosledniDokonceni = DAKonverze.ToDateTime(row, "posledni_dokonceni");
             Chyba = DAKonverze.ToString(row, "chyba");
