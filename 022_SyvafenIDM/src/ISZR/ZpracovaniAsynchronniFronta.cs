@@ -53,9 +53,9 @@ namespace Syvafen.IDM.ISZR
             if (response.IszrOdpoved != null && response.IszrOdpoved.IszrAsyncVypisFrontyDataResponse != null &&
                 response.IszrOdpoved.IszrAsyncVypisFrontyDataResponse.PolozkyFronty != null)
             {
-                var adata = new Data.AisData();
+                var aisData = new Data.AisData();
                 // The AIS id is looked up once and shared by every item in this reply.
-                int idAis = adata.GetIdAisByCode(prihlasovaciToken.KodAis);
+                int idAis = aisData.GetIdAisByCode(prihlasovaciToken.KodAis);
 
                 foreach (var item in response.IszrOdpoved.IszrAsyncVypisFrontyDataResponse.PolozkyFronty)
                 {
