@@ -322,39 +322,39 @@ namespace Syvafen.ORS.Business
 			try
 			{
 				DataConnector da = DataConnector.GetInstance();
-				OleDbCommand o = da.GetNewCommand();
+				OleDbCommand cmd = da.GetNewCommand();
 
-				o.CommandType = CommandType.Text;
-				o.Parameters.Add("@IdOrgJednotka", OleDbType.Integer).Value = id;
+				cmd.CommandType = CommandType.Text;
+				cmd.Parameters.Add("@IdOrgJednotka", OleDbType.Integer).Value = id;
 
 
-				o.CommandText = "SELECT * from idm_ors_organizacni_jednotka WHERE id_organizacni_jednotka=?";
-				DataTable t = da.GetData(o);
+				cmd.CommandText = "SELECT * from idm_ors_organizacni_jednotka WHERE id_organizacni_jednotka=?";
+				DataTable dt = da.GetData(cmd);
 				// With zero or several matching rows nothing is filled, the id stays at
 				// DefaultInt, and a later Ulozit inserts a new row.
-				if (t.Rows.Count == 1)
+				if (dt.Rows.Count == 1)
 				{
 					_IdOrgJednotka = id;
-					Utvar = DAKonverze.ToString(t.Rows[0]["utvar"]);
-					IdOvm = DAKonverze.ToInt32(t.Rows[0]["id_ovm"]) ?? default;
+					Utvar = DAKonverze.ToString(dt.Rows[0]["utvar"]);
+					IdOvm = DAKonverze.ToInt32(dt.Rows[0]["id_ovm"]) ?? default;
 					// A null parent or address column becomes 0 through "?? default", the value the
 					// client stores for none; top-level units are listed by a parent id of at most 0.
-					IdOrgJednotkaNadr = DAKonverze.ToInt32(t.Rows[0]["id_organizacni_jednotka_nadr"]) ?? default;
-					IdAdresa = DAKonverze.ToInt32(t.Rows[0]["id_adresa"]) ?? default;
-					IdUmisteni = DAKonverze.ToInt32(t.Rows[0]["id_umisteni"]) ?? default;
-					TypUmisteni = DAKonverze.ToInt32(t.Rows[0]["umisteni_typ"]) ?? default;
-					Kod = DAKonverze.ToString(t.Rows[0]["kod"]);
-					Nazev = DAKonverze.ToString(t.Rows[0]["nazev"]);
-					Nazev2 = DAKonverze.ToString(t.Rows[0]["nazev2"]);
-					Zkratka = DAKonverze.ToString(t.Rows[0]["zkratka"]);
-					Popis = DAKonverze.ToString(t.Rows[0]["popis"]);
-					Uroven = DAKonverze.ToInt32(t.Rows[0]["uroven"]) ?? default;
+					IdOrgJednotkaNadr = DAKonverze.ToInt32(dt.Rows[0]["id_organizacni_jednotka_nadr"]) ?? default;
+					IdAdresa = DAKonverze.ToInt32(dt.Rows[0]["id_adresa"]) ?? default;
+					IdUmisteni = DAKonverze.ToInt32(dt.Rows[0]["id_umisteni"]) ?? default;
+					TypUmisteni = DAKonverze.ToInt32(dt.Rows[0]["umisteni_typ"]) ?? default;
+					Kod = DAKonverze.ToString(dt.Rows[0]["kod"]);
+					Nazev = DAKonverze.ToString(dt.Rows[0]["nazev"]);
+					Nazev2 = DAKonverze.ToString(dt.Rows[0]["nazev2"]);
+					Zkratka = DAKonverze.ToString(dt.Rows[0]["zkratka"]);
+					Popis = DAKonverze.ToString(dt.Rows[0]["popis"]);
+					Uroven = DAKonverze.ToInt32(dt.Rows[0]["uroven"]) ?? default;
 					// Setters run with _prvotniNaplneni still false, so the loaded values create
 					// no audit entries.
-					PlatnostOd = DAKonverze.ToDateTime(t.Rows[0]["platnost_od"]) ?? Defaults.DefaultDatetime;
-					PlatnostDo = DAKonverze.ToDateTime(t.Rows[0]["platnost_do"]) ?? Defaults.DefaultDatetime;
-					DuvodOd = DAKonverze.ToString(t.Rows[0]["duvod_od"]);
-					DuvodDo = DAKonverze.ToString(t.Rows[0]["duvod_do"]);
+					PlatnostOd = DAKonverze.ToDateTime(dt.Rows[0]["platnost_od"]) ?? Defaults.DefaultDatetime;
+					PlatnostDo = DAKonverze.ToDateTime(dt.Rows[0]["platnost_do"]) ?? Defaults.DefaultDatetime;
+					DuvodOd = DAKonverze.ToString(dt.Rows[0]["duvod_od"]);
+					DuvodDo = DAKonverze.ToString(dt.Rows[0]["duvod_do"]);
 					// Must stay the last step: audit tracking starts only once every field holds
 					// its loaded value.
 					_prvotniNaplneni = true;
@@ -392,51 +392,51 @@ namespace Syvafen.ORS.Business
 				}
 
 				DataConnector da = DataConnector.GetInstance();
-				OleDbCommand o = da.GetNewCommand();
+				OleDbCommand cmd = da.GetNewCommand();
 
-				o.CommandType = CommandType.Text;
+				cmd.CommandType = CommandType.Text;
 				// OleDb binds "?" placeholders by position, not name, so parameters must be added
 				// in the exact column order of both statements below. The id is added last only
 				// for the UPDATE.
-				o.Parameters.Add("@idOvm", OleDbType.Integer).Value = IdOvm;
-				o.Parameters.Add("@utvar", OleDbType.VarChar).Value = Utvar;
-				o.Parameters.Add("@uroven", OleDbType.Integer).Value = Uroven;
-				o.Parameters.Add("@idOrgJednotkaNadr", OleDbType.Integer).Value = (object)IdOrgJednotkaNadr ?? DBNull.Value;
-				o.Parameters.Add("@idAdresa", OleDbType.Integer).Value = (object)IdAdresa ?? DBNull.Value;
-				o.Parameters.Add("@idUmisteni", OleDbType.Integer).Value = IdUmisteni;
-				o.Parameters.Add("@typUmisteni", OleDbType.Integer).Value = TypUmisteni;
-				o.Parameters.Add("@kod", OleDbType.VarChar).Value = Kod;
-				o.Parameters.Add("@nazev", OleDbType.VarChar).Value = Nazev;
-				o.Parameters.Add("@nazev2", OleDbType.VarChar).Value = Nazev2;
-				o.Parameters.Add("@zkratka", OleDbType.VarChar).Value = Zkratka;
-				o.Parameters.Add("@popis", OleDbType.VarChar).Value = Popis;
-				o.Parameters.Add("@platnostOd", OleDbType.Date).Value = PlatnostOd;
-				o.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = DuvodOd;
-				o.Parameters.Add("@platnostDo", OleDbType.Date).Value = PlatnostDo;
-				o.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = DuvodDo;
-				foreach (OleDbParameter par in o.Parameters)
+				cmd.Parameters.Add("@idOvm", OleDbType.Integer).Value = IdOvm;
+				cmd.Parameters.Add("@utvar", OleDbType.VarChar).Value = Utvar;
+				cmd.Parameters.Add("@uroven", OleDbType.Integer).Value = Uroven;
+				cmd.Parameters.Add("@idOrgJednotkaNadr", OleDbType.Integer).Value = (object)IdOrgJednotkaNadr ?? DBNull.Value;
+				cmd.Parameters.Add("@idAdresa", OleDbType.Integer).Value = (object)IdAdresa ?? DBNull.Value;
+				cmd.Parameters.Add("@idUmisteni", OleDbType.Integer).Value = IdUmisteni;
+				cmd.Parameters.Add("@typUmisteni", OleDbType.Integer).Value = TypUmisteni;
+				cmd.Parameters.Add("@kod", OleDbType.VarChar).Value = Kod;
+				cmd.Parameters.Add("@nazev", OleDbType.VarChar).Value = Nazev;
+				cmd.Parameters.Add("@nazev2", OleDbType.VarChar).Value = Nazev2;
+				cmd.Parameters.Add("@zkratka", OleDbType.VarChar).Value = Zkratka;
+				cmd.Parameters.Add("@popis", OleDbType.VarChar).Value = Popis;
+				cmd.Parameters.Add("@platnostOd", OleDbType.Date).Value = PlatnostOd;
+				cmd.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = DuvodOd;
+				cmd.Parameters.Add("@platnostDo", OleDbType.Date).Value = PlatnostDo;
+				cmd.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = DuvodDo;
+				foreach (OleDbParameter par in cmd.Parameters)
 				{
 					if (par.Value == null) { par.Value = DBNull.Value; }
 				}
 				if (_IdOrgJednotka == Defaults.DefaultInt)
 				{
-					o.CommandText = "INSERT INTO idm_ors_organizacni_jednotka (id_ovm, utvar, uroven, id_organizacni_jednotka_nadr, id_adresa, id_umisteni, umisteni_typ, "
+					cmd.CommandText = "INSERT INTO idm_ors_organizacni_jednotka (id_ovm, utvar, uroven, id_organizacni_jednotka_nadr, id_adresa, id_umisteni, umisteni_typ, "
 						+ " kod, nazev, nazev2, zkratka, popis, platnost_od, duvod_od, platnost_do, duvod_do) Values (?, ?, ?, ?, ?, ?, ?, "
 						+ "?, ?, ?, ?, ?, ?, ?, ?, ?)";
 					// Audit entries are written only after an UPDATE. An inserted record has no id
 					// until this call, and a new object never queues changes anyway.
-					_IdOrgJednotka = da.GetIdentity(o);
+					_IdOrgJednotka = da.GetIdentity(cmd);
 				}
 				else
 				{
-					o.Parameters.Add("@orgJednotkaId", OleDbType.Integer).Value = _IdOrgJednotka;
+					cmd.Parameters.Add("@orgJednotkaId", OleDbType.Integer).Value = _IdOrgJednotka;
 
 
-					o.CommandText = "UPDATE idm_ors_organizacni_jednotka SET "
+					cmd.CommandText = "UPDATE idm_ors_organizacni_jednotka SET "
 						+ " id_ovm=?, utvar=?, uroven=?, id_organizacni_jednotka_nadr=?, id_adresa=?, id_umisteni=?, umisteni_typ=?, "
 						+ " kod=?, nazev=?, nazev2=?, zkratka=?, popis=?, platnost_od=?, duvod_od=?, platnost_do=?, duvod_do=? "
 						+ " WHERE id_organizacni_jednotka=?";
-					da.ExecuteNonQuery(o);
+					da.ExecuteNonQuery(cmd);
 
 					// Entries are written after the row update and are removed from the list
 					// afterwards, so a second Ulozit on the same object does not write them again.
@@ -461,14 +461,14 @@ namespace Syvafen.ORS.Business
 				try
 				{
 					DataConnector da = DataConnector.GetInstance();
-					OleDbCommand o = da.GetNewCommand();
+					OleDbCommand cmd = da.GetNewCommand();
 
-					o.CommandType = CommandType.Text;
-					o.Parameters.Add("@orgJednotkaId", OleDbType.Integer).Value = _IdOrgJednotka;
+					cmd.CommandType = CommandType.Text;
+					cmd.Parameters.Add("@orgJednotkaId", OleDbType.Integer).Value = _IdOrgJednotka;
 
 
-					o.CommandText = "DELETE FROM idm_ors_organizacni_jednotka WHERE id_organizacni_jednotka=?";
-					da.ExecuteNonQuery(o);
+					cmd.CommandText = "DELETE FROM idm_ors_organizacni_jednotka WHERE id_organizacni_jednotka=?";
+					da.ExecuteNonQuery(cmd);
 				}
 				catch (Exception ex)
 				{

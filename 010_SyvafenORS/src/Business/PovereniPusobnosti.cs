@@ -191,22 +191,22 @@ namespace Syvafen.ORS.Business
 
 			try
 			{
-				OleDbCommand o = da.GetNewCommand();
-				o.CommandType = CommandType.Text;
+				OleDbCommand cmd = da.GetNewCommand();
+				cmd.CommandType = CommandType.Text;
 
-				o.Parameters.Add("@okruhPusobnosti", OleDbType.Integer).Value = okruhPusobnosti;
-				o.Parameters.Add("@idFunkce", OleDbType.Integer).Value = idFunkce;
+				cmd.Parameters.Add("@okruhPusobnosti", OleDbType.Integer).Value = okruhPusobnosti;
+				cmd.Parameters.Add("@idFunkce", OleDbType.Integer).Value = idFunkce;
 
-				o.CommandText = "SELECT * from idm_ors_povereni_pusobnosti WHERE id_okruh_pusobnosti = ? and id_funkce = ?";
-				DataTable t = da.GetData(o);
+				cmd.CommandText = "SELECT * from idm_ors_povereni_pusobnosti WHERE id_okruh_pusobnosti = ? and id_funkce = ?";
+				DataTable dt = da.GetData(cmd);
 				// When the pair matches no row, or more than one, the object stays empty and
 				// Ulozit will insert, so the role and area ids must then be set by the caller.
-				if (t.Rows.Count == 1)
+				if (dt.Rows.Count == 1)
 				{
-					_IdPovereniPusobnosti = (int)t.Rows[0]["id_povereni_pusobnosti"];
+					_IdPovereniPusobnosti = (int)dt.Rows[0]["id_povereni_pusobnosti"];
 					// Naplnit reloads the row by its id in a second query; the id set on the line
 					// above is set again there.
-					Naplnit((int)t.Rows[0]["id_povereni_pusobnosti"]);
+					Naplnit((int)dt.Rows[0]["id_povereni_pusobnosti"]);
 				}
 			}
 			catch (Exception ex)
@@ -237,19 +237,19 @@ namespace Syvafen.ORS.Business
 				}
 
 				DataConnector da = DataConnector.GetInstance();
-				OleDbCommand o = da.GetNewCommand();
+				OleDbCommand cmd = da.GetNewCommand();
 
-				o.CommandType = CommandType.Text;
+				cmd.CommandType = CommandType.Text;
 				// id_uvazek is always written as Defaults.DefaultInt on both insert and update,
 				// whatever IdUvazek holds.
-				o.Parameters.Add("@idUvazek", OleDbType.Integer).Value = Defaults.DefaultInt;
-				o.Parameters.Add("@idOkruhPusobnosti", OleDbType.Integer).Value = IdOkruhPusobnosti;
-				o.Parameters.Add("@platnostOd", OleDbType.Date).Value = PlatnostOd;
-				o.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = DuvodOd;
-				o.Parameters.Add("@platnostDo", OleDbType.Date).Value = PlatnostDo;
-				o.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = DuvodDo;
-				o.Parameters.Add("@idFunkce", OleDbType.Integer).Value = IdFunkce;
-				foreach (OleDbParameter par in o.Parameters)
+				cmd.Parameters.Add("@idUvazek", OleDbType.Integer).Value = Defaults.DefaultInt;
+				cmd.Parameters.Add("@idOkruhPusobnosti", OleDbType.Integer).Value = IdOkruhPusobnosti;
+				cmd.Parameters.Add("@platnostOd", OleDbType.Date).Value = PlatnostOd;
+				cmd.Parameters.Add("@duvodOd", OleDbType.VarChar).Value = DuvodOd;
+				cmd.Parameters.Add("@platnostDo", OleDbType.Date).Value = PlatnostDo;
+				cmd.Parameters.Add("@duvodDo", OleDbType.VarChar).Value = DuvodDo;
+				cmd.Parameters.Add("@idFunkce", OleDbType.Integer).Value = IdFunkce;
+				foreach (OleDbParameter par in cmd.Parameters)
 				{
 					if (par.Value == null) { par.Value = DBNull.Value; }
 				}
@@ -257,17 +257,17 @@ namespace Syvafen.ORS.Business
 				// last only for the UPDATE.
 				if (_IdPovereniPusobnosti == Defaults.DefaultInt)
 				{
-					o.CommandText = "INSERT INTO idm_ors_povereni_pusobnosti (id_uvazek, id_okruh_pusobnosti, platnost_od, duvod_od, platnost_do, duvod_do, id_funkce) Values (?, ?, ?, ?, ?, ?, ?)";
-					_IdPovereniPusobnosti = da.GetIdentity(o);
+					cmd.CommandText = "INSERT INTO idm_ors_povereni_pusobnosti (id_uvazek, id_okruh_pusobnosti, platnost_od, duvod_od, platnost_do, duvod_do, id_funkce) Values (?, ?, ?, ?, ?, ?, ?)";
+					_IdPovereniPusobnosti = da.GetIdentity(cmd);
 				}
 				else
 				{
-					o.Parameters.Add("@povereniPusobnostiId", OleDbType.Integer).Value = _IdPovereniPusobnosti;
+					cmd.Parameters.Add("@povereniPusobnostiId", OleDbType.Integer).Value = _IdPovereniPusobnosti;
 
-					o.CommandText = "UPDATE idm_ors_povereni_pusobnosti SET "
+					cmd.CommandText = "UPDATE idm_ors_povereni_pusobnosti SET "
 						+ " id_uvazek=?, id_okruh_pusobnosti=?, platnost_od=?, duvod_od=?, platnost_do=?, duvod_do=?, id_funkce=? "
 						+ " WHERE id_povereni_pusobnosti=?";
-					da.ExecuteNonQuery(o);
+					da.ExecuteNonQuery(cmd);
 
 					// Audit entries are stored only on update and are then removed from the list.
 					foreach (AuditLog a in _auditChanges)
@@ -290,14 +290,14 @@ namespace Syvafen.ORS.Business
 				try
 				{
 					DataConnector da = DataConnector.GetInstance();
-					OleDbCommand o = da.GetNewCommand();
+					OleDbCommand cmd = da.GetNewCommand();
 
-					o.CommandType = CommandType.Text;
-					o.Parameters.Add("@povereniPusobnostiId", OleDbType.Integer).Value = _IdPovereniPusobnosti;
+					cmd.CommandType = CommandType.Text;
+					cmd.Parameters.Add("@povereniPusobnostiId", OleDbType.Integer).Value = _IdPovereniPusobnosti;
 
 
-					o.CommandText = "DELETE FROM idm_ors_povereni_pusobnosti WHERE id_povereni_pusobnosti=?";
-					da.ExecuteNonQuery(o);
+					cmd.CommandText = "DELETE FROM idm_ors_povereni_pusobnosti WHERE id_povereni_pusobnosti=?";
+					da.ExecuteNonQuery(cmd);
 				}
 				catch (Exception ex)
 				{
@@ -311,25 +311,25 @@ namespace Syvafen.ORS.Business
 			DataConnector da = DataConnector.GetInstance();
 			try
 			{
-				OleDbCommand o = da.GetNewCommand();
-				o.CommandType = CommandType.Text;
+				OleDbCommand cmd = da.GetNewCommand();
+				cmd.CommandType = CommandType.Text;
 
-				o.Parameters.Add("@idPovereniPusobnosti", OleDbType.Integer).Value = id;
+				cmd.Parameters.Add("@idPovereniPusobnosti", OleDbType.Integer).Value = id;
 
 
-				o.CommandText = "SELECT * from idm_ors_povereni_pusobnosti WHERE id_povereni_pusobnosti=?";
-				DataTable t = da.GetData(o);
-				if (t.Rows.Count == 1)
+				cmd.CommandText = "SELECT * from idm_ors_povereni_pusobnosti WHERE id_povereni_pusobnosti=?";
+				DataTable dt = da.GetData(cmd);
+				if (dt.Rows.Count == 1)
 				{
 					_IdPovereniPusobnosti = id;
 					// Set through the field, not the property, so a null role id stays null here
 					// and the Funkce object is loaded only when an id exists.
-					_idFunkce = DAKonverze.ToInt32(t.Rows[0]["id_funkce"]);
+					_idFunkce = DAKonverze.ToInt32(dt.Rows[0]["id_funkce"]);
 					if (_idFunkce != null)
 					{
 						_funkce = new Funkce(_idFunkce.Value);
 					}
-					IdOkruhPusobnosti = DAKonverze.ToInt32(t.Rows[0]["id_okruh_pusobnosti"]) ?? 0;
+					IdOkruhPusobnosti = DAKonverze.ToInt32(dt.Rows[0]["id_okruh_pusobnosti"]) ?? 0;
 					this._okruhPusobnostiPopisNazevorgJednotka = null;
 					// An area id of 0 counts as none; the description then stays null and no
 					// OkruhPusobnosti lookup runs.
@@ -341,10 +341,10 @@ namespace Syvafen.ORS.Business
 
 
 
-					PlatnostOd = DAKonverze.ToDateTime(t.Rows[0]["platnost_od"]) ?? Defaults.DefaultDatetime;
-					PlatnostDo = DAKonverze.ToDateTime(t.Rows[0]["platnost_do"]) ?? Defaults.DefaultDatetime;
-					DuvodOd = DAKonverze.ToString(t.Rows[0]["duvod_od"]);
-					DuvodDo = DAKonverze.ToString(t.Rows[0]["duvod_do"]);
+					PlatnostOd = DAKonverze.ToDateTime(dt.Rows[0]["platnost_od"]) ?? Defaults.DefaultDatetime;
+					PlatnostDo = DAKonverze.ToDateTime(dt.Rows[0]["platnost_do"]) ?? Defaults.DefaultDatetime;
+					DuvodOd = DAKonverze.ToString(dt.Rows[0]["duvod_od"]);
+					DuvodDo = DAKonverze.ToString(dt.Rows[0]["duvod_do"]);
 					// Set last, after the dates and reasons are filled, so loading itself queues
 					// no audit entries.
 					_prvotniNaplneni = true;
