@@ -314,8 +314,7 @@ namespace Syvafen.ORS.Business
                  {
                    // Loads the whole position record just to read its name. Any failure there is
                    // wrapped in the DataException below.
-                   Funkce f = new Funkce(IdFunkce);
-                   _nazevFunkce = f.Nazev;
+                   _nazevFunkce = new Funkce(IdFunkce).Nazev;
                  }
                  // A database null becomes DefaultDatetime. This keeps later audit formatting of
                  // the old date away from a null.
