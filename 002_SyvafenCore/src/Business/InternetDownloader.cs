@@ -11,7 +11,7 @@ namespace Syvafen.Core.Business
   {
     public static FileInfo GetFile(string URLAdress, string targetFileName)
     {
-      int cnt_p = 0;
+      int pocetPokusu = 0;
       bool znovu = true;
       FileInfo file = new FileInfo(targetFileName);
 
@@ -35,7 +35,7 @@ namespace Syvafen.Core.Business
           // Forces TLS 1.2 process-wide before each attempt, which also affects other connections
           // in the process.
           ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12;
-          cnt_p++;
+          pocetPokusu++;
           using (WebClient webClient = new WebClient())
           {
             webClient.DownloadFile(URLAdress, file.FullName);
@@ -45,7 +45,7 @@ namespace Syvafen.Core.Business
         {
           // Retries follow one another with no delay; the tenth failure is wrapped with the URL
           // and file name.
-          if (cnt_p < 10)
+          if (pocetPokusu < 10)
           {
             znovu = true;
           }
