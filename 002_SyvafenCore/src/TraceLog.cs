@@ -214,11 +214,11 @@ namespace Syvafen.Core
             }
 
             // uz nezobrazovat Password, nebo password, jinak jsou zde vsichni parametry create pripojeni, vyjma zabezpecenych klícovém slovem
-            string commEnd = "ConnectString (bez hesla): ";
+            string zprava = "ConnectString (bez hesla): ";
 
             // spojeni stringu na cele connect string zpet
-            commEnd += string.Join(";", connPrms);
-            TraceAction(commEnd, source, type);
+            zprava += string.Join(";", connPrms);
+            TraceAction(zprava, source, type);
         }
 
         /// <summary>
