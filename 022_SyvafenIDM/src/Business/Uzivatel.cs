@@ -316,10 +316,10 @@ namespace Syvafen.IDM.Business {
             {
                 for (int i = 0; i < dataTable.Rows.Count; i++)
                 {
-                    var u = new Uzivatel(Convert.ToInt32(dataTable.Rows[i]["id_uzivatel"]));
+                    var existujici = new Uzivatel(Convert.ToInt32(dataTable.Rows[i]["id_uzivatel"]));
                     // Validity is rechecked per record against the server date rather than trusted
                     // from the query filter.
-                    if (u.JeAktualnePlatny == true && u.IdUzivatel != IdUzivatel)
+                    if (existujici.JeAktualnePlatny == true && existujici.IdUzivatel != IdUzivatel)
                     {
                         throw new DataException("Nelze vytvořit uživatelský přístup, protože takovýto přístup již existuje.");
                     }
