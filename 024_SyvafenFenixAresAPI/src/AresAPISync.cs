@@ -36,10 +36,10 @@ namespace Syvafen.Fenix.AresAPI
                 // The response object is not disposed; only the reader is closed.
                 HttpWebResponse response = (HttpWebResponse)request.GetResponse();
                 StreamReader reader = new StreamReader(response.GetResponseStream());
-                string userinfo = reader.ReadToEnd();
+                string responseJson = reader.ReadToEnd();
                 reader.Close();
                 msgErr = string.Empty;
-                return userinfo;  
+                return responseJson;  
             }
             catch (Exception ex)
             {
@@ -111,15 +111,15 @@ namespace Syvafen.Fenix.AresAPI
                
                 HttpWebResponse response = (HttpWebResponse)request.GetResponse();
                 StreamReader reader = new StreamReader(response.GetResponseStream());
-                string userinfo = reader.ReadToEnd();
+                string responseJson = reader.ReadToEnd();
                 reader.Close();
                 msgErr = string.Empty;
 
-                if (userinfo != null && userinfo.Length > 0)
+                if (responseJson != null && responseJson.Length > 0)
                 {
-                    userinfo = "{\"AresAPIOdpovediRZP\":" + userinfo + "}";
+                    responseJson = "{\"AresAPIOdpovediRZP\":" + responseJson + "}";
 
-                    XmlDocument xmlDoc = Newtonsoft.Json.JsonConvert.DeserializeXmlNode(userinfo);
+                    XmlDocument xmlDoc = Newtonsoft.Json.JsonConvert.DeserializeXmlNode(responseJson);
                     string xmlRZPString = xmlDoc.InnerXml;
                     AresAPIOdpovediRZP odpoved = TryParseXmlToAresAPIOdpovediRZP(xmlRZPString);
                     // A reply with no records still returns the object, but with msgErr set.
