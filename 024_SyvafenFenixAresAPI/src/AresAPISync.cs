@@ -158,15 +158,15 @@ namespace Syvafen.Fenix.AresAPI
                     var stringContent = new StringContent(json, Encoding.UTF8, "application/json");
                     // Result blocks on the async call; failures arrive as AggregateException,
                     // whose real cause is in the inner message appended below.
-                    var s = client.PostAsync(adresaURL, stringContent).Result;
+                    var responseMessage = client.PostAsync(adresaURL, stringContent).Result;
 
-                    if (s.IsSuccessStatusCode)
+                    if (responseMessage.IsSuccessStatusCode)
                     {
-                        response = s.Content.ReadAsStringAsync().Result;
+                        response = responseMessage.Content.ReadAsStringAsync().Result;
                     }
                     else
                     {
-                        msgErr = "Chyba při volání ARES API: Vzdálený server vrátil chybu: (" + (int)s.StatusCode + ") " + s.ReasonPhrase + ".";
+                        msgErr = "Chyba při volání ARES API: Vzdálený server vrátil chybu: (" + (int)responseMessage.StatusCode + ") " + responseMessage.ReasonPhrase + ".";
                     }
                 }
                 
