@@ -139,8 +139,7 @@ namespace Syvafen.Fenix.AresAPI
                     // Turns a non-2xx status into an HttpRequestException instead of returning an
                     // error body.
                     response.EnsureSuccessStatusCode();
-                    string responseContent = await response.Content.ReadAsStringAsync();
-                    return responseContent;
+                    return await response.Content.ReadAsStringAsync();
                 }
                 catch (Exception ex)
                 {    

@@ -73,8 +73,7 @@ namespace Syvafen.Fenix.AresAPI
 
                     XmlDocument xmlDoc = Newtonsoft.Json.JsonConvert.DeserializeXmlNode(jsonEkoSubjektString);
                     string xmlEkonomickySubjektString = xmlDoc.InnerXml;
-                    EkonomickySubjekt subject = TryParseXmlToEkonomickySubjekt(xmlEkonomickySubjektString);
-                    return subject;
+                    return TryParseXmlToEkonomickySubjekt(xmlEkonomickySubjektString);
                 }
                 else
                 {
@@ -203,7 +202,7 @@ namespace Syvafen.Fenix.AresAPI
                     }
                     return odpoved;
                 }
-                return null; ;
+                return null;
 
             }
             catch (Exception ex)
