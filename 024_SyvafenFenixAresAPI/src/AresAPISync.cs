@@ -242,14 +242,14 @@ namespace Syvafen.Fenix.AresAPI
         /// </summary>
         private EkonomickySubjekt TryParseXmlToEkonomickySubjekt(string xmlString)
         {
-            EkonomickySubjekt ekonomickySubject;
+            EkonomickySubjekt ekonomickySubjekt;
             XmlSerializer serializer = new XmlSerializer(typeof(EkonomickySubjekt));
             using (var reader = new StringReader(xmlString))
             {
-                ekonomickySubject = (EkonomickySubjekt)serializer.Deserialize(reader);
+                ekonomickySubjekt = (EkonomickySubjekt)serializer.Deserialize(reader);
             }
 
-            return ekonomickySubject;
+            return ekonomickySubjekt;
         }
 
 
