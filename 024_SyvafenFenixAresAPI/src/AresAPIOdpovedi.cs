@@ -50,12 +50,11 @@ namespace Syvafen.Fenix.AresAPI
         /// </summary>
         public EkonomickySubjekt GetItemEkonomickySubjekt(int index)
         {
-            EkonomickySubjekt ekonomickySubjekt = null;
             if (ekonomickeSubjekty != null && ekonomickeSubjekty.Length > 0
                 && index < ekonomickeSubjekty.Length)
                 return ekonomickeSubjekty[index];
             else
-                return ekonomickySubjekt;                                                  
+                return null;                                                  
         }
     }
 }

@@ -37,12 +37,11 @@ namespace Syvafen.Fenix.AresAPI
         /// </summary>
         public ZaznamRZP GetItemZaznamRZP(int index)
         {
-            ZaznamRZP item = null;
             if (zaznamy != null && zaznamy.Count() > 0
                 && index < zaznamy.Count())
                 return zaznamy[index];
             else
-                return item;
+                return null;
         }
 
 

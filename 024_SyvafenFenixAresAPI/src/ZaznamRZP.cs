@@ -40,12 +40,11 @@ namespace Syvafen.Fenix.AresAPI
         /// </summary>
         public AngazovanaOsobaRzp GetItemAngazovanaOsobaRzp(int index)
         {
-            AngazovanaOsobaRzp item = null;
             if (angazovaneOsoby != null && angazovaneOsoby.Length > 0
                 && index < angazovaneOsoby.Length)
                 return angazovaneOsoby[index];
             else
-                return item;
+                return null;
         }
 
         /// <summary>
