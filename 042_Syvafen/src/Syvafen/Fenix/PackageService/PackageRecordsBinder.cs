@@ -33,7 +33,6 @@ namespace Syvafen.Fenix.PackageService
 			{
 				bool addPackage = true;
 				string[] pv = StringTools.SplitProductVersionString(NewItem.ProductVersion);
-				string pn = StringTools.FormatVerElement(NewItem.PatchNumber);
 
 				// Both branches reject a patch, so only patches with exactly the installed major
 				// and minor version reach patchSpl. Example: with 1.7 installed, 1.6 and 1.8
