@@ -32,16 +32,16 @@ namespace Syvafen.Fenix.PackageService
 			else
 			{
 				bool addPackage = true;
-				string[] pv = StringTools.SplitProductVersionString(NewItem.ProductVersion);
+				string[] productVersion = StringTools.SplitProductVersionString(NewItem.ProductVersion);
 
 				// Both branches reject a patch, so only patches with exactly the installed major
 				// and minor version reach patchSpl. Example: with 1.7 installed, 1.6 and 1.8
 				// patches are dropped.
-				if (0 > pv[0].CompareTo(actualProductVersion[0]) || (0 == pv[0].CompareTo(actualProductVersion[0]) && 0 > pv[1].CompareTo(actualProductVersion[1])))
+				if (0 > productVersion[0].CompareTo(actualProductVersion[0]) || (0 == productVersion[0].CompareTo(actualProductVersion[0]) && 0 > productVersion[1].CompareTo(actualProductVersion[1])))
 				{
 					addPackage = false;
 				}
-                else if (0 < pv[0].CompareTo(actualProductVersion[0]) || (0 == pv[0].CompareTo(actualProductVersion[0]) && 0 < pv[1].CompareTo(actualProductVersion[1])))
+                else if (0 < productVersion[0].CompareTo(actualProductVersion[0]) || (0 == productVersion[0].CompareTo(actualProductVersion[0]) && 0 < productVersion[1].CompareTo(actualProductVersion[1])))
                 {
                     addPackage = false;
                 }
