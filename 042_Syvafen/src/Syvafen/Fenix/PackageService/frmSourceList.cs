@@ -266,10 +266,10 @@ namespace Syvafen.Fenix.PackageService
       }
     }
     
-    private void set_pgbDownload_Value_WithinDownload(int progressPercentage, bool downloadCompleted, long totaBytesToReceive)
+    private void set_pgbDownload_Value_WithinDownload(int progressPercentage, bool downloadCompleted, long totalBytesToReceive)
     {
       pgbDownload.Value = progressPercentage*5;
-      if(totaBytesToReceive < 1000000)
+      if(totalBytesToReceive < 1000000)
       {
         pgbDownload.Refresh();
         System.Threading.Thread.Sleep(150);
