@@ -30,7 +30,7 @@ namespace Syvafen.Fenix.Updater.Definitions
 
             set
             {
-                this.configuration = (UpdaterConfiguration)(object)value;
+                this.configuration = (UpdaterConfiguration)value;
             }
         }
 
