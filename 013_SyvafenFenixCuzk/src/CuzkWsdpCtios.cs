@@ -213,7 +213,7 @@ namespace Syvafen.Fenix.Cuzk
 
 				//order rq
 				ctiosRequest request = new ctiosRequest(PridejDotazDoSeznamu(pOsIdents));
-				int px = 0;
+				int pocetPolozek = 0;
 
 				if (request == null)
 					throw new ArgumentNullException("ctiosRequest");
@@ -225,7 +225,7 @@ namespace Syvafen.Fenix.Cuzk
 				//nezpracované zprávy 
 				foreach (ZpravaServeruType varItem in response.CtiOsResponse1.vysledek)
 				{
-					px++;
+					pocetPolozek++;
 				}
 				
 				foreach (OSType varItem in response.CtiOsResponse1.osList)
@@ -309,7 +309,7 @@ namespace Syvafen.Fenix.Cuzk
 							builder.Append(vlastnik.PSC);/* nema ORIENTACNIZNAKA, $PANEL a PSYSTEM*/
 							cmLogWS.Data = builder.ToString();
 						}
-						px++;
+						pocetPolozek++;
 					}
 					else//status
 					{
@@ -317,7 +317,7 @@ namespace Syvafen.Fenix.Cuzk
 						cmLogWS.WsStav = 0;						
 						builder.Append(varItem.Items[0].ToString());
 						cmLogWS.Data = builder.ToString();
-						px++;
+						pocetPolozek++;
 					}
 					cmLogWS.Klic = varItem.pOSIdent;
 					dbData.LogFenixEvent(cmLogWS);
