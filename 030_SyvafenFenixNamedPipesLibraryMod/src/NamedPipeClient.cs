@@ -65,11 +65,10 @@ namespace Syvafen.Fenix.NamedPipesLibrary.Models
                     ClientPipeCancellationTokenSource?.Cancel();
                     result = true;
                 }
-                catch (ObjectDisposedException e)
+                catch (ObjectDisposedException)
                 {
                     // A disposed source means the listen loop has already ended, so the cancel
                     // counts as done.
-                    string message = e.Message;
                     result = true;
                 }
             }
@@ -90,9 +89,8 @@ namespace Syvafen.Fenix.NamedPipesLibrary.Models
                     ClientCommandCancellationTokenSource?.Cancel();
                     result = true;
                 }
-                catch (ObjectDisposedException e)
+                catch (ObjectDisposedException)
                 {
-                    string message = e.Message;
                     result = true;
                 }
             }
@@ -227,9 +225,8 @@ namespace Syvafen.Fenix.NamedPipesLibrary.Models
                                         }
                                     }
                                 }
-                                catch (Exception e)
+                                catch (Exception)
                                 {
-                                    string message = e.Message;
                                 }
                                 finally
                                 {
@@ -240,9 +237,8 @@ namespace Syvafen.Fenix.NamedPipesLibrary.Models
                     }
                 }
             }
-            catch (Exception e)
+            catch (Exception)
             {
-                string message = e.Message;
             }
         }
 
@@ -284,9 +280,8 @@ namespace Syvafen.Fenix.NamedPipesLibrary.Models
                     {
                         this.InvokeCommand(out Text).Wait(ClientCommandCancellationTokenSource.Token);
                     }
-                    catch (Exception ex)
+                    catch (Exception)
                     {
-                        string message = ex.Message;
                     }
                 }
             }

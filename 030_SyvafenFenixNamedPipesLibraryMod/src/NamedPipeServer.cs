@@ -90,9 +90,8 @@ namespace Syvafen.Fenix.NamedPipesLibrary.Models
                     ServerPipeCancellationTokenSource?.Cancel();
                     result = true;
                 }
-                catch (ObjectDisposedException e)
+                catch (ObjectDisposedException)
                 {
-                    string message = e.Message;
                     result = true;
                 }
             }
@@ -195,9 +194,8 @@ namespace Syvafen.Fenix.NamedPipesLibrary.Models
                     {
                         var token = ServerPipeCancellationTokenSource.Token;
                     }
-                    catch (ObjectDisposedException e)
+                    catch (ObjectDisposedException)
                     {
-                        string message = e.Message;
                         externalRun = false;
                     }
                     if (!externalRun)
@@ -266,9 +264,8 @@ namespace Syvafen.Fenix.NamedPipesLibrary.Models
                             while (NamedPipe.IsConnected);
                         }
                     }
-                    catch (IOException e)
+                    catch (IOException)
                     {
-                        string message = e.Message;
                     }
                     try
                     {
@@ -283,9 +280,8 @@ namespace Syvafen.Fenix.NamedPipesLibrary.Models
                     }
                 }
             }
-            catch (Exception ex)
+            catch (Exception)
             {
-                string message = ex.Message;
             }
             finally
             {
