@@ -3413,22 +3413,22 @@ namespace Syvafen.Fenix.Cuzk
                                                         }
                                                         break;
                                                     case 26:
-                                                        analyzaCOpSubVfk.CisOrient = parseDataLine(vfkReadLine.Content, 'T', ref bytePositionInLine); ;
+                                                        analyzaCOpSubVfk.CisOrient = parseDataLine(vfkReadLine.Content, 'T', ref bytePositionInLine);
                                                         break;
                                                     case 27:
-                                                        analyzaCOpSubVfk.NazevUlice = parseDataLine(vfkReadLine.Content, 'T', ref bytePositionInLine); ;
+                                                        analyzaCOpSubVfk.NazevUlice = parseDataLine(vfkReadLine.Content, 'T', ref bytePositionInLine);
                                                         break;
                                                     case 28:
-                                                        analyzaCOpSubVfk.CastObce = parseDataLine(vfkReadLine.Content, 'T', ref bytePositionInLine); ;
+                                                        analyzaCOpSubVfk.CastObce = parseDataLine(vfkReadLine.Content, 'T', ref bytePositionInLine);
                                                         break;
                                                     case 29:
-                                                        analyzaCOpSubVfk.Obec = parseDataLine(vfkReadLine.Content, 'T', ref bytePositionInLine); ;
+                                                        analyzaCOpSubVfk.Obec = parseDataLine(vfkReadLine.Content, 'T', ref bytePositionInLine);
                                                         break;
                                                     case 30:
-                                                        analyzaCOpSubVfk.Okres = parseDataLine(vfkReadLine.Content, 'T', ref bytePositionInLine); ;
+                                                        analyzaCOpSubVfk.Okres = parseDataLine(vfkReadLine.Content, 'T', ref bytePositionInLine);
                                                         break;
                                                     case 31:
-                                                        analyzaCOpSubVfk.Stat = parseDataLine(vfkReadLine.Content, 'T', ref bytePositionInLine); ;
+                                                        analyzaCOpSubVfk.Stat = parseDataLine(vfkReadLine.Content, 'T', ref bytePositionInLine);
                                                         break;
                                                     case 32:
                                                         if (int.TryParse(parseDataLine(vfkReadLine.Content, 'N', ref bytePositionInLine), out vInt))
