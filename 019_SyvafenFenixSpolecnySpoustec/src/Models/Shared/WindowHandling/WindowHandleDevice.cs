@@ -138,7 +138,7 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Shared.WindowHandling
             try
             {
                 using var cancellationTokenSource = new CancellationTokenSource(millisecondsTimeout);
-                retVal = await taskCompletionSource.Task.WaitAsync(cancellationTokenSource.Token);;
+                retVal = await taskCompletionSource.Task.WaitAsync(cancellationTokenSource.Token);
             }
             catch (Exception)
             {
