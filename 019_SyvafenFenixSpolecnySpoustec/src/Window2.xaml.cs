@@ -165,9 +165,8 @@ namespace Syvafen.Fenix.SpolecnySpoustec
             ListSpustenychModulu.Remove(moduleToClose);
 
           }
-          catch (Exception ex)
+          catch (Exception)
           {
-            ex.Message.ToString();
           }
 
         }
