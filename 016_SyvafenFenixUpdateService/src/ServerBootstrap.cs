@@ -151,9 +151,9 @@ namespace Syvafen.Fenix.UpdateService
             {
                 var programFilesX86 = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFilesX86);
                 var fenixBin = Path.Combine(programFilesX86, "VELTETRA", "Fenix", "Bin", "NET");
-                var p1 = Path.Combine(fenixBin, "Syvafen.Fenix.VaultServer.exe");
-                if (File.Exists(p1))
-                    return p1;
+                var p = Path.Combine(fenixBin, "Syvafen.Fenix.VaultServer.exe");
+                if (File.Exists(p))
+                    return p;
             }
             catch { }
 
@@ -163,9 +163,9 @@ namespace Syvafen.Fenix.UpdateService
                 // CodeBase gives a file URI; LocalPath turns it into a plain file-system path.
                 string File_Path = new Uri(System.Reflection.Assembly.GetExecutingAssembly().CodeBase).LocalPath;
                 string ExePath = Path.GetDirectoryName(File_Path);
-                var p2 = Path.Combine(ExePath, "Syvafen.Fenix.VaultServer.exe");
-                if (File.Exists(p2))
-                    return p2;
+                var p = Path.Combine(ExePath, "Syvafen.Fenix.VaultServer.exe");
+                if (File.Exists(p))
+                    return p;
             }
             catch { }
 
@@ -173,9 +173,9 @@ namespace Syvafen.Fenix.UpdateService
             try
             {
                 string PracAdr = Path.GetDirectoryName(Process.GetCurrentProcess().MainModule.FileName);
-                var p3 = Path.Combine(PracAdr, "Syvafen.Fenix.VaultServer.exe");
-                if (File.Exists(p3))
-                    return p3;
+                var p = Path.Combine(PracAdr, "Syvafen.Fenix.VaultServer.exe");
+                if (File.Exists(p))
+                    return p;
             }
             catch { }
 
