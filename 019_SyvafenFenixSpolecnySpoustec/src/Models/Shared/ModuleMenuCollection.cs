@@ -13,7 +13,7 @@ public class ModuleMenuCollection : System.Collections.ObjectModel.ObservableCol
     public string GetExeFilePath(string moduleShort, out string subsystem)
     {
         string exeFileName = string.Empty;
-        string tp = Globals.InstalledProductTargetPathFenix;
+        string targetPath = Globals.InstalledProductTargetPathFenix;
         subsystem = string.Empty;
         moduleShort = moduleShort.ToUpper().Trim();
         switch (moduleShort)
@@ -53,7 +53,7 @@ public class ModuleMenuCollection : System.Collections.ObjectModel.ObservableCol
                 break;
             case "IDM":
                 // IDM je nainstalovaný v jiné složce
-                tp = Globals.InstalledProductTargetPathIDM ?? string.Empty;
+                targetPath = Globals.InstalledProductTargetPathIDM ?? string.Empty;
                 subsystem = string.Empty;
                 // Clearing the code drops the module subfolder, so the exe sits directly in the
                 // IDM target folder.
@@ -62,6 +62,6 @@ public class ModuleMenuCollection : System.Collections.ObjectModel.ObservableCol
                 break;
         }
 
-        return System.IO.Path.Combine(tp, subsystem, moduleShort, exeFileName);
+        return System.IO.Path.Combine(targetPath, subsystem, moduleShort, exeFileName);
     }
 }
