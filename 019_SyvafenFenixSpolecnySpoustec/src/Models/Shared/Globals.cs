@@ -115,7 +115,7 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Shared
         {
             get
             {
-                return "https://portal.example" + helpdeskAppLink;
+                return avaplaceLink + helpdeskAppLink;
             }
         }
         private const string ticketsListLink = "/tickets/tickets-list";
@@ -123,7 +123,7 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Shared
         {
             get
             {
-                return "https://portal.example" + helpdeskAppLink + ticketsListLink;
+                return avaplaceLink + helpdeskAppLink + ticketsListLink;
             }
         }
         private const string avaHelpdeskHeliosFenixLink = "https://www.vendor.example/ava-helpdesk";
