@@ -1387,10 +1387,10 @@ namespace Syvafen.Fenix.UpdateService
             string[] arg = new string[3];
             // Common data pairs use letters or digits after the colon, unlike progress pairs,
             // which are numeric with a space after the colon.
-            System.Text.RegularExpressions.Regex ex = new System.Text.RegularExpressions.Regex(@"\d:\w+\s");
+            System.Text.RegularExpressions.Regex regex = new System.Text.RegularExpressions.Regex(@"\d:\w+\s");
             int i = 0;
 
-            foreach (System.Text.RegularExpressions.Match m in ex.Matches(s))
+            foreach (System.Text.RegularExpressions.Match m in regex.Matches(s))
             {
                 if (i > 3)
                     return null;
@@ -1406,10 +1406,10 @@ namespace Syvafen.Fenix.UpdateService
             string[] arg = new string[4];
             // Each "n: value" pair of a progress message fills the next slot in order, so slot 0
             // holds the message type and slot 3 holds the fourth field.
-            Regex ex = new Regex(@"\d:\s\d+\s");
+            Regex regex = new Regex(@"\d:\s\d+\s");
             int i = 0;
 
-            foreach (Match m in ex.Matches(s))
+            foreach (Match m in regex.Matches(s))
             {
                 if (i > 4)
                     return null;
