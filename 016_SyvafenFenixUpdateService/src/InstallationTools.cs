@@ -1590,8 +1590,7 @@ namespace Syvafen.Fenix.UpdateService
         private void BWInstall_DoUninstall(object sender, DoWorkEventArgs e)
         {
             string prdCode = e.Argument.ToString();
-            InstallOnBackgroundResult InstallResult = UninstallOldVersion_OnBackgroundSilent(prdCode);
-            e.Result = InstallResult;
+            e.Result = UninstallOldVersion_OnBackgroundSilent(prdCode);
         }
 
         InstallOnBackgroundResult UninstallOldVersion_OnBackgroundSilent(string ProductCode)
@@ -1627,8 +1626,7 @@ namespace Syvafen.Fenix.UpdateService
         private void BWInstall_DoInstall(object sender, DoWorkEventArgs e)
         {
             InstallOnBackgroundParam par = (InstallOnBackgroundParam)e.Argument;
-            InstallOnBackgroundResult InstallResult = InstallNewVersion_OnBackgroundSilent(par);
-            e.Result = InstallResult;
+            e.Result = InstallNewVersion_OnBackgroundSilent(par);
         }
 
         InstallOnBackgroundResult InstallNewVersion_OnBackgroundSilent(InstallOnBackgroundParam InstallParam)
