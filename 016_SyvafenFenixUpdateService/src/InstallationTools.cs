@@ -1607,8 +1607,7 @@ namespace Syvafen.Fenix.UpdateService
 
                 // Setting the whole product to Absent uninstalls it by product code, so no package
                 // file is needed.
-                MsiError Result = MsiInterop.MsiConfigureProduct("{" + ProductCode + "}", MsiInstallLevel.Default, MsiInstallState.Absent);
-                retIORes.InstallRetCode = Result;
+                retIORes.InstallRetCode = MsiInterop.MsiConfigureProduct("{" + ProductCode + "}", MsiInstallLevel.Default, MsiInstallState.Absent);
                 return retIORes;
             }
             catch (Exception ex)
@@ -1640,8 +1639,7 @@ namespace Syvafen.Fenix.UpdateService
             {
                 Application.DoEvents();
 
-                MsiError Result = MsiInterop.MsiInstallProduct(InstallParam.MsiPackageName, InstallParam.CommandLine);
-                retIORes.InstallRetCode = Result;
+                retIORes.InstallRetCode = MsiInterop.MsiInstallProduct(InstallParam.MsiPackageName, InstallParam.CommandLine);
                 return retIORes;
             }
             catch (Exception ex)
