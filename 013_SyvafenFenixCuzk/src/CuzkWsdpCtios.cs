@@ -37,7 +37,7 @@ namespace Syvafen.Fenix.Cuzk
 		/// <summary>heslo uživatele pro WSDP v textG</summary>
 		private string heslo = ConstantsFxI.DefaultString;
 		/// <summary>id apl. systému pro zpracování logu</summary>
-		private int aplSystem = -1;
+		private int aplSystem = ConstantsFxI.DefaultInteger;
 		/// <summary>zkr. apl. systému pro zpracování logu</summary>
 		private string aplZkratka = ConstantsFxI.DefaultString;
 		/// <summary>účel dotazu pro zpracování logu</summary>
@@ -45,7 +45,7 @@ namespace Syvafen.Fenix.Cuzk
 		/// <summary>identifikace dotazu pro zpracování logu</summary>
 		private string klic = ConstantsFxI.DefaultString;
 		/// <summary>id WS pro zpracování logu</summary>
-		private int wsSystem = -1;
+		private int wsSystem = ConstantsFxI.DefaultInteger;
 		/// <summary>název WS pro zpracování logu</summary>
 		private string wsNazev = ConstantsFxI.DefaultString;
 		/// <summary>poznmánka pro zpracování logu</summary>
