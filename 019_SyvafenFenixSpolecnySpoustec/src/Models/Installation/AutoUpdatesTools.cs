@@ -30,11 +30,11 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Installation
         /// </summary>
         public static Boolean TestActualVersion()
         {
-            Boolean retValut = true;
+            Boolean retVal = true;
             if (Settings.CurrentProductVersion == null)//Pokud není Fenix nainstalován
             {
                 MessageBox.Show("Produkt Helios Fenix není nainstalován" + '\u00A0' + "!", Globals.ProductTitle, MessageBoxButton.OK, MessageBoxImage.Error);
-                retValut = false;
+                retVal = false;
             }
             else
             {
@@ -46,19 +46,19 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Installation
                         {
                             if (Settings.CurrentUserSpoustecSettings.SledovatAktualizace)//pokud se má kontrolovat aktualizace
                             {
-                                retValut = AutoUpdatesTools.TestActualVersionByAutoUpdate();
+                                retVal = AutoUpdatesTools.TestActualVersionByAutoUpdate();
                             }
                         }
                         else
                         {
-                            retValut = false;
+                            retVal = false;
                         }
                     }
                     else//běží admn režim
                     {
                         if (Settings.CurrentUserSpoustecSettings.SledovatAktualizace)//pokud se má kontrolovat aktualizace
                         {
-                            retValut = AutoUpdatesTools.TestActualVersionByAutoUpdate();
+                            retVal = AutoUpdatesTools.TestActualVersionByAutoUpdate();
                         }
                     }
                 }
@@ -66,11 +66,11 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Installation
                 {
                     if (Settings.CurrentUserSpoustecSettings.SledovatAktualizace)//pokud se má kontrolovat aktualizace
                     {
-                        retValut = AutoUpdatesTools.TestActualVersionByWeb();
+                        retVal = AutoUpdatesTools.TestActualVersionByWeb();
                     }
                 }
             }
-            return retValut;
+            return retVal;
         }
 
         #region Routines pro ověření verze instalace pomocí běžného webu
