@@ -246,10 +246,10 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Installation
                             // The patch number is read from the digits just before the suffix, so
                             // a link ending "...Fenix1420123.exe" yields 123 only if the version
                             // prefix consumed the "142" before it.
-                            Int32 forcparsePatchCount = GetBackNumberPartFromString(htmlText.Substring(posStart, posEnd - afterPositionString.Length - posStart));
-                            if (forcparsePatchCount > lastPatchCount)
+                            Int32 parsedPatchCount = GetBackNumberPartFromString(htmlText.Substring(posStart, posEnd - afterPositionString.Length - posStart));
+                            if (parsedPatchCount > lastPatchCount)
                             {
-                                lastPatchCount = forcparsePatchCount;
+                                lastPatchCount = parsedPatchCount;
                             }
                             htmlText = htmlText.Substring(posEnd + 1);
                         }
