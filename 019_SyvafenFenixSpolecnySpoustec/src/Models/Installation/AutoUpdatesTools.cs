@@ -564,13 +564,11 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Installation
         /// </summary>
         private static Boolean isBinPackageInstalled(String strNewPackageVersion)
         {
-            // The variable names are swapped against the calls; this is harmless because only the
-            // higher of the two values is used.
-            String localMachineSetting = getCurrentUserUpdateServiceSettingValue(_RegValueNameLastClientBINPackage);
-            String currentUserSetting = getLocalMachineUpdateServiceSettingValue(_RegValueNameLastClientBINPackage);
-            Version cur_locMachineVersion = fillVersionValueFromOldVersionString(localMachineSetting);
+            String currentUserSetting = getCurrentUserUpdateServiceSettingValue(_RegValueNameLastClientBINPackage);
+            String localMachineSetting = getLocalMachineUpdateServiceSettingValue(_RegValueNameLastClientBINPackage);
             Version cur_curUserVersion = fillVersionValueFromOldVersionString(currentUserSetting);
-            Version curVersion = cur_locMachineVersion.CompareTo(cur_curUserVersion) > 0 ? cur_locMachineVersion : cur_curUserVersion;
+            Version cur_locMachineVersion = fillVersionValueFromOldVersionString(localMachineSetting);
+            Version curVersion = cur_curUserVersion.CompareTo(cur_locMachineVersion) > 0 ? cur_curUserVersion : cur_locMachineVersion;
             Version newVersion = fillVersionValueFromOldVersionString(strNewPackageVersion);
             return curVersion.CompareTo(newVersion) >= 0;
         }
