@@ -41,7 +41,7 @@ namespace Syvafen.Fenix.UpdateService
         /// Completion flag shared by CallAsyncProcess and CallAsyncPause; both reset it, so only
         /// one async wait can be in flight.
         /// </summary>
-        private bool cont;
+        private bool asyncDone;
 
         private Exception asyncError;
 
@@ -329,13 +329,13 @@ namespace Syvafen.Fenix.UpdateService
 
                 // volame dany proces, vcetne vyhodnocovani konzolove vystupu
                 CallAsyncProcess();
-                // If RunProcessAsync throws, cont is still set and the error is rethrown here.
+                // If RunProcessAsync throws, asyncDone is still set and the error is rethrown here.
                 do
                 {
                     System.Threading.Thread.Sleep(20);
                     Application.DoEvents();
                 }
-                while (!cont);
+                while (!asyncDone);
 
                 if (asyncError != null)
                     throw asyncError;
@@ -376,7 +376,7 @@ namespace Syvafen.Fenix.UpdateService
 
         private async void CallAsyncProcess()
         {
-            cont = false;
+            asyncDone = false;
             asyncError = null;
 
             try
@@ -390,7 +390,7 @@ namespace Syvafen.Fenix.UpdateService
             }
             finally
             {
-                cont = true;
+                asyncDone = true;
             }
         }
 
@@ -406,15 +406,15 @@ namespace Syvafen.Fenix.UpdateService
                 System.Threading.Thread.Sleep(20);
                 Application.DoEvents();
             }
-            while (!cont);
+            while (!asyncDone);
         }
 
         private async void CallAsyncPause(double period)
         {
-            cont = false;
+            asyncDone = false;
             await SystemSupport.AsyncPause(period);
 
-            cont = true;
+            asyncDone = true;
         }
 
     }
