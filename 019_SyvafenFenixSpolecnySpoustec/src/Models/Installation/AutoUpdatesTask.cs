@@ -221,8 +221,8 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Installation
             // for.
             var saltArg = Guid.NewGuid().ToString("N");
             // The value 30 is passed unchanged to CreateSession.
-            var cid = SspVaultClient.CreateSession(Globals.Instance.SessionData, 30, saltArg);
-            return "¤|" + cid + "|" + saltArg;
+            var sessionId = SspVaultClient.CreateSession(Globals.Instance.SessionData, 30, saltArg);
+            return "¤|" + sessionId + "|" + saltArg;
         }
 
         private string DownloadBINPackage()
