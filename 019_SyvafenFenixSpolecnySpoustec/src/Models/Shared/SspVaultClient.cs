@@ -97,11 +97,11 @@ namespace Syvafen.Fenix.SpolecnySpoustec.Models.Shared
         #endregion
 
         #region vault api
-        public static bool TryPing(int ttlSeconds)
+        public static bool TryPing(int timeoutMs)
         {
             try
             {
-                string resp = SendRequest("PING", ttlSeconds);
+                string resp = SendRequest("PING", timeoutMs);
                 string[] parts = resp.Split('|');
 
                 // Records whether any reply field is "VB6". StartVaultServer uses this flag.
