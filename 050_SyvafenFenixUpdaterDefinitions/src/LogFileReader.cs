@@ -26,14 +26,14 @@ namespace Syvafen.Fenix.Updater.Definitions {
     /// <param name="logFileName">Jméno souboru logu</param>
     /// <returns></returns>
     private static String readLogFile(String logFileName) {
-      String newLine = String.Empty;
+      String logContent = String.Empty;
       using (StreamReader streamLog = new StreamReader(logFileName, Encoding.Default)) {
         String inputLine;
         while ((inputLine = streamLog.ReadLine()) != null) {
-          newLine += WriteCrLfOrStringEmpty(newLine) + inputLine;
+          logContent += WriteCrLfOrStringEmpty(logContent) + inputLine;
         }
       }
-      return newLine;
+      return logContent;
     }
 
     /// <summary>
