@@ -87,7 +87,7 @@ Friend Class Factory
                             lst.Add(DbVal.ToInt(rd(0)).ToString & "|" & _
                                     DbVal.ToStr(rd(1)) & "|" & _
                                     DbVal.ToStr(rd(2)) & "|" & _
-                                    DbVal.ToStr(rd(3)).ToString & "|" & _
+                                    DbVal.ToStr(rd(3)) & "|" & _
                                     DbVal.ToDec(rd(4)).ToString & "|" & _
                                     DbVal.ToDec(rd(5)).ToString & "|" & _
                                     DbVal.ToDec(rd(6)).ToString & "|" & _
@@ -135,7 +135,7 @@ Friend Class Factory
                             lst.Add(DbVal.ToInt(rd(0)).ToString & "|" & _
                                     DbVal.ToStr(rd(1)) & "|" & _
                                     DbVal.ToStr(rd(2)) & "|" & _
-                                    DbVal.ToStr(rd(3)).ToString & "|" & _
+                                    DbVal.ToStr(rd(3)) & "|" & _
                                     DbVal.ToDec(rd(4)).ToString & "|" & _
                                     DbVal.ToDec(rd(5)).ToString & "|" & _
                                     DbVal.ToDec(rd(6)).ToString & "|" & _
@@ -693,7 +693,7 @@ Friend Class Factory
                                 ' Gives a title such as "Kniha 2 rok 2023, Faktura ev.č. 15". The
                                 ' type name is trimmed because the column may carry trailing
                                 ' spaces.
-                                .NAZEV_PRUVODNIHO_DOKLADU = "Kniha " & DbVal.ToInt(rd(10)).ToString & " rok " & DbVal.ToInt(rd(11)).ToString & ", " & Trim(DbVal.ToStr(rd(12)).ToString()) & " ev.č." & DbVal.ToInt(rd(13)).ToString
+                                .NAZEV_PRUVODNIHO_DOKLADU = "Kniha " & DbVal.ToInt(rd(10)).ToString & " rok " & DbVal.ToInt(rd(11)).ToString & ", " & Trim(DbVal.ToStr(rd(12))) & " ev.č." & DbVal.ToInt(rd(13)).ToString
                                 .ORGANIZACNI_JEDNOTKA_EID = Connector.orgJednotka
                                 .TYP_DOKUMENTU_EID = DbVal.ToStr(rd(15))
                                 .ZADAVATEL_EID = Connector.UserName
@@ -814,7 +814,7 @@ Friend Class Factory
                                 .UCET_ORGANIZACE = DbVal.ToStr(rd(10)) & "/" & den.ToString("0000")
                                 .CASTKA_S_DPH = DbVal.ToDec(rd(12))
                                 .EXTERNI_IDENTIFIKATOR = "KDD" & DbVal.ToInt(rd(13)).ToString
-                                .NAZEV_PRUVODNIHO_DOKLADU = "Kniha " & DbVal.ToInt(rd(14)).ToString & " rok " & DbVal.ToInt(rd(15)).ToString & ", " & DbVal.ToStr(rd(16)).ToString() & " ev.č." & DbVal.ToInt(rd(17)).ToString
+                                .NAZEV_PRUVODNIHO_DOKLADU = "Kniha " & DbVal.ToInt(rd(14)).ToString & " rok " & DbVal.ToInt(rd(15)).ToString & ", " & DbVal.ToStr(rd(16)) & " ev.č." & DbVal.ToInt(rd(17)).ToString
                                 .ORGANIZACNI_JEDNOTKA_EID = Connector.orgJednotka
                                 .POPIS = DbVal.ToStr(rd(19))
                                 .PRILOHY = Nothing
@@ -917,7 +917,7 @@ Friend Class Factory
                         With res.CONTENT
                             While rd.Read
                                 .NAZEV_PRUVODNIHO_DOKLADU = "Kniha " & DbVal.ToInt(rd(0)).ToString & " rok " & DbVal.ToInt(rd(1)).ToString & ", " & _
-                                IIf(TypPrislibu = Connector.ETypPrislibu.Individualni, "OBJ", "LP").ToString & " ev.č. " & DbVal.ToStr(rd(2)).ToString
+                                IIf(TypPrislibu = Connector.ETypPrislibu.Individualni, "OBJ", "LP").ToString & " ev.č. " & DbVal.ToStr(rd(2))
                                 .ORGANIZACNI_JEDNOTKA_EID = Connector.orgJednotka
                                 .TYP_PRISLIBU = CType(TypPrislibu, svcCroseus.TypPrislibu)
                                 .EXTERNI_IDENTIFIKATOR = _
