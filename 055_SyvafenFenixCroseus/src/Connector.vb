@@ -443,7 +443,7 @@ Public Class Connector
                 ElseIf _OteviratZaviratWs Then
                     ws.Close()
                 End If
-                If ZobrazPrubeh Then _frmPrubeh.StopPruheb()
+                If ZobrazPrubeh Then _frmPrubeh.StopPrubeh()
             End Try
         End Using
 
@@ -517,7 +517,7 @@ Public Class Connector
                 ElseIf _OteviratZaviratWs Then
                     ws.Close()
                 End If
-                If ZobrazPrubeh Then _frmPrubeh.StopPruheb()
+                If ZobrazPrubeh Then _frmPrubeh.StopPrubeh()
             End Try
         End Using
 
@@ -582,7 +582,7 @@ Public Class Connector
                 ElseIf _OteviratZaviratWs Then
                     ws.Close()
                 End If
-                If ZobrazPrubeh Then _frmPrubeh.StopPruheb()
+                If ZobrazPrubeh Then _frmPrubeh.StopPrubeh()
             End Try
         End Using
 
@@ -631,7 +631,7 @@ Public Class Connector
                 ElseIf _OteviratZaviratWs Then
                     ws.Close()
                 End If
-                If ZobrazPrubeh Then _frmPrubeh.StopPruheb()
+                If ZobrazPrubeh Then _frmPrubeh.StopPrubeh()
             End Try
         End Using
 
@@ -685,7 +685,7 @@ Public Class Connector
                 ElseIf _OteviratZaviratWs Then
                     ws.Close()
                 End If
-                If ZobrazPrubeh Then _frmPrubeh.StopPruheb()
+                If ZobrazPrubeh Then _frmPrubeh.StopPrubeh()
             End Try
         End Using
         If ZobrazitVysledek Then ZobrazitResult(result)

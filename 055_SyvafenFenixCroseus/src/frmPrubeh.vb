@@ -29,7 +29,7 @@ Public Class frmPrubeh
 
     End Sub
 
-    Public Sub StopPruheb()
+    Public Sub StopPrubeh()
         Me.Timer1.Enabled = False
         Me._TeplomerValue = 1
         Me._SmerNahoru = True
