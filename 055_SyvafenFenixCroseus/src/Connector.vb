@@ -213,11 +213,11 @@ Public Class Connector
         End If
     End Function
 
-    Private Function ParametrPlusIco(paramertNazev As String) As String
+    Private Function ParametrPlusIco(parametrNazev As String) As String
         If _IcoMajitele > 0 Then
-            Return paramertNazev & _IcoMajitele.ToString
+            Return parametrNazev & _IcoMajitele.ToString
         Else
-            Return paramertNazev
+            Return parametrNazev
         End If
     End Function
 
