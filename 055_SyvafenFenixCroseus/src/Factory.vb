@@ -239,24 +239,24 @@ Friend Class Factory
                         While rd.Read
                             ' The organisation's bank code is always padded to four digits, so 800
                             ' is sent as "123456/0800".
-                            Dim zpusobPlatby As Integer = DbVal.ToInt(rd(4))
+                            Dim kodBankyOrganizace As Integer = DbVal.ToInt(rd(4))
 
-                            Dim uctuOrganizaceKod As String
+                            Dim kodBankyDodavatele As String
                             ' With a foreign currency (id_mena > 0), the partner bank code is the
                             ' BIC and is used as text. Otherwise the numeric bank code is padded
                             ' to four digits, for example 100 becomes "0100".
                             If DbVal.ToInt(rd(7)) > 0 Then
-                                uctuOrganizaceKod = DbVal.ToStr(rd(6))
+                                kodBankyDodavatele = DbVal.ToStr(rd(6))
                             Else
-                                Dim knihaBanv As Integer = DbVal.ToInt(rd(6))
-                                uctuOrganizaceKod = knihaBanv.ToString("0000")
+                                Dim kodBanky As Integer = DbVal.ToInt(rd(6))
+                                kodBankyDodavatele = kodBanky.ToString("0000")
                             End If
 
                             lst.Add(DbVal.ToInt(rd(0)).ToString & "|" & _
                                     DbVal.ToStr(rd(1)) & "|" & _
                                     DbVal.ToDec(rd(2)).ToString & "|" & _
-                                    DbVal.ToStr(rd(3)) & "/" & zpusobPlatby.ToString("0000") & "|" & _
-                                    DbVal.ToStr(rd(5)) & "/" & uctuOrganizaceKod)
+                                    DbVal.ToStr(rd(3)) & "/" & kodBankyOrganizace.ToString("0000") & "|" & _
+                                    DbVal.ToStr(rd(5)) & "/" & kodBankyDodavatele)
                             ' The first row sets the kind. Any later row with a different kind
                             ' marks it mixed, and a mixed result is reported as 0 after the loop.
                             If ZpusobPlatbyFakturyDosle = 0 Then
