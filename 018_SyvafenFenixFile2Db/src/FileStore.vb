@@ -883,8 +883,7 @@ Public NotInheritable Class FileStore
     End Function
 
     Public Function GetDocument(ByVal IdDokument As Integer) As Document
-        Dim doc As New Document(IdDokument, Me)
-        Return doc
+        Return New Document(IdDokument, Me)
     End Function
 
     Public Function GetDocumentName(ByVal IdDokument As Integer) As String
