@@ -547,11 +547,10 @@ Public NotInheritable Class FileStore
 
         If Not doc Is Nothing Then
             If Not doc.Obsah Is Nothing Then        'máme obraz souboru uložen v databázi -> uložíme to na HDD, otevřeme to a smažeme z HDD
-                Dim ar() As Byte = doc.Obsah
                 ' Every view of a file with the same name reuses this temp path, so a later view
                 ' overwrites the earlier copy.
                 Dim tmpFullFileName As String = Path.GetTempPath & Path.GetFileName(doc.Jmeno)
-                SaveByteArrayToFile(arrByte:=ar, fullFileName:=tmpFullFileName)
+                SaveByteArrayToFile(arrByte:=doc.Obsah, fullFileName:=tmpFullFileName)
                 ShowFile(tmpFullFileName)
 
                 If File.Exists(tmpFullFileName) Then deleteFileSafely(tmpFullFileName)
