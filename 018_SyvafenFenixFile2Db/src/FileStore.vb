@@ -150,7 +150,7 @@ Public NotInheritable Class FileStore
             ' SQLOLEDB string.
             Dim makeConStrORA As Boolean = IIf(GetGlobal(_ConStrFenix, KEY_PROVIDER, "") = "Oracle", True, False)
             Dim TableNameFromRegistry As String = GetGlobal(_ConStrFenix, KEY_TABLE, "")
-            ' A blank setting keeps the default table name "soubors" set on the field.
+            ' A blank setting keeps the default table name "soubory" set on the field.
             If Not Trim(TableNameFromRegistry) = "" Then _TableName = TableNameFromRegistry
             _ConStrSoubory = "Provider="
             If Not makeConStrORA Then
