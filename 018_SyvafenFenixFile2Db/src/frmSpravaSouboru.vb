@@ -290,10 +290,10 @@ Friend Class frmSpravaSouboru
       Exit Sub
     End If
 
-    Dim AplikovanyStoragePlace As String = ""
+    Dim errorMessage As String = ""
 
     If Novy Then
-      Dim Id As Integer = _fileStore.SaveFileToDb(txtFileName.Text, txtDescription.Text, AplikovanyStoragePlace, rbtUlozitObsah.Checked)
+      Dim Id As Integer = _fileStore.SaveFileToDb(txtFileName.Text, txtDescription.Text, errorMessage, rbtUlozitObsah.Checked)
       ' The link to the record is added only for a valid new Id. If linking fails, the detail
       ' panel stays open.
       If Id > 0 Then
@@ -306,7 +306,7 @@ Friend Class frmSpravaSouboru
       End If
     Else
       ' The update reuses the selected IdSouboru, which cannot change while the list is disabled.
-      If _fileStore.UpdateFileContentInDb(IdSouboru, txtFileName.Text, txtDescription.Text, AplikovanyStoragePlace, rbtUlozitObsah.Checked) Then
+      If _fileStore.UpdateFileContentInDb(IdSouboru, txtFileName.Text, txtDescription.Text, errorMessage, rbtUlozitObsah.Checked) Then
         MsgBox("U dokumentu s ID=" & IdSouboru.ToString & " byl obsah nahrazen obsahem souboru:" & vbCrLf & txtFileName.Text,
                  MsgBoxStyle.Information Or MsgBoxStyle.OkOnly, "Ok")
         NaplnitSeznam()
