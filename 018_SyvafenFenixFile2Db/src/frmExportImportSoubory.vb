@@ -416,7 +416,7 @@ Friend Class frmExportImportSoubory
         End If
     End Function
 
-    Private Sub frmNacteniExportu_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmExportImportSoubory_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         txtWorkingFolder.Text = Syvafen.Fenix.SpolecneKlient.Registr.CtiReg("SAU", "WorkingFolder", GetDefaultFolder(), "ExportUlozenychSouboru")
         lblDestination.Text = "Akuální úložiště: " & _fileStore.StoreServer & IIf(_fileStore.StoreDatabase <> "", ", " & _fileStore.StoreDatabase, "").ToString
         If _TypOperace = Syvafen.Fenix.File2Db.FileStore.ETypOperace.ExportFromDb Then
