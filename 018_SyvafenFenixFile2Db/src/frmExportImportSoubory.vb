@@ -426,7 +426,7 @@ Friend Class frmExportImportSoubory
         End If
         ' Setting the text above already fired this handler, but before _dataSize was known. This
         ' second call refreshes the label with it.
-        txtFolderToImportFrom_TextChanged(sender, e)
+        txtWorkingFolder_TextChanged(sender, e)
     End Sub
 
 
@@ -438,7 +438,7 @@ Friend Class frmExportImportSoubory
         End If
     End Sub
 
-    Private Sub txtFolderToImportFrom_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtWorkingFolder.TextChanged
+    Private Sub txtWorkingFolder_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtWorkingFolder.TextChanged
         ' A trailing backslash is appended once, so that path concatenation elsewhere works.
         Me._workingFolder = Me.txtWorkingFolder.Text & IIf(Microsoft.VisualBasic.Right(Me.txtWorkingFolder.Text, 1) <> "\", "\", "").ToString
 
