@@ -22,11 +22,11 @@ Friend Class frmNastaveni
     ''' settings. For example, "CROS_Url" with ID 12345678 becomes "CROS_Url12345678". An ID of zero
     ''' or less uses the bare, shared key.
     ''' </summary>
-    Private Function ParametrPlusIco(ByVal ParamertNazev As String) As String
+    Private Function ParametrPlusIco(ByVal ParametrNazev As String) As String
         If _IcoMajitele > 0 Then
-            Return ParamertNazev & _IcoMajitele.ToString   'pro každé IČ v SW zvlášť
+            Return ParametrNazev & _IcoMajitele.ToString   'pro každé IČ v SW zvlášť
         Else
-            Return ParamertNazev
+            Return ParametrNazev
         End If
     End Function
     Private Sub NactiNastaveni()
