@@ -96,7 +96,7 @@ namespace Syvafen.Fenix.eMatKP
             // Schemas.Add and XmlReader.Create run outside the try below. An unreadable XSD or XML
             // file therefore throws to the caller instead of being reported in messageResult.
             // null takes the schema's own target namespace; the book is written in no namespace.
-            settings.Schemas.Add(null, @pathAndNameXSD);
+            settings.Schemas.Add(null, pathAndNameXSD);
             settings.ValidationFlags = settings.ValidationFlags | XmlSchemaValidationFlags.ProcessInlineSchema;
             // With a handler attached, schema errors and warnings are sent to the callback instead
             // of being thrown. Reading continues after each one, so all of them are collected.
