@@ -33,8 +33,8 @@ static class UniFileUtils
     {
         string[] arr = new string[ListStr.Count];
         int i = 0;
-        foreach (string j in ListStr)
-            arr[i++] = j;
+        foreach (string item in ListStr)
+            arr[i++] = item;
         return arr;
     }
 
