@@ -130,7 +130,7 @@ namespace SqlTool
                             sqlComm.Parameters.AddWithValue("columnName", columnName.ToUpper());
                             object objSize = sqlComm.ExecuteScalar();
                             if (objSize == null)
-                                retSize = Convert.ToInt16(-4);       // tabulka nenalezena
+                                retSize = -4;       // tabulka nenalezena
                             else
                                 retSize = Convert.ToInt16(objSize);
                         }
