@@ -338,10 +338,10 @@ Public Class Connector
         If Not TestParams("ZobrazNastaveni") Then
             Exit Sub
         End If
-        Dim fe As New frmNastaveni(_IcoMajitele)
-        fe.StartPosition = FormStartPosition.CenterScreen
-        fe.ShowDialog()
-        If fe.DialogResult <> DialogResult.OK Then
+        Dim frm As New frmNastaveni(_IcoMajitele)
+        frm.StartPosition = FormStartPosition.CenterScreen
+        frm.ShowDialog()
+        If frm.DialogResult <> DialogResult.OK Then
             userCancel = True
         Else
             userCancel = False
