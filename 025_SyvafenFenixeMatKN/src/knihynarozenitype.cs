@@ -81,15 +81,15 @@ namespace Syvafen.Fenix.eMatKN
 
           
             //New serializer instance
-            System.Xml.Serialization.XmlSerializer xmlserializ = 
+            System.Xml.Serialization.XmlSerializer serializer = 
             new System.Xml.Serialization.XmlSerializer(typeof(knihynarozenitype));
             
             //serialize and write
             try
             {
-                using(System.IO.FileStream myfilestream=new System.IO.FileStream(pathAndName,System.IO.FileMode.Create))
+                using(System.IO.FileStream stream=new System.IO.FileStream(pathAndName,System.IO.FileMode.Create))
                 {
-                    xmlserializ.Serialize(myfilestream, this);
+                    serializer.Serialize(stream, this);
                 }//using
 
                 return true;
