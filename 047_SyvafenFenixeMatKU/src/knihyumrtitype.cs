@@ -93,16 +93,16 @@ namespace Syvafen.Fenix.eMatKU
                     return false;
                 }
             }
-            XmlSerializer mySerializer = new XmlSerializer(typeof(knihyumrtitype));
+            XmlSerializer serializer = new XmlSerializer(typeof(knihyumrtitype));
             try
             {
                 // FileMode.Create truncates an existing file, so a serialization failure midway
                 // leaves a partial file behind.
-                using (FileStream myWriter = new FileStream(pathAndName, FileMode.Create))
+                using (FileStream stream = new FileStream(pathAndName, FileMode.Create))
                 {
                     // Any exception from here, including an unserializable member, turns into a
                     // false return with the message.
-                    mySerializer.Serialize(myWriter, this);
+                    serializer.Serialize(stream, this);
                     return true;
                 }
             }
