@@ -101,7 +101,7 @@ Public Class PlatceDphInfo
     ''' </summary>
     Public Function NaplnZverejneneUctyPlatce(ByVal InformaceOPlatci As InformaceOPlatciType) As Boolean
 
-        Dim iZvereneUcty As Integer = 0
+        Dim iZverejneneUcty As Integer = 0
         Dim cisloUctu As String
         Dim oStandardniUcet As StandardniUcetType
 
@@ -116,7 +116,7 @@ Public Class PlatceDphInfo
                 If Not oZverejnenyUcet.datumZverejneniUkonceniSpecified Or
                     (oZverejnenyUcet.datumZverejneniUkonceniSpecified And oZverejnenyUcet.datumZverejneniUkonceni > Today) Then
                     'Ucet je aktualne zverejnen
-                    _ZverejneneUcty(iZvereneUcty) = New ZverejnenyUcetPlatce
+                    _ZverejneneUcty(iZverejneneUcty) = New ZverejnenyUcetPlatce
                     ' Any item that is not StandardniUcetType is taken to be NestandardniUcetType;
                     ' a different type would make the CType below throw.
                     If TypeOf (oZverejnenyUcet.Item) Is StandardniUcetType Then
@@ -129,20 +129,20 @@ Public Class PlatceDphInfo
                         Else
                             cisloUctu = oStandardniUcet.predcisli & "-" & oStandardniUcet.cislo
                         End If
-                        _ZverejneneUcty(iZvereneUcty).CisloUctu = cisloUctu
-                        _ZverejneneUcty(iZvereneUcty).KodBanky = oStandardniUcet.kodBanky
-                        _ZverejneneUcty(iZvereneUcty).TypUctu = ZverejnenyUcetPlatce.ETypUctu.Standardni
+                        _ZverejneneUcty(iZverejneneUcty).CisloUctu = cisloUctu
+                        _ZverejneneUcty(iZverejneneUcty).KodBanky = oStandardniUcet.kodBanky
+                        _ZverejneneUcty(iZverejneneUcty).TypUctu = ZverejnenyUcetPlatce.ETypUctu.Standardni
                     Else
                         cisloUctu = CType(oZverejnenyUcet.Item, NestandardniUcetType).cislo
-                        _ZverejneneUcty(iZvereneUcty).CisloUctu = cisloUctu
+                        _ZverejneneUcty(iZverejneneUcty).CisloUctu = cisloUctu
                         ' Non-standard accounts carry no separate bank code, so it is set to ""
                         ' rather than left Nothing.
-                        _ZverejneneUcty(iZvereneUcty).KodBanky = ""
-                        _ZverejneneUcty(iZvereneUcty).TypUctu = ZverejnenyUcetPlatce.ETypUctu.Nestandardni
+                        _ZverejneneUcty(iZverejneneUcty).KodBanky = ""
+                        _ZverejneneUcty(iZverejneneUcty).TypUctu = ZverejnenyUcetPlatce.ETypUctu.Nestandardni
                     End If
-                    _ZverejneneUcty(iZvereneUcty).DatumZverejneni = oZverejnenyUcet.datumZverejneni
-                    iZvereneUcty += 1
-                    _PocetZverejnenychUctu = iZvereneUcty
+                    _ZverejneneUcty(iZverejneneUcty).DatumZverejneni = oZverejnenyUcet.datumZverejneni
+                    iZverejneneUcty += 1
+                    _PocetZverejnenychUctu = iZverejneneUcty
                 End If
             Next
         End If
