@@ -24,7 +24,7 @@ Public Class ArgumentChecker
         If argumentValue.IsBlank Then
             Dim ex As New ArgumentNullException(argumentName, "Řetězec nesmí obsahovat je ""bílé"" znaky")
             ex.Data.Add("argumentValue", argumentValue.EncloseWithQuotes)
-            'výjimka se nevyhazuje - od poruchy č.1713 je zde volbou bílý znak, tedy ponechán projít dál
+            'výjimka se nevyhazuje - bílý znak je zde volbou, tedy ponechán projít dál
         End If
     End Sub
     ''' <summary>
