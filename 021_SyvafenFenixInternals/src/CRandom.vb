@@ -15,8 +15,7 @@ Public Class CRandom
 
   ''' <remarks>Vrací náhodné číslo s mezemi včetně 'lowerbound' a 'upperbound'</remarks>
   Public Function GetRandomNumber(ByVal lowerbound As Integer, ByVal upperbound As Integer) As Integer
-    Dim rtn As Integer = CInt(Int((upperbound - lowerbound + 1) * Rnd() + lowerbound))
-    Return rtn
+    Return CInt(Int((upperbound - lowerbound + 1) * Rnd() + lowerbound))
   End Function
 
   ''' <remarks>Randomize zajistí inicializaci generátoru náhodných čísel.</remarks>
