@@ -51,9 +51,9 @@ Friend Class frmBackup
     Private akce As String
 
     Private Sub frmBackup_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-        Dim Typakce As String
-        Dim Textakce As String
-        Dim TextAkce2 As String
+        Dim prepinac As String
+        Dim cestaZalohy As String
+        Dim hodnotaParametru As String
 
         akce = ""
 
@@ -74,10 +74,10 @@ Friend Class frmBackup
                 For Each item As String In My.Application.CommandLineArgs
                     ' An argument shorter than three characters makes Substring throw, which stops
                     ' parsing of the remaining arguments and goes to the Catch.
-                    Typakce = item.Substring(0, 3).ToLower()
+                    prepinac = item.Substring(0, 3).ToLower()
 
                     With _atributy
-                        Select Case Typakce
+                        Select Case prepinac
                             Case "-a:"
                                 ' command line -a
                                 akce = item.Substring(3, item.Length - 3).ToLower()
@@ -90,62 +90,62 @@ Friend Class frmBackup
                             Case "-z:"
                                 '   command line -z 
 
-                                Textakce = item.Substring(3, item.Length - 3)
-                                Textakce = RTrim(Textakce)
+                                cestaZalohy = item.Substring(3, item.Length - 3)
+                                cestaZalohy = RTrim(cestaZalohy)
 
                                 ' 03.05.2004, doplnění jména souboru backupu fenix_db.bak při chybějícím názvu souboru
                                 If akce <> "restore_auto_run" AndAlso Not System.Linq.Enumerable.Any(My.Application.CommandLineArgs, Function(a) a.ToLower() = "-a:restore_auto_run") Then
 
                                     ' pokud řetězec končí "\" - jde o jméno adresáře, je nutné připojit jméno souboru backupu databáze.
                                     'Pokud  ne doplníme a končících jmen souboru
-                                    If Mid(Textakce, Textakce.Length, 1) = "\" Then
-                                        Textakce = Textakce & "fenix_db.bak"
+                                    If Mid(cestaZalohy, cestaZalohy.Length, 1) = "\" Then
+                                        cestaZalohy = cestaZalohy & "fenix_db.bak"
                                     Else
-                                        Textakce = Textakce & "\fenix_db.bak"
+                                        cestaZalohy = cestaZalohy & "\fenix_db.bak"
                                     End If
                                 End If
-                                .backupPath = Textakce
+                                .backupPath = cestaZalohy
 
                             Case "-t:"
                                 'command line -t temp adresář
 
-                                TextAkce2 = item.Substring(3, item.Length - 3)
-                                TextAkce2 = RTrim(TextAkce2)
+                                hodnotaParametru = item.Substring(3, item.Length - 3)
+                                hodnotaParametru = RTrim(hodnotaParametru)
 
                                 ' Pokud řetězec končí"\", odebereme jej.
-                                If Mid(TextAkce2, TextAkce2.Length, 1) = "\" Then
-                                    TextAkce2 = TextAkce2.Substring(0, TextAkce2.Length - 1)
+                                If Mid(hodnotaParametru, hodnotaParametru.Length, 1) = "\" Then
+                                    hodnotaParametru = hodnotaParametru.Substring(0, hodnotaParametru.Length - 1)
                                 End If
-                                .DBTemp = TextAkce2
+                                .DBTemp = hodnotaParametru
                             Case "-u:"
                                 'command line -u uživatel
 
-                                TextAkce2 = item.Substring(3, item.Length - 3)
+                                hodnotaParametru = item.Substring(3, item.Length - 3)
                                 ' "#Win" selects the Windows account instead of a SQL login; any
                                 ' other value is the login name.
-                                If TextAkce2 = "#Win" Then
+                                If hodnotaParametru = "#Win" Then
                                     .UseWindowsAccount = True
                                 Else
-                                    .Admin = TextAkce2
+                                    .Admin = hodnotaParametru
                                 End If
 
                             Case "-p:"
                                 ' command line -p heslo
-                                TextAkce2 = item.Substring(3, item.Length - 3)
-                                If TextAkce2.StartsWith("#") Then
+                                hodnotaParametru = item.Substring(3, item.Length - 3)
+                                If hodnotaParametru.StartsWith("#") Then
                                     ' A leading "#" marks an encoded password; Mid drops the "#"
                                     ' before decoding. Any other value is used as given.
-                                    TextAkce2 = BackupSettingsPersistor.SimpleXorCrypt(BackupSettingsPersistor.ConvertFromHexPwd(Mid(TextAkce2, 2)))
+                                    hodnotaParametru = BackupSettingsPersistor.SimpleXorCrypt(BackupSettingsPersistor.ConvertFromHexPwd(Mid(hodnotaParametru, 2)))
                                 End If
-                                .Pwd = TextAkce2
+                                .Pwd = hodnotaParametru
                             Case "-l:"
                                 _logID = item.Substring(3, item.Length - 3)
                             Case "-h:"
-                                Dim TextAkce3 As String
-                                TextAkce3 = LCase(item.Substring(3, item.Length - 3))
+                                Dim hodnotaSkryti As String
+                                hodnotaSkryti = LCase(item.Substring(3, item.Length - 3))
                                 ' Only "1", "true" or "yes" in any letter case turn hiding on; any
                                 ' other value leaves it off.
-                                If TextAkce3 = "1" Or TextAkce3 = "true" Or TextAkce3 = "yes" Then
+                                If hodnotaSkryti = "1" Or hodnotaSkryti = "true" Or hodnotaSkryti = "yes" Then
                                     _hideWithinProcess = True
                                 End If
 
@@ -182,8 +182,8 @@ Friend Class frmBackup
                     ' String.Empty.
                     If _logID = String.Empty Then
                         For Each item As String In My.Application.CommandLineArgs
-                            Typakce = VB.Left(item, 3).ToLower()
-                            Select Case Typakce
+                            prepinac = VB.Left(item, 3).ToLower()
+                            Select Case prepinac
                                 Case "-l:"
                                     _logID = item.Substring(3, item.Length - 3)
                             End Select
