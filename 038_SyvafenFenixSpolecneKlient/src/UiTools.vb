@@ -31,7 +31,7 @@ Public Module UiTools
     ''' False without touching the grid.
     ''' </summary>
     Public Function NajdiVGridu(ByVal hledat As String, ByVal dgv As System.Windows.Forms.DataGridView, _
-        ByVal slpNumumericky As Short, ByVal slpStringovy As Short) As Boolean
+        ByVal slpNumericky As Short, ByVal slpStringovy As Short) As Boolean
         '------------------------------------------------------
         'vrací,zda nalezl
         Dim vysledek As Boolean = False
@@ -41,9 +41,9 @@ Public Module UiTools
             Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor
             'slpSloupecProHledani
             Dim slp As Short = slpStringovy
-            ' E.g. "123" searches column slpNumumericky, "Nov" searches slpStringovy.
+            ' E.g. "123" searches column slpNumericky, "Nov" searches slpStringovy.
             If IsNumeric(hledat) Then
-                slp = slpNumumericky
+                slp = slpNumericky
             End If
             For Each row As DataGridViewRow In dgv.Rows
                 If Convert.ToString(row.Cells(slp).Value).StartsWith(hledat, StringComparison.CurrentCultureIgnoreCase) Then
