@@ -833,12 +833,12 @@ Public Class UserPasswordRoutines
 
     Private Function mfSendTempPwdEMail(ByVal sTempPwd As String, ByVal dtPwdExpirTime As Date) As Boolean
         Dim bResult As Boolean = False
-        Dim obm As New Mail.SmtpMail
+        Dim smtpMail As New Mail.SmtpMail
         Try
             Dim ssubject As String
             Dim sbody As String
 
-            With obm
+            With smtpMail
                 .Odesilatel = mSmtpMailSetting.EmailFrom
                 .SmtpServer = mSmtpMailSetting.SmtpServer
                 .SmtpPort = mSmtpMailSetting.Port
@@ -876,7 +876,7 @@ Public Class UserPasswordRoutines
         Dim pass As String = ""
 
         Dim i As Integer
-        Dim wh As Integer
+        Dim position As Integer
         Dim buf(3) As Byte
 
         Using rng As New System.Security.Cryptography.RNGCryptoServiceProvider()
@@ -885,8 +885,8 @@ Public Class UserPasswordRoutines
                 ' Four random bytes make an unsigned number. Mod gives 0 to Len-1, and the +1 is
                 ' needed because Mid counts from 1. For example, 200 Mod 79 = 42 gives position
                 ' 43.
-                wh = CInt(BitConverter.ToUInt32(buf, 0) Mod CUInt(Len(all))) + 1                '' get random position
-                pass &= Mid(all, wh, 1)     '' get desired char
+                position = CInt(BitConverter.ToUInt32(buf, 0) Mod CUInt(Len(all))) + 1                '' get random position
+                pass &= Mid(all, position, 1)     '' get desired char
             Next
         End Using
 
