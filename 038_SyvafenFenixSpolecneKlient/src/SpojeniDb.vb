@@ -584,8 +584,8 @@ Public Class SpojeniDb
 
         Try
 
-            Dim regKeyLcoalMachine = Microsoft.Win32.Registry.LocalMachine
-            Dim tcpIpClientConfigKey = regKeyLcoalMachine.OpenSubKey(ClientConfigKey)
+            Dim regKeyLocalMachine = Microsoft.Win32.Registry.LocalMachine
+            Dim tcpIpClientConfigKey = regKeyLocalMachine.OpenSubKey(ClientConfigKey)
             If tcpIpClientConfigKey Is Nothing Then
                 'Klíč nenalezen
                 Return String.Empty
@@ -639,8 +639,8 @@ Public Class SpojeniDb
 
         Try
 
-            Dim regKeyLcoalMachine = Microsoft.Win32.Registry.LocalMachine
-            Using tcpIpClientConfigKey = regKeyLcoalMachine.OpenSubKey(ClientConfigKey)
+            Dim regKeyLocalMachine = Microsoft.Win32.Registry.LocalMachine
+            Using tcpIpClientConfigKey = regKeyLocalMachine.OpenSubKey(ClientConfigKey)
             If tcpIpClientConfigKey IsNot Nothing Then
                 Dim tcpIpClientConfigAliasNames = tcpIpClientConfigKey.GetValueNames
                 If tcpIpClientConfigAliasNames IsNot Nothing Then
@@ -698,8 +698,8 @@ Public Class SpojeniDb
         'Ověření shody 64bit a 32bit registru alias DB.Name Pipes v Sprinteru
         Try
             Dim ClientConfigKey = "Software\Microsoft\MSSQLServer\Client\ConnectTo\"
-            Dim regKeyLcoalMachine = Microsoft.Win32.Registry.LocalMachine
-            Dim namedPipesClientConfigKey = regKeyLcoalMachine.OpenSubKey(ClientConfigKey, True)
+            Dim regKeyLocalMachine = Microsoft.Win32.Registry.LocalMachine
+            Dim namedPipesClientConfigKey = regKeyLocalMachine.OpenSubKey(ClientConfigKey, True)
             If namedPipesClientConfigKey Is Nothing Then
                 Exit Sub
             End If
