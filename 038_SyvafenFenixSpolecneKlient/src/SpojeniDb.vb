@@ -1486,44 +1486,44 @@ Public Class SpojeniDb
 
         Dim res As New List(Of String)
 
-        Dim sV1 As String = Registr.CtiSpolReg("Server", "", SUBKEY).Trim
-        Dim sV2 As String = Registr.CtiSpolReg("Server1", "", SUBKEY).Trim
-        Dim sV3 As String = Registr.CtiSpolReg("Server2", "", SUBKEY).Trim
-        Dim sVx As String = Registr.CtiSpolReg("ServerX", "", SUBKEY).Trim
+        Dim sServer As String = Registr.CtiSpolReg("Server", "", SUBKEY).Trim
+        Dim sServer1 As String = Registr.CtiSpolReg("Server1", "", SUBKEY).Trim
+        Dim sServer2 As String = Registr.CtiSpolReg("Server2", "", SUBKEY).Trim
+        Dim sServerX As String = Registr.CtiSpolReg("ServerX", "", SUBKEY).Trim
 
-        If sVx = String.Empty Then
+        If sServerX = String.Empty Then
 
-            If sV3 = String.Empty Then
-                If sV2 = String.Empty Then
-                    If sV1 <> String.Empty Then
-                        res.Add(sV1)
+            If sServer2 = String.Empty Then
+                If sServer1 = String.Empty Then
+                    If sServer <> String.Empty Then
+                        res.Add(sServer)
                     End If
                 Else
-                    res.Add(sV1)
-                    res.Add(sV2)
+                    res.Add(sServer)
+                    res.Add(sServer1)
                 End If
 
             Else
-                res.Add(sV1)
-                res.Add(sV2)
-                res.Add(sV3)
+                res.Add(sServer)
+                res.Add(sServer1)
+                res.Add(sServer2)
             End If
 
         Else
 
-            If sV3 <> String.Empty Then
-                sVx = sV3 + "||" + sVx
+            If sServer2 <> String.Empty Then
+                sServerX = sServer2 + "||" + sServerX
             End If
 
-            If sV2 <> String.Empty Then
-                sVx = sV2 + "||" + sVx
+            If sServer1 <> String.Empty Then
+                sServerX = sServer1 + "||" + sServerX
             End If
 
-            If sV1 <> String.Empty Then
-                sVx = sV1 + "||" + sVx
+            If sServer <> String.Empty Then
+                sServerX = sServer + "||" + sServerX
             End If
 
-            Dim conns As String() = sVx.Split(New String() {"||"}, StringSplitOptions.RemoveEmptyEntries)
+            Dim conns As String() = sServerX.Split(New String() {"||"}, StringSplitOptions.RemoveEmptyEntries)
             res = New List(Of String)(conns)
 
         End If
