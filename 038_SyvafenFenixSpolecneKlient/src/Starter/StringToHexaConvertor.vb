@@ -37,11 +37,11 @@ Namespace Starter
 
         Public Shared Function HexaToText(ByVal hexaText As String) As String
             Dim textBuilder As New StringBuilder
-            Dim lenght As Integer = Len(hexaText)
-            If lenght Mod 2 > 0 Then
+            Dim length As Integer = Len(hexaText)
+            If length Mod 2 > 0 Then
                 Throw New ArgumentException("Délka není násobkem délky kódu jednoho znaku.", "hexaText")
             End If
-            For i As Integer = 1 To lenght Step _hexaCodeLength
+            For i As Integer = 1 To length Step _hexaCodeLength
                 Dim character As String = HexaToChar(Mid(hexaText, i, _hexaCodeLength))
                 textBuilder.Append(character)
             Next
