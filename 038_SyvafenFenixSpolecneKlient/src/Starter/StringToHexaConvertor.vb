@@ -12,12 +12,12 @@ Namespace Starter
         End Property
 
         Public Shared Function CharToHexa(ByVal value As Char) As String
-            Dim hexaCode As String = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0:X}", Asc(value)).PadLeft(2, "0"c)
+            Dim hexaCode As String = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0:X}", Asc(value)).PadLeft(_hexaCodeLength, "0"c)
             Return hexaCode
         End Function
 
         Public Shared Function HexaToChar(ByVal hexaAsciiCode As String) As Char
-            If hexaAsciiCode.Trim().Length > 2 Then
+            If hexaAsciiCode.Trim().Length > _hexaCodeLength Then
                 Throw New ArgumentException("Invalid argument length", "hexaAsciiCode")
             End If
             Return Chr(CShort(Val("&H" + hexaAsciiCode)))
@@ -38,7 +38,7 @@ Namespace Starter
         Public Shared Function HexaToText(ByVal hexaText As String) As String
             Dim textBuilder As New StringBuilder
             Dim length As Integer = Len(hexaText)
-            If length Mod 2 > 0 Then
+            If length Mod _hexaCodeLength > 0 Then
                 Throw New ArgumentException("Délka není násobkem délky kódu jednoho znaku.", "hexaText")
             End If
             For i As Integer = 1 To length Step _hexaCodeLength
