@@ -12,8 +12,7 @@ Namespace Starter
         End Property
 
         Public Shared Function CharToHexa(ByVal value As Char) As String
-            Dim hexaCode As String = String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0:X}", Asc(value)).PadLeft(_hexaCodeLength, "0"c)
-            Return hexaCode
+            Return String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0:X}", Asc(value)).PadLeft(_hexaCodeLength, "0"c)
         End Function
 
         Public Shared Function HexaToChar(ByVal hexaAsciiCode As String) As Char
@@ -31,8 +30,7 @@ Namespace Starter
                 hexaCode = CharToHexa(CChar(Mid(text, i, 1)))
                 hexaBuilder.Append(hexaCode)
             Next
-            Dim hexaText As String = hexaBuilder.ToString()
-            Return hexaText
+            Return hexaBuilder.ToString()
         End Function
 
         Public Shared Function HexaToText(ByVal hexaText As String) As String
@@ -45,8 +43,7 @@ Namespace Starter
                 Dim character As String = HexaToChar(Mid(hexaText, i, _hexaCodeLength))
                 textBuilder.Append(character)
             Next
-            Dim text As String = textBuilder.ToString()
-            Return text
+            Return textBuilder.ToString()
         End Function
     End Class
 End Namespace
