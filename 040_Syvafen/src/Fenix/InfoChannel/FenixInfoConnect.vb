@@ -184,9 +184,9 @@ Namespace Fenix.InfoChannel
                 ' database itself.
                 DatabaseChecker.CorrectDbStructures(_ConStrInfoChannel)
 
-                Dim Perss As InfoChannelDataPersistor = New InfoChannelDataPersistor()
-                Perss.ReadGlobalSettings(_ConStrInfoChannel)
-                Perss.ReadUserSettings(_ConStrInfoChannel)
+                Dim persistor As InfoChannelDataPersistor = New InfoChannelDataPersistor()
+                persistor.ReadGlobalSettings(_ConStrInfoChannel)
+                persistor.ReadUserSettings(_ConStrInfoChannel)
 
                 ' The shared routines keep one instance; initializing another instance replaces
                 ' this one.
@@ -240,10 +240,10 @@ Namespace Fenix.InfoChannel
                           My.Application.Info.Description) = MsgBoxResult.Yes Then
                     UserSettings.Watch = True
                     Dim newMs As Integer
-                    Dim perss As InfoChannelDataPersistor = New InfoChannelDataPersistor
-                    perss.SaveUserSettings(_ConStrInfoChannel)
+                    Dim persistor As InfoChannelDataPersistor = New InfoChannelDataPersistor
+                    persistor.SaveUserSettings(_ConStrInfoChannel)
 
-                    newMs = perss.GetNewMessageCount(_ConStrInfoChannel)
+                    newMs = persistor.GetNewMessageCount(_ConStrInfoChannel)
                     If newMs < 0 Then
                         newMs = 0
                     End If
@@ -269,8 +269,8 @@ Namespace Fenix.InfoChannel
                           MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2,
                           My.Application.Info.Description) = MsgBoxResult.Yes Then
                     UserSettings.Watch = False
-                    Dim perss As InfoChannelDataPersistor = New InfoChannelDataPersistor
-                    perss.SaveUserSettings(_ConStrInfoChannel)
+                    Dim persistor As InfoChannelDataPersistor = New InfoChannelDataPersistor
+                    persistor.SaveUserSettings(_ConStrInfoChannel)
 
                     Dim newMs As Integer
 
@@ -427,11 +427,11 @@ Namespace Fenix.InfoChannel
         Public Function GetNewMessageCount() As Integer
             Dim ms As Integer
             '9.9.2013 Tento kod se prevzal z FenixChannelLib - kod na strane FenixChannel.exe kliknuti z popup zpravy
-            Dim perss As InfoChannelDataPersistor = New InfoChannelDataPersistor
-            perss.ReadUserSettings(_ConStrInfoChannel)
+            Dim persistor As InfoChannelDataPersistor = New InfoChannelDataPersistor
+            persistor.ReadUserSettings(_ConStrInfoChannel)
 
             If UserSettings.Watch Then
-                ms = perss.GetNewMessageCount(_ConStrInfoChannel)
+                ms = persistor.GetNewMessageCount(_ConStrInfoChannel)
                 If ms < 0 Then
                     ms = 0
                 End If
