@@ -272,12 +272,9 @@ Namespace Fenix.InfoChannel
                     Dim persistor As InfoChannelDataPersistor = New InfoChannelDataPersistor
                     persistor.SaveUserSettings(_ConStrInfoChannel)
 
-                    Dim newMs As Integer
-
                     ' -1 tells subscribers the counter is disabled, as opposed to zero new
                     ' messages.
-                    newMs = MessageCounterDisabled
-                    Me.RaiseEventMessageCounterActualized(newMs)
+                    Me.RaiseEventMessageCounterActualized(MessageCounterDisabled)
                     SystemRoutines.StopUserStateActualizeTimer()
                     Return True
                 Else
