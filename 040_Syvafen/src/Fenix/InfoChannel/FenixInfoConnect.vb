@@ -239,15 +239,15 @@ Namespace Fenix.InfoChannel
                           MsgBoxStyle.YesNo + MsgBoxStyle.Question,
                           My.Application.Info.Description) = MsgBoxResult.Yes Then
                     UserSettings.Watch = True
-                    Dim newMs As Integer
+                    Dim newCount As Integer
                     Dim persistor As InfoChannelDataPersistor = New InfoChannelDataPersistor
                     persistor.SaveUserSettings(_ConStrInfoChannel)
 
-                    newMs = persistor.GetNewMessageCount(_ConStrInfoChannel)
-                    If newMs < 0 Then
-                        newMs = 0
+                    newCount = persistor.GetNewMessageCount(_ConStrInfoChannel)
+                    If newCount < 0 Then
+                        newCount = 0
                     End If
-                    Me.RaiseEventMessageCounterActualized(newMs)
+                    Me.RaiseEventMessageCounterActualized(newCount)
 
                     SystemRoutines.StartUserStateActualizeTimer()
                     Return True
@@ -422,17 +422,17 @@ Namespace Fenix.InfoChannel
         ''' more.
         ''' </summary>
         Public Function GetNewMessageCount() As Integer
-            Dim ms As Integer
+            Dim newCount As Integer
             '9.9.2013 Tento kod se prevzal z FenixChannelLib - kod na strane FenixChannel.exe kliknuti z popup zpravy
             Dim persistor As InfoChannelDataPersistor = New InfoChannelDataPersistor
             persistor.ReadUserSettings(_ConStrInfoChannel)
 
             If UserSettings.Watch Then
-                ms = persistor.GetNewMessageCount(_ConStrInfoChannel)
-                If ms < 0 Then
-                    ms = 0
+                newCount = persistor.GetNewMessageCount(_ConStrInfoChannel)
+                If newCount < 0 Then
+                    newCount = 0
                 End If
-                Return ms
+                Return newCount
             Else
                 Return FenixInfoConnect.MessageCounterDisabled
             End If
