@@ -25,14 +25,14 @@ Class InfoChannelItemListGUI
             ' Reset on every load so the headings are added again. Rows are appended, because
             ' nothing here clears the grid.
             _dateIntervalLevel = -1
-            Dim seccessToday As Date = DateTime.Today
+            Dim today As Date = DateTime.Today
             For Each recItem In listData
                 ' An item is shown only from its validFrom day through its validTo day, when one
                 ' is given, comparing dates without time. A validTo of today keeps the item, and
                 ' one of yesterday hides it.
-                Dim isValid As Boolean = Date.Compare(recItem.validFrom.Date, seccessToday) <= 0
+                Dim isValid As Boolean = Date.Compare(recItem.validFrom.Date, today) <= 0
                 If recItem.validToSpecified Then
-                    If Date.Compare(recItem.validTo.Date, seccessToday) < 0 Then isValid = False
+                    If Date.Compare(recItem.validTo.Date, today) < 0 Then isValid = False
                 End If
                 If isValid Then
                     SetDateInterval(dgv, recItem.pubDate)
@@ -122,10 +122,10 @@ Class InfoChannelItemListGUI
 
 
     Public Shared Sub SetItemRowAsOpened(ByVal ConnString As String, ByVal dgv As DataGridView, ByVal rowIndex As Integer, ByVal itemGuid As String)
-        Dim itemDataPersisor As New InfoChannelDataPersistor
+        Dim itemDataPersistor As New InfoChannelDataPersistor
         ' The grid changes only when the save returns True. Otherwise the row keeps its look and
         ' flag.
-        If itemDataPersisor.SaveChannelItemUserData(ConnString, itemGuid, True, Nothing) Then
+        If itemDataPersistor.SaveChannelItemUserData(ConnString, itemGuid, True, Nothing) Then
             With dgv.Rows(rowIndex)
                 ' Regular font means read. SetItemRowAsNew uses bold for unread.
                 .Cells(colIndexVisibleText).Style.Font = New Font("Verdana", 10)
@@ -135,8 +135,8 @@ Class InfoChannelItemListGUI
     End Sub
 
     Public Shared Sub SetItemRowAsNew(ByVal ConnString As String, ByVal dgv As DataGridView, ByVal rowIndex As Integer, ByVal itemGuid As String)
-        Dim itemDataPersisor As New InfoChannelDataPersistor
-        If itemDataPersisor.SaveChannelItemUserData(ConnString, itemGuid, False, Nothing) Then
+        Dim itemDataPersistor As New InfoChannelDataPersistor
+        If itemDataPersistor.SaveChannelItemUserData(ConnString, itemGuid, False, Nothing) Then
             With dgv.Rows(rowIndex)
                 .Cells(colIndexVisibleText).Style.Font = New Font("Verdana", 10, FontStyle.Bold)
                 .Cells(colIndexDataFlags).Value = TagCellNewItem
