@@ -77,14 +77,14 @@ namespace Syvafen.Fenix.Forms
             
             // Public properties in the order reflection returns them. Headers are the raw property
             // names and the fill weight stays at 100.
-            System.Reflection.PropertyInfo[] memebers = typeof(T).GetProperties();
+            System.Reflection.PropertyInfo[] members = typeof(T).GetProperties();
             
-            for (int n = 0; n < memebers.Length; n++)
+            for (int n = 0; n < members.Length; n++)
             {
                 GridModelColumn column = new GridModelColumn();
-                column.PropertyName = memebers[n].Name;
-                column.HeaderText = memebers[n].Name;
-                column.Alignment = chooseDefaultColumnAlignment(memebers[n]);
+                column.PropertyName = members[n].Name;
+                column.HeaderText = members[n].Name;
+                column.Alignment = chooseDefaultColumnAlignment(members[n]);
                 
                 modelColumns.Add(column);
             }
