@@ -38,7 +38,7 @@ namespace Syvafen.Fenix.Forms
             SpolecneKlient.MessageBoxWithDetail internalExceptionError = new SpolecneKlient.MessageBoxWithDetail();
 
             //struktura textu detailního popisu chyby
-            internalExceptionError.Detailtext = Application.ProductName + " verze: \t" + Application.ProductVersion.ToString() + "\r\n" +
+            internalExceptionError.Detailtext = Application.ProductName + " verze: \t" + Application.ProductVersion + "\r\n" +
                 "Čas výskytu chyby:\t" + System.DateTime.Now.ToString() + "\r\n" +
                 "Uživatel@počítač:\t" + System.Environment.UserName + ", počítač: " + System.Environment.MachineName + "\r\n" +
                 unhandledException.Message + "\r\n\r\n" +
@@ -52,7 +52,7 @@ namespace Syvafen.Fenix.Forms
 
             //definujem titulek hlášky
             internalExceptionError.Title = "Neočekávaná chyba - " + Application.ProductName + " "
-                                           + Application.ProductVersion.ToString();
+                                           + Application.ProductVersion;
 
             return internalExceptionError;
         }
