@@ -91,9 +91,7 @@ namespace Syvafen.Fenix.Forms
             // With no current cell, no event is raised, but the row index (-1) is still saved.
             if (((DataGridView)sender).CurrentCell != null)
             {
-                CurrentItemChangedEventArgs<T> ea = new CurrentItemChangedEventArgs<T>(CurrentValue);
-                
-                OnCurrentItemChanged(ea);
+                OnCurrentItemChanged(new CurrentItemChangedEventArgs<T>(CurrentValue));
             }
         }
 
