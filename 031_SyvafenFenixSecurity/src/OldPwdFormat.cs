@@ -22,7 +22,7 @@ namespace Syvafen.Fenix.Security
             string pwd = string.Empty;
 
             int d, j, p;
-            int[] array02 = new int[20];
+            int[] rowValues = new int[20];
 
             const string sqlUzi = "SELECT loglen,log12,log34,log56,log78,log9a,logbc,logde,logfg,loghi,logjk,pwdlen,pwd12,pwd34,pwd56,pwd78,pwd9a,pwdbc,pwdde,pwdfg FROM logpwd";
 
@@ -39,7 +39,7 @@ namespace Syvafen.Fenix.Security
                             d = (Int16)rdr[0];
                             for (int z = 1; z <= 19; z++)
                             {
-                                array02[z] = (Int16)rdr[z];
+                                rowValues[z] = (Int16)rdr[z];
                             }
 
                             // Ziskani OldLogin
@@ -47,11 +47,11 @@ namespace Syvafen.Fenix.Security
                             pwd = string.Empty;
                             while (d > 0)
                             {
-                                pwd = pwd + System.Convert.ToChar(((array02[p] & 0xFF00) / 0x100)).ToString();
+                                pwd = pwd + System.Convert.ToChar(((rowValues[p] & 0xFF00) / 0x100)).ToString();
                                 d--;
                                 if (d <= 0)
                                     break;
-                                pwd = pwd + System.Convert.ToChar(((array02[p] & 0xFF))).ToString();
+                                pwd = pwd + System.Convert.ToChar(((rowValues[p] & 0xFF))).ToString();
                                 d--;
                                 p++;
                             }
@@ -62,15 +62,15 @@ namespace Syvafen.Fenix.Security
                             {
                                 pwd = string.Empty;
                                 // ziskani passwd
-                                d = array02[11];
+                                d = rowValues[11];
                                 j = 12;
                                 while (d > 0)
                                 {
-                                    pwd = pwd + System.Convert.ToChar(((array02[j] & 0xFF00) / 0x100)).ToString();
+                                    pwd = pwd + System.Convert.ToChar(((rowValues[j] & 0xFF00) / 0x100)).ToString();
                                     d--;
                                     if (d <= 0)
                                         break;
-                                    pwd = pwd + System.Convert.ToChar(((array02[j] & 0xFF))).ToString();
+                                    pwd = pwd + System.Convert.ToChar(((rowValues[j] & 0xFF))).ToString();
                                     d--;
                                     j++;
                                 }
@@ -95,7 +95,7 @@ namespace Syvafen.Fenix.Security
         /// <param name="login">Login uživatele</param>
         internal static void DeleteOldUserPwd(string login)
         {
-            int[] array02 = new int[20];
+            int[] rowValues = new int[20];
 
             try
             {
@@ -111,7 +111,7 @@ namespace Syvafen.Fenix.Security
                                 int d = (Int16)r[0];
                                 for (int z = 1; z <= 19; z++)
                                 {
-                                    array02[z] = (Int16)r[z];
+                                    rowValues[z] = (Int16)r[z];
                                 }
 
                                 // Ziskani OldLogin
@@ -119,11 +119,11 @@ namespace Syvafen.Fenix.Security
                                 string pwd = string.Empty;
                                 while (d > 0)
                                 {
-                                    pwd = pwd + System.Convert.ToChar(((array02[p] & 0xFF00) / 0x100)).ToString();
+                                    pwd = pwd + System.Convert.ToChar(((rowValues[p] & 0xFF00) / 0x100)).ToString();
                                     d--;
                                     if (d <= 0)
                                         break;
-                                    pwd = pwd + System.Convert.ToChar(((array02[p] & 0xFF))).ToString();
+                                    pwd = pwd + System.Convert.ToChar(((rowValues[p] & 0xFF))).ToString();
                                     d--;
                                     p++;
                                 }
@@ -134,16 +134,16 @@ namespace Syvafen.Fenix.Security
                                 {
                                     using (OleDbCommand myCommand = new OleDbCommand("DELETE FROM logpwd WHERE log12=? AND log34=? AND log56=? AND log78=? AND log9a=? AND logbc=? AND logde=? AND logfg=? AND loghi=? AND logjk=?", connection))
                                     {
-                                        myCommand.Parameters.Add(new OleDbParameter("log12", OleDbType.SmallInt)).Value = array02[1];
-                                        myCommand.Parameters.Add(new OleDbParameter("log34", OleDbType.SmallInt)).Value = array02[2];
-                                        myCommand.Parameters.Add(new OleDbParameter("log56", OleDbType.SmallInt)).Value = array02[3];
-                                        myCommand.Parameters.Add(new OleDbParameter("log78", OleDbType.SmallInt)).Value = array02[4];
-                                        myCommand.Parameters.Add(new OleDbParameter("log9a", OleDbType.SmallInt)).Value = array02[5];
-                                        myCommand.Parameters.Add(new OleDbParameter("logbc", OleDbType.SmallInt)).Value = array02[6];
-                                        myCommand.Parameters.Add(new OleDbParameter("logde", OleDbType.SmallInt)).Value = array02[7];
-                                        myCommand.Parameters.Add(new OleDbParameter("logfg", OleDbType.SmallInt)).Value = array02[8];
-                                        myCommand.Parameters.Add(new OleDbParameter("loghi", OleDbType.SmallInt)).Value = array02[9];
-                                        myCommand.Parameters.Add(new OleDbParameter("logjk", OleDbType.SmallInt)).Value = array02[10];
+                                        myCommand.Parameters.Add(new OleDbParameter("log12", OleDbType.SmallInt)).Value = rowValues[1];
+                                        myCommand.Parameters.Add(new OleDbParameter("log34", OleDbType.SmallInt)).Value = rowValues[2];
+                                        myCommand.Parameters.Add(new OleDbParameter("log56", OleDbType.SmallInt)).Value = rowValues[3];
+                                        myCommand.Parameters.Add(new OleDbParameter("log78", OleDbType.SmallInt)).Value = rowValues[4];
+                                        myCommand.Parameters.Add(new OleDbParameter("log9a", OleDbType.SmallInt)).Value = rowValues[5];
+                                        myCommand.Parameters.Add(new OleDbParameter("logbc", OleDbType.SmallInt)).Value = rowValues[6];
+                                        myCommand.Parameters.Add(new OleDbParameter("logde", OleDbType.SmallInt)).Value = rowValues[7];
+                                        myCommand.Parameters.Add(new OleDbParameter("logfg", OleDbType.SmallInt)).Value = rowValues[8];
+                                        myCommand.Parameters.Add(new OleDbParameter("loghi", OleDbType.SmallInt)).Value = rowValues[9];
+                                        myCommand.Parameters.Add(new OleDbParameter("logjk", OleDbType.SmallInt)).Value = rowValues[10];
 
                                         myCommand.ExecuteNonQuery();
                                         break;
@@ -170,7 +170,7 @@ namespace Syvafen.Fenix.Security
         /// </summary>
         internal static void RemoveOrphanedPasswords()
         {
-            int[] array02 = new int[20];
+            int[] rowValues = new int[20];
             string pwd;
 
             Data dt = new Data();
@@ -189,7 +189,7 @@ namespace Syvafen.Fenix.Security
                             int d = (Int16)r[0];
                             for (int z = 1; z <= 19; z++)
                             {
-                                array02[z] = (Int16)r[z];
+                                rowValues[z] = (Int16)r[z];
                             }
 
                             // Ziskani OldLogin
@@ -197,14 +197,14 @@ namespace Syvafen.Fenix.Security
                             pwd = string.Empty;
                             while (d > 0)
                             {
-                                pwd += System.Convert.ToChar(((array02[p] & 0xFF00) / 0x100)).ToString();
+                                pwd += System.Convert.ToChar(((rowValues[p] & 0xFF00) / 0x100)).ToString();
                                 d--;
                                 if (d <= 0)
                                 {
                                     break;
                                 }
 
-                                pwd += System.Convert.ToChar(((array02[p] & 0xFF))).ToString();
+                                pwd += System.Convert.ToChar(((rowValues[p] & 0xFF))).ToString();
                                 d--;
                                 p++;
                             }
