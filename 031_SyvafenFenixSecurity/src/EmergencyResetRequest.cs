@@ -399,10 +399,10 @@ namespace Syvafen.Fenix.Security {
 		/// Compares the whole "salt|hash" strings in constant time; a missing key is reported as an
 		/// incomplete record.
 		/// </summary>
-		private void testResponseParamHash(Dictionary<string, string> reqDict, string dictKey, (string, string)[] pwdCredencialBytesResults, string cedencialBytesName) {
+		private void testResponseParamHash(Dictionary<string, string> reqDict, string dictKey, (string, string)[] pwdCredencialBytesResults, string credencialBytesName) {
 			string value;
 			if (reqDict.TryGetValue(dictKey, out value)) {
-				string b = pwdCredencialBytesResults.Where(c => c.Item1 == cedencialBytesName).First().Item2;
+				string b = pwdCredencialBytesResults.Where(c => c.Item1 == credencialBytesName).First().Item2;
 				if (!InternalTools.SecureEquals(Encoding.UTF8.GetBytes(value), Encoding.UTF8.GetBytes(b))) {
 					throw new Exception(errorStringInvalidResetResponse);
 				}
