@@ -1354,22 +1354,22 @@ ChangeCancelTestProcessed:
 
             If oProfil.Server <> txtServer.Text Then
                 lProceedWithCancel = False
-                GoTo ChangeCancelTestProcessed1
+                GoTo EditChangeCancelTestProcessed
             End If
             If oProfil.Databaze <> txtDatabase.Text Then
                 lProceedWithCancel = False
-                GoTo ChangeCancelTestProcessed1
+                GoTo EditChangeCancelTestProcessed
             End If
             If oProfil.Login <> txtDbLogin.Text Then
                 lProceedWithCancel = False
-                GoTo ChangeCancelTestProcessed1
+                GoTo EditChangeCancelTestProcessed
             End If
             If oProfil.Pwd <> txtDbHeslo.Text Then
                 lProceedWithCancel = False
-                GoTo ChangeCancelTestProcessed1
+                GoTo EditChangeCancelTestProcessed
             End If
 
-ChangeCancelTestProcessed1:
+EditChangeCancelTestProcessed:
             If lProceedWithCancel = False Then
                 If MsgBox("Skutečně si přejete ukončit editaci aktuálního profilu bez uložení?",
                MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Critical,
