@@ -251,17 +251,17 @@ namespace Syvafen.Fenix.Security {
 		}
 
 		private static string GenerateNonce(int length = 12) {
-			byte[] array = new byte[length];
+			byte[] randomBytes = new byte[length];
             using (RandomNumberGenerator rng = RandomNumberGenerator.Create()) {
-				rng.GetBytes(array);
+				rng.GetBytes(randomBytes);
 			}
-			char[] array2 = new char[length];
+			char[] nonceChars = new char[length];
 			for (int i = 0; i < length; i++) {
 				// Modulo 62 on byte values 0-255 slightly favours the first eight characters (256
 				// = 4*62 + 8).
-				array2[i] = "ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz0123456789"[array[i] % "ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz0123456789".Length];
+				nonceChars[i] = "ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz0123456789"[randomBytes[i] % "ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz0123456789".Length];
 			}
-			return new string(array2);
+			return new string(nonceChars);
 		}
 
         private static string ReadMachineGuid() {
