@@ -59,8 +59,8 @@ Namespace Fenix.InfoChannel
             If GlobalSettings.LastCheck.HasValue AndAlso GlobalSettings.LastCheck.Value.AddDays(GlobalSettings.Periodicity) > Now Then Exit Sub
             RunningDownload = True
             Try
-                Dim perss As New InfoChannelDataPersistor()
-                If perss.SaveChannelData(FenixInfoConnect.ConStrInfoChannel, DownloadChannel()) Then
+                Dim persistor As New InfoChannelDataPersistor()
+                If persistor.SaveChannelData(FenixInfoConnect.ConStrInfoChannel, DownloadChannel()) Then
                     GlobalSettings.LastCheck = Now
                     ' categories merged or dropped by the feed are cleaned from the store
                     Call New DataCategoryCleaning(FenixInfoConnect.ConStrInfoChannel).DoCleanCategories()
