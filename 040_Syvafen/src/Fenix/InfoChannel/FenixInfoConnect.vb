@@ -530,7 +530,7 @@ Namespace Fenix.InfoChannel
 
                 ' Any provider value other than "Oracle", including a missing one, gives SQL
                 ' Server OLE DB.
-                IsOracle = CBool(IIf((SpolecneKlient.SauUzivNastaveni.GetGlobal(_ConStrFenix, "SAU_InfoChannelProvider", "") = "Oracle"), True, False))
+                IsOracle = (SpolecneKlient.SauUzivNastaveni.GetGlobal(_ConStrFenix, "SAU_InfoChannelProvider", "") = "Oracle")
                 _ConStrInfoChannel = "Provider="
                 If Not IsOracle Then
                     ' User Id and Password are taken from the Fenix connection string, so the
