@@ -1088,7 +1088,7 @@ Public Class SpojeniDb
         Dim details As String = String.Empty
         Dim title As String = String.Empty
         Dim once As String = String.Empty
-        Dim icnt As MessageBoxIcon = MessageBoxIcon.Error
+        Dim icon As MessageBoxIcon = MessageBoxIcon.Error
 
         Select Case connection.UzivatelOveren
 
@@ -1184,7 +1184,7 @@ Public Class SpojeniDb
         End Select
 
         If details <> String.Empty Then
-            MessageBox.Show(details, title, MessageBoxButtons.OK, icnt)
+            MessageBox.Show(details, title, MessageBoxButtons.OK, icon)
         End If
 
     End Sub
