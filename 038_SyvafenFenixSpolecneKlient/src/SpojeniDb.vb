@@ -852,8 +852,7 @@ Public Class SpojeniDb
         End If
 
         Dim conversion = New Starter.OdbcConnectionConvertor()
-        Dim cnditem As ConnectionInfo = conversion.ConverArguments(commandLineArguments)
-        Return Pripojit(cnditem)
+        Return Pripojit(conversion.ConverArguments(commandLineArguments))
 
     End Function
 
