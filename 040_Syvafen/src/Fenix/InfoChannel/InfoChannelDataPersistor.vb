@@ -396,12 +396,12 @@ Namespace Fenix.InfoChannel
         ''' <summary>
         ''' uložení obsahu jednotlivých informačních zpráv
         ''' </summary>
-        ''' <param name="chanelItems">pole informačních zpráv - </param>
+        ''' <param name="channelItems">pole informačních zpráv - </param>
         ''' <param name="con">db propojení</param>
         ''' <param name="tran">databázová transakce</param>
         ''' <returns></returns>
         ''' <remarks></remarks>
-        Public Function SaveChannelItemData(ByVal chanelItems() As Item, ByVal con As OleDbConnection, ByVal tran As OleDbTransaction) As Boolean
+        Public Function SaveChannelItemData(ByVal channelItems() As Item, ByVal con As OleDbConnection, ByVal tran As OleDbTransaction) As Boolean
             Dim dbPubDate As Date
             Dim itemInDb As Boolean
 
@@ -409,7 +409,7 @@ Namespace Fenix.InfoChannel
                 cmd.Transaction = tran
 
                 'Read pub_time of current item from database
-                For Each i As Item In chanelItems
+                For Each i As Item In channelItems
                     ' One command is reused per item. Parameters are cleared each time because
                     ' every statement binds a different placeholder list.
                     cmd.CommandText = "SELECT pub_date FROM fic_channel_item WHERE fic_id = ? AND guid = ?"
