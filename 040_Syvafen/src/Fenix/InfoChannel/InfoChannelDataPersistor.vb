@@ -440,8 +440,7 @@ Namespace Fenix.InfoChannel
                         ' this item.
                         If i.action = action.delete Then
                             cmd.CommandText = ""
-                            Dim b = Me.DeleteChannelItemData(i.guid, con, tran)
-                            If Not b Then
+                            If Not Me.DeleteChannelItemData(i.guid, con, tran) Then
                                 Return False
                             End If
 
@@ -450,8 +449,7 @@ Namespace Fenix.InfoChannel
                                 "?, valid_to = ? WHERE fic_id = ? AND guid = ?"
                             'pri akci update s novejsim datem nez v DB se zrusi priznak otevreni zpravy uzivateli
                             If i.action = action.update AndAlso i.pubDate > dbPubDate Then
-                                Dim b = Me.RefreshChannelItemData(i.guid, con, tran)
-                                If Not b Then
+                                If Not Me.RefreshChannelItemData(i.guid, con, tran) Then
                                     Return False
                                 End If
 
