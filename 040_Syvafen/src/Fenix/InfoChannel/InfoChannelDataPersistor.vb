@@ -639,7 +639,7 @@ Namespace Fenix.InfoChannel
         ''' <param name="userLogin">If empty, all items are returned, else only those whose categories the user does not omit</param>
         ''' <returns>lista kanálů</returns>
         ''' <remarks></remarks>
-        Public Function GetChanelItems(ByVal ConnString As String, Optional ByVal userLogin As String = "") As List(Of Item)
+        Public Function GetChannelItems(ByVal ConnString As String, Optional ByVal userLogin As String = "") As List(Of Item)
             Dim aItem As New List(Of Item)
             Dim i As Item = Nothing
             Dim sql As String = ""

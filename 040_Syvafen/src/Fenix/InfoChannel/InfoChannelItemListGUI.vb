@@ -20,7 +20,7 @@ Class InfoChannelItemListGUI
 
     Public Shared Sub GetList(ByVal ConnString As String, ByVal dgv As DataGridView)
         Dim dataPersistor As New InfoChannelDataPersistor
-        listData = dataPersistor.GetChanelItems(ConnString, UserSettings.UserLogin)
+        listData = dataPersistor.GetChannelItems(ConnString, UserSettings.UserLogin)
         If listData.Count > 0 Then
             ' Reset on every load so the headings are added again. Rows are appended, because
             ' nothing here clears the grid.
