@@ -140,9 +140,9 @@ Public Class DailyRolloverFile
         Return joinBaseWithExtension(baseFileNamePattern)
     End Function
     Public Sub Roll()
-        Dim paraleleFilesToDelete As FileCollection = findToDelete()
-        Dim dl As New ErrorLogWriter
-        paraleleFilesToDelete.QuietDelete(dl)
+        Dim filesToDelete As FileCollection = findToDelete()
+        Dim logWriter As New ErrorLogWriter
+        filesToDelete.QuietDelete(logWriter)
     End Sub
     Private Function findToDelete() As FileCollection
         Dim result As FileCollection = FindRolled()
