@@ -42,7 +42,7 @@ Public Class frmEmailAddressBook
         btnCancel.CausesValidation = False
     End Sub
     Private Sub txtSearchEmail_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSearchEmail.KeyPress
-        If e.KeyChar = Chr(13) And txtSearchEmail.TextLength > 0 And lstEmaily.Items.Count > 0 Then
+        If e.KeyChar = ControlChars.Cr And txtSearchEmail.TextLength > 0 And lstEmaily.Items.Count > 0 Then
             lstEmaily.SelectedItems.Clear()
             For i As Integer = 0 To lstEmaily.Items.Count - 1
                 ' The match is case-sensitive.
@@ -60,7 +60,7 @@ Public Class frmEmailAddressBook
     End Sub
     Private Sub txtNewEmail_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtNewEmail.KeyPress
         Dim sValidchars As String = "@"
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             lstEmaily.Focus()
         End If
         ' Typed input is limited to backspace, lowercase letters, digits, "." and "_", plus "@"
