@@ -29,7 +29,7 @@ Friend Class FrmUserSettings
     ''' </summary>
     Private Sub FrmUserSettings_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' chceme zavřít okno po stisknutí klávesnice
-        If Asc(e.KeyChar) = 27 Then Me.Close()
+        If Asc(e.KeyChar) = Keys.Escape Then Me.Close()
 
     End Sub
 
