@@ -77,8 +77,8 @@ Friend Class ErrData
             errSource = .BuildErrorSource(sourceFunctionName, Me.source, details)
         End With
 
-        ' vbObjectError + 513 is the lowest code the VB convention leaves for user-defined errors.
-        Err.Raise(vbObjectError + 513, errSource, errDesc)
+        ' UnexpectedErrorNumber is vbObjectError + 513, the lowest code the VB convention leaves for user-defined errors.
+        Err.Raise(UnexpectedErrorNumber, errSource, errDesc)
     End Sub
 
     ''' <summary>

@@ -27,9 +27,9 @@ Friend Class InvalidOperationErr
     ' The handler is switched off first, so the error raised next reaches the caller instead of
     ' PushError.
     On Error GoTo 0
-    ' Code vbObjectError + 517 identifies this error. Err.Raise leaves the routine, so PushError
+    ' Code InvalidOperationErrorNumber identifies this error. Err.Raise leaves the routine, so PushError
     ' is reached only by an earlier failure.
-    Err.Raise(vbObjectError + 517, source, description)
+    Err.Raise(InvalidOperationErrorNumber, source, description)
 
 PushError:
     Dim errInfo As New ErrData

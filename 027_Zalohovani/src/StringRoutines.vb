@@ -288,10 +288,9 @@ Err_:
     Private mToPad As String
     Private mPadTotalLength As Int16
     Public Function PadRight(value As String, totalLength As Int16) As String
-        ' Raised before the handler is set, so it reaches the caller unwrapped; the number equals
-        ' InvalidOperationErrorNumber (base + 5).
+        ' Raised before the handler is set, so it reaches the caller unwrapped.
         If totalLength < 0 Then
-            Err.Raise(-2147220987, "StringRoutines.PadRight", "Hodnota ""totalLength"" nesmí být záporné číslo [" & Trim(Str(totalLength)) & "].")
+            Err.Raise(InvalidOperationErrorNumber, "StringRoutines.PadRight", "Hodnota ""totalLength"" nesmí být záporné číslo [" & Trim(Str(totalLength)) & "].")
         End If
 
         On Error GoTo Err_

@@ -30,9 +30,9 @@ Err_:
         description = BuildDescription(valueName, value, details)
 
         ' The handler is turned off so the error below reaches the caller as raised instead of
-        ' being wrapped again. The number equals UnexpectedValueErrorNumber (base + 2).
+        ' being wrapped again.
         On Error GoTo 0
-        Err.Raise(-2147220990, sourceFunctionName, description)
+        Err.Raise(UnexpectedValueErrorNumber, sourceFunctionName, description)
         Exit Sub
 Err_:
         Call (New UnexpectedError).RaiseCurrentErrorAsUnexpected("UnexpectedError.RaiseUnexpectedValueError", "valueName = """ & valueName & """; value = """ & value & """; sourceFunctionName = """ & sourceFunctionName & """; details = """ & details & """.")
