@@ -306,16 +306,16 @@ Public Class frmLogonProfiles
         frmVyberOdbc.ShowDialog()
         If frmVyberOdbc.DialogResult = DialogResult.OK Then
 
-            Dim jménoVybraného2 As String = frmVyberOdbc.listViewOdbcPripojeni.SelectedItems(0).SubItems(0).Text
-            Dim existujeIndex As Object = indexKontrolyUnikatniJmeno(jménoVybraného2)
+            Dim jménoVybraného As String = frmVyberOdbc.listViewOdbcPripojeni.SelectedItems(0).SubItems(0).Text
+            Dim existujeIndex As Object = indexKontrolyUnikatniJmeno(jménoVybraného)
 
             If existujeIndex < 0 Then
-                txtAlias.Text = jménoVybraného2
+                txtAlias.Text = jménoVybraného
                 txtServer.Text = frmVyberOdbc.GetLogonProfile.Server
                 txtDatabase.Text = frmVyberOdbc.GetLogonProfile.Databaze
                 chkOdbcCompatible.Checked = True
             Else
-                MessageBox.Show("Stejné jméno jaká obsahuje vybrané ODBC připojení: " + jménoVybraného2 + " již obsauje jiné uložené připojení na ř. č. " + existujeIndex.ToString + ". Vybraný ODBC záznam nelze přiřadit.", "Upozornění")
+                MessageBox.Show("Stejné jméno jaká obsahuje vybrané ODBC připojení: " + jménoVybraného + " již obsauje jiné uložené připojení na ř. č. " + existujeIndex.ToString + ". Vybraný ODBC záznam nelze přiřadit.", "Upozornění")
             End If
 
         End If
