@@ -64,9 +64,9 @@ Class InstallationTools
         End Try
         ' cesta z registru - pokud je nastavena, prebijeme jeji hodnotu elektronickou
         If CBool(ApplicationParams.Instance().GetLocalMachineInstallSettingValue("PouzitCestyZRegistru", "", "0")) Then
-            Dim registeryPath As String = ApplicationParams.Instance().GetLocalMachineInstallSettingValue("Path", "", "")
-            If Not Object.Equals(registeryPath, String.Empty) Then
-                installedProductTargetPathFenix = registeryPath
+            Dim registryPath As String = ApplicationParams.Instance().GetLocalMachineInstallSettingValue("Path", "", "")
+            If Not Object.Equals(registryPath, String.Empty) Then
+                installedProductTargetPathFenix = registryPath
                 installedProductTargetPathDriveType = getProductTargetPathDriveType(installedProductTargetPathFenix)
             End If
 
