@@ -37,13 +37,13 @@ Public Class InformationTracing
   ''' writes the same content again.
   ''' </summary>
   Public Sub Trace()
-    Dim tevent As TraceEvent
-    Dim tlog As TraceLogWriter
+    Dim traceData As TraceEvent
+    Dim traceLogWriter As TraceLogWriter
 
-    tevent = buildTraceEvent()
+    traceData = buildTraceEvent()
 
-    tlog = New TraceLogWriter
-    tlog.WriteEvent(tevent)
+    traceLogWriter = New TraceLogWriter
+    traceLogWriter.WriteEvent(traceData)
   End Sub
 
   Private Function buildTraceEvent() As TraceEvent
