@@ -11,9 +11,9 @@ Public Class ExceptionFormatter
     If (ex Is Nothing) Then
       result = String.Empty
     Else
-      Dim buider As New TextBuilder
+      Dim builder As New TextBuilder
 
-      With buider
+      With builder
         .AppendLine(ex.ToString)
 
         If (ex.Data.Count > 0) Then
@@ -21,7 +21,7 @@ Public Class ExceptionFormatter
         End If
       End With
 
-      result = buider.ToString
+      result = builder.ToString
     End If
 
     Return result
