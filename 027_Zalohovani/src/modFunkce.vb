@@ -48,11 +48,11 @@ Friend Module modFunkce
   Public Sub ShowRecoveredExceptionDialog(ByVal ex As Exception, ByVal details As String, ByVal AutoRun As Boolean, ByVal HideWithinProcess As Boolean, ByVal LogID As String)
     ' pokud jsme v automatickem rezimu je chyba jen logovana do logu
 
-    Dim mesSElem As New TextBuilder
-    mesSElem.Append("Detaily: ", 0)
-    mesSElem.AppendLine(details, 1)
-    mesSElem.AppendLine("Výjimka:", 0)
-    mesSElem.AppendLine(ex.ToString(), 1)
+    Dim detailText As New TextBuilder
+    detailText.Append("Detaily: ", 0)
+    detailText.AppendLine(details, 1)
+    detailText.AppendLine("Výjimka:", 0)
+    detailText.AppendLine(ex.ToString(), 1)
 
     If AutoRun And HideWithinProcess Then
       If AutoRunLogWriter.SetUpLoggingForProcess(LogID) Then
@@ -67,11 +67,11 @@ Friend Module modFunkce
         ' The main form stays hidden while the dialog is open and is shown again after logging.
         Program.mainForm.Hide()
       End If
-      Dim msgDialog As New MessageBoxWithDetail("Neočekávaná chyba", ex.Message, mesSElem.ToString(), MessageBoxIcon.Error)
+      Dim msgDialog As New MessageBoxWithDetail("Neočekávaná chyba", ex.Message, detailText.ToString(), MessageBoxIcon.Error)
       msgDialog.ShowDialog(MessageBoxWithDetailButtons.OK)
 
-      Dim ew As New Syvafen.Fenix.Internals.ErrorLogWriter
-      ew.WriteError(details, ex)
+      Dim logWriter As New Syvafen.Fenix.Internals.ErrorLogWriter
+      logWriter.WriteError(details, ex)
 
       If AutoRun Then
         If AutoRunLogWriter.SetUpLoggingForProcess(LogID) Then AutoRunLogWriter.WriteError(details, ex)
