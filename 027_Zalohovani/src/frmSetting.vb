@@ -66,12 +66,12 @@ Friend Class frmSetting
             If _atributy.backupPath <> "" Then
                 .InitialDirectory = _atributy.backupPath
             Else
-                Dim icfs As CFileSystemTools
+                Dim fileSystemTools As CFileSystemTools
                 Dim cesta As String
-                icfs = New CFileSystemTools
+                fileSystemTools = New CFileSystemTools
                 ' With no stored path, the dialog starts in My Documents\Fenix\Zálohování
                 ' databáze.
-                cesta = icfs.CreateSubfolderPath(My.Computer.FileSystem.SpecialDirectories.MyDocuments, New String() {"Fenix", "Zálohování databáze"})
+                cesta = fileSystemTools.CreateSubfolderPath(My.Computer.FileSystem.SpecialDirectories.MyDocuments, New String() {"Fenix", "Zálohování databáze"})
                 .InitialDirectory = cesta
             End If
 
