@@ -388,9 +388,9 @@ namespace Syvafen.Fenix.Security {
 		}
 
 		private static (string, string) SeparateLastValueFromRequestText(string originalRequestText, string valueName) {
-			int num = originalRequestText.IndexOf(valueName);
-			if (num >= 0) {
-				return (originalRequestText.Substring(0, num), originalRequestText.Substring(num));
+			int valueIndex = originalRequestText.IndexOf(valueName);
+			if (valueIndex >= 0) {
+				return (originalRequestText.Substring(0, valueIndex), originalRequestText.Substring(valueIndex));
 			}
 			return (originalRequestText, string.Empty);
 		}

@@ -102,11 +102,11 @@ namespace Syvafen.Fenix.Security {
 			if (a == null || b == null || a.Length != b.Length) {
 				return false;
 			}
-			int num = 0;
+			int difference = 0;
 			for (int i = 0; i < a.Length; i++) {
-				num |= (a[i] ^ b[i]);
+				difference |= (a[i] ^ b[i]);
 			}
-			return num == 0;
+			return difference == 0;
 		}
 		
 		internal static PwdCredencialBytes HashData (string Data) {
@@ -155,12 +155,12 @@ namespace Syvafen.Fenix.Security {
 
 			// The search starts at index maxLength, so a separator sitting exactly at maxLength
 			// keeps a result of maxLength characters.
-			int num = text.LastIndexOf(separator, maxLength);
-			if (num == -1) {
+			int cutIndex = text.LastIndexOf(separator, maxLength);
+			if (cutIndex == -1) {
 				return newItem;
 			}
 
-			return text.Substring(0, num);
+			return text.Substring(0, cutIndex);
 		}
 
         /// <summary>
@@ -170,9 +170,9 @@ namespace Syvafen.Fenix.Security {
         internal static Dictionary<string, string> ParseKeyValueFile(string content) {
 			Dictionary<string, string> dictionary = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
 			foreach (string item in content.Split(new char[2] { '\r', '\n' }, StringSplitOptions.RemoveEmptyEntries)) {
-				int num = item.IndexOf('=');
-				if (num > 0) {
-					dictionary[item.Substring(0, num).Trim()] = item.Substring(num + 1).Trim();
+				int equalsIndex = item.IndexOf('=');
+				if (equalsIndex > 0) {
+					dictionary[item.Substring(0, equalsIndex).Trim()] = item.Substring(equalsIndex + 1).Trim();
 				}
 			}
 			return dictionary;
