@@ -298,21 +298,21 @@ namespace Syvafen.Fenix.Security {
 				throw new Exception("Není k dispozici platný požadavek na reset hesla\u00A0!");
 			}
 
-			string[] array = encryptedText.Split('|');
-			if (array.Length != 3) {
+			string[] parts = encryptedText.Split('|');
+			if (parts.Length != 3) {
 				throw new Exception(errorStringInvalidResetResponse);
 			}
 
 			try {
 				// AES key and IV are recovered with this request's private RSA key; any decoding
 				// or padding error becomes the single decryption message below.
-				byte[] decryptedKey = requestRsa.Decrypt(array[0].FromBase64NoPadding(), RSAEncryptionPadding.OaepSHA256);
-				byte[] decryptedIv = requestRsa.Decrypt(array[1].FromBase64NoPadding(), RSAEncryptionPadding.OaepSHA256);
+				byte[] decryptedKey = requestRsa.Decrypt(parts[0].FromBase64NoPadding(), RSAEncryptionPadding.OaepSHA256);
+				byte[] decryptedIv = requestRsa.Decrypt(parts[1].FromBase64NoPadding(), RSAEncryptionPadding.OaepSHA256);
 				using (Aes aes = Aes.Create()) {
 					aes.Key = decryptedKey;
 					aes.IV = decryptedIv;
 					using (ICryptoTransform cryptoTransform = aes.CreateDecryptor()) {
-						byte[] cipherText = array[2].FromBase64NoPadding();
+						byte[] cipherText = parts[2].FromBase64NoPadding();
 						byte[] bytes = cryptoTransform.TransformFinalBlock(cipherText, 0, cipherText.Length);
 						responseText = Encoding.UTF8.GetString(bytes);
 					}
@@ -402,8 +402,8 @@ namespace Syvafen.Fenix.Security {
 		private void testResponseParamHash(Dictionary<string, string> reqDict, string dictKey, (string, string)[] pwdCredencialBytesResults, string credencialBytesName) {
 			string value;
 			if (reqDict.TryGetValue(dictKey, out value)) {
-				string b = pwdCredencialBytesResults.Where(c => c.Item1 == credencialBytesName).First().Item2;
-				if (!InternalTools.SecureEquals(Encoding.UTF8.GetBytes(value), Encoding.UTF8.GetBytes(b))) {
+				string expected = pwdCredencialBytesResults.Where(c => c.Item1 == credencialBytesName).First().Item2;
+				if (!InternalTools.SecureEquals(Encoding.UTF8.GetBytes(value), Encoding.UTF8.GetBytes(expected))) {
 					throw new Exception(errorStringInvalidResetResponse);
 				}
 			} else {
