@@ -24,10 +24,10 @@ namespace Syvafen.Fenix.Security {
         private const int Iterations = 250000;
 
         internal static byte[] CombineKeys(byte[] part1, byte[] part2) {
-            byte[] array = new byte[part1.Length + part2.Length];
-            Buffer.BlockCopy(part1, 0, array, 0, part1.Length);
-            Buffer.BlockCopy(part2, 0, array, part1.Length, part2.Length);
-            return array;
+            byte[] combined = new byte[part1.Length + part2.Length];
+            Buffer.BlockCopy(part1, 0, combined, 0, part1.Length);
+            Buffer.BlockCopy(part2, 0, combined, part1.Length, part2.Length);
+            return combined;
         }
 
         internal static byte[] CombineKeys(byte[] part1, byte[] part2, byte[] part3)
