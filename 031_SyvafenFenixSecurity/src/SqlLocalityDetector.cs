@@ -94,36 +94,36 @@ namespace Syvafen.Fenix.Security
             // c) Porovnání IP z perspektivy klienta (client_net_address) a z perspektivy serveru (local_net_address)
             if (!isLocal)
             {
-                string ca = info.ClientNetAddress;
-                if (!string.IsNullOrWhiteSpace(ca))
+                string clientAddress = info.ClientNetAddress;
+                if (!string.IsNullOrWhiteSpace(clientAddress))
                 {
-                    if (IsLoopback(ca))
+                    if (IsLoopback(clientAddress))
                     {
                         isLocal = true;
-                        reasons.Add($"client_net_address = {ca} (loopback).");
+                        reasons.Add($"client_net_address = {clientAddress} (loopback).");
                     }
-                    else if (localIPs.Contains(ca) && EqualsIgnoreCase(ca, info.LocalNetAddress))
+                    else if (localIPs.Contains(clientAddress) && EqualsIgnoreCase(clientAddress, info.LocalNetAddress))
                     {
                         isLocal = true;
-                        reasons.Add($"client_net_address = {ca} shodná s local_net_address serveru.");
+                        reasons.Add($"client_net_address = {clientAddress} shodná s local_net_address serveru.");
                     }
                 }
             }
 
             if (!isLocal)
             {
-                string la = info.LocalNetAddress;
-                if (!string.IsNullOrWhiteSpace(la))
+                string localAddress = info.LocalNetAddress;
+                if (!string.IsNullOrWhiteSpace(localAddress))
                 {
-                    if (IsLoopback(la))
+                    if (IsLoopback(localAddress))
                     {
                         isLocal = true;
-                        reasons.Add($"local_net_address = {la} (loopback).");
+                        reasons.Add($"local_net_address = {localAddress} (loopback).");
                     }
-                    else if (localIPs.Contains(la))
+                    else if (localIPs.Contains(localAddress))
                     {
                         isLocal = true;
-                        reasons.Add($"local_net_address = {la} shodná s IP tohoto stroje.");
+                        reasons.Add($"local_net_address = {localAddress} shodná s IP tohoto stroje.");
                     }
                 }
             }
