@@ -84,7 +84,6 @@ Public Class DailyRolloverFile
     ''' </summary>
     Public Function BuildRollName(ByVal ofDay As Date) As String
         Dim suffix As String = buildFileName(ofDay)
-        Dim temp As New Object
         Return IO.Path.Combine(mFolder, suffix)
     End Function
     Private Function buildFileName(ByVal ofDay As Date) As String
@@ -124,7 +123,6 @@ Public Class DailyRolloverFile
     ''' day.
     ''' </summary>
     Public Function NeedsRoll() As Boolean
-        Dim temp As New Object
         Return Not IO.File.Exists(BuildCurrentName())
     End Function
 
