@@ -41,8 +41,6 @@ Public Class ActionTracing
         End Set
     End Property
     Public Sub TraceStart()
-        Const METHOD_NAME As String = "TraceStart"
-
         ' The watch is started before the event is built, so OccuredAt takes the start moment.
         mStopWatch.StartNow()
         Dim traceData As TraceEvent = buildStartData()
@@ -63,8 +61,6 @@ Public Class ActionTracing
     End Function
 
     Public Sub TraceFinish()
-        Const METHOD_NAME As String = "TraceFinish"
-
         ' The watch is stopped first, so StoppedAt and Duration are set when the event is built.
         mStopWatch.StopNow()
         Dim traceData As TraceEvent = buildFinishData()

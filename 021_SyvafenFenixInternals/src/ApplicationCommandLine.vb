@@ -126,8 +126,6 @@ Public Class ApplicationCommandLine
         Path.Combine(My.Application.Info.DirectoryPath, My.Application.Info.AssemblyName)
     End Function
     Public Sub StartNewInstance()
-        Const NEW_INSTANCE_STARTED_MESSAGE As String = "Nová instance {processName} byla spuštěna"
-        Const PROCESS_NAME_KEY As String = "{processName}"
         Dim commandLine As String = ""
         Dim startInfo As ProcessStartInfo
 

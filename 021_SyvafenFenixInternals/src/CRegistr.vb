@@ -139,7 +139,6 @@ Public Class CRegistr
         Dim lhkey As Integer
         Dim i As Integer
         Dim lhod As Integer
-        Dim skey As String
         Dim sJmeno As String
         Dim lType As Integer
         Dim lLen As Integer
