@@ -248,7 +248,6 @@ Public Class SpojeniDb
 
     Friend Shared Function overitHesloUzivatele(ByRef ci As ConnectionInfo, conn As OleDbConnection) As EUzivatelOveren
         Dim iLogLen As Integer, sLogStr As String, k As Integer
-        Dim i As Integer
         Dim iLogIn(19) As Integer
         Dim bExtendPwd As Boolean = True
         overitHesloUzivatele = EUzivatelOveren.ChybneHeslo

@@ -123,7 +123,6 @@ Public Class mdiMain
     End Sub
 
     Friend Sub AktualizovatOpenedWinsList()
-        Const btnWidth As Integer = 24
         Dim btnPaddingWidth As Integer = 0
 
         With tspOpenedWins
