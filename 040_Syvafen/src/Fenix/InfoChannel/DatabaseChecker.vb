@@ -29,7 +29,7 @@ Namespace Fenix.InfoChannel
          ' A non-empty global setting overrides the connection string. Any value other than
          ' "oracle" (in any case) selects SQL Server syntax. When the setting is empty, any
          ' Provider containing "oracle" selects Oracle.
-         Dim Provider As String = Trim(Syvafen.Fenix.SpolecneKlient.SauUzivNastaveni.GetGlobal(ConnString, "SAU_InfoChannelProvider", ""))
+         Dim Provider As String = Trim(Syvafen.Fenix.SpolecneKlient.SauUzivNastaveni.GetGlobal(ConnString, DefaultSettings.KEY_PROVIDER, ""))
          If Provider = "" Then
             Provider = LCase(Syvafen.Fenix.SpolecneKlient.SpojeniDb.GetParsedValue(ConnString, "Provider"))
             If InStr(Provider, "oracle") <> 0 Then JeOracle = True

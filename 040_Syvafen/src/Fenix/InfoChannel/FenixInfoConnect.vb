@@ -522,15 +522,15 @@ Namespace Fenix.InfoChannel
             Dim vlConStrValidate As String
 
             ' Only a setting that Val reads as the number 1 enables the external store.
-            ExternDb = (Val(SpolecneKlient.SauUzivNastaveni.GetGlobal(_ConStrFenix, "SAU_InfoChannelExtern", "")) = 1)
+            ExternDb = (Val(SpolecneKlient.SauUzivNastaveni.GetGlobal(_ConStrFenix, DefaultSettings.KEY_EXTERN, "")) = 1)
             If ExternDb Then
-                _StoreServer = SpolecneKlient.SauUzivNastaveni.GetGlobal(_ConStrFenix, "SAU_InfoChannelServer", "")
-                _StoreDatabase = SpolecneKlient.SauUzivNastaveni.GetGlobal(_ConStrFenix, "SAU_InfoChannelDatabase", "")
+                _StoreServer = SpolecneKlient.SauUzivNastaveni.GetGlobal(_ConStrFenix, DefaultSettings.KEY_SERVER, "")
+                _StoreDatabase = SpolecneKlient.SauUzivNastaveni.GetGlobal(_ConStrFenix, DefaultSettings.KEY_DATABASE, "")
 
 
                 ' Any provider value other than "Oracle", including a missing one, gives SQL
                 ' Server OLE DB.
-                IsOracle = (SpolecneKlient.SauUzivNastaveni.GetGlobal(_ConStrFenix, "SAU_InfoChannelProvider", "") = "Oracle")
+                IsOracle = (SpolecneKlient.SauUzivNastaveni.GetGlobal(_ConStrFenix, DefaultSettings.KEY_PROVIDER, "") = "Oracle")
                 _ConStrInfoChannel = "Provider="
                 If Not IsOracle Then
                     ' User Id and Password are taken from the Fenix connection string, so the

@@ -33,10 +33,10 @@ Friend Class frmNastaveniUloziste
         End If
 
         ' Val of an empty or missing value is 0, so the internal database is the default.
-        If (Val(SauUzivNastaveni.GetGlobal(_ConStr, "SAU_InfoChannelExtern", "")) = 1) Then
+        If (Val(SauUzivNastaveni.GetGlobal(_ConStr, DefaultSettings.KEY_EXTERN, "")) = 1) Then
             rbtSouboryExternal.Checked = True
             ' Any stored provider other than "Oracle", including empty, selects MS SQL.
-            If SauUzivNastaveni.GetGlobal(_ConStr, "SAU_InfoChannelProvider", "") = "Oracle" Then
+            If SauUzivNastaveni.GetGlobal(_ConStr, DefaultSettings.KEY_PROVIDER, "") = "Oracle" Then
                 cboProvider.SelectedIndex = 1
                 lblDatabase.Visible = False
                 txtDatabase.Visible = False
@@ -45,18 +45,18 @@ Friend Class frmNastaveniUloziste
                 lblDatabase.Visible = True
                 txtDatabase.Visible = True
             End If
-            txtServer.Text = SauUzivNastaveni.GetGlobal(_ConStr, "SAU_InfoChannelServer", "")
-            txtDatabase.Text = SauUzivNastaveni.GetGlobal(_ConStr, "SAU_InfoChannelDatabase", "")
+            txtServer.Text = SauUzivNastaveni.GetGlobal(_ConStr, DefaultSettings.KEY_SERVER, "")
+            txtDatabase.Text = SauUzivNastaveni.GetGlobal(_ConStr, DefaultSettings.KEY_DATABASE, "")
         End If
     End Sub
 
     Private Function SaveSettings() As Boolean
-        SauUzivNastaveni.SetGlobal(_ConStr, "SAU_InfoChannelExtern", IIf(rbtSouboryExternal.Checked, 1, 0).ToString())
+        SauUzivNastaveni.SetGlobal(_ConStr, DefaultSettings.KEY_EXTERN, IIf(rbtSouboryExternal.Checked, 1, 0).ToString())
         ' Index 1 is "Oracle OleDb" in the designer item order. Any other index, including no
         ' selection, is stored as "MSSQL".
-        SauUzivNastaveni.SetGlobal(_ConStr, "SAU_InfoChannelProvider", IIf(cboProvider.SelectedIndex = 1, "Oracle", "MSSQL").ToString())
-        SauUzivNastaveni.SetGlobal(_ConStr, "SAU_InfoChannelServer", txtServer.Text)
-        SauUzivNastaveni.SetGlobal(_ConStr, "SAU_InfoChannelDatabase", txtDatabase.Text)
+        SauUzivNastaveni.SetGlobal(_ConStr, DefaultSettings.KEY_PROVIDER, IIf(cboProvider.SelectedIndex = 1, "Oracle", "MSSQL").ToString())
+        SauUzivNastaveni.SetGlobal(_ConStr, DefaultSettings.KEY_SERVER, txtServer.Text)
+        SauUzivNastaveni.SetGlobal(_ConStr, DefaultSettings.KEY_DATABASE, txtDatabase.Text)
 
         ' For example, external with server SRV1 and database DB1 gives "(externí,SRV1, DB1)". An
         ' empty database is left out, and internal gives "(interní)".
@@ -70,17 +70,17 @@ Friend Class frmNastaveniUloziste
     End Function
 
     Private Sub BackupSettings()
-        _settingExtern = SauUzivNastaveni.GetGlobal(_ConStr, "SAU_InfoChannelExtern", "")
-        _settingProvider = SauUzivNastaveni.GetGlobal(_ConStr, "SAU_InfoChannelProvider", "")
-        _settingServer = SauUzivNastaveni.GetGlobal(_ConStr, "SAU_InfoChannelServer", "")
-        _settingDatabase = SauUzivNastaveni.GetGlobal(_ConStr, "SAU_InfoChannelDatabase", "")
+        _settingExtern = SauUzivNastaveni.GetGlobal(_ConStr, DefaultSettings.KEY_EXTERN, "")
+        _settingProvider = SauUzivNastaveni.GetGlobal(_ConStr, DefaultSettings.KEY_PROVIDER, "")
+        _settingServer = SauUzivNastaveni.GetGlobal(_ConStr, DefaultSettings.KEY_SERVER, "")
+        _settingDatabase = SauUzivNastaveni.GetGlobal(_ConStr, DefaultSettings.KEY_DATABASE, "")
     End Sub
 
     Private Sub ResetSettings()
-        SauUzivNastaveni.SetGlobal(_ConStr, "SAU_InfoChannelExtern", _settingExtern)
-        SauUzivNastaveni.SetGlobal(_ConStr, "SAU_InfoChannelProvider", _settingProvider)
-        SauUzivNastaveni.SetGlobal(_ConStr, "SAU_InfoChannelServer", _settingServer)
-        SauUzivNastaveni.SetGlobal(_ConStr, "SAU_InfoChannelDatabase", _settingDatabase)
+        SauUzivNastaveni.SetGlobal(_ConStr, DefaultSettings.KEY_EXTERN, _settingExtern)
+        SauUzivNastaveni.SetGlobal(_ConStr, DefaultSettings.KEY_PROVIDER, _settingProvider)
+        SauUzivNastaveni.SetGlobal(_ConStr, DefaultSettings.KEY_SERVER, _settingServer)
+        SauUzivNastaveni.SetGlobal(_ConStr, DefaultSettings.KEY_DATABASE, _settingDatabase)
     End Sub
 
     Private Function TestConnection() As Boolean 'Boolean je uspesnost testu
