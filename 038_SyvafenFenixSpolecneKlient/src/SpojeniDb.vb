@@ -1099,13 +1099,13 @@ Public Class SpojeniDb
 
             Case EUzivatelOveren.ChybneHeslo, EUzivatelOveren.Neexistuje
                 details = String.Format("Byla zadána neplatná kombinace uživatelského jména a hesla.", connection.FxUzivatel)
-                title = "Chyba ověření uživatele"
+                title = Constants.AuthenticationErrorCaption
 
             Case EUzivatelOveren.ResetovaneHeslo
                 If Not connection.WithDialog Then
                     details = "Platnost uživatelského hesla byla ukončena" & Chr(160) & "!"
                 Else
-                    title = "Reset uživatelského hesla"
+                    title = Constants.PasswordResetCaption
                     If FxUserPasswordRoutines.UseTempPwdSetting Then
                         If FxUserPasswordRoutines.PasswordEmailParamsConfigured Then
                             details = "Platnost vašeho uživatelského hesla byla ukončena" & Chr(160) & "!" & vbCrLf & "Na e-mailovou adresu dle vašeho nastavení bude zasláno jednorázové heslo s časově omezenou platností. Po přihlášení musíte heslo změnit" & Chr(160) & "!"
@@ -1121,7 +1121,7 @@ Public Class SpojeniDb
                 If Not connection.WithDialog Then
                     details = "Platnost uživatelského hesla vypršela" & Chr(160) & "!"
                 Else
-                    title = "Platnost hesla vypršela"
+                    title = Constants.PasswordExpiredCaption
                     If FxUserPasswordRoutines.UseTempPwdSetting Then
                         If FxUserPasswordRoutines.PasswordEmailParamsConfigured Then
                             details = "Platnost vašeho " & once & "uživatelského hesla již vypršela" & Chr(160) & "!" & vbCrLf & "Na e-mailovou adresu dle vašeho nastavení bude zasláno jednorázové heslo s časově omezenou platností. Po přihlášení musíte heslo změnit" & Chr(160) & "!"
@@ -1141,7 +1141,7 @@ Public Class SpojeniDb
                         details = "Platnost uživatelského hesla vypršela" & Chr(160) & "!"
                     Else
                         once = "jednorázového "
-                        title = "Platnost hesla vypršela"
+                        title = Constants.PasswordExpiredCaption
                         If FxUserPasswordRoutines.UseTempPwdSetting Then
                             If FxUserPasswordRoutines.PasswordEmailParamsConfigured Then
                                 details = "Platnost vašeho " & once & "uživatelského hesla již vypršela" & Chr(160) & "!" & vbCrLf & "Na e-mailovou adresu dle vašeho nastavení bude zasláno jednorázové heslo s časově omezenou platností. Po přihlášení musíte heslo změnit" & Chr(160) & "!"
@@ -1158,7 +1158,7 @@ Public Class SpojeniDb
                 If Not connection.WithDialog Then
                     details = "Připojení je dočasně nepřístupné" & Chr(160) & "!"
                 Else
-                    title = "Chyba ověření uživatele"
+                    title = Constants.AuthenticationErrorCaption
                     details = $"Přístup k databázi je dočasně zablokován z důvodu překročení povoleného počtu neplatných pokusů o{ChrW(160)}přihlášení. Přístup bude uvolněn v: {Format(FxUserPasswordRoutines.PwdIsLockedTo, "dd.MM.yyyy HH:mm:ss")}"
                 End If
 
@@ -1189,7 +1189,7 @@ Public Class SpojeniDb
 
     Private Sub showConnectionError(ex As Exception, connection As ConnectionInfo)
         Dim msgDialog As New MessageBoxWithDetail With {
-            .Message = String.Format("Chyba připojení: {0}" & vbCrLf & vbCrLf & "Parametry: {1}", ex.Message, connection.ToString())
+            .Message = String.Format(Constants.SpojeniDbTryPripojitErrorDialogMessage, ex.Message, connection.ToString())
         }
         msgDialog.Detailtext = msgDialog.Message + vbCrLf + vbCrLf + ex.ToString()
         msgDialog.IconType = MessageBoxIcon.Error
