@@ -16,7 +16,7 @@ Public Class UnexpectedValueException
 
     Private Shared Function buildMessage(ByVal valueName As String, ByVal value As Object) As String
         ' E.g. valueName "stav" and value 7 give: Neočekávaná hodnota "7" pro "stav".
-        Return String.Format("Neočekávaná hodnota ""{1}"" pro ""{0}"".", valueName, valueToStringOrNullPlaceholder(value))
+        Return String.Format(Constants.UnexpectedValueExceptionMessage, valueName, valueToStringOrNullPlaceholder(value))
     End Function
 
     ''' <summary>
@@ -51,7 +51,7 @@ Public Class UnexpectedValueException
     ''' Inicializuje instanci třídy <see cref="UnexpectedValueException" />.
     ''' </summary>
     Public Sub New()
-        MyBase.New("Neočekávaná hodnota.")
+        MyBase.New(Constants.UnexpectedValueExceptionGenericMessage)
     End Sub
 
     ''' <summary>

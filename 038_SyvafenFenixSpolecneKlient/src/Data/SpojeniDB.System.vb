@@ -5,7 +5,7 @@ Namespace Data
 	Public Class Connector
 		Public Shared ReadOnly Property Database() As Database
 			Get
-				If Not IsConnected Then Throw New InvalidOperationException("Not connected.")
+				If Not IsConnected Then Throw New InvalidOperationException(Constants.DataConnectorNotConnectedExceptionMessage)
 				Return _database
 			End Get
 		End Property

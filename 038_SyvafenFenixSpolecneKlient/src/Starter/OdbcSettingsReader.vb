@@ -161,7 +161,7 @@ Namespace Starter
         End Function
 
         Public Sub Validate()
-            If IsEmpty Then Throw New InvalidOperationException(String.Format("Nedostatečné informace ve zdroji dat ODBC ""{0}"".", _sourceName))
+            If IsEmpty Then Throw New InvalidOperationException(String.Format(Constants.OdbcSettingsReaderValidationException, _sourceName))
         End Sub
 
     End Class

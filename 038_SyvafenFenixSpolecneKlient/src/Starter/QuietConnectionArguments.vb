@@ -85,7 +85,7 @@ Namespace Starter
             If Routines.StringRoutines.IsNotBlank(sessionData) Then
                 Dim sessionArray() As String = Split(sessionData, _valuesDelimiter)
                 If UBound(sessionArray) < 3 Then
-                    Throw New ArgumentException("Detekován malý počet parametrů.", "sessionData")
+                    Throw New ArgumentException(Constants.QuietConnectionArgumentsArgumentExceptionMessage, "sessionData")
                 End If
                 _odbcDataSource = sessionArray(0)
                 _databaseLogin = sessionArray(1)

@@ -37,7 +37,7 @@ Namespace Starter
             Dim textBuilder As New StringBuilder
             Dim length As Integer = Len(hexaText)
             If length Mod _hexaCodeLength > 0 Then
-                Throw New ArgumentException("Délka není násobkem délky kódu jednoho znaku.", "hexaText")
+                Throw New ArgumentException(Constants.StringToHexaConvertorHexaToTextException, "hexaText")
             End If
             For i As Integer = 1 To length Step _hexaCodeLength
                 Dim character As String = HexaToChar(Mid(hexaText, i, _hexaCodeLength))
