@@ -94,7 +94,7 @@ Friend Class frmBackup
                                 cestaZalohy = RTrim(cestaZalohy)
 
                                 ' 03.05.2004, doplnění jména souboru backupu fenix_db.bak při chybějícím názvu souboru
-                                If akce <> "restore_auto_run" AndAlso Not System.Linq.Enumerable.Any(My.Application.CommandLineArgs, Function(a) a.ToLower() = "-a:restore_auto_run") Then
+                                If akce <> Globals.typ_akce.ObnovaAutoRun AndAlso Not System.Linq.Enumerable.Any(My.Application.CommandLineArgs, Function(a) a.ToLower() = "-a:restore_auto_run") Then
 
                                     ' pokud řetězec končí "\" - jde o jméno adresáře, je nutné připojit jméno souboru backupu databáze.
                                     'Pokud  ne doplníme a končících jmen souboru
@@ -161,7 +161,7 @@ Friend Class frmBackup
                 ' For unattended backup the file name is replaced by the database name, keeping
                 ' folder and extension, e.g. "D:\Zaloha\fenix_db.bak" with DBName "Fenix" gives
                 ' "D:\Zaloha\Fenix.bak", before BuildNewBackupFileName builds the final name.
-                If akce = "backup_auto_run" Then
+                If akce = Globals.typ_akce.ZalohaAutoRun Then
                     Dim nazevAdresare = Path.GetDirectoryName(_atributy.backupPath)
                     Dim extension = Path.GetExtension(_atributy.backupPath)
                     _atributy.backupPath = Path.Combine(nazevAdresare, _atributy.DBName + extension)
@@ -174,7 +174,7 @@ Friend Class frmBackup
                 Dim logWriter As New ErrorLogWriter()
                 logWriter.WriteError("frmBackup.frmBackup_Load: chyba získání parametrů", ex)
 
-                If akce = "backup_auto_run" Or akce = "restore_auto_run" Then
+                If akce = Globals.typ_akce.ZalohaAutoRun Or akce = Globals.typ_akce.ObnovaAutoRun Then
                     _autoRun = True
 
                     ' Parsing may have stopped before -l: was reached, so the log id is looked up
@@ -198,7 +198,7 @@ Friend Class frmBackup
                 End If
 
                 Me.TopMost = False
-                If (akce = "backup_auto_run" Or akce = "restore_auto_run") And _hideWithinProcess Then
+                If (akce = Globals.typ_akce.ZalohaAutoRun Or akce = Globals.typ_akce.ObnovaAutoRun) And _hideWithinProcess Then
                     If AutoRunLogWriter.SetUpLoggingForProcess(_logID) Then
                         AutoRunLogWriter.WriteError("frmBackup_Load", ex)
                     End If
@@ -216,15 +216,15 @@ Friend Class frmBackup
             ' mpFrmFormatAutoRun reads akce to pick the caption, so it must run before akce is
             ' renamed to plain "backup" or "restore". Only the *_auto_run actions set _autoRun; a
             ' plain -a:backup opens the form without starting work.
-            If akce = "backup_auto_run" Then
+            If akce = Globals.typ_akce.ZalohaAutoRun Then
                 mpFrmFormatAutoRun()
                 _autoRun = True
-                akce = "backup"
+                akce = Globals.typ_akce.Zaloha
 
-            ElseIf akce = "restore_auto_run" Then
+            ElseIf akce = Globals.typ_akce.ObnovaAutoRun Then
                 mpFrmFormatAutoRun()
                 _autoRun = True
-                akce = "restore"
+                akce = Globals.typ_akce.Obnova
             End If
 
             If _hideWithinProcess Then
@@ -235,7 +235,7 @@ Friend Class frmBackup
             End If
 
             ' Any other action, including none at all, shows the command-line help and exits.
-            If Not (akce = "backup" Or akce = "restore") Then
+            If Not (akce = Globals.typ_akce.Zaloha Or akce = Globals.typ_akce.Obnova) Then
                 Program.NapovedaRadkoveSpusteni()
                 Application.Exit()
             End If
@@ -246,10 +246,10 @@ Friend Class frmBackup
 
             ' A command-line start allows only the requested action, so the other one is disabled.
             Select Case akce
-                Case "backup"
+                Case Globals.typ_akce.Zaloha
                     miRestore.Enabled = False
                     RestoreButton.Enabled = False
-                Case "restore"
+                Case Globals.typ_akce.Obnova
                     miBackup.Enabled = False
                     BackupButton.Enabled = False
             End Select
@@ -271,7 +271,7 @@ Friend Class frmBackup
     Private Sub mpFrmFormatAutoRun()
         Dim procedure_appName As String
 
-        If akce = "restore_auto_run" Then
+        If akce = Globals.typ_akce.ObnovaAutoRun Then
             procedure_appName = " HELIOS Fenix - Obnova databáze "
         Else
             procedure_appName = " HELIOS Fenix - Záloha databáze "
@@ -337,9 +337,9 @@ Friend Class frmBackup
         If _autoRun Then
             Try
 
-                If akce = "backup_auto_run" Or akce = "backup" Then
+                If akce = Globals.typ_akce.ZalohaAutoRun Or akce = Globals.typ_akce.Zaloha Then
                     Backup()
-                ElseIf akce = "restore_auto_run" Or akce = "restore" Then
+                ElseIf akce = Globals.typ_akce.ObnovaAutoRun Or akce = Globals.typ_akce.Obnova Then
                     Restore()
                 End If
 
