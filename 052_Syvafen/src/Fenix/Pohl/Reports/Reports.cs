@@ -230,52 +230,52 @@ namespace Syvafen.Fenix.Pohl.Reports
             // type.
             _doCancel = false;
 
-            var b = new StringBuilder();
-            var hb = new StringBuilder();
-            var fb = new StringBuilder();
+            var bodyBuilder = new StringBuilder();
+            var headerBuilder = new StringBuilder();
+            var filtrBuilder = new StringBuilder();
 
             // The argument is a comma-separated list of receivable type IDs, each passed on to the
             // per-type method as it stands, so whitespace around an ID is part of the value.
             var typPohledSez = typPohledavkyIdSeznam.Split(',').ToList();
 
-            hb.Append("Variabilní".PadRight(12));
-            hb.Append(" Jméno (název) a adresa dlužníka".PadRight(61));
+            headerBuilder.Append("Variabilní".PadRight(12));
+            headerBuilder.Append(" Jméno (název) a adresa dlužníka".PadRight(61));
             // The "typ" column exists only in the overpayment report, where each line is marked as
             // a charge ("před") or a payment ("uhr"). The header and the detail lines have to add
             // or omit it together.
             if (zahrnoutPredpisy == EnZahrnoutPredpisy.Preplatky)
             {
-                hb.Append(" typ".PadRight(6));
+                headerBuilder.Append(" typ".PadRight(6));
             }
-            hb.Append("Splatnost".PadRight(12));
-            hb.Append("Předepsaná".PadRight(12));
-            hb.Append("Poslední".PadRight(10));
-            hb.Append(zahrnoutPredpisy == EnZahrnoutPredpisy.Preplatky ? "Přeplatek".PadRight(12) : "Zůstatek".PadRight(12));
-            hb.Append("Dny".PadLeft(7));
-            hb.AppendLine();
-            hb.Append("symbol".PadRight(12));
-            hb.AppendFormat(new string(' ', 61));
+            headerBuilder.Append("Splatnost".PadRight(12));
+            headerBuilder.Append("Předepsaná".PadRight(12));
+            headerBuilder.Append("Poslední".PadRight(10));
+            headerBuilder.Append(zahrnoutPredpisy == EnZahrnoutPredpisy.Preplatky ? "Přeplatek".PadRight(12) : "Zůstatek".PadRight(12));
+            headerBuilder.Append("Dny".PadLeft(7));
+            headerBuilder.AppendLine();
+            headerBuilder.Append("symbol".PadRight(12));
+            headerBuilder.AppendFormat(new string(' ', 61));
             if (zahrnoutPredpisy == EnZahrnoutPredpisy.Preplatky)
             {
-                hb.AppendFormat(new string(' ', 6));
+                headerBuilder.AppendFormat(new string(' ', 6));
             }
-            hb.Append("předpisu".PadRight(12));
-            hb.Append("částka".PadRight(12));
-            hb.Append("úhrada".PadRight(10));
-            hb.Append(new string(' ', 12));
-            hb.Append(new string(' ', 8));
-            hb.AppendLine();
+            headerBuilder.Append("předpisu".PadRight(12));
+            headerBuilder.Append("částka".PadRight(12));
+            headerBuilder.Append("úhrada".PadRight(10));
+            headerBuilder.Append(new string(' ', 12));
+            headerBuilder.Append(new string(' ', 8));
+            headerBuilder.AppendLine();
 
-            fb.AppendFormat("Stav k datu: {0}\r\n", kDatu.ToShortDateString());
+            filtrBuilder.AppendFormat("Stav k datu: {0}\r\n", kDatu.ToShortDateString());
             // A year of 0 means the current year.
-            fb.AppendFormat("Rok: {0}\r\n", rok == 0 ? "běžný" : rok.ToString());
+            filtrBuilder.AppendFormat("Rok: {0}\r\n", rok == 0 ? "běžný" : rok.ToString());
             if (zahrnoutPredpisy == EnZahrnoutPredpisy.PlneICastecneHrazenePoSplatnosti)
             {
-                fb.AppendLine("Zahrnout plně i částečně uhrazené předpisy hrazené po splatnosti");
+                filtrBuilder.AppendLine("Zahrnout plně i částečně uhrazené předpisy hrazené po splatnosti");
             }
             if (zahrnoutPredpisy == EnZahrnoutPredpisy.PlneUhrazenePoSplatnosti)
             {
-                fb.AppendLine("Jen uhrazené předpisy hrazené po splatnosti");
+                filtrBuilder.AppendLine("Jen uhrazené předpisy hrazené po splatnosti");
             }
             if (zahrnoutPredpisy == EnZahrnoutPredpisy.Neuhrazene)
             {
@@ -294,42 +294,42 @@ namespace Syvafen.Fenix.Pohl.Reports
                     default:
                         throw new ArgumentOutOfRangeException("typJednotky");
                 }
-                fb.AppendFormat("Neuhrazené předpisy minimálně {0} {1} po splatnosti\r\n", pocetJednotekPoSplatnosti, jednotky);
+                filtrBuilder.AppendFormat("Neuhrazené předpisy minimálně {0} {1} po splatnosti\r\n", pocetJednotekPoSplatnosti, jednotky);
             }
-            fb.AppendLine(zahrnoutVsechnyRoky ? "Zahrnout předpisy všech let" : string.Format("Zahrnout předpisy roku {0}", rok == 0 ? "běžný" : rok.ToString()));
+            filtrBuilder.AppendLine(zahrnoutVsechnyRoky ? "Zahrnout předpisy všech let" : string.Format("Zahrnout předpisy roku {0}", rok == 0 ? "běžný" : rok.ToString()));
 
             // string.Split never returns an empty array, so this branch does not run even for an
             // empty input string; an empty string becomes one item "", and short.Parse("") in the
             // per-type method throws FormatException.
             if (typPohledSez.Count == 0)
             {
-                b.Append(PredpisyPoSplatnostiOneItem(ico, rok, kDatu, "0", zahrnoutPredpisy, typJednotky, pocetJednotekPoSplatnosti, zahrnoutVsechnyRoky));
+                bodyBuilder.Append(PredpisyPoSplatnostiOneItem(ico, rok, kDatu, "0", zahrnoutPredpisy, typJednotky, pocetJednotekPoSplatnosti, zahrnoutVsechnyRoky));
             }
             else
             {
                 foreach (var item in typPohledSez)
                 {
-                    b.Append(PredpisyPoSplatnostiOneItem(ico, rok, kDatu, item, zahrnoutPredpisy, typJednotky, pocetJednotekPoSplatnosti, zahrnoutVsechnyRoky));
+                    bodyBuilder.Append(PredpisyPoSplatnostiOneItem(ico, rok, kDatu, item, zahrnoutPredpisy, typJednotky, pocetJednotekPoSplatnosti, zahrnoutVsechnyRoky));
                     // Char 12 is a form feed, so each receivable type in the list starts on a new
                     // printed page; the AppendLine after it keeps the next block's first line from
                     // running on after the feed.
-                    b.Append((char)12); //page break
-                    b.AppendLine();
+                    bodyBuilder.Append((char)12); //page break
+                    bodyBuilder.AppendLine();
                     // Cancel is checked only between whole receivable types, and the partial body
                     // is cleared, so a cancelled run returns an empty body rather than a truncated
                     // one. The header and filter text are still returned.
                     if (_doCancel)
                     {
-                        b.Clear();
+                        bodyBuilder.Clear();
                         break;
                     }
                 }
             }
 
             // Trim drops the form feed and newline that follow the last type's block.
-            body = b.ToStringFenix().Trim();
-            header = hb.ToStringFenix();
-            filtr = fb.ToStringFenix();
+            body = bodyBuilder.ToStringFenix().Trim();
+            header = headerBuilder.ToStringFenix();
+            filtr = filtrBuilder.ToStringFenix();
         }
 
         #endregion
