@@ -10,7 +10,7 @@ Partial Public Class Connector
     ''' </summary>
     Private Function NactiOrganizaceHegDoFenixu(ByVal OdDatumu As Date, ByVal DoDatumu As Date, ByVal LogFileName As String, ByVal frmP As frmProgress) As Boolean
         Dim vysledek As Boolean = False
-        Dim l As New List(Of EksubFx)
+        Dim seznamEksub As New List(Of EksubFx)
 
         ' The ServiceGate logon lasts only for this block, and every QuerySelectRequest below
         ' needs it.
@@ -64,16 +64,16 @@ Partial Public Class Connector
                             & " AND o.cislo_poradace=" & Connector.FOL_ORG.ToString() & " AND SUBSTRING(o.reference_subjektu,1,3) <> 'DLU'"
 
                 req.ResultType = Noris.WS.ServiceGate.QuerySelectResultType.DataTable
-                Dim datao As DataTable = req.Process(_HegConnection.SGC).Table
+                Dim dataOrganizaci As DataTable = req.Process(_HegConnection.SGC).Table
 
                 Dim stav As Integer
-                Dim pf As String = ""
-                Dim zc As String = "P"
+                Dim pravniForma As String = ""
+                Dim znakCisDom As String = "P"
 
 
-                Dim pocZaznamu As Integer = datao.Rows.Count
+                Dim pocZaznamu As Integer = dataOrganizaci.Rows.Count
                 Dim akt As Integer = 0
-                For Each dRow As DataRow In datao.Rows
+                For Each dRow As DataRow In dataOrganizaci.Rows
                     If Not frmP Is Nothing Then
                         ' Computed before akt is incremented. With Maximum 100 and 4 records the
                         ' bar shows 0, 25, 50 and 75, so it never reaches Maximum inside the loop.
@@ -130,10 +130,10 @@ Partial Public Class Connector
                         .RozhodneDatum = DejDateHodnotu(dRow("rozhodne_datum"))
                         .Telefon = DejStringHodnotu(dRow("telefon"))
                         .TypOsoby = IIf(DejStringHodnotu(dRow("pravni_forma")) = "SO", "F", "P").ToString
-                        pf = DejStringHodnotu(dRow("pravni_forma"))
+                        pravniForma = DejStringHodnotu(dRow("pravni_forma"))
                         ' Only pravni_forma SO, FO, 101, 102 and 105 give person type "F".
                         ' Anything else, including an empty value, gives "P".
-                        If (pf = "SO" OrElse pf = "FO" OrElse pf = "101" OrElse pf = "102" OrElse pf = "105") Then
+                        If (pravniForma = "SO" OrElse pravniForma = "FO" OrElse pravniForma = "101" OrElse pravniForma = "102" OrElse pravniForma = "105") Then
                             .TypOsoby = "F"
                         Else
                             .TypOsoby = "P"
@@ -149,17 +149,17 @@ Partial Public Class Connector
 
 
                         ' znak_cisla_domovniho "2" maps to "E" and "3" to "X". Any other value,
-                        ' including empty, maps to "P". zc is reassigned on every row, so no value
+                        ' including empty, maps to "P". znakCisDom is reassigned on every row, so no value
                         ' carries over from the previous organisation.
                         Select Case DejStringHodnotu(dRow("znak_cisla_domovniho"))
                             Case "2"
-                                zc = "E"
+                                znakCisDom = "E"
                             Case "3"
-                                zc = "X"
+                                znakCisDom = "X"
                             Case Else
-                                zc = "P"
+                                znakCisDom = "P"
                         End Select
-                        .ZnakCisDom = zc
+                        .ZnakCisDom = znakCisDom
                         .DodaciPosta = DejStringHodnotu(dRow("dodaci_posta"))
                         .Prijmeni = DejStringHodnotu(dRow("prijmeni"))
                         .Jmeno = DejStringHodnotu(dRow("jmeno"))
@@ -279,7 +279,7 @@ Partial Public Class Connector
                                                                    DbVal.ToInt(drKos1("cis_sub"))))
                         Next
                     End With
-                    l.Add(newEs)
+                    seznamEksub.Add(newEs)
                 Next
                 vysledek = True
             Catch ex As Exception
@@ -291,8 +291,8 @@ Partial Public Class Connector
         End Using
         ' Runs after the ServiceGate logon scope has closed, and also after a caught error, so a
         ' partial list is still written to Fenix.
-        If l.Count > 0 Then
-            AktualizujEksubsFenix(l, LogFileName)
+        If seznamEksub.Count > 0 Then
+            AktualizujEksubsFenix(seznamEksub, LogFileName)
         Else
             ' Also reached when the load failed before any organisation was read, so this message
             ' can follow an error entry.
