@@ -76,12 +76,12 @@ Public Class CPostupneNacitanySeznam(Of T As IObjektPostupneNacitanehoSeznamu)
       If Me.mComparerVlastniUnikatniKlic Is Nothing Then
         Me.mComparerVlastniUnikatniKlic = New CPoleDbHodnotComparer
         Dim lmPomPopHod As CPopisDbHodnoty
-        Dim lmPom1 As Integer = 0
+        Dim lmIndexVKlici As Integer = 0
         For Each Item As CPopisDbHodnotySTabulkou In Me.mUnikatniKlicPopis
           lmPomPopHod = Item.PopisHodnoty.DatKlon
-          lmPomPopHod.DataInt = lmPom1
+          lmPomPopHod.DataInt = lmIndexVKlici
           Me.mComparerVlastniUnikatniKlic.AddUdajProRazeni(lmPomPopHod)
-          lmPom1 += 1
+          lmIndexVKlici += 1
         Next
       End If 'Me.mComparerVlastniUnikatniKlic Is Nothing
       Return Me.mComparerVlastniUnikatniKlic
@@ -263,29 +263,29 @@ Public Class CPostupneNacitanySeznam(Of T As IObjektPostupneNacitanehoSeznamu)
       ' condition to its own condition. The branches are joined with
       ' MnozinovyOperatorProSqlDotaz. The second branch is skipped when Podminka2 is blank, and
       ' the third when VytvorPodminkuProPodrozvahu returns an empty string.
-      Dim lmRet1 As String
-      Dim lmRet2 As String
-      Dim lmRet3 As String
+      Dim lmDotaz1 As String
+      Dim lmDotaz2 As String
+      Dim lmDotaz3 As String
       lmPomWh = lmWh
       lmPomWh = SpolFce.SpojitSqlPodminky(lmPomWh, Me.mDefinicePNS.DatPopisTabulky.SqlPodminkaSlozena.Podminka1, SpolFce.enOperatorSqlDotazu.enOperatorSqlDotazu_AND)
-      lmRet1 = lmSel & " WHERE (" & lmPomWh & ")"
-      lmRet2 = String.Empty
+      lmDotaz1 = lmSel & " WHERE (" & lmPomWh & ")"
+      lmDotaz2 = String.Empty
       If Me.mDefinicePNS.DatPopisTabulky.SqlPodminkaSlozena.Podminka2.Trim.Length > 0 Then
         lmPomWh = lmWh
         lmPomWh = SpolFce.SpojitSqlPodminky(lmPomWh, Me.mDefinicePNS.DatPopisTabulky.SqlPodminkaSlozena.Podminka2, SpolFce.enOperatorSqlDotazu.enOperatorSqlDotazu_AND)
-        lmRet2 = lmSel & " WHERE (" & lmPomWh & ")"
+        lmDotaz2 = lmSel & " WHERE (" & lmPomWh & ")"
       End If
-      lmRet3 = Me.VytvorPodminkuProPodrozvahu(Me.mDefinicePNS.DatPopisTabulky.SqlPodminkaSlozena)
+      lmDotaz3 = Me.VytvorPodminkuProPodrozvahu(Me.mDefinicePNS.DatPopisTabulky.SqlPodminkaSlozena)
       ' A set operator needs every branch to return the same number of columns. The third
       ' branch's select list must therefore line up with the key and sort columns of lmSel.
-      lmSql = "(" & lmRet1 & ") "
-      If lmRet2.Trim.Length > 0 Then
+      lmSql = "(" & lmDotaz1 & ") "
+      If lmDotaz2.Trim.Length > 0 Then
         lmSql &= Me.mDefinicePNS.DatPopisTabulky.SqlPodminkaSlozena.MnozinovyOperatorProSqlDotaz
-        lmSql &= " (" & lmRet2 & ")"
+        lmSql &= " (" & lmDotaz2 & ")"
       End If
-      If lmRet3.Trim.Length > 0 Then
+      If lmDotaz3.Trim.Length > 0 Then
         lmSql &= Me.mDefinicePNS.DatPopisTabulky.SqlPodminkaSlozena.MnozinovyOperatorProSqlDotaz
-        lmSql &= "(" & lmRet3 & ")"
+        lmSql &= "(" & lmDotaz3 & ")"
       End If
     End If
     Using lmReader As IDataReader = Me.mDbServer.ProvestSqlDotaz(lmSql)
@@ -539,12 +539,12 @@ Public Class CPostupneNacitanySeznam(Of T As IObjektPostupneNacitanehoSeznamu)
         ' position 4 is read from ordinal 0 into slot 4. The rest is loaded later by
         ' DatUplneNaplnenyZaznamZPole_mSezHodnot.
         lmPomItem.PoleHodnot = Me.mDefinicePNS.DatPopisTabulky.DatPopisSloupcuZeVsechTabulek.DatNovePoleDbHodnot
-        Dim lmPom1 As Int16 = 0
-        Dim lmPom2 As Integer
+        Dim lmIndexVeCteni As Int16 = 0
+        Dim lmIndexVPoli As Integer
         For Each lmItem As CPopisDbHodnotySTabulkou In Me.mUnikatniKlicPopis
-          lmPom2 = lmItem.PopisHodnoty.DataInt
-          lmPomItem.PoleHodnot.DatHodnotu(lmPom2).NaplnitSeZDataReaderu(lmReader, lmPom1, lmTyDb, lmItem.PopisHodnoty)
-          lmPom1 += 1
+          lmIndexVPoli = lmItem.PopisHodnoty.DataInt
+          lmPomItem.PoleHodnot.DatHodnotu(lmIndexVPoli).NaplnitSeZDataReaderu(lmReader, lmIndexVeCteni, lmTyDb, lmItem.PopisHodnoty)
+          lmIndexVeCteni += 1
         Next
         Me.mSezHodnot.Add(lmPomItem)
       End While
