@@ -365,8 +365,8 @@ Partial Public Class Connector
         ' Settings are reloaded and checked however the dialog was closed. The result is the
         ' outcome of that check.
         Me.HegConnection.LoadSavedSettings(ConStrFenix)
-        Dim errMesgage As String = ""
-        Return Me.HegConnection.VerifyHeGConnect(errMesgage)
+        Dim errMessage As String = ""
+        Return Me.HegConnection.VerifyHeGConnect(errMessage)
     End Function
 
     Public Sub ZobrazLog()

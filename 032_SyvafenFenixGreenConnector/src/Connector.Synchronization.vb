@@ -142,9 +142,9 @@ Partial Public Class Connector
                 request.Bounds.LowerBound = 1
                 request.Bounds.UpperBound = 999
                 Dim response As BrowseResponse = request.Process(_HegConnection.SGC)
-                Dim merneJedntky As DataTable = response.Data.MainTable
+                Dim merneJednotky As DataTable = response.Data.MainTable
 
-                For Each r As DataRow In merneJedntky.Rows
+                For Each r As DataRow In merneJednotky.Rows
                     ' If no row matches or the browse fails, the result stays "<N/A>".
                     If CInt(r(0)) = Id Then
                         Vysledek = r(1).ToString
