@@ -426,34 +426,34 @@ Partial Public Class Connector
                         If IDfx2.Key = PARsplatkaAsOcplat4.OcplatId Then
                             ' A payment is sent once for each pairing with a charge sent in
                             ' this call. It carries the paired amount, not the whole payment.
-                            Dim newid2 = AktualizovatSplatkaDoGreenu(splatka4, PARsplatkaAsOcplat4.OcplatId, PARsplatkaAsOcplat4.Castka, logFileName, frmP)
-                            If newid2 > 0 AndAlso Not _SplatkaHegList.ContainsKey(splatka4.SplatkaId) Then
-                                _SplatkaHegList.Add(splatka4.SplatkaId, newid2)
+                            Dim idSplatkyHeg = AktualizovatSplatkaDoGreenu(splatka4, PARsplatkaAsOcplat4.OcplatId, PARsplatkaAsOcplat4.Castka, logFileName, frmP)
+                            If idSplatkyHeg > 0 AndAlso Not _SplatkaHegList.ContainsKey(splatka4.SplatkaId) Then
+                                _SplatkaHegList.Add(splatka4.SplatkaId, idSplatkyHeg)
                             End If
                         End If
                     Next
                 Next
 
                 For Each IDfx2 As KeyValuePair(Of Integer, Integer) In _PredpisyHegList
-                    Dim nonprdid As Integer = 0
+                    Dim cisloNonSubjektuParovani As Integer = 0
                     Dim errParovani As String = String.Empty
                     'IDfx2.Key=PohldFxId, IDfx2.Value cisloNonsubjektu HEG
 
-                    nonprdid = PohSplatkaFx.DejCisloNonSubjektuParovani(IDfx2.Key, splatka4.SplatkaId)
+                    cisloNonSubjektuParovani = PohSplatkaFx.DejCisloNonSubjektuParovani(IDfx2.Key, splatka4.SplatkaId)
                     ' A negative number marks a pairing of this charge and payment for
                     ' removal, and its absolute value is the Green cislo_nonsubjektu. For
                     ' example, -1234 removes pairing 1234 in Green.
-                    If nonprdid < 0 Then
-                        If PohPredpisFx.VymazParovaniPredpisPlatbaGreen(Math.Abs(nonprdid), HegConnection, errParovani) = False Then
-                            LogToFile(logFileName, "Green: vymazaní párování splátky a předpisu: cislo_nonsubjektu=" & Math.Abs(nonprdid) & ", detail " & errParovani, True, False)
-                            LogToDb(Udalost.ETypUdalosti.ERR_PRE_SPLATKA_DELETE, "Green: vymazaní párování splátky a předpisu: cislo_nonsubjektu=" & Math.Abs(nonprdid) & ", detail " & errParovani)
+                    If cisloNonSubjektuParovani < 0 Then
+                        If PohPredpisFx.VymazParovaniPredpisPlatbaGreen(Math.Abs(cisloNonSubjektuParovani), HegConnection, errParovani) = False Then
+                            LogToFile(logFileName, "Green: vymazaní párování splátky a předpisu: cislo_nonsubjektu=" & Math.Abs(cisloNonSubjektuParovani) & ", detail " & errParovani, True, False)
+                            LogToDb(Udalost.ETypUdalosti.ERR_PRE_SPLATKA_DELETE, "Green: vymazaní párování splátky a předpisu: cislo_nonsubjektu=" & Math.Abs(cisloNonSubjektuParovani) & ", detail " & errParovani)
                         Else
                             ' The local pairing record is cleared only after Green has
                             ' confirmed the delete. After a failed delete it is left
                             ' untouched. The negative value is passed here unchanged.
-                            PohPredpisFx.VymazParovaniHeg(nonprdid)
-                            LogToFile(logFileName, "Green: vymazaní párování splátky a předpisu: cislo_nonsubjektu=" & Math.Abs(nonprdid) & ", detail " & errParovani, True, False)
-                            LogToDb(Udalost.ETypUdalosti.PRE_SPLATKA_DELETE, "Green: vymazaní párování splátky a předpisu: cislo_nonsubjektu=" & Math.Abs(nonprdid) & ", detail " & errParovani)
+                            PohPredpisFx.VymazParovaniHeg(cisloNonSubjektuParovani)
+                            LogToFile(logFileName, "Green: vymazaní párování splátky a předpisu: cislo_nonsubjektu=" & Math.Abs(cisloNonSubjektuParovani) & ", detail " & errParovani, True, False)
+                            LogToDb(Udalost.ETypUdalosti.PRE_SPLATKA_DELETE, "Green: vymazaní párování splátky a předpisu: cislo_nonsubjektu=" & Math.Abs(cisloNonSubjektuParovani) & ", detail " & errParovani)
                         End If
                     End If
                 Next

@@ -414,11 +414,11 @@ Partial Public Class Connector
     Public Function InicializeceKnihovnyPoh(ByVal LogFileName As String) As Boolean
         Dim bResult As Boolean
         'TEST ZDA UZ JSOU KNIHY POHL.DLL NAPOJENY NA DATABÁZI
-        Dim objpom As New Syvafen.Fenix.Pohl.Business.ConnectionTest
+        Dim testSpojeni As New Syvafen.Fenix.Pohl.Business.ConnectionTest
         Dim SqlConnectionStringPohl As String = "Server=" & _FxServer & ";Database=" & _FxDatabase & ";User Id=fenix; Password=<DB_PASSWORD>;"
         Dim ErrMsg As String = ""
         Try
-            If objpom.Test(ErrMsg) = True Then
+            If testSpojeni.Test(ErrMsg) = True Then
                 'OK, mas uz napojeno
                 bResult = True
             Else
@@ -429,8 +429,8 @@ Partial Public Class Connector
                 uniServer.NaplnitPodleDbConnection(conn)
 
                 'opakuju test, kdyz tak uz to bude ok
-                objpom = New Syvafen.Fenix.Pohl.Business.ConnectionTest
-                bResult = objpom.Test(ErrMsg)
+                testSpojeni = New Syvafen.Fenix.Pohl.Business.ConnectionTest
+                bResult = testSpojeni.Test(ErrMsg)
                 If bResult = False Then LogToFile(LogFileName, "!!! Green: chyba při NÁVÁZÁNÍ SPOJENÍ KNIHOVNY POHL.DLL S DB :" & ErrMsg, True, False)
                 If bResult = False Then LogToDb(Udalost.ETypUdalosti.ERR_PRE_KNIHY_SYNCHRO, "Green: chyba při NÁVÁZÁNÍ SPOJENÍ KNIHOVNY POHL.DLL S DB: " & ErrMsg)
             End If
