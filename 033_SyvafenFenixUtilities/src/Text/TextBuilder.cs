@@ -170,12 +170,12 @@ namespace Syvafen.Fenix.Utilities.Text
 		/// Prefixes the start and every existing line with the same tabs; text appended later is
 		/// not indented.
 		/// </summary>
-		public void IncreaseIndentation(int indtentLevelAddition)
+		public void IncreaseIndentation(int indentLevelAddition)
 		{
 			string spaces = string.Empty;
-			if (indtentLevelAddition > 0)
+			if (indentLevelAddition > 0)
 			{
-				spaces = new String(indentationString, indtentLevelAddition);
+				spaces = new String(indentationString, indentLevelAddition);
 				this.value = value.Insert(0, spaces);
 				this.value = value.Replace(Environment.NewLine, Environment.NewLine + spaces);
 			}
