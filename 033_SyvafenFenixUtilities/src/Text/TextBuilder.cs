@@ -102,9 +102,7 @@ namespace Syvafen.Fenix.Utilities.Text
 		}
 		public void AppendSeparatedArrayValues(string separator, string[] values)
 		{
-			string valuesString = String.Empty;
-			valuesString = buildSeparatedValuesString(separator, values);
-			Append(valuesString);
+			Append(buildSeparatedValuesString(separator, values));
 		}
 		private static string buildSeparatedValuesString(string separator, string[] values)
 		{
