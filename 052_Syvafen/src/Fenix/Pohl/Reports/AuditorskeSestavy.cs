@@ -899,14 +899,14 @@ namespace Syvafen.Fenix.Pohl.Reports
             int maxIndex = 0;
             StringBuilder data = new StringBuilder();
 
-            foreach (IdPohlSpolecnyPlatce idPohlSplecnyPlatce in idPohlSpolecnyPlatce)
+            foreach (IdPohlSpolecnyPlatce spolecnyPlatce in idPohlSpolecnyPlatce)
             {
                 Pohledavka pohledavkaTmp;
                 // A change of group id closes the previous group. Its subtotal is written if more
                 // than one line held amounts, and its block is kept only if it passes the balance
                 // filter. The first row of the new group loads the group receivable itself and
                 // writes the debtor name once.
-                if (!varSymCheck.Equals(idPohlSplecnyPlatce.IdPohlSkupina))
+                if (!varSymCheck.Equals(spolecnyPlatce.IdPohlSkupina))
                 {
                     if (maxIndex > 1)
                         _generateA103ZapisCelkem(varianta, data, celkemOcplatZaPlatce, celkemZustatkyZaPlatce, celkemSplatkaZaPlatce);
@@ -919,7 +919,7 @@ namespace Syvafen.Fenix.Pohl.Reports
                         result.Append(data);
                     }
 
-                    varSymCheck = idPohlSplecnyPlatce.IdPohlSkupina;
+                    varSymCheck = spolecnyPlatce.IdPohlSkupina;
                     celkemOcplatZaPlatce = 0;
                     celkemSplatkaZaPlatce = 0;
                     celkemZustatkyZaPlatce = 0;
@@ -933,7 +933,7 @@ namespace Syvafen.Fenix.Pohl.Reports
                 {
                     // Later rows of the same group load the member receivable. They are indented
                     // to the amount columns, so their lines appear under the group's debtor name.
-                    pohledavkaTmp = new Pohledavka(idPohlSplecnyPlatce.IdPohlClen, Constants.ConMaxDate);
+                    pohledavkaTmp = new Pohledavka(spolecnyPlatce.IdPohlClen, Constants.ConMaxDate);
                     data.Append(new string(' ', A103SirkaSloupce1 + A103SirkaSloupce2 + A103SirkaSloupce3 - (varianta == EnA103Variant.A103B ? A103SirkaSloupce4B : 0) - (varianta == EnA103Variant.A103C ? A103SirkaSloupce4B : 0)));
                 }
 
