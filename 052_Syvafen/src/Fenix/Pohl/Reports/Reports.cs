@@ -496,10 +496,10 @@ namespace Syvafen.Fenix.Pohl.Reports
                     // 73. The continuation lines below pad to that same width.
                     e.Append((string.Format(" {0}, {1}", poh.Platce.JmenoDluznika, poh.Platce.Adresa.AdresaJednoradkova()).PadRight(59).Substring(0, 59)) + ": ");
 
-                    bool prvnaRada = true;
+                    bool prvniRadek = true;
                     foreach (var predpis in ocpl.OrderBy(x => x.DatumSplatnosti))
                     {
-                        if (!prvnaRada)
+                        if (!prvniRadek)
                         {
                             e.AppendLine();
                             e.Append(new string(' ', 73));
@@ -532,11 +532,11 @@ namespace Syvafen.Fenix.Pohl.Reports
                                                         : (predpis.DatumPosledniSplatky).Subtract(predpis.DatumSplatnosti)
                                                                                         .Days
                                                                                         .ToString().PadLeft(8));
-                        prvnaRada = false;
+                        prvniRadek = false;
                     }
                     foreach (var splatka in splat)
                     {
-                        if (!prvnaRada)
+                        if (!prvniRadek)
                         {
                             e.AppendLine();
                             e.Append(new string(' ', 73));
@@ -550,7 +550,7 @@ namespace Syvafen.Fenix.Pohl.Reports
                         e.AppendFormat(string.Empty.PadLeft(10));
                         e.AppendFormat("{0}", splatka.ZustatekVypocitany.ToString("#,0.00#").PadLeft(12));
                         e.AppendFormat("{0}", ((kDatu - (splatka.DatSpl)).Days.ToString().PadLeft(8)));
-                        prvnaRada = false;
+                        prvniRadek = false;
                     }
                     e.AppendLine();
                 }
