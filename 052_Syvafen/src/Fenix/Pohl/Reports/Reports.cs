@@ -343,7 +343,7 @@ namespace Syvafen.Fenix.Pohl.Reports
                                                    int pocetJednotekPoSplatnosti,
                                                    bool zahrnoutVsechnyRoky)
         {
-            var e = new StringBuilder();
+            var result = new StringBuilder();
             var filtr = new StringBuilder();
 
             filtr.AppendFormat("Select pohl From poh_pohl Where ico = {0} And rok = {1}", ico, rok);
@@ -382,12 +382,12 @@ namespace Syvafen.Fenix.Pohl.Reports
 
             if (idTypPohledavky.Equals("0"))
             {
-                e.AppendLine("Typ pohledávky: vše");
+                result.AppendLine("Typ pohledávky: vše");
             }
             else
             {
                 var pohl = Core.Cache.Instance(DbServer).GetTypPohledavky(short.Parse(idTypPohledavky));
-                e.AppendLine(CnstTypPohledavky + string.Format("{0} {1}", pohl.ZkratkaPohledavky, pohl.TxtTypPoh.Trim()));
+                result.AppendLine(CnstTypPohledavky + string.Format("{0} {1}", pohl.ZkratkaPohledavky, pohl.TxtTypPoh.Trim()));
             }
 
             int poradi = 0;
@@ -490,33 +490,33 @@ namespace Syvafen.Fenix.Pohl.Reports
                 // filters; otherwise the receivable adds nothing to the report.
                 if (ocpl.Any() || splat.Any())
                 {
-                    e.Append(string.Format("{0,10}", poh.VarSym).PadRight(12));
+                    result.Append(string.Format("{0,10}", poh.VarSym).PadRight(12));
                     // The name and address are cut to exactly 59 characters and followed by ": ",
                     // so together with the 12-character symbol every detail line starts at column
                     // 73. The continuation lines below pad to that same width.
-                    e.Append((string.Format(" {0}, {1}", poh.Platce.JmenoDluznika, poh.Platce.Adresa.AdresaJednoradkova()).PadRight(59).Substring(0, 59)) + ": ");
+                    result.Append((string.Format(" {0}, {1}", poh.Platce.JmenoDluznika, poh.Platce.Adresa.AdresaJednoradkova()).PadRight(59).Substring(0, 59)) + ": ");
 
                     bool prvniRadek = true;
                     foreach (var predpis in ocpl.OrderBy(x => x.DatumSplatnosti))
                     {
                         if (!prvniRadek)
                         {
-                            e.AppendLine();
-                            e.Append(new string(' ', 73));
+                            result.AppendLine();
+                            result.Append(new string(' ', 73));
                         }
                         if (zahrnoutPredpisy == EnZahrnoutPredpisy.Preplatky)
                         {
-                            e.AppendFormat("před".PadLeft(5));
+                            result.AppendFormat("před".PadLeft(5));
                         }
-                        e.AppendFormat("{0}", predpis.DatumSplatnosti.ToShortDateString().PadLeft(11));
-                        e.Append((predpis.PlatbaOc.ToString("#,0.00#")).PadLeft(12));
-                        e.AppendFormat("{0}", (predpis.DatumPosledniSplatky.CompareTo(Core.Constants.ConMinDate) > 0
+                        result.AppendFormat("{0}", predpis.DatumSplatnosti.ToShortDateString().PadLeft(11));
+                        result.Append((predpis.PlatbaOc.ToString("#,0.00#")).PadLeft(12));
+                        result.AppendFormat("{0}", (predpis.DatumPosledniSplatky.CompareTo(Core.Constants.ConMinDate) > 0
                                                   ? predpis.DatumPosledniSplatky.ToShortDateString()
                                                   : string.Empty)
                             .PadLeft(10));
                         // Overpaid charges carry a negative balance, so Math.Abs prints the
                         // overpaid amount as a positive number under the "Přeplatek" column.
-                        e.AppendFormat("{0}", zahrnoutPredpisy != EnZahrnoutPredpisy.Preplatky
+                        result.AppendFormat("{0}", zahrnoutPredpisy != EnZahrnoutPredpisy.Preplatky
                                                   ? (predpis.ZustatekVypocitany.ToString("#,0.00#")).PadLeft(12)
                                                   : (Math.Abs(predpis.ZustatekVypocitany).ToString("#,0.00#")).PadLeft(12));
                         // For unpaid charges, the day count is the age since the due date as of
@@ -524,7 +524,7 @@ namespace Syvafen.Fenix.Pohl.Reports
                         // last payment, except for overpayments or charges with no recorded
                         // payment (ConMinDate), which use the age as of kDatu. For example, due
                         // 10.1. and last paid 25.1. gives 15.
-                        e.AppendFormat("{0}", zahrnoutPredpisy == EnZahrnoutPredpisy.Neuhrazene
+                        result.AppendFormat("{0}", zahrnoutPredpisy == EnZahrnoutPredpisy.Neuhrazene
                                                   ? (kDatu - (predpis.DatumSplatnosti)).Days.ToString().PadLeft(8)
                                                   : predpis.DatumPosledniSplatky.CompareTo(Core.Constants.ConMinDate) ==
                                                     0 || zahrnoutPredpisy == EnZahrnoutPredpisy.Preplatky
@@ -538,32 +538,32 @@ namespace Syvafen.Fenix.Pohl.Reports
                     {
                         if (!prvniRadek)
                         {
-                            e.AppendLine();
-                            e.Append(new string(' ', 73));
+                            result.AppendLine();
+                            result.Append(new string(' ', 73));
                         }
                         if (zahrnoutPredpisy == EnZahrnoutPredpisy.Preplatky)
                         {
-                            e.AppendFormat("uhr".PadLeft(5));
+                            result.AppendFormat("uhr".PadLeft(5));
                         }
-                        e.AppendFormat("{0}", splatka.DatSpl.ToShortDateString().PadLeft(11));
-                        e.Append(splatka.ZaplCast.ToString("#,0.00#").PadLeft(12));
-                        e.AppendFormat(string.Empty.PadLeft(10));
-                        e.AppendFormat("{0}", splatka.ZustatekVypocitany.ToString("#,0.00#").PadLeft(12));
-                        e.AppendFormat("{0}", ((kDatu - (splatka.DatSpl)).Days.ToString().PadLeft(8)));
+                        result.AppendFormat("{0}", splatka.DatSpl.ToShortDateString().PadLeft(11));
+                        result.Append(splatka.ZaplCast.ToString("#,0.00#").PadLeft(12));
+                        result.AppendFormat(string.Empty.PadLeft(10));
+                        result.AppendFormat("{0}", splatka.ZustatekVypocitany.ToString("#,0.00#").PadLeft(12));
+                        result.AppendFormat("{0}", ((kDatu - (splatka.DatSpl)).Days.ToString().PadLeft(8)));
                         prvniRadek = false;
                     }
-                    e.AppendLine();
+                    result.AppendLine();
                 }
                 // Cancellation is checked after each receivable; this clears the output for the
                 // current type and stops it, and the caller then clears everything.
                 if (_doCancel)
                 {
-                    e.Clear();
+                    result.Clear();
                     break;
                 }
             }
 
-            return e.ToString();
+            return result.ToString();
         }
 
         #endregion
