@@ -66,31 +66,31 @@ namespace Syvafen.Fenix.Pohl.Business
         /// </summary>
         internal static Core.ColumnValueList GetStructure()
         {
-            Adresa i = new Adresa();
+            Adresa item = new Adresa();
             return new Core.ColumnValueList(){
-                new Core.ColumnValue("kdf_adresa.adresa", i.AdresaId),
-                new Core.ColumnValue("kdf_adresa.psc", i.PSC),
-                new Core.ColumnValue("kdf_adresa.obec", i.ObecNazev),
-                new Core.ColumnValue("kdf_adresa.nazco", i.CastObceNazev),
-                new Core.ColumnValue("kdf_adresa.ulice", i.UliceNazev),
-                new Core.ColumnValue("kdf_adresa.cisdom", i.CisloDomovni),
-                new Core.ColumnValue("kdf_adresa.znakdc", i.CisloDomovniZnak),
-                new Core.ColumnValue("kdf_adresa.ciso", i.CisloOrientacni),
-                new Core.ColumnValue("kdf_adresa.porc", i.CisloOrientacniZnak),
-                new Core.ColumnValue("kdf_adresa.nazmescast", i.MestskaCast),
-                new Core.ColumnValue("kdf_adresa.dodaci_posta", i.DodaciPosta),
-                new Core.ColumnValue("kdf_adresa.po_box", i.POBox),
-                new Core.ColumnValue("kdf_adresa.typ_adresy", i.TypAdresy),
-                new Core.ColumnValue("kdf_adresa.cislo_bytu", i.CisloBytu),
-                new Core.ColumnValue("kdf_adresa.naz_okr", i.OkresNazev),
-                new Core.ColumnValue("kdf_adresa.prostrednik", i.Prostrednik),
-                new Core.ColumnValue("kdf_adresa.platnost_od", i.PlatnostOd),
-                new Core.ColumnValue("kdf_adresa.id_centralni_reg", i.IdCentralniRegistr),
-                new Core.ColumnValue("kdf_adresa.id_lokalni_reg", i.IdLokalniRegistr),
-                new Core.ColumnValue("kdf_adresa.centralni_reg_aktualizace", i.CentralniRegistrAktualizace),
-                new Core.ColumnValue("kdf_adresa.lokalni_reg_aktualizace", i.LokalniRegistrAktualizace),
-                new Core.ColumnValue("kdf_adresa.doruc_adr_postovni_prihradka", i.DorucovaciAdresaPostovniPrihradka),
-                new Core.ColumnValue("kdf_adresa.doruc_adr_dodavaci_schranka", i.DorucovaciAdresaDorucovaciSchanka)
+                new Core.ColumnValue("kdf_adresa.adresa", item.AdresaId),
+                new Core.ColumnValue("kdf_adresa.psc", item.PSC),
+                new Core.ColumnValue("kdf_adresa.obec", item.ObecNazev),
+                new Core.ColumnValue("kdf_adresa.nazco", item.CastObceNazev),
+                new Core.ColumnValue("kdf_adresa.ulice", item.UliceNazev),
+                new Core.ColumnValue("kdf_adresa.cisdom", item.CisloDomovni),
+                new Core.ColumnValue("kdf_adresa.znakdc", item.CisloDomovniZnak),
+                new Core.ColumnValue("kdf_adresa.ciso", item.CisloOrientacni),
+                new Core.ColumnValue("kdf_adresa.porc", item.CisloOrientacniZnak),
+                new Core.ColumnValue("kdf_adresa.nazmescast", item.MestskaCast),
+                new Core.ColumnValue("kdf_adresa.dodaci_posta", item.DodaciPosta),
+                new Core.ColumnValue("kdf_adresa.po_box", item.POBox),
+                new Core.ColumnValue("kdf_adresa.typ_adresy", item.TypAdresy),
+                new Core.ColumnValue("kdf_adresa.cislo_bytu", item.CisloBytu),
+                new Core.ColumnValue("kdf_adresa.naz_okr", item.OkresNazev),
+                new Core.ColumnValue("kdf_adresa.prostrednik", item.Prostrednik),
+                new Core.ColumnValue("kdf_adresa.platnost_od", item.PlatnostOd),
+                new Core.ColumnValue("kdf_adresa.id_centralni_reg", item.IdCentralniRegistr),
+                new Core.ColumnValue("kdf_adresa.id_lokalni_reg", item.IdLokalniRegistr),
+                new Core.ColumnValue("kdf_adresa.centralni_reg_aktualizace", item.CentralniRegistrAktualizace),
+                new Core.ColumnValue("kdf_adresa.lokalni_reg_aktualizace", item.LokalniRegistrAktualizace),
+                new Core.ColumnValue("kdf_adresa.doruc_adr_postovni_prihradka", item.DorucovaciAdresaPostovniPrihradka),
+                new Core.ColumnValue("kdf_adresa.doruc_adr_dodavaci_schranka", item.DorucovaciAdresaDorucovaciSchanka)
             };
         }
 

@@ -23,14 +23,14 @@ namespace Syvafen.Fenix.Pohl.Business
         /// </summary>
         internal static ColumnValueList GetStructure()
         {
-            AsPohledavkaArchivni i = new AsPohledavkaArchivni();
+            AsPohledavkaArchivni item = new AsPohledavkaArchivni();
 
             return new ColumnValueList()
             {
-                new ColumnValue("id_as_pohl_pohl", i.AsPohledavkaArchivniId),
-                new ColumnValue("stary_rok_pohl_id", i.PohledavkaIdArchivni),
-                new ColumnValue("stary_rok", i.StaryRok),
-                new ColumnValue("novy_rok_pohl_id", i.PohledavkaIdNovyRok)
+                new ColumnValue("id_as_pohl_pohl", item.AsPohledavkaArchivniId),
+                new ColumnValue("stary_rok_pohl_id", item.PohledavkaIdArchivni),
+                new ColumnValue("stary_rok", item.StaryRok),
+                new ColumnValue("novy_rok_pohl_id", item.PohledavkaIdNovyRok)
             };
         }
 

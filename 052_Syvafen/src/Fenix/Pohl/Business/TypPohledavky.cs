@@ -108,43 +108,43 @@ namespace Syvafen.Fenix.Pohl.Business
             // A throwaway instance supplies the default value of each column, so typ_pohl starts
             // at -1. Creating it also runs the public constructor, which calls
             // CUniServer.DbServer().
-            var z = new TypPohledavky();
+            var item = new TypPohledavky();
             
             // This column list is the single mapping between properties and poh_typpoh columns. A
             // column added here must also be added to _fillStructureWithData and _naplnit(col)
             // under the same name.
             return new ColumnValueList
                 {
-                    { new ColumnValue("typ_pohl", z.TypPohledavkyId) },
-                    { new ColumnValue("ico", z.Ico) },
-                    { new ColumnValue("txt_typpoh", z.TxtTypPoh) },
-                    { new ColumnValue("zkr_pohl", z.ZkratkaPohledavky) },
-                    { new ColumnValue("sabl_pre", z.SablPre) },
-                    { new ColumnValue("sabl_spl", z.SablSpl) },
-                    { new ColumnValue("sabl_pokspl", z.SablPokSpl) },
-                    { new ColumnValue("sabl_pokvspl", z.SablPokVSpl) },
-                    { new ColumnValue("sabl_upust", z.SablUpust) },
-                    { new ColumnValue("sabl_prepl", z.SablPrepl) },
-                    { new ColumnValue("sum_typ", z.SumTyp) },
-                    { new ColumnValue("rok_bezny", z.RokBezny) },
-                    { new ColumnValue("uc_maj", z.UcMaj) },
-                    { new ColumnValue("ks_poh", z.KSPoh) },
-                    { new ColumnValue("is_popl", z.IsPopl) },
-                    { new ColumnValue("evityp", z.EvidencniTyp) },
-                    { new ColumnValue("max_genup", z.MaxGenup) },
-                    { new ColumnValue("is_spoplat", z.IsSpoplat) },
-                    { new ColumnValue("poriz_zu", z.PorizZu) },
-                    { new ColumnValue("platba_rc", z.platbaRC) },
-                    { new ColumnValue("konstr_vs", z.KonstrVs) },
-                    { new ColumnValue("pk_sym", z.PkSym) },
-                    { new ColumnValue("tisk_sym", z.TiskSym) },
-                    { new ColumnValue("txt_pk", z.txtPk) },
-                    { new ColumnValue("nast_ssymb", z.NastSSymb) },
-                    { new ColumnValue("kodpopl", z.KodPopl) },
-                    { new ColumnValue("ucto_predp", z.UctoPredp) },
-                    { new ColumnValue("ucto_rplat", z.UctoRPlat) },
-                    { new ColumnValue("sabl_zvyseni", z.SablZvyseni) },
-                    { new ColumnValue("stav", z.Stav) } };
+                    { new ColumnValue("typ_pohl", item.TypPohledavkyId) },
+                    { new ColumnValue("ico", item.Ico) },
+                    { new ColumnValue("txt_typpoh", item.TxtTypPoh) },
+                    { new ColumnValue("zkr_pohl", item.ZkratkaPohledavky) },
+                    { new ColumnValue("sabl_pre", item.SablPre) },
+                    { new ColumnValue("sabl_spl", item.SablSpl) },
+                    { new ColumnValue("sabl_pokspl", item.SablPokSpl) },
+                    { new ColumnValue("sabl_pokvspl", item.SablPokVSpl) },
+                    { new ColumnValue("sabl_upust", item.SablUpust) },
+                    { new ColumnValue("sabl_prepl", item.SablPrepl) },
+                    { new ColumnValue("sum_typ", item.SumTyp) },
+                    { new ColumnValue("rok_bezny", item.RokBezny) },
+                    { new ColumnValue("uc_maj", item.UcMaj) },
+                    { new ColumnValue("ks_poh", item.KSPoh) },
+                    { new ColumnValue("is_popl", item.IsPopl) },
+                    { new ColumnValue("evityp", item.EvidencniTyp) },
+                    { new ColumnValue("max_genup", item.MaxGenup) },
+                    { new ColumnValue("is_spoplat", item.IsSpoplat) },
+                    { new ColumnValue("poriz_zu", item.PorizZu) },
+                    { new ColumnValue("platba_rc", item.platbaRC) },
+                    { new ColumnValue("konstr_vs", item.KonstrVs) },
+                    { new ColumnValue("pk_sym", item.PkSym) },
+                    { new ColumnValue("tisk_sym", item.TiskSym) },
+                    { new ColumnValue("txt_pk", item.txtPk) },
+                    { new ColumnValue("nast_ssymb", item.NastSSymb) },
+                    { new ColumnValue("kodpopl", item.KodPopl) },
+                    { new ColumnValue("ucto_predp", item.UctoPredp) },
+                    { new ColumnValue("ucto_rplat", item.UctoRPlat) },
+                    { new ColumnValue("sabl_zvyseni", item.SablZvyseni) },
+                    { new ColumnValue("stav", item.Stav) } };
         }
 
         /// <summary>
