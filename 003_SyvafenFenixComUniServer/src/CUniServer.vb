@@ -267,13 +267,13 @@ Public Class CUniServer
             lSezPoh.NaplnitPodleSeznamuId(lIntSez)
             '-------------------------------------------------------------------
 
-            Dim lPokVazbaSez As New CBanVazbaPohDataSez
-            lPokVazbaSez.NaplnitPodleIdSplatky(lPohSpl.id, lDb)
-            lPokVazbaSez.VseSmazat(lDb)
+            Dim lBanVazbaSez As New CBanVazbaPohDataSez
+            lBanVazbaSez.NaplnitPodleIdSplatky(lPohSpl.id, lDb)
+            lBanVazbaSez.VseSmazat(lDb)
 
-            Dim lSloz As New CBanVazbaSlozPohDataSez
-            lSloz.NaplnitPodleIdSplatky(lPohSpl.id, lDb)
-            lSloz.VseSmazat(lDb)
+            Dim lSlozVazbaSez As New CBanVazbaSlozPohDataSez
+            lSlozVazbaSez.NaplnitPodleIdSplatky(lPohSpl.id, lDb)
+            lSlozVazbaSez.VseSmazat(lDb)
 
             lPohSpl.NastavitStavKeSmazani()
             lPohSpl.UlozitSeDoDb(lDb)
