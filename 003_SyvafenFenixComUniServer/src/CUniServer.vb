@@ -153,10 +153,6 @@ Public Class CUniServer
       If lApl Is Nothing Then
         Throw New System.Exception("(AplikacePOH Is Nothing).")
       End If
-      ' The cast holds because SezAplikaciPrivate has already rejected every entry that is not
-      ' CPohServer.
-      Dim lAplFenix As Syvafen.Fenix.Poh.CPohServer = CType(lApl, Syvafen.Fenix.Poh.CPohServer)
-
       Dim lSez As New CUcetniSablonaSez
       lSez.NaplnitVsemi(CPohServer.DbServer)
       Return lSez
