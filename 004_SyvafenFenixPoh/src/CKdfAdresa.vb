@@ -24,10 +24,9 @@ Public Class CKdfAdresa
 
     Public Property adresa As Integer
         Get
-            ' The number is the field's position in PoleDbHodnot, from 0 for adresa to 18 for
-            ' id_lokalni_reg. Every property depends on that fixed position, so changing the order
-            ' of the values shifts all of them.
-            Return CType(DataObj.PoleDbHodnot.DatHodnotu(0), CDbHodnotaInt32).Hodnota
+            ' Each enUdaj member is the field's position in PoleDbHodnot, from adresa to
+            ' id_lokalni_reg.
+            Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.adresa), CDbHodnotaInt32).Hodnota
         End Get
         Set(Value As Integer)
             ' The state changes only when the new value differs. Reassigning the same value leaves
@@ -35,7 +34,7 @@ Public Class CKdfAdresa
             If Value <> adresa Then
                 Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            CType(DataObj.PoleDbHodnot.DatHodnotu(0), CDbHodnotaInt32).Hodnota = Value
+            CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.adresa), CDbHodnotaInt32).Hodnota = Value
         End Set
     End Property
 
@@ -48,19 +47,19 @@ Public Class CKdfAdresa
 
     Public Property psc As Integer
         Get
-            Return CType(DataObj.PoleDbHodnot.DatHodnotu(1), CDbHodnotaInt32).Hodnota
+            Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.psc), CDbHodnotaInt32).Hodnota
         End Get
         Set(Value As Integer)
             If Value <> psc Then
                 Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            CType(DataObj.PoleDbHodnot.DatHodnotu(1), CDbHodnotaInt32).Hodnota = Value
+            CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.psc), CDbHodnotaInt32).Hodnota = Value
         End Set
     End Property
 
     Public Property obec As String
         Get
-            Return CType(DataObj.PoleDbHodnot.DatHodnotu(2), CDbHodnotaStringFix).Hodnota
+            Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.obec), CDbHodnotaStringFix).Hodnota
         End Get
         Set(Value As String)
             ' In VB, string <> treats Nothing and "" as equal. Setting "" over a Nothing value
@@ -68,55 +67,55 @@ Public Class CKdfAdresa
             If Value <> obec Then
                 Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            CType(DataObj.PoleDbHodnot.DatHodnotu(2), CDbHodnotaStringFix).Hodnota = Value
+            CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.obec), CDbHodnotaStringFix).Hodnota = Value
         End Set
     End Property
 
     Public Property nazco As String
         Get
-            Return CType(DataObj.PoleDbHodnot.DatHodnotu(3), CDbHodnotaStringFix).Hodnota
+            Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.nazco), CDbHodnotaStringFix).Hodnota
         End Get
         Set(Value As String)
             If Value <> nazco Then
                 Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            CType(DataObj.PoleDbHodnot.DatHodnotu(3), CDbHodnotaStringFix).Hodnota = Value
+            CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.nazco), CDbHodnotaStringFix).Hodnota = Value
         End Set
     End Property
 
     Public Property ulice As String
         Get
-            Return CType(DataObj.PoleDbHodnot.DatHodnotu(4), CDbHodnotaStringFix).Hodnota
+            Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.ulice), CDbHodnotaStringFix).Hodnota
         End Get
         Set(Value As String)
             If Value <> ulice Then
                 Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            CType(DataObj.PoleDbHodnot.DatHodnotu(4), CDbHodnotaStringFix).Hodnota = Value
+            CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.ulice), CDbHodnotaStringFix).Hodnota = Value
         End Set
     End Property
 
     Public Property cisdom As Integer
         Get
-            Return CType(DataObj.PoleDbHodnot.DatHodnotu(5), CDbHodnotaInt32).Hodnota
+            Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.cisdom), CDbHodnotaInt32).Hodnota
         End Get
         Set(Value As Integer)
             If Value <> cisdom Then
                 Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            CType(DataObj.PoleDbHodnot.DatHodnotu(5), CDbHodnotaInt32).Hodnota = Value
+            CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.cisdom), CDbHodnotaInt32).Hodnota = Value
         End Set
     End Property
 
     Public Property znakdc As String
         Get
-            Return CType(DataObj.PoleDbHodnot.DatHodnotu(6), CDbHodnotaStringFix).Hodnota
+            Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.znakdc), CDbHodnotaStringFix).Hodnota
         End Get
         Set(Value As String)
             If Value <> znakdc Then
                 Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            CType(DataObj.PoleDbHodnot.DatHodnotu(6), CDbHodnotaStringFix).Hodnota = Value
+            CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.znakdc), CDbHodnotaStringFix).Hodnota = Value
         End Set
     End Property
 
@@ -144,145 +143,145 @@ Public Class CKdfAdresa
 
     Public Property ciso As Short
         Get
-            Return CType(DataObj.PoleDbHodnot.DatHodnotu(7), CDbHodnotaInt16).Hodnota
+            Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.ciso), CDbHodnotaInt16).Hodnota
         End Get
         Set(Value As Short)
             If Value <> ciso Then
                 Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            CType(DataObj.PoleDbHodnot.DatHodnotu(7), CDbHodnotaInt16).Hodnota = Value
+            CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.ciso), CDbHodnotaInt16).Hodnota = Value
         End Set
     End Property
 
     Public Property porc As String
         Get
-            Return CType(DataObj.PoleDbHodnot.DatHodnotu(8), CDbHodnotaStringFix).Hodnota
+            Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.porc), CDbHodnotaStringFix).Hodnota
         End Get
         Set(Value As String)
             If Value <> porc Then
                 Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            CType(DataObj.PoleDbHodnot.DatHodnotu(8), CDbHodnotaStringFix).Hodnota = Value
+            CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.porc), CDbHodnotaStringFix).Hodnota = Value
         End Set
     End Property
 
     Public Property nazmescast As String
         Get
-            Return CType(DataObj.PoleDbHodnot.DatHodnotu(9), CDbHodnotaStringFix).Hodnota
+            Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.nazmescast), CDbHodnotaStringFix).Hodnota
         End Get
         Set(Value As String)
             If Value <> nazmescast Then
                 Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            CType(DataObj.PoleDbHodnot.DatHodnotu(9), CDbHodnotaStringFix).Hodnota = Value
+            CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.nazmescast), CDbHodnotaStringFix).Hodnota = Value
         End Set
     End Property
 
     Public Property dodaci_posta As String
         Get
-            Return CType(DataObj.PoleDbHodnot.DatHodnotu(10), CDbHodnotaStringFix).Hodnota
+            Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.dodaci_posta), CDbHodnotaStringFix).Hodnota
         End Get
         Set(Value As String)
             If Value <> dodaci_posta Then
                 Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            CType(DataObj.PoleDbHodnot.DatHodnotu(10), CDbHodnotaStringFix).Hodnota = Value
+            CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.dodaci_posta), CDbHodnotaStringFix).Hodnota = Value
         End Set
     End Property
 
     Public Property po_box As String
         Get
-            Return CType(DataObj.PoleDbHodnot.DatHodnotu(11), CDbHodnotaStringFix).Hodnota
+            Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.po_box), CDbHodnotaStringFix).Hodnota
         End Get
         Set(Value As String)
             If Value <> po_box Then
                 Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            CType(DataObj.PoleDbHodnot.DatHodnotu(11), CDbHodnotaStringFix).Hodnota = Value
+            CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.po_box), CDbHodnotaStringFix).Hodnota = Value
         End Set
     End Property
 
     Public Property typ_adresy As String
         Get
-            Return CType(DataObj.PoleDbHodnot.DatHodnotu(12), CDbHodnotaStringFix).Hodnota
+            Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.typ_adresy), CDbHodnotaStringFix).Hodnota
         End Get
         Set(Value As String)
             If Value <> typ_adresy Then
                 Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            CType(DataObj.PoleDbHodnot.DatHodnotu(12), CDbHodnotaStringFix).Hodnota = Value
+            CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.typ_adresy), CDbHodnotaStringFix).Hodnota = Value
         End Set
     End Property
 
     Public Property cislo_bytu As String
         Get
-            Return CType(DataObj.PoleDbHodnot.DatHodnotu(13), CDbHodnotaStringFix).Hodnota
+            Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.cislo_bytu), CDbHodnotaStringFix).Hodnota
         End Get
         Set(Value As String)
             If Value <> cislo_bytu Then
                 Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            CType(DataObj.PoleDbHodnot.DatHodnotu(13), CDbHodnotaStringFix).Hodnota = Value
+            CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.cislo_bytu), CDbHodnotaStringFix).Hodnota = Value
         End Set
     End Property
 
     Public Property naz_okr As String
         Get
-            Return CType(DataObj.PoleDbHodnot.DatHodnotu(14), CDbHodnotaStringFix).Hodnota
+            Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.naz_okr), CDbHodnotaStringFix).Hodnota
         End Get
         Set(Value As String)
             If Value <> naz_okr Then
                 Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            CType(DataObj.PoleDbHodnot.DatHodnotu(14), CDbHodnotaStringFix).Hodnota = Value
+            CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.naz_okr), CDbHodnotaStringFix).Hodnota = Value
         End Set
     End Property
 
     Public Property prostrednik As String
         Get
-            Return CType(DataObj.PoleDbHodnot.DatHodnotu(15), CDbHodnotaStringFix).Hodnota
+            Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.prostrednik), CDbHodnotaStringFix).Hodnota
         End Get
         Set(Value As String)
             If Value <> prostrednik Then
                 Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            CType(DataObj.PoleDbHodnot.DatHodnotu(15), CDbHodnotaStringFix).Hodnota = Value
+            CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.prostrednik), CDbHodnotaStringFix).Hodnota = Value
         End Set
     End Property
 
     Public Property platnost_od As Date
         Get
-            Return CType(DataObj.PoleDbHodnot.DatHodnotu(16), CDbHodnotaDatumCas).Hodnota
+            Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.platnost_od), CDbHodnotaDatumCas).Hodnota
         End Get
         Set(Value As Date)
             If Value <> platnost_od Then
                 Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            CType(DataObj.PoleDbHodnot.DatHodnotu(16), CDbHodnotaDatumCas).Hodnota = Value
+            CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.platnost_od), CDbHodnotaDatumCas).Hodnota = Value
         End Set
     End Property
 
     Public Property id_centralni_reg As Integer
         Get
-            Return CType(DataObj.PoleDbHodnot.DatHodnotu(17), CDbHodnotaInt32).Hodnota
+            Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.id_centralni_reg), CDbHodnotaInt32).Hodnota
         End Get
         Set(Value As Integer)
             If Value <> id_centralni_reg Then
                 Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            CType(DataObj.PoleDbHodnot.DatHodnotu(17), CDbHodnotaInt32).Hodnota = Value
+            CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.id_centralni_reg), CDbHodnotaInt32).Hodnota = Value
         End Set
     End Property
 
     Public Property id_lokalni_reg As Integer
         Get
-            Return CType(DataObj.PoleDbHodnot.DatHodnotu(18), CDbHodnotaInt32).Hodnota
+            Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.id_lokalni_reg), CDbHodnotaInt32).Hodnota
         End Get
         Set(Value As Integer)
             If Value <> id_lokalni_reg Then
                 Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            CType(DataObj.PoleDbHodnot.DatHodnotu(18), CDbHodnotaInt32).Hodnota = Value
+            CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CKdfAdresaData.enUdaj.id_lokalni_reg), CDbHodnotaInt32).Hodnota = Value
         End Set
     End Property
 
