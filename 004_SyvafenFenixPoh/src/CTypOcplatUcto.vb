@@ -38,8 +38,8 @@ Public Class CTypOcplatUcto
 
     ''' <summary>A new accounting row of the given expected-payment type, not yet saved.</summary>
     Friend Sub New(aTypOcplatId As Int32, aZpusobUctovani As enTypUctovani)
-        CType(Me.DataObj.PoleDbHodnot.DatHodnotu(1), CDbHodnotaInt32).Hodnota = aTypOcplatId
-        CType(Me.DataObj.PoleDbHodnot.DatHodnotu(2), CDbHodnotaInt16).Hodnota = CShort(aZpusobUctovani)
+        CType(Me.DataObj.PoleDbHodnot.DatHodnotu(CTypOcplatUctoData.enUdaj.typ_ocplat_id), CDbHodnotaInt32).Hodnota = aTypOcplatId
+        CType(Me.DataObj.PoleDbHodnot.DatHodnotu(CTypOcplatUctoData.enUdaj.zpusob_uctovani), CDbHodnotaInt16).Hodnota = CShort(aZpusobUctovani)
         mDbStav = enStavDbObjektu.Novy
     End Sub
 #End Region
@@ -60,7 +60,7 @@ Public Class CTypOcplatUcto
     ''' </summary>
     Public ReadOnly Property Id As Int32
         Get
-            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(0), CDbHodnotaInt32).Hodnota
+            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(CTypOcplatUctoData.enUdaj.typ_ocplat_ucto_id), CDbHodnotaInt32).Hodnota
         End Get
     End Property
     ''' <summary>
@@ -68,7 +68,7 @@ Public Class CTypOcplatUcto
     ''' </summary>
     Public ReadOnly Property TypOcplatId As Int32
         Get
-            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(1), CDbHodnotaInt32).Hodnota
+            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(CTypOcplatUctoData.enUdaj.typ_ocplat_id), CDbHodnotaInt32).Hodnota
         End Get
     End Property
     ''' <summary>
@@ -78,7 +78,7 @@ Public Class CTypOcplatUcto
         Get
             ' The value is stored as a 16-bit number and cast to enTypUctovani. Nothing checks
             ' that it is a defined member.
-            Return CType(CType(Me.DataObj.PoleDbHodnot.DatHodnotu(2), CDbHodnotaInt16).Hodnota, enTypUctovani)
+            Return CType(CType(Me.DataObj.PoleDbHodnot.DatHodnotu(CTypOcplatUctoData.enUdaj.zpusob_uctovani), CDbHodnotaInt16).Hodnota, enTypUctovani)
         End Get
     End Property
     ''' <summary>
@@ -86,13 +86,13 @@ Public Class CTypOcplatUcto
     ''' </summary>
     Public Property UcetniSablonaId As Int32
         Get
-            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(3), CDbHodnotaInt32).Hodnota
+            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(CTypOcplatUctoData.enUdaj.sablona), CDbHodnotaInt32).Hodnota
         End Get
         Set(value As Int32)
             ' Only a real change marks the row for saving.
             If Me.UcetniSablonaId <> value Then
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
-                CType(Me.DataObj.PoleDbHodnot.DatHodnotu(3), CDbHodnotaInt32).Hodnota = value
+                CType(Me.DataObj.PoleDbHodnot.DatHodnotu(CTypOcplatUctoData.enUdaj.sablona), CDbHodnotaInt32).Hodnota = value
             End If
         End Set
     End Property
@@ -101,12 +101,12 @@ Public Class CTypOcplatUcto
     ''' </summary>
     Public Property pozn As String
         Get
-            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(4), CDbHodnotaStringFix).Hodnota
+            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(CTypOcplatUctoData.enUdaj.pozn), CDbHodnotaStringFix).Hodnota
         End Get
         Set(value As String)
             If Me.pozn <> value Then
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
-                CType(Me.DataObj.PoleDbHodnot.DatHodnotu(4), CDbHodnotaStringFix).Hodnota = value
+                CType(Me.DataObj.PoleDbHodnot.DatHodnotu(CTypOcplatUctoData.enUdaj.pozn), CDbHodnotaStringFix).Hodnota = value
             End If
         End Set
     End Property
