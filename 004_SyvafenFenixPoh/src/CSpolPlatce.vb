@@ -1,8 +1,8 @@
 Imports Syvafen.Fenix.Poh.Data
 
 ''' <summary>
-''' Group variable-symbol record of a payer. Each property maps to a fixed position (0 to 7) in
-''' PoleDbHodnot, and the cast in each property must match the value type at that position.
+''' Group variable-symbol record of a payer. Each property reads its position in PoleDbHodnot by
+''' its enUdaj member, and the cast in each property must match the value type at that position.
 ''' mDbStav decides what UlozitSe writes.
 ''' </summary>
 Public Class CSpolPlatce
@@ -20,7 +20,7 @@ Public Class CSpolPlatce
 
   Public Property spoplat() As Integer
     Get
-      Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(0), Syvafen.Fenix.Data.CDbHodnotaInt32).Hodnota
+      Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CSpolPlatceData.enUdaj.spoplat), Syvafen.Fenix.Data.CDbHodnotaInt32).Hodnota
     End Get
     Set(ByVal nv As Integer)
       ' The state is marked changed only when the value actually differs. Assigning the same
@@ -28,94 +28,94 @@ Public Class CSpolPlatce
       If nv <> Me.spoplat Then
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      DirectCast(DataObj.PoleDbHodnot.DatHodnotu(0), Syvafen.Fenix.Data.CDbHodnotaInt32).Hodnota = nv
+      DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CSpolPlatceData.enUdaj.spoplat), Syvafen.Fenix.Data.CDbHodnotaInt32).Hodnota = nv
     End Set
   End Property
 
   Public Property ico() As Decimal
     Get
-      Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(1), Syvafen.Fenix.Data.CDbHodnotaDecimal).Hodnota
+      Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CSpolPlatceData.enUdaj.ico), Syvafen.Fenix.Data.CDbHodnotaDecimal).Hodnota
     End Get
     Set(ByVal nv As Decimal)
       If nv <> Me.ico Then
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      DirectCast(DataObj.PoleDbHodnot.DatHodnotu(1), Syvafen.Fenix.Data.CDbHodnotaDecimal).Hodnota = nv
+      DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CSpolPlatceData.enUdaj.ico), Syvafen.Fenix.Data.CDbHodnotaDecimal).Hodnota = nv
     End Set
   End Property
 
 
   Public Property var_sym() As Decimal
     Get
-      Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(2), Syvafen.Fenix.Data.CDbHodnotaDecimal).Hodnota
+      Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CSpolPlatceData.enUdaj.var_sym), Syvafen.Fenix.Data.CDbHodnotaDecimal).Hodnota
     End Get
     Set(ByVal nv As Decimal)
       If nv <> Me.var_sym Then
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      DirectCast(DataObj.PoleDbHodnot.DatHodnotu(2), Syvafen.Fenix.Data.CDbHodnotaDecimal).Hodnota = nv
+      DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CSpolPlatceData.enUdaj.var_sym), Syvafen.Fenix.Data.CDbHodnotaDecimal).Hodnota = nv
     End Set
   End Property
 
   Public Property vs_rp() As Decimal
     Get
-      Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(3), Syvafen.Fenix.Data.CDbHodnotaDecimal).Hodnota
+      Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CSpolPlatceData.enUdaj.vs_rp), Syvafen.Fenix.Data.CDbHodnotaDecimal).Hodnota
     End Get
     Set(ByVal nv As Decimal)
       If nv <> Me.vs_rp Then
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      DirectCast(DataObj.PoleDbHodnot.DatHodnotu(3), Syvafen.Fenix.Data.CDbHodnotaDecimal).Hodnota = nv
+      DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CSpolPlatceData.enUdaj.vs_rp), Syvafen.Fenix.Data.CDbHodnotaDecimal).Hodnota = nv
     End Set
   End Property
 
   Public Property zadost() As String
     Get
-      Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(4), Syvafen.Fenix.Data.CDbHodnotaStringFix).Hodnota
+      Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CSpolPlatceData.enUdaj.zadost), Syvafen.Fenix.Data.CDbHodnotaStringFix).Hodnota
     End Get
     Set(ByVal nv As String)
       If nv <> Me.zadost Then
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      DirectCast(DataObj.PoleDbHodnot.DatHodnotu(4), Syvafen.Fenix.Data.CDbHodnotaStringFix).Hodnota = nv
+      DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CSpolPlatceData.enUdaj.zadost), Syvafen.Fenix.Data.CDbHodnotaStringFix).Hodnota = nv
     End Set
   End Property
 
 
   Public Property pozn() As String
     Get
-      Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(5), Syvafen.Fenix.Data.CDbHodnotaStringFix).Hodnota
+      Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CSpolPlatceData.enUdaj.pozn), Syvafen.Fenix.Data.CDbHodnotaStringFix).Hodnota
     End Get
     Set(ByVal nv As String)
       If nv <> Me.pozn Then
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      DirectCast(DataObj.PoleDbHodnot.DatHodnotu(5), Syvafen.Fenix.Data.CDbHodnotaStringFix).Hodnota = nv
+      DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CSpolPlatceData.enUdaj.pozn), Syvafen.Fenix.Data.CDbHodnotaStringFix).Hodnota = nv
     End Set
   End Property
 
 
   Public Property rok() As Short
     Get
-      Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(6), Syvafen.Fenix.Data.CDbHodnotaInt16).Hodnota
+      Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CSpolPlatceData.enUdaj.rok), Syvafen.Fenix.Data.CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal nv As Short)
       If nv <> Me.rok Then
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      DirectCast(DataObj.PoleDbHodnot.DatHodnotu(6), Syvafen.Fenix.Data.CDbHodnotaInt16).Hodnota = nv
+      DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CSpolPlatceData.enUdaj.rok), Syvafen.Fenix.Data.CDbHodnotaInt16).Hodnota = nv
     End Set
   End Property
 
   Public Property plati_od() As DateTime
     Get
-      Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(7), Syvafen.Fenix.Data.CDbHodnotaDatumCas).Hodnota
+      Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CSpolPlatceData.enUdaj.plati_od), Syvafen.Fenix.Data.CDbHodnotaDatumCas).Hodnota
     End Get
     Set(ByVal nv As DateTime)
       If nv <> Me.plati_od Then
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      DirectCast(DataObj.PoleDbHodnot.DatHodnotu(7), Syvafen.Fenix.Data.CDbHodnotaDatumCas).Hodnota = nv
+      DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CSpolPlatceData.enUdaj.plati_od), Syvafen.Fenix.Data.CDbHodnotaDatumCas).Hodnota = nv
     End Set
   End Property
 
