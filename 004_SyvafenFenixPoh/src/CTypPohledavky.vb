@@ -30,123 +30,123 @@ Public Class CTypPohledavky
   End Property
 
   ''' <summary>
-  ''' Each property reads one fixed slot of PoleDbHodnot, 0 to 29. The cast type must match what the
-  ''' data object stores in that slot, or an InvalidCastException is thrown, so indexes and types
+  ''' Each property reads one slot of PoleDbHodnot by its enUdaj member. The cast type must match
+  ''' what the data object stores in that slot, or an InvalidCastException is thrown, so the types
   ''' here must follow the data object's layout.
   ''' </summary>
   Public Property Id() As Int16
     Get
       ' Assigning to the property name returns the value, the same as Return.
-      Id = CType(DataObj.PoleDbHodnot.DatHodnotu(0), CDbHodnotaInt16).Hodnota
+      Id = CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.typ_pohl), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(0), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.typ_pohl), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
   ''' <summary>
-  ''' Slot 1 is Decimal, unlike the Int16 slots. The list loader passes the owner's ICO as Decimal.
+  ''' The ico slot is Decimal, unlike the Int16 slots. The list loader passes the owner's ICO as Decimal.
   ''' </summary>
   Public Property ico As Decimal
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(1), CDbHodnotaDecimal).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.ico), CDbHodnotaDecimal).Hodnota
     End Get
     Set(ByVal value As Decimal)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(1), CDbHodnotaDecimal).Hodnota = value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.ico), CDbHodnotaDecimal).Hodnota = value
     End Set
   End Property
 
   ''' <summary>
-  ''' Slots 2, 23 and 25 are the string slots and are read as CDbHodnotaStringFix.
+  ''' txt_typpoh, txt_pk and kodpopl are the string slots and are read as CDbHodnotaStringFix.
   ''' </summary>
   Public Property txt_typpoh() As String
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(2), CDbHodnotaStringFix).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.txt_typpoh), CDbHodnotaStringFix).Hodnota
     End Get
     Set(ByVal Value As String)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(2), CDbHodnotaStringFix).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.txt_typpoh), CDbHodnotaStringFix).Hodnota = Value
     End Set
   End Property
 
   'Zkratka pohledavky
   Public Property zkr_pohl() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(3), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.zkr_pohl), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(3), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.zkr_pohl), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
   Public Property sabl_pre() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(4), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.sabl_pre), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(4), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.sabl_pre), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
   Public Property sabl_spl() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(5), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.sabl_spl), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(5), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.sabl_spl), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
   Public Property sabl_pokspl() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(6), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.sabl_pokspl), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(6), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.sabl_pokspl), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
   Public Property sabl_pokvspl() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(7), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.sabl_pokvspl), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(7), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.sabl_pokvspl), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
   Public Property sabl_upust() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(8), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.sabl_upust), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(8), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.sabl_upust), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
   Public Property sabl_prepl() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(9), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.sabl_prepl), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(9), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.sabl_prepl), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
   Public Property sum_typ() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(10), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.sum_typ), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(10), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.sum_typ), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
   Public Property rok_bezny() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(11), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.rok_bezny), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(11), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.rok_bezny), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
@@ -155,19 +155,19 @@ Public Class CTypPohledavky
   ''' </summary>
   Public Property uc_maj() As Int32
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(12), CDbHodnotaInt32).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.uc_maj), CDbHodnotaInt32).Hodnota
     End Get
     Set(ByVal Value As Int32)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(12), CDbHodnotaInt32).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.uc_maj), CDbHodnotaInt32).Hodnota = Value
     End Set
   End Property
 
   Public Property ks_poh() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(13), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.ks_poh), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(13), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.ks_poh), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
@@ -177,145 +177,145 @@ Public Class CTypPohledavky
   ''' <remarks>0 - nejde o jednorazovy poplatek, jinak jde o jednorazovy poplatek</remarks>
   Public Property is_popl() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(14), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.is_popl), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(14), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.is_popl), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
   Public Property evityp() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(15), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.evityp), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(15), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.evityp), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
   Public Property max_genup() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(16), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.max_genup), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(16), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.max_genup), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
   Public Property is_spoplat() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(17), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.is_spoplat), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(17), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.is_spoplat), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
   Public Property poriz_zu() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(18), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.poriz_zu), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(18), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.poriz_zu), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
   Public Property platba_rc() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(19), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.platba_rc), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(19), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.platba_rc), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
   Public Property konstr_vs() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(20), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.konstr_vs), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(20), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.konstr_vs), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
   Public Property pk_sym() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(21), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.pk_sym), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(21), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.pk_sym), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
   Public Property tisk_sym() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(22), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.tisk_sym), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(22), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.tisk_sym), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
   Public Property txt_pk() As String
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(23), CDbHodnotaStringFix).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.txt_pk), CDbHodnotaStringFix).Hodnota
     End Get
     Set(ByVal Value As String)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(23), CDbHodnotaStringFix).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.txt_pk), CDbHodnotaStringFix).Hodnota = Value
     End Set
   End Property
 
   Public Property nast_ssymb() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(24), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.nast_ssymb), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(24), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.nast_ssymb), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
   Public Property kodpopl() As String
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(25), CDbHodnotaStringFix).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.kodpopl), CDbHodnotaStringFix).Hodnota
     End Get
     Set(ByVal Value As String)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(25), CDbHodnotaStringFix).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.kodpopl), CDbHodnotaStringFix).Hodnota = Value
     End Set
   End Property
 
   Public Property ucto_predp() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(26), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.ucto_predp), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(26), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.ucto_predp), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
   Public Property ucto_rplat() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(27), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.ucto_rplat), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(27), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.ucto_rplat), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
   Public Property sabl_zvyseni() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(28), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.sabl_zvyseni), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(28), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.sabl_zvyseni), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
   Public Property stav() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(29), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.stav), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(29), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CTypPohledavkyData.enUdaj.stav), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
