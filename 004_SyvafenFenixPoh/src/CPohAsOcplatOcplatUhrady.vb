@@ -13,35 +13,35 @@ Public Class CPohAsOcplatOcplatUhrady
 	''' <summary>ID úhrady</summary>
 	Public Property Id() As Integer
 		Get
-			Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(0), Fenix.Data.CDbHodnotaInt32).Hodnota
+			Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CPohAsOcplatOcplatUhradyData.enUdaj.id_as_ocplat_ocplat_uhrady), Fenix.Data.CDbHodnotaInt32).Hodnota
 		End Get
 		Set(ByVal Value As Integer)
 			' The state changes only when the new value differs, so re-assigning a loaded
 			' value does not mark the record changed.
 			If (Value <> Me.Id) Then Spol.Funkce.ZmenitDbStavPriZmeneObjektu(Me.mDbStav)
-			CType(Me.DataObj.PoleDbHodnot.DatHodnotu(0), Fenix.Data.CDbHodnotaInt32).Hodnota = Value
+			CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CPohAsOcplatOcplatUhradyData.enUdaj.id_as_ocplat_ocplat_uhrady), Fenix.Data.CDbHodnotaInt32).Hodnota = Value
 		End Set
 	End Property
 
 	''' <summary>Odkaz na kladný předpis (ID poh_hlavicka)</summary>
 	Public Property KladnyPredpisId() As Integer
 		Get
-			Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(1), Fenix.Data.CDbHodnotaInt32).Hodnota
+			Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CPohAsOcplatOcplatUhradyData.enUdaj.predpis_ocplat_id), Fenix.Data.CDbHodnotaInt32).Hodnota
 		End Get
 		Set(ByVal Value As Integer)
 			If (Value <> Me.KladnyPredpisId) Then Spol.Funkce.ZmenitDbStavPriZmeneObjektu(Me.mDbStav)
-			CType(Me.DataObj.PoleDbHodnot.DatHodnotu(1), Fenix.Data.CDbHodnotaInt32).Hodnota = Value
+			CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CPohAsOcplatOcplatUhradyData.enUdaj.predpis_ocplat_id), Fenix.Data.CDbHodnotaInt32).Hodnota = Value
 		End Set
 	End Property
 
 	''' <summary>Odkaz na záporný předpis (ID poh_hlavicka)</summary>
 	Public Property ZapornyPredpisId() As Integer
 		Get
-			Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(2), Fenix.Data.CDbHodnotaInt32).Hodnota
+			Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CPohAsOcplatOcplatUhradyData.enUdaj.uhrada_ocplat_id), Fenix.Data.CDbHodnotaInt32).Hodnota
 		End Get
 		Set(ByVal Value As Integer)
 			If (Value <> Me.ZapornyPredpisId) Then Spol.Funkce.ZmenitDbStavPriZmeneObjektu(Me.mDbStav)
-			CType(Me.DataObj.PoleDbHodnot.DatHodnotu(2), Fenix.Data.CDbHodnotaInt32).Hodnota = Value
+			CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CPohAsOcplatOcplatUhradyData.enUdaj.uhrada_ocplat_id), Fenix.Data.CDbHodnotaInt32).Hodnota = Value
 		End Set
 	End Property
 
@@ -49,11 +49,11 @@ Public Class CPohAsOcplatOcplatUhrady
 	'''<para>Záporná hodnota slouží k odúčtování správného kladného i záporného předpisu.</para></summary>
 	Public Property Castka() As Decimal
 		Get
-			Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(3), Fenix.Data.CDbHodnotaDecimal).Hodnota
+			Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CPohAsOcplatOcplatUhradyData.enUdaj.uhrazena_castka), Fenix.Data.CDbHodnotaDecimal).Hodnota
 		End Get
 		Set(ByVal Value As Decimal)
 			If (Value <> Me.Castka) Then Spol.Funkce.ZmenitDbStavPriZmeneObjektu(Me.mDbStav)
-			CType(Me.DataObj.PoleDbHodnot.DatHodnotu(3), Fenix.Data.CDbHodnotaDecimal).Hodnota = Value
+			CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CPohAsOcplatOcplatUhradyData.enUdaj.uhrazena_castka), Fenix.Data.CDbHodnotaDecimal).Hodnota = Value
 		End Set
 	End Property
 
@@ -61,22 +61,22 @@ Public Class CPohAsOcplatOcplatUhrady
 	'''<summary>Kód vzniku úhrady</summary>
 	Public Property Flagy() As Integer
 		Get
-			Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(4), Fenix.Data.CDbHodnotaInt32).Hodnota
+			Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CPohAsOcplatOcplatUhradyData.enUdaj.flagy), Fenix.Data.CDbHodnotaInt32).Hodnota
 		End Get
 		Set(ByVal Value As Integer)
 			If (Value <> Me.Flagy) Then Spol.Funkce.ZmenitDbStavPriZmeneObjektu(Me.mDbStav)
-			CType(Me.DataObj.PoleDbHodnot.DatHodnotu(4), Fenix.Data.CDbHodnotaInt32).Hodnota = Value
+			CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CPohAsOcplatOcplatUhradyData.enUdaj.flagy), Fenix.Data.CDbHodnotaInt32).Hodnota = Value
 		End Set
 	End Property
 
 	''' <summary>NE SVISI NIC</summary>
 	Public Property Poznamka() As String
 		Get
-			Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(5), Fenix.Data.CDbHodnotaStringFix).Hodnota
+			Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CPohAsOcplatOcplatUhradyData.enUdaj.poznamka), Fenix.Data.CDbHodnotaStringFix).Hodnota
 		End Get
 		Set(ByVal Value As String)
 			If (Value <> Me.Poznamka) Then Spol.Funkce.ZmenitDbStavPriZmeneObjektu(Me.mDbStav)
-			CType(Me.DataObj.PoleDbHodnot.DatHodnotu(5), Fenix.Data.CDbHodnotaStringFix).Hodnota = Value
+			CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CPohAsOcplatOcplatUhradyData.enUdaj.poznamka), Fenix.Data.CDbHodnotaStringFix).Hodnota = Value
 		End Set
 	End Property
 
