@@ -17,13 +17,13 @@ Public Class CPohAdrDluznik
 	''' </summary>
 	Public Property Id() As Integer
 		Get
-			Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(0), Fenix.Data.CDbHodnotaInt32).Hodnota
+			Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Poh.Data.CPohAdrDluznikData.enUdaj.id_adr_dluznik), Fenix.Data.CDbHodnotaInt32).Hodnota
 		End Get
 		Set(ByVal Value As Integer)
 			' The state changes only when the new value differs, so assigning the same value
 			' leaves a loaded row marked as unchanged.
 			If (Value <> Me.Id) Then Spol.Funkce.ZmenitDbStavPriZmeneObjektu(Me.mDbStav)
-			CType(Me.DataObj.PoleDbHodnot.DatHodnotu(0), Fenix.Data.CDbHodnotaInt32).Hodnota = Value
+			CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Poh.Data.CPohAdrDluznikData.enUdaj.id_adr_dluznik), Fenix.Data.CDbHodnotaInt32).Hodnota = Value
 		End Set
 	End Property
 
@@ -32,11 +32,11 @@ Public Class CPohAdrDluznik
 	''' </summary>
 	Public Property DluznikId() As Integer
 		Get
-			Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(1), Fenix.Data.CDbHodnotaInt32).Hodnota
+			Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Poh.Data.CPohAdrDluznikData.enUdaj.dluznik), Fenix.Data.CDbHodnotaInt32).Hodnota
 		End Get
 		Set(ByVal Value As Integer)
 			If (Value <> Me.DluznikId) Then Spol.Funkce.ZmenitDbStavPriZmeneObjektu(Me.mDbStav)
-			CType(Me.DataObj.PoleDbHodnot.DatHodnotu(1), Fenix.Data.CDbHodnotaInt32).Hodnota = Value
+			CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Poh.Data.CPohAdrDluznikData.enUdaj.dluznik), Fenix.Data.CDbHodnotaInt32).Hodnota = Value
 		End Set
 	End Property
 
@@ -46,7 +46,7 @@ Public Class CPohAdrDluznik
 	''' <value>Interní ID adresy</value>
 	Public Property KdfAdresaId() As Integer
 		Get
-			Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(2), Fenix.Data.CDbHodnotaInt32).Hodnota
+			Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Poh.Data.CPohAdrDluznikData.enUdaj.adresa), Fenix.Data.CDbHodnotaInt32).Hodnota
 		End Get
 		Set(ByVal Value As Integer)
 			' Changing the address id drops the cached CKdfAdresa, so the next KdfAdresa read
@@ -55,7 +55,7 @@ Public Class CPohAdrDluznik
 				Me.mKdfAdresa = Nothing
 				Spol.Funkce.ZmenitDbStavPriZmeneObjektu(Me.mDbStav)
 			End If
-			CType(Me.DataObj.PoleDbHodnot.DatHodnotu(2), Fenix.Data.CDbHodnotaInt32).Hodnota = Value
+			CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Poh.Data.CPohAdrDluznikData.enUdaj.adresa), Fenix.Data.CDbHodnotaInt32).Hodnota = Value
 		End Set
 	End Property
 
@@ -64,11 +64,11 @@ Public Class CPohAdrDluznik
 	''' </summary>
 	Public Property adr_reg() As Integer
 		Get
-			Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(3), Fenix.Data.CDbHodnotaInt32).Hodnota
+			Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Poh.Data.CPohAdrDluznikData.enUdaj.adr_reg), Fenix.Data.CDbHodnotaInt32).Hodnota
 		End Get
 		Set(ByVal Value As Integer)
 			If (Value <> Me.adr_reg) Then Spol.Funkce.ZmenitDbStavPriZmeneObjektu(Me.mDbStav)
-			CType(Me.DataObj.PoleDbHodnot.DatHodnotu(3), Fenix.Data.CDbHodnotaInt32).Hodnota = Value
+			CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Poh.Data.CPohAdrDluznikData.enUdaj.adr_reg), Fenix.Data.CDbHodnotaInt32).Hodnota = Value
 		End Set
 	End Property
 
@@ -77,11 +77,11 @@ Public Class CPohAdrDluznik
 	''' </summary>
 	Public Property typ_adr() As String
 		Get
-			Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(4), Fenix.Data.CDbHodnotaStringFix).Hodnota
+			Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Poh.Data.CPohAdrDluznikData.enUdaj.typ_adr), Fenix.Data.CDbHodnotaStringFix).Hodnota
 		End Get
 		Set(ByVal Value As String)
 			If (Value <> Me.typ_adr) Then Spol.Funkce.ZmenitDbStavPriZmeneObjektu(Me.mDbStav)
-			CType(Me.DataObj.PoleDbHodnot.DatHodnotu(4), Fenix.Data.CDbHodnotaStringFix).Hodnota = Value
+			CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Poh.Data.CPohAdrDluznikData.enUdaj.typ_adr), Fenix.Data.CDbHodnotaStringFix).Hodnota = Value
 		End Set
 	End Property
 
@@ -91,11 +91,11 @@ Public Class CPohAdrDluznik
 	''' <remarks>Na prioritni adresy se posilaj uo dopisy a pod.</remarks>
 	Public Property adr_master() As Short
 		Get
-			Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(5), Fenix.Data.CDbHodnotaInt16).Hodnota
+			Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Poh.Data.CPohAdrDluznikData.enUdaj.adr_master), Fenix.Data.CDbHodnotaInt16).Hodnota
 		End Get
 		Set(ByVal Value As Short)
 			If (Value <> Me.adr_master) Then Spol.Funkce.ZmenitDbStavPriZmeneObjektu(Me.mDbStav)
-			CType(Me.DataObj.PoleDbHodnot.DatHodnotu(5), Fenix.Data.CDbHodnotaInt16).Hodnota = Value
+			CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Poh.Data.CPohAdrDluznikData.enUdaj.adr_master), Fenix.Data.CDbHodnotaInt16).Hodnota = Value
 		End Set
 	End Property
 
