@@ -23,8 +23,8 @@ Public Class CTypOcplat
 #Region "Konstrukce + Inicializace"
     ''' <summary>
     ''' Holds the column values by position: 0 id, 1 owner ICO, 2 receivable type id, 3
-    ''' character, 4 description, 5 pairing priority. Every property reads and writes through
-    ''' these indexes.
+    ''' character, 4 description, 5 pairing priority. Every property reads and writes them
+    ''' through their enUdaj members.
     ''' </summary>
     Private mDataObj As CTypOcplatData
     Private mSezUctovani As CTypOcplatUctoSez
@@ -50,10 +50,10 @@ Public Class CTypOcplat
         If Not JeToPismenoBezDiakritikyNeboMezera(aZnak) Then Throw New Exception("Parametr 'aZnak' musí být mezera nebo písmeno bez diakritiky.")
 
         ' The Id stays -1 until the record is written.
-        CType(Me.DataObj.PoleDbHodnot.DatHodnotu(0), CDbHodnotaInt32).Hodnota = -1
-        CType(Me.DataObj.PoleDbHodnot.DatHodnotu(1), CDbHodnotaDecimal).Hodnota = aIco
-        CType(Me.DataObj.PoleDbHodnot.DatHodnotu(2), CDbHodnotaInt32).Hodnota = aIdTypuPohledavky
-        CType(Me.DataObj.PoleDbHodnot.DatHodnotu(3), CDbHodnotaStringFix).Hodnota = CStr(aZnak)
+        CType(Me.DataObj.PoleDbHodnot.DatHodnotu(CTypOcplatData.enUdaj.typ_ocplat_id), CDbHodnotaInt32).Hodnota = -1
+        CType(Me.DataObj.PoleDbHodnot.DatHodnotu(CTypOcplatData.enUdaj.ico), CDbHodnotaDecimal).Hodnota = aIco
+        CType(Me.DataObj.PoleDbHodnot.DatHodnotu(CTypOcplatData.enUdaj.typ_pohl), CDbHodnotaInt32).Hodnota = aIdTypuPohledavky
+        CType(Me.DataObj.PoleDbHodnot.DatHodnotu(CTypOcplatData.enUdaj.typ_ocplat_znak), CDbHodnotaStringFix).Hodnota = CStr(aZnak)
     End Sub
 
     REM(private) inicializace
@@ -78,7 +78,7 @@ Public Class CTypOcplat
     ''' </summary>
     Public ReadOnly Property Id As Int32
         Get
-            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(0), CDbHodnotaInt32).Hodnota
+            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(CTypOcplatData.enUdaj.typ_ocplat_id), CDbHodnotaInt32).Hodnota
         End Get
     End Property
     ''' <summary>
@@ -88,7 +88,7 @@ Public Class CTypOcplat
         Get
             ' A new CIco is built on every read, so changing the returned object does not
             ' change the stored ICO.
-            Return New CIco With {.Hodnota = CStr(CType(Me.DataObj.PoleDbHodnot.DatHodnotu(1), CDbHodnotaDecimal).Hodnota)}
+            Return New CIco With {.Hodnota = CStr(CType(Me.DataObj.PoleDbHodnot.DatHodnotu(CTypOcplatData.enUdaj.ico), CDbHodnotaDecimal).Hodnota)}
         End Get
     End Property
     ''' <summary>
@@ -96,7 +96,7 @@ Public Class CTypOcplat
     ''' </summary>
     Public ReadOnly Property typ_pohl_id As Int32
         Get
-            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(2), CDbHodnotaInt32).Hodnota
+            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(CTypOcplatData.enUdaj.typ_pohl), CDbHodnotaInt32).Hodnota
         End Get
     End Property
     ''' <summary>
@@ -106,7 +106,7 @@ Public Class CTypOcplat
     ''' </summary>
     Public ReadOnly Property typ_ocplat_znak As String
         Get
-            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(3), CDbHodnotaStringFix).Hodnota
+            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(CTypOcplatData.enUdaj.typ_ocplat_znak), CDbHodnotaStringFix).Hodnota
         End Get
     End Property
     ''' <summary>
@@ -114,14 +114,14 @@ Public Class CTypOcplat
     ''' </summary>
     Public Property typ_ocplat_popis As String
         Get
-            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(4), CDbHodnotaStringFix).Hodnota
+            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(CTypOcplatData.enUdaj.typ_ocplat_popis), CDbHodnotaStringFix).Hodnota
         End Get
         Set(value As String)
             ' The state changes only when the value really differs, so assigning the current
             ' value leaves nothing to save.
             If Me.typ_ocplat_popis <> value Then
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
-                CType(Me.DataObj.PoleDbHodnot.DatHodnotu(4), CDbHodnotaStringFix).Hodnota = value
+                CType(Me.DataObj.PoleDbHodnot.DatHodnotu(CTypOcplatData.enUdaj.typ_ocplat_popis), CDbHodnotaStringFix).Hodnota = value
             End If
         End Set
     End Property
@@ -131,13 +131,13 @@ Public Class CTypOcplat
     ''' </summary>
     Public Property prior_parovani_uhrad As Short
         Get
-            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(5), CDbHodnotaInt16).Hodnota
+            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(CTypOcplatData.enUdaj.prior_parovani_uhrad), CDbHodnotaInt16).Hodnota
         End Get
         Set(value As Short)
             ' As with the description, an equal value does not mark the kind as changed.
             If Me.prior_parovani_uhrad <> value Then
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
-                CType(Me.DataObj.PoleDbHodnot.DatHodnotu(5), CDbHodnotaInt16).Hodnota = value
+                CType(Me.DataObj.PoleDbHodnot.DatHodnotu(CTypOcplatData.enUdaj.prior_parovani_uhrad), CDbHodnotaInt16).Hodnota = value
             End If
         End Set
     End Property
