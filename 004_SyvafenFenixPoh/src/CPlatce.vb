@@ -37,31 +37,31 @@ Public Class CPlatce
 
     Public Property Id() As Integer
         Get
-            ' Each property maps to a fixed slot in PoleDbHodnot; the index and the CDbHodnota
-            ' type in the cast must match the CDluznikData layout or the cast fails at run
-            ' time. Slot 17 has no property here.
-            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(0), Fenix.Data.CDbHodnotaInt32).Hodnota
+            ' Each property reads its slot in PoleDbHodnot by its CDluznikData.enUdaj member;
+            ' the CDbHodnota type in the cast must match that column or the cast fails at run
+            ' time. ukonceni has no property here.
+            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.dluznik), Fenix.Data.CDbHodnotaInt32).Hodnota
         End Get
         Set(ByVal Value As Integer)
-            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(0), Fenix.Data.CDbHodnotaInt32).Hodnota = Value
+            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.dluznik), Fenix.Data.CDbHodnotaInt32).Hodnota = Value
         End Set
     End Property
 
     Public Property ico() As Decimal
         Get
-            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(1), Fenix.Data.CDbHodnotaDecimal).Hodnota
+            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.ico), Fenix.Data.CDbHodnotaDecimal).Hodnota
         End Get
         Set(ByVal Value As Decimal)
-            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(1), Fenix.Data.CDbHodnotaDecimal).Hodnota = Value
+            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.ico), Fenix.Data.CDbHodnotaDecimal).Hodnota = Value
         End Set
     End Property
 
     Public Property cis_dluz() As String
         Get
-            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(2), Fenix.Data.CDbHodnotaStringFix).Hodnota
+            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.cis_dluz), Fenix.Data.CDbHodnotaStringFix).Hodnota
         End Get
         Set(ByVal Value As String)
-            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(2), Fenix.Data.CDbHodnotaStringFix).Hodnota = Value
+            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.cis_dluz), Fenix.Data.CDbHodnotaStringFix).Hodnota = Value
         End Set
     End Property
 
@@ -70,10 +70,10 @@ Public Class CPlatce
             ' Name fields are right-trimmed on both read and write because they are
             ' fixed-width strings; cis_dluz, evidence, spojcislo and cislo_pro_trideni are
             ' passed through untrimmed.
-            Return RTrim(CType(Me.DataObj.PoleDbHodnot.DatHodnotu(3), Fenix.Data.CDbHodnotaStringFix).Hodnota)
+            Return RTrim(CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.jm_dluz), Fenix.Data.CDbHodnotaStringFix).Hodnota)
         End Get
         Set(ByVal Value As String)
-            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(3), Fenix.Data.CDbHodnotaStringFix).Hodnota = RTrim(Value)
+            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.jm_dluz), Fenix.Data.CDbHodnotaStringFix).Hodnota = RTrim(Value)
         End Set
     End Property
 
@@ -82,136 +82,136 @@ Public Class CPlatce
     ''' </summary>
     Public Property typ_dluz() As Short
         Get
-            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(4), Fenix.Data.CDbHodnotaInt16).Hodnota
+            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.typ_dluz), Fenix.Data.CDbHodnotaInt16).Hodnota
         End Get
         Set(ByVal Value As Short)
-            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(4), Fenix.Data.CDbHodnotaInt16).Hodnota = Value
+            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.typ_dluz), Fenix.Data.CDbHodnotaInt16).Hodnota = Value
         End Set
     End Property
 
     Public Property ztp() As Short
         Get
-            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(5), Fenix.Data.CDbHodnotaInt16).Hodnota
+            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.ztp), Fenix.Data.CDbHodnotaInt16).Hodnota
         End Get
         Set(ByVal Value As Short)
-            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(5), Fenix.Data.CDbHodnotaInt16).Hodnota = Value
+            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.ztp), Fenix.Data.CDbHodnotaInt16).Hodnota = Value
         End Set
     End Property
 
     Public Property duch() As Short
         Get
-            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(6), Fenix.Data.CDbHodnotaInt16).Hodnota
+            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.duch), Fenix.Data.CDbHodnotaInt16).Hodnota
         End Get
         Set(ByVal Value As Short)
-            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(6), Fenix.Data.CDbHodnotaInt16).Hodnota = Value
+            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.duch), Fenix.Data.CDbHodnotaInt16).Hodnota = Value
         End Set
     End Property
 
     Public Property AdresaId() As Integer
         Get
-            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(7), Fenix.Data.CDbHodnotaInt32).Hodnota
+            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.adresa), Fenix.Data.CDbHodnotaInt32).Hodnota
         End Get
         Set(ByVal Value As Integer)
-            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(7), Fenix.Data.CDbHodnotaInt32).Hodnota = Value
+            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.adresa), Fenix.Data.CDbHodnotaInt32).Hodnota = Value
         End Set
     End Property
 
     Public Property prev_reg() As Integer
         Get
-            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(8), Fenix.Data.CDbHodnotaInt32).Hodnota
+            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.prev_reg), Fenix.Data.CDbHodnotaInt32).Hodnota
         End Get
         Set(ByVal Value As Integer)
-            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(8), Fenix.Data.CDbHodnotaInt32).Hodnota = Value
+            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.prev_reg), Fenix.Data.CDbHodnotaInt32).Hodnota = Value
         End Set
     End Property
 
     Public Property evidence() As String
         Get
-            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(9), Fenix.Data.CDbHodnotaStringFix).Hodnota
+            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.evidence), Fenix.Data.CDbHodnotaStringFix).Hodnota
         End Get
         Set(ByVal Value As String)
-            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(9), Fenix.Data.CDbHodnotaStringFix).Hodnota = Value
+            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.evidence), Fenix.Data.CDbHodnotaStringFix).Hodnota = Value
         End Set
     End Property
 
     Public Property akt_dluznik() As Short
         Get
-            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(10), Fenix.Data.CDbHodnotaInt16).Hodnota
+            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.akt_dluznik), Fenix.Data.CDbHodnotaInt16).Hodnota
         End Get
         Set(ByVal Value As Short)
-            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(10), Fenix.Data.CDbHodnotaInt16).Hodnota = Value
+            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.akt_dluznik), Fenix.Data.CDbHodnotaInt16).Hodnota = Value
         End Set
     End Property
 
     Public Property id_zeme() As Short
         Get
-            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(11), Fenix.Data.CDbHodnotaInt16).Hodnota
+            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.id_zeme), Fenix.Data.CDbHodnotaInt16).Hodnota
         End Get
         Set(ByVal Value As Short)
-            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(11), Fenix.Data.CDbHodnotaInt16).Hodnota = Value
+            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.id_zeme), Fenix.Data.CDbHodnotaInt16).Hodnota = Value
         End Set
     End Property
 
     Public Property narozeni() As Date
         Get
-            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(12), Fenix.Data.CDbHodnotaDatumCas).Hodnota
+            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.narozeni), Fenix.Data.CDbHodnotaDatumCas).Hodnota
         End Get
         Set(ByVal Value As Date)
-            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(12), Fenix.Data.CDbHodnotaDatumCas).Hodnota = Value
+            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.narozeni), Fenix.Data.CDbHodnotaDatumCas).Hodnota = Value
         End Set
     End Property
 
     Public Property prijmeni() As String
         Get
-            Return RTrim(CType(Me.DataObj.PoleDbHodnot.DatHodnotu(13), Fenix.Data.CDbHodnotaStringFix).Hodnota)
+            Return RTrim(CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.prijmeni), Fenix.Data.CDbHodnotaStringFix).Hodnota)
         End Get
         Set(ByVal Value As String)
-            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(13), Fenix.Data.CDbHodnotaStringFix).Hodnota = RTrim(Value)
+            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.prijmeni), Fenix.Data.CDbHodnotaStringFix).Hodnota = RTrim(Value)
         End Set
     End Property
 
     Public Property jmeno() As String
         Get
-            Return RTrim(CType(Me.DataObj.PoleDbHodnot.DatHodnotu(14), Fenix.Data.CDbHodnotaStringFix).Hodnota)
+            Return RTrim(CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.jmeno), Fenix.Data.CDbHodnotaStringFix).Hodnota)
         End Get
         Set(ByVal Value As String)
-            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(14), Fenix.Data.CDbHodnotaStringFix).Hodnota = RTrim(Value)
+            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.jmeno), Fenix.Data.CDbHodnotaStringFix).Hodnota = RTrim(Value)
         End Set
     End Property
 
     Public Property titul_pred() As String
         Get
-            Return RTrim(CType(Me.DataObj.PoleDbHodnot.DatHodnotu(15), Fenix.Data.CDbHodnotaStringFix).Hodnota)
+            Return RTrim(CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.titul_pred), Fenix.Data.CDbHodnotaStringFix).Hodnota)
         End Get
         Set(ByVal Value As String)
-            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(15), Fenix.Data.CDbHodnotaStringFix).Hodnota = RTrim(Value)
+            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.titul_pred), Fenix.Data.CDbHodnotaStringFix).Hodnota = RTrim(Value)
         End Set
     End Property
 
     Public Property titul_za() As String
         Get
-            Return RTrim(CType(Me.DataObj.PoleDbHodnot.DatHodnotu(16), Fenix.Data.CDbHodnotaStringFix).Hodnota)
+            Return RTrim(CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.titul_za), Fenix.Data.CDbHodnotaStringFix).Hodnota)
         End Get
         Set(ByVal Value As String)
-            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(16), Fenix.Data.CDbHodnotaStringFix).Hodnota = RTrim(Value)
+            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.titul_za), Fenix.Data.CDbHodnotaStringFix).Hodnota = RTrim(Value)
         End Set
     End Property
 
     Public Property spojcislo() As String
         Get
-            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(18), Fenix.Data.CDbHodnotaStringFix).Hodnota
+            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.spojcislo), Fenix.Data.CDbHodnotaStringFix).Hodnota
         End Get
         Set(ByVal Value As String)
-            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(18), Fenix.Data.CDbHodnotaStringFix).Hodnota = Value
+            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.spojcislo), Fenix.Data.CDbHodnotaStringFix).Hodnota = Value
         End Set
     End Property
 
     Public Property cislo_pro_trideni() As String
         Get
-            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(19), Fenix.Data.CDbHodnotaStringFix).Hodnota
+            Return CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.cislo_pro_trideni), Fenix.Data.CDbHodnotaStringFix).Hodnota
         End Get
         Set(ByVal Value As String)
-            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(19), Fenix.Data.CDbHodnotaStringFix).Hodnota = Value
+            CType(Me.DataObj.PoleDbHodnot.DatHodnotu(Data.CDluznikData.enUdaj.cislo_pro_trideni), Fenix.Data.CDbHodnotaStringFix).Hodnota = Value
         End Set
     End Property
 
