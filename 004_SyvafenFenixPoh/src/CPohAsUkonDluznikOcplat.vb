@@ -25,42 +25,42 @@ Public Class CPohAsUkonDluznik
   Private mDbStav As enStavDbObjektu = enStavDbObjektu.NovyNezapsanyDoDb
   Public Property id_as_ukon_dluznik() As Integer
     Get
-      ' The index is the slot in PoleDbHodnot. CType throws InvalidCastException if that slot
+      ' The enUdaj member is the slot in PoleDbHodnot. CType throws InvalidCastException if that slot
       ' holds another value type.
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(0), CDbHodnotaInt32).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CPohAsUkonDluznikData.enUdaj.id_as_ukon_dluznik), CDbHodnotaInt32).Hodnota
     End Get
     Set(ByVal aValue As Integer)
       ' The comparison reads through the getter before the write. Setting an equal value leaves
       ' the state untouched, so it does not cause a database write.
       If aValue <> id_as_ukon_dluznik Then ZmenitDbStavPriZmeneObjektu(mDbStav)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(0), CDbHodnotaInt32).Hodnota = aValue
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CPohAsUkonDluznikData.enUdaj.id_as_ukon_dluznik), CDbHodnotaInt32).Hodnota = aValue
     End Set
   End Property
   Public Property ukon_id() As Integer
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(1), CDbHodnotaInt32).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CPohAsUkonDluznikData.enUdaj.ukon_id), CDbHodnotaInt32).Hodnota
     End Get
     Set(ByVal aValue As Integer)
       If aValue <> ukon_id Then ZmenitDbStavPriZmeneObjektu(mDbStav)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(1), CDbHodnotaInt32).Hodnota = aValue
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CPohAsUkonDluznikData.enUdaj.ukon_id), CDbHodnotaInt32).Hodnota = aValue
     End Set
   End Property
   Public Property dluznik_id() As Integer
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(2), CDbHodnotaInt32).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CPohAsUkonDluznikData.enUdaj.dluznik_id), CDbHodnotaInt32).Hodnota
     End Get
     Set(ByVal aValue As Integer)
       If aValue <> dluznik_id Then ZmenitDbStavPriZmeneObjektu(mDbStav)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(2), CDbHodnotaInt32).Hodnota = aValue
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CPohAsUkonDluznikData.enUdaj.dluznik_id), CDbHodnotaInt32).Hodnota = aValue
     End Set
   End Property
   Public Property adresa_id() As Integer
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(3), CDbHodnotaInt32).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CPohAsUkonDluznikData.enUdaj.adresa_id), CDbHodnotaInt32).Hodnota
     End Get
     Set(ByVal aValue As Integer)
       If aValue <> adresa_id Then ZmenitDbStavPriZmeneObjektu(mDbStav)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(3), CDbHodnotaInt32).Hodnota = aValue
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CPohAsUkonDluznikData.enUdaj.adresa_id), CDbHodnotaInt32).Hodnota = aValue
     End Set
   End Property
   ''' <summary>
@@ -107,38 +107,38 @@ Public Class CPohAsUkonOcplat
   End Sub
   Public Property id_as_ukon_ocplat() As Integer
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(0), CDbHodnotaInt32).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CPohAsUkonOcplatData.enUdaj.id_as_ukon_ocplat), CDbHodnotaInt32).Hodnota
     End Get
     Set(ByVal aValue As Integer)
       If aValue <> id_as_ukon_ocplat Then ZmenitDbStavPriZmeneObjektu(mDbStav)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(0), CDbHodnotaInt32).Hodnota = aValue
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CPohAsUkonOcplatData.enUdaj.id_as_ukon_ocplat), CDbHodnotaInt32).Hodnota = aValue
     End Set
   End Property
   Public Property ukon_id() As Integer
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(1), CDbHodnotaInt32).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CPohAsUkonOcplatData.enUdaj.ukon_id), CDbHodnotaInt32).Hodnota
     End Get
     Set(ByVal aValue As Integer)
       If aValue <> ukon_id Then ZmenitDbStavPriZmeneObjektu(mDbStav)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(1), CDbHodnotaInt32).Hodnota = aValue
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CPohAsUkonOcplatData.enUdaj.ukon_id), CDbHodnotaInt32).Hodnota = aValue
     End Set
   End Property
   Public Property ocplat_id() As Integer
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(2), CDbHodnotaInt32).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CPohAsUkonOcplatData.enUdaj.ocplat_id), CDbHodnotaInt32).Hodnota
     End Get
     Set(ByVal aValue As Integer)
       If aValue <> ocplat_id Then ZmenitDbStavPriZmeneObjektu(mDbStav)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(2), CDbHodnotaInt32).Hodnota = aValue
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CPohAsUkonOcplatData.enUdaj.ocplat_id), CDbHodnotaInt32).Hodnota = aValue
     End Set
   End Property
   Public Property castka() As Decimal
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(3), CDbHodnotaDecimal).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(CPohAsUkonOcplatData.enUdaj.castka), CDbHodnotaDecimal).Hodnota
     End Get
     Set(ByVal aValue As Decimal)
       If aValue <> castka Then ZmenitDbStavPriZmeneObjektu(mDbStav)
-      CType(DataObj.PoleDbHodnot.DatHodnotu(3), CDbHodnotaDecimal).Hodnota = aValue
+      CType(DataObj.PoleDbHodnot.DatHodnotu(CPohAsUkonOcplatData.enUdaj.castka), CDbHodnotaDecimal).Hodnota = aValue
     End Set
   End Property
   Public Sub NastavitStavKeSmazani()
