@@ -28,10 +28,10 @@ Public Class CUcetniSablona
 
     Public Property Id() As Short
         Get
-            Return CType(DataObj.PoleDbHodnot.DatHodnotu(0), CDbHodnotaInt16).Hodnota
+            Return CType(DataObj.PoleDbHodnot.DatHodnotu(CUcetniSablonaData.enUdaj.id_sab), CDbHodnotaInt16).Hodnota
         End Get
         Set(ByVal Value As Short)
-            CType(DataObj.PoleDbHodnot.DatHodnotu(0), CDbHodnotaInt16).Hodnota = Value
+            CType(DataObj.PoleDbHodnot.DatHodnotu(CUcetniSablonaData.enUdaj.id_sab), CDbHodnotaInt16).Hodnota = Value
         End Set
     End Property
 
@@ -52,28 +52,28 @@ Public Class CUcetniSablona
 
     Public Property typ_pred() As Short
         Get
-            Return CType(DataObj.PoleDbHodnot.DatHodnotu(1), CDbHodnotaInt16).Hodnota
+            Return CType(DataObj.PoleDbHodnot.DatHodnotu(CUcetniSablonaData.enUdaj.typ_pred), CDbHodnotaInt16).Hodnota
         End Get
         Set(ByVal Value As Short)
-            CType(DataObj.PoleDbHodnot.DatHodnotu(1), CDbHodnotaInt16).Hodnota = Value
+            CType(DataObj.PoleDbHodnot.DatHodnotu(CUcetniSablonaData.enUdaj.typ_pred), CDbHodnotaInt16).Hodnota = Value
         End Set
     End Property
 
     Public Property txt_sab() As String
         Get
-            Return CType(DataObj.PoleDbHodnot.DatHodnotu(2), CDbHodnotaStringFix).Hodnota
+            Return CType(DataObj.PoleDbHodnot.DatHodnotu(CUcetniSablonaData.enUdaj.txt_sab), CDbHodnotaStringFix).Hodnota
         End Get
         Set(ByVal Value As String)
-            CType(DataObj.PoleDbHodnot.DatHodnotu(2), CDbHodnotaStringFix).Hodnota = Value
+            CType(DataObj.PoleDbHodnot.DatHodnotu(CUcetniSablonaData.enUdaj.txt_sab), CDbHodnotaStringFix).Hodnota = Value
         End Set
     End Property
 
     Public Property koef_sab() As Short
         Get
-            Return CType(DataObj.PoleDbHodnot.DatHodnotu(3), CDbHodnotaInt16).Hodnota
+            Return CType(DataObj.PoleDbHodnot.DatHodnotu(CUcetniSablonaData.enUdaj.koef_sab), CDbHodnotaInt16).Hodnota
         End Get
         Set(ByVal Value As Short)
-            CType(DataObj.PoleDbHodnot.DatHodnotu(3), CDbHodnotaInt16).Hodnota = Value
+            CType(DataObj.PoleDbHodnot.DatHodnotu(CUcetniSablonaData.enUdaj.koef_sab), CDbHodnotaInt16).Hodnota = Value
         End Set
     End Property
 
