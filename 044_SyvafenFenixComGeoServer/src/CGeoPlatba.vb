@@ -49,9 +49,9 @@ Public Class CGeoPlatba
 	Public ReadOnly Property Id As Int32
 		Get
 			' Each property reads a fixed slot of PoleDbHodnot, and DirectCast throws
-			' InvalidCastException if the value in that slot is not of the cast type. Slot numbers
-			' and value types must therefore stay in step with the data class.
-			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(0), CDbHodnotaInt32).Hodnota
+			' InvalidCastException if the value in that slot is not of the cast type. The enUdaj
+			' members and value types must therefore stay in step with the data class.
+			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.platba_id), CDbHodnotaInt32).Hodnota
 		End Get
 	End Property
 
@@ -61,7 +61,7 @@ Public Class CGeoPlatba
 	''' </summary>
 	Public Property ico_majitele As Decimal
 		Get
-			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(1), CDbHodnotaDecimal).Hodnota
+			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.ico_majitele), CDbHodnotaDecimal).Hodnota
 		End Get
 		Set(ByVal aHodnota As Decimal)
 			' Assigning the value already stored is allowed in any state and leaves the state
@@ -79,13 +79,13 @@ Public Class CGeoPlatba
 			End If
 
 			' This also runs when the value is unchanged, so the same value is stored again.
-			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(1), CDbHodnotaDecimal).Hodnota = aHodnota
+			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.ico_majitele), CDbHodnotaDecimal).Hodnota = aHodnota
 		End Set
 	End Property
 
 	Public Property zdroj As String
 		Get
-			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(2), CDbHodnotaStringFix).Hodnota
+			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.zdroj), CDbHodnotaStringFix).Hodnota
 		End Get
 		Set(ByVal aHodnota As String)
 			' VB string comparison treats Nothing and an empty string as equal. Replacing one with
@@ -99,13 +99,13 @@ Public Class CGeoPlatba
 				End If
 			End If
 
-			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(2), CDbHodnotaStringFix).Hodnota = aHodnota
+			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.zdroj), CDbHodnotaStringFix).Hodnota = aHodnota
 		End Set
 	End Property
 
 	Public Property kod_poplatku As Decimal
 		Get
-			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(3), CDbHodnotaDecimal).Hodnota
+			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.kod_poplatku), CDbHodnotaDecimal).Hodnota
 		End Get
 		Set(ByVal aHodnota As Decimal)
 			If (aHodnota <> Me.kod_poplatku) Then
@@ -116,13 +116,13 @@ Public Class CGeoPlatba
 				End If
 			End If
 
-			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(3), CDbHodnotaDecimal).Hodnota = aHodnota
+			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.kod_poplatku), CDbHodnotaDecimal).Hodnota = aHodnota
 		End Set
 	End Property
 
 	Public Property kod_banky As String
 		Get
-			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(4), CDbHodnotaStringFix).Hodnota
+			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.kod_banky), CDbHodnotaStringFix).Hodnota
 		End Get
 		Set(ByVal aHodnota As String)
 			If (aHodnota <> Me.kod_banky) Then
@@ -133,13 +133,13 @@ Public Class CGeoPlatba
 				End If
 			End If
 
-			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(4), CDbHodnotaStringFix).Hodnota = aHodnota
+			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.kod_banky), CDbHodnotaStringFix).Hodnota = aHodnota
 		End Set
 	End Property
 
 	Public Property cislo_uctu As String
 		Get
-			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(5), CDbHodnotaStringFix).Hodnota
+			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.cislo_uctu), CDbHodnotaStringFix).Hodnota
 		End Get
 		Set(ByVal aHodnota As String)
 			If (aHodnota <> Me.cislo_uctu) Then
@@ -150,13 +150,13 @@ Public Class CGeoPlatba
 				End If
 			End If
 
-			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(5), CDbHodnotaStringFix).Hodnota = aHodnota
+			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.cislo_uctu), CDbHodnotaStringFix).Hodnota = aHodnota
 		End Set
 	End Property
 
 	Public Property vs As Decimal
 		Get
-			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(6), CDbHodnotaDecimal).Hodnota
+			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.vs), CDbHodnotaDecimal).Hodnota
 		End Get
 		Set(ByVal aHodnota As Decimal)
 			If (aHodnota <> Me.vs) Then
@@ -167,13 +167,13 @@ Public Class CGeoPlatba
 				End If
 			End If
 
-			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(6), CDbHodnotaDecimal).Hodnota = aHodnota
+			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.vs), CDbHodnotaDecimal).Hodnota = aHodnota
 		End Set
 	End Property
 
 	Public Property ss As String
 		Get
-			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(7), CDbHodnotaStringFix).Hodnota
+			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.ss), CDbHodnotaStringFix).Hodnota
 		End Get
 		Set(ByVal aHodnota As String)
 			If (aHodnota <> Me.ss) Then
@@ -184,13 +184,13 @@ Public Class CGeoPlatba
 				End If
 			End If
 
-			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(7), CDbHodnotaStringFix).Hodnota = aHodnota
+			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.ss), CDbHodnotaStringFix).Hodnota = aHodnota
 		End Set
 	End Property
 
 	Public Property dopln_vs As Decimal
 		Get
-			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(8), CDbHodnotaDecimal).Hodnota
+			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.dopln_vs), CDbHodnotaDecimal).Hodnota
 		End Get
 		Set(ByVal aHodnota As Decimal)
 			If (aHodnota <> Me.dopln_vs) Then
@@ -201,13 +201,13 @@ Public Class CGeoPlatba
 				End If
 			End If
 
-			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(8), CDbHodnotaDecimal).Hodnota = aHodnota
+			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.dopln_vs), CDbHodnotaDecimal).Hodnota = aHodnota
 		End Set
 	End Property
 
 	Public Property datum_platby As Date
 		Get
-			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(9), CDbHodnotaDatumCas).Hodnota
+			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.datum_platby), CDbHodnotaDatumCas).Hodnota
 		End Get
 		Set(ByVal aHodnota As Date)
 			If (aHodnota <> Me.datum_platby) Then
@@ -218,7 +218,7 @@ Public Class CGeoPlatba
 				End If
 			End If
 
-			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(9), CDbHodnotaDatumCas).Hodnota = aHodnota
+			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.datum_platby), CDbHodnotaDatumCas).Hodnota = aHodnota
 		End Set
 	End Property
 
@@ -227,7 +227,7 @@ Public Class CGeoPlatba
 	''' </remarks>
 	Public Property kc As Decimal
 		Get
-			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(10), CDbHodnotaDecimal).Hodnota
+			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.kc), CDbHodnotaDecimal).Hodnota
 		End Get
 		Set(ByVal aHodnota As Decimal)
 			If (aHodnota <> Me.kc) Then
@@ -238,13 +238,13 @@ Public Class CGeoPlatba
 				End If
 			End If
 
-			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(10), CDbHodnotaDecimal).Hodnota = aHodnota
+			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.kc), CDbHodnotaDecimal).Hodnota = aHodnota
 		End Set
 	End Property
 
 	Public Property naucetdne As Date
 		Get
-			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(11), CDbHodnotaDatumCas).Hodnota
+			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.naucetdne), CDbHodnotaDatumCas).Hodnota
 		End Get
 		Set(ByVal aHodnota As Date)
 			If (aHodnota <> Me.naucetdne) Then
@@ -255,13 +255,13 @@ Public Class CGeoPlatba
 				End If
 			End If
 
-			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(11), CDbHodnotaDatumCas).Hodnota = aHodnota
+			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.naucetdne), CDbHodnotaDatumCas).Hodnota = aHodnota
 		End Set
 	End Property
 
 	Public Property cislo_dokladu As Decimal
 		Get
-			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(12), CDbHodnotaDecimal).Hodnota
+			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.cislo_dokladu), CDbHodnotaDecimal).Hodnota
 		End Get
 		Set(ByVal aHodnota As Decimal)
 			If (aHodnota <> Me.cislo_dokladu) Then
@@ -272,7 +272,7 @@ Public Class CGeoPlatba
 				End If
 			End If
 
-			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(12), CDbHodnotaDecimal).Hodnota = aHodnota
+			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.cislo_dokladu), CDbHodnotaDecimal).Hodnota = aHodnota
 		End Set
 	End Property
 
@@ -281,7 +281,7 @@ Public Class CGeoPlatba
 	''' </remarks>
 	Public Property ucetmesic As Decimal
 		Get
-			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(13), CDbHodnotaDecimal).Hodnota
+			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.ucetmesic), CDbHodnotaDecimal).Hodnota
 		End Get
 		Set(ByVal aHodnota As Decimal)
 			If (aHodnota <> Me.ucetmesic) Then
@@ -292,7 +292,7 @@ Public Class CGeoPlatba
 				End If
 			End If
 
-			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(13), CDbHodnotaDecimal).Hodnota = aHodnota
+			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.ucetmesic), CDbHodnotaDecimal).Hodnota = aHodnota
 		End Set
 	End Property
 
@@ -301,7 +301,7 @@ Public Class CGeoPlatba
 	''' </remarks>
 	Public Property ucetrok As Decimal
 		Get
-			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(14), CDbHodnotaDecimal).Hodnota
+			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.ucetrok), CDbHodnotaDecimal).Hodnota
 		End Get
 		Set(ByVal aHodnota As Decimal)
 			If (aHodnota <> Me.ucetrok) Then
@@ -312,13 +312,13 @@ Public Class CGeoPlatba
 				End If
 			End If
 
-			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(14), CDbHodnotaDecimal).Hodnota = aHodnota
+			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.ucetrok), CDbHodnotaDecimal).Hodnota = aHodnota
 		End Set
 	End Property
 
 	Public Property davka As Decimal
 		Get
-			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(15), CDbHodnotaDecimal).Hodnota
+			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.davka), CDbHodnotaDecimal).Hodnota
 		End Get
 		Set(ByVal aHodnota As Decimal)
 			If (aHodnota <> Me.davka) Then
@@ -329,13 +329,13 @@ Public Class CGeoPlatba
 				End If
 			End If
 
-			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(15), CDbHodnotaDecimal).Hodnota = aHodnota
+			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.davka), CDbHodnotaDecimal).Hodnota = aHodnota
 		End Set
 	End Property
 
 	Public Property record As String
 		Get
-			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(16), CDbHodnotaStringFix).Hodnota
+			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.record), CDbHodnotaStringFix).Hodnota
 		End Get
 		Set(ByVal aHodnota As String)
 			' Unlike every other field, record has no state check, so it is the only value that
@@ -345,13 +345,13 @@ Public Class CGeoPlatba
 				Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
 			End If
 
-			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(16), CDbHodnotaStringFix).Hodnota = aHodnota
+			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.record), CDbHodnotaStringFix).Hodnota = aHodnota
 		End Set
 	End Property
 
 	Public Property syntetika_par As Short
 		Get
-			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(17), CDbHodnotaInt16).Hodnota
+			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.syntetika_par), CDbHodnotaInt16).Hodnota
 		End Get
 		Set(ByVal aHodnota As Short)
 			If (aHodnota <> Me.syntetika_par) Then
@@ -362,13 +362,13 @@ Public Class CGeoPlatba
 				End If
 			End If
 
-			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(17), CDbHodnotaInt16).Hodnota = aHodnota
+			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.syntetika_par), CDbHodnotaInt16).Hodnota = aHodnota
 		End Set
 	End Property
 
 	Public Property analytika_par As Short
 		Get
-			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(18), CDbHodnotaInt16).Hodnota
+			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.analytika_par), CDbHodnotaInt16).Hodnota
 		End Get
 		Set(ByVal aHodnota As Short)
 			If (aHodnota <> Me.analytika_par) Then
@@ -379,13 +379,13 @@ Public Class CGeoPlatba
 				End If
 			End If
 
-			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(18), CDbHodnotaInt16).Hodnota = aHodnota
+			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.analytika_par), CDbHodnotaInt16).Hodnota = aHodnota
 		End Set
 	End Property
 
 	Public Property popis As String
 		Get
-			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(19), CDbHodnotaStringFix).Hodnota
+			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.popis), CDbHodnotaStringFix).Hodnota
 		End Get
 		Set(ByVal aHodnota As String)
 			If (aHodnota <> Me.popis) Then
@@ -396,13 +396,13 @@ Public Class CGeoPlatba
 				End If
 			End If
 
-			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(19), CDbHodnotaStringFix).Hodnota = aHodnota
+			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.popis), CDbHodnotaStringFix).Hodnota = aHodnota
 		End Set
 	End Property
 
 	Public Property zpracovano As String
 		Get
-			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(20), CDbHodnotaStringFix).Hodnota
+			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.zpracovano), CDbHodnotaStringFix).Hodnota
 		End Get
 		Set(ByVal aHodnota As String)
 			If (aHodnota <> Me.zpracovano) Then
@@ -413,7 +413,7 @@ Public Class CGeoPlatba
 				End If
 			End If
 
-			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(20), CDbHodnotaStringFix).Hodnota = aHodnota
+			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.zpracovano), CDbHodnotaStringFix).Hodnota = aHodnota
 		End Set
 	End Property
 
@@ -422,7 +422,7 @@ Public Class CGeoPlatba
 	''' </remarks>
 	Public Property user_login As String
 		Get
-			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(21), CDbHodnotaStringFix).Hodnota
+			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.user_login), CDbHodnotaStringFix).Hodnota
 		End Get
 		Set(ByVal aHodnota As String)
 			If (aHodnota <> Me.user_login) Then
@@ -433,13 +433,13 @@ Public Class CGeoPlatba
 				End If
 			End If
 
-			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(21), CDbHodnotaStringFix).Hodnota = aHodnota
+			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.user_login), CDbHodnotaStringFix).Hodnota = aHodnota
 		End Set
 	End Property
 
 	Public Property lastupdate As Date
 		Get
-			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(22), CDbHodnotaDatumCas).Hodnota
+			Return DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.lastupdate), CDbHodnotaDatumCas).Hodnota
 		End Get
 		Set(ByVal aHodnota As Date)
 			If (aHodnota <> Me.lastupdate) Then
@@ -450,7 +450,7 @@ Public Class CGeoPlatba
 				End If
 			End If
 
-			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(22), CDbHodnotaDatumCas).Hodnota = aHodnota
+			DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaData.enUdaj.lastupdate), CDbHodnotaDatumCas).Hodnota = aHodnota
 		End Set
 	End Property
 
