@@ -35,12 +35,12 @@ Public Class CGeoPlatbaArchiv
 
 
     ''' <summary>
-    ''' There is no setter. Only the public constructor writes this value, straight into index 0, so
+    ''' There is no setter. Only the public constructor writes this value, straight into its platba_id slot, so
     ''' it always equals the source payment's ID.
     ''' </summary>
     Public ReadOnly Property Id As Integer
         Get
-            Id = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(0), CDbHodnotaInt32).Hodnota
+            Id = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.platba_id), CDbHodnotaInt32).Hodnota
         End Get
     End Property
 
@@ -52,7 +52,7 @@ Public Class CGeoPlatbaArchiv
     ''' </summary>
     Public Property ico_majitele As Decimal
         Get
-            ico_majitele = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(1), CDbHodnotaDecimal).Hodnota
+            ico_majitele = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.ico_majitele), CDbHodnotaDecimal).Hodnota
         End Get
         Set(value As Decimal)
             ' The comparison comes before the state check, so assigning an equal value to a loaded
@@ -65,13 +65,13 @@ Public Class CGeoPlatbaArchiv
                 ' untouched.
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(1), CDbHodnotaDecimal).Hodnota = value
+            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.ico_majitele), CDbHodnotaDecimal).Hodnota = value
         End Set
     End Property
 
     Public Property zdroj As String
         Get
-            zdroj = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(2), CDbHodnotaStringFix).Hodnota
+            zdroj = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.zdroj), CDbHodnotaStringFix).Hodnota
         End Get
         Set(value As String)
             ' For String properties VB treats Nothing and "" as equal here, so switching one for
@@ -82,13 +82,13 @@ Public Class CGeoPlatbaArchiv
                 End If
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(2), CDbHodnotaStringFix).Hodnota = value
+            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.zdroj), CDbHodnotaStringFix).Hodnota = value
         End Set
     End Property
 
     Public Property kod_poplatku As Decimal
         Get
-            kod_poplatku = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(3), CDbHodnotaDecimal).Hodnota
+            kod_poplatku = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.kod_poplatku), CDbHodnotaDecimal).Hodnota
         End Get
         Set(value As Decimal)
             If value <> Me.kod_poplatku Then
@@ -97,13 +97,13 @@ Public Class CGeoPlatbaArchiv
                 End If
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(3), CDbHodnotaDecimal).Hodnota = value
+            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.kod_poplatku), CDbHodnotaDecimal).Hodnota = value
         End Set
     End Property
 
     Public Property kod_banky As String
         Get
-            kod_banky = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(4), CDbHodnotaStringFix).Hodnota
+            kod_banky = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.kod_banky), CDbHodnotaStringFix).Hodnota
         End Get
         Set(value As String)
             If value <> Me.kod_banky Then
@@ -112,13 +112,13 @@ Public Class CGeoPlatbaArchiv
                 End If
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(4), CDbHodnotaStringFix).Hodnota = value
+            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.kod_banky), CDbHodnotaStringFix).Hodnota = value
         End Set
     End Property
 
     Public Property cislo_uctu As String
         Get
-            cislo_uctu = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(5), CDbHodnotaStringFix).Hodnota
+            cislo_uctu = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.cislo_uctu), CDbHodnotaStringFix).Hodnota
         End Get
         Set(value As String)
             If value <> Me.cislo_uctu Then
@@ -127,13 +127,13 @@ Public Class CGeoPlatbaArchiv
                 End If
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(5), CDbHodnotaStringFix).Hodnota = value
+            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.cislo_uctu), CDbHodnotaStringFix).Hodnota = value
         End Set
     End Property
 
     Public Property vs As Decimal
         Get
-            vs = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(6), CDbHodnotaDecimal).Hodnota
+            vs = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.vs), CDbHodnotaDecimal).Hodnota
         End Get
         Set(value As Decimal)
             If value <> Me.vs Then
@@ -142,13 +142,13 @@ Public Class CGeoPlatbaArchiv
                 End If
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(6), CDbHodnotaDecimal).Hodnota = value
+            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.vs), CDbHodnotaDecimal).Hodnota = value
         End Set
     End Property
 
     Public Property ss As String
         Get
-            ss = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(7), CDbHodnotaStringFix).Hodnota
+            ss = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.ss), CDbHodnotaStringFix).Hodnota
         End Get
         Set(value As String)
             If value <> Me.ss Then
@@ -157,13 +157,13 @@ Public Class CGeoPlatbaArchiv
                 End If
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(7), CDbHodnotaStringFix).Hodnota = value
+            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.ss), CDbHodnotaStringFix).Hodnota = value
         End Set
     End Property
 
     Public Property dopln_vs As Decimal
         Get
-            dopln_vs = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(8), CDbHodnotaDecimal).Hodnota
+            dopln_vs = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.dopln_vs), CDbHodnotaDecimal).Hodnota
         End Get
         Set(value As Decimal)
             If value <> Me.dopln_vs Then
@@ -172,13 +172,13 @@ Public Class CGeoPlatbaArchiv
                 End If
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(8), CDbHodnotaDecimal).Hodnota = value
+            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.dopln_vs), CDbHodnotaDecimal).Hodnota = value
         End Set
     End Property
 
     Public Property datum_platby As DateTime
         Get
-            datum_platby = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(9), CDbHodnotaDatumCas).Hodnota
+            datum_platby = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.datum_platby), CDbHodnotaDatumCas).Hodnota
         End Get
         Set(value As DateTime)
             If value <> Me.datum_platby Then
@@ -187,13 +187,13 @@ Public Class CGeoPlatbaArchiv
                 End If
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(9), CDbHodnotaDatumCas).Hodnota = value
+            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.datum_platby), CDbHodnotaDatumCas).Hodnota = value
         End Set
     End Property
 
     Public Property kc As Decimal
         Get
-            kc = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(10), CDbHodnotaDecimal).Hodnota
+            kc = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.kc), CDbHodnotaDecimal).Hodnota
         End Get
         Set(value As Decimal)
             If value <> Me.kc Then
@@ -202,13 +202,13 @@ Public Class CGeoPlatbaArchiv
                 End If
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(10), CDbHodnotaDecimal).Hodnota = value
+            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.kc), CDbHodnotaDecimal).Hodnota = value
         End Set
     End Property
 
     Public Property naucetdne As DateTime
         Get
-            naucetdne = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(11), CDbHodnotaDatumCas).Hodnota
+            naucetdne = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.naucetdne), CDbHodnotaDatumCas).Hodnota
         End Get
         Set(value As DateTime)
             If value <> Me.naucetdne Then
@@ -217,13 +217,13 @@ Public Class CGeoPlatbaArchiv
                 End If
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(11), CDbHodnotaDatumCas).Hodnota = value
+            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.naucetdne), CDbHodnotaDatumCas).Hodnota = value
         End Set
     End Property
 
     Public Property cislo_dokladu As Decimal
         Get
-            cislo_dokladu = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(12), CDbHodnotaDecimal).Hodnota
+            cislo_dokladu = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.cislo_dokladu), CDbHodnotaDecimal).Hodnota
         End Get
         Set(value As Decimal)
             If value <> Me.cislo_dokladu Then
@@ -232,13 +232,13 @@ Public Class CGeoPlatbaArchiv
                 End If
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(12), CDbHodnotaDecimal).Hodnota = value
+            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.cislo_dokladu), CDbHodnotaDecimal).Hodnota = value
         End Set
     End Property
 
     Public Property ucetmesic As Decimal
         Get
-            ucetmesic = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(13), CDbHodnotaDecimal).Hodnota
+            ucetmesic = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.ucetmesic), CDbHodnotaDecimal).Hodnota
         End Get
         Set(value As Decimal)
             If value <> Me.ucetmesic Then
@@ -247,13 +247,13 @@ Public Class CGeoPlatbaArchiv
                 End If
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(13), CDbHodnotaDecimal).Hodnota = value
+            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.ucetmesic), CDbHodnotaDecimal).Hodnota = value
         End Set
     End Property
 
     Public Property ucetrok As Decimal
         Get
-            ucetrok = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(14), CDbHodnotaDecimal).Hodnota
+            ucetrok = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.ucetrok), CDbHodnotaDecimal).Hodnota
         End Get
         Set(value As Decimal)
             If value <> Me.ucetrok Then
@@ -262,13 +262,13 @@ Public Class CGeoPlatbaArchiv
                 End If
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(14), CDbHodnotaDecimal).Hodnota = value
+            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.ucetrok), CDbHodnotaDecimal).Hodnota = value
         End Set
     End Property
 
     Public Property davka As Decimal
         Get
-            davka = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(15), CDbHodnotaDecimal).Hodnota
+            davka = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.davka), CDbHodnotaDecimal).Hodnota
         End Get
         Set(value As Decimal)
             If value <> Me.davka Then
@@ -277,13 +277,13 @@ Public Class CGeoPlatbaArchiv
                 End If
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(15), CDbHodnotaDecimal).Hodnota = value
+            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.davka), CDbHodnotaDecimal).Hodnota = value
         End Set
     End Property
 
     Public Property record As String
         Get
-            record = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(16), CDbHodnotaStringFix).Hodnota
+            record = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.record), CDbHodnotaStringFix).Hodnota
         End Get
         Set(value As String)
             If value <> Me.record Then
@@ -292,13 +292,13 @@ Public Class CGeoPlatbaArchiv
                 End If
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(16), CDbHodnotaStringFix).Hodnota = value
+            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.record), CDbHodnotaStringFix).Hodnota = value
         End Set
     End Property
 
     Public Property syntetika_par As Short
         Get
-            syntetika_par = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(17), CDbHodnotaInt16).Hodnota
+            syntetika_par = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.syntetika_par), CDbHodnotaInt16).Hodnota
         End Get
         Set(value As Short)
             If value <> Me.syntetika_par Then
@@ -307,13 +307,13 @@ Public Class CGeoPlatbaArchiv
                 End If
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(17), CDbHodnotaInt16).Hodnota = value
+            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.syntetika_par), CDbHodnotaInt16).Hodnota = value
         End Set
     End Property
 
     Public Property analytika_par As Short
         Get
-            analytika_par = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(18), CDbHodnotaInt16).Hodnota
+            analytika_par = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.analytika_par), CDbHodnotaInt16).Hodnota
         End Get
         Set(value As Short)
             If value <> Me.analytika_par Then
@@ -322,13 +322,13 @@ Public Class CGeoPlatbaArchiv
                 End If
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(18), CDbHodnotaInt16).Hodnota = value
+            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.analytika_par), CDbHodnotaInt16).Hodnota = value
         End Set
     End Property
 
     Public Property popis As String
         Get
-            popis = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(19), CDbHodnotaStringFix).Hodnota
+            popis = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.popis), CDbHodnotaStringFix).Hodnota
         End Get
         Set(value As String)
             If value <> Me.popis Then
@@ -337,13 +337,13 @@ Public Class CGeoPlatbaArchiv
                 End If
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(19), CDbHodnotaStringFix).Hodnota = value
+            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.popis), CDbHodnotaStringFix).Hodnota = value
         End Set
     End Property
 
     Public Property zpracovano As String
         Get
-            zpracovano = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(20), CDbHodnotaStringFix).Hodnota
+            zpracovano = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.zpracovano), CDbHodnotaStringFix).Hodnota
         End Get
         Set(value As String)
             If value <> Me.zpracovano Then
@@ -352,13 +352,13 @@ Public Class CGeoPlatbaArchiv
                 End If
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(20), CDbHodnotaStringFix).Hodnota = value
+            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.zpracovano), CDbHodnotaStringFix).Hodnota = value
         End Set
     End Property
 
     Public Property user_login As String
         Get
-            user_login = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(21), CDbHodnotaStringFix).Hodnota
+            user_login = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.user_login), CDbHodnotaStringFix).Hodnota
         End Get
         Set(value As String)
             If value <> Me.user_login Then
@@ -367,13 +367,13 @@ Public Class CGeoPlatbaArchiv
                 End If
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(21), CDbHodnotaStringFix).Hodnota = value
+            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.user_login), CDbHodnotaStringFix).Hodnota = value
         End Set
     End Property
 
     Public Property lastupdate As DateTime
         Get
-            lastupdate = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(22), CDbHodnotaDatumCas).Hodnota
+            lastupdate = DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.lastupdate), CDbHodnotaDatumCas).Hodnota
         End Get
         Set(value As DateTime)
             If value <> Me.lastupdate Then
@@ -382,7 +382,7 @@ Public Class CGeoPlatbaArchiv
                 End If
                 Call ZmenitDbStavPriZmeneObjektu(mDbStav)
             End If
-            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(22), CDbHodnotaDatumCas).Hodnota = value
+            DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.lastupdate), CDbHodnotaDatumCas).Hodnota = value
         End Set
     End Property
 
@@ -419,8 +419,8 @@ Public Class CGeoPlatbaArchiv
     ' This must come before the property assignments, because the setters throw on a changed value
     ' in any other state.
     mDbStav = enStavDbObjektu.enStavDbObjektu_Novy
-    ' Id has no setter, so index 0 is written directly, outside the state rules.
-    DirectCast(DataObj.PoleDbHodnot.DatHodnotu(0), CDbHodnotaInt32).Hodnota = aGeoPlatba.Id
+    ' Id has no setter, so its platba_id slot is written directly, outside the state rules.
+    DirectCast(DataObj.PoleDbHodnot.DatHodnotu(CGeoPlatbaArchivData.enUdaj.platba_id), CDbHodnotaInt32).Hodnota = aGeoPlatba.Id
     Me.ico_majitele = aGeoPlatba.ico_majitele
     Me.zdroj = aGeoPlatba.zdroj
     Me.kod_poplatku = aGeoPlatba.kod_poplatku
