@@ -39,7 +39,7 @@ Public Class CGeoPredpisArchiv
   ''' </summary>
   Public Property Id() As Int32
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(0), CDbHodnotaInt32).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.predpis_id), CDbHodnotaInt32).Hodnota
     End Get
     Set(ByVal Value As Int32)
       ' Unlike every other setter, Id has no state guard, so it can be changed on a saved object
@@ -47,13 +47,13 @@ Public Class CGeoPredpisArchiv
       If Value <> Me.Id Then
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      CType(DataObj.PoleDbHodnot.DatHodnotu(0), CDbHodnotaInt32).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.predpis_id), CDbHodnotaInt32).Hodnota = Value
     End Set
   End Property
 
   Public Property ico_majitele() As Decimal
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(1), CDbHodnotaDecimal).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.ico_majitele), CDbHodnotaDecimal).Hodnota
     End Get
     Set(ByVal Value As Decimal)
       ' The comparison comes before the guard. Assigning the current value to a saved object is
@@ -67,13 +67,13 @@ Public Class CGeoPredpisArchiv
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
       ' The write follows the guard, so a rejected change leaves the old value in place.
-      CType(DataObj.PoleDbHodnot.DatHodnotu(1), CDbHodnotaDecimal).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.ico_majitele), CDbHodnotaDecimal).Hodnota = Value
     End Set
   End Property
 
   Public Property prijemce() As String
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(2), CDbHodnotaStringFix).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.prijemce), CDbHodnotaStringFix).Hodnota
     End Get
     Set(ByVal Value As String)
       ' VB string comparison treats Nothing and "" as equal. Swapping one for the other counts
@@ -85,13 +85,13 @@ Public Class CGeoPredpisArchiv
         End If
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      CType(DataObj.PoleDbHodnot.DatHodnotu(2), CDbHodnotaStringFix).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.prijemce), CDbHodnotaStringFix).Hodnota = Value
     End Set
   End Property
 
   Public Property kod_poplatku() As Decimal
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(3), CDbHodnotaDecimal).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.kod_poplatku), CDbHodnotaDecimal).Hodnota
     End Get
     Set(ByVal Value As Decimal)
       If Value <> Me.kod_poplatku Then
@@ -101,13 +101,13 @@ Public Class CGeoPredpisArchiv
         End If
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      CType(DataObj.PoleDbHodnot.DatHodnotu(3), CDbHodnotaDecimal).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.kod_poplatku), CDbHodnotaDecimal).Hodnota = Value
     End Set
   End Property
 
   Public Property rok() As Decimal
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(4), CDbHodnotaDecimal).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.rok), CDbHodnotaDecimal).Hodnota
     End Get
     Set(ByVal Value As Decimal)
       If Value <> Me.rok Then
@@ -117,13 +117,13 @@ Public Class CGeoPredpisArchiv
         End If
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      CType(DataObj.PoleDbHodnot.DatHodnotu(4), CDbHodnotaDecimal).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.rok), CDbHodnotaDecimal).Hodnota = Value
     End Set
   End Property
 
   Public Property ico_rc() As String
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(5), CDbHodnotaStringFix).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.ico_rc), CDbHodnotaStringFix).Hodnota
     End Get
     Set(ByVal Value As String)
       If Value <> Me.ico_rc Then
@@ -133,13 +133,13 @@ Public Class CGeoPredpisArchiv
         End If
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      CType(DataObj.PoleDbHodnot.DatHodnotu(5), CDbHodnotaStringFix).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.ico_rc), CDbHodnotaStringFix).Hodnota = Value
     End Set
   End Property
 
   Public Property vs() As Decimal
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(6), CDbHodnotaDecimal).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.vs), CDbHodnotaDecimal).Hodnota
     End Get
     Set(ByVal Value As Decimal)
       If Value <> Me.vs Then
@@ -149,13 +149,13 @@ Public Class CGeoPredpisArchiv
         End If
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      CType(DataObj.PoleDbHodnot.DatHodnotu(6), CDbHodnotaDecimal).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.vs), CDbHodnotaDecimal).Hodnota = Value
     End Set
   End Property
 
   Public Property dopln_vs() As Decimal
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(7), CDbHodnotaDecimal).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.dopln_vs), CDbHodnotaDecimal).Hodnota
     End Get
     Set(ByVal Value As Decimal)
       If Value <> Me.dopln_vs Then
@@ -165,13 +165,13 @@ Public Class CGeoPredpisArchiv
         End If
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      CType(DataObj.PoleDbHodnot.DatHodnotu(7), CDbHodnotaDecimal).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.dopln_vs), CDbHodnotaDecimal).Hodnota = Value
     End Set
   End Property
 
   Public Property kc() As Decimal
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(8), CDbHodnotaDecimal).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.kc), CDbHodnotaDecimal).Hodnota
     End Get
     Set(ByVal Value As Decimal)
       If Value <> Me.kc Then
@@ -181,7 +181,7 @@ Public Class CGeoPredpisArchiv
         End If
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      CType(DataObj.PoleDbHodnot.DatHodnotu(8), CDbHodnotaDecimal).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.kc), CDbHodnotaDecimal).Hodnota = Value
     End Set
   End Property
 
@@ -191,7 +191,7 @@ Public Class CGeoPredpisArchiv
   ''' </summary>
   Public Property vystaveno() As DateTime
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(9), CDbHodnotaDatumCas).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.vystaveno), CDbHodnotaDatumCas).Hodnota
     End Get
     Set(ByVal Value As DateTime)
       If Value <> Me.vystaveno Then
@@ -201,13 +201,13 @@ Public Class CGeoPredpisArchiv
         End If
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      CType(DataObj.PoleDbHodnot.DatHodnotu(9), CDbHodnotaDatumCas).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.vystaveno), CDbHodnotaDatumCas).Hodnota = Value
     End Set
   End Property
 
   Public Property splatno() As DateTime
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(10), CDbHodnotaDatumCas).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.splatno), CDbHodnotaDatumCas).Hodnota
     End Get
     Set(ByVal Value As DateTime)
       If Value <> Me.splatno Then
@@ -217,13 +217,13 @@ Public Class CGeoPredpisArchiv
         End If
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      CType(DataObj.PoleDbHodnot.DatHodnotu(10), CDbHodnotaDatumCas).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.splatno), CDbHodnotaDatumCas).Hodnota = Value
     End Set
   End Property
 
   Public Property penale() As String
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(11), CDbHodnotaStringFix).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.penale), CDbHodnotaStringFix).Hodnota
     End Get
     Set(ByVal Value As String)
       If Value <> Me.penale Then
@@ -233,13 +233,13 @@ Public Class CGeoPredpisArchiv
         End If
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      CType(DataObj.PoleDbHodnot.DatHodnotu(11), CDbHodnotaStringFix).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.penale), CDbHodnotaStringFix).Hodnota = Value
     End Set
   End Property
 
   Public Property ucetmesic() As Decimal
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(12), CDbHodnotaDecimal).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.ucetmesic), CDbHodnotaDecimal).Hodnota
     End Get
     Set(ByVal Value As Decimal)
       If Value <> Me.ucetmesic Then
@@ -249,13 +249,13 @@ Public Class CGeoPredpisArchiv
         End If
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      CType(DataObj.PoleDbHodnot.DatHodnotu(12), CDbHodnotaDecimal).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.ucetmesic), CDbHodnotaDecimal).Hodnota = Value
     End Set
   End Property
 
   Public Property ucetrok() As Decimal
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(13), CDbHodnotaDecimal).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.ucetrok), CDbHodnotaDecimal).Hodnota
     End Get
     Set(ByVal Value As Decimal)
       If Value <> Me.ucetrok Then
@@ -265,13 +265,13 @@ Public Class CGeoPredpisArchiv
         End If
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      CType(DataObj.PoleDbHodnot.DatHodnotu(13), CDbHodnotaDecimal).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.ucetrok), CDbHodnotaDecimal).Hodnota = Value
     End Set
   End Property
 
   Public Property cislo_dokladu() As Decimal
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(14), CDbHodnotaDecimal).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.cislo_dokladu), CDbHodnotaDecimal).Hodnota
     End Get
     Set(ByVal Value As Decimal)
       If Value <> Me.cislo_dokladu Then
@@ -281,13 +281,13 @@ Public Class CGeoPredpisArchiv
         End If
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      CType(DataObj.PoleDbHodnot.DatHodnotu(14), CDbHodnotaDecimal).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.cislo_dokladu), CDbHodnotaDecimal).Hodnota = Value
     End Set
   End Property
 
   Public Property popis() As String
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(15), CDbHodnotaStringFix).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.popis), CDbHodnotaStringFix).Hodnota
     End Get
     Set(ByVal Value As String)
       If Value <> Me.popis Then
@@ -297,13 +297,13 @@ Public Class CGeoPredpisArchiv
         End If
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      CType(DataObj.PoleDbHodnot.DatHodnotu(15), CDbHodnotaStringFix).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.popis), CDbHodnotaStringFix).Hodnota = Value
     End Set
   End Property
 
   Public Property zpracovano() As String
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(16), CDbHodnotaStringFix).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.zpracovano), CDbHodnotaStringFix).Hodnota
     End Get
     Set(ByVal Value As String)
       If Value <> Me.zpracovano Then
@@ -313,13 +313,13 @@ Public Class CGeoPredpisArchiv
         End If
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      CType(DataObj.PoleDbHodnot.DatHodnotu(16), CDbHodnotaStringFix).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.zpracovano), CDbHodnotaStringFix).Hodnota = Value
     End Set
   End Property
 
   Public Property lastupdate() As DateTime
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(17), CDbHodnotaDatumCas).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.lastupdate), CDbHodnotaDatumCas).Hodnota
     End Get
     Set(ByVal Value As DateTime)
       If Value <> Me.lastupdate Then
@@ -329,13 +329,13 @@ Public Class CGeoPredpisArchiv
         End If
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      CType(DataObj.PoleDbHodnot.DatHodnotu(17), CDbHodnotaDatumCas).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.lastupdate), CDbHodnotaDatumCas).Hodnota = Value
     End Set
   End Property
 
   Public Property platba_id() As Int32
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(18), CDbHodnotaInt32).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.platba_id), CDbHodnotaInt32).Hodnota
     End Get
     Set(ByVal Value As Int32)
       If Value <> Me.platba_id Then
@@ -345,13 +345,13 @@ Public Class CGeoPredpisArchiv
         End If
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      CType(DataObj.PoleDbHodnot.DatHodnotu(18), CDbHodnotaInt32).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.platba_id), CDbHodnotaInt32).Hodnota = Value
     End Set
   End Property
 
   Public Property ss() As Decimal
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(19), CDbHodnotaDecimal).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.ss), CDbHodnotaDecimal).Hodnota
     End Get
     Set(ByVal Value As Decimal)
       If Value <> Me.ss Then
@@ -361,13 +361,13 @@ Public Class CGeoPredpisArchiv
         End If
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      CType(DataObj.PoleDbHodnot.DatHodnotu(19), CDbHodnotaDecimal).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.ss), CDbHodnotaDecimal).Hodnota = Value
     End Set
   End Property
 
   Public Property typ_oc_plat() As String
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(20), CDbHodnotaStringFix).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.typ_ocplat), CDbHodnotaStringFix).Hodnota
     End Get
     Set(ByVal Value As String)
       If Value <> Me.typ_oc_plat Then
@@ -377,13 +377,13 @@ Public Class CGeoPredpisArchiv
         End If
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      CType(DataObj.PoleDbHodnot.DatHodnotu(20), CDbHodnotaStringFix).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.typ_ocplat), CDbHodnotaStringFix).Hodnota = Value
     End Set
   End Property
 
   Public Property dat_narozeni() As DateTime
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(21), CDbHodnotaDatumCas).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.dat_narozeni), CDbHodnotaDatumCas).Hodnota
     End Get
     Set(ByVal Value As DateTime)
       If Value <> Me.dat_narozeni Then
@@ -393,7 +393,7 @@ Public Class CGeoPredpisArchiv
         End If
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      CType(DataObj.PoleDbHodnot.DatHodnotu(21), CDbHodnotaDatumCas).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.dat_narozeni), CDbHodnotaDatumCas).Hodnota = Value
     End Set
   End Property
 
@@ -403,7 +403,7 @@ Public Class CGeoPredpisArchiv
   ''' </summary>
   Private Property typ_dluz() As Int16
     Get
-      Return CType(DataObj.PoleDbHodnot.DatHodnotu(22), CDbHodnotaInt16).Hodnota
+      Return CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.typ_dluz), CDbHodnotaInt16).Hodnota
     End Get
     Set(ByVal Value As Int16)
       If Value <> Me.typ_dluz Then
@@ -413,7 +413,7 @@ Public Class CGeoPredpisArchiv
         End If
         Spol.Funkce.ZmenitDbStavPriZmeneObjektu(mDbStav)
       End If
-      CType(DataObj.PoleDbHodnot.DatHodnotu(22), CDbHodnotaInt16).Hodnota = Value
+      CType(DataObj.PoleDbHodnot.DatHodnotu(Data.CGeoPredpisArchivData.enUdaj.typ_dluz), CDbHodnotaInt16).Hodnota = Value
     End Set
   End Property
 
