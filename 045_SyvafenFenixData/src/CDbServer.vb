@@ -134,15 +134,15 @@ Public Class CDbServer
 
         Dim i As Integer
         For i = 0 To aPopisHodnot.DatPocetHodnot - 1
-            Dim aPopisHodnoty As CPopisDbHodnoty = aPopisHodnot.DatPopis(i)
-            Dim aHodnota As CDbHodnota = aPoleHodnot.DatHodnotu(i)
+            Dim lPopisHodnoty As CPopisDbHodnoty = aPopisHodnot.DatPopis(i)
+            Dim lHodnota As CDbHodnota = aPoleHodnot.DatHodnotu(i)
 
-            If TypeOf (aPopisHodnoty) Is CPopisDbHodnotySlozkaUnikatnihoKlice Then
+            If TypeOf (lPopisHodnoty) Is CPopisDbHodnotySlozkaUnikatnihoKlice Then
                 If (sqlWhereKriterium.Length > 0) Then sqlWhereKriterium &= " AND "
-                sqlWhereKriterium &= "(" & aPopisHodnoty.NazSloupceVDatabazi & "=" & aHodnota.DatHodnotuProSqlDotaz(Me, aPopisHodnoty) & ")"
+                sqlWhereKriterium &= "(" & lPopisHodnoty.NazSloupceVDatabazi & "=" & lHodnota.DatHodnotuProSqlDotaz(Me, lPopisHodnoty) & ")"
             Else
                 If (Sql.Length > 0) Then Sql &= ", "
-                Sql &= aPopisHodnoty.NazSloupceVDatabazi & "=" & aHodnota.DatHodnotuProSqlDotaz(Me, aPopisHodnoty)
+                Sql &= lPopisHodnoty.NazSloupceVDatabazi & "=" & lHodnota.DatHodnotuProSqlDotaz(Me, lPopisHodnoty)
             End If
         Next
 
@@ -165,11 +165,11 @@ Public Class CDbServer
 
         Dim i As Integer
         For i = 0 To aPopisHodnot.DatPocetHodnot - 1
-            Dim aPopisHodnoty As CPopisDbHodnoty = aPopisHodnot.DatPopis(i)
-            If TypeOf (aPopisHodnoty) Is CPopisDbHodnotySlozkaUnikatnihoKlice Then
-                Dim aHodnota As CDbHodnota = aPoleHodnot.DatHodnotu(i)
+            Dim lPopisHodnoty As CPopisDbHodnoty = aPopisHodnot.DatPopis(i)
+            If TypeOf (lPopisHodnoty) Is CPopisDbHodnotySlozkaUnikatnihoKlice Then
+                Dim lHodnota As CDbHodnota = aPoleHodnot.DatHodnotu(i)
                 If (sqlWhereKriterium.Length > 0) Then sqlWhereKriterium &= " AND "
-                sqlWhereKriterium &= "(" & aPopisHodnoty.NazSloupceVDatabazi & "=" & aHodnota.DatHodnotuProSqlDotaz(Me, aPopisHodnoty) & ")"
+                sqlWhereKriterium &= "(" & lPopisHodnoty.NazSloupceVDatabazi & "=" & lHodnota.DatHodnotuProSqlDotaz(Me, lPopisHodnoty) & ")"
             End If
         Next
 
