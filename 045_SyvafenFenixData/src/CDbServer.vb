@@ -150,8 +150,7 @@ Public Class CDbServer
         If (sqlWhereKriterium.Length <= 0) Then
             Throw New System.Exception(conNazTridy & "UpdatovatObjektVDb: pro tabulku " & aPopisHodnot.DatNazevTabulky & " neni nastaven v programu unikatni klic.")
         Else
-            Dim sql2 As String = "UPDATE " & DatJmenoDbSchematuSTeckou() & aPopisHodnot.DatNazevTabulky & " SET " & Sql & " WHERE " & sqlWhereKriterium
-            ProvestSqlPrikaz(sql2)
+            ProvestSqlPrikaz("UPDATE " & DatJmenoDbSchematuSTeckou() & aPopisHodnot.DatNazevTabulky & " SET " & Sql & " WHERE " & sqlWhereKriterium)
         End If
     End Sub
 
@@ -177,8 +176,7 @@ Public Class CDbServer
         If (sqlWhereKriterium.Length <= 0) Then
             Throw New System.Exception(conNazTridy & "SmazatObjektVDb: pro tabulku " & aPopisHodnot.DatNazevTabulky & " neni nastaven v programu unikatni klic.")
         Else
-            Dim sql As String = "DELETE FROM " & DatJmenoDbSchematuSTeckou() & aPopisHodnot.DatNazevTabulky & " WHERE " & sqlWhereKriterium
-            ProvestSqlPrikaz(sql)
+            ProvestSqlPrikaz("DELETE FROM " & DatJmenoDbSchematuSTeckou() & aPopisHodnot.DatNazevTabulky & " WHERE " & sqlWhereKriterium)
         End If
     End Sub
 
