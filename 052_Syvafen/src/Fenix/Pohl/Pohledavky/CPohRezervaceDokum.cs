@@ -66,106 +66,106 @@ namespace Syvafen.Fenix.Pohl.Pohledavky
 
         public int fenix_id
         {
-            // The index passed to DatHodnotu is the column position in the data record; each
-            // property must keep the same index as PopisDbHodnot or it reads the wrong column.
-            get { return ((CDbHodnotaInt32)this.DataObj.PoleDbHodnot.DatHodnotu(0)).Hodnota; }
+            // DatHodnotu takes the column position in the data record, here named by the enUdaj
+            // member of the column that PopisDbHodnot describes.
+            get { return ((CDbHodnotaInt32)this.DataObj.PoleDbHodnot.DatHodnotu((short)PohRezervaceDokumData.enUdaj.fenix_id)).Hodnota; }
             set
             {
                 // The state changes only when the value really differs, so assigning the same
                 // value does not mark the record as modified.
                 if (value != this.fenix_id)
                     Funkce.ZmenitDbStavPriZmeneObjektu(ref this.mDbStav);
-                ((CDbHodnotaInt32)this.DataObj.PoleDbHodnot.DatHodnotu(0)).Hodnota = value;
+                ((CDbHodnotaInt32)this.DataObj.PoleDbHodnot.DatHodnotu((short)PohRezervaceDokumData.enUdaj.fenix_id)).Hodnota = value;
             }
         }
 
         public string ident_dokumentu_ze_spisovky
         {
-            get { return ((CDbHodnotaStringFix)this.DataObj.PoleDbHodnot.DatHodnotu(1)).Hodnota; }
+            get { return ((CDbHodnotaStringFix)this.DataObj.PoleDbHodnot.DatHodnotu((short)PohRezervaceDokumData.enUdaj.ident_dokumentu_ze_spisovky)).Hodnota; }
             set
             {
                 if (value != this.ident_dokumentu_ze_spisovky)
                     Funkce.ZmenitDbStavPriZmeneObjektu(ref this.mDbStav);
-                ((CDbHodnotaStringFix)this.DataObj.PoleDbHodnot.DatHodnotu(1)).Hodnota = value;
+                ((CDbHodnotaStringFix)this.DataObj.PoleDbHodnot.DatHodnotu((short)PohRezervaceDokumData.enUdaj.ident_dokumentu_ze_spisovky)).Hodnota = value;
             }
         }
 
         public Int16 spisovka_kod
         {
-            get { return ((CDbHodnotaInt16)this.DataObj.PoleDbHodnot.DatHodnotu(2)).Hodnota; }
+            get { return ((CDbHodnotaInt16)this.DataObj.PoleDbHodnot.DatHodnotu((short)PohRezervaceDokumData.enUdaj.spisovka_kod)).Hodnota; }
             set
             {
                 if (value != this.spisovka_kod)
                     Funkce.ZmenitDbStavPriZmeneObjektu(ref this.mDbStav);
-                ((CDbHodnotaInt16)this.DataObj.PoleDbHodnot.DatHodnotu(2)).Hodnota = value;
+                ((CDbHodnotaInt16)this.DataObj.PoleDbHodnot.DatHodnotu((short)PohRezervaceDokumData.enUdaj.spisovka_kod)).Hodnota = value;
             }
         }
 
         public string cislo_jednaci
         {
-            get { return ((CDbHodnotaStringFix)this.DataObj.PoleDbHodnot.DatHodnotu(3)).Hodnota; }
+            get { return ((CDbHodnotaStringFix)this.DataObj.PoleDbHodnot.DatHodnotu((short)PohRezervaceDokumData.enUdaj.cislo_jednaci)).Hodnota; }
             set
             {
                 if (value != this.cislo_jednaci)
                     Funkce.ZmenitDbStavPriZmeneObjektu(ref this.mDbStav);
-                ((CDbHodnotaStringFix)this.DataObj.PoleDbHodnot.DatHodnotu(3)).Hodnota = value;
+                ((CDbHodnotaStringFix)this.DataObj.PoleDbHodnot.DatHodnotu((short)PohRezervaceDokumData.enUdaj.cislo_jednaci)).Hodnota = value;
             }
         }
 
         public string vec
         {
-            get { return ((CDbHodnotaStringFix)this.DataObj.PoleDbHodnot.DatHodnotu(4)).Hodnota; }
+            get { return ((CDbHodnotaStringFix)this.DataObj.PoleDbHodnot.DatHodnotu((short)PohRezervaceDokumData.enUdaj.vec)).Hodnota; }
             set
             {
                 if (value != this.vec)
                     Funkce.ZmenitDbStavPriZmeneObjektu(ref this.mDbStav);
-                ((CDbHodnotaStringFix)this.DataObj.PoleDbHodnot.DatHodnotu(4)).Hodnota = value;
+                ((CDbHodnotaStringFix)this.DataObj.PoleDbHodnot.DatHodnotu((short)PohRezervaceDokumData.enUdaj.vec)).Hodnota = value;
             }
         }
 
         public string rezervovano_kym
         {
-            get { return ((CDbHodnotaStringFix)this.DataObj.PoleDbHodnot.DatHodnotu(5)).Hodnota; }
+            get { return ((CDbHodnotaStringFix)this.DataObj.PoleDbHodnot.DatHodnotu((short)PohRezervaceDokumData.enUdaj.rezervovano_kym)).Hodnota; }
             set
             {
                 if (value != this.rezervovano_kym)
                     Funkce.ZmenitDbStavPriZmeneObjektu(ref this.mDbStav);
-                ((CDbHodnotaStringFix)this.DataObj.PoleDbHodnot.DatHodnotu(5)).Hodnota = value;
+                ((CDbHodnotaStringFix)this.DataObj.PoleDbHodnot.DatHodnotu((short)PohRezervaceDokumData.enUdaj.rezervovano_kym)).Hodnota = value;
             }
         }
 
         public DateTime rezervovano_kdy
         {
-            get { return ((CDbHodnotaDatumCas)this.DataObj.PoleDbHodnot.DatHodnotu(6)).Hodnota; }
+            get { return ((CDbHodnotaDatumCas)this.DataObj.PoleDbHodnot.DatHodnotu((short)PohRezervaceDokumData.enUdaj.rezervovano_kdy)).Hodnota; }
             set
             {
                 // DateTime values are compared exactly, so a value that differs only in ticks
                 // still counts as a change.
                 if (value != this.rezervovano_kdy)
                     Funkce.ZmenitDbStavPriZmeneObjektu(ref this.mDbStav);
-                ((CDbHodnotaDatumCas)this.DataObj.PoleDbHodnot.DatHodnotu(6)).Hodnota = value;
+                ((CDbHodnotaDatumCas)this.DataObj.PoleDbHodnot.DatHodnotu((short)PohRezervaceDokumData.enUdaj.rezervovano_kdy)).Hodnota = value;
             }
         }
 
         public int id_dokumentu_fenix
         {
-            get { return ((CDbHodnotaInt32)this.DataObj.PoleDbHodnot.DatHodnotu(7)).Hodnota; }
+            get { return ((CDbHodnotaInt32)this.DataObj.PoleDbHodnot.DatHodnotu((short)PohRezervaceDokumData.enUdaj.id_dokumentu_fenix)).Hodnota; }
             set
             {
                 if (value != this.id_dokumentu_fenix)
                     Funkce.ZmenitDbStavPriZmeneObjektu(ref this.mDbStav);
-                ((CDbHodnotaInt32)this.DataObj.PoleDbHodnot.DatHodnotu(7)).Hodnota = value;
+                ((CDbHodnotaInt32)this.DataObj.PoleDbHodnot.DatHodnotu((short)PohRezervaceDokumData.enUdaj.id_dokumentu_fenix)).Hodnota = value;
             }
         }
 
         public decimal ico_majitele
         {
-            get { return ((CDbHodnotaDecimal)this.DataObj.PoleDbHodnot.DatHodnotu(8)).Hodnota; }
+            get { return ((CDbHodnotaDecimal)this.DataObj.PoleDbHodnot.DatHodnotu((short)PohRezervaceDokumData.enUdaj.ico_majitele)).Hodnota; }
             set
             {
                 if (value != this.ico_majitele)
                     Funkce.ZmenitDbStavPriZmeneObjektu(ref this.mDbStav);
-                ((CDbHodnotaDecimal)this.DataObj.PoleDbHodnot.DatHodnotu(8)).Hodnota = value;
+                ((CDbHodnotaDecimal)this.DataObj.PoleDbHodnot.DatHodnotu((short)PohRezervaceDokumData.enUdaj.ico_majitele)).Hodnota = value;
             }
         }
 
