@@ -61,58 +61,58 @@ namespace Syvafen.Fenix.Pohl.Pohledavky
 
         public int id_nastaveni
         {
-            get { return ((CDbHodnotaInt32)this.DataObj.PoleDbHodnot.DatHodnotu(0)).Hodnota; }
+            get { return ((CDbHodnotaInt32)this.DataObj.PoleDbHodnot.DatHodnotu((short)CSauUzivNastData.enUdaj.id_nastaveni)).Hodnota; }
             set
             {
                 // The change check stops repeated identical assignments from making the record
                 // dirty.
                 if (value != this.id_nastaveni)
                     Funkce.ZmenitDbStavPriZmeneObjektu(ref this.mDbStav);
-                ((CDbHodnotaInt32)this.DataObj.PoleDbHodnot.DatHodnotu(0)).Hodnota = value;
+                ((CDbHodnotaInt32)this.DataObj.PoleDbHodnot.DatHodnotu((short)CSauUzivNastData.enUdaj.id_nastaveni)).Hodnota = value;
             }
         }
 
         public int id_login
         {
-            get { return ((CDbHodnotaInt32)this.DataObj.PoleDbHodnot.DatHodnotu(1)).Hodnota; }
+            get { return ((CDbHodnotaInt32)this.DataObj.PoleDbHodnot.DatHodnotu((short)CSauUzivNastData.enUdaj.id_login)).Hodnota; }
             set
             {
                 if (value != this.id_login)
                     Funkce.ZmenitDbStavPriZmeneObjektu(ref this.mDbStav);
-                ((CDbHodnotaInt32)this.DataObj.PoleDbHodnot.DatHodnotu(1)).Hodnota = value;
+                ((CDbHodnotaInt32)this.DataObj.PoleDbHodnot.DatHodnotu((short)CSauUzivNastData.enUdaj.id_login)).Hodnota = value;
             }
         }
 
         public Int16 id_apl
         {
-            get { return ((CDbHodnotaInt16)this.DataObj.PoleDbHodnot.DatHodnotu(2)).Hodnota; }
+            get { return ((CDbHodnotaInt16)this.DataObj.PoleDbHodnot.DatHodnotu((short)CSauUzivNastData.enUdaj.id_apl)).Hodnota; }
             set
             {
                 if (value != this.id_apl)
                     Funkce.ZmenitDbStavPriZmeneObjektu(ref this.mDbStav);
-                ((CDbHodnotaInt16)this.DataObj.PoleDbHodnot.DatHodnotu(2)).Hodnota = value;
+                ((CDbHodnotaInt16)this.DataObj.PoleDbHodnot.DatHodnotu((short)CSauUzivNastData.enUdaj.id_apl)).Hodnota = value;
             }
         }
 
         public string nazev_polozky
         {
-            get { return ((CDbHodnotaStringFix)this.DataObj.PoleDbHodnot.DatHodnotu(3)).Hodnota; }
+            get { return ((CDbHodnotaStringFix)this.DataObj.PoleDbHodnot.DatHodnotu((short)CSauUzivNastData.enUdaj.nazev_polozky)).Hodnota; }
             set
             {
                 if (value != this.nazev_polozky)
                     Funkce.ZmenitDbStavPriZmeneObjektu(ref this.mDbStav);
-                ((CDbHodnotaStringFix)this.DataObj.PoleDbHodnot.DatHodnotu(3)).Hodnota = value;
+                ((CDbHodnotaStringFix)this.DataObj.PoleDbHodnot.DatHodnotu((short)CSauUzivNastData.enUdaj.nazev_polozky)).Hodnota = value;
             }
         }
 
         public string hodnota_polozky
         {
-            get { return ((CDbHodnotaStringFix)this.DataObj.PoleDbHodnot.DatHodnotu(4)).Hodnota; }
+            get { return ((CDbHodnotaStringFix)this.DataObj.PoleDbHodnot.DatHodnotu((short)CSauUzivNastData.enUdaj.hodnota_polozky)).Hodnota; }
             set
             {
                 if (value != this.hodnota_polozky)
                     Funkce.ZmenitDbStavPriZmeneObjektu(ref this.mDbStav);
-                ((CDbHodnotaStringFix)this.DataObj.PoleDbHodnot.DatHodnotu(4)).Hodnota = value;
+                ((CDbHodnotaStringFix)this.DataObj.PoleDbHodnot.DatHodnotu((short)CSauUzivNastData.enUdaj.hodnota_polozky)).Hodnota = value;
             }
         }
 
