@@ -197,7 +197,7 @@ Namespace Data
             pSql = "SELECT DISTINCT " & pPopisTabulky.DatSeznamSloupcuTabulky(False) &
             " FROM " & aDbServer.DatJmenoDbSchematuSTeckou & pPopisTabulky.DatNazevTabulky & " WHERE "
 
-            Dim pPopis As CPopisDbHodnotySTabulkou = pPopisTabulky.DatPopisSTabulkou(1)
+            Dim pPopis As CPopisDbHodnotySTabulkou = pPopisTabulky.DatPopisSTabulkou(CPohAsOcplatPodrozvahaData.enUdaj.oc_plat_master)
             ' CType throws InvalidCastException unless the column's value object is
             ' CDbHodnotaInt32. The enum attribute for this column must therefore stay
             ' FenDataAtr_Int32.
@@ -221,7 +221,7 @@ Namespace Data
             pSql = "SELECT DISTINCT " & pPopisTabulky.DatSeznamSloupcuTabulky(False) &
             " FROM " & aDbServer.DatJmenoDbSchematuSTeckou & pPopisTabulky.DatNazevTabulky & " WHERE "
 
-            Dim pPopis As CPopisDbHodnotySTabulkou = pPopisTabulky.DatPopisSTabulkou(2)
+            Dim pPopis As CPopisDbHodnotySTabulkou = pPopisTabulky.DatPopisSTabulkou(CPohAsOcplatPodrozvahaData.enUdaj.oc_plat_podrozvaha)
             With CType(pPopis.PopisHodnoty.DatDbHodnotu, CDbHodnotaInt32)
                 .Hodnota = aOcplatPodrozvana
                 pSql &= .DatSqlPodminku_Rovno(aDbServer, pPopis)
@@ -330,7 +330,7 @@ Namespace Data
             pSql = "SELECT DISTINCT " & pPopisTabulky.DatSeznamSloupcuTabulky(False) &
             " FROM " & aDbServer.DatJmenoDbSchematuSTeckou & pPopisTabulky.DatNazevTabulky & " WHERE "
 
-            Dim pPopis As CPopisDbHodnotySTabulkou = pPopisTabulky.DatPopisSTabulkou(1)
+            Dim pPopis As CPopisDbHodnotySTabulkou = pPopisTabulky.DatPopisSTabulkou(CPohAsPohlPodrozvahaData.enUdaj.pohl_master)
             With CType(pPopis.PopisHodnoty.DatDbHodnotu, CDbHodnotaInt32)
                 .Hodnota = aIdPohledavkyMaster
                 pSql &= .DatSqlPodminku_Rovno(aDbServer, pPopis)
@@ -351,7 +351,7 @@ Namespace Data
             pSql = "SELECT DISTINCT " & pPopisTabulky.DatSeznamSloupcuTabulky(False) &
             " FROM " & aDbServer.DatJmenoDbSchematuSTeckou & pPopisTabulky.DatNazevTabulky & " WHERE "
 
-            Dim pPopis As CPopisDbHodnotySTabulkou = pPopisTabulky.DatPopisSTabulkou(2)
+            Dim pPopis As CPopisDbHodnotySTabulkou = pPopisTabulky.DatPopisSTabulkou(CPohAsPohlPodrozvahaData.enUdaj.pohl_podrozvaha)
             With CType(pPopis.PopisHodnoty.DatDbHodnotu, CDbHodnotaInt32)
                 .Hodnota = aIdPohledavkySlave
                 pSql &= .DatSqlPodminku_Rovno(aDbServer, pPopis)
@@ -468,8 +468,8 @@ Namespace Data
 
                 pSql = "SELECT " & pPopisTabulky.DatSeznamSloupcuTabulky(False) &
                 " FROM " & aDbServer.DatJmenoDbSchematuSTeckou & pPopisTabulky.DatNazevTabulky & " WHERE (" & _
-                pPopisTabulky.DatPopis(3).NazSloupceVDatabazi & " IN (" & aSezId.DatSezCiselOddelenyCarkou & "))" & _
-                " OR (" & pPopisTabulky.DatPopis(1).NazSloupceVDatabazi & " IN (" & aSezId.DatSezCiselOddelenyCarkou & "))"
+                pPopisTabulky.DatPopis(CPohAsPohlPohlData.enUdaj.novy_rok_pohl_id).NazSloupceVDatabazi & " IN (" & aSezId.DatSezCiselOddelenyCarkou & "))" & _
+                " OR (" & pPopisTabulky.DatPopis(CPohAsPohlPohlData.enUdaj.stary_rok_pohl_id).NazSloupceVDatabazi & " IN (" & aSezId.DatSezCiselOddelenyCarkou & "))"
 
                 NaplnitSePodleSqlDotazu(pSql, aDbServer)
             Else
