@@ -91,13 +91,13 @@ Namespace Data
 
             ' Each helper's text is appended directly after "SELECT <key column>". It must
             ' therefore supply the rest of a SELECT statement that returns that single column.
-            pSqlDotazNaOcplatyA = "(" & pPopisTabulky.DatPopis(2).NazSloupceVDatabazi & " IN " &
-            "(SELECT " & CPredpisData.PopisDbHodnot.DatPopis(0).NazSloupceVDatabazi &
+            pSqlDotazNaOcplatyA = "(" & pPopisTabulky.DatPopis(CPohAsSplatOcplatData.enUdaj.ocplat_id).NazSloupceVDatabazi & " IN " &
+            "(SELECT " & CPredpisData.PopisDbHodnot.DatPopis(CPredpisData.enUdaj.ocplat).NazSloupceVDatabazi &
             CPredpisDataSez.DatSqlProNacteniPredpisuPodleSeznamuIdPohledavek(aSezIdPohledavek, aDbServer) &
             "))"
 
-            pSqlDotazNaSplatkyA = "(" & pPopisTabulky.DatPopis(1).NazSloupceVDatabazi & " IN " &
-            "(SELECT " & CPohSplatkaData.PopisDbHodnot.DatPopis(0).NazSloupceVDatabazi &
+            pSqlDotazNaSplatkyA = "(" & pPopisTabulky.DatPopis(CPohAsSplatOcplatData.enUdaj.splatka_id).NazSloupceVDatabazi & " IN " &
+            "(SELECT " & CPohSplatkaData.PopisDbHodnot.DatPopis(CPohSplatkaData.enUdaj.splatka).NazSloupceVDatabazi &
             CPohSplatkaDataSez.DatSqlProNacteniSplatekPodleSeznamuIdPohledavek(aSezIdPohledavek, aDbServer) &
             "))"
 
@@ -121,7 +121,7 @@ Namespace Data
             pSql = "SELECT DISTINCT " & pPopisTabulky.DatSeznamSloupcuTabulky(False) & _
             " FROM " & aDbServer.DatJmenoDbSchematuSTeckou & pPopisTabulky.DatNazevTabulky & " WHERE "
 
-            Dim pPopis As CPopisDbHodnotySTabulkou = pPopisTabulky.DatPopisSTabulkou(1)
+            Dim pPopis As CPopisDbHodnotySTabulkou = pPopisTabulky.DatPopisSTabulkou(CPohAsSplatOcplatData.enUdaj.splatka_id)
             With CType(pPopis.PopisHodnoty.DatDbHodnotu, CDbHodnotaInt32)
                 .Hodnota = aIdSplatky
                 pSql &= .DatSqlPodminku_Rovno(pDbServer, pPopis)
@@ -141,7 +141,7 @@ Namespace Data
             pSql = "SELECT DISTINCT " & pPopisTabulky.DatSeznamSloupcuTabulky(False) &
             " FROM " & aDbServer.DatJmenoDbSchematuSTeckou & pPopisTabulky.DatNazevTabulky & " WHERE "
 
-            Dim pPopis As CPopisDbHodnotySTabulkou = pPopisTabulky.DatPopisSTabulkou(2)
+            Dim pPopis As CPopisDbHodnotySTabulkou = pPopisTabulky.DatPopisSTabulkou(CPohAsSplatOcplatData.enUdaj.ocplat_id)
             With CType(pPopis.PopisHodnoty.DatDbHodnotu, CDbHodnotaInt32)
                 .Hodnota = aIdOcekavanaPlatba
                 pSql &= .DatSqlPodminku_Rovno(aDbServer, pPopis)
