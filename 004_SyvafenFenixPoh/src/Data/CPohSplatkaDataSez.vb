@@ -180,7 +180,7 @@ Namespace Data
                 ' Filters on the first described column, splatka.
                 lSql = "SELECT " & lPopisHodnot.DatSeznamSloupcuTabulky(False) &
                  " FROM " & aDbserver.DatJmenoDbSchematuSTeckou() & lPopisHodnot.DatNazevTabulky() &
-                 " WHERE " & lPopisHodnot.DatPopisSTabulkou(0).PopisHodnoty.NazSloupceVDatabazi & " IN (" & lPoleIdSplatek & ")"
+                 " WHERE " & lPopisHodnot.DatPopisSTabulkou(CPohSplatkaData.enUdaj.splatka).PopisHodnoty.NazSloupceVDatabazi & " IN (" & lPoleIdSplatek & ")"
 
                 NaplnitSePodleSqlDotazu(lSql, aDbserver)
             Else

@@ -21,7 +21,7 @@ Namespace Data
 			Dim lPopisHodnoty As CPopisDbHodnoty
 
 			lResult = " FROM " & aDbServer.DatJmenoDbSchematuSTeckou & CPohledavkaData.PopisDbHodnot.DatNazevTabulky & " WHERE ("
-			lPopisHodnoty = CPohledavkaData.PopisDbHodnot.DatPopis(0)
+			lPopisHodnoty = CPohledavkaData.PopisDbHodnot.DatPopis(CPohledavkaData.enUdaj.pohl)
 			lResult &= lPopisHodnoty.NazSloupceVDatabazi
 			lResult &= " IN ("
 			lResult &= aSezId.DatSezCiselOddelenyCarkou()
@@ -64,7 +64,7 @@ Namespace Data
 			 " WHERE "
 			lHodnotaId = New CDbHodnotaInt32
 			lHodnotaId.Hodnota = aIdPohledavky
-			lSql &= lHodnotaId.DatSqlPodminku_Rovno(aDbServer, lPopisDbHodnot.DatPopisSTabulkou(0))
+			lSql &= lHodnotaId.DatSqlPodminku_Rovno(aDbServer, lPopisDbHodnot.DatPopisSTabulkou(CPohledavkaData.enUdaj.pohl))
 			lDR = aDbServer.ProvestSqlDotaz(lSql)
 			' The Finally closes the reader even when building a record from a row throws.
 			Try
