@@ -113,7 +113,6 @@ Namespace Data
         ''' Filters on splatka_id, enUdaj value 1.
         ''' </summary>
         Friend Sub NaplnitPodleIdSplatky(aIdSplatky As Integer, aDbServer As CDbServer)
-            Dim pDbServer As CDbServer = aDbServer
             Dim pPopisTabulky As CPolePopisuDbHodnot = CPohAsSplatOcplatData.PopisDbHodnot
 
             Dim pSql As String
@@ -124,7 +123,7 @@ Namespace Data
             Dim pPopis As CPopisDbHodnotySTabulkou = pPopisTabulky.DatPopisSTabulkou(CPohAsSplatOcplatData.enUdaj.splatka_id)
             With CType(pPopis.PopisHodnoty.DatDbHodnotu, CDbHodnotaInt32)
                 .Hodnota = aIdSplatky
-                pSql &= .DatSqlPodminku_Rovno(pDbServer, pPopis)
+                pSql &= .DatSqlPodminku_Rovno(aDbServer, pPopis)
             End With
 
             NaplnitSePodleSqlDotazu(pSql, aDbServer)
