@@ -313,10 +313,10 @@ Public Class CPredpisSez
                                SqlSloupcePohAdrDluznika.DatNazevTabulky
 
 
-      ' The number given to CPopisDbHodnotySTabulkou picks a column by its position in that
-      ' table's description. Reordering a description silently changes these joins.
-      PohAs_X_PohUkon_Urad_Provedl = New Syvafen.Fenix.Data.CPopisDbHodnotySTabulkou(SqlSloupcePredpisu, 1)
-      PohledavkaData_Urad_Puv = New Syvafen.Fenix.Data.CPopisDbHodnotySTabulkou(SqlSloupcePohledavky, 0)
+      ' The enUdaj member given to CPopisDbHodnotySTabulkou picks a column by its position in
+      ' that table's description.
+      PohAs_X_PohUkon_Urad_Provedl = New Syvafen.Fenix.Data.CPopisDbHodnotySTabulkou(SqlSloupcePredpisu, CPredpisData.enUdaj.pohl)
+      PohledavkaData_Urad_Puv = New Syvafen.Fenix.Data.CPopisDbHodnotySTabulkou(SqlSloupcePohledavky, CPohledavkaData.enUdaj.pohl)
       SqlSloupcePredpisu.DatNazevTabulky()
 
       ' The joins are implicit. Every table listed in FROM needs its equality here, or the query
@@ -324,32 +324,32 @@ Public Class CPredpisSez
       SqlWhere = " WHERE " & PohAs_X_PohUkon_Urad_Provedl.NazevTabulky & "." & PohAs_X_PohUkon_Urad_Provedl.PopisHodnoty.NazSloupceVDatabazi & "=" & PohledavkaData_Urad_Puv.NazevTabulky & "." & PohledavkaData_Urad_Puv.PopisHodnoty.NazSloupceVDatabazi
 
 
-      PohUkon_Urad_Provedl = New Syvafen.Fenix.Data.CPopisDbHodnotySTabulkou(SqlSloupcePredpisu, 0)
-      PohUkon_Urad_Provedl2 = New Syvafen.Fenix.Data.CPopisDbHodnotySTabulkou(SqlSloupcePohAsUkonOcplatu, 2)
+      PohUkon_Urad_Provedl = New Syvafen.Fenix.Data.CPopisDbHodnotySTabulkou(SqlSloupcePredpisu, CPredpisData.enUdaj.ocplat)
+      PohUkon_Urad_Provedl2 = New Syvafen.Fenix.Data.CPopisDbHodnotySTabulkou(SqlSloupcePohAsUkonOcplatu, CPohAsUkonOcplatData.enUdaj.ocplat_id)
       SqlWhere &= " AND " & PohUkon_Urad_Provedl.NazevTabulky & "." & PohUkon_Urad_Provedl.PopisHodnoty.NazSloupceVDatabazi & "=" & PohUkon_Urad_Provedl2.NazevTabulky & "." & PohUkon_Urad_Provedl2.PopisHodnoty.NazSloupceVDatabazi
 
-      PohledavkaData_Urad_Zodp = New Syvafen.Fenix.Data.CPopisDbHodnotySTabulkou(SqlSloupcePohledavky, 9)
-      PohAdrDluznikData_PohlId = New Syvafen.Fenix.Data.CPopisDbHodnotySTabulkou(SqlSloupceDluznika, 0)
+      PohledavkaData_Urad_Zodp = New Syvafen.Fenix.Data.CPopisDbHodnotySTabulkou(SqlSloupcePohledavky, CPohledavkaData.enUdaj.dluznik)
+      PohAdrDluznikData_PohlId = New Syvafen.Fenix.Data.CPopisDbHodnotySTabulkou(SqlSloupceDluznika, CDluznikData.enUdaj.dluznik)
       SqlWhere &= " AND " & PohledavkaData_Urad_Zodp.NazevTabulky & "." & PohledavkaData_Urad_Zodp.PopisHodnoty.NazSloupceVDatabazi & "=" & PohAdrDluznikData_PohlId.NazevTabulky & "." & PohAdrDluznikData_PohlId.PopisHodnoty.NazSloupceVDatabazi
 
-      AdresaData_Adr_Id = New Syvafen.Fenix.Data.CPopisDbHodnotySTabulkou(SqlSloupceDluznika, 7)
-      PohAdrDluznikData_PohlId = New Syvafen.Fenix.Data.CPopisDbHodnotySTabulkou(SqlSloupcePohAdrDluznika, 2)
+      AdresaData_Adr_Id = New Syvafen.Fenix.Data.CPopisDbHodnotySTabulkou(SqlSloupceDluznika, CDluznikData.enUdaj.adresa)
+      PohAdrDluznikData_PohlId = New Syvafen.Fenix.Data.CPopisDbHodnotySTabulkou(SqlSloupcePohAdrDluznika, CPohAdrDluznikData.enUdaj.adresa)
       SqlWhere &= " AND " & AdresaData_Adr_Id.NazevTabulky & "." & AdresaData_Adr_Id.PopisHodnoty.NazSloupceVDatabazi & "=" & PohAdrDluznikData_PohlId.NazevTabulky & "." & PohAdrDluznikData_PohlId.PopisHodnoty.NazSloupceVDatabazi
 
 
-      AdresaData_Adr_Id = New Syvafen.Fenix.Data.CPopisDbHodnotySTabulkou(SqlSloupcePohAdrDluznika, 2)
-      PohAdrDluznikData_PohlId = New Syvafen.Fenix.Data.CPopisDbHodnotySTabulkou(SqlSloupceAdresy, 0)
+      AdresaData_Adr_Id = New Syvafen.Fenix.Data.CPopisDbHodnotySTabulkou(SqlSloupcePohAdrDluznika, CPohAdrDluznikData.enUdaj.adresa)
+      PohAdrDluznikData_PohlId = New Syvafen.Fenix.Data.CPopisDbHodnotySTabulkou(SqlSloupceAdresy, CKdfAdresaData.enUdaj.adresa)
       SqlWhere &= " AND " & AdresaData_Adr_Id.NazevTabulky & "." & AdresaData_Adr_Id.PopisHodnoty.NazSloupceVDatabazi & "=" & PohAdrDluznikData_PohlId.NazevTabulky & "." & PohAdrDluznikData_PohlId.PopisHodnoty.NazSloupceVDatabazi
 
-      PohAs_X_PohUkon_Puv = New Syvafen.Fenix.Data.CPopisDbHodnotySTabulkou(SqlSloupcePohAsUkonOcplatu, 1)
-      PohUkon_Puv = New Syvafen.Fenix.Data.CPopisDbHodnotySTabulkou(SqlSloupcePohUkonu, 0)
+      PohAs_X_PohUkon_Puv = New Syvafen.Fenix.Data.CPopisDbHodnotySTabulkou(SqlSloupcePohAsUkonOcplatu, CPohAsUkonOcplatData.enUdaj.ukon_id)
+      PohUkon_Puv = New Syvafen.Fenix.Data.CPopisDbHodnotySTabulkou(SqlSloupcePohUkonu, CPohUkonData.enUdaj.id_ukon)
       SqlWhere &= " AND " & PohAs_X_PohUkon_Puv.NazevTabulky & "." & PohAs_X_PohUkon_Puv.PopisHodnoty.NazSloupceVDatabazi & "=" & PohUkon_Puv.NazevTabulky & "." & PohUkon_Puv.PopisHodnoty.NazSloupceVDatabazi
 
       '-------------podminka, ktera da pouze stav jiz provedene akce
       StavUkonu = New Syvafen.Fenix.Data.CDbHodnotaInt32()
       StavUkonu.Hodnota = 26
-      ' Only rows where column 1 of the action table equals this state are kept.
-      SqlWhere &= " AND " & StavUkonu.DatSqlPodminku_Rovno(aDbServer, SqlSloupcePohUkonu.DatPopisSTabulkou(1))
+      ' Only rows where typ_ukonu_kod of the action table equals this state are kept.
+      SqlWhere &= " AND " & StavUkonu.DatSqlPodminku_Rovno(aDbServer, SqlSloupcePohUkonu.DatPopisSTabulkou(CPohUkonData.enUdaj.typ_ukonu_kod))
 
       ' The caller's address and debtor conditions, plus the receivable and date conditions, go
       ' in after the joins.
@@ -358,9 +358,9 @@ Public Class CPredpisSez
 
       DatumUkonu = New Syvafen.Fenix.Data.CDbHodnotaDatumCas()
       DatumUkonu.Hodnota = #1/1/1800#
-      ' Column 5 of the action table must equal this fixed date. It is compared through the same
+      ' zruseni_ukonu_datum of the action table must equal this fixed date. It is compared through the same
       ' DatSqlPodminku_Rovno call as the state.
-      SqlWhere &= " AND " & DatumUkonu.DatSqlPodminku_Rovno(aDbServer, SqlSloupcePohUkonu.DatPopisSTabulkou(5))
+      SqlWhere &= " AND " & DatumUkonu.DatSqlPodminku_Rovno(aDbServer, SqlSloupcePohUkonu.DatPopisSTabulkou(CPohUkonData.enUdaj.zruseni_ukonu_datum))
 
       ' This is the only output. The method itself runs no query.
       aSql = SqlSestavovanehoDotazu & SqlTabulky & SqlWhere
