@@ -18,9 +18,9 @@ namespace Syvafen.Fenix.Pohl.Data
             string sql = string.Empty;
             try
             {
-                // Descriptor 1 must describe an Int32 column and descriptor 2 an Int16 column, or
-                // the casts below throw InvalidCastException.
-                var popis = CSauUzivNastData.PopisDbHodnot.DatPopisSTabulkou(1);
+                // The id_login descriptor must describe an Int32 column and the id_apl descriptor an
+                // Int16 column, or the casts below throw InvalidCastException.
+                var popis = CSauUzivNastData.PopisDbHodnot.DatPopisSTabulkou((int)CSauUzivNastData.enUdaj.id_login);
                 var hodnota = (Syvafen.Fenix.Data.CDbHodnotaInt32)popis.PopisHodnoty.DatDbHodnotu();
                 hodnota.Hodnota = aIdLogin;
                 var podminkaId_login = hodnota.DatSqlPodminku_Rovno(aDbServer, popis);
@@ -28,13 +28,13 @@ namespace Syvafen.Fenix.Pohl.Data
                 // condition.
                 podminka = Syvafen.Fenix.Data.SpolFce.SpojitSqlPodminky(podminka, podminkaId_login, Syvafen.Fenix.Data.SpolFce.enOperatorSqlDotazu.enOperatorSqlDotazu_AND);
 
-                popis = CSauUzivNastData.PopisDbHodnot.DatPopisSTabulkou(2);
+                popis = CSauUzivNastData.PopisDbHodnot.DatPopisSTabulkou((int)CSauUzivNastData.enUdaj.id_apl);
                 var hodnotaApl = (Syvafen.Fenix.Data.CDbHodnotaInt16)popis.PopisHodnoty.DatDbHodnotu();
                 hodnotaApl.Hodnota = aIdAplikace;
                 var podminkaId_apl = hodnotaApl.DatSqlPodminku_Rovno(aDbServer, popis);
                 podminka = Syvafen.Fenix.Data.SpolFce.SpojitSqlPodminky(podminka, podminkaId_apl, Syvafen.Fenix.Data.SpolFce.enOperatorSqlDotazu.enOperatorSqlDotazu_AND);
 
-                popis = CSauUzivNastData.PopisDbHodnot.DatPopisSTabulkou(3);
+                popis = CSauUzivNastData.PopisDbHodnot.DatPopisSTabulkou((int)CSauUzivNastData.enUdaj.nazev_polozky);
                 sql = "SELECT " + popis.PopisHodnoty.NazSloupceVDatabazi;
                 sql += " FROM " + popis.NazevTabulky;
                 sql += " WHERE " + podminka;
