@@ -76,9 +76,9 @@ namespace Syvafen.IDM.ConfigEditorUtil
             // callers must check it themselves.
             if (string.IsNullOrEmpty(Cesta))
             {
-                string ss = "Cesta k soboru SAU.exe je prázdná" + Environment.NewLine;
-                ss = ss + "Vyberte cestu k souboru SAU.exe na záložce Ostatní." + Environment.NewLine;
-                msgBoxWithDetails.ShowInformation("Cesta k soboru SAU.exe je prázdná", ss, msgBoxWithDetails.enIconStyle.Chyba, "Helios Konfigurace IDM a KZR");
+                string podrobnosti = "Cesta k soboru SAU.exe je prázdná" + Environment.NewLine;
+                podrobnosti = podrobnosti + "Vyberte cestu k souboru SAU.exe na záložce Ostatní." + Environment.NewLine;
+                msgBoxWithDetails.ShowInformation("Cesta k soboru SAU.exe je prázdná", podrobnosti, msgBoxWithDetails.enIconStyle.Chyba, "Helios Konfigurace IDM a KZR");
             }
             return Cesta;
 
@@ -1003,12 +1003,12 @@ namespace Syvafen.IDM.ConfigEditorUtil
 
         private bool OtestovatPřipojeníWebSluzba()
         {
-            string ss = "Ověřte, zda je adresa serveru webové služby správná, zda služba běží a je dostupná." + Environment.NewLine + Environment.NewLine;
-            ss += "Adresa webové služby: " + txtUpload.Text.Trim();
+            string zpravaWsAdr = "Ověřte, zda je adresa serveru webové služby správná, zda služba běží a je dostupná." + Environment.NewLine + Environment.NewLine;
+            zpravaWsAdr += "Adresa webové služby: " + txtUpload.Text.Trim();
 
-            string ss1;
-            string ss2;
-            string ss3;
+            string info;
+            string vnitrniVyjimka;
+            string dataVyjimky;
 
             Syvafen.IDM.ConfigEditorUtil.WebSluzbaRor.TestConnection testconnection = new WebSluzbaRor.TestConnection();
             testconnection.USER_NAME = "neco";
@@ -1033,17 +1033,17 @@ namespace Syvafen.IDM.ConfigEditorUtil
                 ImgConnIco.Source = new BitmapImage(new Uri(@"/Syvafen.IDM.ConfigEditorUtil;component/Images/connection_error.ico", UriKind.Relative));
                 ImgConnIco.ToolTip = "Test připojení nebyl úspěšný";
 
-                ss1 = "Test přístupu k webové službě konfigurace ROR nebyl úspěšný (Exception)." + Environment.NewLine;
-                ss2 = "InnerException: " + er.InnerException + Environment.NewLine;
-                ss3 = "Data: " + er.Data.Count.ToString() + Environment.NewLine;
+                info = "Test přístupu k webové službě konfigurace ROR nebyl úspěšný (Exception)." + Environment.NewLine;
+                vnitrniVyjimka = "InnerException: " + er.InnerException + Environment.NewLine;
+                dataVyjimky = "Data: " + er.Data.Count.ToString() + Environment.NewLine;
                 foreach (System.Collections.DictionaryEntry item in er.Data)
                 {
-                    ss3 += item.Key.ToString() + "  " + item.Value + Environment.NewLine;
+                    dataVyjimky += item.Key.ToString() + "  " + item.Value + Environment.NewLine;
                 }
 
-                ss3 += Environment.NewLine;
+                dataVyjimky += Environment.NewLine;
 
-                msgBoxWithDetails.ShowInformation(ss1 + ss, er.Message + Environment.NewLine + ss2 + Environment.NewLine + ss3 + Environment.NewLine + "Volání:" + ror.Url.Trim(), msgBoxWithDetails.enIconStyle.Chyba, "Testu přístupu k webové službě konfigurace ROR");
+                msgBoxWithDetails.ShowInformation(info + zpravaWsAdr, er.Message + Environment.NewLine + vnitrniVyjimka + Environment.NewLine + dataVyjimky + Environment.NewLine + "Volání:" + ror.Url.Trim(), msgBoxWithDetails.enIconStyle.Chyba, "Testu přístupu k webové službě konfigurace ROR");
 
                 return false;
             }
@@ -1061,9 +1061,9 @@ namespace Syvafen.IDM.ConfigEditorUtil
                 ImgConnIco.Source = new BitmapImage(new Uri(@"/Syvafen.IDM.ConfigEditorUtil;component/Images/connection_error.ico", UriKind.Relative));
                 ImgConnIco.ToolTip = "Test připojení nebyl úspěšný";
 
-                ss1 = "Test přístupu k webové službě konfigurace ROR nebyl úspěšný (WebException)." + Environment.NewLine;
-                ss2 = "InnerException: " + er.InnerException + Environment.NewLine;
-                msgBoxWithDetails.ShowInformation(ss1 + ss, er.Message + Environment.NewLine + ss2 + Environment.NewLine + "Volání:" + ror.Url.Trim(), msgBoxWithDetails.enIconStyle.Chyba, "Testu přístupu k webové službě konfigurace ROR");
+                info = "Test přístupu k webové službě konfigurace ROR nebyl úspěšný (WebException)." + Environment.NewLine;
+                vnitrniVyjimka = "InnerException: " + er.InnerException + Environment.NewLine;
+                msgBoxWithDetails.ShowInformation(info + zpravaWsAdr, er.Message + Environment.NewLine + vnitrniVyjimka + Environment.NewLine + "Volání:" + ror.Url.Trim(), msgBoxWithDetails.enIconStyle.Chyba, "Testu přístupu k webové službě konfigurace ROR");
                 return false;
             }
 
@@ -1074,17 +1074,17 @@ namespace Syvafen.IDM.ConfigEditorUtil
                 ImgConnIco.ToolTip = "Test připojení nebyl úspěšný";
 
 
-                ss1 = "Test přístupu k webové službě konfigurace ROR nebyl úspěšný (Exception)." + Environment.NewLine;
-                ss2 = "InnerException: " + er.InnerException + Environment.NewLine;
-                ss3 = "Data: " + er.Data.Count.ToString() + Environment.NewLine;
+                info = "Test přístupu k webové službě konfigurace ROR nebyl úspěšný (Exception)." + Environment.NewLine;
+                vnitrniVyjimka = "InnerException: " + er.InnerException + Environment.NewLine;
+                dataVyjimky = "Data: " + er.Data.Count.ToString() + Environment.NewLine;
                 foreach (System.Collections.DictionaryEntry item in er.Data)
                 {
-                    ss3 += item.Key.ToString() + "  " + item.Value + Environment.NewLine;
+                    dataVyjimky += item.Key.ToString() + "  " + item.Value + Environment.NewLine;
                 }
 
-                ss3 += Environment.NewLine;
+                dataVyjimky += Environment.NewLine;
 
-                msgBoxWithDetails.ShowInformation(ss1 + ss, er.Message + Environment.NewLine + ss2 + Environment.NewLine + ss3 + Environment.NewLine + "Volání:" + ror.Url.Trim(), msgBoxWithDetails.enIconStyle.Chyba, "Testu přístupu k webové službě konfigurace ROR");
+                msgBoxWithDetails.ShowInformation(info + zpravaWsAdr, er.Message + Environment.NewLine + vnitrniVyjimka + Environment.NewLine + dataVyjimky + Environment.NewLine + "Volání:" + ror.Url.Trim(), msgBoxWithDetails.enIconStyle.Chyba, "Testu přístupu k webové službě konfigurace ROR");
 
                 return false;
             }
