@@ -224,7 +224,6 @@ namespace Syvafen.IDM.Client.UserControls
                 MessageBox.Show($"Nejsou zadány všechny hodnoty položek pro připojení k databázi. ", $"Test připojení k databázi", MessageBoxButton.OK, MessageBoxImage.Error);
                 return pripojeno;
             }
-            string cs = (string)komboDatabaze.SelectedItem;
             // Built by plain concatenation with a fixed 15 s connect timeout, whatever the Timeout
             // box says. Only the login and password are trimmed here, not the catalog.
             var tecSqlConnString = "Provider=sqloledb; Connect Timeout=15; Data Source=" + txtSQLserver.Text.Trim() + "; Initial Catalog=" + sDatabaze + "; User ID=" + txtSQLlogin.Text.Trim() + "; Password=" + txtHeslo.Password.Trim() + "";
@@ -270,7 +269,6 @@ namespace Syvafen.IDM.Client.UserControls
                     MessageBox.Show($"Nejsou zadány všechny hodnoty položek pro připojení k databázovému serveru. ", $"Test připojení k db serveru", MessageBoxButton.OK, MessageBoxImage.Error);
                 return pripojeno;
             }
-            string cs = (string)komboDatabaze.SelectedItem;
             var tecSqlConnString = "Provider=sqloledb; Connect Timeout=15; Data Source=" + txtSQLserver.Text.Trim() + "; User ID=" + txtSQLlogin.Text.Trim() + "; Password=" + txtHeslo.Password.Trim() + "";
             IDbConnection connection = new System.Data.OleDb.OleDbConnection(tecSqlConnString);
             Cursor = Cursors.Wait;
