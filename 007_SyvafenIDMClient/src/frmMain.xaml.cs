@@ -209,9 +209,9 @@ namespace Syvafen.IDM.Client
                 String[] app = System.Reflection.Assembly.GetExecutingAssembly().GetName().ToString().Split(new Char[] { ',' }, StringSplitOptions.RemoveEmptyEntries);
                 // The folder is taken as the part of the assembly path before the assembly's
                 // simple name, e.g. "C:\App\Syvafen.IDM.Client.exe" gives "C:\App\".
-                int ob = appLoc.IndexOf(app[0]);
-                if (ob != -1)
-                    helpFileName = System.IO.Path.Combine(appLoc.Substring(0, ob), "helios-idm.chm");
+                int poziceNazvu = appLoc.IndexOf(app[0]);
+                if (poziceNazvu != -1)
+                    helpFileName = System.IO.Path.Combine(appLoc.Substring(0, poziceNazvu), "helios-idm.chm");
             }
 
             if (!System.IO.File.Exists(helpFileName))
