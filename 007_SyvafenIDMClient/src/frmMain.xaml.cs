@@ -205,7 +205,7 @@ namespace Syvafen.IDM.Client
 
             if (!System.IO.File.Exists(helpFileName))
             {
-                string appLoc = System.Reflection.Assembly.GetExecutingAssembly().Location.ToString();
+                string appLoc = System.Reflection.Assembly.GetExecutingAssembly().Location;
                 String[] app = System.Reflection.Assembly.GetExecutingAssembly().GetName().ToString().Split(new Char[] { ',' }, StringSplitOptions.RemoveEmptyEntries);
                 // The folder is taken as the part of the assembly path before the assembly's
                 // simple name, e.g. "C:\App\Syvafen.IDM.Client.exe" gives "C:\App\".
