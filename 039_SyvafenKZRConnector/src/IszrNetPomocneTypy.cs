@@ -1,5 +1,4 @@
 using Syvafen.IDM.Business;
-using Syvafen.IDM.Business;
 using Syvafen.KZR.Business;
 using Syvafen.KZR.Connector.Business;
 

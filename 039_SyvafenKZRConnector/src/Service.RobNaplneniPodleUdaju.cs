@@ -1,7 +1,6 @@
 using Syvafen.IDM;
 using Syvafen.IDM.Business;
 using Syvafen.IDM.Connector;
-using Syvafen.IDM.Business;
 using Syvafen.IDM.ISZR;
 using Syvafen.KZR.Business;
 using Syvafen.KZR.Connector.Business;

@@ -8,7 +8,6 @@ using Syvafen.Core;
 using Syvafen.Core.Connector;
 using Syvafen.IDM.Business;
 using Syvafen.KZR.Business;
-using Syvafen.KZR.Business;
 using Syvafen.KZR.Connector.Business;
 using Syvafen.KZR.Helpers;
 using Syvafen.Services.KZR.RUIANWS;

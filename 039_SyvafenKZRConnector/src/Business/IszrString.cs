@@ -1,7 +1,6 @@
 using System.Runtime.Serialization;
 using System.ServiceModel;
 using Syvafen.IDM.Business;
-using Syvafen.IDM.Business;
 
 namespace Syvafen.KZR.Connector.Business
 {

@@ -3,7 +3,6 @@ using System.Collections.Generic;
 using System.Runtime.Serialization;
 using System.ServiceModel;
 using Syvafen.IDM.Business;
-using Syvafen.IDM.Business;
 using Syvafen.KZR.Business;
 
 namespace Syvafen.KZR.Connector.Business

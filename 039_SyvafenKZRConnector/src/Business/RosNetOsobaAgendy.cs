@@ -1,7 +1,6 @@
 using System;
 using System.Runtime.Serialization;
 using Syvafen.IDM.Business;
-using Syvafen.IDM.Business;
 
 namespace Syvafen.KZR.Connector.Business
 {

@@ -1,6 +1,5 @@
 using            System;
 using Syvafen.IDM.Business;
-using Syvafen.IDM.Business;
 using System.Runtime.Serialization;
 
 namespace Syvafen.KZR.Connector.Business
