@@ -203,10 +203,10 @@ Public Class Connector
 
     Public Function DejStavSluzebISZR(pt As PrihlasovaciToken, kodAgendy As String, kodCinnosti As String) As IszrStatus
         Dim output As IszrStatus = Nothing
-        Dim output2 As srIdm.ISZRStatus = Nothing
+        Dim odpoved As srIdm.ISZRStatus = Nothing
         Try
             Using ws As New AuthServiceClient(dejBasicHttpBinding, New EndpointAddress(_urlIdm))
-                output2 = ws.DejStavSluzebISZR(pt.DejTokenIdm, kodAgendy, kodCinnosti)
+                odpoved = ws.DejStavSluzebISZR(pt.DejTokenIdm, kodAgendy, kodCinnosti)
             End Using
         Catch ex As Exception
             ' The message includes ex.ToString, so the caller receives the full exception text
@@ -215,35 +215,35 @@ Public Class Connector
         End Try
         ' If the call succeeds but returns Nothing, the method returns Nothing. Only a thrown
         ' exception produces an IszrStatus carrying the error text.
-        If Not output2 Is Nothing Then output = New IszrStatus(output2)
+        If Not odpoved Is Nothing Then output = New IszrStatus(odpoved)
 
         Return output
     End Function
 
     Public Function RobCtiAIFO(pt As PrihlasovaciToken, agenda As String, agendovaCinnost As String, duvodUcel As String, kodAplikace As String, jePozadovanOnlinePristup As Boolean, aifo As String) As RobOsoba
-        Dim output As srKzr.RobNetOsoba = Nothing
+        Dim odpoved As srKzr.RobNetOsoba = Nothing
         ' The result is created up front, so a failure still returns an object with the error in
         ' its Status and never returns Nothing. A Nothing or non-GUID aifo throws inside the Try
         ' and is reported the same way as a service error.
-        Dim output2 As New RobOsoba
+        Dim output As New RobOsoba
         Try
             Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
-                output = ws.RobCtiAIFO(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, New Guid(aifo), enPriznakVyuziti.Vyuziti)
-                output2 = New RobOsoba(output)
+                odpoved = ws.RobCtiAIFO(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, New Guid(aifo), enPriznakVyuziti.Vyuziti)
+                output = New RobOsoba(odpoved)
             End Using
         Catch ex As Exception
             ' The message includes ex.ToString, so the caller receives the full exception text
             ' with its stack trace.
-            output2.Status.Nastavit("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby, 0)
+            output.Status.Nastavit("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby, 0)
         End Try
-        Return output2
+        Return output
     End Function
 
     Public Function RobCtiPodleUdaju(pt As PrihlasovaciToken, agenda As String, agendovaCinnost As String, duvodUcel As String, kodAplikace As String, jePozadovanOnlinePristup As Boolean, adresaFiltr As RuianAdresaFiltr, osobaFiltr As RobOsobaFiltr, ByRef status As Status) As RobOsoba()
         ' The result starts as an empty array. Callers get a zero-length array, never Nothing,
         ' when the call fails or the reply has no list.
         Dim output As RobOsoba() = {}
-        Dim output2 As RobNETOsobaSeznam = Nothing
+        Dim odpoved As RobNETOsobaSeznam = Nothing
 
         Try
             Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
@@ -254,7 +254,7 @@ Public Class Connector
                 If Not adresaFiltr Is Nothing Then
                     adresaFiltrSluzby = adresaFiltr.DejAdresaFiltr
                 End If
-                output2 = ws.RobCtiPodleUdaju(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, adresaFiltrSluzby, osobaFiltr.DejOsobaFiltr)
+                odpoved = ws.RobCtiPodleUdaju(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, adresaFiltrSluzby, osobaFiltr.DejOsobaFiltr)
             End Using
         Catch ex As Exception
             ' status is written only here or from the reply. If the service returns Nothing
@@ -262,8 +262,8 @@ Public Class Connector
             status = New Status("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby)
         End Try
 
-        If Not output2 Is Nothing Then
-            With output2
+        If Not odpoved Is Nothing Then
+            With odpoved
                 status = New Status(.Status)
                 If Not .SeznamOsob Is Nothing Then
                     ' An empty list gives ReDim output(-1), which creates a zero-length array.
@@ -283,17 +283,17 @@ Public Class Connector
         Dim output As RobOsoba() = {}
         ' This follows the same pattern as RobCtiPodleUdaju, but osobaFiltr is the only filter and
         ' it must not be Nothing.
-        Dim output2 As RobNETOsobaSeznam = Nothing
+        Dim odpoved As RobNETOsobaSeznam = Nothing
         Try
             Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
-                output2 = ws.RobCtiPodleUdajuFOsAdresou(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, adresniMistoKod, osobaFiltr.DejOsobaFiltr)
+                odpoved = ws.RobCtiPodleUdajuFOsAdresou(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, adresniMistoKod, osobaFiltr.DejOsobaFiltr)
             End Using
         Catch ex As Exception
             status = New Status("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby)
         End Try
 
-        If Not output2 Is Nothing Then
-            With output2
+        If Not odpoved Is Nothing Then
+            With odpoved
                 status = New Status(.Status)
                 If Not .SeznamOsob Is Nothing Then
                     ReDim output(.SeznamOsob.Length - 1)
@@ -309,26 +309,26 @@ Public Class Connector
     End Function
 
     Public Function RobCtiAIFO2(pt As PrihlasovaciToken, agenda As String, agendovaCinnost As String, duvodUcel As String, kodAplikace As String, jePozadovanOnlinePristup As Boolean, aifo As String) As RobOsoba
-        Dim output As srKzr.RobNetOsoba = Nothing
+        Dim odpoved As srKzr.RobNetOsoba = Nothing
         ' Error handling matches RobCtiAIFO: an invalid aifo or a failed call comes back in the
         ' returned object's Status.
-        Dim output2 As New RobOsoba
+        Dim output As New RobOsoba
         Try
             Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
-                output = ws.RobCtiAIFO2(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, New Guid(aifo), enPriznakVyuziti.Vyuziti)
-                output2 = New RobOsoba(output)
+                odpoved = ws.RobCtiAIFO2(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, New Guid(aifo), enPriznakVyuziti.Vyuziti)
+                output = New RobOsoba(odpoved)
             End Using
         Catch ex As Exception
-            output2.Status.Nastavit("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby, 0)
+            output.Status.Nastavit("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby, 0)
         End Try
-        Return output2
+        Return output
     End Function
 
     Public Function RobCtiPodleUdaju2(pt As PrihlasovaciToken, agenda As String, agendovaCinnost As String, duvodUcel As String, kodAplikace As String, jePozadovanOnlinePristup As Boolean, adresaFiltr As RuianAdresaFiltr, osobaFiltr As RobOsobaFiltr, ByRef status As Status) As RobOsoba()
         ' This matches RobCtiPodleUdaju: adresaFiltr is optional, osobaFiltr is required, and
         ' status is left unchanged if the reply is Nothing.
         Dim output As RobOsoba() = {}
-        Dim output2 As RobNETOsobaSeznam = Nothing
+        Dim odpoved As RobNETOsobaSeznam = Nothing
 
         Try
             Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
@@ -337,14 +337,14 @@ Public Class Connector
                 If Not adresaFiltr Is Nothing Then
                     adresaFiltrSluzby = adresaFiltr.DejAdresaFiltr
                 End If
-                output2 = ws.RobCtiPodleUdaju2(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, adresaFiltrSluzby, osobaFiltr.DejOsobaFiltr)
+                odpoved = ws.RobCtiPodleUdaju2(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, adresaFiltrSluzby, osobaFiltr.DejOsobaFiltr)
             End Using
         Catch ex As Exception
             status = New Status("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby)
         End Try
 
-        If Not output2 Is Nothing Then
-            With output2
+        If Not odpoved Is Nothing Then
+            With odpoved
                 status = New Status(.Status)
                 If Not .SeznamOsob Is Nothing Then
                     ReDim output(.SeznamOsob.Length - 1)
@@ -361,17 +361,17 @@ Public Class Connector
 
     Public Function RobCtiPodleUdajuFOsAdresou2(pt As PrihlasovaciToken, agenda As String, agendovaCinnost As String, duvodUcel As String, kodAplikace As String, jePozadovanOnlinePristup As Boolean, adresniMistoKod As Integer, osobaFiltr As RobOsobaFiltr, ByRef status As Status) As RobOsoba()
         Dim output As RobOsoba() = {}
-        Dim output2 As RobNETOsobaSeznam = Nothing
+        Dim odpoved As RobNETOsobaSeznam = Nothing
         Try
             Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
-                output2 = ws.RobCtiPodleUdajuFOsAdresou2(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, adresniMistoKod, osobaFiltr.DejOsobaFiltr)
+                odpoved = ws.RobCtiPodleUdajuFOsAdresou2(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, adresniMistoKod, osobaFiltr.DejOsobaFiltr)
             End Using
         Catch ex As Exception
             status = New Status("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby)
         End Try
 
-        If Not output2 Is Nothing Then
-            With output2
+        If Not odpoved Is Nothing Then
+            With odpoved
                 status = New Status(.Status)
                 If Not .SeznamOsob Is Nothing Then
                     ReDim output(.SeznamOsob.Length - 1)
@@ -391,17 +391,17 @@ Public Class Connector
     ''' </summary>
     Public Function RobCtiSeznamZmen(pt As PrihlasovaciToken, agenda As String, agendovaCinnost As String, duvodUcel As String, kodAplikace As String, jePozadovanOnlinePristup As Boolean, datumNotifikaceOd As Date, datumNotifikaceDo As Date, ByRef status As Status) As RobOsoba()
         Dim output As RobOsoba() = {}
-        Dim output2 As RobNETOsobaSeznam = Nothing
+        Dim odpoved As RobNETOsobaSeznam = Nothing
         Try
             Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
-                output2 = ws.RobCtiSeznamZmen(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, datumNotifikaceOd, datumNotifikaceDo)
+                odpoved = ws.RobCtiSeznamZmen(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, datumNotifikaceOd, datumNotifikaceDo)
             End Using
         Catch ex As Exception
             status = New Status("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby)
         End Try
 
-        If Not output2 Is Nothing Then
-            With output2
+        If Not odpoved Is Nothing Then
+            With odpoved
                 status = New Status(.Status)
                 If Not .SeznamOsob Is Nothing Then
                     ReDim output(.SeznamOsob.Length - 1)
@@ -421,17 +421,17 @@ Public Class Connector
         ' A Date set to Nothing holds 1/1/0001, and that is what comes back when the call fails or
         ' the reply is Nothing. It is not MIN_DATE.
         Dim output As Date = Nothing
-        Dim output2 As RuianDatum = Nothing
+        Dim odpoved As RuianDatum = Nothing
         Try
             Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
-                output2 = ws.RobDejDatumAktualizaceLU(pt.DejTokenKzr)
+                odpoved = ws.RobDejDatumAktualizaceLU(pt.DejTokenKzr)
             End Using
         Catch ex As Exception
             status = New Status("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby)
         End Try
 
-        If Not output2 Is Nothing Then
-            With output2
+        If Not odpoved Is Nothing Then
+            With odpoved
                 status = New Status(.Status)
                 output = .Datum
             End With
@@ -444,17 +444,17 @@ Public Class Connector
     ''' </summary>
     Public Function RobCtiSeznamNeplatneAifo(pt As PrihlasovaciToken, ais As Integer, agenda As String, datumOd As Date, datumDo As Date, ByRef status As Status) As RobHistorickeAifo()
         Dim output As RobHistorickeAifo() = {}
-        Dim output2 As RobHistorickeAifoSeznam = Nothing
+        Dim odpoved As RobHistorickeAifoSeznam = Nothing
         Try
             Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
-                output2 = ws.RobCtiSeznamNeplatneAifo(pt.DejTokenKzr, ais, agenda, datumOd, datumDo)
+                odpoved = ws.RobCtiSeznamNeplatneAifo(pt.DejTokenKzr, ais, agenda, datumOd, datumDo)
             End Using
         Catch ex As Exception
             status = New Status("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby)
         End Try
 
-        If Not output2 Is Nothing Then
-            With output2
+        If Not odpoved Is Nothing Then
+            With odpoved
                 status = New Status(.Status)
                 If Not .Seznam Is Nothing Then
                     ReDim output(.Seznam.Length - 1)
@@ -471,21 +471,21 @@ Public Class Connector
 
     Public Function RuianVyhledejAdresniMisto(pt As PrihlasovaciToken, agenda As String, agendovaCinnost As String, duvodUcel As String, jePozadovanOnlinePristup As Boolean, kodAplikace As String, adresaFiltr As RuianAdresaFiltr, ByRef status As Status) As RuianAdresa()
         Dim output As RuianAdresa() = {}
-        Dim output2 As RuianNETAdresaSeznam = Nothing
+        Dim odpoved As RuianNETAdresaSeznam = Nothing
         Try
             Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
                 ' Here adresaFiltr is required. A Nothing throws inside the Try and comes back in
                 ' status as a service error.
-                output2 = ws.RuianVyhledejPrvekAdresniMisto(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, adresaFiltr.DejAdresaFiltr)
+                odpoved = ws.RuianVyhledejPrvekAdresniMisto(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, adresaFiltr.DejAdresaFiltr)
             End Using
         Catch ex As Exception
             status = New Status("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby)
         End Try
 
-        If Not output2 Is Nothing Then
-            With output2
+        If Not odpoved Is Nothing Then
+            With odpoved
                 status = New Status(.Status)
-                If Not output2.SeznamAdres Is Nothing Then
+                If Not odpoved.SeznamAdres Is Nothing Then
                     ReDim output(.SeznamAdres.Length - 1)
                     Dim i As Integer = 0
                     For Each adresa As RuianNetAdresa In .SeznamAdres
@@ -518,21 +518,21 @@ Public Class Connector
 
     Public Function RuianVyhledejObec(pt As PrihlasovaciToken, agenda As String, agendovaCinnost As String, duvodUcel As String, jePozadovanOnlinePristup As Boolean, obecFiltr As RuianObecFiltr, ByRef status As Status) As RuianObec()
         Dim output As RuianObec() = {}
-        Dim output2 As RuianNetObecSeznam = Nothing
+        Dim odpoved As RuianNetObecSeznam = Nothing
         Try
             Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
                 ' Every filter object in the Ruian searches is required. A Nothing throws inside
                 ' the Try and is reported in status as a service error.
-                output2 = ws.RuianVyhledejPrvekObec(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, jePozadovanOnlinePristup, obecFiltr.DejObecFiltr)
+                odpoved = ws.RuianVyhledejPrvekObec(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, jePozadovanOnlinePristup, obecFiltr.DejObecFiltr)
             End Using
         Catch ex As Exception
             status = New Status("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby)
         End Try
 
-        If Not output2 Is Nothing Then
-            With output2
+        If Not odpoved Is Nothing Then
+            With odpoved
                 status = New Status(.Status)
-                If Not output2.Seznam Is Nothing Then
+                If Not odpoved.Seznam Is Nothing Then
                     ReDim output(.Seznam.Length - 1)
                     Dim i As Integer = 0
                     For Each adresa As RuianNetObec In .Seznam
@@ -547,20 +547,20 @@ Public Class Connector
 
     Public Function RuianVyhledejCastObce(pt As PrihlasovaciToken, agenda As String, agendovaCinnost As String, duvodUcel As String, jePozadovanOnlinePristup As Boolean, castObceFiltr As RuianCastObceFiltr, ByRef status As Status) As RuianCastObce()
         Dim output As RuianCastObce() = {}
-        Dim output2 As RuianNetCastObceSeznam = Nothing
+        Dim odpoved As RuianNetCastObceSeznam = Nothing
 
         Try
             Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
-                output2 = ws.RuianVyhledejPrvekCastObce(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, jePozadovanOnlinePristup, castObceFiltr.DejCastObceFiltr)
+                odpoved = ws.RuianVyhledejPrvekCastObce(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, jePozadovanOnlinePristup, castObceFiltr.DejCastObceFiltr)
             End Using
         Catch ex As Exception
             status = New Status("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby)
         End Try
 
-        If Not output2 Is Nothing Then
-            With output2
+        If Not odpoved Is Nothing Then
+            With odpoved
                 status = New Status(.Status)
-                If Not output2.Seznam Is Nothing Then
+                If Not odpoved.Seznam Is Nothing Then
                     ReDim output(.Seznam.Length - 1)
                     Dim i As Integer = 0
                     For Each adresa As RuianNetCastObce In .Seznam
@@ -576,20 +576,20 @@ Public Class Connector
 
     Public Function RuianVyhledejMOMC(pt As PrihlasovaciToken, agenda As String, agendovaCinnost As String, duvodUcel As String, jePozadovanOnlinePristup As Boolean, momcFiltr As RuianMOMCfiltr, ByRef status As Status) As RuianMOMC()
         Dim output As RuianMOMC() = {}
-        Dim output2 As RuianNetMOMCSeznam = Nothing
+        Dim odpoved As RuianNetMOMCSeznam = Nothing
 
         Try
             Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
-                output2 = ws.RuianVyhledejPrvekMOMC(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, jePozadovanOnlinePristup, momcFiltr.DejMomcFiltr)
+                odpoved = ws.RuianVyhledejPrvekMOMC(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, jePozadovanOnlinePristup, momcFiltr.DejMomcFiltr)
             End Using
         Catch ex As Exception
             status = New Status("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby)
         End Try
 
-        If Not output2 Is Nothing Then
-            With output2
+        If Not odpoved Is Nothing Then
+            With odpoved
                 status = New Status(.Status)
-                If Not output2.Seznam Is Nothing Then
+                If Not odpoved.Seznam Is Nothing Then
                     ReDim output(.Seznam.Length - 1)
                     Dim i As Integer = 0
                     For Each adresa As RuianNetMOMC In .Seznam
@@ -605,20 +605,20 @@ Public Class Connector
 
     Public Function RuianVyhledejOkres(pt As PrihlasovaciToken, agenda As String, agendovaCinnost As String, duvodUcel As String, jePozadovanOnlinePristup As Boolean, okresFiltr As RuianOkresFiltr, ByRef status As Status) As RuianOkres()
         Dim output As RuianOkres() = {}
-        Dim output2 As RuianNetOkresSeznam = Nothing
+        Dim odpoved As RuianNetOkresSeznam = Nothing
 
         Try
             Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
-                output2 = ws.RuianVyhledejPrvekOkres(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, jePozadovanOnlinePristup, okresFiltr.DejOkresFiltr)
+                odpoved = ws.RuianVyhledejPrvekOkres(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, jePozadovanOnlinePristup, okresFiltr.DejOkresFiltr)
             End Using
         Catch ex As Exception
             status = New Status("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby)
         End Try
 
-        If Not output2 Is Nothing Then
-            With output2
+        If Not odpoved Is Nothing Then
+            With odpoved
                 status = New Status(.Status)
-                If Not output2.Seznam Is Nothing Then
+                If Not odpoved.Seznam Is Nothing Then
                     ReDim output(.Seznam.Length - 1)
                     Dim i As Integer = 0
                     For Each adresa As RuianNetOkres In .Seznam
@@ -634,20 +634,20 @@ Public Class Connector
 
     Public Function RuianVyhledejUlice(pt As PrihlasovaciToken, agenda As String, agendovaCinnost As String, duvodUcel As String, jePozadovanOnlinePristup As Boolean, uliceFiltr As RuianUliceFiltr, ByRef status As Status) As RuianUlice()
         Dim output As RuianUlice() = {}
-        Dim output2 As RuianNetUliceSeznam = Nothing
+        Dim odpoved As RuianNetUliceSeznam = Nothing
 
         Try
             Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
-                output2 = ws.RuianVyhledejPrvekUlice(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, jePozadovanOnlinePristup, uliceFiltr.DejUliceFiltr)
+                odpoved = ws.RuianVyhledejPrvekUlice(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, jePozadovanOnlinePristup, uliceFiltr.DejUliceFiltr)
             End Using
         Catch ex As Exception
             status = New Status("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby)
         End Try
 
-        If Not output2 Is Nothing Then
-            With output2
+        If Not odpoved Is Nothing Then
+            With odpoved
                 status = New Status(.Status)
-                If Not output2.Seznam Is Nothing Then
+                If Not odpoved.Seznam Is Nothing Then
                     ReDim output(.Seznam.Length - 1)
                     Dim i As Integer = 0
                     For Each adresa As RuianNetUlice In .Seznam
@@ -663,17 +663,17 @@ Public Class Connector
 
     Public Function RuianDejDatumAktualLU(pt As PrihlasovaciToken, ByRef status As Status) As Date
         Dim output As Date = Nothing
-        Dim output2 As RuianDatum = Nothing
+        Dim odpoved As RuianDatum = Nothing
         Try
             Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
-                output2 = ws.RuianDejDatumAktualLU(pt.DejTokenKzr)
+                odpoved = ws.RuianDejDatumAktualLU(pt.DejTokenKzr)
             End Using
         Catch ex As Exception
             status = New Status("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby)
         End Try
 
-        If Not output2 Is Nothing Then
-            With output2
+        If Not odpoved Is Nothing Then
+            With odpoved
                 status = New Status(.Status)
                 output = .Datum
             End With
@@ -690,7 +690,7 @@ Public Class Connector
     ''' <param name="status">Status</param>
     Public Function RuianDejSeznamAdresnichMistAktualOdData(pt As PrihlasovaciToken, datumAktualizaceOd As Date, okresNazev As String, okresKod As Integer, obecNazev As String, obecKod As Integer, ByRef DatumAktualLU As Date, ByRef status As Status) As RuianAdresa()
         Dim output As RuianAdresa() = {}
-        Dim output2 As RuianNetAdresaSeznamAktual = Nothing
+        Dim odpoved As RuianNetAdresaSeznamAktual = Nothing
 
         Try
             Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
@@ -705,14 +705,14 @@ Public Class Connector
                 obec = IIf(obecKod = 0, Nothing, obecKod)
 
                 ' This call takes the token as its last argument, unlike the other KZR calls.
-                output2 = ws.RuianDejSeznamAdresnichMistAktualOdData(datumAktualizaceOd, okresNazev, okres, obecNazev, obec, pt.DejTokenKzr)
+                odpoved = ws.RuianDejSeznamAdresnichMistAktualOdData(datumAktualizaceOd, okresNazev, okres, obecNazev, obec, pt.DejTokenKzr)
             End Using
         Catch ex As Exception
             status = New Status("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby)
         End Try
 
-        If Not output2 Is Nothing Then
-            With output2
+        If Not odpoved Is Nothing Then
+            With odpoved
                 status = New Status(.Status)
                 If .DatumAktual IsNot Nothing Then
                     DatumAktualLU = .DatumAktual
@@ -722,7 +722,7 @@ Public Class Connector
                     DatumAktualLU = MIN_DATE
                 End If
                 ' An empty list returns the initial zero-length array.
-                If Not output2.SeznamAdres Is Nothing AndAlso .SeznamAdres.Length > 0 Then
+                If Not odpoved.SeznamAdres Is Nothing AndAlso .SeznamAdres.Length > 0 Then
                     ReDim output(.SeznamAdres.Length - 1)
                     Dim i As Integer = 0
                     For Each adresa As RuianNetAdresa In .SeznamAdres
@@ -753,16 +753,16 @@ Public Class Connector
 
     Public Function RosCtiPodleUdaju(pt As PrihlasovaciToken, agenda As String, agendovaCinnost As String, duvodUcel As String, jePozadovanOnlinePristup As Boolean, kodAplikace As String, adresaFiltr As RuianAdresaFiltr, osobaFiltr As RosOsobaFiltr, ByRef status As Status) As RosOsoba()
         Dim output As RosOsoba() = {}
-        Dim output2 As RosNetOsobaSeznam
+        Dim odpoved As RosNetOsobaSeznam
         ' This method has no Try. Any exception, including one from a Nothing filter, raises to
         ' the caller and leaves status unchanged. Both filters are required here.
         Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
-            output2 = ws.RosCtiPodleUdaju(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, adresaFiltr.DejAdresaFiltr, osobaFiltr.DejOsobaFiltr)
+            odpoved = ws.RosCtiPodleUdaju(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, adresaFiltr.DejAdresaFiltr, osobaFiltr.DejOsobaFiltr)
         End Using
-        If Not output2 Is Nothing Then
-            With output2
+        If Not odpoved Is Nothing Then
+            With odpoved
                 status = New Status(.Status)
-                If Not output2.SeznamOsob Is Nothing Then
+                If Not odpoved.SeznamOsob Is Nothing Then
                     ReDim output(.SeznamOsob.Length - 1)
                     Dim i As Integer = 0
                     For Each osoba As RosNetOsoba In .SeznamOsob
@@ -777,16 +777,16 @@ Public Class Connector
 
     Public Function RosCtiPodleUdajuPOsAdresou(pt As PrihlasovaciToken, agenda As String, agendovaCinnost As String, duvodUcel As String, jePozadovanOnlinePristup As Boolean, kodAplikace As String, adresniMistoKod As Integer, osobaFiltr As RosOsobaFiltr, ByRef status As Status) As RosOsoba()
         Dim output As RosOsoba() = {}
-        Dim output2 As RosNetOsobaSeznam
+        Dim odpoved As RosNetOsobaSeznam
         ' There is no Try here either. Failures raise to the caller, osobaFiltr is required, and
         ' status is left unchanged.
         Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
-            output2 = ws.RosCtiPodleUdajuPOsAdresou(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, adresniMistoKod, osobaFiltr.DejOsobaFiltr)
+            odpoved = ws.RosCtiPodleUdajuPOsAdresou(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, jePozadovanOnlinePristup, adresniMistoKod, osobaFiltr.DejOsobaFiltr)
         End Using
-        If Not output2 Is Nothing Then
-            With output2
+        If Not odpoved Is Nothing Then
+            With odpoved
                 status = New Status(.Status)
-                If Not output2.SeznamOsob Is Nothing Then
+                If Not odpoved.SeznamOsob Is Nothing Then
                     ReDim output(.SeznamOsob.Length - 1)
                     Dim i As Integer = 0
                     For Each osoba As RosNetOsoba In .SeznamOsob
@@ -801,17 +801,17 @@ Public Class Connector
 
     Public Function RosCtiSeznamZmen(pt As PrihlasovaciToken, agenda As String, agendovaCinnost As String, duvodUcel As String, kodAplikace As String, jePozadovanOnlinePristup As Boolean, datumNotifikaceOd As Date, datumNotifikaceDo As Date, ByRef status As Status) As RosOsoba()
         Dim output As RosOsoba() = {}
-        Dim output2 As RosNetOsobaSeznam = Nothing
+        Dim odpoved As RosNetOsobaSeznam = Nothing
         Try
             Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
-                output2 = ws.RosCtiSeznamZmen(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, datumNotifikaceOd, datumNotifikaceDo)
+                odpoved = ws.RosCtiSeznamZmen(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, datumNotifikaceOd, datumNotifikaceDo)
             End Using
         Catch ex As Exception
             status = New Status("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby)
         End Try
 
-        If Not output2 Is Nothing Then
-            With output2
+        If Not odpoved Is Nothing Then
+            With odpoved
                 status = New Status(.Status)
                 If Not .SeznamOsob Is Nothing Then
                     ReDim output(.SeznamOsob.Length - 1)
@@ -831,14 +831,14 @@ Public Class Connector
     Public Function OrgPrihlasAIFO(pt As PrihlasovaciToken, agenda As String, agendovaCinnost As String, duvodUcel As String, kodAplikace As String, aifo As String, ByRef jeAisv As Boolean) As Status
         Dim output As Status
         Try
-            Dim status2 As srKzr.OrgPrihlasAifoResult
+            Dim odpoved As srKzr.OrgPrihlasAifoResult
             Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
-                status2 = ws.OrgPrihlasAIFO(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, New Guid(aifo))
+                odpoved = ws.OrgPrihlasAIFO(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, New Guid(aifo))
                 ' A reply of Nothing throws here and is reported as a service error. jeAisv is
                 ' written only after a successful reply, so on any error it keeps the caller's
                 ' value.
-                output = New Status(status2.Status)
-                jeAisv = status2.jeAISV
+                output = New Status(odpoved.Status)
+                jeAisv = odpoved.jeAISV
             End Using
         Catch ex As Exception
             output = New Status("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby)
@@ -986,32 +986,32 @@ Public Class Connector
     End Function
 
     Public Function AiseoCtiAifo(pt As PrihlasovaciToken, agenda As String, agendovaCinnost As String, duvodUcel As String, kodAplikace As String, aifo As String) As AiseoOsoba
-        Dim output As AiseoNetOsoba = Nothing
-        Dim output2 As New AiseoOsoba
+        Dim odpoved As AiseoNetOsoba = Nothing
+        Dim output As New AiseoOsoba
         Try
             Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
-                output = ws.AiseoCtiAifo(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, New Guid(aifo))
-                output2 = New AiseoOsoba(output)
+                odpoved = ws.AiseoCtiAifo(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, New Guid(aifo))
+                output = New AiseoOsoba(odpoved)
             End Using
         Catch ex As Exception
-            output2.Status.Nastavit("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby, 0)
+            output.Status.Nastavit("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby, 0)
         End Try
-        Return output2
+        Return output
     End Function
 
     Public Function AiseoCtiPodleUdaju(pt As PrihlasovaciToken, agenda As String, agendovaCinnost As String, duvodUcel As String, kodAplikace As String, osobaFiltr As AiseoOsobaFiltr, ByRef status As Status) As AiseoOsoba()
         Dim output As AiseoOsoba() = {}
-        Dim output2 As AiseoNetOsobaSeznam = Nothing
+        Dim odpoved As AiseoNetOsobaSeznam = Nothing
         Try
             Using ws As New FactoryClient(dejBasicHttpBinding, New EndpointAddress(_urlKzr))
-                output2 = ws.AiseoCtiPodleUdaju(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, osobaFiltr.DejOsobaFiltr)
+                odpoved = ws.AiseoCtiPodleUdaju(pt.DejTokenKzr, agenda, agendovaCinnost, duvodUcel, kodAplikace, osobaFiltr.DejOsobaFiltr)
             End Using
         Catch ex As Exception
             status = New Status("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby)
         End Try
 
-        If Not output2 Is Nothing Then
-            With output2
+        If Not odpoved Is Nothing Then
+            With odpoved
                 status = New Status(.Status)
                 If Not .SeznamOsob Is Nothing Then
                     ReDim output(.SeznamOsob.Length - 1)
@@ -1029,7 +1029,7 @@ Public Class Connector
     Public Function AiseoCtiPodleUdajuCtiAifo(pt As PrihlasovaciToken, agenda As String, agendovaCinnost As String, duvodUcel As String, kodAplikace As String, osobaFiltr As AiseoOsobaFiltr, ByRef status As Status) As AiseoOsoba
         Dim output As AiseoOsoba
         Dim osoby As AiseoOsoba() = {}
-        Dim osoba2 As New AiseoOsoba
+        Dim osoba As New AiseoOsoba
 
         ' This is a fixed test-person case. The first name is "test", the surname is "test",
         ' "testz" or "testa" (compared ignoring case), and the birth date text is exactly
@@ -1039,8 +1039,8 @@ Public Class Connector
         If osobaFiltr.Jmeno.ToLower = "test" AndAlso (osobaFiltr.Prijmeni.ToLower = "test" _
             Or osobaFiltr.Prijmeni.ToLower = "testz" Or osobaFiltr.Prijmeni.ToLower = "testa") _
             AndAlso osobaFiltr.DatumNarozeni = "01.01.1970" Then
-            osoba2 = New AiseoOsoba(osobaFiltr.Prijmeni)
-            output = osoba2
+            osoba = New AiseoOsoba(osobaFiltr.Prijmeni)
+            output = osoba
         Else
 
             Try
@@ -1059,24 +1059,24 @@ Public Class Connector
                             ' "OK". Otherwise the person is returned without data, carrying the
                             ' search status, which is Ok at this point.
                             If item.AifoStav = "OK" AndAlso Not item.Aifo Is Nothing Then
-                                osoba2 = AiseoCtiAifo(pt, agenda, agendovaCinnost, duvodUcel, kodAplikace, item.Aifo)
+                                osoba = AiseoCtiAifo(pt, agenda, agendovaCinnost, duvodUcel, kodAplikace, item.Aifo)
 
                             Else
-                                osoba2.Status.Nastavit(status.PopisStavu, status.Stav, 0)
+                                osoba.Status.Nastavit(status.PopisStavu, status.Stav, 0)
                             End If
                         Next
                     Else
-                        osoba2.Status.Nastavit("Dle zadaných podmínek se našlo více osob (" & osoby.Count.ToString & "). Zpřesněte podmínky pro výhledání osoby !", Enums.EStav.ChybaData, 0)
+                        osoba.Status.Nastavit("Dle zadaných podmínek se našlo více osob (" & osoby.Count.ToString & "). Zpřesněte podmínky pro výhledání osoby !", Enums.EStav.ChybaData, 0)
                     End If
 
                 Else
-                    osoba2.Status.Nastavit(status.PopisStavu, status.Stav, 0)
+                    osoba.Status.Nastavit(status.PopisStavu, status.Stav, 0)
                 End If
 
             Catch ex As Exception
-                osoba2.Status.Nastavit("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby, 0)
+                osoba.Status.Nastavit("Chyba při čtení webové služby: " & ex.ToString, Enums.EStav.ChybaWeboveSluzby, 0)
             End Try
-            output = osoba2
+            output = osoba
         End If
 
         Return output
