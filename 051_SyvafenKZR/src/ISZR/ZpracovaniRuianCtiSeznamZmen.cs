@@ -65,26 +65,26 @@ namespace Syvafen.KZR.ISZR
             request.Zadost.RuianCtiSeznamZmenData.OmezeniNaZmenuAtributu = DejAtributyZmen();
             
             // vytvoření sekce ZadostInfo
-            Syvafen.IDM.ISZR.ZadostInfoIszrType zah = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(
+            Syvafen.IDM.ISZR.ZadostInfoIszrType zadostInfoTemp = (Syvafen.IDM.ISZR.ZadostInfoIszrType)Spol.VytvorZadostInfoWS(
                                                 prihlasovaciToken, autorizacniToken,
                                                 autorizacniToken.DuvodUcelPristupu, "E38", false, ws);
 
             request.ZadostInfo = new WS.ZadostInfoIszrType()
             {
-                Agenda = zah.Agenda,
-                AgendaZadostId = zah.AgendaZadostId,
-                AgendovaRole = zah.AgendovaRole,
-                AisSpecified = zah.AisSpecified,
-                Ais = zah.Ais,
-                CasZadosti = zah.CasZadosti,
-                DuvodUcel = zah.DuvodUcel,
-                IszrZadostId = zah.IszrZadostId,
-                Ovm = zah.Ovm,
-                PredchoziZadostId = zah.PredchoziZadostId,
-                PrioritaAis = zah.PrioritaAis,
-                PrioritaAisSpecified = zah.PrioritaAisSpecified,
-                Subjekt = zah.Subjekt,
-                Uzivatel = zah.Uzivatel,
+                Agenda = zadostInfoTemp.Agenda,
+                AgendaZadostId = zadostInfoTemp.AgendaZadostId,
+                AgendovaRole = zadostInfoTemp.AgendovaRole,
+                AisSpecified = zadostInfoTemp.AisSpecified,
+                Ais = zadostInfoTemp.Ais,
+                CasZadosti = zadostInfoTemp.CasZadosti,
+                DuvodUcel = zadostInfoTemp.DuvodUcel,
+                IszrZadostId = zadostInfoTemp.IszrZadostId,
+                Ovm = zadostInfoTemp.Ovm,
+                PredchoziZadostId = zadostInfoTemp.PredchoziZadostId,
+                PrioritaAis = zadostInfoTemp.PrioritaAis,
+                PrioritaAisSpecified = zadostInfoTemp.PrioritaAisSpecified,
+                Subjekt = zadostInfoTemp.Subjekt,
+                Uzivatel = zadostInfoTemp.Uzivatel,
             };
             try
             {
