@@ -86,19 +86,19 @@ namespace Syvafen.KZR.Connector
                     // and Seznam stays empty.
                     if (vystup.Count > 0)
                     {
-                        foreach (RnCastObce obec in vystup)
+                        foreach (RnCastObce castObce in vystup)
                         {
-                            Connector.Business.RuianNetCastObce co = new Connector.Business.RuianNetCastObce();
-                            co.Kod = obec.Kod;
-                            co.ObecKod = obec.ObecKod;
-                            co.OkresKod = obec.OkresKod;
-                            co.Nazev = obec.Nazev;
-                            co.NazevOkresu = obec.NazevOkresu;
-                            co.NazevObce = obec.NazevObce;
+                            Connector.Business.RuianNetCastObce polozka = new Connector.Business.RuianNetCastObce();
+                            polozka.Kod = castObce.Kod;
+                            polozka.ObecKod = castObce.ObecKod;
+                            polozka.OkresKod = castObce.OkresKod;
+                            polozka.Nazev = castObce.Nazev;
+                            polozka.NazevOkresu = castObce.NazevOkresu;
+                            polozka.NazevObce = castObce.NazevObce;
                             // Each item carries its own status, which is always OK here, separate
                             // from the status of the whole list.
-                            co.Status.Stav = enStav.OK;
-                            seznam.Seznam.Add(co);
+                            polozka.Status.Stav = enStav.OK;
+                            seznam.Seznam.Add(polozka);
                         }
                     }
                     else
@@ -164,15 +164,15 @@ namespace Syvafen.KZR.Connector
                         foreach (RnMOMC momc in vystup)
 
                         {
-                            Connector.Business.RuianNetMOMC co = new Connector.Business.RuianNetMOMC();
-                            co.Kod = momc.Kod;
-                            co.ObecKod = momc.ObecKod;
-                            co.OkresKod = momc.OkresKod;
-                            co.Nazev = momc.Nazev;
-                            co.NazevOkresu = momc.NazevOkresu;
-                            co.NazevObce = momc.NazevObce;
-                            co.Status.Stav = enStav.OK;
-                            seznam.Seznam.Add(co);
+                            Connector.Business.RuianNetMOMC polozka = new Connector.Business.RuianNetMOMC();
+                            polozka.Kod = momc.Kod;
+                            polozka.ObecKod = momc.ObecKod;
+                            polozka.OkresKod = momc.OkresKod;
+                            polozka.Nazev = momc.Nazev;
+                            polozka.NazevOkresu = momc.NazevOkresu;
+                            polozka.NazevObce = momc.NazevObce;
+                            polozka.Status.Stav = enStav.OK;
+                            seznam.Seznam.Add(polozka);
                         }
                     }
                     else
@@ -237,13 +237,13 @@ namespace Syvafen.KZR.Connector
                         foreach (RnObec obec in vystup)
 
                         {
-                            Connector.Business.RuianNetObec co = new Connector.Business.RuianNetObec();
-                            co.Kod = obec.Kod;
-                            co.OkresKod = obec.OkresKod;
-                            co.Nazev = obec.Nazev;
-                            co.NazevOkresu = obec.NazevOkresu;
-                            co.Status.Stav = enStav.OK;
-                            seznam.Seznam.Add(co);
+                            Connector.Business.RuianNetObec polozka = new Connector.Business.RuianNetObec();
+                            polozka.Kod = obec.Kod;
+                            polozka.OkresKod = obec.OkresKod;
+                            polozka.Nazev = obec.Nazev;
+                            polozka.NazevOkresu = obec.NazevOkresu;
+                            polozka.Status.Stav = enStav.OK;
+                            seznam.Seznam.Add(polozka);
                         }
                     }
                     else
@@ -308,11 +308,11 @@ namespace Syvafen.KZR.Connector
                         foreach (RnOkres okres in vystup)
 
                         {
-                            Connector.Business.RuianNetOkres co = new Connector.Business.RuianNetOkres();
-                            co.Kod = okres.Kod;
-                            co.Nazev = okres.Nazev;
-                            co.Status.Stav = enStav.OK;
-                            seznam.Seznam.Add(co);
+                            Connector.Business.RuianNetOkres polozka = new Connector.Business.RuianNetOkres();
+                            polozka.Kod = okres.Kod;
+                            polozka.Nazev = okres.Nazev;
+                            polozka.Status.Stav = enStav.OK;
+                            seznam.Seznam.Add(polozka);
                         }
                     }
                     else
@@ -376,15 +376,15 @@ namespace Syvafen.KZR.Connector
                     {
                         foreach (RnUlice ulice in vystup)
                         {
-                            Connector.Business.RuianNetUlice co = new Connector.Business.RuianNetUlice();
-                            co.Kod = ulice.Kod;
-                            co.ObecKod = ulice.ObecKod;
-                            co.OkresKod = ulice.OkresKod;
-                            co.Nazev = ulice.Nazev;
-                            co.NazevOkresu = ulice.NazevOkresu;
-                            co.NazevObce = ulice.NazevObce;
-                            co.Status.Stav = enStav.OK;
-                            seznam.Seznam.Add(co);
+                            Connector.Business.RuianNetUlice polozka = new Connector.Business.RuianNetUlice();
+                            polozka.Kod = ulice.Kod;
+                            polozka.ObecKod = ulice.ObecKod;
+                            polozka.OkresKod = ulice.OkresKod;
+                            polozka.Nazev = ulice.Nazev;
+                            polozka.NazevOkresu = ulice.NazevOkresu;
+                            polozka.NazevObce = ulice.NazevObce;
+                            polozka.Status.Stav = enStav.OK;
+                            seznam.Seznam.Add(polozka);
                         }
                     }
                     else
