@@ -139,18 +139,18 @@ namespace Syvafen.KZR.Business
                     // Tracks whether the inner Where already has a condition. The outer Length
                     // check cannot be used for this, because strBWhere is already longer than 6
                     // characters at this point.
-                    bool helper = false;
+                    bool jeVnitrniPodminka = false;
                     // The municipality part is appended before the municipality, so its parameter
                     // must also be added first to keep the positional order.
                     if (rnAdresniMistoFiltr.CastObce != null)
                     {
-                        helper = true;
+                        jeVnitrniPodminka = true;
                         strBWhere.Append(" kzr_rn_cast_obce.nazev like '%' + ? + '%'");
                         cmd.Parameters.Add("@kzr_rn_cast_obce.nazev", OleDbType.VarChar, 48).Value = rnAdresniMistoFiltr.CastObce;
                     }
                     if (rnAdresniMistoFiltr.Obec != null)
                     {
-                        if (helper)
+                        if (jeVnitrniPodminka)
                         {
                             strBWhere.Append(" and");
                         }
