@@ -369,7 +369,7 @@ namespace Syvafen.KZR.Business {
 			// Reset first so a reply that omits the name or withholds it leaves an empty string,
 			// not the previously loaded value.
 			this.Jmeno = string.Empty;
-			bool plos = true;
+			bool zapsatDoLogu = true;
 			if (jmeno != null) {
 				// An element without a stated state counts the same as state A.
 				if (!jmeno.stavSpecified || jmeno.stav == Syvafen.IDM.ISZR.StavType.A) {
@@ -384,12 +384,12 @@ namespace Syvafen.KZR.Business {
 						this.DatumAktualizace = jmeno.zmenaCas;
 					}
 				} else {
-					plos = false;
+					zapsatDoLogu = false;
 				}
 			}
 			// The item's display name goes into the log whenever the reply has no element or has
 			// one in state A. It is skipped only when a state other than A is given.
-			if (plos) {
+			if (zapsatDoLogu) {
 				log.Add(token.CeskyNazevPolozky(enOpravneniROB.Jmeno));
 			}
 		}
@@ -401,7 +401,7 @@ namespace Syvafen.KZR.Business {
 			// Reset before reading, as in naplnitJmeno. Here a null Value from the reply is copied
 			// as is, so Prijmeni can end up null.
 			this.Prijmeni = string.Empty;
-			bool plos = true;
+			bool zapsatDoLogu = true;
 			if (prijmeni != null) {
 				if (!prijmeni.stavSpecified || prijmeni.stav == Syvafen.IDM.ISZR.StavType.A) {
 					this.Prijmeni = prijmeni.Value;
@@ -409,10 +409,10 @@ namespace Syvafen.KZR.Business {
 						this.DatumAktualizace = prijmeni.zmenaCas;
 					}
 				} else {
-					plos = false;
+					zapsatDoLogu = false;
 				}
 			}
-			if (plos) {
+			if (zapsatDoLogu) {
 				log.Add(token.CeskyNazevPolozky(enOpravneniROB.Prijmeni));
 			}
 		}
@@ -424,7 +424,7 @@ namespace Syvafen.KZR.Business {
 			// Defaults.DefaultDatetime stands for "no birth date" because NarozeniDatum is not
 			// nullable.
 			this.NarozeniDatum = Defaults.DefaultDatetime;
-			bool plos = true;
+			bool zapsatDoLogu = true;
 			if (datumNarozeni != null) {
 				if (!datumNarozeni.stavSpecified || datumNarozeni.stav == Syvafen.IDM.ISZR.StavType.A) {
 
@@ -433,10 +433,10 @@ namespace Syvafen.KZR.Business {
 						this.DatumAktualizace = datumNarozeni.zmenaCas;
 					}
 				} else {
-					plos = false;
+					zapsatDoLogu = false;
 				}
 			}
-			if (plos) {
+			if (zapsatDoLogu) {
 				log.Add(token.CeskyNazevPolozky(enOpravneniROB.DatumNarozeni));
 			}
 		}
@@ -449,7 +449,7 @@ namespace Syvafen.KZR.Business {
 			this.NarozeniMistoObecKod = null;
 			this.NarozeniMistoText = null;
 			this.NarozeniMistoStatText = null;
-			bool plos = true;
+			bool zapsatDoLogu = true;
 			if (mistoNarozeni != null) {
 				if (!mistoNarozeni.stavSpecified || mistoNarozeni.stav == Syvafen.IDM.ISZR.StavType.A) {
 					
@@ -515,10 +515,10 @@ namespace Syvafen.KZR.Business {
 						this.DatumAktualizace = mistoNarozeni.zmenaCas;
 					}
 				} else {
-					plos = false;
+					zapsatDoLogu = false;
 				}
 			}
-			if (plos) {
+			if (zapsatDoLogu) {
 				log.Add(token.CeskyNazevPolozky(enOpravneniROB.MistoNarozeni));
 			}
 		}
@@ -529,7 +529,7 @@ namespace Syvafen.KZR.Business {
 		private void naplnitDatumUmrti(IDatumUmrtiStavType datumUmrti, AutorizacniToken token, ref List<string> log) {
 			// Cleared first so a withheld or absent death date never keeps an earlier value.
 			this.UmrtiDatum = null;
-			bool plos = true;
+			bool zapsatDoLogu = true;
 			// A DateTime.MinValue death date is treated like a missing one, so UmrtiDatum stays
 			// null, but the item is still added to the log.
 			if (datumUmrti != null && datumUmrti.Value != DateTime.MinValue) {
@@ -539,10 +539,10 @@ namespace Syvafen.KZR.Business {
 						this.DatumAktualizace = datumUmrti.zmenaCas;
 					}
 				} else {
-					plos = false;
+					zapsatDoLogu = false;
 				}
 			}
-			if (plos) {
+			if (zapsatDoLogu) {
 				log.Add(token.CeskyNazevPolozky(enOpravneniROB.DatumUmrti));
 			}
 		}
