@@ -522,9 +522,9 @@ namespace Syvafen.KZR.Connector
             // reply. In this case no address is set.
             if (osobaResponse.Fo.Item.GetType() == typeof(LokalniAifoType))
             {
-                LokalniAifoType maja = (LokalniAifoType)osobaResponse.Fo.Item;
+                LokalniAifoType lokalniAifo = (LokalniAifoType)osobaResponse.Fo.Item;
 
-                podnikatel.JmenoAifo = ZpracovaniCommon.DejAifo(response.MapaAifo, maja.Value);
+                podnikatel.JmenoAifo = ZpracovaniCommon.DejAifo(response.MapaAifo, lokalniAifo.Value);
             }
 
             return podnikatel;
@@ -558,9 +558,9 @@ namespace Syvafen.KZR.Connector
             // person must come from the same response.
             if (osobaResponse.Fo.Item.GetType() == typeof(LokalniAifoType))
             {
-                LokalniAifoType maja = (LokalniAifoType)osobaResponse.Fo.Item;
+                LokalniAifoType lokalniAifo = (LokalniAifoType)osobaResponse.Fo.Item;
 
-                podnikatel.JmenoAifo = ZpracovaniCommon.DejAifo(response.MapaAifo, maja.Value);
+                podnikatel.JmenoAifo = ZpracovaniCommon.DejAifo(response.MapaAifo, lokalniAifo.Value);
             }
 
             return podnikatel;
@@ -590,9 +590,9 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.Fo.Item.GetType() == typeof(LokalniAifoType))
             {
-                LokalniAifoType maja = (LokalniAifoType)osobaResponse.Fo.Item;
+                LokalniAifoType lokalniAifo = (LokalniAifoType)osobaResponse.Fo.Item;
 
-                podnikatel.JmenoAifo = ZpracovaniCommon.DejAifo(response.MapaAifo, maja.Value);
+                podnikatel.JmenoAifo = ZpracovaniCommon.DejAifo(response.MapaAifo, lokalniAifo.Value);
             }
 
             return podnikatel;
@@ -622,8 +622,8 @@ namespace Syvafen.KZR.Connector
             // The AIFO is resolved through the by-data reply's own MapaAifo.
             if (osobaResponse.Fo.Item.GetType() == typeof(LokalniAifoType))
             {
-                LokalniAifoType maja = (LokalniAifoType)osobaResponse.Fo.Item;
-                podnikatel.JmenoAifo = ZpracovaniCommon.DejAifo(response.MapaAifo, maja.Value);
+                LokalniAifoType lokalniAifo = (LokalniAifoType)osobaResponse.Fo.Item;
+                podnikatel.JmenoAifo = ZpracovaniCommon.DejAifo(response.MapaAifo, lokalniAifo.Value);
             }
 
             return podnikatel;
@@ -656,8 +656,8 @@ namespace Syvafen.KZR.Connector
             // fields unset.
             if (osobaResponse.Fo.Item.GetType() == typeof(LokalniAifoType))
             {
-                LokalniAifoType maja = (LokalniAifoType)osobaResponse.Fo.Item;
-                podnikatel.JmenoAifo = ZpracovaniCommon.DejAifo(response.MapaAifo, maja.Value);
+                LokalniAifoType lokalniAifo = (LokalniAifoType)osobaResponse.Fo.Item;
+                podnikatel.JmenoAifo = ZpracovaniCommon.DejAifo(response.MapaAifo, lokalniAifo.Value);
             }
 
             return podnikatel;
