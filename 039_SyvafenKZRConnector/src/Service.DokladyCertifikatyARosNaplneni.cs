@@ -155,7 +155,7 @@ namespace Syvafen.KZR.Connector
                     RobNetCertifikat certifikatObj = new RobNetCertifikat();
                     // Item is a generated choice field. The explicit cast throws at run time if
                     // the boxed value is not a long.
-                    certifikatObj.SerioveCislo = (long)certifikat.Item;
+                    certifikatObj.SerioveCislo = certifikat.Item;
                     certifikatObj.Vydavatel = certifikat.Vydavatel;
                     certifikatObj.PlatnostDo = certifikat.PlatnostDo;
                     // OdvolanoOd is copied only when the response marks it as present. Otherwise

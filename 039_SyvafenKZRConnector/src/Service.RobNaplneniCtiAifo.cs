@@ -86,7 +86,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.Jmeno != null)
             {
-                robNETOsoba.JmenoStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.Jmeno.stavSpecified, (StavType)osobaResponse.Jmeno.stav, enOpravneniROB.Jmeno, true);
+                robNETOsoba.JmenoStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.Jmeno.stavSpecified, osobaResponse.Jmeno.stav, enOpravneniROB.Jmeno, true);
                 if (robNETOsoba.JmenoStav == "OK")
                 {
                     if (osobaResponse.Jmeno.zmenaCasSpecified && datumNejstarsiHodnoty.CompareTo(osobaResponse.Jmeno.zmenaCas) < 0)
@@ -110,7 +110,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.Prijmeni != null)
             {
-                robNETOsoba.PrijmeniStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.Prijmeni.stavSpecified, (StavType)osobaResponse.Prijmeni.stav, enOpravneniROB.Prijmeni, true);
+                robNETOsoba.PrijmeniStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.Prijmeni.stavSpecified, osobaResponse.Prijmeni.stav, enOpravneniROB.Prijmeni, true);
                 if (robNETOsoba.PrijmeniStav == "OK")
                 {
                     if (osobaResponse.Prijmeni.zmenaCasSpecified && datumNejstarsiHodnoty.CompareTo(osobaResponse.Prijmeni.zmenaCas) < 0)
@@ -132,7 +132,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.DatumNarozeni != null)
             {
-                robNETOsoba.NarozeniDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatumNarozeni.stavSpecified, (StavType)osobaResponse.DatumNarozeni.stav, enOpravneniROB.DatumNarozeni, true);
+                robNETOsoba.NarozeniDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatumNarozeni.stavSpecified, osobaResponse.DatumNarozeni.stav, enOpravneniROB.DatumNarozeni, true);
                 if (robNETOsoba.NarozeniDatumStav == "OK")
                 {
                     if (osobaResponse.DatumNarozeni.zmenaCasSpecified && datumNejstarsiHodnoty.CompareTo(osobaResponse.DatumNarozeni.zmenaCas) < 0)
@@ -153,7 +153,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.MistoNarozeni != null)
             {
-                robNETOsoba.NarozeniMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.MistoNarozeni.stavSpecified, (StavType)osobaResponse.MistoNarozeni.stav, enOpravneniROB.MistoNarozeni, true);
+                robNETOsoba.NarozeniMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.MistoNarozeni.stavSpecified, osobaResponse.MistoNarozeni.stav, enOpravneniROB.MistoNarozeni, true);
                 if (robNETOsoba.NarozeniMistoTextStav == "OK")
                 {
                     if (osobaResponse.MistoNarozeni.zmenaCasSpecified && datumNejstarsiHodnoty.CompareTo(osobaResponse.MistoNarozeni.zmenaCas) < 0)
@@ -163,7 +163,7 @@ namespace Syvafen.KZR.Connector
                     // The birth place is either a domestic place (MistoCrType) or a foreign one
                     // (MistoSvetType). The exact runtime type is compared, so a subclass of either
                     // matches neither branch and no place text is set.
-                    if (((ISZR.MistoNarozeniType)osobaResponse.MistoNarozeni).Item.GetType() == typeof(ISZR.MistoCrType))
+                    if (osobaResponse.MistoNarozeni.Item.GetType() == typeof(ISZR.MistoCrType))
                     {
                         if (jePouzitiLURuian)
                         {
@@ -171,15 +171,15 @@ namespace Syvafen.KZR.Connector
                             // resolved as RnObec. Any other code, including one whose obec flag is
                             // unspecified, is resolved as a municipal district (RnMOP), whose
                             // district name is taken through its parent municipality.
-                            if (((ISZR.MistoCrType)((ISZR.MistoNarozeniType)osobaResponse.MistoNarozeni).Item).obecSpecified && ((ISZR.MistoCrType)((ISZR.MistoNarozeniType)osobaResponse.MistoNarozeni).Item).obec)
+                            if (((ISZR.MistoCrType)osobaResponse.MistoNarozeni.Item).obecSpecified && ((ISZR.MistoCrType)osobaResponse.MistoNarozeni.Item).obec)
                             {
-                                RnObec objObec = new RnObec(((ISZR.MistoCrType)((ISZR.MistoNarozeniType)osobaResponse.MistoNarozeni).Item).Value);
+                                RnObec objObec = new RnObec(((ISZR.MistoCrType)osobaResponse.MistoNarozeni.Item).Value);
                                 robNETOsoba.NarozeniMistoText = objObec.Nazev;
                                 robNETOsoba.NarozeniOkresText = objObec.RnOkres.Nazev;
                             }
                             else
                             {
-                                RnMOP objMOP = new RnMOP(((ISZR.MistoCrType)((ISZR.MistoNarozeniType)osobaResponse.MistoNarozeni).Item).Value);
+                                RnMOP objMOP = new RnMOP(((ISZR.MistoCrType)osobaResponse.MistoNarozeni.Item).Value);
                                 robNETOsoba.NarozeniMistoText = objMOP.Nazev;
                                 robNETOsoba.NarozeniOkresText = objMOP.RnObec.RnOkres.Nazev;
                             }
@@ -189,15 +189,15 @@ namespace Syvafen.KZR.Connector
                         // itself, a value already present on robNETOsoba is also kept.
                         if (robNETOsoba.NarozeniMistoText == null)
                         {
-                            robNETOsoba.NarozeniMistoText = ((ISZR.MistoCrType)((ISZR.MistoNarozeniType)osobaResponse.MistoNarozeni).Item).Value.ToString();
+                            robNETOsoba.NarozeniMistoText = ((ISZR.MistoCrType)osobaResponse.MistoNarozeni.Item).Value.ToString();
                         }
                     }
                     // For a foreign place, both the place name and the state are copied. The state
                     // is the enum or code value converted to its string form, not a resolved name.
-                    if (((ISZR.MistoNarozeniType)osobaResponse.MistoNarozeni).Item.GetType() == typeof(ISZR.MistoSvetType))
+                    if (osobaResponse.MistoNarozeni.Item.GetType() == typeof(ISZR.MistoSvetType))
                     {
-                        robNETOsoba.NarozeniMistoText = ((ISZR.MistoSvetType)((ISZR.MistoNarozeniType)osobaResponse.MistoNarozeni).Item).MistoSvet;
-                        robNETOsoba.NarozeniStatText = ((ISZR.MistoSvetType)((ISZR.MistoNarozeniType)osobaResponse.MistoNarozeni).Item).Stat.ToString();
+                        robNETOsoba.NarozeniMistoText = ((ISZR.MistoSvetType)osobaResponse.MistoNarozeni.Item).MistoSvet;
+                        robNETOsoba.NarozeniStatText = ((ISZR.MistoSvetType)osobaResponse.MistoNarozeni.Item).Stat.ToString();
                     }
                 }
             }
@@ -213,7 +213,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.DatumUmrti != null)
             {
-                robNETOsoba.UmrtiDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatumUmrti.stavSpecified, (StavType)osobaResponse.DatumUmrti.stav, enOpravneniROB.DatumUmrti, true);
+                robNETOsoba.UmrtiDatumStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatumUmrti.stavSpecified, osobaResponse.DatumUmrti.stav, enOpravneniROB.DatumUmrti, true);
                 if (robNETOsoba.UmrtiDatumStav == "OK")
                 {
                     if (osobaResponse.DatumUmrti.zmenaCasSpecified && datumNejstarsiHodnoty.CompareTo(osobaResponse.DatumUmrti.zmenaCas) < 0)
@@ -234,7 +234,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.MistoUmrti != null)
             {
-                robNETOsoba.UmrtiMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.MistoUmrti.stavSpecified, (StavType)osobaResponse.MistoUmrti.stav, enOpravneniROB.MistoUmrti, true);
+                robNETOsoba.UmrtiMistoTextStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.MistoUmrti.stavSpecified, osobaResponse.MistoUmrti.stav, enOpravneniROB.MistoUmrti, true);
                 if (robNETOsoba.UmrtiMistoTextStav == "OK")
                 {
                     if (osobaResponse.MistoUmrti.zmenaCasSpecified && datumNejstarsiHodnoty.CompareTo(osobaResponse.MistoUmrti.zmenaCas) < 0)
@@ -244,32 +244,32 @@ namespace Syvafen.KZR.Connector
                     // Death place resolution mirrors the birth place logic: exact type match,
                     // RUIAN lookup only when jePouzitiLURuian is true, and the raw code as a
                     // fallback.
-                    if (((ISZR.MistoUmrtiType)osobaResponse.MistoUmrti).Item.GetType() == typeof(ISZR.MistoCrType))
+                    if (osobaResponse.MistoUmrti.Item.GetType() == typeof(ISZR.MistoCrType))
                     {
                         if (jePouzitiLURuian)
                         {
-                            if (((ISZR.MistoCrType)((ISZR.MistoUmrtiType)osobaResponse.MistoUmrti).Item).obecSpecified && ((ISZR.MistoCrType)((ISZR.MistoUmrtiType)osobaResponse.MistoUmrti).Item).obec)
+                            if (((ISZR.MistoCrType)osobaResponse.MistoUmrti.Item).obecSpecified && ((ISZR.MistoCrType)osobaResponse.MistoUmrti.Item).obec)
                             {
-                                RnObec objObec = new RnObec(((ISZR.MistoCrType)((ISZR.MistoUmrtiType)osobaResponse.MistoUmrti).Item).Value);
+                                RnObec objObec = new RnObec(((ISZR.MistoCrType)osobaResponse.MistoUmrti.Item).Value);
                                 robNETOsoba.UmrtiMistoText = objObec.Nazev;
                                 robNETOsoba.UmrtiOkresText = objObec.RnOkres.Nazev;
                             }
                             else
                             {
-                                RnMOP objMOP = new RnMOP(((ISZR.MistoCrType)((ISZR.MistoUmrtiType)osobaResponse.MistoUmrti).Item).Value);
+                                RnMOP objMOP = new RnMOP(((ISZR.MistoCrType)osobaResponse.MistoUmrti.Item).Value);
                                 robNETOsoba.UmrtiMistoText = objMOP.Nazev;
                                 robNETOsoba.UmrtiOkresText = objMOP.RnObec.RnOkres.Nazev;
                             }
                         }
                         if (robNETOsoba.UmrtiMistoText == null)
                         {
-                            robNETOsoba.UmrtiMistoText = ((ISZR.MistoCrType)((ISZR.MistoUmrtiType)osobaResponse.MistoUmrti).Item).Value.ToString();
+                            robNETOsoba.UmrtiMistoText = ((ISZR.MistoCrType)osobaResponse.MistoUmrti.Item).Value.ToString();
                         }
                     }
-                    if (((ISZR.MistoUmrtiType)osobaResponse.MistoUmrti).Item.GetType() == typeof(ISZR.MistoSvetType))
+                    if (osobaResponse.MistoUmrti.Item.GetType() == typeof(ISZR.MistoSvetType))
                     {
-                        robNETOsoba.UmrtiMistoText = ((ISZR.MistoSvetType)((ISZR.MistoUmrtiType)osobaResponse.MistoUmrti).Item).MistoSvet;
-                        robNETOsoba.UmrtiStatText = ((ISZR.MistoSvetType)((ISZR.MistoUmrtiType)osobaResponse.MistoUmrti).Item).Stat.ToString();
+                        robNETOsoba.UmrtiMistoText = ((ISZR.MistoSvetType)osobaResponse.MistoUmrti.Item).MistoSvet;
+                        robNETOsoba.UmrtiStatText = ((ISZR.MistoSvetType)osobaResponse.MistoUmrti.Item).Stat.ToString();
                     }
                 }
             }
@@ -284,7 +284,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.DatumPravniMociUmrti != null)
             {
-                robNETOsoba.UmrtiDatumPmRozhodnutiStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatumPravniMociUmrti.stavSpecified, (StavType)osobaResponse.DatumPravniMociUmrti.stav, enOpravneniROB.DatumPravniMociUmrti, true);
+                robNETOsoba.UmrtiDatumPmRozhodnutiStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatumPravniMociUmrti.stavSpecified, osobaResponse.DatumPravniMociUmrti.stav, enOpravneniROB.DatumPravniMociUmrti, true);
                 if (robNETOsoba.UmrtiDatumPmRozhodnutiStav == "OK")
                 {
                     if (osobaResponse.DatumPravniMociUmrti.zmenaCasSpecified && datumNejstarsiHodnoty.CompareTo(osobaResponse.DatumPravniMociUmrti.zmenaCas) < 0)
@@ -312,7 +312,7 @@ namespace Syvafen.KZR.Connector
                 // collection sets no status at all.
                 foreach (ISZR.ObcanstviStavType obcanstvi in osobaResponse.Obcanstvi)
                 {
-                    robNETOsoba.StatniObcanstviStav = Common.VypocteniStavuISZRRob(autorizacniToken, obcanstvi.stavSpecified, (StavType)obcanstvi.stav, enOpravneniROB.Obcanstvi, true);
+                    robNETOsoba.StatniObcanstviStav = Common.VypocteniStavuISZRRob(autorizacniToken, obcanstvi.stavSpecified, obcanstvi.stav, enOpravneniROB.Obcanstvi, true);
                     if (robNETOsoba.StatniObcanstviStav == "OK")
                     {
                         if (obcanstvi.zmenaCasSpecified && datumNejstarsiHodnoty.CompareTo(obcanstvi.zmenaCas) < 0)
@@ -357,7 +357,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.DatovaSchranka != null)
             {
-                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatovaSchranka.stavSpecified, (StavType)osobaResponse.DatovaSchranka.stav, enOpravneniROB.DatovaSchrankaROB, true);
+                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatovaSchranka.stavSpecified, osobaResponse.DatovaSchranka.stav, enOpravneniROB.DatovaSchrankaROB, true);
                 if (robNETOsoba.IddsStav == "OK")
                 {
                     if (osobaResponse.DatovaSchranka.zmenaCasSpecified && datumNejstarsiHodnoty.CompareTo(osobaResponse.DatovaSchranka.zmenaCas) < 0)
@@ -378,7 +378,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.AdresaPobytu != null)
             {
-                robNETOsoba.TrvalyPobytStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.AdresaPobytu.stavSpecified, (StavType)osobaResponse.AdresaPobytu.stav, enOpravneniROB.AdresaPobytu, true);
+                robNETOsoba.TrvalyPobytStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.AdresaPobytu.stavSpecified, osobaResponse.AdresaPobytu.stav, enOpravneniROB.AdresaPobytu, true);
                 if (robNETOsoba.TrvalyPobytStav == "OK")
                 {
                     // Only the permanent address records its own change time, in
@@ -394,8 +394,8 @@ namespace Syvafen.KZR.Connector
                     // The address element carries an address-point code, which is resolved through
                     // RUIAN here. That call receives the online-access flag and login token, so it
                     // may contact the external service.
-                    robNETOsoba.TrvalyPobytObj = RuianCtiPrvekAdresniMisto(((ISZR.AdresaPobytuType)osobaResponse.AdresaPobytu).Value, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
-                    robNETOsoba.JeAdresaUradu = ((ISZR.AdresaPobytuType)osobaResponse.AdresaPobytu).adresaUradu;
+                    robNETOsoba.TrvalyPobytObj = RuianCtiPrvekAdresniMisto(osobaResponse.AdresaPobytu.Value, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
+                    robNETOsoba.JeAdresaUradu = osobaResponse.AdresaPobytu.adresaUradu;
                 }
             }
             else
@@ -409,7 +409,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.DorucovaciAdresa != null)
             {
-                robNETOsoba.DorucovaciAdresaStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DorucovaciAdresa.stavSpecified, (StavType)osobaResponse.DorucovaciAdresa.stav, enOpravneniROB.DorucovaciAdresa, true);
+                robNETOsoba.DorucovaciAdresaStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DorucovaciAdresa.stavSpecified, osobaResponse.DorucovaciAdresa.stav, enOpravneniROB.DorucovaciAdresa, true);
                 if (robNETOsoba.DorucovaciAdresaStav == "OK")
                 {
                     if (osobaResponse.DorucovaciAdresa.zmenaCasSpecified && datumNejstarsiHodnoty.CompareTo(osobaResponse.DorucovaciAdresa.zmenaCas) < 0)
@@ -419,37 +419,37 @@ namespace Syvafen.KZR.Connector
 
                     // A domestic address point and a free-text address are handled independently,
                     // so both can be filled from one reply.
-                    if (((ISZR.DorucovaciAdresaType)osobaResponse.DorucovaciAdresa).AdresaCrSpecified)
+                    if (osobaResponse.DorucovaciAdresa.AdresaCrSpecified)
                     {
-                        robNETOsoba.DorucovaciAdresaObj = RuianCtiPrvekAdresniMisto(((ISZR.DorucovaciAdresaType)osobaResponse.DorucovaciAdresa).AdresaCr, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
+                        robNETOsoba.DorucovaciAdresaObj = RuianCtiPrvekAdresniMisto(osobaResponse.DorucovaciAdresa.AdresaCr, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
                     }
-                    if (((ISZR.DorucovaciAdresaType)osobaResponse.DorucovaciAdresa).AdresaOstatni != null)
+                    if (osobaResponse.DorucovaciAdresa.AdresaOstatni != null)
                     {
                         // The address type decides which property receives the free text. When
                         // typAdresy is unspecified, or holds a value not listed in the switch, the
                         // text is not stored anywhere.
-                        if (((ISZR.DorucovaciAdresaType)osobaResponse.DorucovaciAdresa).typAdresySpecified)
+                        if (osobaResponse.DorucovaciAdresa.typAdresySpecified)
                         {
-                            switch (((ISZR.DorucovaciAdresaType)osobaResponse.DorucovaciAdresa).typAdresy)
+                            switch (osobaResponse.DorucovaciAdresa.typAdresy)
                             {
                                 case ISZR.TypDorucovaciAdresyType.B00144:
-                                    robNETOsoba.DorucovaciAdresaDodavaciSchranka = ((ISZR.DorucovaciAdresaType)osobaResponse.DorucovaciAdresa).AdresaOstatni;
+                                    robNETOsoba.DorucovaciAdresaDodavaciSchranka = osobaResponse.DorucovaciAdresa.AdresaOstatni;
                                     break;
                                 case ISZR.TypDorucovaciAdresyType.B00146:
-                                    robNETOsoba.DorucovaciAdresaText = ((ISZR.DorucovaciAdresaType)osobaResponse.DorucovaciAdresa).AdresaOstatni;
+                                    robNETOsoba.DorucovaciAdresaText = osobaResponse.DorucovaciAdresa.AdresaOstatni;
                                     break;
                                 case ISZR.TypDorucovaciAdresyType.B00176:
-                                    robNETOsoba.DorucovaciAdresaPostovniPrihradka = ((ISZR.DorucovaciAdresaType)osobaResponse.DorucovaciAdresa).AdresaOstatni;
+                                    robNETOsoba.DorucovaciAdresaPostovniPrihradka = osobaResponse.DorucovaciAdresa.AdresaOstatni;
                                     break;
                                 case ISZR.TypDorucovaciAdresyType.B00177:
-                                    robNETOsoba.DorucovaciAdresaText = ((ISZR.DorucovaciAdresaType)osobaResponse.DorucovaciAdresa).AdresaOstatni;
+                                    robNETOsoba.DorucovaciAdresaText = osobaResponse.DorucovaciAdresa.AdresaOstatni;
                                     break;
                             }
                         }
                     }
                     else
                     {
-                        robNETOsoba.DorucovaciAdresaText = ((ISZR.DorucovaciAdresaType)osobaResponse.DorucovaciAdresa).AdresaOstatni;
+                        robNETOsoba.DorucovaciAdresaText = osobaResponse.DorucovaciAdresa.AdresaOstatni;
                     }
                 }
             }

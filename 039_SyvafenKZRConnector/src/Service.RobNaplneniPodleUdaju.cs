@@ -47,7 +47,7 @@ namespace Syvafen.KZR.Connector
                     if (osobaResponse.Aifo.zmenaCasSpecified && zmenaCasMax.CompareTo(osobaResponse.Aifo.zmenaCas) < 0)
                         zmenaCasMax = osobaResponse.Aifo.zmenaCas;
                     // Pouze je-li povoleno
-                    robNETOsoba.Aifo = Syvafen.KZR.ISZR.ZpracovaniCommon.DejAifo(response.MapaAifo, ((LokalniAifoType)osobaResponse.Aifo).Value);
+                    robNETOsoba.Aifo = Syvafen.KZR.ISZR.ZpracovaniCommon.DejAifo(response.MapaAifo, osobaResponse.Aifo.Value);
                 }
             }
             else

@@ -397,11 +397,11 @@ namespace Syvafen.KZR.Connector
                     }
                     // AdresaPobytu is cast to AdresaPobytuType to reach Value and adresaUradu. Any
                     // other runtime type makes the cast throw.
-                    AdresaPobytuType adresaPobyt=(AdresaPobytuType)osobaResponse.AdresaPobytu;
+                    AdresaPobytuType adresaPobyt= osobaResponse.AdresaPobytu;
                     // The address point is resolved through RuianCtiPrvekAdresniMisto with the
                     // caller's tokens and the online flag.
                     robNETOsoba.TrvalyPobytObj = RuianCtiPrvekAdresniMisto(adresaPobyt.Value, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
-                    robNETOsoba.JeAdresaUradu = ((AdresaPobytuType)osobaResponse.AdresaPobytu).adresaUradu;
+                    robNETOsoba.JeAdresaUradu = osobaResponse.AdresaPobytu.adresaUradu;
                 }
             }
             else

@@ -358,7 +358,7 @@ namespace Syvafen.KZR.Connector
                         jePozadovanOnlinePristup, prihlasovaciToken);
                     // adresaUradu is read only on the "OK" path, so JeAdresaUradu is not touched
                     // otherwise.
-                    robNETOsoba.JeAdresaUradu = ((AdresaPobytuType)osobaResponse.AdresaPobytu).adresaUradu;
+                    robNETOsoba.JeAdresaUradu = osobaResponse.AdresaPobytu.adresaUradu;
                 }
             }
             else
@@ -383,41 +383,41 @@ namespace Syvafen.KZR.Connector
 
                     // The Czech address is resolved only when AdresaCrSpecified is set. It can be
                     // filled alongside AdresaOstatni, since the two checks are independent.
-                    if (((DorucovaciAdresaType)osobaResponse.DorucovaciAdresa).AdresaCrSpecified)
+                    if (osobaResponse.DorucovaciAdresa.AdresaCrSpecified)
                         robNETOsoba.DorucovaciAdresaObj = RuianCtiPrvekAdresniMisto(
-                            ((DorucovaciAdresaType)osobaResponse.DorucovaciAdresa).AdresaCr, autorizacniToken,
+                            osobaResponse.DorucovaciAdresa.AdresaCr, autorizacniToken,
                             jePozadovanOnlinePristup, prihlasovaciToken);
 
-                    if (((DorucovaciAdresaType)osobaResponse.DorucovaciAdresa).AdresaOstatni != null)
+                    if (osobaResponse.DorucovaciAdresa.AdresaOstatni != null)
                     {
                         // Without typAdresySpecified, AdresaOstatni is not copied anywhere.
                         // PostaPoBoxem and Ostatni both end up in DorucovaciAdresaText. DataboxDS
                         // and PostovniPrihradka each have a field of their own.
-                        if (((DorucovaciAdresaType)osobaResponse.DorucovaciAdresa).typAdresySpecified)
-                            switch (((DorucovaciAdresaType)osobaResponse.DorucovaciAdresa).typAdresy)
+                        if (osobaResponse.DorucovaciAdresa.typAdresySpecified)
+                            switch (osobaResponse.DorucovaciAdresa.typAdresy)
                             {
                                 case TypDorucovaciAdresyType.DataboxDS:
                                     robNETOsoba.DorucovaciAdresaDodavaciSchranka =
-                                        ((DorucovaciAdresaType)osobaResponse.DorucovaciAdresa).AdresaOstatni;
+                                        osobaResponse.DorucovaciAdresa.AdresaOstatni;
                                     break;
                                 case TypDorucovaciAdresyType.PostaPoBoxem:
                                     robNETOsoba.DorucovaciAdresaText =
-                                        ((DorucovaciAdresaType)osobaResponse.DorucovaciAdresa).AdresaOstatni;
+                                        osobaResponse.DorucovaciAdresa.AdresaOstatni;
                                     break;
                                 case TypDorucovaciAdresyType.PostovniPrihradka:
                                     robNETOsoba.DorucovaciAdresaPostovniPrihradka =
-                                        ((DorucovaciAdresaType)osobaResponse.DorucovaciAdresa).AdresaOstatni;
+                                        osobaResponse.DorucovaciAdresa.AdresaOstatni;
                                     break;
                                 case TypDorucovaciAdresyType.Ostatni:
                                     robNETOsoba.DorucovaciAdresaText =
-                                        ((DorucovaciAdresaType)osobaResponse.DorucovaciAdresa).AdresaOstatni;
+                                        osobaResponse.DorucovaciAdresa.AdresaOstatni;
                                     break;
                             }
                     }
                     else
                     {
                         robNETOsoba.DorucovaciAdresaText =
-                            ((DorucovaciAdresaType)osobaResponse.DorucovaciAdresa).AdresaOstatni;
+                            osobaResponse.DorucovaciAdresa.AdresaOstatni;
                     }
                 }
             }

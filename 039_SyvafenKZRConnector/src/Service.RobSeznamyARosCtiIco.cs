@@ -415,7 +415,7 @@ namespace Syvafen.KZR.Connector
                         {
                             // Each legal or natural person item refills the same result object and
                             // overwrites the log text, so the last matching item determines both.
-                            foreach (var itemOsoba in (object[])response.RosOdpoved.RosCtiSeznamIco2DataResponse.NalezeneOsoby.Items)
+                            foreach (var itemOsoba in response.RosOdpoved.RosCtiSeznamIco2DataResponse.NalezeneOsoby.Items)
                             {
                                 if(itemOsoba.GetType() == typeof(Syvafen.KZR.ISZR.RosCtiSeznamIco2.PravnickaOsobaResponse2Type))
                                 {

@@ -72,9 +72,9 @@ namespace Syvafen.KZR.Connector
                             // treated as an address-point code. A null Item throws here at
                             // GetType. An Item of any other non-string type throws at the int cast
                             // below.
-                            if (((Syvafen.KZR.ISZR.RosCtiIco.AdresaType)osobaResponse.OsobaAgendy.AdresaSidla).Item.GetType() == typeof(string))
+                            if (osobaResponse.OsobaAgendy.AdresaSidla.Item.GetType() == typeof(string))
                             {
-                                osobaAgendy.AdresaSidlaText = (string)((Syvafen.KZR.ISZR.RosCtiIco.AdresaType)osobaResponse.OsobaAgendy.AdresaSidla).Item;
+                                osobaAgendy.AdresaSidlaText = (string)osobaResponse.OsobaAgendy.AdresaSidla.Item;
                             }
                             else
                             {
@@ -82,7 +82,7 @@ namespace Syvafen.KZR.Connector
                                 // RuianCtiPrvekAdresniMisto with the same tokens and online flag.
                                 // This can mean one further lookup for every record that has a
                                 // coded address.
-                                osobaAgendy.AdresaSidlaObj = RuianCtiPrvekAdresniMisto((int)((Syvafen.KZR.ISZR.RosCtiIco.AdresaType)osobaResponse.OsobaAgendy.AdresaSidla).Item, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
+                                osobaAgendy.AdresaSidlaObj = RuianCtiPrvekAdresniMisto((int)osobaResponse.OsobaAgendy.AdresaSidla.Item, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
                             }
                             // The address is recorded as supplied whichever of the two branches
                             // filled it, AdresaSidlaText or AdresaSidlaObj. Exactly one of the two
@@ -231,16 +231,16 @@ namespace Syvafen.KZR.Connector
                                 // The address is either text or a code resolved by
                                 // RuianCtiPrvekAdresniMisto. A null Item throws at GetType, and
                                 // any other non-string type throws at the int cast.
-                                if (((Syvafen.KZR.ISZR.RosCtiIco.AdresaType)rosOsobaAgendy.AdresaSidla).Item.GetType() == typeof(string))
+                                if (rosOsobaAgendy.AdresaSidla.Item.GetType() == typeof(string))
                                 {
-                                    osobaAgendy.AdresaSidlaText = (string)((Syvafen.KZR.ISZR.RosCtiIco.AdresaType)rosOsobaAgendy.AdresaSidla).Item;
+                                    osobaAgendy.AdresaSidlaText = (string)rosOsobaAgendy.AdresaSidla.Item;
                                 }
                                 else
                                 {
                                     // The resolution is called once for every agenda that has a
                                     // coded address, even when several agendas share the same
                                     // code.
-                                    osobaAgendy.AdresaSidlaObj = RuianCtiPrvekAdresniMisto((int)((Syvafen.KZR.ISZR.RosCtiIco.AdresaType)rosOsobaAgendy.AdresaSidla).Item, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
+                                    osobaAgendy.AdresaSidlaObj = RuianCtiPrvekAdresniMisto((int)rosOsobaAgendy.AdresaSidla.Item, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
                                 }
                                 if (prvniPruchod)
                                 {                                    
@@ -388,13 +388,13 @@ namespace Syvafen.KZR.Connector
                                 osobaAgendy.AdresaSidlaStav = "OK";
                                 // The address cast uses the RosCtiPodleUdaju2 AdresaType. Item is
                                 // either text or a code passed to RuianCtiPrvekAdresniMisto.
-                                if (((Syvafen.KZR.ISZR.RosCtiPodleUdaju2.AdresaType)rosOsobaAgendy.AdresaSidla).Item.GetType() == typeof(string))
+                                if (rosOsobaAgendy.AdresaSidla.Item.GetType() == typeof(string))
                                 {
-                                    osobaAgendy.AdresaSidlaText = (string)((Syvafen.KZR.ISZR.RosCtiPodleUdaju2.AdresaType)rosOsobaAgendy.AdresaSidla).Item;
+                                    osobaAgendy.AdresaSidlaText = (string)rosOsobaAgendy.AdresaSidla.Item;
                                 }
                                 else
                                 {
-                                    osobaAgendy.AdresaSidlaObj = RuianCtiPrvekAdresniMisto((int)((Syvafen.KZR.ISZR.RosCtiPodleUdaju2.AdresaType)rosOsobaAgendy.AdresaSidla).Item, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
+                                    osobaAgendy.AdresaSidlaObj = RuianCtiPrvekAdresniMisto((int)rosOsobaAgendy.AdresaSidla.Item, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
                                 }
                                 if (prvniPruchod)
                                 {                                    
@@ -535,13 +535,13 @@ namespace Syvafen.KZR.Connector
                                 osobaAgendy.AdresaSidlaStav = "OK";
                                 // The address is either text or an address-point code. A null Item
                                 // throws at GetType.
-                                if (((Syvafen.KZR.ISZR.RosCtiPodleUdaju2.AdresaType)rosOsobaAgendy.AdresaSidla).Item.GetType() == typeof(string))
+                                if (rosOsobaAgendy.AdresaSidla.Item.GetType() == typeof(string))
                                 {
-                                    osobaAgendy.AdresaSidlaText = (string)((Syvafen.KZR.ISZR.RosCtiPodleUdaju2.AdresaType)rosOsobaAgendy.AdresaSidla).Item;
+                                    osobaAgendy.AdresaSidlaText = (string)rosOsobaAgendy.AdresaSidla.Item;
                                 }
                                 else
                                 {
-                                    osobaAgendy.AdresaSidlaObj = RuianCtiPrvekAdresniMisto((int)((Syvafen.KZR.ISZR.RosCtiPodleUdaju2.AdresaType)rosOsobaAgendy.AdresaSidla).Item, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
+                                    osobaAgendy.AdresaSidlaObj = RuianCtiPrvekAdresniMisto((int)rosOsobaAgendy.AdresaSidla.Item, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
                                 }
                                 if (prvniPruchod)
                                 {                                    
@@ -679,13 +679,13 @@ namespace Syvafen.KZR.Connector
                             osobaAgendy.AdresaSidlaStav = "OK";
                             // Item is either text or an address-point code. A null Item throws at
                             // GetType, and any other non-string type throws at the int cast.
-                            if (((Syvafen.KZR.ISZR.RosCtiPodleUdaju2.AdresaType)osobaResponse.OsobaAgendy.AdresaSidla).Item.GetType() == typeof(string))
+                            if (osobaResponse.OsobaAgendy.AdresaSidla.Item.GetType() == typeof(string))
                             {
-                                osobaAgendy.AdresaSidlaText = (string)((Syvafen.KZR.ISZR.RosCtiPodleUdaju2.AdresaType)osobaResponse.OsobaAgendy.AdresaSidla).Item;
+                                osobaAgendy.AdresaSidlaText = (string)osobaResponse.OsobaAgendy.AdresaSidla.Item;
                             }
                             else
                             {
-                                osobaAgendy.AdresaSidlaObj = RuianCtiPrvekAdresniMisto((int)((Syvafen.KZR.ISZR.RosCtiPodleUdaju2.AdresaType)osobaResponse.OsobaAgendy.AdresaSidla).Item, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
+                                osobaAgendy.AdresaSidlaObj = RuianCtiPrvekAdresniMisto((int)osobaResponse.OsobaAgendy.AdresaSidla.Item, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
                             }
                             vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.AdresaSidla) + ", ");
                         }

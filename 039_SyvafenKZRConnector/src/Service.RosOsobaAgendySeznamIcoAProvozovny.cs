@@ -64,13 +64,13 @@ namespace Syvafen.KZR.Connector
               // The address item holds either a free-text address (string) or an address-place
               // code. Any non-string item is unboxed as int and looked up in the address register.
               // Only one of AdresaSidlaText and AdresaSidlaObj is set.
-              if (((AdresaType)osobaResponse.OsobaAgendy.AdresaSidla.AdresaSidlaUdaj).Item.GetType() == typeof(string))
+              if (osobaResponse.OsobaAgendy.AdresaSidla.AdresaSidlaUdaj.Item.GetType() == typeof(string))
               {
-                osobaAgendyZaznam.AdresaSidlaText = (string)((AdresaType)osobaResponse.OsobaAgendy.AdresaSidla.AdresaSidlaUdaj).Item;
+                osobaAgendyZaznam.AdresaSidlaText = (string)osobaResponse.OsobaAgendy.AdresaSidla.AdresaSidlaUdaj.Item;
               }
               else
               {
-                osobaAgendyZaznam.AdresaSidlaObj = RuianCtiPrvekAdresniMisto((int)((AdresaType)osobaResponse.OsobaAgendy.AdresaSidla.AdresaSidlaUdaj).Item, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
+                osobaAgendyZaznam.AdresaSidlaObj = RuianCtiPrvekAdresniMisto((int)osobaResponse.OsobaAgendy.AdresaSidla.AdresaSidlaUdaj.Item, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
               }
               // This is appended for both address forms, because the item was released whichever
               // form the registry used.
@@ -194,13 +194,13 @@ namespace Syvafen.KZR.Connector
               if (!osoba.AdresaSidla.AdresaSidlaUdaj.stavSpecified || osoba.AdresaSidla.AdresaSidlaUdaj.stav == StavRosType.U)
               {
                 osobaAgendyZaznam.AdresaSidlaStav = "OK";
-                if (((AdresaType)osoba.AdresaSidla.AdresaSidlaUdaj).Item.GetType() == typeof(string))
+                if (osoba.AdresaSidla.AdresaSidlaUdaj.Item.GetType() == typeof(string))
                 {
-                  osobaAgendyZaznam.AdresaSidlaText = (string)((AdresaType)osoba.AdresaSidla.AdresaSidlaUdaj).Item;
+                  osobaAgendyZaznam.AdresaSidlaText = (string)osoba.AdresaSidla.AdresaSidlaUdaj.Item;
                 }
                 else
                 {
-                  osobaAgendyZaznam.AdresaSidlaObj = RuianCtiPrvekAdresniMisto((int)((AdresaType)osoba.AdresaSidla.AdresaSidlaUdaj).Item, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
+                  osobaAgendyZaznam.AdresaSidlaObj = RuianCtiPrvekAdresniMisto((int)osoba.AdresaSidla.AdresaSidlaUdaj.Item, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
                 }
                 if (prvniZaznam)
                 {
@@ -328,13 +328,13 @@ namespace Syvafen.KZR.Connector
               osobaAgendyZaznam.AdresaSidlaStav = "OK";
               // AdresaType is the RosCtiSeznamIco2 type here. The string-or-int rule for Item is
               // unchanged.
-              if (((Syvafen.KZR.ISZR.RosCtiSeznamIco2.AdresaType)osobaResponse.OsobaAgendy.AdresaSidla.AdresaSidlaUdaj).Item.GetType() == typeof(string))
+              if (osobaResponse.OsobaAgendy.AdresaSidla.AdresaSidlaUdaj.Item.GetType() == typeof(string))
               {
-                osobaAgendyZaznam.AdresaSidlaText = (string)((Syvafen.KZR.ISZR.RosCtiSeznamIco2.AdresaType)osobaResponse.OsobaAgendy.AdresaSidla.AdresaSidlaUdaj).Item;
+                osobaAgendyZaznam.AdresaSidlaText = (string)osobaResponse.OsobaAgendy.AdresaSidla.AdresaSidlaUdaj.Item;
               }
               else
               {
-                osobaAgendyZaznam.AdresaSidlaObj = RuianCtiPrvekAdresniMisto((int)((Syvafen.KZR.ISZR.RosCtiSeznamIco2.AdresaType)osobaResponse.OsobaAgendy.AdresaSidla.AdresaSidlaUdaj).Item, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
+                osobaAgendyZaznam.AdresaSidlaObj = RuianCtiPrvekAdresniMisto((int)osobaResponse.OsobaAgendy.AdresaSidla.AdresaSidlaUdaj.Item, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
               }
               vycetUdaju.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROS.AdresaSidla) + ", ");
             }
@@ -451,13 +451,13 @@ namespace Syvafen.KZR.Connector
               if (!osoba.AdresaSidla.AdresaSidlaUdaj.stavSpecified || osoba.AdresaSidla.AdresaSidlaUdaj.stav == Syvafen.KZR.ISZR.RosCtiSeznamIco2.StavRosType.U)
               {
                 osobaAgendyZaznam.AdresaSidlaStav = "OK";
-                if (((Syvafen.KZR.ISZR.RosCtiSeznamIco2.AdresaType)osoba.AdresaSidla.AdresaSidlaUdaj).Item.GetType() == typeof(string))
+                if (osoba.AdresaSidla.AdresaSidlaUdaj.Item.GetType() == typeof(string))
                 {
-                  osobaAgendyZaznam.AdresaSidlaText = (string)((Syvafen.KZR.ISZR.RosCtiSeznamIco2.AdresaType)osoba.AdresaSidla.AdresaSidlaUdaj).Item;
+                  osobaAgendyZaznam.AdresaSidlaText = (string)osoba.AdresaSidla.AdresaSidlaUdaj.Item;
                 }
                 else
                 {
-                  osobaAgendyZaznam.AdresaSidlaObj = RuianCtiPrvekAdresniMisto((int)((Syvafen.KZR.ISZR.RosCtiSeznamIco2.AdresaType)osoba.AdresaSidla.AdresaSidlaUdaj).Item, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
+                  osobaAgendyZaznam.AdresaSidlaObj = RuianCtiPrvekAdresniMisto((int)osoba.AdresaSidla.AdresaSidlaUdaj.Item, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
                 }
                 // Only the first record contributes to vycetUdaju, as in the other multi-record
                 // overload.
@@ -586,11 +586,11 @@ namespace Syvafen.KZR.Connector
     private static List<RosNetProvozovna> vytvoreniSeznamuProvozoven(Syvafen.KZR.ISZR.RosCtiPodleUdaju2.FyzickaOsobaHrStavResponseType osobaResponse, AutorizacniToken autorizacniToken, bool jePozadovanOnlinePristup, PrihlasovaciToken prihlasovaciToken)
     {
       List<RosNetProvozovna> seznamProvozoven = new List<RosNetProvozovna>();
-      foreach (Syvafen.KZR.ISZR.RosCtiPodleUdaju2.ProvozovnaStavType provozovna in ((Syvafen.KZR.ISZR.RosCtiPodleUdaju2.OsobaHrStavResponseAbstractType)osobaResponse).Provozovny)
+      foreach (Syvafen.KZR.ISZR.RosCtiPodleUdaju2.ProvozovnaStavType provozovna in osobaResponse.Provozovny)
       {
         RosNetProvozovna provozovnaZaznam = new RosNetProvozovna();
         // Icp is converted to decimal to fit the RosNetProvozovna field.
-        provozovnaZaznam.Icp = (decimal)provozovna.Icp;
+        provozovnaZaznam.Icp = provozovna.Icp;
         // The start date is read unconditionally, so every premises is expected to carry
         // DatumZahajeniCinnosti.
         provozovnaZaznam.DatumZahajeniCinnosti = provozovna.DatumZahajeniCinnosti.Value;
@@ -603,13 +603,13 @@ namespace Syvafen.KZR.Connector
         // As with the seat address, Item is either free text or an address-place code. Any
         // non-string is unboxed as int and resolved through the address register using the
         // caller's token and online-access flag.
-        if (((Syvafen.KZR.ISZR.RosCtiPodleUdaju2.AdresaType)provozovna.AdresaProvozovny).Item.GetType() == typeof(string))
+        if (provozovna.AdresaProvozovny.Item.GetType() == typeof(string))
         {
-          provozovnaZaznam.AdresaText = (string)((Syvafen.KZR.ISZR.RosCtiPodleUdaju2.AdresaType)provozovna.AdresaProvozovny).Item;
+          provozovnaZaznam.AdresaText = (string)provozovna.AdresaProvozovny.Item;
         }
         else
         {
-          provozovnaZaznam.AdresaObj = RuianCtiPrvekAdresniMisto((int)((Syvafen.KZR.ISZR.RosCtiPodleUdaju2.AdresaType)provozovna.AdresaProvozovny).Item, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
+          provozovnaZaznam.AdresaObj = RuianCtiPrvekAdresniMisto((int)provozovna.AdresaProvozovny.Item, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
         }
         seznamProvozoven.Add(provozovnaZaznam);
       }

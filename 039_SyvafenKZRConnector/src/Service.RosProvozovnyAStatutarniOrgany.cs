@@ -305,7 +305,7 @@ namespace Syvafen.KZR.Connector
                     // the state is zero. Each readable body sets StatutarniOrganyStav to "OK"
                     // again, and an unreadable one only replaces "OK", so the final value depends
                     // on the order of the bodies in the reply.
-                    if (statOrgan.stavSpecified == false || (int)statOrgan.stav == 0)
+                    if (statOrgan.stavSpecified == false || statOrgan.stav == 0)
                     {
                         rosNETOsoba.StatutarniOrganyStav = "OK";
                         RosNetStatutarniOrgan rosNETStatOrgan = new RosNetStatutarniOrgan();
@@ -389,7 +389,7 @@ namespace Syvafen.KZR.Connector
                     // A statutory body counts as readable when the reply gives no state for it or
                     // the state is zero. Once "OK" is set here, the branches below never overwrite
                     // it, so one readable body keeps the whole person at "OK".
-                    if (statOrgan.stavSpecified == false || (int)statOrgan.stav == 0)
+                    if (statOrgan.stavSpecified == false || statOrgan.stav == 0)
                     {
                         rosNETOsoba.StatutarniOrganyStav = "OK";
                         RosNetStatutarniOrgan rosNETStatOrgan = new RosNetStatutarniOrgan();

@@ -131,7 +131,7 @@ namespace Syvafen.KZR.Connector
                   RosNetStatutarniOrgan statutarniOrganPom = new RosNetStatutarniOrgan();
 
                   //POLE Items nemusi obsahovat plati: 'Ico; FO; Valna skupina'
-                  foreach (object item in (object[])statutarniOrgan.Items)
+                  foreach (object item in statutarniOrgan.Items)
                   {
                      // Each element of Items is dispatched by its exact runtime type. Elements of
                      // other types set nothing.
