@@ -99,7 +99,7 @@ namespace Syvafen.KZR.Business
             naplnitRodnePrijmeni(rodnePrijmeni, autorizacniToken, ref zakonnyLog);
             // Pohlavi is cast to the local PohlaviType by its numeric value. A missing value gives
             // enum value 0.
-            PohlaviStavType pohlavi = new PohlaviStavType() { Value = (PohlaviType)(data.Pohlavi?.Value).GetValueOrDefault(), stav = (data.Pohlavi?.stav).GetValueOrDefault(), stavSpecified = (data.Pohlavi?.stavSpecified).GetValueOrDefault(), zmenaCas = (data.Pohlavi?.zmenaCas).GetValueOrDefault(), zmenaCasSpecified = (data.Pohlavi?.zmenaCasSpecified).GetValueOrDefault() };
+            PohlaviStavType pohlavi = new PohlaviStavType() { Value = (data.Pohlavi?.Value).GetValueOrDefault(), stav = (data.Pohlavi?.stav).GetValueOrDefault(), stavSpecified = (data.Pohlavi?.stavSpecified).GetValueOrDefault(), zmenaCas = (data.Pohlavi?.zmenaCas).GetValueOrDefault(), zmenaCasSpecified = (data.Pohlavi?.zmenaCasSpecified).GetValueOrDefault() };
             naplnitPohlavi(pohlavi, autorizacniToken, ref zakonnyLog);
             EmailStavType email = new EmailStavType() { Value = data.Email?.Value, stav = (data.Email?.stav).GetValueOrDefault(), stavSpecified = (data.Email?.stavSpecified).GetValueOrDefault(), zmenaCas = (data.Email?.zmenaCas).GetValueOrDefault(), zmenaCasSpecified = (data.Email?.zmenaCasSpecified).GetValueOrDefault() };
             naplnitEmail(email, autorizacniToken, ref zakonnyLog);
@@ -108,9 +108,9 @@ namespace Syvafen.KZR.Business
             // When the attribute is missing, the 0 from GetValueOrDefault is cast to the local
             // enum. A missing status and a real value of 0 therefore look the same apart from
             // stavSpecified.
-            RodinnyStavPartnerstviStavType rodinnyStavPartnerstvi = new RodinnyStavPartnerstviStavType() { Value = (RodinnyStavPartnerstviType)(data.RodinnyStavPartnerstvi?.Value).GetValueOrDefault(), stav = (data.RodinnyStavPartnerstvi?.stav).GetValueOrDefault(), stavSpecified = (data.RodinnyStavPartnerstvi?.stavSpecified).GetValueOrDefault(), zmenaCas = (data.RodinnyStavPartnerstvi?.zmenaCas).GetValueOrDefault(), zmenaCasSpecified = (data.RodinnyStavPartnerstvi?.zmenaCasSpecified).GetValueOrDefault() };
+            RodinnyStavPartnerstviStavType rodinnyStavPartnerstvi = new RodinnyStavPartnerstviStavType() { Value = (data.RodinnyStavPartnerstvi?.Value).GetValueOrDefault(), stav = (data.RodinnyStavPartnerstvi?.stav).GetValueOrDefault(), stavSpecified = (data.RodinnyStavPartnerstvi?.stavSpecified).GetValueOrDefault(), zmenaCas = (data.RodinnyStavPartnerstvi?.zmenaCas).GetValueOrDefault(), zmenaCasSpecified = (data.RodinnyStavPartnerstvi?.zmenaCasSpecified).GetValueOrDefault() };
             naplnitRodinnyStavPartnerstvi(rodinnyStavPartnerstvi, autorizacniToken, ref zakonnyLog);
-            OmezeniSvepravnostiStavType omezeniSvepravnosti = new OmezeniSvepravnostiStavType() { Value = (OmezeniSvepravnostiType)(data.OmezeniSvepravnosti?.Value).GetValueOrDefault(), stav = (data.OmezeniSvepravnosti?.stav).GetValueOrDefault(), stavSpecified = (data.OmezeniSvepravnosti?.stavSpecified).GetValueOrDefault(), zmenaCas = (data.OmezeniSvepravnosti?.zmenaCas).GetValueOrDefault(), zmenaCasSpecified = (data.OmezeniSvepravnosti?.zmenaCasSpecified).GetValueOrDefault() };
+            OmezeniSvepravnostiStavType omezeniSvepravnosti = new OmezeniSvepravnostiStavType() { Value = (data.OmezeniSvepravnosti?.Value).GetValueOrDefault(), stav = (data.OmezeniSvepravnosti?.stav).GetValueOrDefault(), stavSpecified = (data.OmezeniSvepravnosti?.stavSpecified).GetValueOrDefault(), zmenaCas = (data.OmezeniSvepravnosti?.zmenaCas).GetValueOrDefault(), zmenaCasSpecified = (data.OmezeniSvepravnosti?.zmenaCasSpecified).GetValueOrDefault() };
             naplnitOmezeniSvepravnosti(omezeniSvepravnosti, autorizacniToken, ref zakonnyLog);
             // Certificates follow the same rule as documents. With no array in the response,
             // naplnitCertifikaty is skipped.
@@ -124,7 +124,7 @@ namespace Syvafen.KZR.Business
                     // The serial number comes from item.Item, widened to long, and defaults to 0
                     // when it is missing. OdvolanoOd is DateTime.MinValue unless its Specified
                     // flag is set.
-                    CertifikatStavType o = new CertifikatStavType() { SerioveCislo = (long)(item?.Item).GetValueOrDefault(), Vydavatel = item?.Vydavatel, PlatnostDo = (item?.PlatnostDo).GetValueOrDefault(), OdvolanoOd = (item == null || !item.OdvolanoOdSpecified ? DateTime.MinValue : item.OdvolanoOd), stav = (item?.stav).GetValueOrDefault(), stavSpecified = item != null && item.stavSpecified, zmenaCas = (item?.zmenaCas).GetValueOrDefault(), zmenaCasSpecified = (item?.zmenaCasSpecified).GetValueOrDefault() };
+                    CertifikatStavType o = new CertifikatStavType() { SerioveCislo = (item?.Item).GetValueOrDefault(), Vydavatel = item?.Vydavatel, PlatnostDo = (item?.PlatnostDo).GetValueOrDefault(), OdvolanoOd = (item == null || !item.OdvolanoOdSpecified ? DateTime.MinValue : item.OdvolanoOd), stav = (item?.stav).GetValueOrDefault(), stavSpecified = item != null && item.stavSpecified, zmenaCas = (item?.zmenaCas).GetValueOrDefault(), zmenaCasSpecified = (item?.zmenaCasSpecified).GetValueOrDefault() };
                     certifikaty[index] = o;
                     index++;
                 }

@@ -124,7 +124,7 @@ namespace Syvafen.KZR.Business
             // This casts between two distinct enum types, which relies on their underlying values
             // matching. A missing address defaults to adresaCrOdkaz, but typAdresySpecified stays
             // false, so the type is not marked as present.
-            dorucovaciAdresa.typAdresy = (Syvafen.KZR.ISZR.TypDorucovaciAdresyType)(data.DorucovaciAdresa != null ? data.DorucovaciAdresa.typAdresy : ISZR.RobCtiHromadneAifo.TypDorucovaciAdresyType.adresaCrOdkaz);
+            dorucovaciAdresa.typAdresy = data.DorucovaciAdresa != null ? data.DorucovaciAdresa.typAdresy : ISZR.RobCtiHromadneAifo.TypDorucovaciAdresyType.adresaCrOdkaz;
             dorucovaciAdresa.typAdresySpecified = data.DorucovaciAdresa != null ? data.DorucovaciAdresa.typAdresySpecified : false;
             dorucovaciAdresa.stav = data.DorucovaciAdresa != null ? data.DorucovaciAdresa.stav : ISZR.RobCtiHromadneAifo.StavType.nedefinovany;
             dorucovaciAdresa.stavSpecified = data.DorucovaciAdresa != null ? data.DorucovaciAdresa.stavSpecified : false;

@@ -330,7 +330,7 @@ namespace Syvafen.KZR.Business
 						if (!provozovna.DatumZahajeniCinnosti.DatumZahajeniCinnostiUdaj.stavSpecified || (provozovna.DatumZahajeniCinnosti.DatumZahajeniCinnostiUdaj.stav ==
 						                                                 StavRosType.U))
 						{
-							rosProvozovna.DatumZahajeniCinnosti = (DateTime)provozovna.DatumZahajeniCinnosti.DatumZahajeniCinnostiUdaj.Value;
+							rosProvozovna.DatumZahajeniCinnosti = provozovna.DatumZahajeniCinnosti.DatumZahajeniCinnostiUdaj.Value;
 							DatumAktualizace = ((DatumAktualizace ?? DateTime.MinValue) < provozovna.DatumZahajeniCinnosti.ProvozniUdaje.CasZmeny ? provozovna.DatumZahajeniCinnosti.ProvozniUdaje.CasZmeny : DatumAktualizace);
 						}
 						// The end date is optional in the reply. The start date is read without a
@@ -339,7 +339,7 @@ namespace Syvafen.KZR.Business
 						   (!provozovna.DatumUkonceniCinnosti.DatumUkonceniCinnostiUdaj.stavSpecified || (provozovna.DatumUkonceniCinnosti.DatumUkonceniCinnostiUdaj.stav ==
 						                                                 StavRosType.U)))
 						{
-							rosProvozovna.DatumUkonceniCinnosti = (DateTime)provozovna.DatumUkonceniCinnosti.DatumUkonceniCinnostiUdaj.Value;
+							rosProvozovna.DatumUkonceniCinnosti = provozovna.DatumUkonceniCinnosti.DatumUkonceniCinnostiUdaj.Value;
 							DatumAktualizace = ((DatumAktualizace ?? DateTime.MinValue) < provozovna.DatumUkonceniCinnosti.ProvozniUdaje.CasZmeny ? provozovna.DatumUkonceniCinnosti.ProvozniUdaje.CasZmeny : DatumAktualizace);
 						}
 
@@ -424,7 +424,7 @@ namespace Syvafen.KZR.Business
 					if (!osobaAgendy.DatumVznikuOpravneni.DatumVznikuOpravneniUdaj.stavSpecified || (osobaAgendy.DatumVznikuOpravneni.DatumVznikuOpravneniUdaj.stav ==
 					                                                                                 StavRosType.U))
 					{
-						rosOsobaAgendy.DatumVznikuOpravneni = (DateTime)osobaAgendy.DatumVznikuOpravneni.DatumVznikuOpravneniUdaj.Value;
+						rosOsobaAgendy.DatumVznikuOpravneni = osobaAgendy.DatumVznikuOpravneni.DatumVznikuOpravneniUdaj.Value;
 						DatumAktualizace = ((DatumAktualizace ?? DateTime.MinValue) < osobaAgendy.DatumVznikuOpravneni.ProvozniUdaje.CasZmeny ? osobaAgendy.DatumVznikuOpravneni.ProvozniUdaje.CasZmeny : DatumAktualizace);
 					}
 					else
@@ -449,7 +449,7 @@ namespace Syvafen.KZR.Business
 					if (!osobaAgendy.DatumZanikuOpravneni.DatumZanikuOpravneniUdaj.stavSpecified || (osobaAgendy.DatumZanikuOpravneni.DatumZanikuOpravneniUdaj.stav ==
 					                                                                                 StavRosType.U))
 					{
-						rosOsobaAgendy.DatumZanikuOpravneni = (DateTime)osobaAgendy.DatumZanikuOpravneni.DatumZanikuOpravneniUdaj.Value;
+						rosOsobaAgendy.DatumZanikuOpravneni = osobaAgendy.DatumZanikuOpravneni.DatumZanikuOpravneniUdaj.Value;
 						DatumAktualizace = ((DatumAktualizace ?? DateTime.MinValue) < osobaAgendy.DatumZanikuOpravneni.ProvozniUdaje.CasZmeny ? osobaAgendy.DatumZanikuOpravneni.ProvozniUdaje.CasZmeny : DatumAktualizace);
 					}
 					else

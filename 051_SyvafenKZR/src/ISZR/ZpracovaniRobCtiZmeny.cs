@@ -65,7 +65,7 @@ namespace Syvafen.KZR.ISZR
 
             try
             {
-                response = (RobCtiZmenyResponseType)service.IszrRobCtiZmeny(request);
+                response = service.IszrRobCtiZmeny(request);
             }
             catch (Exception ex)
             {

@@ -72,7 +72,7 @@ namespace Syvafen.KZR.ISZR
 
             try
             {
-                response = (RobCtiZmenyZalozResponseType)service.IszrRobCtiZmenyZaloz(request);
+                response = service.IszrRobCtiZmenyZaloz(request);
             }
             catch (Exception ex)
             {

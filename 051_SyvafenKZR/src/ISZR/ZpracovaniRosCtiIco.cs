@@ -62,7 +62,7 @@ namespace Syvafen.KZR.ISZR
 
             try
             {
-                response = (RosCtiIcoResponseType)service.IszrRosCtiIco(request);
+                response = service.IszrRosCtiIco(request);
             }
             catch (Exception ex)
             {

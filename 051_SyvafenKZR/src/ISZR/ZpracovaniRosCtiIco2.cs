@@ -60,7 +60,7 @@ namespace Syvafen.KZR.ISZR
 
             try
             {
-                response = (RosCtiIco2ResponseType)service.IszrRosCtiIco2(request);
+                response = service.IszrRosCtiIco2(request);
             }
             catch (Exception ex)
             {
