@@ -89,7 +89,7 @@ namespace Syvafen.IDM.Client
                     Cursor = Cursors.Wait;
                     filtr = txtSkupina.Text;
                 }));
-                var skupiny = ActiveDirectoryServices.NactiSeznamSkupin((Zamestnanec)null, filtr);
+                var skupiny = ActiveDirectoryServices.NactiSeznamSkupin(null, filtr);
                 Dispatcher.Invoke(new Action(() =>
                 {
                     // The text box is passed as the filter for group names; the first match is

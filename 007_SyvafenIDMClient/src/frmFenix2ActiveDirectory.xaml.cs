@@ -100,7 +100,7 @@ namespace Syvafen.IDM.Client
 
                     // The null is cast to Zamestnanec to pick one overload of NactiSeznamSkupin;
                     // the text box value filters the groups.
-                    cmbSkupiny.ItemsSource = ActiveDirectoryServices.NactiSeznamSkupin((Zamestnanec)null, txtSkupina.Text);
+                    cmbSkupiny.ItemsSource = ActiveDirectoryServices.NactiSeznamSkupin(null, txtSkupina.Text);
                     // The first group is preselected so that Zobrazit can be used at once.
                     if (cmbSkupiny.Items.Count > 0) cmbSkupiny.SelectedIndex = 0;             
                 }));

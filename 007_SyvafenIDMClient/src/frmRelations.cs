@@ -437,7 +437,7 @@ namespace Syvafen.IDM.Client
                             _organVerejneMoci.IdOVM, 
                             false,
                             null, 
-                            _aplikace != null ? _aplikace.IdAplikace : (int?) null);
+                            _aplikace != null ? _aplikace.IdAplikace : null);
                     break;
             }
         }

@@ -257,7 +257,7 @@ namespace Syvafen.IDM.Client
                   // 3 of 8 gives 3/8 and 37.5%.
                   NotifyZpracovani(poradi,
                                    nalezeneSoubory.Count(),
-                                   $"Zpracovávaný soubor: {fi.Name} ({poradi}/{nalezeneSoubory.Count()}) - {Math.Round(((decimal)poradi / (decimal)nalezeneSoubory.Count()) * 100, 2)}%");
+                                   $"Zpracovávaný soubor: {fi.Name} ({poradi}/{nalezeneSoubory.Count()}) - {Math.Round((poradi / (decimal)nalezeneSoubory.Count()) * 100, 2)}%");
                   _konvert.ZpracujSoubor(fi, !plneniOdZacatku, true);
                }
             }

@@ -16,7 +16,7 @@ namespace Syvafen.IDM.Client.Business
             Int32 toConvert = System.Convert.ToInt32(value);
 
             // The cast to object gives both branches one type.
-            return toConvert == 0 ? null : (object)toConvert;
+            return toConvert == 0 ? null : toConvert;
         }
 
         public object ConvertBack(object value, Type targetType, object parameter, CultureInfo culture)

@@ -91,25 +91,25 @@ namespace Syvafen.IDM.Client.UserControls
 
                 // DoWork runs on a worker thread, so every control value is read through its
                 // Dispatcher and copied into locals before the long-running work starts.
-                this.txtAgenda.Dispatcher.Invoke((Action)(() =>
+                this.txtAgenda.Dispatcher.Invoke(() =>
                 {
                     _kodAgendy = this.txtAgenda.Text;
-                }));
+                });
 
-                this.txtCinnost.Dispatcher.Invoke((Action)(() =>
+                this.txtCinnost.Dispatcher.Invoke(() =>
                 {
                     _kodCinnosti = this.txtCinnost.Text;
-                }));
+                });
 
-                this.chkAktualizovatAgendy.Dispatcher.Invoke((Action)(() =>
+                this.chkAktualizovatAgendy.Dispatcher.Invoke(() =>
                 {
                     _aktualizaceAgend = this.chkAktualizovatAgendy.IsChecked.Value;
-                }));
+                });
 
-                this.chkAktualizovatAgendy.Dispatcher.Invoke((Action)(() =>
+                this.chkAktualizovatAgendy.Dispatcher.Invoke(() =>
                 {
                     _aktualizaceMaticeOpravneni = this.chkAktualizovatMaticiOpravneni.IsChecked.Value;
-                }));
+                });
 
                 new TraceLog().TraceAction(String.Format("EmployeeID = {0}, Starting to update from RPP {1} {2} {3} {4}", Core.Data.Instance.ActiveSession.PrihlasenyZamestnanec.IdZamestnanec, _kodAgendy, _kodCinnosti, _aktualizaceAgend, _aktualizaceMaticeOpravneni), "ucAktualizaceRpp.DoWork");
                                                  
@@ -140,10 +140,10 @@ namespace Syvafen.IDM.Client.UserControls
 
                 if (_aktualizaceAgend)
                 {
-                    this.Dispatcher.Invoke((Action)(() =>
+                    this.Dispatcher.Invoke(() =>
                     {
                         this.grbProgress.Header = "Zpracování - aktualizace agend a činností";
-                    }));
+                    });
 
                     string kod_chyby = string.Empty;
                     string popis_chyby = string.Empty;
@@ -162,10 +162,10 @@ namespace Syvafen.IDM.Client.UserControls
 
                 if (_aktualizaceMaticeOpravneni)
                 {
-                    this.Dispatcher.Invoke((Action)(() =>
+                    this.Dispatcher.Invoke(() =>
                     {
                         this.grbProgress.Header = "Zpracování (1/2) - aktualizace seznamu oprávnění";
-                    }));
+                    });
 
                     // The list of permissions is refreshed first, as step 1 of 2, because the
                     // matrix update in step 2 works from the same agenda and activity codes.
@@ -177,10 +177,10 @@ namespace Syvafen.IDM.Client.UserControls
                     {
                         zprSluzeb.AktualizaceOpravneni(_kodAgendy, _kodCinnosti);
                     }
-                    this.Dispatcher.Invoke((Action)(() =>
+                    this.Dispatcher.Invoke(() =>
                     {
                         this.grbProgress.Header = "Zpracování (2/2) - aktualizace matice oprávnění";
-                    }));
+                    });
 
                     zprSluzeb.AktualizaceMaticeOpravneni(_kodAgendy, _kodCinnosti);
                 }
@@ -191,10 +191,10 @@ namespace Syvafen.IDM.Client.UserControls
             {
                 // The exception is caught here, so RunWorkerCompleted still runs normally and the
                 // window is reset even after a failure.
-                this.Dispatcher.Invoke((Action)(() =>
+                this.Dispatcher.Invoke(() =>
                 {
                     msgBoxWithDetails.ShowError(ex, msgBoxWithDetails.eIconStyle.Chyba, "Chyba");
-                }));
+                });
             }
         }
 
@@ -216,7 +216,7 @@ namespace Syvafen.IDM.Client.UserControls
         {
             // The worker was started from the UI thread, and this handler resets the controls to
             // their initial state for the next run.
-            this.Dispatcher.Invoke((Action)(() =>
+            this.Dispatcher.Invoke(() =>
             {
                 this.btnOK.IsEnabled = true;
                 this.grbProgress.Visibility = Visibility.Hidden;
@@ -224,20 +224,20 @@ namespace Syvafen.IDM.Client.UserControls
                 this.grbProgress.Header = "Průběh zpracování";
 
                 new TraceLog().TraceAction(String.Format("EmployeeID = {0}, Update from RPP finished.", Core.Data.Instance.ActiveSession.PrihlasenyZamestnanec.IdZamestnanec), "ucAktualizaceRpp.WorkCompleted");
-            }));
+            });
         }
 
         private void NotifyZpracovani(int Poradi, int Celkem, string Napis)
         {
             // Value is assigned before Maximum. Both come from the service's own counter, for
             // example 3 of 10.
-            this.Dispatcher.Invoke((Action)(() =>
+            this.Dispatcher.Invoke(() =>
             {
                 this.grbProgress.Visibility = Visibility.Visible;
-                this.progressBar.Value = (double)Poradi;
-                this.progressBar.Maximum = (double)Celkem;
+                this.progressBar.Value = Poradi;
+                this.progressBar.Maximum = Celkem;
                 this.lblProgress.Content = Napis;
-            }));
+            });
         }
 
         #endregion

@@ -873,7 +873,7 @@ namespace Syvafen.IDM.Client.UserControls
         {
             // Assumes the first application window is frmMain and that its content area is a
             // DockPanel; otherwise this throws.
-            DockPanel mojeDocker = ((frmMain)Application.Current.Windows[0]).contentMain as DockPanel;
+            DockPanel mojeDocker = ((frmMain)Application.Current.Windows[0]).contentMain;
             mojeDocker.Children.Clear();
             mojeDocker.Children.Add(new ucFenix2Aplikace(Business.enTypZobrazeni.Detail, _aplikaceFenix, _fenix, false));
         }

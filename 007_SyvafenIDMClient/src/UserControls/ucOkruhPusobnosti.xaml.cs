@@ -71,7 +71,7 @@ namespace Syvafen.IDM.Client.UserControls
     {
       try
       {
-        dgOkruhPusobnosti.ItemsSource = (List<OkruhPusobnosti>)Syvafen.ORS.Data.Seznamy.DejSeznamOkruhuPusobnosti(_ovm.IdOVM, Convert.ToBoolean(checkPlatneZaznamy.IsChecked));
+        dgOkruhPusobnosti.ItemsSource = Syvafen.ORS.Data.Seznamy.DejSeznamOkruhuPusobnosti(_ovm.IdOVM, Convert.ToBoolean(checkPlatneZaznamy.IsChecked));
       }
       catch (Exception ex)
       {
@@ -107,7 +107,7 @@ namespace Syvafen.IDM.Client.UserControls
     {
       try
       {
-        dgNavazaneFunkce.ItemsSource = (List<PovereniPusobnosti>)Syvafen.ORS.Data.Seznamy.DejSeznamPovereniPusobnosti(zobrazitNeplatneZaznamy, idOkruhPusobnosti);
+        dgNavazaneFunkce.ItemsSource = Syvafen.ORS.Data.Seznamy.DejSeznamPovereniPusobnosti(zobrazitNeplatneZaznamy, idOkruhPusobnosti);
       }
       catch (Exception ex)
       {
@@ -122,17 +122,17 @@ namespace Syvafen.IDM.Client.UserControls
       {
         if (Objekt.GetType() == typeof(OrganizacniJednotka))
         {
-          kombo.ItemsSource = (List<OrganizacniJednotka>)Syvafen.ORS.Data.Seznamy.DejSeznamOrgJednotek(Convert.ToBoolean(checkPlatneZaznamy.IsChecked), _ovm.IdOVM, null, null, true);
+          kombo.ItemsSource = Syvafen.ORS.Data.Seznamy.DejSeznamOrgJednotek(Convert.ToBoolean(checkPlatneZaznamy.IsChecked), _ovm.IdOVM, null, null, true);
         }
 
         if (Objekt.GetType() == typeof(Zamestnanec))
         {
-          kombo.ItemsSource = (List<Zamestnanec>)Zamestnanec.GetListOfActiveEmployees();
+          kombo.ItemsSource = Zamestnanec.GetListOfActiveEmployees();
         }
 
         if (Objekt.GetType() == typeof(ORS.Business.Funkce))
         {
-          kombo.ItemsSource = (List<ORS.Business.Funkce>)Syvafen.ORS.Data.Seznamy.DejSeznamFunkci(Convert.ToBoolean(checkPlatneZaznamy.IsChecked), _ovm.IdOVM, idObjekt, null, null, false);
+          kombo.ItemsSource = Syvafen.ORS.Data.Seznamy.DejSeznamFunkci(Convert.ToBoolean(checkPlatneZaznamy.IsChecked), _ovm.IdOVM, idObjekt, null, null, false);
         }
       }
       catch (Exception ex)
@@ -482,7 +482,7 @@ namespace Syvafen.IDM.Client.UserControls
       this.Cursor = Cursors.Wait;
       try
       {
-        dgAuditLog.ItemsSource = (List<AuditLogExtended>)Seznamy.DejAuditLog(enTrida.OkruhPusobnosti, _okruhPusobnostiDetail.IdOkruhPusobnosti);     
+        dgAuditLog.ItemsSource = Seznamy.DejAuditLog(enTrida.OkruhPusobnosti, _okruhPusobnostiDetail.IdOkruhPusobnosti);     
       }
       catch (Exception ex)
       {

@@ -610,8 +610,8 @@ namespace Syvafen.IDM.Client.UserControls
                         this._orgJednotkaDetail.Utvar = this.txtDetailUtvar.Text;
                         // With no parent selected, 0 is stored rather than null; loading treats
                         // both null and 0 as no parent.
-                        this._orgJednotkaDetail.IdOrgJednotkaNadr = this.cbDetailOrgJednotkaNadr.Items.Count > 0 && this.cbDetailOrgJednotkaNadr.SelectedItem != null ? ((Syvafen.ORS.Business.OrganizacniJednotka)this.cbDetailOrgJednotkaNadr.SelectedItem).IdOrgJednotka : (int?)0;
-                        this._orgJednotkaDetail.IdAdresa = this.cbDetailAdresa.Items.Count > 0 && this.cbDetailAdresa.SelectedItem != null ? ((Syvafen.ORS.Business.Adresa)this.cbDetailAdresa.SelectedItem).IdAdresa : (int?)0;
+                        this._orgJednotkaDetail.IdOrgJednotkaNadr = this.cbDetailOrgJednotkaNadr.Items.Count > 0 && this.cbDetailOrgJednotkaNadr.SelectedItem != null ? ((Syvafen.ORS.Business.OrganizacniJednotka)this.cbDetailOrgJednotkaNadr.SelectedItem).IdOrgJednotka : 0;
+                        this._orgJednotkaDetail.IdAdresa = this.cbDetailAdresa.Items.Count > 0 && this.cbDetailAdresa.SelectedItem != null ? ((Syvafen.ORS.Business.Adresa)this.cbDetailAdresa.SelectedItem).IdAdresa : 0;
 
                         // TypUmisteni falls back to 0 when nothing is selected. If 0 matches no
                         // enUmisteni case, the switch leaves IdUmisteni unchanged.
@@ -744,8 +744,8 @@ namespace Syvafen.IDM.Client.UserControls
                 // nothing.
                 orgJednotka.Popis = this.txtAddPopis.Text;
                 orgJednotka.Utvar = this.txtAddUtvar.Text;
-                orgJednotka.IdOrgJednotkaNadr = this.cbAddOrgJednotkaNadr.Items.Count > 0 && this.cbAddOrgJednotkaNadr.SelectedItem != null ? ((Syvafen.ORS.Business.OrganizacniJednotka)this.cbAddOrgJednotkaNadr.SelectedItem).IdOrgJednotka : (int?)0;
-                orgJednotka.IdAdresa = this.cbAddAdresa.Items.Count > 0 && this.cbAddAdresa.SelectedItem != null ? ((Syvafen.ORS.Business.Adresa)this.cbAddAdresa.SelectedItem).IdAdresa : (int?)0;
+                orgJednotka.IdOrgJednotkaNadr = this.cbAddOrgJednotkaNadr.Items.Count > 0 && this.cbAddOrgJednotkaNadr.SelectedItem != null ? ((Syvafen.ORS.Business.OrganizacniJednotka)this.cbAddOrgJednotkaNadr.SelectedItem).IdOrgJednotka : 0;
+                orgJednotka.IdAdresa = this.cbAddAdresa.Items.Count > 0 && this.cbAddAdresa.SelectedItem != null ? ((Syvafen.ORS.Business.Adresa)this.cbAddAdresa.SelectedItem).IdAdresa : 0;
 
                 orgJednotka.TypUmisteni = this.cbAddUmisteniTyp.Items.Count > 0 && this.cbAddUmisteniTyp.SelectedItem != null ? ((Syvafen.ORS.Business.Umisteni)this.cbAddUmisteniTyp.SelectedItem).IdUmisteni : 0;
                 switch ((Syvafen.ORS.Business.enUmisteni)orgJednotka.TypUmisteni)

@@ -134,7 +134,7 @@ namespace Syvafen.IDM.Client.UserControls
         {
             // ItemsSource is cleared before Items.Clear(), because WPF throws if Items is changed
             // while ItemsSource is set.
-            kombo.ItemsSource = (IEnumerable)null;
+            kombo.ItemsSource = null;
             kombo.Items.Clear();
 
             try
