@@ -838,8 +838,7 @@ namespace Syvafen.KZR.Connector
         /// </summary>
         public ServiceInfoStatus ServiceInfo()
         {
-            ServiceInfoStatus serviceInfo = new ServiceInfoStatus();
-            return serviceInfo;
+            return new ServiceInfoStatus();
         }//ServiceInfo
 
         /// <summary>
