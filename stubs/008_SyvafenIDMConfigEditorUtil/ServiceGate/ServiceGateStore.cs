@@ -58,9 +58,9 @@ namespace Noris.Clients.ServiceGate
         private static void Set(DataRow row, string column, object value)
         {
             if (value is DataRecord r) value = r.RecordNumber;
-            else if (value is DataRecord[] a) value = a.Length > 0 ? a[0].RecordNumber : (object)null;
+            else if (value is DataRecord[] a) value = a.Length > 0 ? a[0].RecordNumber : null;
             if (!row.Table.Columns.Contains(column)) row.Table.Columns.Add(column, typeof(string));
-            row[column] = value == null ? DBNull.Value : (object)Convert.ToString(value, System.Globalization.CultureInfo.InvariantCulture);
+            row[column] = value == null ? DBNull.Value : Convert.ToString(value, System.Globalization.CultureInfo.InvariantCulture);
         }
 
         private static DataRow Find(DataTable t, int number) =>
