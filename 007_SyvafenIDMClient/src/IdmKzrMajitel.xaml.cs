@@ -347,7 +347,7 @@ namespace Syvafen.IDM.Client
       _detailText.poznamka = txtText.Text.Trim();
 
       string zprava;
-      string zprava2;
+      string nadpis;
 
       // A negative majJmeniId marks a note that has not been stored yet, so it is inserted rather
       // than updated.
@@ -355,20 +355,20 @@ namespace Syvafen.IDM.Client
       {
         _detailText.UlozitNovy();
         zprava = "Nový text byl uložen.";
-        zprava2 = "Nový text";
+        nadpis = "Nový text";
       }
       else
       {
         _detailText.Ulozit();
         zprava = "Změna textu byla uložena.";
-        zprava2 = "Změna textu";
+        nadpis = "Změna textu";
       }
 
       // The message, grid reload and return to the list happen only when the store reports oK. On
       // failure the detail stays open with the entered text.
       if (_detailText.oK)
       {
-        MessageBox.Show(zprava, zprava2, MessageBoxButton.OK, MessageBoxImage.Asterisk);
+        MessageBox.Show(zprava, nadpis, MessageBoxButton.OK, MessageBoxImage.Asterisk);
         refreshTexty();
         zmenZobrazeni(false);
       }
