@@ -516,8 +516,8 @@ namespace Syvafen.IDM.Client.UserControls
                             {
                                 // The parent node's checkbox is found through the negative of this
                                 // checkbox's Uid.
-                                var chkTag2 = "-" + chkCheckBox.Uid.ToString();
-                                var modraCheckBox = NajdiCheckBoxPodleHodnotyTagu(enCheckboxOpravneniTyp.checkBoxUmoznit.ToString(), chkTag2);
+                                var chkTagNadrazeny = "-" + chkCheckBox.Uid.ToString();
+                                var modraCheckBox = NajdiCheckBoxPodleHodnotyTagu(enCheckboxOpravneniTyp.checkBoxUmoznit.ToString(), chkTagNadrazeny);
                                 if (modraCheckBox != null)
                                 {
                                     if (modraCheckBox.IsChecked.Value == true)
@@ -537,8 +537,8 @@ namespace Syvafen.IDM.Client.UserControls
                         {
                             if (chkCheckBox.Name == enCheckboxOpravneniTyp.checkBoxOdeprit.ToString())
                             {
-                                var chkTag2 = "-" + chkCheckBox.Uid.ToString();
-                                var modraCheckBox = NajdiCheckBoxPodleHodnotyTagu(enCheckboxOpravneniTyp.checkBoxOdeprit.ToString(), chkTag2);
+                                var chkTagNadrazeny = "-" + chkCheckBox.Uid.ToString();
+                                var modraCheckBox = NajdiCheckBoxPodleHodnotyTagu(enCheckboxOpravneniTyp.checkBoxOdeprit.ToString(), chkTagNadrazeny);
                                 if (modraCheckBox != null)
                                 {
                                     if (modraCheckBox.IsChecked.Value == true)
@@ -574,8 +574,8 @@ namespace Syvafen.IDM.Client.UserControls
                         {
                             if (chkCheckBox.Name == enCheckboxOpravneniTyp.checkBoxUmoznit.ToString())
                             {
-                                var chkTag2 = "-" + chkCheckBox.Uid.ToString();
-                                var modraCheckBox = NajdiCheckBoxPodleHodnotyTagu(enCheckboxOpravneniTyp.checkBoxUmoznit.ToString(), chkTag2);
+                                var chkTagNadrazeny = "-" + chkCheckBox.Uid.ToString();
+                                var modraCheckBox = NajdiCheckBoxPodleHodnotyTagu(enCheckboxOpravneniTyp.checkBoxUmoznit.ToString(), chkTagNadrazeny);
                                 if (modraCheckBox != null)
                                 {
                                     if (modraCheckBox.IsChecked.Value == true)
@@ -621,8 +621,8 @@ namespace Syvafen.IDM.Client.UserControls
                         {
                             if (chkCheckBox.Name == enCheckboxOpravneniTyp.checkBoxOdeprit.ToString())
                             {
-                                var chkTag2 = "-" + chkCheckBox.Uid.ToString();
-                                var modraCheckBox = NajdiCheckBoxPodleHodnotyTagu(enCheckboxOpravneniTyp.checkBoxOdeprit.ToString(), chkTag2);
+                                var chkTagNadrazeny = "-" + chkCheckBox.Uid.ToString();
+                                var modraCheckBox = NajdiCheckBoxPodleHodnotyTagu(enCheckboxOpravneniTyp.checkBoxOdeprit.ToString(), chkTagNadrazeny);
                                 if (modraCheckBox != null)
                                 {
                                     if (modraCheckBox.IsChecked.Value == true)
@@ -719,9 +719,9 @@ namespace Syvafen.IDM.Client.UserControls
                     {
                         modraCheckBox.IsChecked = (modraCheckBox.IsChecked.Value == false && modraCheckBox.IsChecked.Value == true) ? true : false;
 
-                        var chkTag3 = "-" + modraCheckBox.Uid.ToString();
+                        var chkTagNadrazeny = "-" + modraCheckBox.Uid.ToString();
 
-                        var modraCheckBoxUzel = NajdiCheckBoxPodleHodnotyTagu(enCheckboxOpravneniTyp.checkBoxUmoznit.ToString(), chkTag3);
+                        var modraCheckBoxUzel = NajdiCheckBoxPodleHodnotyTagu(enCheckboxOpravneniTyp.checkBoxUmoznit.ToString(), chkTagNadrazeny);
                         if (modraCheckBoxUzel != null)
                         {
                             modraCheckBoxUzel.IsChecked = modraCheckBox.IsChecked;
@@ -737,9 +737,9 @@ namespace Syvafen.IDM.Client.UserControls
 
                     {                                              
                         modraCheckBox.IsChecked = (modraCheckBox.IsChecked.Value == false && modraCheckBox.IsChecked.Value == true) ? true : false;
-                        var chkTag2 = "-" + modraCheckBox.Uid.ToString();
+                        var chkTagNadrazeny = "-" + modraCheckBox.Uid.ToString();
 
-                        var modraCheckBoxUzel = NajdiCheckBoxPodleHodnotyTagu(enCheckboxOpravneniTyp.checkBoxOdeprit.ToString(), chkTag2);
+                        var modraCheckBoxUzel = NajdiCheckBoxPodleHodnotyTagu(enCheckboxOpravneniTyp.checkBoxOdeprit.ToString(), chkTagNadrazeny);
                         if (modraCheckBoxUzel != null)
                         {
                             modraCheckBoxUzel.IsChecked = modraCheckBox.IsChecked ;
@@ -748,8 +748,8 @@ namespace Syvafen.IDM.Client.UserControls
                     //odškrtne nadřízený uzel, pokud je odškrtnut ne-uzel
                     if (checkBox.IsChecked.Value == false && chkTagUzel == false)
                     {
-                        var chkUid2 = "-" + checkBox.Uid.ToString();
-                        var checkBoxNadrazeny = NajdiCheckBoxPodleHodnotyTagu(enCheckboxOpravneniTyp.checkBoxUmoznit.ToString(), chkUid2);
+                        var chkTagNadrazeny = "-" + checkBox.Uid.ToString();
+                        var checkBoxNadrazeny = NajdiCheckBoxPodleHodnotyTagu(enCheckboxOpravneniTyp.checkBoxUmoznit.ToString(), chkTagNadrazeny);
                         if (checkBoxNadrazeny != null)
                         {
                             checkBoxNadrazeny.IsChecked = false;
