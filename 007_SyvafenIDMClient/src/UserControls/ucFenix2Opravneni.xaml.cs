@@ -79,8 +79,7 @@ namespace Syvafen.IDM.Client.UserControls
             // Each item is created with exactly as many SubItems slots as the data layer reports.
             // Every level indexes those slots by position, so the counts from PocetDetiObjektu and
             // the lists from SeznamDetiObjektu must agree, or indexing goes out of range or leaves
-            // empty slots. The tree object is never used; tree2 becomes the DataContext.
-            OpravneniItem tree = new OpravneniItem(pocetsKoren);
+            // empty slots. tree2 becomes the DataContext.
             OpravneniItem tree2 = new OpravneniItem(pocetsKoren);
             int j = 0;
             // Builds up to four levels: roots, their children, grandchildren and
