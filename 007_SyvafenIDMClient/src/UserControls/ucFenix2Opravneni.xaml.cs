@@ -79,8 +79,8 @@ namespace Syvafen.IDM.Client.UserControls
             // Each item is created with exactly as many SubItems slots as the data layer reports.
             // Every level indexes those slots by position, so the counts from PocetDetiObjektu and
             // the lists from SeznamDetiObjektu must agree, or indexing goes out of range or leaves
-            // empty slots. tree2 becomes the DataContext.
-            OpravneniItem tree2 = new OpravneniItem(pocetsKoren);
+            // empty slots. The tree becomes the DataContext.
+            OpravneniItem tree = new OpravneniItem(pocetsKoren);
             int j = 0;
             // Builds up to four levels: roots, their children, grandchildren and
             // great-grandchildren. Each depth has its own HierarchicalDataTemplate in the XAML, so
@@ -91,27 +91,27 @@ namespace Syvafen.IDM.Client.UserControls
                 if(opravneniKoren.JeUzel)
                 {
                     int pocetDeti = Fenix2StromOpravneniData.PocetDetiObjektu(opravneniKoren.IdOpravneni);
-                    tree2.SubItems[j] = new OpravneniItem(pocetDeti);
-                    tree2.SubItems[j].Zobrazit = _viditelnost;
-                    tree2.SubItems[j].Nazev = opravneniKoren.Nazev;
-                    tree2.SubItems[j].Defaultni = opravneniKoren.Defaultni;
-                    tree2.SubItems[j].Umoznit = opravneniKoren.Umoznit;
-                    tree2.SubItems[j].Odeprit = opravneniKoren.Odeprit;
+                    tree.SubItems[j] = new OpravneniItem(pocetDeti);
+                    tree.SubItems[j].Zobrazit = _viditelnost;
+                    tree.SubItems[j].Nazev = opravneniKoren.Nazev;
+                    tree.SubItems[j].Defaultni = opravneniKoren.Defaultni;
+                    tree.SubItems[j].Umoznit = opravneniKoren.Umoznit;
+                    tree.SubItems[j].Odeprit = opravneniKoren.Odeprit;
                     // Defaults apply only while the subject has no stored rights. A default right
                     // is shown as allowed unless it is itself denied.
                     if (!existujiOpravneni && (opravneniKoren.Defaultni && !opravneniKoren.Odeprit))
                     {
-                        tree2.SubItems[j].Umoznit = true;
+                        tree.SubItems[j].Umoznit = true;
                     }
                     // A negative Tag marks a node that can have children; leaves get the positive
                     // id. Handlers and saving tell nodes from leaves by this sign and compare ids
                     // by absolute value, so the same id can appear as "-5" on a node and "5" on a
                     // leaf.
-                    tree2.SubItems[j].Tag = opravneniKoren.IdOpravneni * -1; //oprav id objektu pro checkbox
+                    tree.SubItems[j].Tag = opravneniKoren.IdOpravneni * -1; //oprav id objektu pro checkbox
                     // Uid holds the id of the parent node. For a root it is the root's own id, so
                     // a root's Uid equals the absolute value of its Tag; the child searches
                     // exclude that match.
-                    tree2.SubItems[j].IdRodicUzlu = opravneniKoren.IdOpravneni;
+                    tree.SubItems[j].IdRodicUzlu = opravneniKoren.IdOpravneni;
                     int idOpravneniOtec = opravneniKoren.IdOpravneni;
                     // Pro aplikaci Fenix2 přidat podúroveň: List<Fenix2StromOpravneni>
                     var uzlyObjektuOpravneni = Fenix2StromOpravneniData.SeznamDetiObjektu(opravneniKoren.IdOpravneni, aplikace.IdAplikace, _idSubjekt);
@@ -135,24 +135,24 @@ namespace Syvafen.IDM.Client.UserControls
                         if(opravneniObjektu.JeUzel)
                         {
                             int pocetDeti1 = Fenix2StromOpravneniData.PocetDetiObjektu(opravneniObjektu.IdOpravneni);
-                            tree2.SubItems[j].SubItems[iOpravneni] = new OpravneniItem(pocetDeti1);
-                            tree2.SubItems[j].SubItems[iOpravneni].Zobrazit = _viditelnost;
-                            tree2.SubItems[j].SubItems[iOpravneni].Nazev = opravneniObjektu.Nazev;
+                            tree.SubItems[j].SubItems[iOpravneni] = new OpravneniItem(pocetDeti1);
+                            tree.SubItems[j].SubItems[iOpravneni].Zobrazit = _viditelnost;
+                            tree.SubItems[j].SubItems[iOpravneni].Nazev = opravneniObjektu.Nazev;
                             // Defaultni at each level is ORed only with its direct parent's
                             // Defaultni, not with the accumulated flag, unlike Umoznit and
                             // Odeprit.
-                            tree2.SubItems[j].SubItems[iOpravneni].Defaultni = opravneniKoren.Defaultni || opravneniObjektu.Defaultni;
-                            tree2.SubItems[j].SubItems[iOpravneni].Umoznit = umoznitOtec || opravneniObjektu.Umoznit;
-                            tree2.SubItems[j].SubItems[iOpravneni].Odeprit = odepritOtec || opravneniObjektu.Odeprit;
+                            tree.SubItems[j].SubItems[iOpravneni].Defaultni = opravneniKoren.Defaultni || opravneniObjektu.Defaultni;
+                            tree.SubItems[j].SubItems[iOpravneni].Umoznit = umoznitOtec || opravneniObjektu.Umoznit;
+                            tree.SubItems[j].SubItems[iOpravneni].Odeprit = odepritOtec || opravneniObjektu.Odeprit;
                             if (!existujiOpravneni)
                             {
                                 if (opravneniObjektu.Defaultni && !opravneniObjektu.Odeprit && !odepritOtec)
                                 {
-                                    tree2.SubItems[j].SubItems[iOpravneni].Umoznit = true;
+                                    tree.SubItems[j].SubItems[iOpravneni].Umoznit = true;
                                 }
                             }
-                            tree2.SubItems[j].SubItems[iOpravneni].Tag = opravneniObjektu.IdOpravneni * -1;
-                            tree2.SubItems[j].SubItems[iOpravneni].IdRodicUzlu = idOpravneniOtec;
+                            tree.SubItems[j].SubItems[iOpravneni].Tag = opravneniObjektu.IdOpravneni * -1;
+                            tree.SubItems[j].SubItems[iOpravneni].IdRodicUzlu = idOpravneniOtec;
                             var uzlyObjektuOpravneni2 = Fenix2StromOpravneniData.SeznamDetiObjektu(opravneniObjektu.IdOpravneni, aplikace.IdAplikace, _idSubjekt);
                             int iObjektuOpravneni = 0;
                             int idOpravneniOtec1 = opravneniObjektu.IdOpravneni;
@@ -163,21 +163,21 @@ namespace Syvafen.IDM.Client.UserControls
                                 if(opravneniObjektu2.JeUzel)
                                 {
                                     int pocetDeti2 = Fenix2StromOpravneniData.PocetDetiObjektu(opravneniObjektu2.IdOpravneni);
-                                    tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni] = new OpravneniItem(pocetDeti2);
-                                    tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Zobrazit = _viditelnost;
-                                    tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Nazev = opravneniObjektu2.Nazev;
-                                    tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Defaultni = opravneniObjektu.Defaultni || opravneniObjektu2.Defaultni;
-                                    tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Umoznit = umoznitOtec1 || opravneniObjektu2.Umoznit;
-                                    tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Odeprit = odepritTyp || opravneniObjektu2.Odeprit;
+                                    tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni] = new OpravneniItem(pocetDeti2);
+                                    tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Zobrazit = _viditelnost;
+                                    tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Nazev = opravneniObjektu2.Nazev;
+                                    tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Defaultni = opravneniObjektu.Defaultni || opravneniObjektu2.Defaultni;
+                                    tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Umoznit = umoznitOtec1 || opravneniObjektu2.Umoznit;
+                                    tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Odeprit = odepritTyp || opravneniObjektu2.Odeprit;
                                     if (!existujiOpravneni)
                                     {
                                         if (opravneniObjektu2.Defaultni && !opravneniObjektu2.Odeprit && !odepritTyp)
                                         {
-                                            tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Umoznit = true;
+                                            tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Umoznit = true;
                                         }
                                     }
-                                    tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Tag = opravneniObjektu2.IdOpravneni * -1;
-                                    tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].IdRodicUzlu = idOpravneniOtec1;
+                                    tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Tag = opravneniObjektu2.IdOpravneni * -1;
+                                    tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].IdRodicUzlu = idOpravneniOtec1;
                                     var uzlyObjektuOpravneni3 = Fenix2StromOpravneniData.SeznamDetiObjektu(opravneniObjektu2.IdOpravneni, aplikace.IdAplikace, _idSubjekt);
                                     int iObjektuOpravneni2 = 0;
                                     int idOpravneniOtec2 = opravneniObjektu2.IdOpravneni;
@@ -188,39 +188,39 @@ namespace Syvafen.IDM.Client.UserControls
                                         if (opravneniObjektu3.JeUzel)
                                         {
                                             int pocetDeti3 = Fenix2StromOpravneniData.PocetDetiObjektu(opravneniObjektu3.IdOpravneni);
-                                            tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2] = new OpravneniItem(pocetDeti3);
-                                            tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Zobrazit = _viditelnost;
-                                            tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Nazev = opravneniObjektu3.Nazev;
-                                            tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Defaultni = opravneniObjektu2.Defaultni || opravneniObjektu3.Defaultni;
-                                            tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Umoznit = umoznitOtec2 || opravneniObjektu3.Umoznit;
-                                            tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Odeprit = odepritOtec2 || opravneniObjektu3.Odeprit;
+                                            tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2] = new OpravneniItem(pocetDeti3);
+                                            tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Zobrazit = _viditelnost;
+                                            tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Nazev = opravneniObjektu3.Nazev;
+                                            tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Defaultni = opravneniObjektu2.Defaultni || opravneniObjektu3.Defaultni;
+                                            tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Umoznit = umoznitOtec2 || opravneniObjektu3.Umoznit;
+                                            tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Odeprit = odepritOtec2 || opravneniObjektu3.Odeprit;
                                             if (!existujiOpravneni)
                                             {
                                                 if (opravneniObjektu3.Defaultni && !opravneniObjektu3.Odeprit && !odepritOtec2)
                                                 {
-                                                    tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Umoznit = true;
+                                                    tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Umoznit = true;
                                                 }
                                             }
-                                            tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Tag = opravneniObjektu3.IdOpravneni * -1;
-                                            tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].IdRodicUzlu = idOpravneniOtec2;
+                                            tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Tag = opravneniObjektu3.IdOpravneni * -1;
+                                            tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].IdRodicUzlu = idOpravneniOtec2;
                                         }
                                         else
                                         {
-                                            tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2] = new OpravneniItem(0);
-                                            tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Zobrazit = _viditelnost;
-                                            tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Nazev = opravneniObjektu3.Nazev;
-                                            tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Defaultni = opravneniObjektu2.Defaultni || opravneniObjektu3.Defaultni;
-                                            tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Umoznit = umoznitOtec2 || opravneniObjektu3.Umoznit;
-                                            tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Odeprit = odepritOtec2 || opravneniObjektu3.Odeprit;
-                                            tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Tag = opravneniObjektu3.IdOpravneni;
-                                            tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].IdRodicUzlu = idOpravneniOtec2;
+                                            tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2] = new OpravneniItem(0);
+                                            tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Zobrazit = _viditelnost;
+                                            tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Nazev = opravneniObjektu3.Nazev;
+                                            tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Defaultni = opravneniObjektu2.Defaultni || opravneniObjektu3.Defaultni;
+                                            tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Umoznit = umoznitOtec2 || opravneniObjektu3.Umoznit;
+                                            tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Odeprit = odepritOtec2 || opravneniObjektu3.Odeprit;
+                                            tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Tag = opravneniObjektu3.IdOpravneni;
+                                            tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].IdRodicUzlu = idOpravneniOtec2;
                                             // Leaves, like node items, apply the default-allow
                                             // rule only while existujiOpravneni is false, so a
                                             // default leaf that is not denied shows allowed only
                                             // when no stored rights exist.
                                             if (!existujiOpravneni && opravneniObjektu3.Defaultni && !opravneniObjektu3.Odeprit && !odepritOtec2)
                                             {
-                                                tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Umoznit = true;
+                                                tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].SubItems[iObjektuOpravneni2].Umoznit = true;
                                             }
                                         }
                                         iObjektuOpravneni2++;
@@ -228,17 +228,17 @@ namespace Syvafen.IDM.Client.UserControls
                                 }
                                 else
                                 {
-                                    tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni] = new OpravneniItem(0);
-                                    tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Zobrazit = _viditelnost;
-                                    tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Nazev = opravneniObjektu2.Nazev;
-                                    tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Defaultni = opravneniObjektu.Defaultni || opravneniObjektu2.Defaultni;
-                                    tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Umoznit = umoznitOtec1 || opravneniObjektu2.Umoznit;
-                                    tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Odeprit = odepritTyp || opravneniObjektu2.Odeprit;
-                                    tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Tag = opravneniObjektu2.IdOpravneni;
-                                    tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].IdRodicUzlu = idOpravneniOtec1;
+                                    tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni] = new OpravneniItem(0);
+                                    tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Zobrazit = _viditelnost;
+                                    tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Nazev = opravneniObjektu2.Nazev;
+                                    tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Defaultni = opravneniObjektu.Defaultni || opravneniObjektu2.Defaultni;
+                                    tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Umoznit = umoznitOtec1 || opravneniObjektu2.Umoznit;
+                                    tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Odeprit = odepritTyp || opravneniObjektu2.Odeprit;
+                                    tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Tag = opravneniObjektu2.IdOpravneni;
+                                    tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].IdRodicUzlu = idOpravneniOtec1;
                                     if (!existujiOpravneni && opravneniObjektu2.Defaultni && !opravneniObjektu2.Odeprit && !odepritTyp)
                                     {
-                                        tree2.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Umoznit = true;
+                                        tree.SubItems[j].SubItems[iOpravneni].SubItems[iObjektuOpravneni].Umoznit = true;
                                     }
                                 }
                                 iObjektuOpravneni++;
@@ -246,17 +246,17 @@ namespace Syvafen.IDM.Client.UserControls
                         }
                         else
                         {
-                            tree2.SubItems[j].SubItems[iOpravneni] = new OpravneniItem(0);
-                            tree2.SubItems[j].SubItems[iOpravneni].Zobrazit = _viditelnost;
-                            tree2.SubItems[j].SubItems[iOpravneni].Nazev = opravneniObjektu.Nazev;
-                            tree2.SubItems[j].SubItems[iOpravneni].Defaultni = opravneniKoren.Defaultni || opravneniObjektu.Defaultni;
-                            tree2.SubItems[j].SubItems[iOpravneni].Umoznit = umoznitOtec || opravneniObjektu.Umoznit;
-                            tree2.SubItems[j].SubItems[iOpravneni].Odeprit = odepritOtec || opravneniObjektu.Odeprit;
-                            tree2.SubItems[j].SubItems[iOpravneni].Tag = opravneniObjektu.IdOpravneni;
-                            tree2.SubItems[j].SubItems[iOpravneni].IdRodicUzlu = idOpravneniOtec;
+                            tree.SubItems[j].SubItems[iOpravneni] = new OpravneniItem(0);
+                            tree.SubItems[j].SubItems[iOpravneni].Zobrazit = _viditelnost;
+                            tree.SubItems[j].SubItems[iOpravneni].Nazev = opravneniObjektu.Nazev;
+                            tree.SubItems[j].SubItems[iOpravneni].Defaultni = opravneniKoren.Defaultni || opravneniObjektu.Defaultni;
+                            tree.SubItems[j].SubItems[iOpravneni].Umoznit = umoznitOtec || opravneniObjektu.Umoznit;
+                            tree.SubItems[j].SubItems[iOpravneni].Odeprit = odepritOtec || opravneniObjektu.Odeprit;
+                            tree.SubItems[j].SubItems[iOpravneni].Tag = opravneniObjektu.IdOpravneni;
+                            tree.SubItems[j].SubItems[iOpravneni].IdRodicUzlu = idOpravneniOtec;
                             if (!existujiOpravneni && opravneniObjektu.Defaultni && !opravneniObjektu.Odeprit && !odepritOtec)
                             {
-                                tree2.SubItems[j].SubItems[iOpravneni].Umoznit = true;
+                                tree.SubItems[j].SubItems[iOpravneni].Umoznit = true;
                             }
                         } 
                         
@@ -266,7 +266,7 @@ namespace Syvafen.IDM.Client.UserControls
                 j++;
                 
             }
-            DataContext = tree2;
+            DataContext = tree;
             if (_pouzePrehledOpravneni)
             {
                 NastavitZobrazeniPouzePrehledOpravneni(true);
