@@ -278,12 +278,11 @@ namespace Syvafen.IDM.ConfigEditorUtil
             }
 
             DataConnector dataConnector = new DataConnector(SQLConfig);		// připojení k db Fenix
-            DateTime serverTime = new DateTime();
             try
             {
-                // The server time serves only as a round-trip probe. Its value is never used; only
+                // The server time serves only as a round-trip probe. Its value is not kept; only
                 // an exception counts as failure.
-                serverTime = dataConnector.getServerDateTime();
+                dataConnector.getServerDateTime();
             }
             catch (Exception ex)	//Make Connection failure
             {
