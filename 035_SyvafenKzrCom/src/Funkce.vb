@@ -81,13 +81,13 @@ Module Funkce
 
         ' GetValue returns Nothing when the key is missing and DefValue when only the value is
         ' missing; both cases give DefValue. An empty SubKey reads the base key.
-        Dim Key As Object = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\VELTETRA\Fenix\!Spol\" & SubKey, ValueName, DefValue)
+        Dim hodnota As Object = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\VELTETRA\Fenix\!Spol\" & SubKey, ValueName, DefValue)
 
-        If Key Is Nothing Then
+        If hodnota Is Nothing Then
             ret = DefValue
         Else
             ' ToString turns non-string values into text, so a DWORD of 5 comes back as "5".
-            ret = Key.ToString
+            ret = hodnota.ToString
         End If
         Return ret
 
