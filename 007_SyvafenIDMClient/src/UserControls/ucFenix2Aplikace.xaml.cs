@@ -186,13 +186,6 @@ namespace Syvafen.IDM.Client.UserControls
                 return false;
             }
 
-            string nazev;
-
-            if (!detail)
-                nazev = txtAddNazev.Text.Trim();
-            else
-                nazev = txtDetailNazev.Text.Trim();
-
             int idx;
 
             idx = 0;
@@ -252,8 +245,6 @@ namespace Syvafen.IDM.Client.UserControls
                 return testOk;
             }
 
-            string konfigDatabaze = (string)komboDatabaze.SelectedItem;
-
             // Values are joined into the OLE DB string as typed, apart from trimming; Connect
             // Timeout is fixed at 15 seconds here and does not use the Timeout field.
             OleDbConnection myConnection = new OleDbConnection("Provider=sqloledb; Connect Timeout=15;" +
@@ -308,8 +299,6 @@ namespace Syvafen.IDM.Client.UserControls
                     System.Windows.MessageBox.Show("Nejsou zadány všechny hodnoty položek pro připojení k databázovému serveru. ", "Test připojení k db serveru", MessageBoxButton.OK, MessageBoxImage.Error);
                 return testOk;
             }
-
-            string konfigDatabaze = (string)komboDatabaze.SelectedItem;
 
             OleDbConnection myConnection = new OleDbConnection("Provider=sqloledb;" +
                                                                " Connect Timeout=15;" +
