@@ -574,7 +574,6 @@ namespace Syvafen.IDM.Client.UserControls
         private void NavigacniStromOznaceniAplikace(string nazevFenix,
             string nazevAplikace, bool vybrat = true)
         {
-            var parent = this.Parent;
             var nav = ((frmMain)Application.Current.Windows[0]);
             var navstrom = nav.tvNavigation;
             foreach (TreeNavigationItem tni in navstrom.Items)
@@ -606,7 +605,6 @@ namespace Syvafen.IDM.Client.UserControls
                                             if (!vybrat)
                                                 item1.IsSelected = true;
                                             item1.BringIntoView();
-                                            parent = this.Parent;
                                             return;
                                         }
                                     }
