@@ -570,7 +570,6 @@ namespace Syvafen.IDM.Client.UserControls
 
                checkDetailUcetZablokovan.IsChecked = _uzivatelDetail.Disabled;
                checkDetailAutologon.IsChecked = _uzivatelDetail.Autologon;
-               int stav = _uzivatelDetail.StavHist;
 
                LoadAuditLog();
  
