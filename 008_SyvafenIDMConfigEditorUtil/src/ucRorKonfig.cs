@@ -1048,10 +1048,9 @@ namespace Syvafen.IDM.ConfigEditorUtil
             }
 
             this.Cursor = System.Windows.Input.Cursors.Wait;
-            WebSluzbaRor.TestConnectionResponse tcr = new WebSluzbaRor.TestConnectionResponse();
             try
             {
-                tcr = ror.TestConnection(testconnection);
+                ror.TestConnection(testconnection);
             }
 
             catch (System.Net.WebException er)
