@@ -462,7 +462,6 @@ namespace Syvafen.IDM.Client.Business
     /// </summary>
     private static string DejCestuProSau()
       {
-        string retVal = string.Empty;
         string exeFile = string.Empty;
         Fenix1SauNastaveni item = new Fenix1SauNastaveni();
         item.AddToFilter(item.GetColumnName("NazevPolozky"), "HA_SAU_cesta");
