@@ -210,13 +210,13 @@ Err_:
     ''' Prefixes the first line and every line after a vbNewLine with the tabs; lines that are
     ''' already indented go deeper.
     ''' </summary>
-    Public Sub IncreaseIndentation(indtentLevelAddition As Int16)
+    Public Sub IncreaseIndentation(indentLevelAddition As Int16)
         On Error GoTo Err_
 
         Dim indent As String
 
-        If indtentLevelAddition > 0 Then
-            indent = New String(indentationString, indtentLevelAddition)
+        If indentLevelAddition > 0 Then
+            indent = New String(indentationString, indentLevelAddition)
             mValue = indent & mValue
             mValue = Replace(mValue, vbNewLine, vbNewLine & indent)
         End If
