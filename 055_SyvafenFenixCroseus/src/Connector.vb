@@ -213,6 +213,18 @@ Public Class Connector
         End If
     End Function
 
+    ''' <summary>
+    ''' Closes the client after a call: a faulted channel is aborted, since Close would throw on it; otherwise
+    ''' it is closed only when each call opens and closes the client (_OteviratZaviratWs).
+    ''' </summary>
+    Private Sub ZavritWs(ws As FinancniKontrolaService_1_4Client)
+        If ws.State = CommunicationState.Faulted Then
+            ws.Abort()
+        ElseIf _OteviratZaviratWs Then
+            ws.Close()
+        End If
+    End Sub
+
     Private Function ParametrPlusIco(parametrNazev As String) As String
         If _IcoMajitele > 0 Then
             Return parametrNazev & _IcoMajitele.ToString
@@ -438,11 +450,7 @@ Public Class Connector
                 msg = msg & Environment.NewLine & "Zdroj chyby: " & ex.StackTrace
                 result.SetMessage(2, msg)
             Finally
-                If ws.State = CommunicationState.Faulted Then
-                    ws.Abort()
-                ElseIf _OteviratZaviratWs Then
-                    ws.Close()
-                End If
+                ZavritWs(ws)
                 If ZobrazPrubeh Then _frmPrubeh.StopPrubeh()
             End Try
         End Using
@@ -512,11 +520,7 @@ Public Class Connector
                 msg = msg & Environment.NewLine & "Zdroj chyby: " & ex.StackTrace
                 result.SetMessage(2, msg)
             Finally
-                If ws.State = CommunicationState.Faulted Then
-                    ws.Abort()
-                ElseIf _OteviratZaviratWs Then
-                    ws.Close()
-                End If
+                ZavritWs(ws)
                 If ZobrazPrubeh Then _frmPrubeh.StopPrubeh()
             End Try
         End Using
@@ -577,11 +581,7 @@ Public Class Connector
                 msg = msg & Environment.NewLine & "Zdroj chyby: " & ex.StackTrace
                 result.SetMessage(2, msg)
             Finally
-                If ws.State = CommunicationState.Faulted Then
-                    ws.Abort()
-                ElseIf _OteviratZaviratWs Then
-                    ws.Close()
-                End If
+                ZavritWs(ws)
                 If ZobrazPrubeh Then _frmPrubeh.StopPrubeh()
             End Try
         End Using
@@ -626,11 +626,7 @@ Public Class Connector
                 msg = msg & Environment.NewLine & "Zdroj chyby: " & ex.StackTrace
                 result.SetMessage(2, msg)
             Finally
-                If ws.State = CommunicationState.Faulted Then
-                    ws.Abort()
-                ElseIf _OteviratZaviratWs Then
-                    ws.Close()
-                End If
+                ZavritWs(ws)
                 If ZobrazPrubeh Then _frmPrubeh.StopPrubeh()
             End Try
         End Using
@@ -680,11 +676,7 @@ Public Class Connector
                 msg = msg & Environment.NewLine & "Zdroj chyby: " & ex.StackTrace
                 result.SetMessage(2, msg)
             Finally
-                If ws.State = CommunicationState.Faulted Then
-                    ws.Abort()
-                ElseIf _OteviratZaviratWs Then
-                    ws.Close()
-                End If
+                ZavritWs(ws)
                 If ZobrazPrubeh Then _frmPrubeh.StopPrubeh()
             End Try
         End Using
@@ -757,11 +749,7 @@ Public Class Connector
                 msg = msg & Environment.NewLine & "Zdroj chyby: " & ex.StackTrace
                 result.SetMessage(2, msg)
             Finally
-                If ws.State = CommunicationState.Faulted Then
-                    ws.Abort()
-                ElseIf _OteviratZaviratWs Then
-                    ws.Close()
-                End If
+                ZavritWs(ws)
             End Try
         End Using
 
@@ -811,11 +799,7 @@ Public Class Connector
                 msg = msg & Environment.NewLine & "Zdroj chyby: " & ex.StackTrace
                 result.SetMessage(2, msg)
             Finally
-                If ws.State = CommunicationState.Faulted Then
-                    ws.Abort()
-                ElseIf _OteviratZaviratWs Then
-                    ws.Close()
-                End If
+                ZavritWs(ws)
             End Try
         End Using
 
@@ -863,11 +847,7 @@ Public Class Connector
                 msg = msg & Environment.NewLine & "Zdroj chyby: " & ex.StackTrace
                 result.SetMessage(2, msg)
             Finally
-                If ws.State = CommunicationState.Faulted Then
-                    ws.Abort()
-                ElseIf _OteviratZaviratWs Then
-                    ws.Close()
-                End If
+                ZavritWs(ws)
             End Try
         End Using
 
