@@ -293,7 +293,7 @@ Public Class VMonVazbaKontrolniValues
     With ParamsArray(positionParams)
       .Width = 200
       .Alignment = MiddleLeft
-      .HeaderText = "Název - pravá strana"
+      .HeaderText = "Popis - pravá strana"
       .Visible = True
     End With
     positionParams += 1
@@ -301,7 +301,7 @@ Public Class VMonVazbaKontrolniValues
     With ParamsArray(positionParams)
       .Width = 200
       .Alignment = MiddleLeft
-      .HeaderText = "Popis - pravá strana"
+      .HeaderText = "Název - pravá strana"
       .Visible = True
     End With
     positionParams += 1

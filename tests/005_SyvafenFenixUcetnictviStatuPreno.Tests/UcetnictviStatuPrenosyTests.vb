@@ -135,4 +135,18 @@ Public Class UcetnictviStatuPrenosyTests
             Assert.Equal(pozice, CInt([Enum].Parse(GetType(Udalost.ETypUdalosti), typy(pozice))))
         Next
     End Sub
+    <Fact>
+    Public Sub DetailKontrolyMaNadKazdymSloupcemSvujNadpis()
+        ' frmVMonitor (058) binds the rows and then sets the headers by position.
+        Dim seznam As New VMonVazbaKontrolniValuesList
+        seznam.Add(New VMonVazbaKontrolniValues("K1", "kontrola", "popis L", "popis P", "OK", "1", "název L", 1D, "2", "název P", 2D, 1D))
+        Using formular As New System.Windows.Forms.Form, mrizka As New System.Windows.Forms.DataGridView
+            formular.Controls.Add(mrizka)
+            mrizka.DataSource = seznam
+            DataGridViewParamSettings.SetDataGridWiewColumnHeaderParams(mrizka, VMonVazbaKontrolniValues.GetDataGridWiewColumnHeaderParams())
+            Assert.Equal("Název - pravá strana", mrizka.Columns("PravaStranaNazev").HeaderText)
+            Assert.Equal("Popis - pravá strana", mrizka.Columns("PravaStranaPopis").HeaderText)
+            Assert.Equal("Název - levá strana", mrizka.Columns("LevaStranaNazev").HeaderText)
+        End Using
+    End Sub
 End Class
