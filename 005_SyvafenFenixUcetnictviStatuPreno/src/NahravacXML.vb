@@ -438,9 +438,9 @@ Public Class NahravacXML
                 ' the serializer produced. The match is case-sensitive and needs the closing tag
                 ' to be followed directly by "true", so a value written as "1" or " true" leaves
                 ' it unchanged.
-                If TypeOf (res) Is Inbox54.SchvalovaniUZ And InStr(s, "ZaverkaUcetniMimoradna>true") Then
-                    Dim schvalovaniUz As Inbox54.SchvalovaniUZ = res
-                    CType(schvalovaniUz.Vykaz.ZaverkaUcetniMimoradna, Inbox54.IndikatorXmlType).Value = True
+                If TypeOf (res) Is Inbox40.SchvalovaniUZ And InStr(s, "ZaverkaUcetniMimoradna>true") Then
+                    Dim schvalovaniUz As Inbox40.SchvalovaniUZ = res
+                    schvalovaniUz.Vykaz.ZaverkaUcetniMimoradna.Value = True
                     res = schvalovaniUz
                 End If
 
