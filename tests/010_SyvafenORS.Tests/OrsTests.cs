@@ -1,5 +1,6 @@
 using System;
 using System.Collections.Generic;
+using System.Reflection;
 using Syvafen.Core.Data;
 using Syvafen.Core.Exceptions;
 using Syvafen.ORS.Business;
@@ -47,6 +48,33 @@ namespace Syvafen.ORS.Tests
                 Instance.CreateSession(new GrantedSession(402));
                 Assert.IsType<NotImplementedException>(SaveError(() => new Budova().Ulozit()));
                 Assert.Equal("Nemáte dostatečná oprávnění k provedení této operace.", SaveError(() => new OrganizacniJednotka().Ulozit()).Message);
+            }
+            finally
+            {
+                Instance.DestroySession();
+            }
+        }
+
+        // A record as the lists load it: only its id is set.
+        private static T Stored<T>(string idField) where T : new()
+        {
+            T record = new T();
+            typeof(T).GetField(idField, BindingFlags.NonPublic | BindingFlags.Instance).SetValue(record, 5);
+            return record;
+        }
+
+        [Fact]
+        public void StoredStructureIsDeletedOnlyWithTheRightItIsSavedWith()
+        {
+            Instance.CreateSession(new GrantedSession());
+            try
+            {
+                Assert.Equal("Nemáte dostatečná oprávnění k provedení této operace.", SaveError(() => Stored<Funkce>("_idFunkce").Smazat()).Message);
+                Assert.Equal("Nemáte dostatečná oprávnění k provedení této operace.", SaveError(() => Stored<OrganizacniJednotka>("_IdOrgJednotka").Smazat()).Message);
+                Assert.Equal("Nemáte dostatečná oprávnění k provedení této operace.", SaveError(() => Stored<Stanoviste>("_IdStanoviste").Smazat()).Message);
+
+                Instance.CreateSession(new GrantedSession(302, 402));
+                Assert.IsType<NotImplementedException>(SaveError(() => Stored<OrganizacniJednotka>("_IdOrgJednotka").Smazat()));
             }
             finally
             {

@@ -419,6 +419,11 @@ namespace Syvafen.ORS.Business
           {
               try
               {
+                  if (Syvafen.Core.Data.Instance.ActiveSession.JeOpravnenProFunkci(Oprava.PrideleniUvazku) == false)
+                  {
+                      throw (new Syvafen.Core.Exceptions.DataException("Nemáte dostatečná oprávnění k provedení této operace."));
+                  }
+
                   DataConnector connectorUlozAudit = DataConnector.GetInstance(SQLConfig.enUloziste.uloAudit);
                   OleDbCommand command = connectorUlozAudit.GetNewCommand();
                   command.CommandType = System.Data.CommandType.Text;

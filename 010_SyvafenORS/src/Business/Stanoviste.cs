@@ -388,6 +388,11 @@ namespace Syvafen.ORS.Business
             {
                 try
                 {
+                    if (!Syvafen.Core.Data.Instance.ActiveSession.JeOpravnenProFunkci(enRole.Orsupravastanovist))
+                    {
+                        throw new DataException("Nemáte dostatečná oprávnění k provedení této operace.");
+                    }
+
                     DataConnector conn = DataConnector.GetInstance(enUloziste.ORS);
                     System.Data.OleDb.OleDbCommand cmd = conn.GetNewCommand();
                     cmd.CommandType = System.Data.CommandType.Text;
