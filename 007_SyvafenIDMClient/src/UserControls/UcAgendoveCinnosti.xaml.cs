@@ -57,20 +57,19 @@ namespace Syvafen.IDM.Client.UserControls
         {
             try
             {
-                // The whole export body runs on the UI thread through Dispatcher.Invoke, so the
-                // worker thread only waits; the selected OVM, the save dialog and the file write
-                // all need the UI thread here.
+                // The matrix is built on the worker thread; only the selected OVM, the save dialog
+                // and the file write go through Dispatcher.Invoke to the UI thread.
+                OVM ovm = (OVM)this.Dispatcher.Invoke(() => this.cbOvm.SelectedItem);
+                // A handler is added on every export and never removed, so repeated exports of
+                // the same OVM raise progress more than once.
+                ovm.Notify += this.NotifyZpracovani;
+
+                // The CSV is built before the dialog is shown, so a cancelled dialog still
+                // pays the full cost of building the matrix.
+                string csv = ovm.GetMaticeOpravneniForCsv();
+
                 this.Dispatcher.Invoke(() =>
                 {
-                    OVM ovm = (OVM)this.cbOvm.SelectedItem;
-                    // A handler is added on every export and never removed, so repeated exports of
-                    // the same OVM raise progress more than once.
-                    ovm.Notify += this.NotifyZpracovani;
-
-                    // The CSV is built before the dialog is shown, so a cancelled dialog still
-                    // pays the full cost of building the matrix.
-                    string csv = ovm.GetMaticeOpravneniForCsv();
-
                     SaveFileDialog dlg = new SaveFileDialog();
                     dlg.FileName = "MaticeRPP";
                     dlg.DefaultExt = ".csv";
