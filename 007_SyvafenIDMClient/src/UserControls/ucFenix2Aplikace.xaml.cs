@@ -59,9 +59,8 @@ namespace Syvafen.IDM.Client.UserControls
         }
 
         /// <summary>
-        /// This overload never sets _fenixDetail, yet naplnDetail reads
-        /// _fenixDetail.UseFenixConnect and its connection fields, so with a non-null apl it needs
-        /// the Fenix set some other way.
+        /// Only the application is given: naplnDetail reads the connection fields of its Fenix, so
+        /// that Fenix is taken from the application, else found by the application's IdFenix.
         /// </summary>
         public ucFenix2Aplikace(enTypZobrazeni typZobrazeni, Fenix2Aplikace apl, bool zpetNaDetail)
         {
@@ -71,7 +70,10 @@ namespace Syvafen.IDM.Client.UserControls
             _vratitZpetNaDetail = zpetNaDetail;
             _aplikaceDetail = apl;
             if (apl != null)
+            {
+                _fenixDetail = apl.FenixDetail ?? Fenix2FenixyData.SeznamFenixu(true).Find(f => f.IdFenix == apl.IdFenix);
                 naplnDetail(apl);
+            }
         }
 
         /// <summary>
