@@ -69,9 +69,21 @@ namespace Syvafen.ORS.Tests
             Instance.CreateSession(new GrantedSession());
             try
             {
-                Assert.Equal("Nemáte dostatečná oprávnění k provedení této operace.", SaveError(() => Stored<Funkce>("_idFunkce").Smazat()).Message);
-                Assert.Equal("Nemáte dostatečná oprávnění k provedení této operace.", SaveError(() => Stored<OrganizacniJednotka>("_IdOrgJednotka").Smazat()).Message);
-                Assert.Equal("Nemáte dostatečná oprávnění k provedení této operace.", SaveError(() => Stored<Stanoviste>("_IdStanoviste").Smazat()).Message);
+                foreach (Action smazat in new Action[] {
+                    () => Stored<Funkce>("_idFunkce").Smazat(),
+                    () => Stored<OrganizacniJednotka>("_IdOrgJednotka").Smazat(),
+                    () => Stored<Stanoviste>("_IdStanoviste").Smazat(),
+                    () => Stored<Adresa>("_IdAdresa").Smazat(),
+                    () => Stored<Areal>("_IdAreal").Smazat(),
+                    () => Stored<Budova>("_IdBudova").Smazat(),
+                    () => Stored<CastBudovy>("_IdCastBudovy").Smazat(),
+                    () => Stored<Mistnost>("_IdMistnost").Smazat(),
+                    () => Stored<OkruhPusobnosti>("_IdOkruhPusobnosti").Smazat(),
+                    () => Stored<PovereniPusobnosti>("_IdPovereniPusobnosti").Smazat(),
+                    () => Stored<Uvazek>("_idUvazek").Smazat() })
+                {
+                    Assert.Equal("Nemáte dostatečná oprávnění k provedení této operace.", SaveError(smazat).Message);
+                }
 
                 Instance.CreateSession(new GrantedSession(302, 402));
                 Assert.IsType<NotImplementedException>(SaveError(() => Stored<OrganizacniJednotka>("_IdOrgJednotka").Smazat()));

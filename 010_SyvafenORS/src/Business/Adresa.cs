@@ -126,6 +126,9 @@ namespace Syvafen.ORS.Business
             {
                 try
                 {
+                    if (!Instance.ActiveSession.JeOpravnenProFunkci((int)enFunkce.RIS_SPRAVA))
+                        throw new DataException("Nemáte dostatečná oprávnění k provedení této operace.");
+
                     var DC = DataConnector.GetInstance();
                     var cmd = DC.GetNewCommand();
                     cmd.CommandType = CommandType.Text;

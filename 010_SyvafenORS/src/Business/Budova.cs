@@ -365,6 +365,12 @@ namespace Syvafen.ORS.Business
             {
                 try
                 {
+                    if (!Instance.ActiveSession.JeOpravnenProFunkci(402))
+                    {
+                        throw new DataException(
+                            "Nemáte dostatečná oprávnění k provedení této operace.");
+                    }
+
                     DataConnector connector = DataConnector.GetInstance();
                     OleDbCommand command = connector.GetNewCommand();
 

@@ -453,12 +453,17 @@ namespace Syvafen.ORS.Business
         /// </summary>
         public void Smazat()
         {
-            // An object that was never saved has nothing to delete, so the call does nothing. No
-            // permission check is made here, unlike in Ulozit.
+            // An object that was never saved has nothing to delete, so the call does nothing. Deleting
+            // takes the same right as Ulozit.
             if (_IdCastBudovy != Defaults.DefaultInt)
             {
                 try
                 {
+                    if (!Instance.ActiveSession.JeOpravnenProFunkci(402))
+                    {
+                        throw new DataException("Nemáte dostatečná oprávnění k provedení této operace.");
+                    }
+
                     DataConnector dataConnector = DataConnector.GetInstance();
 
                     OleDbCommand cmd = dataConnector.GetNewCommand();

@@ -574,6 +574,11 @@ namespace Syvafen.ORS.Business
             {
                 try
                 {
+                    if (!Syvafen.Core.Data.Instance.ActiveSession.JeOpravnenProFunkci(402))
+                    {
+                        throw new DataException("Nemáte dostatečná oprávnění k provedení této operace.");
+                    }
+
                     DataConnector da = DataConnector.GetInstance();
                     OleDbCommand oCmd = da.GetNewCommand();
                     oCmd.CommandType = CommandType.Text;

@@ -289,6 +289,11 @@ namespace Syvafen.ORS.Business
 			{
 				try
 				{
+					if (!Syvafen.Core.Data.Instance.ActiveSession.JeOpravnenProFunkci(302))
+					{
+						throw new DataException("Nemáte dostatečná oprávnění k provedení této operace.");
+					}
+
 					DataConnector da = DataConnector.GetInstance();
 					OleDbCommand cmd = da.GetNewCommand();
 

@@ -421,6 +421,11 @@ namespace Syvafen.ORS.Business
           {
               try
               {
+                  if (Instance.ActiveSession.JeOpravnenProFunkci(Syvafen.Core.Data.Oprava.PrideleniUvazku) == false)
+                  {
+                    throw (new Syvafen.Core.Exceptions.DataException("Nemáte dostatečná oprávnění k provedení této operace."));
+                  }
+
                   DataConnector connectorUlozAudit = DataConnector.GetInstance(SQLConfig.enUloziste.uloAudit);
                   OleDbCommand command = connectorUlozAudit.GetNewCommand();
                   command.CommandType = System.Data.CommandType.Text;
