@@ -177,7 +177,7 @@ Public Class CPlatce
                 Dim dbServer As CDbServer = Syvafen.Fenix.Poh.CPohServer.DbServer()
                 Dim datAdresa As Syvafen.Fenix.Poh.CKdfAdresa = mPohPlatce.DatPrioritniAdresu(dbServer)
                 If datAdresa IsNot Nothing Then
-                    result = String.Format("{0}, {1} {2}", datAdresa.obec, datAdresa.ulice, datAdresa.cisdom).Replace(" ", String.Empty).Trim()
+                    result = String.Format("{0}, {1} {2}", Trim(datAdresa.obec), Trim(datAdresa.ulice), datAdresa.cisdom).Trim()
                 End If
             End If
             Return result

@@ -53,6 +53,7 @@ Public Class UniServerJobsTests
         Assert.Equal(1, lFenix.DatIndexVSerazenemPoli("1100000123"))
         Assert.Equal(enTypAplikace.Fenix, lFenix.Item(1).Ident.TypAplikace)
         Assert.Equal("Novak Jan", lFenix.Item(1).Platce.PlatceJmenoNeboNazev)
+        Assert.Equal("Praha, Dlouha 12", lFenix.Item(1).Platce.AdresaJednoradkova)
         Assert.Equal(100.0, lFenix.Item(1).CastkaUhrazena)
 
         lPar.VarSym = New CPlatebniSymbol With {.Hodnota = "1100000999"}
