@@ -3,6 +3,7 @@ namespace Syvafen.IDM.AD
 
     using System;
     using System.Collections.Generic;
+    using System.Configuration;
     using System.Text;
     using System.DirectoryServices;
     using Syvafen.Core.Exceptions;
@@ -18,13 +19,13 @@ namespace Syvafen.IDM.AD
         #region PřipojeníKLDAP
 
         /// <summary>
-        /// When true, every bind uses the fixed server path and account below; when false, the
-        /// default directory entry for the process's own domain and identity is used.
+        /// When true, every bind uses the server path and account from the appSettings below; when
+        /// false, the default directory entry for the process's own domain and identity is used.
         /// </summary>
         private static bool _TestovaciProstredi = false;
-        private static string _LDAPpath = "LDAP://172.16.140.19";
-        private static string _LDAPusername = "Administrator";
-        private static string _LDAPpass = "<LDAP_PASSWORD>";
+        private static string _LDAPpath = ConfigurationManager.AppSettings["LDAPpath"];
+        private static string _LDAPusername = ConfigurationManager.AppSettings["LDAPusername"];
+        private static string _LDAPpass = ConfigurationManager.AppSettings["LDAPpass"];
 
         /// <summary>
         /// Ošetření speciálních znaků hodnoty vkládané do LDAP filtru
