@@ -94,6 +94,12 @@ namespace Syvafen.Browser.Tests
                     .SetValue(connector, "http://127.0.0.1:9/");
             Assert.Equal(WsConnectionState.ErrorConnectingIdm, connector.ConnectToWebServices());
             Assert.Null(connector.LoginToken);
+            // An https address is called over TLS, not refused for its scheme.
+            typeof(WSConnector).GetField("_urlIdm", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance)
+                .SetValue(connector, "https://127.0.0.1:9/");
+            Assert.Equal(WsConnectionState.ErrorConnectingIdm, connector.ConnectToWebServices());
+            Assert.Equal(System.ServiceModel.BasicHttpSecurityMode.Transport,
+                ((System.ServiceModel.BasicHttpBinding)connector.AuthService.Endpoint.Binding).Security.Mode);
         }
 
         [Fact]

@@ -61,7 +61,7 @@ namespace Syvafen.Browser.Code
                 {
                     AuthService =
                         new AuthServiceClient(
-                            _DejBasicHttpBinding(),
+                            _DejBasicHttpBinding(_urlIdm),
                             new EndpointAddress(_urlIdm));
                     
                     if (AuthService.ServiceInfo() != null) connectionStatus = WsConnectionState.ConnectedOnlyIdm;
@@ -77,7 +77,7 @@ namespace Syvafen.Browser.Code
             {
                 try
                 {
-                    FactoryService = new FactoryClient(_DejBasicHttpBinding(), new EndpointAddress(_urlKzr));
+                    FactoryService = new FactoryClient(_DejBasicHttpBinding(_urlKzr), new EndpointAddress(_urlKzr));
                     if (FactoryService.ServiceInfo() != null) connectionStatus = WsConnectionState.Connected;
                 }
                 catch(Exception)
@@ -121,15 +121,15 @@ namespace Syvafen.Browser.Code
         }
 
         /// <summary>
-        /// vrati instanci basicHttpBinding
+        /// vrati instanci basicHttpBinding; adresa https dostane zabezpeceni transportu (TLS)
         /// </summary>
-        private BasicHttpBinding _DejBasicHttpBinding()
+        private BasicHttpBinding _DejBasicHttpBinding(string url)
         {
             string max = WebConfigurationManager.AppSettings["MaxMessageSizeKB"];
 
             int maxMessage = max == null ? 524288 : Convert.ToInt32(max) * 1024;
 
-            return new BasicHttpBinding(BasicHttpSecurityMode.None)
+            return new BasicHttpBinding(new Uri(url).Scheme == Uri.UriSchemeHttps ? BasicHttpSecurityMode.Transport : BasicHttpSecurityMode.None)
             {
                 SendTimeout = TimeSpan.MaxValue,
                 MaxReceivedMessageSize = maxMessage,
