@@ -14,7 +14,7 @@ namespace Syvafen.KZR.Business
     public sealed class RuianAutoUpdateDatabase
     {
         private const string ScriptName = "RUIAN_DetailniTEA72013Inserts.sql";
-        private const string URLScript = "http://downloads.example/software/verze720/IdentityManagement/RUIAN_DetailniTEA72013Inserts.sql.gz";
+        private const string URLScript = "https://downloads.example/software/verze720/IdentityManagement/RUIAN_DetailniTEA72013Inserts.sql.gz";
         private const string RuianSysinfoTableName = "kzr_rn_sysinfo";
 
         /// <summary>
