@@ -180,6 +180,10 @@ namespace Syvafen.IDM.Client
             f.Select();
 
             Fenix1AplMaj am = new Fenix1AplMaj();
+            // The module–owner links are shared by all users of the module, so they are written only
+            // when the module has none yet (the revoke keeps them while another user has access).
+            am.AddToFilter("id_apl", _fAplikace.IdAplikace.ToString());
+            bool zapsatAplMaj = !am.Select();
             Fenix1UzivMaj um = new Fenix1UzivMaj();
             Fenix1AplMajUziv amu = new Fenix1AplMajUziv();
 
@@ -195,7 +199,7 @@ namespace Syvafen.IDM.Client
                 am.Ico = f.Ico;
 
                 am.IdAplikace = _fAplikace.IdAplikace;
-                am.Save();
+                if (zapsatAplMaj) am.Save();
 
                 #endregion AplMaj
 
@@ -236,7 +240,10 @@ namespace Syvafen.IDM.Client
             #region AplMaj
 
             Fenix1AplMaj am = new Fenix1AplMaj();
-            query = string.Format("DELETE FROM apl_maj WHERE id_apl = {0}",
+            // The module–owner links go only with the module's last user (apluziv above is already
+            // cleared for this one); other users of the module keep them.
+            query = string.Format("DELETE FROM apl_maj WHERE id_apl = {0} AND NOT EXISTS " +
+                                                       "(SELECT * FROM apluziv WHERE apluziv.id_apl = apl_maj.id_apl)",
                                                        _fAplikace.IdAplikace );
             am.Delete(query);
             #endregion AplMaj
