@@ -1290,9 +1290,9 @@ namespace Syvafen.IDM.ConfigEditorUtil
                 dataRec5.Master.SetAttribute("hodnota_polozky", hodnota);
 
                 Noris.WS.ServiceGate.InsertUpdateRequest insertRequest = new Noris.WS.ServiceGate.InsertUpdateRequest();
-                // The action is InsertForceNew, as for new organisations, with nazev_polozky set
-                // as the identifying key.
-                insertRequest.Action = Noris.WS.ServiceGate.InsertUpdateAction.InsertForceNew;
+                // The five existing items are updated, found by nazev_polozky as the identifying
+                // key (a new organisation's items are inserted by UlozitNovyOrganizacePantheon).
+                insertRequest.Action = Noris.WS.ServiceGate.InsertUpdateAction.Update;
                 insertRequest.Records.Add(dataRec1);
                 insertRequest.Records.Add(dataRec2);
                 insertRequest.Records.Add(dataRec3);
