@@ -227,7 +227,7 @@ namespace Syvafen.IDM.Business
             string sluzba,
             Guid? uidZadost)
         {
-            this.naplnit(prihlasovaciToken, autorizacniToken.KodAgenda, autorizacniToken.KodAgenda, typUdalosti, zprava, sluzba, uidZadost);
+            this.naplnit(prihlasovaciToken, autorizacniToken.KodAgenda, autorizacniToken.KodCinnosti, typUdalosti, zprava, sluzba, uidZadost);
         }
 
         /// <summary>
