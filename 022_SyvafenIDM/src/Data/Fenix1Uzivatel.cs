@@ -37,8 +37,8 @@ namespace Syvafen.IDM.Data
         {
             get
             {
-                // With _ulozEmail false, an assigned value is not returned here, although Save
-                // always writes _email.
+                // With _ulozEmail false, an assigned value is not returned here, and Save of a
+                // loaded user keeps its stored email.
                 return (_ulozEmail) ? _email : System.Convert.ToString(GetValueByColumnName("email"));
             }
             set
@@ -122,7 +122,7 @@ namespace Syvafen.IDM.Data
                 uziv_pwd_tmr.PwdExpirTime = System.DateTime.MaxValue.Date;
             }
 
-            uziv_pwd_tmr.Email = _email;
+            uziv_pwd_tmr.Email = PkSet ? Email : _email;
             // The return value of the user save is returned; the outcome of this second save is
             // not.
             uziv_pwd_tmr.Save();
@@ -131,8 +131,8 @@ namespace Syvafen.IDM.Data
         }
 
         /// <summary>
-        /// Must be called with true before an edited Email is read back; Save writes _email either
-        /// way.
+        /// Must be called with true before an edited Email is read back or saved for a loaded user;
+        /// a new user is saved with the assigned Email either way.
         /// </summary>
         public void SetUlozEmail(bool value)
         {
