@@ -296,7 +296,7 @@ Partial Public Class Connector
 
                             'kontaktní osoby
                             For Each ko In eksubFx.KontaktniOsoby
-                                ko.AktualizovatDleHeg(idEksubFx, idKdfAdresaVazbaNew, LogFileName)
+                                ko.AktualizovatDleHeg(idKdfEksubNew, idKdfAdresaVazbaNew, LogFileName)
                             Next
                         End Using
 
