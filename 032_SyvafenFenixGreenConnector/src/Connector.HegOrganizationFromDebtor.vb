@@ -386,9 +386,9 @@ Partial Public Class Connector
 
                     ' A failed address is logged and the loop goes on with the next one.
                     Try
-                        pridejAdresu.Process(_HegConnection.SGC)
-                        If Not (pridejAdresu.Records Is Nothing) Then
-                            strIdFo = CType(pridejAdresu.Records(0), DataRecord).RecordNumber
+                        Dim odpovedAdresa As RunFunctionResponse = pridejAdresu.Process(_HegConnection.SGC)
+                        If Not (odpovedAdresa.Records Is Nothing) Then
+                            strIdFo = CType(odpovedAdresa.Records(0), DataRecord).RecordNumber
                             With adr
                                 .NastavitCisloSubjektuHeg(strIdFo)
                                 LogToFile(LogFileName, "Green: aktualizována/přidána adresa: " & .Misto & ", " & .Ulice, True, False)
