@@ -696,7 +696,8 @@ Public Class frmLogin941
     ''' <summary>
     ''' Each failing check sets the result to False and, when asked, shows its own message, so
     ''' several boxes can follow one another. With setFocus, each failing field takes focus in turn
-    ''' and the last one in check order keeps it. The profile name is required only when adding.
+    ''' and the last one in check order keeps it. The profile name is required only when adding,
+    ''' the database login and password only without integrated security.
     ''' IsNullOrEmpty lets whitespace-only values through.
     ''' </summary>
     Private Function allEditValuesComplete(Optional ByVal showMessage As Boolean = False, Optional ByVal setFocus As Boolean = False) As Boolean
@@ -753,7 +754,7 @@ Public Class frmLogin941
                 End Try
             End If
         End If
-        If String.IsNullOrEmpty(txtDbLogin.Text) Then
+        If Not chkIntegratedSecurity.Checked AndAlso String.IsNullOrEmpty(txtDbLogin.Text) Then
             allEditValuesComplete = False
             If showMessage Then
                 MsgBox("Není vyplněn databázový login!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Pozor")
@@ -765,7 +766,7 @@ Public Class frmLogin941
                 End Try
             End If
         End If
-        If String.IsNullOrEmpty(txtDbHeslo.Text) Then
+        If Not chkIntegratedSecurity.Checked AndAlso String.IsNullOrEmpty(txtDbHeslo.Text) Then
             allEditValuesComplete = False
             If showMessage Then
                 MsgBox("Není vyplněno databázové heslo!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Pozor")

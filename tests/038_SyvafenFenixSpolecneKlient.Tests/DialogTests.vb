@@ -52,6 +52,31 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Public Sub LauncherDialogSavesANewIntegratedSecurityProfile()
+        Registry.CurrentUser.DeleteSubKeyTree("Software\VELTETRA\Fenix\!Spol\LogonProfiles\integrovany", False)
+        Using dlg As New frmLogin941()
+            dlg.Show()
+            Application.DoEvents()
+            Ctl(Of Button)(dlg, "btnAddToList").PerformClick()
+            Ctl(Of TextBox)(dlg, "txtLogonProfileName").Text = "integrovany"
+            Ctl(Of ComboBox)(dlg, "cboProvider").SelectedIndex = 0
+            Ctl(Of TextBox)(dlg, "txtServer").Text = "srvI"
+            Ctl(Of TextBox)(dlg, "txtDatabase").Text = "UcetI"
+            Ctl(Of CheckBox)(dlg, "chkLogOnAfterSave").Checked = False
+            ' integrated security disables the database login and password boxes
+            Ctl(Of CheckBox)(dlg, "chkIntegratedSecurity").Checked = True
+            Assert.False(Ctl(Of TextBox)(dlg, "txtDbLogin").Enabled)
+
+            Assert.True(CBool(GetType(frmLogin941).GetMethod("allEditValuesComplete", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(dlg, {False, False})))
+            Ctl(Of Button)(dlg, "btnSave").PerformClick()
+
+            Dim saved As New LogonProfile("integrovany")
+            Assert.True(saved.Integrated)
+            Assert.Equal("srvI", saved.Server)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ProfileEditorSavesTheProfileAndRefreshesTheLoginList()
         Using editor As New frmLogonProfiles()
             Dim loginList As New ComboBox()
