@@ -139,7 +139,7 @@ Public Class mdiMain
 
             Dim mnu As ButtonWithForm = Nothing
             For Each frm As Form In ChildFormList
-                mnu = Nothing
+                mnu = New ButtonWithForm(String.Empty, frm.Icon.ToBitmap, frm)
                 If mnu IsNot Nothing Then
                     AddHandler mnu.MouseDown, AddressOf ZobrazContextMenuOpenedWins
                     mnu.ToolTipText = frm.Text

@@ -165,6 +165,21 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Public Sub MainWindowStripHoldsAButtonForEachTrackedChild()
+        ' as mdiMain_MdiChildActivate does for an activated child, with the open-windows strip on
+        Using window As New mdiMain("USP"), child As New Form() With {.Text = "Číselník"}
+            Ctl(Of ToolStripMenuItem)(window, "mnuListaOtevrenychOken").Checked = True
+            Dim children = DirectCast(GetType(mdiMain).GetField("ChildFormList", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(window), List(Of Form))
+            children.Add(child)
+            GetType(mdiMain).GetMethod("AktualizovatOpenedWinsList", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(window, Nothing)
+
+            Dim button = Assert.IsType(Of ButtonWithForm)(Assert.Single(Ctl(Of ToolStrip)(window, "tspOpenedWins").Items.Cast(Of ToolStripItem)()))
+            Assert.Same(child, button.frm)
+            Assert.Equal("Číselník", button.ToolTipText)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SlideshowOfAMissingFolderShowsNothingOnEachTick()
         ' the settings dialog saves a slideshow of a folder that does not exist
         Using settings As New frmLiveBackgroundSettings()
