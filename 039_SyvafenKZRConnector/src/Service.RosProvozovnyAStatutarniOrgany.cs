@@ -448,8 +448,8 @@ namespace Syvafen.KZR.Connector
                                     rosNETStatOrgan.AdresaObj = RuianCtiPrvekAdresniMisto((int)((RosCtiPodleUdaju.NazevAdresaType)item).Adresa.Item, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
                                 }
                             }
-                            seznamStatOrganu.Add(rosNETStatOrgan);
                         }
+                        seznamStatOrganu.Add(rosNETStatOrgan);
                     }
                     else if (rosNETOsoba.StatutarniOrganyStav != "OK")
                     {

@@ -177,9 +177,9 @@ namespace Syvafen.KZR.Connector
                            statutarniOrganPom.AdresaObj = RuianCtiPrvekAdresniMisto((int)((Ico2.NazevAdresaType)item).Adresa.Item, autorizacniToken, jePozadovanOnlinePristup, prihlasovaciToken);
                         }
                      }
-                     // The add happens inside the Items loop, once per element.
-                     seznamStatutOrganu.Add(statutarniOrganPom);
                   }
+                  // The add follows the Items loop: one entry per representative, whatever its Items hold.
+                  seznamStatutOrganu.Add(statutarniOrganPom);
                   // The continue skips the permission check for accepted records.
                   continue;
                }

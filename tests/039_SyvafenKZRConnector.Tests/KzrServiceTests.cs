@@ -143,10 +143,13 @@ namespace Syvafen.KZR.Connector.Tests
                 });
                 Ros.PravnickaOsobaResponse2Type firma = (Ros.PravnickaOsobaResponse2Type)odpoved.RosOdpoved.RosCtiSeznamIco2DataResponse.NalezeneOsoby.Items[0];
 
-                // The employee may see the ICO, the name and the legal form, not the legal status.
+                // One statutory body, a company given by its ICO and its name with a text address.
+                firma.StatutarniOrgany = new[] { new Ros.StatOrganZastupceResponseType { Items = new object[] { 25596641,
+                    new Ros.NazevAdresaType { Nazev = "Vodárna Horní Lhota a.s.", Adresa = new Ros.AdresaType { Item = "Horní Lhota 1" } } } } };
+                // The employee may see the ICO, the name, the legal form and the statutory bodies, not the legal status.
                 AutorizacniToken autorizace = new AutorizacniToken(enRegistr.ROS, "A1", "CR1", "ucel")
                 {
-                    VycetAtributu = (int)(enOpravneniROS.Ico | enOpravneniROS.ObchodniNazev | enOpravneniROS.PravniForma)
+                    VycetAtributu = (int)(enOpravneniROS.Ico | enOpravneniROS.ObchodniNazev | enOpravneniROS.PravniForma | enOpravneniROS.StatutarniOrgany)
                 };
                 RosNetOsoba osoba = new RosNetOsoba();
                 typeof(IFactory).Assembly.GetType("Syvafen.KZR.Connector.Service", true)
@@ -160,6 +163,9 @@ namespace Syvafen.KZR.Connector.Tests
                 Assert.Equal(121, osoba.PravniFormaKod);
                 Assert.Equal("Vodárna Horní Lhota a.s.", Assert.Single(osoba.OsobaAgendyColObj).ObchodniNazev);
                 Assert.Equal("Není oprávnění", osoba.PravniStavStav);
+                RosNetStatutarniOrgan organ = Assert.Single(osoba.StatutarniOrganColObj);
+                Assert.Equal(25596641, organ.StatutarniOrganIco);
+                Assert.Equal("Horní Lhota 1", organ.AdresaText);
             }
         }
     }

@@ -5,6 +5,7 @@ using Syvafen.IDM.Business;
 using Syvafen.KZR.Connector.Business;
 using Syvafen.KZR.Tests;
 using Xunit;
+using Udaje = Syvafen.KZR.ISZR.RosCtiPodleUdaju;
 using Udaje2 = Syvafen.KZR.ISZR.RosCtiPodleUdaju2;
 
 namespace Syvafen.KZR.Connector.Tests
@@ -26,10 +27,13 @@ namespace Syvafen.KZR.Connector.Tests
                 });
                 Udaje2.PravnickaOsobaStavResponse2Type firma = (Udaje2.PravnickaOsobaStavResponse2Type)Assert.Single(odpoved.RosOdpoved.RosCtiPodleUdaju2DataResponse.Items);
 
-                // The employee may see the ICO, the name and the legal form, not the seat nor the legal status.
+                // One statutory body, a company given by its ICO and its name with a text address.
+                firma.StatutarniOrgany = new[] { new Udaje2.StatOrganZastupceStavResponseType { Items = new object[] { 25596641,
+                    new Udaje.NazevAdresaType { Nazev = "Vodárna Horní Lhota a.s.", Adresa = new Udaje.AdresaType { Item = "Horní Lhota 1" } } } } };
+                // The employee may see the ICO, the name, the legal form and the statutory bodies, not the seat nor the legal status.
                 AutorizacniToken autorizace = new AutorizacniToken(enRegistr.ROS, "A1", "CR1", "ucel")
                 {
-                    VycetAtributu = (int)(enOpravneniROS.Ico | enOpravneniROS.ObchodniNazev | enOpravneniROS.PravniForma)
+                    VycetAtributu = (int)(enOpravneniROS.Ico | enOpravneniROS.ObchodniNazev | enOpravneniROS.PravniForma | enOpravneniROS.StatutarniOrgany)
                 };
                 RosNetOsoba osoba = new RosNetOsoba();
                 typeof(IFactory).Assembly.GetType("Syvafen.KZR.Connector.Service", true)
@@ -45,6 +49,9 @@ namespace Syvafen.KZR.Connector.Tests
                 Assert.Equal("Lhotecká pekárna s.r.o.", agenda.ObchodniNazev);
                 Assert.Equal("Není oprávnění", agenda.AdresaSidlaStav);
                 Assert.Equal("Není oprávnění", osoba.PravniStavStav);
+                RosNetStatutarniOrgan organ = Assert.Single(osoba.StatutarniOrganColObj);
+                Assert.Equal(25596641, organ.StatutarniOrganIco);
+                Assert.Equal("Horní Lhota 1", organ.AdresaText);
                 Assert.Equal(odpoved.OdpovedInfo.CasOdpovedi, osoba.DatumOvereni);
             }
         }
