@@ -426,8 +426,8 @@ namespace Syvafen.KZR.Connector
                     if (osobaResponse.DorucovaciAdresa.AdresaOstatni != null)
                     {
                         // The address type decides which property receives the free text. When
-                        // typAdresy is unspecified, or holds a value not listed in the switch, the
-                        // text is not stored anywhere.
+                        // typAdresy is unspecified, the text goes to DorucovaciAdresaText; when it
+                        // holds a value not listed in the switch, the text is not stored anywhere.
                         if (osobaResponse.DorucovaciAdresa.typAdresySpecified)
                         {
                             switch (osobaResponse.DorucovaciAdresa.typAdresy)
@@ -446,10 +446,10 @@ namespace Syvafen.KZR.Connector
                                     break;
                             }
                         }
-                    }
-                    else
-                    {
-                        robNETOsoba.DorucovaciAdresaText = osobaResponse.DorucovaciAdresa.AdresaOstatni;
+                        else
+                        {
+                            robNETOsoba.DorucovaciAdresaText = osobaResponse.DorucovaciAdresa.AdresaOstatni;
+                        }
                     }
                 }
             }

@@ -390,7 +390,7 @@ namespace Syvafen.KZR.Connector
 
                     if (osobaResponse.DorucovaciAdresa.AdresaOstatni != null)
                     {
-                        // Without typAdresySpecified, AdresaOstatni is not copied anywhere.
+                        // Without typAdresySpecified, AdresaOstatni goes to DorucovaciAdresaText.
                         // PostaPoBoxem and Ostatni both end up in DorucovaciAdresaText. DataboxDS
                         // and PostovniPrihradka each have a field of their own.
                         if (osobaResponse.DorucovaciAdresa.typAdresySpecified)
@@ -413,11 +413,11 @@ namespace Syvafen.KZR.Connector
                                         osobaResponse.DorucovaciAdresa.AdresaOstatni;
                                     break;
                             }
-                    }
-                    else
-                    {
-                        robNETOsoba.DorucovaciAdresaText =
-                            osobaResponse.DorucovaciAdresa.AdresaOstatni;
+                        else
+                        {
+                            robNETOsoba.DorucovaciAdresaText =
+                                osobaResponse.DorucovaciAdresa.AdresaOstatni;
+                        }
                     }
                 }
             }

@@ -6,6 +6,7 @@ using Syvafen.KZR.Connector.Business;
 using Syvafen.Stubs.Iszr;
 using Syvafen.KZR.Tests;
 using Xunit;
+using Rob = Syvafen.KZR.ISZR.RobCtiAifo;
 using Rob2 = Syvafen.KZR.ISZR.RobCtiAifo2;
 using Udaje = Syvafen.KZR.ISZR.RobCtiPodleUdaju;
 using Udaje2 = Syvafen.KZR.ISZR.RobCtiPodleUdaju2;
@@ -78,6 +79,26 @@ namespace Syvafen.KZR.Connector.Tests
                 Assert.Null(robNetOsoba.TrvalyPobytObj);
                 Assert.Equal(odpoved.OdpovedInfo.CasOdpovedi, robNetOsoba.DatumOvereni);
             }
+        }
+
+        [Fact]
+        public void PersonReadByAifoInTheFirstVersionKeepsADeliveryAddressOfNoStatedType()
+        {
+            Rob.RobCtiAifoDataResponseType odpoved = new Rob.RobCtiAifoDataResponseType
+            {
+                Jmeno = new Syvafen.KZR.ISZR.JmenoStavType { Value = "Jan" },
+                DorucovaciAdresa = new Rob.DorucovaciAdresaStavType { AdresaOstatni = "Dlouhá 12, Horní Lhota" }
+            };
+
+            RobNetOsoba robNetOsoba = new RobNetOsoba();
+            Naplneni("naplneniAtributuRobNetOsobaCtiAifo", typeof(Guid), typeof(RobNetOsoba), typeof(Rob.RobCtiAifoDataResponseType), typeof(DateTime),
+                    typeof(AutorizacniToken), typeof(bool), typeof(PrihlasovaciToken), typeof(bool))
+                .Invoke(null, new object[] { Novak, robNetOsoba, odpoved, DateTime.Now, new AutorizacniToken(enRegistr.ROB, "A1", "CR1", "ucel"), false, new PrihlasovaciToken(1), false });
+
+            Assert.Equal(Novak, robNetOsoba.Aifo);
+            Assert.Equal("Jan", robNetOsoba.Jmeno);
+            Assert.Equal("OK", robNetOsoba.DorucovaciAdresaStav);
+            Assert.Equal("Dlouhá 12, Horní Lhota", robNetOsoba.DorucovaciAdresaText);
         }
 
         [Fact]
