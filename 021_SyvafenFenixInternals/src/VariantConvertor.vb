@@ -5,8 +5,9 @@ Public Class VariantConvertor
     Const className = "VariantConvertor"
 
     ''' <summary>
-    ''' DBNull passes through unchanged. Otherwise the result is the Double returned by Val.
-    ''' Nothing, or text that is not a number in the current culture, throws ArgumentException.
+    ''' DBNull passes through unchanged. Otherwise the result is the Double parsed in the current
+    ''' culture, so "12,5" gives 12.5 under cs-CZ. Nothing, or text that is not a number in the
+    ''' current culture, throws ArgumentException.
     ''' </summary>
     Public Function ToNullableLong(value As Object) As Object
         If IsDBNull(value) Then
@@ -14,7 +15,7 @@ Public Class VariantConvertor
         Else
             Dim parsedDouble As Double
             If Double.TryParse(CStr(value), NumberStyles.Number, CultureInfo.CurrentCulture.NumberFormat, parsedDouble) Then
-                Return Val(CStr(value))
+                Return parsedDouble
             Else
                 Dim valueError As New ArgumentException("Očekáváno číslo nebo Null", "value")
                 valueError.Data.Add("value", Me.ConvertToString(value))

@@ -3,7 +3,8 @@ Friend Class VariantConvertor
     Private Const className As String = "VariantConvertor"
 
     ''' <summary>
-    ''' Numeric values come back through Val, e.g. "12" gives 12. DBNull is returned unchanged.
+    ''' Numeric values come back as Double in the current culture, as IsNumeric reads them, e.g. "12"
+    ''' gives 12 and "12,5" under cs-CZ gives 12.5. DBNull is returned unchanged.
     ''' Anything else raises an unexpected value error, including Nothing, which is neither numeric
     ''' nor DBNull.
     ''' </summary>
@@ -13,7 +14,7 @@ Friend Class VariantConvertor
         ToNullableLong = value
         Dim valueError As New UnexpectedValueError
         If IsNumeric(value) Then
-            ToNullableLong = Val(value)
+            ToNullableLong = CDbl(value)
         ElseIf Not IsDBNull(value) Then
             ' The handler is off so the value error propagates unwrapped.
             On Error GoTo 0

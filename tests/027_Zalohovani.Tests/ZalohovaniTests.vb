@@ -48,6 +48,17 @@ Public Class ZalohovaniTests
     End Sub
 
     <Fact>
+    Public Sub VariantConvertor_ReadsANumberWholeInTheCurrentCulture()
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("cs-CZ")
+        Try
+            Assert.Equal(12.75, CDbl(New VariantConvertor().ToNullableLong("12,75")))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AutoRun_MissingSmoIsLoggedForTheCallingProcess()
         Dim logID As String = "T" & DateTime.Now.ToString("HHmmssfff")
         Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Zalohovani.exe")
