@@ -159,6 +159,7 @@ Imports Syvafen.KzrCom.srKzr
             _EmailStav = NaString(.EmailStav)
             _TelefonStav = NaString(.TelefonStav)
             _CertifikatyStav = NaString(.CertifikatyStav)
+            _CertifikatColObj = RobCertifikatList.DejPoleCertifikatu(.CertifikatColObj)
 
         End With
     End Sub
