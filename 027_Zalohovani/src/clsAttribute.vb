@@ -281,6 +281,22 @@ Friend Class clsAttribute
             sDatabase, sServer, bZmenaUmisteni, _useWindowsAccount, _dbTemp)
     End Sub
 
+    ''' <summary>
+    ''' Takes every stored value over from source, field by field like LoadData, so values the
+    ''' setters would refuse are copied too. Event handlers stay with their own objects.
+    ''' </summary>
+    Public Sub CopyFrom(ByVal source As clsAttribute)
+        _dbName = source._dbName
+        _backupPath = source._backupPath
+        _dbTemp = source._dbTemp
+        _admin = source._admin
+        _password = source._password
+        _serverName = source._serverName
+        _zmenaUmisteni = source._zmenaUmisteni
+        _preskocitValidaci = source._preskocitValidaci
+        _useWindowsAccount = source._useWindowsAccount
+    End Sub
+
     Public Function DelejZmenuUmisteni(ByVal JeZalohovani As Boolean) As Boolean
         Dim Jmeno As String = String.Empty
         ' Stays False when location change is off or the user gives up.

@@ -19,8 +19,10 @@ Friend Class frmSetting
             Return _atributy
         End Get
         Set(ByVal Value As clsAttribute)
+            ' The dialog edits a copy; the caller's object takes the values only when OK saves them.
             _originalAtributy = Value
-            _atributy = Value
+            _atributy = New clsAttribute
+            _atributy.CopyFrom(Value)
         End Set
     End Property
 
@@ -129,7 +131,8 @@ Friend Class frmSetting
 
         ' Paths are compared trimmed and case-insensitively, so "C:\Zalohy\db.bak" with a temp
         ' folder of "c:\zalohy " is rejected. The check is skipped when the location is chosen
-        ' later. All values are already written to _atributy at this point but are not saved.
+        ' later. All values are already written to the copy in _atributy at this point, but are
+        ' neither saved nor handed to the caller's object.
         If UCase(Trim(System.IO.Path.GetDirectoryName(txtBackupPath.Text))) = UCase(Trim(txtTemp.Text)) And _
             Not _atributy.ZmenaUmisteni Then
             MsgBox("Adresář umístění zálohy a pomocný adresář nemohou být stejné!", MsgBoxStyle.Information, "Fenix")
@@ -137,6 +140,7 @@ Friend Class frmSetting
         End If
 
         _atributy.SaveData()
+        _originalAtributy.CopyFrom(_atributy)
 
         ' _isOK becomes True only after SaveData succeeds; every other exit leaves it False.
         _isOK = True

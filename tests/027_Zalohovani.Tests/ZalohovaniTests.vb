@@ -32,6 +32,36 @@ Public Class ZalohovaniTests
     End Sub
 
     <Fact>
+    Public Sub Settings_CancelAfterARejectedOkLeavesTheCallersValuesAndOkHandsThemOver()
+        Dim folder As String = Path.GetTempPath().TrimEnd(Path.DirectorySeparatorChar)
+        Dim callers As New clsAttribute()
+        callers.ServerName = "srv01"
+        callers.DBName = "FENIX"
+        callers.backupPath = Path.Combine(folder, "FENIX.bak")
+        callers.DBTemp = Path.Combine(folder, "FENIX")
+
+        Using form As New frmSetting() With {.Atributy = callers}, closer As New Windows.Forms.Timer() With {.Interval = 1000}
+            ' The refusal of a temp folder equal to the backup folder is a message box, which the timer closes.
+            AddHandler closer.Tick, Sub() Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form)().Where(Function(f) f IsNot form).ToList().ForEach(Sub(f) f.Close())
+            form.Show()
+            form.txtServerName.Text = "srv02"
+            form.txtTemp.Text = folder
+            closer.Start()
+            form.cmdOK.PerformClick()
+            form.cmdStorno.PerformClick()
+        End Using
+        Assert.Equal("srv01", callers.ServerName)
+        Assert.Equal(Path.Combine(folder, "FENIX"), callers.DBTemp)
+
+        Using form As New frmSetting() With {.Atributy = callers}
+            form.Show()
+            form.txtServerName.Text = "srv02"
+            form.cmdOK.PerformClick()
+        End Using
+        Assert.Equal("srv02", callers.ServerName)
+    End Sub
+
+    <Fact>
     Public Sub TempFiles_OnlyThoseOfTheDatabaseAreDeleted()
         Dim folder As String = Path.Combine(Path.GetTempPath(), "zal_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
