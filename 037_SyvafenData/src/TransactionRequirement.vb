@@ -45,10 +45,16 @@ Public Class TransactionRequirement
         If _alreadyExecuted Then
             Throw New InvalidOperationException("Commit or Rollback was execvuted already.")
         End If
-        ' The call is marked as done before the owner runs. If the owner throws, a second call
-        ' still throws and Dispose does not roll back.
+        ' The call is marked as done before the owner runs, so a second call throws. When the
+        ' owner refuses because a level has rolled back (a Commit after an inner Rollback), this
+        ' level is still open: the mark is taken back, so Rollback or Dispose rolls it back.
         markExecuted()
-        method.Invoke()
+        Try
+            method.Invoke()
+        Catch When _owner.IsRollingBack AndAlso _owner.IsInTransaction
+            _alreadyExecuted = False
+            Throw
+        End Try
         ' The owner is cleared only after a successful call. After that, Owner returns Nothing.
         releaseOwner()
     End Sub
