@@ -35,10 +35,16 @@ Namespace Data
 
         Private Sub executeOwnersMethod(ByVal method As ownersMethod)
             If _alreadyExecuted Then Throw New InvalidOperationException("Commit or Rollback was execvuted already.")
-            ' The call is marked as done before the owner runs. If the owner's call throws, it
-            ' still counts as done and Dispose will not roll back again.
+            ' The call is marked as done before the owner runs, so a second call throws. When the
+            ' owner refuses because a level has rolled back (a Commit after an inner Rollback), this
+            ' level is still open: the mark is taken back, so Rollback or Dispose rolls it back.
             markExecuted()
-            method.Invoke()
+            Try
+                method.Invoke()
+            Catch When _owner.IsRollingBack AndAlso _owner.IsInTransaction
+                _alreadyExecuted = False
+                Throw
+            End Try
             ' Owner reads Nothing after a completed call.
             releaseOwner()
         End Sub
