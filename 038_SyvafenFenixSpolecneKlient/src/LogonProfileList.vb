@@ -68,9 +68,10 @@ Friend Class LogonProfileList
         End If
         If needProfileWithOdbc AndAlso Not vbRefill Then
             ' No matching profile forces reading all ODBC settings of the supported types.
-            ' Otherwise only the sources from GetOdbcConnectList are read.
+            ' Otherwise only the sources from GetOdbcConnectList are read. Sources are matched
+            ' against every saved profile, so a manual profile of a source's name stays as it is.
             Dim vbIsEmpty As Boolean = pass.Count = 0
-            Dim addedCount As Integer = DoplnSeznamOdbcProfiluu(pass, vbIsEmpty)
+            Dim addedCount As Integer = DoplnSeznamOdbcProfiluu(DejSeznamProfilu(), vbIsEmpty)
             If addedCount > 0 Then
                 ' The list is re-read from the registry so the added profiles appear as stored.
                 ' vbRefill True prevents a second fill.

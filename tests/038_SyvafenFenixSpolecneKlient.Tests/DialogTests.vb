@@ -49,6 +49,19 @@ Public Class DialogTests
             Assert.Equal(1, profiles.SelectedIndex)
             Assert.Equal("novak", Ctl(Of TextBox)(dlg, "txtUzivLogin").Text)
         End Using
+        ' the launcher's ODBC-only list leaves a manual profile that shares its name with an ODBC source as it is
+        Using key = Registry.LocalMachine.CreateSubKey("SOFTWARE\ODBC\ODBC.INI\a profil")
+            key.SetValue("Driver", "sqlsrv32.dll") : key.SetValue("Server", "odbcsrv") : key.SetValue("Database", "UcetO")
+        End Using
+        Try
+            Dim list = GetType(LogonProfile).Assembly.GetType("Syvafen.Fenix.SpolecneKlient.LogonProfileList")
+            list.GetMethod("DejSeznamProfilu", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic, Nothing, {GetType(Boolean)}, Nothing).Invoke(Nothing, {True})
+            Dim manual As New LogonProfile("a profil")
+            Assert.Equal("srvA", manual.Server)
+            Assert.Equal("loginA", manual.Login)
+        Finally
+            Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\ODBC\ODBC.INI\a profil", False)
+        End Try
     End Sub
 
     <Fact>
