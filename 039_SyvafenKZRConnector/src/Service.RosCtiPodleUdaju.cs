@@ -500,8 +500,9 @@ namespace Syvafen.KZR.Connector
                         // OFFLINE KOPIE
                         else
                         {
-                            // Zavolání komponenty
-                            List<KZR.Business.RosOsoba> rosOsobaSeznam = KZR.Business.Common.VytvorSeznamOsobRos(rosNETOsobaFiltr, prihlasovaciToken.KodAis, agenda, RuianAdresniMistoIDList);
+                            // Zavolání komponenty; the local search knows no legal form, so it is applied to its result
+                            List<KZR.Business.RosOsoba> rosOsobaSeznam = KZR.Business.Common.VytvorSeznamOsobRos(rosNETOsobaFiltr, prihlasovaciToken.KodAis, agenda, RuianAdresniMistoIDList)
+                                .FindAll(osoba => !kodPravniForma.HasValue || osoba.PravniFormaKod == kodPravniForma);
 
                             if (rosOsobaSeznam.Count > 0)
                             {
