@@ -220,6 +220,20 @@ namespace Syvafen.Fenix.Pohl.Tests
         }
 
         [Fact]
+        public void RecordsLoadedThroughTheListsAreSavedAsUpdates()
+        {
+            var dbServer = CUniServer.DbServer();
+            _odbc.SpustitSqlPrikaz("INSERT INTO aplikace (id_apl, prefix_apl, nazev_apl, verze_apl, ver_dat_poc, ver_dat_kon, typ_apl, datum_inst, info_apl, spousteci_prik, serial_num) " +
+                "VALUES (7, 'POH', 'Pohledavky', 1, 1, 1, 'A', '2024-01-01', '', '', '')");
+            var aplikace = (System.Collections.IList)Activator.CreateInstance(typeof(Pohledavka).Assembly.GetType("Syvafen.Fenix.Pohl.Pohledavky.CAplikaceSez"), true);
+            aplikace.GetType().GetMethod("NaplnitDleAplikace").Invoke(aplikace, new object[] { dbServer, "POH" });
+            var apl = aplikace[0];
+            apl.GetType().GetProperty("nazev_apl").SetValue(apl, "Pohledavky 2");
+            apl.GetType().GetMethod("UlozitSe").Invoke(apl, new object[] { dbServer });
+            Assert.Equal("Pohledavky 2", Dotaz("SELECT string_agg(nazev_apl, ',') FROM aplikace"));
+        }
+
+        [Fact]
         public void RecordsServiceReservesNumberStoresFileAndReadsDelivery()
         {
             var sklad = Path.Combine(Path.GetTempPath(), "eObec-test-" + Guid.NewGuid().ToString("N") + ".xml");
