@@ -231,6 +231,14 @@ namespace Syvafen.Fenix.Pohl.Tests
             apl.GetType().GetProperty("nazev_apl").SetValue(apl, "Pohledavky 2");
             apl.GetType().GetMethod("UlozitSe").Invoke(apl, new object[] { dbServer });
             Assert.Equal("Pohledavky 2", Dotaz("SELECT string_agg(nazev_apl, ',') FROM aplikace"));
+
+            _odbc.SpustitSqlPrikaz("INSERT INTO poh_adr_pro_spisovku (id_adr_pro_spisovku, typ_adresata, prijmeni, jmeno, obec) VALUES (1, 0, 'Novak', 'Jan', 'Praha')");
+            var adresy = (System.Collections.IList)Activator.CreateInstance(typeof(Pohledavka).Assembly.GetType("Syvafen.Fenix.Pohl.Pohledavky.CPohAdrProSpisovkuSez"), true);
+            adresy.GetType().GetMethod("NaplintSeDleIdAdresaProSpisovku").Invoke(adresy, new object[] { 1, dbServer });
+            var adresa = adresy[0];
+            adresa.GetType().GetProperty("obec").SetValue(adresa, "Brno");
+            adresa.GetType().GetMethod("UlozitSe").Invoke(adresa, new object[] { dbServer });
+            Assert.Equal("Brno", Dotaz("SELECT string_agg(obec, ',') FROM poh_adr_pro_spisovku"));
         }
 
         [Fact]

@@ -396,9 +396,9 @@ namespace Syvafen.Fenix.Pohl.Pohledavky
             // The passed data object is used directly, not copied, so edits here reach the same
             // instance.
             mDataObj = aData;
-            // This starts in the same Novy state as the public constructor, even though the data
-            // came from the database.
-            mDbStav = Spol.enStavDbObjektu.Novy;
+            // The data came from the database, so saving it unchanged writes nothing and an edit
+            // updates its row.
+            mDbStav = Spol.enStavDbObjektu.Puvodni;
         }
     }
 }
