@@ -242,6 +242,14 @@ namespace Syvafen.Fenix.Pohl.Tests
         }
 
         [Fact]
+        public void UserSettingIsReadByLoginApplicationAndItemName()
+        {
+            _odbc.SpustitSqlPrikaz("INSERT INTO sau_uziv_nast (id_nastaveni, id_login, id_apl, nazev_polozky, hodnota_polozky) VALUES (1, 5, 7, 'A', 'x'), (2, 5, 7, 'B', 'y')");
+            var nastaveni = Activator.CreateInstance(typeof(Pohledavka).Assembly.GetType("Syvafen.Fenix.Pohl.Pohledavky.CSauUzivNast"), true);
+            Assert.Equal("y", nastaveni.GetType().GetMethod("NaplnitSeUzivNastavenim").Invoke(nastaveni, new object[] { 5, (short)7, "B", CUniServer.DbServer() }));
+        }
+
+        [Fact]
         public void RecordsServiceReservesNumberStoresFileAndReadsDelivery()
         {
             var sklad = Path.Combine(Path.GetTempPath(), "eObec-test-" + Guid.NewGuid().ToString("N") + ".xml");

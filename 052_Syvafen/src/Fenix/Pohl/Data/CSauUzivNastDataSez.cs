@@ -9,8 +9,8 @@ namespace Syvafen.Fenix.Pohl.Data
     internal class CSauUzivNastDataSez : System.Collections.Generic.List<CSauUzivNastData>
     {
         /// <summary>
-        /// Builds a WHERE clause that matches the login id and the application id, joined with AND.
-        /// It selects only the column described at descriptor index 3.
+        /// Builds a WHERE clause that matches the login id and the application id, joined with AND,
+        /// and selects all columns of the row; the caller picks the item by its name.
         /// </summary>
         public void NactiUzivNastaveni(int aIdLogin, short aIdAplikace, string aNazavPolozky, ref Syvafen.Fenix.Data.CDbServer aDbServer)
         {
@@ -35,7 +35,7 @@ namespace Syvafen.Fenix.Pohl.Data
                 podminka = Syvafen.Fenix.Data.SpolFce.SpojitSqlPodminky(podminka, podminkaId_apl, Syvafen.Fenix.Data.SpolFce.enOperatorSqlDotazu.enOperatorSqlDotazu_AND);
 
                 popis = CSauUzivNastData.PopisDbHodnot.DatPopisSTabulkou((int)CSauUzivNastData.enUdaj.nazev_polozky);
-                sql = "SELECT " + popis.PopisHodnoty.NazSloupceVDatabazi;
+                sql = "SELECT " + CSauUzivNastData.PopisDbHodnot.DatSeznamSloupcuTabulky(true);
                 sql += " FROM " + popis.NazevTabulky;
                 sql += " WHERE " + podminka;
             }

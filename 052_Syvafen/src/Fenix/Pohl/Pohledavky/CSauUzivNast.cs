@@ -141,8 +141,6 @@ namespace Syvafen.Fenix.Pohl.Pohledavky
         /// <returns></returns>
         public string NaplnitSeUzivNastavenim(int aIdLogin, short aIdAplikace, string aNazavPolozky, ref CDbServer aDbServer)
         {
-            // The collection filler loads data into its own local collection but never adds to
-            // this list, so Count stays 0 here.
             CSauUzivNastSez lSauUzivNastSez = new CSauUzivNastSez();
             lSauUzivNastSez.NaplnitSeUzivNastavenim(aIdLogin, aIdAplikace, aNazavPolozky, ref aDbServer);
 

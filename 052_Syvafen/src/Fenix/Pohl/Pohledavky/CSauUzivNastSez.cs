@@ -16,10 +16,16 @@ namespace Syvafen.Fenix.Pohl.Pohledavky
         /// <param name="aDbServer"></param>
         public void NaplnitSeUzivNastavenim(int aIdLogin, short aIdAplikace, string aNazavPolozky, ref Syvafen.Fenix.Data.CDbServer aDbServer)
         {
-            // The loaded rows stay in the local lDataSez and are not copied into this list, so the
-            // list stays empty after the call.
             Data.CSauUzivNastDataSez lDataSez = new Data.CSauUzivNastDataSez();
             lDataSez.NactiUzivNastaveni(aIdLogin, aIdAplikace, aNazavPolozky, ref aDbServer);
+            foreach (Data.CSauUzivNastData lData in lDataSez)
+            {
+                CSauUzivNast lNastaveni = new CSauUzivNast(lData);
+                // The query matches the login and the application; the item is picked here by its
+                // name, which a fixed-length column pads with spaces.
+                if (lNastaveni.nazev_polozky.Trim() == aNazavPolozky)
+                    this.Add(lNastaveni);
+            }
         }
 
     }
