@@ -211,15 +211,17 @@ Friend Class DataCategoryCleaning
                     End Try
                 End Using
 
-                ' The target already has user rows, so moving the old rows could create duplicate
-                ' keys. They are deleted instead.
+                ' The target already has user rows, so moving the old rows of users who have the
+                ' target already would create duplicate keys. Those rows are deleted; the rest are
+                ' moved below.
                 If ExistsCategory Then
-                    'je treba smazat uzivatele odpovidajici nahrazovane kategorii
+                    'je treba smazat uzivatele nahrazovane kategorie, kteri uz maji cilovou kategorii
                     'radek pro debugger
-                    sqlText = "DELETE FROM fic_category_user WHERE category_ref = ?"
+                    sqlText = "DELETE FROM fic_category_user WHERE category_ref = ? AND EXISTS (SELECT * FROM fic_category_user t WHERE t.category_ref = ? AND t.fic_id = fic_category_user.fic_id AND t.user_login = fic_category_user.user_login)"
                     Using oleDbCommand As OleDbCommand = New OleDbCommand(sqlText, OleDbConnection)
 
                         oleDbCommand.Parameters.Add(New OleDbParameter("category_ref", OleDbType.VarChar)).Value = cat.category_ref
+                        oleDbCommand.Parameters.Add(New OleDbParameter("new_category_ref", OleDbType.VarChar)).Value = cat.new_category_ref
                         oleDbCommand.Transaction = transaction
                         'radek pro debugger
                         Try
@@ -231,26 +233,25 @@ Friend Class DataCategoryCleaning
                         End Try
                     End Using
 
-                Else
-                    'je treba nahradit kategorii nahrazovanou kategorii v tabulce fic_category_user
-                    'radek pro debugger
-                    sqlText = "UPDATE fic_category_user SET category_ref = ? WHERE category_ref = ?"
-                    Using oleDbCommand As OleDbCommand = New OleDbCommand(sqlText, OleDbConnection)
-
-                        oleDbCommand.Parameters.Add(New OleDbParameter("new_category_ref", OleDbType.VarChar)).Value = cat.new_category_ref
-                        oleDbCommand.Parameters.Add(New OleDbParameter("category_ref", OleDbType.VarChar)).Value = cat.category_ref
-                        oleDbCommand.Transaction = transaction
-                        'radek pro debugger
-                        Try
-                            oleDbCommand.ExecuteNonQuery()
-                        Catch ex As Exception
-                            Call LogWriter.WriteErrorLog("DataCategoryCleaning.doReplaceCategory (3) ", ex.ToString())
-                            transaction.Rollback()
-                            Return False
-                        End Try
-                    End Using
-
                 End If
+
+                'je treba nahradit kategorii nahrazovanou kategorii v tabulce fic_category_user
+                'radek pro debugger
+                sqlText = "UPDATE fic_category_user SET category_ref = ? WHERE category_ref = ?"
+                Using oleDbCommand As OleDbCommand = New OleDbCommand(sqlText, OleDbConnection)
+
+                    oleDbCommand.Parameters.Add(New OleDbParameter("new_category_ref", OleDbType.VarChar)).Value = cat.new_category_ref
+                    oleDbCommand.Parameters.Add(New OleDbParameter("category_ref", OleDbType.VarChar)).Value = cat.category_ref
+                    oleDbCommand.Transaction = transaction
+                    'radek pro debugger
+                    Try
+                        oleDbCommand.ExecuteNonQuery()
+                    Catch ex As Exception
+                        Call LogWriter.WriteErrorLog("DataCategoryCleaning.doReplaceCategory (3) ", ex.ToString())
+                        transaction.Rollback()
+                        Return False
+                    End Try
+                End Using
 
                 'nahrazuje se kategorie v tabulce fic_channel_item_category
                 'radek pro debugger
