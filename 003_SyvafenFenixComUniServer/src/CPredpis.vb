@@ -575,6 +575,7 @@ Public Class CPredpis
     If aHlavickaPohledavkyAktualnihoRoku.rok <> 0 _
        Then Throw New ArgumentException("(aHlavickaPohledavkyAktualnihoRoku.rok <> 0).")
     Me.mHlavickaPohledavkyAktualnihoRoku = aHlavickaPohledavkyAktualnihoRoku
+    Me.mDbServer = Poh.CPohServer.DbServer
   End Sub
 
   Public Sub New(ByVal aPredpis As Poh.CPredpis, ByVal aHlavickaPohledavkyAktualnihoRoku As CPohledavka, ByVal aDbServer As Fenix.Data.CDbServer)

@@ -110,6 +110,14 @@ Public Class UniServerJobsTests
         Assert.Equal(enTypObj.tobPredpis, lListy(0).Ident.TypObjektuVAplikaci)
         Assert.Equal(100, lListy(0).Ident.IdZaznamu)
         Assert.Equal(#3/31/2024#, lListy(0).DatumSplatnosti)
+        ' A charge wrapped without a database server reads its ERP symbol through the receivables server.
+        Dim lDb As Syvafen.Fenix.Data.CDbServer = Syvafen.Fenix.Poh.CPohServer.DbServer()
+        Dim lHlavicka As New Syvafen.Fenix.Poh.CPohledavka
+        lHlavicka.NaplnitSeDleId(10, lDb)
+        Dim lPohPredpis As New Syvafen.Fenix.Poh.CPredpis
+        lPohPredpis.NaplnitSeDleId(100, lDb)
+        mFenOdbc.SpustitSqlPrikaz("INSERT INTO poh_ocplat_symboly (ocplat, var_sym, spec_sym) VALUES (100, 1100000999, 0)")
+        Assert.Equal("1100000999", New UniServer.CPredpis(lPohPredpis, lHlavicka).VarSymHEG.Hodnota)
         Dim lGeovap As UniServer.CPredpisSez = mServer.DatSeznamPredpisuGeovap(Sez(7))
         Assert.Equal("Svoboda Petr", lGeovap.Item(0).Platce.PlatceJmenoNeboNazev)
         Assert.Equal(300.0, lGeovap.Item(0).CastkaPredepsana)
