@@ -739,15 +739,15 @@ namespace Syvafen.IDM.Client.UserControls {
 				Poznamka = ""
 			};
 
-			Crypto _cryptoHeslo = new Crypto();
 			// IDM credentials go to Fenix .NET only when a domain is set. Without a domain they
-			// are left empty.
+			// are left empty. The typed password is stored as typed, as the Fenix .NET user
+			// detail stores it.
 			if(string.IsNullOrEmpty(txtDetailZamestnanceDomena.Text.Trim())) {
 				lUzivatel.IdmLogin = string.Empty;
 				lUzivatel.IdmHeslo = string.Empty;
 			} else {
 				lUzivatel.IdmLogin = txtDetailZamestnanceLoginAD.Text.Trim();
-				lUzivatel.IdmHeslo = _cryptoHeslo.Decrypt(txtDetailHeslo.Password.Trim());
+				lUzivatel.IdmHeslo = txtDetailHeslo.Password.Trim();
 			}
 			lUzivatel.Autologon = false;
 			lUzivatel.Disabled = false;
