@@ -73,6 +73,10 @@ namespace Syvafen.IDM.Client
     /// </summary>
     public override void Save()
     {
+      // A new group takes its key first, as its insert would, so that its functions are
+      // linked to it and not to id 0.
+      if (_fAplSkup.IdSkupiny == 0)
+        _fAplSkup.IdSkupiny = _fAplSkup.SelectMaxId("id_skup");
       SaveAssignedFunkce();
       SaveForm(grid, _fAplSkup);
       Fill();
