@@ -247,6 +247,7 @@ Public Class frmZpravaSeznam
             IdVykazu = CInt(drwVykaz.Cells(0).Value)
 
             Zprava = New Zprava(IdVykazu)
+            If ZpusobZpracovani = EZpusobZpracovani.OdeslatEmailem Then OdeslaneUcetniVykazy.Add(Zprava.DejVykazZpravy().ID)
 
             If Nastaveni.Globalni.VykazyDoGXML Then
 
