@@ -191,8 +191,8 @@ namespace Syvafen.KZR.Business
 		// Konstruktory ---------------------
 		public RnRegionSoudrznosti(RnVUSC rnVUSC)
 		{
-			// The district's Kod is used directly as the key into this table.
-			this.Naplnit(rnVUSC.Kod);
+			// The unit's RegSoudrKod is the key into this table; a unit with none loads no row.
+			this.Naplnit(rnVUSC.RegSoudrKod.GetValueOrDefault(-1));
 		}
 
 		internal RnRegionSoudrznosti(int kod)
