@@ -302,9 +302,9 @@ namespace Syvafen.KZR.Connector
                 if (statOrgan != null)
                 {
                     // A statutory body counts as readable when the reply gives no state for it or
-                    // the state is zero. Each readable body sets StatutarniOrganyStav to "OK"
-                    // again, and an unreadable one only replaces "OK", so the final value depends
-                    // on the order of the bodies in the reply.
+                    // the state is zero. Each readable body sets StatutarniOrganyStav to "OK",
+                    // and an unreadable one never replaces "OK", so one readable body keeps the
+                    // whole person at "OK".
                     if (statOrgan.stavSpecified == false || statOrgan.stav == 0)
                     {
                         rosNETOsoba.StatutarniOrganyStav = "OK";
@@ -362,12 +362,12 @@ namespace Syvafen.KZR.Connector
                         }
                         seznamStatOrganu.Add(rosNETStatOrgan);
                     }
-                    else if (rosNETOsoba.StatutarniOrganyStav == "OK")
+                    else if (rosNETOsoba.StatutarniOrganyStav != "OK")
                     {
                         rosNETOsoba.StatutarniOrganyStav = "Není oprávnění";
                     }
                 }
-                else if (rosNETOsoba.StatutarniOrganyStav == "OK")
+                else if (rosNETOsoba.StatutarniOrganyStav != "OK")
                 {
                     rosNETOsoba.StatutarniOrganyStav = "Není oprávnění";
                 }

@@ -23,9 +23,8 @@ namespace Syvafen.KZR.Connector
          // empty list.
          List<RosNetStatutarniOrgan> seznamStatutOrganu = new List<RosNetStatutarniOrgan>();
 
-         // StatutarniOrganyStav is set on the shared rosNETOsoba, so its final value depends on
-         // the order of the records. An accepted record sets "OK". A later null or non-Item0
-         // record turns that back to "Není oprávnění".
+         // StatutarniOrganyStav is set on the shared rosNETOsoba. An accepted record sets "OK".
+         // A null or non-Item0 record sets "Není oprávnění" only while no record was accepted.
          foreach (StatutarniOrganStavType statutarniOrgan in osobaResponse.StatutarniOrgany)
          {
             if (statutarniOrgan != null)
@@ -88,17 +87,17 @@ namespace Syvafen.KZR.Connector
                   }
 
                   seznamStatutOrganu.Add(statutarniOrganPom);
-                  // The continue skips the permission downgrade below, so only records that were
-                  // not accepted can reset the state.
+                  // The continue skips the permission check below, so only records that were
+                  // not accepted can set "Není oprávnění".
                   continue;
                }
             }
 
             //Kontrola na opravneni zobrazovat statutarni organy + (pokud neni opravneni) kontrola jestli nebyla v jinem klientovi nastavena promenna na "OK" - kvuli bezici aplikaci v ON-line rezimu
-            if (rosNETOsoba.StatutarniOrganyStav == "OK")
+            if (rosNETOsoba.StatutarniOrganyStav != "OK")
             {
-               // This runs only if an earlier record set "OK". If no record was accepted, the
-               // state keeps whatever value it had before this call.
+               // This runs only while no record set "OK", so an accepted record is never
+               // downgraded.
                rosNETOsoba.StatutarniOrganyStav = "Není oprávnění";
             }
          }//foreach
@@ -186,9 +185,9 @@ namespace Syvafen.KZR.Connector
             }
 
             //Kontrola na opravneni zobrazovat statutarni organy + (pokud neni opravneni) kontrola jestli nebyla v jinem klientovi nastavena promenna na "OK" - kvuli bezici aplikaci v ON-line rezimu
-            if (rosNETOsoba.StatutarniOrganyStav == "OK")
+            if (rosNETOsoba.StatutarniOrganyStav != "OK")
             {
-               // This downgrades "OK" only when a record was rejected after an accepted one.
+               // This sets "Není oprávnění" only while no record was accepted.
                rosNETOsoba.StatutarniOrganyStav = "Není oprávnění";
             }
          }//foreach

@@ -7,6 +7,7 @@ using Syvafen.KZR.Tests;
 using Xunit;
 using Udaje = Syvafen.KZR.ISZR.RosCtiPodleUdaju;
 using Udaje2 = Syvafen.KZR.ISZR.RosCtiPodleUdaju2;
+using Ico2 = Syvafen.KZR.ISZR.RosCtiSeznamIco2;
 
 namespace Syvafen.KZR.Connector.Tests
 {
@@ -54,6 +55,33 @@ namespace Syvafen.KZR.Connector.Tests
                 Assert.Equal("Horní Lhota 1", organ.AdresaText);
                 Assert.Equal(odpoved.OdpovedInfo.CasOdpovedi, osoba.DatumOvereni);
             }
+        }
+
+        [Fact]
+        public void StatutoryBodiesOfACompanyReadByIcoAreWithheldOnlyWhenNoneIsReadable()
+        {
+            // The ICO read (RosCtiICO) maps each company of its RosCtiSeznamIco2 reply this way.
+            AutorizacniToken autorizace = new AutorizacniToken(enRegistr.ROS, "A1", "CR1", "ucel") { VycetAtributu = (int)enOpravneniROS.StatutarniOrgany };
+            MethodInfo naplneni = typeof(IFactory).Assembly.GetType("Syvafen.KZR.Connector.Service", true)
+                .GetMethod("naplneniAtributuRosNetOsobaCtiIco", BindingFlags.NonPublic | BindingFlags.Static, null,
+                    new[] { typeof(int), typeof(RosNetOsoba), typeof(Ico2.PravnickaOsobaResponse2Type), typeof(Ico2.RosCtiSeznamIco2ResponseType),
+                        typeof(AutorizacniToken), typeof(bool), typeof(PrihlasovaciToken), typeof(bool) }, null);
+            Func<Ico2.StatOrganZastupceResponseType[], RosNetOsoba> naplnit = organy =>
+            {
+                RosNetOsoba firma = new RosNetOsoba();
+                naplneni.Invoke(null, new object[] { 27074358, firma, new Ico2.PravnickaOsobaResponse2Type { Ico = 27074358, StatutarniOrgany = organy },
+                    new Ico2.RosCtiSeznamIco2ResponseType { OdpovedInfo = new Ico2.OdpovedInfoType() }, autorizace, false, new PrihlasovaciToken(1), false });
+                return firma;
+            };
+
+            // A readable body, then one the reply leaves empty: the readable one is shown.
+            RosNetOsoba osoba = naplnit(new[] { new Ico2.StatOrganZastupceResponseType { Items = new object[] { 25596641 } }, null });
+            Assert.Equal(25596641, Assert.Single(osoba.StatutarniOrganColObj).StatutarniOrganIco);
+            Assert.Equal("OK", osoba.StatutarniOrganyStav);
+            // No readable body: withheld.
+            osoba = naplnit(new Ico2.StatOrganZastupceResponseType[] { null });
+            Assert.Empty(osoba.StatutarniOrganColObj);
+            Assert.Equal("Není oprávnění", osoba.StatutarniOrganyStav);
         }
     }
 }
