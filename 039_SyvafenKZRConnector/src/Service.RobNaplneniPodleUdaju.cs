@@ -292,7 +292,7 @@ namespace Syvafen.KZR.Connector
             // DatovaSchranka
             if (osobaResponse.DatovaSchranka != null)
             {
-                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatovaSchranka.stavSpecified, osobaResponse.DatovaSchranka.stav, enOpravneniROB.Doklad, true);
+                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatovaSchranka.stavSpecified, osobaResponse.DatovaSchranka.stav, enOpravneniROB.DatovaSchrankaROB, true);
                 if (robNETOsoba.IddsStav == "OK")
                 {
                     if (osobaResponse.DatovaSchranka.zmenaCasSpecified && zmenaCasMax.CompareTo(osobaResponse.DatovaSchranka.zmenaCas) < 0)
@@ -301,7 +301,7 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else
-                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Nedostupny, enOpravneniROB.Doklad, false);
+                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, StavType.Nedostupny, enOpravneniROB.DatovaSchrankaROB, false);
             if (!String.Equals(robNETOsoba.IddsStav, "Není oprávnění"))
                 nedostatecnaOpravneniDotazeno.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DatovaSchrankaROB) + ", ");
 

@@ -356,9 +356,7 @@ namespace Syvafen.KZR.Connector
 
             if (osobaResponse.DatovaSchranka != null)
             {
-                // The state here is computed with the DokladyCislo right, while the listing below
-                // uses the Idds name.
-                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatovaSchranka.stavSpecified, osobaResponse.DatovaSchranka.stav, enOpravneniROB.Doklad, true);
+                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, osobaResponse.DatovaSchranka.stavSpecified, osobaResponse.DatovaSchranka.stav, enOpravneniROB.DatovaSchrankaROB, true);
                 if (robNETOsoba.IddsStav == "OK")
                 {
                     // datum nejnovejšího záznamu v získávaných hodnotách
@@ -371,7 +369,7 @@ namespace Syvafen.KZR.Connector
                 }
             }
             else
-                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, Syvafen.IDM.ISZR.StavType.nespravny, enOpravneniROB.Doklad, false);
+                robNETOsoba.IddsStav = Common.VypocteniStavuISZRRob(autorizacniToken, false, Syvafen.IDM.ISZR.StavType.nespravny, enOpravneniROB.DatovaSchrankaROB, false);
 
             if (robNETOsoba.IddsStav != "Není oprávnění")
                 CIS.Append(autorizacniToken.CeskyNazevPolozky(enOpravneniROB.DatovaSchrankaROB) + ", ");
