@@ -802,9 +802,10 @@ Public Class EksubFx
       Using Conn = New OleDbConnection(ConnectionKeeper.ConnString)
         Conn.Open()
         ' The existing PFO row is always removed first, then inserted again only when a name is
-        ' filled.
+        ' filled. Both run in one transaction, so a failed INSERT keeps the old row.
+        Dim Tr As OleDbTransaction = Conn.BeginTransaction(IsolationLevel.ReadCommitted)
         Sc = "DELETE kdf_ekosub_pfo WHERE ek_sub = " & Val(Id)
-        Using Cmd = New OleDbCommand(Sc, Conn)
+        Using Cmd = New OleDbCommand(Sc, Conn, Tr)
           Cmd.ExecuteNonQuery()
           'Pokud neni vyplnene prijmeni, dal se nevlozi nikam INSERT
           If Prijmeni <> "" Or Jmeno <> "" Then
@@ -823,12 +824,13 @@ Public Class EksubFx
             End If
             Cmd.ExecuteNonQuery()
           End If
+          Tr.Commit()
           vrat = True
         End Using
       End Using
     Catch ex As Exception
-      ' Logs the error and returns False. The DELETE may already have run, so a failed INSERT
-      ' leaves the subject without a PFO row.
+      ' Logs the error and returns False. The uncommitted DELETE is rolled back when the
+      ' connection closes, so a failed INSERT leaves the old PFO row in place.
       Connector.LogToDb(Udalost.ETypUdalosti.ERR_Org_synchronizace, "Chyba při ukládání PFO " & Prijmeni & "; " & vbNewLine & ex.ToString())
       vrat = False
     End Try
