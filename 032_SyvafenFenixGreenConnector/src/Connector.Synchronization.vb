@@ -54,7 +54,7 @@ Partial Public Class Connector
                     ' r(3) is the SQL sum castka_bez_dph + castka_dph, which is NULL if either
                     ' part is NULL. Only "P" maps to Pohledávka; any other value, including NULL,
                     ' maps to Závazek.
-                    ListSmluv.Add(New Smlouva(r(0), r(1).ToString, r(2).ToString, CDbl(DejDecHodnotu(r(3))), IIf(r(4).ToString = "P", Smlouva.ECharakter.Pohledávka, Smlouva.ECharakter.Závazek), zacatek, konec, planKonec))
+                    ListSmluv.Add(New Smlouva(r(0), r(1).ToString, r(2).ToString, CDbl(DejDecHodnotu(r(3))), IIf(r(4).ToString = "P", Smlouva.ECharakter.Pohledávka, Smlouva.ECharakter.Závazek), zacatek, konec, planKonec, If(IsDBNull(r(9)), Smlouva.EStav.Návrh, CType(r(9), Smlouva.EStav))))
                 Next
 
             Catch ex As Exception

@@ -62,7 +62,7 @@ Public Class Smlouva
         _DuvodUkonceni = ""
     End Sub
 
-    Friend Sub New(ByVal CisloSubjektu As Integer, ByVal Reference As String, ByVal NazevSmlouvy As String, ByVal CastkaCelkem As Double, ByVal Charakter As ECharakter, ByVal DatumUzavreni As Date, ByVal DatumUcinnosti As Date, ByVal DatumPlanovanehoUkonceni As Date)
+    Friend Sub New(ByVal CisloSubjektu As Integer, ByVal Reference As String, ByVal NazevSmlouvy As String, ByVal CastkaCelkem As Double, ByVal Charakter As ECharakter, ByVal DatumUzavreni As Date, ByVal DatumUcinnosti As Date, ByVal DatumPlanovanehoUkonceni As Date, ByVal Stav As EStav)
         _CisloSubjektu = 0
         _Reference = ""
         _NazevSmlouvy = ""
@@ -85,6 +85,7 @@ Public Class Smlouva
         _DatumUzavreni = DatumUzavreni
         _DatumUcinnosti = DatumUcinnosti
         _DatumPlanovanehoUkonceni = DatumPlanovanehoUkonceni
+        _Stav = Stav
 
     End Sub
 
@@ -130,6 +131,7 @@ Public Class Smlouva
                         _NazevSmlouvy = R(2).ToString
                         _CastkaCelkem = CDbl(Connector.DejDecHodnotu(R(3)))
                         _Charakter = IIf(R(4).ToString = "P", Smlouva.ECharakter.Pohledávka, Smlouva.ECharakter.Závazek)
+                        If Not IsDBNull(R(9)) Then _Stav = CType(R(9), EStav)
                     Catch ex As Exception
                         Throw
                     End Try
