@@ -255,7 +255,7 @@ Public Class CPostupneNacitanySeznam(Of T As IObjektPostupneNacitanehoSeznamu)
     ' AND. WHERE is added only when the result is not empty.
     If Me.mDefinicePNS.DatPopisTabulky.SqlPodminkaSlozena Is Nothing Then
       lmPomWh = lmWh
-      lmPomWh = SpolFce.SpojitSqlPodminky(lmPomWh, Me.mDefinicePNS.DatPopisTabulky.SqlPodminkaJednoducha, SpolFce.enOperatorSqlDotazu.enOperatorSqlDotazu_AND)
+      If Trim(Me.mDefinicePNS.DatPopisTabulky.SqlPodminkaJednoducha).Length > 0 Then lmPomWh = SpolFce.SpojitSqlPodminky(lmPomWh, "(" & Me.mDefinicePNS.DatPopisTabulky.SqlPodminkaJednoducha & ")", SpolFce.enOperatorSqlDotazu.enOperatorSqlDotazu_AND)
       lmSql = lmSel
       If lmPomWh.Length > 0 Then lmSql &= " WHERE (" & lmPomWh & ")"
     Else
@@ -508,8 +508,10 @@ Public Class CPostupneNacitanySeznam(Of T As IObjektPostupneNacitanehoSeznamu)
       Dim lmSqlPod As String = Me.mDefinicePNS.DatPopisTabulky.Item(Me.mDbServer)
       Dim lmPodminkaJoin As String = Me.mDefinicePNS.DatPopisTabulky.DatSqlPodminkuProJoin(Me.mDbServer)
       Dim lmUniKli As String = Me.mDefinicePNS.DatPopisTabulky.PolePopisuHlavniTabulky.DatNazvySloupcuUnikatnihoKlice(False)
-      lmSql = "SELECT " & lmUniKli & " FROM " & lmSqlPod & " WHERE " & Me.mDefinicePNS.DatPopisTabulky.SqlPodminkaJednoducha
-      If lmPodminkaJoin.Trim.Length > 0 Then lmSql &= " AND " & lmPodminkaJoin
+      Dim lmPodminka As String = Trim(Me.mDefinicePNS.DatPopisTabulky.SqlPodminkaJednoducha)
+      lmSql = "SELECT " & lmUniKli & " FROM " & lmSqlPod
+      If lmPodminka.Length > 0 Then lmSql &= " WHERE (" & lmPodminka & ")"
+      If lmPodminkaJoin.Trim.Length > 0 Then lmSql &= If(lmPodminka.Length > 0, " AND ", " WHERE ") & lmPodminkaJoin
     End If 'Not Me.mDefinicePNS.DatPopisTabulky.SqlPodminkaSlozena Is Nothing
     Return lmSql
   End Function

@@ -14,6 +14,27 @@ Public Class DbServerTests
 
     Private Shared ReadOnly mPopis As New CPolePopisuDbHodnot("t", GetType(enUdaj))
 
+    Private Enum enTyp As Short
+        <FenDataAtr_Int32("typ", False), FenDataAtr_SlozkaUnikatnihoKlice> typ = 0
+    End Enum
+
+    ' a list of table t joined to table u, defined as the receivables lists are
+    Private Class Definice
+        Implements IDefinicePostupneNacitanehoSeznamu, IObjektPostupneNacitanehoSeznamu
+        Public Popis As CPopisTabulky
+        Public Function DatPopisTabulky() As CPopisTabulky Implements IDefinicePostupneNacitanehoSeznamu.DatPopisTabulky
+            Return Popis
+        End Function
+        Public Function DatNovyObjektPostupneNacitanehoSeznamu() As IObjektPostupneNacitanehoSeznamu Implements IDefinicePostupneNacitanehoSeznamu.DatNovyObjektPostupneNacitanehoSeznamu
+            Return New Definice
+        End Function
+        Public Function DatRazeneUdajeSez() As IRazeneUdajeSez Implements IDefinicePostupneNacitanehoSeznamu.DatRazeneUdajeSez
+            Return Nothing
+        End Function
+        Public Sub NaplnitSePodleSeznamuPoliHodnot(aSeznamPoliHodnot As CPoleDbHodnotRozsireneSez) Implements IObjektPostupneNacitanehoSeznamu.NaplnitSePodleSeznamuPoliHodnot
+        End Sub
+    End Class
+
     Private Shared Function Server(ByVal aFenOdbc As FenOdbc) As CDbServer
         Return New CDbServer(New CFenOdbcPripojeni(aFenOdbc))
     End Function
@@ -77,6 +98,27 @@ Public Class DbServerTests
     End Sub
 
     <Fact>
+    Public Sub ListKeysAndSortedValuesAreReadUnderTheSimpleConditionAndTheJoin()
+        ' simple condition, WHERE of the keys, WHERE of the sorted values
+        For Each lPripad As String() In {New String() {"", "(t.id=u.typ)", "((t.id=u.typ))"},
+                                         New String() {"t.id=1 OR t.id=2", "(t.id=1 OR t.id=2) AND (t.id=u.typ)", "((t.id=u.typ) AND (t.id=1 OR t.id=2))"}}
+            Dim lTabulka As New CPopisTabulky(mPopis)
+            Dim lTypy As New CPopisTabulky(New CPolePopisuDbHodnot("u", GetType(enTyp)))
+            Dim lVazba As New CPopisVazbyMeziTabulkami(lTabulka, lTypy)
+            lVazba.AddVazbaMeziUdaji(enUdaj.id, enTyp.typ)
+            lTabulka.PridatVazbuNaTabulku(lTypy, lVazba)
+            lTabulka.SqlPodminkaJednoducha = lPripad(0)
+            Dim lFenOdbc As New FenOdbc
+            Dim lSez As New CPostupneNacitanySeznam(Of Definice)(New Definice With {.Popis = lTabulka}, Server(lFenOdbc))
+
+            lSez.PocatecniNaplneniVlastnichKlicu()
+            Assert.EndsWith(" WHERE " & lPripad(1), lFenOdbc.Dotazy.Last)
+            lSez.Seradit(New List(Of CPopisDbHodnotySTabulkou) From {mPopis.DatPopisSTabulkou(enUdaj.nazev)})
+            Assert.EndsWith(" WHERE " & lPripad(2), lFenOdbc.Dotazy.Last)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub NestedTransactionsCommitOnceAndLeaveTheHostsTransactionAlone()
         Dim lFenOdbc As New FenOdbc
         Dim lDb As CDbServer = Server(lFenOdbc)
@@ -114,12 +156,14 @@ Friend Class FenOdbc
     Public ChybaCommitu As Boolean
     Public Vysledek As Object(,)
     Public Prikazy As New List(Of String)
+    Public Dotazy As New List(Of String)
     Public PocetTransakci, PocetBeginu, PocetCommitu, PocetRollbacku As Integer
 
     Public Sub SpustitSqlPrikaz(sSql As String) Implements Interop.FenOdbcForNet._CFenOdbcForNet.SpustitSqlPrikaz
         Prikazy.Add(sSql)
     End Sub
     Public Function SpustitSqlDotaz(sSql As String, ByRef PoleVysledku As Array, Optional PoKolika As Object = 1000S, Optional DelkaBufferu As Short = 500) As Integer Implements Interop.FenOdbcForNet._CFenOdbcForNet.SpustitSqlDotaz
+        Dotazy.Add(sSql)
         If sSql.Contains("dual") AndAlso Not MaDual Then Throw New Exception("relation ""dual"" does not exist")
         PoleVysledku = If(Vysledek, New Object(0, 0) {})
         Return If(Vysledek Is Nothing, 0, Vysledek.GetLength(1))
