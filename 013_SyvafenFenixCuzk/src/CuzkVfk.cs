@@ -1755,11 +1755,11 @@ namespace Syvafen.Fenix.Cuzk
                                                     case 9:
                                                         if (short.TryParse(parseDataLine(vfkReadLine.Content, 'N', ref bytePositionInLine), out vShort))
                                                         {
-                                                            analyzaZpochn.Kod = vShort;
+                                                            analyzaZpochn.Nemochr = vShort;
                                                         }
                                                         else
                                                         {
-                                                            analyzaZpochn.Kod = 0;
+                                                            analyzaZpochn.Nemochr = 0;
                                                         }
                                                         break;
                                                     case 10:
