@@ -201,8 +201,8 @@ namespace Syvafen.IDM.Client
       }
 
       // The notes grid is loaded only for these two types, and the list is looked up by the
-      // owner's Ico.
-      if (_dbObject.GetType() == typeof(Fenix1Majitel) || _dbObject.GetType() == typeof(Fenix1MajitelZalJmeni))
+      // owner's Ico, so only when the window holds an owner.
+      if (_fmajitel != null && (_dbObject.GetType() == typeof(Fenix1Majitel) || _dbObject.GetType() == typeof(Fenix1MajitelZalJmeni)))
       {
         refreshTexty();
       }
