@@ -44,7 +44,7 @@ namespace Syvafen.Fenix.Updater.Definitions {
     }
 
     public Version DetectCurrentVersion() {
-      return configuration.Version;
+      return ((FenixConfiguration)Configuration).Version;
     }
 
     public bool CanDetect() {

@@ -89,6 +89,9 @@ namespace Syvafen.Fenix.Updater.Definitions.Tests
             Assert.Contains("[App] je připravena verze (" + current.Major + "." + current.Minor + ".99.0)", text);
             Assert.False(new FenixProductDetector().CanDetect());
             Assert.Equal("Produkt není nainstalován.", new FenixProductDetector().CannotDetectReason());
+            FenixConfiguration stored = new FenixConfiguration();
+            stored.Read();
+            Assert.EndsWith(string.Format("verze{0}{1:D2}/updates", stored.Version.Major, stored.Version.Minor), new FenixProduct().BuildUpdatesUrl());
         }
 
         [Fact]
