@@ -56,7 +56,7 @@ namespace Syvafen.Fenix.Updater.Definitions {
     }
 
     public void StartSearchUpdates() {
-      this.GetCollectionUpdates();
+      this.Search();
     }
 
     /// <summary>

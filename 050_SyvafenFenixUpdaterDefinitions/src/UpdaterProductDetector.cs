@@ -67,6 +67,7 @@ namespace Syvafen.Fenix.Updater.Definitions
         public void StartSearchUpdates()
         {
             this.GetCollectionUpdates();
+            this.lastSearchWasAt = DateTime.Now;
         }
         #endregion
 

@@ -85,10 +85,14 @@ namespace Syvafen.Fenix.Updater.Definitions.Tests
             runner.FindUpdates();
 
             Assert.True(runner.IsUpdateAvailable);
+            Assert.NotNull(runner.Products[0].Detector.LastSearchWasAt);
             string text = Assert.Single(runner.CollectUpdates()).Value;
             Assert.Contains("[App] je připravena verze (" + current.Major + "." + current.Minor + ".99.0)", text);
             Assert.False(new FenixProductDetector().CanDetect());
             Assert.Equal("Produkt není nainstalován.", new FenixProductDetector().CannotDetectReason());
+            FenixProductDetector fenixDetector = new FenixProductDetector();
+            fenixDetector.StartSearchUpdates();
+            Assert.NotNull(fenixDetector.LastSearchWasAt);
             FenixConfiguration stored = new FenixConfiguration();
             stored.Read();
             Assert.EndsWith(string.Format("verze{0}{1:D2}/updates", stored.Version.Major, stored.Version.Minor), new FenixProduct().BuildUpdatesUrl());
