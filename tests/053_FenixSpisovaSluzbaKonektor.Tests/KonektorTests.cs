@@ -122,6 +122,10 @@ public class KonektorTests
         Assert.Equal("CJ-6", ulozeny.EssCisloJednaciId);
         Assert.Equal(EnFenixDokumentStav.PrijmutoESS, FenixRepository.GetEssDokumentDleId(db, 6).FenixStav);
         Assert.Equal(77, FenixRepository.GetEssDokumentDleId(db, 6).FenixDokumentId);
+        db.EssDokument.Add(new EssDokument { Id = 7, FenixUloha = AplnameConvertor.GetUloha("KDF"), FenixDokumentZdroj = "kdf_a", FenixDokumentId = 88, IcoMajitele = 1m });
+        db.EssDokument.Add(new EssDokument { Id = 8, FenixUloha = AplnameConvertor.GetUloha("KDF"), FenixDokumentZdroj = "kdf_b", FenixDokumentId = 88, IcoMajitele = 1m });
+        db.SaveChanges();
+        Assert.Equal(7, konektor.GetDocumentData(new DoslaPostaParametry { Aplname = "KDF", FenixDokumentZdroj = "kdf_a", FenixDokumentId = 88 }).EssDokumentId);
     }
 
     [Fact]

@@ -944,12 +944,14 @@ namespace Fenix.SpisovaSluzba.Konektor.DbContexts
 
         public static EssDokument? GetEssDokument(KonektorDbContext _dbContext, string aplname, string fenixDokumentZdroj, long fenixDokumentId)
         {
-            // Unlike GetEssDokumentFromDokumentDetail, neither fenixDokumentZdroj nor the owner is
-            // filtered on. The newest document for the task and id is returned.
+            // Unlike GetEssSpisFromDokumentDetail, the owner is not filtered on. The newest document
+            // for the task, source and id is returned; a document with no stored source (an incoming
+            // one taken over outside ELSTER, see UpdateDoslyDokument) still matches.
             var fenixUloha = Shared.AplnameConvertor.GetUloha(aplname);
             //Najdi nejnovější záznam dokumentu
             return _dbContext.EssDokument
                 .Where(where => where.FenixDokumentId == fenixDokumentId &&
+                                (where.FenixDokumentZdroj == fenixDokumentZdroj || where.FenixDokumentZdroj == null) &&
                                 where.FenixUloha == fenixUloha)
                 .OrderByDescending(where => where.Id)
                 .FirstOrDefault();
