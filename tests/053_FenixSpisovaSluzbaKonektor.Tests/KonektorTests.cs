@@ -1,6 +1,11 @@
 using System;
+using System.Diagnostics;
+using System.IO;
 using System.Linq;
 using System.Reflection;
+using System.Text;
+using System.Threading;
+using System.Threading.Tasks;
 using ASOL.FenixAvaConnector.Contracts.AvaModels;
 using ASOL.FenixAvaConnector.Contracts.FenixEnums;
 using ASOL.FenixAvaConnector.Contracts.FenixModels;
@@ -210,6 +215,21 @@ public class KonektorTests
         Assert.Equal("Dokument 5 neexistuje", zprava);
         Assert.Throws<InvalidOperationException>(() => Extensions.ApiExceptionHelper.GetExceptionFromResponse(new Pathoschild.Http.Client.ApiException(response, "{\"Error\":\"x\"}")));
         Assert.Throws<InvalidOperationException>(() => Extensions.ApiExceptionHelper.GetExceptionFromResponse(new Pathoschild.Http.Client.ApiException(response, "{\"ExceptionType\":\"Neni.Takovy\",\"Error\":\"x\"}")));
+    }
+
+    [Fact]
+    public void FileOpenInARunningEditorIsReadBackWhenTheEditorLetsItGo()
+    {
+        // The program started for the file ends at once; an editor that was already running (here the test) keeps the file open until it saves it.
+        string soubor = Path.Combine(Path.GetTempPath(), "dopis" + Guid.NewGuid().ToString("N") + ".sh");
+        File.WriteAllText(soubor, "#!/bin/sh\nexit 0\n");
+        Process.Start("chmod", "+x " + soubor).WaitForExit();
+        var editor = new FileStream(soubor, FileMode.Open, FileAccess.Read, FileShare.ReadWrite);
+        var ulozeni = Task.Run(() => { Thread.Sleep(1000); File.WriteAllText(soubor, "upraveny"); editor.Dispose(); });
+
+        Assert.Equal("upraveny", Encoding.ASCII.GetString(Extensions.OpenAndWaitForFileEdit(soubor)));
+        ulozeni.Wait();
+        File.Delete(soubor);
     }
 
     [Fact]

@@ -50,11 +50,12 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
 
                     try
                     {
-                        process.Start();
                         // WaitForExit only tracks the process started here; if the shell hands the
-                        // file to an editor instance that is already running, this returns at once
-                        // and the bytes read below are the unedited content.
-                        process.WaitForExit();//ceka na konec editace souboru, pokud uzivatel neulozi nic se ani nestane
+                        // file to an editor instance that is already running, no process is started
+                        // or it ends at once, and the wait below for the editor to let go of the file
+                        // covers the edit.
+                        if (process.Start())
+                            process.WaitForExit();//ceka na konec editace souboru, pokud uzivatel neulozi nic se ani nestane
                     }
                     catch (System.Exception ex)
                     {
@@ -68,13 +69,19 @@ namespace Fenix.SpisovaSluzba.Konektor.Shared
                 
                 try
                 {
+                    // An editor that holds the file open is waited for until it closes the file.
+                    while (true)
+                    {
+                        try { using (File.Open(sourceFileName, FileMode.Open, FileAccess.Read, FileShare.None)) break; }
+                        catch (IOException) when (File.Exists(sourceFileName)) { Thread.Sleep(500); }
+                    }
                     // The file is read whether or not the user saved, so an unchanged file returns
                     // its original bytes rather than null or an empty array.
                     return File.ReadAllBytes(sourceFileName);
                 }
                 catch (System.Exception ex)
                 {
-                    // A read failure after the editor closes, such as the file still being locked,
+                    // A read failure after the editor closes, such as the file having been removed,
                     // is reported as IOException so callers can tell it apart from the launch
                     // failure above.
                     throw new System.IO.IOException($"Nepodařilo se načíst obsah souboru '{sourceFileName}' po jeho úpravě.", ex);
