@@ -509,9 +509,10 @@ Public Class CPostupneNacitanySeznam(Of T As IObjektPostupneNacitanehoSeznamu)
       Dim lmPodminkaJoin As String = Me.mDefinicePNS.DatPopisTabulky.DatSqlPodminkuProJoin(Me.mDbServer)
       Dim lmUniKli As String = Me.mDefinicePNS.DatPopisTabulky.PolePopisuHlavniTabulky.DatNazvySloupcuUnikatnihoKlice(False)
       Dim lmPodminka As String = Trim(Me.mDefinicePNS.DatPopisTabulky.SqlPodminkaJednoducha)
+      If lmPodminka.Length > 0 Then lmPodminka = "(" & lmPodminka & ")"
+      lmPodminka = SpolFce.SpojitSqlPodminky(lmPodminka, lmPodminkaJoin, SpolFce.enOperatorSqlDotazu.enOperatorSqlDotazu_AND)
       lmSql = "SELECT " & lmUniKli & " FROM " & lmSqlPod
-      If lmPodminka.Length > 0 Then lmSql &= " WHERE (" & lmPodminka & ")"
-      If lmPodminkaJoin.Trim.Length > 0 Then lmSql &= If(lmPodminka.Length > 0, " AND ", " WHERE ") & lmPodminkaJoin
+      If lmPodminka.Length > 0 Then lmSql &= " WHERE " & lmPodminka
     End If 'Not Me.mDefinicePNS.DatPopisTabulky.SqlPodminkaSlozena Is Nothing
     Return lmSql
   End Function
